@@ -1,0 +1,69 @@
+Namespace Formularios
+Partial Class Principal
+    Inherits Core.Forms.Templates.ApplicationForm
+
+    Friend WithEvents ctrDotNetBarManager As DevComponents.DotNetBar.DotNetBarManager
+    Friend WithEvents DockSite4 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite1 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents ctrToolBar As DevComponents.DotNetBar.Bar
+    Friend WithEvents DockSite3 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite2 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite5 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite6 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite7 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents DockSite8 As DevComponents.DotNetBar.DockSite
+    Friend WithEvents ctrBackgroundWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ctrStatusBarAvisos As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ctrToolBarSerial As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ctrToolBarAcercaDe As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ctrNombre As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrRFC As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrCUC As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrPeriodiocidad As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrPeriodo As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrTipo As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrPresentación As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrFechaAnterior As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents ctrFolioAnterior As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrComplementaria As DevComponents.Editors.DoubleInput
+    Friend WithEvents ctrCaptureGrid As ZenriTor.Core.Forms.Controles.CaptureGrid
+    Friend WithEvents NodeConnector1 As DevComponents.AdvTree.NodeConnector
+    Friend WithEvents ElementStyle2 As DevComponents.DotNetBar.ElementStyle
+    Friend WithEvents ctrGenerar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrExaminar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrGravadas As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrExentas As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrPercepciones As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrEmpleados As DevComponents.Editors.DoubleInput
+    Friend WithEvents ctrFolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrGravadasPropios As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrExentasPropios As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrPercepcionesPropios As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrGravadasPS As DevComponents.Editors.DoubleInput
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+End Class
+End Namespace

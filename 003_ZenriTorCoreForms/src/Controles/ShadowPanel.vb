@@ -1,0 +1,153 @@
+Imports System.Drawing.Drawing2D
+Imports System.ComponentModel
+
+Namespace Controles
+<ToolboxBitmap("C:\ZenriTor\Core\2020\ZenriTor.Core.Forms\ToolBoxBitmaps\ShadowPanel.bmp")>
+Public Class ShadowPanel
+    Inherits System.Windows.Forms.Panel
+
+    ''' <summary>
+    ''' Brillo draws a halo on all four sides. Sombra shifts the halo down and right so it shows as
+    ''' a drop shadow.
+    ''' </summary>
+    Public Enum TipoEfectosEnum
+        Brillo
+        Sombra
+    End Enum
+
+    Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra
+    Private _EfectoColor As Color = Color.Gainsboro
+    Private _EfectoBorderColor As Color = Color.Silver
+    Private _EfectoCentralColor As Color = Color.White
+
+#Region "Propiedades Personalizadas"
+    <Category("ZenriTor")>
+    <Description("Devuelve o establece el efecto a realizar.")>
+    Public Property Efecto() As TipoEfectosEnum
+        Get
+            Return _Efecto
+        End Get
+        Set(ByVal value As TipoEfectosEnum)
+            ' Each effect setter invalidates, so a change is painted without an explicit
+            ' PaintShadow call.
+            _Efecto = value
+            Me.Invalidate()
+        End Set
+    End Property
+
+    <Category("ZenriTor")>
+    <Description("Devuelve o establece el color del efecto.")>
+    Public Property EfectoColor() As Color
+        Get
+            Return _EfectoColor
+        End Get
+        Set(ByVal value As Color)
+            _EfectoColor = value
+            Me.Invalidate()
+        End Set
+    End Property
+
+    <Category("ZenriTor")>
+    <Description("Devuelve o establece el color del borde central del efecto.")>
+    Public Property EfectoBorderColor() As Color
+        Get
+            Return _EfectoBorderColor
+        End Get
+        Set(ByVal value As Color)
+            _EfectoBorderColor = value
+            Me.Invalidate()
+        End Set
+    End Property
+
+    <Category("ZenriTor")>
+    <Description("Devuelve o establece el color central del efecto.")>
+    Public Property EfectoCentralColor() As Color
+        Get
+            Return _EfectoCentralColor
+        End Get
+        Set(ByVal value As Color)
+            _EfectoCentralColor = value
+            Me.Invalidate()
+        End Set
+    End Property
+#End Region
+
+    Public Sub New()
+        ' Llamada necesaria para el diseñador.
+        InitializeComponent()
+
+        ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
+        Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
+    End Sub
+
+#Region "Procedimientos y funciones públicas"
+    Public Sub PaintShadow()
+        Me.Invalidate()
+    End Sub
+#End Region
+
+#Region "Funciones y Procedimientos Privados"
+    ''' <summary>
+    ''' The frame is drawn 10 pixels inside the client area. The 15-pixel padding set by the
+    ''' designer keeps docked children off it.
+    ''' </summary>
+    Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+        MyBase.OnPaintBackground(e)
+
+        If Me.Efecto = TipoEfectosEnum.Brillo Then
+            Using p As New GraphicsPath
+                Dim glowSize As Integer = 25
+                Dim startTransparency As Integer = 50
+                Dim r As Rectangle = Me.ClientRectangle
+                r.Inflate(-10, -10)
+                p.AddRectangle(r)
+                For i As Integer = 1 To glowSize Step 2
+                    ' Alpha falls linearly as the pen widens: 50 - 2*i, so widths 1, 13 and 25 get
+                    ' alpha 48, 24 and 0.
+                    Dim transparency As Integer = CInt(startTransparency - (CDbl(startTransparency) / CDbl(glowSize)) * i)
+                    Using p1 As New Pen(Color.FromArgb(transparency, Me.EfectoColor), i)
+                        p1.LineJoin = LineJoin.Round
+                        e.Graphics.DrawPath(p1, p)
+                    End Using
+                Next
+                e.Graphics.FillPath(New SolidBrush(Me.EfectoColor), p)
+                e.Graphics.FillRectangle(New SolidBrush(Me.EfectoCentralColor), r)
+                e.Graphics.DrawRectangle(New Pen(Me.EfectoBorderColor), r)
+            End Using
+        Else
+            Using p As New GraphicsPath
+                Dim glowSize As Integer = 12
+                Dim startTransparency As Integer = 50
+                Dim r As Rectangle = Me.ClientRectangle
+                r.Inflate(-10, -10)
+                ' The shadow rectangle is offset 5 pixels down and right. After filling it, it is
+                ' moved back so the face covers all but a 5-pixel strip on the right and bottom.
+                r.Offset(5, 5)
+                p.AddRectangle(r)
+                For i As Integer = 1 To glowSize Step 2
+                    ' With glowSize 12 the step is 50/12, so i = 1 gives alpha 46 and i = 11 gives
+                    ' 4. With Step 2, i never reaches 12.
+                    Dim transparency As Integer = CInt(startTransparency - (CDbl(startTransparency) / CDbl(glowSize)) * i)
+                    Using p1 As New Pen(Color.FromArgb(transparency, Me.EfectoColor), i)
+                        p1.LineJoin = LineJoin.Round
+                        e.Graphics.DrawPath(p1, p)
+                    End Using
+                Next
+                e.Graphics.FillPath(New SolidBrush(Me.EfectoColor), p)
+                r.Offset(-5, -5)
+                e.Graphics.FillRectangle(New SolidBrush(Me.EfectoCentralColor), r)
+                e.Graphics.DrawRectangle(New Pen(Me.EfectoBorderColor), r)
+            End Using
+        End If
+    End Sub
+
+
+    Private Sub Me_Layout(sender As Object, e As LayoutEventArgs) Handles Me.Layout
+    End Sub
+
+    Private Sub Me_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    End Sub
+#End Region
+End Class
+End Namespace

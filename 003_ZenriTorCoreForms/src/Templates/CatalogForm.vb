@@ -1,0 +1,208 @@
+Imports DevComponents.DotNetBar
+
+Namespace Templates
+Public Class CatalogForm
+
+#Region "Propiedades"
+
+    ''' <summary>
+    ''' Clave de autorización en la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece la clave necesaria para poder realizar operaciones con la base de datos.")>
+    Public Property ClaveAutorizada As String
+
+    Enum DatabaseAcciónEnum
+        Ninguna
+        Añadir
+        Eliminar
+        Modificar
+        Visualizar
+    End Enum
+
+    ''' <summary>
+    ''' Starts with no action, matching the designer, where no option button is checked.
+    ''' </summary>
+    Private _DatabaseAcción As DatabaseAcciónEnum = DatabaseAcciónEnum.Ninguna
+
+    ''' <summary>
+    ''' Tipo de acción que se realizará contra la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Browsable(False)>
+    <System.ComponentModel.Description("Devuelve o establece la acción que se está realizando con la base de datos.")>
+    Public Property DatabaseAcción As DatabaseAcciónEnum
+        Set(value As DatabaseAcciónEnum)
+            ' Store the new action before checking its button. Checking the button fires
+            ' CheckedChanged, and the handler then finds the action already set, so it neither
+            ' re-sets it nor raises DatabaseActionChanged.
+            _DatabaseAcción = value
+            ' Ninguna and Visualizar change no button, so a button checked earlier stays checked.
+            Select Case _DatabaseAcción
+                Case DatabaseAcciónEnum.Ninguna
+                Case DatabaseAcciónEnum.Añadir
+                    ctrToolItemNew.Checked = True
+                Case DatabaseAcciónEnum.Modificar
+                    ctrToolItemEdit.Checked = True
+                Case DatabaseAcciónEnum.Eliminar
+                    ctrToolItemDelete.Checked = True
+            End Select
+        End Set
+        Get
+            Return _DatabaseAcción
+        End Get
+    End Property
+
+    Enum FormularioAcciónEnum
+        Ninguna
+        Capturando1
+        Capturando2
+        Capturando3
+        Capturando4
+        Capturando5
+        Capturando6
+        Capturando7
+        Capturando8
+        Capturando9
+        Capturando10
+        Mostrando
+    End Enum
+
+    ''' <summary>
+    ''' Acción que se está realizando en el formulario.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Browsable(False)>
+    <System.ComponentModel.Description("Devuelve o establece la acción que se está realizando con la base de datos.")>
+    Public Property FormularioAcción As FormularioAcciónEnum = FormularioAcciónEnum.Ninguna
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de grabar en la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible grabar la información de la ventana.")>
+    Public Property CanSave As Boolean = False
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de añadir registros a la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible agregar nuevos registros a la base de datos.")>
+    Public Property CanAddNew As Boolean = False
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de modificar registros a la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible modificar registros existentes en la base de datos.")>
+    Public Property CanEdit As Boolean = False
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de eliminar registros de la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible eliminar registros existentes en la base de datos.")>
+    Public Property CanDelete As Boolean = False
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de buscar registros en la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible buscar registros existentes en la base de datos.")>
+    Public Property CanSearch As Boolean = True
+
+    ''' <summary>
+    ''' Determina si el usuario puede realizar operaciones de imprimir en la base de datos.
+    ''' </summary>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece si será posible imprimir algún reporte desde el formulario.")>
+    Public Property CanPrint As Boolean = False
+
+    Private _ToolBarVisible As Boolean = True
+
+    ''' <summary>
+    ''' Determina si la barra de herramientas es visible.
+    ''' </summary>
+    ''' <remarks>Esta propiedad es independne del modo de diseño.</remarks>
+    <System.ComponentModel.Category("ZenriTor")>
+    <System.ComponentModel.Description("Devuelve o establece el valor que indica si la barra de herramientas está visible.")>
+    Public Property ToolBarVisible As Boolean
+        Set(value As Boolean)
+            ' The field keeps the requested value because Control.Visible reads False while the
+            ' form itself is hidden.
+            _ToolBarVisible = value
+            ctrToolBar.Visible = _ToolBarVisible
+        End Set
+        Get
+            Return _ToolBarVisible
+        End Get
+    End Property
+
+#End Region
+
+#Region "Eventos"
+
+    ''' <summary>
+    ''' Raised only when a toolbar button changes the action. Setting DatabaseAcción in code never
+    ''' raises it.
+    ''' </summary>
+    Event DatabaseActionChanged()
+
+    ''' <summary>
+    ''' Carries the Tag of the clicked button outside the option group.
+    ''' </summary>
+    Event ToolBarItemActionChange(Acción As String)
+
+#End Region
+
+#Region "Constructor"
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+#End Region
+
+#Region "Métodos"
+
+    ''' <summary>
+    ''' This fires both for the button being checked and for the group member being unchecked. The
+    ''' "&lt;&gt;" guards let only the newly checked button act, and only once per change.
+    ''' </summary>
+    Private Sub ToolItem_CheckedChanged(sender As Object, e As EventArgs) Handles ctrToolItemNew.CheckedChanged, ctrToolItemEdit.CheckedChanged, ctrToolItemDelete.CheckedChanged
+        If ctrToolItemNew.Checked AndAlso DatabaseAcción <> DatabaseAcciónEnum.Añadir Then
+            DatabaseAcción = DatabaseAcciónEnum.Añadir
+            ' Search is off while adding. Editing and deleting follow CanSearch.
+            ctrToolItemSearch.Enabled = False
+            RaiseEvent DatabaseActionChanged()
+        ElseIf ctrToolItemEdit.Checked AndAlso DatabaseAcción <> DatabaseAcciónEnum.Modificar Then
+            DatabaseAcción = DatabaseAcciónEnum.Modificar
+            ctrToolItemSearch.Enabled = CanSearch
+            RaiseEvent DatabaseActionChanged()
+        ElseIf ctrToolItemDelete.Checked AndAlso DatabaseAcción <> DatabaseAcciónEnum.Eliminar Then
+            DatabaseAcción = DatabaseAcciónEnum.Eliminar
+            ctrToolItemSearch.Enabled = CanSearch
+            RaiseEvent DatabaseActionChanged()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Only buttons outside an option group are reported here, by their Tag text (for example
+    ''' "Grabar" or "Imprimir"). Add, edit and delete are reported through DatabaseActionChanged
+    ''' instead, and label items are ignored.
+    ''' </summary>
+    Private Sub ctrToolBar_ItemClick(sender As Object, e As EventArgs) Handles ctrToolBar.ItemClick
+        Dim mItem = TryCast(sender, ButtonItem)
+        If mItem Is Nothing Then Exit Sub
+
+        Select Case mItem.OptionGroup
+            Case String.Empty
+                RaiseEvent ToolBarItemActionChange(CStr(mItem.Tag))
+            Case Else
+                Exit Sub
+        End Select
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

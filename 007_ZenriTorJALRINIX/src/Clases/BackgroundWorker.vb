@@ -1,0 +1,87 @@
+Namespace Clases
+''' <summary>
+''' Holds the argument and result types shared by the background tasks.
+''' </summary>
+Public Class BackgroundWorker
+    ''' <summary>
+    ''' One instance travels with a task. Flags start False and references Nothing, so a task that
+    ''' sets nothing reads as failed, with no exception and no result.
+    ''' </summary>
+    Public Class Argumentos
+        ''' <summary>  
+        ''' Operación.  
+        ''' </summary>  
+        Public Operación As BackgroundWorker.OperacionesEnum = BackgroundWorker.OperacionesEnum.CargandoInformación
+
+        ''' <summary>  
+        ''' Indica si hay excepción.  
+        ''' </summary>  
+        Public HasExcepción As Boolean = False
+
+        ''' <summary>  
+        ''' Indica si la operación fué correcta.  
+        ''' </summary>  
+        Public OperaciónCorrecta As Boolean = False
+
+        ''' <summary>  
+        ''' Excepción.  
+        ''' </summary>  
+        Public Excepción As System.Exception = Nothing
+
+        ''' <summary>  
+        ''' Resultado.  
+        ''' </summary>  
+        Public Resultado As Object = Nothing
+
+        ''' <summary>  
+        ''' Referencia adicional, si se necesita.  
+        ''' </summary>  
+        Public ReferenciaAdicional As Object = Nothing
+
+    End Class
+    ''' <summary>
+    ''' Members take implicit values from 0 in order. Inserting or reordering one shifts every later
+    ''' value, so add members at the end if values are stored or compared as integers.
+    ''' </summary>
+    Public Enum OperacionesEnum As Integer
+        CargandoInformación
+        CargandoNotificaciones
+        GrabandoInformación
+        EliminandoInformación
+        CancelandoDocumento
+        ValidandoDocumento
+        RestaurandoContraseña
+        EnviarCorreoElectrónico
+        InicializandoBúsqueda
+        IniciandoBúsqueda
+        GetSiguienteFolio
+        GetRegistro
+        GetArtículo
+        GetClasificación
+        GetNúmeroDeSerie
+        GetCliente
+        GetCuenta
+        GetRubro
+        GetGiroCliente
+        GetTipoCliente
+        GetGiroProveedor
+        GetTipoProveedor
+        GetProveedor
+        GetBancoSAT
+        GetUnidadSAT
+        GetProductoSAT
+        GetMétodoDePagoSAT
+        GetFormaDePagoSAT
+        GetRégimenFiscalSAT
+        GetUsoSAT
+        GetSucursal
+        GetLicenciasManagerToken
+        ActivarSerial
+        OtrosUsos1
+        OtrosUsos2
+        OtrosUsos3
+        OtrosUsos4
+        OtrosUsos5
+    End Enum
+End Class
+End Namespace

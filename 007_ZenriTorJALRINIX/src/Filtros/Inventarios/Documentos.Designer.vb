@@ -1,0 +1,744 @@
+Namespace Filtros.Inventarios
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class Documentos
+    Inherits ZenriTor.Core.Forms.Templates.CatalogForm
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Documentos))
+        Me.ctrButtonsBar = New DevComponents.DotNetBar.PanelEx()
+        Me.ctrCancelar = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrAceptar = New DevComponents.DotNetBar.ButtonX()
+        Me.LabelX10 = New DevComponents.DotNetBar.LabelX()
+        Me.LabelX11 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrShadowPanel = New ZenriTor.Core.Forms.Controles.ShadowPanel()
+        Me.ctrAño = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrMes = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrSemana = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrDía = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrEstatus = New DevComponents.DotNetBar.ButtonX()
+        Me.LabelX5 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrAlFecha = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.LabelX4 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrDelFecha = New DevComponents.Editors.DateTimeAdv.DateTimeInput()
+        Me.LabelX3 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrAlFolio = New ZenriTor.Core.Forms.Controles.SearchTextBoxX()
+        Me.LabelX2 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrDelFolio = New ZenriTor.Core.Forms.Controles.SearchTextBoxX()
+        Me.ctrTipo = New ZenriTor.Core.Forms.Controles.SpecialComboBoxX()
+        Me.ctrBackgroundWorker = New ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker(Me.components)
+        Me.ctrIncluirSeries = New DevComponents.DotNetBar.Controls.SwitchButton()
+        Me.LabelX6 = New DevComponents.DotNetBar.LabelX()
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ctrPanelWorkArea.SuspendLayout()
+        Me.ctrButtonsBar.SuspendLayout()
+        Me.ctrShadowPanel.SuspendLayout()
+        CType(Me.ctrAlFecha, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrDelFecha, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ctrToolBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolBar, resources.GetString("ctrToolBar.Style"))
+        Me.ctrToolBar.Size = New System.Drawing.Size(684, 56)
+        '
+        'ctrToolItemSeradorTítuloIzquierdo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloIzquierdo, Nothing)
+        '
+        'ctrToolItemDescription
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, resources.GetString("ctrToolItemDescription.Style"))
+        Me.ctrToolItemDescription.Text = resources.GetString("ctrToolItemDescription.Text")
+        '
+        'ctrToolItemSave
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSave, resources.GetString("ctrToolItemSave.Style"))
+        Me.ctrToolItemSave.Visible = False
+        '
+        'ctrToolItemClose
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemClose, resources.GetString("ctrToolItemClose.Style"))
+        Me.ctrToolItemClose.Visible = False
+        '
+        'ctrToolItemNew
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemNew, resources.GetString("ctrToolItemNew.Style"))
+        Me.ctrToolItemNew.Visible = False
+        '
+        'ctrToolItemEdit
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemEdit, resources.GetString("ctrToolItemEdit.Style"))
+        Me.ctrToolItemEdit.Visible = False
+        '
+        'ctrToolItemDelete
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDelete, resources.GetString("ctrToolItemDelete.Style"))
+        Me.ctrToolItemDelete.Visible = False
+        '
+        'ctrToolItemSearch
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSearch, resources.GetString("ctrToolItemSearch.Style"))
+        Me.ctrToolItemSearch.Visible = False
+        '
+        'ctrToolItemPrint
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemPrint, resources.GetString("ctrToolItemPrint.Style"))
+        Me.ctrToolItemPrint.Visible = False
+        '
+        'ctrToolItemSeradorTítuloDerecho
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloDerecho, Nothing)
+        '
+        'ctrToolItemEspeciales
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemEspeciales, resources.GetString("ctrToolItemEspeciales.Style"))
+        '
+        'ctrStatusBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBar, resources.GetString("ctrStatusBar.Style"))
+        Me.ctrStatusBar.Location = New System.Drawing.Point(0, 436)
+        Me.ctrStatusBar.Size = New System.Drawing.Size(684, 25)
+        '
+        'ctrStatusBarMessage
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarMessage, resources.GetString("ctrStatusBarMessage.Style"))
+        Me.ctrStatusBarMessage.Image = Nothing
+        '
+        'ctrStatusBarCaracteresDisponibles
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarCaracteresDisponibles, resources.GetString("ctrStatusBarCaracteresDisponibles.Style"))
+        '
+        'ctrStatusBarProgreso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarProgreso, resources.GetString("ctrStatusBarProgreso.Style"))
+        '
+        'ctrStatusBarRegistro
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarRegistro, resources.GetString("ctrStatusBarRegistro.Style"))
+        '
+        'ctrStatusBarArea1
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea1, resources.GetString("ctrStatusBarArea1.Style"))
+        '
+        'ctrStatusBarArea2
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea2, resources.GetString("ctrStatusBarArea2.Style"))
+        '
+        'ctrStatusBarArea3
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea3, resources.GetString("ctrStatusBarArea3.Style"))
+        '
+        'ctrStatusBarArea4
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea4, resources.GetString("ctrStatusBarArea4.Style"))
+        '
+        'ctrStatusBarArea5
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea5, resources.GetString("ctrStatusBarArea5.Style"))
+        '
+        'ctrInformationBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, resources.GetString("ctrInformationBar.Style"))
+        Me.ctrInformationBar.Size = New System.Drawing.Size(684, 40)
+        '
+        'ctrPanelWorkArea
+        '
+        Me.ctrPanelWorkArea.Controls.Add(Me.ctrShadowPanel)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrPanelWorkArea, resources.GetString("ctrPanelWorkArea.Style"))
+        Me.ctrPanelWorkArea.Padding = New System.Windows.Forms.Padding(5)
+        Me.ctrPanelWorkArea.Size = New System.Drawing.Size(684, 297)
+        Me.ctrPanelWorkArea.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrPanelWorkArea.Style.BackColor1.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor1.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BackColor2.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor2.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ctrPanelWorkArea.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrPanelWorkArea.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.ctrPanelWorkArea.Style.GradientAngle = 90
+        Me.ctrPanelWorkArea.TabIndex = 0
+        '
+        'ctrAviso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAviso, Nothing)
+        Me.ctrAviso.Location = New System.Drawing.Point(220, 9)
+        Me.ctrAviso.Size = New System.Drawing.Size(486, 56)
+        '
+        'ctrSuperTooltip
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrSuperTooltip, resources.GetString("ctrSuperTooltip.Style"))
+        '
+        'ctrInformationItemTítulo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, resources.GetString("ctrInformationItemTítulo.Style"))
+        Me.ctrInformationItemTítulo.Symbol = ""
+        Me.ctrInformationItemTítulo.SymbolSize = 23.0!
+        Me.ctrInformationItemTítulo.Text = "Busqueda de Documentos de Almacén"
+        '
+        'ctrInformationItemDescripción
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, resources.GetString("ctrInformationItemDescripción.Style"))
+        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Recursos.ImageFilter_48x48
+        '
+        'ctrButtonsBar
+        '
+        Me.ctrButtonsBar.CanvasColor = System.Drawing.SystemColors.Control
+        Me.ctrButtonsBar.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrButtonsBar.Controls.Add(Me.ctrCancelar)
+        Me.ctrButtonsBar.Controls.Add(Me.ctrAceptar)
+        Me.ctrButtonsBar.DisabledBackColor = System.Drawing.Color.Empty
+        Me.ctrButtonsBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrButtonsBar, resources.GetString("ctrButtonsBar.Style"))
+        Me.ctrButtonsBar.Location = New System.Drawing.Point(0, 393)
+        Me.ctrButtonsBar.Name = "ctrButtonsBar"
+        Me.ctrButtonsBar.Size = New System.Drawing.Size(684, 43)
+        Me.ctrButtonsBar.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrButtonsBar.Style.BackColor1.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.BackColor2.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.Border = DevComponents.DotNetBar.eBorderType.Etched
+        Me.ctrButtonsBar.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.ctrButtonsBar.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrButtonsBar.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.ctrButtonsBar.Style.GradientAngle = 90
+        Me.ctrButtonsBar.TabIndex = 1
+        '
+        'ctrCancelar
+        '
+        Me.ctrCancelar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrCancelar.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrCancelar, resources.GetString("ctrCancelar.Style"))
+        Me.ctrCancelar.Location = New System.Drawing.Point(587, 11)
+        Me.ctrCancelar.Name = "ctrCancelar"
+        Me.ctrCancelar.Size = New System.Drawing.Size(85, 23)
+        Me.ctrCancelar.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrCancelar.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(57880))
+        Me.ctrCancelar.SymbolSize = 10.0!
+        Me.ctrCancelar.TabIndex = 2
+        Me.ctrCancelar.Text = "Cancelar"
+        '
+        'ctrAceptar
+        '
+        Me.ctrAceptar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrAceptar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrAceptar.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAceptar, resources.GetString("ctrAceptar.Style"))
+        Me.ctrAceptar.Location = New System.Drawing.Point(486, 11)
+        Me.ctrAceptar.Name = "ctrAceptar"
+        Me.ctrAceptar.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F10)
+        Me.ctrAceptar.Size = New System.Drawing.Size(95, 23)
+        Me.ctrAceptar.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrAceptar.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(59252))
+        Me.ctrAceptar.SymbolSize = 10.0!
+        Me.ctrAceptar.TabIndex = 1
+        Me.ctrAceptar.Text = "Aceptar [F10]"
+        '
+        'LabelX10
+        '
+        Me.LabelX10.AutoSize = True
+        Me.LabelX10.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX10.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX10, resources.GetString("LabelX10.Style"))
+        Me.LabelX10.Location = New System.Drawing.Point(24, 24)
+        Me.LabelX10.Name = "LabelX10"
+        Me.LabelX10.Size = New System.Drawing.Size(31, 20)
+        Me.LabelX10.TabIndex = 0
+        Me.LabelX10.Text = "Tipo:"
+        '
+        'LabelX11
+        '
+        Me.LabelX11.AutoSize = True
+        Me.LabelX11.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX11.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX11, resources.GetString("LabelX11.Style"))
+        Me.LabelX11.Location = New System.Drawing.Point(261, 66)
+        Me.LabelX11.Name = "LabelX11"
+        Me.LabelX11.Size = New System.Drawing.Size(54, 20)
+        Me.LabelX11.TabIndex = 6
+        Me.LabelX11.Text = "Del Folio:"
+        '
+        'ctrShadowPanel
+        '
+        Me.ctrShadowPanel.Controls.Add(Me.ctrIncluirSeries)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX6)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrAño)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrMes)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrSemana)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrDía)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrEstatus)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX5)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrAlFecha)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX4)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrDelFecha)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX3)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrAlFolio)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX2)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrDelFolio)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrTipo)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX10)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX11)
+        Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Sombra
+        Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
+        Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
+        Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrShadowPanel, resources.GetString("ctrShadowPanel.Style"))
+        Me.ctrShadowPanel.Location = New System.Drawing.Point(5, 5)
+        Me.ctrShadowPanel.Name = "ctrShadowPanel"
+        Me.ctrShadowPanel.Padding = New System.Windows.Forms.Padding(10)
+        Me.ctrShadowPanel.Size = New System.Drawing.Size(674, 287)
+        Me.ctrShadowPanel.TabIndex = 1
+        '
+        'ctrAño
+        '
+        Me.ctrAño.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrAño.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrAño.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAño, resources.GetString("ctrAño.Style"))
+        Me.ctrAño.Location = New System.Drawing.Point(533, 111)
+        Me.ctrAño.Name = "ctrAño"
+        Me.ctrAño.Size = New System.Drawing.Size(118, 23)
+        Me.ctrAño.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrAño.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(57878))
+        Me.ctrAño.SymbolSize = 10.0!
+        Me.ctrAño.TabIndex = 13
+        Me.ctrAño.Text = "&Este Año"
+        Me.ctrAño.TextAlignment = DevComponents.DotNetBar.eButtonTextAlignment.Right
+        '
+        'ctrMes
+        '
+        Me.ctrMes.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrMes.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrMes.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrMes, resources.GetString("ctrMes.Style"))
+        Me.ctrMes.Location = New System.Drawing.Point(533, 82)
+        Me.ctrMes.Name = "ctrMes"
+        Me.ctrMes.Size = New System.Drawing.Size(118, 23)
+        Me.ctrMes.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrMes.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(57878))
+        Me.ctrMes.SymbolSize = 10.0!
+        Me.ctrMes.TabIndex = 12
+        Me.ctrMes.Text = "Este &Mes"
+        Me.ctrMes.TextAlignment = DevComponents.DotNetBar.eButtonTextAlignment.Right
+        '
+        'ctrSemana
+        '
+        Me.ctrSemana.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrSemana.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrSemana.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrSemana, resources.GetString("ctrSemana.Style"))
+        Me.ctrSemana.Location = New System.Drawing.Point(533, 53)
+        Me.ctrSemana.Name = "ctrSemana"
+        Me.ctrSemana.Size = New System.Drawing.Size(118, 23)
+        Me.ctrSemana.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrSemana.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(57878))
+        Me.ctrSemana.SymbolSize = 10.0!
+        Me.ctrSemana.TabIndex = 11
+        Me.ctrSemana.Text = "Esta S&emana"
+        Me.ctrSemana.TextAlignment = DevComponents.DotNetBar.eButtonTextAlignment.Right
+        '
+        'ctrDía
+        '
+        Me.ctrDía.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrDía.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrDía.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrDía, resources.GetString("ctrDía.Style"))
+        Me.ctrDía.Location = New System.Drawing.Point(533, 24)
+        Me.ctrDía.Name = "ctrDía"
+        Me.ctrDía.Size = New System.Drawing.Size(118, 23)
+        Me.ctrDía.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrDía.Symbol = CStr(Global.Microsoft.VisualBasic.ChrW(57878))
+        Me.ctrDía.SymbolSize = 10.0!
+        Me.ctrDía.TabIndex = 10
+        Me.ctrDía.Text = "Este &Día"
+        Me.ctrDía.TextAlignment = DevComponents.DotNetBar.eButtonTextAlignment.Right
+        '
+        'ctrEstatus
+        '
+        Me.ctrEstatus.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrEstatus.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrEstatus.AutoExpandOnClick = True
+        Me.ctrEstatus.ColorTable = DevComponents.DotNetBar.eButtonColor.Green
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrEstatus, resources.GetString("ctrEstatus.Style"))
+        Me.ctrEstatus.Location = New System.Drawing.Point(521, 240)
+        Me.ctrEstatus.Name = "ctrEstatus"
+        Me.ctrEstatus.Size = New System.Drawing.Size(130, 25)
+        Me.ctrEstatus.SplitButton = True
+        Me.ctrEstatus.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrEstatus.SubItemsExpandWidth = 20
+        Me.ctrEstatus.TabIndex = 15
+        Me.ctrEstatus.Text = "Estatus"
+        '
+        'LabelX5
+        '
+        Me.LabelX5.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LabelX5.AutoSize = True
+        Me.LabelX5.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX5, resources.GetString("LabelX5.Style"))
+        Me.LabelX5.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.LabelX5.Location = New System.Drawing.Point(469, 240)
+        Me.LabelX5.Name = "LabelX5"
+        Me.LabelX5.Size = New System.Drawing.Size(46, 20)
+        Me.LabelX5.TabIndex = 14
+        Me.LabelX5.Text = "Estatus:"
+        '
+        'ctrAlFecha
+        '
+        Me.ctrAlFecha.AutoAdvance = True
+        '
+        '
+        '
+        Me.ctrAlFecha.BackgroundStyle.BackColor = System.Drawing.Color.White
+        Me.ctrAlFecha.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.ctrAlFecha.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrAlFecha.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.ctrAlFecha.ButtonDropDown.Visible = True
+        Me.ctrAlFecha.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAlFecha, resources.GetString("ctrAlFecha.Style"))
+        Me.ctrAlFecha.FocusHighlightEnabled = True
+        Me.ctrAlFecha.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.ctrAlFecha.InputHorizontalAlignment = DevComponents.Editors.eHorizontalAlignment.Center
+        Me.ctrAlFecha.IsPopupCalendarOpen = False
+        Me.ctrAlFecha.Location = New System.Drawing.Point(122, 97)
+        '
+        '
+        '
+        Me.ctrAlFecha.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrAlFecha.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.ctrAlFecha.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.ctrAlFecha.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrAlFecha.MonthCalendar.DisplayMonth = New Date(2014, 9, 1, 0, 0, 0, 0)
+        '
+        '
+        '
+        Me.ctrAlFecha.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ctrAlFecha.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.ctrAlFecha.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ctrAlFecha.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrAlFecha.MonthCalendar.TodayButtonVisible = True
+        Me.ctrAlFecha.Name = "ctrAlFecha"
+        Me.ctrAlFecha.Size = New System.Drawing.Size(107, 25)
+        Me.ctrAlFecha.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrAlFecha.TabIndex = 5
+        Me.ctrAlFecha.Value = New Date(2020, 1, 1, 0, 0, 0, 0)
+        Me.ctrAlFecha.WatermarkText = "Fecha del Mes"
+        '
+        'LabelX4
+        '
+        Me.LabelX4.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX4.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX4, resources.GetString("LabelX4.Style"))
+        Me.LabelX4.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.LabelX4.Location = New System.Drawing.Point(24, 97)
+        Me.LabelX4.Name = "LabelX4"
+        Me.LabelX4.Size = New System.Drawing.Size(77, 18)
+        Me.LabelX4.TabIndex = 4
+        Me.LabelX4.Text = "Al Fecha:"
+        '
+        'ctrDelFecha
+        '
+        Me.ctrDelFecha.AutoAdvance = True
+        '
+        '
+        '
+        Me.ctrDelFecha.BackgroundStyle.BackColor = System.Drawing.Color.White
+        Me.ctrDelFecha.BackgroundStyle.Class = "DateTimeInputBackground"
+        Me.ctrDelFecha.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrDelFecha.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
+        Me.ctrDelFecha.ButtonDropDown.Visible = True
+        Me.ctrDelFecha.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrDelFecha, resources.GetString("ctrDelFecha.Style"))
+        Me.ctrDelFecha.FocusHighlightEnabled = True
+        Me.ctrDelFecha.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.ctrDelFecha.InputHorizontalAlignment = DevComponents.Editors.eHorizontalAlignment.Center
+        Me.ctrDelFecha.IsPopupCalendarOpen = False
+        Me.ctrDelFecha.Location = New System.Drawing.Point(122, 66)
+        '
+        '
+        '
+        Me.ctrDelFecha.MonthCalendar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrDelFecha.MonthCalendar.CalendarDimensions = New System.Drawing.Size(1, 1)
+        Me.ctrDelFecha.MonthCalendar.ClearButtonVisible = True
+        '
+        '
+        '
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground2
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BackColorGradientAngle = 90
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarBackground
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BorderTop = DevComponents.DotNetBar.eStyleBorderType.Solid
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BorderTopColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.BorderTopWidth = 1
+        Me.ctrDelFecha.MonthCalendar.CommandsBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrDelFecha.MonthCalendar.DisplayMonth = New Date(2014, 9, 1, 0, 0, 0, 0)
+        '
+        '
+        '
+        Me.ctrDelFecha.MonthCalendar.NavigationBackgroundStyle.BackColor2SchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground2
+        Me.ctrDelFecha.MonthCalendar.NavigationBackgroundStyle.BackColorGradientAngle = 90
+        Me.ctrDelFecha.MonthCalendar.NavigationBackgroundStyle.BackColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.ctrDelFecha.MonthCalendar.NavigationBackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrDelFecha.MonthCalendar.TodayButtonVisible = True
+        Me.ctrDelFecha.Name = "ctrDelFecha"
+        Me.ctrDelFecha.Size = New System.Drawing.Size(107, 25)
+        Me.ctrDelFecha.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrDelFecha.TabIndex = 3
+        Me.ctrDelFecha.Value = New Date(2020, 1, 1, 0, 0, 0, 0)
+        Me.ctrDelFecha.WatermarkText = "Fecha del Mes"
+        '
+        'LabelX3
+        '
+        Me.LabelX3.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX3.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX3, resources.GetString("LabelX3.Style"))
+        Me.LabelX3.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.LabelX3.Location = New System.Drawing.Point(24, 66)
+        Me.LabelX3.Name = "LabelX3"
+        Me.LabelX3.Size = New System.Drawing.Size(77, 18)
+        Me.LabelX3.TabIndex = 2
+        Me.LabelX3.Text = "Del Fecha:"
+        '
+        'ctrAlFolio
+        '
+        Me.ctrAlFolio.Activo = False
+        Me.ctrAlFolio.AutoSelectAll = True
+        Me.ctrAlFolio.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.ctrAlFolio.Border.Class = "TextBoxBorder"
+        Me.ctrAlFolio.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrAlFolio.ButtonCustom.Shortcut = DevComponents.DotNetBar.eShortcut.F6
+        Me.ctrAlFolio.ButtonCustom.Visible = True
+        Me.ctrAlFolio.CanBeEmpty = True
+        Me.ctrAlFolio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrAlFolio.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAlFolio, resources.GetString("ctrAlFolio.Style"))
+        Me.ctrAlFolio.FocusHighlightEnabled = True
+        Me.ctrAlFolio.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrAlFolio.ForeColor = System.Drawing.Color.Black
+        Me.ctrAlFolio.HelpId = "-"
+        Me.ctrAlFolio.Location = New System.Drawing.Point(344, 97)
+        Me.ctrAlFolio.MaxLength = 10
+        Me.ctrAlFolio.Name = "ctrAlFolio"
+        Me.ctrAlFolio.PreventEnterBeep = True
+        Me.ctrAlFolio.RegistroSeleccionado = Nothing
+        Me.ctrAlFolio.Size = New System.Drawing.Size(130, 25)
+        Me.ctrAlFolio.StartShortCut = System.Windows.Forms.Shortcut.None
+        Me.ctrAlFolio.SuperToolTipControl = Nothing
+        Me.ctrAlFolio.SuperToolTipField = "-"
+        Me.ctrAlFolio.SuperToolTipHeader = "-"
+        Me.ctrAlFolio.TabIndex = 9
+        Me.ctrAlFolio.WatermarkFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrAlFolio.WatermarkText = "Escoger un Folio"
+        '
+        'LabelX2
+        '
+        Me.LabelX2.AutoSize = True
+        Me.LabelX2.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX2, resources.GetString("LabelX2.Style"))
+        Me.LabelX2.Location = New System.Drawing.Point(261, 97)
+        Me.LabelX2.Name = "LabelX2"
+        Me.LabelX2.Size = New System.Drawing.Size(46, 20)
+        Me.LabelX2.TabIndex = 8
+        Me.LabelX2.Text = "Al Folio:"
+        '
+        'ctrDelFolio
+        '
+        Me.ctrDelFolio.Activo = False
+        Me.ctrDelFolio.AutoSelectAll = True
+        Me.ctrDelFolio.BackColor = System.Drawing.Color.White
+        '
+        '
+        '
+        Me.ctrDelFolio.Border.Class = "TextBoxBorder"
+        Me.ctrDelFolio.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrDelFolio.ButtonCustom.Shortcut = DevComponents.DotNetBar.eShortcut.F6
+        Me.ctrDelFolio.ButtonCustom.Visible = True
+        Me.ctrDelFolio.CanBeEmpty = True
+        Me.ctrDelFolio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrDelFolio.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrDelFolio, resources.GetString("ctrDelFolio.Style"))
+        Me.ctrDelFolio.FocusHighlightEnabled = True
+        Me.ctrDelFolio.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrDelFolio.ForeColor = System.Drawing.Color.Black
+        Me.ctrDelFolio.HelpId = "-"
+        Me.ctrDelFolio.Location = New System.Drawing.Point(344, 66)
+        Me.ctrDelFolio.MaxLength = 10
+        Me.ctrDelFolio.Name = "ctrDelFolio"
+        Me.ctrDelFolio.PreventEnterBeep = True
+        Me.ctrDelFolio.RegistroSeleccionado = Nothing
+        Me.ctrDelFolio.Size = New System.Drawing.Size(130, 25)
+        Me.ctrDelFolio.StartShortCut = System.Windows.Forms.Shortcut.None
+        Me.ctrDelFolio.SuperToolTipControl = Nothing
+        Me.ctrDelFolio.SuperToolTipField = "-"
+        Me.ctrDelFolio.SuperToolTipHeader = "-"
+        Me.ctrDelFolio.TabIndex = 7
+        Me.ctrDelFolio.WatermarkFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrDelFolio.WatermarkText = "Escoger un Folio"
+        '
+        'ctrTipo
+        '
+        Me.ctrTipo.AutoExpandOnFocus = False
+        Me.ctrTipo.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrTipo.DisplayMember = "Text"
+        Me.ctrTipo.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ctrTipo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrTipo, resources.GetString("ctrTipo.Style"))
+        Me.ctrTipo.FormattingEnabled = True
+        Me.ctrTipo.ItemHeight = 20
+        Me.ctrTipo.Location = New System.Drawing.Point(122, 24)
+        Me.ctrTipo.Name = "ctrTipo"
+        Me.ctrTipo.Size = New System.Drawing.Size(130, 26)
+        Me.ctrTipo.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrTipo.TabIndex = 1
+        Me.ctrTipo.WatermarkFont = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Italic)
+        Me.ctrTipo.WatermarkText = "Escoger un Tipo"
+        '
+        'ctrBackgroundWorker
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrBackgroundWorker, Nothing)
+        Me.ctrBackgroundWorker.UsarMismoProceso = True
+        '
+        'ctrIncluirSeries
+        '
+        '
+        '
+        '
+        Me.ctrIncluirSeries.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrIncluirSeries, resources.GetString("ctrIncluirSeries.Style"))
+        Me.ctrIncluirSeries.Location = New System.Drawing.Point(186, 240)
+        Me.ctrIncluirSeries.Name = "ctrIncluirSeries"
+        Me.ctrIncluirSeries.OffText = "Ocultar"
+        Me.ctrIncluirSeries.OnText = "Incluir"
+        Me.ctrIncluirSeries.Size = New System.Drawing.Size(74, 22)
+        Me.ctrIncluirSeries.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrIncluirSeries.SwitchBorderColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.ctrIncluirSeries.TabIndex = 22
+        Me.ctrIncluirSeries.Value = True
+        Me.ctrIncluirSeries.ValueObject = "Y"
+        '
+        'LabelX6
+        '
+        Me.LabelX6.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX6.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX6, resources.GetString("LabelX6.Style"))
+        Me.LabelX6.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.LabelX6.Location = New System.Drawing.Point(24, 239)
+        Me.LabelX6.Name = "LabelX6"
+        Me.LabelX6.Size = New System.Drawing.Size(156, 18)
+        Me.LabelX6.TabIndex = 21
+        Me.LabelX6.Text = "Números de Serie:"
+        '
+        'Documentos
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
+        Me.ClientSize = New System.Drawing.Size(684, 461)
+        Me.Controls.Add(Me.ctrButtonsBar)
+        Me.ctrEstiloProvider.SetEstilo(Me, Nothing)
+        Me.F10Botón = Me.ctrAceptar
+        Me.HelpButton = False
+        Me.HelpId = "-"
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "Documentos"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Controls.SetChildIndex(Me.ctrAviso, 0)
+        Me.Controls.SetChildIndex(Me.ctrInformationBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrToolBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrStatusBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrButtonsBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrPanelWorkArea, 0)
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ctrPanelWorkArea.ResumeLayout(False)
+        Me.ctrButtonsBar.ResumeLayout(False)
+        Me.ctrShadowPanel.ResumeLayout(False)
+        Me.ctrShadowPanel.PerformLayout()
+        CType(Me.ctrAlFecha, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrDelFecha, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents ctrButtonsBar As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents ctrCancelar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrAceptar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrShadowPanel As ZenriTor.Core.Forms.Controles.ShadowPanel
+    Friend WithEvents ctrBackgroundWorker As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrTipo As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+    Friend WithEvents ctrAlFolio As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrDelFolio As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+    Friend WithEvents ctrAlFecha As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrDelFecha As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrEstatus As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrAño As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrMes As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrSemana As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrDía As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrIncluirSeries As DevComponents.DotNetBar.Controls.SwitchButton
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+End Class
+End Namespace

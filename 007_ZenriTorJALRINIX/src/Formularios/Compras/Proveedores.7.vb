@@ -1,0 +1,342 @@
+Imports ZenriTor.Core.Database
+Imports ZenriTor.Core.Forms.Templates
+Imports ZenriTor.JALRINIX.Clases
+Imports ZenriTor.JALRINIX.Módulos
+Imports BD = ZenriTor.JALRINIX.Database
+
+Namespace Formularios.Compras
+Partial Public Class Proveedores
+    Inherits ZenriTor.Core.Forms.Templates.CatalogForm
+
+#Region "Declaraciones"
+
+
+#End Region
+
+#Region "Procedimientos"
+
+    Private Sub Botones_Click(ByVal e As Object, ByVal o As EventArgs)
+
+        With Me
+            ' The sender arrives as Object, so Enabled is resolved late; clicks raised by a
+            ' disabled button are ignored.
+            If CBool(Not e.Enabled) Then Exit Sub
+
+            ' Branches are matched by reference against each button, and the first match wins.
+            Select Case True
+
+#Region " Aceptar "
+
+                Case e Is .btAceptar
+
+                    'Bloquea la ventana
+                    .BloquearControles(True)
+
+                    .ChangeProgresoControl(True, True)
+                    .ChangeNotificación(Constantes.MensajeGrabandoInformación)
+                    ' Repaints now so the lock and the message show before the work begins.
+                    .Refresh()
+
+                    ' A new record is created only when none is loaded, so the code is taken from
+                    ' txtCódigo only when adding and an edited supplier keeps its code.
+                    If .objRegistro Is Nothing Then
+                        .objRegistro = New BD.Módulos.Compras.Proveedores.Registro()
+                        .objRegistro.Código = .txtCódigo.Text.Trim
+
+                    End If
+
+                    With .objRegistro
+
+                        .Rubro = Me.btRubro.RegistroSeleccionado
+
+                        .NombreFiscal = Me.txtNombreFiscal.Text
+                        .NombreComercial = Me.txtNombreComercial.Text
+
+                        .Domicilio.Calle = Me.txtCalle.Text
+                        .Domicilio.NúmeroExterior = Me.txtNúmeroExterior.Text
+                        .Domicilio.NúmeroInterior = Me.txtNúmeroInterior.Text
+                        .Domicilio.Colonia = Me.txtColonia.Text
+                        ' The numeric postal code is turned into text with the shared format
+                        ' before it is stored.
+                        .Domicilio.CódigoPostal = Format(Me.intCódigoPostal.Value, Constantes.FormatoCódigoPostal)
+
+                        .Domicilio.Ciudad = Me.txtCiudad.Text
+                        .Domicilio.Municipio = Me.txtMunicipio.Text
+                        .Domicilio.Estado = Me.txtEstado.Text
+                        .Domicilio.País = Me.txtPaís.Text
+
+                        .Teléfono1 = Me.mskTeléfono1.Text
+                        .Teléfono2 = Me.mskTeléfono2.Text
+
+                        .RFC = Me.txtRFC.Text
+                        .DíasDeCrédito = Me.intDíasDeCrédito.Value
+
+                        .Tipo = Me.btTipo.RegistroSeleccionado
+                        .Giro = Me.btGiro.RegistroSeleccionado
+
+                        .Comentarios = Me.cnn
+
+                    End With
+
+                    'Actualiza la base de datos
+                    Dim oArgumentos As New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación}
+                    ' RunWorkerAsync throws while the worker is busy, so in that case no save is
+                    ' started.
+                    If Not .BackgroundWorker1.IsBusy Then
+                        .BackgroundWorker1.RunWorkerAsync(oArgumentos)
+                    End If
+
+
+#End Region
+
+#Region " Cancelar "
+
+                Case e Is .btCancelar
+
+                    ' Setting DialogResult closes the window when it was opened with ShowDialog.
+                    .DialogResult = DialogResult.Cancel
+
+#End Region
+
+#Region " Avisos "
+
+                Case e Is .btAviso
+
+                    ' When adding, the notice window's result is kept in cnp and written after
+                    ' AddRecord; when editing, the supplier already exists and the result is not
+                    ' kept.
+                    If .DatabaseAcción = DatabaseAcciónEnum.Agregar Then
+                        cnp = Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPAVISOS, _
+                                                         Constantes.dbTablasTabla, _
+                                                         Me, _
+                                                         DatabaseAcciónEnum.Agregar, _
+                                                         False, _
+                                                         New Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
+                                                                                            .ObjetoAdicional = 1000, _
+                                                                                            .ObjetoAdicional2 = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago, _
+                                                                                            .Nombre = Me.txtNombreFiscal.Text})
+                    ElseIf .DatabaseAcción = DatabaseAcciónEnum.Modificar Then
+
+                        Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPAVISOS, _
+                                                       Constantes.dbTablasTabla, _
+                                                       Me, _
+                                                       DatabaseAcciónEnum.Modificar, _
+                                                       False, _
+                                                       New Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
+                                                                                          .ObjetoAdicional = 1000, _
+                                                                                          .ObjetoAdicional2 = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago, _
+                                                                                          .Nombre = Me.txtNombreFiscal.Text})
+
+                    End If
+
+                    If .txtNombreFiscal.Enabled Then .txtNombreFiscal.Focus()
+
+#End Region
+
+#Region " ModificarNotas "
+
+                Case e Is .btNotas
+
+                    'Bloquea la ventana
+                    .BloquearControles(True)
+
+                    .ChangeProgresoControl(True, True)
+                    .ChangeNotificación(Constantes.MensajeEsperando)
+                    .Refresh()
+
+
+                    ' The current notes are passed in, and the returned text replaces them only if
+                    ' it differs, so Modificado stays unchanged when nothing was edited.
+                    Dim Nota As String = Me.cnn
+
+                    Nota = Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPDESCRIPCION, _
+                                                         Constantes.dbTablasTabla, _
+                                                         Me, _
+                                                         DatabaseAcciónEnum.Modificar, _
+                                                         False, _
+                                                         New Aplicaciones.Referencias With {.Objeto = Me.cnn, _
+                                                                                            .ObjetoAdicional = 1000, _
+                                                                                            .Nombre = Me.txtNombreFiscal.Text})
+
+                    If Nota <> Me.cnn Then
+                        Me.cnn = Nota
+                        Modificado = True
+                    End If
+
+
+                    ' The notes window has already returned here, so the lock set above can be
+                    ' released.
+                    .ChangeNotificación()
+                    .ChangeProgresoControl(False, True)
+
+                    .DesbloquearControles(True)
+                    .Cursor = Cursors.Default
+
+                    If .txtNombreFiscal.Enabled Then .txtNombreFiscal.Focus()
+
+#End Region
+
+            End Select
+
+        End With
+
+    End Sub
+
+#End Region
+
+#Region " BackgroundWorker "
+
+    ''' <summary>
+    ''' Runs on the worker thread. Every outcome, including a failure, is returned through o.Result.
+    ''' </summary>
+    Private Sub BW(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs)
+
+        Dim oArgumentos As BackgroundWorker.Argumentos = o.Argument
+
+        Try
+
+            With Me
+                Select Case oArgumentos.Operación
+
+                    Case BackgroundWorker.OperacionesEnum.CargandoInformación
+
+                        .cnk = New BD.Módulos.Bancos.Configuración.Rubros.Registro
+                        .cnl = New BD.Módulos.Compras.Configuración.Tipos.Registro
+                        .cnm = New BD.Módulos.Compras.Configuración.Giros.Registro
+
+                        ' Each lookup is filled through its own FillRecord call.
+                        .cnk.FillRecord(New Parámetros With {.Where = "Rubro_Código LIKE ''"})
+                        .cnl.FillRecord(New Parámetros With {.Where = "CPTipoProveedor_Código LIKE ''"})
+                        .cnm.FillRecord(New Parámetros With {.Where = "CPGiroProveedor_Código LIKE ''"})
+
+                    Case BackgroundWorker.OperacionesEnum.GetSiguienteFolio
+
+                        oArgumentos.Resultado = BD.Módulos.Compras.Proveedores.Registro.GetSiguienteCódigo()
+
+                    Case BackgroundWorker.OperacionesEnum.GetRegistro
+
+                        'Obtiene la información para la tabla
+                        If .txtCódigo.Text.Length = 0 Then
+                            ' With no code typed, the collection is loaded with no filter.
+                            oArgumentos.Resultado = New BD.Módulos.Compras.Proveedores.Colección
+                            oArgumentos.Resultado.UpdateCollection()
+
+                        Else
+                            ' Backslashes and single quotes are doubled so the typed text stays
+                            ' inside the quoted literal; for example O'Neil becomes O''Neil.
+                            Dim Texto As String = .txtCódigo.Text.Replace("\", "\\").Replace("'", "''")
+
+                            ' When adding, only the code prefix is matched; other modes also match
+                            ' the fiscal and trade names.
+                            If .DatabaseAcción = DatabaseAcciónEnum.Agregar Then
+                                oArgumentos.Resultado = New BD.Módulos.Compras.Proveedores.Colección
+                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Proveedor_Código Like '" & Texto & "%' "})
+
+                            Else
+                                oArgumentos.Resultado = New BD.Módulos.Compras.Proveedores.Colección
+                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Proveedor_Código Like '" & Texto & "%' " & _
+                                                                       "OR Proveedor_Nombre Like '" & Texto & _
+                                                                       "%' OR Proveedor_NombreComercial Like '" & Texto & "%' AND " & _
+                                                                       "Estatus > 0", _
+                                                                       .OrderBy = "Proveedor_Nombre"})
+                            End If
+
+
+                        End If
+
+                    Case BackgroundWorker.OperacionesEnum.GetRubro
+
+                        ' Same doubling as for the supplier code.
+                        Dim Texto As String = .btRubro.Text.Replace("\", "\\").Replace("'", "''")
+
+                        oArgumentos.Resultado = New BD.Módulos.Bancos.Configuración.Rubros.Colección
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Rubro_Código Like '" & Texto & "%' " & _
+                        "OR Rubro_Nombre Like '" & Texto & "%' AND " & _
+                        "Estatus > 0", _
+                        .OrderBy = "Rubro_Nombre"})
+
+                    Case BackgroundWorker.OperacionesEnum.GetTipoProveedor
+
+                        ' Same doubling as for the supplier code.
+                        Dim Texto As String = .btTipo.Text.Replace("\", "\\").Replace("'", "''")
+
+                        oArgumentos.Resultado = New BD.Módulos.Compras.Configuración.Tipos.Colección
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "CPTipoProveedor_Código Like '" & Texto & "%' " & _
+                        "OR CPTipoProveedor_Nombre Like '" & Texto & "%' AND " & _
+                        "Estatus > 0", _
+                        .OrderBy = "CPTipoProveedor.Nombre"})
+
+                    Case BackgroundWorker.OperacionesEnum.GetGiroProveedor
+
+                        ' Same doubling as for the supplier code.
+                        Dim Texto As String = .btGiro.Text.Replace("\", "\\").Replace("'", "''")
+
+                        oArgumentos.Resultado = New BD.Módulos.Compras.Configuración.Giros.Colección
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "CPGiroProveedor_Código Like '" & Texto & "%' " & _
+                        "OR CPGiroProveedor_Nombre Like '" & Texto & "%' AND " & _
+                        "Estatus > 0", _
+                        .OrderBy = "CPGiroProveedor.Nombre"})
+
+
+                    Case BackgroundWorker.OperacionesEnum.GrabandoInformación
+
+                        Select Case .DatabaseAcción
+
+                            Case Is = DatabaseAcciónEnum.Agregar
+
+                                .objRegistro.AddRecord()
+
+                                ' The notice is written only after AddRecord, and it is keyed by
+                                ' the new supplier's code and the pay-generation condition.
+                                If .cnp <> Constantes.dbNull Then
+
+                                    Dim oAviso As New BD.Módulos.Comunes.Avisos.Registro
+                                    With oAviso
+                                        .Catálogo = Aplicaciones.AplicacionesEnum.COMPRO.ToString
+                                        .Condición = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago
+                                        .Código = Me.objRegistro.Código
+                                        .CorreoElectrónico = Constantes.dbNull
+                                        .InicializaRegistro()
+                                        ' The recipient from the notice window is assigned last,
+                                        ' after InicializaRegistro.
+                                        .CorreoElectrónico = Me.cnp
+                                        .UpdateRecord()
+                                    End With
+
+                                End If
+
+                            Case Is = DatabaseAcciónEnum.Modificar
+
+                                .objRegistro.UpdateRecord()
+
+                        End Select
+
+
+                    Case BackgroundWorker.OperacionesEnum.EliminandoInformación
+
+                        .objRegistro.DeleteRecord()
+
+                End Select
+
+                ' This is reached only when the selected operation did not throw.
+                oArgumentos.OperaciónCorrecta = True
+                o.Result = oArgumentos
+            End With
+
+        Catch ex As Exception
+
+            ' The exception is caught here, so the completion handler must read HasExcepción and
+            ' Excepción instead of the worker's Error property.
+            oArgumentos.Excepción = ex
+            oArgumentos.HasExcepción = True
+            oArgumentos.OperaciónCorrecta = False
+            o.Result = oArgumentos
+
+        End Try
+
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace Formularios.PuntoDeVenta.Configuración
+Partial Class Parámetros
+    Inherits ZenriTor.Core.Forms.Templates.CatalogForm
+
+End Class
+End Namespace

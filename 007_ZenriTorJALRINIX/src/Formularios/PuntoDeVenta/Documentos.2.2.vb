@@ -1,0 +1,6 @@
+Namespace Formularios.PuntoDeVenta
+    Partial Public Class Documentos
+
+
+    End Class
+End Namespace

@@ -1,0 +1,326 @@
+Namespace Formularios.PuntoDeVenta
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SeleccionarTicket
+    Inherits ZenriTor.Core.Forms.Templates.CatalogForm
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SeleccionarTicket))
+        Me.ctrButtonsBar = New DevComponents.DotNetBar.PanelEx()
+        Me.ctrCancelar = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrAceptar = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrShadowPanel = New ZenriTor.Core.Forms.Controles.ShadowPanel()
+        Me.ctrListado = New DevComponents.AdvTree.AdvTree()
+        Me.NodeConnector1 = New DevComponents.AdvTree.NodeConnector()
+        Me.ElementStyle1 = New DevComponents.DotNetBar.ElementStyle()
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ctrPanelWorkArea.SuspendLayout()
+        Me.ctrButtonsBar.SuspendLayout()
+        Me.ctrShadowPanel.SuspendLayout()
+        CType(Me.ctrListado, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'ctrToolBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolBar, resources.GetString("ctrToolBar.ESTILO"))
+        Me.ctrToolBar.Size = New System.Drawing.Size(492, 56)
+        '
+        'ctrToolItemSeradorTítuloIzquierdo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloIzquierdo, Nothing)
+        '
+        'ctrToolItemDescription
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, resources.GetString("ctrToolItemDescription.ESTILO"))
+        Me.ctrToolItemDescription.Text = Global.ZenriTor.JALRINIX.My.Resources.Recursos.SeleccionarTicket01
+        '
+        'ctrToolItemSave
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSave, resources.GetString("ctrToolItemSave.ESTILO"))
+        Me.ctrToolItemSave.Visible = False
+        '
+        'ctrToolItemClose
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemClose, resources.GetString("ctrToolItemClose.ESTILO"))
+        Me.ctrToolItemClose.Visible = False
+        '
+        'ctrToolItemNew
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemNew, resources.GetString("ctrToolItemNew.ESTILO"))
+        Me.ctrToolItemNew.Visible = False
+        '
+        'ctrToolItemEdit
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemEdit, resources.GetString("ctrToolItemEdit.ESTILO"))
+        Me.ctrToolItemEdit.Visible = False
+        '
+        'ctrToolItemDelete
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDelete, resources.GetString("ctrToolItemDelete.ESTILO"))
+        Me.ctrToolItemDelete.Visible = False
+        '
+        'ctrToolItemSearch
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSearch, resources.GetString("ctrToolItemSearch.ESTILO"))
+        Me.ctrToolItemSearch.Visible = False
+        '
+        'ctrToolItemPrint
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemPrint, resources.GetString("ctrToolItemPrint.ESTILO"))
+        Me.ctrToolItemPrint.Visible = False
+        '
+        'ctrToolItemSeradorTítuloDerecho
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloDerecho, Nothing)
+        '
+        'ctrStatusBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBar, resources.GetString("ctrStatusBar.ESTILO"))
+        Me.ctrStatusBar.Location = New System.Drawing.Point(0, 498)
+        Me.ctrStatusBar.Size = New System.Drawing.Size(492, 25)
+        '
+        'ctrStatusBarMessage
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarMessage, resources.GetString("ctrStatusBarMessage.ESTILO"))
+        Me.ctrStatusBarMessage.Image = Nothing
+        '
+        'ctrStatusBarCaracteresDisponibles
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarCaracteresDisponibles, resources.GetString("ctrStatusBarCaracteresDisponibles.ESTILO"))
+        '
+        'ctrStatusBarProgreso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarProgreso, resources.GetString("ctrStatusBarProgreso.ESTILO"))
+        '
+        'ctrStatusBarRegistro
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarRegistro, resources.GetString("ctrStatusBarRegistro.ESTILO"))
+        '
+        'ctrStatusBarArea1
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea1, resources.GetString("ctrStatusBarArea1.ESTILO"))
+        '
+        'ctrStatusBarArea2
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea2, resources.GetString("ctrStatusBarArea2.ESTILO"))
+        '
+        'ctrStatusBarArea3
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea3, resources.GetString("ctrStatusBarArea3.ESTILO"))
+        '
+        'ctrStatusBarArea4
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea4, resources.GetString("ctrStatusBarArea4.ESTILO"))
+        '
+        'ctrStatusBarArea5
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea5, resources.GetString("ctrStatusBarArea5.ESTILO"))
+        '
+        'ctrInformationBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, resources.GetString("ctrInformationBar.ESTILO"))
+        Me.ctrInformationBar.Size = New System.Drawing.Size(492, 40)
+        '
+        'ctrPanelWorkArea
+        '
+        Me.ctrPanelWorkArea.Controls.Add(Me.ctrShadowPanel)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrPanelWorkArea, resources.GetString("ctrPanelWorkArea.ESTILO"))
+        Me.ctrPanelWorkArea.Padding = New System.Windows.Forms.Padding(5)
+        Me.ctrPanelWorkArea.Size = New System.Drawing.Size(492, 359)
+        Me.ctrPanelWorkArea.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrPanelWorkArea.Style.BackColor1.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor1.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BackColor2.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor2.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrPanelWorkArea.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrPanelWorkArea.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedText
+        Me.ctrPanelWorkArea.Style.GradientAngle = 90
+        Me.ctrPanelWorkArea.TabIndex = 0
+        '
+        'ctrAviso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAviso, Nothing)
+        Me.ctrAviso.Location = New System.Drawing.Point(220, 9)
+        Me.ctrAviso.Size = New System.Drawing.Size(326, 56)
+        '
+        'ctrSuperTooltip
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrSuperTooltip, resources.GetString("ctrSuperTooltip.ESTILO"))
+        '
+        'ctrInformationItemTítulo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, resources.GetString("ctrInformationItemTítulo.ESTILO"))
+        Me.ctrInformationItemTítulo.Symbol = "57392"
+        Me.ctrInformationItemTítulo.SymbolSize = 23.0!
+        Me.ctrInformationItemTítulo.Text = Global.ZenriTor.JALRINIX.My.Resources.Recursos.SeleccionarTicket02
+        '
+        'ctrInformationItemDescripción
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, resources.GetString("ctrInformationItemDescripción.ESTILO"))
+        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Recursos.NuevaVenta
+        '
+        'ctrButtonsBar
+        '
+        Me.ctrButtonsBar.CanvasColor = System.Drawing.SystemColors.Control
+        Me.ctrButtonsBar.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrButtonsBar.Controls.Add(Me.ctrCancelar)
+        Me.ctrButtonsBar.Controls.Add(Me.ctrAceptar)
+        Me.ctrButtonsBar.DisabledBackColor = System.Drawing.Color.Empty
+        Me.ctrButtonsBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrButtonsBar, resources.GetString("ctrButtonsBar.ESTILO"))
+        Me.ctrButtonsBar.Location = New System.Drawing.Point(0, 455)
+        Me.ctrButtonsBar.Name = "ctrButtonsBar"
+        Me.ctrButtonsBar.Size = New System.Drawing.Size(492, 43)
+        Me.ctrButtonsBar.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrButtonsBar.Style.BackColor1.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.BackColor2.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.Border = DevComponents.DotNetBar.eBorderType.Etched
+        Me.ctrButtonsBar.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrButtonsBar.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrButtonsBar.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedText
+        Me.ctrButtonsBar.Style.GradientAngle = 90
+        Me.ctrButtonsBar.TabIndex = 1
+        '
+        'ctrCancelar
+        '
+        Me.ctrCancelar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrCancelar.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrCancelar, resources.GetString("ctrCancelar.ESTILO"))
+        Me.ctrCancelar.Location = New System.Drawing.Point(395, 11)
+        Me.ctrCancelar.Name = "ctrCancelar"
+        Me.ctrCancelar.Size = New System.Drawing.Size(85, 23)
+        Me.ctrCancelar.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrCancelar.Symbol = "57369"
+        Me.ctrCancelar.SymbolSize = 10.0!
+        Me.ctrCancelar.TabIndex = 2
+        Me.ctrCancelar.Text = "&Cancelar"
+        '
+        'ctrAceptar
+        '
+        Me.ctrAceptar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrAceptar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrAceptar.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueOrb
+        Me.ctrAceptar.Enabled = False
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAceptar, resources.GetString("ctrAceptar.ESTILO"))
+        Me.ctrAceptar.Location = New System.Drawing.Point(294, 11)
+        Me.ctrAceptar.Name = "ctrAceptar"
+        Me.ctrAceptar.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F10)
+        Me.ctrAceptar.Size = New System.Drawing.Size(95, 23)
+        Me.ctrAceptar.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.ctrAceptar.Symbol = "58728"
+        Me.ctrAceptar.SymbolSize = 10.0!
+        Me.ctrAceptar.TabIndex = 1
+        Me.ctrAceptar.Text = "&Aceptar"
+        '
+        'ctrShadowPanel
+        '
+        Me.ctrShadowPanel.Controls.Add(Me.ctrListado)
+        Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Central
+        Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
+        Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
+        Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrShadowPanel, resources.GetString("ctrShadowPanel.ESTILO"))
+        Me.ctrShadowPanel.Location = New System.Drawing.Point(5, 5)
+        Me.ctrShadowPanel.Name = "ctrShadowPanel"
+        Me.ctrShadowPanel.Padding = New System.Windows.Forms.Padding(15)
+        Me.ctrShadowPanel.Size = New System.Drawing.Size(482, 349)
+        Me.ctrShadowPanel.TabIndex = 1
+        '
+        'ctrListado
+        '
+        Me.ctrListado.AccessibleRole = System.Windows.Forms.AccessibleRole.Outline
+        Me.ctrListado.AllowDrop = False
+        Me.ctrListado.AllowExternalDrop = False
+        Me.ctrListado.AllowUserToResizeColumns = False
+        Me.ctrListado.BackColor = System.Drawing.SystemColors.Window
+        Me.ctrListado.BackgroundStyle.BorderColor = System.Drawing.Color.Transparent
+        Me.ctrListado.BackgroundStyle.Class = "TreeBorderKey"
+        Me.ctrListado.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrListado.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrListado, resources.GetString("ctrListado.ESTILO"))
+        Me.ctrListado.ExpandWidth = 0
+        Me.ctrListado.LicenseKey = "FBB551CD-EC8A-4F03-9AA1-31B31B4A1DFC"
+        Me.ctrListado.Location = New System.Drawing.Point(15, 15)
+        Me.ctrListado.Name = "ctrListado"
+        Me.ctrListado.NodesConnector = Me.NodeConnector1
+        Me.ctrListado.NodeStyle = Me.ElementStyle1
+        Me.ctrListado.PathSeparator = ";"
+        Me.ctrListado.SelectionBoxStyle = DevComponents.AdvTree.eSelectionStyle.None
+        Me.ctrListado.Size = New System.Drawing.Size(452, 319)
+        Me.ctrListado.Styles.Add(Me.ElementStyle1)
+        Me.ctrListado.TabIndex = 1
+        '
+        'NodeConnector1
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.NodeConnector1, Nothing)
+        Me.NodeConnector1.LineColor = System.Drawing.SystemColors.ControlText
+        '
+        'ElementStyle1
+        '
+        Me.ElementStyle1.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ElementStyle1.Name = resources.GetString("resource.Name")
+        Me.ElementStyle1.TextColor = System.Drawing.SystemColors.ControlText
+        '
+        'SeleccionarTicket
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
+        Me.ClientSize = New System.Drawing.Size(492, 523)
+        Me.Controls.Add(Me.ctrButtonsBar)
+        Me.ctrEstiloProvider.SetEstilo(Me, Nothing)
+        Me.F10Botón = Me.ctrAceptar
+        Me.HelpButton = False
+        Me.HelpId = "e7a62f33-a2be-4c6b-8763-34c6a695daf7"
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "SeleccionarTicket"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Controls.SetChildIndex(Me.ctrAviso, 0)
+        Me.Controls.SetChildIndex(Me.ctrInformationBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrToolBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrStatusBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrButtonsBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrPanelWorkArea, 0)
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ctrPanelWorkArea.ResumeLayout(False)
+        Me.ctrButtonsBar.ResumeLayout(False)
+        Me.ctrShadowPanel.ResumeLayout(False)
+        CType(Me.ctrListado, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ctrButtonsBar As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents ctrCancelar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrAceptar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrShadowPanel As ZenriTor.Core.Forms.Controles.ShadowPanel
+    Friend WithEvents ctrListado As DevComponents.AdvTree.AdvTree
+    Friend WithEvents NodeConnector1 As DevComponents.AdvTree.NodeConnector
+    Friend WithEvents ElementStyle1 As DevComponents.DotNetBar.ElementStyle
+End Class
+End Namespace

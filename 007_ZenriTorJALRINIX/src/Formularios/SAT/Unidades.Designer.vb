@@ -1,0 +1,398 @@
+Namespace Formularios.SAT
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Unidades
+    Inherits ZenriTor.Core.Forms.Templates.CatalogForm
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Unidades))
+        Me.ctrButtonsBar = New DevComponents.DotNetBar.PanelEx()
+        Me.ctrCancelar = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrGuardar = New DevComponents.DotNetBar.ButtonX()
+        Me.ctrShadowPanel = New ZenriTor.Core.Forms.Controles.ShadowPanel()
+        Me.LabelX2 = New DevComponents.DotNetBar.LabelX()
+        Me.LabelX3 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrCódigo = New ZenriTor.Core.Forms.Controles.SearchTextBoxX()
+        Me.ctrNombre = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.LabelX4 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrBackgroundWorker = New ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker()
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ctrPanelWorkArea.SuspendLayout()
+        Me.ctrButtonsBar.SuspendLayout()
+        Me.ctrShadowPanel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ctrEstiloProvider
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolBar, resources.GetString("ctrToolBar.IDEstilo"))
+        Me.ctrToolBar.Size = New System.Drawing.Size(606, 56)
+        '
+        'ctrToolItemSeradorTítuloIzquierdo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloIzquierdo, Nothing)
+        '
+        'ctrToolItemDescription
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, resources.GetString("ctrToolItemDescription.IDEstilo"))
+        Me.ctrToolItemDescription.Text = resources.GetString("ctrToolItemDescription.Text")
+        '
+        'ctrToolItemSave
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSave, resources.GetString("ctrToolItemSave.IDEstilo"))
+        Me.ctrToolItemSave.Visible = False
+        '
+        'ctrToolItemClose
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemClose, resources.GetString("ctrToolItemClose.IDEstilo"))
+        Me.ctrToolItemClose.Visible = False
+        '
+        'ctrToolItemNew
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemNew, resources.GetString("ctrToolItemNew.IDEstilo"))
+        '
+        'ctrToolItemEdit
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemEdit, resources.GetString("ctrToolItemEdit.IDEstilo"))
+        '
+        'ctrToolItemDelete
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDelete, resources.GetString("ctrToolItemDelete.IDEstilo"))
+        '
+        'ctrToolItemSearch
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSearch, resources.GetString("ctrToolItemSearch.IDEstilo"))
+        Me.ctrToolItemSearch.Visible = False
+        '
+        'ctrToolItemPrint
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemPrint, resources.GetString("ctrToolItemPrint.IDEstilo"))
+        Me.ctrToolItemPrint.Visible = False
+        '
+        'ctrToolItemSeradorTítuloDerecho
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloDerecho, Nothing)
+        '
+        'ctrStatusBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBar, resources.GetString("ctrStatusBar.IDEstilo"))
+        Me.ctrStatusBar.Location = New System.Drawing.Point(0, 280)
+        Me.ctrStatusBar.Size = New System.Drawing.Size(606, 25)
+        '
+        'ctrStatusBarMessage
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarMessage, resources.GetString("ctrStatusBarMessage.IDEstilo"))
+        Me.ctrStatusBarMessage.Image = Nothing
+        '
+        'ctrStatusBarCaracteresDisponibles
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarCaracteresDisponibles, resources.GetString("ctrStatusBarCaracteresDisponibles.IDEstilo"))
+        '
+        'ctrStatusBarProgreso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarProgreso, resources.GetString("ctrStatusBarProgreso.IDEstilo"))
+        '
+        'ctrStatusBarRegistro
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarRegistro, resources.GetString("ctrStatusBarRegistro.IDEstilo"))
+        '
+        'ctrStatusBarArea1
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea1, resources.GetString("ctrStatusBarArea1.IDEstilo"))
+        '
+        'ctrStatusBarArea2
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea2, resources.GetString("ctrStatusBarArea2.IDEstilo"))
+        '
+        'ctrStatusBarArea3
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea3, resources.GetString("ctrStatusBarArea3.IDEstilo"))
+        '
+        'ctrStatusBarArea4
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea4, resources.GetString("ctrStatusBarArea4.IDEstilo"))
+        '
+        'ctrStatusBarArea5
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrStatusBarArea5, resources.GetString("ctrStatusBarArea5.IDEstilo"))
+        '
+        'ctrInformationBar
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, resources.GetString("ctrInformationBar.IDEstilo"))
+        Me.ctrInformationBar.Size = New System.Drawing.Size(606, 40)
+        '
+        'ctrPanelWorkArea
+        '
+        Me.ctrPanelWorkArea.Controls.Add(Me.ctrShadowPanel)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrPanelWorkArea, resources.GetString("ctrPanelWorkArea.IDEstilo"))
+        Me.ctrPanelWorkArea.Padding = New System.Windows.Forms.Padding(5)
+        Me.ctrPanelWorkArea.Size = New System.Drawing.Size(606, 141)
+        Me.ctrPanelWorkArea.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrPanelWorkArea.Style.BackColor1.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor1.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BackColor2.Alpha = CType(0, Byte)
+        Me.ctrPanelWorkArea.Style.BackColor2.Color = System.Drawing.Color.Transparent
+        Me.ctrPanelWorkArea.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrPanelWorkArea.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrPanelWorkArea.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.ctrPanelWorkArea.Style.GradientAngle = 90
+        Me.ctrPanelWorkArea.TabIndex = 0
+        '
+        'ctrAviso
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAviso, Nothing)
+        Me.ctrAviso.Location = New System.Drawing.Point(220, 9)
+        Me.ctrAviso.Size = New System.Drawing.Size(326, 56)
+        '
+        'ctrSuperTooltip
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrSuperTooltip, resources.GetString("ctrSuperTooltip.IDEstilo"))
+        '
+        'ctrInformationItemTítulo
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, resources.GetString("ctrInformationItemTítulo.IDEstilo"))
+        Me.ctrInformationItemTítulo.Symbol = "57482"
+        Me.ctrInformationItemTítulo.SymbolSize = 21.0!
+        Me.ctrInformationItemTítulo.Text = resources.GetString("ctrInformationItemTítulo.Text")
+        '
+        'ctrInformationItemDescripción
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, resources.GetString("ctrInformationItemDescripción.IDEstilo"))
+        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Resources.criterio_formulario_24
+        '
+        'ctrButtonsBar
+        '
+        Me.ctrButtonsBar.CanvasColor = System.Drawing.SystemColors.Control
+        Me.ctrButtonsBar.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ctrButtonsBar.Controls.Add(Me.ctrCancelar)
+        Me.ctrButtonsBar.Controls.Add(Me.ctrGuardar)
+        Me.ctrButtonsBar.DisabledBackColor = System.Drawing.Color.Empty
+        Me.ctrButtonsBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrButtonsBar, resources.GetString("ctrButtonsBar.IDEstilo"))
+        Me.ctrButtonsBar.Location = New System.Drawing.Point(0, 237)
+        Me.ctrButtonsBar.Name = "ctrButtonsBar"
+        Me.ctrButtonsBar.Size = New System.Drawing.Size(606, 43)
+        Me.ctrButtonsBar.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.ctrButtonsBar.Style.BackColor1.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.BackColor2.Color = System.Drawing.Color.Gainsboro
+        Me.ctrButtonsBar.Style.Border = DevComponents.DotNetBar.eBorderType.Etched
+        Me.ctrButtonsBar.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.BarDockedBorder
+        Me.ctrButtonsBar.Style.BorderSide = DevComponents.DotNetBar.eBorderSide.Top
+        Me.ctrButtonsBar.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.ctrButtonsBar.Style.GradientAngle = 90
+        Me.ctrButtonsBar.TabIndex = 1
+        '
+        'ctrCancelar
+        '
+        Me.ctrCancelar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrCancelar.ColorTable = DevComponents.DotNetBar.eButtonColor.Magenta
+        Me.ctrCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrCancelar, resources.GetString("ctrCancelar.IDEstilo"))
+        Me.ctrCancelar.Location = New System.Drawing.Point(509, 11)
+        Me.ctrCancelar.Name = "ctrCancelar"
+        Me.ctrCancelar.Size = New System.Drawing.Size(85, 23)
+        Me.ctrCancelar.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ctrCancelar.Symbol = ""
+        Me.ctrCancelar.SymbolSize = 10.0!
+        Me.ctrCancelar.TabIndex = 2
+        Me.ctrCancelar.Text = "ButtonX2"
+        '
+        'ctrGuardar
+        '
+        Me.ctrGuardar.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.ctrGuardar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrGuardar.ColorTable = DevComponents.DotNetBar.eButtonColor.Magenta
+        Me.ctrGuardar.Enabled = False
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrGuardar, resources.GetString("ctrGuardar.IDEstilo"))
+        Me.ctrGuardar.Location = New System.Drawing.Point(408, 11)
+        Me.ctrGuardar.Name = "ctrGuardar"
+        Me.ctrGuardar.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F10)
+        Me.ctrGuardar.Size = New System.Drawing.Size(95, 23)
+        Me.ctrGuardar.Style = DevComponents.DotNetBar.eDotNetBarStyle.VS2005
+        Me.ctrGuardar.Symbol = ""
+        Me.ctrGuardar.SymbolSize = 10.0!
+        Me.ctrGuardar.TabIndex = 1
+        Me.ctrGuardar.Text = "ButtonX1"
+        '
+        'ctrShadowPanel
+        '
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX2)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX3)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrCódigo)
+        Me.ctrShadowPanel.Controls.Add(Me.ctrNombre)
+        Me.ctrShadowPanel.Controls.Add(Me.LabelX4)
+        Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Shadow
+        Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
+        Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
+        Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrShadowPanel, resources.GetString("ctrShadowPanel.IDEstilo"))
+        Me.ctrShadowPanel.Location = New System.Drawing.Point(5, 5)
+        Me.ctrShadowPanel.Name = "ctrShadowPanel"
+        Me.ctrShadowPanel.Padding = New System.Windows.Forms.Padding(10)
+        Me.ctrShadowPanel.Size = New System.Drawing.Size(596, 131)
+        Me.ctrShadowPanel.TabIndex = 1
+        '
+        'LabelX2
+        '
+        Me.LabelX2.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX2, resources.GetString("LabelX2.IDEstilo"))
+        Me.LabelX2.Font = New System.Drawing.Font(resources.GetString("LabelX2.Font"), 9.75!)
+        Me.LabelX2.Location = New System.Drawing.Point(24, 25)
+        Me.LabelX2.Name = "LabelX2"
+        Me.LabelX2.Size = New System.Drawing.Size(163, 18)
+        Me.LabelX2.Symbol = ""
+        Me.LabelX2.SymbolSize = 15.0!
+        Me.LabelX2.TabIndex = 51
+        Me.LabelX2.Tag = "-"
+        Me.LabelX2.Text = "Código unidad"
+        '
+        'LabelX3
+        '
+        Me.LabelX3.AutoSize = True
+        Me.LabelX3.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX3.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX3, resources.GetString("LabelX3.IDEstilo"))
+        Me.LabelX3.Font = New System.Drawing.Font(resources.GetString("LabelX3.Font"), 9.75!)
+        Me.LabelX3.Location = New System.Drawing.Point(43, 49)
+        Me.LabelX3.Name = "LabelX3"
+        Me.LabelX3.Size = New System.Drawing.Size(47, 20)
+        Me.LabelX3.TabIndex = 52
+        Me.LabelX3.Text = "Código"
+        '
+        'ctrCódigo
+        '
+        Me.ctrCódigo.Activo = True
+        Me.ctrCódigo.AutoSelectAll = True
+        Me.ctrCódigo.BackColor = System.Drawing.Color.White
+        Me.ctrCódigo.Border.Class = "TextBoxBorder"
+        Me.ctrCódigo.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrCódigo.ButtonCustom.Shortcut = DevComponents.DotNetBar.eShortcut.Del
+        Me.ctrCódigo.ButtonCustom.Visible = True
+        Me.ctrCódigo.CanBeEmpty = False
+        Me.ctrCódigo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrCódigo.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrCódigo, resources.GetString("ctrCódigo.IDEstilo"))
+        Me.ctrCódigo.FocusHighlightEnabled = True
+        Me.ctrCódigo.Font = New System.Drawing.Font(resources.GetString("ctrCódigo.Font"), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrCódigo.ForeColor = System.Drawing.Color.Black
+        Me.ctrCódigo.HelpId = Nothing
+        Me.ctrCódigo.Location = New System.Drawing.Point(102, 49)
+        Me.ctrCódigo.MaxLength = 10
+        Me.ctrCódigo.Name = "ctrCódigo"
+        Me.ctrCódigo.PreventEnterBeep = True
+        Me.ctrCódigo.RegistroSeleccionado = Nothing
+        Me.ctrCódigo.Size = New System.Drawing.Size(130, 25)
+        Me.ctrCódigo.StartShortCut = System.Windows.Forms.Shortcut.None
+        Me.ctrCódigo.SuperToolTipControl = Nothing
+        Me.ctrCódigo.SuperToolTipField = "-"
+        Me.ctrCódigo.SuperToolTipHeader = "Código unidad"
+        Me.ctrCódigo.TabIndex = 53
+        Me.ctrCódigo.WatermarkFont = New System.Drawing.Font(resources.GetString("ctrCódigo.WatermarkFont"), 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrCódigo.WatermarkText = "Buscar..."
+        '
+        'ctrNombre
+        '
+        Me.ctrNombre.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ctrNombre.AutoSelectAll = True
+        Me.ctrNombre.BackColor = System.Drawing.Color.White
+        Me.ctrNombre.Border.Class = "TextBoxBorder"
+        Me.ctrNombre.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrNombre.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrNombre.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrNombre, resources.GetString("ctrNombre.IDEstilo"))
+        Me.ctrNombre.FocusHighlightEnabled = True
+        Me.ctrNombre.Font = New System.Drawing.Font(resources.GetString("ctrNombre.Font"), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrNombre.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ctrNombre.Location = New System.Drawing.Point(102, 80)
+        Me.ctrNombre.MaxLength = 100
+        Me.ctrNombre.Name = "ctrNombre"
+        Me.ctrNombre.PreventEnterBeep = True
+        Me.ctrNombre.Size = New System.Drawing.Size(455, 25)
+        Me.ctrNombre.TabIndex = 55
+        Me.ctrNombre.WatermarkFont = New System.Drawing.Font(resources.GetString("ctrNombre.WatermarkFont"), 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrNombre.WatermarkText = "Escribe el detalle"
+        '
+        'LabelX4
+        '
+        Me.LabelX4.AutoSize = True
+        Me.LabelX4.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX4.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX4, resources.GetString("LabelX4.IDEstilo"))
+        Me.LabelX4.Font = New System.Drawing.Font(resources.GetString("LabelX4.Font"), 9.75!)
+        Me.LabelX4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelX4.Location = New System.Drawing.Point(43, 80)
+        Me.LabelX4.Name = "LabelX4"
+        Me.LabelX4.Size = New System.Drawing.Size(53, 20)
+        Me.LabelX4.TabIndex = 54
+        Me.LabelX4.Text = "Nombre"
+        '
+        'ctrBackgroundWorker
+        '
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrBackgroundWorker, Nothing)
+        '
+        'Unidades
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 17.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
+        Me.ClientSize = New System.Drawing.Size(606, 305)
+        Me.Controls.Add(Me.ctrButtonsBar)
+        Me.ctrEstiloProvider.SetEstilo(Me, Nothing)
+        Me.F10Botón = Me.ctrGuardar
+        Me.HelpButton = False
+        Me.HelpId = "-"
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "Unidades"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Controls.SetChildIndex(Me.ctrAviso, 0)
+        Me.Controls.SetChildIndex(Me.ctrInformationBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrToolBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrStatusBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrButtonsBar, 0)
+        Me.Controls.SetChildIndex(Me.ctrPanelWorkArea, 0)
+        CType(Me.ctrToolBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ctrInformationBar, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ctrPanelWorkArea.ResumeLayout(False)
+        Me.ctrButtonsBar.ResumeLayout(False)
+        Me.ctrShadowPanel.ResumeLayout(False)
+        Me.ctrShadowPanel.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents ctrButtonsBar As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents ctrCancelar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrGuardar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrShadowPanel As ZenriTor.Core.Forms.Controles.ShadowPanel
+    Friend WithEvents ctrBackgroundWorker As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrCódigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+    Friend WithEvents ctrNombre As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+End Class
+End Namespace

@@ -1,0 +1,44 @@
+Namespace Formularios.Ventas
+Partial Class Historial
+    Inherits Core.Forms.Templates.CatalogForm
+
+    Friend WithEvents ctrButtonsBar As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents ctrCancelar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrShadowPanel As Core.Forms.Controles.ShadowPanel
+    Friend WithEvents ctrBackgroundWorker As Core.Forms.Controles.SpecialBackgroundWorker
+    Friend WithEvents ctrPaís As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrNúmeroInterior As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctrNúmeroExterior As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctrCalle As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrTeléfono2 As Core.Forms.Controles.PhoneControl
+    Friend WithEvents ctrNombreFiscal As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctrTeléfono1 As Core.Forms.Controles.PhoneControl
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrEstado As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrCódigoPostal As Core.Forms.Controles.CódigoPostalControl
+    Friend WithEvents ctrMunicipio As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctrColonia As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ctrCiudad As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrCódigo As Core.Forms.Controles.SearchTextBoxX
+    Friend WithEvents ctrNombreComercial As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ctrComentarios As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents ctrListado As DevComponents.AdvTree.AdvTree
+    Friend WithEvents ctrColumnaMovimiento As DevComponents.AdvTree.ColumnHeader
+    Friend WithEvents ctrColumnaFecha As DevComponents.AdvTree.ColumnHeader
+    Friend WithEvents ctrColumnaTotal As DevComponents.AdvTree.ColumnHeader
+    Friend WithEvents NodeConnector2 As DevComponents.AdvTree.NodeConnector
+    Friend WithEvents ElementStyle2 As DevComponents.DotNetBar.ElementStyle
+    Friend WithEvents ctrFechaFinal As DevComponents.Editors.DateTimeAdv.DateTimeInput
+End Class
+End Namespace

@@ -1,0 +1,54 @@
+Imports System.Net
+Imports System.Text
+Imports Stimulsoft.Base.Json
+
+
+Namespace Módulos
+Public Module JSON
+
+    Public ConteoPHPService As String = My.Settings.ConteoPHPServicio
+
+    ''' <summary>
+    ''' Sends Parámetros as a UTF-8 body. ContentLength counts bytes, not characters: "ñ=1" is 3
+    ''' characters but 4 bytes. Returns Nothing when the reply equals the no-records marker.
+    ''' </summary>
+    Public Function SendPostRequest(ByVal uri As System.Uri, ByVal Parámetros As String) As Stimulsoft.Base.Json.Linq.JArray
+        Dim Solicitud As WebRequest
+        Dim Respuesta As WebResponse
+        Solicitud = WebRequest.Create(uri)
+        Solicitud.ContentType = My.Settings.ContentType01
+        Solicitud.Method = My.Settings.POST
+        Dim bytesParámetros As Byte() = Encoding.UTF8.GetBytes(Parámetros)
+        Solicitud.ContentLength = bytesParámetros.Length
+
+
+        Dim rsm As IO.Stream = Solicitud.GetRequestStream()
+        rsm.Write(bytesParámetros, 0, bytesParámetros.Length)
+        rsm.Close()
+
+        Dim sR As String
+        Respuesta = Solicitud.GetResponse()
+        Dim s As IO.Stream = Respuesta.GetResponseStream()
+        Dim lector As New IO.StreamReader(s)
+        sR = lector.ReadToEnd()
+        lector.Close()
+        s.Close()
+        If Not sR = My.Settings.NoExistenRegistros Then
+            Return ToJSon(sR)
+        Else
+            Return Nothing
+        End If
+    End Function
+
+
+    ''' <summary>
+    ''' The cast throws if the text parses to JSON other than an array.
+    ''' </summary>
+    Public Function ToJSon(ByVal Texto As Object) As Stimulsoft.Base.Json.Linq.JArray
+        Dim jObject As Stimulsoft.Base.Json.Linq.JArray
+        jObject = CType(Stimulsoft.Base.Json.JsonConvert.DeserializeObject(CStr(Texto)), Stimulsoft.Base.Json.Linq.JArray)
+        Return jObject
+    End Function
+
+End Module
+End Namespace
