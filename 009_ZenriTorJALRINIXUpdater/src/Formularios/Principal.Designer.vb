@@ -29,7 +29,7 @@ Partial Class Principal
         Me.ctrCancelar = New System.Windows.Forms.Button()
         Me.ctrSeparador2 = New System.Windows.Forms.Label()
         Me.ctrSeparador1 = New System.Windows.Forms.Label()
-        Me.ctrWizardControl = New ZenriTor.JALRINIX.Updater.Formularios.WizardControl()
+        Me.ctrWizardControl = New WizardControl()
         Me.SuspendLayout()
         '
         'ctrAtrás

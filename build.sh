@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Builds every part (ZenriTor.sln) and runs the Visual Basic xunit tests under Mono and Xvfb.
+# Prints "N passed, N failed" at the end; exits non-zero on a build failure or a failed test.
+set -u
+cd "$(dirname "$0")"
+dotnet build ZenriTor.sln -nologo -clp:ErrorsOnly || exit 1
+runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+export MONO_IOMAP=all
+passed=0; failed=0
+for dll in tests/*/bin/Debug/*.Tests.dll; do
+    [ -e "$dll" ] || continue
+    out=$(xvfb-run -a mono "$runner" "$dll" -noappdomain 2>&1)
+    echo "$out"
+    total=$(echo "$out" | sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' | tail -1)
+    if [ -z "$total" ]; then failed=$((failed + 1)); continue; fi
+    set -- $total
+    passed=$((passed + $1 - $2 - $3 - $4)); failed=$((failed + $2 + $3))
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ]
