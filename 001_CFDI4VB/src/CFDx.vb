@@ -216,6 +216,50 @@ Public Class CFDx
     Dim cRetencion As New List(Of ComprobanteConceptoImpuestosRetencion)
     Dim cImpuestosC As New ComprobanteConceptoImpuestos
 
+    ''' <summary>
+    ''' Agrega un concepto con lo reunido para él: los impuestos de AgregarImpuestosConcepto (los
+    ''' traslados si Traslado, las retenciones si Retencion), la información aduanera, la cuenta
+    ''' predial y las partes. Después deja esas listas vacías para el concepto siguiente.
+    ''' </summary>
+    Public Sub AgregarConcepto(ClaveProdServ As String, Cantidad As String, ClaveUnidad As String, Descripcion As String,
+                               ValorUnitario As String, Importe As String, ObjetoImp As String,
+                               Optional Descuento As String = Nothing, Optional Unidad As String = Nothing,
+                               Optional NoIdentificacion As String = Nothing,
+                               Optional RfcACuentaTerceros As String = Nothing, Optional NombreACuentaTerceros As String = Nothing,
+                               Optional RegimenFiscalACuentaTerceros As String = Nothing, Optional DomicilioFiscalACuentaTerceros As String = Nothing,
+                               Optional Traslado As Boolean = False, Optional Retencion As Boolean = False)
+        Dim concepto As New ComprobanteConcepto With {
+            .ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .ClaveUnidad = ClaveUnidad, .Descripcion = Descripcion,
+            .ValorUnitario = ValorUnitario, .Importe = Importe, .ObjetoImp = ObjetoImp, .Unidad = Unidad,
+            .NoIdentificacion = NoIdentificacion, .InformacionAduanera = cInformacionAduanera,
+            .CuentaPredial = cCuentaPredial, .Parte = cParte}
+        ' Un descuento en cero no se escribe.
+        If Descuento <> "" AndAlso Val(Descuento) <> 0 Then concepto.Descuento = Descuento
+        If RfcACuentaTerceros <> "" Then
+            concepto.ACuentaTerceros = New ComprobanteConceptoACuentaTerceros With {
+                .RfcACuentaTerceros = RfcACuentaTerceros, .NombreACuentaTerceros = NombreACuentaTerceros,
+                .RegimenFiscalACuentaTerceros = RegimenFiscalACuentaTerceros,
+                .DomicilioFiscalACuentaTerceros = DomicilioFiscalACuentaTerceros}
+        End If
+        If Traslado Or Retencion Then
+            concepto.Impuestos = New ComprobanteConceptoImpuestos
+            If Traslado Then concepto.Impuestos.Traslados = cImpuestosC.Traslados
+            If Retencion Then concepto.Impuestos.Retenciones = cImpuestosC.Retenciones
+        End If
+        Conceptos.Add(concepto)
+        cConceptos = Conceptos.ToArray()
+
+        cTraslado = New List(Of ComprobanteConceptoImpuestosTraslado)
+        cRetencion = New List(Of ComprobanteConceptoImpuestosRetencion)
+        cImpuestosC = New ComprobanteConceptoImpuestos
+        InformacionAduanera = New List(Of ComprobanteConceptoInformacionAduanera)
+        cInformacionAduanera = Nothing
+        CuentaPredial = New List(Of ComprobanteConceptoCuentaPredial)
+        cCuentaPredial = Nothing
+        Parte = New List(Of ComprobanteConceptoParte)
+        cParte = Nothing
+    End Sub
+
 
 #End Region
 
@@ -292,8 +336,7 @@ Public Class CFDx
                     ' The total is summed over every retention added so far, not just this call's.
                     ' Example: 10.5 and 4 give "14.50".
                     Dim sum As Decimal = .Retenciones.Sum(Function(n) n.Importe)
-                    ' Format uses the current culture's decimal separator.
-                    .TotalImpuestosRetenidos = Format(sum, "####0.00")
+                    .TotalImpuestosRetenidos = sum.ToString("####0.00", Globalization.CultureInfo.InvariantCulture)
                 Else
                     .TotalImpuestosRetenidos = "0.00"
                 End If
@@ -327,7 +370,7 @@ Public Class CFDx
                 End If
                 If TrasladosI.Count > 0 Then
                     Dim sum As Decimal = .Traslados.Sum(Function(n) n.Importe)
-                    .TotalImpuestosTrasladados = Format(sum, "####0.00")
+                    .TotalImpuestosTrasladados = sum.ToString("####0.00", Globalization.CultureInfo.InvariantCulture)
                 Else
                     .TotalImpuestosTrasladados = "0.00"
                 End If
@@ -446,14 +489,14 @@ Public Class CFDx
             Dim NameUser As String = Environment.UserName
             Dim ArchivoR As String = "CFDI"
             ' By default the file goes to Documents\<issuer RFC>\. A Ruta without a trailing
-            ' backslash gets one, because GetCadenaOriginal appends file names directly.
+            ' separator of this system gets one, because GetCadenaOriginal appends file names directly.
             Dim rutaXML As String = String.Format("C:\Users\{0}\Documents", NameUser)
             Dim pathFullxml As String = String.Format("{0}" & "\" & "{1}" & "\", rutaXML, Emi)
             If Ruta <> "" Then
-                If Ruta.Trim.EndsWith("\") Then
+                If Ruta.Trim.EndsWith(Path.DirectorySeparatorChar) Then
                     pathFullxml = Ruta
                 Else
-                    pathFullxml = Ruta & "\"
+                    pathFullxml = Ruta & Path.DirectorySeparatorChar
                 End If
             End If
             ' ToUpper runs before Replace, so any case of ".xml" is stripped. Example:
@@ -473,7 +516,7 @@ Public Class CFDx
             writer.Close()
             ' The serialized file is reloaded as an XDocument so the certificate, serial and seal
             ' can be set as attributes on the root.
-            Dim XMLstring As XDocument = XDocument.Load(ArchivofullXml)
+            Dim XMLstring As XDocument = XDocument.Parse(File.ReadAllText(ArchivofullXml))
 
             Dim RutaCadena_ As String = AppDomain.CurrentDomain.BaseDirectory
             ' A given RutaCadena is a folder holding cadenaoriginal_4_0.xslt. Otherwise the XSLT
@@ -583,7 +626,7 @@ Public Class CFDx
         root_elementC.Save(iname)  ' colocar en archivo el XML final  del CDFI
 
         Dim t As New System.Xml.Xsl.XslCompiledTransform()
-        t.Load(fileXSLT)
+        t.Load(New XmlTextReader(File.OpenRead(fileXSLT)))
         t.Transform(iname, oname)  ' Obtiene la cadena original del archivo
         t = Nothing
         'Lee la cadena original de un archivo txt
@@ -595,7 +638,7 @@ Public Class CFDx
         ' Para ver la cadena original en Texto
         If ruta <> "" Then
             ' The chain is also written next to the XML as cadenaPrueba_<name>.txt. ruta is
-            ' concatenated with no separator, so it must end in a backslash.
+            ' concatenated with no separator, so it must end in a separator.
             System.IO.File.WriteAllText(String.Format("{0}cadenaPrueba_{1}.txt", ruta, nameXML), TotCadenaOriginal)
             File.Delete(oname)
             File.Delete(iname)

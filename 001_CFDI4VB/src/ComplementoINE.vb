@@ -659,7 +659,7 @@ Public Class ComplementoINE
             My.Computer.FileSystem.CreateDirectory(RutaCFDI)
             Dim rutaFinalXML As String = Path.Combine(RutaCFDI, nameProyecto & ".xml")
             ' An existing file of the same name is deleted rather than appended to.
-            If IO.File.Exists(rutaFinalXML) Then IO.File.Delete(rutaFinalXML)
+            If System.IO.File.Exists(rutaFinalXML) Then System.IO.File.Delete(rutaFinalXML)
 
             'Crando archivo xml
             Dim writer2 As XmlTextWriter

@@ -302,6 +302,50 @@ Public Class ComplementoImpLocales
     Dim cRetencion As New List(Of ComprobanteConceptoImpuestosRetencion)
     Dim cImpuestosC As New ComprobanteConceptoImpuestos
 
+    ''' <summary>
+    ''' Agrega un concepto con lo reunido para él: los impuestos de AgregarImpuestosConcepto (los
+    ''' traslados si Traslado, las retenciones si Retencion), la información aduanera, la cuenta
+    ''' predial y las partes. Después deja esas listas vacías para el concepto siguiente.
+    ''' </summary>
+    Public Sub AgregarConcepto(ClaveProdServ As String, Cantidad As String, ClaveUnidad As String, Descripcion As String,
+                               ValorUnitario As String, Importe As String, ObjetoImp As String,
+                               Optional Descuento As String = Nothing, Optional Unidad As String = Nothing,
+                               Optional NoIdentificacion As String = Nothing,
+                               Optional RfcACuentaTerceros As String = Nothing, Optional NombreACuentaTerceros As String = Nothing,
+                               Optional RegimenFiscalACuentaTerceros As String = Nothing, Optional DomicilioFiscalACuentaTerceros As String = Nothing,
+                               Optional Traslado As Boolean = False, Optional Retencion As Boolean = False)
+        Dim concepto As New ComprobanteConcepto With {
+            .ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .ClaveUnidad = ClaveUnidad, .Descripcion = Descripcion,
+            .ValorUnitario = ValorUnitario, .Importe = Importe, .ObjetoImp = ObjetoImp, .Unidad = Unidad,
+            .NoIdentificacion = NoIdentificacion, .InformacionAduanera = cInformacionAduanera,
+            .CuentaPredial = cCuentaPredial, .Parte = cParte}
+        ' Un descuento en cero no se escribe.
+        If Descuento <> "" AndAlso Val(Descuento) <> 0 Then concepto.Descuento = Descuento
+        If RfcACuentaTerceros <> "" Then
+            concepto.ACuentaTerceros = New ComprobanteConceptoACuentaTerceros With {
+                .RfcACuentaTerceros = RfcACuentaTerceros, .NombreACuentaTerceros = NombreACuentaTerceros,
+                .RegimenFiscalACuentaTerceros = RegimenFiscalACuentaTerceros,
+                .DomicilioFiscalACuentaTerceros = DomicilioFiscalACuentaTerceros}
+        End If
+        If Traslado Or Retencion Then
+            concepto.Impuestos = New ComprobanteConceptoImpuestos
+            If Traslado Then concepto.Impuestos.Traslados = cImpuestosC.Traslados
+            If Retencion Then concepto.Impuestos.Retenciones = cImpuestosC.Retenciones
+        End If
+        Conceptos.Add(concepto)
+        cConceptos = Conceptos.ToArray()
+
+        cTraslado = New List(Of ComprobanteConceptoImpuestosTraslado)
+        cRetencion = New List(Of ComprobanteConceptoImpuestosRetencion)
+        cImpuestosC = New ComprobanteConceptoImpuestos
+        InformacionAduanera = New List(Of ComprobanteConceptoInformacionAduanera)
+        cInformacionAduanera = Nothing
+        CuentaPredial = New List(Of ComprobanteConceptoCuentaPredial)
+        cCuentaPredial = Nothing
+        Parte = New List(Of ComprobanteConceptoParte)
+        cParte = Nothing
+    End Sub
+
     Sub AgregarImpuestosConcepto(Optional ByVal TrasladoImpuestoc As String = Nothing, Optional ByVal TrasladoBase As String = Nothing,
                 Optional ByVal TrasladoTasaOCuota As String = Nothing, Optional ByVal TrasladoTipoFactor As String = Nothing, Optional ByVal TrasladoImporte As String = Nothing,
                  Optional ByVal RetenidoImpuestoc As String = Nothing, Optional ByVal RetencionBase As String = Nothing, Optional ByVal RetencionTasaOCuota As String = Nothing, Optional ByVal RetencionTipoFactor As String = Nothing, Optional ByVal RetencionImporte As String = Nothing)
@@ -368,7 +412,7 @@ Public Class ComplementoImpLocales
                     Dim SumRetenciones As Decimal = .Retenciones.Sum(Function(n) (n.Importe))
                     ' The total is the sum of all retentions added so far, with two decimals. For
                     ' example, 1234.5 and 100 give "1334.50".
-                    .TotalImpuestosRetenidos = Format(SumRetenciones, "####0.00")
+                    .TotalImpuestosRetenidos = SumRetenciones.ToString("####0.00", Globalization.CultureInfo.InvariantCulture)
                 Else
                     .TotalImpuestosRetenidos = "0.00"
                 End If
@@ -399,7 +443,7 @@ Public Class ComplementoImpLocales
                 If TrasladosI.Count > 0 Then
                     Dim SumTraslados As Decimal = .Traslados.Sum(Function(n) (n.Importe))
                     ' For example, 160 and 16.5 give "176.50".
-                    .TotalImpuestosTrasladados = Format(SumTraslados, "####0.00")
+                    .TotalImpuestosTrasladados = SumTraslados.ToString("####0.00", Globalization.CultureInfo.InvariantCulture)
                 Else
                     .TotalImpuestosTrasladados = "0.00"
                 End If
@@ -504,14 +548,14 @@ Public Class ComplementoImpLocales
             Dim usuario = System.Environment.UserName
             Dim nameX = "CFDI"
             ' The default folder is the user's Documents folder, under a subfolder named after the
-            ' issuer RFC. A Ruta without a trailing backslash gets one.
+            ' issuer RFC. A Ruta without a trailing separator gets one.
             Dim rutaX = "C:\Users\" & usuario & "\Documents"
             Dim rutaXX = rutaX & "\" & RFCE & "\"
             If Ruta <> "" Then
-                If Ruta.Trim.EndsWith("\") Then
+                If Ruta.Trim.EndsWith(Path.DirectorySeparatorChar) Then
                     rutaXX = Ruta
                 Else
-                    rutaXX = Ruta & "\"
+                    rutaXX = Ruta & Path.DirectorySeparatorChar
                 End If
             End If
             ' The whole name is upper-cased before ".XML" is stripped. For example, "factura.xml"
@@ -531,7 +575,7 @@ Public Class ComplementoImpLocales
             serializer.Serialize(textWriter, cXml, namespaces)
             textWriter.Close()
 
-            Dim xmldoc = Xml.Linq.XDocument.Load(xml_file)
+            Dim xmldoc = Xml.Linq.XDocument.Parse(File.ReadAllText(xml_file))
             Dim CurrentDirXSLT As String = AppDomain.CurrentDomain.BaseDirectory
             ' RutaCadena is a folder. Only the file name is appended here, and an empty value
             ' falls back to the XSLT folder under the application base directory.
@@ -624,7 +668,7 @@ Public Class ComplementoImpLocales
         Dim Cadena = System.IO.Path.GetTempFileName()
         Xml.Save(Comprobante)
         Dim cdd As New System.Xml.Xsl.XslCompiledTransform()
-        cdd.Load(fileXSLT)
+        cdd.Load(New XmlTextReader(File.OpenRead(fileXSLT)))
         cdd.Transform(Comprobante, Cadena)
         cdd = Nothing
         Dim cadenafinal As String

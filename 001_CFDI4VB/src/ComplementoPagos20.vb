@@ -215,6 +215,55 @@ Public Class ComplementoPagos20
 
     End Sub
 
+    ''' <summary>
+    ''' Agrega un documento relacionado al pago, con los impuestos reunidos para él en
+    ''' AgregarImpuestosDoctoR (las retenciones si Retenciones, los traslados si Traslados), y deja
+    ''' esas listas vacías para el documento siguiente.
+    ''' </summary>
+    Sub nodoDoctoRelacionado(IdDocumento As String, MonedaDR As String, NumParcialidad As String, ImpSaldoAnt As String,
+                             ImpPagado As String, ImpSaldoInsoluto As String, ObjetoImpDR As String,
+                             Optional Serie As String = Nothing, Optional Folio As String = Nothing, Optional EquivalenciaDR As String = Nothing,
+                             Optional Retenciones As Boolean = False, Optional Traslados As Boolean = False)
+        Dim docto As New PagosPagoDoctoRelacionado With {
+            .IdDocumento = IdDocumento, .MonedaDR = MonedaDR, .NumParcialidad = NumParcialidad, .ImpSaldoAnt = ImpSaldoAnt,
+            .ImpPagado = ImpPagado, .ImpSaldoInsoluto = ImpSaldoInsoluto, .ObjetoImpDR = ObjetoImpDR,
+            .Serie = Serie, .Folio = Folio, .EquivalenciaDR = EquivalenciaDR}
+        If Retenciones Or Traslados Then
+            docto.ImpuestosDR = New PagosPagoDoctoRelacionadoImpuestosDR
+            If Retenciones Then docto.ImpuestosDR.RetencionesDR = impuestodDR.RetencionesDR
+            If Traslados Then docto.ImpuestosDR.TrasladosDR = impuestodDR.TrasladosDR
+        End If
+        listaDoctos.Add(docto)
+        nwDoR = listaDoctos.ToArray()
+        impRetenciones = New List(Of PagosPagoDoctoRelacionadoImpuestosDRRetencionDR)
+        impTraslados = New List(Of PagosPagoDoctoRelacionadoImpuestosDRTrasladoDR)
+        impuestodDR = New PagosPagoDoctoRelacionadoImpuestosDR
+    End Sub
+
+    ''' <summary>
+    ''' Arma el pago con los documentos relacionados agregados y los impuestos del pago
+    ''' (AgregarImpuestosPago): las retenciones si Retenciones, los traslados si Traslados.
+    ''' </summary>
+    Sub nodoPago(FechaPago As String, FormaDePagoP As String, MonedaP As String, Monto As String, Optional TipoCambioP As String = Nothing,
+                 Optional NumOperacion As String = Nothing, Optional RfcEmisorCtaOrd As String = Nothing, Optional NomBancoOrdExt As String = Nothing,
+                 Optional CtaOrdenante As String = Nothing, Optional RfcEmisorCtaBen As String = Nothing, Optional CtaBeneficiario As String = Nothing,
+                 Optional TipoCadPago As String = Nothing, Optional CertPago As Byte() = Nothing, Optional CadPago As String = Nothing,
+                 Optional SelloPago As Byte() = Nothing, Optional Retenciones As Boolean = False, Optional Traslados As Boolean = False)
+        Dim pago As New PagosPago With {
+            .FechaPago = FechaPago, .FormaDePagoP = FormaDePagoP, .MonedaP = MonedaP, .Monto = Monto, .TipoCambioP = TipoCambioP,
+            .NumOperacion = NumOperacion, .RfcEmisorCtaOrd = RfcEmisorCtaOrd, .NomBancoOrdExt = NomBancoOrdExt,
+            .CtaOrdenante = CtaOrdenante, .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario,
+            .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago,
+            .DoctoRelacionado = nwDoR}
+        If Retenciones Or Traslados Then
+            pago.ImpuestosP = New PagosPagoImpuestosP
+            If Retenciones Then pago.ImpuestosP.RetencionesP = ImpuestoPI.RetencionesP
+            If Traslados Then pago.ImpuestosP.TrasladosP = ImpuestoPI.TrasladosP
+        End If
+        listaPagos.Add(pago)
+        firstnode = pago
+    End Sub
+
     Sub AgregarRetencionesP(ImpuestoP As String, ImporteP As String)
         If ImporteP IsNot Nothing Then
             RetencionesIP.Add(New PagosPagoImpuestosPRetencionP With {
@@ -416,12 +465,12 @@ Public Class ComplementoPagos20
             Dim RutaFolder As String = RutaLocal & "\" & lstrRFC & "\"
 
             ' Nothing counts as "" here, so an omitted Ruta falls back to Documents\<issuer RFC>\.
-            ' A trailing backslash is added when it is missing.
+            ' A trailing separator is added when it is missing.
             If Ruta <> "" Then
-                If Ruta.Trim.EndsWith("\") Then
+                If Ruta.Trim.EndsWith(Path.DirectorySeparatorChar) Then
                     RutaFolder = Ruta
                 Else
-                    RutaFolder = Ruta & "\"
+                    RutaFolder = Ruta & Path.DirectorySeparatorChar
                 End If
             End If
 
@@ -452,7 +501,7 @@ Public Class ComplementoPagos20
 
 
             ' Load the passed XML file into the document.
-            Dim xmlSellado As XDocument = XDocument.Load(pathXML)
+            Dim xmlSellado As XDocument = XDocument.Parse(File.ReadAllText(pathXML))
             Dim dir As String = System.AppDomain.CurrentDomain.BaseDirectory
             ' RutaCadena names a folder, and the stylesheet file name is appended to it. When it
             ' is empty, the XSLT subfolder under the application base directory is used.
@@ -541,11 +590,11 @@ Public Class ComplementoPagos20
         xmlDocumento.Save(FileXML)
         'Para procesar un archivo XML y convertirlo en CADENA 
         Dim myXslTrans As New Xml.Xsl.XslCompiledTransform()
-        myXslTrans.Load(fileXSLT)
+        myXslTrans.Load(New XmlTextReader(File.OpenRead(fileXSLT)))
         myXslTrans.Transform(FileXML, FileOriginal)
         myXslTrans = Nothing
         'Leer de archivo totxt a string
-        Dim objReader As New IO.StreamReader(FileOriginal)
+        Dim objReader As New StreamReader(FileOriginal)
         CadenaOriginal = objReader.ReadToEnd
         objReader.Close()
         If ruta <> "" Then

@@ -241,3 +241,223 @@ Public Class ComprobanteImpuestosTraslado
         End Set
     End Property
 End Class
+
+'''<remarks>Raíz del CFDI 4.0 (cfdi:Comprobante).</remarks>
+<System.SerializableAttribute(),
+ System.ComponentModel.DesignerCategoryAttribute("code"),
+ XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4"),
+ XmlRootAttribute([Namespace]:="http://www.sat.gob.mx/cfd/4", IsNullable:=False)>
+Public Class Comprobante
+    <XmlAttributeAttribute("schemaLocation", [Namespace]:="http://www.w3.org/2001/XMLSchema-instance")>
+    Public Property SchemaLocalization As String
+
+    <XmlElementAttribute("InformacionGlobal")>
+    Public Property InformacionGlobal As ComprobanteInformacionGlobal
+    <XmlElementAttribute("CfdiRelacionados")>
+    Public Property CfdiRelacionados As ComprobanteCfdiRelacionados()
+    Public Property Emisor As ComprobanteEmisor
+    Public Property Receptor As ComprobanteReceptor
+    <XmlArrayItemAttribute("Concepto", IsNullable:=False)>
+    Public Property Conceptos As ComprobanteConcepto()
+    Public Property Impuestos As ComprobanteImpuestos
+    Public Property Complemento As ComprobanteComplemento
+
+    <XmlAttributeAttribute()> Public Property Version As String = "4.0"
+    <XmlAttributeAttribute()> Public Property Serie As String
+    <XmlAttributeAttribute()> Public Property Folio As String
+
+    ''' <summary>
+    ''' Fecha de expedición. El SAT la pide como aaaa-mm-ddThh:mm:ss, sin zona ni fracciones, así
+    ''' que se escribe con ese formato fijo, sea cual sea la cultura del equipo.
+    ''' </summary>
+    <XmlIgnoreAttribute()> Public Property Fecha As Date
+    <XmlAttributeAttribute("Fecha")>
+    Public Property FechaTexto As String
+        Get
+            Return Fecha.ToString("yyyy-MM-ddTHH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+        End Get
+        Set(value As String)
+            Fecha = Date.ParseExact(value, "yyyy-MM-ddTHH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+        End Set
+    End Property
+
+    <XmlAttributeAttribute()> Public Property Sello As String
+    <XmlAttributeAttribute()> Public Property FormaPago As String
+    <XmlIgnoreAttribute()> Public Property FormaPagoSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property NoCertificado As String
+    <XmlAttributeAttribute()> Public Property Certificado As String
+    <XmlAttributeAttribute()> Public Property CondicionesDePago As String
+    <XmlAttributeAttribute()> Public Property SubTotal As String
+    <XmlAttributeAttribute()> Public Property Descuento As String
+    <XmlIgnoreAttribute()> Public Property DescuentoSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property Moneda As String
+    <XmlAttributeAttribute()> Public Property TipoCambio As String
+    <XmlIgnoreAttribute()> Public Property TipoCambioSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property Total As String
+    <XmlAttributeAttribute()> Public Property TipoDeComprobante As String
+    <XmlAttributeAttribute()> Public Property Exportacion As String
+    <XmlAttributeAttribute()> Public Property MetodoPago As String
+    <XmlIgnoreAttribute()> Public Property MetodoPagoSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property LugarExpedicion As String
+    <XmlAttributeAttribute()> Public Property Confirmacion As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteInformacionGlobal
+    <XmlAttributeAttribute()> Public Property Periodicidad As String
+    <XmlAttributeAttribute()> Public Property Meses As String
+    <XmlAttributeAttribute()> Public Property Año As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteCfdiRelacionados
+    <XmlElementAttribute("CfdiRelacionado")>
+    Public Property CfdiRelacionado As ComprobanteCfdiRelacionadosCfdiRelacionado()
+    <XmlAttributeAttribute()> Public Property TipoRelacion As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteCfdiRelacionadosCfdiRelacionado
+    <XmlAttributeAttribute()> Public Property UUID As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteEmisor
+    <XmlAttributeAttribute()> Public Property Rfc As String
+    <XmlAttributeAttribute()> Public Property Nombre As String
+    <XmlAttributeAttribute()> Public Property RegimenFiscal As String
+    <XmlAttributeAttribute()> Public Property FacAtrAdquirente As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteReceptor
+    <XmlAttributeAttribute()> Public Property Rfc As String
+    <XmlAttributeAttribute()> Public Property Nombre As String
+    <XmlAttributeAttribute()> Public Property DomicilioFiscalReceptor As String
+    <XmlAttributeAttribute()> Public Property ResidenciaFiscal As String
+    <XmlIgnoreAttribute()> Public Property ResidenciaFiscalSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property NumRegIdTrib As String
+    <XmlAttributeAttribute()> Public Property RegimenFiscalReceptor As String
+    <XmlAttributeAttribute()> Public Property UsoCFDI As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConcepto
+    Public Property Impuestos As ComprobanteConceptoImpuestos
+    Public Property ACuentaTerceros As ComprobanteConceptoACuentaTerceros
+    <XmlElementAttribute("InformacionAduanera")>
+    Public Property InformacionAduanera As ComprobanteConceptoInformacionAduanera()
+    <XmlElementAttribute("CuentaPredial")>
+    Public Property CuentaPredial As ComprobanteConceptoCuentaPredial()
+    Public Property ComplementoConcepto As ComprobanteConceptoComplementoConcepto
+    <XmlElementAttribute("Parte")>
+    Public Property Parte As ComprobanteConceptoParte()
+    <XmlAttributeAttribute()> Public Property ClaveProdServ As String
+    <XmlAttributeAttribute()> Public Property NoIdentificacion As String
+    <XmlAttributeAttribute()> Public Property Cantidad As String
+    <XmlAttributeAttribute()> Public Property ClaveUnidad As String
+    <XmlAttributeAttribute()> Public Property Unidad As String
+    <XmlAttributeAttribute()> Public Property Descripcion As String
+    <XmlAttributeAttribute()> Public Property ValorUnitario As String
+    <XmlAttributeAttribute()> Public Property Importe As String
+    <XmlAttributeAttribute()> Public Property Descuento As String
+    <XmlAttributeAttribute()> Public Property ObjetoImp As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoImpuestos
+    <XmlArrayItemAttribute("Traslado", IsNullable:=False)>
+    Public Property Traslados As ComprobanteConceptoImpuestosTraslado()
+    <XmlArrayItemAttribute("Retencion", IsNullable:=False)>
+    Public Property Retenciones As ComprobanteConceptoImpuestosRetencion()
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoImpuestosTraslado
+    <XmlAttributeAttribute()> Public Property Base As String
+    <XmlAttributeAttribute()> Public Property Impuesto As String
+    <XmlAttributeAttribute()> Public Property TipoFactor As String
+    <XmlAttributeAttribute()> Public Property TasaOCuota As String
+    <XmlIgnoreAttribute()> Public Property TasaOCuotaSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property Importe As String
+    <XmlIgnoreAttribute()> Public Property ImporteSpecified As Boolean
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoImpuestosRetencion
+    <XmlAttributeAttribute()> Public Property Base As String
+    <XmlAttributeAttribute()> Public Property Impuesto As String
+    <XmlAttributeAttribute()> Public Property TipoFactor As String
+    <XmlAttributeAttribute()> Public Property TasaOCuota As String
+    <XmlAttributeAttribute()> Public Property Importe As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoACuentaTerceros
+    <XmlAttributeAttribute()> Public Property RfcACuentaTerceros As String
+    <XmlAttributeAttribute()> Public Property NombreACuentaTerceros As String
+    <XmlAttributeAttribute()> Public Property RegimenFiscalACuentaTerceros As String
+    <XmlAttributeAttribute()> Public Property DomicilioFiscalACuentaTerceros As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoInformacionAduanera
+    <XmlAttributeAttribute()> Public Property NumeroPedimento As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoCuentaPredial
+    <XmlAttributeAttribute()> Public Property Numero As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoComplementoConcepto
+    <XmlAnyElementAttribute()>
+    Public Property Any As System.Xml.XmlElement()
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteConceptoParteInformacionAduanera
+    <XmlAttributeAttribute()> Public Property NumeroPedimento As String
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteImpuestos
+    <XmlArrayItemAttribute("Retencion", IsNullable:=False)>
+    Public Property Retenciones As ComprobanteImpuestosRetencion()
+    <XmlArrayItemAttribute("Traslado", IsNullable:=False)>
+    Public Property Traslados As ComprobanteImpuestosTraslado()
+    <XmlAttributeAttribute()> Public Property TotalImpuestosRetenidos As String
+    <XmlIgnoreAttribute()> Public Property TotalImpuestosRetenidosSpecified As Boolean
+    <XmlAttributeAttribute()> Public Property TotalImpuestosTrasladados As String
+    <XmlIgnoreAttribute()> Public Property TotalImpuestosTrasladadosSpecified As Boolean
+End Class
+
+'''<remarks/>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteImpuestosRetencion
+    <XmlAttributeAttribute()> Public Property Impuesto As String
+    <XmlAttributeAttribute()> Public Property Importe As Decimal
+End Class
+
+'''<remarks>Los complementos van como elementos XML ya formados.</remarks>
+<System.SerializableAttribute(), XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://www.sat.gob.mx/cfd/4")>
+Public Class ComprobanteComplemento
+    <XmlAnyElementAttribute()>
+    Public Property Any As System.Xml.XmlElement()
+End Class

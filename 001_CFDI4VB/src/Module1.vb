@@ -18,8 +18,8 @@ Module Module1
                          "PUE",
                          Nothing
               )
-            .AgregarCFDIRelacionados("01")
             .AgregarCFDIRelacionado("A39DA66B-52CA-49E3-879B-5C05185B0EF7")
+            .AgregarCFDIRelacionados("01")
 
             .AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA", Nothing)
 
@@ -28,7 +28,7 @@ Module Module1
             ' Quantity 1.5 at unit value 15000.00 gives 22500.00. That matches the amount passed
             ' here and the 22500.00 amounts given to Comprobante.
             .AgregarConcepto("10101500", 1.5, "F52", "ACERO",
-                             "15000.00", "22500.00", 0, "22500.00",
+                             "15000.00", "22500.00", "01", "22500.00",
                              "TONELADA", "00001", Nothing, Nothing, Nothing, Nothing, False, False)
 
         End With

@@ -6,7 +6,7 @@ Module Module1
         Dim password As String = "<PASSWORD>"
         Dim rfc As String = "AAA010101AAA"
         Dim respuesta As param = New param
-        respuesta = zaltafen.getSatStatus(username, password, rfc, "XEXX010101000", "D0DEE800-6706-469F-A154-7F9BF02F350F", "0")
+        respuesta = zaltafen.getSatStatus(username, password, rfc, "XEXX010101000", If(Command() <> "", Command(), "D0DEE800-6706-469F-A154-7F9BF02F350F"), "0")
         ' Comparing a String with Nothing treats Nothing as empty, so this test is true only for
         ' non-empty text. And evaluates both sides.
         If respuesta.EstatusCancelacion <> Nothing And respuesta.EsCancelable <> Nothing Then

@@ -2006,7 +2006,7 @@ Public Class zaltafen
                                     ' The file is opened in append mode. A second run in the same
                                     ' second, or twelve hours later with the same stamp, adds to
                                     ' the existing file instead of replacing it.
-                                    Dim writer As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
+                                    Dim writer As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
                                     For i As Integer = 0 To lengthXML - 1
                                         ' The header is written only for the first entry: singular
                                         ' wording when the list has exactly one entry, plural
@@ -2258,7 +2258,7 @@ Public Class zaltafen
                                             ' into one file.
                                             Dim Fecha As String = Now.ToString("_yyyy-MM-ddThh-mm-ss")
                                             Dim pathC As String = path + s.taxpayer_id + Fecha + ".xml"
-                                            Dim writer As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
+                                            Dim writer As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
                                             For i As Integer = 0 To lengthXML - 1
                                                 ' The header goes out once, before the first entry:
                                                 ' singular for exactly one UUID, plural otherwise.

@@ -6,7 +6,7 @@ Imports System.IO
 
 Namespace Funciones
 Public Class Imágenes
-    Public Shared Function Resize(Imagen As Image, Tamaño As Enumeraciones.TamañosImagenEnum) As Image
+    Public Shared Function Resize(Imagen As Image, Tamaño As Core.Enumeraciones.TamañosImagenEnum) As Image
         ' The enum value is used for both sides, so the image is fitted into a square.
         Return Resize(Imagen, CInt(Tamaño), CInt(Tamaño))
     End Function

@@ -335,7 +335,7 @@ Public Class ImpresiónDirecta : Implements IDisposable
 
                 ' The logo is drawn at the field's PosiciónX and the current Y. Errors while
                 ' drawing are ignored.
-                If Dato.Texto.ToUpper = LOGOTIPO() Then
+                If Dato.Texto.ToUpper = FuncionesBase.LOGOTIPO() Then
                     If Me.Logotipo IsNot Nothing Then
                         Try
                             Me.mGráficos.DrawImage(Me.Logotipo, New Point(Dato.PosiciónX, CInt(Me.PosiciónY())))

@@ -479,7 +479,7 @@ New ClaveLadaStruct With {.ClaveLada = Chr(57) & Chr(57) & Chr(52), .Estado = Es
     Public Shared Function GetClaveLada(ClaveLada As String, Estado As EstadosMexicanosEnum) As ClaveLadaStruct
         Dim Resultado As ClaveLadaStruct = New ClaveLadaStruct
         Resultado.ClaveLada = ""
-        Resultado.Estado = CType(CInt(""), EstadosMexicanosEnum)
+        Resultado.Estado = CType(0, EstadosMexicanosEnum)
         Dim Catalogo As List(Of ClaveLadaStruct) = FillClavesLada()
         For Each ladaitem In Catalogo 'Validamos que el estado sea valido mediante el catalogo. 
             ' Both fields must agree; an entry with the right code under a different state is

@@ -42,7 +42,7 @@ Namespace Funciones
                 End Select
             End If
 
-            Decimales = Format(CDbl(Decimales), "0000000.00").ToString.Trim
+            Decimales = Format(CDbl(Decimales), "000000").ToString.Trim
             Dim ParteC As String
             If Decimales.Length > 6 Then
                 ParteC = Left(Decimales, Decimales.Length - 6)

@@ -58,14 +58,14 @@ Namespace Funciones
             ''' Página and Límite select the page and its size, and Orden is passed as the sort. A
             ''' status not listed below leaves the filter empty.
             ''' </summary>
-            Public Shared Function GetMensajes(Instancia As String, Token As String, Estatus As Enumeraciones.EstatusWhatsAppEnum, Optional Página As Integer = 1, Optional Límite As Integer = 10, Optional Orden As String = "desc") As String
+            Public Shared Function GetMensajes(Instancia As String, Token As String, Estatus As Core.Enumeraciones.EstatusWhatsAppEnum, Optional Página As Integer = 1, Optional Límite As Integer = 10, Optional Orden As String = "desc") As String
                 Dim EstatusValor As String = String.Empty
                 Select Case Estatus
-                    Case Enumeraciones.EstatusWhatsAppEnum.Enviados : EstatusValor = "sent"
-                    Case Enumeraciones.EstatusWhatsAppEnum.NoEnviados : EstatusValor = "unsent"
-                    Case Enumeraciones.EstatusWhatsAppEnum.EnCola : EstatusValor = "queue"
-                    Case Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
-                    Case Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Enviados : EstatusValor = "sent"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.NoEnviados : EstatusValor = "unsent"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.EnCola : EstatusValor = "queue"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
                 End Select
                 Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/messages?token=" & Token & "&page=" & Página & "&limit=" & Límite & "&filter=" & EstatusValor & "&sort=" & Orden), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
@@ -131,11 +131,11 @@ Namespace Funciones
             ''' Only NoEnviados and Expirados map to a filter. Any other value sends an empty
             ''' filter.
             ''' </summary>
-            Public Shared Function ReenviarMensaje(Instancia As String, Token As String, TipoReenvío As Enumeraciones.TipoReenvíoWhatsAppEnum) As String
+            Public Shared Function ReenviarMensaje(Instancia As String, Token As String, TipoReenvío As Core.Enumeraciones.TipoReenvíoWhatsAppEnum) As String
                 Dim TipoÓptimo As String = String.Empty
                 Select Case TipoReenvío
-                    Case Enumeraciones.TipoReenvíoWhatsAppEnum.NoEnviados : TipoÓptimo = "unsent"
-                    Case Enumeraciones.TipoReenvíoWhatsAppEnum.Expirados : TipoÓptimo = "expired"
+                    Case Core.Enumeraciones.TipoReenvíoWhatsAppEnum.NoEnviados : TipoÓptimo = "unsent"
+                    Case Core.Enumeraciones.TipoReenvíoWhatsAppEnum.Expirados : TipoÓptimo = "expired"
                 End Select
                 Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/resend"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token & "&filter=" & TipoÓptimo
@@ -155,14 +155,14 @@ Namespace Funciones
             ''' Clears the server-side queue for the chosen status. A status not listed leaves the
             ''' filter empty.
             ''' </summary>
-            Public Shared Function EliminarMensajes(Instancia As String, Token As String, Estatus As Enumeraciones.EstatusWhatsAppEnum) As String
+            Public Shared Function EliminarMensajes(Instancia As String, Token As String, Estatus As Core.Enumeraciones.EstatusWhatsAppEnum) As String
                 Dim EstatusValor = String.Empty
                 Select Case Estatus
-                    Case Enumeraciones.EstatusWhatsAppEnum.Enviados : EstatusValor = "sent"
-                    Case Enumeraciones.EstatusWhatsAppEnum.NoEnviados : EstatusValor = "unsent"
-                    Case Enumeraciones.EstatusWhatsAppEnum.EnCola : EstatusValor = "queue"
-                    Case Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
-                    Case Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Enviados : EstatusValor = "sent"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.NoEnviados : EstatusValor = "unsent"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.EnCola : EstatusValor = "queue"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
+                    Case Core.Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
                 End Select
                 Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/clearMessagesQueue"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token & "&filter=" & EstatusValor

@@ -48,7 +48,7 @@ Namespace utilities
             MyBase.New
             ' This assignment goes through the shadowing Url setter. At this point the flag is
             ' still False and the base URL is the inherited initial value.
-            Me.Url = My.MySettings.Default.DemoZaltafen_utilities_UtilitiesSOAP
+            Me.Url = My.MySettings.Default.DLLZaltafen_utilities_UtilitiesSOAP
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' The flag stays False so that a later move to a non-local URL can turn the

@@ -14,12 +14,27 @@ Namespace Enumeraciones
         Full
         Compact
         Custom
+        Normal = Full
+        Personalizado = Custom
+        SoloDosDígitos = 3
+        NumeroPunto = 4
     End Enum
 
     Public Enum TítuloFormatEnum
         Full
         Compact
         Custom
+        TítuloPersonalizado = Custom
+        MarcaVersiónNombre = 3
+    End Enum
+
+    Public Enum EmuladorIEVersiónEnum
+        APredeterminado = 0
+        IE7 = 7000
+        IE8 = 8888
+        IE9 = 9999
+        IE10 = 10001
+        IE11Edge = 11001
     End Enum
 
     ''' <summary>
@@ -40,6 +55,8 @@ Namespace Enumeraciones
     Public Enum EstilosImporteEnum
         Genérico
         Contable
+        Cheque
+        MonedaAbreviatura_100_Deseleccionado
     End Enum
 
     ''' <summary>
@@ -67,6 +84,45 @@ Namespace Enumeraciones
     Public Enum TipoTrasmisiónPuertoSerialEnum
         Texto
         Hexadecimal
+    End Enum
+
+    ''' <summary>
+    ''' Las 32 entidades federativas con su clave INEGI (1 a 32); el valor 0 no es ningún estado,
+    ''' así una búsqueda sin resultado deja Estado en 0 (Nothing).
+    ''' </summary>
+    Public Enum EstadosMexicanosEnum
+        Aguascalientes = 1
+        Baja_California = 2
+        Baja_California_Sur = 3
+        Campeche = 4
+        Coahuila_de_Zaragoza = 5
+        Colima = 6
+        Chiapas = 7
+        Chihuahua = 8
+        Ciudad_de_México = 9
+        Durango = 10
+        Guanajuato = 11
+        Guerrero = 12
+        Hidalgo = 13
+        Jalisco = 14
+        Estado_de_México = 15
+        Michoacán_de_Ocampo = 16
+        Morelos = 17
+        Nayarit = 18
+        Nuevo_León = 19
+        Oaxaca = 20
+        Puebla = 21
+        Querétaro = 22
+        Quintana_Roo = 23
+        San_Luis_Potosí = 24
+        Sinaloa = 25
+        Sonora = 26
+        Tabasco = 27
+        Tamaulipas = 28
+        Tlaxcala = 29
+        Veracruz_de_Ignacio_de_la_Llave = 30
+        Yucatán = 31
+        Zacatecas = 32
     End Enum
 
 End Namespace

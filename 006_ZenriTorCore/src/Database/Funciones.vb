@@ -1,0 +1,79 @@
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+Imports ZenriTor.Core.Database.Enumeraciones
+
+Namespace Database
+
+    ''' <summary>Armado y ejecución de consultas de las clases de datos.</summary>
+    Public NotInheritable Class Funciones
+
+        ''' <summary>
+        ''' Completa la sentencia "SELECT ... FROM ..." con las opciones de Parámetros: DISTINCT del
+        ''' Modificador, WHERE, GROUP BY, HAVING, ORDER BY y el límite de renglones (LIMIT, o TOP en
+        ''' SQL Server). RangoRegistros, si viene, se agrega tal cual en lugar del límite.
+        ''' PuntoYComa termina la sentencia con ";".
+        ''' </summary>
+        Public Shared Function GetSentenciaSelect(Sentencia As String, Optional Parámetros As Parámetros = Nothing,
+                                                  Optional Servidor As ServidoresEnum = ServidoresEnum.MySql,
+                                                  Optional PuntoYComa As Boolean = False) As String
+            Dim Resultado As String = If(Sentencia, "").Trim
+            If Resultado.EndsWith(";") Then Resultado = Resultado.Substring(0, Resultado.Length - 1).TrimEnd
+            If Parámetros IsNot Nothing Then
+                With Parámetros
+                    If .Modificador = ModificadoresSqlEnum.Distinct OrElse .Modificador = ModificadoresSqlEnum.DistinctTodosMenosActivos Then
+                        Resultado = InsertarTrasSelect(Resultado, "DISTINCT ")
+                    End If
+                    If Servidor = ServidoresEnum.SqlServer AndAlso .NúmeroRegistros > 0 AndAlso .Desplazamiento = 0 Then
+                        Resultado = InsertarTrasSelect(Resultado, "TOP " & .NúmeroRegistros & " ")
+                    End If
+                    If Not String.IsNullOrWhiteSpace(.Where) Then Resultado &= " WHERE " & .Where.Trim
+                    If Not String.IsNullOrWhiteSpace(.GroupBy) Then Resultado &= " GROUP BY " & .GroupBy.Trim
+                    If Not String.IsNullOrWhiteSpace(.Having) Then Resultado &= " HAVING " & .Having.Trim
+                    If Not String.IsNullOrWhiteSpace(.OrderBy) Then Resultado &= " ORDER BY " & .OrderBy.Trim
+                    If Not String.IsNullOrWhiteSpace(.RangoRegistros) Then
+                        Resultado &= " " & .RangoRegistros.Trim
+                    ElseIf Servidor = ServidoresEnum.SqlServer Then
+                        If .NúmeroRegistros > 0 AndAlso .Desplazamiento > 0 Then
+                            Resultado &= " OFFSET " & .Desplazamiento & " ROWS FETCH NEXT " & .NúmeroRegistros & " ROWS ONLY"
+                        End If
+                    ElseIf .NúmeroRegistros > 0 Then
+                        Resultado &= " LIMIT " & If(.Desplazamiento > 0, .Desplazamiento & ", ", "") & .NúmeroRegistros
+                    End If
+                End With
+            End If
+            If PuntoYComa Then Resultado &= ";"
+            Return Resultado
+        End Function
+
+        Private Shared Function InsertarTrasSelect(Sentencia As String, Texto As String) As String
+            If Sentencia.StartsWith("SELECT ", StringComparison.OrdinalIgnoreCase) AndAlso
+               Not Sentencia.Substring(7).TrimStart.StartsWith(Texto.Trim, StringComparison.OrdinalIgnoreCase) Then
+                Return Sentencia.Substring(0, 7) & Texto & Sentencia.Substring(7).TrimStart
+            End If
+            Return Sentencia
+        End Function
+
+        ''' <summary>Ejecuta una consulta y devuelve sus renglones; los errores del servidor se lanzan.</summary>
+        Public Shared Function EjecutarConsulta(CadenaConexión As String, Sentencia As String,
+                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql) As DataTable
+            Dim Tabla As New DataTable
+            If Servidor = ServidoresEnum.SqlServer Then
+                Using Conexión As New SqlConnection(CadenaConexión), Adaptador As New SqlDataAdapter(Sentencia, Conexión)
+                    Adaptador.Fill(Tabla)
+                End Using
+            Else
+                Using Conexión As New MySqlConnection(CadenaConexión), Adaptador As New MySqlDataAdapter(Sentencia, Conexión)
+                    Adaptador.Fill(Tabla)
+                End Using
+            End If
+            Return Tabla
+        End Function
+
+        Public Shared Function EjecutarConsulta(Conexión As MySqlConexión, Sentencia As String,
+                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql) As DataTable
+            Return EjecutarConsulta(Conexión.ToString, Sentencia, Servidor)
+        End Function
+
+    End Class
+
+End Namespace

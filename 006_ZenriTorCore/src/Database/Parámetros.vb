@@ -1,0 +1,21 @@
+Namespace Database
+
+    ''' <summary>
+    ''' Opciones de consulta que las clases de datos pasan a Funciones.GetSentenciaSelect. Los textos
+    ''' van sin su palabra clave (Where sin "WHERE", OrderBy sin "ORDER BY"...).
+    ''' </summary>
+    Public Class Parámetros
+        Public Property Where As String = ""
+        Public Property GroupBy As String = ""
+        Public Property Having As String = ""
+        Public Property OrderBy As String = ""
+        ''' <summary>Máximo de renglones; 0 no limita.</summary>
+        Public Property NúmeroRegistros As Integer = 0
+        ''' <summary>Renglones que se saltan antes de los NúmeroRegistros (paginación).</summary>
+        Public Property Desplazamiento As Integer = 0
+        ''' <summary>Cláusula de rango tal como la da el control de paginación (por ejemplo "LIMIT 0, 500").</summary>
+        Public Property RangoRegistros As String = ""
+        Public Property Modificador As Enumeraciones.ModificadoresSqlEnum = Enumeraciones.ModificadoresSqlEnum.Ninguno
+    End Class
+
+End Namespace

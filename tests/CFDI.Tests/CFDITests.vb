@@ -1,0 +1,182 @@
+Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Security.Cryptography.X509Certificates
+Imports System.Text
+Imports System.Xml
+Imports System.Xml.Xsl
+Imports CFDI4_VB
+Imports Xunit
+
+Public Class CFDITests
+
+    Private Shared ReadOnly Cfdi As XNamespace = "http://www.sat.gob.mx/cfd/4"
+    Private Shared ReadOnly Base As String = Path.GetDirectoryName(GetType(CFDITests).Assembly.Location)
+    Private Shared ReadOnly Xslt As String = Path.Combine(Base, "XSLT", "cadenaoriginal_4_0.xslt")
+    Private Const ClavePrivada As String = "<CLAVE_PRIVADA>"
+
+    ''' <summary>Makes a self-signed test certificate (.cer, DER) and its key (.key, encrypted PKCS#8 DER)
+    ''' in the folder, the way the SAT hands them out; the serial spells 30001000000500003416.</summary>
+    Private Shared Sub CrearCertificado(carpeta As String, cer As String, key As String)
+        Directory.CreateDirectory(carpeta)
+        Dim pem As String = Path.Combine(carpeta, "llave.pem")
+        Openssl("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=EMISOR DE PRUEBA"" -set_serial 0x3330303031303030303030353030303033343136 -keyout """ & pem & """ -outform DER -out """ & cer & """")
+        Openssl("pkcs8 -topk8 -v2 des3 -in """ & pem & """ -outform DER -out """ & key & """ -passout ""pass:" & ClavePrivada & """")
+        File.Delete(pem)
+    End Sub
+
+    Private Shared Sub Openssl(argumentos As String)
+        Using p As Process = Process.Start(New ProcessStartInfo("openssl", argumentos) With {.UseShellExecute = False, .RedirectStandardError = True})
+            Dim err As String = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            Assert.True(p.ExitCode = 0, "openssl " & argumentos & ": " & err)
+        End Using
+    End Sub
+
+    Private Shared Function Temporal() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "cfdi-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>Builds, seals and reads back an invoice issued by the given RFC.</summary>
+    Private Shared Function Sellar(x As CFDx, ByRef errores As String) As XDocument
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim ex As Exception = Nothing
+        If Not x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "prueba", Path.GetDirectoryName(Xslt), ex) Then
+            If ex IsNot Nothing Then errores &= ex.ToString()
+            Return Nothing
+        End If
+        Return XDocument.Load(Path.Combine(d, "PRUEBA.xml"))
+    End Function
+
+    Private Shared Function NuevaFactura(emisor As String) As CFDx
+        Dim x As New CFDx
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "300.00", "MXN", "348.00", "I", "01", "67800", "A", "1", "01", Nothing, Nothing, "1", "PUE", Nothing)
+        x.AgregarEmisor(emisor, "601", "EMISOR DE PRUEBA", Nothing)
+        x.AgregarReceptor("TUCA2107035N9", "G01", "RECEPTOR DE PRUEBA", "58160", "616", Nothing, Nothing)
+        Return x
+    End Function
+
+    ''' <summary>Verifies the Sello: SHA-256 with RSA over the cadena original, with the key of the
+    ''' certificate carried in the XML.</summary>
+    Private Shared Function SelloValido(doc As XDocument) As Boolean
+        Dim t As New XslCompiledTransform()
+        t.Load(Xslt)
+        Dim cadena As New StringWriter()
+        Using r As XmlReader = doc.CreateReader()
+            t.Transform(r, Nothing, cadena)
+        End Using
+        Dim cert As New X509Certificate2(Convert.FromBase64String(doc.Root.@Certificado))
+        Dim rsa As RSACryptoServiceProvider = CType(cert.PublicKey.Key, RSACryptoServiceProvider)
+        Return rsa.VerifyData(Encoding.UTF8.GetBytes(cadena.ToString()), "SHA256", Convert.FromBase64String(doc.Root.@Sello))
+    End Function
+
+    <Fact>
+    Public Sub Module1_ConstruyeYSellaElCFDI()
+        ' Module1 names its files as C:\Users\...; under MONO_IOMAP=all that is the folder
+        ' C:/Users/... below the folder it runs from.
+        Dim d As String = Temporal()
+        Dim csd As String = Path.Combine(d, "C:/Users/jalnofen/Downloads/CSD/EKU9003173C9")
+        CrearCertificado(csd, Path.Combine(csd, "certificado.cer"), Path.Combine(csd, "llave.key"))
+        Dim carpetaXslt As String = Path.Combine(d, "C:/Users/jalnofen/Documents/BELDALOR40/XSLT")
+        Directory.CreateDirectory(carpetaXslt)
+        File.Copy(Xslt, Path.Combine(carpetaXslt, "cadenaoriginal_4_0.xslt"))
+        Dim archivo As String = Path.Combine(csd, "CFDI40_SI.xml")
+
+        ' Module1 ends with a message box, so the run is ended once the sealed XML is written.
+        Dim doc As XDocument = Nothing
+        Dim inicio As New ProcessStartInfo("mono", """" & Path.Combine(Base, "CFDI4_VB.exe") & """") With {.WorkingDirectory = d, .UseShellExecute = False}
+        inicio.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using p As Process = Process.Start(inicio)
+            Dim limite As Date = Now.AddSeconds(60)
+            Do While doc Is Nothing AndAlso Now < limite
+                Threading.Thread.Sleep(300)
+                Try
+                    If File.Exists(archivo) Then
+                        Dim leido As XDocument = XDocument.Parse(File.ReadAllText(archivo))
+                        If leido.Root.@Sello <> "" Then doc = leido
+                    End If
+                Catch ex As XmlException
+                End Try
+            Loop
+            If Not p.HasExited Then p.Kill()
+        End Using
+
+        Assert.NotNull(doc)
+        Dim c As XElement = doc.Root
+        Assert.Equal("22500.00", c.@SubTotal)
+        Assert.Equal("22500.00", c.@Descuento)
+        Assert.Equal("0.00", c.@Total)
+        Dim concepto As XElement = c.Element(Cfdi + "Conceptos").Element(Cfdi + "Concepto")
+        Assert.Equal(CDec(c.@SubTotal), CDec(concepto.@Cantidad) * CDec(concepto.@ValorUnitario))
+        Assert.Equal("A39DA66B-52CA-49E3-879B-5C05185B0EF7", c.Element(Cfdi + "CfdiRelacionados").Element(Cfdi + "CfdiRelacionado").@UUID)
+        Assert.Matches("^\d{4}-\d{2}-\d{2}T\d{2}:\d{2}:\d{2}$", c.@Fecha)
+        Assert.Equal("30001000000500003416", c.@NoCertificado)
+        Assert.Equal(Convert.ToBase64String(File.ReadAllBytes(Path.Combine(csd, "certificado.cer"))), c.@Certificado)
+        Assert.True(SelloValido(doc))
+    End Sub
+
+    <Fact>
+    Public Sub Impuestos_TotalesSumanCadaTrasladoYRetencion()
+        Dim x As CFDx = NuevaFactura("EKU9003173C9")
+        x.AgregarImpuestosConcepto("002", "100.00", "0.160000", "Tasa", "16.00")
+        x.AgregarConcepto("10101500", "1", "H87", "A", "100.00", "100.00", "02", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, False)
+        x.AgregarImpuestosConcepto("002", "200.00", "0.080000", "Tasa", "16.00", "001", "200.00", "0.100000", "Tasa", "20.00")
+        x.AgregarConcepto("10101500", "1", "H87", "B", "200.00", "200.00", "02", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, True)
+        x.AgregarImpuesto("100.00", "002", "Tasa", "0.160000", "16.00", "001", "20.00")
+        x.AgregarImpuesto("200.00", "002", "Tasa", "0.080000", "16.00")
+
+        Dim errores As String = Nothing
+        Dim doc As XDocument = Sellar(x, errores)
+        Assert.True(doc IsNot Nothing, errores)
+        Dim imp As XElement = doc.Root.Element(Cfdi + "Impuestos")
+        Assert.Equal("32.00", imp.@TotalImpuestosTrasladados)
+        Assert.Equal("20.00", imp.@TotalImpuestosRetenidos)
+        Assert.Equal(2, imp.Element(Cfdi + "Traslados").Elements().Count())
+        ' Each concept carries only its own taxes.
+        Dim conceptos = doc.Root.Element(Cfdi + "Conceptos").Elements().ToList()
+        Assert.Single(conceptos(0).Descendants(Cfdi + "Traslado"))
+        Assert.Empty(conceptos(0).Descendants(Cfdi + "Retencion"))
+        Assert.Single(conceptos(1).Descendants(Cfdi + "Retencion"))
+        Assert.True(SelloValido(doc))
+    End Sub
+
+    <Fact>
+    Public Sub Impuestos_TotalRedondeaADosDecimalesConPunto()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Dim x As CFDx = NuevaFactura("EKU9003173C9")
+            ' Amounts come formatted in the user's culture, as 007 passes them (FormatNumber).
+            x.AgregarImpuesto("0.78", "002", "Tasa", "0.160000", FormatNumber(0.125D, 3))
+            x.AgregarImpuesto("1.56", "002", "Tasa", "0.160000", FormatNumber(0.25D, 3))
+            x.AgregarConcepto("10101500", "1", "H87", "A", "2.34", "2.34", "01")
+            Dim errores As String = Nothing
+            Dim doc As XDocument = Sellar(x, errores)
+            Assert.True(doc IsNot Nothing, errores)
+            Assert.Equal("0.38", doc.Root.Element(Cfdi + "Impuestos").@TotalImpuestosTrasladados)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VerificarRFC_RechazaUnRFCNoRegistrado()
+        ' The RFC check (stubs/SatRfcServer on 127.0.0.1:8082); if one is already running, that one answers.
+        Using servidor As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Base, "SatRfcServer.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            servidor.StandardOutput.ReadLine()
+            Try
+                Dim x As CFDx = NuevaFactura("XIA190128J62")
+                x.AgregarConcepto("10101500", "1", "H87", "A", "300.00", "300.00", "01")
+                Dim errores As String = Nothing
+                Assert.Null(Sellar(x, errores))
+                Assert.Equal("RFC incorrecto", errores)
+            Finally
+                If Not servidor.HasExited Then servidor.Kill()
+            End Try
+        End Using
+    End Sub
+
+End Class
