@@ -1220,8 +1220,8 @@ Public Class ComplementDetallista
             My.Computer.FileSystem.CreateDirectory(pathCFDI)
             Dim nameXMLs As String = System.IO.Path.Combine(pathCFDI, nameDirectory & ".xml")
             ' Any earlier file with the same name is replaced by this run.
-            If IO.File.Exists(nameXMLs) Then
-                IO.File.Delete(nameXMLs)
+            If System.IO.File.Exists(nameXMLs) Then
+                System.IO.File.Delete(nameXMLs)
             End If
             Dim xr As XmlTextWriter
             xr = New XmlTextWriter(nameXMLs, System.Text.Encoding.UTF8)

@@ -1646,8 +1646,8 @@ Public Class ComplementoCartaPorteV2
             tempr = System.IO.Path.Combine(rutaReceptor, rutaarchivos & ".xml")
 
             'eliminamos si existe archivo
-            If IO.File.Exists(tempr) Then
-                IO.File.Delete(tempr)
+            If System.IO.File.Exists(tempr) Then
+                System.IO.File.Delete(tempr)
             End If
 
 
@@ -1695,10 +1695,10 @@ Public Class ComplementoCartaPorteV2
             If Not RutaCadena = "" Then
                 ' RutaCadena names a folder, and the file name cadenaoriginal_4_0.xslt is fixed.
                 ' By default the XSLT folder under the application base directory is used.
-                RutaCadena = IO.Path.Combine(RutaCadena, "cadenaoriginal_4_0.xslt")
+                RutaCadena = System.IO.Path.Combine(RutaCadena, "cadenaoriginal_4_0.xslt")
             Else
                 'si no existe, entonces se usa el que viene por default en la ruta especificada
-                RutaCadena = IO.Path.Combine(sumarioDefaultPath, "XSLT\cadenaoriginal_4_0.xslt")
+                RutaCadena = System.IO.Path.Combine(sumarioDefaultPath, "XSLT\cadenaoriginal_4_0.xslt")
             End If
 
             ' Certificado and NoCertificado must be in place before the original chain is derived,
@@ -1810,9 +1810,9 @@ Public Class ComplementoCartaPorteV2
 
 
         ' se crea un archivo temporal para poder hacer la transformación del archivo, aquí se guarda 
-        Dim tempXML As String = IO.Path.GetTempFileName()
+        Dim tempXML As String = System.IO.Path.GetTempFileName()
         'se crea un archivo temporal para poder hacer la tranformacion del archivo, aquí se lee después de la transformación
-        Dim tempCadena As String = IO.Path.GetTempFileName()
+        Dim tempCadena As String = System.IO.Path.GetTempFileName()
         'se guarda la cadena que se extrae del objeto (XML)
         element.Save(tempXML) 'se termina guardando el archivo, este se toma de base para hacer los cambios y crear la cadena original 
 

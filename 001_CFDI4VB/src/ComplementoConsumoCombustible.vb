@@ -659,7 +659,7 @@ Public Class ComplementoConsumoCombustible
 
         Dim fileXML As String
 
-        fileXML = IO.Path.GetTempFileName()
+        fileXML = System.IO.Path.GetTempFileName()
 
         xml.Save(fileXML)
 
@@ -692,8 +692,8 @@ Public Class ComplementoConsumoCombustible
         Dim OutputString As String
         Dim r As XElement = XMLstring.Root
         RemoveAllemptys(r, True)
-        Dim Text_xml As String = IO.Path.GetTempFileName()
-        Dim Cadena As String = IO.Path.GetTempFileName()
+        Dim Text_xml As String = System.IO.Path.GetTempFileName()
+        Dim Cadena As String = System.IO.Path.GetTempFileName()
         r.Save(Text_xml)
 
         Dim myXslTrans As XslCompiledTransform = New XslCompiledTransform()
@@ -702,15 +702,15 @@ Public Class ComplementoConsumoCombustible
 
         myXslTrans.Transform(Text_xml, Cadena)
         myXslTrans = Nothing
-        Dim sReader As IO.StreamReader = New IO.StreamReader(Cadena)
+        Dim sReader As System.IO.StreamReader = New System.IO.StreamReader(Cadena)
         OutputString = sReader.ReadToEnd()
         sReader.Close()
         If ruta <> "" Then
             ' A copy of the chain is written next to the invoice. The temp files are deleted only
             ' in this branch.
-            IO.File.WriteAllText(ruta + "cadenaPrueba_" & nameXML & ".txt", OutputString)
-            IO.File.Delete(Cadena)
-            IO.File.Delete(Text_xml)
+            System.IO.File.WriteAllText(ruta + "cadenaPrueba_" & nameXML & ".txt", OutputString)
+            System.IO.File.Delete(Cadena)
+            System.IO.File.Delete(Text_xml)
             fileXSLT = Nothing
 
             Cadena = Nothing
@@ -723,7 +723,7 @@ Public Class ComplementoConsumoCombustible
 
     Private Sub SellarXML(ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef XMLstring As System.Xml.Linq.XDocument, ByVal Cadena As String)
 
-        Dim bPem() As Byte = IO.File.ReadAllBytes(KeyFile)
+        Dim bPem() As Byte = System.IO.File.ReadAllBytes(KeyFile)
 
         ' Expects the password-protected private key in DER form. The cast fails for a key that is
         ' not RSA.

@@ -98,7 +98,7 @@ Public Class ComplementoPagos20
         With cPagos
             .Version = "2.0"
             .Totales = cPagosTotales
-            .Pago = firstnode
+            .Pago = listaPagos.ToArray
         End With
         ' Pagos is serialized to a temporary file and reloaded as an XmlElement because
         ' Complemento.Any holds raw XmlElement nodes.
@@ -217,13 +217,13 @@ Public Class ComplementoPagos20
 
     ''' <summary>
     ''' Agrega un documento relacionado al pago, con los impuestos reunidos para él en
-    ''' AgregarImpuestosDoctoR (las retenciones si Retenciones, los traslados si Traslados), y deja
+    ''' AgregarImpuestosDoctoR (los traslados si Traslados, las retenciones si Retenciones), y deja
     ''' esas listas vacías para el documento siguiente.
     ''' </summary>
     Sub nodoDoctoRelacionado(IdDocumento As String, MonedaDR As String, NumParcialidad As String, ImpSaldoAnt As String,
                              ImpPagado As String, ImpSaldoInsoluto As String, ObjetoImpDR As String,
                              Optional Serie As String = Nothing, Optional Folio As String = Nothing, Optional EquivalenciaDR As String = Nothing,
-                             Optional Retenciones As Boolean = False, Optional Traslados As Boolean = False)
+                             Optional Traslados As Boolean = False, Optional Retenciones As Boolean = False)
         Dim docto As New PagosPagoDoctoRelacionado With {
             .IdDocumento = IdDocumento, .MonedaDR = MonedaDR, .NumParcialidad = NumParcialidad, .ImpSaldoAnt = ImpSaldoAnt,
             .ImpPagado = ImpPagado, .ImpSaldoInsoluto = ImpSaldoInsoluto, .ObjetoImpDR = ObjetoImpDR,
@@ -242,13 +242,13 @@ Public Class ComplementoPagos20
 
     ''' <summary>
     ''' Arma el pago con los documentos relacionados agregados y los impuestos del pago
-    ''' (AgregarImpuestosPago): las retenciones si Retenciones, los traslados si Traslados.
+    ''' (AgregarImpuestosPago): los traslados si Traslados, las retenciones si Retenciones.
     ''' </summary>
     Sub nodoPago(FechaPago As String, FormaDePagoP As String, MonedaP As String, Monto As String, Optional TipoCambioP As String = Nothing,
                  Optional NumOperacion As String = Nothing, Optional RfcEmisorCtaOrd As String = Nothing, Optional NomBancoOrdExt As String = Nothing,
                  Optional CtaOrdenante As String = Nothing, Optional RfcEmisorCtaBen As String = Nothing, Optional CtaBeneficiario As String = Nothing,
                  Optional TipoCadPago As String = Nothing, Optional CertPago As Byte() = Nothing, Optional CadPago As String = Nothing,
-                 Optional SelloPago As Byte() = Nothing, Optional Retenciones As Boolean = False, Optional Traslados As Boolean = False)
+                 Optional SelloPago As Byte() = Nothing, Optional Traslados As Boolean = False, Optional Retenciones As Boolean = False)
         Dim pago As New PagosPago With {
             .FechaPago = FechaPago, .FormaDePagoP = FormaDePagoP, .MonedaP = MonedaP, .Monto = Monto, .TipoCambioP = TipoCambioP,
             .NumOperacion = NumOperacion, .RfcEmisorCtaOrd = RfcEmisorCtaOrd, .NomBancoOrdExt = NomBancoOrdExt,

@@ -516,7 +516,7 @@ Public Class ComplementoTerceros
                 NombreArchivo = nameXML.ToUpper.Replace(".XML", "")
             End If
             My.Computer.FileSystem.CreateDirectory(DestinoArchivo)
-            Dim FILE_NAME As String = IO.Path.Combine(DestinoArchivo, NombreArchivo + ".xml")
+            Dim FILE_NAME As String = System.IO.Path.Combine(DestinoArchivo, NombreArchivo + ".xml")
             ' An existing file with the same name is replaced.
             If File.Exists(FILE_NAME) Then
                 File.Delete(FILE_NAME)
@@ -666,8 +666,8 @@ Public Class ComplementoTerceros
 
         RemoveAllemptys(rootElement, True)
 
-        Dim tmpfn1 As String = IO.Path.GetTempFileName()
-        Dim tmpfn2 As String = IO.Path.GetTempFileName()
+        Dim tmpfn1 As String = System.IO.Path.GetTempFileName()
+        Dim tmpfn2 As String = System.IO.Path.GetTempFileName()
 
         rootElement.Save(tmpfn1)
 
@@ -682,7 +682,7 @@ Public Class ComplementoTerceros
         transform = Nothing
 
         ' StreamReader detects and skips a byte order mark, so it does not reach the signed text.
-        Dim sr As New IO.StreamReader(tmpfn2)
+        Dim sr As New System.IO.StreamReader(tmpfn2)
         GetCadenaOriginal = sr.ReadToEnd
         sr.Close()
 
@@ -691,8 +691,8 @@ Public Class ComplementoTerceros
             ' always passes such a folder. The original string is also written to
             ' cadenaPrueba_<name>.txt.
             System.IO.File.WriteAllText(ruta + "cadenaPrueba_" + nameXML + ".txt", GetCadenaOriginal)
-            IO.File.Delete(tmpfn2)
-            IO.File.Delete(tmpfn1)
+            System.IO.File.Delete(tmpfn2)
+            System.IO.File.Delete(tmpfn1)
             ' Release object references.
             fileXSLT = Nothing
             tmpfn2 = Nothing
@@ -741,7 +741,7 @@ Public Class ComplementoTerceros
     Public Sub AgregaCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument)
         Dim cs As New System.Security.Cryptography.CspParameters
         cs.KeyContainerName = CerFile
-        Dim rsa As New Security.Cryptography.RSACryptoServiceProvider(cs)
+        Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider(cs)
 
         Dim objCer As System.Security.Cryptography.X509Certificates.X509Certificate = _
               System.Security.Cryptography.X509Certificates.X509Certificate.CreateFromCertFile _

@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Xml.Serialization
 
 ''' <summary>
-''' Complemento para recepción de pagos 2.0 (pago20:Pagos): los totales y el pago.
+''' Complemento para recepción de pagos 2.0 (pago20:Pagos): los totales y uno o más pagos.
 ''' </summary>
 <System.SerializableAttribute(),
  System.ComponentModel.DesignerCategoryAttribute("code"),
@@ -12,7 +12,8 @@ Imports System.Xml.Serialization
  XmlRootAttribute([Namespace]:="http://www.sat.gob.mx/Pagos20", IsNullable:=False)>
 Public Class Pagos
     Public Property Totales As PagosTotales
-    Public Property Pago As PagosPago
+    <XmlElementAttribute("Pago")>
+    Public Property Pago As PagosPago()
     <XmlAttributeAttribute()> Public Property Version As String = "2.0"
 End Class
 

@@ -179,4 +179,72 @@ Public Class CFDITests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Pagos20_DocumentoConIVATrasladadoLlevaSusTrasladosYElSello()
+        ' A payment of an invoice with transferred IVA, built as 007's GeneraPagoXML does: the flags
+        ' of nodoDoctoRelacionado and nodoPago come transfer first, then retention.
+        Dim x As New ComplementoPagos20
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "67800", "P", "7", Nothing)
+        x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA", Nothing)
+        x.AgregarReceptor("TUCA2107035N9", "CP01", "RECEPTOR DE PRUEBA", "58160", "616", Nothing, Nothing)
+        x.AgregarConcepto("01")
+        x.AgregarImpuestosDoctoR(Nothing, Nothing, Nothing, Nothing, Nothing, "1000.00", "002", "Tasa", "0.160000", "160.00")
+        x.nodoDoctoRelacionado("A39DA66B-52CA-49E3-879B-5C05185B0EF7", "MXN", "1", "1160.00", "1160.00", "0.00", "02", Nothing, "15", "1", True, False)
+        x.AgregarImpuestosPago(Nothing, Nothing, "1000.00", "002", "Tasa", "0.160000", "160.00")
+        x.nodoPago("2024-03-01T09:00:00", "03", "MXN", "1160.00", "1", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, True, False)
+        x.AgregarPagosTotal("1160.00", Nothing, Nothing, Nothing, "1000.00", "160.00")
+
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "pago", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Dim doc As XDocument = XDocument.Load(Path.Combine(d, "PAGO.xml"))
+
+        Dim p20 As XNamespace = "http://www.sat.gob.mx/Pagos20"
+        Dim pagos As XElement = doc.Root.Element(Cfdi + "Complemento").Element(p20 + "Pagos")
+        Assert.Equal("2.0", pagos.@Version)
+        Assert.Equal("1160.00", pagos.Element(p20 + "Totales").@MontoTotalPagos)
+        Dim pago As XElement = Assert.Single(pagos.Elements(p20 + "Pago"))
+        Assert.Equal("1160.00", pago.@Monto)
+        Dim docto As XElement = pago.Element(p20 + "DoctoRelacionado")
+        Assert.Equal("160.00", docto.Element(p20 + "ImpuestosDR").Element(p20 + "TrasladosDR").Element(p20 + "TrasladoDR").@ImporteDR)
+        Assert.Empty(docto.Descendants(p20 + "RetencionesDR"))
+        Assert.Equal("1000.00", pago.Element(p20 + "ImpuestosP").Element(p20 + "TrasladosP").Element(p20 + "TrasladoP").@BaseP)
+        Assert.Equal("P", doc.Root.@TipoDeComprobante)
+        Assert.True(SelloValido(doc))
+    End Sub
+
+    <Fact>
+    Public Sub ImpLocales_FacturaDe007ConIVAYRetencionDeISR()
+        ' An invoice line as 007's GeneraFacturaXML builds it: ISR retained and IVA transferred on
+        ' the line, then the totals, and the header last.
+        Dim x As New ComplementoImpLocales
+        x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA", Nothing)
+        x.AgregarReceptor("TUCA2107035N9", "G03", "RECEPTOR DE PRUEBA", "58160", "612", Nothing, Nothing)
+        x.AgregarImpuestosConcepto(Nothing, Nothing, Nothing, Nothing, Nothing, "001", "1000.00", "0.100000", "Tasa", "100.00")
+        x.AgregarImpuestosConcepto("002", "1000.0000", "0.160000", "Tasa", "160.0000", Nothing, Nothing, Nothing, Nothing, Nothing)
+        x.AgregarConcepto("10101500", "1.0000", "H87", "ACERO", "1000.0000", "1000.0000", "02", "0.0000", "PIEZA", Nothing, Nothing, Nothing, Nothing, Nothing, True, True)
+        x.AgregarImpuesto("1000.00", "002", "Tasa", "0.160000", "160.00", Nothing, Nothing)
+        x.AgregarImpuesto(Nothing, Nothing, Nothing, Nothing, Nothing, "001", "100.00")
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "1000.00", "MXN", "1060.00", "I", "01", "67800", "F", "9", "01", Nothing, "0.00", "1", "PUE", Nothing)
+
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "factura", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Dim doc As XDocument = XDocument.Load(Path.Combine(d, "FACTURA.xml"))
+
+        Dim imp As XElement = doc.Root.Element(Cfdi + "Impuestos")
+        Assert.Equal("160.00", imp.@TotalImpuestosTrasladados)
+        Assert.Equal("100.00", imp.@TotalImpuestosRetenidos)
+        Dim concepto As XElement = doc.Root.Element(Cfdi + "Conceptos").Element(Cfdi + "Concepto")
+        Assert.Equal("001", concepto.Element(Cfdi + "Impuestos").Element(Cfdi + "Retenciones").Element(Cfdi + "Retencion").@Impuesto)
+        Assert.Equal("002", concepto.Element(Cfdi + "Impuestos").Element(Cfdi + "Traslados").Element(Cfdi + "Traslado").@Impuesto)
+        Assert.Null(concepto.@Descuento)
+        Assert.Equal("1060.00", doc.Root.@Total)
+        Assert.True(SelloValido(doc))
+    End Sub
+
 End Class
