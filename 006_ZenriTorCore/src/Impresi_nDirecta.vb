@@ -452,6 +452,8 @@ Public Class ImpresiónDirecta : Implements IDisposable
             ''' </summary>
             ''' <remarks></remarks>
             Centrada = 1
+            ''' <summary>El mismo valor que Centrada (nombre con que lo usan los programas).</summary>
+            Centro = Centrada
             ''' <summary>
             '''   El texto es alineado a la derecha.
             ''' </summary>

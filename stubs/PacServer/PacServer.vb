@@ -9,7 +9,8 @@
 ' - cancel, sign_cancel: cancels the kept CFDIs of the issuer (201), answers 205 for a UUID it never
 '   stamped, 203 for another issuer's, 202 for one already cancelled; cancel also checks that the
 '   certificate and the key sent belong together and to the RFC. get_sat_status answers Vigente,
-'   Cancelado or No Encontrado from what it keeps; get_receipt and query_pending_cancellation too.
+'   Cancelado or No Encontrado from what it keeps; get_receipt and query_pending_cancellation too;
+'   so does the SAT's own status query (ConsultaCFDIService, operation Consulta, no account).
 ' - registration: add, edit, assign, switch and get keep the issuers in emisores.txt.
 ' - utilities: datetime, get_xml, report_uuid, report_total, report_credit from what it keeps.
 ' Start: mono PacServer.exe [puerto] [carpeta]   (defaults 8081 and "almacen" beside the exe).
@@ -97,7 +98,10 @@ Public Module Programa
         Dim op = p.Name.LocalName
         Dim ns = p.Name.NamespaceName
         Dim salida As XElement
-        If Not Autorizado(p) Then
+        If op = "Consulta" Then
+            ' Servicio de consulta de estatus del SAT (ConsultaCFDIService): público, sin cuenta.
+            salida = ConsultaSat(p)
+        ElseIf Not Autorizado(p) Then
             salida = If(op.Contains("stamp") OrElse op = "query_pending", AcuseTimbrado(Nothing, Incidencia("300", "Usuario o contraseña no válidos", V(p, "uuid"))),
                            Resultado(("error", "Usuario o contraseña no válidos"), ("message", "Usuario o contraseña no válidos"), ("CodEstatus", "Usuario o contraseña no válidos"), ("success", "false")))
         Else
@@ -417,6 +421,20 @@ Public Module Programa
                                   New XElement(XName.Get("EsCancelable", NsVistas), If(cancelado, "No cancelable", "Cancelable sin aceptación")),
                                   New XElement(XName.Get("EstatusCancelacion", NsVistas), If(cancelado, "Cancelado sin aceptación", "")),
                                   New XElement(XName.Get("ValidacionEFOS", NsVistas), "200")}))
+    End Function
+
+    ''' <summary>
+    ''' Consulta del SAT (ConsultaCFDIService.Consulta): expresionImpresa "?re=..&amp;rr=..&amp;tt=..&amp;id=..";
+    ''' contesta como get_sat_status, de lo que guarda.
+    ''' </summary>
+    Private Function ConsultaSat(ByVal p As XElement) As XElement
+        Dim campos As New Dictionary(Of String, String)
+        For Each par In V(p, "expresionImpresa").TrimStart("?"c).Split("&"c).Select(Function(c) c.Split({"="c}, 2)).Where(Function(c) c.Length = 2)
+            campos(par(0).ToLowerInvariant()) = par(1)
+        Next
+        Dim valor = Function(k As String) If(campos.ContainsKey(k), campos(k), "")
+        Dim sat = EstadoSat(New XElement("Consulta", New XElement("uuid", valor("id")), New XElement("taxpayer_id", valor("re"))))
+        Return New XElement("Result", sat.Elements().First().Elements())
     End Function
 
     Private Function Acuse(ByVal p As XElement) As XElement

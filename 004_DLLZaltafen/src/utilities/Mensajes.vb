@@ -109,9 +109,7 @@ Namespace utilities
         Public Property password() As String
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property taxpayer_id() As String
-        <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property date_from() As Date
-        <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property date_to() As Date
         <System.Xml.Serialization.XmlElementAttribute(IsNullable:=true)>  _
         Public Property invoice_type() As String

@@ -20,12 +20,33 @@ Namespace Database
         Public Const GuardandoRegistro As String = "Guardando registro..."
         Public Const CancelandoRegistro As String = "Cancelando registro..."
         Public Const ErrorAlLeerRegistro As String = "Error al leer el registro"
+        Public Const Vacío As String = ""
+        Public Const Conectando As String = "Conectando..."
+        Public Const Leyendo As String = "Leyendo..."
+        Public Const Agregando As String = "Agregando..."
+        Public Const Actualizando As String = "Actualizando..."
+        Public Const Eliminando As String = "Eliminando..."
+        Public Const Falló As String = "Falló"
     End Class
 
     Public NotInheritable Class Mensajes
         Public Const msgLeyendoDeDB As String = "Leyendo de la base de datos..."
         Public Const msgActualizandoEnDB As String = "Actualizando la base de datos..."
         Public Const msgErrorAlLeerDeDB As String = "Error al leer de la base de datos"
+        Public Const LeyendoRegistro As String = "Leyendo registro..."
+        Public Const GuardandoRegistroNuevo As String = "Guardando registro nuevo..."
+        Public Const GuardandoRegistroExistente As String = "Guardando registro existente..."
+        Public Const EliminandoRegistro As String = "Eliminando registro..."
+        Public Const ActualizandoBaseDatos As String = "Actualizando la base de datos..."
+        Public Const ErrorBaseDatos As String = "Error en la base de datos"
+        Public Const ErrorGeneral As String = "Error"
+        ' Nombres que no dicen su texto: cada uno devuelve su propio nombre.
+        Public Const GRLMSG1001 As String = "GRLMSG1001"
+        Public Const GRLMSG1002 As String = "GRLMSG1002"
+        Public Const GRLMSG1003 As String = "GRLMSG1003"
+        Public Const GRLMSG1005 As String = "GRLMSG1005"
+        Public Const GRLMSG1006 As String = "GRLMSG1006"
+        Public Const GRLMSG2002 As String = "GRLMSG2002"
     End Class
 
     ''' <summary>Palabras clave de SQL con los espacios que las separan de lo que se les une.</summary>
