@@ -7,17 +7,32 @@ Namespace Funciones
         ''' thread until the server answers.
         ''' </summary>
         Public Class UltraMSG
+            ''' <summary>Inicio de la dirección de las instancias: el ajuste WhatsAppService.</summary>
+            Private Shared ReadOnly Property Servicio As String
+                Get
+                    Return My.Settings.WhatsAppService
+                End Get
+            End Property
+            ''' <summary>
+            ''' Lee la respuesta completa y la cierra: abierta, ocupa una de las dos conexiones por
+            ''' servidor y la tercera llamada espera hasta agotar su tiempo.
+            ''' </summary>
+            Private Shared Function Leer(Petición As Net.HttpWebRequest) As String
+                Using Lector As New IO.StreamReader(Petición.GetResponse.GetResponseStream)
+                    Return Lector.ReadToEnd
+                End Using
+            End Function
             Public Shared Function GetStatus(Instancia As String, Token As String) As String
                 ' GET endpoints send the token in the query string. The POST endpoints send it in
                 ' the form body.
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/status?token=" & Token), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/status?token=" & Token), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
                 HttpWebRequest.ContentType = "application/x-www-form-urlencoded"
 
                 Try
                     ' Any failure, including an HTTP error status, returns "[Sin respuesta]"
                     ' instead of throwing, so callers compare against that text.
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
@@ -27,7 +42,7 @@ Namespace Funciones
             ''' string. The request is sent before the Try, so a failed request raises an exception.
             ''' </summary>
             Public Shared Function GetQR(Instancia As String, Token As String)
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/qr_code?token=" & Token), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/qr_code?token=" & Token), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
                 HttpWebRequest.ContentType = "application/x-www-form-urlencoded"
                 Dim Lector As New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream)
@@ -35,6 +50,7 @@ Namespace Funciones
                 Try
                     Using MS = New IO.MemoryStream
                         Lector.BaseStream.CopyTo(MS)
+                        Lector.Close()
                         ' Rewinds so decoding starts at the first copied byte.
                         MS.Position = 0
                         Return Image.FromStream(MS)
@@ -44,12 +60,12 @@ Namespace Funciones
                 End Try
             End Function
             Public Shared Function GetMe(Instancia As String, Token As String) As String
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/me?token=" & Token), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/me?token=" & Token), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
                 HttpWebRequest.ContentType = "application/x-www-form-urlencoded"
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
@@ -67,18 +83,18 @@ Namespace Funciones
                     Case Core.Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
                     Case Core.Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
                 End Select
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/messages?token=" & Token & "&page=" & Página & "&limit=" & Límite & "&filter=" & EstatusValor & "&sort=" & Orden), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/messages?token=" & Token & "&page=" & Página & "&limit=" & Límite & "&filter=" & EstatusValor & "&sort=" & Orden), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
                 HttpWebRequest.ContentType = "application/x-www-form-urlencoded"
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
             End Function
             Public Shared Function LogOut(Instancia As String, Token As String) As String
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/logout"), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/logout"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token
                 Dim byteArray() As Byte = New System.Text.UTF8Encoding().GetBytes(postData)
 
@@ -90,13 +106,13 @@ Namespace Funciones
                 HttpWebRequest.GetRequestStream.Write(byteArray, 0, byteArray.Length)
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
             End Function
             Public Shared Function Restart(Instancia As String, Token As String) As String
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/restart"), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/restart"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token
                 Dim byteArray() As Byte = New System.Text.UTF8Encoding().GetBytes(postData)
 
@@ -105,13 +121,13 @@ Namespace Funciones
                 HttpWebRequest.GetRequestStream.Write(byteArray, 0, byteArray.Length)
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
             End Function
             Public Shared Function EnviarMensaje(Instancia As String, Token As String, Teléfono As String, Mensaje As String) As String
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/message"), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/message"), Net.HttpWebRequest)
                 ' Teléfono and Mensaje are concatenated as given, so the caller supplies them
                 ' already form-encoded.
                 Dim postData = "token=" & Token & "&phone=" & Teléfono & "&body=" & Mensaje
@@ -122,7 +138,7 @@ Namespace Funciones
                 HttpWebRequest.GetRequestStream.Write(byteArray, 0, byteArray.Length)
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
@@ -137,7 +153,7 @@ Namespace Funciones
                     Case Core.Enumeraciones.TipoReenvíoWhatsAppEnum.NoEnviados : TipoÓptimo = "unsent"
                     Case Core.Enumeraciones.TipoReenvíoWhatsAppEnum.Expirados : TipoÓptimo = "expired"
                 End Select
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/resend"), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/resend"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token & "&filter=" & TipoÓptimo
                 Dim byteArray() As Byte = New System.Text.UTF8Encoding().GetBytes(postData)
 
@@ -146,7 +162,7 @@ Namespace Funciones
                 HttpWebRequest.GetRequestStream.Write(byteArray, 0, byteArray.Length)
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
@@ -164,7 +180,7 @@ Namespace Funciones
                     Case Core.Enumeraciones.EstatusWhatsAppEnum.Inválidos : EstatusValor = "invalid"
                     Case Core.Enumeraciones.EstatusWhatsAppEnum.Expirados : EstatusValor = "expired"
                 End Select
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/clearMessagesQueue"), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/clearMessagesQueue"), Net.HttpWebRequest)
                 Dim postData = "token=" & Token & "&filter=" & EstatusValor
                 Dim byteArray() As Byte = New System.Text.UTF8Encoding().GetBytes(postData)
 
@@ -173,18 +189,18 @@ Namespace Funciones
                 HttpWebRequest.GetRequestStream.Write(byteArray, 0, byteArray.Length)
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
             End Function
             Public Shared Function GetEstadística(Instancia As String, Token As String) As String
-                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create("https://api.chat-api.com/instance" & Instancia & "/statistic?token=" & Token), Net.HttpWebRequest)
+                Dim HttpWebRequest = DirectCast(Net.WebRequest.Create(Servicio & Instancia & "/statistic?token=" & Token), Net.HttpWebRequest)
                 HttpWebRequest.Method = "GET"
                 HttpWebRequest.ContentType = "application/x-www-form-urlencoded"
 
                 Try
-                    Return New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream).ReadToEnd
+                    Return Leer(HttpWebRequest)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try

@@ -11,6 +11,7 @@ Imports ZenriTor.Core.FElectrónica
 ''' Timbrado, cancelación y estatus por medio de DLLZaltafen contra stubs/PacServer, arrancado en
 ''' este proceso en un puerto libre de 127.0.0.1 (CSD de prueba de stubs/PacServer/preparar-pruebas.sh).
 ''' </summary>
+<Collection(ServidorDePrueba.ColecciónAjustes)>
 Public Class FElectrónicaTests
     Implements IClassFixture(Of PacDePrueba)
 

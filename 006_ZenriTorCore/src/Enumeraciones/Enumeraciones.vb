@@ -66,14 +66,21 @@ Namespace Enumeraciones
     Public Enum TipoReenvíoWhatsAppEnum
         NoEnviados
         Expirados
+        SupervisorWhatsApp = NoEnviados
+        TiempoExcedido = Expirados
     End Enum
 
+    ''' <summary>Enviado, NOEnviado, Inválido y Caducado son los mismos valores: los llamadores usan los dos nombres.</summary>
     Public Enum EstatusWhatsAppEnum
         Enviados
         NoEnviados
         EnCola
         Inválidos
         Expirados
+        Enviado = Enviados
+        NOEnviado = NoEnviados
+        Inválido = Inválidos
+        Caducado = Expirados
     End Enum
 
     Public Enum TiposLicenciaEnum

@@ -30,6 +30,28 @@ Namespace My
                 Return CType(Me("SatConsultaCFDIService"), String)
             End Get
         End Property
+
+        ''' <summary>Servicio de búsqueda de códigos postales (postalCodeSearch); los programas y las pruebas lo apuntan a stubs/CodigosPostalesServer.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://api.geonames.org/")>
+        Public ReadOnly Property CodigosPostalesService() As String
+            Get
+                Return CType(Me("CodigosPostalesService"), String)
+            End Get
+        End Property
+
+        ''' <summary>Inicio de la dirección de las instancias de WhatsApp (se le agrega la instancia); los programas y las pruebas lo apuntan a stubs/WhatsAppServer.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://api.chat-api.com/instance")>
+        Public ReadOnly Property WhatsAppService() As String
+            Get
+                Return CType(Me("WhatsAppService"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
