@@ -138,7 +138,7 @@ Public Class ImagenCorporativa
     ' With neither a path nor inline XML, nothing changes; inline XML wins over the file when both
     ' are given.
     If ArchivoEstilo <> "" OrElse XMLEstilo <> "" Then
-      Dim m As New Funciones.XML
+      Dim m As New Core.Funciones.XML
       If XMLEstilo <> "" Then
         m.LeerXML(XMLEstilo)
       Else

@@ -40,7 +40,7 @@ Public Class CódigoPostalControl
                 Application.DoEvents()
 
                 ' The "00000" format restores leading zeros, e.g. 1000 becomes "01000".
-                Colonias = Funciones.CódigosPostales.GetColonias(Format(Me.Value, "00000"), _Usuario, _País)
+                Colonias = Core.Funciones.CódigosPostales.GetColonias(Format(Me.Value, "00000"), _Usuario, _País)
                 For Each R As DataRow In Colonias.Rows
                     ' Only Mexican rows are renamed, comparing in upper case.
                     If R("countrycode").ToString.ToUpper = "MX" Then

@@ -167,12 +167,12 @@ Public Class CaptureGrid
         _Columnas = Columnas
         For Each C As Columna In _Columnas
             Dim nc As New DevComponents.AdvTree.ColumnHeader With {.SortingEnabled = False, .Editable = C.Editable, .Text = C.Texto, .Tag = C}
-            If C.Editable Then nc.Image = Funciones.Imágenes.Resize(My.Resources.SymbolEdit_16, 10, 10)
+            If C.Editable Then nc.Image = Core.Funciones.Imágenes.Resize(My.Resources.SymbolEdit_16, 10, 10)
             If C.ShowInGrid Then
                 ' Registry keys are the header text plus "_Width" or "_Visible". The defaults are
                 ' 100 and True when a key is absent.
-                nc.Width.Absolute = CInt(Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & CarpetaRegEdit, nc.Text & "_Width", 100))
-                nc.Visible = CBool(Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & CarpetaRegEdit, nc.Text & "_Visible", True))
+                nc.Width.Absolute = CInt(Core.Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & CarpetaRegEdit, nc.Text & "_Width", 100))
+                nc.Visible = CBool(Core.Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & CarpetaRegEdit, nc.Text & "_Visible", True))
             Else
                 nc.Width.Absolute = 0
                 ' Hidden columns get zero width. Their visibility is the opposite of the control's
@@ -187,8 +187,8 @@ Public Class CaptureGrid
         ' Every column is saved, including those with ShowInGrid False, so columns that share a
         ' header text also share keys.
         For Each C As ColumnHeader In Me.Columns
-            Funciones.Registro.Windows.Grabar(Aplicación.RegistroWindows.Path & CarpetaRegEdit, C.Text & "_Width", C.Width.Absolute)
-            Funciones.Registro.Windows.Grabar(Aplicación.RegistroWindows.Path & CarpetaRegEdit, C.Text & "_Visible", C.Visible)
+            Core.Funciones.Registro.Windows.Grabar(Aplicación.RegistroWindows.Path & CarpetaRegEdit, C.Text & "_Width", C.Width.Absolute)
+            Core.Funciones.Registro.Windows.Grabar(Aplicación.RegistroWindows.Path & CarpetaRegEdit, C.Text & "_Visible", C.Visible)
         Next
     End Sub
 

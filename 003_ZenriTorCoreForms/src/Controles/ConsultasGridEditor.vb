@@ -795,20 +795,21 @@ Public Class ConsultasGridEditor
             'Incluye las columnas.
             For Each Nodo As DevComponents.AdvTree.Node In ctrListadoSeleccionadas.Nodes
 
-                With CType(Nodo.Tag, ConsutasGridEditorColumn).SpecialColumn
+                Dim Columna = CType(Nodo.Tag, ConsutasGridEditorColumn).SpecialColumn
+                With Columna
 
                     Dim n3 As New XML.Nodo With {.Nombre = "Columna"}
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Acumulado", .Valor = .Acumulado})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "AlineaciónCelda", .Valor = .AlineaciónCelda})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "AlineaciónEncabezado", .Valor = .AlineaciónEncabezado})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Campo", .Valor = .Campo})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Condición", .Valor = .Condición})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Expresión", .Valor = .Expresión})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Formato", .Valor = .Formato})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Ordenable", .Valor = .Ordenable})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Tipo", .Valor = .Tipo})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Totalizable", .Valor = .Totalizable})
-                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Título", .Valor = .Título})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Acumulado", .Valor = Columna.Acumulado})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "AlineaciónCelda", .Valor = Columna.AlineaciónCelda})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "AlineaciónEncabezado", .Valor = Columna.AlineaciónEncabezado})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Campo", .Valor = Columna.Campo})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Condición", .Valor = Columna.Condición})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Expresión", .Valor = Columna.Expresión})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Formato", .Valor = Columna.Formato})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Ordenable", .Valor = Columna.Ordenable})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Tipo", .Valor = Columna.Tipo})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Totalizable", .Valor = Columna.Totalizable})
+                    n3.Atributos.Add(New XML.Atributo With {.Nombre = "Título", .Valor = Columna.Título})
                     n2.Nodos.Add(n3)
 
                 End With

@@ -39,7 +39,7 @@ Public Class PasswordTextBoxX
   Public Sub New()
     ' Initialize everything...
     InitializeComponent()
-    Me.ButtonCustom.Image = Funciones.Imágenes.Resize(My.Resources.SymbolView_16, 12, 12)
+    Me.ButtonCustom.Image = Core.Funciones.Imágenes.Resize(My.Resources.SymbolView_16, 12, 12)
   End Sub
 
   Private Sub Me_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ButtonCustomClick

@@ -46,7 +46,7 @@ Public Class PhoneControl
         Me._Estatus = ""
       ElseIf Me.Text.Length = 2 Then
 
-        With Funciones.Ladas.GetClaveLada(Me.Text)
+        With Core.Funciones.Ladas.GetClaveLada(Me.Text)
 
           If .Estado <> Nothing Then
             Me.Mask = "000-000-0000"
@@ -63,7 +63,7 @@ Public Class PhoneControl
 
         ' This is reached only when the two-character lookup failed, since a match sets
         ' LADAVALIDA.
-        With Funciones.Ladas.GetClaveLada(Me.Text)
+        With Core.Funciones.Ladas.GetClaveLada(Me.Text)
 
           If .Estado <> Nothing Then
             Me.Mask = "000-000-0000"

@@ -43,7 +43,7 @@ Public Class ApplicationForm
     ''' Cambia el mensaje de notificación del formulario.
     ''' </summary>
     ''' <param name="Mensaje">Mensaje a mostrar en el control de notificaciones.</param>
-    Public Sub ChangeNotificación(Optional ByVal Mensaje As String = "Listo...")
+    Public Overloads Sub ChangeNotificación(Optional ByVal Mensaje As String = "Listo...")
         ' Any exception from the change is swallowed, so a failed update leaves the previous
         ' message on screen.
         Try

@@ -1,7 +1,7 @@
 Namespace Templates
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class CatalogForm
-    Inherits ZenriTor.Core.Forms.ApplicationForm
+    Inherits ZenriTor.Core.Forms.Templates.ApplicationForm
 
     'Form invalida a Dispose para limpiar la lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _

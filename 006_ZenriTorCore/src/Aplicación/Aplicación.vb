@@ -98,6 +98,8 @@ Namespace Aplicación
     Public NotInheritable Class TítuloFormularios
         Public Shared Property TítuloFormat As TítuloFormatEnum = TítuloFormatEnum.Full
         Public Shared Property CustomFormat As String = ""
+        ''' <summary>Separa el título del texto adicional de cada formulario.</summary>
+        Public Shared Property TítuloAdicionalSeparador As String = " - "
 
         Public Shared Function GetTítulo() As String
             Select Case TítuloFormat

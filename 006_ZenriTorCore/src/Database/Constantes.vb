@@ -13,6 +13,19 @@ Namespace Database
             Public Const BuscandoRegistros As String = "Buscando registros..."
             Public Const ActualizandoRegistro As String = "Actualizando registro..."
         End Class
+
+        Public NotInheritable Class Mensajes
+            Public Const LeyendoRegistro As String = "Leyendo registro..."
+            Public Const LeyendoRegistros As String = "Leyendo registros..."
+            Public Const ErrorLeyendoRegistro As String = "Error al leer el registro"
+            Public Const ErrorLeyendoRegistros As String = "Error al leer los registros"
+            Public Const AlmacenandoRegistro As String = "Almacenando registro..."
+            Public Const AlmacenandoRegistros As String = "Almacenando registros..."
+            Public Const ErrorAlmacenandoRegistro As String = "Error al almacenar el registro"
+            Public Const ErrorAlmacenandoRegistros As String = "Error al almacenar los registros"
+            Public Const EliminandoRegistro As String = "Eliminando registro..."
+            Public Const ErrorEliminandoRegistro As String = "Error al eliminar el registro"
+        End Class
     End Class
 
     Public NotInheritable Class Estatus

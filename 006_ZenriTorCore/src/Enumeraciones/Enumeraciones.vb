@@ -50,6 +50,8 @@ Namespace Enumeraciones
         Size96 = 96
         Size128 = 128
         Size256 = 256
+        ''' <summary>Tamaño de las imágenes grandes de los avisos.</summary>
+        Grande = 32
     End Enum
 
     Public Enum EstilosImporteEnum

@@ -7,6 +7,21 @@ Module AppState
     ''' </summary>
     Public Settings As New DatabaseModule.ConnectionInfo
 
+    ''' <summary>
+    ''' Ruta y llave del archivo de acceso a datos (la lista de empresas, cifrada con KEY256).
+    ''' </summary>
+    Public NotInheritable Class SecuritySettings
+        ''' <summary>Carpeta del programa (Marca\Nombre, la que Main deja en Settings.Password), con la barra final.</summary>
+        Public Shared ReadOnly Property DataPath As String
+            Get
+                Return Settings.Password + My.Resources.BarraInvertida
+            End Get
+        End Property
+
+        ''' <summary>Llave de Seguridad.CifrarAscii/DescifrarAscii: la misma cadena de seguridad de JALRINIX (007), que lee el mismo archivo.</summary>
+        Public Const KEY256 As String = "zenritor"
+    End Class
+
 End Module
 
 NotInheritable Class Fnv1aHasher
@@ -23,7 +38,8 @@ NotInheritable Class Fnv1aHasher
             ' Hashes UTF-16 code units, not bytes, so non-ASCII text gives a different value than
             ' FNV-1a over UTF-8 bytes.
             For Each c As Char In input
-                result = (AscW(c) Xor result) * fnv_prime
+                ' Multiplied in 64 bits and cut to the low 32, as FNV-1a wraps (a UInt32 product overflows).
+                result = CUInt((CULng(AscW(c) Xor result) * fnv_prime) And &HFFFFFFFFUL)
             Next
         End If
 

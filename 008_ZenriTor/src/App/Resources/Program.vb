@@ -23,7 +23,7 @@ Module StartupModule
         ' has taken its title below.
         ZenriTor.Core.Aplicación.TítuloFormularios.TítuloFormat = ZenriTor.Core.Enumeraciones.TítuloFormatEnum.Custom
         ZenriTor.Core.Aplicación.TítuloFormularios.CustomFormat = My.Resources.TítuloSeleccionarEmpresa
-        With Settings
+        With AppState.Settings
             .Server = My.Resources.ConfiguraciónDirectorio
             .Database = My.Resources.ConfiguraciónBaseDatos
             ' The registry value defaults to True when it is absent; CBool throws if the stored
@@ -35,13 +35,13 @@ Module StartupModule
         End With
         ' The icon file is written only when missing, so an existing file is never overwritten;
         ' the write fails if the folder does not exist.
-        If Not System.IO.File.Exists(Settings.Password + My.Resources.Iconos_Negocio) Then
-            System.IO.File.WriteAllBytes(Settings.Password + My.Resources.Iconos_Negocio, LocalizedResources.LocalizedBytes04())
+        If Not System.IO.File.Exists(AppState.Settings.Password + My.Resources.Iconos_Negocio) Then
+            System.IO.File.WriteAllBytes(AppState.Settings.Password + My.Resources.Iconos_Negocio, LocalizedResources.LocalizedBytes04())
         End If
         ' The help path is set only when the .chm is present, so a missing file leaves ArchivoChm
         ' as it was.
-        If System.IO.File.Exists(Settings.Password + My.Resources.DocAyuda) Then
-            ZenriTor.Core.Aplicación.Ayuda.ArchivoChm = Settings.Password + My.Resources.DocAyuda
+        If System.IO.File.Exists(AppState.Settings.Password + My.Resources.DocAyuda) Then
+            ZenriTor.Core.Aplicación.Ayuda.ArchivoChm = AppState.Settings.Password + My.Resources.DocAyuda
         End If
 
         ZenriTor.Core.Forms.ImagenCorporativa.InicializaEstilo(LocalizedResources.LocalizedText13())

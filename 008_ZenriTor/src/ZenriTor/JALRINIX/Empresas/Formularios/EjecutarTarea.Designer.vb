@@ -164,7 +164,7 @@ Partial Class EjecutarTarea
         '
         Me.ctrShadowPanel.Controls.Add(Me.ctrListado)
         Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.ShadowLines
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Sombra
         Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
         Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
         Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro

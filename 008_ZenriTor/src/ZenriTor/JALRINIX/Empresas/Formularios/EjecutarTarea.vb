@@ -120,8 +120,8 @@ Public Class EjecutarTarea
                 DataReader.Close()
 
                 'Limpiar caracteres que generaron error
-                OrigenDelReporte = OrigenDelReporte.Replace(My.Resources.TXT_NULO_VBLF, My.Resources.TXT_DICHO_CARACTER)
                 OrigenDelReporte = OrigenDelReporte.Replace(My.Resources.TXT_NULO_VBCRLF, My.Resources.TXT_DICHO_CARACTER)
+                OrigenDelReporte = OrigenDelReporte.Replace(My.Resources.TXT_NULO_VBLF, My.Resources.TXT_DICHO_CARACTER)
 
                 'Actualizar el reporte en el servidor
                 CurrentNode.Cells(1).Text = My.Resources.MSG_MODIFICANDO_REPORTES

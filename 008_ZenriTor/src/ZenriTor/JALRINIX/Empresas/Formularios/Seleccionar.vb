@@ -149,7 +149,7 @@ Partial Public Class Seleccionar
                 Dim oCadenaConexion As String = UiResources.STR_VACIO()
                 Dim accesoDatos As Configurar = New Configurar()
                 With accesoDatos
-                    .DatabaseAcción = DatabaseAcciónEnum.Insert
+                    .DatabaseAcción = DatabaseAcciónEnum.Añadir
                     If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         oNombre = .Nombre
                         oCadenaConexion = .CadenaDeConexión
@@ -224,7 +224,7 @@ Partial Public Class Seleccionar
                 'INICIO
                 Dim accesoDatos As Configurar = New Configurar()
                 With accesoDatos
-                    .DatabaseAcción = DatabaseAcciónEnum.Edit
+                    .DatabaseAcción = DatabaseAcciónEnum.Modificar
                     .Nombre = Nombre
                     .CadenaDeConexión = CadenaConexios
                     ' If the dialog is cancelled, the current name and connection string are kept
@@ -339,9 +339,8 @@ Partial Public Class Seleccionar
 
                 Try
 
-                    ' The query always runs as SQL Server, whatever provider the stored connection
-                    ' string names.
-                    Dim dt As DataTable = ZenriTor.Core.Database.Funciones.EjecutarConsulta(cadconn, UiResources.SQL_SELECT_BD_VERSION(), ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.SqlServer)
+                    ' The stored connection strings are MariaDB ones (Configurar), so the query runs as MySql.
+                    Dim dt As DataTable = ZenriTor.Core.Database.Funciones.EjecutarConsulta(cadconn, UiResources.SQL_SELECT_BD_VERSION(), ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql)
 
                     ' Anything other than exactly one row, or an exception, clears the version
                     ' cell instead of showing an error.

@@ -1,0 +1,89 @@
+Imports Xunit
+Imports DevComponents.AdvTree
+Imports ZenriTor.Core.Forms.Controles
+
+Public Class ControlesTests
+
+    Private Class Búsqueda
+        Inherits SearchTextBoxX
+        Public Sub Tecla(k As Keys)
+            OnKeyDown(New KeyEventArgs(k))
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub EnterSinTextoBuscaSóloSiNoPuedeQuedarVacío()
+        Dim b As New Búsqueda With {.CanBeEmpty = True}
+        Dim búsquedas As Integer = 0
+        AddHandler b.IniciarBúsqueda, Sub(s) búsquedas += 1
+        b.Tecla(Keys.Enter)
+        Assert.Equal(0, búsquedas)
+        b.CanBeEmpty = False
+        b.Tecla(Keys.Enter)
+        Assert.Equal(1, búsquedas)
+    End Sub
+
+    <Fact>
+    Public Sub CambiarElTextoSueltaElRegistro()
+        Dim b As New Búsqueda With {.RegistroSeleccionado = "registro"}
+        Dim avisos As New List(Of Object)
+        AddHandler b.RegistroChanged, Sub(s, r) avisos.Add(r)
+        b.Text = "otro"
+        Assert.Null(b.RegistroSeleccionado)
+        Assert.Equal(New Object() {Nothing}, avisos.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub UnaSolaCoincidenciaSeSeleccionaSinVentana()
+        Dim t As New DataTable()
+        t.Columns.Add("Código")
+        t.Columns.Add("Nombre")
+        t.Rows.Add("A1", "Uno")
+        t.Rows.Add("B2", "Dos")
+        Dim b As New Búsqueda With {.Text = "B2"}
+        b.MostrarResultados(t, {"Código", "Nombre"}, {50, 100})
+        Assert.Equal("Dos", CType(b.RegistroSeleccionado, DataRow)("Nombre"))
+    End Sub
+
+    Private Shared Function Rejilla(ParamArray columnas As CaptureGrid.Columna()) As CaptureGrid
+        Dim g As New CaptureGrid With {.PermitirDuplicados = False}
+        For Each c In columnas
+            g.Columns.Add(New ColumnHeader(c.Texto) With {.Tag = c})
+        Next
+        ' InicializaColumnas keeps the list; the headers are added here without touching the registry.
+        Dim lista = columnas.ToList()
+        GetType(CaptureGrid).GetField("_Columnas", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(g, lista)
+        Return g
+    End Function
+
+    <Fact>
+    Public Sub LosRenglonesDuplicadosSeCancelanYLaSumaOmiteTextos()
+        Dim g = Rejilla(New CaptureGrid.Columna With {.Texto = "Código", .ChecarDuplicados = True},
+                        New CaptureGrid.Columna With {.Texto = "Importe"})
+        AddHandler g.RegistroDuplicado, Sub(ByRef n As Node, ByRef cancelar As Boolean) cancelar = True
+        Assert.NotNull(g.AddNewRow("A", "10"))
+        Assert.Null(g.AddNewRow("A", "99"))
+        Assert.NotNull(g.AddNewRow("B", "abc"))
+        Assert.NotNull(g.AddNewRow("C", "2.5"))
+        Assert.Null(g.AddNewRow("solo uno"))
+        Assert.Equal(3, g.Nodes.Count)
+        Assert.Equal(12.5, g.SumarColumna("Importe"))
+    End Sub
+
+    <Fact>
+    Public Sub BorrarRenglonesSeleccionaElQueOcupaSuLugar()
+        Dim g = Rejilla(New CaptureGrid.Columna With {.Texto = "Código"})
+        g.PermitirDuplicados = True
+        For Each c In {"A", "B", "C", "D"}
+            g.AddNewRow(c)
+        Next
+        Dim avisos As Integer = 0
+        AddHandler g.ContenidoChanged, Sub(s) avisos += 1
+        g.SelectedNode = g.Nodes(1)
+        g.DeleteSelectedRows()
+        Assert.Equal({"A", "C", "D"}, g.Nodes.Cast(Of Node)().Select(Function(n) n.Text).ToArray())
+        Assert.Equal("C", g.SelectedNode.Text)
+        Assert.Equal(1, avisos)
+    End Sub
+
+End Class
