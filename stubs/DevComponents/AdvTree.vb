@@ -206,6 +206,9 @@ Namespace DevComponents.AdvTree
         Public Sub Sort()
             If Parent IsNot Nothing AndAlso Parent.Owner IsNot Nothing Then Parent.Owner.OrdenarPor(Me, If(SortDirection = eSortDirection.Descending, eSortDirection.Ascending, eSortDirection.Descending))
         End Sub
+        Public Sub Sort(Descending As Boolean)
+            If Parent IsNot Nothing AndAlso Parent.Owner IsNot Nothing Then Parent.Owner.OrdenarPor(Me, If(Descending, eSortDirection.Descending, eSortDirection.Ascending))
+        End Sub
         Public Overrides Function ToString() As String
             Return Text
         End Function

@@ -422,6 +422,16 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property FocusHighlightEnabled As Boolean
         Public Property FocusHighlightColor As Color = Color.FromArgb(255, 255, 213)
         Public Property DisabledBackColor As Color = Color.Empty
+        ''' <summary>The input mask; setting the mask it already has keeps the typed text (Mono's setter starts over empty).</summary>
+        Public Shadows Property Mask As String
+            Get
+                Return MyBase.Mask
+            End Get
+            Set(value As String)
+                If value = MyBase.Mask Then Return
+                MyBase.Mask = value
+            End Set
+        End Property
         ''' <summary>How Text gives the masked text (kept here: the WinForms setter does not keep every value under Mono).</summary>
         Public Shadows Property TextMaskFormat As MaskFormat = MaskFormat.IncludeLiterals
         ''' <summary>The text as TextMaskFormat says (with or without prompt and literals).</summary>

@@ -36,6 +36,10 @@ Namespace DevComponents.DotNetBar
         Public Sub New(BackColor As Color)
             Me.BackColor = BackColor
         End Sub
+        Public Sub New(TextColor As Color, BackColor As Color)
+            Me.TextColor = TextColor
+            Me.BackColor = BackColor
+        End Sub
 
         Private _BackColor As Color = Color.Empty
         Private _TextColor As Color = Color.Empty

@@ -87,3 +87,70 @@ Public Class ControlesTests
     End Sub
 
 End Class
+
+Public Class TeléfonoTests
+
+    ''' <summary>A phone box that receives typed characters as the window system sends them (WM_CHAR).</summary>
+    Private Class Teléfono
+        Inherits PhoneControl
+        Public Sub Teclear(texto As String)
+            For Each c In texto
+                Dim m = Message.Create(Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)
+                WndProc(m)
+            Next
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub LaLadaDaElEstadoYUnaDesconocidaBorraElNúmero()
+        Using t As New Teléfono()
+            Dim estados As New List(Of ZenriTor.Core.Enumeraciones.EstadosMexicanosEnum)
+            Dim errores As Integer = 0
+            AddHandler t.ClaveLadaValidada, Sub(s, e) estados.Add(e)
+            AddHandler t.ErrorClaveLada, Sub(s) errores += 1
+            t.Teclear("424123")
+            Assert.Equal({ZenriTor.Core.Enumeraciones.EstadosMexicanosEnum.Tlaxcala}, estados.ToArray())
+            Assert.Equal(0, errores)
+            Assert.Equal("424123", t.Text)
+            Assert.False(t.IsValid())
+            t.Teclear("4567")
+            Assert.True(t.IsValid())
+        End Using
+        Using t As New Teléfono()
+            Dim errores As Integer = 0
+            AddHandler t.ErrorClaveLada, Sub(s) errores += 1
+            t.Teclear("000")
+            Assert.Equal(1, errores)
+            Assert.Equal("", t.Text)
+            Assert.True(t.IsValid())
+        End Using
+    End Sub
+
+End Class
+
+Public Class CódigoPostalTests
+    Implements IClassFixture(Of ServidorCódigosPostales)
+
+    Public Sub New(Servidor As ServidorCódigosPostales)
+    End Sub
+
+    <Fact>
+    Public Sub ElCódigoConocidoDaSusColoniasYCambiarloPideOtraBúsqueda()
+        Using c As New CódigoPostalControl With {.Usuario = "usuario", .Value = 1000}
+            Dim verificados As Integer = 0
+            AddHandler c.CódigoPostalVerificado, Sub(s) verificados += 1
+            c.IniciaValidación()
+            Assert.True(c.Verificado)
+            Assert.Equal({"San Ángel", "San Ángel Inn"}, c.Colonias.Rows.Cast(Of DataRow)().Select(Function(r) r("name").ToString()).OrderBy(Function(n) n).ToArray())
+            Assert.Equal("CIUDAD DE MÉXICO", c.Colonias.Rows(0)("adminName1"))
+            Assert.Equal("Álvaro Obregón", c.Colonias.Rows(0)("adminName2"))
+
+            c.Value = 99999
+            Assert.False(c.Verificado)
+            c.IniciaValidación()
+            Assert.Equal(0, c.Colonias.Rows.Count)
+            Assert.Equal(2, verificados)
+        End Using
+    End Sub
+
+End Class

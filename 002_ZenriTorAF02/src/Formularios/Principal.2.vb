@@ -163,7 +163,7 @@ Namespace Formularios
                             ' date as the earlier check does.
                             If EstructuraGlobal.Licencia.Vigencia < Now Then
 
-                                Mensajes.Show("La vigencia de la aplicación ha finalizado." &
+                                Módulos.Mensajes.Show("La vigencia de la aplicación ha finalizado." &
                                               "<p></p>Si desea ampliar la vigencia de su sistema favor de comunicarse " &
                                               "con nuestro departamento de ventas: <b>" & Contacto.EMailVentas & "</b>",
                                               Nothing,

@@ -148,9 +148,9 @@ Partial Public Class Principal
                                 End If
                                 NoEsSalDep = True
 
+                                If _InicioPeriodo > CDate(InicioPeriodo.Valor) Then _InicioPeriodo = CDate(InicioPeriodo.Valor)
+                                If _FinalPeriodo < CDate(FinalPeriodo.Valor) Then _FinalPeriodo = CDate(FinalPeriodo.Valor)
                                 For Each RowEmpleado As Node In ctrCaptureGrid.Nodes
-                                    If _InicioPeriodo > CDate(InicioPeriodo.Valor) Then _InicioPeriodo = CDate(InicioPeriodo.Valor)
-                                    If _FinalPeriodo < CDate(FinalPeriodo.Valor) Then _FinalPeriodo = CDate(FinalPeriodo.Valor)
                                     ' The RFC match ignores case, so several receipts for the same
                                     ' employee add into one row. Only the first matching row is
                                     ' updated.

@@ -11,7 +11,7 @@ Friend Module Estructuras
         Public DevComponentsLicenseKey As String
         Public MensajesExpandidos As Boolean
         Public CadenaDeSeguridad As String
-        Public Licencia As Licencia.b
+        Public Licencia As Licencia.LicenciaStruct
         Public AdvTreeEstilos As AdvTreeEstilosStructure
     End Structure
 

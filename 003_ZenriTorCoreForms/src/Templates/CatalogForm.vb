@@ -18,6 +18,12 @@ Public Class CatalogForm
         Eliminar
         Modificar
         Visualizar
+        ''' <summary>Lista de los registros del catálogo, desde la que se elige añadir, modificar o eliminar.</summary>
+        DatabaseList
+        ''' <summary>Todas las acciones permitidas.</summary>
+        Todos
+        Sin_Acción = Ninguna
+        Update = Modificar
     End Enum
 
     ''' <summary>

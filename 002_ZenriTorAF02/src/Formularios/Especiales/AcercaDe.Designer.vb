@@ -177,7 +177,7 @@ Partial Class AcercaDe
         Me.ctrShadowPanel.Controls.Add(Me.ctrNúmeroDeSerie)
         Me.ctrShadowPanel.Controls.Add(Me.ctrEmpresa)
         Me.ctrShadowPanel.Controls.Add(Me.LabelX3)
-        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Shadow
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Sombra
         Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
         Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
         Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro

@@ -271,7 +271,7 @@ Partial Class ActivarSerial
         Me.ctrShadowPanel.Controls.Add(Me.LabelX10)
         Me.ctrShadowPanel.Controls.Add(Me.LabelX11)
         Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Normal
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Brillo
         Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
         Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
         Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro

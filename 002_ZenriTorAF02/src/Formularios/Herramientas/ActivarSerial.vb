@@ -196,7 +196,7 @@ Public Class ActivarSerial
         End If
 
         If argumentos_bg.Operación = Clases.BackgroundWorker.OperacionesEnum.Eliminar Then
-            DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Nada
+            DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna
             'Cerrar formulario
             Close()
         End If
