@@ -90,7 +90,7 @@ Namespace Funciones
             Dim Lenght As Integer
             Dim NodosXML As System.Xml.XmlNodeList
 
-            If Contenido.StartsWith(PreambuloString) Then
+            If Contenido.StartsWith(PreambuloString, StringComparison.Ordinal) Then
                 Lenght = PreambuloString.Length
                 Contenido = Contenido.Remove(0, Lenght)
             End If

@@ -17,7 +17,7 @@ Namespace Aplicación
             End Get
         End Property
 
-        Private Shared Function Atributo(Of T As Attribute)(Valor As Func(Of T, String)) As String
+        Friend Shared Function Atributo(Of T As Attribute)(Valor As Func(Of T, String)) As String
             Dim A As T = Ejecutable.GetCustomAttribute(Of T)()
             If A Is Nothing Then Return Nothing
             Return Valor(A)
@@ -108,7 +108,7 @@ Namespace Aplicación
                 Case TítuloFormatEnum.MarcaVersiónNombre
                     Return $"{Ensamblado.Marca} {Versión.GetVersión(VersiónFormatEnum.SoloDosDígitos)} - {Ensamblado.Nombre}"
                 Case TítuloFormatEnum.Custom
-                    Return String.Format(If(CustomFormat, ""), Ensamblado.Marca, Ensamblado.Nombre, Versión.GetVersión(VersiónFormatEnum.Full))
+                    Return String.Format(If(CustomFormat, ""), Ensamblado.Marca, Ensamblado.Nombre, Versión.GetVersión(VersiónFormatEnum.Full)).Replace("[Marca]", Ensamblado.Marca).Replace("[Nombre]", Ensamblado.Nombre).Replace("[Descripción]", Ensamblado.Atributo(Of AssemblyDescriptionAttribute)(Function(a) a.Description)).Replace("[Versión]", Versión.GetVersión(VersiónFormatEnum.Full))
                 Case Else
                     Return $"{Ensamblado.Marca} {Ensamblado.Nombre} {Versión.GetVersión(VersiónFormatEnum.Full)}"
             End Select

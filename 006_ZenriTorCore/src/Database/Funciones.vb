@@ -45,6 +45,14 @@ Namespace Database
             Return Resultado
         End Function
 
+        ''' <summary>Indica si el lector trae una columna con ese nombre (sin distinguir mayúsculas).</summary>
+        Public Shared Function ExisteColumna(Lector As System.Data.IDataRecord, Columna As String) As Boolean
+            For i As Integer = 0 To Lector.FieldCount - 1
+                If String.Equals(Lector.GetName(i), Columna, StringComparison.OrdinalIgnoreCase) Then Return True
+            Next
+            Return False
+        End Function
+
         Private Shared Function InsertarTrasSelect(Sentencia As String, Texto As String) As String
             If Sentencia.StartsWith("SELECT ", StringComparison.OrdinalIgnoreCase) AndAlso
                Not Sentencia.Substring(7).TrimStart.StartsWith(Texto.Trim, StringComparison.OrdinalIgnoreCase) Then
