@@ -11,11 +11,9 @@ Namespace Módulos
         ''' Builds the global screen registry, with one Aplicación per AplicacionesEnum member.
         ''' Every entry goes in through Dictionary.Add, which throws ArgumentException if the key is
         ''' already present. This sub therefore expects an empty dictionary, and a second call
-        ''' without clearing it fails at the first key, NPABOUT. Nothing here catches exceptions. If
-        ''' a form constructor or a list index below throws, the entries added before it stay in the
-        ''' dictionary and every entry after it is never added. Each entry creates its form with New
-        ''' as it is added, so every form constructor named in this sub runs during the fill, not
-        ''' when a screen is first opened.
+        ''' without clearing it fails at the first key, NPABOUT. Nothing here catches exceptions. Each
+        ''' entry names its form by type (below the root namespace); the form is created only when
+        ''' EjecutaAplicación opens the screen.
         ''' </summary>
         Public Sub FillAplicaciones()
             ' Every key is the enum member's name from ToString, for example "BANCFGPAR".
@@ -31,28 +29,27 @@ Namespace Módulos
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.NPABOUT.ToString(),
-                         .Formulario = New Forms.FrmAcercaDeNP,
+                         .Formulario = "Formularios.Especiales.AcercaDe",
                          .TipoSistema = New List(Of String)})
-            ' NPESTILO and NPIRWEB both get a FrmEstilo, but each gets its own new instance.
+            ' NPESTILO and NPIRWEB have no form of their own: EjecutaAplicación handles them by name.
             Apps.Add(AplicacionesEnum.NPESTILO.ToString(), New Aplicación With {
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.NPESTILO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.NPIRWEB.ToString(), New Aplicación With {
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.NPIRWEB.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
-            ' Uses Update with no action flags, the same pairing as the parameter screens, but on
-            ' FrmChangePassword.
+            ' Uses Update with no action flags, the same pairing as the parameter screens.
             Apps.Add(AplicacionesEnum.NPCHANGEPASSWORD.ToString(), New Aplicación With {
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPCHANGEPASSWORD.ToString(),
-                         .Formulario = New Forms.FrmChangePassword,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' NPAVISOS, NPCOMENTARIOS, NPDESCRIPCION and NPSQLPERSONALIADO use Update, while
             ' NPABOUT, NPESTILO and NPIRWEB use Sin_Acción. All of them have every action flag
@@ -61,25 +58,25 @@ Namespace Módulos
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPAVISOS.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Especiales.Comentarios",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.NPCOMENTARIOS.ToString(), New Aplicación With {
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPCOMENTARIOS.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Especiales.Comentarios",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.NPDESCRIPCION.ToString(), New Aplicación With {
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPDESCRIPCION.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Especiales.Comentarios",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.NPSQLPERSONALIADO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPSQLPERSONALIADO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
 
             ' CONCONFIG, CONFILTRO, REPCONFIG and REPFILTRO enable all three actions with
@@ -89,40 +86,40 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.CONCONFIG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Consultas.Configurar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.CONFILTRO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.CONFILTRO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.REPCONFIG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.REPCONFIG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Configurar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.REPFILTRO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.REPFILTRO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' Module and configuration group entries such as BAN and BANCFG disable every action,
-            ' use Sin_Acción and FrmEstilo, and add no extras. COM, COMCFG, GEN, GENCFG, INV,
+            ' use Sin_Acción and no form, and add no extras. COM, COMCFG, GEN, GENCFG, INV,
             ' INVCFG, PVTA, PVTACFG, SAT, SATCAT, VEN and VENCFG follow the same shape.
             Apps.Add(AplicacionesEnum.BAN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BAN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.BANCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' Parameter screens follow one pattern: DatabaseAcción Update, all action flags False
             ' and a form of their own. The …CFGPAR and …CFGMOV entries, INVCFGPRE, INVDESC, GENEMP
@@ -131,19 +128,19 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.BANCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmBanCfgPar,
+                         .Formulario = "Formularios.Bancos.Configuración.Parámetros",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.BANCFGMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.BANCFGMOV.ToString(),
-                         .Formulario = New Forms.FrmBanCfgMov,
+                         .Formulario = "Formularios.Bancos.Configuración.Movimientos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.BANCFGRUB.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANCFGRUB.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Bancos.Configuración.Rubros",
                          .TipoSistema = New List(Of String)})
 
             ' BANACRAVI appears only as a permission string inside Especiales and is never added
@@ -155,13 +152,13 @@ Namespace Módulos
                              .Especiales = New List(Of String) From {AplicacionesEnum.BANACRAVI.ToString()}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANACR.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Bancos.Acreedores",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.BANCTA.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANCTA.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Bancos.Cuentas",
                          .TipoSistema = New List(Of String)})
             ' Document and movement screens follow one pattern: AddNew and Delete True, Edit
             ' False, DatabaseAcción DatabaseList. BANDOC, BANMOV, COMDOC, COMMOV, COOTRAN, INVDOC,
@@ -171,7 +168,7 @@ Namespace Módulos
                              .Especiales = New List(Of String) From {Constantes.Config_ImpresionPaginas, Constantes.Config_ImpresionFormatos}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.BANDOC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Bancos.Documentos",
                          .TipoSistema = New List(Of String)})
             ' Indices 0 through 27 of LstConceptosBancarios give 28 concept strings, in index
             ' order. The list must have at least 28 elements. A concept added at index 28 or later
@@ -186,46 +183,46 @@ Namespace Módulos
                              Constantes.LstConceptosBancarios(24), Constantes.LstConceptosBancarios(25), Constantes.LstConceptosBancarios(26), Constantes.LstConceptosBancarios(27)}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.BANMOV.ToString(),
-                         .Formulario = New Forms.FrmBanMov,
+                         .Formulario = "Formularios.Bancos.Movimientos",
                          .TipoSistema = New List(Of String)})
-            ' FrmComCon is the form class for every consultation entry: BANCON, COMCON, COOCON,
-            ' INVCON, PVTACON and VENCON. Each one constructs a separate instance.
+            ' Consultas.Seleccionar is the form of every consultation entry: BANCON, COMCON, COOCON,
+            ' INVCON, PVTACON and VENCON.
             Apps.Add(AplicacionesEnum.BANCON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANCON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.BANREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.BANREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.COM.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COM.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COMCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.COMCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmComCfgPar,
+                         .Formulario = "Formularios.Compras.Configuración.Parámetros",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMCFGMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False,.Edit = False,.Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.COMCFGMOV.ToString(),
-                         .Formulario = New Forms.FrmComCfgMov,
+                         .Formulario = "Formularios.Compras.Configuración.Movimientos",
                          .TipoSistema = New List(Of String)})
             ' Type and classification catalogs (COMCFGTIP, COMCFGGIR, VENCFGTIP, VENCFGGIR,
             ' INVCLF) combine all three actions with DatabaseList.
@@ -233,13 +230,13 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.COMCFGTIP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Compras.Configuración.Tipos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMCFGGIR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.COMCFGGIR.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Compras.Configuración.Giros",
                          .TipoSistema = New List(Of String)})
             ' COMPRO's two extras are enum names that are not registered as keys here. VENCLI uses
             ' the matching …AVI and …COM pair.
@@ -247,7 +244,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String) From {AplicacionesEnum.COMPROAVI.ToString(), AplicacionesEnum.COMPROCOM.ToString()}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COMPRO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Compras.Proveedores",
                          .TipoSistema = New List(Of String)})
             ' The four text entries are plain literals, including the accented "Ú". A misspelling
             ' still compiles, because unlike the AplicacionesEnum names nothing ties these strings
@@ -261,7 +258,7 @@ Namespace Módulos
                              }},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.COMDOC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Compras.Documentos",
                          .TipoSistema = New List(Of String)})
             ' Indices 0 through 25 of LstConceptosCompras give 26 concept strings. The list needs
             ' at least 26 elements, and later additions to it are not picked up automatically.
@@ -277,19 +274,19 @@ Namespace Módulos
                              }},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.COMMOV.ToString(),
-                         .Formulario = New Forms.FrmComMov,
+                         .Formulario = "Formularios.Compras.Movimientos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMCON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COMCON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.COMREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COMREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String)})
             ' From here through COOREP, every cooperative entry lists
             ' LicenciaEspeciales_Cooperativas in TipoSistema. A new cooperative screen needs the
@@ -298,25 +295,25 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             Apps.Add(AplicacionesEnum.COOCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COOCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             Apps.Add(AplicacionesEnum.COOCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.COOCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmCooCfgPar,
+                         .Formulario = "Formularios.Cooperativas.Configuración.Parámetros",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             Apps.Add(AplicacionesEnum.COOPES.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COOPES.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Cooperativas.Pescadores",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             ' The two cooperative movement constants are the only extras. The entry otherwise
             ' follows the document pattern, with AddNew and Delete allowed and Edit not, over a
@@ -325,38 +322,38 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = False, .Delete = True, .Especiales = New List(Of String) From {Constantes.MovCooCG_Aportaciones, Constantes.MovCooCG_Retiros}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.COOTRAN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Cooperativas.Transacciones",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             Apps.Add(AplicacionesEnum.COOCON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COOCON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
             Apps.Add(AplicacionesEnum.COOREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.COOREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Cooperativas}})
 
             Apps.Add(AplicacionesEnum.GEN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.GEN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.GENCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.GENCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.GENCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.GENCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmGenCfgPar,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' User groups and users (GENGPOUSU, GENUSU) and branches (GENSUC) enable all actions
             ' over a DatabaseList and add no extras.
@@ -364,13 +361,13 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.GENGPOUSU.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Generales.GruposUsuarios",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.GENUSU.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.GENUSU.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Generales.Usuarios",
                          .TipoSistema = New List(Of String)})
             ' GENEMP and GENIMP are the general-module parameter screens. They use Update with
             ' every action flag False, each with its own form.
@@ -378,56 +375,56 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.GENEMP.ToString(),
-                         .Formulario = New Forms.FrmGenEmp,
+                         .Formulario = "Formularios.Generales.Empresa",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.GENSUC.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.GENSUC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Generales.Sucursales",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.GENIMP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.GENIMP.ToString(),
-                         .Formulario = New Forms.FrmGenImp,
+                         .Formulario = "Formularios.Generales.Impuestos",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.INV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.INV.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.INVCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.INVCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmInvCfgPar,
+                         .Formulario = "Formularios.Inventarios.Configuración.Parámetros",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCFGMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.INVCFGMOV.ToString(),
-                         .Formulario = New Forms.FrmInvCfgMov,
+                         .Formulario = "Formularios.Inventarios.Configuración.Movimientos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCFGPRE.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.INVCFGPRE.ToString(),
-                         .Formulario = New Forms.FrmInvCfgPre,
+                         .Formulario = "Formularios.Inventarios.Configuración.ListaDePrecios",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCLF.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String) From {AplicacionesEnum.INVCLFMAR.ToString()}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVCLF.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Inventarios.Clasificaciones",
                          .TipoSistema = New List(Of String)})
             ' Seven extras are mixed here. Five are AplicacionesEnum names, then comes a license
             ' constant, LicenciaEspeciales_ProductosServicios, and last another enum name. Because
@@ -439,13 +436,13 @@ Namespace Módulos
                              Constantes.LicenciaEspeciales_ProductosServicios, AplicacionesEnum.INVARTPARESP.ToString()}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVART.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Inventarios.Artículos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVDESC.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.INVDESC.ToString(),
-                         .Formulario = New Forms.FrmInvDesc,
+                         .Formulario = "Formularios.Inventarios.Descuentos",
                          .TipoSistema = New List(Of String)})
             ' Indices 0 through 28 of LstConceptosInv give 29 concept strings. The list must hold
             ' at least 29 elements for this entry to be added.
@@ -460,7 +457,7 @@ Namespace Módulos
                              }},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVDOC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Inventarios.Movimientos",
                          .TipoSistema = New List(Of String)})
             ' Uses DatabaseList while every action flag is False. INVVERPRE and INVEXIGLO below do
             ' the same, so DatabaseList does not depend on any action being enabled.
@@ -468,69 +465,68 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVAJU.ToString(),
-                         .Formulario = New Forms.FrmInvAju,
+                         .Formulario = "Formularios.Inventarios.AjustesRápidos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVCON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.INVCON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.INVREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.INVREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String)})
             'Inventarios - Versibilidad
             Apps.Add(AplicacionesEnum.INVVERPRE.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVVERPRE.ToString(),
-                         .Formulario = New Forms.FrmInvVerPre,
+                         .Formulario = "Formularios.Inventarios.VerificadorDePrecios",
                          .TipoSistema = New List(Of String)})
-            ' This is the only entry built on FrmInvExi. Like INVAJU, it pairs DatabaseList with
+            ' Like INVAJU, it pairs DatabaseList with
             ' no actions.
             Apps.Add(AplicacionesEnum.INVEXIGLO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVEXIGLO.ToString(),
-                         .Formulario = New Forms.FrmInvExi,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.PACUTIS.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PACUTIS.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.UtileríasPAC",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.PVTA.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTA.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.PVTACFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTACFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.PVTACFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.PVTACFGPAR.ToString(),
-                         .Formulario = New Forms.FrmPvtaCfgPar,
+                         .Formulario = "Formularios.PuntoDeVenta.Configuración.Parámetros",
                          .TipoSistema = New List(Of String)})
             ' This entry is keyed PVTACFGMOV, but its HelpID is VENCFGMOV's name and its form is
-            ' FrmVenCfgMov, the same form class registered for VENCFGMOV. Each entry still gets
-            ' its own form instance. Changing the help topic or form for one of the two does not
-            ' carry over to the other.
+            ' the point-of-sale movement types form. Changing the help topic for one of the two does
+            ' not carry over to the other.
             Apps.Add(AplicacionesEnum.PVTACFGMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.VENCFGMOV.ToString(),
-                         .Formulario = New Forms.FrmVenCfgMov,
+                         .Formulario = "Formularios.PuntoDeVenta.Configuración.Movimientos",
                          .TipoSistema = New List(Of String)})
             ' The concept strings are listed in this exact order, not by index: 0–5, then 29, 6,
             ' 30, 7, 31, 8 and so on. A List(Of String) keeps insertion order, so anything that
@@ -552,23 +548,23 @@ Namespace Módulos
                              Constantes.LstConceptosPvta(25), Constantes.LstConceptosPvta(42), Constantes.LstConceptosPvta(94)}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.PVTADOC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.Documentos",
                          .TipoSistema = New List(Of String)})
             ' Only this entry and PVTAREP set Visible. Here it is False, so of the six
-            ' consultation screens built on FrmComCon, only this one is marked invisible. Every
+            ' consultation screens, only this one is marked invisible. Every
             ' other entry keeps whatever value Aplicación gives Visible when none is set.
             Apps.Add(AplicacionesEnum.PVTACON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True,.Edit = True,.Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTACON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String),
                          .Visible = False})
             Apps.Add(AplicacionesEnum.PVTAREITIC.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAREITIC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.ReimpresiónTickets",
                          .TipoSistema = New List(Of String)})
 
 
@@ -576,14 +572,14 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAREICOR.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.ReimpresiónCorte",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.PVTAREIPAG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAREIPAG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.ReimpresiónPagos",
                          .TipoSistema = New List(Of String)})
 
             ' HelpID is PVTAFAC, not this entry's own key, and PVTAFACCAN uses the same topic. No
@@ -592,7 +588,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAFAC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.Factruación",
                          .TipoSistema = New List(Of String)})
             ' Shares the PVTAFAC help topic with PVTAFACEMI. Renaming that enum member changes the
             ' HelpID of both entries.
@@ -600,13 +596,13 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAFAC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.Cancelación",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.PVTATICCAN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTATICCAN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.PuntoDeVenta.Cancelación",
                          .TipoSistema = New List(Of String)})
             ' Visible is set to True explicitly here. Every other entry except PVTACON leaves the
             ' property at Aplicación's own initial value.
@@ -614,7 +610,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.PVTAREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String),
                          .Visible = True})
 
@@ -624,125 +620,125 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.RES.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Restaurantes}})
             Apps.Add(AplicacionesEnum.RESCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.RESCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Restaurantes}})
             Apps.Add(AplicacionesEnum.RESCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.RESCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmResCfgPar,
+                         .Formulario = "Formularios.Restaurantes.Configuración.Parámetros",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Restaurantes}})
             Apps.Add(AplicacionesEnum.RESREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.RESREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Restaurantes}})
 
             Apps.Add(AplicacionesEnum.SAT.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SAT.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATCAT.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATCAT.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' Each SAT catalog entry from here through SATUSO enables all three actions with
-            ' Sin_Acción, FrmEstilo and no extras.
+            ' Sin_Acción, the SAT catalogue form and no extras.
             Apps.Add(AplicacionesEnum.SATADU.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATADU.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.Aduanas",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATBAN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATBAN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.Bancos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATFORPAG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATFORPAG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.FormasDePago",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATMETPAG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATMETPAG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.MétodosDePago",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATPRO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATPRO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.Productos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATREGFIS.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATREGFIS.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.RegímenesFiscales",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATUNI.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATUNI.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.Unidades",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.SATUSO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.SATUSO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.SAT.Usos",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.VEN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VEN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCFG.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCFGPAR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.VENCFGPAR.ToString(),
-                         .Formulario = New Forms.FrmVenCfgPar,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCFGMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.VENCFGMOV.ToString(),
-                         .Formulario = New Forms.FrmVenCfgMov,
+                         .Formulario = "Formularios.Ventas.Configuración.Movimientos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCFGTIP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.VENCFGTIP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.Configuración.Tipos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCFGGIR.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.VENCFGGIR.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.Configuración.Giros",
                          .TipoSistema = New List(Of String)})
             ' LicenciaEspeciales_RedSocial is listed in Especiales alongside three enum names
             ' rather than in TipoSistema, which stays empty for this screen.
@@ -751,7 +747,7 @@ Namespace Módulos
                              Constantes.LicenciaEspeciales_RedSocial}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENCLI.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.Clientes",
                          .TipoSistema = New List(Of String)})
             ' VENCLISMALL enables the same three actions as VENCLI but adds none of VENCLI's
             ' extras.
@@ -759,13 +755,13 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENCLISMALL.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.ClientesResumido",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENVEN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENVEN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.Vendedores",
                          .TipoSistema = New List(Of String)})
             ' Only eight concepts come from LstConceptosVen, in the order 0, 1, 2, 3, 66, 67, 68,
             ' 65. The list therefore needs at least 69 elements. Index 65 is listed after 68, and
@@ -776,7 +772,7 @@ Namespace Módulos
                              Constantes.LstConceptosVen(66), Constantes.LstConceptosVen(67), Constantes.LstConceptosVen(68), Constantes.LstConceptosVen(65)}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.VENDOC.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Ventas.Documentos",
                          .TipoSistema = New List(Of String)})
             ' This reads LstConceptosVnt, a different list from the LstConceptosVen used by VENDOC
             ' above. Indices 0 through 25 give 26 strings, so that list needs at least 26
@@ -791,42 +787,41 @@ Namespace Módulos
                              Constantes.LstConceptosVnt(25)}},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.VENMOV.ToString(),
-                         .Formulario = New Forms.FrmVenMov,
+                         .Formulario = "Formularios.Ventas.Movimientos",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENCON.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENCON.ToString(),
-                         .Formulario = New Forms.FrmComCon,
+                         .Formulario = "Formularios.Consultas.Seleccionar",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.VENREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.VENREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String)})
 
-            ' TOOLSERIAL is the only tools entry with a form other than FrmEstilo, and it sets no
-            ' RutinaEspecial.
+            ' TOOLSERIAL sets no RutinaEspecial.
             Apps.Add(AplicacionesEnum.TOOLSERIAL.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLSERIAL.ToString(),
-                         .Formulario = New Forms.FrmToolSerial,
+                         .Formulario = "Formularios.Herramientas.ActivarSerial",
                          .TipoSistema = New List(Of String)})
             ' Group-level tools entry: every action flag is False, DatabaseAcción is Sin_Acción,
-            ' the form is FrmEstilo and RutinaEspecial is not set.
+            ' there is no form and RutinaEspecial is not set.
             Apps.Add(AplicacionesEnum.TOOLINT.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINT.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINV.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .TipoSistema = New List(Of String)})
             ' RutinaEspecial repeats the entry's own key. It is set only on the leaf TOOLINT*
             ' screens and on TOOLUTIINVPRE and TOOLUTIINVIF. The group entries TOOLINT,
@@ -835,87 +830,87 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVCLF.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVCLF.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINVART.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVART.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVART.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINVKIT.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVKIT.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVKIT.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINVPRE.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVPRE.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVPRE.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINVNIV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVNIV.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVNIV.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTINVMOV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTINVMOV.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTINVMOV.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTCOM.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTCOM.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTCOMPRO.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTCOMPRO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTCOMPRO.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTVEN.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTVEN.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLINTVENCLI.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLINTVENCLI.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Interfaz",
                          .RutinaEspecial = AplicacionesEnum.TOOLINTVENCLI.ToString(),
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLUTI.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLUTI.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLUTIINV.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLUTIINV.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             Apps.Add(AplicacionesEnum.TOOLUTIINVPRE.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLUTIINVPRE.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.CambioDePrecios",
                          .RutinaEspecial = AplicacionesEnum.TOOLUTIINVPRE.ToString(),
                          .TipoSistema = New List(Of String)})
             ' This is the only tools entry that enables an action. Delete is True, while AddNew
@@ -924,7 +919,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLUTIINVIF.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.Conteos",
                          .RutinaEspecial = AplicacionesEnum.TOOLUTIINVIF.ToString(),
                          .TipoSistema = New List(Of String)})
             ' TOOLGER and TOOLGERREP both list LicenciaEspeciales_Gerenciales. They are the only
@@ -933,13 +928,13 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLGER.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Gerenciales}})
             Apps.Add(AplicacionesEnum.TOOLGERREP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLGERREP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Reportes.Seleccionar",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Gerenciales}})
             ' TOOLDASH is the only entry tagged with LicenciaEspeciales_Dashboard, and it enables
             ' all three actions.
@@ -947,15 +942,15 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = True, .Edit = True, .Delete = True, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLDASH.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_Dashboard}})
-            ' Group-level WhatsApp entry: all flags False, Sin_Acción, FrmEstilo, and an empty
+            ' Group-level WhatsApp entry: all flags False, Sin_Acción, no form, and an empty
             ' TipoSistema.
             Apps.Add(AplicacionesEnum.TOOLWHATSAPP.ToString(), New Aplicación With {
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLWHATSAPP.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "",
                          .TipoSistema = New List(Of String)})
             ' Among the WhatsApp entries, only this configuration screen carries
             ' LicenciaEspeciales_WhatsApp in TipoSistema. TOOLWHATSAPP, TOOLWHATSAPPADM and
@@ -964,7 +959,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLWHATSAPPCFG.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.WhatsApp.Utilerías",
                          .TipoSistema = New List(Of String) From {Constantes.LicenciaEspeciales_WhatsApp}})
             ' This is the only WhatsApp entry with DatabaseAcción Update. All action flags stay
             ' False and TipoSistema is empty.
@@ -972,7 +967,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.TOOLWHATSAPPADM.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.WhatsApp.Mensajes",
                          .TipoSistema = New List(Of String)})
             ' Same shape as the WhatsApp group entry: no actions, Sin_Acción, and an empty
             ' TipoSistema.
@@ -980,7 +975,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_Acción,
                          .HelpID = AplicacionesEnum.TOOLWHATSAPPMASIVO.ToString(),
-                         .Formulario = New Forms.FrmEstilo,
+                         .Formulario = "Formularios.Herramientas.WhatsAppMasivo",
                          .TipoSistema = New List(Of String)})
         End Sub
     End Module

@@ -15,7 +15,7 @@ Namespace Módulos
             Public Configuración As Database.Módulos.Comunes.Configuración.Registro
             Public DevComponentsLicenseKey As String
             Public DirectorioRegEdit As String
-            Public Licencia As Licencia.n
+            Public Licencia As Licencia.DatosLicencia
             Public MensajesExpandidos As Boolean
             Public NombreAplicación As String
             Public PAC As PACStruct

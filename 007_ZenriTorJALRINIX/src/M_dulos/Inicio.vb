@@ -120,7 +120,7 @@ Public Module Inicio
         ' The handler is attached before Application.Run, so DotNetBar texts come from settings
         ' from the first window on.
         AddHandler LocalizationKeys.LocalizeString, AddressOf LocalizeString
-        Application.Run(My.Forms.fMantenimiento)
+        Application.Run(My.Forms.Principal)
     End Sub
 
     ''' <summary>

@@ -9,7 +9,7 @@ Namespace Módulos
     ''' dialog closes, so whichever message is shown next starts expanded. Helpers that accept
     ''' HelpId treat 0 as "no page given" and substitute their own default page.
     ''' </summary>
-    Public Module Mensajes
+    Partial Public Module Mensajes
 
         ''' <summary>
         ''' Muestra un mensaje de diferentes tipos según del mensaje del que se trate.
@@ -97,7 +97,7 @@ Namespace Módulos
         ''' </summary>
         Public Function ShowNotUpdatesMessage(ByVal ParentForm As IWin32Window, Optional ByVal Encabezado As String = "Actualizaciones no disponibles...", Optional ByVal Expandido As Boolean = True, Optional ByVal Botones As MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal BotónDefault As MessageBoxDefaultButton = MessageBoxDefaultButton.Button1, Optional ByVal ShowCheckBox As Boolean = False, Optional ByVal CheckBoxText As String = "NO VOLVER A PREGUNTAR", Optional UseIconoCorporativo As Boolean = True, Optional Icono As Image = Nothing, Optional ByVal HelpId As Object = 0) As Mensaje.MensajeResultStruct
             ' The contact address is appended after the fixed text, with no separator added here.
-            Dim TmpMensaje As String = ActualizacionesNoDisponibles1 & Aplicación.Contacto.EMailVentas
+            Dim TmpMensaje As String = ActualizacionesNoDisponibles1 & Core.Aplicación.Contacto.EMailVentas
             Dim TmpMensajesExpandidos = Mensaje.Show(ParentForm, TmpMensaje, Encabezado, Expandido,
                            Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId,
                            NO_SHOW_FECHA_HORA, NO_SHOW_MÁQUINA, NO_SHOW_USUARIO, NO_SHOW_DETALLES)

@@ -15,7 +15,7 @@ Public Module Búsquedas
     ''' <param name="ModificadorSelect">Modificador para seleccionar el registro</param>
     ''' <param name="TextoTítulo">Texto del título</param>
     Public Function BuscarRegistro(ParentForm As IWin32Window, ByVal Acción As Aplicaciones.AplicacionesEnum,
-                                   Optional ByVal ModificadorSelect As Enumeraciones.ModificadoresSqlEnum = Enumeraciones.ModificadoresSqlEnum.AndidionalLike,
+                                   Optional ByVal ModificadorSelect As Core.Database.Enumeraciones.ModificadoresSqlEnum = Core.Database.Enumeraciones.ModificadoresSqlEnum.AndidionalLike,
                                    Optional ByVal TextoTítulo As String = "Seleccione el registro deseado",
                                    Optional TipoMovimiento As Integer = 0,
                                    Optional CódigoDeReferencia As String = "",

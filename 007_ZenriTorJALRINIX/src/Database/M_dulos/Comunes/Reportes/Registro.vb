@@ -113,7 +113,7 @@ Namespace Database.Módulos.Comunes.Reportes
         Public Overloads Shared Function GetSentenciaSelect(ByVal FullRecord As Boolean, Optional ByVal ListaCampos As String = "rep_cod,rep_mod,rep_tip,rep_nom,rep_des,rep_rep,rep_sql_per", Optional ByVal Parámetros As Parámetros = Nothing) As String
 
             ' When FullRecord is False, any ListaCampos passed by the caller is ignored.
-            If Not FullRecord Then ListaCampos = Estructura.ListaCamposFullRecord
+            If Not FullRecord Then ListaCampos = Estructura.ListaCamposSmall
 
             Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & Estructura.TableName & ";", Parámetros, ServidoresEnum.MySQL, True)
 
@@ -123,7 +123,7 @@ Namespace Database.Módulos.Comunes.Reportes
 
             Dim ListaCampos As String = Estructura.ListaCamposForFindRecord
 
-            If Not FullRecord Then ListaCampos = Estructura.ListaCamposForFindRecordFullRecord
+            If Not FullRecord Then ListaCampos = Estructura.ListaCamposForFindRecordSmall
 
             Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & Estructura.TableName & ";", Parámetros, ServidoresEnum.MySQL, True)
 
@@ -133,7 +133,7 @@ Namespace Database.Módulos.Comunes.Reportes
 
             Dim ListaCampos As String = Estructura.ListaCamposForReports
 
-            If Not FullRecord Then ListaCampos = Estructura.ListaCamposForReportsFullRecord
+            If Not FullRecord Then ListaCampos = Estructura.ListaCamposForReportsSmall
 
             Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & Estructura.TableName & ";", Parámetros, ServidoresEnum.MySQL, True)
 

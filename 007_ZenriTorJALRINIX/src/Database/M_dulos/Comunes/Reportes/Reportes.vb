@@ -55,14 +55,14 @@ Namespace Database.Módulos.Comunes.Reportes
     ''' </summary>
     Public Function FillRecords(ByVal FullRecords As Boolean, Optional ByVal Parámetros As Parámetros = Nothing) As Integer
 
-      RaiseEvent EstatusChanged(Constantes.MensajeEstableciendoEstructuraColección)
+      RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeEstableciendoEstructuraColección)
 
       FillRecords = 0
 
       ' The list is cleared before the query runs. If reading fails partway, it keeps only the
       ' rows read up to that point.
       Me.Clear()
-      Dim mCommandText As String = Registro.GetSentenciaSelect(FullRecords, Constantes.ModoSentenciaAll, Parámetros)
+      Dim mCommandText As String = Registro.GetSentenciaSelect(FullRecords, JALRINIX.Módulos.Constantes.ModoSentenciaAll, Parámetros)
 
       Dim mMySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
       Dim mMySqlCommand As New MySqlCommand(mCommandText, mMySqlConnection)
@@ -80,10 +80,10 @@ Namespace Database.Módulos.Comunes.Reportes
         Loop
         FillRecords = Me.Count
       Catch mMySqlException As MySqlException
-        RaiseEvent EstatusChanged(Constantes.MensajeExcepcionFillRecords)
+        RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeExcepcionFillRecords)
         Throw mMySqlException
       Catch Exception As Exception
-        RaiseEvent EstatusChanged(Constantes.MensajeExcepcionFillRecords)
+        RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeExcepcionFillRecords)
         Throw Exception
       Finally
         If dr IsNot Nothing Then
@@ -95,7 +95,7 @@ Namespace Database.Módulos.Comunes.Reportes
       End Try
 
       ' Reached only when no exception occurred.
-      RaiseEvent EstatusChanged(Constantes.MensajeEstructuraColeccionEstablecida)
+      RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeEstructuraColeccionEstablecida)
 
     End Function
 
@@ -105,7 +105,7 @@ Namespace Database.Módulos.Comunes.Reportes
     ''' </summary>
     Public Function FillRecordsForFindRecord(ByVal FullRecords As Boolean, Optional ByVal Parámetros As Parámetros = Nothing) As DataTable
 
-      RaiseEvent EstatusChanged(Constantes.MensajeEstableciendoEstructuraColección)
+      RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeEstableciendoEstructuraColección)
 
       Dim mDataTable As New DataTable
       Dim mCommandText As String = Registro.GetSentenciaSelectForFindRecord(FullRecords, Parámetros)
@@ -119,10 +119,10 @@ Namespace Database.Módulos.Comunes.Reportes
         dr = mMySqlCommand.ExecuteReader(CommandBehavior.CloseConnection)
         mDataTable.Load(dr)
       Catch mMySqlException As MySqlException
-        RaiseEvent EstatusChanged(Constantes.MensajeExcepcionFillRecords)
+        RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeExcepcionFillRecords)
         Throw mMySqlException
       Catch Exception As Exception
-        RaiseEvent EstatusChanged(Constantes.MensajeExcepcionFillRecords)
+        RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeExcepcionFillRecords)
         Throw Exception
       Finally
         If dr IsNot Nothing Then
@@ -133,7 +133,7 @@ Namespace Database.Módulos.Comunes.Reportes
         End If
       End Try
 
-      RaiseEvent EstatusChanged(Constantes.MensajeEstructuraColeccionEstablecida)
+      RaiseEvent EstatusChanged(JALRINIX.Módulos.Constantes.MensajeEstructuraColeccionEstablecida)
 
       Return mDataTable
 

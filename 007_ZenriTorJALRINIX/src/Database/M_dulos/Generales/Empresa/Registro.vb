@@ -146,71 +146,71 @@ Namespace Database.Módulos.Generales.Empresa
                 SentenciaUpdate = Constantes.Empresa.UpdateSet
 
                 If Not NombreFiscal = RegistroOriginal.NombreFiscal Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_nom_fis & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_nom_fis.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_nom_fis & Constantes.Empresa._punto_coma
                 End If
 
                 If Not NombreComercial = RegistroOriginal.NombreComercial Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_nom_com & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_nom_com.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_nom_com & Constantes.Empresa._punto_coma
                 End If
 
                 With Domicilio
 
                     If Not .Calle = RegistroOriginal.Domicilio.Calle Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_cal & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_cal.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_cal & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .NúmeroExterior = RegistroOriginal.Domicilio.NúmeroExterior Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_num_ext & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_num_ext.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_num_ext & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .NúmeroInterior = RegistroOriginal.Domicilio.NúmeroInterior Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_num_int & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_num_int.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_num_int & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .Colonia = RegistroOriginal.Domicilio.Colonia Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_col & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_col.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_col & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .CódigoPostal = RegistroOriginal.Domicilio.CódigoPostal Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_cp & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_cp.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_cp & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .Ciudad = RegistroOriginal.Domicilio.Ciudad Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_ciu & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_ciu.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_ciu & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .Municipio = RegistroOriginal.Domicilio.Municipio Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_mun & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_mun.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_mun & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .Estado = RegistroOriginal.Domicilio.Estado Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_est & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_est.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_est & Constantes.Empresa._punto_coma
                     End If
 
                     If Not .País = RegistroOriginal.Domicilio.País Then
-                        SentenciaUpdate += Constantes.Empresa._gemp_pai & Constantes.Empresa._punto_coma
+                        SentenciaUpdate += Constantes.Empresa._gemp_pai.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_pai & Constantes.Empresa._punto_coma
                     End If
 
                 End With
 
                 If Not Teléfono1 = RegistroOriginal.Teléfono1 Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_tel1 & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_tel1.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_tel1 & Constantes.Empresa._punto_coma
                 End If
 
                 If Not Teléfono2 = RegistroOriginal.Teléfono2 Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_tel2 & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_tel2.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_tel2 & Constantes.Empresa._punto_coma
                 End If
 
                 If Not RFC = RegistroOriginal.RFC Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_rfc & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_rfc.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_rfc & Constantes.Empresa._punto_coma
                 End If
 
                 If Not PáginaWeb = RegistroOriginal.PáginaWeb Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_web & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_web.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_web & Constantes.Empresa._punto_coma
                 End If
 
                 If Not RégimenFiscal.Código = RegistroOriginal.RégimenFiscal.Código Then
-                    SentenciaUpdate += Constantes.Empresa._gemp_reg_fis & Constantes.Empresa._punto_coma
+                    SentenciaUpdate += Constantes.Empresa._gemp_reg_fis.Substring(1) & Constantes.Empresa.Igual & Constantes.Empresa._gemp_reg_fis & Constantes.Empresa._punto_coma
                 End If
 
                 ' Drops the final character left by the last appended _punto_coma. It is reached

@@ -63,7 +63,7 @@ Public Class Registro
     End Sub
 
     Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos, Optional ByVal Parámetros As Parámetros = Nothing) As String
-        Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & TableName, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+        Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & TableName, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
     End Function
 
     ''' <summary>

@@ -1,7 +1,6 @@
 Imports MySql.Data.MySqlClient
 Imports ZenriTor.Core.Database
 Imports ZenriTor.Core.Database.Bases
-Imports ZenriTor.JALRINIX.Módulos
 
 
 Namespace Database.Módulos.Generales.Usuarios
@@ -123,10 +122,10 @@ Partial Public Class Registro
         If Código <> RegistroOriginal.Código OrElse Nombre <> RegistroOriginal.Nombre OrElse
            Contraseña <> RegistroOriginal.Contraseña OrElse Parámetros <> RegistroOriginal.Parámetros Then
             GetSentenciaUpdate = Comandos.UPDATE & CamposDatabase.Tabla & Comandos.SET
-            If Código <> RegistroOriginal.Código Then GetSentenciaUpdate &= CamposDatabase.gusu_cod & Comandos.UPDATEITEM
-            If Nombre <> RegistroOriginal.Nombre Then GetSentenciaUpdate &= CamposDatabase.gusu_nom & Comandos.UPDATEITEM
-            If Contraseña <> RegistroOriginal.Contraseña Then GetSentenciaUpdate &= CamposDatabase.gusu_pas & Comandos.UPDATEITEM
-            If Parámetros <> RegistroOriginal.Parámetros Then GetSentenciaUpdate &= CamposDatabase.gusu_par & Comandos.UPDATEITEM
+            If Código <> RegistroOriginal.Código Then GetSentenciaUpdate &= CamposDatabase.gusu_cod & Comandos.IGUAL & CamposDatabase.gusu_cod & Comandos.UPDATEITEM
+            If Nombre <> RegistroOriginal.Nombre Then GetSentenciaUpdate &= CamposDatabase.gusu_nom & Comandos.IGUAL & CamposDatabase.gusu_nom & Comandos.UPDATEITEM
+            If Contraseña <> RegistroOriginal.Contraseña Then GetSentenciaUpdate &= CamposDatabase.gusu_pas & Comandos.IGUAL & CamposDatabase.gusu_pas & Comandos.UPDATEITEM
+            If Parámetros <> RegistroOriginal.Parámetros Then GetSentenciaUpdate &= CamposDatabase.gusu_par & Comandos.IGUAL & CamposDatabase.gusu_par & Comandos.UPDATEITEM
             ' Drops the last character left by the final UPDATEITEM before STANDARDWHERE is
             ' appended. If only Nombre changed, the SET holds just the gusu_nom item.
             GetSentenciaUpdate = GetSentenciaUpdate.Substring(0, GetSentenciaUpdate.Length - 1) & Comandos.STANDARDWHERE

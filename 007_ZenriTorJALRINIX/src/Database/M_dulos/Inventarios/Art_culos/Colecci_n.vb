@@ -20,7 +20,7 @@ Inherits List(Of Registro)
     ''' FillEspeciales, one extra query is issued per article after all rows have been read.
     ''' </summary>
     Public Function FillRecords(Optional Parámetros As ZenriTor.Core.Database.Parámetros = Nothing, Optional ListaDePrecios As Short = 1, Optional FillEspeciales As Boolean = False) As Integer
-        RaiseEvent EstatusChanged(Constantes.Mensajes.LeyendoRegistros)
+        RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.LeyendoRegistros)
         Dim NoRegistros As Integer = 0
 
         Clear()
@@ -53,10 +53,10 @@ Inherits List(Of Registro)
 
             NoRegistros = Me.Count()
         Catch ex As MySqlException
-            RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorLeyendoRegistros)
+            RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorLeyendoRegistros)
             Throw ex
         Catch ex As Exception
-            RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorLeyendoRegistros)
+            RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorLeyendoRegistros)
             Throw ex
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
@@ -71,7 +71,7 @@ Inherits List(Of Registro)
     ''' Returns the find-record column list as a DataTable. Nothing is added to this list.
     ''' </summary>
     Public Function FillRecordsForFindRecord(Optional Parámetros As ZenriTor.Core.Database.Parámetros = Nothing, Optional ListaDePrecios As Short = 1) As DataTable
-        RaiseEvent EstatusChanged(Constantes.Mensajes.LeyendoRegistros)
+        RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.LeyendoRegistros)
         Dim Tabla As New DataTable
 
         Dim Sentencia As String = Registro.GetSentenciaSelectForFindRecord(, Parámetros, ListaDePrecios)
@@ -85,10 +85,10 @@ Inherits List(Of Registro)
             DataReader = Comando.ExecuteReader(CommandBehavior.CloseConnection)
             Tabla.Load(DataReader)
         Catch ex As MySqlException
-            RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorLeyendoRegistros)
+            RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorLeyendoRegistros)
             Throw ex
         Catch ex As Exception
-            RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorLeyendoRegistros)
+            RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorLeyendoRegistros)
             Throw ex
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
@@ -105,7 +105,7 @@ Inherits List(Of Registro)
     ''' connecting.
     ''' </summary>
     Public Function UpdateRecords() As Integer
-        RaiseEvent EstatusChanged(Constantes.Mensajes.AlmacenandoRegistros)
+        RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.AlmacenandoRegistros)
         Dim NoRegistros As Integer = 0
 
         Dim Sentencia As String = ""
@@ -127,7 +127,7 @@ Inherits List(Of Registro)
                         ' The command is reused for every article, so the previous article's
                         ' parameters must be cleared or their names would collide.
                         MySqlComando.Parameters.Clear()
-                        Registro.AddParámetros(MySqlComando, Registro.RegistroOriginal, Constantes.SufijoParámetrosWhere)
+                        Registro.AddParámetros(MySqlComando, Registro.RegistroOriginal, Core.Database.Constantes.SufijoParámetrosWhere)
                         Registro.AddParámetros(MySqlComando, Registro)
                         MySqlComando.CommandText = Sentencia
                         NoRegistros += MySqlComando.ExecuteNonQuery()
@@ -143,11 +143,11 @@ Inherits List(Of Registro)
                 Next
             Catch ex As MySqlException
                 If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorAlmacenandoRegistros)
+                RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorAlmacenandoRegistros)
                 Throw ex
             Catch ex As Exception
                 If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                RaiseEvent EstatusChanged(Constantes.Mensajes.ErrorAlmacenandoRegistros)
+                RaiseEvent EstatusChanged(Core.Database.Constantes.Mensajes.ErrorAlmacenandoRegistros)
                 Throw ex
             Finally
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()

@@ -381,37 +381,37 @@ Namespace Database.Módulos.Inventarios.Artículos
             ' RegistroOriginal after the call.
             Me.Clonar(RegistroOriginal)
         End Sub
-        Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Bases.Columna)
-            Return New List(Of Bases.Columna) From {New Bases.Columna With {.Texto = TituloCódigo, .Campo = icod, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloClasificación, .Campo = iclf_nom, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloNombre, .Campo = iart_nom, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloUnidadDeCompra, .Campo = iart_uni_com, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloUnidadDeVenta, .Campo = iart_uni_ven, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloFactorDeConversión, .Campo = iart_fac_con, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = TituloCosto, .Campo = iart_cos, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = TituloPrecio, .Campo = ilpr_pre, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = imx_pre_net, .Campo = imx_pre_net, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = TituloImpuestoDeCompra, .Campo = iart_imp_com, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = TituloImpuestoDeVenta, .Campo = iart_imp_ven, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = TituloPrecioNeto, .Campo = ilpr_pre_net, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = mexi_imv, .Campo = mexi_imv, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes}}
+        Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
+            Return New List(Of Core.Database.Bases.Columna) From {New Core.Database.Bases.Columna With {.Texto = TituloCódigo, .Campo = icod, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloClasificación, .Campo = iclf_nom, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloNombre, .Campo = iart_nom, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloUnidadDeCompra, .Campo = iart_uni_com, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloUnidadDeVenta, .Campo = iart_uni_ven, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloFactorDeConversión, .Campo = iart_fac_con, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = TituloCosto, .Campo = iart_cos, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = TituloPrecio, .Campo = ilpr_pre, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = imx_pre_net, .Campo = imx_pre_net, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = TituloImpuestoDeCompra, .Campo = iart_imp_com, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = TituloImpuestoDeVenta, .Campo = iart_imp_ven, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = TituloPrecioNeto, .Campo = ilpr_pre_net, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = mexi_imv, .Campo = mexi_imv, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes}}
         End Function
         ''' <summary>
         ''' Same columns as GetColumnasForFindRecord except Costo.
         ''' </summary>
-        Public Shared Function GetColumnasForFindRecordFromPVTA(ByVal CarpetaRegEdit As String) As List(Of Bases.Columna)
-            Return New List(Of Bases.Columna) From {New Bases.Columna With {.Texto = TituloCódigo, .Campo = icod, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloClasificación, .Campo = iclf_nom, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloNombre, .Campo = iart_nom, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloUnidadDeCompra, .Campo = iart_uni_com, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloUnidadDeVenta, .Campo = iart_uni_ven, .Alineación = Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
-                New Bases.Columna With {.Texto = TituloFactorDeConversión, .Campo = iart_fac_con, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = TituloPrecio, .Campo = ilpr_pre, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = imx_pre_net, .Campo = imx_pre_net, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
-                New Bases.Columna With {.Texto = TituloImpuestoDeCompra, .Campo = iart_imp_com, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = TituloImpuestoDeVenta, .Campo = iart_imp_ven, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = TituloPrecioNeto, .Campo = ilpr_pre_net, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
-                New Bases.Columna With {.Texto = mexi_imv, .Campo = mexi_imv, .Alineación = Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes}}
+        Public Shared Function GetColumnasForFindRecordFromPVTA(ByVal CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
+            Return New List(Of Core.Database.Bases.Columna) From {New Core.Database.Bases.Columna With {.Texto = TituloCódigo, .Campo = icod, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloClasificación, .Campo = iclf_nom, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloNombre, .Campo = iart_nom, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloUnidadDeCompra, .Campo = iart_uni_com, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloUnidadDeVenta, .Campo = iart_uni_ven, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.IzquierdaTexto, .Formato = cadenaVacia},
+                New Core.Database.Bases.Columna With {.Texto = TituloFactorDeConversión, .Campo = iart_fac_con, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = TituloPrecio, .Campo = ilpr_pre, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = imx_pre_net, .Campo = imx_pre_net, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoCantidades},
+                New Core.Database.Bases.Columna With {.Texto = TituloImpuestoDeCompra, .Campo = iart_imp_com, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = TituloImpuestoDeVenta, .Campo = iart_imp_ven, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = TituloPrecioNeto, .Campo = ilpr_pre_net, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes},
+                New Core.Database.Bases.Columna With {.Texto = mexi_imv, .Campo = mexi_imv, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.DerechaNumérico, .Formato = FormatoImportes}}
         End Function
         ''' <summary>
         ''' Parameter names are the field constants plus Sufijo, and every SQL text in this class
@@ -454,7 +454,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                                                   Optional ByVal ListaDePrecios As Short = 1) As String
             Return Funciones.GetSentenciaSelect(STATEMENT_WITH_PARAMETERS & ListaCampos & _
                          SentenciaFROM_art_uni_art & _
-                         SentenciaJOIN_ilpr_lis_pre & ListaDePrecios & SentenciaON_ilpr_lis_pre_iart_cod, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+                         SentenciaJOIN_ilpr_lis_pre & ListaDePrecios & SentenciaON_ilpr_lis_pre_iart_cod, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
         Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = "iart_cod AS Código,iclf_nom AS Clasificación,iart_nom AS Nombre,iart_uni_com AS UnidadDeCompra,iart_uni_ven AS UnidadDeVenta,iart_fac_con AS FactorDeConversión,iart_cos AS Costo,IFNULL(ilpr_pre,0) AS Precio",
                                                                Optional ByVal Parámetros As Parámetros = Nothing,
@@ -463,7 +463,7 @@ Namespace Database.Módulos.Inventarios.Artículos
             ' branch that is current at call time.
             Return Funciones.GetSentenciaSelect(STATEMENT_WITH_PARAMETERS & ListaCamposForFindRecord & _
                          SentenciaFROM_art_FIND_RECORD & Escapar(EstructuraGlobal.SucursalDeTrabajo.Código) & SentenciaGROUP_BY_ART & _
-                         SentenciaJOIN_ilpr_lis_pre & ListaDePrecios, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+                         SentenciaJOIN_ilpr_lis_pre & ListaDePrecios, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
         ''' <summary>
         ''' With ExistenciaDeLaSucursalDeTrabajo False, the branch condition is left out and stock
@@ -480,7 +480,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                          SentenciaJOIN_ilpr_lis_pre & ListaDePrecios & SentenciaON_ilpr_lis_pre_iart_cod &
                          IIf(ExistenciaDeLaSucursalDeTrabajo, SentenciaAND_mexi_suc_cod & Escapar(EstructuraGlobal.SucursalDeTrabajo.Código) & cadenaComillaSimple, cadenaVacia) & _
                          SentenciaWHERE_art_FIND_RECORD_REPORT &
-                         SentenciaOrderByFind, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+                         SentenciaOrderByFind, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
         ''' <summary>
         ''' PrecioCálculo 0 builds a plain SELECT. Any other value adds a condition built from that
@@ -494,13 +494,13 @@ Namespace Database.Módulos.Inventarios.Artículos
                 SQL = Funciones.GetSentenciaSelect(SentenciaSELECT & iart_nom & IIf(IncluirImpuesto, SentenciaCONCAT_imp_prc, cadenaEspacio) & I_iart_cod & _
                          StatementFROM_Base_SELECT & cadenaEspacio & cadenaCR & _
                          StatementFROM_koart & StatementINNER_JOIN_kpar & cadenaCR & _
-                         StatementON_koart_cod_kpar_cod & StatementWHERE_koart, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+                         StatementON_koart_cod_kpar_cod & StatementWHERE_koart, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
             Else
                 SQL = Funciones.GetSentenciaSelect(STATEMENT_WITH_PARAMETERS & iart_nom & IIf(IncluirImpuesto, SentenciaCONCAT_imp_prc, cadenaEspacio) & I_iart_cod & _
                          StatementFROM_Base_SELECT & cadenaEspacio & cadenaCR & _
                          StatementFROM_koart & StatementINNER_JOIN_kpar & cadenaCR & _
                          IS_NOT_NULL_PrecioCACO & MID_PrecioCálculo & PrecioCálculo & cadenaEspacio & cadenaCR & _
-                         StatementON_koart_cod_kpar_cod & StatementWHERE_koart, Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+                         StatementON_koart_cod_kpar_cod & StatementWHERE_koart, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
             End If
             Return SQL
         End Function
@@ -562,67 +562,67 @@ Namespace Database.Módulos.Inventarios.Artículos
             Me.BloquearMovimientos <> Me.RegistroOriginal.BloquearMovimientos Then
                 SQL = SentenciaUPDATE & iart & SentenciaSET
                 If Me.Código <> Me.RegistroOriginal.Código Then
-                    SQL &= kmt & cadenaPU & idc & kcf & cadenaComa
+                    SQL &= idc & "=" & kmt & cadenaPU & idc & cadenaComa
                 End If
                 If Me.Clasificación.Código <> Me.RegistroOriginal.Clasificación.Código Then
-                    SQL &= kmt & cadenaPU & iclf_cod & kcf & cadenaComa
+                    SQL &= iclf_cod & "=" & kmt & cadenaPU & iclf_cod & cadenaComa
                 End If
                 If Me.Nombre <> Me.RegistroOriginal.Nombre Then
-                    SQL &= kmt & cadenaPU & iart_nom & kcf & cadenaComa
+                    SQL &= iart_nom & "=" & kmt & cadenaPU & iart_nom & cadenaComa
                 End If
                 If Me.UnidadDeCompra <> Me.RegistroOriginal.UnidadDeCompra Then
-                    SQL &= kmt & cadenaPU & iart_uni_com & kcf & cadenaComa
+                    SQL &= iart_uni_com & "=" & kmt & cadenaPU & iart_uni_com & cadenaComa
                 End If
                 If Me.UnidadDeVenta <> Me.RegistroOriginal.UnidadDeVenta Then
-                    SQL &= kmt & cadenaPU & iart_uni_ven & kcf & cadenaComa
+                    SQL &= iart_uni_ven & "=" & kmt & cadenaPU & iart_uni_ven & cadenaComa
                 End If
                 If Me.FactorDeConversión <> Me.RegistroOriginal.FactorDeConversión Then
-                    SQL &= kmt & cadenaPU & iart_fac_con & kcf & cadenaComa
+                    SQL &= iart_fac_con & "=" & kmt & cadenaPU & iart_fac_con & cadenaComa
                 End If
                 If Me.Costo <> Me.RegistroOriginal.Costo Then
-                    SQL &= kmt & cadenaPU & iart_cos & kcf & cadenaComa
+                    SQL &= iart_cos & "=" & kmt & cadenaPU & iart_cos & cadenaComa
                 End If
                 If Me.ImpuestoDeCompra <> Me.RegistroOriginal.ImpuestoDeCompra Then
-                    SQL &= kmt & cadenaPU & iart_imp_com & kcf & cadenaComa
+                    SQL &= iart_imp_com & "=" & kmt & cadenaPU & iart_imp_com & cadenaComa
                 End If
                 If Me.ImpuestoDeVenta <> Me.RegistroOriginal.ImpuestoDeVenta Then
-                    SQL &= kmt & cadenaPU & iart_imp_ven & kcf & cadenaComa
+                    SQL &= iart_imp_ven & "=" & kmt & cadenaPU & iart_imp_ven & cadenaComa
                 End If
                 If Me.EsModificable <> Me.RegistroOriginal.EsModificable Then
-                    SQL &= kmt & cadenaPU & iart_es_mod & kcf & cadenaComa
+                    SQL &= iart_es_mod & "=" & kmt & cadenaPU & iart_es_mod & cadenaComa
                 End If
                 If Me.ControlDeExistencias <> Me.RegistroOriginal.ControlDeExistencias Then
-                    SQL &= kmt & cadenaPU & iart_con_exi & kcf & cadenaComa
+                    SQL &= iart_con_exi & "=" & kmt & cadenaPU & iart_con_exi & cadenaComa
                 End If
                 If Me.EsKit <> Me.RegistroOriginal.EsKit Then
-                    SQL &= kmt & cadenaPU & iart_es_kit & kcf & cadenaComa
+                    SQL &= iart_es_kit & "=" & kmt & cadenaPU & iart_es_kit & cadenaComa
                 End If
                 If Me.SatProducto.Código <> Me.RegistroOriginal.SatProducto.Código Then
-                    SQL &= kmt & cadenaPU & iart_sat_pro & kcf & cadenaComa
+                    SQL &= iart_sat_pro & "=" & kmt & cadenaPU & iart_sat_pro & cadenaComa
                 End If
                 If Me.SatUnidad.Código <> Me.RegistroOriginal.SatUnidad.Código Then
-                    SQL &= kmt & cadenaPU & iart_sat_uni & kcf & cadenaComa
+                    SQL &= iart_sat_uni & "=" & kmt & cadenaPU & iart_sat_uni & cadenaComa
                 End If
                 If Me.Descripción <> Me.RegistroOriginal.Descripción Then
-                    SQL &= kmt & cadenaPU & iart_des & kcf & cadenaComa
+                    SQL &= iart_des & "=" & kmt & cadenaPU & iart_des & cadenaComa
                 End If
                 If Me.Marca <> Me.RegistroOriginal.Marca Then
-                    SQL &= kmt & cadenaPU & iart_mar & kcf & cadenaComa
+                    SQL &= iart_mar & "=" & kmt & cadenaPU & iart_mar & cadenaComa
                 End If
                 If Me.ControlDeSeries <> Me.RegistroOriginal.ControlDeSeries Then
-                    SQL &= kmt & cadenaPU & iart_con_ser & kcf & cadenaComa
+                    SQL &= iart_con_ser & "=" & kmt & cadenaPU & iart_con_ser & cadenaComa
                 End If
                 If Me.Etiquetable <> Me.RegistroOriginal.Etiquetable Then
-                    SQL &= kmt & cadenaPU & iart_eti & kcf & cadenaComa
+                    SQL &= iart_eti & "=" & kmt & cadenaPU & iart_eti & cadenaComa
                 End If
                 If Me.LongitudDeSeries <> Me.RegistroOriginal.LongitudDeSeries Then
-                    SQL &= kmt & cadenaPU & iart_lng_ser & kcf & cadenaComa
+                    SQL &= iart_lng_ser & "=" & kmt & cadenaPU & iart_lng_ser & cadenaComa
                 End If
                 If Me.ExistenciaBloqueada <> Me.RegistroOriginal.ExistenciaBloqueada Then
-                    SQL &= kmt & cadenaPU & iart_exi_blo & kcf & cadenaComa
+                    SQL &= iart_exi_blo & "=" & kmt & cadenaPU & iart_exi_blo & cadenaComa
                 End If
                 If Me.BloquearMovimientos <> Me.RegistroOriginal.BloquearMovimientos Then
-                    SQL &= kmt & cadenaPU & iart_blo_mov & kcf & cadenaComa
+                    SQL &= iart_blo_mov & "=" & kmt & cadenaPU & iart_blo_mov & cadenaComa
                 End If
                 ' Drops the trailing comma left by the last SET item, for example "a, b," becomes
                 ' "a, b", before SentenciaUPDATE_art is appended.

@@ -118,7 +118,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     End Sub
 
-    Public Shared Function GetColumnasForFindRecord(CarpetaRegEdit As String) As List(Of Bases.Columna)
+    Public Shared Function GetColumnasForFindRecord(CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
 
       Return New List(Of Bases.Columna) From {
         New Bases.Columna With {.Texto = Texto.Folio, .Campo = Campos.Folio, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},

@@ -342,7 +342,7 @@ Namespace Database.Módulos.Sat.Unidad
             If Not Código = RegistroOriginal.Código OrElse
                Not Nombre = RegistroOriginal.Nombre Then
 
-                GetSentenciaUpdate = UpdateSet() & TableName
+                GetSentenciaUpdate = UpdateSet() & TableName & " SET "
                 If Not Código = RegistroOriginal.Código Then GetSentenciaUpdate += UpdateColumnasValores(NombreCampocódigo, VariableCódigo)
                 If Not Nombre = RegistroOriginal.Nombre Then GetSentenciaUpdate += UpdateColumnasValores(NombreCampoNombre, VariableNombre)
                 ' Drops the last character of the final column fragment. Each fragment from

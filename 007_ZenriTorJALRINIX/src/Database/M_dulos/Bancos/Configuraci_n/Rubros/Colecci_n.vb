@@ -17,7 +17,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
     Public Event EstatusChanged(ByVal Estatus As String)
 
     ' Métodos públicos
-    Public Function FillRecords(Optional ByVal Parámetros As Parámetros = Nothing) As Integer
+    Public Function FillRecords(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
 
       ' Si ya tiene definido un evento de escucha
       RaiseEvent EstatusChanged(Estatus.Conectando)
@@ -60,7 +60,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       Return R
     End Function
 
-    Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Parámetros = Nothing) As DataTable
+    Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As DataTable
 
       ' Si ya tiene definido un evento de escucha
       RaiseEvent EstatusChanged(Estatus.Conectando)

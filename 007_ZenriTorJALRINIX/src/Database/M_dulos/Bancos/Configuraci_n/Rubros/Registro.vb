@@ -27,7 +27,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       Try
         ' Descending order with one row fetches only the highest code. On an empty table Código
         ' keeps the constructor's Estatus.Vacío, and that is what gets passed on.
-        Elemento.FillRecord(New Parámetros With {.OrderBy = OrderByCódigoDesc, .NúmeroRegistros = 1})
+        Elemento.FillRecord(New Core.Database.Parámetros With {.OrderBy = OrderByCódigoDesc, .NúmeroRegistros = 1})
         Resultado = Elemento.Código
         Resultado = Folios.GetSiguienteFolio(Resultado,
                                              True)
@@ -94,11 +94,11 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       ' Creamos las columnas
       Resultado.Add(New Columna With {.Texto = Columnas.txtCódigo,
                                  .Campo = CampoCódigo,
-                                 .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda,
+                                 .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda,
                                  .Formato = Estatus.Vacío})
       Resultado.Add(New Columna With {.Texto = Columnas.txtNombre,
                                  .Campo = CampoNombre,
-                                 .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda,
+                                 .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda,
                                  .Formato = Estatus.Vacío})
       Return Resultado
     End Function
@@ -119,30 +119,30 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
     End Sub
 
     Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos,
-                                              Optional ByVal Parámetros As Parámetros = Nothing) As String
+                                              Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
 
       Return Funciones.GetSentenciaSelect(NombreTabla & " " & [Alias] & " " & ListaCampos _
                                           & (" " & CamposListaCampos),
                                           Parámetros,
-                                          Enumeraciones.ServidoresEnum.MySql,
+                                          Core.Database.Enumeraciones.ServidoresEnum.MySql,
                                           True)
     End Function
 
     Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord,
-                                                           Optional ByVal Parámetros As Parámetros = Nothing) As String
+                                                           Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
 
       Return Funciones.GetSentenciaSelect(NombreTabla & " " & [Alias] & " " & ListaCamposForFindRecord _
                                           & (" " & CamposListaCampos),
                                           Parámetros,
-                                          Enumeraciones.ServidoresEnum.MySql,
+                                          Core.Database.Enumeraciones.ServidoresEnum.MySql,
                                           True)
     End Function
 
-    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing) As String
+    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
 
       Return Funciones.GetSentenciaSelect(CamposReporte,
                                           Parámetros,
-                                          Enumeraciones.ServidoresEnum.MySql,
+                                          Core.Database.Enumeraciones.ServidoresEnum.MySql,
                                           True)
     End Function
 
@@ -175,7 +175,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       Return R
     End Function
 
-    Public Function FillRecord(Optional ByVal Parámetros As Parámetros = Nothing) As Integer
+    Public Function FillRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
 
       ' Si ya tiene definido un evento de escucha
       RaiseEvent EstatusChanged(Estatus.Leyendo)

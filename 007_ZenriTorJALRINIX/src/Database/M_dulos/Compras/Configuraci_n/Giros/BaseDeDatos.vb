@@ -31,7 +31,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
 
 #Region "Métodos Generales"
 
-        Public Function FillRecords(Optional Parámetros As Parámetros = Nothing) As Integer
+        Public Function FillRecords(Optional Parámetros As Core.Database.Parámetros = Nothing) As Integer
             RaiseEvent EstatusChanged(EstatusConectando)
             FillRecords = 0
             ' The list is emptied before the query, so if the query fails the collection stays
@@ -74,7 +74,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
             Return FillRecords
         End Function
 
-        Public Function FillRecordsForFindRecord(Optional Parámetros As Parámetros = Nothing) As DataTable
+        Public Function FillRecordsForFindRecord(Optional Parámetros As Core.Database.Parámetros = Nothing) As DataTable
             RaiseEvent EstatusChanged(EstatusConectando)
             Dim ResultDt As New DataTable
             Dim StrSQL As String = Registro.GetSentenciaSelectForFindRecord(, Parámetros)

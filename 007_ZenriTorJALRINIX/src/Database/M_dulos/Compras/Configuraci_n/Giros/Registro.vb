@@ -28,7 +28,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
             ' Any error is swallowed. If the read fails the result is empty; if the folio step
             ' fails it is the current highest code.
             Try
-                Temp.FillRecord(New Parámetros With {.OrderBy = OrderByCódigoDesc, .NúmeroRegistros = 1})
+                Temp.FillRecord(New Core.Database.Parámetros With {.OrderBy = OrderByCódigoDesc, .NúmeroRegistros = 1})
                 GetSiguienteCódigo = Temp.Código
                 GetSiguienteCódigo = Folios.GetSiguienteFolio(GetSiguienteCódigo, True)
             Catch Ex As MySqlException
@@ -119,15 +119,15 @@ Namespace Database.Módulos.Compras.Configuración.Giros
 
 #Region "Acciones con SELECT"
 
-        Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = Estructura.ListaCampos, Optional Parámetros As Parámetros = Nothing) As String
+        Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = Estructura.ListaCampos, Optional Parámetros As Core.Database.Parámetros = Nothing) As String
             Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectFROM & ListaCampos & WHERE1, Parámetros, ServidoresEnum.MySQL, True)
         End Function
 
-        Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord, Optional Parámetros As Parámetros = Nothing) As String
+        Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord, Optional Parámetros As Core.Database.Parámetros = Nothing) As String
             Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectFROM & ListaCamposForFindRecord & WHERE1, Parámetros, ServidoresEnum.MySQL, True)
         End Function
 
-        Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Parámetros = Nothing) As String
+        Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Core.Database.Parámetros = Nothing) As String
             Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectForReports, Parámetros, ServidoresEnum.MySQL, True)
         End Function
 
@@ -187,7 +187,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
 
 #Region "Operaciones con la BD"
 
-        Public Function FillRecord(Optional Parámetros As Parámetros = Nothing) As Integer
+        Public Function FillRecord(Optional Parámetros As Core.Database.Parámetros = Nothing) As Integer
             RaiseEvent EstatusChanged(EstatusConectando)
             FillRecord = 0
             Dim StrSQL As String = GetSentenciaSelect(, Parámetros)

@@ -27,7 +27,7 @@ Public Class Colección
     ''' earlier load never mix with new ones. If reading fails part way, the rows already read stay
     ''' in the list.
     ''' </summary>
-    Public Function FillRecords(Optional ByVal Parámetros As Parámetros = Nothing) As Integer
+    Public Function FillRecords(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
         Dim NúmeroRegistros As Integer = 0
 
         RaiseEvent EstatusChanged(Comunes.ConsultandoBaseDeDatos)
@@ -77,7 +77,7 @@ Public Class Colección
     ''' The columns carry the aliases Código and Nombre from ListaCamposForFindRecord, and those
     ''' become the DataTable column names.
     ''' </summary>
-    Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Parámetros = Nothing) As DataTable
+    Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As DataTable
         Dim Tabla As New DataTable
 
         RaiseEvent EstatusChanged(Comunes.ConsultandoBaseDeDatos)

@@ -33,7 +33,7 @@ Public Class Registro
         Dim MiembroTemporal As New Registro
 
         Try
-            MiembroTemporal.FillRecord(New Parámetros() With {.OrderBy = "cct_cod DESC", .NúmeroRegistros = 1})
+            MiembroTemporal.FillRecord(New Core.Database.Parámetros() With {.OrderBy = "cct_cod DESC", .NúmeroRegistros = 1})
 
             SiguienteCódigo = MiembroTemporal.Código
             SiguienteCódigo = Folios.GetSiguienteFolio(SiguienteCódigo, True)
@@ -119,15 +119,15 @@ Public Class Registro
         Miembro = Nothing
     End Sub
 
-    Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos, Optional ByVal Parámetros As Parámetros = Nothing) As String
+    Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos, Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
         Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & TableName, Parámetros, ServidoresEnum.MySql, True)
     End Function
 
-    Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord, Optional ByVal Parámetros As Parámetros = Nothing) As String
+    Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord, Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
         Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForFindRecord & " FROM " & TableName, Parámetros, ServidoresEnum.MySql, True)
     End Function
 
-    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing) As String
+    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
         Return Core.Database.Funciones.GetSentenciaSelect(
             "SELECT " & Estructura.ListaCamposForReports & " FROM " & TableName,
             Parámetros, ServidoresEnum.MySql, True)
@@ -167,7 +167,7 @@ Public Class Registro
 
             ' The WHERE uses the original code, so an update that changes the code itself still
             ' finds the stored row.
-            Sentencia &= " WHERE cct_cod=@PREV_cct_cod LIMIT 1"
+            Sentencia &= " WHERE cct_cod=@cct_codPREV LIMIT 1"
         End If
 
         Return Sentencia
@@ -179,7 +179,7 @@ Public Class Registro
     ''' Returns the number of rows read. With more than one row, each overwrites the fields in turn,
     ''' so the record ends holding the last row while the count covers all of them.
     ''' </summary>
-    Public Function FillRecord(Optional ByVal Parámetros As Parámetros = Nothing) As Integer
+    Public Function FillRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
 
         Dim NúmeroRegistros As Integer = 0
 

@@ -9,7 +9,7 @@ Namespace Database.Módulos.Inventarios.Documentos.Renglones
 ''' <summary>
 ''' Clase que (Renglones correspondientes a los Documentos DAC).
 ''' </summary>
-Class Registro
+Public Class Registro
     Inherits Estructura
 #Region " Propiedades "
 #Region " Eventos "

@@ -18,7 +18,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
 
 #Region "Métodos"
 
-		Public Overloads Function FillRecords(Optional Parámetros As Parámetros = Nothing) As Integer
+		Public Overloads Function FillRecords(Optional Parámetros As Core.Database.Parámetros = Nothing) As Integer
 			RaiseEvent EstatusChanged(SentenciasSistema.FillRecords)
 			Dim RegistrosLeídos As Integer = 0
 			' The list is cleared first, so the count returned covers only the rows of this query.

@@ -70,7 +70,7 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
 
             Dim Tabla As New DataTable
 
-            Dim Sentencia As String = Registro.GetSentenciaSelectForFindRecord(ListaCamposForFindRecord:=EstructuraGlobal.ListaCamposForFindRecord, Parámetros:=Parámetros)
+            Dim Sentencia As String = Registro.GetSentenciaSelectForFindRecord(ListaCamposForFindRecord:=Estructura.ListaCamposForFindRecord, Parámetros:=Parámetros)
 
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, MySqlConexión)

@@ -25,7 +25,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
       Try
         ' Codes are cast to SIGNED so that ordering is numeric, not textual: "10" sorts above "9".
         ' Only one row is read.
-        Objeto.FillRecord(New Parámetros With {.OrderBy = $"CONVERT({ColumnaCódigoNombre}, SIGNED) DESC", .NúmeroRegistros = 1})
+        Objeto.FillRecord(New Core.Database.Parámetros With {.OrderBy = $"CONVERT({ColumnaCódigoNombre}, SIGNED) DESC", .NúmeroRegistros = 1})
         ' When no row exists, Objeto.Código keeps the initial value set by the constructor.
         Código = Objeto.Código
         Código = ZenriTor.Core.Funciones.Folios.GetSiguienteFolio(Código, True)
@@ -110,7 +110,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
 #Region "Consultas"
 
     Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "vct_cod,vct_nom",
-                                              Optional ByVal Parámetros As Parámetros = Nothing) As String
+                                              Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
       Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect($"{_SentenciaSelect}{ListaCampos}{_SentenciaFrom}", Parámetros, ServidoresEnum.MySql, True)
     End Function
 
@@ -118,11 +118,11 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
     ''' Devuelve una sentencia select que crea las columnas para buscar un registro.
     ''' </summary>
     Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = "vct_cod AS Código,vct_nom AS Nombre",
-                                                           Optional ByVal Parámetros As Parámetros = Nothing) As String
+                                                           Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
       Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect($"{_SentenciaSelect}{ListaCamposForFindRecord}{_SentenciaFrom}", Parámetros, ServidoresEnum.MySql, True)
     End Function
 
-    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing) As String
+    Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
       Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(_SentenciaSelectForReports, Parámetros, ServidoresEnum.MySql, True)
     End Function
 
@@ -160,7 +160,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
     ''' holding the last one, and the return value is the row count. On error the final status event
     ''' is not raised.
     ''' </summary>
-    Public Shadows Function FillRecord(Optional ByVal Parámetros As Parámetros = Nothing) As Integer
+    Public Shadows Function FillRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
       RaiseEvent EstatusChanged(_ConsultandoBaseDatos)
       Dim _RegistrosAfectados As Integer = 0
       Dim _SentenciaSelect As String = Me.GetSentenciaSelect(, Parámetros)

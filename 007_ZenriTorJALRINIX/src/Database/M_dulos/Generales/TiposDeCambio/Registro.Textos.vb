@@ -1,0 +1,30 @@
+Namespace Database.Módulos.Generales.TiposDeCambio
+
+    Partial Public Class Registro
+        ' Columnas de gentc y sus parámetros (el nombre de la columna con "@"); los del registro
+        ' original llevan además Database.VacíoOriginal.
+        Private Const CampoCódigoCorto As String = "gtc_cod"
+        Private Const CampoNombre As String = "gtc_nom"
+        Private Const CampoTipoDeCambio As String = "gtc_tc"
+        Private Const ParámetroCódigoCorto As String = "@gtc_cod"
+        Private Const ParámetroCódigo As String = "@gtc_cod"
+        Private Const ParámetroCódigoOriginal As String = "@gtc_cod" & Database.VacíoOriginal
+        Private Const ParámetroNombre As String = "@gtc_nom"
+        Private Const ParámetroTipoDeCambio As String = "@gtc_tc"
+        Private Const LlenandoRegistro As String = "Llenando registro..."
+        Private Const ActualizandoRegistro As String = "Actualizando registro..."
+        Private Const ParámetrosOriginales As String = Database.VacíoOriginal
+        Private Const ErrorAlLlenarRegistros As String = "Error al llenar los registros"
+        Private Const Listo As String = "Listo"
+    End Class
+
+    Partial Public Class Colección
+        Private Const ListaCampos As String = Estructura.ListaCampos
+        Private Const ParámetrosOriginales As String = Database.VacíoOriginal
+        Private Const LlenandoRegistros As String = "Llenando registros..."
+        Private Const ActualizandoRegistros As String = "Actualizando registros..."
+        Private Const ErrorAlLlenarRegistros As String = "Error al llenar los registros"
+        Private Const Listo As String = "Listo"
+    End Class
+
+End Namespace
