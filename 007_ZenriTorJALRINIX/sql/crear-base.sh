@@ -28,7 +28,7 @@ GRANT ALL PRIVILEGES ON \`$DB\`.* TO '$USR'@'localhost';
 FLUSH PRIVILEGES;
 SQL
 
-for f in 01-esquema.sql 02-datos.sql; do
+for f in [0-9][0-9]-*.sql; do
   mariadb --default-character-set=utf8mb4 "$DB" < "$f"
 done
 echo "Database $DB ready: Server=127.0.0.1;Port=3306;Database=$DB;Uid=$USR;Pwd=$PAS;SslMode=None"
