@@ -1,3 +1,4 @@
+Namespace Filtros.Personalizados
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FiltroPersonalizado
     Inherits System.Windows.Forms.UserControl
@@ -90,3 +91,4 @@ Partial Class FiltroPersonalizado
     Friend WithEvents ctrRegistro As ZenriTor.Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents ctrTítulo As DevComponents.DotNetBar.LabelX
 End Class
+End Namespace

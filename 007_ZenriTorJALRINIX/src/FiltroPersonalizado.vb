@@ -2,6 +2,7 @@ Imports DevComponents.DotNetBar
 Imports ZenriTor.Core.Forms.Controles
 Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Módulos
+Namespace Filtros.Personalizados
 
 
 ''' <summary>
@@ -121,7 +122,7 @@ Public Class FiltroPersonalizado
         Else
             Select Case zTipoBúsqueda
                 Case TipoBúsquedaEnum.Artículo
-                    Dim Registro As New Inventarios.Artículos.Registro
+                    Dim Registro As New Database.Módulos.Inventarios.Artículos.Registro
                     ' A record with an empty Código counts as no selection. Text and
                     ' RegistroSeleccionado then keep their previous values.
                     Registro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.INVART, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Contiene, "", 0, "", False)
@@ -215,3 +216,4 @@ Public Class FiltroPersonalizado
     End Enum
 
 End Class
+End Namespace

@@ -327,11 +327,6 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
     End Class
 
-    Public Enum eProgressBarItemColor
-        Normal
-        [Error]
-        Paused
-    End Enum
 
     ''' <summary>A progress bar with text and colour values.</summary>
     Public Class ProgressBarX
@@ -575,4 +570,13 @@ Namespace DevComponents.DotNetBar.Controls
         Public ReadOnly Property DataItem As Object
     End Class
 
+End Namespace
+
+Namespace DevComponents.DotNetBar
+    ''' <summary>Colour scheme of a progress bar (normal, error, paused).</summary>
+    Public Enum eProgressBarItemColor
+        Normal
+        [Error]
+        Paused
+    End Enum
 End Namespace

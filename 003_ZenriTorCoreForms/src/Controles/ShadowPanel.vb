@@ -13,6 +13,10 @@ Public Class ShadowPanel
     Public Enum TipoEfectosEnum
         Brillo
         Sombra
+        Degradado = Sombra : SombraConDegradado = Sombra : SombraSuave = Sombra : BoxShadow = Sombra : Shadow = Sombra : Coeficiente = Sombra : ShadowPanelType1 = Sombra ' SAT (007)
+        Caja = Sombra : Gradientes = Sombra ' Generales (007)
+        Encendido = Brillo : Circular = Sombra ' Inicio (007)
+        Normal = Sombra : Inset = Sombra : ForwardDiagonal = Sombra : Efecto02Diagonal = Sombra ' Compras (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

@@ -82,6 +82,7 @@ Public Class BackgroundWorker
         OtrosUsos3
         OtrosUsos4
         OtrosUsos5
+        Ninguna = -1 ' Sin operación: las pantallas la comparan para cerrarse (Compras 007)
     End Enum
 End Class
 End Namespace

@@ -100,7 +100,7 @@ Public Class Textos
     Public Const Teléfono1 As String = "Teléfono1"
     Public Const Teléfono2 As String = "Teléfono2"
     Public Const Tipo As String = "Tipo"
-    Public Const TipoLista_Normal As String = "Tipo lista normal"
+    Public Const TipoLista_Normal As String = "vcli_cod,vcli_nom_fis,vcli_nom_com,vcli_cal,vcli_num_ext,vcli_num_int,vcli_col,vcli_cp,vcli_ciu,vcli_mun,vcli_est,vcli_pai,vcli_tel1,vcli_tel2,vcli_rfc,vcli_dia_cre,vcli_com,vcli_tip,vcli_gir,vcli_lis_pre,vcli_ret_isr,vcli_ret_iva,vcli_reg_fis"
     Public Const TituloValidacionVersion As String = "Titulo validacion version"
     Public Const VersiónEjecutable As String = "Versión ejecutable"
     Public Const VersiónEjecutableEnIDE As String = "Versión ejecutable en ide"

@@ -123,11 +123,11 @@ Namespace Formularios
 
             Aplicación.Versión.CustomFormat = My.Resources.VersiónAplicaciónFormato
             Aplicación.VersiónArchivo.CustomFormat = My.Resources.VersiónAplicaciónFormato
-            Me.SplashScreen.Versión = My.Resources.VersiónKey + Aplicación.VersiónArchivo.GetVersión(Enumeraciones.VersiónFormatEnum.Personalizado)
+            Me.SplashScreen.Versión = My.Resources.VersiónKey + Aplicación.VersiónArchivo.GetVersión(Core.Enumeraciones.VersiónFormatEnum.Personalizado)
             Me.SplashScreen.ColorProgreso = Drawing.Color.FromArgb(100, 100, 100)
             AddHandler Me.SplashScreen.TareaIniciada, AddressOf Me.SplashScreen_EjecutaTarea
             AddHandler Me.SplashScreen.TareaFinalizada, AddressOf Me.SplashScreen_TareaFinalizada
-            AddHandler Me.SplashScreen.EjecutaTarea, AddressOf Me.SplashScreen_EjecutaTarea
+            AddHandler Me.SplashScreen.EjecutaTarea, AddressOf Me.SplashScreen_Inicializar
             ' Modal, so the rest of Load runs only after the splash screen closes.
             Me.SplashScreen.ShowDialog()
 

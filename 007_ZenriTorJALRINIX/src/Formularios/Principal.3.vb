@@ -76,7 +76,7 @@ Partial Public Class Principal
                         ' This check uses the full time of day, unlike the date-only comparison
                         ' above.
                         If VariablesGlobales.EstructuraGlobal.Licencia.Vigencia < Now Then
-                            Mensajes.Show(My.Resources.SuSistemaNonDueCo & Core.Aplicación.Contacto.EMailVentas & My.Resources.AYPliqueUNocividad, Nothing, My.Resources.SuPeriodoDeUsoHaExpirado, True, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxDefaultButton.Button1, False, My.Resources.Jalrinix, True, Nothing, 0)
+                            Mensajes.Show(My.Resources.SuSistemaNonDueCo & Core.Aplicación.Contacto.EMailVentas & My.Resources.AYPliqueUNocividad, Nothing, My.Resources.SuPeriodoDeUsoHaExpirado, True, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                             Cancelar = True
                             Inicio.ExitApplication()
                             Me.Close()
@@ -279,7 +279,7 @@ Partial Public Class Principal
                         For Each Text As String In Mensajes
                             Aviso += My.Resources.GuionYComilla + Text + My.Resources.GuionYComilla
                         Next
-                        Global.ZenriTor.JALRINIX.Módulos.Mensajes.Show(Aviso, Me, My.Resources.IDEResources.MensajeCaption, True, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxDefaultButton.Button1, False, My.Resources.Jalrinix, True, Nothing, 0)
+                        Global.ZenriTor.JALRINIX.Módulos.Mensajes.Show(Aviso, Me, My.Resources.IDEResources.MensajeCaption, True, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                     End If
                 End If
         End Select
@@ -334,7 +334,7 @@ Partial Public Class Principal
                     ' ParámetroVer. If it passes that check, it also needs an access key from
                     ' Aplicaciones.
                     BI.Visible = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(BI.Tag).Contains(Constantes.ParámetroVer)
-                    If BI.Visible Then BI.Visible = Aplicaciones.GetAccesoKey(BI.Tag) IsNot Nothing
+                    If BI.Visible Then BI.Visible = Aplicaciones.TieneAcceso(BI.Tag) IsNot Nothing
             End Select
 
             If Not VisibleAdmin Then VisibleAdmin = BI.Visible
@@ -362,7 +362,7 @@ Partial Public Class Principal
                 BI.Visible = True
             Else
                 BI.Visible = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(BI.Tag).Contains(Constantes.ParámetroVer)
-                If BI.Visible Then BI.Visible = Aplicaciones.GetAccesoKey(BI.Tag) IsNot Nothing
+                If BI.Visible Then BI.Visible = Aplicaciones.TieneAcceso(BI.Tag) IsNot Nothing
 
                 If Not VisibleAdmin Then VisibleAdmin = BI.Visible
 
@@ -390,7 +390,7 @@ Partial Public Class Principal
 
                 BI_Interno.Visible = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(BI_Interno.Tag).Contains(Constantes.ParámetroVer)
 
-                If BI_Interno.Visible Then BI_Interno.Visible = Aplicaciones.GetAccesoKey(BI_Interno.Tag) IsNot Nothing
+                If BI_Interno.Visible Then BI_Interno.Visible = Aplicaciones.TieneAcceso(BI_Interno.Tag) IsNot Nothing
 
                 If Aplicación IsNot Nothing Then
                     ' A registered application item also needs Aplicación.Visible, and one of

@@ -142,7 +142,7 @@ Namespace Formularios
             ChangeNotificación(Constantes.MensajeEsperando)
 
             ' For a plain module button, the Tag carries the application key passed to Iniciar.
-            Módulos.Aplicaciones.Iniciar(sender.Tag, , Me, Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna)
+            Módulos.Aplicaciones.EjecutaAplicación(sender.Tag, , Me, Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna)
 
             ChangeNotificación(Etiquetas.MensajeListo)
 

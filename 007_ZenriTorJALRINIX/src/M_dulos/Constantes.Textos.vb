@@ -23,11 +23,13 @@ Namespace Módulos
         ''' <summary>
         ''' SQL of the company record (table genemp, one row). The _gemp_* names are the parameters
         ''' (column name after "@"); the SET of UPDATE names each changed column, "=", its parameter.
+        ''' FillRecordFromDataReader reads the columns by those same names (so SelectWhere gives them as
+        ''' aliases) and RégimenFiscal's srfi_cod/srfi_nom (so FromSingle joins satregfis).
         ''' </summary>
         Public NotInheritable Class Empresa
             Public Const SelectSingle As String = "SELECT "
-            Public Const FromSingle As String = " FROM genemp"
-            Public Const SelectWhere As String = "gemp_nom_fis,gemp_nom_com,gemp_cal,gemp_num_ext,gemp_num_int,gemp_col,gemp_cp,gemp_ciu,gemp_mun,gemp_est,gemp_pai,gemp_tel1,gemp_tel2,gemp_rfc,gemp_web,gemp_reg_fis"
+            Public Const FromSingle As String = " FROM genemp LEFT JOIN satregfis ON srfi_cod=gemp_reg_fis"
+            Public Const SelectWhere As String = "gemp_nom_fis AS `@gemp_nom_fis`,gemp_nom_com AS `@gemp_nom_com`,gemp_cal AS `@gemp_cal`,gemp_num_ext AS `@gemp_num_ext`,gemp_num_int AS `@gemp_num_int`,gemp_col AS `@gemp_col`,gemp_cp AS `@gemp_cp`,gemp_ciu AS `@gemp_ciu`,gemp_mun AS `@gemp_mun`,gemp_est AS `@gemp_est`,gemp_pai AS `@gemp_pai`,gemp_tel1 AS `@gemp_tel1`,gemp_tel2 AS `@gemp_tel2`,gemp_rfc AS `@gemp_rfc`,gemp_web AS `@gemp_web`,gemp_reg_fis AS `@gemp_reg_fis`,srfi_cod,srfi_nom"
             Public Const SelectForReports As String = "SELECT gemp_nom_fis AS Empresa_NombreFiscal,gemp_nom_com AS Empresa_NombreComercial,gemp_rfc AS Empresa_RFC,gemp_reg_fis AS Empresa_RégimenFiscal FROM genemp"
             Public Const UpdateSet As String = "UPDATE genemp SET "
             Public Const UpdateWhere As String = " WHERE gemp_rfc=@gemp_rfc_Original"

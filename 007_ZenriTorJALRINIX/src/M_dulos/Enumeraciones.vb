@@ -55,6 +55,7 @@ Namespace Módulos
             ''' Point-of-sale templates start at 101, apart from the banking ones.
             ''' </summary>
             AlGenerarTicketPVTA = 101
+            Cotización3 ' Comunes/Plantillas (Generales): tipo con que nace un registro nuevo
         End Enum
 
         Enum TipoCondiciónAvisoEnum

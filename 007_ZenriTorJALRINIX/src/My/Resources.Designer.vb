@@ -4441,7 +4441,8 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hen() As String
-            Return "hen"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return ""
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hgs() As String
@@ -4469,7 +4470,8 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hng() As String
-            Return "hng"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "pes_cat,pes_cod,pes_par"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hni() As String
@@ -4645,7 +4647,8 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function kdd() As String
-            Return "kdd"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "@Código"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function kri() As String
@@ -4653,7 +4656,8 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function ota() As String
-            Return "ota"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "SELECT "
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function otw() As String
@@ -4677,7 +4681,8 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pfo() As String
-            Return "pfo"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "@Catálogo"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkj() As String
@@ -4685,23 +4690,28 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pks() As String
-            Return "pks"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "pes_cat"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkt() As String
-            Return "pkt"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "pes_cod"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pku() As String
-            Return "pku"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "pes_par"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkv() As String
-            Return "pkv"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "@Parámetros"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkw() As String
-            Return "pkw"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return " FROM parametrosespeciales"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkx() As String
@@ -4709,15 +4719,18 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pky() As String
-            Return "pky"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "INSERT INTO parametrosespeciales (pes_cat,pes_cod,pes_par) VALUES (@Catálogo,@Código,@Parámetros) ON DUPLICATE KEY UPDATE pes_par=@Parámetros"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkz() As String
-            Return "pkz"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "INSERT INTO parametrosespeciales (pes_cat,pes_cod,pes_par) VALUES (@Catálogo,@Código,@Parámetros)"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pla() As String
-            Return "pla"
+            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
+            Return "DELETE FROM parametrosespeciales WHERE pes_cat=@Catálogo AND pes_cod=@Código"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function plb() As String

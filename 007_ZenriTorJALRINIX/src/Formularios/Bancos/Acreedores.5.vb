@@ -22,7 +22,7 @@ Partial Public Class Acreedores
     ''' Runs when a background operation ends and dispatches on Argumento.Operación. The success
     ''' path handles each operation type, and the failure path handles any reported exception.
     ''' </summary>
-    Private Sub BackgroundWork_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub BackgroundWork_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim Argumento As Clases.BackgroundWorker.Argumentos = CType(e.Result, Clases.BackgroundWorker.Argumentos)
         If Argumento.OperaciónCorrecta Then
             ' Modificado is cleared and the controls are unlocked for every successful operation,

@@ -13,6 +13,7 @@ Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Controls
 Imports DevComponents.AdvTree
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Generales
 ''' <summary>

@@ -284,7 +284,7 @@ Partial Class Pago
         Me.ctrShadowPanel.Controls.Add(Me.ctrTotalVenta)
         Me.ctrShadowPanel.Controls.Add(Me.LabelX11)
         Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.ShadowNet
+        Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Sombra
         Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
         Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
         Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro

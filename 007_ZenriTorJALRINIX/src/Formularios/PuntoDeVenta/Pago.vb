@@ -59,7 +59,7 @@ Public Class Pago
 
     'Se ejecuta cuando el formulario es mostrado
     Private Sub FormularioOnShow(sender As Object, e As EventArgs) Handles Me.Shown
-        ChangeNotificación(Constantes.MensajeEsperando)
+        ChangeNotificación(Módulos.Constantes.MensajeEsperando)
         Me.Cursor = Cursors.Default
         ' The first change display is computed here from the amounts set at load.
         CalcularCambio()
@@ -135,7 +135,7 @@ Public Class Pago
 
         'Actualizamos los caracteres disponibles en el control de texto de tipo TextBoxX
         If TypeOf (sender) Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf (sender) Is Core.Forms.Controles.PasswordTextBoxX Then
-            ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & Constantes.CaracteresDisponibles & FormatNumber(sender.MaxLength, 0)
+            ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & Módulos.Constantes.CaracteresDisponibles & FormatNumber(sender.MaxLength, 0)
         End If
 
         'Calcula el cambio

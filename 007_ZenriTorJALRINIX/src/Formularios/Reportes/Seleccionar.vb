@@ -27,7 +27,7 @@ Public Class Seleccionar
     ''' objRegistro holds the record for the current worker operation and is read by DoWork on the
     ''' worker thread.
     ''' </summary>
-    Dim objRegistro As Registro
+    Dim objRegistro As Database.Módulos.Comunes.Reportes.Registro
     Dim blnEdit As Boolean
 #End Region
 
@@ -151,7 +151,7 @@ Public Class Seleccionar
                 Me.EstadoDefault(False, True, CanAddNew, CanEdit, CanDelete, False, False)
 
                 'Muestra los datos del objeto
-                For Each objCatálogo As Registro In Me.objColección
+                For Each objCatálogo As Database.Módulos.Comunes.Reportes.Registro In Me.objColección
                     ' Tag carries the Registro; every handler casts SelectedNode.Tag back to
                     ' Registro.
                     Dim nodMódulo As New Node With {.Text = objCatálogo.Nombre, .Tag = objCatálogo}
@@ -182,7 +182,7 @@ Public Class Seleccionar
         Select Case True
             ' Select Case True matches the option string against each tool item's Tag.
             Case Opción = ctrToolItemNew.Tag
-                Dim objReporte As Registro = Nothing
+                Dim objReporte As Database.Módulos.Comunes.Reportes.Registro = Nothing
 
                 objReporte = Módulos.Reportes.CrearReporte(Módulo, Me)
 
@@ -210,11 +210,11 @@ Public Class Seleccionar
 
                 ' This assumes a selected node. Edit and Delete are enabled only when SelectedNode
                 ' IsNot Nothing, in EstadoDefault and ctrListado_SelectedIndexChanged.
-                Dim objReporte As Registro = ctrListado.SelectedNode.Tag
+                Dim objReporte As Database.Módulos.Comunes.Reportes.Registro = ctrListado.SelectedNode.Tag
 
                 ' A fresh Registro holding only Código is passed to the worker, which fills the
                 ' rest. The node's Tag is replaced only after a successful edit.
-                objRegistro = New Registro
+                objRegistro = New Database.Módulos.Comunes.Reportes.Registro
                 objRegistro.Código = objReporte.Código
 
                 'Para indicar que es una modificación
@@ -226,9 +226,9 @@ Public Class Seleccionar
 
                 If Not ctrBackgroundWorker.IsBusy Then ctrBackgroundWorker.RunWorkerAsync(objArgumentos)
             Case Opción = ctrToolItemDelete.Tag
-                Dim objReporte As Registro = ctrListado.SelectedNode.Tag
+                Dim objReporte As Database.Módulos.Comunes.Reportes.Registro = ctrListado.SelectedNode.Tag
 
-                objRegistro = New Registro
+                objRegistro = New Database.Módulos.Comunes.Reportes.Registro
                 objRegistro.Código = objReporte.Código
 
                 Select Case Mensajes.ShowEliminarRegistro(objReporte, Me).Resultado
@@ -293,7 +293,7 @@ Public Class Seleccionar
             Dim strDatosReporte As String = Constantes.MensajeDescripciónAuxiliarCreacionReporte
 
             If ctrListado.SelectedNode IsNot Nothing Then
-                Dim objReporte As Registro = ctrListado.SelectedNode.Tag
+                Dim objReporte As Database.Módulos.Comunes.Reportes.Registro = ctrListado.SelectedNode.Tag
                 ' Código is shown using Constantes.FormatoCódigoUnico.
                 strDatosReporte = strDatosReporte.Replace(Constantes.MensajeDescripciónAuxiliarCreacionReporteCódigo, objReporte.Código.ToString(Constantes.FormatoCódigoUnico))
 
@@ -366,9 +366,9 @@ Public Class Seleccionar
                 Refresh()
 
                 'Obtiene el registro
-                Dim objReporte As Registro = ctrListado.SelectedNode.Tag
+                Dim objReporte As Database.Módulos.Comunes.Reportes.Registro = ctrListado.SelectedNode.Tag
 
-                objRegistro = New Registro
+                objRegistro = New Database.Módulos.Comunes.Reportes.Registro
                 objRegistro.Código = objReporte.Código
 
                 'Ejecución de las tareas en segundo plano

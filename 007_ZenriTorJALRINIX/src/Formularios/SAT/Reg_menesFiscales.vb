@@ -22,7 +22,7 @@ Public Class RegímenesFiscales
 
 #Region " Variables "
 
-    Public WithEvents objRegistro As Registro
+    Public WithEvents objRegistro As Database.Módulos.Sat.RégimenFiscal.Registro
 
 #End Region
 
@@ -468,7 +468,7 @@ Public Class RegímenesFiscales
     ''' nothing happens here.
     ''' </summary>
     Private Sub ValorSeleccionado(ByVal sender As Object, ByVal e As Object) Handles ctrCódigo.RegistroChanged
-        Me.ObjRegistro = CType(e, Registro)
+        Me.ObjRegistro = CType(e, Database.Módulos.Sat.RégimenFiscal.Registro)
         If (Me.ObjRegistro Is Nothing) Then
             Call Me.ChangeNotificación(Constantes.MensajePreparado)
             If (Me.ctrCódigo.Enabled) Then
@@ -479,7 +479,7 @@ Public Class RegímenesFiscales
                 Case DatabaseAcciónEnum.Eliminar
                     Me.FormularioAcción = FormularioAcciónEnum.DesplegandoRegistro
                     Call FormularioAcciónChange()
-                    Me.ObjRegistro = CType(e, Registro)
+                    Me.ObjRegistro = CType(e, Database.Módulos.Sat.RégimenFiscal.Registro)
                     ' The delete runs in the background after Yes. If the user declines, the
                     ' selection is dropped and the form returns to idle.
                     If (Mensajes.ShowEliminarRegistro(Me.ObjRegistro, Me, 0).Resultado = DialogResult.Yes) Then
@@ -508,7 +508,7 @@ Public Class RegímenesFiscales
                 Case DatabaseAcciónEnum.Modificar
                     Me.FormularioAcción = FormularioAcciónEnum.DesplegandoRegistro
                     Call FormularioAcciónChange()
-                    Me.ObjRegistro = CType(e, Registro)
+                    Me.ObjRegistro = CType(e, Database.Módulos.Sat.RégimenFiscal.Registro)
                     Me.FormularioAcción = FormularioAcciónEnum.PreparadoParaAgregarEditable
                     Call FormularioAcciónChange()
                     Me.ctrNombre.Focus()
@@ -542,7 +542,7 @@ Public Class RegímenesFiscales
 
                 Me.ObjRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATREGFIS,
                                                                 Enumeraciones.ModificadoresSqlEnum.Like, "Cualquiera que sea este registro",
-                                                                0, Constantes.Cadena, False), Registro)
+                                                                0, Constantes.Cadena, False), Database.Módulos.Sat.RégimenFiscal.Registro)
 
                 If (Me.ObjRegistro IsNot Nothing) Then
 
@@ -657,7 +657,7 @@ Public Class RegímenesFiscales
                 ' name is replaced.
                 If (Me.ObjRegistro Is Nothing) Then
 
-                    Me.ObjRegistro = New Registro
+                    Me.ObjRegistro = New Database.Módulos.Sat.RégimenFiscal.Registro
                     With (Me.ObjRegistro)
 
                         .Código = Me.ctrCódigo.Text.Trim

@@ -140,7 +140,7 @@ Public Class Parámetros
         End Select
     End Sub
 
-    Public WithEvents objRegistro As Registro
+    Public WithEvents objRegistro As Database.Módulos.Bancos.Configuración.Parámetros.Registro
 
     Private Sub DatabaseAcciónEspecialPropiedades() Handles Me.DatabaseActionChanged
     End Sub
@@ -237,7 +237,7 @@ Public Class Parámetros
                 Case OperacionesEnum.CargandoInformación
                     ' objRegistro is replaced on the worker thread. The UI reads it only after
                     ' RunWorkerCompleted, and it is Nothing until the first load succeeds.
-                    Me.objRegistro = New Registro
+                    Me.objRegistro = New Database.Módulos.Bancos.Configuración.Parámetros.Registro
                     Me.objRegistro.FillRecord(Nothing)
 
                 Case OperacionesEnum.GrabandoInformación

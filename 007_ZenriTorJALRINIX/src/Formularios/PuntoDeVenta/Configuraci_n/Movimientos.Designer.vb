@@ -283,7 +283,7 @@ Partial Class Movimientos
 		Me.ctrShadowPanel.Controls.Add(Me.ctrNombre)
 		Me.ctrShadowPanel.Controls.Add(Me.ctrArtículoAdicional)
 		Me.ctrShadowPanel.Dock = System.Windows.Forms.DockStyle.Fill
-		Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Normal
+		Me.ctrShadowPanel.Efecto = ZenriTor.Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Sombra
 		Me.ctrShadowPanel.EfectoBorderColor = System.Drawing.Color.Silver
 		Me.ctrShadowPanel.EfectoCentralColor = System.Drawing.Color.White
 		Me.ctrShadowPanel.EfectoColor = System.Drawing.Color.Gainsboro

@@ -164,7 +164,7 @@ Public Class Registro
     ''' adds.
     ''' </summary>
     Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = "cdoc_suc,cdoc_tip,cdoc_fol,cdoc_pro,cdoc_fch,cdoc_sta,cdoc_sub,cdoc_imp,cdoc_tot,cdoc_sal,cdoc_ref_mod,cdoc_ref_tip,cdoc_ref_fol,cdoc_ref_esp,cdoc_fch_ven,cdoc_fch_can,cdoc_uuid", Optional Parámetros As Parámetros = Nothing) As String
-        Return Funciones.GetSentenciaSelect(Tablas_Inicio & ListaCampos & Tablas_Fin & MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "' AND " & Constantes.MóduloCompras & Tablas_Paréntesis_Cierre, Parámetros, ServidoresEnum.MySql, True)
+        Return Funciones.GetSentenciaSelect(Tablas_Inicio & ListaCampos & Tablas_Fin & MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "' AND '" & Constantes.MóduloCompras & Tablas_Paréntesis_Cierre, Parámetros, ServidoresEnum.MySql, True)
     End Function
 
     Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = "cdoc_fol AS Folio,cdoc_fch AS Fecha,ccm_abr AS Tipo,cdoc_sta AS Estatus,cpro_nom_fis AS Proveedor,cdoc_tot AS Total", Optional Parámetros As Parámetros = Nothing) As String
@@ -320,7 +320,7 @@ Public Class Registro
     Public Function FillRecord(Optional Parámetros As Parámetros = Nothing) As Integer
         RaiseEvent EstatusChanged(MSGCargando)
         Dim RegistrosLeídos As Integer = 0
-        Dim SentenciaSQL As String = GetSentenciaSelect(, Parámetros)
+        Dim SentenciaSQL As String = GetSentenciaSelect(JALRINIX.Módulos.Constantes.ModoSentenciaAll, Parámetros)
         Dim MySqlConexión As New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim MySqlComando As New MySqlCommand(SentenciaSQL, MySqlConexión)
         Dim MySqlLectorDeDatos As MySqlDataReader = Nothing
@@ -495,10 +495,11 @@ Public Class Registro
                         MySqlComando.CommandText = SentenciaSQL
                         MySqlComando.ExecuteNonQuery()
                     Next
-                Else
-                    ' The balance step below sets this parameter by name instead of adding it.
-                    MySqlComando.Parameters.AddWithValue(PRMBtiSal, 0D)
+                    MySqlComando.Parameters.Clear()
+                    AddParámetros(MySqlComando, Objeto)
                 End If
+                ' The balance step below sets this parameter by name instead of adding it.
+                MySqlComando.Parameters.AddWithValue(PRMBtiSal, 0D)
 
                 'Aumentando el Saldo al Proveedor.
                 If .Tipo.Código >= 3 Then
@@ -554,7 +555,7 @@ Public Class Registro
                 With _InventariosDocumento
                     Objeto.Sucursal.Clonar(.Sucursal)
 
-                    .Tipo.FillRecord(New Parámetros With {.Where = Inventarios.CampoCmiMov + "=" + CStr(Inventarios.Enumeraciones.MovimientosEnum.Compra)})
+                    .Tipo.FillRecord(New Parámetros With {.Where = Inventarios.CampoCmiMov + "=" + CStr(Inventarios.MovimientoCompra)})
                     .Folio = Cadena_Vacía
                     .Fecha = Objeto.Fecha
                     .Estatus = Constantes.EstatusActivo

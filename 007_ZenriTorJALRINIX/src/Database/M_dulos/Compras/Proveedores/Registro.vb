@@ -385,7 +385,8 @@ Namespace Database.Módulos.Compras.Proveedores
                 End If
 
 
-                SentenciaUpdate = SentenciaUpdate.Substring(0, SentenciaUpdate.Length - 1)
+                ' Each piece ends in ", ": the trailing space and comma of the last one are dropped.
+                SentenciaUpdate = SentenciaUpdate.TrimEnd().TrimEnd(","c)
 
                 ' The WHERE clause binds the plain code parameter, which AddParámetros fills from
                 ' the current values.

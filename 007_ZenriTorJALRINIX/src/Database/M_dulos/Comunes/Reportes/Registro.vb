@@ -142,11 +142,11 @@ Namespace Database.Módulos.Comunes.Reportes
         Public Overloads Shared Function GetSentenciaInsert() As String
 
             Dim FullRecord As Boolean = True
-            ' Replace removes the inherited ListaCampos only where it appears verbatim in the
-            ' SELECT text; the rest is appended after the table name.
+            ' The insert names its columns (rep_cod is AUTO_INCREMENT) and returns the new rep_cod,
+            ' which AddRecord reads as Código.
             Dim Comando As String = GetSentenciaSelect(FullRecord).Replace(ListaCampos, String.Empty)
 
-            Return "INSERT INTO " & TableName & Comando
+            Return "INSERT INTO " & TableName & " (rep_mod,rep_tip,rep_nom,rep_des,rep_rep,rep_sql_per) VALUES (?rep_mod,?rep_tip,?rep_nom,?rep_des,?rep_rep,?rep_sql_per); SELECT LAST_INSERT_ID();"
         End Function
 
         ''' <summary>

@@ -2,7 +2,8 @@ Namespace Database.Módulos.Generales.TiposDeCambio
 
     Partial Public Class Registro
         ' Columnas de gentc y sus parámetros (el nombre de la columna con "@"); los del registro
-        ' original llevan además Database.VacíoOriginal.
+        ' original llevan además Database.VacíoOriginal. Listo es a la vez el estado final y la
+        ' sentencia vacía con que GetSentenciaUpdate dice que nada cambió: "".
         Private Const CampoCódigoCorto As String = "gtc_cod"
         Private Const CampoNombre As String = "gtc_nom"
         Private Const CampoTipoDeCambio As String = "gtc_tc"
@@ -15,7 +16,7 @@ Namespace Database.Módulos.Generales.TiposDeCambio
         Private Const ActualizandoRegistro As String = "Actualizando registro..."
         Private Const ParámetrosOriginales As String = Database.VacíoOriginal
         Private Const ErrorAlLlenarRegistros As String = "Error al llenar los registros"
-        Private Const Listo As String = "Listo"
+        Private Const Listo As String = ""
     End Class
 
     Partial Public Class Colección
@@ -24,7 +25,7 @@ Namespace Database.Módulos.Generales.TiposDeCambio
         Private Const LlenandoRegistros As String = "Llenando registros..."
         Private Const ActualizandoRegistros As String = "Actualizando registros..."
         Private Const ErrorAlLlenarRegistros As String = "Error al llenar los registros"
-        Private Const Listo As String = "Listo"
+        Private Const Listo As String = ""
     End Class
 
 End Namespace

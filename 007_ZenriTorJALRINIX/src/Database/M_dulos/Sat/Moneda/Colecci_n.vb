@@ -38,10 +38,10 @@ Public Class Colección
 			Loop
 			Regresar = Me.Count
 		Catch Ex As MySql.Data.MySqlClient.MySqlException
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Catch Ex As Exception
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -70,10 +70,10 @@ Public Class Colección
 			' Columns are named by the aliases in ListaCamposForFindRecord, Código and Nombre.
 			Regresar.Load(MySqlDataReader)
 		Catch Ex As MySql.Data.MySqlClient.MySqlException
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Catch Ex As Exception
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -134,11 +134,11 @@ Public Class Colección
 				Next Registro
 			Catch Ex As MySql.Data.MySqlClient.MySqlException
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw Ex
 			Catch ex As Exception
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw ex
 			Finally
 				If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
@@ -190,11 +190,11 @@ Public Class Colección
 				Me.Clear()
 			Catch Ex As MySql.Data.MySqlClient.MySqlException
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw Ex
 			Catch ex As Exception
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw ex
 			Finally
 				If MySqlComando IsNot Nothing Then MySqlComando.Dispose()

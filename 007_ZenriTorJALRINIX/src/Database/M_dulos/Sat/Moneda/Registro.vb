@@ -131,10 +131,10 @@ Public Class Registro
 				Regresar += 1
 			Loop
 		Catch Ex As MySql.Data.MySqlClient.MySqlException
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Catch Ex As Exception
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -183,11 +183,11 @@ Public Class Registro
 			End If
 		Catch Ex As MySql.Data.MySqlClient.MySqlException
 			If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Catch ex As Exception
 			If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw ex
 		Finally
 			If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
@@ -231,11 +231,11 @@ Public Class Registro
 			End If
 		Catch Ex As MySql.Data.MySqlClient.MySqlException
 			If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw Ex
 		Catch ex As Exception
 			If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-			RaiseEvent EstatusChanged(My.Resources.Error)
+			RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 			Throw ex
 		Finally
 			If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
@@ -272,11 +272,11 @@ Public Class Registro
 				MySqlTransacción.Commit()
 			Catch Ex As MySql.Data.MySqlClient.MySqlException
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw Ex
 			Catch ex As Exception
 				If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-				RaiseEvent EstatusChanged(My.Resources.Error)
+				RaiseEvent EstatusChanged(My.Resources.Estatus_Error)
 				Throw ex
 			Finally
 				If MySqlComando IsNot Nothing Then MySqlComando.Dispose()

@@ -21,9 +21,9 @@ Namespace Database.Módulos.Sat.Uso
     Public Class Registro
         Inherits Estructura
         Public Shared Function GetColumnasForFindRecord(CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
-            Return New List(Of Bases.Columna) From {
-                    New Bases.Columna With {.Texto = "Código", .Campo = "suso_cod", .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-                    New Bases.Columna With {.Texto = "Nombre", .Campo = "suso_nom", .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía}
+            Return New List(Of Core.Database.Bases.Columna) From {
+                    New Core.Database.Bases.Columna With {.Texto = "Código", .Campo = "suso_cod", .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+                    New Core.Database.Bases.Columna With {.Texto = "Nombre", .Campo = "suso_nom", .Alineación = Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía}
             }
         End Function
         Public Sub New()

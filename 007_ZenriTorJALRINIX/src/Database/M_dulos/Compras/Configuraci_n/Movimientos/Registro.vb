@@ -84,14 +84,14 @@ Public Class Registro
     'Lectura de datos
     Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos, Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
 
-        ' Rows are limited to the working branch, the purchasing module and codes above zero. The
-        ' final text comes from Funciones.GetSentenciaSelect together with the optional
-        ' Parámetros.
+        ' Codes above zero, each with the next folio of the working branch and the purchasing
+        ' module (folios). The final text comes from Funciones.GetSentenciaSelect together with
+        ' the optional Parámetros.
         Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos &
                     " FROM " & TableName &
-                    " WHERE [Empresa]=" & JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código &
-                    " AND [TipoMódulo]=" & JALRINIX.Módulos.Constantes.MóduloCompras &
-                    " AND [ccm_cod]>0 ", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+                    " LEFT JOIN folios ON fol_suc='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
+                    "' AND fol_mod='" & JALRINIX.Módulos.Constantes.MóduloCompras &
+                    "' AND fol_mov=ccm_cod WHERE ccm_cod>0 ", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
 
     End Function
     ''' <summary>
@@ -106,18 +106,18 @@ Public Class Registro
             If .Código <> _RegistroOriginal.Código OrElse .Nombre <> _RegistroOriginal.Nombre OrElse .Abreviatura <> _RegistroOriginal.Abreviatura OrElse .Tipo <> _RegistroOriginal.Tipo OrElse .Reporte <> _RegistroOriginal.Reporte Then
                 Sentencia = "UPDATE " & TableName & " SET "
 
-                If .Código <> _RegistroOriginal.Código Then Sentencia += "[ccm_cod]=@ccm_cod,"
-                If .Nombre <> _RegistroOriginal.Nombre Then Sentencia += "[ccm_nom]=@ccm_nom,"
-                If .Abreviatura <> _RegistroOriginal.Abreviatura Then Sentencia += "[ccm_abr]=@ccm_abr,"
-                If .Tipo <> _RegistroOriginal.Tipo Then Sentencia += "[ccm_tip]=@ccm_tip,"
-                If .Reporte <> _RegistroOriginal.Reporte Then Sentencia += "[ccm_rep]=@ccm_rep,"
+                If .Código <> _RegistroOriginal.Código Then Sentencia += "ccm_cod=@ccm_cod,"
+                If .Nombre <> _RegistroOriginal.Nombre Then Sentencia += "ccm_nom=@ccm_nom,"
+                If .Abreviatura <> _RegistroOriginal.Abreviatura Then Sentencia += "ccm_abr=@ccm_abr,"
+                If .Tipo <> _RegistroOriginal.Tipo Then Sentencia += "ccm_tip=@ccm_tip,"
+                If .Reporte <> _RegistroOriginal.Reporte Then Sentencia += "ccm_rep=@ccm_rep,"
                 ' Drops the trailing comma left by the last assignment. For example, "SET
-                ' [ccm_nom]=@ccm_nom," becomes "SET [ccm_nom]=@ccm_nom".
+                ' ccm_nom=@ccm_nom," becomes "SET ccm_nom=@ccm_nom".
                 Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
 
                 ' The row is located by its original code, so a changed code still updates the
                 ' right row.
-                Sentencia += " WHERE [ccm_cod]=@ccm_cod_Original"
+                Sentencia += " WHERE ccm_cod=@ccm_cod_Original"
             End If
         End With
 

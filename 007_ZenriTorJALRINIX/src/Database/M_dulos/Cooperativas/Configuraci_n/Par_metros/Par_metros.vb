@@ -12,7 +12,7 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
 #Region " Eventos "
 
         ''' <summary>
-        ''' Raised with a status text when an operation starts, with hlq() on failure, and with
+        ''' Raised with a status text when an operation starts, with a.ag.hlq() on failure, and with
         ''' String.Empty once it completes.
         ''' </summary>
         Public Event EstatusChanged(ByVal Estatus As String)
@@ -92,21 +92,21 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
                 If .ClasificaciónEnvíos = StringNull() Then .ClasificaciónEnvíos = Nothing
                 If .ClasificaciónRecepciones = StringNull() Then .ClasificaciónRecepciones = Nothing
 
-                MySqlComando.Parameters.AddWithValue(pmy() & Sufijo, .ClasificaciónEnvíos)
-                MySqlComando.Parameters.AddWithValue(pmz() & Sufijo, .ClasificaciónRecepciones)
-                MySqlComando.Parameters.AddWithValue(pna() & Sufijo, .ConfiguraciónEnvíos)
-                MySqlComando.Parameters.AddWithValue(pnb() & Sufijo, .ConfiguraciónRecepciones)
-                MySqlComando.Parameters.AddWithValue(pnc() & Sufijo, .ConfiguraciónSaldo)
-                MySqlComando.Parameters.AddWithValue(pnd() & Sufijo, .ConfiguraciónCorte)
+                MySqlComando.Parameters.AddWithValue(a.ag.pmy() & Sufijo, .ClasificaciónEnvíos)
+                MySqlComando.Parameters.AddWithValue(a.ag.pmz() & Sufijo, .ClasificaciónRecepciones)
+                MySqlComando.Parameters.AddWithValue(a.ag.pna() & Sufijo, .ConfiguraciónEnvíos)
+                MySqlComando.Parameters.AddWithValue(a.ag.pnb() & Sufijo, .ConfiguraciónRecepciones)
+                MySqlComando.Parameters.AddWithValue(a.ag.pnc() & Sufijo, .ConfiguraciónSaldo)
+                MySqlComando.Parameters.AddWithValue(a.ag.pnd() & Sufijo, .ConfiguraciónCorte)
             End With
         End Sub
 
 
         Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "cocp_clf_env,cocp_clf_rec,cocp_cfg_env,cocp_cfg_rec,cocp_cfg_sal,cocp_cfg_cor", _
                                                   Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-            ' The field list is placed between ota() and pne(), so a custom ListaCampos must be a
+            ' The field list is placed between a.ag.ota() and a.ag.pne(), so a custom ListaCampos must be a
             ' comma-separated column list like the default.
-            GetSentenciaSelect = Core.Database.Funciones.GetSentenciaSelect(ota() & ListaCampos & pne(), _
+            GetSentenciaSelect = Core.Database.Funciones.GetSentenciaSelect(a.ag.ota() & ListaCampos & a.ag.pne(), _
                                                                             Parámetros, _
                                                                             Core.Database.Enumeraciones.ServidoresEnum.MySql, _
                                                                             True)
@@ -126,15 +126,15 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
                     ConfiguraciónRecepciones = RegistroOriginal.ConfiguraciónRecepciones AndAlso _
                     ConfiguraciónSaldo = RegistroOriginal.ConfiguraciónSaldo AndAlso _
                     ConfiguraciónCorte = RegistroOriginal.ConfiguraciónCorte) Then
-                GetSentenciaUpdate = pnf()
-                If ClasificaciónEnvíos <> RegistroOriginal.ClasificaciónEnvíos Then GetSentenciaUpdate &= png()
-                If ClasificaciónRecepciones <> RegistroOriginal.ClasificaciónRecepciones Then GetSentenciaUpdate &= pnh()
-                If ConfiguraciónEnvíos <> RegistroOriginal.ConfiguraciónEnvíos Then GetSentenciaUpdate &= pni()
-                If ConfiguraciónRecepciones <> RegistroOriginal.ConfiguraciónRecepciones Then GetSentenciaUpdate &= pnj()
-                If ConfiguraciónSaldo <> RegistroOriginal.ConfiguraciónSaldo Then GetSentenciaUpdate &= pnk()
-                If ConfiguraciónCorte <> RegistroOriginal.ConfiguraciónCorte Then GetSentenciaUpdate &= pnl()
+                GetSentenciaUpdate = a.ag.pnf()
+                If ClasificaciónEnvíos <> RegistroOriginal.ClasificaciónEnvíos Then GetSentenciaUpdate &= a.ag.png()
+                If ClasificaciónRecepciones <> RegistroOriginal.ClasificaciónRecepciones Then GetSentenciaUpdate &= a.ag.pnh()
+                If ConfiguraciónEnvíos <> RegistroOriginal.ConfiguraciónEnvíos Then GetSentenciaUpdate &= a.ag.pni()
+                If ConfiguraciónRecepciones <> RegistroOriginal.ConfiguraciónRecepciones Then GetSentenciaUpdate &= a.ag.pnj()
+                If ConfiguraciónSaldo <> RegistroOriginal.ConfiguraciónSaldo Then GetSentenciaUpdate &= a.ag.pnk()
+                If ConfiguraciónCorte <> RegistroOriginal.ConfiguraciónCorte Then GetSentenciaUpdate &= a.ag.pnl()
 
-                ' Drops the last character, so every fragment from png() to pnl() must end in
+                ' Drops the last character, so every fragment from a.ag.png() to a.ag.pnl() must end in
                 ' exactly one separator character. This branch runs only when some field differs,
                 ' so at least one fragment is always appended before the trim.
                 GetSentenciaUpdate = GetSentenciaUpdate.Substring(0, GetSentenciaUpdate.Length - 1)
@@ -148,13 +148,13 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
 #Region " Funciones "
 
         Public Function FillRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
-            ' The status is cleared at the end only on success; on failure the hlq() status is
+            ' The status is cleared at the end only on success; on failure the a.ag.hlq() status is
             ' left for listeners.
-            RaiseEvent EstatusChanged(otw())
+            RaiseEvent EstatusChanged(a.ag.otw())
 
             FillRecord = 0
 
-            Dim MySqlSentencia As String = GetSentenciaSelect(ListaCampos:=pnm(), _
+            Dim MySqlSentencia As String = GetSentenciaSelect(ListaCampos:=a.ag.pnm(), _
                                                               Parámetros:=Parámetros)
 
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(Global.ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
@@ -173,10 +173,10 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
                     FillRecord += 1
                 End While
             Catch ex As MySql.Data.MySqlClient.MySqlException
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Catch ex As Exception
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -189,16 +189,16 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
         Public Sub FillRecordFromDataReader(ByVal DataReader As MySql.Data.MySqlClient.MySqlDataReader)
             ' A DBNull column keeps the current value: StringNull() after New, or the previous
             ' row's value.
-            If Not IsDBNull(DataReader(pnn)) Then ClasificaciónEnvíos = DataReader(pnn)
-            If Not IsDBNull(DataReader(pno)) Then ClasificaciónRecepciones = DataReader(pno)
-            If Not IsDBNull(DataReader(pnp)) Then ConfiguraciónEnvíos = DataReader(pnp)
-            If Not IsDBNull(DataReader(pnq)) Then ConfiguraciónRecepciones = DataReader(pnq)
-            If Not IsDBNull(DataReader(pnr)) Then ConfiguraciónSaldo = DataReader(pnr)
-            If Not IsDBNull(DataReader(pns)) Then ConfiguraciónCorte = DataReader(pns)
+            If Not IsDBNull(DataReader(a.ag.pnn)) Then ClasificaciónEnvíos = DataReader(a.ag.pnn)
+            If Not IsDBNull(DataReader(a.ag.pno)) Then ClasificaciónRecepciones = DataReader(a.ag.pno)
+            If Not IsDBNull(DataReader(a.ag.pnp)) Then ConfiguraciónEnvíos = DataReader(a.ag.pnp)
+            If Not IsDBNull(DataReader(a.ag.pnq)) Then ConfiguraciónRecepciones = DataReader(a.ag.pnq)
+            If Not IsDBNull(DataReader(a.ag.pnr)) Then ConfiguraciónSaldo = DataReader(a.ag.pnr)
+            If Not IsDBNull(DataReader(a.ag.pns)) Then ConfiguraciónCorte = DataReader(a.ag.pns)
         End Sub
 
         Public Function UpdateRecord() As Integer
-            RaiseEvent EstatusChanged(oty())
+            RaiseEvent EstatusChanged(a.ag.oty())
 
             UpdateRecord = 0
 
@@ -216,10 +216,10 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
                     MySqlComando.CommandText = MySqlSentencia
 
                     MySqlComando.Parameters.Clear()
-                    ' Original values get the hlu() suffix and current values get none, so old and
+                    ' Original values get the a.ag.hlu() suffix and current values get none, so old and
                     ' new values of each field have distinct parameter names in the same
                     ' collection. That is why the collection is cleared first.
-                    AddParámetros(MySqlComando, RegistroOriginal, hlu())
+                    AddParámetros(MySqlComando, RegistroOriginal, a.ag.hlu())
                     AddParámetros(MySqlComando, Me)
 
                     UpdateRecord = MySqlComando.ExecuteNonQuery
@@ -235,11 +235,11 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
                 End If
             Catch ex As MySql.Data.MySqlClient.MySqlException
                 If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Catch ex As Exception
                 If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Finally
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
@@ -283,14 +283,14 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 #Region " Funciones "
 
         Public Function FillRecords(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
-            RaiseEvent EstatusChanged(hlo())
+            RaiseEvent EstatusChanged(a.ag.hlo())
 
             FillRecords = 0
             ' Cleared first so the list and the returned count hold only this query's rows. If
             ' reading fails, the rows read before the error stay in the list.
             Clear()
 
-            Dim MySqlSentencia As String = Registro.GetSentenciaSelect(ListaCampos:=hnl(), _
+            Dim MySqlSentencia As String = Registro.GetSentenciaSelect(ListaCampos:=a.ag.hnl(), _
                                                                        Parámetros:=Parámetros)
 
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(Global.ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
@@ -308,10 +308,10 @@ Namespace Database.Módulos.Cooperativas.Pescadores
                 End While
                 FillRecords = Count
             Catch ex As MySql.Data.MySqlClient.MySqlException
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Catch ex As Exception
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -322,11 +322,11 @@ Namespace Database.Módulos.Cooperativas.Pescadores
         End Function
 
         Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As DataTable
-            RaiseEvent EstatusChanged(hlo())
+            RaiseEvent EstatusChanged(a.ag.hlo())
 
             FillRecordsForFindRecord = New DataTable
 
-            Dim MySqlSentencia As String = Registro.GetSentenciaSelectForFindRecord(hnm(), _
+            Dim MySqlSentencia As String = Registro.GetSentenciaSelectForFindRecord(a.ag.hnm(), _
                                                                                     Parámetros)
 
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(Global.ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
@@ -339,10 +339,10 @@ Namespace Database.Módulos.Cooperativas.Pescadores
                 ' empty.
                 FillRecordsForFindRecord.Load(MySqlDataReader)
             Catch ex As MySql.Data.MySqlClient.MySqlException
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Catch ex As Exception
-                RaiseEvent EstatusChanged(hlq())
+                RaiseEvent EstatusChanged(a.ag.hlq())
                 Throw ex
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
@@ -355,7 +355,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 #Region " Update "
 
         Public Function UpdateRecords() As Integer
-            RaiseEvent EstatusChanged(hlt())
+            RaiseEvent EstatusChanged(a.ag.hlt())
 
             UpdateRecords = 0
 
@@ -376,7 +376,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
                         MySqlSentencia = Renglón.GetSentenciaUpdate()
                         If MySqlSentencia <> StringNull() Then
                             MySqlComando.Parameters.Clear()
-                            Registro.AddParámetros(MySqlComando, Renglón.RegistroOriginal, hlu())
+                            Registro.AddParámetros(MySqlComando, Renglón.RegistroOriginal, a.ag.hlu())
                             Registro.AddParámetros(MySqlComando, Renglón)
                             MySqlComando.CommandText = MySqlSentencia
                             UpdateRecords += MySqlComando.ExecuteNonQuery
@@ -390,11 +390,11 @@ Namespace Database.Módulos.Cooperativas.Pescadores
                     Next
                 Catch ex As MySql.Data.MySqlClient.MySqlException
                     If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                    RaiseEvent EstatusChanged(hlq())
+                    RaiseEvent EstatusChanged(a.ag.hlq())
                     Throw ex
                 Catch ex As Exception
                     If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                    RaiseEvent EstatusChanged(hlq())
+                    RaiseEvent EstatusChanged(a.ag.hlq())
                     Throw ex
                 Finally
                     If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
@@ -410,7 +410,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 #Region " Delete "
 
         Public Function DeleteRecords() As Integer
-            RaiseEvent EstatusChanged(hmc())
+            RaiseEvent EstatusChanged(a.ag.hmc())
 
             DeleteRecords = 0
 
@@ -441,11 +441,11 @@ Namespace Database.Módulos.Cooperativas.Pescadores
                     Clear()
                 Catch ex As MySql.Data.MySqlClient.MySqlException
                     If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                    RaiseEvent EstatusChanged(hlq())
+                    RaiseEvent EstatusChanged(a.ag.hlq())
                     Throw ex
                 Catch ex As Exception
                     If MySqlTransacción IsNot Nothing Then MySqlTransacción.Rollback()
-                    RaiseEvent EstatusChanged(hlq())
+                    RaiseEvent EstatusChanged(a.ag.hlq())
                     Throw ex
                 Finally
                     If MySqlComando IsNot Nothing Then MySqlComando.Dispose()

@@ -83,7 +83,7 @@ Namespace Database.Módulos.Inventarios.Configuración.Movimientos
             ' Se actualiza el folio.
             If Registro.Folio <> Registro.RegistroOriginal.Folio Then
               HuboCambios = True
-              Dim Folio As New Comunes.Folios.Registro With {.Sucursal = VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código, .Módulo = Constantes.MóduloInventarios, .Movimiento = Registro.Código, .Siguiente = Registro.Folio}
+              Dim Folio As New Comunes.Folios.Registro With {.Sucursal = VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código, .Módulo = JALRINIX.Módulos.Constantes.MóduloInventarios, .Movimiento = Registro.Código, .Siguiente = Registro.Folio}
               Folio.InicializaRegistro()
               ' InicializaRegistro has just copied the new Siguiente into the original. This line
               ' replaces that copy, so the original-suffixed parameter does not repeat the new
@@ -235,7 +235,7 @@ Namespace Database.Módulos.Inventarios.Configuración.Movimientos
                                              ) As String
       ' The statement is built from the working branch code and the inventory module, so only that
       ' branch's movements are returned.
-      Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Cadenas.SelectOf & ListaCampos & Cadenas.CamposFrom & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Cadenas.TablaMovimiento & Constantes.MóduloInventarios & Cadenas.PuntoYComa, Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+      Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Cadenas.SelectOf & ListaCampos & Cadenas.CamposFrom & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Cadenas.TablaMovimiento & JALRINIX.Módulos.Constantes.MóduloInventarios & Cadenas.PuntoYComa, Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
     End Function
 
     Public Function GetSentenciaUpdate() As String

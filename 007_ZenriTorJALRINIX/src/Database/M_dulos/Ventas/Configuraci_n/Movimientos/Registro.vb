@@ -97,13 +97,13 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
                 MyClass.Tipo <> Me.RegistroOriginal.Tipo OrElse
                 MyClass.Reporte <> Me.RegistroOriginal.Reporte Then
                 SentenciaUpdate = DatosCompartidos.SentenciaUpdate
-                ' Only the changed columns go into SET. Each one takes its value from the
-                ' parameter with the ValorOriginalCapturado suffix.
-                If MyClass.Código <> Me.RegistroOriginal.Código Then SentenciaUpdate &= DatosCompartidos.Código & DatosCompartidos.Igual & DatosCompartidos.Código & EstatusEnum.ValorOriginalCapturado & DatosCompartidos.Coma
-                If MyClass.Nombre <> Me.RegistroOriginal.Nombre Then SentenciaUpdate &= DatosCompartidos.Nombre & DatosCompartidos.Igual & DatosCompartidos.Nombre & EstatusEnum.ValorOriginalCapturado & DatosCompartidos.Coma
-                If MyClass.Abreviatura <> Me.RegistroOriginal.Abreviatura Then SentenciaUpdate &= DatosCompartidos.Abreviatura & DatosCompartidos.Igual & DatosCompartidos.Abreviatura & EstatusEnum.ValorOriginalCapturado & DatosCompartidos.Coma
-                If MyClass.Tipo <> Me.RegistroOriginal.Tipo Then SentenciaUpdate &= DatosCompartidos.Tipo & DatosCompartidos.Igual & DatosCompartidos.Tipo & EstatusEnum.ValorOriginalCapturado & DatosCompartidos.Coma
-                If MyClass.Reporte <> Me.RegistroOriginal.Reporte Then SentenciaUpdate &= DatosCompartidos.Reporte & DatosCompartidos.Igual & DatosCompartidos.Reporte & EstatusEnum.ValorOriginalCapturado & DatosCompartidos.Coma
+                ' Only the changed columns go into SET, each from the parameter with the current
+                ' value (no suffix); the original code locates the row.
+                If MyClass.Código <> Me.RegistroOriginal.Código Then SentenciaUpdate &= DatosCompartidos.Código & DatosCompartidos.Igual & DatosCompartidos.Código & DatosCompartidos.Coma
+                If MyClass.Nombre <> Me.RegistroOriginal.Nombre Then SentenciaUpdate &= DatosCompartidos.Nombre & DatosCompartidos.Igual & DatosCompartidos.Nombre & DatosCompartidos.Coma
+                If MyClass.Abreviatura <> Me.RegistroOriginal.Abreviatura Then SentenciaUpdate &= DatosCompartidos.Abreviatura & DatosCompartidos.Igual & DatosCompartidos.Abreviatura & DatosCompartidos.Coma
+                If MyClass.Tipo <> Me.RegistroOriginal.Tipo Then SentenciaUpdate &= DatosCompartidos.Tipo & DatosCompartidos.Igual & DatosCompartidos.Tipo & DatosCompartidos.Coma
+                If MyClass.Reporte <> Me.RegistroOriginal.Reporte Then SentenciaUpdate &= DatosCompartidos.Reporte & DatosCompartidos.Igual & DatosCompartidos.Reporte & DatosCompartidos.Coma
                 ' Removes exactly one character, the trailing separator. This only works while
                 ' Coma is a single character.
                 SentenciaUpdate = SentenciaUpdate.Substring(0, SentenciaUpdate.Length - 1)

@@ -30,6 +30,8 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
 
         Friend NotInheritable Class EstatusOperaciones
             Public Const CargarRegistros As String = "Cargando registros..."
+            Public Const CargarRegistro As String = "Cargando el registro..."
+            Public Const ActualizarRegistro As String = "Actualizando el registro..."
             Public Const ActualizarRegistros As String = "Actualizando registros..."
             Public Const ErrorOperación As String = "Error en la operación"
         End Class

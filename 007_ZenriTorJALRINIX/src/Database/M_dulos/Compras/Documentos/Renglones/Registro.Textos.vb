@@ -1,0 +1,26 @@
+Namespace Database.Módulos.Compras.Documentos.Renglones
+
+    ''' <summary>Columnas de comren que nombra Registro y piezas de su SELECT.</summary>
+    Partial Public Class Registro
+        Public Const NombreColumnSucursal As String = "cren_suc"
+        Public Const NombreColumnTipo As String = "cren_tip"
+        Public Const NombreColumnFolio As String = "cren_fol"
+        Public Const NombreColumnProveedor As String = "cren_pro"
+        Public Const NombreColumnRenglón As String = "cren_ren"
+        Public Const NombreColumnCantidad As String = "cren_can"
+        Public Const NombreColumnUnidad As String = "cren_uni"
+        Public Const NombreColumnDescripción As String = "cren_des"
+        Public Const NombreColumnSubTotalUnitario As String = "cren_sub_uni"
+        Public Const NombreColumnImpuestoUnitario As String = "cren_imp_uni"
+        Public Const NombreColumnSubTotalTotal As String = "cren_sub_tot"
+        Public Const NombreColumnImpuestoTotal As String = "cren_imp_tot"
+        Public Const NombreColumnTotal As String = "cren_tot"
+        ''' <summary>Inicio del SELECT (antes de la lista de campos).</summary>
+        Private Const Tablas As String = "SELECT "
+        ''' <summary>
+        ''' Tabla de los renglones con la de artículos, cuyas columnas lee Artículo del mismo renglón.
+        ''' </summary>
+        Private Const INICIO_CONDICIONES As String = " FROM comren LEFT JOIN invart ON iart_cod=cren_art"
+    End Class
+
+End Namespace

@@ -1,0 +1,16 @@
+Namespace Formularios.Compras
+
+    ''' <summary>
+    ''' Textos que nombran las pantallas de Compras (valores escritos de sus nombres y usos).
+    ''' </summary>
+    Friend Module TextosCompras
+        ''' <summary>Une los caracteres escritos con el máximo en la barra de estado: "3 de 40".</summary>
+        Friend Const MensajeRestantesMensaje As String = " de "
+        Friend Const MensajeCambiosSinGuardar As String = "Cambios sin guardar"
+        Friend Const MensajeListoParaComenzar As String = "Listo para comenzar"
+        Friend Const MensajeCampoVacío As String = "El campo no puede estar vacío"
+        ''' <summary>Los nombres de los valores de enumeración separan sus palabras con "_" (Permitir_con_aviso).</summary>
+        Friend Const MayorMenorQue As String = "_"
+    End Module
+
+End Namespace

@@ -1,0 +1,10 @@
+Namespace Módulos
+    ' Compras
+    Partial Public Module Constantes
+        ''' <summary>
+        ''' Sufijo de los parámetros que llevan los valores del registro original en las sentencias
+        ''' UPDATE de Compras ("@ccm_cod_Original").
+        ''' </summary>
+        Public Const SufijoRegistroOriginal As String = "_Original"
+    End Module
+End Namespace

@@ -1,0 +1,53 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Bancos
+
+''' <summary>
+''' Sección Bancos sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1): cada
+''' trabajo por las clases de datos de la primera versión, con el estado global que llenaría el
+''' arranque tras la licencia.
+''' </summary>
+Public Class BancosTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+    End Sub
+
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub AcreedorSeAgregaEncuentraEditaYElimina()
+        Valor("DELETE FROM banacr WHERE bacr_cod IN ('T7A','T7B')")
+        Valor("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7','RUBRO DE PRUEBA')")
+        Dim Primero As New Acreedores.Registro With {.Código = "T7A", .Nombre = "ACREEDOR UNO"}
+        Primero.Rubro.Código = "T7"
+        Primero.Domicilio.Calle = "JUAREZ"
+        Assert.Equal(1, Primero.AddRecord())
+        Assert.Equal(1, New Acreedores.Registro With {.Código = "T7B", .Nombre = "ACREEDOR DOS"}.AddRecord())
+
+        Dim Hallado As New Acreedores.Registro
+        Assert.Equal(1, Hallado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "bacr_cod='T7A'"}))
+        Assert.Equal("JUAREZ", Hallado.Domicilio.Calle)
+        Assert.Equal("RUBRO DE PRUEBA", Hallado.Rubro.Nombre)
+
+        Hallado.Nombre = "ACREEDOR EDITADO"
+        Assert.Equal(1, Hallado.UpdateRecord())
+        Assert.Equal("ACREEDOR EDITADO", Valor("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", "T7A"))
+
+        Assert.Equal(1, Hallado.DeleteRecord())
+        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM banacr WHERE bacr_cod IN ('T7A','T7B')"))
+        Valor("DELETE FROM banacr WHERE bacr_cod='T7B'")
+    End Sub
+
+End Class

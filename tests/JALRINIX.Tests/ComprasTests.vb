@@ -1,0 +1,90 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Compras
+
+''' <summary>
+''' Sección Compras sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1): cada
+''' trabajo por las clases de datos de la primera versión, con el estado global que llenaría el
+''' arranque tras la licencia (conexión y sucursal de trabajo).
+''' </summary>
+Public Class ComprasTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        Ejecutar("DELETE FROM compro WHERE cpro_cod LIKE 'T7%'")
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function NuevoProveedor(Código As String, Nombre As String) As Proveedores.Registro
+        Dim Proveedor As New Proveedores.Registro With {.Código = Código, .NombreFiscal = Nombre, .RFC = "XAXX010101000", .DíasDeCrédito = 30}
+        Assert.Equal(1, Proveedor.AddRecord())
+        Return Proveedor
+    End Function
+
+    <Fact>
+    Public Sub LosParámetrosSeLeenYSeGuardan()
+        Dim Parámetros As New Configuración.Parámetros.Registro
+        Assert.Equal(1, Parámetros.FillRecord())
+        Dim Antes = Parámetros.SolicitarDocumentos
+        Try
+            Parámetros.SolicitarDocumentos = Not Antes
+            Assert.Equal(1, Parámetros.UpdateRecord())
+            Assert.Equal(Not Antes, CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar")))
+            ' Sin cambios no se escribe nada.
+            Assert.Equal(0, Parámetros.UpdateRecord())
+        Finally
+            Ejecutar("UPDATE comcfgpar SET ccp_sol_doc=@p0", Antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LosTiposDeMovimientoSeLeenConSuFolioYSeRenombran()
+        Ejecutar("DELETE FROM folios WHERE fol_suc='01' AND fol_mod=@p0 AND fol_mov=2", Constantes.MóduloCompras)
+        Ejecutar("INSERT INTO folios (fol_suc, fol_mod, fol_mov, fol_sig) VALUES ('01', @p0, 2, 'P0007')", Constantes.MóduloCompras)
+        Dim Movimientos As New Configuración.Movimientos.Colección
+        Try
+            Assert.True(Movimientos.FillRecords() >= 2)
+            Dim Pago = Movimientos.Single(Function(m) m.Código = 2)
+            Assert.Equal("P0007", Pago.Folio)
+            Assert.Equal(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, Pago.Tipo)
+            Pago.Nombre = "PAGO T7"
+            Assert.Equal(1, Movimientos.UpdateRecords())
+            Assert.Equal("PAGO T7", Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=2"))
+        Finally
+            Ejecutar("UPDATE comcfgmov SET ccm_nom='PAGO' WHERE ccm_cod=2")
+            Ejecutar("DELETE FROM folios WHERE fol_suc='01' AND fol_mod=@p0 AND fol_mov=2", Constantes.MóduloCompras)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DosProveedoresSeAgreganEditanEncuentranYUnoSeElimina()
+        NuevoProveedor("T7A", "PROVEEDOR UNO")
+        NuevoProveedor("T7B", "PROVEEDOR DOS")
+
+        Dim Hallados As New Proveedores.Colección
+        Assert.Equal(2, Hallados.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "cpro_cod LIKE 'T7%'", .OrderBy = "cpro_cod"}))
+        Assert.Equal("PROVEEDOR DOS", Hallados(1).NombreFiscal)
+        Assert.Equal(30, Hallados(0).DíasDeCrédito)
+
+        Hallados(0).NombreFiscal = "PROVEEDOR EDITADO"
+        Assert.Equal(1, Hallados(0).UpdateRecord())
+        Assert.Equal("PROVEEDOR EDITADO", Ejecutar("SELECT cpro_nom_fis FROM compro WHERE cpro_cod='T7A'"))
+
+        Assert.Equal(1, Hallados(1).DeleteRecord())
+        Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM compro WHERE cpro_cod LIKE 'T7%'")))
+    End Sub
+
+End Class

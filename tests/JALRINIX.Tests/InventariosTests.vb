@@ -1,0 +1,82 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
+
+''' <summary>
+''' Sección Inventarios sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1): cada
+''' trabajo por las clases de datos de la primera versión, con el estado global que llenaría el
+''' arranque tras la licencia (conexión y sucursal de trabajo).
+''' </summary>
+Public Class InventariosTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        Ejecutar("INSERT IGNORE INTO invclf (iclf_cod, iclf_nom, iclf_dia_gar, iclf_app_inc) VALUES (@p0, @p1, 0, 0)", "T7", "CLASIFICACION T7")
+        Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T7%'")
+        Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T7%'")
+        Ejecutar("DELETE FROM invexi WHERE iexi_art LIKE 'T7%'")
+        Ejecutar("DELETE FROM invren WHERE iren_art LIKE 'T7%'")
+        Ejecutar("DELETE FROM invser WHERE iser_art LIKE 'T7%'")
+        Ejecutar("DELETE FROM invserhis WHERE iserh_art LIKE 'T7%'")
+        Ejecutar("DELETE FROM invdoc WHERE idoc_con LIKE 'T7%'")
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function NuevoArtículo(Código As String, Costo As Decimal) As Artículos.Registro
+        Dim Artículo As New Artículos.Registro With {.Código = Código, .Nombre = "ARTICULO " & Código, .UnidadDeCompra = "PZA",
+            .UnidadDeVenta = "PZA", .FactorDeConversión = 1, .Costo = Costo, .ControlDeExistencias = True}
+        Artículo.Clasificación.Código = "T7"
+        Assert.Equal(1, Artículo.AddRecord())
+        Return Artículo
+    End Function
+
+    <Fact>
+    Public Sub ArtículoSeAgregaConPreciosPorListaEditaYElimina()
+        NuevoArtículo("T7A", 100D)
+        Assert.Equal(1, New ListaDePrecios.Registro With {.Código = 1, .Artículo = "T7A", .Precio = 125D}.AddRecord())
+        Assert.Equal(1, New ListaDePrecios.Registro With {.Código = 2, .Artículo = "T7A", .Precio = 140D}.AddRecord())
+
+        Dim Hallado As New Artículos.Registro
+        Assert.Equal(1, Hallado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iart_cod='T7A'"}, 2))
+        Assert.Equal("ARTICULO T7A", Hallado.Nombre)
+        Assert.Equal(140D, Hallado.Precio)
+        Hallado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iart_cod='T7A'"}, 1)
+        Assert.Equal(125D, Hallado.Precio)
+
+        Hallado.Nombre = "ARTICULO EDITADO"
+        Assert.Equal(1, Hallado.UpdateRecord())
+        Assert.Equal("ARTICULO EDITADO", Ejecutar("SELECT iart_nom FROM invart WHERE iart_cod=@p0", "T7A"))
+
+        Assert.Equal(1, Hallado.DeleteRecord())
+        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM invart WHERE iart_cod=@p0", "T7A"))
+    End Sub
+
+    <Fact>
+    Public Sub NúmeroDeSerieSeRegistraUnaSolaVezPorArtículo()
+        NuevoArtículo("T7S", 10D)
+        Assert.Equal(1, New Series.Registro With {.Artículo = "T7S", .Serie = "SN-0001", .EnSucursal = "01"}.AddRecord())
+        Assert.Throws(Of MySqlException)(Function() New Series.Registro With {.Artículo = "T7S", .Serie = "SN-0001", .EnSucursal = "01"}.AddRecord())
+
+        Dim Lista As New Series.Colección
+        Assert.Equal(1, Lista.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "iser_art='T7S'"}))
+        Lista(0).EnSucursal = "02"
+        Assert.Equal(1, Lista.UpdateRecords())
+        Assert.Equal("02", Ejecutar("SELECT iser_suc FROM invser WHERE iser_art=@p0 AND iser_ser=@p1", "T7S", "SN-0001"))
+        Assert.Equal(1, Lista.DeleteRecords())
+        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM invser WHERE iser_art=@p0", "T7S"))
+    End Sub
+
+End Class

@@ -1,0 +1,89 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta
+
+''' <summary>
+''' Punto de venta (issue 14) sobre la base sembrada por sql/crear-base.sh y sql/14-puntodeventa.sql:
+''' cada trabajo por las clases de datos de la primera versión, con el estado global del arranque.
+''' </summary>
+Public Class PuntoDeVentaTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    Private Const Caja As String = "T14"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+    End Sub
+
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Movimiento(Tipo As Enumeraciones.TipoMovimientosEnum, Total As Decimal, Comentario As String) As Efectivo.Registro
+        Dim Registro As New Efectivo.Registro With {.Caja = Caja, .Tipo = CShort(Tipo), .Fecha = Now, .Comentario = Comentario, .Total = Total}
+        Registro.Sucursal.Código = "01"
+        Return Registro
+    End Function
+
+    <Fact>
+    Public Sub EntradaYSalidaDeEfectivoSeRegistranYSeLeenConSuSucursal()
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
+        Assert.Equal(1, Movimiento(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo, 500D, "FONDO DE CAJA").AddRecord())
+        Assert.Equal(1, Movimiento(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, 120.5D, "PAGO A PROVEEDOR").AddRecord())
+
+        Dim Leídos As New Efectivo.Colección
+        Assert.Equal(2, Leídos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "pvefe_caj='" & Caja & "'", .OrderBy = "pvefe_tip"}))
+        Assert.Equal("MATRIZ", Leídos(0).Sucursal.Nombre)
+        Assert.Equal(CShort(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo), Leídos(0).Tipo)
+        Assert.Equal(500D, Leídos(0).Total)
+        Assert.Equal("PAGO A PROVEEDOR", Leídos(1).Comentario)
+        Assert.Equal(120.5D, Leídos(1).Total)
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
+    End Sub
+
+    <Fact>
+    Public Sub TicketEnEsperaSeGuardaSeRecuperaYSeBorra()
+        Valor("DELETE FROM pvtatem WHERE pvtem_caj=@p0", Caja)
+        Dim Espera As New Temporales.Registro With {.Sucursal = "01", .Caja = Caja, .Nombre = "MESA 4", .Información = "ART1|2|10.00"}
+        Assert.Equal(1, Espera.AddRecord())
+
+        Dim Recuperado As New Temporales.Registro
+        Assert.Equal(1, Recuperado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "pvtem_caj='" & Caja & "' AND pvtem_nom='MESA 4'"}))
+        Assert.Equal("ART1|2|10.00", Recuperado.Información)
+
+        Assert.Equal(1, Recuperado.DeleteRecord())
+        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM pvtatem WHERE pvtem_caj=@p0", Caja))
+    End Sub
+
+    <Fact>
+    Public Sub TiposDeMovimientoSeLeenYGuardanSoloLoCambiado()
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Assert.Equal(1, Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "pvcm_cod=1"}))
+        Dim Anterior = Tipos(0).Nombre
+        Assert.Equal(0, Tipos.UpdateRecords())
+
+        Tipos(0).Nombre = "VENTA EDITADA"
+        Assert.Equal(1, Tipos.UpdateRecords())
+        Assert.Equal("VENTA EDITADA", Valor("SELECT pvcm_nom FROM pvtacfgmov WHERE pvcm_cod=1"))
+        Tipos(0).Nombre = Anterior
+        Tipos.UpdateRecords()
+    End Sub
+
+    <Fact>
+    Public Sub ParámetrosDePuntoDeVentaSeLeen()
+        Valor("UPDATE pvtacfgpar SET pvcp_fac_art=@p0", "VARIOS")
+        Dim Parámetros As New Configuración.Parámetros.Registro
+        Assert.Equal(1, Parámetros.FillRecord())
+        Assert.Equal("VARIOS", Parámetros.ArtículoFacturación)
+        Assert.True(Parámetros.PagoTotalDefault)
+        Valor("UPDATE pvtacfgpar SET pvcp_fac_art=''")
+    End Sub
+
+End Class

@@ -1,0 +1,94 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
+
+''' <summary>
+''' Sección Ventas sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1): cada
+''' trabajo por las clases de datos de la primera versión, con el estado global que llenaría el
+''' arranque tras la licencia.
+''' </summary>
+Public Class VentasTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad = "zenritor"
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+    End Sub
+
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function NuevoCliente(Código As String, Nombre As String) As Clientes.Registro
+        Valor("DELETE FROM vencli WHERE vcli_cod=@p0", Código)
+        Dim Cliente As New Clientes.Registro With {.Código = Código, .NombreFiscal = Nombre, .RFC = "XAXX010101000"}
+        Cliente.Tipo.Código = "01"
+        Cliente.Giro.Código = "01"
+        Cliente.RégimenFiscal.Código = "616"
+        Return Cliente
+    End Function
+
+    <Fact>
+    Public Sub ClienteSeAgregaEncuentraPorNombreEditaYElimina()
+        Dim Nuevo = NuevoCliente("T7V01", "CLIENTE DE PRUEBA VENTAS")
+        Nuevo.Domicilio.Calle = "MORELOS"
+        Assert.Equal(1, Nuevo.AddRecord())
+
+        Dim Hallados As New Clientes.Colección
+        Assert.Equal(1, Hallados.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vcli_nom_fis LIKE '%PRUEBA VENTAS%'"}))
+        Dim Hallado = Hallados(0)
+        Assert.Equal("T7V01", Hallado.Código)
+        Assert.Equal("MORELOS", Hallado.Domicilio.Calle)
+        Assert.Equal("GENERAL", Hallado.Tipo.Nombre)
+
+        Hallado.NombreFiscal = "CLIENTE EDITADO"
+        Assert.Equal(1, Hallado.UpdateRecord())
+        Assert.Equal("CLIENTE EDITADO", Valor("SELECT vcli_nom_fis FROM vencli WHERE vcli_cod=@p0", "T7V01"))
+
+        Assert.Equal(1, Hallado.DeleteRecord())
+        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM vencli WHERE vcli_cod=@p0", "T7V01"))
+    End Sub
+
+    <Fact>
+    Public Sub TipoYGiroDeClienteSeAgreganYEliminan()
+        Valor("DELETE FROM vencfgtip WHERE vct_cod=@p0", "T7")
+        Valor("DELETE FROM vencfggir WHERE vcg_cod=@p0", "T7")
+        Dim Tipo As New Configuración.Tipos.Registro With {.Código = "T7", .Nombre = "MAYORISTA"}
+        Assert.Equal(1, Tipo.AddRecord())
+        Dim Giro As New Configuración.Giros.Registro With {.Código = "T7", .Nombre = "FERRETERIA"}
+        Assert.Equal(1, Giro.AddRecord())
+        Assert.Equal("MAYORISTA", Valor("SELECT vct_nom FROM vencfgtip WHERE vct_cod=@p0", "T7"))
+        Assert.Equal("FERRETERIA", Valor("SELECT vcg_nom FROM vencfggir WHERE vcg_cod=@p0", "T7"))
+        Assert.Equal(1, Tipo.DeleteRecord())
+        Assert.Equal(1, Giro.DeleteRecord())
+    End Sub
+
+    <Fact>
+    Public Sub TiposDeMovimientoSeLeenConSuFolioYSeEditan()
+        Valor("DELETE FROM folios WHERE fol_suc='01' AND fol_mod=@p0 AND fol_mov=2", ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas)
+        Valor("INSERT INTO folios (fol_suc,fol_mod,fol_mov,fol_sig) VALUES ('01',@p0,2,'P0007')", ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas)
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Try
+            Assert.Equal(2, Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.OrderBy = "vcm_cod"}))
+            Assert.Equal("PAGO", Tipos(1).Nombre)
+            Assert.Equal("P0007", Tipos(1).Folio)
+
+            Tipos(1).Nombre = "ABONO"
+            Assert.Equal(1, Tipos.UpdateRecords())
+            Assert.Equal("ABONO", Valor("SELECT vcm_nom FROM vencfgmov WHERE vcm_cod=2"))
+        Finally
+            Valor("UPDATE vencfgmov SET vcm_nom='PAGO' WHERE vcm_cod=2")
+            Valor("DELETE FROM folios WHERE fol_suc='01' AND fol_mod=@p0 AND fol_mov=2", ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas)
+        End Try
+    End Sub
+
+End Class
