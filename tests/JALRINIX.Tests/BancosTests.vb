@@ -50,4 +50,18 @@ Public Class BancosTests
         Valor("DELETE FROM banacr WHERE bacr_cod='T7B'")
     End Sub
 
+    <Fact>
+    Public Sub ParámetrosDeBancosSeGuardan()
+        Dim Antes = Valor("SELECT bcp_val_sal FROM bancfgpar")
+        Dim Parámetros As New Configuración.Parámetros.Registro
+        Assert.Equal(1, Parámetros.FillRecord())
+        Parámetros.ValidarSaldo = Enumeraciones.TipoValidaciónEnum.Bloquear
+        Try
+            Assert.Equal(1, Parámetros.UpdateRecord())
+            Assert.Equal(2, CInt(Valor("SELECT bcp_val_sal FROM bancfgpar")))
+        Finally
+            Valor("UPDATE bancfgpar SET bcp_val_sal=@p0", Antes)
+        End Try
+    End Sub
+
 End Class

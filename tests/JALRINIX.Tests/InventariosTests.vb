@@ -44,27 +44,6 @@ Public Class InventariosTests
     End Function
 
     <Fact>
-    Public Sub ArtículoSeAgregaConPreciosPorListaEditaYElimina()
-        NuevoArtículo("T7A", 100D)
-        Assert.Equal(1, New ListaDePrecios.Registro With {.Código = 1, .Artículo = "T7A", .Precio = 125D}.AddRecord())
-        Assert.Equal(1, New ListaDePrecios.Registro With {.Código = 2, .Artículo = "T7A", .Precio = 140D}.AddRecord())
-
-        Dim Hallado As New Artículos.Registro
-        Assert.Equal(1, Hallado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iart_cod='T7A'"}, 2))
-        Assert.Equal("ARTICULO T7A", Hallado.Nombre)
-        Assert.Equal(140D, Hallado.Precio)
-        Hallado.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iart_cod='T7A'"}, 1)
-        Assert.Equal(125D, Hallado.Precio)
-
-        Hallado.Nombre = "ARTICULO EDITADO"
-        Assert.Equal(1, Hallado.UpdateRecord())
-        Assert.Equal("ARTICULO EDITADO", Ejecutar("SELECT iart_nom FROM invart WHERE iart_cod=@p0", "T7A"))
-
-        Assert.Equal(1, Hallado.DeleteRecord())
-        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM invart WHERE iart_cod=@p0", "T7A"))
-    End Sub
-
-    <Fact>
     Public Sub NúmeroDeSerieSeRegistraUnaSolaVezPorArtículo()
         NuevoArtículo("T7S", 10D)
         Assert.Equal(1, New Series.Registro With {.Artículo = "T7S", .Serie = "SN-0001", .EnSucursal = "01"}.AddRecord())
@@ -77,6 +56,34 @@ Public Class InventariosTests
         Assert.Equal("02", Ejecutar("SELECT iser_suc FROM invser WHERE iser_art=@p0 AND iser_ser=@p1", "T7S", "SN-0001"))
         Assert.Equal(1, Lista.DeleteRecords())
         Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM invser WHERE iser_art=@p0", "T7S"))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteFijaLaExistencia()
+        NuevoArtículo("T7E", 10D)
+        Dim Existencia As New Existencias.Registro With {.Sucursal = "01", .Artículo = "T7E"}
+        Existencia.InicializaRegistro()
+        Existencia.Existencia = 8D
+        Assert.Equal(1, Existencia.UpdateRecord())
+        Assert.Equal(8D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc=@p0 AND iexi_art=@p1", "01", "T7E")))
+
+        Dim Leída As New Existencias.Registro
+        Assert.Equal(1, Leída.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iexi_suc='01' AND iexi_art='T7E'"}))
+        Leída.Existencia = 3D
+        Assert.Equal(1, Leída.UpdateRecord())
+        Assert.Equal(3D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc=@p0 AND iexi_art=@p1", "01", "T7E")))
+    End Sub
+
+    <Fact>
+    Public Sub PrecioPorListaTomaElMargenDelArtículoAntesQueElDeSuClasificaciónYElDeLaLista()
+        Dim Lista As New ListaDePrecios.Nombres.Registro With {.Código = 1, .Margen = 10D, .Tipo = Enumeraciones.TipoMargenEnum.Porcentaje}
+        Dim Márgenes As New ListaDeMárgenes.Colección From {
+            New ListaDeMárgenes.Registro With {.ListaDePrecios = 1, .Catálogo = "Clasificación", .CódigoRegistro = "T7", .Margen = 20D, .Tipo = Enumeraciones.TipoMargenEnum.Porcentaje},
+            New ListaDeMárgenes.Registro With {.ListaDePrecios = 1, .Catálogo = "Artículo", .CódigoRegistro = "T7A", .Margen = 5D, .Tipo = Enumeraciones.TipoMargenEnum.Importe}}
+
+        Assert.Equal(105.0, Artículos.Registro.CalcularPrecioCostoMasMargen("T7A", "T7", 100.0, Lista, Márgenes), 6)
+        Assert.Equal(120.0, Artículos.Registro.CalcularPrecioCostoMasMargen("T7B", "T7", 100.0, Lista, Márgenes), 6)
+        Assert.Equal(110.0, Artículos.Registro.CalcularPrecioCostoMasMargen("T7C", "OTRA", 100.0, Lista, Márgenes), 6)
     End Sub
 
 End Class

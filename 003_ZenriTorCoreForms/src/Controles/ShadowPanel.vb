@@ -17,6 +17,7 @@ Public Class ShadowPanel
         Caja = Sombra : Gradientes = Sombra ' Generales (007)
         Encendido = Brillo : Circular = Sombra ' Inicio (007)
         Normal = Sombra : Inset = Sombra : ForwardDiagonal = Sombra : Efecto02Diagonal = Sombra ' Compras (007)
+        Sombreado = Sombra : LinearHorizontal = Sombra ' Bancos y Cooperativas (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

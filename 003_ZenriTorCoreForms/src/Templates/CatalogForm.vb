@@ -28,6 +28,7 @@ Public Class CatalogForm
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
+        Elimino = Eliminar ' Bancos (007)
     End Enum
 
     ''' <summary>
@@ -79,7 +80,8 @@ Public Class CatalogForm
         Inicio = Ninguna : Normal = Mostrando : Editar = Capturando1 : Edición = Capturando1 : Visualizar = Capturando4 : Selección = Capturando2 : Elemento = Capturando5 : SelecciónRegistro = Capturando2 : RenderizarInformación = Capturando3 ' Generales (007)
         Nada = Ninguna : FormularioCero = Ninguna : Inicializando = Ninguna : Desactivar = Ninguna : VerInformaciónGeneral = Ninguna : Nuevo = Capturando1 : Operaciones_Directas = Capturando1 : FormularioUno = Capturando1 : EscribirBúsqueda = Capturando1 : BuscarRegistro = Capturando1 : PreparadoParaAgregarSoloLectura = Capturando1 : Inicializar = Capturando1 : Nombre = Capturando2 : Agregar_Registro = Capturando2 : FormularioDos = Capturando2 : AgregandoRegistro = Capturando2 : PreparadoParaAgregarEditable = Capturando2 : Consultar = Capturando2 : Adicionando = Capturando2 : VerInformación = Capturando2 : VisualizaInformación = Mostrando : Prooceso_Hilo_en_Segundo_plano = Mostrando : FormularioOnce = Mostrando : MostrarInformación = Mostrando : MostrandoRegistro = Mostrando : DesplegandoRegistro = Mostrando : CargarInformación = Mostrando : MostrandoInformación = Mostrando : CargandoFormulario = Capturando3 : SolicitandoConfirmaciónSobrescritura = Capturando5 : EditandoInformación = Capturando6 : EliminandoRegistro = Capturando7 : SolicitandoConfirmaciónImpresión = Capturando8 : Impresión = Capturando9 : SolicitandoConfirmaciónEliminación = Capturando10 ' SAT (007)
         Ninguno = Ninguna : Buscar = Capturando1 : EndUserLicenseAggrement = Mostrando : ListarTodos = Mostrando ' Punto de venta (007)
-        cfnSinDefinir = Ninguna : cfnNuevo = Capturando2 : cfnMostrar = Mostrando : Predeterminada = Ninguna : Retener = Capturando1 : Agregar = Capturando2 : Modificación = Capturando2 : Substituir = Capturando2 : Eliminar = Capturando7 : NuevoRegistro = Capturando2 : Consulta = Mostrando ' Compras (007)
+        cfnSinDefinir = Ninguna : cfnNuevo = Capturando2 : cfnMostrar = Mostrando : Predeterminada = Ninguna : Retener = Capturando1 : Agregar = Capturando2 : Modificación = Capturando2 : Substituir = Capturando2 : Eliminar = Capturando7 : NuevoRegistro = Mostrando : Consulta = Ninguna ' Compras (007)
+        Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
     End Enum
 
     ''' <summary>

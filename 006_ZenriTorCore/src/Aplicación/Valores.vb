@@ -67,15 +67,16 @@ Namespace Aplicación
 
     ''' <summary>
     ''' Derechos dentro del bloque de una aplicación en los parámetros de usuarios y grupos; se
-    ''' guardan los derechos negados, en mayúsculas.
+    ''' guardan los derechos negados, en mayúsculas. Usuarios los une quitando el último carácter del
+    ''' texto antes de añadir el siguiente, así que cada uno va entre el mismo separador.
     ''' </summary>
     Public NotInheritable Class Parámetros
-        Public Shared Property Ver As String = "VER"
-        Public Shared Property Grabar As String = "GRABAR"
-        Public Shared Property Agregar As String = "AGREGAR"
-        Public Shared Property Editar As String = "EDITAR"
-        Public Shared Property Eliminar As String = "ELIMINAR"
-        Public Shared Property Imprimir As String = "IMPRIMIR"
+        Public Shared Property Ver As String = "|R|"
+        Public Shared Property Grabar As String = "|G|"
+        Public Shared Property Agregar As String = "|C|"
+        Public Shared Property Editar As String = "|U|"
+        Public Shared Property Eliminar As String = "|D|"
+        Public Shared Property Imprimir As String = "|P|"
     End Class
 
     ''' <summary>Nombres de las acciones de los parámetros del usuario (NOMBRE=valor).</summary>

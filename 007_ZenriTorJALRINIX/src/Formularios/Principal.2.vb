@@ -446,7 +446,7 @@ Namespace Formularios
         End Sub
 
         ''' <summary>
-        ''' Serves both TareaIniciada and EjecutaTarea and sets the legend for task Numero.
+        ''' Serves TareaIniciada and sets the legend for task Numero.
         ''' </summary>
         Private Sub SplashScreen_EjecutaTarea(Numero As Integer, ByRef Leyenda As String)
             If Numero = 1 Then

@@ -6,5 +6,7 @@ Namespace Módulos
         ''' UPDATE de Compras ("@ccm_cod_Original").
         ''' </summary>
         Public Const SufijoRegistroOriginal As String = "_Original"
+        ''' <summary>Estado de la barra al terminar una operación.</summary>
+        Public Const MensajeEstadoListo As String = "Listo"
     End Module
 End Namespace

@@ -11,5 +11,16 @@ Namespace Módulos
         Public EstiloSuperTooltip As String = "SuperTooltip"
         Public InformationBarTítuloEstilo As String = "InformationBarTítulo"
         Public InformationBarDescripciónEstilo As String = "InformationBarDescripción"
+        ' Búsquedas (007): sufijos de los valores que guarda en el registro de Windows por columna.
+        Public ClaveMostrar As String = "Mostrar"
+        Public ClaveAncho As String = "Ancho"
+        Public MensajeOperaciónCorrecta As String = "Operación realizada correctamente."
+
+        ''' <summary>Variables que las sentencias WHERE de las búsquedas llevan para sustituir al ejecutarse.</summary>
+        Public NotInheritable Class Variables
+            Public Const nvFechas As String = "@FechaInicial"
+            Public Const nvFechae As String = "@FechaFinal"
+            Public Const nvFiltro As String = "@Filtro"
+        End Class
     End Module
 End Namespace

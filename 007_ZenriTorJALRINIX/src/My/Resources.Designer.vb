@@ -4441,8 +4441,7 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hen() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return ""
+            Return "hen"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hgs() As String
@@ -4470,8 +4469,7 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hng() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "pes_cat,pes_cod,pes_par"
+            Return "hng"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function hni() As String
@@ -4647,8 +4645,7 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function kdd() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "@Código"
+            Return "kdd"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function kri() As String
@@ -4656,8 +4653,7 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function ota() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "SELECT "
+            Return "ota"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function otw() As String
@@ -4681,8 +4677,7 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pfo() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "@Catálogo"
+            Return "pfo"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkj() As String
@@ -4690,28 +4685,23 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pks() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "pes_cat"
+            Return "pks"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkt() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "pes_cod"
+            Return "pkt"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pku() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "pes_par"
+            Return "pku"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkv() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "@Parámetros"
+            Return "pkv"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkw() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return " FROM parametrosespeciales"
+            Return "pkw"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkx() As String
@@ -4719,18 +4709,15 @@ Namespace My.Resources
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pky() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "INSERT INTO parametrosespeciales (pes_cat,pes_cod,pes_par) VALUES (@Catálogo,@Código,@Parámetros) ON DUPLICATE KEY UPDATE pes_par=@Parámetros"
+            Return "pky"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pkz() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "INSERT INTO parametrosespeciales (pes_cat,pes_cod,pes_par) VALUES (@Catálogo,@Código,@Parámetros)"
+            Return "pkz"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function pla() As String
-            ' Inventarios: value its use (Comunes.ParámetrosEspeciales) fixes.
-            Return "DELETE FROM parametrosespeciales WHERE pes_cat=@Catálogo AND pes_cod=@Código"
+            Return "pla"
         End Function
         ''' <summary>Hidden text: returns its own name.</summary>
         Friend Shared Function plb() As String

@@ -11,7 +11,6 @@ Namespace Formularios.Bancos
 
 #Region "Atributos"
 
-        Public WithEvents objRegistro As Database.Módulos.Bancos.Acreedores.Registro
 
         Dim coloricon = Nothing
         Dim coloriconstr As String = ""

@@ -419,7 +419,7 @@ Namespace Formularios.Bancos
         ''' Dispatches a selection by the control that reported it. Select Case True runs only the
         ''' first case whose condition holds.
         ''' </summary>
-        Private Sub SeleccionarRegistro(sender As Object, Registro As Object) Handles Me.FormClosing
+        Private Sub SeleccionarRegistro(sender As Object, Registro As Object) Handles ctrCódigo.RegistroChanged, ctrRubro.RegistroChanged
 
             Select Case True
 

@@ -9,8 +9,7 @@ Namespace Formularios.Compras
         Friend Const MensajeCambiosSinGuardar As String = "Cambios sin guardar"
         Friend Const MensajeListoParaComenzar As String = "Listo para comenzar"
         Friend Const MensajeCampoVacío As String = "El campo no puede estar vacío"
-        ''' <summary>Los nombres de los valores de enumeración separan sus palabras con "_" (Permitir_con_aviso).</summary>
-        Friend Const MayorMenorQue As String = "_"
+        Friend Const MayorMenorQue As String = "<>"
     End Module
 
 End Namespace

@@ -10,7 +10,7 @@ Namespace Formularios.Compras
     Partial Public Class Proveedores
         Inherits CatalogForm
 
-        Private Sub UI_Load(sender As Object, e As EventArgs)
+        Private Sub UI_Load(sender As Object, e As EventArgs) Handles Me.Load
             Cursor = Cursors.WaitCursor
 
             'Tomamos los permisos
@@ -41,7 +41,7 @@ Namespace Formularios.Compras
             Refresh()
         End Sub
 
-        Private Sub UI_Shown(sender As Object, e As EventArgs)
+        Private Sub UI_Shown(sender As Object, e As EventArgs) Handles Me.Shown
             ' Picks the working mode from the permissions, keeping the current mode when the user
             ' may still use it. Otherwise the next allowed mode is taken in a fixed rotation: add,
             ' edit, delete. If no permission is granted, the mode ends as Ninguna. Consultar is
@@ -100,7 +100,7 @@ Namespace Formularios.Compras
             If Not ctrBackgroundWorker.IsBusy Then ctrBackgroundWorker.RunWorkerAsync(oOperación)
         End Sub
 
-        Private Sub UI_KeyPress(sender As Object, e As KeyPressEventArgs)
+        Private Sub UI_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
             If e.KeyChar = Convert.ToChar(Keys.Enter) Then
                 ' Marking Enter handled stops the default key behaviour, and the focus moves on as
                 ' Tab would.
@@ -148,7 +148,7 @@ Namespace Formularios.Compras
             End If
         End Sub
 
-        Private Sub UI_KeyDown(sender As Object, e As KeyEventArgs)
+        Private Sub UI_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
             Select Case e.KeyCode
                 Case Keys.F6
                     e.Handled = True
@@ -171,7 +171,7 @@ Namespace Formularios.Compras
             End Select
         End Sub
 
-        Private Sub UI_FormClosing(sender As Object, e As FormClosingEventArgs)
+        Private Sub UI_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             ' Closing is refused while the load is running.
             If ctrBackgroundWorker.IsBusy Then
                 e.Cancel = True

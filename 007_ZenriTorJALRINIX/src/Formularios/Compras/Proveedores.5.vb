@@ -22,7 +22,7 @@ Namespace Formularios.Compras
 
 #Region "Métodos privados"
 
-        Private Sub cnr()
+        Private Sub cnr() Handles Me.ToolBarItemActionChange
 
             Select Case FormularioAcción
                 Case FormularioAcciónEnum.Inicio
@@ -217,7 +217,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub cns()
+        Private Sub cns() Handles Me.DatabaseActionChanged
 
             Select Case DatabaseAcción
 

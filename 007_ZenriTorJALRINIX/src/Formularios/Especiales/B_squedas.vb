@@ -240,7 +240,7 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
     '
     Me.Refresh()
     '
-    TiempoInicialBúsqueda = Timer
+    TiempoInicialBúsqueda = DateAndTime.Timer
     Dim Folio As String = Mensajes.MensajeVacío
     'da salida a los datos comunes de los primeros dos argumentos
     For Each clm As DevComponents.AdvTree.ColumnHeader In Me.ctrListado.Columns
@@ -440,7 +440,7 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
           If Argumento.Resultado IsNot Nothing Then Me.ctrListado.DataSource = Argumento.Resultado '- actualiza resultado al grid
           ' Timer counts seconds since midnight, so the elapsed time is the difference: 3601.25
           ' minus 3600.00 is shown as 1.25.
-          TiempoFinalBúsqueda = Timer
+          TiempoFinalBúsqueda = DateAndTime.Timer
           '
           Dim Registros As Integer = Me.ctrListado.Nodes.Count
           Me.ctrStatusBarMessage.Text = Idioma.Mensajes.MensajeInicialSatisfactoria & FormatNumber(Registros, 0) & IIf(Registros = 1, Mensajes.MensajeSingularRegistro, MensajePlural) & Mensajes.MensajeInicialEncontrado & FormatNumber(Me.TiempoFinalBúsqueda - Me.TiempoInicialBúsqueda, 2) & Idioma.Mensajes.MensajeInicialTiempo

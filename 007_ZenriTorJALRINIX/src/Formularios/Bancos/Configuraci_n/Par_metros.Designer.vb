@@ -114,7 +114,7 @@ Partial Class Parámetros
         '
         'ctrInformationBar
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, Global.ZenriTor.JALRINIX.My.Resources.Information_16)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, NameOf(Global.ZenriTor.JALRINIX.My.Resources.Information_16))
         Me.ctrInformationBar.Size = New System.Drawing.Size(561, 40)
         '
         'ctrPanelWorkArea

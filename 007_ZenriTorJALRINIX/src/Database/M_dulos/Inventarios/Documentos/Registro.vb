@@ -7,14 +7,14 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Comunes
 
 Namespace Database.Módulos.Inventarios.Documentos
   ''' <summary>
-  ''' One row of inv_doc, together with its lines and serial numbers. RegistroOriginal holds the
+  ''' One row of invdoc, together with its lines and serial numbers. RegistroOriginal holds the
   ''' last loaded or saved values, and updates are computed against it.
   ''' </summary>
   Public Class Registro
     Inherits Estructura
 
     Public Event EstatusChanged(Estatus As String)
-#Region "Datos de la tabla inv_doc - Adicionales"
+#Region "Datos de la tabla invdoc - Adicionales"
 
     ''' <summary>
     ''' Returns the next folio stored for a branch, the inventory module and a movement type. If
@@ -32,7 +32,7 @@ Namespace Database.Módulos.Inventarios.Documentos
         ' Tipo is an Integer, so CStr produces only a number. Sucursal is escaped because it sits
         ' inside double quotes.
         Call F.FillRecord(New Parámetros With {
-                         .Where = " frec_suc = """ + MySqlHelper.EscapeString(Sucursal) + """ AND frec_mod = """ + Constantes.MóduloInventarios + """ AND frec_mov = " + CStr(Tipo),
+                         .Where = " fol_suc = """ + MySqlHelper.EscapeString(Sucursal) + """ AND fol_mod = """ + Constantes.MóduloInventarios + """ AND fol_mov = " + CStr(Tipo),
                          .NúmeroRegistros = 1})
 
         If F.Siguiente <> Texto.Vacío Then
@@ -55,7 +55,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
 #End Region
 
-#Region "Datos de la tabla inv_doc"
+#Region "Datos de la tabla invdoc"
 
     ''' <summary>
     ''' GetSentenciaUpdate dereferences this, so it must be set by InicializaRegistro first.
@@ -157,7 +157,7 @@ Namespace Database.Módulos.Inventarios.Documentos
     End Sub
 
     ''' <summary>
-    ''' Reads from the working branch's inv_doc_ table, while insert, update and delete use inv_doc.
+    ''' Reads the working branch's rows of invdoc, with their movement type from invcfgmov.
     ''' A custom ListaCampos must still supply every column that FillRecordFromDataReader reads,
     ''' because the reader throws on a missing column.
     ''' </summary>
@@ -165,9 +165,8 @@ Namespace Database.Módulos.Inventarios.Documentos
                                               Optional Parámetros As Parámetros = Nothing) As String
 
       Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCampos _
-                                  + " FROM inv_doc_" + VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código _
-                                  + " JOIN inv_con_mov ON idoc_suc = icm_suc AND idoc_tip = icm_cod " _
-                                  + " WHERE icm_mod = """ + Constantes.MóduloInventarios + """", Parámetros, ServidoresEnum.MySql, True)
+                                  + " FROM invdoc JOIN invcfgmov ON idoc_tip = icm_cod " _
+                                  + " WHERE idoc_suc = """ + MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) + """", Parámetros, ServidoresEnum.MySql, True)
 
     End Function
 
@@ -175,20 +174,20 @@ Namespace Database.Módulos.Inventarios.Documentos
                                                            Optional Parámetros As Parámetros = Nothing) As String
 
       Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCamposForFindRecord _
-                                  + " FROM inv_doc" _
-                                  + " JOIN inv_con_mov ON idoc_suc = icm_suc AND idoc_tip = icm_cod ", Parámetros, ServidoresEnum.MySql, True)
+                                  + " FROM invdoc" _
+                                  + " JOIN invcfgmov ON idoc_tip = icm_cod ", Parámetros, ServidoresEnum.MySql, True)
 
     End Function
 
     Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Parámetros = Nothing) As String
 
-      Return Core.Database.Funciones.GetSentenciaSelect(" SELECT * FROM SP_Select_inv_doc(" + CStr(5) + "," + CStr(6) + ")", Parámetros, ServidoresEnum.MySql, True)
+      Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCamposForReports + " FROM invdoc JOIN invcfgmov ON idoc_tip = icm_cod", Parámetros, ServidoresEnum.MySql, True)
 
     End Function
 
     Public Shared Function GetSentenciaInsert() As String
 
-      Return "INSERT INTO inv_doc" _
+      Return "INSERT INTO invdoc" _
       + "(idoc_suc,idoc_tip,idoc_fol,idoc_fch,idoc_sta,idoc_con,idoc_imp,idoc_ref_mod,idoc_ref_tip,idoc_ref_fol,idoc_ref_esp,idoc_fch_can) " _
       + "VALUES (@Sucursal,@Tipo,@Folio,@Fecha,@Estatus,@Concepto,@Importe,@ReferenciaMódulo,@ReferenciaTipo,@ReferenciaFolio,@ReferenciaEspecial,@FechaDeCancelación)"
 
@@ -196,7 +195,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     Public Shared Function GetSentenciaDelete() As String
 
-      Return "DELETE FROM inv_doc WHERE idoc_suc = @Sucursal AND idoc_tip = @Tipo AND idoc_fol = @Folio"
+      Return "DELETE FROM invdoc WHERE idoc_suc = @Sucursal AND idoc_tip = @Tipo AND idoc_fol = @Folio"
 
     End Function
 
@@ -222,7 +221,7 @@ Namespace Database.Módulos.Inventarios.Documentos
       OrElse Me.FechaDeCancelación <> Me.RegistroOriginal.FechaDeCancelación _
       Then
 
-        GetSentenciaUpdate = "UPDATE inv_doc SET "
+        GetSentenciaUpdate = "UPDATE invdoc SET "
 
         If Me.Sucursal.Código <> Me.RegistroOriginal.Sucursal.Código Then GetSentenciaUpdate += "idoc_suc = @Sucursal,"
         If Me.Tipo.Código <> Me.RegistroOriginal.Tipo.Código Then GetSentenciaUpdate += "idoc_tip = @Tipo,"
@@ -249,7 +248,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     Public Shared Function GetSentenciaCancel() As String
 
-      Return "UPDATE inv_doc" _
+      Return "UPDATE invdoc" _
         + " SET idoc_sta = """ + Constantes.EstatusCancelado + """," _
         + " idoc_fch_can = @FechaDeCancelación" _
         + " WHERE idoc_suc = @Sucursal AND idoc_tip = @Tipo AND idoc_fol = @Folio"
@@ -660,7 +659,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                   ' document.
                   If Objeto.Tipo.Código = 6 Then
                     Call MySqlComando.Parameters.AddWithValue("@SucursalAnterior", Objeto.ReferenciaEspecial)
-                    MySqlSentencia = "UPDATE inv_ser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie AND iser_suc = @SucursalAnterior"
+                    MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie AND iser_suc = @SucursalAnterior"
                   Else
                     MySqlSentencia = Series.Registro.GetSentenciaInsert()
                   End If
@@ -735,7 +734,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                   ' The serial leaves this branch. The WHERE clause requires that it is here now.
                   Call MySqlComando.Parameters.AddWithValue("@SucursalNueva", Nothing)
 
-                  MySqlSentencia = "UPDATE inv_ser SET iser_suc = @SucursalNueva WHERE iser_art = @Artículo AND iser_ser = @Serie AND iser_suc = @SucursalSerie"
+                  MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalNueva WHERE iser_art = @Artículo AND iser_ser = @Serie AND iser_suc = @SucursalSerie"
                   MySqlComando.CommandText = MySqlSentencia
 
                   ' The serial must currently belong to this branch. Otherwise no row matches and
@@ -885,11 +884,11 @@ Namespace Database.Módulos.Inventarios.Documentos
             ' rows.
             Dim HistóricoCompras As New Series.Histórico.Colección
 
-            Call HistóricoCompras.FillRecords(New Parámetros With {.Where = "iseh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
-                                                                           """ AND iseh_ori_mod = """ + Constantes.MóduloCompras +
-                                                                           """ AND iseh_ori_tip = " + CStr(Objeto.ReferenciaTipo) +
-                                                                           " AND iseh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.ReferenciaFolio) +
-                                                                           """ AND iseh_ori_esp = """ + MySqlHelper.EscapeString(Objeto.ReferenciaEspecial) + """"})
+            Call HistóricoCompras.FillRecords(New Parámetros With {.Where = "iserh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
+                                                                           """ AND iserh_ori_mod = """ + Constantes.MóduloCompras +
+                                                                           """ AND iserh_ori_tip = " + CStr(Objeto.ReferenciaTipo) +
+                                                                           " AND iserh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.ReferenciaFolio) +
+                                                                           """ AND iserh_ori_esp = """ + MySqlHelper.EscapeString(Objeto.ReferenciaEspecial) + """"})
 
             For Each Histórico As Series.Histórico.Registro In HistóricoCompras
 
@@ -911,11 +910,11 @@ Namespace Database.Módulos.Inventarios.Documentos
             ' history.
             Dim HistóricoVentas As New Series.Histórico.Colección
 
-            Call HistóricoVentas.FillRecords(New Parámetros With {.Where = "iseh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
-                                                                          """ AND iseh_ori_mod = """ + Constantes.MóduloVentas +
-                                                                          """ AND iseh_ori_tip = " + CStr(Objeto.ReferenciaTipo) +
-                                                                          " AND iseh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.ReferenciaFolio) +
-                                                                          """ AND iseh_ori_esp = """ + MySqlHelper.EscapeString(Objeto.ReferenciaEspecial) + """"})
+            Call HistóricoVentas.FillRecords(New Parámetros With {.Where = "iserh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
+                                                                          """ AND iserh_ori_mod = """ + Constantes.MóduloVentas +
+                                                                          """ AND iserh_ori_tip = " + CStr(Objeto.ReferenciaTipo) +
+                                                                          " AND iserh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.ReferenciaFolio) +
+                                                                          """ AND iserh_ori_esp = """ + MySqlHelper.EscapeString(Objeto.ReferenciaEspecial) + """"})
 
             For Each Histórico As Series.Histórico.Registro In HistóricoVentas
 
@@ -924,7 +923,7 @@ Namespace Database.Módulos.Inventarios.Documentos
               Call MySqlComando.Parameters.AddWithValue("@Serie", Histórico.Serie)
               Call MySqlComando.Parameters.AddWithValue("@SucursalSerie", Histórico.OrigenSucursal)
 
-              MySqlSentencia = "UPDATE inv_ser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
+              MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
               MySqlComando.CommandText = MySqlSentencia
               Call MySqlComando.ExecuteNonQuery()
 
@@ -936,10 +935,10 @@ Namespace Database.Módulos.Inventarios.Documentos
 
             Dim HistóricoEntradas As New Series.Histórico.Colección
 
-            Call HistóricoEntradas.FillRecords(New Parámetros With {.Where = "iseh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
-                                                                            """ AND iseh_ori_mod = """ + Constantes.MóduloInventarios +
-                                                                            """ AND iseh_ori_tip = " + CStr(Objeto.Tipo.Código) +
-                                                                            " AND iseh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
+            Call HistóricoEntradas.FillRecords(New Parámetros With {.Where = "iserh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
+                                                                            """ AND iserh_ori_mod = """ + Constantes.MóduloInventarios +
+                                                                            """ AND iserh_ori_tip = " + CStr(Objeto.Tipo.Código) +
+                                                                            " AND iserh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
 
             For Each Histórico As Series.Histórico.Registro In HistóricoEntradas
 
@@ -959,10 +958,10 @@ Namespace Database.Módulos.Inventarios.Documentos
 
             Dim HistóricoSalidas As New Series.Histórico.Colección
 
-            Call HistóricoSalidas.FillRecords(New Parámetros With {.Where = "iseh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
-                                                                           """ AND iseh_ori_mod = """ + Constantes.MóduloInventarios +
-                                                                           """ AND iseh_ori_tip = " + CStr(Objeto.Tipo.Código) +
-                                                                           " AND iseh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
+            Call HistóricoSalidas.FillRecords(New Parámetros With {.Where = "iserh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
+                                                                           """ AND iserh_ori_mod = """ + Constantes.MóduloInventarios +
+                                                                           """ AND iserh_ori_tip = " + CStr(Objeto.Tipo.Código) +
+                                                                           " AND iserh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
 
             For Each Histórico As Series.Histórico.Registro In HistóricoSalidas
 
@@ -971,7 +970,7 @@ Namespace Database.Módulos.Inventarios.Documentos
               Call MySqlComando.Parameters.AddWithValue("@Serie", Histórico.Serie)
               Call MySqlComando.Parameters.AddWithValue("@SucursalSerie", Histórico.OrigenSucursal)
 
-              MySqlSentencia = "UPDATE inv_ser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
+              MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
               MySqlComando.CommandText = MySqlSentencia
               Call MySqlComando.ExecuteNonQuery()
 
@@ -983,10 +982,10 @@ Namespace Database.Módulos.Inventarios.Documentos
 
             Dim HistóricoTraspasos As New Series.Histórico.Colección
 
-            Call HistóricoTraspasos.FillRecords(New Parámetros With {.Where = "iseh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
-                                                                             """ AND iseh_ori_mod = """ + Constantes.MóduloInventarios +
-                                                                             """ AND iseh_ori_tip = " + CStr(Objeto.Tipo.Código) +
-                                                                             " AND iseh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
+            Call HistóricoTraspasos.FillRecords(New Parámetros With {.Where = "iserh_ori_suc = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) +
+                                                                             """ AND iserh_ori_mod = """ + Constantes.MóduloInventarios +
+                                                                             """ AND iserh_ori_tip = " + CStr(Objeto.Tipo.Código) +
+                                                                             " AND iserh_ori_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) + """"})
 
             For Each Histórico As Series.Histórico.Registro In HistóricoTraspasos
 
@@ -997,7 +996,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
               ' For transfer history, OrigenSucursal is the sending branch, because CreateDocument
               ' wrote it that way for type 6. So serials return to where they started.
-              MySqlSentencia = "UPDATE inv_ser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
+              MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie"
               MySqlComando.CommandText = MySqlSentencia
               Call MySqlComando.ExecuteNonQuery()
 
