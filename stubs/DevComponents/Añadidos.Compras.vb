@@ -6,6 +6,13 @@ Namespace DevComponents.DotNetBar
         ''' control: True atiende el evento, False lo ignora mientras se llena el control desde código.
         ''' </summary>
         Public Property DesBloquearEvento As Boolean = True
+        ''' <summary>
+        ''' Como el ButtonX de la suite (que no es un Button de WinForms), lanza Click aunque el botón
+        ''' esté oculto: las pantallas usan botones ocultos como acciones (ctrActualizar).
+        ''' </summary>
+        Public Shadows Sub PerformClick()
+            OnClick(EventArgs.Empty)
+        End Sub
     End Class
 End Namespace
 

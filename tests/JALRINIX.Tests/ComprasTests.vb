@@ -109,7 +109,7 @@ Public Class ComprasTests
             Assert.True(Solicitar.Enabled)
             Assert.Equal(Antes, CBool(Solicitar.Value))
             Solicitar.Value = Not Antes
-            CType(Pantalla.Controls.Find("ctrGuardar", True).Single(), Button).PerformClick()
+            CType(Pantalla.Controls.Find("ctrGuardar", True).Single(), DevComponents.DotNetBar.ButtonX).PerformClick()
             Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
             Assert.Equal(Not Antes, CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar")))
         Finally
@@ -130,20 +130,12 @@ Public Class ComprasTests
             Dim Pago = Listado.Items.Cast(Of ListViewItem)().Single(Function(i) i.Tag.Código = 2)
             Pago.Selected = True
             Pantalla.Controls.Find("ctrNombre", True).Single().Text = "PAGO T7"
-            Dim G = CType(Pantalla.Controls.Find("ctrGuardar", True).Single(), Button)
-            Console.WriteLine("DBG guardar=" & G.Enabled & " visible=" & G.Visible & " fa=" & Pantalla.FormularioAcción.ToString & " da=" & Pantalla.DatabaseAcción.ToString)
-            Dim BW As System.ComponentModel.BackgroundWorker = Pantalla.GetType().GetProperty("ctrBackgroundWorker", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public).GetValue(Pantalla)
-            AddHandler BW.RunWorkerCompleted, Sub(o, ev) Console.WriteLine("DBG res ok=" & ev.Result.OperaciónCorrecta & " ex=" & If(ev.Result.Excepción Is Nothing, "-", ev.Result.Excepción.ToString()))
-            Dim A = CType(Pantalla.Controls.Find("ctrActualizar", True).Single(), Button)
-            Console.WriteLine("DBG par=" & A.Parent.Name & " parvis=" & A.Parent.Visible & " nomvis=" & Pantalla.Controls.Find("ctrNombre", True).Single().Visible & " own=" & CType(A, Control).GetType().GetField("is_visible", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(A)?.ToString)
-            Console.WriteLine("DBG act en=" & A.Enabled & " vis=" & A.Visible & " cansel=" & A.CanSelect & " nombre=" & Pantalla.Controls.Find("ctrNombre", True).Single().Text & " tag=" & Pago.Tag.Nombre)
-            G.PerformClick()
+            CType(Pantalla.Controls.Find("ctrGuardar", True).Single(), DevComponents.DotNetBar.ButtonX).PerformClick()
             Esperar(Function() "PAGO T7".Equals(Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=2")))
-            Console.WriteLine("DBG dr=" & Pantalla.DialogResult.ToString & " nombre=" & Pantalla.Controls.Find("ctrNombre", True).Single().Text & " sel=" & Listado.SelectedItems(0).Text & " tagnom=" & Listado.Items.Cast(Of ListViewItem)().Single(Function(i) i.Tag.Código = 2).Tag.Nombre)
             Assert.Equal("PAGO T7", Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=2"))
         Finally
             Pantalla.Dispose()
-            Ejecutar("UPDATE comcfgmov SET ccm_nom='PAGO' WHERE ccm_cod=2")
+            Ejecutar("UPDATE comcfgmov SET ccm_nom='PAGO', ccm_tip=2 WHERE ccm_cod=2")
         End Try
     End Sub
 

@@ -5,7 +5,7 @@ Namespace Database
 Public Class Tablas
     Public Class Artículos
         Public Class NombresCampos
-            Public Const GetArtículo As String = "Get artículo"
+            Public Const GetArtículo As String = "iren_art"
         End Class
     End Class
     Public Class Clientes
@@ -103,8 +103,8 @@ Public Class Tablas
     End Class
     Public Class Unidades
         Public Class NombresCampos
-            Public Const GetFactorDeConversión As String = "Get factor de conversión"
-            Public Const GetUnidad As String = "Get unidad"
+            Public Const GetFactorDeConversión As String = "iren_fac_con"
+            Public Const GetUnidad As String = "iren_uni"
         End Class
     End Class
 End Class

@@ -633,7 +633,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         End Function
         Public Shared Function GetSentenciaUpdateCosto() As String
             Return SentenciaUPDATE & iart & _
-                   SentenciaSET & kmt & cadenaPU & iart_cos & kcf & SentenciaUPDATE_art
+                   SentenciaSET & iart_cos & "=" & kmt & cadenaPU & iart_cos & SentenciaUPDATE_art
         End Function
         ''' <summary>
         ''' Every row read overwrites the fields and takes a new snapshot, so with several rows the

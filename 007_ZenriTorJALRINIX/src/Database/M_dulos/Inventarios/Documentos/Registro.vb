@@ -120,13 +120,13 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     Public Shared Function GetColumnasForFindRecord(CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
 
-      Return New List(Of Bases.Columna) From {
-        New Bases.Columna With {.Texto = Texto.Folio, .Campo = Campos.Folio, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
-        New Bases.Columna With {.Texto = Texto.Fecha, .Campo = Campos.Fecha, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
-        New Bases.Columna With {.Texto = Texto.Tipo, .Campo = Campos.TipoAbreviatura, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
-        New Bases.Columna With {.Texto = Texto.Estatus, .Campo = Campos.Estatus, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
-        New Bases.Columna With {.Texto = Texto.Concepto, .Campo = Campos.Concepto, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
-        New Bases.Columna With {.Texto = Texto.Importe, .Campo = Campos.Importe, .Alineación = AlineaciónColumnaEnum.Derecha, .Formato = Formatos.Importes}
+      Return New List(Of Core.Database.Bases.Columna) From {
+        New Core.Database.Bases.Columna With {.Texto = Texto.Folio, .Campo = Campos.Folio, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
+        New Core.Database.Bases.Columna With {.Texto = Texto.Fecha, .Campo = Campos.Fecha, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
+        New Core.Database.Bases.Columna With {.Texto = Texto.Tipo, .Campo = Campos.TipoAbreviatura, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
+        New Core.Database.Bases.Columna With {.Texto = Texto.Estatus, .Campo = Campos.Estatus, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
+        New Core.Database.Bases.Columna With {.Texto = Texto.Concepto, .Campo = Campos.Concepto, .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = Texto.String},
+        New Core.Database.Bases.Columna With {.Texto = Texto.Importe, .Campo = Campos.Importe, .Alineación = AlineaciónColumnaEnum.Derecha, .Formato = Formatos.Importes}
         }
 
     End Function
@@ -520,9 +520,9 @@ Namespace Database.Módulos.Inventarios.Documentos
                   Cantidad = CDbl(-(.Cantidad / .FactorDeConversión))
               End Select
 
-              ' This reuses the line's parameter set. Renglones.AddParámetros must have added
-              ' @Cantidad, and the indexer throws if it is missing.
-              MySqlComando.Parameters("@Cantidad").Value = Cantidad
+              ' This reuses the line's parameter set: @iren_can is the line's quantity parameter
+              ' (Renglones.AddParámetros), and GetSentenciaUpdateExistencia reads it.
+              MySqlComando.Parameters("@iren_can").Value = Cantidad
 
               MySqlSentencia = Existencias.Registro.GetSentenciaUpdateExistencia()
               MySqlComando.CommandText = MySqlSentencia
@@ -546,22 +546,22 @@ Namespace Database.Módulos.Inventarios.Documentos
               If Objeto.Tipo.Tipo = JALRINIX.Módulos.Enumeraciones.TipoMovimientosEnum.SumarAlSaldo Then
 
                 ' After the insert path above, the parameters left in the command are the stock
-                ' row's, not the line's. GetSentenciaUpdateCosto must therefore only use
-                ' parameters that both sets provide, plus @ImporteUnitario.
-                If MySqlComando.Parameters.Contains("@ImporteUnitario") Then
+                ' row's, not the line's: GetSentenciaUpdateCosto reads @iart_cos and @iart_cod.
+                If MySqlComando.Parameters.Contains("@iart_cos") Then
                   If Objeto.Tipo.Código = 1 Then
-                    MySqlComando.Parameters("@ImporteUnitario").Value = Renglón.ImporteUnitario
+                    MySqlComando.Parameters("@iart_cos").Value = Renglón.ImporteUnitario
                   Else
                     ' The cost is scaled up by the same factor the quantity was divided by. For
                     ' example, 5 per piece with FactorDeConversión 12 gives 60 per stock unit.
-                    MySqlComando.Parameters("@ImporteUnitario").Value = Renglón.ImporteUnitario * Renglón.FactorDeConversión
+                    MySqlComando.Parameters("@iart_cos").Value = Renglón.ImporteUnitario * Renglón.FactorDeConversión
                   End If
                 ElseIf Objeto.Tipo.Código = 1 Then
-                  Call MySqlComando.Parameters.AddWithValue("@ImporteUnitario", Renglón.ImporteUnitario)
+                  Call MySqlComando.Parameters.AddWithValue("@iart_cos", Renglón.ImporteUnitario)
                 Else
-                  Call MySqlComando.Parameters.AddWithValue("@ImporteUnitario", Renglón.ImporteUnitario * Renglón.FactorDeConversión)
+                  Call MySqlComando.Parameters.AddWithValue("@iart_cos", Renglón.ImporteUnitario * Renglón.FactorDeConversión)
                 End If
 
+                Call MySqlComando.Parameters.AddWithValue("@iart_cod" + Database.VacíoOriginal, Renglón.Artículo)
                 MySqlSentencia = Artículos.Registro.GetSentenciaUpdateCosto()
                 MySqlComando.CommandText = MySqlSentencia
                 Call MySqlComando.ExecuteNonQuery()
@@ -846,7 +846,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                   Cantidad = CDbl(.Cantidad / .FactorDeConversión)
               End Select
 
-              MySqlComando.Parameters("@Cantidad").Value = Cantidad
+              MySqlComando.Parameters("@iren_can").Value = Cantidad
 
               MySqlSentencia = Existencias.Registro.GetSentenciaUpdateExistencia()
               MySqlComando.CommandText = MySqlSentencia

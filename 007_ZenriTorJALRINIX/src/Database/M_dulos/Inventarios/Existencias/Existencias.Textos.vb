@@ -51,8 +51,9 @@ Namespace Database.Módulos.Inventarios.Existencias
         Friend Const KsqlExistenciaAsignado As String = "iexi_exi=@iexi_exi,"
         Friend Const KsqlDíasAGarantizarAsignado As String = "iexi_dia_gar=@iexi_dia_gar,"
         Friend Const ClausulaWhereUpdate As String = " WHERE iexi_suc=@iexi_suc" & Core.Database.Constantes.SufijoParámetrosWhere & " AND iexi_art=@iexi_art" & Core.Database.Constantes.SufijoParámetrosWhere
-        ' Suma @iexi_exi a la existencia del artículo en la sucursal (movimientos de inventario).
-        Friend Const ClausulaUpdateExistencia As String = "UPDATE invexi SET iexi_exi=IFNULL(iexi_exi,0)+@iexi_exi WHERE iexi_suc=@iexi_suc AND iexi_art=@iexi_art"
+        ' Suma la cantidad del renglón (@iren_can) a la existencia del artículo en la sucursal: su único usuario,
+        ' Documentos.CreateDocument/CancelDocument, la ejecuta con los parámetros del renglón (Renglones.AddParámetros).
+        Friend Const ClausulaUpdateExistencia As String = "UPDATE invexi SET iexi_exi=IFNULL(iexi_exi,0)+@iren_can WHERE iexi_suc=@iren_suc AND iexi_art=@iren_art"
         Friend Const EstatusValoresNulos As String = ""
         Friend Const EstatusFillRecordsInicio As String = "Leyendo existencias..."
         Friend Const EstatusFillRecordsFin As String = ""

@@ -804,7 +804,7 @@ Namespace Database.Módulos.Ventas.Documentos
                 Lector = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
                 While Lector.Read
                     ' A NULL in this column raises an exception here instead of adding 0.
-                    Importe += Lector.Item(TOTAL)
+                    Importe += Lector.Item(DocumentosTextos.TOTAL)
                 End While
             Catch MyEx As MySqlException
                 Throw MyEx
@@ -2392,11 +2392,11 @@ Namespace Database.Módulos.Ventas.Documentos
         Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
             ' Only the Total column is right-aligned and formatted with NEGOCIO_FORMATO_DE_MILES.
             Return New List(Of Core.Database.Bases.Columna) From {New Core.Database.Bases.Columna With {.Texto = NÚMERO, .Campo = "vdoc_fol", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
-                                                                            New Core.Database.Bases.Columna With {.Texto = FECHA, .Campo = "vdoc_fch", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
-                                                                            New Core.Database.Bases.Columna With {.Texto = TIPO, .Campo = "vcm_abr", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
-                                                                            New Core.Database.Bases.Columna With {.Texto = ESTATUS, .Campo = "vdoc_sta", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
-                                                                            New Core.Database.Bases.Columna With {.Texto = CLIENTE, .Campo = "vcli_nom_fis", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
-                                                                            New Core.Database.Bases.Columna With {.Texto = TOTAL, .Campo = "vdoc_tot", .Alineación = AlineaciónColumnaEnum.Derecha, .Formato = NEGOCIO_FORMATO_DE_MILES}}
+                                                                            New Core.Database.Bases.Columna With {.Texto = DocumentosTextos.FECHA, .Campo = "vdoc_fch", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
+                                                                            New Core.Database.Bases.Columna With {.Texto = DocumentosTextos.TIPO, .Campo = "vcm_abr", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
+                                                                            New Core.Database.Bases.Columna With {.Texto = DocumentosTextos.ESTATUS, .Campo = "vdoc_sta", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
+                                                                            New Core.Database.Bases.Columna With {.Texto = DocumentosTextos.CLIENTE, .Campo = "vcli_nom_fis", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = NOBAN},
+                                                                            New Core.Database.Bases.Columna With {.Texto = DocumentosTextos.TOTAL, .Campo = "vdoc_tot", .Alineación = AlineaciónColumnaEnum.Derecha, .Formato = NEGOCIO_FORMATO_DE_MILES}}
         End Function
 
 #End Region

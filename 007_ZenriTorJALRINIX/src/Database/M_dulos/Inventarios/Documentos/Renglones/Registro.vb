@@ -161,8 +161,8 @@ Public Class Registro
             ' Artículos field-name classes, not from this class's NombresCampos. The SET clause in
             ' GetSentenciaUpdate also takes these columns from Unidades and Artículos field-name
             ' classes.
-            MySqlComando.Parameters.AddWithValue(Inventarios.Tablas.Unidades.NombresCampos.GetUnidad & Sufijo, .Unidad)
-            MySqlComando.Parameters.AddWithValue(Inventarios.Tablas.Unidades.NombresCampos.GetFactorDeConversión & Sufijo, .FactorDeConversión)
+            MySqlComando.Parameters.AddWithValue(Tablas.Unidades.NombresCampos.GetUnidad & Sufijo, .Unidad)
+            MySqlComando.Parameters.AddWithValue(Tablas.Unidades.NombresCampos.GetFactorDeConversión & Sufijo, .FactorDeConversión)
             MySqlComando.Parameters.AddWithValue(Tablas.Artículos.NombresCampos.GetArtículo & Sufijo, .Artículo)
             MySqlComando.Parameters.AddWithValue(NombresCampos.GetDescripción & Sufijo, .Descripción)
             MySqlComando.Parameters.AddWithValue(NombresCampos.GetImporteUnitario & Sufijo, .ImporteUnitario)
