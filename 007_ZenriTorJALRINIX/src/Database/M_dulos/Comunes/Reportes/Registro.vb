@@ -150,14 +150,12 @@ Namespace Database.Módulos.Comunes.Reportes
         End Function
 
         ''' <summary>
-        ''' The statement always has text, and it matches rows by the parameters ?ver_may and
-        ''' ?ver_men.
+        ''' The statement always has text, and it matches the row by the parameter ?rep_cod.
         ''' </summary>
         Public Overloads Shared Function GetSentenciaDelete() As String
 
-            Return "DELETE FROM version" & vbCrLf &
-                             "WHERE ver_may = ?ver_may" & vbCrLf &
-                               "AND ver_men = ?ver_men"
+            Return "DELETE FROM reportes" & vbCrLf &
+                             "WHERE rep_cod = ?rep_cod"
         End Function
 
         ''' <summary>
@@ -173,7 +171,7 @@ Namespace Database.Módulos.Comunes.Reportes
             ' is trimmed.
             If Me.Código <> Me.RegistroOriginal.Código OrElse Me.Módulo <> Me.RegistroOriginal.Módulo OrElse Me.Tipo <> Me.RegistroOriginal.Tipo OrElse Me.Nombre <> Me.RegistroOriginal.Nombre OrElse Me.Descripción <> Me.RegistroOriginal.Descripción Then
 
-                SQLUpdate = "UPDATE version SET" & vbCrLf
+                SQLUpdate = "UPDATE reportes SET" & vbCrLf
 
                 If Me.Código <> Me.RegistroOriginal.Código Then SQLUpdate &= "    rep_cod = ?rep_cod," & vbCrLf
                 If Me.Módulo <> Me.RegistroOriginal.Módulo Then SQLUpdate &= "    rep_mod = ?rep_mod," & vbCrLf
@@ -182,9 +180,9 @@ Namespace Database.Módulos.Comunes.Reportes
                 If Me.Descripción <> Me.RegistroOriginal.Descripción Then SQLUpdate &= "    rep_des = ?rep_des," & vbCrLf
 
                 'Eliminando la última coma
-                SQLUpdate = SQLUpdate.Substring(0, SQLUpdate.Length - 1)
+                SQLUpdate = SQLUpdate.Substring(0, SQLUpdate.Length - 3)
 
-                SQLUpdate &= vbCrLf & "WHERE ver_may = ?ver_may" & vbCrLf & "  AND ver_men = ?ver_men" & ";"
+                SQLUpdate &= vbCrLf & "WHERE rep_cod = ?rep_cod_wher" & ";"
 
             End If
 
@@ -201,15 +199,15 @@ Namespace Database.Módulos.Comunes.Reportes
 
             If Me.Reporte <> Me.RegistroOriginal.Reporte OrElse Me.SQLPersonalizado <> Me.RegistroOriginal.SQLPersonalizado Then
 
-                SQLUpdate = "UPDATE version SET" & vbCrLf
+                SQLUpdate = "UPDATE reportes SET" & vbCrLf
 
                 If Me.Reporte <> Me.RegistroOriginal.Reporte Then SQLUpdate &= "    rep_rep = ?rep_rep," & vbCrLf
                 If Me.SQLPersonalizado <> Me.RegistroOriginal.SQLPersonalizado Then SQLUpdate &= "    rep_sql_per = ?rep_sql_per," & vbCrLf
 
                 'Eliminando la última coma
-                SQLUpdate = SQLUpdate.Substring(0, SQLUpdate.Length - 1)
+                SQLUpdate = SQLUpdate.Substring(0, SQLUpdate.Length - 3)
 
-                SQLUpdate &= vbCrLf & "WHERE ver_may = ?ver_may" & vbCrLf & "  AND ver_men = ?ver_men" & ";"
+                SQLUpdate &= vbCrLf & "WHERE rep_cod = ?rep_cod" & ";"
 
             End If
 
