@@ -18,6 +18,8 @@ Public Class ShadowPanel
         Encendido = Brillo : Circular = Sombra ' Inicio (007)
         Normal = Sombra : Inset = Sombra : ForwardDiagonal = Sombra : Efecto02Diagonal = Sombra ' Compras (007)
         Sombreado = Sombra : LinearHorizontal = Sombra ' Bancos y Cooperativas (007)
+        Acentuado = Sombra : Centerlight = Brillo : Create3d = Sombra : InferiorIzquierda = Sombra : Cóncavo = Sombra : Línea = Sombra : NNegative = Sombra : Ninguno = Sombra : Out = Sombra : Simple = Sombra ' Filtros (007)
+        Radial = Sombra : Smooth = Sombra ' Reportes y Consultas (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

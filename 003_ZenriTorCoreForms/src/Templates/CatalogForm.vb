@@ -29,6 +29,7 @@ Public Class CatalogForm
         Insertar = Añadir ' Punto de venta (007)
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
+        Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir ' Reportes y Consultas (007)
     End Enum
 
     ''' <summary>
@@ -82,6 +83,7 @@ Public Class CatalogForm
         Ninguno = Ninguna : Buscar = Capturando1 : EndUserLicenseAggrement = Mostrando : ListarTodos = Mostrando ' Punto de venta (007)
         cfnSinDefinir = Ninguna : cfnNuevo = Capturando2 : cfnMostrar = Mostrando : Predeterminada = Ninguna : Retener = Capturando1 : Agregar = Capturando2 : Modificación = Capturando2 : Substituir = Capturando2 : Eliminar = Capturando7 : NuevoRegistro = Mostrando : Consulta = Ninguna ' Compras (007)
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
+        EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
     End Enum
 
     ''' <summary>

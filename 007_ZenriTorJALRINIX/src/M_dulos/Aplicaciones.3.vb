@@ -463,7 +463,7 @@ Namespace Módulos
                                 ' it is late-bound and only checked at run time.
                                 Case 99
                                     Filtro = New ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado
-                                    Filtro.Filtro = Referencias.ObjetoAdicional2
+                                    Filtro.Filtros = Referencias.ObjetoAdicional2
                                 Case Else
                                     ' The inner selects compare ObjetoAdicional with each module's
                                     ' own type enumeration. A type that a module does not list
@@ -497,7 +497,7 @@ Namespace Módulos
                                                 Case Enumeraciones.TipoReportesYConsultasInventariosEnum.Movimientos
                                                     Filtro = New ZenriTor.JALRINIX.Filtros.Inventarios.Movimientos
                                                 Case Enumeraciones.TipoReportesYConsultasInventariosEnum.Auxiliar 'OBSOLETO:
-                                                    Filtro = New ZenriTor.JALRINIX.Filtros.Inventarios.Auxiliar
+                                                    Filtro = New ZenriTor.JALRINIX.Filtros.Gerenciales.Inventarios.Auxiliar
                                                 Case Enumeraciones.TipoReportesYConsultasInventariosEnum.Nombres_De_Lista_De_Precios
                                                     ' This is the only range filter given an
                                                     ' OrdenaciónDefault; the others keep their own
@@ -589,7 +589,7 @@ Namespace Módulos
                             If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then
                                 ' The result is read before Dispose. A dialog result other than
                                 ' Yes leaves the empty FiltrosReturn in place.
-                                Objeto = .Filtro
+                                Objeto = .objRetorno
                             End If
                             .Dispose()
                         End With

@@ -3861,6 +3861,13 @@ Namespace My.Resources
                 Return New TextoCódigo(ResourceManager.GetString("Código", resourceCulture))
             End Get
         End Property
+        ' Reportes y Consultas (007)
+        ''' <summary>Clave de ayuda de Reportes/Seleccionar (también su Módulo inicial y grupo de botones).</summary>
+        Friend ReadOnly Property HelpId() As String
+            Get
+                Return ResourceManager.GetString("HelpId", resourceCulture)
+            End Get
+        End Property
 
     End Module
 

@@ -11,6 +11,9 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Módulos.Mensajes
 Imports ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas
+Imports Registro = ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports ZenriTor.Core.Funciones.Enumeraciones
 Imports ZenriTor.JALRINIX.Database.Módulos.Configuraciones
 
 Namespace Formularios.Consultas
@@ -41,7 +44,7 @@ Public Class Seleccionar
     ''' read when loading starts on Shown, so a caller can change it after construction and before
     ''' the form is shown.
     ''' </summary>
-    Public Módulo As String = Form.Name
+    Public Módulo As String = Me.Name
     ''' <summary>
     ''' Holds only the Código of the chosen query until the worker reads the full row into it. Edit,
     ''' Accept and Delete each replace it before starting the worker, and the completion handler
@@ -101,11 +104,11 @@ Public Class Seleccionar
         ControlesABloquear.Add(ctrButtonsBar)
 
         ' Asignamos el agrupador de botones para las acciones de la barra de botones
-        ctrToolItemNew.OptionGroup = Form.Name
+        ctrToolItemNew.OptionGroup = Me.Name
         ' Sharing one option group makes New, Edit and Delete a set in which at most one item is
         ' checked; all three start unchecked.
-        ctrToolItemEdit.OptionGroup = Form.Name
-        ctrToolItemDelete.OptionGroup = Form.Name
+        ctrToolItemEdit.OptionGroup = Me.Name
+        ctrToolItemDelete.OptionGroup = Me.Name
 
         ' Desactivamos los botones para las acciones de la barra de botones
         ctrToolItemNew.Checked = False
@@ -624,12 +627,12 @@ Public Class Seleccionar
 
                         ' Generamos el reporte
                         ChangeNotificación(Constantes.MensajeGenerandoReporte)
-                        IniciaConsulta(objRegistroAGuardar, Form.Name, Me)
+                        IniciaConsulta(objRegistroAGuardar, Me.Name, Me)
 
                     Else
 
                         ' Es un registro que se debe modificar
-                        objRegistroAGuardar = ModificaConsulta(objRegistroAGuardar, Form.Name, Me)
+                        objRegistroAGuardar = ModificaConsulta(objRegistroAGuardar, Me.Name, Me)
 
                         ' ModificaConsulta returns Nothing when the edit is not saved, and the
                         ' node then keeps its previous name and record.

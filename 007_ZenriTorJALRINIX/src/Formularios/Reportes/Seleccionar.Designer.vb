@@ -109,7 +109,7 @@ Partial Class Seleccionar
         'ctrInformationItemTítulo
         '
         Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, resources.GetString("ctrInformationItemTítulo.Estilo"))
-        Me.ctrInformationItemTítulo.Symbol = Global.ZenriTor.JALRINIX.My.Resources.Resources.Reporte
+        Me.ctrInformationItemTítulo.Symbol = Global.Microsoft.VisualBasic.ChrW(59067)
         Me.ctrInformationItemTítulo.SymbolSize = 23.0!
         Me.ctrInformationItemTítulo.Text = resources.GetString("ctrInformationItemTítulo.Text")
         '

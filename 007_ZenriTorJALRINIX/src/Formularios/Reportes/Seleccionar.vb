@@ -6,6 +6,10 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.Core.Funciones
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Database.Módulos.Comunes.Reportes
+Imports Registro = ZenriTor.JALRINIX.Database.Módulos.Comunes.Reportes.Registro
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports ZenriTor.Core.Funciones.Enumeraciones
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones

@@ -44,7 +44,7 @@ Namespace Database.Módulos.Bancos.Documentos
 
                 Try
                     ' Tipo is an Integer and is joined without quotes.
-                    FolioDocumento.FillRecord(New Parámetros With {.Where = cpFabr_suc & sysIgualComillaSimple & EstructuraGlobal.SucursalDeTrabajo.Código & sysFinanciero & cpFabr_mod & sysIgualComillaSimple & MóduloBancos & sysFinanciero & cpFabr_mvt & sysIgualComillaSimple & Tipo, .NúmeroRegistros = 1})
+                    FolioDocumento.FillRecord(New Parámetros With {.Where = cpFabr_suc & sysIgualComillaSimple & EstructuraGlobal.SucursalDeTrabajo.Código & sysFinanciero & cpFabr_mod & sysIgualComillaSimple & MóduloBancos & sysFinanciero & cpFabr_mvt & sysIgual & Tipo, .NúmeroRegistros = 1})
 
                     If FolioDocumento.Siguiente <> "" Then
                         CódigoSiguiente = FolioDocumento.Siguiente
@@ -158,7 +158,7 @@ Namespace Database.Módulos.Bancos.Documentos
         ''' Devuelve la sentencia SELECT bajo las condiciones del Objeto Parámetros recibido
         ''' </summary>
         Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = "bdoc_cta,bdoc_tip,bdoc_fol,bdoc_rub,bdoc_fch,bdoc_sta,bdoc_ben,bdoc_imp,bdoc_con,bdoc_ref_mod,bdoc_ref_tip,bdoc_ref_fol,bdoc_ref_esp,bdoc_fch_can", Optional Parámetros As Parámetros = Nothing) As String
-            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sysSELECT & ListaCampos & sysFROM & EstructuraGlobal.SucursalDeTrabajo.Código & sysT & MóduloBancos & sysT, Parámetros, ServidoresEnum.Local, True)
+            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sysSELECT & ListaCampos & sysFROM & EstructuraGlobal.SucursalDeTrabajo.Código & sysT & MóduloBancos & sysComillaSimple, Parámetros, ServidoresEnum.Local, True)
         End Function
         Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = "bdoc_fol AS Folio,bdoc_fch AS Fecha,bcm_abr AS Tipo,bdoc_sta AS Estatus,bcta_nom AS Cuenta,bdoc_con AS Concepto,bdoc_imp AS Total", Optional Parámetros As Parámetros = Nothing) As String
             Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sysSELECT & ListaCamposForFindRecord & sysFROMForFindRecord, Parámetros, ServidoresEnum.Local, True)
@@ -235,7 +235,7 @@ Namespace Database.Módulos.Bancos.Documentos
         ''' Sets the cancelled status and date only. The other fields are left as stored.
         ''' </summary>
         Public Shared Function GetSentenciaCancel() As String
-            Return sysUPDATE & sysSET & cpBdoc_sta & sysIgual & EstatusCancelado & sysComa & cpBdoc_fch_can & sysIgual & pFechaDeCancelación & WHERECodigo
+            Return sysUPDATE & sysSET & cpBdoc_sta & sysIgualComillaSimple & EstatusCancelado & sysComillaSimple & sysComa & cpBdoc_fch_can & sysIgual & pFechaDeCancelación & WHERECodigo
         End Function
         ''' <summary>
         ''' Rellena un Objeto EstructuraBases a partir de la instrucción SELECT generada por la función getSentenciaSELECT.
@@ -244,7 +244,7 @@ Namespace Database.Módulos.Bancos.Documentos
             RaiseEvent EstatusChanged(Leyendo)
 
             Dim NúmeroRegistrosLeídos As Integer = 0
-            Dim SentenciaSELECT As String = GetSentenciaSelect(WHERECodigo, Parámetros)
+            Dim SentenciaSELECT As String = GetSentenciaSelect(ListaCamposRegistro, Parámetros)
             Dim MySqlConexión As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As New MySqlCommand(SentenciaSELECT, MySqlConexión)
             Dim MySqlDataReader As MySqlDataReader = Nothing
@@ -534,7 +534,7 @@ Namespace Database.Módulos.Bancos.Documentos
                                 .Aplicaciones = Objeto.Aplicaciones
                                 Objeto.Cuenta.Sucursal.Clonar(.Sucursal)
 
-                                .Tipo.FillRecord(New Parámetros With {.Where = cpFabr_cod & sysIgualComillaSimple & Compras.TipoDocumento.NotaDeCargo})
+                                .Tipo.FillRecord(New Parámetros With {.Where = cpFabr_cod & sysIgual & Compras.TipoDocumento.NotaDeCargo})
                                 .Folio = .Tipo.Folio
                                 ' The supplier is looked up by ReferenciaFolio, so for these
                                 ' movements that field must hold the supplier number.

@@ -18,7 +18,7 @@ Namespace Database.Módulos.Bancos.Documentos
       ' rows read before the error.
       Clear()
 
-      Dim SentenciaSQL As String = Registro.GetSentenciaSelect(NameOf(Registro), Parámetros)
+      Dim SentenciaSQL As String = Registro.GetSentenciaSelect(ListaCamposRegistro, Parámetros)
       Dim Cnn As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
       Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand(SentenciaSQL, Cnn)
       Dim Dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing

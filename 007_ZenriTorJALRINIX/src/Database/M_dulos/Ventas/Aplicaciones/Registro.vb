@@ -92,16 +92,16 @@ Public Class Registro
     ''' </summary>
     Public Shared Sub AddParámetros(ByVal MySqlComando As MySql.Data.MySqlClient.MySqlCommand, ByVal Objeto As Registro, Optional ByVal Sufijo As String = "")
         With Objeto
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Sucursal & Sufijo, .Sucursal)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Tipo & Sufijo, .Tipo)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Folio & Sufijo, .Folio)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_ReferenciaSucursal & Sufijo, .ReferenciaSucursal)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_ReferenciaTipo & Sufijo, .ReferenciaTipo)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_ReferenciaFolio & Sufijo, .ReferenciaFolio)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_ReferenciaCliente & Sufijo, .ReferenciaCliente)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_Importe & Sufijo, .Importe)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_NúmeroDeParcialidad & Sufijo, .NúmeroDeParcialidad)
-        MySqlComando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Aplicaciones_Registro_SaldoAnterior & Sufijo, .SaldoAnterior)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Sucursal & Sufijo, .Sucursal)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Tipo & Sufijo, .Tipo)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Folio & Sufijo, .Folio)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_ReferenciaSucursal & Sufijo, .ReferenciaSucursal)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_ReferenciaTipo & Sufijo, .ReferenciaTipo)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_ReferenciaFolio & Sufijo, .ReferenciaFolio)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_ReferenciaCliente & Sufijo, .ReferenciaCliente)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_Importe & Sufijo, .Importe)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_NúmeroDeParcialidad & Sufijo, .NúmeroDeParcialidad)
+        MySqlComando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Aplicaciones_Registro_SaldoAnterior & Sufijo, .SaldoAnterior)
     End With
     End Sub
 
@@ -216,7 +216,7 @@ Public Class Registro
 
         Dim RecordsAffected As Integer = 0
         Dim Sentencia As String
-        Sentencia = GetSentenciaSelect(ListaCampos:=ZenriTor.JALRINIX.Database.Campos.EnUso.Aplicaciones.Registro, Parámetros:=Parámetros)
+        Sentencia = GetSentenciaSelect(ListaCampos:=AplicacionesNombres.Campos.EnUso.Aplicaciones.Registro, Parámetros:=Parámetros)
         Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, MySqlConexión)
         Dim MySqlLector As MySql.Data.MySqlClient.MySqlDataReader
@@ -365,7 +365,7 @@ Public Class Registro
                 ' The original values are bound under the vWHERE_UPDT suffix so the WHERE clause
                 ' finds the row as it was read. That is what allows key fields like Sucursal, Tipo
                 ' or Folio to change in the same statement.
-                AddParámetros(MySqlComando, RegistroOriginal, ZenriTor.JALRINIX.Database.vWHERE_UPDT)
+                AddParámetros(MySqlComando, RegistroOriginal, AplicacionesNombres.vWHERE_UPDT)
                 AddParámetros(MySqlComando, Me)
                 RecordsAffected = MySqlComando.ExecuteNonQuery()
                 MySqlTransacción.Commit()
@@ -448,9 +448,9 @@ Public Class Registro
         Dim Lector As MySql.Data.MySqlClient.MySqlDataReader
         Lector = Nothing
         Try
-            Comando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Sucursal, Sucursal)
-            Comando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Tipo, Tipo)
-            Comando.Parameters.AddWithValue(ZenriTor.JALRINIX.Database.Parámetros.Folio, Folio)
+            Comando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Sucursal, Sucursal)
+            Comando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Tipo, Tipo)
+            Comando.Parameters.AddWithValue(AplicacionesNombres.Parámetros.Folio, Folio)
             Conexión.Open()
             Lector = Comando.ExecuteReader(CommandBehavior.CloseConnection)
             While Lector.Read()

@@ -45,7 +45,7 @@ Public Class Colección
                     ' One FillRecord per customer, filtered to module VENCLI and this customer's
                     ' code with LIMIT 1. The code is escaped because it is spliced into the filter
                     ' text.
-                    Registro.ParámetrosEspeciales.FillRecord(New Parámetros With {.Where = Textos.vmod_cod & "='" & Aplicaciones.AplicacionesEnum.VENCLI.ToString & "'" _
+                    Registro.ParámetrosEspeciales.FillRecord(New Parámetros With {.Where = Textos.vmod_cod & "='" & Global.ZenriTor.JALRINIX.Módulos.Aplicaciones.AplicacionesEnum.VENCLI.ToString & "'" _
                                                              & " " & Textos.AND & " " & Textos.vcli_cod & "='" & MySqlHelper.EscapeString(Registro.Código) & "'" _
                                                              & " " & Textos.LIMIT1})
                 Next

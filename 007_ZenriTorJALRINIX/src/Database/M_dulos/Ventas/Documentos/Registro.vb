@@ -1007,13 +1007,12 @@ Namespace Database.Módulos.Ventas.Documentos
                             MySqlComando.CommandText = Sentencia
                             MySqlComando.ExecuteNonQuery()
                         Next
-                    Else
-                        ' The balance code below sets parameters by name on whatever the command
-                        ' currently holds. When there are no rows, the header's parameters are
-                        ' still present and only CAMPO_SALDO_IMPORTE is absent, so it is added
-                        ' here with 0.
-                        MySqlComando.Parameters.AddWithValue(CAMPO_SALDO_IMPORTE, 0D)
+                        MySqlComando.Parameters.Clear()
+                        AddParámetros(MySqlComando, Objeto, NOBAN)
                     End If
+                    ' The balance code below sets parameters by name on the header's parameters,
+                    ' plus CAMPO_SALDO_IMPORTE, added here with 0.
+                    MySqlComando.Parameters.AddWithValue(CAMPO_SALDO_IMPORTE, 0D)
 
                     ' The customer balance moves only for types 3 and above, and only when the
                     ' document neither comes from another sales document nor has reference type 3.

@@ -13,7 +13,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
         ''' [Alias] is a placeholder token that prefixes every column in the Alias variants.
         ''' </summary>
         Public Const ListaCamposWithAlias As String = "[Alias].bcm_cod,[Alias].bcm_nom,[Alias].bcm_abr,[Alias].bcm_tip,[Alias].bcm_rep"
-        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].bcm_cod AS [Alias]_Código,[Alias].bcm_nom AS [Alias]_Nombre,[Alias].bcm_abr AS [Alias]_Abreviatura,[Alias].bcm_tip AS [Alias]_Tipo,[Alias].bcm_rep AS ,[Alias]_Reporte"
+        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].bcm_cod AS [Alias]_Código,[Alias].bcm_nom AS [Alias]_Nombre,[Alias].bcm_abr AS [Alias]_Abreviatura,[Alias].bcm_tip AS [Alias]_Tipo,[Alias].bcm_rep AS [Alias]_Reporte"
         Public Const ListaCamposForReportsWithAlias As String = "[Alias].bcm_cod AS [Alias]_TipoMovimiento_Código,[Alias].bcm_nom AS [Alias]_TipoMovimiento_Nombre,[Alias].bcm_abr AS [Alias]_TipoMovimiento_Abreviatura,[Alias].bcm_tip AS [Alias]_TipoMovimiento_Tipo"
 
         Public Sub New()

@@ -71,8 +71,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
 
             Return Core.Database.Funciones.GetSentenciaSelect(
                 Constantes.Select & ListaCampos & Constantes.From &
-                TableName & " " & Constantes.TableAlias & Constantes.Where & Constantes.TableAlias & "." & MovimientosFolio &
-                Constantes.Igual & FolioNoAsignado & Constantes.YSucursal & EstructuraGlobal.SucursalDeTrabajo.Código &
+                TableName & " " & Constantes.TableAlias & Constantes.YSucursal & EstructuraGlobal.SucursalDeTrabajo.Código &
                 Constantes.YMódulo & ZenriTor.JALRINIX.Módulos.Constantes.MóduloBancos & Constantes.YAlias,
                 Parámetros, Core.Database.Enumeraciones.ServidoresEnum.Ninguno, True
             )
@@ -121,7 +120,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
 
                 ' The row is matched by its original Código, so renaming the code still updates
                 ' the right row.
-                Sentencia &= Constantes.Where & TableName & "." & ColCódigo & Constantes.Igual & Constantes.ColParámetroOriginal & ColCódigo
+                Sentencia &= Constantes.Where & TableName & "." & ColCódigo & Constantes.Igual & Constantes.ColParámetro & ColCódigo & Constantes.ValorOriginal
 
             End If
 

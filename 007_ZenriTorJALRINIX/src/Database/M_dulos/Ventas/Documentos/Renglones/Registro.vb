@@ -154,7 +154,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
         ''' </summary>
         Overloads Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "vren_suc,vren_tip,vren_fol,vren_cli,vren_ren,vren_can,vren_uni,vren_art,vren_des,vren_sub_uni,vren_imp_uni,vren_sub_tot,vren_dsc,vren_imp_tot,vren_tot,vren_isr_ret,vren_iva_ret,vren_cos_uni,vren_cos_tot",
                                                      Optional ByVal Parámetros As ZenriTor.Core.Database.Parámetros = Nothing) As String
-            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sqlSELECT & ListaCampos & sqlFROM & "ven_ren_doc", Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sqlSELECT & ListaCampos & sqlFROM & "venren", Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
 
         Overloads Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = "vren_suc AS Sucursal,vren_tip AS Tipo,vren_fol AS Folio,vren_cli AS Cliente,vren_ren AS Renglón,vren_can AS Cantidad,vren_uni AS Unidad,vren_art AS Artículo," &
@@ -169,11 +169,11 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
         ''' joins articles, documents and clients and is ordered by folio and then line number.
         ''' </summary>
         Overloads Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As ZenriTor.Core.Database.Parámetros = Nothing) As String
-            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sqlSELECT & "vren_suc AS " & pSucursal.Replace(".", "_") & ",vren_tip AS " & pTipo.Replace(".", "_") & ",vren_fol AS " & pFolio.Replace(".", "_") & ",ven_doc.vdoc_cli AS " & pCliente.Replace(".", "_") & ",ven_cli.vcli_nom AS " & vcli_nom & ",vren_ren AS " & vren_ren & ",vren_can AS " & pCantidad.Replace(".", "_") & "," &
-                                "vren_uni AS " & pUnidad.Replace(".", "_") & ",inv_art.iart_art AS " & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.pCódigo.Replace(".", "_") & ",inv_art.iart_nom AS " & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.pNombre.Replace(".", "_") & ",vren_des AS " & pDescripción.Replace(".", "_") & "," &
+            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(sqlSELECT & "vren_suc AS " & pSucursal.Replace(".", "_") & ",vren_tip AS " & pTipo.Replace(".", "_") & ",vren_fol AS " & pFolio.Replace(".", "_") & ",vendoc.vdoc_cli AS " & pCliente.Replace(".", "_") & ",vencli.vcli_nom_fis AS " & vcli_nom & ",vren_ren AS " & vren_ren & ",vren_can AS " & pCantidad.Replace(".", "_") & "," &
+                                "vren_uni AS " & pUnidad.Replace(".", "_") & ",invart.iart_cod AS " & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.pCódigo.Replace(".", "_") & ",invart.iart_nom AS " & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.pNombre.Replace(".", "_") & ",vren_des AS " & pDescripción.Replace(".", "_") & "," &
                                 "vren_sub_uni AS " & pSubtotalUnitario.Replace(".", "_") & ",vren_imp_uni AS " & pImpuestoUnitario.Replace(".", "_") & ",vren_sub_tot AS " & pSubtotalTotal.Replace(".", "_") & ",vren_dsc AS " & pDescuento.Replace(".", "_") & ",vren_imp_tot AS " & pImpuestoTotal.Replace(".", "_") & "," &
-                                "vren_isr_ret AS " & vren_isr_ret & ",vren_iva_ret AS " & vren_iva_ret & ",vren_tot AS " & pTotal.Replace(".", "_") & ",vren_uds AS " & vren_uds & sqlFROM & "ven_ren_doc" & sqlJOIN & "inv_art ON iart_art=vren_art" &
-                                sqlJOIN & "ven_doc ON vdoc_suc=vren_suc AND vdoc_tip=vren_tip AND vdoc_fol=vren_fol" & sqlJOIN & "ven_cli ON vcli_cli=vdoc_cli" & sqlWHERE & MóduloVentas & sqlORDERBY & pFolio & "," & vren_ren, Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+                                "vren_isr_ret AS " & vren_isr_ret & ",vren_iva_ret AS " & vren_iva_ret & ",vren_tot AS " & pTotal.Replace(".", "_") & ",vren_uds AS " & vren_uds & sqlFROM & "venren" & sqlJOIN & "invart ON iart_cod=vren_art" &
+                                sqlJOIN & "vendoc ON vdoc_suc=vren_suc AND vdoc_tip=vren_tip AND vdoc_fol=vren_fol" & sqlJOIN & "vencli ON vcli_cod=vdoc_cli" & sqlWHERE & MóduloVentas & sqlORDERBY & pFolio & "," & vren_ren, Parámetros, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
 
         ''' <summary>
@@ -181,7 +181,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
         ''' column means changing both lists in step.
         ''' </summary>
         Overloads Shared Function GetSentenciaInsert() As String
-            Return sqlINSERT_INTO & "ven_ren_doc(" &
+            Return sqlINSERT_INTO & "venren(" &
                    vren_suc & "," &
                    vren_tip & "," &
                    vren_fol & "," &
@@ -243,7 +243,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
                Not CostoUnitario = _RegistroOriginal.CostoUnitario OrElse
                Not CostoTotal = _RegistroOriginal.CostoTotal Then
 
-                Sentencia = sqlUPDATE & "ven_ren_doc" & sqlSET
+                Sentencia = sqlUPDATE & "venren" & sqlSET
 
                 If Not Sucursal = _RegistroOriginal.Sucursal Then
                     Sentencia &= vren_suc & " = @vren_suc,"

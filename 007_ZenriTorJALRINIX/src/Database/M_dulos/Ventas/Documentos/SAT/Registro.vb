@@ -192,7 +192,7 @@ Namespace Database.Módulos.Ventas.Documentos.SAT
 
             Dim RegistrosLeídos As Integer = ENTERO_CERO
 
-            Dim SentenciaSQL As String = GetSentenciaSelect(ListaCampos.DBNull, Parámetros)
+            Dim SentenciaSQL As String = GetSentenciaSelect(ListaCampos, Parámetros)
             Dim MySqlConexión As New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As New MySqlCommand(SentenciaSQL, MySqlConexión)
 

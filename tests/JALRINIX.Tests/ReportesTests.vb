@@ -1,0 +1,91 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Comunes
+Imports Parámetros = ZenriTor.Core.Database.Parámetros
+Imports MySqlConexión = ZenriTor.Core.Database.MySqlConexión
+
+''' <summary>
+''' Reportes y consultas guardados (tablas reportes y consultas de la base sembrada por
+''' sql/crear-base.sh, MariaDB en 127.0.0.1), por las clases de datos de la primera versión, con el
+''' estado global que llenaría el arranque tras la licencia.
+''' </summary>
+Public Class ReportesTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New MySqlConexión(Cadena)
+        Valor("DELETE FROM reportes WHERE rep_nom LIKE 'PRUEBAREP007%'")
+        Valor("DELETE FROM consultas WHERE con_nom LIKE 'PRUEBACON007%'")
+    End Sub
+
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function NuevoReporte(Módulo As String, Nombre As String) As Reportes.Registro
+        Dim Reporte As New Reportes.Registro With {.Módulo = Módulo, .Tipo = 1, .Nombre = Nombre, .Descripción = "Prueba",
+            .Reporte = "<Reporte/>", .SQLPersonalizado = "SELECT 1"}
+        Assert.Equal(1, Reporte.AddRecord())
+        Return Reporte
+    End Function
+
+    <Fact>
+    Public Sub ReportesSeListanPorSección()
+        NuevoReporte(Constantes.MóduloBancos, "PRUEBAREP007B")
+        NuevoReporte(Constantes.MóduloVentas, "PRUEBAREP007V")
+
+        Dim Lista As New Reportes.Colección
+        Lista.FillRecords(False, New Parámetros With {.Where = "rep_mod='" & Constantes.MóduloBancos & "' AND rep_nom LIKE 'PRUEBAREP007%'"})
+
+        Assert.Equal({"PRUEBAREP007B"}, Lista.Select(Function(r) r.Nombre).ToArray)
+        Assert.Equal("", Lista(0).Reporte)
+    End Sub
+
+    <Fact>
+    Public Sub ReporteModificaYBorraSoloElSuyo()
+        Dim Uno = NuevoReporte(Constantes.MóduloBancos, "PRUEBAREP007A")
+        NuevoReporte(Constantes.MóduloBancos, "PRUEBAREP007Z")
+
+        Uno.Nombre = "PRUEBAREP007E"
+        Assert.Equal(1, Uno.UpdateRecord())
+        Uno.SQLPersonalizado = "SELECT 2"
+        Assert.Equal(1, Uno.UpdateReport())
+        Assert.Equal("SELECT 2", Valor("SELECT rep_sql_per FROM reportes WHERE rep_nom='PRUEBAREP007E'"))
+        Assert.Equal("SELECT 1", Valor("SELECT rep_sql_per FROM reportes WHERE rep_nom='PRUEBAREP007Z'"))
+
+        Assert.Equal(1, Uno.DeleteRecord())
+        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM reportes WHERE rep_nom LIKE 'PRUEBAREP007%'"))
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaSeGuardaModificaYListaPorSección()
+        Dim Consulta As New Consultas.Registro With {.Módulo = Constantes.MóduloInventarios, .Tipo = 3, .Nombre = "PRUEBACON007",
+            .Descripción = "Artículos", .UsarPaginación = False, .Consulta = "<Consulta/>"}
+        Assert.Equal(1, Consulta.AddRecord())
+        Assert.True(Consulta.Código > 0)
+
+        Consulta.Nombre = "PRUEBACON007E"
+        Assert.Equal(1, Consulta.UpdateRecord())
+        Consulta.Consulta = "<Consulta2/>"
+        Assert.Equal(1, Consulta.UpdateConsulta())
+
+        Dim Lista As New Consultas.Colección
+        Lista.FillRecords(True, New Parámetros With {.Where = "con_mod='" & Constantes.MóduloInventarios & "' AND con_nom LIKE 'PRUEBACON007%'"})
+        Assert.Single(Lista)
+        Assert.Equal("PRUEBACON007E", Lista(0).Nombre)
+        Assert.Equal("<Consulta2/>", Lista(0).Consulta)
+        Assert.False(Lista(0).UsarPaginación)
+
+        Assert.Equal(1, Lista(0).DeleteRecord())
+        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM consultas WHERE con_nom LIKE 'PRUEBACON007%'"))
+    End Sub
+
+End Class

@@ -1,0 +1,136 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
+
+''' <summary>
+''' Documentos de venta con renglones, saldos del cliente y aplicación de pagos
+''' (Database/M_dulos/Ventas/Documentos y Aplicaciones) sobre la base sembrada por sql/crear-base.sh,
+''' con el estado global que llenaría el arranque tras la licencia. Cliente propio T10VD.
+''' </summary>
+Public Class VentasDocumentosTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    Private Const Cliente As String = "T10VD"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        ' Tipos de documento de venta: 3 remisión y 4 factura suman al saldo, 5 pago lo descuenta.
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (3,'REMISION','REM',1,0),(4,'FACTURA','FAC',1,0),(5,'PAGO','PAG',2,0)")
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES (@p0, 'CLIENTE T10VD', 'XAXX010101000', '01', '01', '616')", Cliente)
+        Ejecutar("DELETE FROM venren WHERE vren_cli=@p0", Cliente)
+        Ejecutar("DELETE FROM venapl WHERE vapl_ref_cli=@p0", Cliente)
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_cli=@p0", Cliente)
+        Ejecutar("DELETE FROM vensal WHERE vsal_cli=@p0", Cliente)
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Saldo() As Decimal
+        Dim Valor = Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_suc='01' AND vsal_cli=@p0", Cliente)
+        Return If(Valor Is Nothing OrElse IsDBNull(Valor), 0D, CDec(Valor))
+    End Function
+
+    Private Shared Function Renglón(Número As Integer, Cantidad As Decimal, Precio As Decimal, Tasa As Decimal,
+                                    Optional RetenciónISR As Decimal = 0D, Optional RetenciónIVA As Decimal = 0D) As Documentos.Renglones.Registro
+        Dim R As New Documentos.Renglones.Registro With {.Sucursal = "01", .Cliente = Cliente, .Renglón = Número, .Cantidad = Cantidad,
+            .Unidad = "PZA", .Descripción = "SERVICIO " & Número, .SubTotalUnitario = Precio, .ImpuestoUnitario = Precio * Tasa,
+            .SubTotalTotal = Cantidad * Precio, .ImpuestoTotal = Cantidad * Precio * Tasa,
+            .ISRRetenido = RetenciónISR, .IVARetenido = RetenciónIVA}
+        R.Total = R.SubTotalTotal + R.ImpuestoTotal - R.ISRRetenido - R.IVARetenido
+        R.Artículo.Código = "T10SERV"
+        Return R
+    End Function
+
+    Private Shared Function Documento(Tipo As Integer, ParamArray Renglones() As Documentos.Renglones.Registro) As Documentos.Registro
+        Dim D As New Documentos.Registro
+        D.Sucursal.Código = "01"
+        Assert.Equal(1, D.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = " & Tipo}))
+        D.Cliente.Código = Cliente
+        D.Cliente.NombreFiscal = "CLIENTE T10VD"
+        D.Fecha = Now
+        D.Estatus = "A"
+        D.MétodoDePago.Código = "PUE"
+        For Each R In Renglones
+            R.Tipo = CShort(Tipo)
+            D.Renglones.Add(R)
+            D.SubTotal += R.SubTotalTotal
+            D.Impuesto += R.ImpuestoTotal
+            D.ISRRetenido += R.ISRRetenido
+            D.IVARetenido += R.IVARetenido
+        Next
+        D.Total = D.SubTotal + D.Impuesto - D.ISRRetenido - D.IVARetenido
+        D.Saldo = D.Total
+        Return D
+    End Function
+
+    <Fact>
+    Public Sub RemisiónConVariosRenglonesSeGuardaYSubeElSaldoDelCliente()
+        Dim Remisión = Documento(3, Renglón(1, 2D, 100D, 0.16D), Renglón(2, 1D, 50D, 0.16D), Renglón(3, 3D, 10D, 0D))
+        Remisión.AddRecord()
+
+        Assert.Equal(3L, Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Remisión.Folio))
+        Assert.Equal(280D, CDec(Ejecutar("SELECT vdoc_sub FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
+        Assert.Equal(40D, CDec(Ejecutar("SELECT vdoc_imp FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
+        Assert.Equal(320D, CDec(Ejecutar("SELECT vdoc_tot FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
+        Assert.Equal(320D, CDec(Ejecutar("SELECT SUM(vren_tot) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Remisión.Folio)))
+        Assert.Equal(320D, Saldo())
+    End Sub
+
+    <Fact>
+    Public Sub FacturaRecalculaElTotalConRetencionesYEseTotalMueveElSaldo()
+        ' 1000.00 + IVA 160.00 - ISR 100.00 - IVA retenido 106.67 = 953.33 (CreateDocument, tipo 4).
+        Dim Factura = Documento(4, Renglón(1, 1D, 600D, 0.16D, 60D, 64D), Renglón(2, 2D, 200D, 0.16D, 40D, 42.67D))
+        Factura.Total = 0D
+        Factura.Saldo = 1D
+        Using Conexión As New MySqlConnection(Cadena)
+            Conexión.Open()
+            Dim Transacción = Conexión.BeginTransaction()
+            Dim Comando As New MySqlCommand("", Conexión, Transacción)
+            Documentos.Registro.CreateDocument(Comando, Factura)
+            Transacción.Commit()
+        End Using
+
+        Assert.Equal(953.33D, Factura.Total)
+        Assert.Equal(953.33D, CDec(Ejecutar("SELECT vdoc_tot FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Factura.Folio)))
+        Assert.Equal(953.33D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Factura.Folio)))
+        Assert.Equal(953.33D, Saldo())
+    End Sub
+
+    <Fact>
+    Public Sub PagoAplicadoBajaElSaldoDelClienteYDelDocumento()
+        Dim Remisión = Documento(3, Renglón(1, 1D, 500D, 0.16D), Renglón(2, 1D, 100D, 0D))
+        Remisión.AddRecord()
+        Assert.Equal(680D, Saldo())
+
+        Dim Pago As New Documentos.Registro
+        Pago.Sucursal.Código = "01"
+        Assert.Equal(1, Pago.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 5"}))
+        Pago.Cliente.Código = Cliente
+        Pago.Fecha = Now
+        Pago.Estatus = "A"
+        Pago.MétodoDePago.Código = "PUE"
+        Pago.SubTotal = 300D
+        Pago.Total = 300D
+        Pago.Aplicaciones = New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
+        Dim Aplicación As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01", .ReferenciaTipo = 3,
+            .ReferenciaFolio = Remisión.Folio, .ReferenciaCliente = Cliente, .Importe = 300D, .NúmeroDeParcialidad = 1, .SaldoAnterior = 680D}
+        Pago.Aplicaciones.Add(Aplicación)
+        Pago.AddRecord()
+
+        Assert.Equal(380D, Saldo())
+        Assert.Equal(380D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=3 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
+        Assert.Equal(Pago.Folio, CStr(Ejecutar("SELECT vapl_fol FROM venapl WHERE vapl_ref_cli=@p0 AND vapl_ref_fol=@p1 AND vapl_tip=5", Cliente, Remisión.Folio)))
+        Assert.Equal(2, Aplicación.GetNextNúmeroDeParcialidad("01", 3, Remisión.Folio))
+    End Sub
+
+End Class
