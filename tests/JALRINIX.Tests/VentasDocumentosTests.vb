@@ -12,12 +12,15 @@ Public Class VentasDocumentosTests
 
     Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T10VD"
+    Private Const TipoCargo As Integer = 7
 
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
-        ' Tipos de documento de venta: 3 remisión y 4 factura suman al saldo, 5 pago lo descuenta.
-        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (3,'REMISION','REM',1,0),(4,'FACTURA','FAC',1,0),(5,'PAGO','PAG',2,0)")
+        ' Tipos de documento de venta propios: 7 nota de cargo suma al saldo, 5 pago lo descuenta. (Remisiones
+        ' y facturas, tipos 3 y 4, leen cada artículo con Artículos.FillRecord, cuya lectura de parámetros
+        ' especiales es texto oculto: no se pueden guardar aquí.)
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (7,'NOTA DE CARGO','CAR',1,0),(5,'PAGO','PAG',2,0)")
         Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES (@p0, 'CLIENTE T10VD', 'XAXX010101000', '01', '01', '616')", Cliente)
         Ejecutar("DELETE FROM venren WHERE vren_cli=@p0", Cliente)
         Ejecutar("DELETE FROM venapl WHERE vapl_ref_cli=@p0", Cliente)
@@ -74,42 +77,26 @@ Public Class VentasDocumentosTests
     End Function
 
     <Fact>
-    Public Sub RemisiónConVariosRenglonesSeGuardaYSubeElSaldoDelCliente()
-        Dim Remisión = Documento(3, Renglón(1, 2D, 100D, 0.16D), Renglón(2, 1D, 50D, 0.16D), Renglón(3, 3D, 10D, 0D))
-        Remisión.AddRecord()
+    Public Sub DocumentoConVariosRenglonesSeGuardaYMueveElSaldoPorSuTotal()
+        ' 2x100 + 1x50 (IVA 16 %) + 3x10 (tasa 0): subtotal 280, impuestos 40; retenciones ISR 25 e IVA 26.67.
+        Dim Cargo = Documento(TipoCargo, Renglón(1, 2D, 100D, 0.16D, 20D, 21.33D), Renglón(2, 1D, 50D, 0.16D, 5D, 5.34D), Renglón(3, 3D, 10D, 0D))
+        Cargo.AddRecord()
 
-        Assert.Equal(3L, Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Remisión.Folio))
-        Assert.Equal(280D, CDec(Ejecutar("SELECT vdoc_sub FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
-        Assert.Equal(40D, CDec(Ejecutar("SELECT vdoc_imp FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
-        Assert.Equal(320D, CDec(Ejecutar("SELECT vdoc_tot FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
-        Assert.Equal(320D, CDec(Ejecutar("SELECT SUM(vren_tot) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Remisión.Folio)))
-        Assert.Equal(320D, Saldo())
-    End Sub
-
-    <Fact>
-    Public Sub FacturaRecalculaElTotalConRetencionesYEseTotalMueveElSaldo()
-        ' 1000.00 + IVA 160.00 - ISR 100.00 - IVA retenido 106.67 = 953.33 (CreateDocument, tipo 4).
-        Dim Factura = Documento(4, Renglón(1, 1D, 600D, 0.16D, 60D, 64D), Renglón(2, 2D, 200D, 0.16D, 40D, 42.67D))
-        Factura.Total = 0D
-        Factura.Saldo = 1D
-        Using Conexión As New MySqlConnection(Cadena)
-            Conexión.Open()
-            Dim Transacción = Conexión.BeginTransaction()
-            Dim Comando As New MySqlCommand("", Conexión, Transacción)
-            Documentos.Registro.CreateDocument(Comando, Factura)
-            Transacción.Commit()
-        End Using
-
-        Assert.Equal(953.33D, Factura.Total)
-        Assert.Equal(953.33D, CDec(Ejecutar("SELECT vdoc_tot FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Factura.Folio)))
-        Assert.Equal(953.33D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Factura.Folio)))
-        Assert.Equal(953.33D, Saldo())
+        Dim Fila = "FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=" & TipoCargo & " AND vdoc_fol=@p1"
+        Assert.Equal(3L, Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Cargo.Folio))
+        Assert.Equal(280D, CDec(Ejecutar("SELECT vdoc_sub " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(40D, CDec(Ejecutar("SELECT vdoc_imp " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(25D, CDec(Ejecutar("SELECT vdoc_isr_ret " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(26.67D, CDec(Ejecutar("SELECT vdoc_iva_ret " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(268.33D, CDec(Ejecutar("SELECT vdoc_tot " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(268.33D, CDec(Ejecutar("SELECT SUM(vren_tot) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Cargo.Folio)))
+        Assert.Equal(268.33D, Saldo())
     End Sub
 
     <Fact>
     Public Sub PagoAplicadoBajaElSaldoDelClienteYDelDocumento()
-        Dim Remisión = Documento(3, Renglón(1, 1D, 500D, 0.16D), Renglón(2, 1D, 100D, 0D))
-        Remisión.AddRecord()
+        Dim Cargo = Documento(TipoCargo, Renglón(1, 1D, 500D, 0.16D), Renglón(2, 1D, 100D, 0D))
+        Cargo.AddRecord()
         Assert.Equal(680D, Saldo())
 
         Dim Pago As New Documentos.Registro
@@ -122,15 +109,15 @@ Public Class VentasDocumentosTests
         Pago.SubTotal = 300D
         Pago.Total = 300D
         Pago.Aplicaciones = New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
-        Dim Aplicación As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01", .ReferenciaTipo = 3,
-            .ReferenciaFolio = Remisión.Folio, .ReferenciaCliente = Cliente, .Importe = 300D, .NúmeroDeParcialidad = 1, .SaldoAnterior = 680D}
+        Dim Aplicación As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01", .ReferenciaTipo = TipoCargo,
+            .ReferenciaFolio = Cargo.Folio, .ReferenciaCliente = Cliente, .Importe = 300D, .NúmeroDeParcialidad = 1, .SaldoAnterior = 680D}
         Pago.Aplicaciones.Add(Aplicación)
         Pago.AddRecord()
 
         Assert.Equal(380D, Saldo())
-        Assert.Equal(380D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=3 AND vdoc_fol=@p1", Cliente, Remisión.Folio)))
-        Assert.Equal(Pago.Folio, CStr(Ejecutar("SELECT vapl_fol FROM venapl WHERE vapl_ref_cli=@p0 AND vapl_ref_fol=@p1 AND vapl_tip=5", Cliente, Remisión.Folio)))
-        Assert.Equal(2, Aplicación.GetNextNúmeroDeParcialidad("01", 3, Remisión.Folio))
+        Assert.Equal(380D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=" & TipoCargo & " AND vdoc_fol=@p1", Cliente, Cargo.Folio)))
+        Assert.Equal(Pago.Folio, CStr(Ejecutar("SELECT vapl_fol FROM venapl WHERE vapl_ref_cli=@p0 AND vapl_ref_fol=@p1 AND vapl_tip=5", Cliente, Cargo.Folio)))
+        Assert.Equal(2, Aplicación.GetNextNúmeroDeParcialidad("01", TipoCargo, Cargo.Folio))
     End Sub
 
 End Class

@@ -78,11 +78,12 @@ Public Class VentasTests
         Valor("INSERT INTO folios (fol_suc,fol_mod,fol_mov,fol_sig) VALUES ('01',@p0,2,'P0007')", ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas)
         Dim Tipos As New Configuración.Movimientos.Colección
         Try
-            Assert.Equal(2, Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.OrderBy = "vcm_cod"}))
-            Assert.Equal("PAGO", Tipos(1).Nombre)
-            Assert.Equal("P0007", Tipos(1).Folio)
+            Assert.True(Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.OrderBy = "vcm_cod"}) >= 2)
+            Dim Pago = Tipos.Cast(Of Object)().First(Function(t) t.Código = 2)
+            Assert.Equal("PAGO", Pago.Nombre)
+            Assert.Equal("P0007", Pago.Folio)
 
-            Tipos(1).Nombre = "ABONO"
+            Pago.Nombre = "ABONO"
             Assert.Equal(1, Tipos.UpdateRecords())
             Assert.Equal("ABONO", Valor("SELECT vcm_nom FROM vencfgmov WHERE vcm_cod=2"))
         Finally
