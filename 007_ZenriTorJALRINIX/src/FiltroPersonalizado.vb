@@ -137,7 +137,7 @@ Public Class FiltroPersonalizado
                         ' pass
                     End If
                 Case TipoBúsquedaEnum.Cliente
-                    Dim Registro As New Ventas.Clientes.Registro
+                    Dim Registro As New Database.Módulos.Ventas.Clientes.Registro
                     Registro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.VENCLI, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Contiene, "", 0, "", False)
                     If Registro IsNot Nothing Then
                         If Registro.Código <> "" Then
@@ -163,7 +163,7 @@ Public Class FiltroPersonalizado
                         ' pass
                     End If
                 Case TipoBúsquedaEnum.Vendedor
-                    Dim Registro As New Ventas.Vendedores.Registro
+                    Dim Registro As New Database.Módulos.Ventas.Vendedores.Registro
                     Registro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.VENVEN, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Contiene, "", 0, "", False)
                     If Registro IsNot Nothing Then
                         If Registro.Código <> "" Then

@@ -67,7 +67,7 @@ Public Class ReportesTests
 
     <Fact>
     Public Sub ConsultaSeGuardaModificaYListaPorSección()
-        Dim Consulta As New Consultas.Registro With {.Módulo = Constantes.MóduloInventarios, .Tipo = 3, .Nombre = "PRUEBACON007",
+        Dim Consulta As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro With {.Módulo = Constantes.MóduloInventarios, .Tipo = 3, .Nombre = "PRUEBACON007",
             .Descripción = "Artículos", .UsarPaginación = False, .Consulta = "<Consulta/>"}
         Assert.Equal(1, Consulta.AddRecord())
         Assert.True(Consulta.Código > 0)
@@ -77,7 +77,7 @@ Public Class ReportesTests
         Consulta.Consulta = "<Consulta2/>"
         Assert.Equal(1, Consulta.UpdateConsulta())
 
-        Dim Lista As New Consultas.Colección
+        Dim Lista As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Colección
         Lista.FillRecords(True, New Parámetros With {.Where = "con_mod='" & Constantes.MóduloInventarios & "' AND con_nom LIKE 'PRUEBACON007%'"})
         Assert.Single(Lista)
         Assert.Equal("PRUEBACON007E", Lista(0).Nombre)
@@ -86,6 +86,52 @@ Public Class ReportesTests
 
         Assert.Equal(1, Lista(0).DeleteRecord())
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM consultas WHERE con_nom LIKE 'PRUEBACON007%'"))
+    End Sub
+
+    ''' <summary>
+    ''' Una consulta se muestra (el Visualizador carga en su grilla los renglones de la sentencia que el
+    ''' filtro devolvió, como lo hace al cambiar de página) y se exporta: el libro tiene los renglones de la grilla.
+    ''' El filtro (CONFILTRO) y la ventana de exportación, que abre el libro con el programa del sistema, se
+    ''' saltan: se llama a lo que cada uno ejecuta.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsultaSeMuestraEnLaGrillaYSeExportaConSusRenglones()
+        Dim Consulta As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro With {.Módulo = Constantes.MóduloBancos, .Tipo = 1, .Nombre = "PRUEBACON007V",
+            .Descripción = "Rubros", .UsarPaginación = False,
+            .Consulta = "<?xml version=""1.0"" encoding=""utf-8""?><CONSULTA Totales=""False""><COLUMNAS>" &
+                        "<COLUMNA Campo=""Código"" Título=""Código""/><COLUMNA Campo=""Nombre"" Título=""Nombre""/></COLUMNAS></CONSULTA>"}
+        Valor("DELETE FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%'")
+        Valor("INSERT INTO bancfgrub (bcr_cod, bcr_nom) VALUES ('R7A','PRUEBACON007 UNO'),('R7B','PRUEBACON007 DOS')")
+        Dim Sentencia = "SELECT bcr_cod AS Código, bcr_nom AS Nombre FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%' ORDER BY bcr_cod"
+        Dim Esperados = 2L
+
+        Using Ventana As New Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador With {.objRegistro = Consulta}
+            Dim Privado = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            Dim Control = Function(Nombre As String) GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador).GetProperty(Nombre, Privado).GetValue(Ventana)
+            Dim Filtro = CType(GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador).GetField("objFiltroReturn", Privado).GetValue(Ventana), FiltrosReturn)
+            Filtro.ConsultaSql = Sentencia
+            Ventana.CreateControl() ' la grilla enlaza sus renglones cuando tiene ventana (al mostrarse)
+            GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador).GetMethod("InicializaEsquemaConsulta", Privado).Invoke(Ventana, Nothing)
+            GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador).GetMethod("ctrPaginationControl_PáginaChanged", Privado).Invoke(Ventana, New Object() {Control("ctrPaginationControl"), 1, 0, ""})
+
+            Dim Grilla = CType(Control("ctrConsultasGrid"), ZenriTor.Core.Forms.Controles.ConsultasGrid).GridDetalle
+            Assert.Equal(Esperados, CLng(Grilla.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)))
+            Assert.True(CType(Control("ctrExportar"), DevComponents.DotNetBar.ButtonX).Enabled)
+
+            Dim Datos = CType(GetType(Global.ZenriTor.JALRINIX.Formularios.Utilerías.ExportarExcel).GetMethod("DatosDeLaGrilla", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, New Object() {Grilla}), DataTable)
+            Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "PRUEBACON007V.xlsx")
+            Dim Excel As New ZenriTor.Core.Office.Excel
+            Excel.Exportar(ZenriTor.Core.Office.Excel.TipoExportaciónEnum.Datos, Datos, "Rubros", Archivo, False)
+
+            Using Libro = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(Archivo, False)
+                Dim Renglones = Libro.WorkbookPart.WorksheetParts.First.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row).ToList
+                Assert.Equal(Esperados + 1, CLng(Renglones.Count))
+                Dim Textos = Renglones(1).Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Text).Select(Function(t) t.Text).ToList
+                Assert.Equal({"R7A", "PRUEBACON007 UNO"}, Textos.ToArray)
+                Assert.Equal({CStr(Grilla.Rows(0).Cells(0).Value), CStr(Grilla.Rows(0).Cells(1).Value)}, Textos.ToArray)
+            End Using
+        End Using
+        Valor("DELETE FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%'")
     End Sub
 
 End Class

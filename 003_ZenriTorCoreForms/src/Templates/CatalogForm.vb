@@ -29,7 +29,9 @@ Public Class CatalogForm
         Insertar = Añadir ' Punto de venta (007)
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
-        Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir ' Reportes y Consultas (007)
+        Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna ' Reportes y Consultas (007)
+        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna ' Inventarios (007)
+        Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
     End Enum
 
     ''' <summary>
@@ -84,6 +86,8 @@ Public Class CatalogForm
         cfnSinDefinir = Ninguna : cfnNuevo = Capturando2 : cfnMostrar = Mostrando : Predeterminada = Ninguna : Retener = Capturando1 : Agregar = Capturando2 : Modificación = Capturando2 : Substituir = Capturando2 : Eliminar = Capturando7 : NuevoRegistro = Mostrando : Consulta = Ninguna ' Compras (007)
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
         EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
+        ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 ' Ventas (007)
+        Editando = Capturando1 : Visualizando = Capturando4 ' Inventarios (007)
     End Enum
 
     ''' <summary>

@@ -84,6 +84,7 @@ Public Class BackgroundWorker
         OtrosUsos5
         Ninguna = -1 ' Sin operación: las pantallas la comparan para cerrarse (Compras 007)
         NoDefinida = Ninguna : Eliminar = EliminandoInformación ' Bancos (007)
+        ProcesandoRegistro = CargandoInformación : ActualizaciónHarvester = GrabandoInformación ' Inventarios (007)
     End Enum
 End Class
 End Namespace

@@ -2,7 +2,7 @@ Imports System.Web.Script.Serialization
 Imports System.Web.Script.Services
 Imports ZenriTor.Core.Database
 Imports ZenriTor.JALRINIX.Database.Módulos
-Imports EstructuraGlobal = ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal
+Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports WebService = ZenriTor.JALRINIX.Módulos.WebService
 
 Namespace Controles

@@ -14,5 +14,14 @@ Namespace Módulos
         Public Const FormatoFechasSQL As String = "yyyy-MM-dd"
         ''' <summary>Orden de las sucursales que lista el filtro de análisis (gensuc).</summary>
         Public Const OrderBy As String = "gsuc_cod"
+        ''' <summary>Título de la búsqueda simple que abren los filtros (BuscarRegistro, TextoTítulo).</summary>
+        Public Const Mensaje_BusquedaSimple As String = "Seleccione el registro deseado"
+        Public Const MensajeListoParaComenzar As String = "Listo para comenzar."
+        ''' <summary>Marca de "todas las sucursales" en la condición que arma un filtro (aún sin condición propia).</summary>
+        Public Const ParámetroTodasLasSucursales As String = "*"
+        ''' <summary>Fecha y hora que el filtro devuelve al reporte (FechaInicial, FechaFinal).</summary>
+        Public Const FormatoFechaHora As String = "yyyy-MM-dd HH:mm:ss"
+        ''' <summary>Fecha entre comillas, lista para ir dentro de la sentencia (BETWEEN 'a' AND 'b').</summary>
+        Public Const FormatoFechaHora_Normal As String = "\'yyyy-MM-dd\'"
     End Module
 End Namespace

@@ -211,7 +211,7 @@ Public Module Consultas
 
             ' The sample table is registered before ShowDialog, so the designer has its fields
             ' when it opens.
-            Diseñador.DataControl.RegistrarDatos(CONREFEDT)
+            Diseñador.ctrConsultasGridEditor.RegistrarDatos(CONREFEDT)
 
             Diseñador.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Modificar
             Diseñador.NombreReferencia = Consulta.Nombre

@@ -50,5 +50,17 @@ Public Module JSON
         Return jObject
     End Function
 
+    ' ---- Inventarios (007): lo que Formularios/Inventarios/Configuración/Parámetros nombra del servicio de conteo ----
+    ''' <summary>Piezas de la petición al servicio de conteo (ConteoPHPService) y de su respuesta.</summary>
+    Public Class PeticionPHP
+        ''' <summary>Cuerpo de la petición; el formulario le agrega el UUID del usuario.</summary>
+        Public Const PostData As String = "uuid="
+        Public Const ResultData As String = "data"
+        Public Const ResultMessage As String = "message"
+        ''' <summary>Texto que precede al UUID en los datos de una verificación correcta.</summary>
+        Public Const ResultContainer As String = "uuid:"
+        Public Const ConnectionOK As String = "OK"
+    End Class
+
 End Module
 End Namespace

@@ -3869,6 +3869,177 @@ Namespace My.Resources
             End Get
         End Property
 
+        ' Inicio (007): estilos, nombres de controles, textos y claves de imagen de Especiales/SeleccionarEmpresa.
+        Friend ReadOnly Property BotónAceptarTexto() As String
+            Get
+                Return ResourceManager.GetString("BotónAceptarTexto", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property BotónCancelarTexto() As String
+            Get
+                Return ResourceManager.GetString("BotónCancelarTexto", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property AvisoBalloonTip() As String
+            Get
+                Return ResourceManager.GetString("AvisoBalloonTip", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Bar() As String
+            Get
+                Return ResourceManager.GetString("Bar", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property BarraDeEstado() As String
+            Get
+                Return ResourceManager.GetString("BarraDeEstado", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property BarraDeHerramientas() As String
+            Get
+                Return ResourceManager.GetString("BarraDeHerramientas", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property BarraDeInformación() As String
+            Get
+                Return ResourceManager.GetString("BarraDeInformación", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ButtonCatalog() As String
+            Get
+                Return ResourceManager.GetString("ButtonCatalog", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property InformationItemTítulo() As String
+            Get
+                Return ResourceManager.GetString("InformationItemTítulo", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property OpciónDeMenúComando() As String
+            Get
+                Return ResourceManager.GetString("OpciónDeMenúComando", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Panel() As String
+            Get
+                Return ResourceManager.GetString("Panel", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property PanelAreaDeTrabajo() As String
+            Get
+                Return ResourceManager.GetString("PanelAreaDeTrabajo", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ProgressItem() As String
+            Get
+                Return ResourceManager.GetString("ProgressItem", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property StatusBarItemNotificación() As String
+            Get
+                Return ResourceManager.GetString("StatusBarItemNotificación", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Style() As String
+            Get
+                Return ResourceManager.GetString("Style", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ToolItemStandar() As String
+            Get
+                Return ResourceManager.GetString("ToolItemStandar", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Treeview() As String
+            Get
+                Return ResourceManager.GetString("Treeview", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property PanelContole() As String
+            Get
+                Return ResourceManager.GetString("PanelContole", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property PanelControl() As String
+            Get
+                Return ResourceManager.GetString("PanelControl", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property BotónCancelar() As String
+            Get
+                Return ResourceManager.GetString("BotónCancelar", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property PanelAyuda() As String
+            Get
+                Return ResourceManager.GetString("PanelAyuda", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property DirectorySelector() As String
+            Get
+                Return ResourceManager.GetString("DirectorySelector", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property DirectorySeparatorChar() As String
+            Get
+                Return ResourceManager.GetString("DirectorySeparatorChar", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property LicenciaDevComponents() As String
+            Get
+                Return ResourceManager.GetString("LicenciaDevComponents", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ClaveAutorizadaFormulario() As String
+            Get
+                Return ResourceManager.GetString("ClaveAutorizadaFormulario", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property FuenteTecleoDirecto() As String
+            Get
+                Return ResourceManager.GetString("FuenteTecleoDirecto", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property FuenteProponenteUno() As String
+            Get
+                Return ResourceManager.GetString("FuenteProponenteUno", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property FuenteSalir() As String
+            Get
+                Return ResourceManager.GetString("FuenteSalir", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ImagenBarraDeEstado() As String
+            Get
+                Return ResourceManager.GetString("ImagenBarraDeEstado", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ImagenFormulario() As String
+            Get
+                Return ResourceManager.GetString("ImagenFormulario", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property ImagenIco() As String
+            Get
+                Return ResourceManager.GetString("ImagenIco", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property SeleccionarEmpresaDescripción() As String
+            Get
+                Return ResourceManager.GetString("SeleccionarEmpresaDescripción", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property SeleccionarEmpresaNombre() As String
+            Get
+                Return ResourceManager.GetString("SeleccionarEmpresaNombre", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property SeleccionarEmpresaTitulo() As String
+            Get
+                Return ResourceManager.GetString("SeleccionarEmpresaTitulo", resourceCulture)
+            End Get
+        End Property
     End Module
 
     Friend Class Acciones

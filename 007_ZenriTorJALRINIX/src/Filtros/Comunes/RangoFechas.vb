@@ -140,7 +140,7 @@ Public Class RangoFechas
                     Dim strOrderBy As String = My.Resources.str_False
 
                     ' Only the Módulo and Tipo pairs below assign ctrDatabaseObject, and
-                    ' ConsultaSql is later read from it with ToString, so callers must set a
+                    ' ConsultaSql is its GetSentenciaSelectForReports, so callers must set a
                     ' listed pair before Aceptar is pressed.
                     Select Case Módulo
                         Case Módulos.Constantes.MóduloBancos
@@ -201,7 +201,7 @@ Public Class RangoFechas
                     ' branch filled them; otherwise objRetorno keeps whatever it already held.
                     If strWhere <> My.Resources.str_False Then objRetorno.Parámetros.Where = strWhere
                     If strOrderBy <> My.Resources.str_False Then objRetorno.Parámetros.OrderBy = strOrderBy
-                    objRetorno.ConsultaSql = ctrDatabaseObject.ToString
+                    objRetorno.ConsultaSql = ctrDatabaseObject.GetSentenciaSelectForReports()
 
                     Modificado = False
                     DesbloquearControles(True)

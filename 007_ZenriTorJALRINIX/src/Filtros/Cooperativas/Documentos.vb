@@ -7,6 +7,8 @@ Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Cooperativas
 Imports ZenriTor.Core.Database
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Filtros.Cooperativas
 Public Class Documentos

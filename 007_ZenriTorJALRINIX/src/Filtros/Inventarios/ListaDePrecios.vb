@@ -9,6 +9,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports System.Windows.Forms
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.Core.Funciones.Cadenas
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 
 Namespace Filtros.Inventarios
 ''' <summary>

@@ -4,6 +4,7 @@ Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Controls
 
 Imports ZenriTor.Core.Database
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.Core.Database.Enumeraciones
 Imports ZenriTor.Core.Forms.Templates
 

@@ -198,7 +198,7 @@ Partial Class SQLPersonalizado
         'ctrInformationItemDescripción
         '
         Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, resources.GetString("ctrInformationItemDescripción.Estilo"))
-        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Resources._20x20.Escala_del_calendario
+        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources._20x20.Escala_del_calendario
         '
         'ctrButtonsBar
         '

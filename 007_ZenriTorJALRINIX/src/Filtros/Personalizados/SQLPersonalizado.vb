@@ -24,9 +24,9 @@ Public Class SQLPersonalizado
     Inherits CatalogForm
 
 #Region "Variables"
-    Public Módulo As String = Constantes.Cadena_Vacía
+    Public Módulo As String = Módulos.Constantes.Cadena_Vacía
     Public Tipo As Integer = 0
-    Public Filtros As String = Constantes.Cadena_Vacía
+    Public Filtros As String = Módulos.Constantes.Cadena_Vacía
     'el objeto que se retornará al abrir el formulario, desde fuera
     Public objRetorno As New FiltrosReturn
 #End Region

@@ -8,7 +8,7 @@ Namespace Formularios.Compras
         Friend Const MensajeRestantesMensaje As String = " de "
         Friend Const MensajeCambiosSinGuardar As String = "Cambios sin guardar"
         Friend Const MensajeListoParaComenzar As String = "Listo para comenzar"
-        Friend Const MensajeCampoVacío As String = "El campo no puede estar vacío"
+        Friend Const MensajeCampoVacío As String = ""
         Friend Const MayorMenorQue As String = "<>"
     End Module
 

@@ -15,6 +15,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Clases
 Imports MySql.Data.MySqlClient
 Imports Stimulsoft.Report
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Consultas
 Public Class Diseñador

@@ -9,6 +9,9 @@ Imports ZenriTor.JALRINIX.Formularios.Utilerías
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Enumeraciones = ZenriTor.Core.Database.Enumeraciones
 
 Namespace Formularios.Consultas
 Public Class Visualizador

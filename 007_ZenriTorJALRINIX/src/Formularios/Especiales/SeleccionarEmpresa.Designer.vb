@@ -1,3 +1,4 @@
+Imports Resources = ZenriTor.JALRINIX.My.Resources
 Namespace Formularios.Especiales
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class SeleccionarEmpresa

@@ -12,6 +12,9 @@ Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Enumeraciones = ZenriTor.JALRINIX.Módulos.Enumeraciones
+Imports Textos = ZenriTor.JALRINIX.Database.Textos
 
 Namespace Formularios.Especiales
 Public Class SeleccionarEmpresa
@@ -58,7 +61,7 @@ Public Class SeleccionarEmpresa
 
     Private Sub SeleccionarEmpresa_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        Me.ChangeNotificación(Formularios.Mensajes.CargandoRegistros)
+        Me.ChangeNotificación(Módulos.Mensajes.CargandoRegistros)
         Me.CargarRegistros()
         Me.ChangeNotificación(Constantes.Vacía)
 
@@ -233,7 +236,7 @@ Public Class SeleccionarEmpresa
             Me.ChangeNotificación(Constantes.MensajeCargandoInformación)
 
             'Cargar la estructura de la empresa
-            EstructuraGlobal.EmpresaDeTrabajo = New Generales.Empresa.Registro
+            EstructuraGlobal.EmpresaDeTrabajo = New Database.Módulos.Generales.Empresa.Registro
             EstructuraGlobal.EmpresaDeTrabajo.FillRecord(Nothing)
 
             'Cargar la estructura de configuración
@@ -241,7 +244,7 @@ Public Class SeleccionarEmpresa
             EstructuraGlobal.Configuración.FillRecord(Nothing)
 
             'Obtener si se recalculan los precios
-            Dim mParámetros As New Inventarios.Configuración.Parámetros.Registro
+            Dim mParámetros As New Database.Módulos.Inventarios.Configuración.Parámetros.Registro
             ' Unlike the company and configuration loads, a failure here is not fatal. Price
             ' recalculation falls back to No_Recalcular.
             Try

@@ -23,8 +23,8 @@ Public Class AjustesRápidos
     ''' </summary>
     Public WithEvents objDocumento As Documentos.Registro
 
-    Private WithEvents objMovimientoEntrada As Configuración.Movimientos.Registro
-    Private WithEvents objMovimientoSalida As Configuración.Movimientos.Registro
+    Private WithEvents objMovimientoEntrada As Database.Módulos.Inventarios.Configuración.Movimientos.Registro
+    Private WithEvents objMovimientoSalida As Database.Módulos.Inventarios.Configuración.Movimientos.Registro
 
     Private colorFormularioEstandar As Object = Nothing
 
@@ -469,8 +469,8 @@ Public Class AjustesRápidos
         Try
             Select Case Argumento.Operación
                 Case Is = OperacionesEnum.CargandoInformación
-                    objMovimientoEntrada = New Configuración.Movimientos.Registro
-                    objMovimientoSalida = New Configuración.Movimientos.Registro
+                    objMovimientoEntrada = New Database.Módulos.Inventarios.Configuración.Movimientos.Registro
+                    objMovimientoSalida = New Database.Módulos.Inventarios.Configuración.Movimientos.Registro
 
                     ' The entry and exit movement types are looked up by fixed codes. The check
                     ' after the worker completes relies on both being filled here.

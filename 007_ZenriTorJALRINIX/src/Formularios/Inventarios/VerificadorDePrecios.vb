@@ -50,7 +50,7 @@ Public Class VerificadorDePrecios
         If Not objEstiloCódigoAlterno Is Nothing Then
             ' Recolors the search icon only when the style defines a font color. Otherwise the
             ' resized default image is kept.
-            Me.ctrArtículo.ButtonCustom.Image = ChangeColor(Me.ctrArtículo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objEstiloCódigoAlterno, Color), True)
+            Me.ctrArtículo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(Me.ctrArtículo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objEstiloCódigoAlterno, Color), True)
         End If
 
     End Sub

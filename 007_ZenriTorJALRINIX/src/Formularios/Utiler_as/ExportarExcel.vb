@@ -37,7 +37,7 @@ Public Class ExportarExcel
 
         ' Exportar runs from Shown so the dialog is already visible.
         objExportadorExcel = New Excel
-        objExportadorExcel.Exportar(TipoExportación, Datos, str_Application, str_DLLMicrosoftOffice, True)
+        objExportadorExcel.Exportar(TipoExportación, DatosDeLaGrilla(Datos), str_Application, str_DLLMicrosoftOffice, True)
     End Sub
     Private Sub cancelar_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Convert.ToChar(System.Windows.Forms.Keys.Escape) Then

@@ -340,7 +340,7 @@ Public Class Giros : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
         If Me.ctrCódigo.ButtonCustom.Enabled Then
             If DatabaseAcciónEnum.Agregar <> Me.DatabaseAcción AndAlso 0 = Me.ctrCódigo.Text.Trim.Length Then
-                Me.objRegistro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COMCFGGIR, ModificadoresSqlEnum.Percent, "Giros", 0, "", False)
+                Me.objRegistro = Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.COMCFGGIR, ModificadoresSqlEnum.Percent, "Giros", 0, "", False)
                 If Not (Me.objRegistro Is Nothing) Then
                     Me.ctrCódigo.RegistroSeleccionado = Me.objRegistro
                     Call Me.ctrCódigo_RegistroChanged(Me.ctrCódigo, Me.ctrCódigo.RegistroSeleccionado)

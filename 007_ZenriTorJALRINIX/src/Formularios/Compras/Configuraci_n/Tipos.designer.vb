@@ -50,7 +50,7 @@ Namespace Formularios.Compras.Configuración
             Me.ctrEstiloProvider.SetEstilo(Me.ctrToolBar, Global.ZenriTor.JALRINIX.My.Resources.Recursos.Window1)
             Me.ctrToolBar.Size = New System.Drawing.Size(606, 56)
             Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloIzquierdo, Nothing)
-            Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE16)
+            Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE)
             Me.ctrToolItemDescription.Text = Global.ZenriTor.JALRINIX.My.Resources.Recursos.Configurar___Tipos
             Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSave, Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE)
             Me.ctrToolItemSave.Visible = False
@@ -101,7 +101,7 @@ Namespace Formularios.Compras.Configuración
             Me.ctrInformationItemTítulo.Symbol = ""
             Me.ctrInformationItemTítulo.SymbolSize = 21.0!
             Me.ctrInformationItemTítulo.Text = Global.ZenriTor.JALRINIX.My.Resources.Recursos.Configurar___Tipos
-            Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE16)
+            Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE)
             Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Recursos.HomeVE16
             '
             'ctrButtonsBar

@@ -14,6 +14,9 @@ Imports DevComponents.Editors.DateTimeAdv
 Imports ZenriTor.Core.Database
 Imports ZenriTor.Core.Database.DBFunciones
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 
 Namespace Formularios.Compras.Configuración
     Public Class Tipos
@@ -509,10 +512,10 @@ Namespace Formularios.Compras.Configuración
                         Else
                             If Me.DatabaseAcción = DatabaseAcciónEnum.Agregando Then
                                 objArguments.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Tipos.Colección
-                                objArguments.Resultado.LoadAll(New Parámetros With {.Where = Constantes.NombreCampoCódigo & " = '" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "'"})
+                                objArguments.Resultado.LoadAll(New Core.Database.Parámetros With {.Where = Constantes.NombreCampoCódigo & " = '" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "'"})
                             Else
                                 objArguments.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Tipos.Colección
-                                objArguments.Resultado.LoadAll(New Parámetros With {.Where = Constantes.NombreCampoCódigo & " LIKE '%" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "%' OR " & Constantes.NombreCampoNombre & " LIKE '%" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "%'", _
+                                objArguments.Resultado.LoadAll(New Core.Database.Parámetros With {.Where = Constantes.NombreCampoCódigo & " LIKE '%" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "%' OR " & Constantes.NombreCampoNombre & " LIKE '%" & MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "%'", _
                                                                                     .OrderBy = Constantes.NombreCampoCódigo})
                             End If
                         End If

@@ -67,7 +67,7 @@ Public Class ListaDePrecios
     End Sub
 
     Private Sub ListaDePrecios_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim NotificaciónCierre As Formularios.MessageBox.Notificación
+        Dim NotificaciónCierre As Core.Forms.Mensaje.MensajeResultStruct
 
         ' Closing is refused while the worker runs, so its completion handler never runs against a
         ' closed form.
@@ -101,7 +101,7 @@ Public Class ListaDePrecios
 
     End Sub
 
-    Private Sub ListaDePrecios_ToolBarItemActionChange(ByVal Guardar As Boolean, ByVal Cerrar As Boolean, ByVal Agregar As Boolean, ByVal Modificar As Boolean, ByVal Borrar As Boolean, ByVal Buscar As Boolean, ByVal Imprimir As Boolean) Handles Me.ToolBarItemActionChange
+    Private Sub ListaDePrecios_ToolBarItemActionChange(ByVal Guardar As Boolean, ByVal Cerrar As Boolean, ByVal Agregar As Boolean, ByVal Modificar As Boolean, ByVal Borrar As Boolean, ByVal Buscar As Boolean, ByVal Imprimir As Boolean)
         ctrToolItemSave.Enabled = Guardar
         ctrGuardar.Enabled = ctrToolItemSave.Enabled
         ctrToolItemClose.Enabled = Cerrar

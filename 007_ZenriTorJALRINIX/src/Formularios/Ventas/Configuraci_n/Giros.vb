@@ -3,6 +3,8 @@ Imports ZenriTor.Core.Forms
 Imports ZenriTor.JALRINIX.Módulos
 Imports DevComponents.DotNetBar
 Imports ZenriTor.Core.Forms.Templates
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Namespace Formularios.Ventas.Configuración
 Public Class Giros
     Public WithEvents objRegistro As Database.Módulos.Ventas.Configuración.Giros.Registro
@@ -619,7 +621,7 @@ Public Class Giros
                 'Entonces no se escribió nada y se pasó un enter.
                 objRegistro = Búsquedas.BuscarRegistro(Me,
                                               Aplicaciones.AplicacionesEnum.VENCFGGIR,
-                                              Enumeraciones.ModificadoresSqlEnum.NoInicializar,
+                                              Core.Database.Enumeraciones.ModificadoresSqlEnum.NoInicializar,
                                               My.Resources.Constantes.CatalogoGirosCliente,
                                               0,
                                               "",

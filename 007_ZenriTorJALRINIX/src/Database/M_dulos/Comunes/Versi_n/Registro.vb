@@ -159,7 +159,7 @@ Namespace Database.Módulos.Comunes.Versión
         Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "ver_may,ver_men", Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
             ' Every SELECT variant appends FiltroSQLComunGrupoEmpresarial after the field list, so
             ' the filter text must begin with a separator the field list does not already supply.
-            GetSentenciaSelect = Core.Database.Funciones.GetSentenciaSelect(TableName & " " & ListaCampos & " " & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
+            GetSentenciaSelect = Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM " & TableName & " " & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
         End Function
 
 #Region "FindRecord"
@@ -176,7 +176,7 @@ Namespace Database.Módulos.Comunes.Versión
                                                Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
             ' The aliases Mayor and Menor are required because FillRecordFromDataReader reads
             ' columns by those names, and GetColumnasForFindRecord uses the same names as Campo.
-            GetSentenciaSelectForFindRecord = Core.Database.Funciones.GetSentenciaSelect(TableName & " " & ListaCamposForFindRecord & " " & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
+            GetSentenciaSelectForFindRecord = Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForFindRecord & " FROM " & TableName & " " & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
         End Function
 
 #End Region
@@ -188,7 +188,7 @@ Namespace Database.Módulos.Comunes.Versión
         ''' <returns>Sentencia SQL.</returns>
         ''' -------------------------------------------------------------------------------
         Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-            GetSentenciaSelectForReports = Core.Database.Funciones.GetSentenciaSelect(ListaCamposForReports & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
+            GetSentenciaSelectForReports = Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForReports & " FROM " & TableName & " " & FiltroSQLComunGrupoEmpresarial, Parámetros, , True)
         End Function
 
 #End Region

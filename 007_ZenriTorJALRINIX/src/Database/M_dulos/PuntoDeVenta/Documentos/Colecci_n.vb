@@ -47,7 +47,7 @@ Public Class Colección
         For Each Ticket As Registro In Me
           With Ticket.Remisión
             NvoRegP = New ZenriTor.Core.Database.Parámetros
-            NvoRegP.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Sucursal.Campo & "= '" & ValorLiteral(Ticket.Sucursal.Código) & "' AND " & "$[" & ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.TipoRef.Campo & "]:" & CType(Ticket.ReferenciaTipo, Integer) & " AND " & _
+            NvoRegP.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Sucursal.Campo & "= '" & ValorLiteral(Ticket.Sucursal.Código) & "' AND " & ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.TipoRef.Campo & "=" & CType(Ticket.ReferenciaTipo, Integer) & " AND " & _
               ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Referencia.Campo & "= '" & ValorLiteral(Ticket.ReferenciaFolio) & "'"
             .FillRecord(NvoRegP, FillRenglones, FillInformaciónSAT, False)
           End With
@@ -68,7 +68,7 @@ Public Class Colección
                     NvoRegP.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.SucOrig.Campo & "= '" & ValorLiteral(Pay.Sucursal.Código) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.TipoDocOrig.Campo & "= '" & ValorLiteral(Pay.Tipo.Código) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.FolioDocOrig.Campo & "= '" & ValorLiteral(Pay.Folio) & "' AND " & _
-                      ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.TipoDocApli.Campo & "= '" & CType(ZenriTor.JALRINIX.Módulos.Ventas.Documentos.DocumentosEnum.Pago, Integer) & "' AND " & _
+                      ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.TipoDocApli.Campo & "= '" & CType(Ticket.Remisión.Tipo.Código, Integer) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.FolioDocApli.Campo & "= '" & ValorLiteral(Ticket.Remisión.Folio) & "'"
                     ' Loads the applications of this payment to this note, matched on origin
                     ' branch, type and folio and on the applied folio.

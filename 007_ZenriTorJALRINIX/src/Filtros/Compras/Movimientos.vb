@@ -1,0 +1,44 @@
+Namespace Filtros.Compras
+''' <summary>
+''' Filtro de los reportes de movimientos de compras (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Movimientos): un rango de
+''' fechas sobre los documentos de la sucursal de trabajo. Devuelve en objRetorno la consulta de reportes de los documentos
+''' y su condición; el llamador lo lee cuando el diálogo termina en Yes.
+''' </summary>
+Public Class Movimientos
+
+    Public objRetorno As Módulos.Aplicaciones.FiltrosReturn = New Módulos.Aplicaciones.FiltrosReturn
+
+    Public Sub New()
+        InitializeComponent()
+        MyBase.InicializaControles()
+    End Sub
+
+    Private Sub Movimientos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MyBase.ControlesABloquear.Add(Me.ctrPanelWorkArea)
+        MyBase.ControlesABloquear.Add(Me.ctrButtonsBar)
+        ' Del 1 de enero del año en curso a hoy, como los demás filtros de fechas.
+        Me.ctrDelFecha.Value = DateSerial(Now.Year, 1, 1)
+        Me.ctrAlFecha.Value = Now
+    End Sub
+
+    Private Sub Botones_Click(sender As Object, e As EventArgs) Handles ctrAceptar.Click, ctrCancelar.Click
+        If sender Is Me.ctrCancelar Then
+            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Exit Sub
+        End If
+        ' Las fechas vienen de los selectores y la sucursal se escapa: la condición no lleva texto libre del usuario.
+        Dim Del As String = Me.ctrDelFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
+        Dim Al As String = Me.ctrAlFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
+        With objRetorno
+            .FechaInicial = Del
+            .FechaFinal = Al
+            .Parámetros.Where = "cdoc_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
+                "' AND DATE(cdoc_fch) BETWEEN '" & Del & "' AND '" & Al & "'"
+            .Parámetros.OrderBy = "cdoc_fch, cdoc_fol"
+            .ConsultaSql = Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
+        End With
+        Me.DialogResult = Windows.Forms.DialogResult.Yes
+    End Sub
+
+End Class
+End Namespace

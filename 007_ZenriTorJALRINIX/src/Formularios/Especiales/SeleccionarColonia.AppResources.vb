@@ -1,0 +1,42 @@
+' Generales (007): My.AppResources, named only by SeleccionarColonia.
+' Its accessors' names say nothing of their use (hidden text, PLAN.md "Hidden text"): each returns its own name;
+' Fundador/Religioso are resource keys, blank placeholders in SeleccionarColonia.resx.
+Namespace My
+    Friend Module AppResources
+        Friend ReadOnly Property CargarInformacionDeColonias As String = NameOf(CargarInformacionDeColonias)
+        Friend ReadOnly Property Aceite As String = NameOf(Aceite)
+        Friend ReadOnly Property Alégrate As String = NameOf(Alégrate)
+        Friend ReadOnly Property Amor As String = NameOf(Amor)
+        Friend ReadOnly Property Atinencia As String = NameOf(Atinencia)
+        Friend ReadOnly Property Año As String = NameOf(Año)
+        Friend ReadOnly Property Barroco As String = NameOf(Barroco)
+        Friend ReadOnly Property Caridad As String = NameOf(Caridad)
+        Friend ReadOnly Property Celebra As String = NameOf(Celebra)
+        Friend ReadOnly Property Compañía As String = NameOf(Compañía)
+        Friend ReadOnly Property Compromiso As String = NameOf(Compromiso)
+        Friend ReadOnly Property Confirmación As String = NameOf(Confirmación)
+        Friend ReadOnly Property Conocimiento As String = NameOf(Conocimiento)
+        Friend ReadOnly Property Devoción As String = NameOf(Devoción)
+        Friend ReadOnly Property Esperanza As String = NameOf(Esperanza)
+        Friend ReadOnly Property Fe As String = NameOf(Fe)
+        Friend ReadOnly Property Fondo As String = NameOf(Fondo)
+        Friend ReadOnly Property Fundador As String = NameOf(Fundador)
+        Friend ReadOnly Property Información As String = NameOf(Información)
+        Friend ReadOnly Property Inmaculada As String = NameOf(Inmaculada)
+        Friend ReadOnly Property Jesús As String = NameOf(Jesús)
+        Friend ReadOnly Property Macarena As String = NameOf(Macarena)
+        Friend ReadOnly Property Masivo As String = NameOf(Masivo)
+        Friend ReadOnly Property Masónico As String = NameOf(Masónico)
+        Friend ReadOnly Property Misión As String = NameOf(Misión)
+        Friend ReadOnly Property Muerte As String = NameOf(Muerte)
+        Friend ReadOnly Property Nacimiento As String = NameOf(Nacimiento)
+        Friend ReadOnly Property Niño As String = NameOf(Niño)
+        Friend ReadOnly Property Oración As String = NameOf(Oración)
+        Friend ReadOnly Property Padre As String = NameOf(Padre)
+        Friend ReadOnly Property Partícula As String = NameOf(Partícula)
+        Friend ReadOnly Property Religioso As String = NameOf(Religioso)
+        Friend ReadOnly Property Reparación As String = NameOf(Reparación)
+        Friend ReadOnly Property Vestigio As String = NameOf(Vestigio)
+        Friend ReadOnly Property Virgen As String = NameOf(Virgen)
+    End Module
+End Namespace
