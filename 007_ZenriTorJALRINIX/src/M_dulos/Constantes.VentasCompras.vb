@@ -24,5 +24,8 @@ Namespace Módulos
         Public Const WhereBuscar2 As String = "%' OR vcg_nom LIKE '%"
         Public Const WhereBuscar3 As String = "%'"
         Public Const OrderBuscar As String = "vcg_cod"
+        ''' <summary>Nombre armado en Ventas/ClientesNombre: un apellido materno vacío no se agrega; las partes van separadas por un espacio.</summary>
+        Public Const NO_EXISTE As String = ""
+        Public Const MUESTRA_ESPACIO As String = " "
     End Module
 End Namespace

@@ -357,7 +357,7 @@ Public Class Auxiliar : Inherits CatalogForm
                 objRetorno.Parámetros.OrderBy = "documentos.Fecha"
 
                 ' Consulta SQL
-                objRetorno.ConsultaSql = Documentos.Registro.GetSentenciaSelectForReports(Nothing)
+                objRetorno.ConsultaSql = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
 
                 ' Opening balance: sums active movements dated strictly before the start date,
                 ' whatever statuses the range filter uses. A start of 2024/03/01 sums up to

@@ -198,7 +198,7 @@ Partial Class ClientesNombre
         'ctrInformationItemDescripción
         '
         Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, resources.GetString("ctrInformationItemDescripción.Estilo"))
-        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.Información
+        Me.ctrInformationItemDescripción.Image = Global.ZenriTor.JALRINIX.My.Resources.ImagenInformación
         '
         'ctrButtonsBar
         '

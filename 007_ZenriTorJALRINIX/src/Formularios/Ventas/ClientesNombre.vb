@@ -12,7 +12,6 @@ Imports DevComponents.WinForms.Drawing.Html.StylesheetSelector
 Imports ZenriTor.Core
 Imports ZenriTor.Core.Common
 Imports ZenriTor.Core.Core
-Imports ZenriTor.Core.Database
 Imports ZenriTor.Core.FElectronica
 Imports ZenriTor.Core.Forms
 Imports ZenriTor.Core.Forms.Controles
