@@ -9,7 +9,7 @@ export MONO_IOMAP=all
 passed=0; failed=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
     [ -e "$dll" ] || continue
-    out=$(xvfb-run -a mono "$runner" "$dll" -noappdomain 2>&1)
+    out=$(timeout 1200 xvfb-run -a mono "$runner" "$dll" -noappdomain 2>&1)
     echo "$out"
     total=$(echo "$out" | sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' | tail -1)
     if [ -z "$total" ]; then failed=$((failed + 1)); continue; fi

@@ -33,3 +33,13 @@ Namespace DevComponents.DotNetBar.Controls
         End Function
     End Module
 End Namespace
+
+Namespace DevComponents.DotNetBar
+    Partial Public Class ButtonX
+        ''' <summary>
+        ''' Marca que Inventarios/Clasificaciones lee (en tiempo de ejecución) antes de atender el clic
+        ''' del botón: True lo atiende, False lo ignora (como DesBloquearEvento).
+        ''' </summary>
+        Public Property HandleNotValidated As Boolean = True
+    End Class
+End Namespace

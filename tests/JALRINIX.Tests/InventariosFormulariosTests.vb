@@ -15,6 +15,8 @@ Public Class InventariosFormulariosTests
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        ' La licencia como la deja el rechazo del arranque (demostrativa, sin vigencia).
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.Vigencia = Nothing, .EsDemostrativo = True}
     End Sub
 
     Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
@@ -55,6 +57,35 @@ Public Class InventariosFormulariosTests
         Finally
             Pantalla.Dispose()
             Ejecutar("UPDATE invcfgpar SET icp_per_dup=@p0", Antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LaPantallaDeClasificacionesAgregaUnaClasificación()
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Clasificaciones With {
+            .ClaveAutorizada = "INVCLF", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar}
+        Dim Código As String = ""
+        Try
+            Pantalla.Show()
+            Dim CódigoCaja = CType(Pantalla.Controls.Find("ctrCódigo", True).Single(), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+            Dim Nombre As Object = Pantalla.Controls.Find("ctrNombre", True).Single()
+            Esperar(Function() CódigoCaja.Enabled)
+            ' Sin código, el botón de la caja pide el siguiente folio y pasa a capturar el nombre.
+            CódigoCaja.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled)
+            Código = CódigoCaja.Text
+            Assert.NotEqual("", Código)
+            Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM invclf WHERE iclf_cod=@p0", Código)))
+            Nombre.Text = "CLASIFICACION DE PRUEBA"
+            CType(Pantalla.Controls.Find("ctrDíasAGarantizar", True).Single(), Object).Value = 15
+            CType(Pantalla.Controls.Find("ctrGuardar", True).Single(), DevComponents.DotNetBar.ButtonX).PerformClick()
+            ' Grabada, la pantalla vuelve a esperar un código.
+            Esperar(Function() CódigoCaja.Enabled AndAlso Not Nombre.Enabled)
+            Assert.Equal("CLASIFICACION DE PRUEBA", CStr(Ejecutar("SELECT iclf_nom FROM invclf WHERE iclf_cod=@p0", Código)))
+            Assert.Equal(15, CInt(Ejecutar("SELECT iclf_dia_gar FROM invclf WHERE iclf_cod=@p0", Código)))
+        Finally
+            Pantalla.Dispose()
+            If Código <> "" Then Ejecutar("DELETE FROM invclf WHERE iclf_cod=@p0", Código)
         End Try
     End Sub
 

@@ -2,6 +2,7 @@ Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Comunes
+Imports Comunes = ZenriTor.JALRINIX.Database.Módulos.Comunes
 Imports Parámetros = ZenriTor.Core.Database.Parámetros
 Imports MySqlConexión = ZenriTor.Core.Database.MySqlConexión
 
@@ -30,8 +31,8 @@ Public Class ReportesTests
         End Using
     End Function
 
-    Private Shared Function NuevoReporte(Módulo As String, Nombre As String) As Reportes.Registro
-        Dim Reporte As New Reportes.Registro With {.Módulo = Módulo, .Tipo = 1, .Nombre = Nombre, .Descripción = "Prueba",
+    Private Shared Function NuevoReporte(Módulo As String, Nombre As String) As Comunes.Reportes.Registro
+        Dim Reporte As New Comunes.Reportes.Registro With {.Módulo = Módulo, .Tipo = 1, .Nombre = Nombre, .Descripción = "Prueba",
             .Reporte = "<Reporte/>", .SQLPersonalizado = "SELECT 1"}
         Assert.Equal(1, Reporte.AddRecord())
         Return Reporte
@@ -42,7 +43,7 @@ Public Class ReportesTests
         NuevoReporte(Constantes.MóduloBancos, "PRUEBAREP007B")
         NuevoReporte(Constantes.MóduloVentas, "PRUEBAREP007V")
 
-        Dim Lista As New Reportes.Colección
+        Dim Lista As New Comunes.Reportes.Colección
         Lista.FillRecords(False, New Parámetros With {.Where = "rep_mod='" & Constantes.MóduloBancos & "' AND rep_nom LIKE 'PRUEBAREP007%'"})
 
         Assert.Equal({"PRUEBAREP007B"}, Lista.Select(Function(r) r.Nombre).ToArray)
@@ -132,6 +133,38 @@ Public Class ReportesTests
             End Using
         End Using
         Valor("DELETE FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%'")
+    End Sub
+
+    ''' <summary>
+    ''' Un reporte guardado (definición del motor y su SQL personalizado) se carga por su código, recibe los
+    ''' renglones de su SQL y las variables de empresa, sucursal y usuario, y se genera a PDF
+    ''' (IniciaReporte con AutoGenerarPDF: el camino que no abre el visor).
+    ''' </summary>
+    <Fact>
+    Public Sub ReporteGuardadoSeGeneraConLosRenglonesDeSuSql()
+        With VariablesGlobales.EstructuraGlobal
+            .SucursalDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+            .UsuarioDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+            .EmpresaDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro
+            .EmpresaDeTrabajo.FillRecord()
+        End With
+        NuevoReporte(Constantes.MóduloVentas, "PRUEBAREP007X")
+        Dim Reporte As New Comunes.Reportes.Registro With {.Módulo = Constantes.MóduloVentas, .Tipo = 99, .Nombre = "PRUEBAREP007R",
+            .Descripción = "Reportes de prueba", .Reporte = New Stimulsoft.Report.StiReport().SaveToString,
+            .SQLPersonalizado = "SELECT rep_nom FROM reportes WHERE rep_nom LIKE 'PRUEBAREP007%' ORDER BY rep_nom"}
+        Assert.Equal(1, Reporte.AddRecord())
+
+        ' CreateReportData carga los tipos de las propiedades de la empresa por el nombre del ensamblado,
+        ' relativo a la carpeta de trabajo (la del programa).
+        Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Constantes).Assembly.Location)
+        Dim Archivo As String = IO.Path.Combine(IO.Path.GetTempPath, "PRUEBAREP007.pdf")
+        IO.File.Delete(Archivo)
+        Assert.True(Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Reporte.Código, AutoGenerarPDF:=True, ArchivoPDF:=Archivo))
+
+        Dim Texto As String = IO.File.ReadAllText(Archivo, Text.Encoding.GetEncoding(28591))
+        Assert.Contains("(" & Global.ZenriTor.Core.Aplicación.Ensamblado.Marca & " \(2\)) Tj", Texto)
+        Assert.Contains("(PRUEBAREP007R) Tj", Texto)
+        Assert.Contains("(PRUEBAREP007X) Tj", Texto)
     End Sub
 
 End Class

@@ -75,4 +75,26 @@ Public Class VentasComprasFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaPantallaDelNombreDelClienteRechazaElNombreVacíoYArmaElNombre()
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Ventas.ClientesNombre With {.ClaveAutorizada = "VENCLI"}
+        Try
+            Pantalla.Show()
+            Dim Guardar = Control(Pantalla, "ctrGuardar")
+            ' Persona física: sin nombre ni apellido paterno no se puede guardar.
+            Assert.Equal(0, Control(Pantalla, "ctrTipoCliente").SelectedIndex)
+            Escribir(Control(Pantalla, "ctrNombre"), "   ")
+            Assert.False(Guardar.Enabled)
+            Escribir(Control(Pantalla, "ctrNombre"), "JUAN")
+            Assert.False(Guardar.Enabled)
+            Escribir(Control(Pantalla, "ctrAP"), "PEREZ")
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal("PEREZ JUAN", Pantalla.Nombre)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
 End Class

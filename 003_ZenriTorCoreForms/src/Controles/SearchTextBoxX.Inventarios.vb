@@ -13,5 +13,13 @@ Partial Public Class SearchTextBoxX
         MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
     End Sub
 
+    ''' <summary>
+    ''' Nombre con que Inventarios/Clasificaciones llama a MostrarResultados: ofrece los registros
+    ''' hallados y escribe en el control la propiedad ColumnaMostrar del elegido.
+    ''' </summary>
+    Public Sub BuscarInformación(Datos As IList, ColumnaMostrar As String, NombreColumnas() As String, AnchoColumnas() As Integer)
+        MostrarResultados(Datos, NombreColumnas, AnchoColumnas, ColumnNameToShow:=ColumnaMostrar)
+    End Sub
+
 End Class
 End Namespace

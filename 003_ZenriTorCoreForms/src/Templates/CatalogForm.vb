@@ -29,9 +29,10 @@ Public Class CatalogForm
         Insertar = Añadir ' Punto de venta (007)
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
-        Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna ' Reportes y Consultas (007)
+        Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
         Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna ' Inventarios (007)
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
+        Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
     End Enum
 
     ''' <summary>
@@ -81,13 +82,14 @@ Public Class CatalogForm
         Capturando10
         Mostrando
         Inicio = Ninguna : Normal = Mostrando : Editar = Capturando1 : Edición = Capturando1 : Visualizar = Capturando4 : Selección = Capturando2 : Elemento = Capturando5 : SelecciónRegistro = Capturando2 : RenderizarInformación = Capturando3 ' Generales (007)
-        Nada = Ninguna : FormularioCero = Ninguna : Inicializando = Ninguna : Desactivar = Ninguna : VerInformaciónGeneral = Ninguna : Nuevo = Capturando1 : Operaciones_Directas = Capturando1 : FormularioUno = Capturando1 : EscribirBúsqueda = Capturando1 : BuscarRegistro = Capturando1 : PreparadoParaAgregarSoloLectura = Capturando1 : Inicializar = Capturando1 : Nombre = Capturando2 : Agregar_Registro = Capturando2 : FormularioDos = Capturando2 : AgregandoRegistro = Capturando2 : PreparadoParaAgregarEditable = Capturando2 : Consultar = Capturando2 : Adicionando = Capturando2 : VerInformación = Capturando2 : VisualizaInformación = Mostrando : Prooceso_Hilo_en_Segundo_plano = Mostrando : FormularioOnce = Mostrando : MostrarInformación = Mostrando : MostrandoRegistro = Mostrando : DesplegandoRegistro = Mostrando : CargarInformación = Mostrando : MostrandoInformación = Mostrando : CargandoFormulario = Capturando3 : SolicitandoConfirmaciónSobrescritura = Capturando5 : EditandoInformación = Capturando6 : EliminandoRegistro = Capturando7 : SolicitandoConfirmaciónImpresión = Capturando8 : Impresión = Capturando9 : SolicitandoConfirmaciónEliminación = Capturando10 ' SAT (007)
+        Nada = Ninguna : FormularioCero = Ninguna : Inicializando = Ninguna : Desactivar = Ninguna : VerInformaciónGeneral = Ninguna : Operaciones_Directas = Capturando1 : FormularioUno = Capturando1 : EscribirBúsqueda = Capturando1 : BuscarRegistro = Capturando1 : PreparadoParaAgregarSoloLectura = Capturando1 : Inicializar = Capturando1 : Nombre = Capturando2 : Agregar_Registro = Capturando2 : FormularioDos = Capturando2 : AgregandoRegistro = Capturando2 : PreparadoParaAgregarEditable = Capturando2 : Consultar = Capturando2 : Adicionando = Capturando2 : VerInformación = Capturando2 : VisualizaInformación = Mostrando : Prooceso_Hilo_en_Segundo_plano = Mostrando : FormularioOnce = Mostrando : MostrarInformación = Mostrando : MostrandoRegistro = Mostrando : DesplegandoRegistro = Mostrando : CargarInformación = Mostrando : MostrandoInformación = Mostrando : CargandoFormulario = Capturando3 : SolicitandoConfirmaciónSobrescritura = Capturando5 : EditandoInformación = Capturando6 : EliminandoRegistro = Capturando7 : SolicitandoConfirmaciónImpresión = Capturando8 : Impresión = Capturando9 : SolicitandoConfirmaciónEliminación = Capturando10 ' SAT (007)
         Ninguno = Ninguna : Buscar = Capturando1 : EndUserLicenseAggrement = Mostrando : ListarTodos = Mostrando ' Punto de venta (007)
         cfnSinDefinir = Ninguna : cfnNuevo = Capturando2 : cfnMostrar = Mostrando : Predeterminada = Ninguna : Retener = Capturando1 : Agregar = Capturando2 : Modificación = Capturando2 : Substituir = Capturando2 : Eliminar = Capturando7 : NuevoRegistro = Mostrando : Consulta = Ninguna ' Compras (007)
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
         EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
-        ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 ' Ventas (007)
-        Editando = Capturando1 : Visualizando = Capturando4 ' Inventarios (007)
+        ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 : Listas = Mostrando : Nuevo = Mostrando + 1 ' Ventas (007): Nuevo differs from Editar/Buscar/Inicializar (Capturando1), which the forms test apart
+        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando ' Inventarios (007)
+        sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
     End Enum
 
     ''' <summary>

@@ -23,5 +23,8 @@ Namespace Módulos
         Public Const FormatoCódigoUnico As String = "00000"
         ''' <summary>Separador de palabras en los nombres de las enumeraciones de tipos de reporte.</summary>
         Public Const Guion As String = "_"
+        ' Reportes (007), Diseñador: NombreReferencia/SQL sin valor, y la marca de un título recortado.
+        Public Const NINGUNO As String = ""
+        Public Const TresPuntos As String = "..."
     End Module
 End Namespace

@@ -75,7 +75,7 @@ Namespace Módulos
 
       Dim Visualizador As New Formularios.Reportes.Visualizador With {.objRegistro = Reporte, .Parámetros = Parámetros}
 
-      Visualizador.StimulsoftVisualizador.Report = StiReporte
+      Visualizador.ctrVisualizador.Report = StiReporte
       Visualizador.HelpId = 80150
       Visualizador.ShowDialog(ParentForm)
       Visualizador.Dispose()

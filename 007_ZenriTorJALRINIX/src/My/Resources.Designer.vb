@@ -4040,6 +4040,27 @@ Namespace My.Resources
                 Return ResourceManager.GetString("SeleccionarEmpresaTitulo", resourceCulture)
             End Get
         End Property
+        ' Ventas/Compras formularios (007): Ventas/Configuración/Movimientos.
+        Friend ReadOnly Property FormatoFolios() As String
+            Get
+                Return ResourceManager.GetString("FormatoFolios", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property MensajeTerminadoCambios() As String
+            Get
+                Return ResourceManager.GetString("MensajeTerminadoCambios", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Mensaje_ConfirmarCerrarSinGuardar() As String
+            Get
+                Return ResourceManager.GetString("Mensaje_ConfirmarCerrarSinGuardar", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property Encabezado_ConfirmarCerrarSinGuardar() As String
+            Get
+                Return ResourceManager.GetString("Encabezado_ConfirmarCerrarSinGuardar", resourceCulture)
+            End Get
+        End Property
     End Module
 
     Friend Class Acciones

@@ -14,6 +14,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports DevComponents.AdvTree
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Generales
 ''' <summary>
@@ -97,7 +98,7 @@ Public Class GruposUsuarios
             ' Items with empty text and items whose tag marks a foreign menu are skipped together
             ' with all their submenus.
             If itemMenú.Text <> Constantes.ctCampoVacío AndAlso Not itemMenú.Tag.ToString.StartsWith(Constantes.MenúForaneoIdentificador) Then
-                Dim objAplicación As Aplicaciones.Aplicación = Aplicaciones.GetAplicación(itemMenú.Tag)
+                Dim objAplicación As Aplicaciones.Aplicación = Aplicaciones.TieneAcceso(itemMenú.Tag)
 
                 If objAplicación IsNot Nothing AndAlso objAplicación.Visible Then
                     ' Top-level rows carry MenúConCheck before the text and ArrayNode after it,
@@ -126,7 +127,7 @@ Public Class GruposUsuarios
         'Recorrer y agregar menú principal 2
         For Each itemMenú As ButtonItem In CObj(My.Application.MainForm).ctrMenúParámetros2.Items
             If itemMenú.Text <> Constantes.ctCampoVacío AndAlso Not itemMenú.Tag.ToString.StartsWith(Constantes.MenúForaneoIdentificador) Then
-                Dim objAplicación As Aplicaciones.Aplicación = Aplicaciones.GetAplicación(itemMenú.Tag)
+                Dim objAplicación As Aplicaciones.Aplicación = Aplicaciones.TieneAcceso(itemMenú.Tag)
 
                 If objAplicación IsNot Nothing AndAlso objAplicación.Visible Then
                     ' This works like the first menu, except the row is marked with
@@ -820,7 +821,7 @@ Public Class GruposUsuarios
             ' Editing or deleting with a blank code opens the search dialog instead of querying.
             If DatabaseAcción <> DatabaseAcciónEnum.Agregar AndAlso ctrCódigo.Text.Trim.Length = 0 Then
                 'Búsqueda
-                objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.GENGPOUSU, Enumeraciones.ModificadoresSqlEnum.Like, "Grupos de usuarios", 0, Constantes.ctCampoVacío, False), Database.Módulos.Generales.GruposUsuarios.Registro)
+                objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.GENGPOUSU, Core.Database.Enumeraciones.ModificadoresSqlEnum.Like, "Grupos de usuarios", 0, Constantes.ctCampoVacío, False), Database.Módulos.Generales.GruposUsuarios.Registro)
                 If objRegistro IsNot Nothing Then
                     ctrCódigo.RegistroSeleccionado = objRegistro
                     ctrCódigo_RegistroChanged(ctrCódigo, ctrCódigo.RegistroSeleccionado)
@@ -984,12 +985,10 @@ Public Class GruposUsuarios
 
                             ' Options with every permission granted and no excluded special action
                             ' write nothing, so the string holds only restrictions. An entry is
-                            ' "[", the tag, "=", the flags, "|", then each excluded action
-                            ' followed by "|", then "]". For tag K with only the view flag set and
-                            ' actions S1 and S2 excluded, that gives "[K=" & ParámetroVer &
-                            ' "|S1|S2|]".
+                            ' ";", the tag, "=", the flags, ":", then each excluded action
+                            ' followed by "|", then ";": the separators GetAcciónParams reads.
                             If acciones <> Constantes.ctCampoVacío OrElse especiales <> Constantes.ctCampoVacío Then
-                                cadenaParámetros = cadenaParámetros & "[" & nodo.Tag & "=" & acciones & "|" & especiales & "]"
+                                cadenaParámetros = cadenaParámetros & Constantes.Caracteres.SeparadorAcciones & nodo.Tag & Constantes.Caracteres.SeparadorNombreParams & acciones & Constantes.Caracteres.SeparadorEspeciales & especiales & Constantes.Caracteres.SeparadorAcciones
                             End If
                         Next
 

@@ -26,7 +26,7 @@ Partial Public Class Usuarios
     ''' The Enabled check is late-bound, so every sender routed here must expose Enabled. A disabled
     ''' sender does nothing.
     ''' </summary>
-    Private Sub EventosGenerales(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub EventosGenerales(ByVal sender As Object, ByVal e As EventArgs) Handles ctrGuardar.Click, ctrRestablecerContraseña.Click, ctrCancelar.Click
         If Not sender.Enabled Then
             Return
         End If

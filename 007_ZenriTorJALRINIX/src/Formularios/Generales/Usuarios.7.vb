@@ -17,7 +17,7 @@ Partial Public Class Usuarios
     ''' controls for that operation; on failure it unlocks the screen, and a failed initial load
     ''' closes the form.
     ''' </summary>
-    Private Sub Formulario_FormClosing(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub Formulario_FormClosing(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim Resultado As Clases.BackgroundWorker.Argumentos
         Dim Sucursales As Database.Módulos.Generales.Sucursales.Registro
         Dim nodo As DevComponents.AdvTree.Node

@@ -14,6 +14,8 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Clases
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 #End Region
 
 Namespace Formularios.SAT

@@ -328,7 +328,7 @@ Partial Class ClientesNombre
         Me.ctrTipoCliente.ForeColor = System.Drawing.Color.Black
         Me.ctrTipoCliente.FormattingEnabled = True
         Me.ctrTipoCliente.ItemHeight = 20
-        Me.ctrTipoCliente.Items.AddRange(New Object() {Me.ComboItem1, Me.ComboItem2})
+        Me.ctrTipoCliente.Items.AddRange(New Object() {Me.ComboItem2, Me.ComboItem1})
         Me.ctrTipoCliente.Location = New System.Drawing.Point(118, 18)
         Me.ctrTipoCliente.Name = "ctrTipoCliente"
         Me.ctrTipoCliente.Size = New System.Drawing.Size(223, 26)

@@ -146,7 +146,7 @@ Public Class ClientesNombre
     End Sub
 
     Private Sub Control_TextChanged(sender As Object, e As EventArgs) Handles ctrNombre.TextChanged, ctrNombreMoral.TextChanged, ctrAP.TextChanged, ctrAM.TextChanged, ctrTipoCliente.SelectedIndexChanged
-        If Not CBool(Not sender.Tag) Then
+        If Not CBool(Not sender.Enabled) Then
             Me.Modificado = True
 
             If TypeOf sender Is TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then

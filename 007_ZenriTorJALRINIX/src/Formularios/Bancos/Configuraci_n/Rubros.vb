@@ -502,8 +502,8 @@ Public Class Rubros
                             ' column.
                             objArgumentos.Resultado = New Database.Módulos.Bancos.Configuración.Rubros.Colección
                             objArgumentos.Resultado.GetRegistrosPaginados(New Core.Database.Parámetros With {
-                                                                  .Where = Database.Tablas.Bancos.Configuración.Rubros.Columnas.Id.NombreFísico & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "' OR " & Database.Tablas.Bancos.Configuración.Rubros.Columnas.Rubro.NombreFísico & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "' LIMIT 1",
-                                                                  .OrderBy = Database.Tablas.Bancos.Configuración.Rubros.Columnas.Rubro.NombreFísico
+                                                                  .Where = Database.Tablas.Bancos.Configuración.Rubros.Columnas.Id.NombreFísico & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "' OR " & Database.Tablas.Bancos.Configuración.Rubros.Columnas.Rubro.NombreFísico & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) & "'",
+                                                                  .OrderBy = Database.Tablas.Bancos.Configuración.Rubros.Columnas.Rubro.NombreFísico, .NúmeroRegistros = 1
                                                               })
                         End If
                     End If

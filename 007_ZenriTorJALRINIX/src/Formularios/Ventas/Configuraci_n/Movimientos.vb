@@ -7,7 +7,7 @@ Imports ZenriTor.JALRINIX.Clases.BackgroundWorker
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas.Configuración.Movimientos
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones
-Imports ZenriTor.JALRINIX.My.Resources
+Imports Resources = ZenriTor.JALRINIX.My.Resources.Resources
 
 #Region " Imports: Directivas de Importación "
 
