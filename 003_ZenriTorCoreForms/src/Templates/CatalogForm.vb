@@ -88,7 +88,7 @@ Public Class CatalogForm
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
         EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
         ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 : Listas = Mostrando : Nuevo = Mostrando + 1 ' Ventas (007): Nuevo differs from Editar/Buscar/Inicializar (Capturando1), which the forms test apart
-        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando ' Inventarios (007)
+        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando ' Inventarios (007)
         sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
     End Enum
 

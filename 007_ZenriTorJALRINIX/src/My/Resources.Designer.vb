@@ -6500,11 +6500,65 @@ Namespace My.Resources
 
     Friend Class Entidades
         Friend Class Configuración
-            Friend Shared ReadOnly Property Movimientos() As String
-                Get
-                    Return ResourceManager.GetString("Entidades.Configuración.Movimientos", resourceCulture)
-                End Get
-            End Property
+            Friend Class Movimientos ' Inventarios formularios (007): Configuración/Movimientos
+                Friend Shared ReadOnly Property SumaEnElSaldo() As String
+                    Get
+                        Return ResourceManager.GetString("Entidades.Configuración.Movimientos.SumaEnElSaldo", resourceCulture)
+                    End Get
+                End Property
+                Friend Shared ReadOnly Property RestaEnElSaldo() As String
+                    Get
+                        Return ResourceManager.GetString("Entidades.Configuración.Movimientos.RestaEnElSaldo", resourceCulture)
+                    End Get
+                End Property
+                Friend Shared ReadOnly Property TipoDefault() As String
+                    Get
+                        Return ResourceManager.GetString("Entidades.Configuración.Movimientos.TipoDefault", resourceCulture)
+                    End Get
+                End Property
+                Friend Class Propiedades
+                    Friend Class Abreviatura
+                        Friend Shared ReadOnly Property Marca_de_agua() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Abreviatura.Marca_de_agua", resourceCulture)
+                            End Get
+                        End Property
+                    End Class
+                    Friend Class Folio
+                        Friend Shared ReadOnly Property Marca_de_agua() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Folio.Marca_de_agua", resourceCulture)
+                            End Get
+                        End Property
+                    End Class
+                    Friend Class Nombre
+                        Friend Shared ReadOnly Property Marca_de_agua() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Nombre.Marca_de_agua", resourceCulture)
+                            End Get
+                        End Property
+                    End Class
+                    Friend Class Tipo
+                        Friend Shared ReadOnly Property Marca_de_agua() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Tipo.Marca_de_agua", resourceCulture)
+                            End Get
+                        End Property
+                    End Class
+                    Friend Class Reporte
+                        Friend Shared ReadOnly Property Marca_de_agua() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Reporte.Marca_de_agua", resourceCulture)
+                            End Get
+                        End Property
+                        Friend Shared ReadOnly Property Formato() As String
+                            Get
+                                Return ResourceManager.GetString("Entidades.Configuración.Movimientos.Propiedades.Reporte.Formato", resourceCulture)
+                            End Get
+                        End Property
+                    End Class
+                End Class
+            End Class
         End Class
     End Class
 
@@ -6982,11 +7036,13 @@ Namespace My.Resources
             End Get
         End Property
         Friend Class Creativos
-            Friend Shared ReadOnly Property General() As String
-                Get
-                    Return ResourceManager.GetString("Forms.Creativos.General", resourceCulture)
-                End Get
-            End Property
+            Friend Class General ' Inventarios formularios (007)
+                Friend Shared ReadOnly Property ColumnaNombre() As String
+                    Get
+                        Return ResourceManager.GetString("Forms.Creativos.General.ColumnaNombre", resourceCulture)
+                    End Get
+                End Property
+            End Class
         End Class
         Friend Class Generales
             Friend Shared ReadOnly Property ColumnaTipo() As String
@@ -7001,11 +7057,55 @@ Namespace My.Resources
             End Get
         End Property
         Friend Class Inventarios
-            Friend Shared ReadOnly Property Configuración() As String
-                Get
-                    Return ResourceManager.GetString("Forms.Inventarios.Configuración", resourceCulture)
-                End Get
-            End Property
+            Friend Class Configuración ' Inventarios formularios (007)
+                Friend Class Movimientos
+                    Friend Shared ReadOnly Property HeaderAbreviatura() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.HeaderAbreviatura", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property HeaderCódigo() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.HeaderCódigo", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property HeaderFolio() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.HeaderFolio", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property HeaderReporte() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.HeaderReporte", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property TextoDefaultCódigo() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.TextoDefaultCódigo", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property TextoDescription() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.TextoDescription", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property TextoInformationItemTítulo() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.TextoInformationItemTítulo", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property TextoSeleccionadoObsoletoCódigo() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.TextoSeleccionadoObsoletoCódigo", resourceCulture)
+                        End Get
+                    End Property
+                    Friend Shared ReadOnly Property TextoSinDatosCódigo() As String
+                        Get
+                            Return ResourceManager.GetString("Forms.Inventarios.Configuración.Movimientos.TextoSinDatosCódigo", resourceCulture)
+                        End Get
+                    End Property
+                End Class
+            End Class
         End Class
     End Class
 

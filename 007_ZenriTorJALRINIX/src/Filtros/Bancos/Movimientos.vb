@@ -1,6 +1,7 @@
 Imports DevComponents.DotNetBar
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Filtros.Bancos
 Public Class Movimientos

@@ -6,6 +6,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports DevComponents.DotNetBar
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 
 Namespace Filtros.Ventas
 Public Class Documentos

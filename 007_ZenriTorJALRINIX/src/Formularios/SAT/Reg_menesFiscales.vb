@@ -8,6 +8,9 @@ Imports ZenriTor.Core.Forms
 Imports ZenriTor.Core.Funciones
 Imports ZenriTor.JALRINIX.Database.Módulos.Sat.RégimenFiscal
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Enumeraciones = ZenriTor.Core.Database.Enumeraciones
 
 Namespace Formularios.SAT
 ''' <summary>
@@ -370,8 +373,8 @@ Public Class RegímenesFiscales
                 Me.ctrCódigo.Enabled = False
                 Me.ctrNombre.Enabled = False
 
-                Me.ctrCódigo.Text = Constantes.Cadena
-                Me.ctrNombre.Text = Constantes.Cadena
+                Me.ctrCódigo.Text = Constantes.Cadena.Vacía
+                Me.ctrNombre.Text = Constantes.Cadena.Vacía
 
                 ' Calling ValorChanged directly recomputes CanSave, the Aceptar button and the
                 ' character counter after the fields were cleared.
@@ -542,7 +545,7 @@ Public Class RegímenesFiscales
 
                 Me.ObjRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATREGFIS,
                                                                 Enumeraciones.ModificadoresSqlEnum.Like, "Cualquiera que sea este registro",
-                                                                0, Constantes.Cadena, False), Database.Módulos.Sat.RégimenFiscal.Registro)
+                                                                0, Constantes.Cadena.Vacía, False), Database.Módulos.Sat.RégimenFiscal.Registro)
 
                 If (Me.ObjRegistro IsNot Nothing) Then
 
@@ -630,7 +633,7 @@ Public Class RegímenesFiscales
         ' Save requires the editable state and a name that is not blank after trimming. A name of
         ' only spaces keeps Aceptar disabled.
         Me.CanSave = Me.FormularioAcción = FormularioAcciónEnum.PreparadoParaAgregarEditable
-        Me.CanSave = Me.CanSave AndAlso (Not (Me.ctrNombre.Text.Trim = Constantes.Cadena))
+        Me.CanSave = Me.CanSave AndAlso (Not (Me.ctrNombre.Text.Trim = Constantes.Cadena.Vacía))
         Me.ctrGuardar.Enabled = Me.CanSave
 
     End Sub

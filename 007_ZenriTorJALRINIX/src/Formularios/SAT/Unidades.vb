@@ -10,6 +10,8 @@ Imports ZenriTor.Core.Database
 
 Imports Idiomas = ZenriTor.JALRINIX.Módulos.Idiomas
 Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports Unidad = ZenriTor.JALRINIX.Database.Módulos.Sat.Unidad
 Imports ProcesoFondo = ZenriTor.JALRINIX.Clases.BackgroundWorker
 
@@ -529,7 +531,7 @@ Public Class Unidades
                         objArgumentos.Resultado.AddKnownType()
                     ElseIf DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                         objArgumentos.Resultado = New Unidad.Colección()
-                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & Constantes.ComillaSimpleISQL})
+                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & "= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & Constantes.ComillaSimpleISQL})
                     Else
                         objArgumentos.Resultado = New Unidad.Colección()
                         objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = (Constantes.CampoCódigo & "LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR " &
