@@ -90,6 +90,7 @@ Public Class CatalogForm
         ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 : Listas = Mostrando : Nuevo = Mostrando + 1 ' Ventas (007): Nuevo differs from Editar/Buscar/Inicializar (Capturando1), which the forms test apart
         Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando ' Inventarios (007)
         sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
+        EstablecerRegistrosPorDefecto = Mostrando + 2 : Resultado = Mostrando + 3 : InformaciónCargada = Mostrando + 4 ' AjustesRápidos (007)
     End Enum
 
     ''' <summary>

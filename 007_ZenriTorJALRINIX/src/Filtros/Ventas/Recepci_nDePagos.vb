@@ -3,6 +3,7 @@ Imports DevComponents.DotNetBar
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 #End Region
 
 Namespace Filtros.Ventas

@@ -283,7 +283,7 @@ Public Class AjustesRápidos
                         Call ChangeNotificación(MensajeListoParaAcciones)
                         Me.Cursor = Cursors.Default
 
-                        Call Mensajes.ShowArtículoSinControlDeExistencias(Me, 0)
+                        Call Módulos.Mensajes.ShowArtículoSinControlDeExistencias(Me, 0)
 
                         ctrArtículo.CausesValidation = True
 
@@ -298,7 +298,7 @@ Public Class AjustesRápidos
                             Call ChangeNotificación(MensajeListoParaAcciones)
                             Me.Cursor = Cursors.Default
 
-                            Call Mensajes.Show("El articulo marcado para control de existencias admite control de series por lo cual no puede ser utilizado en este formulario." + Chr(13) + Chr(13) +
+                            Call Módulos.Mensajes.Show("El articulo marcado para control de existencias admite control de series por lo cual no puede ser utilizado en este formulario." + Chr(13) + Chr(13) +
                                              "Puede usar el Formulario de Alta de Existencias para ajustar las cantidades de entrada o salida disponibles por artículo porque los números de serie son asignados automaticamente al grabar la transacción y aparecen únicamente en el documento al cual fueron asignados.",
                                              Nothing, "Advertencia", True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
 
@@ -335,7 +335,7 @@ Public Class AjustesRápidos
         If ctrArtículo.Text.Trim.Length = 0 Then
             Dim ValorRegresado As Object = Nothing
 
-            ValorRegresado = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.INVART, ModificadoresSqlEnum.REQUERIDO, ModuloCampoÚnico, 0, dbInicializaString, False)
+            ValorRegresado = Búsquedas.BuscarRegistro(Me, AplicacionesEnum.INVART, ModificadoresSqlEnum.REQUERIDO, ModuloCampoÚnico, 0, dbInicializaString, False)
             If ValorRegresado IsNot Nothing Then
                 ctrArtículo.RegistroSeleccionado = ValorRegresado
                 Call ctrArtículo_RegistroChanged(ctrArtículo, ValorRegresado)
@@ -379,7 +379,7 @@ Public Class AjustesRápidos
                 objDocumento = New Documentos.Registro
 
                 With objDocumento
-                    SucursalDeTrabajo.Clonar(.Sucursal)
+                    EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
 
                     ' A positive difference uses the entry movement. Zero or negative uses the
                     ' exit movement. Saving is only enabled when the difference is nonzero, so in
@@ -489,7 +489,7 @@ Public Class AjustesRápidos
                     Argumento.Resultado = New Existencias.Registro
                     ' The stock total is filtered by the working branch and the selected article
                     ' code.
-                    Argumento.Resultado.GetExistenciaTotal(New Parámetros With {.Where = SucursalCampoCódigo & SucursalDeTrabajo.Código & dbFinSqlColumnaIgual & AccionDeSqlAntes & ctrArtículo.RegistroSeleccionado.Articulo & AccionDeSqlDespués})
+                    Argumento.Resultado.GetExistenciaTotal(New Parámetros With {.Where = SucursalCampoCódigo & EstructuraGlobal.SucursalDeTrabajo.Código & dbFinSqlColumnaIgual & AccionDeSqlAntes & ctrArtículo.RegistroSeleccionado.Articulo & AccionDeSqlDespués})
 
             End Select
             Argumento.OperaciónCorrecta = True
@@ -521,7 +521,7 @@ Public Class AjustesRápidos
                         Call ChangeNotificación(MensajeListoParaAcciones)
                         Me.Cursor = Cursors.Default
 
-                        Call Mensajes.Show("No se encontraron configurados los movimientos de almacén de entrada y salida para ajustes. El formulario se cerrará.",
+                        Call Módulos.Mensajes.Show("No se encontraron configurados los movimientos de almacén de entrada y salida para ajustes. El formulario se cerrará.",
                                            Me, "Advertencia", True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
 
                         DatabaseAcción = DatabaseAcciónEnum.Cerrando
@@ -557,13 +557,13 @@ Public Class AjustesRápidos
                             ctrArtículo.RegistroSeleccionado = Argumento.Resultado(0)
                             Call ctrArtículo_RegistroChanged(ctrArtículo, Argumento.Resultado(0))
                         Else
-                            ctrArtículo.BuscarRecord(Argumento.Resultado, New String() {"Articulo", "Descripcion"}, New Integer() {100, 300})
+                            ctrArtículo.BuscarRegistros(Argumento.Resultado, New String() {"Articulo", "Descripcion"}, New Integer() {100, 300})
                         End If
                     Else
                         ' With an empty code, the picker is shown only if the query returned a
                         ' collection.
                         If Argumento.Resultado IsNot Nothing Then
-                            ctrArtículo.BuscarRecord(Argumento.Resultado, New String() {"Articulo", "Descripcion"}, New Integer() {100, 300})
+                            ctrArtículo.BuscarRegistros(Argumento.Resultado, New String() {"Articulo", "Descripcion"}, New Integer() {100, 300})
                         End If
                     End If
 
@@ -591,7 +591,7 @@ Public Class AjustesRápidos
 
                     Me.Cursor = Cursors.Default
 
-                    Call Mensajes.ShowErrorMessage(CType(Argumento.Excepción, MySqlException), Me, MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
+                    Call Módulos.Mensajes.ShowErrorMessage(CType(Argumento.Excepción, MySqlException), Me, MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
                 Else
                     Call ChangeNotificación(MensajeListoParaAcciones)
                     Call ChangeProgresoControl(False, True)

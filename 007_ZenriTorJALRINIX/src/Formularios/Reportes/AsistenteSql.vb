@@ -84,7 +84,7 @@ Public Class AsistenteSql
         ' Bloquear todos los controles del formulario
         Me.BloquearControles()
         ' Cambiar el modo del control de progreso, por el método antes implementado
-        Me.ChangeProgresoControl(barraProgresoOcultoPalpitante:=True)
+        Me.ChangeProgresoControl(Visible:=True)
         ' Establecer el mensaje en el control de estado
         Me.ChangeNotificación(Constantes.MensajeCargandoInformación)
 
@@ -371,9 +371,9 @@ Public Class AsistenteSql
                 Me.Cursor = Cursors.Default
 
                 ' Error al conectar con la base de datos
-                Mensajes.ShowErrorMessage(msg:=DirectCast(myArgs.Excepción, MySql.Data.MySqlClient.MySqlException),
-                                          owner:=Me,
-                                          text:=Constantes.MensajeErrorInesperado)
+                Mensajes.ShowErrorMessage(Exception:=DirectCast(myArgs.Excepción, MySql.Data.MySqlClient.MySqlException),
+                                          ParentForm:=Me,
+                                          Encabezado:=Constantes.MensajeErrorInesperado)
 
             Else
 

@@ -177,7 +177,7 @@ Partial Class Usos
         'ctrInformationItemDescripción
         '
         Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, "")
-        Me.ctrInformationItemDescripción.Image = CType(My.Resources.Información, System.Drawing.Image)
+        Me.ctrInformationItemDescripción.Image = CType(My.Resources.Imágenes.Información, System.Drawing.Image)
         '
         'ctrButtonsBar
         '

@@ -262,7 +262,7 @@ Public Class Usos
 
             If (Me.Modificado AndAlso Me.FormularioAcción <> FormularioAcciónEnum.Inicializar) Then
 
-                Dim objRetVal As Core.Forms.MessageDialog.ResultType = Mensajes.ShowNotSaveMessage(Me, Constantes.cPreguntaGrabarInformación, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, Constantes.cMensajeString, True, Nothing, 0)
+                Dim objRetVal As Core.Forms.Mensaje.MensajeResultStruct = Mensajes.ShowNotSaveMessage(Me, Constantes.cPreguntaGrabarInformación, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, Constantes.cMensajeString, True, Nothing, 0)
                 If (objRetVal.Resultado <> DialogResult.Yes) Then
 
                     ' Cancelamos el cierre del formulario
@@ -473,7 +473,7 @@ Public Class Usos
                     Me.objRegistro = CType(e, ZenriTor.JALRINIX.Database.Módulos.Sat.Uso.Registro)
 
                     'Pedimos confirmación para eliminar el registro
-                    Dim objRetVal As Core.Forms.MessageDialog.ResultType = Mensajes.ShowEliminarRegistro(Me.objRegistro, Me, 0)
+                    Dim objRetVal As Core.Forms.Mensaje.MensajeResultStruct = Mensajes.ShowEliminarRegistro(Me.objRegistro, Me, 0)
                     If (objRetVal.Resultado = DialogResult.Yes) Then
 
                         'Bloqueamos el formulario
