@@ -9731,4 +9731,90 @@ Namespace My.Resources
             End Get
         End Property
     End Class
+    ' ===== SAT (Productos): grupos anidados Vocabulario.Vocabulario, Iconos.Iconos, Controles.Controles =====
+    Partial Friend Class Vocabulario
+        Friend Class Vocabulario
+            Friend Shared ReadOnly Property Eventualidades_Productos() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Eventualidades_Productos", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Advertencia_Clave() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Advertencia_Clave", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Advertencia_Código() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Advertencia_Código", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Advertencia_EscribaClave() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Advertencia_EscribaClave", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Advertencia_EscribaDescripción() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Advertencia_EscribaDescripción", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Advertencia_Nombre() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Advertencia_Nombre", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Barra_Listo() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Barra_Listo", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Baja_Objeto() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Baja_Objeto", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Baja_Descripción() As String
+                Get
+                    Return ResourceManager.GetString("Vocabulario.Vocabulario.Controles_Baja_Descripción", resourceCulture)
+                End Get
+            End Property
+        End Class
+    End Class
+
+    Partial Friend Class Iconos
+        Friend Class Iconos
+            Friend Shared ReadOnly Property Buscador_Magnifier_16x16() As System.Drawing.Bitmap
+                Get
+                    Return CType(ResourceManager.GetObject("Iconos.Iconos.Buscador_Magnifier_16x16", resourceCulture), System.Drawing.Bitmap)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Buscador_Search2_16x16() As System.Drawing.Bitmap
+                Get
+                    Return CType(ResourceManager.GetObject("Iconos.Iconos.Buscador_Search2_16x16", resourceCulture), System.Drawing.Bitmap)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Información_24x24() As System.Drawing.Bitmap
+                Get
+                    Return CType(ResourceManager.GetObject("Iconos.Iconos.Información_24x24", resourceCulture), System.Drawing.Bitmap)
+                End Get
+            End Property
+        End Class
+    End Class
+
+    Partial Friend Class Controles
+        Friend Class Controles
+            Friend Shared ReadOnly Property Controles_Botón_Cancelar() As String
+                Get
+                    Return ResourceManager.GetString("Controles.Controles.Controles_Botón_Cancelar", resourceCulture)
+                End Get
+            End Property
+            Friend Shared ReadOnly Property Controles_Botón_GuardarCambios() As String
+                Get
+                    Return ResourceManager.GetString("Controles.Controles.Controles_Botón_GuardarCambios", resourceCulture)
+                End Get
+            End Property
+        End Class
+    End Class
+    ' ===== fin SAT (Productos) =====
 End Namespace

@@ -213,7 +213,7 @@ Partial Public Class Productos
         Select Case Me.DatabaseAcción
             Case CatalogForm.DatabaseAcciónEnum.Consulta
             Case Else
-                Dim objResultadoMensaje As Core.Forms.Clases.Mensaje
+                Dim objResultadoMensaje As Core.Forms.Mensaje.MensajeResultStruct
 
                 ' Confirmar si el usuario desea guardar los cambios en el formulario aún
                 ' cuando él haya intentado cerrar el formulario.
