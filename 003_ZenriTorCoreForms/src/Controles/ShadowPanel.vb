@@ -22,6 +22,8 @@ Public Class ShadowPanel
         Radial = Sombra : Smooth = Sombra : Efecto3D = Sombra : Aplastar = Sombra : InvertCentral = Sombra : Moderno = Sombra ' Reportes y Consultas (007)
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra ' Inventarios (007)
         sinEfecto = Sombra ' Bancos formularios (007)
+        BordesSombreados = Sombra ' Especiales (007)
+        Sólido = Sombra ' Ventas Tipos (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

@@ -33,6 +33,7 @@ Public Class CatalogForm
         Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna ' Inventarios (007)
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
         Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
+        Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)
     End Enum
 
     ''' <summary>
@@ -91,6 +92,7 @@ Public Class CatalogForm
         Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando ' Inventarios (007)
         sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
         EstablecerRegistrosPorDefecto = Mostrando + 2 : Resultado = Mostrando + 3 : InformaciónCargada = Mostrando + 4 ' AjustesRápidos (007)
+        ModificarRegistro = Capturando2 : MostrarRegistro = Mostrando ' Ventas Tipos (007): differ from Inicializar and Nuevo, which the form tests apart
     End Enum
 
     ''' <summary>

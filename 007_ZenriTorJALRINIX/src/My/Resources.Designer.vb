@@ -9817,4 +9817,18 @@ Namespace My.Resources
         End Class
     End Class
     ' ===== fin SAT (Productos) =====
+    ' ===== Especiales (007): InformaciónCancelaciónFactura =====
+    Partial Friend Class Mensajes
+        Friend Shared ReadOnly Property msg_Cargado_lista() As String
+            Get
+                Return ResourceManager.GetString("Mensajes.msg_Cargado_lista", resourceCulture)
+            End Get
+        End Property
+        Friend Shared ReadOnly Property msg_CharsAvailable() As String
+            Get
+                Return ResourceManager.GetString("Mensajes.msg_CharsAvailable", resourceCulture)
+            End Get
+        End Property
+    End Class
+    ' ===== fin Especiales (007) =====
 End Namespace

@@ -12,6 +12,7 @@ Imports ZenriTor.Core.FElectronica
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
 Imports DevComponents.Editors.DateTimeAdv
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 #End Region
 Namespace Filtros.Ventas
 Public Class Auxiliar
@@ -358,7 +359,7 @@ Public Class Auxiliar
                     End If
                     ' The base query takes no filter arguments; the conditions travel separately
                     ' in Parámetros.Where.
-                    objRetorno.ConsultaSql = Documentos.Registro.GetSentenciaSelectForReports(Nothing, True)
+                    objRetorno.ConsultaSql = Database.Módulos.Ventas.Documentos.Registro.GetSentenciaSelectForReports(Nothing, True)
 
                     '' En esta propiedad se almacena la consulta inicial que es la misma que la consulta de arriba,
                     '' esta se utiliza se utiliza para mostrar el filtro en el cuadro de dialogo del filtro 

@@ -4,7 +4,9 @@ Imports ZenriTor.Core.Forms.Controles
 Imports ZenriTor.Core.Funciones
 Imports ZenriTor.JALRINIX.Clases.BackgroundWorker
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos
+Imports Registro = ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Especiales
 ''' <summary>

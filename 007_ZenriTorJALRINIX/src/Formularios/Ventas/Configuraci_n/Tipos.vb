@@ -2,7 +2,7 @@ Imports Lenguaje = ZenriTor.JALRINIX.My.Resources.Lenguaje
 Imports Iconos = ZenriTor.JALRINIX.My.Resources.Iconos
 
 Imports ZenriTor.Core
-Imports ZenriTor.Core.Database
+Imports Parámetros = ZenriTor.Core.Database.Parámetros
 Imports ZenriTor.Core.Database.Enumeraciones
 Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases
@@ -30,11 +30,11 @@ Namespace Formularios.Ventas.Configuración
         Public Sub New()
             InitializeComponent()
             InicializaControles()
-            Me.ctrCódigo.ButtonCustom.Image = Funciones.Imágenes.Resize(My.Resources.Buscar16, 12, 12)
+            Me.ctrCódigo.ButtonCustom.Image = Core.Funciones.Imágenes.Resize(My.Resources.Buscar16, 12, 12)
             ' When this is Nothing the search icon keeps the plain resized image set just above.
             previousColor = Me.GetEstiloAtributo(Me.ctrEstiloProvider.GetEstilo(Me.ctrCódigo), ctrEstiloPropiedadAnimación)
             If Me.previousColor IsNot Nothing Then
-                Me.ctrCódigo.ButtonCustom.Image = Funciones.Imágenes.ChangeColor(Me.ctrCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
+                Me.ctrCódigo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(Me.ctrCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
             End If
         End Sub
 #End Region
@@ -243,15 +243,15 @@ Namespace Formularios.Ventas.Configuración
             Select Case Me.DatabaseAcción
                 Case DatabaseAcciónEnum.Nuevo
                     With Me.ctrCódigo.ButtonCustom
-                        .Image = Funciones.Imágenes.ChangeColor(Funciones.Imágenes.Resize(My.Resources.Buscar16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
+                        .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Buscar16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
                     End With
                 Case DatabaseAcciónEnum.Editar
                     With Me.ctrCódigo.ButtonCustom
-                        .Image = Funciones.Imágenes.ChangeColor(Funciones.Imágenes.Resize(My.Resources.Buscar16Ide, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
+                        .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Buscar16Ide, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
                     End With
                 Case DatabaseAcciónEnum.Eliminar
                     With Me.ctrCódigo.ButtonCustom
-                        .Image = Funciones.Imágenes.ChangeColor(Funciones.Imágenes.Resize(My.Resources.Buscar16Ide, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
+                        .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Buscar16Ide, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.previousColor, True)
                     End With
             End Select
         End Sub
