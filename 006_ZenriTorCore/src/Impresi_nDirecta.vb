@@ -7,7 +7,7 @@ Namespace Funciones
 ''' Holds receipt rows and draws them on a printer page or a bitmap. Drawing state lives in fields,
 ''' so one instance should render one document at a time.
 ''' </summary>
-Public Class ImpresiónDirecta : Implements IDisposable
+Partial Public Class ImpresiónDirecta : Implements IDisposable
 
     Private mDesplazamientoY As Long = 0
     Private mFuente As Font = Nothing
@@ -149,6 +149,7 @@ Public Class ImpresiónDirecta : Implements IDisposable
     ''' CShort throw.
     ''' </summary>
     Public Sub Imprimir(Impresora As String, Optional Copias As Integer = 1)
+        If Me.ImprimirEnArchivo(Impresora, Copias) Then Return
 
         Me.mFuente = New Font(Me.FontName, Me.FontSize, FontStyle.Regular)
 
@@ -382,6 +383,7 @@ Public Class ImpresiónDirecta : Implements IDisposable
 
                     Me.mTextoRenglón = FormatearCampo(Dato)
                     Me.mGráficos.DrawString(Me.mTextoRenglón, Me.mFuente, Me.mPincel, 0, CSng(Me.PosiciónY()), New StringFormat)
+                    Me.AnotarTexto(Me.mTextoRenglón)
                     Dim AnchoRenglón As Integer = CInt(Me.mGráficos.MeasureString(Me.mTextoRenglón, Me.mFuente).Width)
                     If AnchoRenglón > AnchoMáximo Then AnchoMáximo = AnchoRenglón
                 Else
@@ -389,6 +391,7 @@ Public Class ImpresiónDirecta : Implements IDisposable
                     ' Fields of one row share the same Y, so their character ranges must not
                     ' overlap or the text is drawn over itself.
                     Me.mGráficos.DrawString(Me.mTextoRenglón, Me.mFuente, Me.mPincel, 0, CSng(Me.PosiciónY()), New StringFormat)
+                    Me.AnotarTexto(Me.mTextoRenglón)
                     Dim AnchoRenglón As Integer = CInt(Me.mGráficos.MeasureString(Me.mTextoRenglón, Me.mFuente).Width)
                     If AnchoRenglón > AnchoMáximo Then AnchoMáximo = AnchoRenglón
                 End If
@@ -424,6 +427,7 @@ Public Class ImpresiónDirecta : Implements IDisposable
     End Function
 
     Private Sub SiguienteRenglón()
+        Me.AnotarSalto()
         Me.mTextoRenglón = ""
         ' The offset is a Long, so each line height is rounded. A 3.6 mm height advances 4.
         Me.mDesplazamientoY = CLng(Me.mDesplazamientoY + Me.mFuente.GetHeight(Me.mGráficos))

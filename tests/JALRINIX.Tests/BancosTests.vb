@@ -64,4 +64,41 @@ Public Class BancosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LosTiposDeMovimientoDeBancosSeLeenYSeRenombran()
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Try
+            Assert.True(Tipos.FillRecords() >= 2)
+            Dim Cheque = Tipos.Single(Function(t) t.Código = 2)
+            Assert.Equal(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, Cheque.Tipo)
+            Cheque.Nombre = "CHEQUE T7"
+            Cheque.Abreviatura = "C7"
+            Assert.Equal(1, Tipos.UpdateRecords())
+            Assert.Equal("CHEQUE T7", Valor("SELECT bcm_nom FROM bancfgmov WHERE bcm_cod=2"))
+            Assert.Equal("C7", Valor("SELECT bcm_abr FROM bancfgmov WHERE bcm_cod=2"))
+        Finally
+            Valor("UPDATE bancfgmov SET bcm_nom='CHEQUE', bcm_abr='CH' WHERE bcm_cod=2")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnaCuentaDeBancoSeCreaYSeLeeConSuBancoYSucursal()
+        Valor("DELETE FROM bancta WHERE bcta_cod='T7C'")
+        Dim Cuenta As New Cuentas.Registro With {.Código = "T7C", .Nombre = "CUENTA T7", .Folio = "000001", .Saldo = 500D}
+        Cuenta.Sucursal.Código = "01"
+        Cuenta.Banco.Código = "072"
+        Try
+            Assert.Equal(1, Cuenta.AddRecord())
+            Dim Leída As New Cuentas.Registro
+            Assert.Equal(1, Leída.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "bcta_cod='T7C'"}))
+            Assert.Equal("CUENTA T7", Leída.Nombre)
+            Assert.Equal("BANORTE", Leída.Banco.Nombre)
+            Assert.Equal("01", Leída.Sucursal.Código)
+            Assert.Equal(500D, Leída.Saldo)
+        Finally
+            Valor("DELETE FROM bancta WHERE bcta_cod='T7C'")
+        End Try
+    End Sub
+
 End Class

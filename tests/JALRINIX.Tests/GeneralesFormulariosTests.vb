@@ -59,4 +59,133 @@ Public Class GeneralesFormulariosTests
         End Try
     End Sub
 
+    ' Generales cuarto (007): los controles de las pantallas son Friend: se leen por su campo (WithEvents: "_" & nombre).
+    Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
+        Dim Tipo = Pantalla.GetType()
+        Do
+            Dim F = Tipo.GetField("_" & Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            If F IsNot Nothing Then Return F.GetValue(Pantalla)
+            Tipo = Tipo.BaseType
+        Loop Until Tipo Is Nothing
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Sucursales (GENSUC): con Agregar, el botón del código trae el siguiente código libre, se escriben
+    ''' nombre y domicilio y se graba; con Modificar se escribe ese código, se busca, se cambia el nombre
+    ''' y se graba. Los dos renglones quedan en gensuc.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaSucursalSeCreaYSeEditaDesdeSuPantalla()
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajoInicial = "01"
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.Sucursales With {.ClaveAutorizada = "GENSUC"}
+        Try
+            Pantalla.Show()
+            Application.DoEvents()
+            Dim Código = Campo(Pantalla, "ctrCódigo"), Nombre = Campo(Pantalla, "ctrNombre"), Calle = Campo(Pantalla, "ctrCalle")
+            Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
+            ' Agregar: sin código escrito, el botón de búsqueda pide el siguiente código libre.
+            Assert.Equal(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir, Pantalla.DatabaseAcción)
+            Código.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled)
+            Dim Nuevo As String = Código.Text
+            Assert.True(Nuevo.Length > 0)
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Nombre.Text = "SUCURSAL DE PRUEBA " & Nuevo
+            Calle.Text = "AV. JUÁREZ"
+            Campo(Pantalla, "ctrColonia").Text = "CENTRO"
+            Application.DoEvents()
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = 1 AndAlso Not Nombre.Enabled)
+            Assert.Equal("SUCURSAL DE PRUEBA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Assert.Equal("CENTRO", CStr(Valor("SELECT gsuc_col FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            ' Modificar: el código escrito se busca y la sucursal hallada pasa a edición.
+            Campo(Pantalla, "ctrToolItemEdit").Checked = True
+            Application.DoEvents()
+            Código.Text = Nuevo
+            Código.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled)
+            Assert.Equal("SUCURSAL DE PRUEBA " & Nuevo, Nombre.Text)
+            Nombre.Text = "SUCURSAL EDITADA " & Nuevo
+            Application.DoEvents()
+            Guardar.PerformClick()
+            Esperar(Function() CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = "SUCURSAL EDITADA " & Nuevo)
+            Assert.Equal("SUCURSAL EDITADA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Parámetros generales (GENCFGPAR): lo escrito en la pestaña de avisos se graba en el renglón de configuracion.</summary>
+    <Fact>
+    Public Sub LosParámetrosGeneralesSeGuardan()
+        ' La clave con que se cifran las contraseñas de la configuración (la del arranque).
+        VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad = "zenritor"
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.Configuración.Parámetros With {.ClaveAutorizada = "GENCFGPAR"}
+        Dim Anterior = CStr(Valor("SELECT IFNULL(cfg_avi_hos,'') FROM configuracion"))
+        Try
+            Pantalla.Show()
+            Application.DoEvents()
+            Dim Host = Campo(Pantalla, "ctrAvisosHost"), Puerto = Campo(Pantalla, "ctrAvisosPuerto")
+            Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
+            Assert.Equal(Anterior, Host.Text)
+            Assert.False(Guardar.Enabled)
+            Dim Nuevo = "smtp" & Date.Now.Ticks Mod 100000 & ".prueba.mx"
+            Host.Text = Nuevo
+            Puerto.Value = 2525
+            Application.DoEvents()
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Assert.Equal(Nuevo, CStr(Valor("SELECT cfg_avi_hos FROM configuracion")))
+            Assert.Equal(2525, CInt(Valor("SELECT cfg_avi_pto FROM configuracion")))
+            Assert.False(Guardar.Enabled)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Activar serial (TOOLSERIAL): con serie de 10 y RFC se pide la licencia al servidor de licencias (el
+    ''' sustituto de stubs/LicenciasServer en 127.0.0.1:8083, que siempre rechaza): la pantalla avisa que la
+    ''' licencia no es válida y no se escribe archivo de licencia.
+    ''' </summary>
+    <Fact>
+    Public Sub LaActivaciónLaRechazaElServidorDeLicencias()
+        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "jalrinix" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Carpeta)
+        VariablesGlobales.EstructuraGlobal.NombreAplicación = IO.Path.Combine(Carpeta, "ZenriTor.JALRINIX")
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Herramientas.ActivarSerial With {.ClaveAutorizada = "TOOLSERIAL"}
+        Dim Avisos As New List(Of String)
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana.Modal AndAlso Ventana IsNot Pantalla Then Avisos.Add(Ventana.GetType.Name) : Ventana.Close()
+                                       Next
+                                   End Sub
+            Try
+                Pantalla.Show()
+                Application.DoEvents()
+                Dim Aceptar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrAceptar")
+                Campo(Pantalla, "ctrSerie").Text = "ABCDE12345"
+                Campo(Pantalla, "ctrRFC").Text = "EKU9003173C9"
+                Application.DoEvents()
+                Assert.True(Aceptar.Enabled)
+                Reloj.Start()
+                Aceptar.PerformClick()
+                Esperar(Function() Avisos.Count > 0)
+                Reloj.Stop()
+                Assert.Single(Avisos)
+                Assert.True(Pantalla.Visible)
+                Assert.Empty(IO.Directory.GetFiles(Carpeta))
+            Finally
+                Reloj.Stop()
+                Pantalla.Dispose()
+            End Try
+        End Using
+    End Sub
+
 End Class

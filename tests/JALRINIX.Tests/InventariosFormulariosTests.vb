@@ -89,4 +89,104 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    ' Control de una pantalla por el nombre de su campo (Friend WithEvents): las pantallas nombran sus controles con textos de recursos.
+    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
+        Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
+    End Function
+
+    ' Cierra, como el usuario, los avisos modales que abra la pantalla; cuenta los cerrados.
+    Private Shared Function CerrarAvisos(Avisos As List(Of String)) As Timer
+        Dim Reloj As New Timer With {.Interval = 200}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Ventana.Modal Then
+                                           Avisos.Add(Ventana.Text)
+                                           Ventana.BeginInvoke(New Action(AddressOf Ventana.Close))
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
+        Return Reloj
+    End Function
+
+    <Fact>
+    Public Sub ElCambioDePreciosPorPorcentajeCambiaLosPreciosDeUnaLista()
+        Ejecutar("INSERT IGNORE INTO invlisprenam (ilpn_cod, ilpn_nom, ilpn_mar, ilpn_tip) VALUES (1, 'LISTA 1', 0, 0)")
+        Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8P%'")
+        Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8P%'")
+        For Each Fila In {({"T8P1", 100D}), ({"T8P2", 50D})}
+            Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_cos, iart_imp_ven) VALUES (@p0, '', @p1, 'PZA', 10, 16)", Fila(0), "ARTICULO " & CStr(Fila(0)))
+            Ejecutar("INSERT INTO invlispre (ilpr_cod, ilpr_art, ilpr_pre) VALUES (1, @p0, @p1)", Fila(0), Fila(1))
+        Next
+        ' Como la abre su entrada del menú (TOOLUTIINVPRE): Aplicaciones nombra "Formularios.Herramientas.CambioDePrecios" (clase Friend,
+        ' creada por su nombre como lo hace EjecutaAplicación).
+        Dim Pantalla = CType(Activator.CreateInstance(GetType(VariablesGlobales).Assembly.GetType("ZenriTor.JALRINIX.Formularios.Herramientas.CambioDePrecios")),
+                             ZenriTor.Core.Forms.Templates.CatalogForm)
+        Pantalla.ClaveAutorizada = "TOOLUTIINVPRE"
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Pantalla.Show()
+            Dim DatoCambiar As Object = Control(Pantalla, "ctrDatoCambiar")
+            Esperar(Function() DatoCambiar.Items.Count > 1)
+            Dim Siguiente As Object = Control(Pantalla, "ctrSiguiente")
+            Siguiente.PerformClick()
+            Control(Pantalla, "ctrCampoFiltro").SelectedIndex = 0
+            Control(Pantalla, "ctrOperadorFiltro").SelectedIndex = 1
+            Control(Pantalla, "ctrFiltro").Text = "T8P"
+            ' Lista 1 como destino y como origen, multiplicada por 1.10.
+            DatoCambiar.SelectedIndex = 1
+            Control(Pantalla, "ctrOperador1").SelectedIndex = 3
+            Control(Pantalla, "ctrOperador").SelectedIndex = 0
+            Control(Pantalla, "ctrOperador2").Value = 1.1
+            Siguiente.PerformClick()
+            Esperar(Function() CObj(Pantalla).ProgresoActual = 3)
+            Dim Tabla = CType(Control(Pantalla, "ctrListado").DataSource, DataTable)
+            Assert.Equal(2, Tabla.Rows.Count)
+            Assert.Equal(110.0, CDbl(Tabla.Select("`Código`='T8P1'")(0)("Nuevo precio")), 6)
+            Assert.Equal(127.6, CDbl(Tabla.Select("`Código`='T8P1'")(0)("Nuevo precio neto")), 6)
+            Reloj = CerrarAvisos(Avisos)
+            Siguiente.PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            Assert.Equal(110D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art=@p0", "T8P1")))
+            Assert.Equal(55D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art=@p0", "T8P2")))
+            ' Sólo cambió la lista: el costo queda igual.
+            Assert.Equal(10D, CDec(Ejecutar("SELECT iart_cos FROM invart WHERE iart_cod=@p0", "T8P1")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8P%'")
+            Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8P%'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LaPantallaDeDescuentosCambiaElPorcentajeDeUnDescuento()
+        Dim Código = CInt(Ejecutar("INSERT INTO invdesc (idsc_suc, idsc_ord, idsc_clf, idsc_art, idsc_tip, idsc_gir, idsc_reg, idsc_por, idsc_fch_ini, idsc_fch_fin) " &
+                                   "VALUES ('01', 1, '', 'T8D', '', '', 0, 5, '2026-01-01', '2026-12-31'); SELECT LAST_INSERT_ID()"))
+        ' Como la abre su entrada del menú (INVDESC, acción Update).
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Descuentos With {
+            .ClaveAutorizada = "INVDESC", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Update}
+        Try
+            Pantalla.Show()
+            Dim Listado = CType(Control(Pantalla, "ctrListado"), ListView)
+            Esperar(Function() Listado.Enabled)
+            Dim Fila = Listado.Items.Cast(Of ListViewItem).Single(Function(i) CType(i.Tag, ZenriTor.JALRINIX.Database.Módulos.Inventarios.Descuentos.Registro).Código = Código)
+            Assert.Equal("T8D", Fila.SubItems(4).Text)
+            Fila.Selected = True
+            Dim Porcentaje As Object = Control(Pantalla, "ctrPorcentaje")
+            Esperar(Function() CDbl(Porcentaje.Value) = 5.0 AndAlso Porcentaje.Enabled)
+            Porcentaje.Value = 12.5
+            Control(Pantalla, "ctrActualizar").PerformClick()
+            Assert.Equal("12.50", Fila.SubItems(8).Text.Replace(",", "."))
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            Assert.Equal(12.5D, CDec(Ejecutar("SELECT idsc_por FROM invdesc WHERE idsc_cod=@p0", Código)))
+            Assert.Equal(New Date(2026, 12, 31), CDate(Ejecutar("SELECT idsc_fch_fin FROM invdesc WHERE idsc_cod=@p0", Código)))
+        Finally
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invdesc WHERE idsc_cod=@p0", Código)
+        End Try
+    End Sub
+
 End Class

@@ -73,4 +73,63 @@ Public Class SatFormulariosTests
         End Try
     End Sub
 
+    ' Como al teclear: el texto cambia marcado como modificado por el usuario.
+    Private Shared Sub Escribir(Caja As Object, Texto As String)
+        Caja.Modificado = True
+        Caja.SelectAll()
+        Caja.SelectedText = Texto
+        Caja.Modificado = True
+    End Sub
+
+    Private Shared Function AbrirFormasDePago(Acción As ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum, Código As String) As Form
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.SAT.FormasDePago With {.ClaveAutorizada = "SATFORPAG", .DatabaseAcción = Acción}
+        Pantalla.Show()
+        Dim Caja = Control(Pantalla, "ctrCódigo")
+        Esperar(Function() Caja.Enabled)
+        Caja.Text = Código
+        Caja.PerformButtonCustomClick()
+        Esperar(Function() Control(Pantalla, "ctrNombre").Enabled)
+        Return Pantalla
+    End Function
+
+    Private Shared Function Valor(Sql As String) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LaPantallaDeFormasDePagoAgregaUnaFormaYLaRenombra()
+        Ejecutar("DELETE FROM satforpag WHERE sfpa_cod LIKE 'T7F%'")
+        Dim Pantalla = AbrirFormasDePago(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.AgregarInformación, "T7F1")
+        Try
+            Dim Nombre = Control(Pantalla, "ctrNombre"), Guardar = Control(Pantalla, "ctrGuardar")
+            ' Un nombre en blanco no se puede guardar.
+            Escribir(Nombre, "   ")
+            Assert.False(Guardar.Enabled)
+            Escribir(Nombre, "FORMA T7 UNO")
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Esperar(Function() "FORMA T7 UNO".Equals(Valor("SELECT sfpa_nom FROM satforpag WHERE sfpa_cod='T7F1'")))
+            Assert.Equal("FORMA T7 UNO", Valor("SELECT sfpa_nom FROM satforpag WHERE sfpa_cod='T7F1'"))
+        Finally
+            Pantalla.Dispose()
+        End Try
+
+        ' En edición, el código exacto trae la forma de pago y sólo cambia su nombre.
+        Pantalla = AbrirFormasDePago(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.EditarInformación, "T7F1")
+        Try
+            Dim Nombre = Control(Pantalla, "ctrNombre")
+            Assert.Equal("FORMA T7 UNO", Nombre.Text)
+            Escribir(Nombre, "FORMA T7 EDITADA")
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() "FORMA T7 EDITADA".Equals(Valor("SELECT sfpa_nom FROM satforpag WHERE sfpa_cod='T7F1'")))
+            Assert.Equal("FORMA T7 EDITADA", Valor("SELECT sfpa_nom FROM satforpag WHERE sfpa_cod='T7F1'"))
+            Assert.Equal(1L, Valor("SELECT COUNT(*) FROM satforpag WHERE sfpa_cod LIKE 'T7F%'"))
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
 End Class

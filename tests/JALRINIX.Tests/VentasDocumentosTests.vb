@@ -120,4 +120,23 @@ Public Class VentasDocumentosTests
         Assert.Equal(2, Aplicación.GetNextNúmeroDeParcialidad("01", TipoCargo, Cargo.Folio))
     End Sub
 
+    <Fact>
+    Public Sub DocumentoGuardadoSeLeeConSuTipoClienteYVendedor()
+        ' Registro.FillRecord lee con CAMPOS_LISTA_FE (Ventas formularios): encabezado, tipo con su folio, cliente, vendedor.
+        ' (Los renglones aún no: su lector pide las columnas del artículo y su FROM es solo venren.)
+        Dim Cargo = Documento(TipoCargo, Renglón(1, 2D, 100D, 0.16D), Renglón(2, 1D, 50D, 0D))
+        Cargo.Vendedor.Código = "V1"
+        Cargo.AddRecord()
+
+        Dim Leído As New Documentos.Registro
+        Assert.Equal(1, Leído.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vdoc_cli='" & Cliente & "' AND vdoc_tip=" & TipoCargo & " AND vdoc_fol='" & Cargo.Folio & "'"}, FillRenglones:=False))
+        Assert.Equal(282D, Leído.Total)
+        Assert.Equal("CAR", Leído.Tipo.Abreviatura)
+        Assert.Equal("CLIENTE T10VD", Leído.Cliente.NombreFiscal)
+        Assert.Equal("PUE", Leído.MétodoDePago.Código)
+        Assert.Equal("V1", Leído.Vendedor.Código)
+        Dim Lista As New Documentos.Colección
+        Assert.Equal(1, Lista.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vdoc_cli='" & Cliente & "'"}))
+    End Sub
+
 End Class

@@ -17,6 +17,7 @@ Public Class CaptureGrid
             Izquierda
             Centro
             Derecha
+            MiddleLeft = Izquierda : MiddleCenter = Centro : MiddleRight = Derecha ' WhatsApp (007)
         End Enum
 
         Private _Alineación As AlineaciónColumnaEnum = AlineaciónColumnaEnum.Izquierda

@@ -82,7 +82,7 @@ Public Class PaginationControl
             Next
 
             '' Se agrega la opción TODOS al combo de Registros por página
-            ctrRegistrosPorPágina.Items.Add(New ComboItem() With {.Text = "TODOS", .TextAlignment = StringAlignment.Near})
+            If IncluirTodosEnRango Then ctrRegistrosPorPágina.Items.Add(New ComboItem() With {.Text = "TODOS", .TextAlignment = StringAlignment.Near})
             ''' Se selecciona el primer elemento del combo
             ctrRegistrosPorPágina.SelectedIndex = 0
 

@@ -25,6 +25,7 @@ Public Class CatalogForm
         Sin_Acción = Ninguna
         Update = Modificar
         Agregar = Añadir : Editar = Modificar : Editando = Modificar : Actualizar = Modificar : Ninguno = Ninguna : Inicio = Ninguna ' Generales (007)
+        NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Generales cuarto (007): Sucursales
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
@@ -34,6 +35,9 @@ Public Class CatalogForm
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
         Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
         Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)
+        Null = Ninguna : Desconocida = Ninguna : Sin_Accíon = Ninguna : Alta = Añadir : AltaMensual = Añadir : Cancelación = Eliminar : Leyendo = Visualizar : Importando = Añadir : ImportaciónCorrecta = Modificar : Exportando = Eliminar : ExportaciónCorrecta = Visualizar : ErrorEnExportación = Ninguna ' Punto de venta formularios (007)
+        Los_datos_han_sido_guardados = Ninguna ' Ventas formularios (007)
+        Grabado = Ninguna ' Filtros Etiquetas (007, start chain)
     End Enum
 
     ''' <summary>
@@ -89,10 +93,16 @@ Public Class CatalogForm
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
         EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
         ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 : Listas = Mostrando : Nuevo = Mostrando + 1 ' Ventas (007): Nuevo differs from Editar/Buscar/Inicializar (Capturando1), which the forms test apart
-        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando ' Inventarios (007)
+        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando : Visualización = Capturando4 ' Inventarios (007)
         sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
         EstablecerRegistrosPorDefecto = Mostrando + 2 : Resultado = Mostrando + 3 : InformaciónCargada = Mostrando + 4 ' AjustesRápidos (007)
         ModificarRegistro = Capturando2 : MostrarRegistro = Mostrando ' Ventas Tipos (007): differ from Inicializar and Nuevo, which the form tests apart
+        Null = Ninguna : Limpiar = Ninguna : Estado00Café = Ninguna : EnEdición = Capturando1 : Modificar = Capturando6 : Modificando = Capturando6 : Guardando = Capturando9 : Guardar = Capturando9 : Cerrar = Capturando10 : Cancelar = Capturando10 : Cancelando = Capturando10 : VerificandoCierreForm = Capturando10 : Tablero = Mostrando : Estado04ShowPanel = Mostrando : Registrar = Mostrando + 1 ' Punto de venta formularios (007)
+        Exploración = Ninguna : FinalDeLoteAutorizado = Mostrando ' Bancos y Compras (007): Bancos movement types test them apart from Edición
+        Navegar = Capturando2 : Mostrar = Capturando2 : AgregarEditar = Capturando1 : VisualizarEliminar = Capturando4 : Frm_Aceptar = Ninguna : Frm_Nuevo = Capturando2 : Frm_Editar = Capturando1 ' Generales cuarto (007): Sucursales (AgregarEditar is Editando, which its save rule tests)
+        Show = Ninguna : Edit = Capturando1 : ChangeProperty = Mostrando ' Restaurantes Parámetros (007)
+        Consultando = Capturando6 : Búsqueda = Capturando1 : BúsquedaDinámica = Capturando2 : Agregando = Capturando3 : Eliminando = Capturando4 : PreEliminación = Capturando5 : Consultado = Capturando7 : ConsultandoRegistro = Capturando8 ' Bancos y Compras (007): each movements form tests its states apart (Bancos: Ninguna, Editando, Mostrando and these three)
+        None = Ninguna : Browse = Mostrando ' ParaCopiar (007, start chain): Browse differs from Edit, which the form tests apart
     End Enum
 
     ''' <summary>

@@ -85,6 +85,10 @@ Public Class BackgroundWorker
         Ninguna = -1 ' Sin operación: las pantallas la comparan para cerrarse (Compras 007)
         NoDefinida = Ninguna : Eliminar = EliminandoInformación ' Bancos (007)
         ProcesandoRegistro = CargandoInformación : ActualizaciónHarvester = GrabandoInformación ' Inventarios (007)
+        CheckIn = Ninguna ' Especiales SolicitarRegistro (007): sin operación
+        Null = Ninguna : CargandoControlesBusquedaAvanzadaCampoTexto = InicializandoBúsqueda ' Punto de venta formularios (007)
+        ValidaExistencia = 900 ' Comentarios (007, start chain): operación propia (ningún otro valor la comparte)
+        CancelarOperación = Ninguna ' Bancos y Compras (007): Compras/Movimientos closes on it; no operation sets it
     End Enum
 End Class
 End Namespace

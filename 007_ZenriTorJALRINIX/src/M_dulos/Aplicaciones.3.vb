@@ -66,7 +66,7 @@ Namespace Módulos
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
                                 ' For notices, the reference object goes to objRegistro. The
-                                ' description, comment and SQL variants put it in dbb instead.
+                                ' description, comment and SQL variants put it in objComentarios instead.
                                 .objRegistro = Referencias.Objeto
                             End If
                             If Referencias.ObjetoAdicional IsNot Nothing Then
@@ -91,7 +91,7 @@ Namespace Módulos
                         If AutoHideParentForm = True Then If ParentForm IsNot Nothing Then DirectCast(ParentForm, System.Windows.Forms.Form).Hide()
                         ' Only DialogResult.Yes counts as accepted; OK or Cancel leave the seed
                         ' object. The text is read before Dispose.
-                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .Descripción.Text
+                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .objComentarios
                         .Dispose()
                     End With
 
@@ -110,7 +110,7 @@ Namespace Módulos
                         .TipoCaptura = Comentarios.TipoCapturaEnum.Comentarios
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
-                                .dbb = Referencias.Objeto
+                                .objComentarios = Referencias.Objeto
                             End If
                             If Referencias.ObjetoAdicional IsNot Nothing Then
                                 If IsNumeric(Referencias.ObjetoAdicional) Then
@@ -120,7 +120,7 @@ Namespace Módulos
                             .NombreReferencia = Referencias.Nombre
                         End If
                         If AutoHideParentForm = True Then If ParentForm IsNot Nothing Then DirectCast(ParentForm, System.Windows.Forms.Form).Hide()
-                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .Descripción.Text
+                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .objComentarios
                         .Dispose()
                     End With
 
@@ -137,7 +137,7 @@ Namespace Módulos
                         .TipoCaptura = Comentarios.TipoCapturaEnum.Comentarios
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
-                                .dbb = Referencias.Objeto
+                                .objComentarios = Referencias.Objeto
                             End If
                             If Referencias.ObjetoAdicional IsNot Nothing Then
                                 If IsNumeric(Referencias.ObjetoAdicional) Then
@@ -147,7 +147,7 @@ Namespace Módulos
                             .NombreReferencia = Referencias.Nombre
                         End If
                         If AutoHideParentForm = True Then If ParentForm IsNot Nothing Then DirectCast(ParentForm, System.Windows.Forms.Form).Hide()
-                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .Descripción.Text
+                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .objComentarios
                         .Dispose()
                     End With
 
@@ -166,7 +166,7 @@ Namespace Módulos
                         .TipoCaptura = Comentarios.TipoCapturaEnum.SqlPersonalizada
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
-                                .dbb = Referencias.Objeto
+                                .objComentarios = Referencias.Objeto
                             End If
                             If Referencias.ObjetoAdicional IsNot Nothing Then
                                 If IsNumeric(Referencias.ObjetoAdicional) Then
@@ -176,7 +176,7 @@ Namespace Módulos
                             .NombreReferencia = Referencias.Nombre
                         End If
                         If AutoHideParentForm = True Then If ParentForm IsNot Nothing Then DirectCast(ParentForm, System.Windows.Forms.Form).Hide()
-                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .Descripción.Text
+                        If .ShowDialog(ParentForm) = System.Windows.Forms.DialogResult.Yes Then Objeto = .objComentarios
                         .Dispose()
                     End With
 
@@ -197,7 +197,7 @@ Namespace Módulos
                     ' The query and report selectors return nothing to the caller. Their dialog
                     ' result is not read, so Objeto stays the seed. Every query selector shares
                     ' one HelpId and every report selector another, whatever the module.
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloBancos
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -211,7 +211,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.BANREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloBancos
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -225,7 +225,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.COMCON.ToString
 
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloCompras
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -239,7 +239,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.COMREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloCompras
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -253,7 +253,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.COOCON.ToString
 
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloCooperativas
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -267,7 +267,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.COOREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloCooperativas
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -281,7 +281,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.INVCON.ToString
 
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloInventarios
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -295,7 +295,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.INVREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloInventarios
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -309,7 +309,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.PVTACON.ToString
 
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloPuntoDeVenta
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -323,7 +323,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.PVTAREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloPuntoDeVenta
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -338,7 +338,7 @@ Namespace Módulos
                 ' Restaurants have only a report selector here; no query selector exists for them.
                 Case AplicacionesEnum.RESREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloRestaurantes
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -352,7 +352,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.VENCON.ToString
 
-                    With New Consultas.Seleccionar
+                    With New Formularios.Consultas.Seleccionar
                         .Módulo = Constantes.MóduloVentas
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -366,7 +366,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.VENREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloVentas
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -380,7 +380,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.TOOLGERREP.ToString
 
-                    With New Reportes.Seleccionar
+                    With New Formularios.Reportes.Seleccionar
                         .Módulo = Constantes.MóduloGerenciales
                         .Parámetros = Parámetros
                         .ClaveAutorizada = Aplicación.ToString
@@ -394,7 +394,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.CONCONFIG.ToString
 
-                    With New Consultas.Configurar
+                    With New Formularios.Consultas.Configurar
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
                                 .objRegistro = Referencias.Objeto
@@ -424,7 +424,7 @@ Namespace Módulos
 
                 Case AplicacionesEnum.REPCONFIG.ToString
 
-                    With New Reportes.Configurar
+                    With New Formularios.Reportes.Configurar
                         If Referencias IsNot Nothing Then
                             If Referencias.Objeto IsNot Nothing Then
                                 .objRegistro = Referencias.Objeto

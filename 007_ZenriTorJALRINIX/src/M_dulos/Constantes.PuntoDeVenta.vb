@@ -15,3 +15,23 @@ Namespace Módulos
         Public MensajeRegistroSeleccionado As String = " (seleccionado)"
     End Module
 End Namespace
+Namespace Módulos
+    ' Punto de venta formularios: más nombres que sus formularios leen sin calificar.
+    Partial Public Module Constantes
+        ''' <summary>El texto vacío (campos limpios, caja o impresora sin nombre).</summary>
+        Public Nulo As String = ""
+        ''' <summary>Lo que la barra de estado muestra mientras el formulario espera la captura.</summary>
+        Public MensajePresentarTipoAcción As String = Core.Aplicación.Mensajes.Esperando
+        Public ListoParaIniciar As String = "Listo para iniciar."
+        Public MensajeSalirSinGuardar As String = "¿Desea salir sin guardar los cambios?"
+        Public MensajeNoGuardadoPorqueFaltaInformación As String = "Sin guardar: capture la información que falta."
+        ''' <summary>Encabezado del mensaje de error al leer los tickets en espera.</summary>
+        Public SinInformaciToolStripMenuItem As String = "Sin información"
+        ''' <summary>Texto de la casilla de esos mensajes (no se muestra).</summary>
+        Public ConsultaTicket As String = "Consulta de ticket"
+        ''' <summary>Llave (bajo RegistroWindows.Path) y valores con los nombres de la empresa y la sucursal de trabajo.</summary>
+        Public RutaDeRegistroEmisoresYReceptores As String = "EmisoresYReceptores"
+        Public ValorRegistroEmpresaNombre As String = "EmpresaNombre"
+        Public ValorRegistroSucursalDeTrabajoNombre As String = "SucursalDeTrabajoNombre"
+    End Module
+End Namespace

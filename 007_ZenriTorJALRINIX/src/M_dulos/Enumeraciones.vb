@@ -51,6 +51,8 @@ Namespace Módulos
             AlGenerarCheque = 1
             AlGenerarTransferencia
             AlGenerarCFDI
+            AlGenerarPago = AlGenerarCheque ' Impresión (007): Templates trata los documentos de bancos 1 y 2 con las plantillas 1 y 2
+            AlGenerarCobro = AlGenerarTransferencia
             ''' <summary>
             ''' Point-of-sale templates start at 101, apart from the banking ones.
             ''' </summary>

@@ -1018,7 +1018,7 @@ Namespace Módulos
                 If MostrarPreview Then
                     Dim p As New Formularios.PuntoDeVenta.MostrarTotales
                     p.WindowState = FormWindowState.Maximized
-                    p.PrintPreviewControl1.Document = Imp.Imprimir(1)
+                    p.ctrPrintPreviewControl.Document = Imp.Imprimir(1)
                     p.ShowDialog(ParentForm)
                     p.Dispose()
                 Else

@@ -21,6 +21,9 @@ Imports ZenriTor.JALRINIX.Módulos.Estructuras
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Clases
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Funciones = ZenriTor.Core.Funciones
 
 Namespace Filtros.Bancos
 ''' <summary>

@@ -3,6 +3,7 @@ Imports ZenriTor.Core.Database
 Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Aplicaciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 
 Namespace Filtros.Compras
 Public Class Auxiliar

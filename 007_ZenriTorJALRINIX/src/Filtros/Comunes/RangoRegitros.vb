@@ -560,7 +560,7 @@ Public Class RangoRegitros
                         Dim Registro As New ZenriTor.JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro
 
                         'Buscamos el registro
-                        Registro = CType(BuscarRegistro(Me, AplicacionesEnum.INVARTPRENOM, ModificadoresSqlEnum.NoTraerInactivos, Nombre.Consultas.BuscarPorCódigo, 0, NTD, False), ZenriTor.JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro)
+                        Registro = CType(BuscarRegistro(Me, AplicacionesEnum.INVARTPRENOM, ModificadoresSqlEnum.NoTraerInactivos, Nombres.Consultas.BuscarPorCódigo, 0, NTD, False), ZenriTor.JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro)
 
                         'Si el registro no es nulo
                         If Not Registro Is Nothing AndAlso Registro.Código > 0 Then
@@ -897,7 +897,7 @@ Public Class RangoRegitros
         Select Case True
 
             Case TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX,
-                 TypeOf sender Is Controles.PasswordTextBoxX
+                 TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX
 
                 'Mostramos en la barra de estado el tamaño del campo.
                 ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) + Caracteres + FormatNumber(sender.MaxLength, 0)
@@ -952,7 +952,7 @@ Public Class RangoRegitros
         Select Case True
 
             Case TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX,
-                 TypeOf sender Is Controles.PasswordTextBoxX
+                 TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX
                 'Mostramos en la barra el tamaño del campo.
                 ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) + Caracteres + FormatNumber(sender.MaxLength, 0)
         End Select
@@ -1116,9 +1116,9 @@ Public Class RangoRegitros
                                 'Asignamos el orden
                                 Select Case ctrOrdenación.SelectedIndex
                                     Case 0
-                                        Ordenación = Nombre.Consultas.OrdenarPorCódigoDescendente
+                                        Ordenación = Nombres.Consultas.OrdenarPorCódigoDescendente
                                     Case 1
-                                        Ordenación = Nombre.Consultas.OrdenarPorCódigoAscendente
+                                        Ordenación = Nombres.Consultas.OrdenarPorCódigoAscendente
                                 End Select
                         End Select
 

@@ -3,6 +3,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Filtros.Inventarios
 Public Class Etiquetas
@@ -223,7 +224,7 @@ Public Class Etiquetas
                     End If
                 End If
             Case sender Is ctrDelArtículo, sender Is ctrAlArtículo
-                Dim Registro As New Artículos.Registro
+                Dim Registro As New Database.Módulos.Inventarios.Artículos.Registro
                 Registro = Búsquedas.BuscarRegistro(Me, AplicacionesEnum.INVART, Core.Database.Enumeraciones.ModificadoresSqlEnum.StartString, Textos.ctrBusquedaArtículos, 0, Constantes.ValorCampoVacio, False)
                 'Buscar y si es correcto entonces colocarlo en la columna de la izquierda
                 If Not Registro Is Nothing Then
@@ -241,7 +242,7 @@ Public Class Etiquetas
                     End If
                 End If
             Case sender Is ctrDelFolio
-                Dim Registro As New Documentos.Registro
+                Dim Registro As New Database.Módulos.Inventarios.Documentos.Registro
                 ' A Tipo must be selected here, because its Codigo restricts the document search
                 ' and SelectedItem is read without a check.
                 Registro = Búsquedas.BuscarRegistro(Me, AplicacionesEnum.INVDOC, Core.Database.Enumeraciones.ModificadoresSqlEnum.StartString, Textos.ctrBusquedaDocumentos, CInt(ctrTipo.SelectedItem.Codigo), Constantes.ValorCampoVacio, False)
@@ -443,21 +444,21 @@ Public Class Etiquetas
                         If TextoCondición <> Constantes.ValorCampoVacio Then
                             objRetorno.Parámetros.Where = TextoCondición
                         End If
-                        objRetorno.Parámetros.GroupBy = Artículos.Campos.Codigo.Value
+                        objRetorno.Parámetros.GroupBy = Database.Módulos.Inventarios.Artículos.Campos.Codigo.Value
                         ' OrderBy is assigned only for indexes 1 and 2. For index 0, objRetorno
                         ' keeps whatever OrderBy it already had.
                         Select Case True
                             Case ctrOrdenación.SelectedIndex = 1
-                                objRetorno.Parámetros.OrderBy = Artículos.Campos.Nombre.Value
+                                objRetorno.Parámetros.OrderBy = Database.Módulos.Inventarios.Artículos.Campos.Nombre.Value
 
                             Case ctrOrdenación.SelectedIndex = 2
-                                objRetorno.Parámetros.OrderBy = Artículos.Campos.Descripcion.Value
+                                objRetorno.Parámetros.OrderBy = Database.Módulos.Inventarios.Artículos.Campos.Descripcion.Value
                         End Select
 
                         'La sentencia inicial
                         objRetorno.ConsultaInicial = Textos.SQLRecibo1
                         'Recuperar el query
-                        objRetorno.ConsultaSql = Artículos.Registro.GetSentenciaSelectForReports(Nothing, 1, True)
+                        objRetorno.ConsultaSql = Database.Módulos.Inventarios.Artículos.Registro.GetSentenciaSelectForReports(Nothing, 1, True)
 
                     ' Builds the range filter from the same four fields as case 0. ConsultaInicial
                     ' here is SQLRecibo2.
@@ -520,19 +521,19 @@ Public Class Etiquetas
                         If TextoCondición <> Constantes.ValorCampoVacio Then
                             objRetorno.Parámetros.Where = TextoCondición
                         End If
-                        objRetorno.Parámetros.GroupBy = Artículos.Campos.Codigo.Value
+                        objRetorno.Parámetros.GroupBy = Database.Módulos.Inventarios.Artículos.Campos.Codigo.Value
                         Select Case True
                             Case ctrOrdenación.SelectedIndex = 1
-                                objRetorno.Parámetros.OrderBy = Artículos.Campos.Nombre.Value
+                                objRetorno.Parámetros.OrderBy = Database.Módulos.Inventarios.Artículos.Campos.Nombre.Value
 
                             Case ctrOrdenación.SelectedIndex = 2
-                                objRetorno.Parámetros.OrderBy = Artículos.Campos.Descripcion.Value
+                                objRetorno.Parámetros.OrderBy = Database.Módulos.Inventarios.Artículos.Campos.Descripcion.Value
                         End Select
 
                         'La sentencia inicial
                         objRetorno.ConsultaInicial = Textos.SQLRecibo2
                         'Recuperar el query
-                        objRetorno.ConsultaSql = Artículos.Registro.GetSentenciaSelectForReports(Nothing, 1, True)
+                        objRetorno.ConsultaSql = Database.Módulos.Inventarios.Artículos.Registro.GetSentenciaSelectForReports(Nothing, 1, True)
 
                     ' Filters one document type in the working branch, from the folio typed in
                     ' ctrDelFolio onward. That folio was zero-padded when the field lost focus.
@@ -550,13 +551,13 @@ Public Class Etiquetas
 
                         ' Documents are grouped and ordered by TipoId, which is why the ordering
                         ' combo is disabled for this source.
-                        objRetorno.Parámetros.GroupBy = Documentos.Campos.TipoId.Value
-                        objRetorno.Parámetros.OrderBy = Documentos.Campos.TipoId.Value
+                        objRetorno.Parámetros.GroupBy = Database.Módulos.Inventarios.Documentos.Campos.TipoId.Value
+                        objRetorno.Parámetros.OrderBy = Database.Módulos.Inventarios.Documentos.Campos.TipoId.Value
 
                         'La sentencia inicial
                         objRetorno.ConsultaInicial = Textos.SQLRecibo3
                         'Recuperar el query
-                        objRetorno.ConsultaSql = Documentos.Renglones.Registro.GetSentenciaSelectForReports(Nothing)
+                        objRetorno.ConsultaSql = Database.Módulos.Inventarios.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Nothing)
                 End Select
 
                 ' The position is limited to 1..100 by MinValue and MaxValue in the designer. CInt

@@ -1109,7 +1109,7 @@ Public Class Movimientos
                         ' box's MaxLength before searching. With MaxLength 10, "45" becomes
                         ' "0000000045". If the text is longer than MaxLength, Right keeps only the
                         ' last MaxLength characters.
-                        ctrFolio.Text = Right(New String("0"c, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)
+                        ctrFolio.Text = Microsoft.VisualBasic.Right(New String("0"c, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)
 
                         bk.Resultado = New JALRINIX.Database.Módulos.Bancos.Documentos.Colección
                         Dim cp As New Core.Database.Parámetros With {.Where = My.Resources.vf_tipo_movimiento & ctrTipo.SelectedItem.Código & My.Resources.vf_tipo_movimiento_fin & My.Resources.vf_no_movimiento_coincide & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFolio.Text) & My.Resources.vf_no_movimiento_coincide_fin & My.Resources.vf_registro & JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.FinParametroWhere}
@@ -1221,7 +1221,7 @@ Public Class Movimientos
                         Dim cp As New Core.Database.Parámetros With {.Where = My.Resources.vf_registro & objRegistro.Cuenta.Sucursal.Código & My.Resources.vf_no_movimiento_coincide_tipo & CStr(objRegistro.Tipo.Código) & My.Resources.vf_no_movimiento_documento & objRegistro.Folio & Constantes.FinParametroWhere, .OrderBy = My.Resources.OrderByDetalleMovimiento}
                         Sentencia = JALRINIX.Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(cp)
 
-                        Call Módulos.Reportes.Print(Int(ctrTipo.SelectedItem.Imprime), , Me, Sentencia)
+                        Call Módulos.Reportes.IniciaReporte(Int(ctrTipo.SelectedItem.Imprime), , Me, Sentencia)
                     End If
 
                     'Regresando a la captura del folio

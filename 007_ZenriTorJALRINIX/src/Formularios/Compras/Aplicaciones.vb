@@ -4,6 +4,8 @@ Imports ZenriTor.Core.Forms.Templates.CatalogForm
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Compras
     ''' <summary>

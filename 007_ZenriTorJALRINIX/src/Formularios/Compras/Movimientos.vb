@@ -7,6 +7,8 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración
 Imports ZenriTor.Core.Database
 Imports ZenriTor.Core.Forms
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Compras
 Partial Public Class Movimientos
@@ -770,7 +772,7 @@ Partial Public Class Movimientos
                         ' matches stored folios. Example: with MaxLength 10 and "45" typed, the
                         ' result is eight Cero characters followed by "45". The padded text is
                         ' also what GetRegistro compares against in the completion handler.
-                        ctrFolio.Text = Right(New String(Constantes.Cero, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)
+                        ctrFolio.Text = Microsoft.VisualBasic.Right(New String(Constantes.Cero, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)
 
                         ' Recoger el valor buscado por el search y enviarlo para su procesamiento
                         objParams.Resultado = New Database.Módulos.Compras.Documentos.Colección
@@ -886,7 +888,7 @@ Partial Public Class Movimientos
 
                         Dim strEjecución As String = Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(params)
 
-                        Reportes.ImprimirReportes(Int(ctrTipo.SelectedItem.Código), , Me, strEjecución)
+                        Módulos.Reportes.IniciaReporte(Int(ctrTipo.SelectedItem.Código), , Me, strEjecución)
                     End If
 
                     FormularioAcción = FormularioAcciónEnum.BúsquedaDinámica

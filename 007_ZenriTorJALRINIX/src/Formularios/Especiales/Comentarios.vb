@@ -2,6 +2,8 @@ Imports ZenriTor.JALRINIX.Database
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.Core.Database
 Imports ZenriTor.JALRINIX.My.Resources
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Especiales
 ''' <summary>

@@ -30,13 +30,13 @@ Partial Class SistemaEspecial
         '
         'ctrInformationBar
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, ZenriTor.JALRINIX.jalrinix.EstiloInformationBar)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, jalrinix.EstiloInformationBar)
         Me.ctrInformationBar.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         '
         'ctrPanelWorkArea
         '
         Me.ctrPanelWorkArea.Controls.Add(Me.ctrCancelar)
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrPanelWorkArea, ZenriTor.JALRINIX.jalrinix.EstiloPanel)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrPanelWorkArea, jalrinix.EstiloPanel)
         Me.ctrPanelWorkArea.Location = New System.Drawing.Point(0, 0)
         Me.ctrPanelWorkArea.Size = New System.Drawing.Size(440, 450)
         Me.ctrPanelWorkArea.Style.Alignment = System.Drawing.StringAlignment.Center
@@ -52,22 +52,22 @@ Partial Class SistemaEspecial
         '
         'ctrAviso
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrAviso, ZenriTor.JALRINIX.Aviso.EstiloDetalleAviso)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrAviso, Aviso.EstiloDetalleAviso)
         Me.ctrAviso.Location = New System.Drawing.Point(91, 9)
         Me.ctrAviso.Margin = New System.Windows.Forms.Padding(5, 7, 5, 7)
         Me.ctrAviso.Size = New System.Drawing.Size(301, 73)
         '
         'ctrSuperTooltip
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrSuperTooltip, ZenriTor.JALRINIX.jalrinix.EstiloSuperTooltip)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrSuperTooltip, jalrinix.EstiloSuperTooltip)
         '
         'ctrInformationItemTítulo
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, ZenriTor.JALRINIX.jalrinix.EstiloInformationItemTitulo)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemTítulo, jalrinix.EstiloInformationItemTitulo)
         '
         'ctrInformationItemDescripción
         '
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, ZenriTor.JALRINIX.jalrinix.EstiloInformationItemDescripcion)
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemDescripción, jalrinix.EstiloInformationItemDescripcion)
         Me.ctrInformationItemDescripción.Image = CType(resources.GetObject("ctrInformationItemDescripción.Image"), System.Drawing.Image)
         '
         'ctrCancelar

@@ -5,6 +5,8 @@ Imports ZenriTor.Core.Forms.Controles
 Imports ZenriTor.JALRINIX.Módulos
 Imports Enumeraciones = ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports GenSuc = ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 #End Region
 
 Namespace Formularios.Especiales
@@ -162,9 +164,9 @@ Partial Public Class SolicitarRegistro
             Dim registroABuscar As Object = Nothing
             Select Case Acción
                 Case Enumeraciones.AplicacionesEnum.GENSUC
-                    registroABuscar = Búsquedas.BuscarRegistro(Me, Enumeraciones.AplicacionesEnum.GENSUC, ModificadoresSqlEnum.[Like], "Sucursales.Numero", 0, "", False)
+                    registroABuscar = Módulos.Búsquedas.BuscarRegistro(Me, Enumeraciones.AplicacionesEnum.GENSUC, ModificadoresSqlEnum.[Like], "Sucursales.Numero", 0, "", False)
                 Case Enumeraciones.AplicacionesEnum.VENVEN
-                    registroABuscar = Búsquedas.BuscarRegistro(Me, Enumeraciones.AplicacionesEnum.VENVEN, ModificadoresSqlEnum.[Like], "Vendedores.Numero", 0, "", False)
+                    registroABuscar = Módulos.Búsquedas.BuscarRegistro(Me, Enumeraciones.AplicacionesEnum.VENVEN, ModificadoresSqlEnum.[Like], "Vendedores.Numero", 0, "", False)
             End Select
 
             If registroABuscar IsNot Nothing Then

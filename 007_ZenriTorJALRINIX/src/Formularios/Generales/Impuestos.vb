@@ -7,6 +7,7 @@ Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.Core.Forms
 Imports ZenriTor.Core.Forms.Controles
 Imports MySql.Data.MySqlClient
+Imports Templates = ZenriTor.Core.Forms.Templates
 Namespace Formularios.Generales
 ''' <summary>
 ''' Catalog form for ten tax rates. It loads them on the worker, shows them read-only, and lets

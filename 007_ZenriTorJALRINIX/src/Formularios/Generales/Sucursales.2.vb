@@ -12,6 +12,7 @@ Partial Public Class Sucursales : Inherits Core.Forms.Templates.CatalogForm
     Public Sub New()
         'Llamada necesaria para el diseñador
         InitializeComponent()
+        UneControles()
         'Inicializamos los controles de la plantilla
         MyBase.InicializaControles()
         'Asignamos las imágenes de los botones personalizados

@@ -144,9 +144,9 @@ Partial Public Class Sucursales
 
 #Region "ctrGrabar"
 
-    Private Sub ctrGrabar_ButtonCustomClick(sender As Object, e As EventArgs) Handles ctrGrabar.ButtonCustomClick
+    Private Sub ctrGrabar_ButtonCustomClick(sender As Object, e As EventArgs) Handles ctrGrabar.Click
 
-        If sender.Bloqueado Then
+        If Not sender.Bloqueado Then
 
             Dim Grabar As Boolean = True
 
@@ -228,7 +228,7 @@ Partial Public Class Sucursales
 
                             objArgs.Resultado = New Database.Módulos.Generales.Sucursales.Colección
                             ' In add mode only an exact folio match is loaded.
-                            objArgs.Resultado.GetInstance(New Parámetros With {.Where = Campos.Folio.Nombre & Comillas(MySqlHelper.EscapeString(ctrFolio.Text)) & OperadoresComparación.Igual & ValorVerdadero})
+                            objArgs.Resultado.GetInstance(New Parámetros With {.Where = Campos.Folio.Nombre & OperadoresComparación.Igual & Comillas(MySqlHelper.EscapeString(ctrFolio.Text))})
 
                         Else
 
@@ -236,7 +236,7 @@ Partial Public Class Sucursales
                             ' Otherwise branches with a folio greater than or equal to the typed
                             ' one are loaded, ordered ascending by name. The folio is escaped
                             ' before it is quoted into the condition.
-                            objArgs.Resultado.GetInstance(New Parámetros With {.Where = Campos.Folio.Nombre & Comillas(MySqlHelper.EscapeString(ctrFolio.Text)) & OperadoresComparación.Mayor & OperadoresLogicos.O & Campos.Folio.Nombre & Comillas(MySqlHelper.EscapeString(ctrFolio.Text)) & OperadoresComparación.Igual & ValorVerdadero, .OrderBy = ZenriTor.Core.Database.Enumeraciones.Ordenación.Ascendente & Campos.Nombre.Nombre})
+                            objArgs.Resultado.GetInstance(New Parámetros With {.Where = Campos.Folio.Nombre & OperadoresComparación.Mayor & Comillas(MySqlHelper.EscapeString(ctrFolio.Text)) & OperadoresLogicos.O & Campos.Folio.Nombre & OperadoresComparación.Igual & Comillas(MySqlHelper.EscapeString(ctrFolio.Text)), .OrderBy = Campos.Nombre.Nombre})
 
                         End If
 

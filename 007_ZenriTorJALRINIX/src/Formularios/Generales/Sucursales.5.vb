@@ -9,6 +9,7 @@ Imports ZenriTor.Core.Forms.Classes.Actions
 Imports ZenriTor.Core.Forms.Templates
 
 Imports ZenriTor.JALRINIX.Módulos
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 #End Region
 

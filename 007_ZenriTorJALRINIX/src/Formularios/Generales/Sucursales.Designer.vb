@@ -6,20 +6,20 @@ Partial Class Sucursales
     'Se puede modificar usando el Diseñador de Windows Forms.  
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Sucursales))
         Me.PanelEx1 = New DevComponents.DotNetBar.PanelEx()
         Me.btnNo = New DevComponents.DotNetBar.ButtonX()
         Me.btnSi = New DevComponents.DotNetBar.ButtonX()
         Me.gbTipo = New ZenriTor.Core.Forms.Controles.ShadowPanel()
-        Me.ctrNumeroExterior = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.ctrColonia = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.LabelX7 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX8 = New DevComponents.DotNetBar.LabelX()
         Me.txtCiudad = New ZenriTor.Core.Forms.Controles.SearchTextBoxX()
         Me.txtCalle = New DevComponents.DotNetBar.Controls.TextBoxX()
-        Me.ctrColonia = New DevComponents.DotNetBar.LabelX()
-        Me.ctrNúmeroInterior = New DevComponents.DotNetBar.Controls.TextBoxX()
+        Me.LabelX5 = New DevComponents.DotNetBar.LabelX()
+        Me.ctrCalle = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.lblCalle = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.TextBoxX1 = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.LabelX10 = New DevComponents.DotNetBar.LabelX()
@@ -29,7 +29,7 @@ Partial Class Sucursales
         Me.ctrNúmero1 = New ZenriTor.Core.Forms.Controles.PhoneControl()
         Me.LabelX4 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX15 = New DevComponents.DotNetBar.LabelX()
-        Me.ctrMunicipio = New DevComponents.DotNetBar.LabelX()
+        Me.LabelX6 = New DevComponents.DotNetBar.LabelX()
         Me.LabelX16 = New DevComponents.DotNetBar.LabelX()
         Me.txtDescripcion = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.LabelX1 = New DevComponents.DotNetBar.LabelX()
@@ -194,9 +194,9 @@ Partial Class Sucursales
         Me.gbTipo.Controls.Add(Me.LabelX16)
         Me.gbTipo.Controls.Add(Me.txtCalle)
         Me.gbTipo.Controls.Add(Me.lblCalle)
-        Me.gbTipo.Controls.Add(Me.ctrNúmeroInterior)
-        Me.gbTipo.Controls.Add(Me.ctrColonia)
-        Me.gbTipo.Controls.Add(Me.ctrMunicipio)
+        Me.gbTipo.Controls.Add(Me.ctrCalle)
+        Me.gbTipo.Controls.Add(Me.LabelX5)
+        Me.gbTipo.Controls.Add(Me.LabelX6)
         Me.gbTipo.Controls.Add(Me.ctrNúmero1)
         Me.gbTipo.Controls.Add(Me.txtDescripcion)
         Me.gbTipo.Controls.Add(Me.ctrNúmero)
@@ -209,7 +209,7 @@ Partial Class Sucursales
         Me.gbTipo.Controls.Add(Me.LabelX15)
         Me.gbTipo.Controls.Add(Me.ctrCódigoPostal)
         Me.gbTipo.Controls.Add(Me.txtEstado)
-        Me.gbTipo.Controls.Add(Me.ctrNumeroExterior)
+        Me.gbTipo.Controls.Add(Me.ctrColonia)
         Me.gbTipo.Controls.Add(Me.TextBoxX2)
         Me.gbTipo.Controls.Add(Me.LabelX1)
         Me.gbTipo.Dock = System.Windows.Forms.DockStyle.Fill
@@ -423,66 +423,66 @@ Partial Class Sucursales
         Me.lblCalle.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblCalle.WatermarkText = My.Resources.Idioma.ihs
         '
-        'ctrNúmeroInterior
+        'ctrCalle
         '
-        Me.ctrNúmeroInterior.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.ctrCalle.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ctrNúmeroInterior.AutoSelectAll = True
-        Me.ctrNúmeroInterior.BackColor = System.Drawing.Color.White
+        Me.ctrCalle.AutoSelectAll = True
+        Me.ctrCalle.BackColor = System.Drawing.Color.White
         '
         '
         '
-        Me.ctrNúmeroInterior.Border.Class = My.Resources.Idioma.hdw
-        Me.ctrNúmeroInterior.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.ctrNúmeroInterior.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.ctrNúmeroInterior.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrNúmeroInterior, My.Resources.Idioma.hti)
-        Me.ctrNúmeroInterior.FocusHighlightEnabled = True
-        Me.ctrNúmeroInterior.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ctrNúmeroInterior.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ctrNúmeroInterior.Location = New System.Drawing.Point(182, 130)
-        Me.ctrNúmeroInterior.MaxLength = 100
-        Me.ctrNúmeroInterior.Name = My.Resources.Idioma.iht
-        Me.ctrNúmeroInterior.PreventEnterBeep = True
-        Me.ctrNúmeroInterior.Size = New System.Drawing.Size(294, 25)
-        Me.ctrNúmeroInterior.TabIndex = 6
-        Me.ctrNúmeroInterior.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ctrNúmeroInterior.WatermarkText = My.Resources.Idioma.ihu
+        Me.ctrCalle.Border.Class = My.Resources.Idioma.hdw
+        Me.ctrCalle.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrCalle.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrCalle.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrCalle, My.Resources.Idioma.hti)
+        Me.ctrCalle.FocusHighlightEnabled = True
+        Me.ctrCalle.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrCalle.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ctrCalle.Location = New System.Drawing.Point(182, 130)
+        Me.ctrCalle.MaxLength = 100
+        Me.ctrCalle.Name = My.Resources.Idioma.iht
+        Me.ctrCalle.PreventEnterBeep = True
+        Me.ctrCalle.Size = New System.Drawing.Size(294, 25)
+        Me.ctrCalle.TabIndex = 6
+        Me.ctrCalle.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrCalle.WatermarkText = My.Resources.Idioma.ihu
         '
-        'ctrColonia
+        'LabelX5
         '
-        Me.ctrColonia.BackColor = System.Drawing.Color.Transparent
-        '
-        '
-        '
-        Me.ctrColonia.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrColonia, My.Resources.Idioma.hsj)
-        Me.ctrColonia.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!)
-        Me.ctrColonia.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ctrColonia.Location = New System.Drawing.Point(40, 130)
-        Me.ctrColonia.Name = My.Resources.Idioma.hxc
-        Me.ctrColonia.Size = New System.Drawing.Size(130, 18)
-        Me.ctrColonia.TabIndex = 5
-        Me.ctrColonia.Text = My.Resources.Idioma.ihv
-        '
-        'ctrMunicipio
-        '
-        Me.ctrMunicipio.BackColor = System.Drawing.Color.Transparent
+        Me.LabelX5.BackColor = System.Drawing.Color.Transparent
         '
         '
         '
-        Me.ctrMunicipio.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrMunicipio, My.Resources.Idioma.ihm)
-        Me.ctrMunicipio.Font = New System.Drawing.Font(My.Resources.Idioma.hgl, 9.75!)
-        Me.ctrMunicipio.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ctrMunicipio.Location = New System.Drawing.Point(22, 106)
-        Me.ctrMunicipio.Name = My.Resources.Idioma.hvk
-        Me.ctrMunicipio.Size = New System.Drawing.Size(163, 18)
-        Me.ctrMunicipio.Symbol = My.Resources.Idioma.ihw
-        Me.ctrMunicipio.SymbolSize = 15.0!
-        Me.ctrMunicipio.TabIndex = 4
-        Me.ctrMunicipio.Tag = My.Resources.Idioma.hen
-        Me.ctrMunicipio.Text = My.Resources.Idioma.ihx
+        Me.LabelX5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX5, My.Resources.Idioma.hsj)
+        Me.LabelX5.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!)
+        Me.LabelX5.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelX5.Location = New System.Drawing.Point(40, 130)
+        Me.LabelX5.Name = My.Resources.Idioma.hxc
+        Me.LabelX5.Size = New System.Drawing.Size(130, 18)
+        Me.LabelX5.TabIndex = 5
+        Me.LabelX5.Text = My.Resources.Idioma.ihv
+        '
+        'LabelX6
+        '
+        Me.LabelX6.BackColor = System.Drawing.Color.Transparent
+        '
+        '
+        '
+        Me.LabelX6.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrEstiloProvider.SetEstilo(Me.LabelX6, My.Resources.Idioma.ihm)
+        Me.LabelX6.Font = New System.Drawing.Font(My.Resources.Idioma.hgl, 9.75!)
+        Me.LabelX6.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelX6.Location = New System.Drawing.Point(22, 106)
+        Me.LabelX6.Name = My.Resources.Idioma.hvk
+        Me.LabelX6.Size = New System.Drawing.Size(163, 18)
+        Me.LabelX6.Symbol = My.Resources.Idioma.ihw
+        Me.LabelX6.SymbolSize = 15.0!
+        Me.LabelX6.TabIndex = 4
+        Me.LabelX6.Tag = My.Resources.Idioma.hen
+        Me.LabelX6.Text = My.Resources.Idioma.ihx
         '
         'ctrNúmero1
         '
@@ -734,31 +734,31 @@ Partial Class Sucursales
         Me.txtEstado.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtEstado.WatermarkText = My.Resources.Idioma.iiu
         '
-        'ctrNumeroExterior
+        'ctrColonia
         '
-        Me.ctrNumeroExterior.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.ctrColonia.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ctrNumeroExterior.AutoSelectAll = True
-        Me.ctrNumeroExterior.BackColor = System.Drawing.Color.White
+        Me.ctrColonia.AutoSelectAll = True
+        Me.ctrColonia.BackColor = System.Drawing.Color.White
         '
         '
         '
-        Me.ctrNumeroExterior.Border.Class = My.Resources.Idioma.hdw
-        Me.ctrNumeroExterior.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
-        Me.ctrNumeroExterior.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.ctrNumeroExterior.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-        Me.ctrEstiloProvider.SetEstilo(Me.ctrNumeroExterior, My.Resources.Idioma.hti)
-        Me.ctrNumeroExterior.FocusHighlightEnabled = True
-        Me.ctrNumeroExterior.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ctrNumeroExterior.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.ctrNumeroExterior.Location = New System.Drawing.Point(263, 162)
-        Me.ctrNumeroExterior.MaxLength = 50
-        Me.ctrNumeroExterior.Name = My.Resources.Idioma.iiv
-        Me.ctrNumeroExterior.PreventEnterBeep = True
-        Me.ctrNumeroExterior.Size = New System.Drawing.Size(399, 25)
-        Me.ctrNumeroExterior.TabIndex = 11
-        Me.ctrNumeroExterior.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ctrNumeroExterior.WatermarkText = My.Resources.Idioma.iiw
+        Me.ctrColonia.Border.Class = My.Resources.Idioma.hdw
+        Me.ctrColonia.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.ctrColonia.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.ctrColonia.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrColonia, My.Resources.Idioma.hti)
+        Me.ctrColonia.FocusHighlightEnabled = True
+        Me.ctrColonia.Font = New System.Drawing.Font(My.Resources.Idioma.hdu, 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrColonia.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ctrColonia.Location = New System.Drawing.Point(263, 162)
+        Me.ctrColonia.MaxLength = 50
+        Me.ctrColonia.Name = My.Resources.Idioma.iiv
+        Me.ctrColonia.PreventEnterBeep = True
+        Me.ctrColonia.Size = New System.Drawing.Size(399, 25)
+        Me.ctrColonia.TabIndex = 11
+        Me.ctrColonia.WatermarkFont = New System.Drawing.Font(My.Resources.Idioma.hdu, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ctrColonia.WatermarkText = My.Resources.Idioma.iiw
         '
         'TextBoxX2
         '

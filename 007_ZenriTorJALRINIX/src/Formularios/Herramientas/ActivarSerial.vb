@@ -97,7 +97,7 @@ Public Class ActivarSerial
     End Sub
 
     Private Sub Control_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrSerie.TextChanged, ctrRFC.TextChanged
-        If Not sender.ReadOnly Then Exit Sub
+        If sender.ReadOnly Then Exit Sub
         Me.Modificado = True
         If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
             Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.MaxLength, 0) & Constantes.Characters & FormatNumber(sender.TextLength, 0)
@@ -110,7 +110,7 @@ Public Class ActivarSerial
     End Sub
 
     Private Sub ctrCancelar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrCancelar.Click, ctrAceptar.Click
-        If Not sender.Readonly Then Exit Sub
+        If Not sender.Enabled Then Exit Sub
         Select Case True
             Case sender Is Me.ctrAceptar
                 Me.BloquearControles(True)

@@ -599,7 +599,7 @@ Partial Class CambioDePrecios
                                 ' Each price is computed from the item's code, classification and
                                 ' base price, against the one list and all the margins fetched
                                 ' above.
-                                fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaNuevoPrecio) = Artículos.Registro.CalcularPrecioCostoMasMargen(CStr(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaCódigo)), CStr(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaClasificación)), CDbl(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaPrecioBase)), lista, márgenes)
+                                fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaNuevoPrecio) = Database.Módulos.Inventarios.Artículos.Registro.CalcularPrecioCostoMasMargen(CStr(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaCódigo)), CStr(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaClasificación)), CDbl(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaPrecioBase)), lista, márgenes)
                                 fila.AcceptChanges()
                             Next
                         Else

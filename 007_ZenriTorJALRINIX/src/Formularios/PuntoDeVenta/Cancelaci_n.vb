@@ -10,7 +10,7 @@ Imports ZenriTor.JALRINIX.Clases
 
 Namespace Formularios.PuntoDeVenta
 Public Class Cancelación
-    Inherits Templates.CatalogForm
+    Inherits Core.Forms.Templates.CatalogForm
 
     Dim REGEDIT_ÚltimaSucursal As String = ""
     Dim RegistroRemisión As Database.Módulos.PuntoDeVenta.Documentos.Registro

@@ -46,9 +46,9 @@ Public Class MostrarTotales
         Me.AccionesEspeciales = UsuarioDeTrabajo.GetAcciónEspecialParams(ClaveAutorizada)
         ' Each right is granted only when the user's action list for ClaveAutorizada lacks the
         ' matching parameter.
-        Me.CanAddNew = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Constantes.ParámetroAgregar)
-        Me.CanEdit = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Constantes.ParámetroEditar)
-        Me.CanDelete = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Constantes.ParámetroEliminar)
+        Me.CanAddNew = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Módulos.Constantes.ParámetroAgregar)
+        Me.CanEdit = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Módulos.Constantes.ParámetroEditar)
+        Me.CanDelete = Not UsuarioDeTrabajo.GetAcciónParams(ClaveAutorizada).Contains(Módulos.Constantes.ParámetroEliminar)
         Me.ctrToolItemNew.Enabled = CanAddNew
         Me.ctrToolItemEdit.Enabled = CanEdit
         Me.ctrToolItemDelete.Enabled = CanDelete
@@ -81,7 +81,7 @@ Public Class MostrarTotales
         ' listed controls stay blocked while it runs.
         Call BloquearControles(True)
         Call ChangeProgresoControl(True, True)
-        Call ChangeNotificación(Constantes.MensajeCargandoInformación)
+        Call ChangeNotificación(Módulos.Constantes.MensajeCargandoInformación)
         Call Me.Refresh()
 
         Modificado = False

@@ -71,8 +71,8 @@ Public Class NombreTicket
         Dim Aux As New Temporales.Colección
         Try
             ' Lists only the temporary tickets of the working branch and this register (Caja).
-            Aux.FillRecords(New Core.Database.Parámetros With {.Where = "Sucursal = '" & EstructuraGlobal.SucursalDeTrabajo.Código &
-                       "' AND Caja = '" & Caja & "'"})
+            Aux.FillRecords(New Core.Database.Parámetros With {.Where = "pvtem_suc = '" & EstructuraGlobal.SucursalDeTrabajo.Código &
+                       "' AND pvtem_caj = '" & Caja & "'"})
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             Mensajes.Show(ex.Message, Me, SinInformaciToolStripMenuItem, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, ConsultaTicket, True, Nothing, 0)
@@ -204,8 +204,8 @@ Public Class NombreTicket
 
         Dim Aux As New Temporales.Colección
         Try
-            Aux.FillRecords(New Core.Database.Parámetros With {.Where = "Sucursal = '" & EstructuraGlobal.SucursalDeTrabajo.Código &
-                            "' AND Caja = '" & Caja & "'"})
+            Aux.FillRecords(New Core.Database.Parámetros With {.Where = "pvtem_suc = '" & EstructuraGlobal.SucursalDeTrabajo.Código &
+                            "' AND pvtem_caj = '" & Caja & "'"})
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             Mensajes.Show(ex.Message, Me, SinInformaciToolStripMenuItem, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, ConsultaTicket, True, Nothing, 0)

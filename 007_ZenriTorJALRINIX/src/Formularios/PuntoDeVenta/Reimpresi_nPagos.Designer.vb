@@ -496,7 +496,7 @@ Partial Class ReimpresiónPagos
         Me.ctrEstiloProvider.SetEstilo(Me, Nothing)
         Me.F10Botón = Me.ctrAceptar
         Me.HelpButton = False
-        Me.HelpId = Constantes.Cadena
+        Me.HelpId = Constantes.Cadena.Vacía
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "ReimpresiónPagos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent

@@ -21,8 +21,8 @@ Namespace Formularios.PuntoDeVenta
 Public Class ReimpresiónPagos
     Inherits Core.Forms.Templates.CatalogForm
 
-    Private PreferenciaImpresoraTextos As String = Constantes.Cadena
-    Private PreferenciaEstiloImpresiónPago As String = Constantes.Cadena
+    Private PreferenciaImpresoraTextos As String = Constantes.Cadena.Vacía
+    Private PreferenciaEstiloImpresiónPago As String = Constantes.Cadena.Vacía
     Private fReferencia As Referencias = Nothing
     ''' <summary>
     ''' Objeto must be a PuntoDeVenta.Configuración.Parámetros.Registro, and ObjetoAdicional is
@@ -65,10 +65,10 @@ Public Class ReimpresiónPagos
         Me.ControlesABloquear.Add(Me.ctrToolBar)
         Me.ControlesABloquear.Add(Me.ctrPanelWorkArea)
         Me.ControlesABloquear.Add(Me.ctrButtonsBar)
-        ' A missing registry value yields Constantes.Cadena, which the print step reads as no text
+        ' A missing registry value yields Constantes.Cadena.Vacía, which the print step reads as no text
         ' printer configured.
-        PreferenciaImpresoraTextos = CStr(Registro.Windows.Leer(Aplicación.RegistroWindows.Path & "\" & EstructuraGlobal.DirectorioRegEdit, "Impresión", Constantes.Cadena))
-        PreferenciaEstiloImpresiónPago = CStr(Registro.Windows.Leer(Aplicación.RegistroWindows.Path & "\" & EstructuraGlobal.DirectorioRegEdit, "EstiloImpresiónPago", Constantes.Cadena))
+        PreferenciaImpresoraTextos = CStr(Registro.Windows.Leer(Aplicación.RegistroWindows.Path & "\" & EstructuraGlobal.DirectorioRegEdit, "Impresión", Constantes.Cadena.Vacía))
+        PreferenciaEstiloImpresiónPago = CStr(Registro.Windows.Leer(Aplicación.RegistroWindows.Path & "\" & EstructuraGlobal.DirectorioRegEdit, "EstiloImpresiónPago", Constantes.Cadena.Vacía))
         ' Starting from ExportaciónCorrecta keeps the close-to-reset behaviour active until a
         ' failed load changes it.
         Me.DatabaseAcción = DatabaseAcciónEnum.ExportaciónCorrecta
@@ -236,7 +236,7 @@ Public Class ReimpresiónPagos
                         ' for that row and no message is shown. With the parameter, the sales
                         ' report is run once per checked row.
                         If Not CType(fReferencia.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ParámetrosEspeciales.Contains(Constantes.ParámetrosEspeciales_PVTA_UsarReporteVentasEnPagos) Then
-                            If Not PreferenciaImpresoraTextos = Constantes.Cadena Then
+                            If Not PreferenciaImpresoraTextos = Constantes.Cadena.Vacía Then
                                 ImprimePago(Me, CType(fReferencia.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónPago, PreferenciaImpresoraTextos, oRegistro, False)
                             End If
                         Else
@@ -247,7 +247,7 @@ Public Class ReimpresiónPagos
                             oParámetros.GroupBy = "documentos.id"
                             oParámetros.OrderBy = "documentos.id"
                             Dim sConsultaMasterData As String = Database.Módulos.Ventas.Documentos.Renglones.Registro.GetSentenciaSelectForReports(oParámetros)
-                            Módulos.Reportes.IniciaReporte(fReferencia.ObjetoAdicional, Constantes.Cadena, Me, sConsultaMasterData, False, Constantes.Cadena, Nothing, Nothing, New FiltrosReturn() With {.IncluirNúmerosDeSerie = True})
+                            Módulos.Reportes.IniciaReporte(fReferencia.ObjetoAdicional, Constantes.Cadena.Vacía, Me, sConsultaMasterData, False, Constantes.Cadena.Vacía, Nothing, Nothing, New FiltrosReturn() With {.IncluirNúmerosDeSerie = True})
                         End If
                     End If
                 Next
@@ -354,7 +354,7 @@ Public Class ReimpresiónPagos
                     ChangeProgresoControl(False, True)
                     DesbloquearControles()
                     Me.Cursor = Cursors.Default
-                    Mensajes.ShowErrorMessage(CType(oArgumentosTareaBackgroundWorker.Excepción, MySqlException), Me, Constantes.MensajeErrorInesperado)
+                    Módulos.Mensajes.ShowErrorMessage(CType(oArgumentosTareaBackgroundWorker.Excepción, MySqlException), Me, Constantes.MensajeErrorInesperado)
                 Else
                     ChangeProgresoControl(False, True)
                     DesbloquearControles()

@@ -7,7 +7,7 @@ Namespace Formularios.Reportes
 ''' Con esta ventana visualizamos los reportes, es capaz de interactuar con Stimulsoft Report
 ''' </summary>
 Public Class Visualizador
-  Inherits Templates.CatalogForm
+  Inherits Core.Forms.Templates.CatalogForm
 
   ''' <summary>
   ''' Hilo en el que se genera el reporte

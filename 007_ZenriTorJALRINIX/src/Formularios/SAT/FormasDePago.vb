@@ -3,6 +3,8 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Database
 Imports ZenriTor.JALRINIX.Módulos
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports ModificadoresSqlEnum = ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum
 
 Namespace Formularios.SAT
 Public Class FormasDePago
@@ -812,7 +814,7 @@ Public Class FormasDePago
                             objArgumentos.Resultado = New Database.Módulos.Sat.FormaDePago.Colección
                             ' A duplicate check by substring. Any existing code containing the
                             ' typed text counts as a match, so typing 1 matches both 01 and 10.
-                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "UCODIGO" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%'"})
+                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "sfpa_cod" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%'"})
 
                         Else
 
@@ -820,7 +822,7 @@ Public Class FormasDePago
                             objArgumentos.Resultado = New Database.Módulos.Sat.FormaDePago.Colección
                             ' Edit and delete match the text against code or name, restricted to
                             ' UESTATUS = 'A' and ordered by code.
-                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "(" & "UCODIGO" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%'" & " OR " & "UNOMBRE" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%')" & " AND " & "UESTATUS" & " = 'A'", .OrderBy = "UCODIGO"})
+                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "(" & "sfpa_cod" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%'" & " OR " & "sfpa_nom" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%')" & " AND " & "UESTATUS" & " = 'A'", .OrderBy = "sfpa_cod"})
 
                         End If
 

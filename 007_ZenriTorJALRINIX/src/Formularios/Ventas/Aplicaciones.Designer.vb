@@ -1,4 +1,4 @@
-Imports Etiquetas = ZenriTor.JALRINIX.Resources.Etiquetas
+Imports Etiquetas = ZenriTor.JALRINIX.My.Resources.Etiquetas
 
 Namespace Formularios.Ventas
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -1,5 +1,5 @@
 Imports ZenriTor.JALRINIX.Módulos
-Imports Etiquetas = ZenriTor.JALRINIX.Resources.Etiquetas
+Imports Etiquetas = ZenriTor.JALRINIX.My.Resources.Etiquetas
 
 Namespace Formularios.Ventas
 Public Class Aplicaciones
@@ -332,7 +332,7 @@ Public Class Aplicaciones
                         Apli.ctrTipo.Text = Doc.Tipo.Nombre
                         Apli.ctrFolio.Text = Doc.Folio
                         Apli.ctrFechaEmisión.Text = Doc.Fecha.ToString(Etiquetas.huh)
-                        Apli.ctrFechaVence.Text = Doc.FechaDeVencimiento.ToString(Etiquetas.huh)
+                        Apli.ctrFechaVencimiento.Text = Doc.FechaDeVencimiento.ToString(Etiquetas.huh)
                         Apli.ctrSaldo.Value = Doc.Saldo
                         Apli.ctrImporte.Value = 0
 

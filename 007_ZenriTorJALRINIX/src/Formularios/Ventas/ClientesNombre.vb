@@ -57,7 +57,7 @@ Public Class ClientesNombre
         Me.ControlesABloquear.Add(Me.ctrPanelWorkArea)
         Me.ControlesABloquear.Add(Me.ctrButtonsBar)
 
-        Me.FormularioAcción = Templates.CatalogForm.FormularioAcciónEnum.Agregar
+        Me.FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Agregar
 
         ' Setting the index raises SelectedIndexChanged, which runs Control_TextChanged. That
         ' picks the visible name panel and the initial save state, since both panels start fixed

@@ -3,6 +3,7 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases.BackgroundWorker
 Imports ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Movimientos
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports MySql.Data.MySqlClient
 
 Namespace Formularios.Bancos.Configuración

@@ -377,7 +377,7 @@ Namespace Formularios.Compras.Configuración
                     ' in the background.
                     Case Me.DatabaseAcción <> DatabaseAcciónEnum.Agregando AndAlso Me.ctrCódigo.Text.Trim.Length = 0
                         Me.objRegistro = Búsquedas.BuscarRegistro(Me, _
-                                                                  Aplicaciones.AplicacionesEnum.COMCFGTIP, _
+                                                                  Módulos.Aplicaciones.AplicacionesEnum.COMCFGTIP, _
                                                                   ModificadoresSqlEnum.MenorQue, _
                                                                   "99999999', '~", _
                                                                   0, _

@@ -17,7 +17,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
 
 #Region " BackGroundWorker "
 
-        Private Sub wkBackGround_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub wkBackGround_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
             Dim objArguments As Argumentos = e.Argument
             Try
                 Select Case objArguments.Operación
@@ -87,7 +87,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
         End Sub
 
 
-        Private Sub wkBackGround_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub wkBackGround_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
             Dim objArguments As Argumentos = e.Result
 
             If objArguments.OperaciónCorrecta Then

@@ -13,7 +13,7 @@ Partial Public Class Parámetros
     Inherits CatalogForm
 
 #Region "Propiedades"
-    Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro
+
 #End Region
 
 #Region "Métodos"
@@ -22,7 +22,7 @@ Partial Public Class Parámetros
     ''' the first field of the tab just shown, and only when that field is enabled, because Focus on
     ''' a disabled control does nothing.
     ''' </summary>
-    Private Sub ctrTabControl_TabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles Me.ToolBarItemActionChange
+    Private Sub ctrTabControl_TabChanged(ByVal sender As Object, ByVal e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles ctrTabControl.SelectedTabChanged
         Select Case True
             Case e.NewTab Is tabPuntoDeVenta
                 If ctrSwitchButtonTicketIniciarFoliaciónDiariamente.Enabled Then ctrSwitchButtonTicketIniciarFoliaciónDiariamente.Focus()

@@ -5,6 +5,7 @@ Imports DevComponents.DotNetBar
 Imports ZenriTor.Core.Forms.Templates
 Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Templates = ZenriTor.Core.Forms.Templates
 Namespace Formularios.Ventas.Configuración
 Public Class Giros
     Public WithEvents objRegistro As Database.Módulos.Ventas.Configuración.Giros.Registro
@@ -620,7 +621,7 @@ Public Class Giros
             If DatabaseAcción <> Templates.CatalogForm.DatabaseAcciónEnum.Agregar AndAlso ctrCódigo.Text.Trim.Length = 0 Then
                 'Entonces no se escribió nada y se pasó un enter.
                 objRegistro = Búsquedas.BuscarRegistro(Me,
-                                              Aplicaciones.AplicacionesEnum.VENCFGGIR,
+                                              Módulos.Aplicaciones.AplicacionesEnum.VENCFGGIR,
                                               Core.Database.Enumeraciones.ModificadoresSqlEnum.NoInicializar,
                                               My.Resources.Constantes.CatalogoGirosCliente,
                                               0,

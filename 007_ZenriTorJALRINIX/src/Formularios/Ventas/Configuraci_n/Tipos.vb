@@ -345,7 +345,7 @@ Namespace Formularios.Ventas.Configuración
         Private Sub ctrCódigo_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrCódigo.ButtonCustomClick
             If (Me.ctrCódigo.ButtonCustom.Enabled) Then
                 If Me.DatabaseAcción <> DatabaseAcciónEnum.Nuevo AndAlso Me.ctrCódigo.Text.Trim.Length = 0 Then
-                    objRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.VENCFGTIP, ModificadoresSqlEnum.Like,
+                    objRegistro = CType(Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.VENCFGTIP, ModificadoresSqlEnum.Like,
                                                                             Lenguaje.TooltipNombre, 0, Lenguaje.TooltipClave, False), TiposDatos.Registro)
                     If objRegistro IsNot Nothing Then
                         ctrCódigo.RegistroSeleccionado = objRegistro

@@ -65,7 +65,8 @@ Namespace Database.Módulos.Bancos.Cuentas
                             ' Sentencias: SELECT lista FROM bancta (con el banco del SAT para buscar), INSERT, DELETE y UPDATE por partes
                             ' (cada pieza del SET termina en la coma que GetSentenciaUpdate quita de la última).
                             Public Const DESDE As String = "SELECT "
-                            Public Const DESDE_REGISTRO As String = " FROM bancta"
+                            ' FillRecordFromDataReader also reads the branch's and the bank's columns (their readers): joined here.
+                            Public Const DESDE_REGISTRO As String = ",gensuc.*,satban.* FROM bancta LEFT JOIN gensuc ON gsuc_cod=bcta_suc LEFT JOIN satban ON sban_cod=bcta_ban"
                             Public Const DESDE_BUSCAR_REGISTRO As String = " FROM bancta LEFT JOIN satban ON sban_cod=bcta_ban"
                             Public Const DESDE_REPORTE As String = "SELECT " & Estructura.ListaCamposForReports & " FROM bancta"
                             Public Const INSERT As String = "INSERT INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom,bcta_cal,bcta_num_ext,bcta_num_int,bcta_col,bcta_cp,bcta_ciu,bcta_mun,bcta_est,bcta_pai,bcta_tel1,bcta_tel2,bcta_fol,bcta_sal,bcta_rep) VALUES (@bcta_cod,@bcta_suc,@bcta_ban,@bcta_nom,@bcta_cal,@bcta_num_ext,@bcta_num_int,@bcta_col,@bcta_cp,@bcta_ciu,@bcta_mun,@bcta_est,@bcta_pai,@bcta_tel1,@bcta_tel2,@bcta_fol,@bcta_sal,@bcta_rep)"

@@ -92,15 +92,17 @@ Namespace Database.Módulos.Inventarios.Artículos
         Private Const SentenciaAND_mexi_suc_cod As String = " LEFT JOIN invexi ON iexi_art=iart_cod AND iexi_suc='"
         Private Const SentenciaWHERE_art_FIND_RECORD_REPORT As String = ""
         Private Const SentenciaOrderByFind As String = ""
-        ' Cambio de precios: nombre, código, costo y precio de cada artículo en cada lista.
-        Private Const SentenciaCONCAT_imp_prc As String = ",iart_imp_ven "
-        Private Const I_iart_cod As String = ",iart_cod"
-        Private Const StatementFROM_Base_SELECT As String = ",iart_cos,ilpr_cod,ilpr_pre"
+        ' Cambio de precios (Herramientas/CambioDePrecios): nombre, [IVA si el destino es una lista], código, clasificación (la pantalla
+        ' la quita tras calcular), unidad, si forma parte de algún paquete, y el precio base: el de la lista origen o, sin ella, el costo.
+        ' La lista origen va tras "ilpr_cod=": sin ella queda "=+0", que no casa con ninguna lista.
+        Private Const SentenciaCONCAT_imp_prc As String = ",iart_imp_ven AS `IVA`"
+        Private Const I_iart_cod As String = ",iart_cod AS `Código`,iart_clf AS `Clasificación`,iart_uni_ven AS `Unidad`,EXISTS(SELECT 1 FROM invkit WHERE ikit_com=iart_cod) AS `Tiene paquetes`"
+        Private Const StatementFROM_Base_SELECT As String = ",IFNULL(base.ilpr_pre,iart_cos) AS `Precio base`"
         Private Const StatementFROM_koart As String = " FROM invart"
-        Private Const StatementINNER_JOIN_kpar As String = " LEFT JOIN invlispre"
-        Private Const IS_NOT_NULL_PrecioCACO As String = " LEFT JOIN invlisprenam ON ilpn_cod="
+        Private Const StatementINNER_JOIN_kpar As String = " LEFT JOIN invlispre base ON base.ilpr_art=iart_cod AND base.ilpr_cod="
+        Private Const IS_NOT_NULL_PrecioCACO As String = ""
         Private Const MID_PrecioCálculo As String = ""
-        Private Const StatementON_koart_cod_kpar_cod As String = " ON ilpr_art=iart_cod"
+        Private Const StatementON_koart_cod_kpar_cod As String = "+0"
         Private Const StatementWHERE_koart As String = ""
         ' INSERT, DELETE y UPDATE.
         Private Const SentenciaINSERT_INTO As String = "INSERT INTO "

@@ -1,0 +1,18 @@
+Namespace Formularios.Compras
+
+    ' Bancos y Compras formularios (007): lo que Aplicaciones.vb nombra y no existía.
+    Partial Class Aplicaciones
+
+        ''' <summary>Textos y formatos que Aplicaciones.vb lee como Strings.X (tapan a Microsoft.VisualBasic.Strings sólo aquí).</summary>
+        Private NotInheritable Class Strings
+            ''' <summary>Sin proveedor de referencia hasta que quien abre la pantalla lo asigna.</summary>
+            Public Const General As String = ""
+            ''' <summary>Total inicial (nada aplicado).</summary>
+            Public Const Dinero As String = "0"
+            ''' <summary>Formato de las fechas de emisión y vencimiento de cada fila.</summary>
+            Public Const Fechahora As String = "dd/MM/yyyy"
+        End Class
+
+    End Class
+
+End Namespace

@@ -1,0 +1,11 @@
+Namespace Módulos
+    ''' <summary>
+    ''' Inventarios formularios (Descuentos): names the form reads from Constantes, values written from their names and uses.
+    ''' </summary>
+    Partial Public Module Constantes
+        Public Const Cadena_Vacia As String = ""
+        ''' <summary>Une los caracteres usados y el máximo en la barra de estado: "4 de 10".</summary>
+        Public Const DeCaracteresMostrados As String = " de "
+        Public Const MensajeListoParaPrepararse As String = "Listo"
+    End Module
+End Namespace

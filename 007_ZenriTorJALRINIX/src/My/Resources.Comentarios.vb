@@ -1,0 +1,41 @@
+Namespace My.Resources
+    ' Comentarios (007, start chain): textos, formatos y símbolos (puntos de código de la fuente de símbolos de
+    ' la barra, como los ChrW del Designer) que Formularios/Especiales/Comentarios lee de Recursos. Los
+    ' Tema_Ayuda_* son a la vez el Parámetros con que se abre la captura y su título.
+    Partial Friend Class Recursos
+        Friend Const Titulo_AutorizarCambio As String = "Aceptar"
+        Friend Const Simbolo_Aceptar As String = "58826"
+        Friend Const Simbolo_Advertir As String = "57346"
+        Friend Const Símbolo_Enviar As String = "57699"
+        Friend Const Titulo_BBDD_Reporte_IconoSQL As String = "59503"
+        Friend Const Tema_Ayuda_ProveedorNúmeroCuenta As String = "59471"
+        Friend Const Mensaje_ListoParaEditar As String = "Listo para editar"
+        Friend Const Tema_Ayuda_CondicionesPagoProveedores As String = "Condiciones de pago del proveedor"
+        Friend Const Tema_Ayuda_CondicionesPagoClientes As String = "Condiciones de pago del cliente"
+        Friend Const Tema_Ayuda_DireccionCliente_AM01 As String = "Dirección del cliente (AM01)"
+        Friend Const Tema_Ayuda_DireccionCliente_ZZ01 As String = "Dirección del cliente (ZZ01)"
+        Friend Const Tema_Ayuda_ClienteAM01 As String = "Dirección de entrega del cliente"
+        Friend Const Tema_Ayuda_ClienteZZ01 As String = "Referencia de la dirección del cliente"
+        Friend Const Tema_Ayuda_ReferenciasCuentasDestino As String = "Referencias de las cuentas destino"
+        Friend Const Tema_Ayuda_ReferenciasCuentasDestinoRectorFondos As String = "Referencias de las cuentas destino del rector de fondos"
+        Friend Const Titulo_Referencias As String = "Referencias"
+        Friend Const Formulario_Descripción_Comentarios_Condiciones_Pago As String = "Escriba las condiciones (F5 inserta la fecha y hora)"
+        Friend Const Formulario_Descripción_Comentarios_Direcciones As String = "Escriba la dirección"
+        Friend Const Formulario_Descripción_Comentarios_Referencia As String = "Escriba la referencia de la dirección"
+        Friend Const Formulario_Aviso_Descripción_CorreoCorrecto As String = "Avisos por correo electrónico al generar un pago"
+        Friend Const Formulario_Aviso_Descripción_DireccionCorrecta As String = "Avisos por correo electrónico al generar un documento"
+        Friend Const Formulario_Aviso_Detalle_DescripciónAgregar As String = "Escriba las direcciones de correo separadas por "";"" (F5 agrega el separador)"
+        Friend Const Formulario_Aviso_Titulo_MostarComo As String = "Direcciones de correo"
+        Friend Const Filtro_Enviar As String = "Enviar"
+        Friend Const Formulario_Reporte_Titulo_ImportarSql As String = "SQL personalizado"
+        Friend Const Formulario_Reporte_Descripcion_EditorSQL As String = "Escriba la sentencia SQL del reporte"
+        Friend Const Formulario_Reporte_Maquetado_TipoLetraSQL As String = "Courier New"
+        Friend Const Espacio_Vacío As String = " "
+        Friend Const Asterisco As String = "*"
+        Friend Const Formateador_FechaHora As String = "dd/MM/yyyy HH:mm:ss"
+        Friend Const AbreParéntesis As String = "("
+        Friend Const CierraParéntesis As String = ")"
+        Friend Const Elipsis As String = "..."
+        Friend Const Caracteres_FraccionLongitud As String = " de "
+    End Class
+End Namespace

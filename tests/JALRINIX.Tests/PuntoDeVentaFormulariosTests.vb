@@ -1,0 +1,139 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+
+''' <summary>
+''' Pantallas de Punto de venta por su propio código, bajo Xvfb, sobre la base sembrada por
+''' sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global que llenaría el arranque tras la
+''' licencia (conexión, sucursal y usuario de trabajo).
+''' </summary>
+Public Class PuntoDeVentaFormulariosTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    Private Const Caja As String = "T14F"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
+        Return Pantalla.Controls.Find(Nombre, True).Single()
+    End Function
+
+    Private Shared Function AbrirPago(Total As Double) As ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Pago
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Pago With {.TotalVenta = Total}
+        Pantalla.Show()
+        Esperar(Function() Control(Pantalla, "ctrEfectivo").IsHandleCreated)
+        Application.DoEvents()
+        Return Pantalla
+    End Function
+
+    <Fact>
+    Public Sub ElPagoEnEfectivoDevuelveElCambioDeLoQueExcedeAlTotal()
+        Dim Pantalla = AbrirPago(100)
+        Try
+            Control(Pantalla, "ctrEfectivo").Value = 150.0
+            Assert.Equal("Cambio", Control(Pantalla, "ctrMensaje").Text)
+            Assert.Equal(50.0, CDbl(Control(Pantalla, "ctrCambio").Value))
+
+            Control(Pantalla, "ctrAceptar").PerformClick()
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal(150.0, Pantalla.PagoEfectivo)
+            Assert.Equal(50.0, Pantalla.PagoCambio)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElPagoCortoPideComplementarYSinEfectivoNoSeAceptaMásQueElTotal()
+        Dim Pantalla = AbrirPago(100)
+        Try
+            Control(Pantalla, "ctrEfectivo").Value = 60.0
+            Assert.Equal("Complementar", Control(Pantalla, "ctrMensaje").Text)
+            Assert.Equal(40.0, CDbl(Control(Pantalla, "ctrCambio").Value))
+
+            ' Tarjeta y débito juntos pasan del total: Aceptar se apaga (sólo el efectivo da cambio).
+            Control(Pantalla, "ctrTarjeta").Value = 80.0
+            Control(Pantalla, "ctrDébito").Value = 30.0
+            Assert.False(Control(Pantalla, "ctrAceptar").Enabled)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    ' Registra un movimiento de efectivo como el cajero: importe y concepto tecleados, Guardar.
+    Private Shared Sub RegistrarEfectivo(Tipo As Enumeraciones.TipoMovimientosEnum, Importe As Double, Concepto As String)
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Efectivo With {._Tipo = Tipo, ._Caja = Caja, .ClaveAutorizada = "PVTAEFE"}
+        Try
+            Pantalla.Show()
+            Dim ImporteCtl = Control(Pantalla, "ctrImporte"), ConceptoCtl = Control(Pantalla, "ctrConcepto"), Guardar = Control(Pantalla, "ctrGuardar")
+            Esperar(Function() ImporteCtl.Enabled)
+            ImporteCtl.Focus()
+            ImporteCtl.Value = Importe
+            ConceptoCtl.Focus()
+            ConceptoCtl.Text = Concepto
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.OK)
+            Assert.Equal(DialogResult.OK, Pantalla.DialogResult)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LaEntradaYLaSalidaDeEfectivoSeRegistranDesdeSuPantalla()
+        Ejecutar("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
+        RegistrarEfectivo(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo, 500, "FONDO DE CAJA")
+        RegistrarEfectivo(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, 120.5, "PAGO DE FLETE")
+
+        Assert.Equal(500D, CDec(Ejecutar("SELECT pvefe_tot FROM pvtaefe WHERE pvefe_caj=@p0 AND pvefe_tip=@p1 AND pvefe_suc='01'", Caja, CShort(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo))))
+        Assert.Equal("PAGO DE FLETE", Ejecutar("SELECT pvefe_com FROM pvtaefe WHERE pvefe_caj=@p0 AND pvefe_tip=@p1 AND pvefe_tot=120.5", Caja, CShort(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo)))
+        Ejecutar("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
+    End Sub
+
+    <Fact>
+    Public Sub ElNombreDelTicketEscritoSeDevuelveAlGuardar()
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.NombreTicket With {.Caja = Caja}
+        Try
+            Pantalla.Show()
+            Dim Nombre = Control(Pantalla, "ctrNombre")
+            Esperar(Function() Nombre.IsHandleCreated)
+            Application.DoEvents()
+            ' Como al teclear: el texto cambia marcado como modificado por el usuario.
+            Nombre.Modified = True
+            Nombre.SelectAll()
+            Nombre.SelectedText = "MESA 7"
+            Assert.True(Control(Pantalla, "ctrGuardar").Enabled)
+
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal("MESA 7", Pantalla.Referencia)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+End Class
