@@ -60,6 +60,10 @@ Public Class GeneralesFormulariosTests
     End Sub
 
     ' Generales cuarto (007): los controles de las pantallas son Friend: se leen por su campo (WithEvents: "_" & nombre).
+    Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
+        Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
+    End Function
+
     Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
         Dim Tipo = Pantalla.GetType()
         Do
@@ -73,10 +77,10 @@ Public Class GeneralesFormulariosTests
     ''' <summary>
     ''' Sucursales (GENSUC): con Agregar, el botón del código trae el siguiente código libre, se escriben
     ''' nombre y domicilio y se graba; con Modificar se escribe ese código, se busca, se cambia el nombre
-    ''' y se graba. Los dos renglones quedan en gensuc.
+    ''' y se graba; con Eliminar se busca de nuevo y, confirmado el aviso, se borra. Cada paso se ve en gensuc.
     ''' </summary>
     <Fact>
-    Public Sub UnaSucursalSeCreaYSeEditaDesdeSuPantalla()
+    Public Sub UnaSucursalSeCreaEditaYEliminaDesdeSuPantalla()
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajoInicial = "01"
         VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
         Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.Sucursales With {.ClaveAutorizada = "GENSUC"}
@@ -115,9 +119,68 @@ Public Class GeneralesFormulariosTests
             Esperar(Function() CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = "SUCURSAL EDITADA " & Nuevo)
             Assert.Equal("SUCURSAL EDITADA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
             Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            ' Eliminar: el código escrito se busca y, confirmado el aviso (Sí), la sucursal se borra.
+            Campo(Pantalla, "ctrToolItemDelete").Checked = True
+            Application.DoEvents()
+            Dim Avisos As Integer = 0
+            Using Reloj As New Timer With {.Interval = 200}
+                AddHandler Reloj.Tick, Sub()
+                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                               If Ventana.Modal Then
+                                                   Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                                   If Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
+                                               End If
+                                           Next
+                                       End Sub
+                Reloj.Start()
+                Código.Text = Nuevo
+                Código.PerformButtonCustomClick()
+                Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = 0)
+                Reloj.Stop()
+            End Using
+            Assert.Equal(1, Avisos)
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
         Finally
             Pantalla.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Sucursales: la sucursal de trabajo no se puede eliminar: la pantalla lo avisa y el renglón queda.</summary>
+    <Fact>
+    Public Sub LaSucursalDeTrabajoNoSeElimina()
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajoInicial = "01"
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.Sucursales With {.ClaveAutorizada = "GENSUC"}
+        Dim Avisos As New List(Of String)
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana.Modal Then
+                                               Avisos.Add(String.Join(",", Botones(Ventana).Where(Function(B) B.Visible).Select(Function(B) B.DialogResult.ToString)))
+                                               Ventana.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            Try
+                Pantalla.Show()
+                Application.DoEvents()
+                Dim Código = Campo(Pantalla, "ctrCódigo")
+                Campo(Pantalla, "ctrToolItemDelete").Checked = True
+                Application.DoEvents()
+                Reloj.Start()
+                Código.Text = "01"
+                Código.PerformButtonCustomClick()
+                Esperar(Function() Avisos.Count > 0)
+                Reloj.Stop()
+                ' Un solo aviso, sin la pregunta Sí/No de la eliminación.
+                Assert.Single(Avisos)
+                Assert.DoesNotContain("Yes", Avisos(0))
+                Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='01'")))
+            Finally
+                Reloj.Stop()
+                Pantalla.Dispose()
+            End Try
+        End Using
     End Sub
 
     ''' <summary>Parámetros generales (GENCFGPAR): lo escrito en la pestaña de avisos se graba en el renglón de configuracion.</summary>

@@ -84,8 +84,11 @@ Public Class PuntoDeVentaFormulariosTests
     End Sub
 
     ' Registra un movimiento de efectivo como el cajero: importe y concepto tecleados, Guardar.
-    Private Shared Sub RegistrarEfectivo(Tipo As Enumeraciones.TipoMovimientosEnum, Importe As Double, Concepto As String)
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Efectivo With {._Tipo = Tipo, ._Caja = Caja, .ClaveAutorizada = "PVTAEFE"}
+    ' Con impresora, el comprobante sale con la plantilla dada (impresora de texto de 006: "FILE:ruta").
+    Private Shared Sub RegistrarEfectivo(Tipo As Enumeraciones.TipoMovimientosEnum, Importe As Double, Concepto As String,
+                                         Optional Impresora As String = "", Optional Plantilla As String = "")
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Efectivo With {._Tipo = Tipo, ._Caja = Caja, .ClaveAutorizada = "PVTAEFE",
+            ._ImpresoraTickets = Impresora, ._ConfiguraciónReporte = Plantilla}
         Try
             Pantalla.Show()
             Dim ImporteCtl = Control(Pantalla, "ctrImporte"), ConceptoCtl = Control(Pantalla, "ctrConcepto"), Guardar = Control(Pantalla, "ctrGuardar")
@@ -106,7 +109,16 @@ Public Class PuntoDeVentaFormulariosTests
     <Fact>
     Public Sub LaEntradaYLaSalidaDeEfectivoSeRegistranDesdeSuPantalla()
         Ejecutar("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
-        RegistrarEfectivo(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo, 500, "FONDO DE CAJA")
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "pvtaefe-" & Guid.NewGuid.ToString("N") & ".txt")
+        Try
+            RegistrarEfectivo(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo, 500, "FONDO DE CAJA", "FILE:" & Archivo,
+                              "{ENTRADA [EFECTIVO_CAJA]}" & vbCrLf & "{[EFECTIVO_COMENTARIO]}{[EFECTIVO_TOTAL]|2|28|12}")
+            Dim Líneas = IO.File.ReadAllLines(Archivo)
+            Assert.Equal("ENTRADA " & Caja, Líneas(0))
+            Assert.Equal("FONDO DE CAJA                      500.00", Líneas(1))
+        Finally
+            IO.File.Delete(Archivo)
+        End Try
         RegistrarEfectivo(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, 120.5, "PAGO DE FLETE")
 
         Assert.Equal(500D, CDec(Ejecutar("SELECT pvefe_tot FROM pvtaefe WHERE pvefe_caj=@p0 AND pvefe_tip=@p1 AND pvefe_suc='01'", Caja, CShort(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo))))

@@ -128,7 +128,7 @@ Public Class HtmlTemplate
 
         ' The result is read before the control's content is cleared.
         Dim Resultado As String = RichText.Text
-        RichText.Rtf = Nothing
+        RichText.Clear()
 
         Return Resultado
     End Function

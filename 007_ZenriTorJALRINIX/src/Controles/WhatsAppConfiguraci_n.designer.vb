@@ -228,7 +228,7 @@ Partial Class WhatsAppConfiguración
         Me.ctrPaginationControl.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.ctrPaginationControl.Name = "ctrPaginationControl"
         Me.ctrPaginationControl.PaginationVisible = True
-        Me.ctrPaginationControl.RangoRegistros = "Rango de registros: "
+        Me.ctrPaginationControl.RangoRegistros = "10,25,50"
         Me.ctrPaginationControl.Size = New System.Drawing.Size(688, 29)
         Me.ctrPaginationControl.TabIndex = 24
         Me.ctrPaginationControl.TotalRegistros = 0

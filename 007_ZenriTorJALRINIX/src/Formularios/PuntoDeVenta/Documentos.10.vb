@@ -1,4 +1,3 @@
-Imports a = ZenriTor.JALRINIX.Database.Módulos
 Imports c = ZenriTor.Core.Funciones
 Imports d = ZenriTor.JALRINIX.Módulos
 Imports i = ZenriTor.Core.Forms
@@ -122,9 +121,9 @@ Partial Public Class Documentos
             .ReferenciaMódulo = TextBox3.Text.Entero
             .ReferenciaTipo = -1
             .ReferenciaFolio = TextBox3.Text.Entero
-            .MétodoDePago.Código = a.Ventas.Constantes.CFDI.MétodoDePago.Diferencias
-            .FormaDePago.Código = a.Ventas.Constantes.CFDI.FormaDePago.CréditoMercantil
-            .UsoDelCFDI.Código = a.Ventas.Constantes.CFDI.UsoPorDefinir
+            .MétodoDePago.Código = Database.Módulos.Ventas.Constantes.CFDI.MétodoDePago.Diferencias
+            .FormaDePago.Código = Database.Módulos.Ventas.Constantes.CFDI.FormaDePago.CréditoMercantil
+            .UsoDelCFDI.Código = Database.Módulos.Ventas.Constantes.CFDI.UsoPorDefinir
             .FechaDePago = e
             .Caja = ÚltimaCaja
 
@@ -137,8 +136,8 @@ Partial Public Class Documentos
                 .Cliente = Actual.Código,
                 .Renglón = 1,
                 .Cantidad = 1,
-                .Unidad = a.Ventas.Constantes.CFDI.Unidad.PorDefinir,
-                .Artículo = New Database.Módulos.Inventarios.Artículos.Registro With {.Código = a.Ventas.Constantes.CFDI.Artículo.PorDefinir},
+                .Unidad = Database.Módulos.Ventas.Constantes.CFDI.Unidad.PorDefinir,
+                .Artículo = New Database.Módulos.Inventarios.Artículos.Registro With {.Código = Database.Módulos.Ventas.Constantes.CFDI.Artículo.PorDefinir},
                 .Descripción = TextBox3.Text.Entero,
                 .SubTotalUnitario = FormatNumber(subTotal),
                 .ImpuestoUnitario = FormatNumber(iva),

@@ -20,7 +20,6 @@ Partial Public Class Documentos
 
 #Region "Propiedades"
 
-    Public Overridable Property objRegistro As DocumentoPVTA.Registro
 
 #End Region
 

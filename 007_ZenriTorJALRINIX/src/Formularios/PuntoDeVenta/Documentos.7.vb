@@ -191,7 +191,7 @@ Partial Public Class Documentos
         End If
     End Sub
 
-    Private Sub EsperandoSelección(sender As Object) Handles objRegistro.EstatusChanged, Me.KeyPress, Me.KeyDown
+    Private Sub EsperandoSelección(sender As Object) Handles objRegistro.EstatusChanged
         ChangeNotificación(Constantes.MensajeEsperandoSelección)
     End Sub
 

@@ -38,7 +38,7 @@ Public Class ReimpresiónTickets
         Dim Ancho As Integer = Me.Width
         ' The height is 90% of the working area of the screen showing the main menu. The width is
         ' kept.
-        Dim Alto As Integer = CInt(Screen.FromControl(My.Forms.MenúPrincipal).WorkingArea.Height * 0.9)
+        Dim Alto As Integer = CInt(Screen.FromControl(My.Forms.Principal).WorkingArea.Height * 0.9)
         Me.Size = New Drawing.Size(Ancho, Alto)
         Me.StartPosition = FormStartPosition.CenterScreen
         ' The list is stretched down to 10 pixels above the Marcar button.
@@ -411,14 +411,14 @@ Public Class ReimpresiónTickets
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
-                    Mensajes.ShowErrorMessage(CType(Parameters.Excepción, MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
+                    Módulos.Mensajes.ShowErrorMessage(CType(Parameters.Excepción, MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
                 Else
                     ''Debe mostrarse la información de la excepción
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     ChangeNotificación(Recursos.hts)
                     Me.Cursor = Cursors.Default
-                    Mensajes.ShowErrorMessage(Parameters.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
+                    Módulos.Mensajes.ShowErrorMessage(Parameters.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
                 End If
             End If
         End If
@@ -465,7 +465,7 @@ Public Class ReimpresiónTickets
                             ' With no ticket printer configured, the ticket is skipped without a
                             ' message.
                             If Not NombreImpresoraTickets = Recursos.hen Then
-                                ImpresiónDirecta.ImprimeTicket(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónTicket, NombreImpresoraTickets, DocumentoMostrador, Recursos.hen, Nothing)
+                                Módulos.ImpresiónDirecta.ImprimeTicket(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónTicket, NombreImpresoraTickets, DocumentoMostrador, Recursos.hen, Nothing)
                             End If
                         Else
                             ''Muestra el reporte de ventas
@@ -477,11 +477,11 @@ Public Class ReimpresiónTickets
                             End With
 
                             Dim Sentencia As String = Database.Módulos.Ventas.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Parámetros)
-                            Reportes.IniciaReporte(CType(Referencias.ObjetoAdicional, Integer), Recursos.hen, Me, Sentencia, False, Recursos.hen, Nothing, Nothing, New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
+                            Módulos.Reportes.IniciaReporte(CType(Referencias.ObjetoAdicional, Integer), Recursos.hen, Me, Sentencia, False, Recursos.hen, Nothing, Nothing, New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
                         End If
                     Catch ex As Exception
                         Me.Cursor = Cursors.Default
-                        Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
+                        Módulos.Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
                     End Try
                     DocumentoMostrador = Nothing
                 End If
@@ -546,10 +546,10 @@ Public Class ReimpresiónTickets
                     DocumentoMostrador.Folio = Folio
 
                     Try
-                        ImpresiónDirecta.ImprimeTicket(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónTicket, NombreImpresoraTickets, DocumentoMostrador, Recursos.hen, Nothing)
+                        Módulos.ImpresiónDirecta.ImprimeTicket(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónTicket, NombreImpresoraTickets, DocumentoMostrador, Recursos.hen, Nothing)
                     Catch ex As Exception
                         Me.Cursor = Cursors.Default
-                        Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
+                        Módulos.Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
                     End Try
 
                     DocumentoMostrador = Nothing
@@ -659,10 +659,10 @@ Public Class ReimpresiónTickets
             ChangeNotificación(Constantes.MensajeGenerandoReporte)
             Me.Refresh()
             Try
-                ImpresiónDirecta.ImprimeCorte(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónCorte, NombreImpresoraCorte, ctrFechaInicial.Value, Documentos, CobranzasIncluidas, Efectivo, NúmeroBasculaTickets, False)
+                Módulos.ImpresiónDirecta.ImprimeCorte(Me, CType(Referencias.Objeto, Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro).ConfiguraciónCorte, NombreImpresoraCorte, ctrFechaInicial.Value, Documentos, CobranzasIncluidas, Efectivo, NúmeroBasculaTickets, False)
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
-                Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
+                Módulos.Mensajes.ShowErrorMessage(ex, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Recursos.het, True, Nothing, 0)
             End Try
 
             Documentos = Nothing
@@ -686,7 +686,7 @@ Public Class ReimpresiónTickets
         If ctrPanelReimpresión.Visible AndAlso e.Cell.Parent.Cells(1).Text = Recursos.mnt OrElse (ctrPanelReimpresión.Visible AndAlso e.Cell.Parent.Cells(1).Text = Recursos.mnu OrElse (ctrPanelReimpresión.Visible AndAlso e.Cell.Parent.Cells(1).Text = Recursos.mnv)) Then
             If e.NewCheckState = CheckState.Unchecked Then
                 If Not mOmitirMensajesAlDesmarcar Then
-                    Dim Resultado As Core.Forms.Mensaje.MensajeResultStruct = Mensajes.Show(Recursos.mob & e.Cell.Parent.Cells(0).Text & Recursos.moc, Me, Recursos.mod, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, True, Recursos.moe, True, Nothing, 0)
+                    Dim Resultado As Core.Forms.Mensaje.MensajeResultStruct = Módulos.Mensajes.Show(Recursos.mob & e.Cell.Parent.Cells(0).Text & Recursos.moc, Me, Recursos.mod, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, True, Recursos.moe, True, Nothing, 0)
                     mOmitirMensajesAlDesmarcar = Resultado.CheckBoxChecked
                     If Resultado.Resultado = DialogResult.Yes Then
                         mDesmarcarConfirmado = True

@@ -1,0 +1,244 @@
+Imports System.Net.Sockets
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+
+''' <summary>
+''' Servidor de comandas de Restaurantes e impresión directa (M_dulos/Restaurantes, ImpresiónDirecta,
+''' Templates) sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global
+''' que llenaría el arranque tras la licencia. La impresora es la de texto de 006 (nombre "FILE:ruta").
+''' </summary>
+Public Class ImpresionTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    Private Const Directorio As String = "IMPRESIONTESTS"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        VariablesGlobales.EstructuraGlobal.DirectorioRegEdit = Directorio
+    End Sub
+
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function PuertoLibre() As Integer
+        Dim Escucha As New TcpListener(Net.IPAddress.Loopback, 0)
+        Escucha.Start()
+        Dim Puerto = CType(Escucha.LocalEndpoint, Net.IPEndPoint).Port
+        Escucha.Stop()
+        Return Puerto
+    End Function
+
+    ' Envía una petición al servidor y lee la respuesta hasta su fin (Chr(3)).
+    Private Shared Function Pedir(Puerto As Integer, Petición As String) As String
+        Using Cliente As New TcpClient("127.0.0.1", Puerto)
+            Dim Flujo = Cliente.GetStream()
+            Dim Bytes = Text.Encoding.UTF8.GetBytes(Petición)
+            Flujo.Write(Bytes, 0, Bytes.Length)
+            Flujo.ReadTimeout = 10000
+            Dim Respuesta As New Text.StringBuilder
+            Dim Búfer(4095) As Byte
+            Do
+                Dim Leídos = Flujo.Read(Búfer, 0, Búfer.Length)
+                If Leídos = 0 Then Exit Do
+                Respuesta.Append(Text.Encoding.UTF8.GetString(Búfer, 0, Leídos))
+            Loop Until Respuesta.ToString.EndsWith(Chr(3))
+            Return Respuesta.ToString
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ElServidorDeComandasComoLoIniciaPrincipalContestaLasPeticionesDeUnCliente()
+        Dim Puerto = PuertoLibre()
+        ZenriTor.Core.Funciones.Registro.Windows.Grabar(ZenriTor.Core.Aplicación.RegistroWindows.Path & Directorio, ZenriTor.JALRINIX.Database.Módulos.Restaurantes.VariablesLocales.Root.Port, Puerto)
+
+        Dim Control As New ZenriTor.JALRINIX.Controles.RestauranteServidor
+        Dim Ventana As New Form
+        Ventana.Controls.Add(Control)
+        Ventana.Show()
+        Try
+            Control.Inicializar()
+            Esperar(Function() Control.Servidor IsNot Nothing AndAlso Control.Servidor.Estatus())
+            Assert.True(Control.Servidor.Estatus())
+            Assert.Equal(Puerto, Control.Servidor.Puerto)
+
+            ' Sin cabecera ni instrucciones la petición se rechaza.
+            Dim Respuesta = Pedir(Puerto, "{""Parametros"":{""Mesero"":""MESA 4""}}")
+            Assert.EndsWith(Chr(3), Respuesta)
+            Assert.Contains("""Estatus"":false", Respuesta)
+            Assert.Contains("No se puede enviar petición sin cabecera e instrucciones", Respuesta)
+
+            ' Una comanda con usuario: el mesero se valida contra los vendedores antes de guardarla.
+            Respuesta = Pedir(Puerto, "{""Cabecera"":{""Usuario"":""NADIE"",""Password"":""x"",""TipoAcceso"":1}," &
+                                      """Instrucciones"":{""Modulo"":""Restaurantes"",""Clase"":""Comanda"",""Funcion"":""Guardar""}," &
+                                      """Parametros"":{""Mesero"":""MESA 4"",""Artículos"":[""X""],""Cantidad"":[""""]}}")
+            Assert.Contains("""Estatus"":false", Respuesta)
+            Assert.Contains("Usuario Inválido", Respuesta)
+        Finally
+            Control.Detener()
+            Ventana.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElTicketDePreparaciónSaleConLosCamposDeLaPlantillaGuardada()
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "impresion-preparacion-" & Guid.NewGuid.ToString("N") & ".txt")
+        Dim Plantilla = String.Join(vbCrLf, {"CARACTERES POR RENGLÓN=32",
+                                             "{COCINA|1}",
+                                             "{[DOCUMENTO_NOMBRE_TICKET]|0|0|20}",
+                                             "<DETALLE>",
+                                             "{[DOCUMENTO_CANTIDAD_VENTA]|2|0|6}{[ARTICULO_DESCRIPCION]|0|7|25}",
+                                             "{[COMENTARIO]|0|2|30}",
+                                             "</DETALLE>"})
+        Dim Antes = Valor("SELECT rcp_cfg_pre FROM rescfgpar")
+        Dim Parámetros As New ZenriTor.JALRINIX.Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
+        Assert.Equal(1, Parámetros.FillRecord())
+        Parámetros.ConfiguraciónPreparación = Plantilla
+        Try
+            Assert.Equal(1, Parámetros.UpdateRecord())
+
+            ' Como el hilo de GuardarComanda: la plantilla guardada y una impresora por clasificación.
+            Dim Guardada As New ZenriTor.JALRINIX.Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
+            Guardada.FillRecord()
+            Dim Renglones As New List(Of Restaurantes.RenglonesPreparación) From {
+                New Restaurantes.RenglonesPreparación With {.Cantidad = 2, .Descripción = "HAMBURGUESA", .Comentario = "SIN CEBOLLA", .Clasificación = "COC"},
+                New Restaurantes.RenglonesPreparación With {.Cantidad = 1, .Descripción = "REFRESCO", .Comentario = "", .Clasificación = "BAR"}}
+            Dim Impresoras As New Dictionary(Of String, String) From {{"COC", "FILE:" & Archivo}, {"BAR", "FILE:" & Archivo & ".bar"}}
+
+            Restaurantes.ImprimeTicketPreparación(Nothing, Renglones, Guardada.ConfiguraciónPreparación, Impresoras, "MESA 4")
+
+            Dim Cocina = IO.File.ReadAllLines(Archivo)
+            Assert.Equal("             COCINA", Cocina(0))
+            Assert.Equal("MESA 4", Cocina(1))
+            Assert.Equal("  2.00 HAMBURGUESA", Cocina(2))
+            Assert.Equal("  SIN CEBOLLA", Cocina(3))
+            Assert.DoesNotContain(Cocina, Function(Línea) Línea.Contains("REFRESCO"))
+            Dim Barra = IO.File.ReadAllText(Archivo & ".bar")
+            Assert.Contains("  1.00 REFRESCO", Barra)
+            Assert.Empty(Renglones)
+        Finally
+            Valor("UPDATE rescfgpar SET rcp_cfg_pre=@p0", Antes)
+            IO.File.Delete(Archivo)
+            IO.File.Delete(Archivo & ".bar")
+        End Try
+    End Sub
+
+    Private Shared Function Ticket(Folio As String, Estatus As String, Total As Decimal, Optional Efectivo As Decimal = 0, Optional Cambio As Decimal = 0, Optional Tarjeta As Decimal = 0) As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos.Registro
+        Dim Documento As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos.Registro With {
+            .Folio = Folio, .Caja = "C1", .Nombre = "CAJERO UNO", .Fecha = Date.Now,
+            .PagoEfectivo = Efectivo, .PagoCambio = Cambio, .PagoTarjeta = Tarjeta}
+        With Documento.Remisión
+            .Folio = Folio
+            .Estatus = Estatus
+            .SubTotal = Total / 1.16D
+            .Impuesto = Total - .SubTotal
+            .Total = Total
+        End With
+        Return Documento
+    End Function
+
+    Private Shared Sub EmpresaDeTrabajo()
+        VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro With {.NombreFiscal = "TACOS EL PUERTO SA DE CV"}
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
+    End Sub
+
+    <Fact>
+    Public Sub ElTicketDeVentaSaleConLosDatosDelDocumentoYSusRenglones()
+        EmpresaDeTrabajo()
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "impresion-ticket-" & Guid.NewGuid.ToString("N") & ".txt")
+        Dim Plantilla = String.Join(vbCrLf, {"CARACTERES POR RENGLÓN=40",
+                                             "{[EMPRESA_RAZON_SOCIAL]|1}",
+                                             "{TICKET [DOCUMENTO_FOLIO_VENTA] CAJA [DOCUMENTO_CAJA]}",
+                                             "<DETALLE>",
+                                             "{[DOCUMENTO_CANTIDAD_VENTA]|2|0|6}{[ARTICULO_DESCRIPCION]|0|7|20}{[DOCUMENTO_TOTAL_RENGLON]|2|28|12}",
+                                             "</DETALLE>",
+                                             "{TOTAL}{[DOCUMENTO_TOTAL]|2|28|12}",
+                                             "{EFECTIVO}{[DOCUMENTO_CAJERO_PAGO_EN_EFECTIVO]|2|28|12}",
+                                             "{CAMBIO}{[DOCUMENTO_CAJERO_CAMBIO]|2|28|12}"})
+        Dim Documento = Ticket("15", Constantes.EstatusActivo, 150D, Efectivo:=200D, Cambio:=50D)
+        Documento.Remisión.Renglones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Renglones.Registro With {.Cantidad = 2, .Descripción = "TACO DE PESCADO", .Total = 90D})
+        Documento.Remisión.Renglones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Renglones.Registro With {.Cantidad = 3, .Descripción = "AGUA FRESCA" & vbCrLf & "DE JAMAICA", .Total = 60D})
+        Try
+            ImpresiónDirecta.ImprimeTicket(Nothing, Plantilla, "FILE:" & Archivo, Documento)
+
+            Dim Líneas = IO.File.ReadAllLines(Archivo)
+            Assert.Equal("        TACOS EL PUERTO SA DE CV", Líneas(0))
+            Assert.Equal("TICKET 15 CAJA C1", Líneas(1))
+            Assert.Equal("  2.00 TACO DE PESCADO                90.00", Líneas(2))
+            Assert.Equal("  3.00 AGUA FRESCA                    60.00", Líneas(3))
+            Assert.Equal("       DE JAMAICA", Líneas(4))
+            Assert.Equal("TOTAL                              150.00", Líneas(5))
+            Assert.Equal("EFECTIVO                           200.00", Líneas(6))
+            Assert.Equal("CAMBIO                              50.00", Líneas(7))
+        Finally
+            IO.File.Delete(Archivo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElCorteSumaLosTicketsActivosLasFacturasYElEfectivo()
+        EmpresaDeTrabajo()
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "impresion-corte-" & Guid.NewGuid.ToString("N") & ".txt")
+        Dim Plantilla = String.Join(vbCrLf, {"CARACTERES POR RENGLÓN=40",
+                                             "{CORTE CAJA [DOCUMENTO_CAJA]}",
+                                             "<TICKETS>",
+                                             "{[DOCUMENTO_FOLIO_VENTA]}{[DOCUMENTO_TOTAL]|2|28|12}",
+                                             "</TICKETS>",
+                                             "<TICKETS CANCELADOS>",
+                                             "{CANCELADO [DOCUMENTO_FOLIO_VENTA]}",
+                                             "</TICKETS CANCELADOS>",
+                                             "{TICKETS}{[DOCUMENTO_CANTIDAD_ACTIVA]|2|28|12}",
+                                             "{VENTAS}{[DOCUMENTO_TOTAL_ACTIVA_TOTAL]|2|28|12}",
+                                             "{EN EFECTIVO}{[DOCUMENTO_TOTAL_ACTIVA_PAGO_EFECTIVO]|2|28|12}",
+                                             "{CON TARJETA}{[DOCUMENTO_TOTAL_ACTIVA_PAGO_TARJETA]|2|28|12}",
+                                             "{FACTURADO}{[DOCUMENTO_TOTAL_FACTURADA_TOTAL]|2|28|12}",
+                                             "{ENTRADAS}{[DOCUMENTO_CANTIDAD_TOTAL_INGRESOS_EFECTIVO]|2|28|12}",
+                                             "{SALIDAS}{[DOCUMENTO_TOTAL_RETIROS_EFECTIVO]|2|28|12}",
+                                             "{EFECTIVO NETO}{[DOCUMENTO_TOTAL_EFECTIVO]|2|28|12}"})
+        Dim Tickets As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos.Colección From {
+            Ticket("21", Constantes.EstatusActivo, 116D, Efectivo:=200D, Cambio:=84D),
+            Ticket("22", Constantes.EstatusActivo, 58D, Tarjeta:=58D),
+            Ticket("23", Constantes.EstatusFacturado, 100D, Efectivo:=100D),
+            Ticket("24", Constantes.EstatusCancelado, 50D, Efectivo:=50D)}
+        Dim Efectivo As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Efectivo.Colección From {
+            New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Efectivo.Registro With {.Tipo = 1, .Total = 500D, .Caja = "C1"},
+            New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Efectivo.Registro With {.Tipo = 2, .Total = 120D, .Caja = "C1"}}
+        Try
+            ImpresiónDirecta.ImprimeCorte(Nothing, Plantilla, "FILE:" & Archivo, Date.Today, Tickets, New ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Colección, Efectivo, "C1")
+
+            Dim Líneas = IO.File.ReadAllLines(Archivo)
+            Assert.Equal("CORTE CAJA C1", Líneas(0))
+            Assert.Equal("21                                 116.00", Líneas(1))
+            Assert.Equal("22                                  58.00", Líneas(2))
+            Assert.Equal("CANCELADO 24", Líneas(3))
+            Assert.Equal("TICKETS                              2.00", Líneas(4))
+            Assert.Equal("VENTAS                             174.00", Líneas(5))
+            Assert.Equal("EN EFECTIVO                        116.00", Líneas(6))
+            Assert.Equal("CON TARJETA                         58.00", Líneas(7))
+            Assert.Equal("FACTURADO                          100.00", Líneas(8))
+            Assert.Equal("ENTRADAS                           500.00", Líneas(9))
+            Assert.Equal("SALIDAS                            120.00", Líneas(10))
+            Assert.Equal("EFECTIVO NETO                      380.00", Líneas(11))
+        Finally
+            IO.File.Delete(Archivo)
+        End Try
+    End Sub
+
+End Class
