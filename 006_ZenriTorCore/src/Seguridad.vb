@@ -14,6 +14,7 @@ Public Class Seguridad
         Full
         SoloLetras
         LetrasYNúmeros
+        SHA256 = Full ' Usuarios (007): la contraseña se guarda como la compara el acceso (Cifrar con el alfabeto completo)
     End Enum
 
     ''' <summary>

@@ -42,22 +42,62 @@ Public Class BancosYComprasFormulariosTests
         Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
     End Function
 
-    <Fact>
-    Public Sub LaPantallaDeTiposDeMovimientoDeBancosRenombraUnTipo()
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Bancos.Configuración.Movimientos With {.ClaveAutorizada = "BANCFGMOV", .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Edición}
+    ' Enter sobre un control, como llega a la pantalla (KeyPreview) cuando el control tiene el foco.
+    Private Shared Sub Enter(Pantalla As Form, Control As Control)
+        Pantalla.ActiveControl = Control
+        Pantalla.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    ' Graba por la pantalla de movimientos (BANMOV) un movimiento del tipo dado sobre la cuenta T7M.
+    Private Shared Sub GrabarMovimiento(Tipo As Integer, Importe As Double, Concepto As String, Optional Rubro As String = Nothing)
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Bancos.Movimientos With {.ClaveAutorizada = "BANMOV", .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregando}
         Try
             Pantalla.Show()
-            Dim Lista As ListView = Control(Pantalla, "ctrListado")
-            Esperar(Function() Lista.Items.Count > 0 AndAlso Control(Pantalla, "ctrNombre").Enabled)
-            Assert.True(Lista.Items.Count >= 2)
-            Lista.Items(1).Selected = True
-            Control(Pantalla, "ctrNombre").Text = "CHEQUE T7F"
-            Control(Pantalla, "ctrGuardar").PerformClick()
-            Esperar(Function() "CHEQUE T7F".Equals(Ejecutar("SELECT bcm_nom FROM bancfgmov WHERE bcm_cod=2")))
-            Assert.Equal("CHEQUE T7F", Ejecutar("SELECT bcm_nom FROM bancfgmov WHERE bcm_cod=2"))
+            Dim Tipos As ComboBox = Control(Pantalla, "ctrTipo")
+            Esperar(Function() Tipos.Enabled)
+            Tipos.SelectedItem = Tipos.Items.Cast(Of Object).Single(Function(t) t.Código = Tipo)
+            Enter(Pantalla, Tipos)
+            ' Folio nuevo del tipo (primer botón del folio), luego la cuenta tecleada.
+            Control(Pantalla, "ctrFolio").PerformButtonCustomClick()
+            Dim Cuenta = Control(Pantalla, "ctrCuenta")
+            Esperar(Function() Cuenta.Enabled)
+            Cuenta.Text = "T7M"
+            Cuenta.PerformButtonCustomClick()
+            Dim Concepto_ = Control(Pantalla, "ctrConcepto")
+            Esperar(Function() Concepto_.Enabled)
+            Assert.Equal("CUENTA T7M", Control(Pantalla, "ctrNombreCuenta").Text)
+            If Rubro IsNot Nothing Then
+                Dim CajaRubro = Control(Pantalla, "ctrRubro")
+                CajaRubro.Text = Rubro
+                CajaRubro.PerformButtonCustomClick()
+                Esperar(Function() CajaRubro.RegistroSeleccionado IsNot Nothing)
+            End If
+            Control(Pantalla, "ctrImporte").Value = Importe
+            Dim Guardar = Control(Pantalla, "ctrGuardar")
+            ' Sin concepto no se puede grabar.
+            Assert.False(Guardar.Enabled)
+            Concepto_.Text = Concepto
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bandoc WHERE bdoc_cta='T7M' AND bdoc_con=@p0", Concepto)) = 1)
         Finally
             Pantalla.Dispose()
-            Ejecutar("UPDATE bancfgmov SET bcm_nom='CHEQUE' WHERE bcm_cod=2")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LaPantallaDeMovimientosGrabaUnDepósitoYUnChequeYMueveElSaldo()
+        Ejecutar("DELETE FROM bandoc WHERE bdoc_cta='T7M'")
+        Ejecutar("REPLACE INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom,bcta_fol,bcta_sal) VALUES ('T7M','01','072','CUENTA T7M','000100',1000)")
+        Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7M','RUBRO T7M')")
+        Try
+            GrabarMovimiento(1, 250, "DEPOSITO T7M")
+            GrabarMovimiento(2, 100, "CHEQUE T7M", "T7M")
+            Assert.Equal(1150D, CDec(Ejecutar("SELECT bcta_sal FROM bancta WHERE bcta_cod='T7M'")))
+            Assert.Equal("T7M", Ejecutar("SELECT bdoc_rub FROM bandoc WHERE bdoc_cta='T7M' AND bdoc_tip=2"))
+        Finally
+            Ejecutar("DELETE FROM bandoc WHERE bdoc_cta='T7M'")
+            Ejecutar("DELETE FROM bancta WHERE bcta_cod='T7M'")
         End Try
     End Sub
 

@@ -139,4 +139,33 @@ Public Class ComprasTests
         End Try
     End Sub
 
+    ' Una factura (tipo 4, SumarAlSaldo) y un pago (tipo 5, DescontarDelSaldo) del proveedor, sin renglones ni aplicaciones.
+    Private Shared Function Documento(Tipo As Integer, Folio As String, Proveedor As String, Total As Decimal) As Documentos.Registro
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Tipos.FillRecords()
+        Dim Registro As New Documentos.Registro With {.Folio = Folio, .Fecha = Now, .FechaDeVencimiento = Now, .Estatus = Constantes.EstatusActivo,
+                                                      .SubTotal = Total, .Total = Total, .Saldo = Total}
+        Registro.Sucursal.Código = "01"
+        Registro.Tipo = Tipos.Single(Function(t) t.Código = Tipo)
+        Registro.Proveedor.Código = Proveedor
+        Return Registro
+    End Function
+
+    <Fact>
+    Public Sub UnaFacturaSubeElSaldoDelProveedorYUnPagoLoBaja()
+        NuevoProveedor("T7S", "PROVEEDOR SALDO")
+        Ejecutar("DELETE FROM comdoc WHERE cdoc_pro='T7S'")
+        Ejecutar("DELETE FROM comsal WHERE csal_pro='T7S'")
+        Try
+            Documento(4, "T7F1", "T7S", 1160D).AddRecord()
+            Assert.Equal(1160D, CDec(Ejecutar("SELECT csal_sal FROM comsal WHERE csal_suc='01' AND csal_pro='T7S'")))
+            Documento(5, "T7P1", "T7S", 160D).AddRecord()
+            Assert.Equal(1000D, CDec(Ejecutar("SELECT csal_sal FROM comsal WHERE csal_suc='01' AND csal_pro='T7S'")))
+            Assert.Equal(2L, Ejecutar("SELECT COUNT(*) FROM comdoc WHERE cdoc_pro='T7S'"))
+        Finally
+            Ejecutar("DELETE FROM comdoc WHERE cdoc_pro='T7S'")
+            Ejecutar("DELETE FROM comsal WHERE csal_pro='T7S'")
+        End Try
+    End Sub
+
 End Class

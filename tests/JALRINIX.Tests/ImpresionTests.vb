@@ -140,6 +140,11 @@ Public Class ImpresionTests
         End Try
     End Sub
 
+    ' Un renglón de 40 caracteres con un importe alineado a la derecha en las columnas 28 a 39.
+    Private Shared Function Línea(Izquierda As String, Importe As String) As String
+        Return Izquierda.PadRight(28) & Importe.PadLeft(12)
+    End Function
+
     Private Shared Function Ticket(Folio As String, Estatus As String, Total As Decimal, Optional Efectivo As Decimal = 0, Optional Cambio As Decimal = 0, Optional Tarjeta As Decimal = 0) As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos.Registro
         Dim Documento As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos.Registro With {
             .Folio = Folio, .Caja = "C1", .Nombre = "CAJERO UNO", .Fecha = Date.Now,
@@ -181,12 +186,12 @@ Public Class ImpresionTests
             Dim Líneas = IO.File.ReadAllLines(Archivo)
             Assert.Equal("        TACOS EL PUERTO SA DE CV", Líneas(0))
             Assert.Equal("TICKET 15 CAJA C1", Líneas(1))
-            Assert.Equal("  2.00 TACO DE PESCADO                90.00", Líneas(2))
-            Assert.Equal("  3.00 AGUA FRESCA                    60.00", Líneas(3))
+            Assert.Equal(Línea("  2.00 TACO DE PESCADO", "90.00"), Líneas(2))
+            Assert.Equal(Línea("  3.00 AGUA FRESCA", "60.00"), Líneas(3))
             Assert.Equal("       DE JAMAICA", Líneas(4))
-            Assert.Equal("TOTAL                              150.00", Líneas(5))
-            Assert.Equal("EFECTIVO                           200.00", Líneas(6))
-            Assert.Equal("CAMBIO                              50.00", Líneas(7))
+            Assert.Equal(Línea("TOTAL", "150.00"), Líneas(5))
+            Assert.Equal(Línea("EFECTIVO", "200.00"), Líneas(6))
+            Assert.Equal(Línea("CAMBIO", "50.00"), Líneas(7))
         Finally
             IO.File.Delete(Archivo)
         End Try
@@ -225,19 +230,48 @@ Public Class ImpresionTests
 
             Dim Líneas = IO.File.ReadAllLines(Archivo)
             Assert.Equal("CORTE CAJA C1", Líneas(0))
-            Assert.Equal("21                                 116.00", Líneas(1))
-            Assert.Equal("22                                  58.00", Líneas(2))
+            Assert.Equal(Línea("21", "116.00"), Líneas(1))
+            Assert.Equal(Línea("22", "58.00"), Líneas(2))
             Assert.Equal("CANCELADO 24", Líneas(3))
-            Assert.Equal("TICKETS                              2.00", Líneas(4))
-            Assert.Equal("VENTAS                             174.00", Líneas(5))
-            Assert.Equal("EN EFECTIVO                        116.00", Líneas(6))
-            Assert.Equal("CON TARJETA                         58.00", Líneas(7))
-            Assert.Equal("FACTURADO                          100.00", Líneas(8))
-            Assert.Equal("ENTRADAS                           500.00", Líneas(9))
-            Assert.Equal("SALIDAS                            120.00", Líneas(10))
-            Assert.Equal("EFECTIVO NETO                      380.00", Líneas(11))
+            Assert.Equal(Línea("TICKETS", "2.00"), Líneas(4))
+            Assert.Equal(Línea("VENTAS", "174.00"), Líneas(5))
+            Assert.Equal(Línea("EN EFECTIVO", "116.00"), Líneas(6))
+            Assert.Equal(Línea("CON TARJETA", "58.00"), Líneas(7))
+            Assert.Equal(Línea("FACTURADO", "100.00"), Líneas(8))
+            Assert.Equal(Línea("ENTRADAS", "500.00"), Líneas(9))
+            Assert.Equal(Línea("SALIDAS", "120.00"), Líneas(10))
+            Assert.Equal(Línea("EFECTIVO NETO", "380.00"), Líneas(11))
         Finally
             IO.File.Delete(Archivo)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LosParámetrosDeRestaurantesSeGuardanDesdeSuPantalla()
+        Dim Antes = Valor("SELECT rcp_cfg_pre FROM rescfgpar")
+        Dim Plantilla = "{COCINA}" & vbCrLf & "{[DOCUMENTO_NOMBRE_TICKET]}"
+        ' Como EjecutaAplicación("RESCFGPAR"): el formulario que nombra Aplicaciones, su clave y la acción de edición.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Restaurantes.Configuración.Parámetros With {
+            .HelpId = "RESCFGPAR", .ClaveAutorizada = "RESCFGPAR", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Edit}
+        Try
+            Pantalla.Show()
+            Dim Texto = DirectCast(Pantalla.Controls.Find("ctrConfiguraciónPreparación", True).Single(), Object)
+            Dim Puerto = DirectCast(Pantalla.Controls.Find("ctrPuertoServidor", True).Single(), Object)
+            Esperar(Function() Pantalla.FormularioAcción = ZenriTor.Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Edit)
+            Assert.True(Texto.Enabled)
+
+            Texto.Text = Plantilla
+            Puerto.Value = 5123
+            DirectCast(Pantalla.Controls.Find("ctrGuardar", True).Single(), Object).PerformClick()
+            Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible)
+
+            Assert.Equal(Plantilla, CStr(Valor("SELECT rcp_cfg_pre FROM rescfgpar")))
+            Assert.Equal(1, CInt(Valor("SELECT rcp_cfg_srv_tip FROM rescfgpar")))
+            ' El puerto queda donde RestauranteServidor lo lee al iniciar.
+            Assert.Equal(5123, CInt(ZenriTor.Core.Funciones.Registro.Windows.Leer(ZenriTor.Core.Aplicación.RegistroWindows.Path & Directorio, ZenriTor.JALRINIX.Database.Módulos.Restaurantes.VariablesLocales.Root.Port, 0)))
+        Finally
+            Valor("UPDATE rescfgpar SET rcp_cfg_pre=@p0", Antes)
+            Pantalla.Dispose()
         End Try
     End Sub
 

@@ -94,4 +94,26 @@ Public Class PuntoDeVentaDocumentosTests
         Assert.Equal("1", Tickets.Registro.GetSiguienteCódigo(True, Caja & "X", Nothing))
     End Sub
 
+    <Fact(Skip:="Texto oculto: la nota se cancela con su salida de inventario, que Inventarios.Documentos.Registro.FillRecord lee con sus renglones; Renglones.GetSentenciaSelect une tablas de nombres ocultos (t025tip, m028mon…, ver NEEDS 'Inventarios documentos'), así que la cancelación falla y se deshace. (Antes aún: FillRecord pasa a Core GetSentenciaSelect un SELECT con WHERE propio y recibe un segundo WHERE.)")>
+    Public Sub CancelarElTicketCancelaSuNotaYDevuelveLaExistencia()
+        ' Venta hecha: nota T14C1 por 2 piezas de T14A y su salida de inventario (tipo 2); quedan 8 de 10.
+        Ejecutar("INSERT IGNORE INTO invart (iart_cod, iart_nom, iart_uni_ven, iart_fac_con, iart_con_exi) VALUES ('T14A', 'ARTICULO T14', 'PZA', 1, 1)")
+        Ejecutar("REPLACE INTO invexi (iexi_suc, iexi_art, iexi_min, iexi_max, iexi_exi) VALUES ('01', 'T14A', 0, 0, 8)")
+        SembrarVenta("T14C1")
+        Ejecutar("INSERT INTO invdoc (idoc_suc, idoc_tip, idoc_fol, idoc_fch, idoc_sta, idoc_con, idoc_imp, idoc_ref_mod, idoc_ref_tip, idoc_ref_fol, idoc_ref_esp) " &
+                 "VALUES ('01', 2, 'T14C1', NOW(), 'A', 'T14 VENTA', 0, 'VENTAS', 3, 'T14C1', @p0)", Cliente)
+        Ejecutar("INSERT INTO invren (iren_suc, iren_tip, iren_fol, iren_ren, iren_can, iren_uni, iren_fac_con, iren_art, iren_des, iren_imp_uni, iren_imp_tot) " &
+                 "VALUES ('01', 2, 'T14C1', 1, 2, 'PZA', 1, 'T14A', 'ARTICULO T14', 0, 0)")
+
+        ' Como la pantalla de cancelación: el ticket se lee con su nota y se cancela la nota.
+        Dim Leídos As New Tickets.Colección
+        Assert.Equal(1, Leídos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "pvdoc_caj='" & Caja & "'"}, True, False, True, True))
+        Assert.Equal("T14C1", Leídos(0).Remisión.Folio)
+        Leídos(0).Remisión.CancelRecord()
+
+        Assert.Equal("C", Ejecutar("SELECT vdoc_sta FROM vendoc WHERE vdoc_suc='01' AND vdoc_tip=3 AND vdoc_fol='T14C1'"))
+        Assert.Equal("C", Ejecutar("SELECT idoc_sta FROM invdoc WHERE idoc_suc='01' AND idoc_tip=2 AND idoc_fol='T14C1'"))
+        Assert.Equal(10D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T14A'")))
+    End Sub
+
 End Class

@@ -23,13 +23,14 @@ Public Class ShadowPanel
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra ' Inventarios (007)
         sinEfecto = Sombra ' Bancos formularios (007)
         BordesSombreados = Sombra ' Especiales (007)
+        EstiloBorderComponentes = Sombra ' Clientes (007)
         Simulacion = Sombra : Espejo = Sombra : ForeColor = Sombra ' Bancos y Compras (007)
         Sólido = Sombra ' Ventas Tipos (007)
         DropDown = Sombra : Blur = Sombra : AbovePanelAgiganted = Sombra : Inferior = Sombra : Central = Brillo : NormalGroup = Sombra ' Punto de venta formularios (007)
         Shadow1Way = Sombra : EfectoFlotante = Sombra : TresDimensiones = Sombra : BorderGlowShadow = Brillo ' Generales cuarto (007)
         IncresheNormal = Sombra ' Ventas formularios (007)
         Curveado = Sombra ' ParaCopiar (007, start chain)
-        Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra ' Cooperativas y WhatsApp (007)
+        Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra ' Cooperativas, WhatsApp y SAT (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

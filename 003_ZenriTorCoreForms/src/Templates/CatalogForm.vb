@@ -38,6 +38,9 @@ Public Class CatalogForm
         Null = Ninguna : Desconocida = Ninguna : Sin_Accíon = Ninguna : Alta = Añadir : AltaMensual = Añadir : Cancelación = Eliminar : Leyendo = Visualizar : Importando = Añadir : ImportaciónCorrecta = Modificar : Exportando = Eliminar : ExportaciónCorrecta = Visualizar : ErrorEnExportación = Ninguna ' Punto de venta formularios (007)
         Los_datos_han_sido_guardados = Ninguna ' Ventas formularios (007)
         Grabado = Ninguna ' Filtros Etiquetas (007, start chain)
+        Insert = Añadir : Busqueda = Modificar : ModoNormal = Ninguna ' Usuarios (007)
+        CargandoInformación = Visualizar ' Clientes (007): Me_Shown tests it apart from Ninguna, Nuevo, Editar and Eliminar
+        Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar ' Cooperativas, WhatsApp y SAT (007)
     End Enum
 
     ''' <summary>
@@ -103,6 +106,8 @@ Public Class CatalogForm
         Show = Ninguna : Edit = Capturando1 : ChangeProperty = Mostrando ' Restaurantes Parámetros (007)
         Consultando = Capturando6 : Búsqueda = Capturando1 : BúsquedaDinámica = Capturando2 : Agregando = Capturando3 : Eliminando = Capturando4 : PreEliminación = Capturando5 : Consultado = Capturando7 : ConsultandoRegistro = Capturando8 ' Bancos y Compras (007): each movements form tests its states apart (Bancos: Ninguna, Editando, Mostrando and these three)
         None = Ninguna : Browse = Mostrando ' ParaCopiar (007, start chain): Browse differs from Edit, which the form tests apart
+        Catalog = Mostrando + 1 : BuscarMostrar = Mostrando + 1 : MostrarEditar = Capturando6 : ResetearDatos = Ninguna : CargandoInformación = Mostrando + 5 : Cargar = Mostrando + 5 ' Usuarios (007): waiting for a code (= Nuevo), editing (= Modificar), reset (= Inicio), loading a record
+        General = Ninguna : Desbloquear = Ninguna : Opciones = Capturando5 : Bloquear = Capturando5 : Nueva = Capturando5 ' Clientes (007): clear-and-lock (General) and wait-for-code (Opciones) of Clientes.5, distinct from its Edición and Visualización
     End Enum
 
     ''' <summary>

@@ -195,7 +195,7 @@ Partial Public Class RestauranteServidor
                     Select Case TipoAcceso
                         Case TipoAccesoEnum.Vendedores
                             Dim ViewClass As New Database.Módulos.Ventas.Vendedores.Registro
-                            If ViewClass.FillRecord(New Parámetros With {.Where = "Nombre = " & Usuario.ToSqlValue & " AND Contraseña = " & Core.Funciones.Seguridad.CifrarAscii(Contraseña, EstructuraGlobal.CadenaDeSeguridad).ToSqlValue}) = 1 Then
+                            If ViewClass.FillRecord(New Parámetros With {.Where = "vven_nom = " & Usuario.ToSqlValue & " AND vven_app_pas = " & Core.Funciones.Seguridad.CifrarAscii(Contraseña, EstructuraGlobal.CadenaDeSeguridad).ToSqlValue}) = 1 Then
                                 IsValid = True
                                 If Datos IsNot Nothing Then
                                     With Datos

@@ -138,6 +138,9 @@ Namespace Formularios
         End Sub
 
         Private Sub Principal_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+            ' Mono ignores the Close() that the splash's licence refusal makes in Load and still
+            ' shows the window (ExitApplication left no licence): the start ends here.
+            If VariablesGlobales.EstructuraGlobal.Licencia Is Nothing Then Application.ExitThread() : Return
             Me.ctrStatusBar.RecalcLayout()
 
             ' With no connection yet, a company is chosen and then Close is called either way.

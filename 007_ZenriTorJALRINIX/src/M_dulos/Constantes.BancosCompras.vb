@@ -5,12 +5,16 @@ Namespace Módulos
         Public Const EnBlanco As String = ""
         ''' <summary>Cadena vacía (Bancos/Movimientos inicia y compara con ella sus textos).</summary>
         Public Const CadenaVacía As String = ""
-        ''' <summary>Separa los códigos de tipo autorizados en la lista IN (...) de Bancos/Movimientos.</summary>
-        Public Const PalabraInclusión As String = ","
-        ''' <summary>Sin tipos autorizados, la lista lleva este código que ningún tipo tiene.</summary>
-        Public Const ValorParámetroIncluir As String = ",0"
-        ''' <summary>Cierra la condición que abren las piezas del Where de Bancos/Movimientos.</summary>
-        Public Const FinParametroWhere As String = ")"
+        ''' <summary>
+        ''' Bancos/Movimientos lee los tipos con Where = "bcm_cod<3 OR bcm_cod NOT IN ('5','7')" (My.Resources ID,
+        ''' mod_autorizacion_definido, IN): los tipos 1 y 2 siempre, los demás salvo los que el usuario tiene retirados en
+        ''' sus acciones especiales (en todo el programa la acción listada retira el derecho). Esta pieza separa esos códigos.
+        ''' </summary>
+        Public Const PalabraInclusión As String = "','"
+        ''' <summary>Sin acciones retiradas, la lista (My.Resources.SI y esta pieza) sólo lleva el código 0, que ningún tipo tiene.</summary>
+        Public Const ValorParámetroIncluir As String = "','0"
+        ''' <summary>Cierra el último valor de los Where de Bancos/Movimientos (la lista de tipos, la sucursal, el folio).</summary>
+        Public Const FinParametroWhere As String = "')"
         ''' <summary>Propiedades del registro que muestran las listas y búsquedas (DisplayMember/ValueMember, columnas).</summary>
         Public Const ColCódigo As String = "Código"
         Public Const ColNombre As String = "Nombre"

@@ -18,12 +18,12 @@ Public Module RegistrosEspeciales
             Select Case Control
                 ' AndAlso reads Código only after the type test passes. Código is read by late
                 ' binding on an Object, so it must not be reached for other types.
-                Case TypeOf Registro Is Database.Módulos.Inventarios.Artículos.Registro AndAlso Registro.Código = Inventarios.Artículos.Códigos.SinEspecificar
+                Case TypeOf Registro Is Database.Módulos.Inventarios.Artículos.Registro AndAlso Registro.Código = Database.Módulos.Inventarios.Artículos.Códigos.SinEspecificar
 
                     EsEspecial = True
-                    Mensajes.Show(Inventarios.Artículos.Registro.Metadatos.Control.Alternativo.Title,
+                    Mensajes.Show(Database.Módulos.Inventarios.Artículos.Registro.Metadatos.Control.Alternativo.Title,
                                   ParentForm,
-                                  Inventarios.Artículos.Lista.Metadatos.Subtítulo,
+                                  Database.Módulos.Inventarios.Artículos.Lista.Metadatos.Subtítulo,
                                   True,
                                   MessageBoxButtons.OK,
                                   MessageBoxDefaultButton.Button1,
@@ -33,12 +33,12 @@ Public Module RegistrosEspeciales
                                   Nothing,
                                   0)
 
-                Case TypeOf Registro Is Database.Módulos.Ventas.Clientes.Registro AndAlso Registro.Código = Ventas.Clientes.RFC.ClientesVarios
+                Case TypeOf Registro Is Database.Módulos.Ventas.Clientes.Registro AndAlso Registro.Código = Database.Módulos.Ventas.Clientes.RFC.ClientesVarios
 
                     EsEspecial = True
-                    Mensajes.Show(Ventas.Clientes.Registro.Metadatos.Control.Alternativo.Etiqueta.PublicoGeneral.Title,
+                    Mensajes.Show(Database.Módulos.Ventas.Clientes.Registro.Metadatos.Control.Alternativo.Etiqueta.PublicoGeneral.Title,
                                   ParentForm,
-                                  Ventas.Clientes.Registro.Metadatos.Control.Alternativo.Etiqueta.PublicoGeneral.Subtítulo,
+                                  Database.Módulos.Ventas.Clientes.Registro.Metadatos.Control.Alternativo.Etiqueta.PublicoGeneral.Subtítulo,
                                   True,
                                   MessageBoxButtons.OK,
                                   MessageBoxDefaultButton.Button1,

@@ -448,8 +448,8 @@ Public Class SolicitarDocumentosSATMúltiples
                     ' does an exception from GetStatus.
                     stStatus = CrearTarea(My.Resources.Mensajes.jpx, BMP_Tarea)
                     Try
-                        Dim Status As Sat.CFDI.CFDIStatusStruct = Sat.CFDI.GetStatus(stFechaEmsión, stRFC, CDbl(stTotal), stTimbreFiscalDigital)
-                        If Status.Localizado = Sat.CFDI.LocalizadoEnum.Visible AndAlso Status.Estatus = Sat.CFDI.EstatusEnum.Vigente Then
+                        Dim Status As FElectrónica.Sat.CFDI.CFDIStatusStruct = FElectrónica.Sat.CFDI.GetStatus(stFechaEmsión, stRFC, CDbl(stTotal), stTimbreFiscalDigital)
+                        If Status.Localizado = FElectrónica.Sat.CFDI.LocalizadoEnum.Visible AndAlso Status.Estatus = FElectrónica.Sat.CFDI.EstatusEnum.Vigente Then
                             stStatus.Image = BMP_Aceptar
                         Else
                             stStatus.Image = BMP_Cancelar

@@ -13,6 +13,8 @@ Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Clases.Archivos
 Imports ZenriTor.JALRINIX.Clases.Archivos.Servicios
 Imports ZenriTor.JALRINIX.My.Resources
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Imágenes = ZenriTor.Core.Funciones.Imágenes
 
 Namespace Formularios.Generales
 Partial Public Class Usuarios
@@ -50,6 +52,8 @@ Partial Public Class Usuarios
 #Region "=> Métodos"
 
     Public Sub New()
+
+        InitializeComponent() : UneControles()
 
         objColorEstilo = Nothing
 
@@ -374,7 +378,7 @@ Partial Public Class Usuarios
             ' because AndAlso stops early.
             If objboton.Text <> Constantes.CadenaVacía AndAlso Not objboton.Tag.ToString().StartsWith("App.LosIntegrantesDeZenriTor") Then
 
-                Dim objAplicación As JALRINIX.Módulos.Aplicaciones.Aplicación = JALRINIX.Módulos.Aplicaciones.GetAplicación(objboton.Tag)
+                Dim objAplicación As JALRINIX.Módulos.Aplicaciones.Aplicación = JALRINIX.Módulos.Aplicaciones.TieneAcceso(objboton.Tag)
 
                 ' Applications not found or hidden get no node.
                 If objAplicación IsNot Nothing AndAlso objAplicación.Visible Then
@@ -411,7 +415,7 @@ Partial Public Class Usuarios
 
             If objboton.Text <> Constantes.CadenaVacía AndAlso Not objboton.Tag.ToString().StartsWith("App.LosIntegrantesDeZenriTor") Then
 
-                Dim objAplicación As JALRINIX.Módulos.Aplicaciones.Aplicación = JALRINIX.Módulos.Aplicaciones.GetAplicación(objboton.Tag)
+                Dim objAplicación As JALRINIX.Módulos.Aplicaciones.Aplicación = JALRINIX.Módulos.Aplicaciones.TieneAcceso(objboton.Tag)
 
                 If objAplicación IsNot Nothing AndAlso objAplicación.Visible Then
 

@@ -22,11 +22,13 @@ Namespace Formularios.Generales
 
 #Region " Formulario: Base de datos "
 
+#If False Then ' Usuarios (007): objRegistro repite el de Usuarios.3.vb (se construye una copia: la de .3)
 		''' <summary>
 		''' The record being shown or edited. It is set to Nothing when the form goes back to search
 		''' mode.
 		''' </summary>
 		Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro
+#End If
 
 #End Region
 
@@ -246,7 +248,7 @@ Namespace Formularios.Generales
 
             Select Case FormularioAcción
 
-                Case CatalogForm.FormularioAcciónEnum.Buscar
+                Case CatalogForm.FormularioAcciónEnum.ResetearDatos
 
                     ArmaMenuHerramientas(False, True, False, False, False, False, False)
 

@@ -101,7 +101,7 @@ Namespace Formularios.Generales
                         ' on the record that was picked.
                         objRegistro = CType(objSeleccionado, Database.Módulos.Generales.Usuarios.Registro)
 
-                        FormularioAcción = FormularioAcciónEnum.Editar
+                        FormularioAcción = FormularioAcciónEnum.MostrarEditar
 
                         Call dsw()
                         ' The call recomputes CanSave and the Guardar and Buscar buttons for the
@@ -291,13 +291,13 @@ Namespace Formularios.Generales
 
             ' Saving needs edit permission, Editar mode and a non-blank tbx1. Text of only spaces
             ' keeps Guardar disabled.
-            CanSave = CanEdit AndAlso FormularioAcción = FormularioAcciónEnum.Editar
+            CanSave = CanEdit AndAlso FormularioAcción = FormularioAcciónEnum.MostrarEditar
             CanSave = CanSave AndAlso tbx1.Text.Trim.Length > 0
 
             btnGuardar.Enabled = CanSave
             ' Buscar is shown only while editing a record reached through search.
             btnBuscar.Visible =
-                FormularioAcción = FormularioAcciónEnum.Editar AndAlso
+                FormularioAcción = FormularioAcciónEnum.MostrarEditar AndAlso
                 DatabaseAcción = DatabaseAcciónEnum.Busqueda
         End Sub
     End Class

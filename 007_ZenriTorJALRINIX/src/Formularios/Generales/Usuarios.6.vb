@@ -40,7 +40,7 @@ Partial Public Class Usuarios
 
                 ' The reset branch never creates objRegistro, so a record must already be loaded.
                 ' Only the password hash changes; the rest of the record is sent as it stands.
-                objRegistro.Contraseña = Seguridad.Cifrar(EstructuraGlobal.ContraseñaPorDefault, EstructuraGlobal.CadenaDeSeguridad, Seguridad.CifrarTypeEnum.SHA256)
+                objRegistro.Contraseña = Core.Funciones.Seguridad.Cifrar(EstructuraGlobal.ContraseñaPorDefault, EstructuraGlobal.CadenaDeSeguridad, Core.Funciones.Seguridad.CifrarTypeEnum.SHA256)
                 Dim Evento As New Argumentos With {.Operación = OperacionesEnum.RestaurandoContraseña}
                 'Se ejecuta el proceso
                 If Not BackgroundWorker.IsBusy Then BackgroundWorker.RunWorkerAsync(Evento)
@@ -58,7 +58,7 @@ Partial Public Class Usuarios
                 If objRegistro Is Nothing Then
                     objRegistro = New Database.Módulos.Generales.Usuarios.Registro With {
                         .Código = txtCódigo.Text.Trim,
-                        .Contraseña = Seguridad.Cifrar(EstructuraGlobal.ContraseñaPorDefault, EstructuraGlobal.CadenaDeSeguridad, Seguridad.CifrarTypeEnum.SHA256)
+                        .Contraseña = Core.Funciones.Seguridad.Cifrar(EstructuraGlobal.ContraseñaPorDefault, EstructuraGlobal.CadenaDeSeguridad, Core.Funciones.Seguridad.CifrarTypeEnum.SHA256)
                     }
                 End If
                 With objRegistro
@@ -227,14 +227,14 @@ Partial Public Class Usuarios
                         Evento.Resultado = New Database.Módulos.Generales.Usuarios.Colección()
                         Evento.Resultado.FillRecords()
                     Else
-                        ' When adding, the entered code is excluded, so the new user is not listed
-                        ' among the existing ones.
+                        ' When adding, only a user with the entered code is looked up: none found
+                        ' means the code is free (Usuarios.7 then lets the new user be captured).
                         If DatabaseAcción = DatabaseAcciónEnum.Add Then
                             Evento.Resultado = New Database.Módulos.Generales.Usuarios.Colección
-                            Evento.Resultado.FillRecords(New Parámetros() With {.Where = Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "<>" & txtCódigo.Text.ToSqlValue})
+                            Evento.Resultado.FillRecords(New Parámetros() With {.Where = Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "=" & txtCódigo.Text.ToSqlValue})
                         Else
                             Evento.Resultado = New Database.Módulos.Generales.Usuarios.Colección
-                            Evento.Resultado.FillRecords(New Parámetros() With {.Where = Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "=" & txtCódigo.Text.ToSqlValue & YGrupos & Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "<>" & txtCódigo.Text.ToSqlValue & CerrarGrupos, .OrderBy = Database.Módulos.Generales.Usuarios.Fields.Nombre.ToAliasForSort("Almacen")})
+                            Evento.Resultado.FillRecords(New Parámetros() With {.Where = Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "=" & txtCódigo.Text.ToSqlValue & YGrupos & Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "=" & txtCódigo.Text.ToSqlValue & CerrarGrupos, .OrderBy = Database.Módulos.Generales.Usuarios.Fields.Nombre.ToAliasForSort("Almacen")})
                         End If
 
                     End If

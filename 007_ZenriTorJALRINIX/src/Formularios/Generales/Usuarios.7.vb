@@ -3,6 +3,7 @@
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 #End Region
 
@@ -256,7 +257,7 @@ Partial Public Class Usuarios
                                 ElseIf Not Resultado.Resultado Is Nothing AndAlso Resultado.Resultado.Count = 1 AndAlso Resultado.Resultado(0).Código = TBCodigo.Text Then
                                     Me.TBCodigo.RegistroSeleccionado = Resultado.Resultado(0)
 
-                                    Me.Formulario_FormClosing(TBCodigo, TBCodigo.RegistroSeleccionado)
+                                    Me.ctrBuscar_BusquedaRealizada(TBCodigo, TBCodigo.RegistroSeleccionado)
                                 Else
                                     Me.TBCodigo.Buscar(Resultado.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                                 End If
@@ -286,7 +287,7 @@ Partial Public Class Usuarios
                                 ElseIf Not Resultado.Resultado Is Nothing AndAlso Resultado.Resultado.Count = 1 AndAlso Resultado.Resultado(0).Código = TBCodigo.Text Then
                                     Me.TBCodigo.RegistroSeleccionado = Resultado.Resultado(0)
 
-                                    Me.Formulario_FormClosing(TBCodigo, TBCodigo.RegistroSeleccionado)
+                                    Me.ctrBuscar_BusquedaRealizada(TBCodigo, TBCodigo.RegistroSeleccionado)
                                 Else
                                     Me.TBCodigo.Buscar(Resultado.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                                 End If

@@ -9,7 +9,7 @@ Namespace Formularios.Ventas
 
 #Region " Windows Form Designer generated code "
         <System.Diagnostics.DebuggerStepThrough()>
-        Private Sub InitializeComponent() Handles MyBase.Load
+        Private Sub InitializeComponent()
             Me.components = New System.ComponentModel.Container()
             Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Clientes))
             Me.pnlContent = New DevComponents.DotNetBar.PanelEx()

@@ -3,6 +3,8 @@ Imports ZenriTor.Core.Database.Enumeraciones
 Imports ZenriTor.Core.Forms
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes
 Imports ZenriTor.JALRINIX.Módulos
+Imports Funciones = a.ag
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Ventas
 Partial Public Class Clientes
@@ -209,9 +211,9 @@ Partial Public Class Clientes
 				Me.rgeRégimen.Enabled = True
 				' The comment buttons work only when inserting or updating and the matching
 				' special action is absent. Canceling changes also requires Actualizar.
-				Me.btnComentarios.Enabled = ((Me.DatabaseAcción = DatabaseAcciónEnum.Insertar OrElse Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar) AndAlso Not Me.AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.VENCLIAVI.ToString))
-				Me.btnEliminarComentarios.Enabled = ((Me.DatabaseAcción = DatabaseAcciónEnum.Insertar OrElse Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar) AndAlso Not Me.AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.VENCLICOM.ToString))
-				Me.btnCancelarModificaciones.Enabled = (Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar AndAlso Not Me.AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.VENCLIPARESP.ToString))
+				Me.btnComentarios.Enabled = ((Me.DatabaseAcción = DatabaseAcciónEnum.Insertar OrElse Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar) AndAlso Not Me.AccionesEspeciales.Contains(Módulos.Aplicaciones.AplicacionesEnum.VENCLIAVI.ToString))
+				Me.btnEliminarComentarios.Enabled = ((Me.DatabaseAcción = DatabaseAcciónEnum.Insertar OrElse Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar) AndAlso Not Me.AccionesEspeciales.Contains(Módulos.Aplicaciones.AplicacionesEnum.VENCLICOM.ToString))
+				Me.btnCancelarModificaciones.Enabled = (Me.DatabaseAcción = DatabaseAcciónEnum.Actualizar AndAlso Not Me.AccionesEspeciales.Contains(Módulos.Aplicaciones.AplicacionesEnum.VENCLIPARESP.ToString))
 
 				' In edit mode ChangeDatos is given txtFiscal instead of txtCódigo.
 				Call Me.ChangeDatos(Me.txtFiscal, EventArgs.Empty)
@@ -348,7 +350,7 @@ Partial Public Class Clientes
 
 	End Sub
 
-	Private Sub MostrarClaveLadaNoLocalizada() Handles Me.KeyPress, Me.KeyDown
+	Private Sub MostrarClaveLadaNoLocalizada() Handles ctrTeléfono1.ErrorClaveLada, ctrTeléfono2.ErrorClaveLada
 
 		' Si no se ha validado la clave Lada en el control de Teléfonos
 		Call Mensajes.ShowClaveLadaNoLocalizada(Me, 0)

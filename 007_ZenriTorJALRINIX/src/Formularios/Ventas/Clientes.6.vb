@@ -91,7 +91,7 @@ Namespace Formularios.Ventas
 
         End Sub
 
-        Private Sub OnComboBoxExEntidadFederativaSelectedIndexChanged(e As Object) Handles MyBase.Load
+        Private Sub OnComboBoxExEntidadFederativaSelectedIndexChanged(e As Object) Handles ctrCódigo.EsperandoSelección, ctrTipo.EsperandoSelección, ctrGiro.EsperandoSelección, ctrRégimenFiscal.EsperandoSelección
             ChangeNotificación(Módulos.Constantes.MensajeEsperandoSelección)
         End Sub
 
@@ -99,7 +99,7 @@ Namespace Formularios.Ventas
         ''' This dispatches on the sender. e is the control and o is the record chosen for it, or
         ''' Nothing.
         ''' </summary>
-        Private Sub OnControlBuscarClicked(e As Object, o As Object) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub OnControlBuscarClicked(e As Object, o As Object) Handles ctrCódigo.RegistroChanged, ctrTipo.RegistroChanged, ctrGiro.RegistroChanged, ctrRégimenFiscal.RegistroChanged
             Select Case True
                 Case e Is cmbCliente
                     objRegistro = CType(o, ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes.Registro)
@@ -222,7 +222,7 @@ Namespace Formularios.Ventas
             End Select
         End Sub
 
-        Private Sub OnControlBuscar(e As Object) Handles Me.Shown
+        Private Sub OnControlBuscar(e As Object) Handles ctrCódigo.IniciarBúsqueda, ctrTipo.IniciarBúsqueda, ctrGiro.IniciarBúsqueda, ctrRégimenFiscal.IniciarBúsqueda
             Select Case True
                 Case e Is cmbCliente
                     cmbCliente.PerformButtonCustomClick()

@@ -18,7 +18,7 @@ Partial Public Class Clientes
 
 #Region " Clientes "
 
-  Private Sub _Click(ByVal e As Object, ByVal o As EventArgs)
+  Private Sub _Click(ByVal e As Object, ByVal o As EventArgs) Handles ctrGuardar.Click, ctrCancelar.Click, ctrToolAvisos.Click, ctrToolComentarios.Click, ctrToolEspeciales.Click
 
     ' Clicks from disabled toolbar items are ignored. The sender is read late-bound, so every item
     ' routed here must expose an Enabled property.
@@ -119,7 +119,7 @@ Partial Public Class Clientes
                               DatabaseAcciónEnum.Alta,
                               False,
                               _
-          New Aplicaciones.Referencias _
+          New Módulos.Aplicaciones.Referencias _
           With {
                    .Objeto = objRegistro,
                    .ObjetoAdicional = 1000,
@@ -135,7 +135,7 @@ Partial Public Class Clientes
                             DatabaseAcciónEnum.Edición,
                             False,
                             _
-                              New Aplicaciones.Referencias _
+                              New Módulos.Aplicaciones.Referencias _
                               With {
                                        .Objeto = objRegistro,
                                        .ObjetoAdicional = 1000,
@@ -171,7 +171,7 @@ Partial Public Class Clientes
                             DatabaseAcciónEnum.Edición,
                             False,
                             _
-                            New Aplicaciones.Referencias _
+                            New Módulos.Aplicaciones.Referencias _
                             With {
                                     .Objeto = gei,
                                     .ObjetoAdicional = 1000,
@@ -236,7 +236,7 @@ Partial Public Class Clientes
   ''' Every outcome, including a failure, is returned through o.Result in an Argumentos object. No
   ''' exception leaves this handler.
   ''' </summary>
-  Private Sub _DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+  Private Sub _DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
 
     Dim _argumentos As Argumentos
     Dim _objPrecios As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección

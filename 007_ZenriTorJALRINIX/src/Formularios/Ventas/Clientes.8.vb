@@ -9,6 +9,7 @@ Imports ZenriTor.JALRINIX.Clases.BackgroundWorker
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Constantes
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Ventas
 Partial Public Class Clientes
@@ -271,7 +272,7 @@ Partial Public Class Clientes
     ''' Single completion point for all background operations. The shared UI reset (progress bar,
     ''' controls, Modificado) runs first, then the result is routed by Argumentos.Operación.
     ''' </summary>
-    Private Sub BackGroundWorkerComplete(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub BackGroundWorkerComplete(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim Argumentos = CType(e.Result, Argumentos)
 
         If Argumentos.OperaciónCorrecta Then

@@ -346,10 +346,8 @@ Public Class Parámetros
 
     Private Sub Me_TextChanged(sender As Object, e As EventArgs) Handles ctrConfiguraciónPreparación.TextChanged, ctrPuertoServidor.ValueChanged, ctrImpresoraPreparación.SelectedIndexChanged, ctrClasificación.SelectedIndexChanged, ctrTipo.SelectedIndexChanged
 
-        ' This is a late-bound read. Every sender wired to this handler, and every control passed
-        ' in the direct calls, must expose UsarMismoProceso. The handler returns early when it is
-        ' False.
-        If Not sender.UsarMismoProceso Then Exit Sub
+        ' Values set while a control is disabled (loading, clearing) do not count as edits.
+        If Not sender.Enabled Then Exit Sub
         Me.Modificado = True
         If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then
             Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0, , , ) & My.Resources.MensajeSeparadorDispoinble & FormatNumber(sender.MaxLength, 0, , , )
@@ -383,9 +381,8 @@ Public Class Parámetros
     End Sub
 
     Private Sub Me_Click(sender As Object, e As EventArgs) Handles ctrCancelar.Click, ctrGuardar.Click, ctrAgregar.Click, ctrImprimirMuestra.Click
-        ' This is the same late-bound rule as in Me_TextChanged: every button wired here must
-        ' expose UsarMismoProceso.
-        If Not sender.UsarMismoProceso Then Exit Sub
+        ' Clicks from a disabled button are ignored.
+        If Not sender.Enabled Then Exit Sub
 
         Select Case True
             Case sender Is Me.ctrGuardar
@@ -467,7 +464,7 @@ Public Class Parámetros
                     Me.objConfiguraciónMovimientos = New Database.Módulos.PuntoDeVenta.Configuración.Movimientos.Colección()
                     Me.objClasificaciones.FillRecords(New Core.Database.Parámetros() With {.OrderBy = My.Resources.MensajeClasificacionClaveAscendente})
                     ' Only movements with codigo 1 or 5 are offered as the sale type.
-                    Me.objConfiguraciónMovimientos.FillRecords(New Core.Database.Parámetros() With {.Where = "Movimientos.codigo = 1 OR movimientos.codigo = 5", .OrderBy = "codigo"})
+                    Me.objConfiguraciónMovimientos.FillRecords(New Core.Database.Parámetros() With {.Where = "pvcm_cod = 1 OR pvcm_cod = 5", .OrderBy = "pvcm_cod"})
                     objRegistro = New Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
                     objRegistro.FillRecord()
                 Case BackgroundWorker.OperacionesEnum.GrabandoInformación

@@ -1,0 +1,16 @@
+Namespace Database.Módulos.Ventas.Clientes
+    Partial Public Class Registro
+        ''' <summary>
+        ''' Nombres de las columnas con que el formulario de Clientes (Clientes.8.vb) lee los resultados de sus
+        ''' búsquedas y llena sus listas: los alias de Estructura.ListaCamposForFindRecord.
+        ''' </summary>
+        Public Shared ReadOnly Campos As New NombresCampos
+
+        Public NotInheritable Class NombresCampos
+            Public ReadOnly Property Id As String = Database.Textos.Código
+            Public ReadOnly Property Nombre As String = Database.Textos.NombreFiscal
+            ''' <summary>La segunda columna de la lista al consultar: dónde está el cliente (su ciudad).</summary>
+            Public ReadOnly Property Ubicación As String = Database.Textos.Ciudad
+        End Class
+    End Class
+End Namespace
