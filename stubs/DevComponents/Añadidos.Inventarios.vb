@@ -41,5 +41,14 @@ Namespace DevComponents.DotNetBar
         ''' del botón: True lo atiende, False lo ignora (como DesBloquearEvento).
         ''' </summary>
         Public Property HandleNotValidated As Boolean = True
+        ''' <summary>
+        ''' Lo lee Inventarios/Artículo/NúmerosDeSerieConsecutivos (en tiempo de ejecución) antes de atender el clic:
+        ''' el botón atiende el clic mientras está habilitado (como el "If Not sender.Enabled" de las demás pantallas).
+        ''' </summary>
+        Public ReadOnly Property Procesando As Boolean
+            Get
+                Return Enabled
+            End Get
+        End Property
     End Class
 End Namespace

@@ -11,5 +11,16 @@ Namespace DevComponents.DotNetBar.Controls
     ' cambio sólo sin él: marca de un cambio de texto que el código no quiere atender.
     Partial Public Class TextBoxX
         Public Property SuppressTextChanged As Boolean
+        ' Usuarios: su TextChanged lee sender.IsValid (late-bound) y sólo atiende un texto válido; la caja
+        ' no lleva regla propia (el largo lo limita MaxLength al escribir): su texto siempre lo es.
+        Public Function IsValid() As Boolean
+            Return True
+        End Function
+        ' Usuarios: la barra de estado lee sender.TextBoxX.MaxLength de una caja de texto o de contraseña: la caja misma.
+        Public ReadOnly Property TextBoxX As TextBoxX
+            Get
+                Return Me
+            End Get
+        End Property
     End Class
 End Namespace

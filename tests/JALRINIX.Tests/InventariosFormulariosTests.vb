@@ -94,13 +94,17 @@ Public Class InventariosFormulariosTests
         Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
     End Function
 
+    Private Shared Function Textos(Contenedor As Control) As String
+        Return String.Join(" ", Contenedor.Controls.Cast(Of Control).Select(Function(c) c.Text & " " & Textos(c)))
+    End Function
+
     ' Cierra, como el usuario, los avisos modales que abra la pantalla; cuenta los cerrados.
     Private Shared Function CerrarAvisos(Avisos As List(Of String)) As Timer
         Dim Reloj As New Timer With {.Interval = 200}
         AddHandler Reloj.Tick, Sub()
                                    For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If Ventana.Modal Then
-                                           Avisos.Add(Ventana.Text)
+                                           Avisos.Add(Ventana.Text & ": " & Textos(Ventana))
                                            Ventana.BeginInvoke(New Action(AddressOf Ventana.Close))
                                        End If
                                    Next
@@ -126,9 +130,11 @@ Public Class InventariosFormulariosTests
         Dim Avisos As New List(Of String)
         Dim Reloj As Timer = Nothing
         Try
+            Reloj = CerrarAvisos(Avisos)
             Pantalla.Show()
             Dim DatoCambiar As Object = Control(Pantalla, "ctrDatoCambiar")
             Esperar(Function() DatoCambiar.Items.Count > 1)
+            Assert.True(DatoCambiar.Items.Count > 1, String.Join(" | ", Avisos))
             Dim Siguiente As Object = Control(Pantalla, "ctrSiguiente")
             Siguiente.PerformClick()
             Control(Pantalla, "ctrCampoFiltro").SelectedIndex = 0
@@ -142,10 +148,10 @@ Public Class InventariosFormulariosTests
             Siguiente.PerformClick()
             Esperar(Function() CObj(Pantalla).ProgresoActual = 3)
             Dim Tabla = CType(Control(Pantalla, "ctrListado").DataSource, DataTable)
+            Assert.True(Tabla IsNot Nothing, String.Join(" | ", Avisos))
             Assert.Equal(2, Tabla.Rows.Count)
             Assert.Equal(110.0, CDbl(Tabla.Select("`Código`='T8P1'")(0)("Nuevo precio")), 6)
             Assert.Equal(127.6, CDbl(Tabla.Select("`Código`='T8P1'")(0)("Nuevo precio neto")), 6)
-            Reloj = CerrarAvisos(Avisos)
             Siguiente.PerformClick()
             Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
             Assert.Equal(110D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art=@p0", "T8P1")))
@@ -186,6 +192,72 @@ Public Class InventariosFormulariosTests
         Finally
             Pantalla.Dispose()
             Ejecutar("DELETE FROM invdesc WHERE idsc_cod=@p0", Código)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LosNúmerosDeSerieConsecutivosSiguenAlPrimero()
+        ' Como la abre NúmerosDeSerie (Agregar consecutivos): con la cantidad máxima que aún falta capturar.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.NúmerosDeSerieConsecutivos With {.CantidadMáxima = 3, .ClaveAutorizada = "INVNUMSER"}
+        Try
+            Pantalla.Show()
+            Dim Serie = CType(Control(Pantalla, "ctrNúmeroDeSerie"), DevComponents.DotNetBar.Controls.TextBoxX)
+            Dim Guardar = CType(Control(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX)
+            Assert.False(Guardar.Enabled)
+            ' Lo que teclea el usuario: el texto cambia marcado como modificado y avisa su cambio.
+            Serie.Text = "SN-0098"
+            Serie.Modified = True
+            GetType(Control).GetMethod("OnTextChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Serie, {EventArgs.Empty})
+            Assert.True(Guardar.Enabled)
+            Guardar.PerformClick()
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal({"SN-0098", "SN-0099", "SN-0100"}, Pantalla.objColección.ToArray())
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElPaqueteGuardaSusComponentes()
+        Ejecutar("DELETE FROM invkit WHERE ikit_art LIKE 'T8K%'")
+        Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8K%'")
+        For Each Clave In {"T8K", "T8K1", "T8K2"}
+            Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_fac_con, iart_cos, iart_con_exi, iart_es_kit) VALUES (@p0, '', @p1, 'PZA', 1, 10, 1, @p2)",
+                     Clave, "ARTICULO " & Clave, Clave = "T8K")
+        Next
+        ' Como la abre Artículos (INVARTKIT) para el artículo que es paquete, en edición.
+        Dim Paquete As New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T8K", .Nombre = "ARTICULO T8K", .EsKit = True}
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.Paquete With {
+            .objRegistro = Paquete, .ClaveAutorizada = "INVARTKIT", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Edición}
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim Cantidad As Object = Control(Pantalla, "ctrCantidad")
+            Dim Artículo = CType(Control(Pantalla, "ctrArtículo"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+            Esperar(Function() Artículo.Enabled)
+            Assert.True(Artículo.Enabled, String.Join(" | ", Avisos))
+            ' Cada componente: la cantidad, el código tecleado y el artículo que devuelve la búsqueda.
+            For Each Componente In {({"T8K1", 2.0}), ({"T8K2", 3.0})}
+                Cantidad.Value = Componente(1)
+                Artículo.Text = CStr(Componente(0))
+                Artículo.MostrarBusquedaDeRegistros(New List(Of ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro) From {
+                    New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = CStr(Componente(0)), .Nombre = "ARTICULO " & CStr(Componente(0)),
+                                                                                            .UnidadDeVenta = "PZA", .ControlDeExistencias = True}},
+                    {"Código", "Nombre"}, {100, 300})
+            Next
+            Assert.Equal(2, CType(Control(Pantalla, "ctrCaptureGrid"), DevComponents.AdvTree.AdvTree).Nodes.Count)
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal(2L, CLng(Ejecutar("SELECT COUNT(*) FROM invkit WHERE ikit_art='T8K'")))
+            Assert.Equal(3D, CDec(Ejecutar("SELECT ikit_can FROM invkit WHERE ikit_art='T8K' AND ikit_ren=2 AND ikit_com='T8K2'")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invkit WHERE ikit_art LIKE 'T8K%'")
+            Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8K%'")
         End Try
     End Sub
 

@@ -165,4 +165,19 @@ Public Class PuntoDeVentaFormulariosTests
         End Try
     End Sub
 
+    <Fact(Skip:="Texto oculto: ReimpresiónTickets (Facturar.vb, PVTAREITIC) busca los tickets del día con un filtro hecho de My.Resources.ag.ift/mhp/lto/ltp/hul/ltq y lee la impresora de valores de registro ag.hgb/jcf (a.ag), que no se decodifican: la consulta no es SQL y no lista ningún ticket que reimprimir.")>
+    Public Sub LaReimpresiónDeTicketsListaLosTicketsDelDía()
+        Dim Parámetros As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro With {.ConfiguraciónTicket = "{[DOCUMENTO_TOTAL]}"}
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.ReimpresiónTickets With {
+            .Referencias = New Aplicaciones.Referencias With {.Objeto = Parámetros}, .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Consultar}
+        Try
+            Pantalla.Show()
+            Dim Listado = Control(Pantalla, "ctrListado")
+            Esperar(Function() Listado.Nodes.Count > 0)
+            Assert.True(Listado.Nodes.Count > 0)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
 End Class

@@ -1,3 +1,4 @@
+Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
@@ -9,6 +10,14 @@ Imports ZenriTor.JALRINIX.Módulos
 Public Class WhatsAppTests
 
     Private Const Servicio As String = "http://127.0.0.1:8085/instance"
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Private Shared Sub Ejecutar(Sql As String)
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            Conexión.Open()
+            Comando.ExecuteNonQuery()
+        End Using
+    End Sub
 
     Private Shared ReadOnly Property Ajustes As System.Configuration.ApplicationSettingsBase
         Get
@@ -21,6 +30,8 @@ Public Class WhatsAppTests
         Ajustes("WhatsAppService") = Servicio
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.WhatsAppInstancia = "67890", .WhatsAppToken = "token-sucursal"}
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro With {.NombreFiscal = "EMPRESA T7"}
     End Sub
 
     Private Shared Sub Esperar(Condición As Func(Of Boolean))
@@ -82,6 +93,96 @@ Public Class WhatsAppTests
         Finally
             Pantalla.Dispose()
             Ajustes("WhatsAppService") = Servicio
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ElEnvíoMasivoMandaLaPlantillaATresClientesConSuNombre()
+        Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T7W%'")
+        Ejecutar("DELETE FROM mensajes WHERE men_nom = 'T7 MASIVO'")
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('T7 MASIVO', 'Hola [DOCUMENTO_CLIENTE_RAZON_SOCIAL], saludos de [EMPRESA_RAZON_SOCIAL]')")
+        Ejecutar("INSERT INTO vencli (vcli_cod, vcli_nom_fis, vcli_tel1) VALUES ('T7W1', 'CLIENTE T7 UNO', '5216120007001'), ('T7W2', 'CLIENTE T7 DOS', '5216120007002'), ('T7W3', 'CLIENTE T7 TRES', '5216120007003')")
+        EnviarMasivo("T7 MASIVO")
+        ' El servidor guarda un mensaje por cliente, con su nombre y el de la empresa.
+        Dim Guardados = Servidor("messages?limit=200")
+        For Each Cliente In {"5216120007001|CLIENTE T7 UNO", "5216120007002|CLIENTE T7 DOS", "5216120007003|CLIENTE T7 TRES"}
+            Dim Partes = Cliente.Split("|"c)
+            Assert.Contains("""to"":""" & Partes(0) & """,""body"":""Hola " & Partes(1) & ", saludos de EMPRESA T7""", Guardados)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LaConfiguraciónCuentaComoInválidoElEnvíoAUnTeléfonoMalEscrito()
+        Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T7W%' OR vcli_cod = 'T7X1'")
+        Ejecutar("DELETE FROM mensajes WHERE men_nom = 'T7 ESTATUS'")
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('T7 ESTATUS', 'Aviso para [DOCUMENTO_CLIENTE_RAZON_SOCIAL]')")
+        Ejecutar("INSERT INTO vencli (vcli_cod, vcli_nom_fis, vcli_tel1) VALUES ('T7X1', 'CLIENTE T7 SIN TELEFONO', '12-34')")
+        Dim Inválidos = Function() CInt(Text.RegularExpressions.Regex.Match(Servidor("statistic"), """INVALIDO"":(\d+)").Groups(1).Value)
+        Dim Antes = Inválidos()
+        EnviarMasivo("T7 ESTATUS")
+        Assert.True(Inválidos() > Antes)
+        ' La ventana de configuración muestra el total que lleva el servidor.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.WhatsApp.Utilerías With {.ClaveAutorizada = "TOOLWHATSAPPCFG"}
+        Try
+            Pantalla.Show()
+            Dim Configuración = Control(Pantalla, "ctrWhatsAppConfiguración")
+            Esperar(Function() Control(Configuración, "ctrEnviarPrueba").Enabled)
+            Assert.Equal(Inválidos(), CInt(Control(Configuración, "ctrTotalInválidos").Text))
+            Assert.True(Control(Configuración, "ctrMostrarInválidos").Visible)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    ' Manda el mensaje elegido a los clientes registrados hoy, paso a paso como el usuario.
+    Private Shared Sub EnviarMasivo(Mensaje As String)
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Herramientas.WhatsAppMasivo With {.ClaveAutorizada = "TOOLWHATSAPPMASIVO"}
+        Try
+            Pantalla.Show()
+            Application.DoEvents()
+            Dim Lista = Control(Pantalla, "ctrMensajes"), Siguiente = Control(Pantalla, "ctrSiguiente")
+            For i = 0 To Lista.Items.Count - 1
+                If Lista.Items(i).Nombre = Mensaje Then Lista.SelectedIndex = i
+            Next
+            Control(Pantalla, "ctrFiltro").SelectedIndex = 1
+            Control(Pantalla, "ctrDelFecha").Value = Today
+            Control(Pantalla, "ctrAlFecha").Value = Today
+            Siguiente.PerformClick()
+            Assert.Equal(2, Pantalla.ProgresoActual)
+            ' El paso 2 manda el mensaje de prueba al propio dispositivo, en segundo plano.
+            Siguiente.PerformClick()
+            Esperar(Function() Pantalla.ProgresoActual = 3)
+            Assert.Equal(3, Pantalla.ProgresoActual)
+            Siguiente.PerformClick()
+            Esperar(Function() Pantalla.ProgresoActual = 4)
+            Assert.Equal(4, Pantalla.ProgresoActual)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnMensajeVacíoNoSePuedeEnviar()
+        Ejecutar("DELETE FROM mensajes WHERE men_nom IN ('T7 VACIO', 'T7 LLENO')")
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('T7 VACIO', '   '), ('T7 LLENO', 'Hola')")
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Herramientas.WhatsAppMasivo With {.ClaveAutorizada = "TOOLWHATSAPPMASIVO"}
+        Try
+            Pantalla.Show()
+            Application.DoEvents()
+            Dim Lista = Control(Pantalla, "ctrMensajes"), Filtro = Control(Pantalla, "ctrFiltro")
+            Dim Elegir = Sub(Nombre As String)
+                             For i = 0 To Lista.Items.Count - 1
+                                 If Lista.Items(i).Nombre = Nombre Then Lista.SelectedIndex = i
+                             Next
+                             ' La validación corre al cambiar el origen de los clientes.
+                             Filtro.SelectedIndex = 1 - Filtro.SelectedIndex
+                         End Sub
+            Elegir("T7 VACIO")
+            Assert.False(Control(Pantalla, "ctrSiguiente").Enabled)
+            Elegir("T7 LLENO")
+            Assert.True(Control(Pantalla, "ctrSiguiente").Enabled)
+        Finally
+            Pantalla.Dispose()
         End Try
     End Sub
 

@@ -18,6 +18,7 @@ Public Class CaptureGrid
             Centro
             Derecha
             MiddleLeft = Izquierda : MiddleCenter = Centro : MiddleRight = Derecha ' WhatsApp (007)
+            Texto_Izquierda = Izquierda : Texto_Derecha = Derecha ' Inventarios (007)
         End Enum
 
         Private _Alineación As AlineaciónColumnaEnum = AlineaciónColumnaEnum.Izquierda

@@ -13,5 +13,10 @@ Partial Public Class SearchTextBoxX
         MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
     End Sub
 
+    ''' <summary>El mismo trabajo con el nombre que usa Ventas/ClientesResumido.vb.</summary>
+    Public Sub BuscandoClave(Datos As IList, NombreColumnas() As String, AnchoColumnas() As Integer)
+        MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
+    End Sub
+
 End Class
 End Namespace

@@ -21,5 +21,17 @@ Partial Public Class SearchTextBoxX
         MostrarResultados(Datos, NombreColumnas, AnchoColumnas, ColumnNameToShow:=ColumnaMostrar)
     End Sub
 
+    ''' <summary>
+    ''' Nombre con que Inventarios/Artículo/Paquete llama a MostrarResultados (artículos hallados por lo tecleado).
+    ''' </summary>
+    Public Sub MostrarBusquedaDeRegistros(Datos As IList, NombreColumnas() As String, AnchoColumnas() As Integer)
+        MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
+    End Sub
+
+    ''' <summary>
+    ''' Marca que Inventarios/Artículo/Paquete pone (en tiempo de ejecución) cuando el control cambió su registro.
+    ''' </summary>
+    Public Property HasChanged As Boolean
+
 End Class
 End Namespace

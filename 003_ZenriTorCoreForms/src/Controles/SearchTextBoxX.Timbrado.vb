@@ -9,5 +9,10 @@ Partial Public Class SearchTextBoxX
         MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
     End Sub
 
+    ''' <summary>Lo mismo, con el nombre que usa InformaciónTimbradoPago.</summary>
+    Public Sub MostrarSeleccionarRegistro(Datos As IList, NombreColumnas() As String, AnchoColumnas() As Integer)
+        MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
+    End Sub
+
 End Class
 End Namespace

@@ -20,17 +20,19 @@ Public Class ShadowPanel
         Sombreado = Sombra : LinearHorizontal = Sombra ' Bancos y Cooperativas (007)
         Acentuado = Sombra : Centerlight = Brillo : Create3d = Sombra : InferiorIzquierda = Sombra : Cóncavo = Sombra : Línea = Sombra : NNegative = Sombra : Ninguno = Sombra : Out = Sombra : Simple = Sombra ' Filtros (007)
         Radial = Sombra : Smooth = Sombra : Efecto3D = Sombra : Aplastar = Sombra : InvertCentral = Sombra : Moderno = Sombra ' Reportes y Consultas (007)
-        BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra ' Inventarios (007)
+        BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra : Invertido = Sombra : ShadowCenter = Sombra ' Inventarios (007)
         sinEfecto = Sombra ' Bancos formularios (007)
         BordesSombreados = Sombra ' Especiales (007)
-        EstiloBorderComponentes = Sombra ' Clientes (007)
+        EstiloBorderComponentes = Sombra : InnerShadow = Sombra ' Clientes (007)
         Simulacion = Sombra : Espejo = Sombra : ForeColor = Sombra ' Bancos y Compras (007)
         Sólido = Sombra ' Ventas Tipos (007)
         DropDown = Sombra : Blur = Sombra : AbovePanelAgiganted = Sombra : Inferior = Sombra : Central = Brillo : NormalGroup = Sombra ' Punto de venta formularios (007)
         Shadow1Way = Sombra : EfectoFlotante = Sombra : TresDimensiones = Sombra : BorderGlowShadow = Brillo ' Generales cuarto (007)
+        ShadowLine = Sombra ' Ventas Movimientos (007)
+        Border = Sombra ' Ventas Vendedores (007)
         IncresheNormal = Sombra ' Ventas formularios (007)
         Curveado = Sombra ' ParaCopiar (007, start chain)
-        Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra ' Cooperativas, WhatsApp y SAT (007)
+        Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra : ShadowOnt = Sombra : DropShadow = Sombra : CuadroRedondo = Sombra ' Cooperativas, WhatsApp y SAT (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

@@ -31,7 +31,7 @@ Public Class CatalogForm
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
         Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
-        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna ' Inventarios (007)
+        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna : Lista = DatabaseList ' Inventarios (007)
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
         Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
         Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)
@@ -40,7 +40,9 @@ Public Class CatalogForm
         Grabado = Ninguna ' Filtros Etiquetas (007, start chain)
         Insert = Añadir : Busqueda = Modificar : ModoNormal = Ninguna ' Usuarios (007)
         CargandoInformación = Visualizar ' Clientes (007): Me_Shown tests it apart from Ninguna, Nuevo, Editar and Eliminar
-        Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar ' Cooperativas, WhatsApp y SAT (007)
+        Inicial = Ninguna : Cambios = Modificar : SeleccionandoDocumento = DatabaseList ' ClientesResumido (007): Form_Shown tests SeleccionandoDocumento apart from Inicial, Nuevo, Cambios and Eliminar
+        Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
+        Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
     End Enum
 
     ''' <summary>
@@ -96,7 +98,7 @@ Public Class CatalogForm
         Cargando = Capturando3 : Ver = Mostrando ' Bancos (007)
         EsperandoInteracciónUsuario = Capturando2 : Borrando = Mostrando : Muestra = Ninguna : Leer = Mostrando : DisplayRecords = Mostrando ' Reportes y Consultas (007)
         ObjetoDeTrabajo = Capturando2 : EliminarObjetoDeTrabajo = Capturando7 : Listas = Mostrando : Nuevo = Mostrando + 1 ' Ventas (007): Nuevo differs from Editar/Buscar/Inicializar (Capturando1), which the forms test apart
-        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando : Visualización = Capturando4 ' Inventarios (007)
+        Editando = Capturando1 : Visualizando = Capturando4 : FormularioIniciado = Capturando1 : ControlesHabilitados = Capturando2 : FormularioSinRegistroSeleccionado = Capturando6 : ObteniendoInformacion = Mostrando : Listado = Mostrando : Visualización = Capturando4 : Capturaondo = Capturando1 : Todos = Mostrando ' Inventarios (007)
         sinRegistro = Capturando1 : Buscando = Capturando2 ' Bancos formularios (007)
         EstablecerRegistrosPorDefecto = Mostrando + 2 : Resultado = Mostrando + 3 : InformaciónCargada = Mostrando + 4 ' AjustesRápidos (007)
         ModificarRegistro = Capturando2 : MostrarRegistro = Mostrando ' Ventas Tipos (007): differ from Inicializar and Nuevo, which the form tests apart
@@ -108,6 +110,11 @@ Public Class CatalogForm
         None = Ninguna : Browse = Mostrando ' ParaCopiar (007, start chain): Browse differs from Edit, which the form tests apart
         Catalog = Mostrando + 1 : BuscarMostrar = Mostrando + 1 : MostrarEditar = Capturando6 : ResetearDatos = Ninguna : CargandoInformación = Mostrando + 5 : Cargar = Mostrando + 5 ' Usuarios (007): waiting for a code (= Nuevo), editing (= Modificar), reset (= Inicio), loading a record
         General = Ninguna : Desbloquear = Ninguna : Opciones = Capturando5 : Bloquear = Capturando5 : Nueva = Capturando5 ' Clientes (007): clear-and-lock (General) and wait-for-code (Opciones) of Clientes.5, distinct from its Edición and Visualización
+        EstadoInicial = Ninguna : MostrandoLista = Capturando5 ' ClientesResumido (007): clear and wait-for-code, distinct from its Editando and MostrandoRegistro
+        Seleccionando = Capturando3 : Seleccionado = Capturando5 : Crear = Capturando5 : DarAlta = Capturando6 : PresentarRegistro = Capturando4 : Llenando = Capturando4 : Actualizar = Capturando4 ' Ventas Movimientos (007): folio stage, customer stage (= a folio given), amount stage (= Modificando), a movement shown (= Eliminando)
+        ListadoDeRegistros = Capturando2 : BusquedaDeRegistro = Capturando2 : AgregarRegistro = Ninguna : EdicionDeRegistro = Capturando1 : EditandoRegistro = Capturando4 ' Ventas Vendedores (007): waiting for a code, reset (= Inicio), editing (= Edición), a salesperson shown read-only
+        Browsing = Ninguna : Frisked = Mostrando : Editing = Capturando1 ' Cooperativas (007): Parámetros starts empty (Browsing), shows (Frisked), edits (Editing)
+        AgregandoNuevoRegistro = Capturando2 : CargandoObjetoRegistro = Mostrando ' Cooperativas (007): Pescadores tests them apart from Inicializando and Editando
     End Enum
 
     ''' <summary>

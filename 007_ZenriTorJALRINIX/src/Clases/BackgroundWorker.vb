@@ -89,7 +89,7 @@ Public Class BackgroundWorker
         Null = Ninguna : CargandoControlesBusquedaAvanzadaCampoTexto = InicializandoBúsqueda ' Punto de venta formularios (007)
         ValidaExistencia = 900 ' Comentarios (007, start chain): operación propia (ningún otro valor la comparte)
         CancelarOperación = Ninguna ' Bancos y Compras (007): Compras/Movimientos closes on it; no operation sets it
-        Recoverable = 901 : EjecutandoAccionGenerada = 902 : GuardarCFecha = 903 ' Cooperativas, WhatsApp y SAT (007): InformaciónTimbradoPuntoDeVenta / TemplatesEditor / WhatsAppMasivo close on them; no operation sets them (own values)
+        Recoverable = 901 : EjecutandoAccionGenerada = 902 : GuardarCFecha = 903 : Guardar = 904 : DeletePago = 905 ' Cooperativas, WhatsApp y SAT (007): InformaciónTimbradoPuntoDeVenta / TemplatesEditor / WhatsAppMasivo / InformaciónTimbradoFactura / InformaciónTimbradoPago close on them; no operation sets them (own values)
     End Enum
 End Class
 End Namespace

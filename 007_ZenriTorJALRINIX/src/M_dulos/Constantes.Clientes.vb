@@ -13,5 +13,21 @@ Namespace Módulos
         ''' <summary>Se añade a la clave del formulario (VENCLI) para abrir sus parámetros especiales: VENCLIPARESP
         ''' (la clave de Aplicaciones.vb).</summary>
         Public Const ClaveAutorizadaTlbbarButtonEditar As String = "PARESP"
+        ' Ventas/ClientesResumido.vb
+        ''' <summary>Atributo de estilo con el color de la imagen del botón de búsqueda del código.</summary>
+        Public Const ButtonCustomImageColor As String = "ButtonCustomImageColor"
+        ''' <summary>Aviso de la barra en reposo (tras cargar, buscar o grabar).</summary>
+        Public Const MensajeInicial As String = "Listo"
+        ''' <summary>Pregunta al cerrar con cambios sin grabar.</summary>
+        Public Const MensajeCerrando As String = "Hay cambios sin grabar. ¿Desea cerrar la ventana?"
+        ''' <summary>Piezas de los WHERE de ClientesResumido: columna, AndEqual, valor y TextoComillaSimple (código exacto);
+        ''' columna, Like, valor y TextoComillaSimple, unidas por AndLike y cerradas por TextoParéntesisDer.</summary>
+        Public Const AndEqual As String = "='"
+        Public Const TextoComillaSimple As String = "'"
+        Public Const [Like] As String = " LIKE '%"
+        Public Const AndLike As String = " OR "
+        Public Const TextoParéntesisDer As String = ")"
+        ''' <summary>Último carácter del primer código que se propone cuando no hay código anterior: "0000000001".</summary>
+        Public Const TextoFolioConfiguraciónInválido As String = "1"
     End Module
 End Namespace

@@ -33,5 +33,9 @@ Namespace Módulos
         Public RutaDeRegistroEmisoresYReceptores As String = "EmisoresYReceptores"
         Public ValorRegistroEmpresaNombre As String = "EmpresaNombre"
         Public ValorRegistroSucursalDeTrabajoNombre As String = "SucursalDeTrabajoNombre"
+        ''' <summary>Texto vacío con que Cancelación limpia sus campos.</summary>
+        Public EmptyText As String = ""
+        ''' <summary>Formato de fecha de MySQL con que Cancelación acota el día buscado.</summary>
+        Public FormatoFechaYMD As String = "yyyy-MM-dd"
     End Module
 End Namespace

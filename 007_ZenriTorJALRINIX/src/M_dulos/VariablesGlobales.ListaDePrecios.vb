@@ -12,8 +12,9 @@ Namespace Módulos
         Public Const KRegistrosLeyendo As String = "Leyendo registros..."
         Public Const KRegistrosActualizando As String = "Actualizando registros..."
         Public Const KRegistrosError As String = "Error en la base de datos"
-        Public Const KProcesoListaDePrecios_ProcesoLeyendo As String = "Leyendo las listas de precios..."
-        Public Const KProcesoListaDePrecios_ProcesoBuscando As String = "Buscando las listas de precios..."
+        ' Su único uso es la lista de columnas que las colecciones de listas pasan a GetSentenciaSelect(ForFindRecord).
+        Public Const KProcesoListaDePrecios_ProcesoLeyendo As String = Database.Módulos.Inventarios.ListaDePrecios.Nombres.Estructura.ListaCampos
+        Public Const KProcesoListaDePrecios_ProcesoBuscando As String = Database.Módulos.Inventarios.ListaDePrecios.Nombres.Estructura.ListaCamposForFindRecord
         ' Precios de una lista: "ilpr_cod=<lista>", y además " AND ilpr_art='<artículo>'".
         Public Const KWhereListaDePrecios_ListaDePrecios As String = "ilpr_cod="
         Public Const KWhereListaDePrecios_Precios As String = " AND ilpr_art='"

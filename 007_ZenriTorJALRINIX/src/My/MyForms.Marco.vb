@@ -20,3 +20,19 @@ Namespace My
     End Module
 
 End Namespace
+
+Namespace My
+
+    ' Cooperativas, WhatsApp y SAT (007): Especiales/InformaciónTimbradoPago toma el tamaño de la pantalla de
+    ' My.Forms.MainForm: la misma ventana marco.
+    Partial Friend Module MyProject
+        Partial Friend NotInheritable Class MyForms
+            Public ReadOnly Property MainForm As Form
+                Get
+                    Return Marco
+                End Get
+            End Property
+        End Class
+    End Module
+
+End Namespace

@@ -8423,11 +8423,14 @@ Namespace My.Resources
             End Get
         End Property
         Friend Class Módulos
-            Friend Shared ReadOnly Property Sistema() As System.Drawing.Bitmap
-                Get
-                    Return CType(ResourceManager.GetObject("Recursos.Módulos.Sistema", resourceCulture), System.Drawing.Bitmap)
-                End Get
-            End Property
+            ' Cooperativas, WhatsApp y SAT (007): its only user (InformaciónTimbradoFactura.Designer) reads Sistema.Registro_32.
+            Friend Class Sistema
+                Friend Shared ReadOnly Property Registro_32() As System.Drawing.Bitmap
+                    Get
+                        Return CType(ResourceManager.GetObject("Recursos.Módulos.Sistema.Registro_32", resourceCulture), System.Drawing.Bitmap)
+                    End Get
+                End Property
+            End Class
         End Class
         Friend Shared ReadOnly Property NewPage16() As System.Drawing.Bitmap
             Get

@@ -11,6 +11,8 @@ Imports ZenriTor.Core.Database
 Imports ZenriTor.Core
 Imports ZenriTor.JALRINIX.Database.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Cooperativas.Pescadores
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 
 Namespace Formularios.Cooperativas
@@ -542,7 +544,7 @@ Public Class Pescadores
                 Case BackgroundWorker.OperacionesEnum.GetCliente
 
                     ''Cliente
-                    Args.Resultado = New Ventas.Clientes.Colección
+                    Args.Resultado = New Database.Módulos.Ventas.Clientes.Colección
 
                     ' This matches clients whose code sorts at or after the text, whose
                     ' razonsocial matches the text as a LIKE pattern with no added wildcard, or
@@ -552,7 +554,7 @@ Public Class Pescadores
 
                 Case BackgroundWorker.OperacionesEnum.GetProveedor
 
-                    Args.Resultado = New Compras.Proveedores.Colección
+                    Args.Resultado = New Database.Módulos.Compras.Proveedores.Colección
 
                     ' The provider lookup follows the same three-way match as the client lookup,
                     ' ordered by the provider name column.
@@ -1277,7 +1279,7 @@ Public Class Pescadores
                 ''' *************************************************************************************** '''
                 ''' Esperando el registro seleccionado 
                 ''' *************************************************************************************** '''
-                Me.objRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COOPES, ModificadoresSqlEnum.Todos, Tablas.Cooperativas.Pescadores.Columnas.Nombre.ToString, 0, Constantes.ValorCeroNulo, False), Registro)
+                Me.objRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COOPES, ModificadoresSqlEnum.Todos, Database.Tablas.Cooperativas.Pescadores.Columnas.Nombre.ToString, 0, Constantes.ValorCeroNulo, False), Registro)
 
 
                 If Me.objRegistro IsNot Nothing Then
@@ -1523,8 +1525,8 @@ Public Class Pescadores
                         ' The selections are cast to the client and provider record types. The
                         ' save button is enabled only when both are selected.
                         .Nombre = Me.ctrNombre.Text
-                        .Cliente = CType(Me.ctrCliente.RegistroSeleccionado, Ventas.Clientes.Registro)
-                        .Proveedor = CType(Me.ctrProveedor.RegistroSeleccionado, Compras.Proveedores.Registro)
+                        .Cliente = CType(Me.ctrCliente.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro)
+                        .Proveedor = CType(Me.ctrProveedor.RegistroSeleccionado, Database.Módulos.Compras.Proveedores.Registro)
 
                     End With
 

@@ -4,6 +4,9 @@ Imports ZenriTor.Core.Funciones
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Clases.BackgroundWorker
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Enumeraciones = ZenriTor.Core.Database.Enumeraciones
 
 Namespace Formularios.Especiales
 Public Class InformaciónTimbradoFactura
@@ -268,7 +271,7 @@ Public Class InformaciónTimbradoFactura
         ' With an empty field, the whole catalog is offered through BuscarRegistro. With text, a
         ' filtered query runs on the background worker instead.
         If sender Is Me.ctrMétodoDePago AndAlso Me.ctrMétodoDePago.Text.Trim().Length = 0 Then
-            Dim Registro As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATMETPAG, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Método de Pago SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
+            Dim Registro As Object = Módulos.Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATMETPAG, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Método de Pago SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
             If Not Registro Is Nothing Then
                 Me.ctrMétodoDePago.RegistroSeleccionado = Registro
                 Call Me._RegistroChanged(Me.ctrMétodoDePago, Registro)
@@ -276,7 +279,7 @@ Public Class InformaciónTimbradoFactura
             End If
 
         ElseIf sender Is Me.ctrFormaDePago AndAlso Me.ctrFormaDePago.Text.Trim().Length = 0 Then
-            Dim Registro As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATFORPAG, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Forma de Pago SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
+            Dim Registro As Object = Módulos.Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATFORPAG, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Forma de Pago SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
             If Not Registro Is Nothing Then
                 Me.ctrFormaDePago.RegistroSeleccionado = Registro
                 Call Me._RegistroChanged(Me.ctrFormaDePago, Registro)
@@ -284,7 +287,7 @@ Public Class InformaciónTimbradoFactura
             End If
 
         ElseIf sender Is Me.ctrUsoDelCFDI AndAlso Me.ctrUsoDelCFDI.Text.Trim().Length = 0 Then
-            Dim Registro As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATUSO, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Uso del CFDI SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
+            Dim Registro As Object = Módulos.Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATUSO, Enumeraciones.ModificadoresSqlEnum.Ninguno, "Uso del CFDI SAT", 0, Core.Database.Valores.Inicialización.IdVacío, False)
             If Not Registro Is Nothing Then
                 Me.ctrUsoDelCFDI.RegistroSeleccionado = Registro
                 Call Me._RegistroChanged(Me.ctrUsoDelCFDI, Registro)

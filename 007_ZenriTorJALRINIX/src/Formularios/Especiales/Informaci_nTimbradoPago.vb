@@ -173,7 +173,7 @@ Public Class InformaciónTimbradoPago
         ' With an empty key the catalog search dialog opens directly. With a typed key, the lookup
         ' runs on the background worker.
         If sender Is ctrFormaDePago AndAlso ctrFormaDePago.Text.Trim.Length = 0 Then
-            Dim oRegistroSeleccionado As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATFORPAG, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Igual, Traducción.IdiomaActual.CienPorCiento, 0, Traducción.IdiomaActual.Cadena_Vacía)
+            Dim oRegistroSeleccionado As Object = Módulos.Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.SATFORPAG, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Igual, Traducción.IdiomaActual.CienPorCiento, 0, Traducción.IdiomaActual.Cadena_Vacía)
 
             If oRegistroSeleccionado IsNot Nothing Then
                 ctrFormaDePago.RegistroSeleccionado = oRegistroSeleccionado

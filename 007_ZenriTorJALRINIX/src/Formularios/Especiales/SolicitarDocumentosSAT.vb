@@ -333,7 +333,7 @@ Public Class SolicitarDocumentosSAT
                     '*********************************************************
 
                     '*********************************************************
-                    If TipoSolicitud = TipoSolicitudEnum.FacturaDeCompras AndAlso Documento IsNot Nothing AndAlso TypeOf Documento Is Compras.Documentos.Registro Then
+                    If TipoSolicitud = TipoSolicitudEnum.FacturaDeCompras AndAlso Documento IsNot Nothing AndAlso TypeOf Documento Is Database.Módulos.Compras.Documentos.Registro Then
                         '*********************************************************
                         'Variables a usar en el resto del proceso
                         Dim claveArchivoPrV As String = Constantes.Ninguno
@@ -387,7 +387,7 @@ Public Class SolicitarDocumentosSAT
                         '*********************************************************
                         'Verificando que el XML sea el RFC del proveedor del documento
                         newTarea = CrearTarea("Verificando que el RFC del proveedor corresponda", tareaWait)
-                        If claveArchivoPrV = CType(Documento, Compras.Documentos.Registro).Proveedor.RFC Then
+                        If claveArchivoPrV = CType(Documento, Database.Módulos.Compras.Documentos.Registro).Proveedor.RFC Then
                             newTarea.Image = tareaOk
                         Else
                             newTarea.Image = tareaNoOk
@@ -405,7 +405,7 @@ Public Class SolicitarDocumentosSAT
                         ' Both totals are formatted with MontosConDecimalesDeRedondeo before
                         ' comparing. With a format such as 0.00, 1160.004 and 1160.00 both give
                         ' 1160.00 and match. A total CDec cannot parse throws to the outer Catch.
-                        If CDec(montoTotal).ToString(MontosConDecimalesDeRedondeo) = CType(Documento, Compras.Documentos.Registro).Total.ToString(MontosConDecimalesDeRedondeo) Then
+                        If CDec(montoTotal).ToString(MontosConDecimalesDeRedondeo) = CType(Documento, Database.Módulos.Compras.Documentos.Registro).Total.ToString(MontosConDecimalesDeRedondeo) Then
                             newTarea.Image = tareaOk
                         Else
                             newTarea.Image = tareaNoOk
@@ -465,7 +465,7 @@ Public Class SolicitarDocumentosSAT
                         'Verificando el UUID Contra la Sucursal
                         newTarea = CrearTarea("Verificando la SUCURSAL a la cual va dirigida el documento", tareaWait)
                         Try
-                            Dim _Salida As New Compras.Documentos.Registro
+                            Dim _Salida As New Database.Módulos.Compras.Documentos.Registro
                             With _Salida
                                 Dim uuidValido As Guid
                                 ' A non-GUID value is rejected before it is concatenated into the
@@ -504,7 +504,7 @@ Public Class SolicitarDocumentosSAT
                         newTarea = CrearTarea("Asignar XML al documento", tareaWait)
                         ' The UUID is assigned before the copy, so a failed copy below still
                         ' leaves it on Documento.
-                        CType(Documento, Compras.Documentos.Registro).UUID = uuid
+                        CType(Documento, Database.Módulos.Compras.Documentos.Registro).UUID = uuid
                         newTarea.Image = tareaOk
                         '*********************************************************
 
@@ -515,19 +515,19 @@ Public Class SolicitarDocumentosSAT
                             ' The destination is one folder per branch code under
                             ' Constantes.PathRecibidas. CreateDirectory also creates any missing
                             ' parent folders.
-                            Dim carpetaSucursal As String = Path.Combine(Constantes.PathRecibidas, CType(Documento, Compras.Documentos.Registro).Sucursal.Código)
+                            Dim carpetaSucursal As String = Path.Combine(Constantes.PathRecibidas, CType(Documento, Database.Módulos.Compras.Documentos.Registro).Sucursal.Código)
                             If Not Directory.Exists(carpetaSucursal) Then
                                 Directory.CreateDirectory(carpetaSucursal)
                             End If
                             ' Names follow the pattern type abbreviation, supplier code, folio.
                             ' For example, type FC, code P001 and folio 123 give "FC P001
                             ' 123.PDF".
-                            Dim newNombreArchivoPDF As String = CType(Documento, Compras.Documentos.Registro).Tipo.Abreviatura & ControlChars.Space &
-                                    CType(Documento, Compras.Documentos.Registro).Proveedor.Código & ControlChars.Space &
-                                    CType(Documento, Compras.Documentos.Registro).Folio & ".PDF"
-                            Dim newNombreArchivoXML As String = CType(Documento, Compras.Documentos.Registro).Tipo.Abreviatura & ControlChars.Space &
-                                    CType(Documento, Compras.Documentos.Registro).Proveedor.Código & ControlChars.Space &
-                                    CType(Documento, Compras.Documentos.Registro).Folio & ".XML"
+                            Dim newNombreArchivoPDF As String = CType(Documento, Database.Módulos.Compras.Documentos.Registro).Tipo.Abreviatura & " " &
+                                    CType(Documento, Database.Módulos.Compras.Documentos.Registro).Proveedor.Código & " " &
+                                    CType(Documento, Database.Módulos.Compras.Documentos.Registro).Folio & ".PDF"
+                            Dim newNombreArchivoXML As String = CType(Documento, Database.Módulos.Compras.Documentos.Registro).Tipo.Abreviatura & " " &
+                                    CType(Documento, Database.Módulos.Compras.Documentos.Registro).Proveedor.Código & " " &
+                                    CType(Documento, Database.Módulos.Compras.Documentos.Registro).Folio & ".XML"
                             ' Overwrite is True, so attaching again replaces earlier files. The
                             ' PDF is copied first, so a failed XML copy leaves the new PDF in
                             ' place.

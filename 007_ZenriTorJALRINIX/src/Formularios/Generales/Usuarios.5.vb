@@ -111,7 +111,7 @@ Namespace Formularios.Generales
                         Modificado = False
 
                         tbx1.Focus()
-                    Case DatabaseAcciónEnum.Editar
+                    Case DatabaseAcciónEnum.Eliminar
                         FormularioAcción = FormularioAcciónEnum.CargandoInformación
                         Call dsw()
 

@@ -232,7 +232,7 @@ Public Class WhatsAppMasivo
 
     Private Sub ValidarTextos(ByVal sender As Object, ByVal e As EventArgs) Handles ctrFiltro.SelectedIndexChanged
 
-        If Not CBool(Not sender.ReadOnly) Then
+        If Not CBool(sender.ReadOnly) Then
 
             If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
                 Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & Recursos.FormatoDeLongitudtexto & FormatNumber(sender.MaxLength, 0)

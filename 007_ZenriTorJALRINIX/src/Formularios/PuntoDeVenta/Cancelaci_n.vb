@@ -7,6 +7,8 @@ Imports ZenriTor.Core.Database
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.PuntoDeVenta
 Imports ZenriTor.JALRINIX.Clases
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta
 Public Class Cancelación
@@ -309,13 +311,13 @@ Public Class Cancelación
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default 'Ocultar cursor de progreso
-                    Mensajes.ShowErrorMessage(DirectCast(Argumento.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, False, True, Nothing, 0)
+                    Mensajes.ShowErrorMessage(DirectCast(Argumento.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Nothing, True, Nothing, 0)
                 Else
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     ChangeNotificación(Constantes.EmptyText)
                     Cursor = Cursors.Default 'Ocultar cursor de progreso
-                    Mensajes.ShowErrorMessage(Argumento.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, False, True, Nothing, 0)
+                    Mensajes.ShowErrorMessage(Argumento.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Nothing, True, Nothing, 0)
                 End If
             End If
         End If

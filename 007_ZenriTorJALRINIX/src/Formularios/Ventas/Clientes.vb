@@ -29,7 +29,7 @@ Partial Public Class Clientes
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents ctrToolAvisos As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrToolAvisos As New DevComponents.DotNetBar.ButtonX
     Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
     ''' <summary>
     ''' Credit days take whole numbers only, whereas the withholding inputs use DoubleInput and
@@ -43,7 +43,7 @@ Partial Public Class Clientes
     Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ctrTipo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents ctrToolComentarios As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrToolComentarios As New DevComponents.DotNetBar.ButtonX
     Friend WithEvents ctrNombreComercial As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ctrListaDePrecios As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
@@ -54,7 +54,7 @@ Partial Public Class Clientes
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
     Friend WithEvents ctrRégimenFiscal As ZenriTor.Core.Forms.Controles.SearchTextBoxX
-    Friend WithEvents ctrToolEspeciales As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ctrToolEspeciales As New DevComponents.DotNetBar.ButtonX
     Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
     Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
 

@@ -444,7 +444,7 @@ Public Class ClientesResumido
         '
         If Me.DatabaseAcción <> DatabaseAcciónEnum.Nuevo AndAlso Me.ctrCódigo.Text.Trim().Length = Constantes.Cero Then
             Me.objRegistro = Búsquedas.BuscarRegistro(Me,
-                                                      Aplicaciones.AplicacionesEnum.VENCLI,
+                                                      Módulos.Aplicaciones.AplicacionesEnum.VENCLI,
                                                       ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Distinct,
                                                       "",
                                                       0,

@@ -29,7 +29,7 @@ Partial Public Class Movimientos
     ''' the search and key icons, tinted to the client field's style when it has one.
     ''' </summary>
     Public Sub New()
-        InitializeComponent()
+        InitializeComponent() : UneControles()
 
         ' Runs after InitializeComponent, because the controls must already exist.
         InicializaControles()

@@ -18,6 +18,8 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Base
 
 Imports System.Web.UI.WebControls
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas.Configuración
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 #End Region
 
 Namespace Formularios.Ventas

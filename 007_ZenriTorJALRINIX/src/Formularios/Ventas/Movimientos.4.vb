@@ -74,7 +74,7 @@ Partial Public Class Movimientos
       End Select
 
       ' RunWorkerAsync throws on a busy worker, so a request made while it runs is dropped.
-      If Argumentos IsNot Nothing AndAlso Not Me.BackgroundWorker.IsBusy Then Me.BackgroundWorker.RunWorkerAsync(Argumentos)
+      If Argumentos IsNot Nothing AndAlso Not Me.ctrBackgroundWorker.IsBusy Then Me.ctrBackgroundWorker.RunWorkerAsync(Argumentos)
     End If
   End Sub
 
@@ -91,7 +91,7 @@ Partial Public Class Movimientos
       Case e Is txtReferenciaRegistro : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
     End Select
 
-    If Argumentos IsNot Nothing AndAlso Not Me.BackgroundWorker.IsBusy Then Me.BackgroundWorker.RunWorkerAsync(Argumentos)
+    If Argumentos IsNot Nothing AndAlso Not Me.ctrBackgroundWorker.IsBusy Then Me.ctrBackgroundWorker.RunWorkerAsync(Argumentos)
   End Sub
 
   Private Sub OnGotFocus(ByVal e As Object, ByVal o As EventArgs)

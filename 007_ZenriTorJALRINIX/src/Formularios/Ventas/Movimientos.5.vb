@@ -19,9 +19,9 @@ Namespace Formularios.Ventas
         ''' with each control. Only the delete and search tool items are wired here through Handles.
         ''' </summary>
         Private Sub ctrToolsItems(ByVal sender As Object, ByVal e As EventArgs) Handles ctrToolItemDelete.Click, ctrToolItemSearch.Click
-            ' The sender is late-bound, so it must expose IsReadOnly. Only a sender whose
-            ' IsReadOnly is True gets past this line.
-            If Not sender.IsReadOnly Then Exit Sub
+            ' The sender is late-bound, so it must expose IsReadOnly. A read-only sender does
+            ' nothing.
+            If sender.IsReadOnly Then Exit Sub
 
             Select Case True
                 Case (sender Is btnAcciónAceptar)
@@ -330,9 +330,9 @@ Namespace Formularios.Ventas
                     ' The save starts only if the worker is idle. strOperación passes the chosen
                     ' bank account code, which is empty for point-of-sale or non-payment
                     ' movements.
-                    If Not Me.BackgroundWorker.IsBusy Then
+                    If Not Me.ctrBackgroundWorker.IsBusy Then
                         'Ejecutamos el subproceso.
-                        Me.BackgroundWorker.RunWorkerAsync(perArgs)
+                        Me.ctrBackgroundWorker.RunWorkerAsync(perArgs)
                     End If
                 Case (sender Is btnAcciónCancelar)
                     Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -437,9 +437,9 @@ Namespace Formularios.Ventas
                                 Dim perArgs As Clases.BackgroundWorker.Argumentos = New Clases.BackgroundWorker.Argumentos With
                                     {.Operación = Clases.BackgroundWorker.OperacionesEnum.EliminandoInformación}
 
-                                If Not Me.BackgroundWorker.IsBusy Then
+                                If Not Me.ctrBackgroundWorker.IsBusy Then
                                     'Ejecutamos el subproceso.
-                                    Me.BackgroundWorker.RunWorkerAsync(perArgs)
+                                    Me.ctrBackgroundWorker.RunWorkerAsync(perArgs)
                                 End If
                             End If
                         Else
@@ -452,9 +452,9 @@ Namespace Formularios.Ventas
                             Dim perArgs As Clases.BackgroundWorker.Argumentos = New Clases.BackgroundWorker.Argumentos With
                                 {.Operación = Clases.BackgroundWorker.OperacionesEnum.EliminandoInformación}
 
-                            If Not Me.BackgroundWorker.IsBusy Then
+                            If Not Me.ctrBackgroundWorker.IsBusy Then
                                 'Ejecutamos el subproceso.
-                                Me.BackgroundWorker.RunWorkerAsync(perArgs)
+                                Me.ctrBackgroundWorker.RunWorkerAsync(perArgs)
                             End If
                         End If
 

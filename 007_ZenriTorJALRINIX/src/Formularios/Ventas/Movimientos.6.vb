@@ -238,7 +238,7 @@ Namespace Formularios.Ventas
                                     'Prevenimos la condición si se genero a partir de
                                     If Me.objAplicaciones(0).ReferenciaTipo = 4 Then
                                         If Me.objRegistro.Tipo.Código = 5 AndAlso Me.objRegistro.MétodoDePago.Código = a.ag.mip Then
-                                            Reportes.IniciaReporte(Int(CallByName(Me.cbxTiposMovimientos.SelectedItem, a.ag.ily, CallType.Get)), , Me, strSQL)
+                                            Módulos.Reportes.IniciaReporte(Int(CallByName(Me.cbxTiposMovimientos.SelectedItem, a.ag.ily, CallType.Get)), , Me, strSQL)
                                         Else
                                             'Debemos extraer el folio del último registro almacenado
                                             strConsecutivo = CStr(objArgument.Resultado)
@@ -251,8 +251,8 @@ Namespace Formularios.Ventas
 
                                             ' The e-mail is sent, and the document optionally
                                             ' opened, only when IniciaReporte reports success.
-                                            If Reportes.IniciaReporte(Int(Me.objRegistro.Tipo.Reporte), a.ag.hen, Me, strSQL, True, strFolio, Nothing, objReporteCreado, objValoresReturn) Then
-                                                Templates.EnviarCorreoElectrónico(Me.objRegistro, Me, strFolio, strConsecutivo)
+                                            If Módulos.Reportes.IniciaReporte(Int(Me.objRegistro.Tipo.Reporte), a.ag.hen, Me, strSQL, True, strFolio, Nothing, objReporteCreado, objValoresReturn) Then
+                                                Templates.EnviarCorreoElectrónico(Me.objRegistro, Me, {strFolio})
 
                                                 'Verificamos si desea o no abrir el documento generado a continuación del reporte impreso
                                                 If Me.logAbrirDocumento Then
@@ -273,7 +273,7 @@ Namespace Formularios.Ventas
                                     End If
                                 End If
 
-                                Reportes.IniciaReporte(Int(CallByName(Me.cbxTiposMovimientos.SelectedItem, a.ag.ily, CallType.Get)), , Me, strSQL)
+                                Módulos.Reportes.IniciaReporte(Int(CallByName(Me.cbxTiposMovimientos.SelectedItem, a.ag.ily, CallType.Get)), , Me, strSQL)
                             End If
                         End If
 

@@ -24,7 +24,7 @@ Namespace Formularios.Ventas
         Private WithEvents ctrCliente As SearchTextBoxX
         Friend WithEvents ctrEstatusImpresión As FlashLabelX
         Friend WithEvents ctrEtiquetaOrganización As LabelX
-        Friend WithEvents ctrFechaDocumento As DateTimeInput
+        Friend WithEvents ctrFechaDocumento As DateTimeAdv.DateTimeInput
         Friend WithEvents ctrEtiquetaÚltimaReimpresión As LabelX
         Private WithEvents ctrEtiquetaIGVPorcentaje As LabelX
         Friend WithEvents ctrIGVPorcentaje As TextBoxX
@@ -36,7 +36,7 @@ Namespace Formularios.Ventas
 #End Region
 #Region "Declaraciones de SubRutinas"
         <System.Diagnostics.DebuggerStepThrough()>
-        Private Sub InitializeComponent() Handles MyBase.Load
+        Private Sub InitializeComponent()
             Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Movimientos))
             Me.ctrPanelTítulo = New DevComponents.DotNetBar.PanelEx()
             Me.ctrBotónAceptar = New DevComponents.DotNetBar.ButtonX()

@@ -287,9 +287,8 @@ Partial Public Class Vendedores
     ''' worker.
     ''' </summary>
     Private Sub ctrButtonAceptar_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' sender.Tag is resolved late-bound. The sender's Tag must expose Enabled, or this line
-        ' fails at run time.
-        If Not sender.Tag.Enabled Then Exit Sub
+        ' sender is resolved late-bound: a disabled sender does nothing.
+        If Not sender.Enabled Then Exit Sub
 
         If Me.DatabaseAcción <> DatabaseAcciónEnum.Nuevo AndAlso ctrTextBoxEmpleadoCódigo.Text.Trim.Length = 0 Then
             objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.VENVEN, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.INICIAL, "Empleado", 0, "", False), ZenriTor.JALRINIX.Database.Módulos.Ventas.Vendedores.Registro)

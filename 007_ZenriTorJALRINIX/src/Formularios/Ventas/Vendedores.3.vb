@@ -50,7 +50,7 @@ Partial Public Class Vendedores
 
     Private Sub ctrControles_ValueChanged(ByVal e As Object, ByVal o As EventArgs)
 
-        If Not CBool(Not e.Changing) Then
+        If Not CBool(e.Bloqueado) Then
 
             Modificado = True
 
@@ -84,7 +84,7 @@ Partial Public Class Vendedores
     End Sub
 
     Private Sub ctrSaveBar_ItemClick(ByVal e As Object, ByVal o As EventArgs)
-        If Not CBool(Not e.IsMouseDown) Then
+        If Not CBool(e.Bloqueado) Then
 
             ' The same handler serves both the save and the cancel buttons.
             If e Is ctrSaveBar Then

@@ -37,6 +37,5 @@ Partial Public Class Vendedores
     ''' Replacing the instance moves those handlers to the new object.
     ''' </summary>
     Private WithEvents objRegistro As ZenriTor.JALRINIX.Database.Módulos.Ventas.Vendedores.Registro
-    Private refresh As Object
 End Class
 End Namespace

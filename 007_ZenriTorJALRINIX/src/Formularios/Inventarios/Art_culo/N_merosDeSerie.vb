@@ -21,7 +21,7 @@ Public Class NúmerosDeSerie
     ''' Must be set before Load, which reads LongitudDeSeries; the lookup query also uses its
     ''' Código.
     ''' </summary>
-    Public WithEvents objRegistro As Registro
+    Public WithEvents objRegistro As Database.Módulos.Inventarios.Artículos.Registro
 
     ''' <summary>
     ''' Filled only by the Guardar branch, which appends without clearing, so reusing the same

@@ -220,7 +220,7 @@ Partial Class NúmerosDeSerieConsecutivos
         Me.ctrAyuda.Symbol = Global.ZenriTor.JALRINIX.My.Resources.Resources.hand
         Me.ctrAyuda.SymbolSize = 13.0!
         Me.ctrAyuda.TabIndex = 5
-        Me.ctrAyuda.Text = Global.ZenriTor.JALRINIX.My.Resources.Resources.Ayuda
+        Me.ctrAyuda.Text = Global.ZenriTor.JALRINIX.My.Resources.Recursos.Ayuda
         Me.ctrAyuda.Visible = False
         '
         'ctrCancelar

@@ -122,7 +122,7 @@ Public Class NúmerosDeSerieConsecutivos
     End Sub
 
     Private Sub ctrNúmeroDeSerie_GotFocus(sender As Object, e As EventArgs) Handles ctrNúmeroDeSerie.GotFocus
-        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Controles.PasswordTextBoxX Then
+        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
             ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Nuevo.Length, 0) + " de " + FormatNumber(sender.MaxLength, 0)
             If Not ctrStatusBarCaracteresDisponibles.Visible Then
                 ctrStatusBarCaracteresDisponibles.Visible = True

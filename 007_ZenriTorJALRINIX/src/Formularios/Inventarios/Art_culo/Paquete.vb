@@ -6,6 +6,8 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Inventarios.Artículo
 ''' <summary>
@@ -32,7 +34,7 @@ Public Class Paquete
     ''' </summary>
     ''' <remarks></remarks>
     Private WithEvents objColección As Kits.Colección
-    Private WithEvents objConfiguraciónInventarios As Configuración.Parámetros.Registro
+    Private WithEvents objConfiguraciónInventarios As Database.Módulos.Inventarios.Configuración.Parámetros.Registro
 
 #End Region
 
@@ -47,10 +49,10 @@ Public Class Paquete
         InicializaControles()
         ' The search icon is shrunk to 12 by 12 pixels, and it is recolored with the style's
         ' SymbolColor only when the style defines one.
-        ctrArtículo.ButtonCustom.Image = Funciones.Imágenes.Resize(My.Resources.ICONO_BUSCAR_PNG, 12, 12)
+        ctrArtículo.ButtonCustom.Image = Core.Funciones.Imágenes.Resize(My.Resources.ICONO_BUSCAR_PNG, 12, 12)
         objEstiloAtributo = GetEstiloAtributo(ctrEstiloProvider.GetEstilo(ctrArtículo), "SymbolColor")
         If objEstiloAtributo IsNot Nothing Then
-            ctrArtículo.ButtonCustom.Image = Funciones.Imágenes.ChangeColor(ctrArtículo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objEstiloAtributo, Color), True)
+            ctrArtículo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(ctrArtículo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objEstiloAtributo, Color), True)
         End If
     End Sub
 
@@ -441,7 +443,7 @@ Public Class Paquete
         ' Empty text opens the search dialog on the UI thread. Any other text is looked up in the
         ' background.
         If ctrArtículo.Text.Trim().Length = 0 Then
-            Dim objEncontrado As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.INVART, Enumeraciones.ModificadoresSqlEnum.Todos, "Búsqueda de artículos", 0, Constantes.CampoVacío, False)
+            Dim objEncontrado As Object = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.INVART, Core.Database.Enumeraciones.ModificadoresSqlEnum.Todos, "Búsqueda de artículos", 0, Constantes.CampoVacío, False)
             If objEncontrado IsNot Nothing Then
                 ctrArtículo.RegistroSeleccionado = objEncontrado
                 ctrArtículo_RegistroChanged(ctrArtículo, objEncontrado)
@@ -571,7 +573,7 @@ Public Class Paquete
                 Case BackgroundWorker.OperacionesEnum.CargandoInformación
                     ' These fields are filled on the worker thread and read later by
                     ' RunWorkerCompleted on the UI thread.
-                    objConfiguraciónInventarios = New Configuración.Parámetros.Registro()
+                    objConfiguraciónInventarios = New Database.Módulos.Inventarios.Configuración.Parámetros.Registro()
                     objColección = New Database.Módulos.Inventarios.Kits.Colección
                     objConfiguraciónInventarios.FillRecord(Nothing)
                     ' The package code is escaped because it is placed inside single quotes in the

@@ -61,8 +61,9 @@ Inherits Estructura
                 If GruposUsuario.Trim <> "" Then Parámetros = Parámetros.Replace(Constantes.Caracteres.SeparadorAcciones & Constantes.AcciónGrupoUsuarios & Constantes.Caracteres.SeparadorNombreParams & GruposUsuario & Constantes.Caracteres.SeparadorAcciones, "")
 
                 ' The replacement takes effect only if what is left of the local copy still
-                ' appears as one contiguous run inside Me.Parámetros.
-                Me.Parámetros = Me.Parámetros.Replace(Parámetros, RegGrupoUsuarios.Parámetros)
+                ' appears as one contiguous run inside Me.Parámetros; with nothing left (a user with no rights of
+                ' its own) the group's parameters follow the kept entries.
+                If Parámetros = "" Then Me.Parámetros &= RegGrupoUsuarios.Parámetros Else Me.Parámetros = Me.Parámetros.Replace(Parámetros, RegGrupoUsuarios.Parámetros)
 
             End With
         End If

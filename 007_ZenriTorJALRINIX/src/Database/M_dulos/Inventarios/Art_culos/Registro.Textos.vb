@@ -62,7 +62,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         Private Const kcf As String = "iart_cod"
         ' Condiciones con que se buscan el artículo, sus kits y sus márgenes (el valor se escapa y cierra con cadenaComillaSimple).
         Private Const cadenaBR As String = "iart_cod='"
-        Private Const cadenaTW As String = "ikit_com='"
+        Private Const cadenaTW As String = "ikit_art='"
         Private Const cadenaKW As String = "ikit_com='"
         Private Const cadenaPST As String = "(ilm_cat='Clasificación' AND ilm_cod='"
         Private Const cadenaPSU As String = "') OR (ilm_cat='Artículo' AND ilm_cod='"

@@ -26,10 +26,12 @@ Namespace Database.Módulos.Inventarios.Kits
         Public Const KeyFieldsForFindRecord As String = Estructura.ListaCamposForFindRecord
         ' Sentencias.
         Public Const SentenciaSelect As String = "SELECT "
-        Public Const SentenciaFrom As String = " FROM invkit LEFT JOIN invart ON iart_cod=ikit_com"
+        ' invkit también da sus columnas con los nombres Artículo y Renglón, con que Artículo/Paquete filtra y ordena los componentes.
+        Public Const SentenciaFrom As String = " FROM (SELECT invkit.*,ikit_art AS Artículo,ikit_ren AS Renglón FROM invkit) invkit LEFT JOIN invart ON iart_cod=ikit_com"
         Public Const SentenciaFromForFindRecord As String = " FROM invkit"
         Public Const SentenciaInsert As String = "INSERT INTO invkit (ikit_art,ikit_ren,ikit_can,ikit_com) VALUES (@ikit_art,@ikit_ren,@ikit_can,@ikit_com)"
-        Public Const SentenciaDelete As String = "DELETE FROM invkit WHERE ikit_art=@ikit_art AND ikit_ren=@ikit_ren"
+        ' Sirve también a Colección.UpdateRecords, que sólo da @ikit_art (borra los componentes del paquete antes de insertarlos).
+        Public Const SentenciaDelete As String = "DELETE FROM invkit WHERE ikit_art=@ikit_art"
         ' Cada asignación termina en la coma que GetSentenciaUpdate quita de la última.
         Public Const SentenciaSet As String = "UPDATE invkit SET "
         Public Const AsignaClaveArtículo As String = "ikit_art=@ikit_art,"

@@ -8,6 +8,11 @@ Namespace Database.Módulos.Sat.FormaDePago
             Return FillRecords(Parámetros)
         End Function
 
+        ''' <summary>Lo mismo, con el nombre que usa Formularios/Especiales/InformaciónTimbradoPago.</summary>
+        Public Function GetData(Optional ByVal Parámetros As ZenriTor.Core.Database.Parámetros = Nothing) As Integer
+            Return FillRecords(Parámetros)
+        End Function
+
         ''' <summary>Formas de pago cargadas.</summary>
         Public ReadOnly Property Recuento As Integer
             Get

@@ -12,5 +12,12 @@ Namespace Database.Módulos.Ventas.Clientes
             ''' <summary>La segunda columna de la lista al consultar: dónde está el cliente (su ciudad).</summary>
             Public ReadOnly Property Ubicación As String = Database.Textos.Ciudad
         End Class
+
+        ''' <summary>Columnas con que Ventas/ClientesResumido.vb arma sus WHERE y ORDER BY (Código.ToString() es la columna).</summary>
+        Public NotInheritable Class _Fields
+            Public Const Código As String = "vcli_cod"
+            Public Const NombreFiscal As String = "vcli_nom_fis"
+            Public Const NombreComercial As String = "vcli_nom_com"
+        End Class
     End Class
 End Namespace

@@ -1,0 +1,37 @@
+' Especiales InformaciónTimbradoPago (007, helper "Cooperativas, WhatsApp y SAT"): lo que el formulario nombra
+' y ningún archivo declara, escrito a partir de sus nombres y usos.
+Namespace Formularios.Especiales
+
+    Partial Public Class InformaciónTimbradoPago
+
+        Private NotInheritable Class Traducción
+            Public NotInheritable Class IdiomaActual
+                Public Const Cadena_Vacía As String = ""
+                ''' <summary>Atributo de estilo con el color del botón de búsqueda.</summary>
+                Public Const Estilos_ButtonCustomForeColorChanged As String = "ButtonCustomForeColorChanged"
+                ''' <summary>Título del selector de formas de pago.</summary>
+                Public Const CienPorCiento As String = "100%"
+                ''' <summary>Entre los caracteres escritos y los máximos ("3 de 10").</summary>
+                Public Const Cadena_Separador As String = " de "
+                ''' <summary>La búsqueda arma "(clave=clave)": trae todas las formas de pago (ver el selector).</summary>
+                Public Const Cadena_Inicio_Parentesis As String = "("
+                Public Const Igualdad As String = "="
+                Public Const Cadena_Fin_Paréntesis As String = ")"
+            End Class
+        End Class
+
+        Private NotInheritable Class ConstantesDatabase
+            Public NotInheritable Class UnidadMedida
+                ''' <summary>Orden de la búsqueda de formas de pago (satforpag): su clave.</summary>
+                Public Const ColumnasDefault As String = "sfpa_cod"
+            End Class
+            ''' <summary>Columnas del selector: propiedades del registro de forma de pago.</summary>
+            Public NotInheritable Class SATFORPAG
+                Public Const Clave As String = "Código"
+                Public Const Descripcion As String = "Nombre"
+            End Class
+        End Class
+
+    End Class
+
+End Namespace

@@ -1,0 +1,82 @@
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+
+''' <summary>
+''' Las pantallas abiertas como las abre el menú de la ventana principal (Aplicaciones.EjecutaAplicación
+''' con la clave de la entrada), detrás de la licencia: el estado global es el que deja el arranque
+''' (tarea 1 del splash: aplicaciones y espacio de nombres raíz; la licencia como la deja el rechazo;
+''' conexión, sucursal 01 y usuario ADMIN de la base sembrada por sql/crear-base.sh).
+''' </summary>
+Public Class InicioTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        ' Tarea 1 del splash: la lista de aplicaciones y el espacio de nombres con que EjecutaAplicación
+        ' arma el tipo de cada pantalla (el del programa, no el del ejecutor de pruebas). El arranque la
+        ' llena una vez; otra clase de pruebas puede haberla llenado ya.
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        With VariablesGlobales.EstructuraGlobal
+            .Licencia = New Licencia.DatosLicencia With {.EsDemostrativo = True}
+            .MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+            .SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+            .UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        End With
+    End Sub
+
+    ' Las pantallas del menú se abren modales: un temporizador del mismo hilo hace lo que haría el
+    ' usuario con la primera ventana modal que aparece y la cierra.
+    Private Shared Function Abrir(Clave As String, Referencias As Aplicaciones.Referencias, Usuario As Action(Of Form)) As Object
+        Dim Hecho As Boolean = False
+        Using Reloj As New Timer With {.Interval = 300}
+            AddHandler Reloj.Tick, Sub()
+                                       If Hecho Then Return
+                                       Dim Ventana = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Modal AndAlso F.Visible)
+                                       If Ventana Is Nothing Then Return
+                                       Hecho = True
+                                       Usuario(Ventana)
+                                   End Sub
+            Reloj.Start()
+            Return Aplicaciones.EjecutaAplicación(Clave, Referencias:=Referencias)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LaClaveDelMenúAbreSuPantalla()
+        Dim Abierta As Form = Nothing
+        Abrir("GENEMP", Nothing, Sub(Ventana)
+                                     Abierta = Ventana
+                                     Ventana.Close()
+                                 End Sub)
+        Assert.NotNull(Abierta)
+        Assert.IsType(Of ZenriTor.JALRINIX.Formularios.Generales.Empresa)(Abierta)
+        Assert.Equal("GENEMP", DirectCast(Abierta, ZenriTor.Core.Forms.Templates.CatalogForm).ClaveAutorizada)
+    End Sub
+
+    ''' <summary>
+    ''' NPCOMENTARIOS: la captura recibe el texto de Referencias.Objeto y, aceptada, EjecutaAplicación
+    ''' devuelve el texto corregido; cancelada, devuelve el texto original.
+    ''' </summary>
+    <Fact>
+    Public Sub LosComentariosDevuelvenElTextoAceptado()
+        Dim Mostrado As String = Nothing
+        Dim Aceptado = Abrir("NPCOMENTARIOS", New Aplicaciones.Referencias With {.Objeto = "Pago a 30 días"},
+                             Sub(Ventana)
+                                 Dim Caja = Ventana.Controls.Find("ctrComentarios", True).Single()
+                                 Mostrado = Caja.Text
+                                 Caja.Text = "Pago a 45 días"
+                                 DirectCast(Ventana.Controls.Find("ctrGuardar", True).Single(), Button).PerformClick()
+                             End Sub)
+        Assert.Equal("Pago a 30 días", Mostrado)
+        Assert.Equal("Pago a 45 días", Aceptado)
+
+        Dim Cancelado = Abrir("NPCOMENTARIOS", New Aplicaciones.Referencias With {.Objeto = "Contado"},
+                              Sub(Ventana)
+                                  Ventana.Controls.Find("ctrComentarios", True).Single().Text = "Otro texto"
+                                  DirectCast(Ventana.Controls.Find("ctrCancelar", True).Single(), Button).PerformClick()
+                              End Sub)
+        Assert.Equal("Contado", Cancelado)
+    End Sub
+
+End Class
