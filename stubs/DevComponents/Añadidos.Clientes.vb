@@ -5,3 +5,23 @@ Namespace DevComponents.DotNetBar
         Inherits System.Windows.Forms.Panel
     End Class
 End Namespace
+
+' The flag 007's Ventas/ClientesResumido window reads late-bound on a text box before handling a change of
+' its text: whether the user changed the text (TextBoxBase.Modified), so the program's own settings of the
+' text (the designer's mask, clearing the fields) leave the window's state alone.
+Namespace DevComponents.DotNetBar.Controls
+    Partial Public Class TextBoxX
+        Public ReadOnly Property ModificarEstadoDeControles As Boolean
+            Get
+                Return Modified
+            End Get
+        End Property
+    End Class
+    Partial Public Class MaskedTextBoxAdv
+        Public ReadOnly Property ModificarEstadoDeControles As Boolean
+            Get
+                Return Modified
+            End Get
+        End Property
+    End Class
+End Namespace

@@ -42,6 +42,15 @@ Namespace DevComponents.DotNetBar
         ''' </summary>
         Public Property HandleNotValidated As Boolean = True
         ''' <summary>
+        ''' Lo lee Inventarios/Artículo/ListaDePrecios (en tiempo de ejecución) antes de atender el clic de sus botones:
+        ''' el botón atiende el clic mientras está habilitado (ver Procesando).
+        ''' </summary>
+        Public ReadOnly Property IsPopupMenu As Boolean
+            Get
+                Return Enabled
+            End Get
+        End Property
+        ''' <summary>
         ''' Lo lee Inventarios/Artículo/NúmerosDeSerieConsecutivos (en tiempo de ejecución) antes de atender el clic:
         ''' el botón atiende el clic mientras está habilitado (como el "If Not sender.Enabled" de las demás pantallas).
         ''' </summary>

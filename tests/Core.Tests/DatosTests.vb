@@ -18,6 +18,12 @@ Public Class DatosTests
     End Sub
 
     <Fact>
+    Public Sub Consulta_ConWherePropioUneConAnd()
+        Assert.Equal("SELECT a FROM t WHERE x=1 AND y=2", Funciones.GetSentenciaSelect("SELECT a FROM t WHERE x=1", New Parámetros With {.Where = "y=2"}))
+        Assert.Equal("SELECT a FROM (SELECT a FROM u WHERE x=1) t WHERE y=2", Funciones.GetSentenciaSelect("SELECT a FROM (SELECT a FROM u WHERE x=1) t", New Parámetros With {.Where = "y=2"}))
+    End Sub
+
+    <Fact>
     Public Sub Consulta_ConParámetrosOrdenaYPagina()
         Dim Conexión = MySqlConexión.GetConexión(Base.CadenaBase)
         Dim Sentencia = Funciones.GetSentenciaSelect("SELECT cli_cod, cli_nom FROM clientes",

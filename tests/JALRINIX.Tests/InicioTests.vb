@@ -31,9 +31,13 @@ Public Class InicioTests
         Dim Hecho As Boolean = False
         Using Reloj As New Timer With {.Interval = 300}
             AddHandler Reloj.Tick, Sub()
-                                       If Hecho Then Return
-                                       Dim Ventana = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Modal AndAlso F.Visible)
+                                       Dim Ventana = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible)
                                        If Ventana Is Nothing Then Return
+                                       If Hecho Then
+                                           ' Un aviso que la pantalla abra al cerrarse se cierra también.
+                                           Ventana.DialogResult = DialogResult.Yes
+                                           Return
+                                       End If
                                        Hecho = True
                                        Usuario(Ventana)
                                    End Sub

@@ -261,4 +261,41 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaListaDePreciosDelArtículoGuardaSuPrecioEnCadaLista()
+        Ejecutar("INSERT IGNORE INTO invlisprenam (ilpn_cod, ilpn_nom, ilpn_mar, ilpn_tip) VALUES (1, 'LISTA 1', 0, 0)")
+        Ejecutar("DELETE FROM invlispre WHERE ilpr_art='T8L'")
+        Ejecutar("DELETE FROM invart WHERE iart_cod='T8L'")
+        Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_fac_con, iart_cos) VALUES ('T8L', '', 'ARTICULO T8L', 'PZA', 1, 80)")
+        Ejecutar("INSERT INTO invlispre (ilpr_cod, ilpr_art, ilpr_pre) VALUES (1, 'T8L', 100)")
+        ' Como la abre Artículos (INVARTPRE) para un artículo en edición, con su costo.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.ListaDePrecios With {
+            .objRegistro = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T8L", .Nombre = "ARTICULO T8L"},
+            ._Costo = 80, .ClaveAutorizada = "INVARTPRE", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar}
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim Listado = CType(Control(Pantalla, "ctrListado"), DevComponents.AdvTree.AdvTree)
+            Esperar(Function() Listado.Nodes.Count > 0)
+            Dim Lista1 = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Single(Function(n) CType(n.Tag, ZenriTor.JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro).Código = 1)
+            ' Precio 100 sobre costo 80: utilidad 20, 25 %.
+            Assert.Equal(100.0, CDbl(Lista1.Cells(1).Text))
+            Assert.Equal(25.0, CDbl(Lista1.Cells(3).Text), 6)
+            ' El precio que captura el usuario en la lista 1.
+            Lista1.Cells(1).Text = "150"
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            Assert.True(Pantalla.DialogResult = DialogResult.Yes, String.Join(" | ", Avisos))
+            Assert.Equal(150D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art='T8L'")))
+            Assert.Equal("LISTA 1", CStr(Ejecutar("SELECT ilpn_nom FROM invlisprenam WHERE ilpn_cod=1")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invlispre WHERE ilpr_art='T8L'")
+            Ejecutar("DELETE FROM invart WHERE iart_cod='T8L'")
+        End Try
+    End Sub
+
 End Class

@@ -132,4 +132,31 @@ Public Class SatFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaInformaciónDelTimbradoTomaLasClavesSatYPideUnUUIDCompleto()
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Especiales.InformaciónTimbradoFactura With {.ClaveAutorizada = "VENDOC"}
+        Try
+            Pantalla.Show()
+            ' Cada clave escrita trae su nombre del catálogo SAT.
+            For Each Caso In {"ctrMétodoDePago|PUE|Pago en una sola exhibición", "ctrFormaDePago|03|Transferencia electrónica de fondos", "ctrUsoDelCFDI|G03|Gastos en general"}
+                Dim Partes = Caso.Split("|"c)
+                Dim Caja = Control(Pantalla, Partes(0)), Nombre = Control(Pantalla, Partes(0) & "Nombre")
+                Esperar(Function() Caja.Enabled)
+                Caja.Text = Partes(1)
+                Caja.PerformButtonCustomClick()
+                Esperar(Function() Partes(2).Equals(Nombre.Text))
+                Assert.Equal(Partes(2), Nombre.Text)
+            Next
+            ' El UUID a sustituir es opcional, pero si se escribe debe estar completo (36 caracteres).
+            Dim UUID = Control(Pantalla, "ctrUUIDASustituir"), Guardar = Control(Pantalla, "ctrGuardar")
+            Esperar(Function() UUID.Enabled)
+            UUID.Text = "0B3F2D6E-5A1C-4E8B-9D7F-2C4A6E8B0D1"
+            Assert.False(Guardar.Enabled)
+            UUID.Text = "0B3F2D6E-5A1C-4E8B-9D7F-2C4A6E8B0D1F"
+            Assert.True(Guardar.Enabled)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
 End Class

@@ -31,7 +31,7 @@ Public Class CatalogForm
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
         Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
-        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna : Lista = DatabaseList ' Inventarios (007)
+        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna : Lista = DatabaseList : Aplicar = Ninguna ' Inventarios (007)
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
         Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
         Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)

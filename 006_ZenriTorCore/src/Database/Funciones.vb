@@ -26,7 +26,7 @@ Namespace Database
                     If Servidor = ServidoresEnum.SqlServer AndAlso .NúmeroRegistros > 0 AndAlso .Desplazamiento = 0 Then
                         Resultado = InsertarTrasSelect(Resultado, "TOP " & .NúmeroRegistros & " ")
                     End If
-                    If Not String.IsNullOrWhiteSpace(.Where) Then Resultado &= " WHERE " & .Where.Trim
+                    If Not String.IsNullOrWhiteSpace(.Where) Then Resultado &= If(TieneWhere(Resultado), " AND ", " WHERE ") & .Where.Trim
                     If Not String.IsNullOrWhiteSpace(.GroupBy) Then Resultado &= " GROUP BY " & .GroupBy.Trim
                     If Not String.IsNullOrWhiteSpace(.Having) Then Resultado &= " HAVING " & .Having.Trim
                     If Not String.IsNullOrWhiteSpace(.OrderBy) Then Resultado &= " ORDER BY " & .OrderBy.Trim
@@ -49,6 +49,21 @@ Namespace Database
         Public Shared Function ExisteColumna(Lector As System.Data.IDataRecord, Columna As String) As Boolean
             For i As Integer = 0 To Lector.FieldCount - 1
                 If String.Equals(Lector.GetName(i), Columna, StringComparison.OrdinalIgnoreCase) Then Return True
+            Next
+            Return False
+        End Function
+
+        ''' <summary>Indica si la sentencia ya trae su propio WHERE fuera de paréntesis (las condiciones se unen con AND).</summary>
+        Private Shared Function TieneWhere(Sentencia As String) As Boolean
+            Dim Nivel As Integer = 0
+            For i As Integer = 0 To Sentencia.Length - 5
+                Select Case Sentencia(i)
+                    Case "("c : Nivel += 1
+                    Case ")"c : Nivel -= 1
+                    Case Else
+                        If Nivel = 0 AndAlso String.Compare(Sentencia, i, "WHERE", 0, 5, StringComparison.OrdinalIgnoreCase) = 0 AndAlso
+                           (i = 0 OrElse Char.IsWhiteSpace(Sentencia(i - 1))) AndAlso (i + 5 = Sentencia.Length OrElse Char.IsWhiteSpace(Sentencia(i + 5))) Then Return True
+                End Select
             Next
             Return False
         End Function

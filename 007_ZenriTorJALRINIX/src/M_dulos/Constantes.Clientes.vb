@@ -20,12 +20,13 @@ Namespace Módulos
         Public Const MensajeInicial As String = "Listo"
         ''' <summary>Pregunta al cerrar con cambios sin grabar.</summary>
         Public Const MensajeCerrando As String = "Hay cambios sin grabar. ¿Desea cerrar la ventana?"
-        ''' <summary>Piezas de los WHERE de ClientesResumido: columna, AndEqual, valor y TextoComillaSimple (código exacto);
-        ''' columna, Like, valor y TextoComillaSimple, unidas por AndLike y cerradas por TextoParéntesisDer.</summary>
+        ''' <summary>Piezas de los WHERE de ClientesResumido. Código exacto: columna, AndEqual, valor, TextoComillaSimple.
+        ''' Búsqueda: tres veces columna, Like, valor y TextoComillaSimple, unidas por AndLike y cerradas por un solo
+        ''' TextoParéntesisDer: "vcli_cod LIKE CONCAT('%','x','%') OR … OR vcli_nom_com LIKE CONCAT('%','x')".</summary>
         Public Const AndEqual As String = "='"
         Public Const TextoComillaSimple As String = "'"
-        Public Const [Like] As String = " LIKE '%"
-        Public Const AndLike As String = " OR "
+        Public Const [Like] As String = " LIKE CONCAT('%','"
+        Public Const AndLike As String = ",'%') OR "
         Public Const TextoParéntesisDer As String = ")"
         ''' <summary>Último carácter del primer código que se propone cuando no hay código anterior: "0000000001".</summary>
         Public Const TextoFolioConfiguraciónInválido As String = "1"

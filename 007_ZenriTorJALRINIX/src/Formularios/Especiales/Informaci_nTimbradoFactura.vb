@@ -397,15 +397,15 @@ Public Class InformaciónTimbradoFactura
                     ' Matches an exact code or any description containing the text. For example,
                     ' typing PU queries Código = 'PU' OR Descripción LIKE '%PU%'. EscapeString
                     ' escapes quotes in the typed text before it goes into the literal.
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "Código = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "' OR Descripción LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "%'", .OrderBy = Configuraciones.orMétodoDePagoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "smpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "' OR smpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "%'", .OrderBy = Configuraciones.orMétodoDePagoSAT})
 
                 Case OperacionesEnum.GetFormaDePagoSAT
                     Argumento.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.FormaDePago.Colección()
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "Código = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "' OR Descripción LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "%'", .OrderBy = Configuraciones.orFormaDePagoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "sfpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "' OR sfpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "%'", .OrderBy = Configuraciones.orFormaDePagoSAT})
 
                 Case OperacionesEnum.GetUsoSAT
                     Argumento.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.Uso.Colección()
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "Código = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "' OR Descripción LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "%'", .OrderBy = Configuraciones.orUsoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "suso_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "' OR suso_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "%'", .OrderBy = Configuraciones.orUsoSAT})
 
             End Select
 

@@ -21,7 +21,7 @@ Namespace Formularios.Ventas
         ''' come from the Argumentos in e.Result, and the branch below is chosen by
         ''' Argumentos.Operación.
         ''' </summary>
-        Private Sub BackgroundWorker_Completed(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles objRegistro.EstatusChanged, Me.FormClosing
+        Private Sub BackgroundWorker_Completed(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
 
 #Region "Procesa el objeto e.Results"
 

@@ -113,7 +113,7 @@ Private Sub Documentos_Load(ByVal sender As System.Object, ByVal e As System.Eve
         End If
     End Sub
 
-    Private Sub Documentos_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress, Me.ToolBarItemActionChange
+    Private Sub Documentos_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter is consumed here so it never reaches the control; in the header fields it steps
         ' focus forward like Tab.
         If e.KeyChar = Convert.ToChar(Keys.Return) Then
@@ -212,7 +212,7 @@ Private Sub Documentos_Load(ByVal sender As System.Object, ByVal e As System.Eve
     ''' Closing works as a step back. Each pending state moves one level up and cancels the close,
     ''' and only states that reach Case Else let the window actually close.
     ''' </summary>
-    Private Sub Documentos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing, objRegistro.EstatusChanged
+    Private Sub Documentos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This check comes first so that no state changes while the background worker is still
         ' running.
         If bgwSlave.IsBusy Then

@@ -172,7 +172,7 @@ Namespace Formularios.Ventas
             End With
         End Sub
 
-        Private Sub advátNodos_AfterNodeSelect(Optional e As Integer = -1) Handles Me.FormClosing
+        Private Sub advátNodos_AfterNodeSelect(Optional e As Integer = -1)
             Dim descuentoretisr As Double = 0
             Dim descuentoretiva As Double = 0
 
@@ -261,7 +261,7 @@ Namespace Formularios.Ventas
             nudGranTotal.Value = CDbl(FormatNumber(nudSubTotal.Value, 2)) - CDbl(FormatNumber(nudDescuentoPorcentual.Value, 2)) + CDbl(FormatNumber(nudImpuestoTrasladado.Value, 2)) - CDbl(FormatNumber(nudImpuestoRetenidoISR.Value, 2)) - CDbl(FormatNumber(nudImpuestoRetenidoIVA.Value, 2))
         End Sub
 
-        Private Sub advátNodos_AfterNodeSelect(e As String) Handles objRegistro.EstatusChanged
+        Private Sub advátNodos_AfterNodeSelect(e As String)
             Try
                 ' Any exception here is ignored, so a status change never interrupts the caller.
                 Me.ChangeNotificación(IIf(e.EndsWith(""), e, e & ""))

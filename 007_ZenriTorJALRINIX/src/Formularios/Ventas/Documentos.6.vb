@@ -7,7 +7,7 @@ Namespace Formularios.Ventas
     Partial Public Class Documentos
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-        Private Sub ctrTemBar_ToolBarItemActionChange(ByVal Tag As String) Handles Me.ToolBarItemActionChange, Me.KeyDown, Me.KeyPress
+        Private Sub ctrTemBar_ToolBarItemActionChange(ByVal Tag As String) Handles Me.ToolBarItemActionChange
             'Se agrega el buscar la preCotizacion
             Select Case Tag
                 Case ctrToolItemPrint.Tag
@@ -120,7 +120,7 @@ Namespace Formularios.Ventas
             ChangeNotificación(Módulos.Constantes.MensajeEsperandoSelección)
         End Sub
 
-        Private Sub Búsqueda_EstatusChanged(ByVal sender As Object, ByVal RegistroAnterior As Object) Handles objRegistro.EstatusChanged, Me.FormClosing
+        Private Sub Búsqueda_EstatusChanged(ByVal sender As Object, ByVal RegistroAnterior As Object)
             Select Case True
                 Case sender Is objRegistro
                     ' An unmodified control exits early and is not marked as validated below.

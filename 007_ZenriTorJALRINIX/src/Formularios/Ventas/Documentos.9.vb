@@ -15,7 +15,7 @@ Partial Public Class Documentos
     Private gmf As Integer
 
 
-    Private Sub bgwProcesos_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles objRegistro.EstatusChanged, Me.FormClosing
+    Private Sub bgwProcesos_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
         Dim argumentos As Clases.BackgroundWorker.Argumentos = CType(e.Argument, Clases.BackgroundWorker.Argumentos)
         Try
             Select Case argumentos.Operación

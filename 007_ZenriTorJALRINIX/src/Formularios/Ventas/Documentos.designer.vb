@@ -3,7 +3,7 @@ Partial Class Documentos
     Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As New System.ComponentModel.ComponentResourceManager(GetType(Documentos))
         Me.ShadowPanel2 = New DevComponents.DotNetBar.PanelEx()

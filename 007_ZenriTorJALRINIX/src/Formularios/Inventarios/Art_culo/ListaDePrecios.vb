@@ -68,7 +68,7 @@ Namespace Formularios.Inventarios.Artículo
                 ctrGuardar.Text = Módulos.Constantes.Guardar
             End If
             ' The option is read from the Windows registry and is False when absent.
-            PreciosConIVA = Core.Funciones.Registro.Windows.Leer(Core.Aplicación.RegistroWindows.Path & Módulos.Constantes.RutaOpcionesUsuario & EstructuraGlobal.DirectorioRegEdit, Database.Módulos.Generales.Parámetros.Listados.ListaDePrecios.Constantes.ContPreciosConIVA, False)
+            PreciosConIVA = Core.Funciones.Registro.Windows.Leer(Core.Aplicación.RegistroWindows.Path & Módulos.Constantes.RutaOpcionesUsuario & EstructuraGlobal.DirectorioRegEdit, Database.Módulos.Contabilidad.ValidarUUID.KeyText, False)
             If PreciosConIVA Then
                 ctrInformationItemTítulo.Text &= " - Incluyendo IVA"
                 ctrColumnaPrecio.Text = "Precio (IVA incl)"

@@ -57,13 +57,14 @@ Namespace Database.Módulos.Sat.RégimenFiscal
 End Namespace
 
 Namespace Database.Módulos.Inventarios.ListaDePrecios
-    ''' <summary>Orden de las listas de precios del formulario de Clientes (invlisprenam: nombre; invlispre: precio).</summary>
+    ''' <summary>Orden de las listas de precios del formulario de Clientes (invlisprenam): por nombre y por su número
+    ''' (el "precio" 1, 2, 3… que el cliente guarda en vcli_lis_pre).</summary>
     Public NotInheritable Class Definición
         Public NotInheritable Class Nombre
             Public Const Ascending As String = "ilpn_nom ASC"
         End Class
         Public NotInheritable Class Precio
-            Public Const Ascending As String = "ilpr_pre ASC"
+            Public Const Ascending As String = "ilpn_cod ASC"
         End Class
     End Class
 End Namespace

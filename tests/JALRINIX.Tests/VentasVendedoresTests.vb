@@ -1,0 +1,60 @@
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+
+''' <summary>
+''' La pantalla de vendedores (VENVEN) por su propio código, con el estado global que llenaría el arranque
+''' tras la licencia (conexión, sucursal y usuario de trabajo) sobre la base de sql/crear-base.sh.
+''' </summary>
+Public Class VentasVendedoresTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+    End Sub
+
+    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
+        Return Pantalla.Controls.Find(Nombre, True).Single()
+    End Function
+
+    <Fact>
+    Public Sub AlAgregarUnVendedorLaPantallaDaElCódigoYPideElNombreParaAceptar()
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Ventas.Vendedores With {
+            .ClaveAutorizada = "VENVEN", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar}
+        Try
+            Pantalla.Show()
+            ' Por su lugar en la pantalla: el código, el nombre y el botón Aceptar.
+            Dim Código = Control(Pantalla, "ctrNombreSearchTextBox"), Nombre = Control(Pantalla, "ctrNotasTextBox")
+            Dim Aceptar = Control(Pantalla, "ctrAceptarControlesTextBoxX")
+            Esperar(Function() Código.Enabled)
+            Assert.True(Código.Enabled)
+            Assert.False(Nombre.Enabled)
+            Código.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled)
+            Assert.True(Nombre.Enabled)
+            Assert.False(Código.Enabled)
+            ' Ningún vendedor se puede leer (las sentencias de Vendedores.Registro están vacías desde el primer
+            ' commit): la pantalla propone el primer código, lleno de ceros hasta el ancho del campo.
+            Assert.Equal("0000000001", Código.Text)
+            ' Sin nombre (o sólo espacios) no se puede aceptar; con nombre sí.
+            Nombre.Text = "   "
+            Assert.False(Aceptar.Enabled)
+            Nombre.Text = "VENDEDOR T7"
+            Assert.True(Aceptar.Enabled)
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+End Class
