@@ -35,7 +35,7 @@ Public Class InicioTests
                                        If Ventana Is Nothing Then Return
                                        If Hecho Then
                                            ' Un aviso que la pantalla abra al cerrarse se cierra también.
-                                           Ventana.DialogResult = DialogResult.Yes
+                                           Ventana.Close()
                                            Return
                                        End If
                                        Hecho = True

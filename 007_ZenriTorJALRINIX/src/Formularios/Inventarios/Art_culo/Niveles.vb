@@ -82,7 +82,7 @@ Public Class Niveles
       ' when a real name was given; names over 20 characters become their first 20 plus the
       ' ellipsis text.
       If NombreReferencia.Length > 20 Then
-        ctrStatusBarRegistro.Text = NombreReferencia.Substring(0, 20) & JALRINIX.Textos.ElipsisTresPuntos
+        ctrStatusBarRegistro.Text = NombreReferencia.Substring(0, 20) & Textos.ElipsisTresPuntos
       Else
         ctrStatusBarRegistro.Text = NombreReferencia
       End If
@@ -91,10 +91,10 @@ Public Class Niveles
     End If
 
     'Modificamos el Botón Cambiar al tipo de acción correspondiente
-    If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Agregar Then
+    If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar Then
       Me.ctrGuardar.Symbol = ChrW(Textos.IconoAgregar)
       Me.ctrGuardar.Text = Textos.Agregar
-    ElseIf DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
+    ElseIf DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
       Me.ctrGuardar.Symbol = ChrW(Textos.IconoGuardar)
       Me.ctrGuardar.Text = Textos.Guardar
     End If
@@ -161,7 +161,7 @@ Public Class Niveles
 
       'Verificamos si no fue guardado el último cambio
       If Modificado = True Then
-        With Mensajes.ShowNotSaveMessage(Me, DatabaseCaption, True)
+        With Módulos.Mensajes.ShowNotSaveMessage(Me, DatabaseCaption, True)
           mrResultado = .Resultado
         End With
 
@@ -220,7 +220,7 @@ Public Class Niveles
     ctrDíasAGarantizar.GotFocus
 
     If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse
-       TypeOf sender Is Controles.PasswordTextBoxX Then
+       TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
       ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.MaxLength, 0) & Textos.CaracteresDisponibles & _
                                                FormatNumber(sender.TextLength, 0)
       If ctrStatusBarCaracteresDisponibles.Visible = False Then
@@ -258,7 +258,7 @@ Public Class Niveles
     Modificado = True
 
     If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse
-       TypeOf sender Is Controles.PasswordTextBoxX Then
+       TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
       ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.MaxLength, 0) & Textos.CaracteresDisponibles &
                                                FormatNumber(sender.TextLength, 0)
     End If
@@ -300,9 +300,9 @@ Public Class Niveles
           ' A missing record, or one whose Sucursal still holds NoDisponible, is replaced with a
           ' new one for the working branch.
           objExistencia = New Database.Módulos.Inventarios.Existencias.Registro
-          objExistencia.Sucursal = SucursalDeTrabajo.Código
+          objExistencia.Sucursal = EstructuraGlobal.SucursalDeTrabajo.Código
           ' The item code is taken from objRegistro only when editing.
-          If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
+          If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
             objExistencia.Artículo = objRegistro.Código
           End If
           objExistencia.InicializaRegistro()
@@ -342,14 +342,14 @@ Public Class Niveles
     Try
       Select Case ÁrgsBgw.Operación
         Case Clases.BackgroundWorker.OperacionesEnum.CargandoInformación
-          If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
+          If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
             'Cargamos la existencia
             objExistencia = New Database.Módulos.Inventarios.Existencias.Registro
             With objExistencia
               ' Both codes go through EscaparValor before being placed between Constantes.Par;
               ' together they select the row for this branch and item.
               Dim Parámetros As New Core.Database.Parámetros With {
-              .Where = Constantes.Campo & Constantes.Sucursal & " = " & Constantes.Par & EscaparValor(SucursalDeTrabajo.Código) & Constantes.Par & " AND " &
+              .Where = Constantes.Campo & Constantes.Sucursal & " = " & Constantes.Par & EscaparValor(EstructuraGlobal.SucursalDeTrabajo.Código) & Constantes.Par & " AND " &
                        Constantes.Campo & Constantes.Artículo & " = " & Constantes.Par & EscaparValor(objRegistro.Código) & Constantes.Par}
               .FillRecord(Parámetros)
             End With
@@ -358,7 +358,7 @@ Public Class Niveles
         Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
           ' Only Edit writes to the database; in any other mode the values stay in the public
           ' objExistencia and the form still closes with Yes.
-          If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
+          If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar Then
             objExistencia.UpdateRecord()
           End If
 
@@ -445,7 +445,7 @@ Public Class Niveles
           Me.Cursor = Cursors.Default
 
           'Mostramos el mensaje general de error de delete
-          Mensajes.ShowErrorMessage(CType(ÁrgsBgw.Excepción, MySql.Data.MySqlClient.MySqlException),
+          Módulos.Mensajes.ShowErrorMessage(CType(ÁrgsBgw.Excepción, MySql.Data.MySqlClient.MySqlException),
                                     Me, Constantes.MensajeErrorInesperado)
 
         Else
@@ -462,7 +462,7 @@ Public Class Niveles
     End If
     If ÁrgsBgw.Operación = Clases.BackgroundWorker.OperacionesEnum.Ninguna Then
 
-      DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Cancelar
+      DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Cancelar
       Me.Close()
 
     End If
