@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.Core.Forms.Templates
 
 ''' <summary>
-''' Pantallas de Bancos y Compras (movimientos, tipos de movimiento), abiertas como lo haría EjecutaAplicación
+''' Pantallas de Bancos y Compras (hoy la de movimientos de bancos, BANMOV), abiertas como lo haría EjecutaAplicación
 ''' (el nombre de Aplicaciones.vb y su clave), sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1),
 ''' con el estado global que llenaría el arranque tras la licencia.
 ''' </summary>

@@ -298,4 +298,38 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LosNivelesDelArtículoGuardanMínimoMáximoYDíasEnSuSucursal()
+        Ejecutar("DELETE FROM invexi WHERE iexi_art='T8N'")
+        Ejecutar("INSERT INTO invexi (iexi_suc, iexi_art, iexi_min, iexi_max, iexi_exi, iexi_dia_gar) VALUES ('01', 'T8N', 1, 10, 4, 0)")
+        ' Como la abre Artículos (INVARTSUC) para un artículo en edición.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.Niveles With {
+            .objRegistro = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T8N", .Nombre = "ARTICULO T8N"},
+            .ClaveAutorizada = "INVARTSUC", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar}
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim Máxima As Object = Control(Pantalla, "ctrExistenciaMáxima")
+            Esperar(Function() CDbl(Máxima.Value) = 10)
+            Assert.True(CDbl(Máxima.Value) = 10, String.Join(" | ", Avisos))
+            Control(Pantalla, "ctrExistenciaMínima").Value = 5
+            Máxima.Value = 50
+            Control(Pantalla, "ctrDíasAGarantizar").Value = 7
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            Assert.True(Pantalla.DialogResult = DialogResult.Yes, String.Join(" | ", Avisos))
+            Assert.Equal(5D, CDec(Ejecutar("SELECT iexi_min FROM invexi WHERE iexi_suc='01' AND iexi_art='T8N'")))
+            Assert.Equal(50D, CDec(Ejecutar("SELECT iexi_max FROM invexi WHERE iexi_suc='01' AND iexi_art='T8N'")))
+            Assert.Equal(7, CInt(Ejecutar("SELECT iexi_dia_gar FROM invexi WHERE iexi_suc='01' AND iexi_art='T8N'")))
+            ' Los niveles no tocan la existencia.
+            Assert.Equal(4D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T8N'")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invexi WHERE iexi_art='T8N'")
+        End Try
+    End Sub
+
 End Class

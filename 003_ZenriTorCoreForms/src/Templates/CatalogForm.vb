@@ -31,7 +31,7 @@ Public Class CatalogForm
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
         Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
-        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna : Lista = DatabaseList : Aplicar = Ninguna ' Inventarios (007)
+        Edit = Modificar : Cambiar = Modificar : None = Ninguna : Cerrando = Ninguna : Lista = DatabaseList : Aplicar = Ninguna : Cancelar = Ninguna ' Inventarios (007)
         Borrar = Eliminar : SinAcción = Ninguna ' Ventas (007)
         Paginando = Ninguna : Buscando = Visualizar ' Bancos formularios (007)
         Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)
@@ -43,6 +43,7 @@ Public Class CatalogForm
         Inicial = Ninguna : Cambios = Modificar : SeleccionandoDocumento = DatabaseList ' ClientesResumido (007): Form_Shown tests SeleccionandoDocumento apart from Inicial, Nuevo, Cambios and Eliminar
         Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
+        View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
     End Enum
 
     ''' <summary>
@@ -115,6 +116,7 @@ Public Class CatalogForm
         ListadoDeRegistros = Capturando2 : BusquedaDeRegistro = Capturando2 : AgregarRegistro = Ninguna : EdicionDeRegistro = Capturando1 : EditandoRegistro = Capturando4 ' Ventas Vendedores (007): waiting for a code, reset (= Inicio), editing (= Edición), a salesperson shown read-only
         Browsing = Ninguna : Frisked = Mostrando : Editing = Capturando1 ' Cooperativas (007): Parámetros starts empty (Browsing), shows (Frisked), edits (Editing)
         AgregandoNuevoRegistro = Capturando2 : CargandoObjetoRegistro = Mostrando ' Cooperativas (007): Pescadores tests them apart from Inicializando and Editando
+        Añadir = Ninguna : Inicial = Capturando1 : CapturandoEncabezado = Capturando1 : CapturandoDetalle = Capturando3 : AgregarNuevo = Capturando3 : EdiciónDeDetalles = Capturando3 : Insertando = Capturando3 : Revisando = Capturando6 : Detalle = Capturando6 : HistorialFiscal = Mostrando + 6 : Salir = Mostrando + 7 ' Ventas Documentos (007): header (= Editar/Buscar of .4), lines (= Agregando), a document shown (= Consultando); HistorialFiscal and Salir are set by no piece
     End Enum
 
     ''' <summary>

@@ -53,8 +53,8 @@ Public Class WhatsAppTemplatesEditor
         Me.InicializaControles()
 
         'Obtiene las dimensiones del formulario hijo
-        Dim ScreenAncho As Integer = (Windows.Forms.Screen.FromControl(Mensajes).WorkingArea.Width * 0.9)
-        Dim ScreenAlto As Integer = (Windows.Forms.Screen.FromControl(Mensajes).WorkingArea.Height * 0.9)
+        Dim ScreenAncho As Integer = (Windows.Forms.Screen.FromControl(Me).WorkingArea.Width * 0.9)
+        Dim ScreenAlto As Integer = (Windows.Forms.Screen.FromControl(Me).WorkingArea.Height * 0.9)
 
         'Define las dimensiones a la ventana creada
         Me.Size = New Size(ScreenAncho, ScreenAlto)
@@ -111,8 +111,8 @@ Public Class WhatsAppTemplatesEditor
 
     Private Sub Interfaz_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         'Carga la información requerida
-        Me.BloquearControles(bloquear:=True)
-        Me.ChangeProgresoControl(mostrar:=True, acción:=True)
+        Me.BloquearControles(BloquearControlBox:=True)
+        Me.ChangeProgresoControl(Visible:=True, ChangeCursor:=True)
         Me.ChangeNotificación(Módulos.Constantes.MensajeCargandoInformación)
         Me.Refresh()
 
@@ -131,7 +131,7 @@ Public Class WhatsAppTemplatesEditor
             'Pregunta si desea salir sin guardar cambios realizados
             If Me.Modificado Then
                 ' Only an explicit Yes lets the form close. No is the default button.
-                If Módulos.Mensajes.ShowNotSaveMessage(sender:=Me, vIcon:=MessageBoxIcon.Question, Buttons:=Windows.Forms.MessageBoxButtons.YesNo, vDefaultButton:=MessageBoxDefaultButton.Button2) _
+                If Módulos.Mensajes.ShowNotSaveMessage(ParentForm:=Me, Botones:=Windows.Forms.MessageBoxButtons.YesNo, BotónDefault:=MessageBoxDefaultButton.Button2) _
                                                       .Resultado <> DialogResult.Yes Then
 
                     'Cancela el cierre
@@ -186,7 +186,7 @@ Public Class WhatsAppTemplatesEditor
     Private Sub ctrUltimoControlTomadoFoco(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles ctrWhatsAppTemplateEditor.WhatsAppEditorGotFocus
         If TypeOf Sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse _
                     TypeOf Sender Is ZenriTor.Core.Forms.Controles.PasswordTextBoxX OrElse _
-                    TypeOf Sender Is Controles.WhatsAppTemplateEditor Then
+                    TypeOf Sender Is Core.Forms.Controles.WhatsAppTemplateEditor Then
             ' The counter shows the current length, then ag.huc, then MaxLength, each formatted
             ' with no decimals. With the designer's MaxLength this shows 2,147,483,647.
             Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(Sender.Text.Length, 0) & ag.huc & FormatNumber(Sender.MaxLength, 0)
@@ -213,7 +213,7 @@ Public Class WhatsAppTemplatesEditor
 
             If TypeOf Sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse _
                 TypeOf Sender Is ZenriTor.Core.Forms.Controles.PasswordTextBoxX OrElse _
-                TypeOf Sender Is Controles.WhatsAppTemplateEditor Then
+                TypeOf Sender Is Core.Forms.Controles.WhatsAppTemplateEditor Then
                 Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(Sender.Text.Length, 0) & ag.huc & FormatNumber(Sender.MaxLength, 0)
             End If
 
@@ -235,8 +235,8 @@ Public Class WhatsAppTemplatesEditor
 
         Select Case True
             Case sender Is Me.ctrGuardar
-                Me.BloquearControles(bloquear:=True)
-                Me.ChangeProgresoControl(mostrar:=True, acción:=True)
+                Me.BloquearControles(BloquearControlBox:=True)
+                Me.ChangeProgresoControl(Visible:=True, ChangeCursor:=True)
                 Me.ChangeNotificación(Módulos.Constantes.MensajeGrabandoInformación)
                 Me.Refresh()
 
@@ -251,8 +251,8 @@ Public Class WhatsAppTemplatesEditor
             Case sender Is Me.ctrCancelar
                 Me.DialogResult = DialogResult.Cancel
             Case sender Is Me.ctrToolEnviarMuestra
-                Me.BloquearControles(bloquear:=True)
-                Me.ChangeProgresoControl(mostrar:=True, acción:=True)
+                Me.BloquearControles(BloquearControlBox:=True)
+                Me.ChangeProgresoControl(Visible:=True, ChangeCursor:=True)
                 Me.ChangeNotificación(Módulos.Constantes.MensajeEnviandoWhatsApp)
                 Me.Refresh()
 
@@ -290,7 +290,7 @@ Public Class WhatsAppTemplatesEditor
                     End If
                 Case OperacionesEnum.OtrosUsos1
                     'Envía un mensaje de muestra a través de WhatsApp
-                    objArguments.Resultado = Core.Funciones.WhatsApp.UltraMSG.GetMe(Instance:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppInstancia, Token:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppToken)
+                    objArguments.Resultado = Core.Funciones.WhatsApp.UltraMSG.GetMe(Instancia:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppInstancia, Token:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppToken)
 
                     Dim objResult As JObject = JsonConvert.DeserializeObject(CStr(objArguments.Resultado))
 
@@ -299,8 +299,8 @@ Public Class WhatsAppTemplatesEditor
                     If objResult(ag.hkg) IsNot Nothing Then
                         Dim Teléfono As String = CStr(objResult(ag.hkg).ToString)
 
-                        objArguments.Resultado = Core.Funciones.WhatsApp.UltraMSG.EnviarMensaje(Instance:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppInstancia, Token:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppToken, MobilePhone:=Teléfono,
-                                                                                                Message:=Me.ctrWhatsAppTemplateEditor.GetTextoDemostrativo)
+                        objArguments.Resultado = Core.Funciones.WhatsApp.UltraMSG.EnviarMensaje(Instancia:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppInstancia, Token:=Módulos.VariablesGlobales.EstructuraGlobal.Licencia.WhatsAppToken, Teléfono:=Teléfono,
+                                                                                                Mensaje:=Me.ctrWhatsAppTemplateEditor.GetTextoDemostrativo)
                     End If
             End Select
 
@@ -328,19 +328,19 @@ Public Class WhatsAppTemplatesEditor
             ' This is reset after every successful operation, including the sample send, not only
             ' after saving.
             Me.Modificado = False       'No ha habido modificaciones posteriores al guardar los cambios en la BD
-            Me.ChangeProgresoControl(mostrar:=False, acción:=True)
-            Me.DesbloquearControles(desbloquear:=True)
+            Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
+            Me.DesbloquearControles(DesbloquearControlBox:=True)
 
             Select Case objArguments.Operación
                 Case OperacionesEnum.CargandoInformación
                     If objRegistro.Código = 0 AndAlso Me.TipoEdición = TipoEdiciónEnum.Plantilla Then
-                        Me.ChangeProgresoControl(mostrar:=False, acción:=True)
-                        Me.DesbloquearControles(desbloquear:=True)
+                        Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
+                        Me.DesbloquearControles(DesbloquearControlBox:=True)
 
                         Me.ChangeNotificación(ag.hts)
                         Me.Cursor = Cursors.Default
 
-                        Módulos.Mensajes.ShowErrorMessage(ex:=New Exception(ag.mum), sender:=Me, vIcon:=MessageBoxIcon.Exclamation, Buttons:=Windows.Forms.MessageBoxButtons.OK, vDefaultButton:=MessageBoxDefaultButton.Button1, HasCriticalInfo:=True)
+                        Módulos.Mensajes.ShowErrorMessage(Exception:=New Exception(ag.mum), ParentForm:=Me, Botones:=Windows.Forms.MessageBoxButtons.OK, BotónDefault:=MessageBoxDefaultButton.Button1)
                     ElseIf Me.CanEdit AndAlso (Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Edit) Then
                         Me.ctrWhatsAppTemplateEditor.TextoWhatsApp = Me.objRegistro.Contenido
                         ' This call refreshes the character counter and Save state but also sets
@@ -368,7 +368,7 @@ Public Class WhatsAppTemplatesEditor
                     If objResult(ag.hkm) IsNot Nothing Then
                         Me.ShowAviso(ag.juk, Módulos.Constantes.MensajeWhatsAppCorrecto)
                     ElseIf objResult(ag.hkj) IsNot Nothing Then
-                        Me.ShowAviso(ag.juk, objResult(ag.hkj).ToString, HasCriticalInfo:=True)
+                        Me.ShowAviso(ag.juk, objResult(ag.hkj).ToString, IsError:=True)
                     End If
             End Select
         End If
@@ -376,15 +376,15 @@ Public Class WhatsAppTemplatesEditor
         If objArguments.HasExcepción Then
             If TypeOf objArguments.Excepción Is MySqlException Then
                 Me.ChangeNotificación(ag.hts)
-                Me.ChangeProgresoControl(mostrar:=False, acción:=True)
-                Me.DesbloquearControles(desbloquear:=True)
+                Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
+                Me.DesbloquearControles(DesbloquearControlBox:=True)
                 Me.Cursor = Cursors.Default
 
-                Módulos.Mensajes.ShowErrorMessage(ex:=CType(objArguments.Excepción, MySqlException), sender:=Me)
+                Módulos.Mensajes.ShowErrorMessage(Exception:=CType(objArguments.Excepción, MySqlException), ParentForm:=Me)
             Else
                 Me.ChangeNotificación(ag.hts)
-                Me.ChangeProgresoControl(mostrar:=False, acción:=True)
-                Me.DesbloquearControles(desbloquear:=True)
+                Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
+                Me.DesbloquearControles(DesbloquearControlBox:=True)
                 Me.Cursor = Cursors.Default
             End If
         End If

@@ -253,7 +253,7 @@ Public Class Niveles
     ctrExistenciaMínima.ValueChanged,
     ctrDíasAGarantizar.ValueChanged
 
-    If Not sender.ReadOnly Then Exit Sub
+    If sender.ReadOnly Then Exit Sub
 
     Modificado = True
 

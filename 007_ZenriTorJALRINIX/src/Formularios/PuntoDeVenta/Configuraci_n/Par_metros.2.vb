@@ -24,7 +24,7 @@ Partial Public Class Parámetros
 #Region "Inicialización de controles"
 
     Public Sub New()
-        InitializeComponent()
+        InitializeComponent() : UneControles()
 
         InicializaControles()
 

@@ -19,5 +19,12 @@ Namespace Database.Módulos.Ventas.Clientes
             Public Const NombreFiscal As String = "vcli_nom_fis"
             Public Const NombreComercial As String = "vcli_nom_com"
         End Class
+
+        ''' <summary>La razón social con que Mensajes.ShowEliminarRegistro nombra al cliente al pedir confirmación: su nombre fiscal.</summary>
+        Public ReadOnly Property NombreLegal As String
+            Get
+                Return NombreFiscal
+            End Get
+        End Property
     End Class
 End Namespace
