@@ -73,7 +73,7 @@ Public Class ClientesFormularioTests
                                                    .First(Function(B) B.Visible AndAlso (B.DialogResult = DialogResult.Yes OrElse B.DialogResult = DialogResult.OK)).PerformClick()
                                            End If
                                        Next
-                                   End Sub)
+                                   End Sub
             Reloj.Start()
             Try
                 Pantalla.Show()

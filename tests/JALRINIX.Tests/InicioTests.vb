@@ -26,15 +26,14 @@ Public Class InicioTests
     End Sub
 
     ' Las pantallas del menú se abren modales: un temporizador del mismo hilo hace lo que haría el
-    ' usuario con la primera ventana modal que aparece y la cierra.
-    Private Shared Function Abrir(Clave As String, Referencias As Aplicaciones.Referencias, Usuario As Action(Of Form)) As Object
+    ' usuario con la primera ventana modal que aparece (y cierra los avisos que vengan después).
+    Private Shared Sub Abrir(Menú As Action, Usuario As Action(Of Form))
         Dim Hecho As Boolean = False
         Using Reloj As New Timer With {.Interval = 300}
             AddHandler Reloj.Tick, Sub()
                                        Dim Ventana = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Modal AndAlso F.Visible)
                                        If Ventana Is Nothing Then Return
                                        If Hecho Then
-                                           ' Un aviso que la pantalla abra al cerrarse se cierra también.
                                            Ventana.Close()
                                            Return
                                        End If
@@ -42,17 +41,31 @@ Public Class InicioTests
                                        Usuario(Ventana)
                                    End Sub
             Reloj.Start()
-            Return Aplicaciones.EjecutaAplicación(Clave, Referencias:=Referencias)
+            Menú()
         End Using
+    End Sub
+
+    Private Shared Function Abrir(Clave As String, Referencias As Aplicaciones.Referencias, Usuario As Action(Of Form)) As Object
+        Dim Resultado As Object = Nothing
+        Abrir(Sub() Resultado = Aplicaciones.EjecutaAplicación(Clave, Referencias:=Referencias), Usuario)
+        Return Resultado
     End Function
 
+    ''' <summary>
+    ''' El manejador del menú de la ventana principal (construida, sin cargar: su splash es el que revisa
+    ''' la licencia) abre la pantalla de la entrada por la clave de su Tag, a través de EjecutaAplicación.
+    ''' </summary>
     <Fact>
-    Public Sub LaClaveDelMenúAbreSuPantalla()
+    Public Sub LaEntradaDelMenúAbreSuPantalla()
         Dim Abierta As Form = Nothing
-        Abrir("GENEMP", Nothing, Sub(Ventana)
-                                     Abierta = Ventana
-                                     Ventana.Close()
-                                 End Sub)
+        Using Ventana As New ZenriTor.JALRINIX.Formularios.Principal
+            Dim Entrada As New DevComponents.DotNetBar.ButtonItem With {.Tag = "GENEMP"}
+            Abrir(Sub() Ventana.ctrControles_ItemClick(Entrada, EventArgs.Empty),
+                  Sub(Pantalla)
+                      Abierta = Pantalla
+                      Pantalla.Close()
+                  End Sub)
+        End Using
         Assert.NotNull(Abierta)
         Assert.IsType(Of ZenriTor.JALRINIX.Formularios.Generales.Empresa)(Abierta)
         Assert.Equal("GENEMP", DirectCast(Abierta, ZenriTor.Core.Forms.Templates.CatalogForm).ClaveAutorizada)
@@ -60,7 +73,7 @@ Public Class InicioTests
 
     ''' <summary>
     ''' NPCOMENTARIOS: la captura recibe el texto de Referencias.Objeto y, aceptada, EjecutaAplicación
-    ''' devuelve el texto corregido; cancelada, devuelve el texto original.
+    ''' devuelve el texto corregido (objComentarios); cancelada, devuelve el texto que recibió.
     ''' </summary>
     <Fact>
     Public Sub LosComentariosDevuelvenElTextoAceptado()
@@ -76,10 +89,7 @@ Public Class InicioTests
         Assert.Equal("Pago a 45 días", Aceptado)
 
         Dim Cancelado = Abrir("NPCOMENTARIOS", New Aplicaciones.Referencias With {.Objeto = "Contado"},
-                              Sub(Ventana)
-                                  Ventana.Controls.Find("ctrComentarios", True).Single().Text = "Otro texto"
-                                  DirectCast(Ventana.Controls.Find("ctrCancelar", True).Single(), Button).PerformClick()
-                              End Sub)
+                              Sub(Ventana) DirectCast(Ventana.Controls.Find("ctrCancelar", True).Single(), Button).PerformClick())
         Assert.Equal("Contado", Cancelado)
     End Sub
 

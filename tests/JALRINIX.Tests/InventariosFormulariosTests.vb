@@ -332,4 +332,50 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ElCambioDePreciosPorCostoMásMargenTomaElMargenDeLaClasificación()
+        Ejecutar("INSERT IGNORE INTO invlisprenam (ilpn_cod, ilpn_nom, ilpn_mar, ilpn_tip) VALUES (1, 'LISTA 1', 0, 0)")
+        Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8M%'")
+        Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8M%'")
+        Ejecutar("DELETE FROM invlismar WHERE ilm_cod LIKE 'T8M%'")
+        Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_fac_con, iart_cos, iart_imp_ven) VALUES ('T8M1', 'T8MC', 'ARTICULO T8M1', 'PZA', 1, 100, 16)")
+        Ejecutar("INSERT IGNORE INTO invclf (iclf_cod, iclf_nom, iclf_dia_gar, iclf_app_inc) VALUES ('T8MC', 'CLASIFICACION T8MC', 0, 0)")
+        ' 20 % para la clasificación en la lista 1.
+        Ejecutar("INSERT INTO invlismar (ilm_lis, ilm_cat, ilm_cod, ilm_mar, ilm_tip) VALUES (1, 'Clasificación', 'T8MC', 20, 0)")
+        Dim Pantalla = CType(Activator.CreateInstance(GetType(VariablesGlobales).Assembly.GetType("ZenriTor.JALRINIX.Formularios.Herramientas.CambioDePrecios")),
+                             ZenriTor.Core.Forms.Templates.CatalogForm)
+        Pantalla.ClaveAutorizada = "TOOLUTIINVPRE"
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim DatoCambiar As Object = Control(Pantalla, "ctrDatoCambiar")
+            Esperar(Function() DatoCambiar.Items.Count > 1)
+            Dim Siguiente As Object = Control(Pantalla, "ctrSiguiente")
+            Siguiente.PerformClick()
+            Control(Pantalla, "ctrCampoFiltro").SelectedIndex = 0
+            Control(Pantalla, "ctrOperadorFiltro").SelectedIndex = 0
+            Control(Pantalla, "ctrFiltro").Text = "T8M1"
+            DatoCambiar.SelectedIndex = 1
+            Control(Pantalla, "ctrOperador1").SelectedIndex = 1
+            Siguiente.PerformClick()
+            Esperar(Function() CObj(Pantalla).ProgresoActual = 3)
+            Dim Tabla = CType(Control(Pantalla, "ctrListado").DataSource, DataTable)
+            Assert.True(Tabla IsNot Nothing, String.Join(" | ", Avisos))
+            Assert.Equal(120.0, CDbl(Tabla.Rows(0)("Nuevo precio")), 6)
+            Siguiente.PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            ' Sin precio en la lista, el cambio lo inserta.
+            Assert.Equal(120D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art='T8M1'")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8M%'")
+            Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8M%'")
+            Ejecutar("DELETE FROM invlismar WHERE ilm_cod LIKE 'T8M%'")
+            Ejecutar("DELETE FROM invclf WHERE iclf_cod='T8MC'")
+        End Try
+    End Sub
+
 End Class

@@ -86,4 +86,30 @@ Public Class InventariosTests
         Assert.Equal(110.0, Artículos.Registro.CalcularPrecioCostoMasMargen("T7C", "OTRA", 100.0, Lista, Márgenes), 6)
     End Sub
 
+    <Fact>
+    Public Sub DescuentosSóloGrabanLosQueCambiaron()
+        Dim Primero As New Descuentos.Registro With {.Sucursal = "01", .Orden = 1, .Clasificación = "T7", .Artículo = "", .Tipo = "", .Giro = "",
+            .Porcentaje = 5D, .FechaInicio = New Date(2026, 1, 1), .FechaFinal = New Date(2026, 12, 31)}
+        Dim Segundo As New Descuentos.Registro With {.Sucursal = "01", .Orden = 2, .Clasificación = "", .Artículo = "T7D", .Tipo = "", .Giro = "",
+            .Porcentaje = 8D, .FechaInicio = New Date(2026, 1, 1), .FechaFinal = New Date(2026, 12, 31)}
+        Try
+            ' Cada alta toma la clave que asigna la tabla.
+            Assert.Equal(1, Primero.AddRecord())
+            Assert.Equal(1, Segundo.AddRecord())
+            Assert.True(Segundo.Código > Primero.Código)
+
+            Dim Lista As New Descuentos.Colección
+            Lista.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "idsc_cod IN (" & Primero.Código & "," & Segundo.Código & ")", .OrderBy = "idsc_ord"})
+            Assert.Equal(2, Lista.Count)
+            Lista(1).Porcentaje = 12.5D
+            ' Sólo el descuento que cambió se graba.
+            Assert.Equal(1, Lista.UpdateRecords())
+            Assert.Equal(5D, CDec(Ejecutar("SELECT idsc_por FROM invdesc WHERE idsc_cod=@p0", Primero.Código)))
+            Assert.Equal(12.5D, CDec(Ejecutar("SELECT idsc_por FROM invdesc WHERE idsc_cod=@p0", Segundo.Código)))
+            Assert.Equal(0, Lista.UpdateRecords())
+        Finally
+            Ejecutar("DELETE FROM invdesc WHERE idsc_cod IN (@p0, @p1)", Primero.Código, Segundo.Código)
+        End Try
+    End Sub
+
 End Class

@@ -180,4 +180,43 @@ Public Class PuntoDeVentaFormulariosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Parámetros del punto de venta (PVTACFGPAR), abierto como su entrada del menú (EjecutaAplicación, modal, Update):
+    ''' la pantalla muestra lo que guarda pvtacfgpar y, en edición, graba el artículo de facturación y "uno por omisión" cambiados.
+    ''' </summary>
+    <Fact>
+    Public Sub LosParámetrosDelPuntoDeVentaSeGuardanDesdeSuPantalla()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Artículo = "PV" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art='ANTES', pvcp_uno_def=1")
+        Dim Leído As String = Nothing, UnoLeído As Boolean, Límite = Date.Now.AddSeconds(20)
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Configuración.Parámetros).FirstOrDefault()
+                                       If Pantalla Is Nothing Then Exit Sub
+                                       ' Un aviso encima (el error de los parámetros especiales, texto oculto) se cierra.
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then Ventana.Close()
+                                       Next
+                                       If Date.Now > Límite Then Pantalla.Close() : Exit Sub
+                                       Dim Texto As Control = Control(Pantalla, "ctrTab1Texto4")
+                                       If Leído Is Nothing AndAlso Texto.Enabled Then
+                                           Leído = Texto.Text
+                                           UnoLeído = Control(Pantalla, "ctrTab2Interruptor1").Value
+                                           Texto.Text = Artículo
+                                           Control(Pantalla, "ctrTab2Interruptor1").Value = False
+                                           Control(Pantalla, "ctrBotónGuardar").PerformClick()
+                                       End If
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PVTACFGPAR")
+            Reloj.Stop()
+        End Using
+        Assert.Equal("ANTES", Leído)
+        Assert.True(UnoLeído)
+        Assert.Equal(Artículo, CStr(Ejecutar("SELECT pvcp_fac_art FROM pvtacfgpar")))
+        Assert.Equal(0, CInt(Ejecutar("SELECT pvcp_uno_def FROM pvtacfgpar")))
+    End Sub
+
 End Class

@@ -186,4 +186,37 @@ Public Class WhatsAppTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mensajes de WhatsApp (TOOLWHATSAPPADM) abierto como su entrada del menú (acción Update): un mensaje de la
+    ''' tabla mensajes se elige de la lista, se le cambian nombre y contenido (con una variable) y Guardar lo graba.
+    ''' </summary>
+    <Fact>
+    Public Sub LosMensajesSeEditanYSeGuardanDesdeSuPantalla()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Nombre = "T7 MSJ " & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('" & Nombre & "', 'Hola')")
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Aplicaciones.EjecutaAplicación("TOOLWHATSAPPADM")
+        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.WhatsApp.Mensajes).Single()
+        Try
+            Dim Listado As ListView = Control(Pantalla, "ctrListado")
+            Esperar(Function() Listado.Enabled AndAlso Listado.Items.Count > 0)
+            Dim Elemento = Listado.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = Nombre)
+            Elemento.Selected = True
+            Application.DoEvents()
+            Control(Pantalla, "ctrNombre").Text = Nombre & " B"
+            Control(Pantalla, "ctrContenido").Text = "Hola [DOCUMENTO_CLIENTE_RAZON_SOCIAL]"
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible)
+            Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand("SELECT men_con FROM mensajes WHERE men_nom = @n", Conexión)
+                Comando.Parameters.AddWithValue("@n", Nombre & " B")
+                Conexión.Open()
+                Assert.Equal("Hola [DOCUMENTO_CLIENTE_RAZON_SOCIAL]", CStr(Comando.ExecuteScalar()))
+            End Using
+        Finally
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM mensajes WHERE men_nom LIKE '" & Nombre & "%'")
+        End Try
+    End Sub
+
 End Class

@@ -149,6 +149,22 @@ Namespace Formularios
         Friend WithEvents lblNotifications As New LabelItem With {.Visible = False}
         Friend WithEvents ctrNotificationsBar As New Bar With {.Visible = False}
 
+        ''' <summary>
+        ''' Los dos menús de aplicaciones (sus ButtonItems llevan la clave de la aplicación en Tag) que
+        ''' Generales/GruposUsuarios lee sin tipo para armar el árbol de permisos: el de administración y el de
+        ''' información, los que Principal.3 muestra según los permisos (públicos: el enlace tardío sólo ve esos).
+        ''' </summary>
+        Public ReadOnly Property ctrMenúParámetros As Bar
+            Get
+                Return Me.btnAdministración
+            End Get
+        End Property
+        Public ReadOnly Property ctrMenúParámetros2 As Bar
+            Get
+                Return Me.btnInformacion
+            End Get
+        End Property
+
         ''' <summary>El panel de tableros del área de trabajo (baseDatos en el diseñador).</summary>
         Friend ReadOnly Property ctrDashboards As Core.Forms.Controles.Dashboard
             Get

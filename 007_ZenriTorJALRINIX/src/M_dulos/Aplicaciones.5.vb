@@ -350,6 +350,7 @@ Partial Public Module Aplicaciones
         CONFILTRO
         REPCONFIG
         REPFILTRO
+        EDITORTEXTO = NPDESCRIPCION ' Ventas Documentos (007): the editable description of an article is edited as NPDESCRIPCION does
 
     End Enum
 

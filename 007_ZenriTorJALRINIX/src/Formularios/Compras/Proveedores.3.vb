@@ -1,4 +1,4 @@
-Imports DevComponents.DotNetBar
+﻿Imports DevComponents.DotNetBar
 Imports ZenriTor.Core.Forms.Templates
 
 Imports ZenriTor.Core.Database
@@ -35,7 +35,9 @@ Partial Public Class Proveedores
 
 #Region "Controles"
 
+#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.5.vb (se construye una copia: la de .5)
     Public WithEvents objRegistro As Registro
+#End If
 
 
 #End Region

@@ -1,4 +1,4 @@
-Imports ZenriTor.Core.Database.Enumeraciones
+﻿Imports ZenriTor.Core.Database.Enumeraciones
 Imports ZenriTor.Core.Forms.Controles
 Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases
@@ -16,7 +16,9 @@ Partial Public Class Proveedores
     ''' <summary>
     ''' Supplier chosen by folio; Nothing while none is selected.
     ''' </summary>
+#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.5.vb (se construye una copia: la de .5)
     Public Overridable Property objRegistro As Registro
+#End If
 #End Region
 #End Region
 

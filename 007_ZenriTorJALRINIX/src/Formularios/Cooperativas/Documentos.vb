@@ -28,7 +28,7 @@ Namespace Formularios.Cooperativas
         ''' code minus one, so code 1 maps to item 0 and every code used by the listed articles
         ''' needs an entry.
         ''' </summary>
-        Public objImpuestos As Generales.Impuestos.Colección
+        Public objImpuestos As Database.Módulos.Generales.Impuestos.Colección
         Public ClasificaciónEnvíos As String = Constantes.cMotField
         Public ClasificaciónRecepciones As String = Constantes.cMotField
         ''' <summary>
@@ -41,16 +41,16 @@ Namespace Formularios.Cooperativas
         ''' </summary>
         Public objConfiguraciónImpresión As String = Constantes.cMotField
 
-        Dim objTipoDocumentoEnvío As Ventas.Configuración.Movimientos.Registro
-        Dim objTipoDocumentoRecepción As Compras.Configuración.Movimientos.Registro
-        Dim objEntidad As Inventarios.Artículos.Colección
+        Dim objTipoDocumentoEnvío As Database.Módulos.Ventas.Configuración.Movimientos.Registro
+        Dim objTipoDocumentoRecepción As Database.Módulos.Compras.Configuración.Movimientos.Registro
+        Dim objEntidad As Database.Módulos.Inventarios.Artículos.Colección
 
         ''' <summary>
         ''' Replaced by a new instance on every save, so a retried save starts with no lines and no
         ''' accumulated cost.
         ''' </summary>
-        Private objRegistroEnvío As New Ventas.Documentos.Registro
-        Private objRegistroRecepción As New Compras.Documentos.Registro
+        Private objRegistroEnvío As New Database.Módulos.Ventas.Documentos.Registro
+        Private objRegistroRecepción As New Database.Módulos.Compras.Documentos.Registro
 
         Dim ImpresoraPredeterminada As String = Constantes.cMotField
 
@@ -206,7 +206,7 @@ Namespace Formularios.Cooperativas
                 If objNodo.Cells(3).Text <> 0 Then
                     Dim intSubTotal As Double = 0
                     Dim intImpuesto As Double = 0
-                    Dim objRegistro As Inventarios.Artículos.Registro = objNodo.Tag
+                    Dim objRegistro As Database.Módulos.Inventarios.Artículos.Registro = objNodo.Tag
                     If TipoDocumento = TipoDocumentoEnum.Envío Then
                         intSubTotal = CDbl(objRegistro.Precio) * objNodo.Cells(3).Text
                         ' Factor is a percentage, hence the division by 100. The tax code is
@@ -306,7 +306,7 @@ Namespace Formularios.Cooperativas
                     ' The header amounts below come from the total controls. They match the lines
                     ' only because CalculaTotales runs after every accepted edit.
                     If TipoDocumento = TipoDocumentoEnum.Envío Then
-                        objRegistroEnvío = New Ventas.Documentos.Registro
+                        objRegistroEnvío = New Database.Módulos.Ventas.Documentos.Registro
                         With objRegistroEnvío
                             VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
                             .Tipo = objTipoDocumentoEnvío
@@ -334,8 +334,8 @@ Namespace Formularios.Cooperativas
                                     ' (cost 120 with factor 12 gives 10 per unit), and the header
                                     ' Costo adds up quantity × that unit cost.
                                     If nodo.Cells(3).Text <> 0 Then
-                                        Dim objArt = DirectCast(nodo.Tag, Inventarios.Artículos.Registro)
-                                        .Add(New Ventas.Documentos.Renglones.Registro With {.Sucursal = objRegistroEnvío.Sucursal.Código,
+                                        Dim objArt = DirectCast(nodo.Tag, Database.Módulos.Inventarios.Artículos.Registro)
+                                        .Add(New Database.Módulos.Ventas.Documentos.Renglones.Registro With {.Sucursal = objRegistroEnvío.Sucursal.Código,
                                             .Tipo = objRegistroEnvío.Tipo.Código,
                                             .Folio = objRegistroEnvío.Folio,
                                             .Cliente = objRegistroEnvío.Cliente.Código,
@@ -365,7 +365,7 @@ Namespace Formularios.Cooperativas
                             .UUIDCancelación = Constantes.cMotField
                         End With
                     ElseIf TipoDocumento = TipoDocumentoEnum.Recepción Then
-                        objRegistroRecepción = New Compras.Documentos.Registro
+                        objRegistroRecepción = New Database.Módulos.Compras.Documentos.Registro
                         With objRegistroRecepción
                             VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
                             .Tipo = objTipoDocumentoRecepción
@@ -382,21 +382,21 @@ Namespace Formularios.Cooperativas
                             .Total = CDec(ctrTotal.Value)
                             .Saldo = CDec(ctrTotal.Value)
 
-                            With .Renglones()
+                            With .Renglones
                                 Dim nodo As DevComponents.AdvTree.Node
                                 For Each nodo In ctrListado.Nodes
                                     ' Reception lines are priced at Costo with the purchase tax,
                                     ' unlike shipment lines.
                                     If nodo.Cells(3).Text <> 0 Then
-                                        Dim objArt = DirectCast(nodo.Tag, Inventarios.Artículos.Registro)
-                                        .Add(New Compras.Documentos.Renglones.Registro With {.Sucursal = objRegistroRecepción.Sucursal.Código,
+                                        Dim objArt = DirectCast(nodo.Tag, Database.Módulos.Inventarios.Artículos.Registro)
+                                        .Add(New Database.Módulos.Compras.Documentos.Renglones.Registro With {.Sucursal = objRegistroRecepción.Sucursal.Código,
                                             .Tipo = objRegistroRecepción.Tipo.Código,
                                             .Folio = objRegistroRecepción.Folio,
                                             .Proveedor = objRegistroRecepción.Proveedor.Código,
                                             .Renglón = nodo.Index + 1,
                                             .Cantidad = CDbl(nodo.Cells(3).Text),
                                             .Unidad = objArt.UnidadDeVenta,
-                                            .Artículo = DirectCast(nodo.Tag, Inventarios.Artículos.Registro),
+                                            .Artículo = DirectCast(nodo.Tag, Database.Módulos.Inventarios.Artículos.Registro),
                                             .Descripción = objArt.Nombre,
                                             .SubTotalUnitario = objArt.Costo,
                                             .ImpuestoUnitario = .SubTotalUnitario * (objImpuestos(objArt.ImpuestoDeCompra - 1).Factor / 100),
@@ -442,9 +442,9 @@ Namespace Formularios.Cooperativas
             Try
                 Select Case args.Operación
                     Case Clases.BackgroundWorker.OperacionesEnum.CargandoInformación
-                        objTipoDocumentoEnvío = New Ventas.Configuración.Movimientos.Registro
-                        objTipoDocumentoRecepción = New Compras.Configuración.Movimientos.Registro
-                        objEntidad = New Inventarios.Artículos.Colección
+                        objTipoDocumentoEnvío = New Database.Módulos.Ventas.Configuración.Movimientos.Registro
+                        objTipoDocumentoRecepción = New Database.Módulos.Compras.Configuración.Movimientos.Registro
+                        objEntidad = New Database.Módulos.Inventarios.Artículos.Colección
 
                         ' Both movement types are loaded whatever the mode, but the save uses only
                         ' the one that matches TipoDocumento.

@@ -8,6 +8,8 @@ Imports DevComponents.DotNetBar
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.Core.Forms.Extensions
 Imports ZenriTor.Core.Forms.Controles
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Ventas
 
@@ -49,8 +51,8 @@ Namespace Formularios.Ventas
                         End If
 
                         'Asigna parámetros a los controles
-                        ctrListView.PermitirDuplicados = Parámetros.PermitirDuplicados
-                        ctrListView.MultiSelect = Parámetros.PermitirMultiselección
+                        ctrListView.PermitirDuplicados = objParámetrosInventarios.PermitirDuplicados
+                        ctrListView.MultiSelect = objParámetrosInventarios.PermitirMultiselección
                         ctrComboBoxEx.DisplayMember = Constantes.CampoCódigoTipo
                         ctrComboBoxEx.ValueMember = Constantes.CampoTipoID
                         ' DataSource is assigned after DisplayMember and ValueMember so the combo
@@ -96,7 +98,7 @@ Namespace Formularios.Ventas
                             If ctrComboBoxEx.SelectedItem.TipoID = Constantes.NuevoDocumentoEnum.PDF Then
                                 Dim Nombre As String = Argumentos.Resultado
                                 Dim Archivo As String = Nombre.Substring(0, Nombre.Length - 3) & "pdf"
-                                If Reportes.GenerarReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, True, Archivo, , , New Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
+                                If Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, True, Archivo, , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
 
                                     'Envía el correo electrónico
                                     EnviarCorreoElectrónico(objRegistro, Me, {Archivo, Nombre})
@@ -113,7 +115,7 @@ Namespace Formularios.Ventas
                             Else
                                 ' Without file arguments the report is generated directly instead
                                 ' of being written to a PDF.
-                                Reportes.GenerarReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, , , , , New Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
+                                Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, , , , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
                             End If
                         End If
 

@@ -12,6 +12,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Namespace Formularios.Ventas
 Partial Public Class Documentos
     Inherits ZenriTor.Core.Forms.Templates.CatalogForm
@@ -40,7 +41,7 @@ Private Sub Documentos_Load(ByVal sender As System.Object, ByVal e As System.Eve
         _Columnas.Add(New Columna() With {.Texto = Precio, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         _Columnas.Add(New Columna() With {.Texto = DescuentoPorcentaje, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         _Columnas.Add(New Columna() With {.Texto = DescuentoMonetario, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
-        _Columnas.Add(New Columna() With {.Texto = Vendedor, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
+        _Columnas.Add(New Columna() With {.Texto = ImpuestoDelRenglón, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         _Columnas.Add(New Columna() With {.Texto = Promotor, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         _Columnas.Add(New Columna() With {.Texto = Gerente, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         _Columnas.Add(New Columna() With {.Texto = FacultadosReales, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})

@@ -37,7 +37,7 @@ Namespace Formularios.Ventas
                     End If
                     ' The search is limited to the document type chosen, 1 to 4, and to the
                     ' current record's name.
-                    preCotizacion = Módulos.Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.VENDOC, ModificadoresSqlEnum.WhereIgual, Módulos.Constantes.Nombre, index, objRegistro.RegistroSeleccionado.Nombre, False)
+                    preCotizacion = Módulos.Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.VENDOC, ModificadoresSqlEnum.WhereIgual, Módulos.Constantes.Nombre, index, txtFolio.RegistroSeleccionado.Nombre, False)
 
                     ' A search that returns nothing leaves the grid unchanged.
                     If preCotizacion IsNot Nothing Then
@@ -122,16 +122,16 @@ Namespace Formularios.Ventas
 
         Private Sub Búsqueda_EstatusChanged(ByVal sender As Object, ByVal RegistroAnterior As Object)
             Select Case True
-                Case sender Is objRegistro
+                Case sender Is txtFolio
                     ' An unmodified control exits early and is not marked as validated below.
                     If Not sender.Modified Then Exit Sub
                     If sender.RegistroSeleccionado IsNot Nothing AndAlso sender.RegistroSeleccionado.Nombre <> "" Then
                         ' The name is read before RegistroSeleccionado is set back to
                         ' RegistroAnterior, so the text shows the record just chosen.
-                        If objRegistro.Text <> objRegistro.RegistroSeleccionado.Nombre Then
-                            objRegistro.Enabled = False
-                            objRegistro.Text = objRegistro.RegistroSeleccionado.Nombre
-                            objRegistro.RegistroSeleccionado = RegistroAnterior
+                        If txtFolio.Text <> txtFolio.RegistroSeleccionado.Nombre Then
+                            txtFolio.Enabled = False
+                            txtFolio.Text = txtFolio.RegistroSeleccionado.Nombre
+                            txtFolio.RegistroSeleccionado = RegistroAnterior
                         End If
                         ' A found record opens in edit mode with the focus on the date.
                         FormularioAcción = FormularioAcciónEnum.Editar
@@ -139,8 +139,8 @@ Namespace Formularios.Ventas
                         dtFecha.Focus()
                     Else
                         ' An empty selection clears the text and resets the notice and the cursor.
-                        objRegistro.Text = ""
-                        objRegistro.Focus()
+                        txtFolio.Text = ""
+                        txtFolio.Focus()
                         ChangeNotificación("")
                         Cursor = Cursors.Default
                     End If

@@ -153,7 +153,7 @@ Partial Public Class Documentos
             Dim RegistroSeleccionado As Object = BuscarRegistro(Me, AplicacionesEnum.VENCLI _
                                                   , ModificadoresSqlEnum.Iguales,
                                                   "^.*$", 0, "",
-                FormularioPrincipal().ParámetrosEspeciales _
+                objConfiguraciónVentas.ParámetrosEspeciales _
 .Contains(ParámetrosEspeciales_VTA_CobrarDeOtrasSucursales))
 
             If Not RegistroSeleccionado Is Nothing Then
@@ -228,7 +228,7 @@ Partial Public Class Documentos
     End Sub
     Private Sub ctrTextBoxX_Enter(ByVal sender As Object, ByVal e As EventArgs)
 
-        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse (TypeOf sender Is Controles.PasswordTextBoxX) Then
+        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse (TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX) Then
             ' The counter reads "used/limit", for example "12/50".
             ctrStatusBarCaracteresDisponibles.Text =
                 FormatNumber(sender.Text.Length, 0) + "/" +
@@ -255,7 +255,7 @@ Partial Public Class Documentos
         If Not CType(sender, Object).ReadOnly Then
 
             Modificado = True
-            If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse (TypeOf sender Is Controles.PasswordTextBoxX) Then _
+            If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse (TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX) Then _
                 ctrStatusBarCaracteresDisponibles.Text =
                     FormatNumber(sender.Text.Length, 0) + "/" +
                                  FormatNumber(sender.LimiteCaracteres, 0)
@@ -267,7 +267,7 @@ Partial Public Class Documentos
             ' a lookup), at least one detail row, and a subtotal above zero.
             CanSave = FormularioAcción = FormularioAcciónEnum.Editando
             CanSave = CanSave AndAlso Not ctrTextBoxClientes.RegistroSeleccionado Is Nothing _
-                AndAlso CType(ctrTextBoxClientes.RegistroSeleccionado, Database._IRegistro).Nombre <> MensajeBuscando
+                AndAlso CType(ctrTextBoxClientes.RegistroSeleccionado, Object).Nombre <> MensajeBuscando
             CanSave = CanSave AndAlso ctrNodeColumnValue.Nodes.Count > 0
             CanSave = CanSave AndAlso Convert.ToDouble(ctrTextBoxSubtotal.Text) > 0
 

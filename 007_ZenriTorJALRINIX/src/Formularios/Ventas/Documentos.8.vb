@@ -62,14 +62,14 @@ Namespace Formularios.Ventas
 					' The records are cloned only when the dialog returns Yes. Otherwise they stay
 					' Nothing and the check below stops the save.
 					If objFrm.ShowDialog(Me.ParentForm) = DialogResult.Yes Then
-						objFrm._MétodoDePago.RegistroSeleccionado.Clonar(objMétodoDePago)
-						objFrm._FormaDePago.RegistroSeleccionado.Clonar(objFormaDePago)
-						objFrm._UsoDelCFDI.RegistroSeleccionado.Clonar(objUsoDelCFDI)
-						strUUIDSustitución = objFrm._UUIDDeSustitución.Text
+						objFrm.ctrMétodoDePago.RegistroSeleccionado.Clonar(objMétodoDePago)
+						objFrm.ctrFormaDePago.RegistroSeleccionado.Clonar(objFormaDePago)
+						objFrm.ctrUsoDelCFDI.RegistroSeleccionado.Clonar(objUsoDelCFDI)
+						strUUIDSustitución = objFrm.ctrUUIDASustituir.Text
 						' This keeps the first two characters of the chosen periodicity text and
 						' throws if that text is shorter.
-						strPeriodicidad = objFrm._Periodicidad.SelectedItem.ToString.Substring(0, 2)
-						dteMes = objFrm._Mes.Value
+						strPeriodicidad = objFrm.ctrPeriodicidad.SelectedItem.ToString.Substring(0, 2)
+						dteMes = objFrm.ctrMes.Value
 					End If
 					'Elimino y libero memoria
 					objFrm.Dispose()
@@ -177,12 +177,12 @@ Namespace Formularios.Ventas
 				Dim strNotas As String = String.Empty
 				' The 1000 passed here matches the 1000 given to AddComentario below, so keep the
 				' two equal.
-				strNotas = Aplicaciones.EjecutaAplicación(AplicacionesEnum.NPCOMENTARIOS,
+				strNotas = Módulos.Aplicaciones.EjecutaAplicación(AplicacionesEnum.NPCOMENTARIOS,
 														  NoAplica,
 														  Me,
 														  DatabaseAcciónEnum.Consultar,
 														  False,
-														  New Aplicaciones.Referencias With {
+														  New Módulos.Aplicaciones.Referencias With {
 															  .Objeto = String.Empty,
 															  .ObjetoAdicional = 1000,
 															  .Nombre = ctrGrid.GetColumnaValue(ctrGrid.SelectedNode, ctrGrid.Columnas.Descripción)
@@ -247,14 +247,14 @@ Namespace Formularios.Ventas
 							' value, and only option 01 also takes the typed UUID into
 							' UUIDCancelación.
 							Select Case True
-								Case objFrm.localCambio01.Checked
+								Case objFrm.ctrMotivo01.Checked
 									UUIDSustitución = _Documentos.Registro.Cambio01
-									UUIDCancelación = objFrm._UUIDDeSustitución.Text.Trim
-								Case objFrm.localCambio02.Checked
+									UUIDCancelación = objFrm.ctrUUIDDeSustitución.Text.Trim
+								Case objFrm.ctrMotivo02.Checked
 									UUIDSustitución = _Documentos.Registro.Cambio02
-								Case objFrm.localCambio03.Checked
+								Case objFrm.ctrMotivo03.Checked
 									UUIDSustitución = _Documentos.Registro.Cambio03
-								Case objFrm.localCambio04.Checked
+								Case objFrm.ctrMotivo04.Checked
 									UUIDSustitución = _Documentos.Registro.Cambio04
 							End Select
 						End If

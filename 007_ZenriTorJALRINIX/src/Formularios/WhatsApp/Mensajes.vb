@@ -306,7 +306,7 @@ Public Class Mensajes
 
     Private Sub ctrControlTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrNombre.TextChanged, _
         ctrContenido.TextChanged
-        If Not sender.esValorLetraVacío Then
+        If Not sender.Enabled Then
             Exit Sub
         End If
 
@@ -373,7 +373,7 @@ Public Class Mensajes
         ctrEditar.Click
         Dim objArgumentos As Argumentos
 
-        If Not sender.esValorLetraVacío Then
+        If Not sender.Enabled Then
             Exit Sub
         End If
 
@@ -407,10 +407,10 @@ Public Class Mensajes
                 ' The editor gets a template record with the current content; only a Yes result
                 ' replaces ctrContenido, and that change raises TextChanged and marks the
                 ' catalogue as modified.
-                With New Utilerías.WhatsAppTemplatesEditor
+                With New Formularios.Utilerías.WhatsAppTemplatesEditor
                     'Se le pasa el TipoEdición con Plantillas, esto 
                     'para activar la lógica de Activo y Nombre Plantilla
-                    .TipoEdición = Utilerías.WhatsAppTemplatesEditor.TipoEdiciónEnum.Mensajes
+                    .TipoEdición = Formularios.Utilerías.WhatsAppTemplatesEditor.TipoEdiciónEnum.Mensajes
 
                     'Se asignan los valores de la lámina
                     .objRegistro = New Database.Módulos.Comunes.Plantillas.Registro With {

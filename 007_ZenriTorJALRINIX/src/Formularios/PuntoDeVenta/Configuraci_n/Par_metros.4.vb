@@ -102,7 +102,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
 
                         ' This fills the controls a second time in edit mode; Modificado is reset
                         ' after that fill so the form opens unmodified.
-                        If CanEdit AndAlso DatabaseAcción = DatabaseAcciónEnum.Leyendo Then
+                        If CanEdit AndAlso DatabaseAcción = DatabaseAcciónEnum.Update Then
                             FormularioAcción = FormularioAcciónEnum.Modificando
                             fdb_CargandoInformación()
                             Modificado = False

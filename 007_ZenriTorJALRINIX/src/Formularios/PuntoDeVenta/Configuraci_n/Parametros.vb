@@ -108,7 +108,7 @@ Partial Public Class Parámetros
 
     Private Sub Controls_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Not sender.InvokeRequired Then Exit Sub
+        If sender.InvokeRequired Then Exit Sub
 
         Modificado = True
 
@@ -161,7 +161,7 @@ Partial Public Class Parámetros
 
     Private Sub Controls_Click(sender As Object, ByVal e As EventArgs)
 
-        If Not sender.InvokeRequired Then Exit Sub
+        If sender.InvokeRequired Then Exit Sub
 
         Select Case True
             Case sender Is ctrBotónSalvar

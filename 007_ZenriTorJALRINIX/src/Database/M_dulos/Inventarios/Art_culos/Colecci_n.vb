@@ -25,7 +25,7 @@ Inherits List(Of Registro)
 
         Clear()
 
-        Dim Sentencia As String = Registro.GetSentenciaSelect(, Parámetros, ListaDePrecios)
+        Dim Sentencia As String = Registro.GetSentenciaSelect(Registro.ListaCamposGetArtículo, Parámetros, ListaDePrecios)
 
         Dim Conexión = New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim Comando As New MySqlCommand(Sentencia, Conexión)

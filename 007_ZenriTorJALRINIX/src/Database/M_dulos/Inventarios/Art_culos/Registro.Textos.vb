@@ -75,7 +75,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         ' SELECT: el artículo con su clasificación, sus claves del SAT y su precio en la lista pedida.
         Private Const STATEMENT_WITH_PARAMETERS As String = "SELECT "
         Private Const SentenciaSELECT As String = "SELECT "
-        Private Const ListaCamposGetArtículo As String = "invart.*,invclf.*,spro_cod,spro_nom,suni_cod,suni_nom,IFNULL(ilpr_pre,0) AS ilpr_pre,IFNULL(ilpr_pre,0) AS imx_pre_net"
+        Friend Const ListaCamposGetArtículo As String = "invart.*,invclf.*,spro_cod,spro_nom,suni_cod,suni_nom,IFNULL(ilpr_pre,0) AS ilpr_pre,IFNULL(ilpr_pre,0) AS imx_pre_net"
         Private Const SentenciaFROM_art_uni_art As String = " FROM invart LEFT JOIN invclf ON iclf_cod=iart_clf LEFT JOIN satpro ON spro_cod=iart_sat_pro LEFT JOIN satuni ON suni_cod=iart_sat_uni"
         Private Const SentenciaJOIN_ilpr_lis_pre As String = " LEFT JOIN invlispre ON ilpr_art=iart_cod AND ilpr_cod="
         Private Const SentenciaON_ilpr_lis_pre_iart_cod As String = ""

@@ -15,7 +15,7 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
             ' Earlier contents are dropped before the query, so a failed read leaves the list
             ' empty.
             Me.Clear()
-            Dim SQLSelect As String = Database.Módulos.Inventarios.ListaDeMárgenes.Registro.GetSentenciaSelect(Database.Estatus.Leyendo, Parámetros)
+            Dim SQLSelect As String = Database.Módulos.Inventarios.ListaDeMárgenes.Registro.GetSentenciaSelect(, Parámetros)
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlCommand As New MySql.Data.MySqlClient.MySqlCommand(SQLSelect, MySqlConexión)
             Dim MySqlDataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
@@ -59,7 +59,7 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
         Public Function FillRecordsForFindRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As DataTable
             RaiseEvent EstatusChanged(Database.Estatus.Leyendo)
             Dim Tabla As New DataTable
-            Dim SQLSelect As String = Database.Módulos.Inventarios.ListaDeMárgenes.Registro.GetSentenciaSelectForFindRecord(Database.Estatus.Leyendo, Parámetros)
+            Dim SQLSelect As String = Database.Módulos.Inventarios.ListaDeMárgenes.Registro.GetSentenciaSelectForFindRecord(, Parámetros)
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlCommand As New MySql.Data.MySqlClient.MySqlCommand(SQLSelect, MySqlConexión)
             Dim MySqlDataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
