@@ -206,7 +206,8 @@ Public Class PuntoDeVentaFormulariosTests
                                            UnoLeído = Control(Pantalla, "ctrTab2Interruptor1").Value
                                            Texto.Text = Artículo
                                            Control(Pantalla, "ctrTab2Interruptor1").Value = False
-                                           Control(Pantalla, "ctrBotónGuardar").PerformClick()
+                                           ' Fuera del reloj, para que siga cerrando los avisos que abra el guardado.
+                                           Pantalla.BeginInvoke(Sub() Control(Pantalla, "ctrBotónGuardar").PerformClick())
                                        End If
                                    End Sub
             Reloj.Start()

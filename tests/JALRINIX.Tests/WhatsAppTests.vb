@@ -187,34 +187,62 @@ Public Class WhatsAppTests
     End Sub
 
     ''' <summary>
-    ''' Mensajes de WhatsApp (TOOLWHATSAPPADM) abierto como su entrada del menú (acción Update): un mensaje de la
-    ''' tabla mensajes se elige de la lista, se le cambian nombre y contenido (con una variable) y Guardar lo graba.
+    ''' Mensajes de WhatsApp (TOOLWHATSAPPADM) abierto como su entrada del menú (modal, acción Update): un mensaje de la
+    ''' tabla mensajes se elige, se renombra, su contenido se edita en el editor de plantillas (Editar, con una variable)
+    ''' y Guardar lo graba.
     ''' </summary>
     <Fact>
-    Public Sub LosMensajesSeEditanYSeGuardanDesdeSuPantalla()
+    Public Sub UnMensajeEditadoConSuVariableSeGuardaDesdeSuPantalla()
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         Dim Nombre = "T7 MSJ " & (Date.Now.Ticks Mod 100000000).ToString
+        Dim Texto = "Hola " & Constantes.DocumentoClienteRazonSocial
         Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('" & Nombre & "', 'Hola')")
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
-        Aplicaciones.EjecutaAplicación("TOOLWHATSAPPADM")
-        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.WhatsApp.Mensajes).Single()
+        ' La entrada y el editor son modales (ShowDialog): un temporizador los trabaja desde su ciclo de mensajes.
+        Dim Paso = 0, Límite = Date.Now.AddSeconds(30)
+        Dim Reloj As New Timer With {.Interval = 100}
+        AddHandler Reloj.Tick, Sub()
+                                   Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.WhatsApp.Mensajes).FirstOrDefault()
+                                   Dim Editor = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Utilerías.WhatsAppTemplatesEditor).FirstOrDefault()
+                                   If Pantalla Is Nothing Then Exit Sub
+                                   If Date.Now > Límite Then
+                                       If Editor IsNot Nothing Then Editor.Close()
+                                       Pantalla.Close() : Exit Sub
+                                   End If
+                                   Dim Listado As ListView = Control(Pantalla, "ctrListado")
+                                   Select Case Paso
+                                       Case 0
+                                           If Listado.Enabled AndAlso Control(Pantalla, "ctrNombre").Enabled Then
+                                               Paso = 1
+                                               Listado.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = Nombre).Selected = True
+                                               Control(Pantalla, "ctrNombre").Text = Nombre & " B"
+                                               Pantalla.BeginInvoke(Sub() Control(Pantalla, "ctrEditar").PerformClick())
+                                           End If
+                                       Case 1
+                                           ' El editor muestra el contenido del mensaje; se escribe con la variable y se guarda.
+                                           If Editor IsNot Nothing AndAlso CType(Control(Editor, "ctrWhatsAppTemplateEditor"), ZenriTor.Core.Forms.Controles.WhatsAppTemplateEditor).TextoWhatsApp = "Hola" Then
+                                               Paso = 2
+                                               CType(Control(Editor, "ctrWhatsAppTemplateEditor"), ZenriTor.Core.Forms.Controles.WhatsAppTemplateEditor).TextoWhatsApp = Texto
+                                               Editor.BeginInvoke(Sub() Control(Editor, "ctrGuardar").PerformClick())
+                                           End If
+                                       Case 2
+                                           If Editor Is Nothing AndAlso Control(Pantalla, "ctrContenido").Text = Texto Then
+                                               Paso = 3
+                                               Pantalla.BeginInvoke(Sub() Control(Pantalla, "ctrGuardar").PerformClick())
+                                           End If
+                                   End Select
+                               End Sub
+        Reloj.Start()
         Try
-            Dim Listado As ListView = Control(Pantalla, "ctrListado")
-            Esperar(Function() Listado.Enabled AndAlso Listado.Items.Count > 0)
-            Dim Elemento = Listado.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(1).Text = Nombre)
-            Elemento.Selected = True
-            Application.DoEvents()
-            Control(Pantalla, "ctrNombre").Text = Nombre & " B"
-            Control(Pantalla, "ctrContenido").Text = "Hola [DOCUMENTO_CLIENTE_RAZON_SOCIAL]"
-            Control(Pantalla, "ctrGuardar").PerformClick()
-            Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible)
+            Aplicaciones.EjecutaAplicación("TOOLWHATSAPPADM")
+            Assert.Equal(3, Paso)
             Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand("SELECT men_con FROM mensajes WHERE men_nom = @n", Conexión)
                 Comando.Parameters.AddWithValue("@n", Nombre & " B")
                 Conexión.Open()
-                Assert.Equal("Hola [DOCUMENTO_CLIENTE_RAZON_SOCIAL]", CStr(Comando.ExecuteScalar()))
+                Assert.Equal(Texto, CStr(Comando.ExecuteScalar()))
             End Using
         Finally
-            Pantalla.Dispose()
+            Reloj.Dispose()
             Ejecutar("DELETE FROM mensajes WHERE men_nom LIKE '" & Nombre & "%'")
         End Try
     End Sub

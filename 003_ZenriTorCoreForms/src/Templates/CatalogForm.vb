@@ -44,6 +44,7 @@ Public Class CatalogForm
         Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
         View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
+        Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
     End Enum
 
     ''' <summary>
@@ -117,6 +118,7 @@ Public Class CatalogForm
         Browsing = Ninguna : Frisked = Mostrando : Editing = Capturando1 ' Cooperativas (007): Parámetros starts empty (Browsing), shows (Frisked), edits (Editing)
         AgregandoNuevoRegistro = Capturando2 : CargandoObjetoRegistro = Mostrando ' Cooperativas (007): Pescadores tests them apart from Inicializando and Editando
         Añadir = Ninguna : Inicial = Capturando1 : CapturandoEncabezado = Capturando1 : CapturandoDetalle = Capturando3 : AgregarNuevo = Capturando3 : EdiciónDeDetalles = Capturando3 : Insertando = Capturando3 : Revisando = Capturando6 : Detalle = Capturando6 : HistorialFiscal = Mostrando + 6 : Salir = Mostrando + 7 ' Ventas Documentos (007): header (= Editar/Buscar of .4), lines (= Agregando), a document shown (= Consultando); HistorialFiscal and Salir are set by no piece
+        LimpiarInterfaz = Ninguna : NingunaAcción = Ninguna : Navegando = Capturando1 : SeleccionandoRegistro = Capturando1 : CapturandoInformación = Mostrando + 1 : EjecutandoAcción = Mostrando + 8 : DatosCargados = Mostrando + 8 ' Proveedores (007): clear (= Inicio), waiting for a code (= Edición of .8), capturing (= Nuevo of .8), a supplier shown
     End Enum
 
     ''' <summary>

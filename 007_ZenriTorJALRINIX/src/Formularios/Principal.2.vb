@@ -202,7 +202,8 @@ Namespace Formularios
             Me.ctrDockSiteNotifications.AutoHide = True
             Me.ctrDockSiteNotifications.Hide()
 
-            If EstructuraGlobal.Licencia.EsDemostrativo OrElse EstructuraGlobal.Licencia.Especiales.Contains(Constantes.LicenciaEspeciales_Restaurantes) Then
+            ' The expired-licence path of the splash calls ExitApplication (no licence left) before closing.
+            If EstructuraGlobal.Licencia IsNot Nothing AndAlso (EstructuraGlobal.Licencia.EsDemostrativo OrElse EstructuraGlobal.Licencia.Especiales.Contains(Constantes.LicenciaEspeciales_Restaurantes)) Then
                 ' The order server is stopped only if it was created and is running.
                 If Me.objServidorData.Servidor IsNot Nothing AndAlso Me.objServidorData.Servidor.Estatus() Then
                     Me.objServidorData.Detener()

@@ -248,7 +248,7 @@ Partial Public Class Proveedores
         ctrPanelContactos.Controls.Add(ctrLabel21)
 
         ctrPanelContactos.Dock = System.Windows.Forms.DockStyle.Fill
-        ctrPanelContactos.Efecto = Controles.ShadowPanel.TipoEfectosEnum.Curvo
+        ctrPanelContactos.Efecto = Core.Forms.Controles.ShadowPanel.TipoEfectosEnum.Curvo
         ctrPanelContactos.EfectoBorderColor = System.Drawing.Color.Silver
         ctrPanelContactos.EfectoCentralColor = System.Drawing.Color.White
         ctrPanelContactos.EfectoColor = System.Drawing.Color.Gainsboro

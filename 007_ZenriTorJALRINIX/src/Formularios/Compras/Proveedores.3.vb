@@ -10,6 +10,7 @@ Imports ZenriTor.Core.Forms.FieldValidateChangeEventArgs
 Imports ZenriTor.Core.Internet.Paquetes
 Imports ZenriTor.Core.Internet.Paquetes.Parámetros
 Imports ZenriTor.Core.Media
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.Core.Modules
 
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras.Proveedores
@@ -49,7 +50,7 @@ Partial Public Class Proveedores
         MyBase.New
 
         ' Every control touched below is created here, so this call must come first.
-        Call InitializeComponent()
+        Call InitializeComponent() : UneControles()
 
         Call Me.InicializaControles()
 

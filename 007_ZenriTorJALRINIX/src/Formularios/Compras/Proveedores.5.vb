@@ -124,7 +124,7 @@ Namespace Formularios.Compras
                     btnComentarios.Enabled = False
                     txtCalle_TextChanged(txtCódigo, EventArgs.Empty)
                     Modificado = False
-                Case FormularioAcciónEnum.Guardando
+                Case FormularioAcciónEnum.Guardando, FormularioAcciónEnum.CapturandoInformación
                     ' Save requires CanSave and a fiscal name with at least one non-blank
                     ' character. For example, a name of "   " trims to length 0 and leaves Save
                     ' disabled when this mode is entered.

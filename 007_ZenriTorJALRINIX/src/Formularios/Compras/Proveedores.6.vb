@@ -165,14 +165,12 @@ Partial Public Class Proveedores
     ''' </summary>
     Private Sub Buscador_Leave(ByVal sender As Object,
                                ByVal e As EventArgs)
-        ' The event comes from the inner control, so the lookup's search flag is read on its
-        ' Parent.
-        If Not sender.Parent.IsBuscando Then
+        If Not sender.IsBuscando Then
             ' Avanzamos a la busqueda del registro
             If DatabaseAcción <> DatabaseAcciónEnum.Incorporar AndAlso
                 txtFolio.Text.Trim.Length = 0 Then
                 ' Buscamos el registro en la forma
-                objRegistro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COMPRO,
+                objRegistro = Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.COMPRO,
                                                        ModificadoresSqlEnum.Limite, Categorias.TodosText, 0, "", False)
 
                 ' Si el objeto tiene datos
@@ -186,7 +184,7 @@ Partial Public Class Proveedores
             ElseIf sender Is txtRubro AndAlso
                 txtRubro.Text.Trim.Length = 0 Then
                 ' Buscamos el rubro en la forma
-                Dim objRubro = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.BANCFGRUB,
+                Dim objRubro = Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.BANCFGRUB,
                                                        ModificadoresSqlEnum.Limite, Categorias.TodosText, 0, "", False)
 
                 ' Si el objeto tiene datos
@@ -207,7 +205,7 @@ Partial Public Class Proveedores
             ElseIf sender Is txtTipoProveedor AndAlso
                 txtTipoProveedor.Text.Trim.Length = 0 Then
                 ' Buscamos el tipo de proveedor en la forma
-                Dim objTipo = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COMCFGTIP,
+                Dim objTipo = Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.COMCFGTIP,
                                                        ModificadoresSqlEnum.Limite, Categorias.TodosText, 0, "", False)
 
                 ' Si el objeto tiene datos
@@ -223,7 +221,7 @@ Partial Public Class Proveedores
             ElseIf sender Is txtGiroComercial AndAlso
                 txtGiroComercial.Text.Trim.Length = 0 Then
                 ' Buscamos el giro comercial en la forma
-                Dim objTipo = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COMCFGGIR,
+                Dim objTipo = Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.COMCFGGIR,
                                                        ModificadoresSqlEnum.Limite, Categorias.TodosText, 0, "", False)
 
                 ' Si el objeto tiene datos

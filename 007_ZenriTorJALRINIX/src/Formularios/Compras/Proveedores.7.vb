@@ -3,6 +3,7 @@ Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Módulos
 Imports BD = ZenriTor.JALRINIX.Database
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Compras
 Partial Public Class Proveedores
@@ -106,23 +107,23 @@ Partial Public Class Proveedores
                     ' AddRecord; when editing, the supplier already exists and the result is not
                     ' kept.
                     If .DatabaseAcción = DatabaseAcciónEnum.Agregar Then
-                        cnp = Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPAVISOS, _
+                        cnp = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPAVISOS, _
                                                          Constantes.dbTablasTabla, _
                                                          Me, _
                                                          DatabaseAcciónEnum.Agregar, _
                                                          False, _
-                                                         New Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
+                                                         New Módulos.Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
                                                                                             .ObjetoAdicional = 1000, _
                                                                                             .ObjetoAdicional2 = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago, _
                                                                                             .Nombre = Me.txtNombreFiscal.Text})
                     ElseIf .DatabaseAcción = DatabaseAcciónEnum.Modificar Then
 
-                        Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPAVISOS, _
+                        Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPAVISOS, _
                                                        Constantes.dbTablasTabla, _
                                                        Me, _
                                                        DatabaseAcciónEnum.Modificar, _
                                                        False, _
-                                                       New Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
+                                                       New Módulos.Aplicaciones.Referencias With {.Objeto = Me.objRegistro, _
                                                                                           .ObjetoAdicional = 1000, _
                                                                                           .ObjetoAdicional2 = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago, _
                                                                                           .Nombre = Me.txtNombreFiscal.Text})
@@ -149,12 +150,12 @@ Partial Public Class Proveedores
                     ' it differs, so Modificado stays unchanged when nothing was edited.
                     Dim Nota As String = Me.cnn
 
-                    Nota = Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPDESCRIPCION, _
+                    Nota = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPDESCRIPCION, _
                                                          Constantes.dbTablasTabla, _
                                                          Me, _
                                                          DatabaseAcciónEnum.Modificar, _
                                                          False, _
-                                                         New Aplicaciones.Referencias With {.Objeto = Me.cnn, _
+                                                         New Módulos.Aplicaciones.Referencias With {.Objeto = Me.cnn, _
                                                                                             .ObjetoAdicional = 1000, _
                                                                                             .Nombre = Me.txtNombreFiscal.Text})
 
@@ -205,9 +206,9 @@ Partial Public Class Proveedores
                         .cnm = New BD.Módulos.Compras.Configuración.Giros.Registro
 
                         ' Each lookup is filled through its own FillRecord call.
-                        .cnk.FillRecord(New Parámetros With {.Where = "Rubro_Código LIKE ''"})
-                        .cnl.FillRecord(New Parámetros With {.Where = "CPTipoProveedor_Código LIKE ''"})
-                        .cnm.FillRecord(New Parámetros With {.Where = "CPGiroProveedor_Código LIKE ''"})
+                        .cnk.FillRecord(New Parámetros With {.Where = "bcr_cod LIKE ''"})
+                        .cnl.FillRecord(New Parámetros With {.Where = "cct_cod LIKE ''"})
+                        .cnm.FillRecord(New Parámetros With {.Where = "ccg_cod LIKE ''"})
 
                     Case BackgroundWorker.OperacionesEnum.GetSiguienteFolio
 
@@ -230,15 +231,15 @@ Partial Public Class Proveedores
                             ' the fiscal and trade names.
                             If .DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                                 oArgumentos.Resultado = New BD.Módulos.Compras.Proveedores.Colección
-                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Proveedor_Código Like '" & Texto & "%' "})
+                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "cpro_cod Like '" & Texto & "%' "})
 
                             Else
                                 oArgumentos.Resultado = New BD.Módulos.Compras.Proveedores.Colección
-                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Proveedor_Código Like '" & Texto & "%' " & _
-                                                                       "OR Proveedor_Nombre Like '" & Texto & _
-                                                                       "%' OR Proveedor_NombreComercial Like '" & Texto & "%' AND " & _
+                                oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "cpro_cod Like '" & Texto & "%' " & _
+                                                                       "OR cpro_nom_fis Like '" & Texto & _
+                                                                       "%' OR cpro_nom_com Like '" & Texto & "%' AND " & _
                                                                        "Estatus > 0", _
-                                                                       .OrderBy = "Proveedor_Nombre"})
+                                                                       .OrderBy = "cpro_nom_fis"})
                             End If
 
 
@@ -250,10 +251,10 @@ Partial Public Class Proveedores
                         Dim Texto As String = .btRubro.Text.Replace("\", "\\").Replace("'", "''")
 
                         oArgumentos.Resultado = New BD.Módulos.Bancos.Configuración.Rubros.Colección
-                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "Rubro_Código Like '" & Texto & "%' " & _
-                        "OR Rubro_Nombre Like '" & Texto & "%' AND " & _
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "bcr_cod Like '" & Texto & "%' " & _
+                        "OR bcr_nom Like '" & Texto & "%' AND " & _
                         "Estatus > 0", _
-                        .OrderBy = "Rubro_Nombre"})
+                        .OrderBy = "bcr_nom"})
 
                     Case BackgroundWorker.OperacionesEnum.GetTipoProveedor
 
@@ -261,10 +262,10 @@ Partial Public Class Proveedores
                         Dim Texto As String = .btTipo.Text.Replace("\", "\\").Replace("'", "''")
 
                         oArgumentos.Resultado = New BD.Módulos.Compras.Configuración.Tipos.Colección
-                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "CPTipoProveedor_Código Like '" & Texto & "%' " & _
-                        "OR CPTipoProveedor_Nombre Like '" & Texto & "%' AND " & _
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "cct_cod Like '" & Texto & "%' " & _
+                        "OR cct_nom Like '" & Texto & "%' AND " & _
                         "Estatus > 0", _
-                        .OrderBy = "CPTipoProveedor.Nombre"})
+                        .OrderBy = "cct_nom"})
 
                     Case BackgroundWorker.OperacionesEnum.GetGiroProveedor
 
@@ -272,10 +273,10 @@ Partial Public Class Proveedores
                         Dim Texto As String = .btGiro.Text.Replace("\", "\\").Replace("'", "''")
 
                         oArgumentos.Resultado = New BD.Módulos.Compras.Configuración.Giros.Colección
-                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "CPGiroProveedor_Código Like '" & Texto & "%' " & _
-                        "OR CPGiroProveedor_Nombre Like '" & Texto & "%' AND " & _
+                        oArgumentos.Resultado.UpdateCollection(New Parámetros With {.Where = "ccg_cod Like '" & Texto & "%' " & _
+                        "OR ccg_nom Like '" & Texto & "%' AND " & _
                         "Estatus > 0", _
-                        .OrderBy = "CPGiroProveedor.Nombre"})
+                        .OrderBy = "ccg_nom"})
 
 
                     Case BackgroundWorker.OperacionesEnum.GrabandoInformación
@@ -292,7 +293,7 @@ Partial Public Class Proveedores
 
                                     Dim oAviso As New BD.Módulos.Comunes.Avisos.Registro
                                     With oAviso
-                                        .Catálogo = Aplicaciones.AplicacionesEnum.COMPRO.ToString
+                                        .Catálogo = Módulos.Aplicaciones.AplicacionesEnum.COMPRO.ToString
                                         .Condición = Enumeraciones.TipoCondiciónAvisoEnum.AlGenerarPago
                                         .Código = Me.objRegistro.Código
                                         .CorreoElectrónico = Constantes.dbNull

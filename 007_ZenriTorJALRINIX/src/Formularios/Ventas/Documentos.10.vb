@@ -78,7 +78,7 @@ Namespace Formularios.Ventas
                     Case BackgroundWorker.OperacionesEnum.GrabandoInformación
                         ' A ReporteID of 0 means the document type has no report, so nothing is
                         ' printed or generated.
-                        If ctrComboBoxEx.SelectedItem.ReporteID <> 0 Then
+                        If ctrComboBoxEx.SelectedItem.Reporte <> 0 Then
                             ChangeNotificación(Constantes.MensajeGenerandoReporte)
                             Dim Parámetros As New Parámetros
                             ' Selects the document just saved by branch, type and folio. The
@@ -98,7 +98,7 @@ Namespace Formularios.Ventas
                             If ctrComboBoxEx.SelectedItem.TipoID = Constantes.NuevoDocumentoEnum.PDF Then
                                 Dim Nombre As String = Argumentos.Resultado
                                 Dim Archivo As String = Nombre.Substring(0, Nombre.Length - 3) & "pdf"
-                                If Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, True, Archivo, , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
+                                If Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.Reporte), , Me, Sentencia, True, Archivo, , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
 
                                     'Envía el correo electrónico
                                     EnviarCorreoElectrónico(objRegistro, Me, {Archivo, Nombre})
@@ -115,7 +115,7 @@ Namespace Formularios.Ventas
                             Else
                                 ' Without file arguments the report is generated directly instead
                                 ' of being written to a PDF.
-                                Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.ReporteID), , Me, Sentencia, , , , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
+                                Módulos.Reportes.IniciaReporte(Int(ctrComboBoxEx.SelectedItem.Reporte), , Me, Sentencia, , , , , New Módulos.Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
                             End If
                         End If
 
@@ -177,10 +177,10 @@ Namespace Formularios.Ventas
                                 ctrSearchTextBoxXConcepto.RegistroSeleccionado = Argumentos.Resultado(0)
                                 ctrSearchTextBoxX_RegistroSeleccionado(ctrSearchTextBoxXConcepto, ctrSearchTextBoxXConcepto.RegistroSeleccionado)
                             Else
-                                ctrSearchTextBoxXConcepto.MostrarResultados(Argumentos.Resultado, {Constantes.CampoTipoID, Constantes.CampoCódigoTipo, Constantes.CampoExistencia}, {100, 300, 100}, 530, , , , , {String.Empty, String.Empty, Constantes.FormatoNumérico}, {String.Empty, String.Empty, Constantes.AlineaciónDerecha})
+                                ctrSearchTextBoxXConcepto.MostrarResultados(Argumentos.Resultado, {Constantes.CampoTipoID, Constantes.CampoCódigoTipo, Constantes.CampoExistencia}, {100, 300, 100}, 530)
                             End If
                         ElseIf Argumentos.Resultado IsNot Nothing Then
-                            ctrSearchTextBoxXConcepto.MostrarResultados(Argumentos.Resultado, {Constantes.CampoTipoID, Constantes.CampoCódigoTipo, Constantes.CampoExistencia}, {100, 300, 100}, 530, , , , , {String.Empty, String.Empty, Constantes.FormatoNumérico}, {String.Empty, String.Empty, Constantes.AlineaciónDerecha})
+                            ctrSearchTextBoxXConcepto.MostrarResultados(Argumentos.Resultado, {Constantes.CampoTipoID, Constantes.CampoCódigoTipo, Constantes.CampoExistencia}, {100, 300, 100}, 530)
                         End If
 
                     Case BackgroundWorker.OperacionesEnum.BuscandoCliente

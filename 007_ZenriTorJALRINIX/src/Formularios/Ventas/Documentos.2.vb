@@ -16,7 +16,7 @@ Partial Public Class Documentos
     Dim bEmpezarCambioFolio As Boolean = False
 
     Public Sub New()
-        InitializeComponent()
+        InitializeComponent() : UneControles()
         ' Runs after InitializeComponent so the designer-created controls already exist.
         InicializaControles()
 

@@ -70,7 +70,7 @@ Namespace Formularios.Ventas
 
                     Dim Continuar As Boolean = True
 
-                    Dim objetoformulario As New Inventarios.Artículo.NúmerosDeSerie
+                    Dim objetoformulario As Object = Reflection.Assembly.GetExecutingAssembly.CreateInstance(GetType(Documentos).Namespace.Replace(".Ventas", ".Inventarios.Artículo.NúmerosDeSerie")) ' Ventas Documentos (007): the serial-numbers form, by name as EjecutaAplicación creates forms (Nothing while it is left out)
                     objetoformulario.Parámetros = Parámetros
                     objetoformulario.ClaveAutorizada = ""
                     objetoformulario.HelpId = HelpId & ""

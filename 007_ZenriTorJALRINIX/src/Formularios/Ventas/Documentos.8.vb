@@ -149,12 +149,12 @@ Namespace Formularios.Ventas
 								 .ISRRetenido = CDbl(ctrGrid.GetColumnaValue(nodRenglón, ctrGrid.Columnas.ISRRetenido)),
 								 .IVARetenido = CDbl(ctrGrid.GetColumnaValue(nodRenglón, ctrGrid.Columnas.IVARetenido)),
 								 .Total = CDbl(ctrGrid.GetColumnaValue(nodRenglón, ctrGrid.Columnas.Total)),
-								 .CostoUnitario = CDec(nodRenglón.Tag.Costo / nodRenglón.Tag.Factor),
+								 .CostoUnitario = CDec(nodRenglón.Tag.Costo / nodRenglón.Tag.FactorDeConversión),
 								 .CostoTotal = .Cantidad * .CostoUnitario
 								 })
 							' This computes the row cost again in Double, so the document Costo
 							' follows the rows' CostoTotal up to rounding.
-							objRegistro.Costo += CDbl(ctrGrid.GetColumnaValue(nodRenglón, ctrGrid.Columnas.Cantidad)) * nodRenglón.Tag.Costo / nodRenglón.Tag.Factor
+							objRegistro.Costo += CDbl(ctrGrid.GetColumnaValue(nodRenglón, ctrGrid.Columnas.Cantidad)) * nodRenglón.Tag.Costo / nodRenglón.Tag.FactorDeConversión
 						Next
 					End With
 					.UUIDSustitución = strUUIDSustitución

@@ -142,7 +142,8 @@ Partial Public Class Documentos
     ' Barras, menús y trabajo de fondo.
     Friend WithEvents bgwSlave As SpecialBackgroundWorker
     Friend WithEvents ctrPanelRenglones As Control
-    Friend WithEvents ctrRibbonBarOpciones As ButtonX
+    ''' <summary>Las opciones de grabar (Documentos.7 la enciende cuando se puede grabar): el botón Grabar de la barra.</summary>
+    Friend WithEvents ctrRibbonBarOpciones As ButtonItem
     Friend WithEvents ctrToolBarSpItemSave As ButtonX
     Friend WithEvents ctrToolBarSpItemClose As ButtonX
     Friend WithEvents mnuListaColumnas As ButtonItem
@@ -213,7 +214,7 @@ Partial Public Class Documentos
         ' Paneles, botones de abajo, trabajo de fondo.
         ctrShadowPanel = ShadowPanel20 : ctrPanelRenglones = DetailDocuments
         ctrButtonsBar = ShadowPanel2
-        ctrGuardar = btnEdit : ctrToolBarSpItemSave = btnEdit : ctrRibbonBarOpciones = btnEdit
+        ctrGuardar = btnEdit : ctrToolBarSpItemSave = btnEdit : ctrRibbonBarOpciones = ctrToolItemSave
         ctrCancelar = btnClose : ctrToolBarSpItemClose = btnClose
         ctrAyuda = btnInfo
         ctrBackgroundWorker = backgroundworkerSearch : bgwSlave = backgroundworkerSearch
@@ -225,6 +226,36 @@ Partial Public Class Documentos
         ctrCargarDocumentoPedido = PopupItem1 : ctrToolItemOrdenesDeVenta = PopupItem1 : ddlDocumento2 = PopupItem1
         ctrCargarDocumentoRemisión = popupItem4 : ctrToolItemRemisiones = popupItem4 : ddlDocumento3 = popupItem4
         ctrCargarDocumentoFactura = buttonItem1 : ctrToolItemFacturas = buttonItem1 : ddlDocumento4 = buttonItem1
+        ' Los manejadores de las piezas escritos sin Handles, unidos a los eventos que atienden.
+        For Each Caja As SearchTextBoxX In {txtPersonal, zzCliente, zzDeclaranteElectronico}
+            AddHandler Caja.RegistroChanged, AddressOf Búsqueda_EstatusChanged
+            AddHandler Caja.EsperandoSelección, AddressOf Búsqueda_BuscandoRegistro
+            AddHandler Caja.IniciarBúsqueda, AddressOf ctrTextBoxX_PerformButtonCustomClick
+            AddHandler Caja.ButtonCustomClick, AddressOf ctrTextBoxX_ButtonCustomClick
+            AddHandler Caja.Enter, AddressOf ctrTextBoxX_Enter
+            AddHandler Caja.Leave, AddressOf ctrTextBoxX_Leave
+            AddHandler Caja.TextChanged, AddressOf ctrTextBoxX_TextChanged
+        Next
+        AddHandler txtPersonal.ButtonCustom2Click, AddressOf ctrTextBoxX_ButtonCustom2Click
+        AddHandler PageHeader.SelectedIndexChanged, AddressOf ctrComboBoxTipoDocumento_SelectedIndexChanged
+        AddHandler popupItem2.Click, AddressOf ctrButtonItemColumnas_Click
+        AddHandler DetailDocuments.CellEditEnding, AddressOf ctrNodeColumnValue_CellEditEndedEx
+        AddHandler DetailDocuments.PrepareCellEditorControl, AddressOf ctrNodeColumnValue_PrepareCellEditor
+        AddHandler DetailDocuments.EliminarNodosBegin, AddressOf tvPartidas_ConfirmarEliminación
+        AddHandler DetailDocuments.RegistroDuplicado, AddressOf tvPartidas_RenglónDuplicado
+        AddHandler DetailDocuments.ContenidoChanged, AddressOf tvPartidas_RenglonesEliminados
+        AddHandler DetailDocuments.Enter, AddressOf tvPartidas_Enter
+        AddHandler DetailDocuments.Leave, AddressOf tvPartidas_Leave
+        AddHandler DetailDocuments.SelectionChanged, AddressOf tvPartidas_SelectionChanged
+        AddHandler DetailDocuments.NodeDoubleClick, AddressOf tvPartidas_NodeDoubleClick
+        ' Grabar y el comentario del renglón: Documentos.8 (por el botón de la barra que representan).
+        AddHandler ctrToolItemSave.Click, AddressOf ctrToolItems_Click
+        AddHandler btnOrdenar.Click, AddressOf ctrToolItems_Click
+    End Sub
+
+    ''' <summary>El botón Grabar de abajo (F10) es el Grabar de la barra, que la pantalla oculta.</summary>
+    Private Sub ctrGuardar_Click(sender As Object, e As EventArgs) Handles ctrGuardar.Click
+        ctrToolItems_Click(ctrToolItemSave, e)
     End Sub
 
 End Class

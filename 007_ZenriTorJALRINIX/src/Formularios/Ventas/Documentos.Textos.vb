@@ -29,6 +29,8 @@ Partial Public Class Documentos
     Private Const Promotor As String = "ISR retenido"
     Private Const Gerente As String = "IVA retenido"
     Private Const FacultadosReales As String = "Total"
+    ''' <summary>El aviso de listo (Módulos.Mensajes y Módulos.Constantes lo tienen igual).</summary>
+    Private Const MensajeListo As String = Módulos.Mensajes.MensajeListo
     ''' <summary>Título de los avisos del documento.</summary>
     Private Const Titulo As String = "Documentos de ventas"
     Private Const MensajeNuevoRegistro As String = "Capturando documento..."
@@ -187,6 +189,7 @@ Partial Public Class Documentos
     ''' <summary>El registro elegido en una búsqueda se muestra en su caja (su código).</summary>
     Private Sub AsignarRegistro(ByVal Caja As Core.Forms.Controles.SearchTextBoxX, ByVal Registro As Object)
         Caja.Text = CStr(Registro.Código)
+        Caja.RegistroSeleccionado = Registro
     End Sub
     ' Totales: Documentos.5 (advátNodos_AfterNodeSelect recalcula uno o todos los renglones y los totales).
     Private Sub CalcularTotales()
