@@ -195,11 +195,14 @@ Public Class PuntoDeVentaFormulariosTests
             AddHandler Reloj.Tick, Sub()
                                        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Configuración.Parámetros).FirstOrDefault()
                                        If Pantalla Is Nothing Then Exit Sub
-                                       ' Un aviso encima (el error de los parámetros especiales, texto oculto) se cierra.
+                                       ' Un aviso encima se responde Sí (salir tras el error de los parámetros especiales) o se cierra.
                                        For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then Ventana.Close()
+                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
+                                               Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                               If Sí IsNot Nothing Then Sí.PerformClick() Else Ventana.Close()
+                                           End If
                                        Next
-                                       If Date.Now > Límite Then Pantalla.Close() : Exit Sub
+                                       If Date.Now > Límite Then Pantalla.BeginInvoke(Sub() Pantalla.Close()) : Exit Sub
                                        Dim Texto As Control = Control(Pantalla, "ctrTab1Texto4")
                                        If Leído Is Nothing AndAlso Texto.Enabled Then
                                            Leído = Texto.Text
@@ -219,5 +222,9 @@ Public Class PuntoDeVentaFormulariosTests
         Assert.Equal(Artículo, CStr(Ejecutar("SELECT pvcp_fac_art FROM pvtacfgpar")))
         Assert.Equal(0, CInt(Ejecutar("SELECT pvcp_uno_def FROM pvtacfgpar")))
     End Sub
+
+    Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
+        Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
+    End Function
 
 End Class

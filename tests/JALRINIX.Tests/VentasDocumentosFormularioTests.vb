@@ -41,33 +41,94 @@ Public Class VentasDocumentosFormularioTests
         Return CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
     End Function
 
-    <Fact>
-    Public Sub Explorar()
-        Dim Avisos As New List(Of String)
-        Using Reloj As New Timer With {.Interval = 300}
+    ''' <summary>Abre VENDOC desde la ventana principal (modal) y corre Pasos sobre la pantalla; los avisos modales se cierran (y se anotan).</summary>
+    Private Shared Sub ConLaPantalla(Pasos As Action(Of ZenriTor.JALRINIX.Formularios.Ventas.Documentos), Avisos As List(Of String))
+        Dim Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If Ventana.Modal AndAlso TypeOf Ventana IsNot ZenriTor.JALRINIX.Formularios.Ventas.Documentos Then
+                                                  Avisos.Add(String.Join(" / ", Ventana.Controls.Cast(Of Control).Select(Function(C) C.Text)))
+                                                  Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
             AddHandler Reloj.Tick, Sub()
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If Ventana.Modal Then
-                                               Avisos.Add(Ventana.GetType().Name & ": " & Ventana.Text & " | " & String.Join(" / ", Ventana.Controls.Cast(Of Control).Select(Function(C) C.Text)))
-                                               Ventana.Close()
-                                           End If
-                                       Next
+                                       Reloj.Stop()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Ventas.Documentos).Single()
+                                       Try
+                                           Pasos(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           Pantalla.Close()
+                                       End Try
                                    End Sub
+            Cerrador.Start()
             Reloj.Start()
             Aplicaciones.EjecutaAplicación("VENDOC", "", VentanaPrincipal(), ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir)
-            Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Ventas.Documentos).SingleOrDefault()
-            Console.WriteLine("Pantalla: " & (Pantalla IsNot Nothing))
-            Esperar(Function() False, 4)
-            Reloj.Stop()
-            For Each Aviso In Avisos : Console.WriteLine("AVISO " & Aviso) : Next
-            If Pantalla IsNot Nothing Then
-                Dim Rejilla As DevComponents.AdvTree.AdvTree = Campo(Pantalla, "DetailDocuments")
-                Console.WriteLine("Columnas: " & Rejilla.Columns.Count)
-                Dim Tipo As ComboBox = Campo(Pantalla, "PageHeader")
-                Console.WriteLine("Tipos: " & Tipo.Items.Count & " visible " & Pantalla.Visible & " accion " & Pantalla.FormularioAcción.ToString)
-                Pantalla.Dispose()
-            End If
         End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
     End Sub
+
+    <Fact>
+    Public Sub DocumentoConRenglonesSeGrabaDesdeSuPantalla()
+        Const Cliente As String = "T10VF"
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES (@p0, 'CLIENTE T10VF', 'XAXX010101000', '01', '01', '616')", Cliente)
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (7,'NOTA DE CARGO','CAR',1,0)")
+        For Each Tabla In {"venren WHERE vren_cli", "vendoc WHERE vdoc_cli", "vensal WHERE vsal_cli"}
+            Ejecutar("DELETE FROM " & Tabla & "=@p0", Cliente)
+        Next
+        Dim Avisos As New List(Of String)
+        ConLaPantalla(Sub(Pantalla)
+                          Dim Trabajo As ComponentModel.BackgroundWorker = Campo(Pantalla, "backgroundworkerSearch")
+                          Esperar(Function() Not Trabajo.IsBusy AndAlso Avisos.Count > 0, 5)
+                          Dim Tipo As ComboBox = Campo(Pantalla, "PageHeader")
+                          Dim Tipos As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Configuración.Movimientos.Colección
+                          Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 7"})
+                          Tipo.DisplayMember = "Nombre"
+                          Tipo.DataSource = Tipos
+                          Tipo.SelectedIndex = 0
+                          Dim Clientes As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes.Colección
+                          Clientes.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vcli_cod='" & Cliente & "'"})
+                          Dim CajaCliente As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "zzCliente")
+                          CajaCliente.RegistroSeleccionado = Clientes(0)
+                          ' El segundo botón del folio pide el siguiente folio del tipo.
+                          Dim Folio As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "txtPersonal")
+                          Folio.PerformButtonCustom2Click()
+                          Esperar(Function() Folio.Text.Length > 0)
+                          Console.WriteLine("Folio " & Folio.Text)
+                          Dim Rejilla As ZenriTor.Core.Forms.Controles.CaptureGrid = Campo(Pantalla, "DetailDocuments")
+                          Dim Artículo As New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T7S", .Costo = 10D, .FactorDeConversión = 1D}
+                          Rejilla.AddNewRow(2, "PZA", "T7S", "ARTICULO T7S", 100, 16, 200, 0, 32, 0, 0, 232).Tag = Artículo
+                          Rejilla.AddNewRow(1, "PZA", "T7S", "SERVICIO", 50, 8, 50, 0, 8, 5, 5.33, 47.67).Tag = Artículo
+                          CType(Campo(Pantalla, "yySubTotal"), DevComponents.Editors.DoubleInput).Value = 250
+                          CType(Campo(Pantalla, "xxTipoCambio"), DevComponents.Editors.DoubleInput).Tag = 40
+                          CType(Campo(Pantalla, "yySuma1"), DevComponents.Editors.DoubleInput).Tag = 5
+                          CType(Campo(Pantalla, "xxSuma1"), DevComponents.Editors.DoubleInput).Tag = 5.33
+                          CType(Campo(Pantalla, "yyTotal"), DevComponents.Editors.DoubleInput).Value = 279.67
+                          Pantalla.FormularioAcción = ZenriTor.Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Editando
+                          CajaCliente.Text = Cliente
+                          CajaCliente.RegistroSeleccionado = Clientes(0)
+                          Console.WriteLine("Grabar " & CType(Campo(Pantalla, "ctrToolItemSave"), DevComponents.DotNetBar.ButtonItem).Enabled)
+                          CType(Campo(Pantalla, "btnEdit"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                          Esperar(Function() Not Trabajo.IsBusy)
+                          Esperar(Function() False, 1)
+                      End Sub, Avisos)
+        For Each Aviso In Avisos : Console.WriteLine("AVISO " & Aviso) : Next
+        Console.WriteLine(Ejecutar("SELECT CONCAT(vdoc_fol,' ',vdoc_sub,' ',vdoc_imp,' ',vdoc_tot,' ',vdoc_sal) FROM vendoc WHERE vdoc_cli=@p0", Cliente))
+        Console.WriteLine(Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0", Cliente))
+        Console.WriteLine(Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_cli=@p0", Cliente))
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
 
 End Class

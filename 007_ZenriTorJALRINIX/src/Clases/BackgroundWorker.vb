@@ -91,7 +91,7 @@ Public Class BackgroundWorker
         CancelarOperación = Ninguna ' Bancos y Compras (007): Compras/Movimientos closes on it; no operation sets it
         Recoverable = 901 : EjecutandoAccionGenerada = 902 : GuardarCFecha = 903 : Guardar = 904 : DeletePago = 905 ' Cooperativas, WhatsApp y SAT (007): InformaciónTimbradoPuntoDeVenta / TemplatesEditor / WhatsAppMasivo / InformaciónTimbradoFactura / InformaciónTimbradoPago close on them; no operation sets them (own values)
         ObteniendoClave = GetSiguienteFolio : BuscandoClave = GetRegistro : BuscandoConcepto = GetArtículo : BuscandoCliente = GetCliente : Buscando = 906 ' Ventas Documentos (007): the completion of Formularios/Ventas/Documentos names the operations its DoWork runs; Buscando (close after a search) has its own value
-        GetNombre = 907 : GetCuentaContable = 908 : GetMoneda = 909 ' Proveedores (007): the completion of Formularios/Compras/Proveedores names these lookups; no DoWork runs them (own values)
+        GetNombre = GetRubro : GetCuentaContable = GetTipoProveedor : GetMoneda = GetGiroProveedor ' Proveedores (007): the completion of Formularios/Compras/Proveedores names the three lookups its DoWork runs after the code (rubro, tipo, giro)
     End Enum
 End Class
 End Namespace

@@ -99,7 +99,7 @@ Partial Public Class Proveedores
                     If registro Is Nothing Then
                         If txtRubro.Enabled Then txtRubro.Focus()
                     Else
-                        txtRubro.Text = registro.Codigo
+                        txtRubro.Text = registro.Código
 
                         txtClave.Focus()
                     End If
@@ -115,7 +115,7 @@ Partial Public Class Proveedores
                     If registro Is Nothing Then
                         If txtTipoProveedor.Enabled Then txtTipoProveedor.Focus()
                     Else
-                        txtTipoProveedor.Text = registro.Codigo
+                        txtTipoProveedor.Text = registro.Código
 
                         txtGiroComercial.Focus()
                     End If
@@ -130,7 +130,7 @@ Partial Public Class Proveedores
                     If registro Is Nothing Then
                         If txtGiroComercial.Enabled Then txtGiroComercial.Focus()
                     Else
-                        txtGiroComercial.Text = registro.Codigo
+                        txtGiroComercial.Text = registro.Código
 
                         txtRubro.Focus()
                     End If
@@ -322,7 +322,7 @@ Partial Public Class Proveedores
         CanSave = CanEdit AndAlso FormularioAcción = FormularioAcciónEnum.CapturandoInformación
 
         ' The category needs a selected record with a non-empty code, not just text in the box.
-        CanSave = CanSave AndAlso txtRubro.RegistroSeleccionado IsNot Nothing AndAlso txtRubro.RegistroSeleccionado.Codigo <> ""
+        CanSave = CanSave AndAlso txtRubro.RegistroSeleccionado IsNot Nothing AndAlso txtRubro.RegistroSeleccionado.Código <> ""
 
         CanSave = CanSave AndAlso txtClave.Text.Trim.Length > 0
 
@@ -332,9 +332,9 @@ Partial Public Class Proveedores
         ' saving.
         CanSave = CanSave AndAlso (txtRFC.Text.Trim = "" OrElse txtRFC.Text.Trim.Length >= 12)
 
-        CanSave = CanSave AndAlso txtTipoProveedor.RegistroSeleccionado IsNot Nothing AndAlso txtTipoProveedor.RegistroSeleccionado.Codigo <> ""
+        CanSave = CanSave AndAlso txtTipoProveedor.RegistroSeleccionado IsNot Nothing AndAlso txtTipoProveedor.RegistroSeleccionado.Código <> ""
 
-        CanSave = CanSave AndAlso txtGiroComercial.RegistroSeleccionado IsNot Nothing AndAlso txtGiroComercial.RegistroSeleccionado.Codigo <> ""
+        CanSave = CanSave AndAlso txtGiroComercial.RegistroSeleccionado IsNot Nothing AndAlso txtGiroComercial.RegistroSeleccionado.Código <> ""
 
         ' Activamos el boton de guardar
         btnGuardar.Enabled = CanSave

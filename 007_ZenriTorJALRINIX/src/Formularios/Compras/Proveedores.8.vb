@@ -119,7 +119,7 @@ Partial Public Class Proveedores
 
                                 txtProveedorNombre.Focus()
                             End If
-                        Case DatabaseAcciónEnum.Modificar
+                        Case DatabaseAcciónEnum.Modificar, DatabaseAcciónEnum.Eliminar
                             If txtProveedorCve.Text.Length > 0 Then
 
                                 ' No match for the typed key resets the form and returns focus to

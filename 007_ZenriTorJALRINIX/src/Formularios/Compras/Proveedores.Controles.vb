@@ -51,7 +51,7 @@ Partial Public Class Proveedores
     Private mskTeléfono1, mskTeléfono2 As Core.Forms.Controles.PhoneControl
     Private intDíasDeCrédito As DevComponents.Editors.IntegerInput
     Private BackgroundWorker1 As Core.Forms.Controles.SpecialBackgroundWorker
-    ' .8 (la cuenta contable y la moneda no están en esta pantalla: quedan en Nothing)
+    ' .8 (sus tres búsquedas tras el código, por lugar y por la operación de .7 que las llena: rubro, tipo y giro)
     Private txtProveedorCve As Core.Forms.Controles.SearchTextBoxX
     Private txtProveedorNombre, txtCuentaContable, txtMoneda As Core.Forms.Controles.SearchTextBoxX
 
@@ -66,7 +66,7 @@ Partial Public Class Proveedores
         Me.ctrToolComentarios = Me.ctrButtonXLocalizarArchivo : Me.btnComentarios = Me.ctrToolComentarios : Me.btNotas = Me.ctrToolComentarios
         ' Código (búsqueda) y rubro.
         Me.ctrCódigo = Me.ctrTextBoxX20 : Me.txtCódigo = Me.ctrCódigo : Me.txtFolio = Me.ctrCódigo : Me.txtProveedorCve = Me.ctrCódigo
-        Me.ctrRubro = Me.ctrTextBoxX21 : Me.txtRubro = Me.ctrRubro : Me.btRubro = Me.ctrRubro : Me.LabelX1 = Me.ctrLabelX28
+        Me.ctrRubro = Me.ctrTextBoxX21 : Me.txtRubro = Me.ctrRubro : Me.btRubro = Me.ctrRubro : Me.txtProveedorNombre = Me.ctrRubro : Me.LabelX1 = Me.ctrLabelX28
         ' Nombres (el fiscal es el campo que sigue al rubro: la "clave" de .6).
         Me.ctrNombreFiscal = Me.ctrTextBoxX11 : Me.txtNombreFiscal = Me.ctrNombreFiscal : Me.txtClave = Me.ctrNombreFiscal : Me.ctrPNombre = Me.ctrNombreFiscal
         Me.ctrNombreComercial = Me.ctrTextBoxX10 : Me.txtNombreComercial = Me.ctrNombreComercial : Me.txtNombreRazonSocial = Me.ctrNombreComercial
@@ -86,8 +86,8 @@ Partial Public Class Proveedores
         Me.ctrRFC = Me.ctrTextBoxX18 : Me.txtRFC = Me.ctrRFC : Me.ctrPRFC = Me.ctrRFC
         Me.ctrDíasDeCrédito = Me.ctrEnteroX2 : Me.ntxDC = Me.ctrDíasDeCrédito : Me.intDíasDeCrédito = Me.ctrDíasDeCrédito
         ' Tipo y giro.
-        Me.ctrTipo = Me.ctrTextBoxX14 : Me.txtTipo = Me.ctrTipo : Me.txtTipoProveedor = Me.ctrTipo : Me.btTipo = Me.ctrTipo
-        Me.ctrGiro = Me.ctrTextBoxX15 : Me.txtGiro = Me.ctrGiro : Me.txtGiroComercial = Me.ctrGiro : Me.btGiro = Me.ctrGiro
+        Me.ctrTipo = Me.ctrTextBoxX14 : Me.txtTipo = Me.ctrTipo : Me.txtTipoProveedor = Me.ctrTipo : Me.btTipo = Me.ctrTipo : Me.txtCuentaContable = Me.ctrTipo
+        Me.ctrGiro = Me.ctrTextBoxX15 : Me.txtGiro = Me.ctrGiro : Me.txtGiroComercial = Me.ctrGiro : Me.btGiro = Me.ctrGiro : Me.txtMoneda = Me.ctrGiro
 
         ' Los manejadores de las piezas escritos sin Handles, unidos a los eventos que atienden.
         AddHandler Me.ctrBackgroundWorker.DoWork, AddressOf Me.BW

@@ -109,3 +109,34 @@ Namespace Módulos
         Public Const dbTablasTabla As String = "compro" ' la tabla del catálogo al que se refieren el aviso y el comentario
     End Module
 End Namespace
+
+' Proveedores (007): las colecciones que el trabajo de fondo de la pantalla llena por el nombre UpdateCollection
+' (late-bound: proveedores por código o nombre, rubros, tipos y giros): es su FillRecords.
+Namespace Database.Módulos.Compras.Proveedores
+    Partial Public Class Colección
+        Public Function UpdateCollection(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
+            Return Me.FillRecords(Parámetros)
+        End Function
+    End Class
+End Namespace
+Namespace Database.Módulos.Bancos.Configuración.Rubros
+    Partial Public Class Colección
+        Public Function UpdateCollection(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
+            Return Me.FillRecords(Parámetros)
+        End Function
+    End Class
+End Namespace
+Namespace Database.Módulos.Compras.Configuración.Tipos
+    Partial Public Class Colección
+        Public Function UpdateCollection(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
+            Return Me.FillRecords(Parámetros)
+        End Function
+    End Class
+End Namespace
+Namespace Database.Módulos.Compras.Configuración.Giros
+    Partial Public Class Colección
+        Public Function UpdateCollection(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
+            Return Me.FillRecords(Parámetros)
+        End Function
+    End Class
+End Namespace

@@ -14,6 +14,7 @@ Imports ZenriTor.JALRINIX.Formularios.Especiales
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.My.Resources
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 #End Region
 
 Namespace Formularios.PuntoDeVenta

@@ -105,7 +105,7 @@ Partial Public Class Documentos
                         Me.txtFolio.Text = Strings.Right(New String("0"c, Me.txtFolio.MaxLength) & Me.txtFolio.Text.Trim, Me.txtFolio.MaxLength)
                         argumentos.Resultado = New Database.Módulos.Ventas.Documentos.Colección
                         Dim parámetros As New Parámetros With {
-                            .Where = a.ag.myi & Me.ddlDocumento.SelectedItem.ItemCode & a.ag.huq & a.ag.myj & EscaparValorSql(Me.txtFolio.Text) & a.ag.ilw & a.ag.hph & EstructuraGlobal.SucursalDeTrabajo.Código & a.ag.hmp
+                            .Where = a.ag.myi & Me.ddlDocumento.SelectedItem.Código & a.ag.huq & a.ag.myj & EscaparValorSql(Me.txtFolio.Text) & a.ag.ilw & a.ag.hph & EstructuraGlobal.SucursalDeTrabajo.Código & a.ag.hmp
                         }
                         argumentos.Resultado.FillRecords(parámetros, True, True)
                     End If
@@ -113,7 +113,7 @@ Partial Public Class Documentos
                 Case Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio
                     ' The item code must convert to Integer. Otherwise the exception is caught
                     ' below.
-                    argumentos.Resultado = Database.Módulos.Ventas.Documentos.Registro.GetSiguienteCódigo(CType(Me.ddlDocumento.SelectedItem.ItemCode, Integer))
+                    argumentos.Resultado = Database.Módulos.Ventas.Documentos.Registro.GetSiguienteCódigo(CType(Me.ddlDocumento.SelectedItem.Código, Integer))
                 Case Clases.BackgroundWorker.OperacionesEnum.GetCliente
                     argumentos.Resultado = New Database.Módulos.Ventas.Clientes.Colección
                     argumentos.Resultado.FillRecords(New Parámetros With {

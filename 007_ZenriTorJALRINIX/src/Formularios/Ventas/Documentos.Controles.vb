@@ -162,8 +162,10 @@ Partial Public Class Documentos
     ''' <summary>Panel de opciones del renglón (editar, importe): no está en ninguna pantalla; un panel suelto recibe su visibilidad.</summary>
     Friend ctrPanelActions As Control
     Friend pnlOpcionesRenglón As Control
-    ' Sin control en la pantalla (otra generación: lista de precios, categoría, descuento en por ciento,
-    ' observaciones, referencias, orden de compra, modo de captura de series, clasificación): quedan en Nothing.
+    ' Sin control en la pantalla (otra generación): lista de precios, categoría y descuento en por
+    ' ciento reciben controles sueltos (UneControles); observaciones, referencias, orden de compra,
+    ' modo de captura de series y clasificación quedan en Nothing (solo se comparan con el control activo
+    ' o se leen con un artículo con series / en la búsqueda de artículos, texto oculto).
     Friend WithEvents ctrTextBoxListaPrecio As SearchTextBoxX
     Friend WithEvents ctrTextBoxCategoria As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ctrSpecialValueDescuentoPorcentual As DoubleInput
@@ -219,6 +221,10 @@ Partial Public Class Documentos
         ctrAyuda = btnInfo
         ctrBackgroundWorker = backgroundworkerSearch : bgwSlave = backgroundworkerSearch
         ctrPanelActions = New Panel With {.Visible = False} : pnlOpcionesRenglón = ctrPanelActions
+        ' Lista de precios, categoría y descuento en por ciento (Documentos.4 los limpia en cada estado):
+        ' ningún lugar de la pantalla los tiene; controles sueltos reciben lo que .4 les pone.
+        ctrTextBoxListaPrecio = New SearchTextBoxX : ctrTextBoxCategoria = New DevComponents.DotNetBar.Controls.TextBoxX
+        ctrSpecialValueDescuentoPorcentual = New DoubleInput
         ' Barra de estado (columnas visibles) y menú de impresión (cargar otro documento).
         ctrStatusBarVisibilidad = popupItem2 : mnuListaColumnas = popupItem2 : ctrButtonItemColumnas = popupItem2
         ctrComboImprimir = ctrToolItemPrint : ctrSpeedButtonHistóricoFiscal = ctrToolItemEspeciales
