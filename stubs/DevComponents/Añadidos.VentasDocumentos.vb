@@ -8,5 +8,7 @@ Namespace DevComponents.DotNetBar.Controls
                 Return MaxLength
             End Get
         End Property
+        ' Ventas Documentos: la caja de búsqueda cuyo registro ya se atendió queda marcada (sender.Validado = True).
+        Public Property Validado As Boolean
     End Class
 End Namespace

@@ -69,6 +69,14 @@ Public Class InicioTests
         Assert.NotNull(Abierta)
         Assert.IsType(Of ZenriTor.JALRINIX.Formularios.Generales.Empresa)(Abierta)
         Assert.Equal("GENEMP", DirectCast(Abierta, ZenriTor.Core.Forms.Templates.CatalogForm).ClaveAutorizada)
+
+        ' La clave sola, como la pasan las demás pantallas: GENIMP abre Impuestos.
+        Abierta = Nothing
+        Abrir("GENIMP", Nothing, Sub(Pantalla)
+                                     Abierta = Pantalla
+                                     Pantalla.Close()
+                                 End Sub)
+        Assert.IsType(Of ZenriTor.JALRINIX.Formularios.Generales.Impuestos)(Abierta)
     End Sub
 
     ''' <summary>

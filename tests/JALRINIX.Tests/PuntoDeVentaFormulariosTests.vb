@@ -223,6 +223,57 @@ Public Class PuntoDeVentaFormulariosTests
         Assert.Equal(0, CInt(Ejecutar("SELECT pvcp_uno_def FROM pvtacfgpar")))
     End Sub
 
+    ''' <summary>
+    ''' Facturación (PVTAFACEMI) en su modo de cancelación: Enter en la fecha final lista las facturas activas del punto de venta
+    ''' del día (tipo de factura, hechas de una nota de venta), no las de otro tipo.
+    ''' </summary>
+    <Fact>
+    Public Sub LaFacturaciónListaLasFacturasDelPuntoDeVentaDelDía()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Folio = "F" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T14FAC', 'CLIENTE T14FAC', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_imp, vdoc_tot, vdoc_sal, vdoc_ref_mod, vdoc_ref_tip, vdoc_ref_fol) " &
+                 "VALUES ('01', 4, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1'), ('01', 1, @p1, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1')", Folio, Folio & "X")
+        Dim Listados As New List(Of String), Límite = Date.Now.AddSeconds(20), Pedido = False
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Factruación).FirstOrDefault()
+                                       If Pantalla Is Nothing Then Exit Sub
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
+                                               IO.File.AppendAllText("/tmp/pvta2/aviso.txt", String.Join(" | ", Todos(Ventana).Select(Function(C) C.Text)) & vbLf) ' DEBUG
+                                               Ventana.Close()
+                                           End If
+                                       Next
+                                       Dim Listado As DevComponents.AdvTree.AdvTree = Control(Pantalla, "ctrListado")
+                                       Dim FechaFinal As Control = Control(Pantalla, "ctrFechaFinal")
+                                       If Not Pedido AndAlso FechaFinal.Enabled Then
+                                           Pedido = True
+                                           Pantalla.ActiveControl = FechaFinal
+                                           Pantalla.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(Convert.ToChar(13))}))
+                                       ElseIf Pedido AndAlso (Listado.Enabled OrElse Date.Now > Límite) Then
+                                           Listados = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(N) N.Text).ToList()
+                                           ' El primer cierre sólo regresa a las fechas; el segundo cierra.
+                                           Pantalla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                              Pantalla.Close()
+                                                                                              Pantalla.Close()
+                                                                                          End Sub))
+                                       End If
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PVTAFACEMI", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Cancelación)
+            Reloj.Stop()
+        End Using
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_fol IN (@p0, @p1)", Folio, Folio & "X")
+        Assert.Contains(Folio, Listados)
+        Assert.DoesNotContain(Folio & "X", Listados)
+    End Sub
+
+    Private Shared Function Todos(C As Control) As IEnumerable(Of Control) ' DEBUG
+        Return C.Controls.Cast(Of Control).Concat(C.Controls.Cast(Of Control).SelectMany(Function(H) Todos(H)))
+    End Function
+
     Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
     End Function

@@ -61,6 +61,8 @@ Public Class VentasDocumentosFormularioTests
                                        Catch ex As Exception
                                            Falla = ex
                                        Finally
+                                           ' Cerrar es un paso atrás en cada estado de captura: sin estado, la pantalla se cierra.
+                                           Pantalla.FormularioAcción = ZenriTor.Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Ninguna
                                            Pantalla.Close()
                                        End Try
                                    End Sub
@@ -80,6 +82,7 @@ Public Class VentasDocumentosFormularioTests
             Ejecutar("DELETE FROM " & Tabla & "=@p0", Cliente)
         Next
         Dim Avisos As New List(Of String)
+        Console.WriteLine("SIG " & ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.GetSiguienteCódigo(7))
         ConLaPantalla(Sub(Pantalla)
                           Dim Trabajo As ComponentModel.BackgroundWorker = Campo(Pantalla, "backgroundworkerSearch")
                           Esperar(Function() Not Trabajo.IsBusy AndAlso Avisos.Count > 0, 5)
@@ -110,7 +113,11 @@ Public Class VentasDocumentosFormularioTests
                           Pantalla.FormularioAcción = ZenriTor.Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Editando
                           CajaCliente.Text = Cliente
                           CajaCliente.RegistroSeleccionado = Clientes(0)
+                          Dim Número = Folio.Text
+                          Folio.Text = ""
+                          Folio.Text = Número
                           Console.WriteLine("Grabar " & CType(Campo(Pantalla, "ctrToolItemSave"), DevComponents.DotNetBar.ButtonItem).Enabled)
+                          AddHandler Trabajo.RunWorkerCompleted, Sub(o, ev) Console.WriteLine("DBG " & If(CallByName(ev.Result, "Excepción", CallType.Get), "").ToString())
                           CType(Campo(Pantalla, "btnEdit"), DevComponents.DotNetBar.ButtonX).PerformClick()
                           Esperar(Function() Not Trabajo.IsBusy)
                           Esperar(Function() False, 1)

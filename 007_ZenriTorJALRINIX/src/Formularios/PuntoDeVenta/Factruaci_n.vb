@@ -96,12 +96,12 @@ Public Class Factruación
         'Actualiza componentes.
         If Me.DatabaseAcción = DatabaseAcciónEnum.Alta Then
             ' The start/end marker is stripped so the title shows plain text.
-            ctrInformationItemTítulo.Text = Replace(Lenguaje.FacturaciónAcciónRegistro, Constantes.TextoMarcadorInicioFin, "")
-            ctrToolItemDescription.Text = Replace(Lenguaje.FacturaciónAcciónRegistro, Constantes.TextoMarcadorInicioFin, "")
+            ctrInformationItemTítulo.Text = Strings.Replace(Lenguaje.FacturaciónAcciónRegistro, Constantes.TextoMarcadorInicioFin, "")
+            ctrToolItemDescription.Text = Strings.Replace(Lenguaje.FacturaciónAcciónRegistro, Constantes.TextoMarcadorInicioFin, "")
             ctrAceptar.Text = Lenguaje.FacturaciónAcciónBotónAceptar
         ElseIf Me.DatabaseAcción = DatabaseAcciónEnum.Cancelación Then
-            ctrInformationItemTítulo.Text = Replace(Lenguaje.FacturaciónAcciónCancelar, Constantes.TextoMarcadorInicioFin, "")
-            ctrToolItemDescription.Text = Replace(Lenguaje.FacturaciónAcciónCancelar, Constantes.TextoMarcadorInicioFin, "")
+            ctrInformationItemTítulo.Text = Strings.Replace(Lenguaje.FacturaciónAcciónCancelar, Constantes.TextoMarcadorInicioFin, "")
+            ctrToolItemDescription.Text = Strings.Replace(Lenguaje.FacturaciónAcciónCancelar, Constantes.TextoMarcadorInicioFin, "")
             ctrAceptar.Text = Lenguaje.ConstantesCancelar
         End If
 
@@ -354,12 +354,12 @@ Public Class Factruación
                             ' Only a Yes answer fills objUsoDeCFDI. Any other answer leaves it
                             ' Nothing, and the check below then aborts without locking the form.
                             If .ShowDialog(ParentForm) = DialogResult.Yes Then
-                                .ctrListado.RegistroSeleccionado.Clonar(objUsoDeCFDI)
+                                .ctrUsoDelCFDI.RegistroSeleccionado.Clonar(objUsoDeCFDI)
                                 ' Keeps the first two characters of the selected periodicity text.
                                 ' An item must be selected and its text must be at least two
                                 ' characters long.
                                 strFacturaGlobalPeriodicidad = CType(.ctrPeriodicidad, ComboBox).SelectedItem.ToString.Substring(0, 2)
-                                dtmFacturaGlobalMes = .ctrFechaGlobal.Value
+                                dtmFacturaGlobalMes = .ctrMes.Value
                             End If
                             ' Everything needed is read from the dialog before it is disposed.
                             .Dispose()
@@ -561,14 +561,14 @@ Public Class Factruación
                                     ' reason takes a replacement UUID; the other reasons leave it
                                     ' empty.
                                     Select Case True
-                                        Case .ctrVoluntario.Checked
+                                        Case .ctrMotivo01.Checked
                                             strMotivoDeCancelación = Constantes.FacturaCanceladaPorVoluntad
-                                            strUUIDDeSustitución = CType(.ctrFolioFiscalDeSustitución, TextBox).Text.Trim
-                                        Case .ctrCredito.Checked
+                                            strUUIDDeSustitución = CType(.ctrUUIDDeSustitución, TextBox).Text.Trim
+                                        Case .ctrMotivo02.Checked
                                             strMotivoDeCancelación = Constantes.FacturaCanceladaEnCredito
-                                        Case .ctrTransferencia.Checked
+                                        Case .ctrMotivo03.Checked
                                             strMotivoDeCancelación = Constantes.FacturaCanceladaPorTransferencia
-                                        Case .ctrTarjeta.Checked
+                                        Case .ctrMotivo04.Checked
                                             strMotivoDeCancelación = Constantes.FacturaCanceladaPorTarjeta
                                     End Select
                                 End If
@@ -796,7 +796,7 @@ Public Class Factruación
                         ' file.
                         Dim strArchivoPDF As String = strArchivoXML.Substring(0, strArchivoXML.Length - 3) & Constantes.PDFExt
                         'Imprime el documento.
-                        If Reportes.IniciaReporte(Int(objTipoFactura.Reporte), Constantes.CadenaVacía, Me, strConsultaSQL, True, strArchivoPDF, Nothing, Nothing, New FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
+                        If Módulos.Reportes.IniciaReporte(Int(objTipoFactura.Reporte), Constantes.CadenaVacía, Me, strConsultaSQL, True, strArchivoPDF, Nothing, Nothing, New FiltrosReturn With {.IncluirNúmerosDeSerie = True}) Then
 
                             'Envía el archivo por correo electrónico.
                             EnviarCorreoElectrónico(objRegistro, Me, {strArchivoPDF, strArchivoXML})

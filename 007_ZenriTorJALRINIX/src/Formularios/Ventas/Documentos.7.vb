@@ -267,9 +267,9 @@ Partial Public Class Documentos
             ' a lookup), at least one detail row, and a subtotal above zero.
             CanSave = FormularioAcción = FormularioAcciónEnum.Editando
             CanSave = CanSave AndAlso Not ctrTextBoxClientes.RegistroSeleccionado Is Nothing _
-                AndAlso CType(ctrTextBoxClientes.RegistroSeleccionado, Object).Nombre <> MensajeBuscando
+                AndAlso CType(ctrTextBoxClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).NombreFiscal <> MensajeBuscando
             CanSave = CanSave AndAlso ctrNodeColumnValue.Nodes.Count > 0
-            CanSave = CanSave AndAlso Convert.ToDouble(ctrTextBoxSubtotal.Text) > 0
+            CanSave = CanSave AndAlso Convert.ToDouble(ctrTextBoxSubtotal.Value) > 0
 
             ctrRibbonBarOpciones.Enabled = CanSave
 

@@ -113,7 +113,7 @@ Namespace Formularios.Ventas
 					.Saldo = CDec(dblTotal.Value)
 					' The balance starts equal to the total, except for movements of type Ninguno,
 					' which carry no balance.
-					If cmbTipoMovimientos.SelectedItem.TipoMovimiento = TipoMovimientosEnum.Ninguno Then .Saldo = 0
+					If cmbTipoMovimientos.SelectedItem.Tipo = TipoMovimientosEnum.Ninguno Then .Saldo = 0
 					.Vendedor = ObtenerVendedor()
 					If .Tipo.Código = 4 Then
 						.MétodoDePago = objMétodoDePago
@@ -201,7 +201,7 @@ Namespace Formularios.Ventas
 			ElseIf sender Is ctrToolItemEdit Then
 				ctrGrid.SelectedNode.BeginEdit(7)
 			ElseIf sender Is ctrToolItemDelete Then
-				If cmbTipoMovimientos.SelectedItem.TipoMovimiento <> TipoMovimientosEnum.Ninguno Then
+				If cmbTipoMovimientos.SelectedItem.Tipo <> TipoMovimientosEnum.Ninguno Then
 					' Once the balance differs from the total, for example total 1000 and balance
 					' 600, other movements are tied to the document and it is not cancelled.
 					If objRegistro.Total <> objRegistro.Saldo Then

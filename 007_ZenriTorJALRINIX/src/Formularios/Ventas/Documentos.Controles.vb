@@ -221,6 +221,8 @@ Partial Public Class Documentos
         ctrAyuda = btnInfo
         ctrBackgroundWorker = backgroundworkerSearch : bgwSlave = backgroundworkerSearch
         ctrPanelActions = New Panel With {.Visible = False} : pnlOpcionesRenglón = ctrPanelActions
+        ' Las series capturadas por renglón: Documentos.2 crea la lista; .5/.9 la llaman gme, Documentos.vb mlstlistadoDeSeries.
+        gme = lstListadoSeries : mlstlistadoDeSeries = lstListadoSeries
         ' Lista de precios, categoría y descuento en por ciento (Documentos.4 los limpia en cada estado):
         ' ningún lugar de la pantalla los tiene; controles sueltos reciben lo que .4 les pone.
         ctrTextBoxListaPrecio = New SearchTextBoxX : ctrTextBoxCategoria = New DevComponents.DotNetBar.Controls.TextBoxX
