@@ -1,6 +1,7 @@
 ' Stand-in for DevComponents DotNetBar (commercial suite): what 007's Ventas/Movimientos reads on its
 ' controls: IsReadOnly of the buttons (a read-only button's click is not attended; False by default)
-' and IsInputReadOnly of the date input (the date can't be typed while it is True).
+' IsInputReadOnly of the date input (the date can't be typed while it is True) and Bloqueado of the
+' amount input (True while it is locked: its changes are not attended; False by default).
 Namespace DevComponents.DotNetBar
     Partial Public Class ButtonX
         ''' <summary>True mientras el botón es de sólo lectura: su clic no se atiende.</summary>
@@ -9,6 +10,13 @@ Namespace DevComponents.DotNetBar
     Partial Public Class ButtonItem
         ''' <summary>True mientras el elemento es de sólo lectura: su clic no se atiende.</summary>
         Public Property IsReadOnly As Boolean
+    End Class
+End Namespace
+
+Namespace DevComponents.Editors
+    Partial Public Class DoubleInput
+        ''' <summary>True mientras el control está bloqueado: sus cambios no se atienden.</summary>
+        Public Property Bloqueado As Boolean
     End Class
 End Namespace
 

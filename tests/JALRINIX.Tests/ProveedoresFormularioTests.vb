@@ -57,12 +57,49 @@ Public Class ProveedoresFormularioTests
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
     End Function
 
-    Private Shared Function Abrir(Modo As Acción) As ZenriTor.JALRINIX.Formularios.Compras.Proveedores
-        Aplicaciones.EjecutaAplicación("COMPRO", CatálogoDatabaseAction:=Modo)
-        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Compras.Proveedores).Single()
-        Esperar(Function() CType(Campo(Pantalla, "ctrCódigo"), Control).Enabled)
-        Return Pantalla
-    End Function
+    Shared Sub Volcar()
+        Dim T As New Text.StringBuilder
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            T.AppendLine("FORM " & F.GetType().FullName & " modal=" & F.Modal & " text=" & F.Text)
+            Dim Pila As New Stack(Of Control)({F})
+            Do While Pila.Count > 0
+                Dim C = Pila.Pop()
+                If C.Text <> "" Then T.AppendLine("  " & C.GetType().Name & " " & C.Name & " [" & C.Text & "] en=" & C.Enabled)
+                For Each H As Control In C.Controls : Pila.Push(H) : Next
+            Loop
+        Next
+        IO.File.AppendAllText("/tmp/prov-dbg.txt", T.ToString & "-----" & vbLf)
+    End Sub
+
+    ''' <summary>
+    ''' COMPRO se abre modal (EjecutaAplicación no vuelve hasta cerrarla): el escenario corre desde un reloj dentro
+    ''' de su ciclo de mensajes y al final la cierra sin acción pendiente.
+    ''' </summary>
+    Private Shared Sub Abrir(Modo As Acción, Escenario As Action(Of ZenriTor.JALRINIX.Formularios.Compras.Proveedores))
+        Dim Falla As Exception = Nothing, Corrió As Boolean = False
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Reloj.Stop()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Compras.Proveedores).Single()
+                                       Try
+                                           Esperar(Function() CType(Campo(Pantalla, "ctrCódigo"), Control).Enabled)
+                                           Corrió = True
+                                           Escenario(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                           Volcar()
+                                       Finally
+                                           Esperar(Function() Not CType(Campo(Pantalla, "ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
+                                           Pantalla.DatabaseAcción = Acción.Ninguna
+                                           Pantalla.Close()
+                                       End Try
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("COMPRO", CatálogoDatabaseAction:=Modo)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Assert.True(Corrió)
+    End Sub
 
     ''' <summary>Escribe el código de una búsqueda y pulsa su botón; espera a que el trabajo de fondo la elija.</summary>
     Private Shared Sub Elegir(Pantalla As Object, Nombre As String, Código As String)
@@ -84,8 +121,8 @@ Public Class ProveedoresFormularioTests
     <Fact>
     Public Sub DosProveedoresSeCreanEditanHallanYUnoSeElimina()
         Dim Uno = "PA" & Sufijo, Dos = "PB" & Sufijo
-        Dim Pantalla = Abrir(Acción.Añadir)
         Try
+            Abrir(Acción.Añadir, Sub(Pantalla)
             Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
             Dim Nombre As Control = Campo(Pantalla, "ctrNombreFiscal")
             Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
@@ -155,8 +192,8 @@ Public Class ProveedoresFormularioTests
             Assert.Equal(1, Avisos)
             Assert.Equal("0", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Dos & "'").ToString)
             Assert.Equal("1", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Uno & "'").ToString)
+                                     End Sub)
         Finally
-            Pantalla.Dispose()
             Valor("DELETE FROM compro WHERE cpro_cod IN ('" & Uno & "','" & Dos & "')")
             Valor("DELETE FROM bancfgrub WHERE bcr_cod='R" & Sufijo & "'")
             Valor("DELETE FROM comcfgtip WHERE cct_cod='T" & Sufijo & "'")

@@ -217,10 +217,12 @@ Public Class PuntoDeVentaFormulariosTests
             Aplicaciones.EjecutaAplicación("PVTACFGPAR")
             Reloj.Stop()
         End Using
+        Dim Grabado = CStr(Ejecutar("SELECT pvcp_fac_art FROM pvtacfgpar")), UnoGrabado = CInt(Ejecutar("SELECT pvcp_uno_def FROM pvtacfgpar"))
+        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art='', pvcp_uno_def=1")
         Assert.Equal("ANTES", Leído)
         Assert.True(UnoLeído)
-        Assert.Equal(Artículo, CStr(Ejecutar("SELECT pvcp_fac_art FROM pvtacfgpar")))
-        Assert.Equal(0, CInt(Ejecutar("SELECT pvcp_uno_def FROM pvtacfgpar")))
+        Assert.Equal(Artículo, Grabado)
+        Assert.Equal(0, UnoGrabado)
     End Sub
 
     ''' <summary>
@@ -232,6 +234,9 @@ Public Class PuntoDeVentaFormulariosTests
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         Dim Folio = "F" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (4, 'FACTURA', 'FAC', 1, 0)")
+        ' Sin artículo de facturación (leerlo pasa por los parámetros especiales del artículo, texto oculto).
+        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art=''")
         Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T14FAC', 'CLIENTE T14FAC', 'XAXX010101000', '01', '01', '616')")
         Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_imp, vdoc_tot, vdoc_sal, vdoc_ref_mod, vdoc_ref_tip, vdoc_ref_fol) " &
                  "VALUES ('01', 4, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1'), ('01', 1, @p1, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1')", Folio, Folio & "X")
@@ -242,7 +247,6 @@ Public Class PuntoDeVentaFormulariosTests
                                        If Pantalla Is Nothing Then Exit Sub
                                        For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                            If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
-                                               IO.File.AppendAllText("/tmp/pvta2/aviso.txt", String.Join(" | ", Todos(Ventana).Select(Function(C) C.Text)) & vbLf) ' DEBUG
                                                Ventana.Close()
                                            End If
                                        Next
@@ -269,10 +273,6 @@ Public Class PuntoDeVentaFormulariosTests
         Assert.Contains(Folio, Listados)
         Assert.DoesNotContain(Folio & "X", Listados)
     End Sub
-
-    Private Shared Function Todos(C As Control) As IEnumerable(Of Control) ' DEBUG
-        Return C.Controls.Cast(Of Control).Concat(C.Controls.Cast(Of Control).SelectMany(Function(H) Todos(H)))
-    End Function
 
     Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))

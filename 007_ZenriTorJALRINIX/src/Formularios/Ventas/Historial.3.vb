@@ -237,7 +237,7 @@ Partial Public Class Historial
         End Select
     End Sub
 
-    Private Sub ToolBarItemAcción(Acción As String) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub ToolBarItemAcción(Acción As String) Handles Me.ToolBarItemActionChange
     End Sub
 
     ''' <summary>

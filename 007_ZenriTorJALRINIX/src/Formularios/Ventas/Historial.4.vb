@@ -12,7 +12,7 @@ Namespace Formularios.Ventas
 
 #Region "Background Worker"
 
-        Private Sub BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub BackgroundWorker_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
             ' The result is read without a Nothing check, so the worker must always set an
             ' Argumentos object as its result.
             Dim Resultado As JALRINIX.Clases.BackgroundWorker.Argumentos = e.Result

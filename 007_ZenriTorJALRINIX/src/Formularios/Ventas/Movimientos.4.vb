@@ -144,7 +144,7 @@ Partial Public Class Movimientos
   End Sub
 
   Private Sub OnModified(ByVal e As Object, ByVal o As EventArgs)
-    If e.IsModified Then Return
+    If e.Bloqueado Then Return
 
     Me.Modificado = True
     If TypeOf e Is TextBoxX OrElse TypeOf e Is PasswordTextBoxX Then
