@@ -178,6 +178,7 @@ Public Class ProveedoresFormularioTests
             Dim Avisos As Integer = 0
             Using Reloj As New Timer With {.Interval = 200}
                 AddHandler Reloj.Tick, Sub()
+                                           Volcar()
                                            For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                                Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
                                                If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
