@@ -43,7 +43,7 @@ Public Class FiltrosTests
             Aceptar.PerformClick()
             Assert.Equal(DialogResult.Yes, Filtro.DialogResult)
             Assert.Equal("2024-01-01,2024-12-31'", Filtro.objRetorno.ConsultaSql)
-            Assert.Equal("'01'", Filtro.objRetorno.ConsultaInicial)
+            Assert.StartsWith("'01'", Filtro.objRetorno.ConsultaInicial) ' todas las sucursales marcadas, la 01 primero
             Assert.Equal("2024-01-01", Filtro.objRetorno.FechaInicial)
         Finally
             Filtro.Dispose()

@@ -23,6 +23,7 @@ Public Class ShadowPanel
         Radial = Sombra : Smooth = Sombra : Efecto3D = Sombra : Aplastar = Sombra : InvertCentral = Sombra : Moderno = Sombra ' Reportes y Consultas (007)
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra : Invertido = Sombra : ShadowCenter = Sombra ' Inventarios (007)
         sinEfecto = Sombra ' Bancos formularios (007)
+        cuadro3d = Sombra ' Acreedores (007)
         BordesSombreados = Sombra ' Especiales (007)
         EstiloBorderComponentes = Sombra : InnerShadow = Sombra ' Clientes (007)
         Simulacion = Sombra : Espejo = Sombra : ForeColor = Sombra ' Bancos y Compras (007)
@@ -35,6 +36,7 @@ Public Class ShadowPanel
         IncresheNormal = Sombra ' Ventas formularios (007)
         Curveado = Sombra ' ParaCopiar (007, start chain)
         Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra : ShadowOnt = Sombra : DropShadow = Sombra : CuadroRedondo = Sombra ' Cooperativas, WhatsApp y SAT (007)
+        Elevacion = Sombra ' Historial (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

@@ -45,6 +45,7 @@ Public Class CatalogForm
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
         View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
         Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
+        SólamenteConsultas = Visualizar ' Historial (007): the customer history only reads
     End Enum
 
     ''' <summary>
@@ -117,8 +118,10 @@ Public Class CatalogForm
         ListadoDeRegistros = Capturando2 : BusquedaDeRegistro = Capturando2 : AgregarRegistro = Ninguna : EdicionDeRegistro = Capturando1 : EditandoRegistro = Capturando4 ' Ventas Vendedores (007): waiting for a code, reset (= Inicio), editing (= Edición), a salesperson shown read-only
         Browsing = Ninguna : Frisked = Mostrando : Editing = Capturando1 ' Cooperativas (007): Parámetros starts empty (Browsing), shows (Frisked), edits (Editing)
         AgregandoNuevoRegistro = Capturando2 : CargandoObjetoRegistro = Mostrando ' Cooperativas (007): Pescadores tests them apart from Inicializando and Editando
+        Unknown = Ninguna : [Select] = Capturando2 : ConNingunRegistroEnPantalla = Ninguna : ConAlgunRegistroEnPantalla = Capturando2 : EditarRegistro = Mostrando : VerificarRegistro = Mostrando + 9 ' Acreedores (007): cleared (= Limpiar of .5), waiting for a code (= Agregar of .5), editing (= NuevoRegistro, the save rule's state), a creditor shown locked
         Añadir = Ninguna : Inicial = Capturando1 : CapturandoEncabezado = Capturando1 : CapturandoDetalle = Capturando3 : AgregarNuevo = Capturando3 : EdiciónDeDetalles = Capturando3 : Insertando = Capturando3 : Revisando = Capturando6 : Detalle = Capturando6 : HistorialFiscal = Mostrando + 6 : Salir = Mostrando + 7 ' Ventas Documentos (007): header (= Editar/Buscar of .4), lines (= Agregando), a document shown (= Consultando); HistorialFiscal and Salir are set by no piece
         LimpiarInterfaz = Ninguna : NingunaAcción = Ninguna : Navegando = Capturando1 : SeleccionandoRegistro = Capturando1 : CapturandoInformación = Mostrando + 1 : EjecutandoAcción = Mostrando + 8 : DatosCargados = Mostrando + 8 ' Proveedores (007): clear (= Inicio), waiting for a code (= Edición of .8), capturing (= Nuevo of .8), a supplier shown
+        EditarDetalle = Capturando3 : Captura = Capturando4 : Navegacion = Capturando5 : ConsultaEspecial = Capturando6 ' Bancos Documentos (007): account, folio, capture and shown steps of Comandos (.3), distinct from its None/Agregar/Editar
     End Enum
 
     ''' <summary>

@@ -92,6 +92,8 @@ Public Class BackgroundWorker
         Recoverable = 901 : EjecutandoAccionGenerada = 902 : GuardarCFecha = 903 : Guardar = 904 : DeletePago = 905 ' Cooperativas, WhatsApp y SAT (007): InformaciónTimbradoPuntoDeVenta / TemplatesEditor / WhatsAppMasivo / InformaciónTimbradoFactura / InformaciónTimbradoPago close on them; no operation sets them (own values)
         ObteniendoClave = GetSiguienteFolio : BuscandoClave = GetRegistro : BuscandoConcepto = GetArtículo : BuscandoCliente = GetCliente : Buscando = 906 ' Ventas Documentos (007): the completion of Formularios/Ventas/Documentos names the operations its DoWork runs; Buscando (close after a search) has its own value
         GetNombre = GetRubro : GetCuentaContable = GetTipoProveedor : GetMoneda = GetGiroProveedor ' Proveedores (007): the completion of Formularios/Compras/Proveedores names the three lookups its DoWork runs after the code (rubro, tipo, giro)
+        TerminarFormulario = Ninguna ' Acreedores (007): the completion closes the form on it; no operation sets it
+        Búsqueda = CargandoInformación : Leer = CargandoInformación ' Historial (007): .2 starts the documents' load (CargandoInformación), .3's DoWork runs it as Búsqueda, .4's completion reads it as Leer
     End Enum
 End Class
 End Namespace

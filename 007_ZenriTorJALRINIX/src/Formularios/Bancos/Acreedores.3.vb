@@ -230,7 +230,7 @@ Namespace Formularios.Bancos
                                                   Color.FromArgb(0, 0, 0, 0),
                                                   Color.FromArgb(255, 255, 255, 255),
                                                   CType(objLogoEmpresaImageDisabled, Color),
-                                                  InvertColor:=True)
+                                                  True)
 
                 Case CatalogForm.DatabaseAcciónEnum.Modificar
 
@@ -239,7 +239,7 @@ Namespace Formularios.Bancos
                                                   Color.FromArgb(0, 0, 0, 0),
                                                   Color.FromArgb(255, 255, 255, 255),
                                                   CType(objLogoEmpresaImageDisabled, Color),
-                                                  InvertColor:=True)
+                                                  True)
 
                 Case CatalogForm.DatabaseAcciónEnum.Eliminar
 
@@ -248,7 +248,7 @@ Namespace Formularios.Bancos
                                                   Color.FromArgb(0, 0, 0, 0),
                                                   Color.FromArgb(255, 255, 255, 255),
                                                   CType(objLogoEmpresaImageDisabled, Color),
-                                                  InvertColor:=True)
+                                                  True)
             End Select
 
         End Sub
@@ -283,7 +283,7 @@ Namespace Formularios.Bancos
 
         End Sub
 
-        Private Sub ClaveLadaInválida(sender As Object, e As EventArgs) Handles Me.KeyPress, Me.KeyDown
+        Private Sub ClaveLadaInválida(sender As Object) Handles ctrTeléfono.ErrorClaveLada, ctrTeléfono2.ErrorClaveLada
 
             ShowClaveLadaNoLocalizada(Me, 0)
 
@@ -405,7 +405,7 @@ Namespace Formularios.Bancos
 
         End Sub
 
-        Private Sub EsperandoSeleccion(sender As Object, e As EventArgs) Handles MyBase.Load
+        Private Sub EsperandoSeleccion(sender As Object) Handles ctrCódigo.EsperandoSelección, ctrRubro.EsperandoSelección
 
             ChangeNotificación(MensajeEsperandoSelección)
 
@@ -538,7 +538,7 @@ Namespace Formularios.Bancos
         ''' Triggers the custom button of whichever control sent the event, as if the user had
         ''' clicked it.
         ''' </summary>
-        Private Sub ClickBuscar(sender As Object, e As EventArgs) Handles Me.Shown
+        Private Sub ClickBuscar(sender As Object) Handles ctrCódigo.IniciarBúsqueda, ctrRubro.IniciarBúsqueda
 
             Select Case True
 

@@ -9,6 +9,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports Acreedor = ZenriTor.JALRINIX.Database.Módulos.Bancos.Acreedores
 
 Namespace Formularios.Bancos
@@ -152,7 +153,7 @@ Namespace Formularios.Bancos
 
         Private Sub Botones_Click(sender As Object, e As EventArgs)
 
-            If Not sender.BlockEvent Then Exit Sub
+            If sender.BlockEvent Then Exit Sub
 
             Select Case True
 
@@ -249,12 +250,12 @@ Namespace Formularios.Bancos
                             If DatabaseAcción = DatabaseAcciónEnum.Insert Then
 
                                 '<- Búsqueda del registro por número de folio.
-                                argumentos.Resultado = New Acreedor.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " CD_Codigo = '" & TextoSql(txtCódigo.Text) & "'"})
+                                argumentos.Resultado = New Acreedor.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " bacr_cod = '" & TextoSql(txtCódigo.Text) & "'"})
 
                             Else
 
-                                '<- Busca en Históricos.
-                                argumentos.Resultado = New Acreedor.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " (CD_CODIGO = '" & TextoSql(txtCódigo.Text) & "') AND (NU_VERSION = '" & TextoSql(txtCódigo.Text) & "')" & Módulos.Constantes.Auditorías_NU_Version, .OrderBy = Módulos.Constantes.Auditorías_NU_Version_DESC})
+                                '<- Búsqueda del registro por código (banacr no guarda versiones).
+                                argumentos.Resultado = New Acreedor.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " (bacr_cod = '" & TextoSql(txtCódigo.Text) & "')"})
 
                             End If
 
@@ -262,7 +263,7 @@ Namespace Formularios.Bancos
 
                     Case Clases.BackgroundWorker.OperacionesEnum.GetRubro '<- Búsqueda de rubro.
 
-                        argumentos.Resultado = New Rubros.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " (CNTL_BANCFGRUB.CD_CODIGO = '" & TextoSql(btnBuscarRubro.Text) & "') AND (CNTL_BANCFGRUB.NU_VERSION = '" & TextoSql(btnBuscarRubro.Text) & "')" & Módulos.Constantes.Auditorías_NU_Version, .OrderBy = Módulos.Constantes.Auditorías_NU_Version_DESC})
+                        argumentos.Resultado = New Rubros.Colección() : argumentos.Resultado.Obtener(New Parámetros() With {.Where = " (bcr_cod = '" & TextoSql(btnBuscarRubro.Text) & "')"})
 
                     Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación '<- Altas y cambios.
 

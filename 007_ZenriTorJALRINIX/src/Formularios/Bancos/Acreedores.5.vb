@@ -87,9 +87,9 @@ Partial Public Class Acreedores
                                     ChangeNotificación(My.Resources.Catálogos.MensajeAppNotificación)
                                     Cursor = Cursors.Default
                                     txtAcreedor.Focus()
-                                ElseIf Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Acreedor = txtAcreedor.Text Then
+                                ElseIf Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Código = txtAcreedor.Text Then
                                     txtAcreedor.RegistroSeleccionado = Argumento.Resultado(0)
-                                    BackgroundWork_RunWorkerCompleted(txtAcreedor, txtAcreedor.RegistroSeleccionado)
+                                    SeleccionarRegistro(txtAcreedor, txtAcreedor.RegistroSeleccionado)
                                 Else
                                     txtAcreedor.ShowAyuda(Argumento.Resultado, {My.Resources.Catálogos.KeyCampoAcreedor, My.Resources.Catálogos.KeyCampoNombre}, {100, 300})
                                 End If
@@ -107,9 +107,9 @@ Partial Public Class Acreedores
                                     ChangeNotificación(My.Resources.Catálogos.MensajeAppNotificación)
                                     Cursor = Cursors.Default
                                     txtAcreedor.Focus()
-                                ElseIf Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Acreedor = txtAcreedor.Text Then
+                                ElseIf Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Código = txtAcreedor.Text Then
                                     txtAcreedor.RegistroSeleccionado = Argumento.Resultado(0)
-                                    BackgroundWork_RunWorkerCompleted(txtAcreedor, txtAcreedor.RegistroSeleccionado)
+                                    SeleccionarRegistro(txtAcreedor, txtAcreedor.RegistroSeleccionado)
                                 Else
                                     txtAcreedor.ShowAyuda(Argumento.Resultado, {My.Resources.Catálogos.KeyCampoAcreedor, My.Resources.Catálogos.KeyCampoNombre}, {100, 300})
                                 End If
@@ -165,9 +165,9 @@ Partial Public Class Acreedores
                     If txtRubro.Text.Length > 0 Then
                         ' This uses the same exact-hit rule as the creditor lookup, comparing each
                         ' row's Acreedor with the txtRubro text.
-                        If Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Acreedor = txtRubro.Text Then
+                        If Not Argumento.Resultado Is Nothing AndAlso Argumento.Resultado.Length = 1 AndAlso Argumento.Resultado(0).Código = txtRubro.Text Then
                             txtRubro.RegistroSeleccionado = Argumento.Resultado(0)
-                            BackgroundWork_RunWorkerCompleted(txtRubro, txtRubro.RegistroSeleccionado)
+                            SeleccionarRegistro(txtRubro, txtRubro.RegistroSeleccionado)
                         Else
                             txtRubro.ShowAyuda(Argumento.Resultado, {My.Resources.Catálogos.KeyCampoAcreedor, My.Resources.Catálogos.KeyCampoNombre}, {100, 300})
                         End If

@@ -9,7 +9,7 @@ Partial Class Acreedores
     Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Dim resources As ComponentResourceManager = New ComponentResourceManager(GetType(Acreedores))
         Me.ctrPanelSéparador = New DevComponents.DotNetBar.PanelEx()
         Me.ctrSalvar = New DevComponents.DotNetBar.ButtonX()

@@ -1,3 +1,4 @@
+Imports ZenriTor.Core.Forms.Templates
 Namespace Formularios.Bancos
 Partial Public Class Documentos
     Inherits Core.Forms.Templates.CatalogForm
@@ -16,6 +17,7 @@ Partial Public Class Documentos
     Public Sub New()
 
         Call Me.InitializeComponent()
+        UneControles()
         Call Me.InicializaControles()
 
         ' The width is 60% of the working area of the screen that shows the main window, e.g. 1920
@@ -207,7 +209,7 @@ Partial Public Class Documentos
 
             Case CatalogForm.FormularioAcciónEnum.EditarRegistro
                 'Tratamiento especial
-                Dim objMessage As Notificaciones.Mensaje = JALRINIX.Módulos.Mensajes.ShowNotSaveMessage(Me, JALRINIX.Módulos.Constantes.MensajeSalvarCambios, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False)
+                Dim objMessage As Core.Forms.Mensaje.MensajeResultStruct = JALRINIX.Módulos.Mensajes.ShowNotSaveMessage(Me, JALRINIX.Módulos.Constantes.MensajeSalvarCambios, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False)
                 ' The default button is No. Either answer keeps the window open: Yes leaves edit
                 ' mode for special query, and No stays in edit mode.
                 If objMessage.Resultado = DialogResult.Yes Then

@@ -22,7 +22,9 @@ Namespace Formularios.Bancos
         ''' <summary>
         ''' Filled only for a record being displayed. Every state before Captura resets it.
         ''' </summary>
+#If False Then ' objRegistro is .2's WithEvents field: one copy.
         Public Overridable Property objRegistro As Database.Módulos.Bancos.Documentos.Registro
+#End If
         Private arDocumentosSolicitadosSAT As List(Of Formularios.Especiales.SolicitarDocumentosSATMúltiples.DocumentosStruct)
 
 #Region " Métodos "
@@ -327,7 +329,7 @@ Namespace Formularios.Bancos
             ChangeNotificación(Módulos.Constantes.MensajeEsperandoSelección)
         End Sub
 
-        Private Sub ctrLostFocus_Handler(ByVal sender As Object, ByVal e As Object) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub ctrLostFocus_Handler(ByVal sender As Object, ByVal e As Object)
             Dim blnOK As Boolean = True
 
             ' Select Case on a variable that is always True runs the first Case whose expression

@@ -1,6 +1,7 @@
 Imports ZenriTor.Core.Database.ExtensionMethods
 Imports ZenriTor.JALRINIX.Database.Extensiones
 Imports ZenriTor.JALRINIX.Módulos
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos
 Imports ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Movimientos
@@ -15,7 +16,9 @@ Partial Public Class Documentos
   Private pColAplicaciones As ZenriTor.JALRINIX.Database.Módulos.Compras.Aplicaciones.Colección
   Private pListaDocumentos As List(Of ZenriTor.JALRINIX.Formularios.Especiales.SolicitarDocumentosSATMúltiples.DocumentosStruct)
 
+#If False Then ' objRegistro is .2's WithEvents field: one copy.
   Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Registro
+#End If
 
 #End Region
 

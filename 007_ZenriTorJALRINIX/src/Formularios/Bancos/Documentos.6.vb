@@ -8,7 +8,7 @@ Partial Public Class Documentos
     ''' Runs when a background task ends. e.Result must hold a Clases.BackgroundWorker.Argumentos,
     ''' and its Operación decides which branch handles it.
     ''' </summary>
-    Private Sub Proceso_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub Proceso_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim argumentos As Clases.BackgroundWorker.Argumentos = CType(e.Result, Clases.BackgroundWorker.Argumentos)
         ' Every successful operation first clears the modified flag, hides progress and unlocks
         ' the controls before its own handling.

@@ -10,7 +10,7 @@ Partial Class Documentos
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Documentos))
         Me.ctrPanelSuperior = New DevComponents.DotNetBar.PanelEx()
         Me.ctrBotónCancelar = New DevComponents.DotNetBar.ButtonX()

@@ -204,7 +204,7 @@ Partial Public Class Documentos
 
     End Sub
 
-    Private Sub Documentos_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub Documentos_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing is refused while the background load runs. Otherwise the form could close while
         ' the worker still works against its controls.

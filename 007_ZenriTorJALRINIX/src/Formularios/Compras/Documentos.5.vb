@@ -95,7 +95,7 @@ Partial Public Class Documentos
         ctrToolItemPrint.Enabled = If(ctrToolItemPrint.Visible = False, False, Print)
     End Sub
 
-    Private Sub Formulario_KeyPress(e As Object) Handles Me.KeyPress, Me.KeyDown
+    Private Sub Formulario_KeyPress(sender As Object, e As Object) Handles Me.KeyPress, Me.KeyDown
         ChangeNotificación(Constantes.MensajeEsperandoSelección)
     End Sub
 

@@ -29,7 +29,7 @@ Namespace Formularios.Compras
 
 #Region "Eventos BackGroundWorker"
 
-        Private Sub WorkEnd(e As Object, o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub WorkEnd(e As Object, o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
 
             Dim arg As BackgroundWorker.Argumentos = CType(o.Result, BackgroundWorker.Argumentos)
 

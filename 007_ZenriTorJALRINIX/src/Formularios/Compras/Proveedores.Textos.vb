@@ -113,6 +113,14 @@ End Namespace
 ' Proveedores (007): las colecciones que el trabajo de fondo de la pantalla llena por el nombre UpdateCollection
 ' (late-bound: proveedores por código o nombre, rubros, tipos y giros): es su FillRecords.
 Namespace Database.Módulos.Compras.Proveedores
+    Partial Public Class Registro
+        ''' <summary>El aviso de eliminación (Mensajes.ShowEliminarRegistro) nombra la razón social NombreLegal: es el nombre fiscal.</summary>
+        Public ReadOnly Property NombreLegal As String
+            Get
+                Return Me.NombreFiscal
+            End Get
+        End Property
+    End Class
     Partial Public Class Colección
         Public Function UpdateCollection(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
             Return Me.FillRecords(Parámetros)

@@ -34,7 +34,7 @@ Namespace Formularios.Inventarios
             MyBase.New()
 
             ' Llamada necesaria para el diseñador.
-            InitializeComponent()
+            InitializeComponent() : UneControles()
 
             ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
             InicializaControles()

@@ -8,7 +8,7 @@ Namespace Formularios.Inventarios
 Partial Public Class Artículos
     Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-    Private objRegistroClasificación As Clasificaciones.Registro
+    Private objRegistroClasificación As Database.Módulos.Inventarios.Clasificaciones.Registro
     Private objRegistroUnidadSat As Unidad.Registro
     Private objRegistroProductoSat As Producto.Registro
     Private strDescripción As String
@@ -442,7 +442,7 @@ Partial Public Class Artículos
     End Sub
 
 
-    Private Sub Form_FormClosing(ByVal e As String) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub Form_FormClosing(ByVal e As String) Handles Me.ToolBarItemActionChange
     End Sub
 
 End Class

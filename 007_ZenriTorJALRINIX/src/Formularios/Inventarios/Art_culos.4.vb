@@ -7,7 +7,9 @@ Namespace Formularios.Inventarios
 Partial Public Class Artículos
 Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
+#If False Then ' objRegistro: one copy (Art_culos.3.designer.vb)
     Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro
+#End If
 
 #Region "Control de Eventos"
 
@@ -37,8 +39,7 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
     End Sub
 
     Private Sub Me_OnRegistroChange(e As Object, _
-                                    o As Object) _
-                                    Handles Me.FormClosing, Me.ToolBarItemActionChange
+                                    o As Object)
 
         Select Case True
             Case e Is ctrTextBoxID

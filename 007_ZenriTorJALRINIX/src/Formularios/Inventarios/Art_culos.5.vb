@@ -41,7 +41,9 @@ Namespace Formularios.Inventarios
 
 #Region "Propiedades"
 
+#If False Then ' objRegistro: one copy (Art_culos.3.designer.vb)
 		Public Overridable Property objRegistro As Database.Módulos.Inventarios.Artículos.Registro
+#End If
 
 #End Region
 

@@ -30,7 +30,7 @@ Partial Public Class Artículos
     ''' Runs the background operation named by Argumentos.Operación. Every path ends by storing the
     ''' same Argumentos in o.Result; exceptions are recorded there instead of being rethrown.
     ''' </summary>
-    Private Sub _FormPadre_CatalogForm_BackgroundWorkers(e As Object, o As DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub _FormPadre_CatalogForm_BackgroundWorkers(e As Object, o As DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
         Dim objArgumentos As Argumentos = DirectCast(o.Argument, Argumentos)
         Try
             Select Case objArgumentos.Operación

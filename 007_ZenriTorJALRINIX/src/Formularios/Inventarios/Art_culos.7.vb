@@ -16,7 +16,7 @@ Namespace Formularios.Inventarios
         ''' or the CType throws InvalidCastException. On success it applies the result of
         ''' arg.Operación. On failure it restores the UI.
         ''' </summary>
-        Private Sub __nabfbd10daf8965c8860b3582(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub __nabfbd10daf8965c8860b3582(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
             Dim arg = CType(e.Result, BackgroundWorker.Argumentos)
 
             If arg.OperaciónCorrecta Then

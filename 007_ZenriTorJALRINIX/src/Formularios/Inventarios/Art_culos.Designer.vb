@@ -7,7 +7,7 @@ Partial Class Artículos
     ''' the contents of this method with the code editor.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Artículos))
         Me.ctrPanelBotones = New DevComponents.DotNetBar.PanelEx()

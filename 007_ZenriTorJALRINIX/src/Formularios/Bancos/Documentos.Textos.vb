@@ -1,0 +1,124 @@
+Imports ZenriTor.Core.Forms.Templates
+
+Namespace Formularios.Bancos
+Partial Public Class Documentos
+
+    ' Documentos de bancos (007): nombres que las piezas llaman y nadie escribió, unidos a la pieza que hace
+    ' el trabajo, y textos que leen sin calificar (valores de sus nombres y usos).
+
+    ''' <summary>Mensajes de lectura (.3: la cuenta, el folio o el rubro tecleados no se encontraron).</summary>
+    Private NotInheritable Class SQL
+        Friend NotInheritable Class Mensajes
+            Friend Const ErrorSinRegistro As String = "No se encontró el registro"
+        End Class
+    End Class
+
+    ''' <summary>Textos comunes (.3): la cadena vacía y los estatus que muestra el documento.</summary>
+    Private NotInheritable Class Comunes
+        Friend NotInheritable Class Constantes
+            Friend Const CadenaVacía As String = ""
+        End Class
+        Friend Const CadenaEstatusActivo As String = "ACTIVO"
+        Friend Const CadenaEstatusCancelado As String = "CANCELADO"
+    End Class
+
+    ''' <summary>Atributos de la barra (.2): grupo de opciones de Nuevo/Editar/Eliminar y el texto de Eliminar (cancela el documento).</summary>
+    Private NotInheritable Class ConstantesComunes
+        Friend NotInheritable Class AtributosFormulario
+            Friend Const Grupo As String = "Acciones"
+            Friend Const Texto As String = "Cancelar"
+        End Class
+    End Class
+
+    ''' <summary>Atributo de estilo con el color de la marca de agua (.2 tiñe con él los íconos).</summary>
+    Private NotInheritable Class ClavesEstilosProvider
+        Friend Const MarcaAgua As String = "WatermarkColor"
+    End Class
+
+    ''' <summary>Validación del saldo de bancos (.3): Nunca = no se valida (Permitir).</summary>
+    Private Enum ValidarSaldoEnum
+        Nunca = Módulos.Enumeraciones.TipoValidaciónEnum.Permitir
+    End Enum
+
+    ''' <summary>Los parámetros de bancos que carga el proceso (.2 objConfiguraciónBancos).</summary>
+    Private ReadOnly Property objConfiguración As Database.Módulos.Bancos.Configuración.Parámetros.Registro
+        Get
+            Return objConfiguraciónBancos
+        End Get
+    End Property
+
+    ''' <summary>El registro de parámetros que .5 lee (FillRecord).</summary>
+    Private ReadOnly Property CtrlNodoBD As Database.Módulos.Bancos.Configuración.Parámetros.Registro
+        Get
+            Return objConfiguraciónBancos
+        End Get
+    End Property
+
+    ''' <summary>Los tipos de movimiento (.5 los lee, .6 los pone en la lista): .2 objConfiguraciónMovimientos.</summary>
+    Private ReadOnly Property ColecciónMovimientos As Database.Módulos.Bancos.Configuración.Movimientos.Colección
+        Get
+            Return objConfiguraciónMovimientos
+        End Get
+    End Property
+
+    Private ReadOnly Property lstTipos As Database.Módulos.Bancos.Configuración.Movimientos.Colección
+        Get
+            Return objConfiguraciónMovimientos
+        End Get
+    End Property
+
+    ''' <summary>Guarda el objeto de configuración que .5 crea para llenarlo.</summary>
+    Private Sub FillControl(Objeto As Object)
+        If TypeOf Objeto Is Database.Módulos.Bancos.Configuración.Parámetros.Registro Then
+            objConfiguraciónBancos = CType(Objeto, Database.Módulos.Bancos.Configuración.Parámetros.Registro)
+        ElseIf TypeOf Objeto Is Database.Módulos.Bancos.Configuración.Movimientos.Colección Then
+            objConfiguraciónMovimientos = CType(Objeto, Database.Módulos.Bancos.Configuración.Movimientos.Colección)
+        End If
+    End Sub
+
+    ''' <summary>.5: el saldo de la cuenta alcanza para el importe (.3 ValidarSaldoDisponible).</summary>
+    Private Function ValidarSaldo(Cuenta As Database.Módulos.Bancos.Cuentas.Registro, Importe As Double) As Boolean
+        Return ValidarSaldoDisponible(Cuenta, Importe)
+    End Function
+
+    ''' <summary>
+    ''' .2 y .6 ponen el estado y piden mostrarlo; .3 Comandos lo muestra. El inicio tras la carga (.6 Inicio),
+    ''' y el limpiar tras grabar, con derecho a agregar, es el primer paso de .3: escoger el tipo (Agregar).
+    ''' </summary>
+    Private Sub ActualizarControles()
+        If FormularioAcción = CatalogForm.FormularioAcciónEnum.Inicio AndAlso CanAddNew AndAlso DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar Then
+            FormularioAcción = CatalogForm.FormularioAcciónEnum.Agregar
+        End If
+        Comandos()
+    End Sub
+
+    Private Sub RefreshWindow()
+        ActualizarControles()
+    End Sub
+
+    ''' <summary>Deja los campos en blanco (.3 Comandos, estado None).</summary>
+    Private Sub InicializarControles()
+        FormularioAcción = CatalogForm.FormularioAcciónEnum.None
+        Comandos()
+    End Sub
+
+    ''' <summary>
+    ''' Al dejar un campo (y tras cada paso de .3): en la captura, Guardar se habilita cuando hay cuenta,
+    ''' folio, rubro, importe y concepto.
+    ''' </summary>
+    Private Sub ctrLeave_Handler(sender As Object, e As EventArgs)
+        If FormularioAcción <> CatalogForm.FormularioAcciónEnum.Captura Then Exit Sub
+        Dim Completo As Boolean = ctrCtaContable.RegistroSeleccionado IsNot Nothing AndAlso ctrFolio.Text.Trim <> "" AndAlso
+            ctrCtaContableImporte.RegistroSeleccionado IsNot Nothing AndAlso ctrImporte.Value > 0 AndAlso ctrConceptoGeneral.Text.Trim <> ""
+        ctrToolItemSave.Enabled = Completo
+        btnGuardar.Enabled = Completo
+        Modificado = True
+    End Sub
+
+    ''' <summary>.6: la cuenta o el rubro tecleados se encontraron: se toman (.3 ctrLostFocus_Handler con el registro).</summary>
+    Private Sub SearchTextBox_RegistroSeleccionado(sender As Object, Registro As Object)
+        ctrLostFocus_Handler(sender, Registro)
+    End Sub
+
+End Class
+End Namespace
