@@ -101,4 +101,166 @@ Public Class BancosYComprasFormulariosTests
         End Try
     End Sub
 
+    ' Documentos de bancos (BANDOC), abiertos desde la ventana principal como su entrada del menú (EjecutaAplicación,
+    ' modal, para agregar). Cada aviso modal se cierra y se guarda su título; la pantalla se suelta si sigue abierta.
+    Private Shared Function AbrirDocumentosDeBancos(ByRef Cerrada As Boolean) As List(Of String)
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Avisos As New List(Of String)
+        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+        Dim Abierta As Form = Nothing
+        Using Cerrador As New Timer With {.Interval = 250}, Límite As New Timer With {.Interval = 15000}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.Bancos.Documentos Then
+                                                  Abierta = Ventana
+                                              ElseIf Ventana.Modal Then
+                                                  Avisos.Add(Ventana.Text)
+                                                  Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            AddHandler Límite.Tick, Sub()
+                                        Límite.Stop()
+                                        If Abierta IsNot Nothing AndAlso Not Abierta.IsDisposed Then Abierta.Dispose()
+                                    End Sub
+            Cerrador.Start()
+            Límite.Start()
+            Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
+            Cerrada = Límite.Enabled
+        End Using
+        Return Avisos
+    End Function
+
+    <Fact>
+    Public Sub LosDocumentosDeBancosCarganSusParámetrosYSinTiposAutorizadosSeCierran()
+        Dim Cerrada As Boolean
+        Dim Avisos = AbrirDocumentosDeBancos(Cerrada)
+        Assert.Equal("?", String.Join(" | ", Avisos))
+        Assert.True(Cerrada)
+    End Sub
+
+    ' Acreedores (BANACR): los campos por su nombre en las piezas (campos de la clase).
+    Private Shared Function CampoAcreedores(Pantalla As Object, Nombre As String) As Object
+        Return Pantalla.GetType().GetField(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
+    End Function
+
+    ' Abre BANACR como su entrada del menú, en la acción dada, y espera a que el código se pueda teclear.
+    Private Shared Function AbrirAcreedores(Acción As CatalogForm.DatabaseAcciónEnum) As ZenriTor.JALRINIX.Formularios.Bancos.Acreedores
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Aplicaciones.EjecutaAplicación("BANACR", CatálogoDatabaseAction:=Acción)
+        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Acreedores).Single()
+        Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrCódigo"), Control).Enabled)
+        Return Pantalla
+    End Function
+
+    ' Teclea un código en el cuadro (código o rubro) y pulsa su botón.
+    Private Shared Sub BuscarEnAcreedores(Pantalla As Form, Cuadro As String, Texto As String)
+        Dim Caja As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, Cuadro)
+        Caja.Text = Texto
+        Caja.PerformButtonCustomClick()
+    End Sub
+
+    ' Código tecleado y rubro T7A elegidos: espera a que el nombre se pueda editar.
+    Private Shared Sub CódigoYRubro(Pantalla As Form, Código As String)
+        Dim CajaNombre As Control = CampoAcreedores(Pantalla, "_ctrNombre")
+        BuscarEnAcreedores(Pantalla, "_ctrCódigo", Código)
+        Esperar(Function() CajaNombre.Enabled)
+        BuscarEnAcreedores(Pantalla, "_ctrRubro", "T7A")
+        Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrRubro"), ZenriTor.Core.Forms.Controles.SearchTextBoxX).RegistroSeleccionado IsNot Nothing)
+    End Sub
+
+    ' Captura un acreedor nuevo (código tecleado, rubro T7A, nombre, calle) y lo guarda.
+    Private Shared Sub CapturarAcreedor(Pantalla As Form, Código As String, Nombre As String)
+        CódigoYRubro(Pantalla, Código)
+        CType(CampoAcreedores(Pantalla, "_ctrNombre"), Control).Text = Nombre
+        CType(CampoAcreedores(Pantalla, "_ctrCalle"), Control).Text = "CALLE 1"
+        Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrGuardar")
+        Assert.True(Guardar.Enabled)
+        Guardar.PerformClick()
+        Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Código)) = 1)
+        Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrCódigo"), Control).Enabled)
+    End Sub
+
+    ''' <summary>
+    ''' Acreedores (BANACR) desde su entrada del menú: dos acreedores se crean en Agregar, uno se halla por su código
+    ''' en Modificar y se renombra, y el otro se halla en Eliminar y, aceptado el aviso (Sí), se borra.
+    ''' </summary>
+    <Fact>
+    Public Sub DosAcreedoresSeCreanSeEditanYUnoSeElimina()
+        Dim Clave = (Date.Now.Ticks Mod 100000000).ToString("00000000")
+        Dim Uno = "A" & Clave, Dos = "B" & Clave
+        Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7A','RUBRO T7A')")
+        Dim Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir)
+        Try
+            CapturarAcreedor(Pantalla, Uno, "ACREEDOR UNO")
+            CapturarAcreedor(Pantalla, Dos, "ACREEDOR DOS")
+            Assert.Equal("T7A", Ejecutar("SELECT bacr_rub FROM banacr WHERE bacr_cod=@p0", Uno))
+            Assert.Equal("CALLE 1", Ejecutar("SELECT bacr_cal FROM banacr WHERE bacr_cod=@p0", Dos))
+            ' Modificar: el código tecleado se halla, sus datos se muestran y el nombre cambiado se guarda.
+            CType(CampoAcreedores(Pantalla, "_ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).Checked = True
+            Application.DoEvents()
+            Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrNombre")
+            BuscarEnAcreedores(Pantalla, "_ctrCódigo", Uno)
+            Esperar(Function() Nombre.Enabled)
+            Assert.Equal("ACREEDOR UNO", Nombre.Text)
+            Assert.Equal("T7A", CType(CampoAcreedores(Pantalla, "_ctrRubro"), Control).Text)
+            Nombre.Text = "ACREEDOR UNO EDITADO"
+            CType(CampoAcreedores(Pantalla, "_ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            Esperar(Function() CStr(Ejecutar("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", Uno)) = "ACREEDOR UNO EDITADO")
+            Assert.Equal("ACREEDOR UNO EDITADO", Ejecutar("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", Uno))
+        Finally
+            Pantalla.Dispose()
+        End Try
+        ' Eliminar: el segundo se halla y, con el Sí del aviso, se borra; el primero queda.
+        Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Eliminar)
+        Dim Avisos As Integer = 0
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           Dim Sí = BotonesDe(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                           If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Try
+                BuscarEnAcreedores(Pantalla, "_ctrCódigo", Dos)
+                Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)) = 0)
+                Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)))
+                Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Uno)))
+            Finally
+                Reloj.Stop()
+                Pantalla.Dispose()
+                Ejecutar("DELETE FROM banacr WHERE bacr_cod IN (@p0,@p1)", Uno, Dos)
+            End Try
+        End Using
+        Assert.Equal(1, Avisos)
+    End Sub
+
+    ''' <summary>Acreedores (BANACR): con el nombre en blanco Guardar queda apagado y nada se guarda.</summary>
+    <Fact>
+    Public Sub UnAcreedorSinNombreNoSeGuarda()
+        Dim Código = "C" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
+        Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7A','RUBRO T7A')")
+        Dim Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir)
+        Try
+            CódigoYRubro(Pantalla, Código)
+            CType(CampoAcreedores(Pantalla, "_ctrNombre"), Control).Text = "   "
+            Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrGuardar")
+            Assert.False(Guardar.Enabled)
+            Guardar.PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Código)))
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function BotonesDe(Contenedor As Control) As IEnumerable(Of Button)
+        Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) BotonesDe(C)))
+    End Function
+
+
 End Class

@@ -378,4 +378,52 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    ' Números de serie (007): la captura uno por uno, como la abre un movimiento de un artículo con series (agregar).
+    Private Shared Function AbrirNúmerosDeSerie(Total As Integer, Previas As List(Of String)) As ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.NúmerosDeSerie
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.NúmerosDeSerie With {
+            .objRegistro = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T9S", .Nombre = "ARTICULO T9S"},
+            .TotalSeriesNecesarias = Total, .SeriesCapturadasPreviamente = Previas, .ClaveAutorizada = "INVNUMSER",
+            .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Add}
+        Pantalla.Show()
+        Return Pantalla
+    End Function
+
+    ' Lo que teclea el usuario en la caja de la serie, con Enter.
+    Private Shared Sub TeclearSerie(Pantalla As Form, Serie As String)
+        Dim Caja = CType(Control(Pantalla, "ctrNúmeroDeSerie"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+        Caja.Text = Serie
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
+    <Fact>
+    Public Sub LosNúmerosDeSerieSeCapturanUnoPorUno()
+        Dim Pantalla = AbrirNúmerosDeSerie(2, Nothing)
+        Try
+            TeclearSerie(Pantalla, "SN-1")
+            Assert.NotEqual(DialogResult.Yes, Pantalla.DialogResult)
+            ' Con la segunda se completa la cantidad y la pantalla se acepta sola.
+            TeclearSerie(Pantalla, "SN-2")
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal({"SN-1", "SN-2"}, Pantalla.objColección.ToArray())
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnNúmeroDeSerieRepetidoOYaCapturadoSeRechaza()
+        Dim Pantalla = AbrirNúmerosDeSerie(2, New List(Of String) From {"SN-7"})
+        Try
+            TeclearSerie(Pantalla, "SN-5")
+            TeclearSerie(Pantalla, "SN-5")
+            TeclearSerie(Pantalla, "SN-7")
+            Assert.NotEqual(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal(1, CType(Control(Pantalla, "ctrCaptureGrid"), ZenriTor.Core.Forms.Controles.CaptureGrid).Nodes.Count)
+            TeclearSerie(Pantalla, "SN-6")
+            Assert.Equal({"SN-5", "SN-6"}, Pantalla.objColección.ToArray())
+        Finally
+            Pantalla.Dispose()
+        End Try
+    End Sub
+
 End Class

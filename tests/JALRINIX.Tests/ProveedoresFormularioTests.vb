@@ -57,20 +57,6 @@ Public Class ProveedoresFormularioTests
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
     End Function
 
-    Shared Sub Volcar()
-        Dim T As New Text.StringBuilder
-        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            T.AppendLine("FORM " & F.GetType().FullName & " modal=" & F.Modal & " text=" & F.Text)
-            Dim Pila As New Stack(Of Control)({F})
-            Do While Pila.Count > 0
-                Dim C = Pila.Pop()
-                If C.Text <> "" Then T.AppendLine("  " & C.GetType().Name & " " & C.Name & " [" & C.Text & "] en=" & C.Enabled)
-                For Each H As Control In C.Controls : Pila.Push(H) : Next
-            Loop
-        Next
-        IO.File.AppendAllText("/tmp/prov-dbg.txt", T.ToString & "-----" & vbLf)
-    End Sub
-
     ''' <summary>
     ''' COMPRO se abre modal (EjecutaAplicación no vuelve hasta cerrarla): el escenario corre desde un reloj dentro
     ''' de su ciclo de mensajes y al final la cierra sin acción pendiente.
@@ -87,7 +73,6 @@ Public Class ProveedoresFormularioTests
                                            Escenario(Pantalla)
                                        Catch ex As Exception
                                            Falla = ex
-                                           Volcar()
                                        Finally
                                            Esperar(Function() Not CType(Campo(Pantalla, "ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
                                            Pantalla.DatabaseAcción = Acción.Ninguna
@@ -178,7 +163,6 @@ Public Class ProveedoresFormularioTests
             Dim Avisos As Integer = 0
             Using Reloj As New Timer With {.Interval = 200}
                 AddHandler Reloj.Tick, Sub()
-                                           Volcar()
                                            For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                                Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
                                                If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
@@ -196,6 +180,37 @@ Public Class ProveedoresFormularioTests
                                      End Sub)
         Finally
             Valor("DELETE FROM compro WHERE cpro_cod IN ('" & Uno & "','" & Dos & "')")
+            Valor("DELETE FROM bancfgrub WHERE bcr_cod='R" & Sufijo & "'")
+            Valor("DELETE FROM comcfgtip WHERE cct_cod='T" & Sufijo & "'")
+            Valor("DELETE FROM comcfggir WHERE ccg_cod='G" & Sufijo & "'")
+        End Try
+    End Sub
+
+    ''' <summary>El RFC es opcional, pero escrito necesita al menos 12 caracteres: con 11 Guardar no se enciende.</summary>
+    <Fact>
+    Public Sub UnRFCIncompletoNoSeGuarda()
+        Dim Clave = "PC" & Sufijo
+        Try
+            Abrir(Acción.Añadir, Sub(Pantalla)
+                                     Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
+                                     Dim Nombre As Control = Campo(Pantalla, "ctrNombreFiscal"), RFC As Control = Campo(Pantalla, "ctrRFC")
+                                     Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
+                                     Código.Text = Clave
+                                     Código.PerformButtonCustomClick()
+                                     Esperar(Function() Nombre.Enabled)
+                                     Elegir(Pantalla, "ctrRubro", "R" & Sufijo)
+                                     Elegir(Pantalla, "ctrTipo", "T" & Sufijo)
+                                     Elegir(Pantalla, "ctrGiro", "G" & Sufijo)
+                                     Nombre.Text = "PROVEEDOR " & Clave
+                                     RFC.Text = "XAXX0101010"
+                                     Application.DoEvents()
+                                     Assert.False(Guardar.Enabled)
+                                     RFC.Text = "XAX010101000"
+                                     Application.DoEvents()
+                                     Assert.True(Guardar.Enabled)
+                                 End Sub)
+        Finally
+            Valor("DELETE FROM compro WHERE cpro_cod='" & Clave & "'")
             Valor("DELETE FROM bancfgrub WHERE bcr_cod='R" & Sufijo & "'")
             Valor("DELETE FROM comcfgtip WHERE cct_cod='T" & Sufijo & "'")
             Valor("DELETE FROM comcfggir WHERE ccg_cod='G" & Sufijo & "'")

@@ -19,6 +19,8 @@ Public Class ShadowPanel
         Normal = Sombra : Inset = Sombra : ForwardDiagonal = Sombra : Efecto02Diagonal = Sombra ' Compras (007)
         Sombreado = Sombra : LinearHorizontal = Sombra ' Bancos y Cooperativas (007)
         Efecto6 = Sombra ' Cooperativas 2 (007)
+        ConRayos = Sombra ' Números de serie (007)
+        Hundido = Sombra ' Artículos (007)
         Acentuado = Sombra : Centerlight = Brillo : Create3d = Sombra : InferiorIzquierda = Sombra : Cóncavo = Sombra : Línea = Sombra : NNegative = Sombra : Ninguno = Sombra : Out = Sombra : Simple = Sombra ' Filtros (007)
         Radial = Sombra : Smooth = Sombra : Efecto3D = Sombra : Aplastar = Sombra : InvertCentral = Sombra : Moderno = Sombra ' Reportes y Consultas (007)
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra : Invertido = Sombra : ShadowCenter = Sombra ' Inventarios (007)

@@ -42,6 +42,7 @@ Public Class CatalogForm
         CargandoInformación = Visualizar ' Clientes (007): Me_Shown tests it apart from Ninguna, Nuevo, Editar and Eliminar
         Inicial = Ninguna : Cambios = Modificar : SeleccionandoDocumento = DatabaseList ' ClientesResumido (007): Form_Shown tests SeleccionandoDocumento apart from Inicial, Nuevo, Cambios and Eliminar
         Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
+        Leer = Visualizar : Add_New_Record = Añadir : Update_Current_Record = Modificar : Visualizar_Registro = DatabaseList : NoAcción = Ninguna ' Artículos (007); NoAcción: Cooperativas CambioDePrecios: Visualizar_Registro (the list from the menu) is tested apart from Visualizar/Buscar
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
         View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
         Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
@@ -107,6 +108,7 @@ Public Class CatalogForm
         ModificarRegistro = Capturando2 : MostrarRegistro = Mostrando ' Ventas Tipos (007): differ from Inicializar and Nuevo, which the form tests apart
         Null = Ninguna : Limpiar = Ninguna : Estado00Café = Ninguna : EnEdición = Capturando1 : Modificar = Capturando6 : Modificando = Capturando6 : Guardando = Capturando9 : Guardar = Capturando9 : Cerrar = Capturando10 : Cancelar = Capturando10 : Cancelando = Capturando10 : VerificandoCierreForm = Capturando10 : Tablero = Mostrando : Estado04ShowPanel = Mostrando : Registrar = Mostrando + 1 ' Punto de venta formularios (007)
         Exploración = Ninguna : FinalDeLoteAutorizado = Mostrando ' Bancos y Compras (007): Bancos movement types test them apart from Edición
+        Vista = Capturando4 : NewCapture = Capturando2 : ContinueCapture = Capturando1 ' Números de serie (007): Masivo tests Vista apart from Edición; NúmerosDeSerie tests NewCapture apart from ContinueCapture
         Navegar = Capturando2 : Mostrar = Capturando2 : AgregarEditar = Capturando1 : VisualizarEliminar = Capturando4 : Frm_Aceptar = Ninguna : Frm_Nuevo = Capturando2 : Frm_Editar = Capturando1 ' Generales cuarto (007): Sucursales (AgregarEditar is Editando, which its save rule tests)
         Show = Ninguna : Edit = Capturando1 : ChangeProperty = Mostrando ' Restaurantes Parámetros (007)
         Consultando = Capturando6 : Búsqueda = Capturando1 : BúsquedaDinámica = Capturando2 : Agregando = Capturando3 : Eliminando = Capturando4 : PreEliminación = Capturando5 : Consultado = Capturando7 : ConsultandoRegistro = Capturando8 ' Bancos y Compras (007): each movements form tests its states apart (Bancos: Ninguna, Editando, Mostrando and these three)
@@ -122,6 +124,7 @@ Public Class CatalogForm
         Añadir = Ninguna : Inicial = Capturando1 : CapturandoEncabezado = Capturando1 : CapturandoDetalle = Capturando3 : AgregarNuevo = Capturando3 : EdiciónDeDetalles = Capturando3 : Insertando = Capturando3 : Revisando = Capturando6 : Detalle = Capturando6 : HistorialFiscal = Mostrando + 6 : Salir = Mostrando + 7 ' Ventas Documentos (007): header (= Editar/Buscar of .4), lines (= Agregando), a document shown (= Consultando); HistorialFiscal and Salir are set by no piece
         LimpiarInterfaz = Ninguna : NingunaAcción = Ninguna : Navegando = Capturando1 : SeleccionandoRegistro = Capturando1 : CapturandoInformación = Mostrando + 1 : EjecutandoAcción = Mostrando + 8 : DatosCargados = Mostrando + 8 ' Proveedores (007): clear (= Inicio), waiting for a code (= Edición of .8), capturing (= Nuevo of .8), a supplier shown
         EditarDetalle = Capturando3 : Captura = Capturando4 : Navegacion = Capturando5 : ConsultaEspecial = Capturando6 ' Bancos Documentos (007): account, folio, capture and shown steps of Comandos (.3), distinct from its None/Agregar/Editar
+        Vacio = Ninguna : VisualizarRegistro = Mostrando + 10 : SelectReady = Mostrando + 10 : ActualizandoRegistro = Capturando4 : SearchReady = Capturando4 : CancelReady = Capturando1 : EditReady = Capturando6 : ManualReady = Mostrando + 11 : Seleccionar = Mostrando + 12 ' Artículos (007): wait for a code (= Visualizar of .3), reset (= Inicial), edit (= Modificar), a record shown; typed code and pick-for-caller apart
     End Enum
 
     ''' <summary>

@@ -94,6 +94,8 @@ Public Class BackgroundWorker
         GetNombre = GetRubro : GetCuentaContable = GetTipoProveedor : GetMoneda = GetGiroProveedor ' Proveedores (007): the completion of Formularios/Compras/Proveedores names the three lookups its DoWork runs after the code (rubro, tipo, giro)
         TerminarFormulario = Ninguna ' Acreedores (007): the completion closes the form on it; no operation sets it
         Búsqueda = CargandoInformación : Leer = CargandoInformación ' Historial (007): .2 starts the documents' load (CargandoInformación), .3's DoWork runs it as Búsqueda, .4's completion reads it as Leer
+        DeleteData = EliminandoInformación ' Números de serie (007): NúmerosDeSerie's completion closes the form after a deletion; its DoWork runs none
+        GetSiguienteClave = GetSiguienteFolio : GetClaveAlterna = GetClasificación ' Artículos (007): the completion (.7) names the next code and the classification lookup its DoWork (.6) runs
     End Enum
 End Class
 End Namespace

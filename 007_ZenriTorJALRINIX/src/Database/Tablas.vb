@@ -84,7 +84,7 @@ Public Class Tablas
         End Class
         Public Class Sentencias
             ' Todas las sucursales: el saldo es la suma de los renglones de vensal del cliente.
-            Public Const AllVentas_SaldosClientes As String = ""
+            Public Const AllVentas_SaldosClientes As String = ",IFNULL((SELECT SUM(s.vsal_sal) FROM vensal s WHERE s.vsal_cli=vcli_cod),0) AS Saldo"
             Public Const Leftjoin As String = ",vct_cod,vct_nom,vcg_cod,vcg_nom FROM vencli LEFT JOIN vencfgtip ON vct_cod=vcli_tip LEFT JOIN vencfggir ON vcg_cod=vcli_gir LEFT JOIN vensal ON (vsal_cli=vcli_cod AND vsal_suc="
             Public Const Vsal_Sal As String = "vsal_sal"
             Public Const _vsal_sal As String = "(SELECT SUM(s.vsal_sal) FROM vensal s WHERE s.vsal_cli=vcli_cod)"

@@ -3,5 +3,7 @@ Namespace Módulos
     Partial Public Module Constantes
         ''' <summary>Atributo de estilo con el color de los íconos (Acreedores.2 lo lee del estilo del código).</summary>
         Public Const ForeColor As String = "ForeColor"
+        ''' <summary>Aviso de la barra de estado mientras se capturan los datos (Acreedores.4, tras cada cambio).</summary>
+        Public Const MensajeContinuarCaptura As String = "Capture la información del acreedor."
     End Module
 End Namespace

@@ -59,7 +59,6 @@ Partial Public Class Documentos
     Friend ctrPoliza As New Control
     Friend ctrNumeroCuenta As New Control
     Friend ctrFolioInterno As New DevComponents.DotNetBar.Controls.TextBoxX
-    Friend ctrCargarCFDI As New ButtonX With {.Visible = False}
     Friend ctrPanelSinCFDI As New PanelEx
     Friend ctrGridSinCFDI As New Control
     Friend ctrPanelTiposDocumentos As New PanelEx

@@ -6,6 +6,8 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Generales
 Imports ZenriTor.JALRINIX.Módulos
 Imports System.IO
 Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Cooperativas
 ''' <summary>
@@ -18,8 +20,8 @@ Public Class CambioDePrecios
     Private foreColorProgressFinished As Color = Color.White
     Private foreColorProgressNotFinished As Color = Color.Black
 
-    Public ClasificaciónEnvíos As String = Constantes.Todos
-    Public ClasificaciónRecepciones As String = Constantes.Todos
+    Public ClasificaciónEnvíos As String = Global.ZenriTor.Core.Database.Registros.Todos
+    Public ClasificaciónRecepciones As String = Global.ZenriTor.Core.Database.Registros.Todos
     Public EditarCostos As Boolean
     Public EditarPrecios As Boolean
     Public objImpuestos As Impuestos.Colección
@@ -190,7 +192,7 @@ Public Class CambioDePrecios
 
         'Revisamos si hay datos en el formulario que no se han guardado.
         If (Me.Modificado) Then
-            Dim msgResult As Generales.Mensaje
+            Dim msgResult As Core.Forms.Mensaje.MensajeResultStruct
 
             'Mostramos el mensaje de confirmación al usuario.
             msgResult = Mensajes.ShowNotSaveMessage(Me,

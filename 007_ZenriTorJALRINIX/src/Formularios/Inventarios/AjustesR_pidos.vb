@@ -270,9 +270,9 @@ Public Class AjustesRápidos
         If sender Is ctrArtículo Then
             If ctrArtículo.RegistroSeleccionado IsNot Nothing Then
                 If ctrArtículo.RegistroSeleccionado.Articulo <> dbInicializaString Then
-                    Dim Artículo As Artículos.Registro
+                    Dim Artículo As Database.Módulos.Inventarios.Artículos.Registro
 
-                    Artículo = CType(ctrArtículo.RegistroSeleccionado, Artículos.Registro)
+                    Artículo = CType(ctrArtículo.RegistroSeleccionado, Database.Módulos.Inventarios.Artículos.Registro)
 
                     ' Items without stock control are rejected and the field is cleared for a new
                     ' code.
@@ -481,7 +481,7 @@ Public Class AjustesRápidos
                     objDocumento.AddRecord(Nothing, Nothing)
 
                 Case Is = OperacionesEnum.GetArtículo
-                    Argumento.Resultado = New Artículos.Colección
+                    Argumento.Resultado = New Database.Módulos.Inventarios.Artículos.Colección
                     ' The typed text is escaped before it is placed in both parts of the filter.
                     Argumento.Resultado.Add(New Parámetros With {.Where = dbConElemento & MySqlHelper.EscapeString(ctrArtículo.Text) & dbFinSqlColumnaIgual & MySqlHelper.EscapeString(ctrArtículo.Text) & dbConcatenaAntes, .OrderBy = ModuloCampoÚnico})
 

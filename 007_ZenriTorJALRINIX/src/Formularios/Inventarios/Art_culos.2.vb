@@ -262,7 +262,7 @@ Namespace Formularios.Inventarios
             If Modificado Then
                 ' Pregunta si desea grabar los cambios 
                 If FormularioAcción <> FormularioAcciónEnum.Agregar Then
-                    Dim objResultado As Clases.Mensaje = Módulos.Mensajes.ShowNotSaveMessage(Me, M.General.PreguntarGuardarCambios, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2)
+                    Dim objResultado As Core.Forms.Mensaje.MensajeResultStruct = Módulos.Mensajes.ShowNotSaveMessage(Me, M.General.PreguntarGuardarCambios, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2)
                     If objResultado.Resultado <> DialogResult.Yes Then
                         ' El usuario no quiere actualizar los cambios entonces cancelar el evento 
                         o.Cancel = True

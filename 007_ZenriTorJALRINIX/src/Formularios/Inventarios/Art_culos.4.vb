@@ -55,8 +55,8 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                     Exit Sub
                 End If
                 Select Case Me.DatabaseAcción
-                    Case Templates.CatalogForm.DatabaseAcciónEnum.Eliminar
-                        Me.FormularioAcción = Templates.CatalogForm.FormularioAcciónEnum.SelectReady
+                    Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar
+                        Me.FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.SelectReady
                         ActualizaControlador()
                         objRegistro = CType(o, Database.Módulos.Inventarios.Artículos.Registro)
                         ' Special records are never deleted; they go through the same
@@ -90,8 +90,8 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                             ctrTextBoxID.Focus()
                         End If
 
-                    Case Templates.CatalogForm.DatabaseAcciónEnum.Consultar
-                        Me.FormularioAcción = Templates.CatalogForm.FormularioAcciónEnum.SelectReady
+                    Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Consultar
+                        Me.FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.SelectReady
                         ActualizaControlador()
                         objRegistro = CType(o, Database.Módulos.Inventarios.Artículos.Registro)
                         ' Special records are not opened for editing; the screen returns to search
@@ -183,7 +183,7 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
         End If
 
         ' An empty ID outside Insert opens the article search list instead of querying.
-        If DatabaseAcción <> Templates.CatalogForm.DatabaseAcciónEnum.Insertar AndAlso ctrTextBoxID.Text.Trim.Length = 0 Then
+        If DatabaseAcción <> Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insertar AndAlso ctrTextBoxID.Text.Trim.Length = 0 Then
             objRegistro = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.INVART, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.Equal), Database.Módulos.Inventarios.Artículos.Registro)
             If Not objRegistro Is Nothing Then
                 ctrTextBoxID.RegistroSeleccionado = objRegistro
@@ -225,7 +225,7 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                 Case e Is ctrTextBoxID
                     ' This test uses Length without Trim. In Insert, an ID of "   " skips the
                     ' search branch above and ends up here as GetRegistro, not GetSiguienteFolio.
-                    If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Insertar AndAlso ctrTextBoxID.Text.Length = 0 Then ' Si es Insertar y el Indice esta vacio
+                    If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insertar AndAlso ctrTextBoxID.Text.Length = 0 Then ' Si es Insertar y el Indice esta vacio
                         bgwRgresoConsulta = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
                     Else
                         bgwRgresoConsulta = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetRegistro}
@@ -304,7 +304,7 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
             ' Only the GetCode link switches the screen to manual code entry; any other link is
             ' ignored.
             Case o.Name = Constantes.LinkAplicaciones.Search.GetCode
-                Me.FormularioAcción = Templates.CatalogForm.FormularioAcciónEnum.ManualReady
+                Me.FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.ManualReady
                 ActualizaControlador()
                 ' Focus goes to the ID box, where leaving it then accepts the typed code and
                 ' closes the form.

@@ -237,7 +237,9 @@ Namespace Formularios.Inventarios
 						End If
 
 					Case sender Is btnParámetrosEspeciales
-						Dim frmParámetrosEspeciales As New Artículo.ParámetrosEspeciales With {.Parámetros = Parámetros, .ClaveAutorizada = ClaveAutorizada & "", .HelpId = HelpId & "", .DatabaseAcción = DatabaseAcciónEnum.Modificar, .objRegistro = objRegistro, .NombreReferencia = ctrNombre.Text}
+						Dim frmParámetrosEspeciales As Object = Reflection.Assembly.GetExecutingAssembly.CreateInstance(GetType(Artículos).Namespace & ".Artículo.ParámetrosEspeciales") ' Artículos (007): by name, as EjecutaAplicación creates forms (Nothing while that form is left out)
+						If frmParámetrosEspeciales Is Nothing Then Exit Sub
+						frmParámetrosEspeciales.Parámetros = Parámetros : frmParámetrosEspeciales.ClaveAutorizada = ClaveAutorizada & "" : frmParámetrosEspeciales.HelpId = HelpId & "" : frmParámetrosEspeciales.DatabaseAcción = DatabaseAcciónEnum.Modificar : frmParámetrosEspeciales.objRegistro = objRegistro : frmParámetrosEspeciales.NombreReferencia = ctrNombre.Text
 						frmParámetrosEspeciales.ShowDialog(ParentForm)
 						frmParámetrosEspeciales.Dispose()
 						If ctrNombre.Enabled Then

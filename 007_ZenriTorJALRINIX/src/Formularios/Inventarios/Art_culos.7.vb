@@ -146,7 +146,7 @@ Namespace Formularios.Inventarios
                                         __n4f8865abeddbfab37520d0c5.Focus()
                                     ElseIf arg.Resultado IsNot Nothing AndAlso CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 1 AndAlso CallByName(arg.Resultado(0), Ag.htv, CallType.Get) = __n4f8865abeddbfab37520d0c5.Text Then
                                         __n4f8865abeddbfab37520d0c5.RegistroSeleccionado = arg.Resultado(0)
-                                        __nabfbd10daf8965c8860b3582(__n4f8865abeddbfab37520d0c5, __n4f8865abeddbfab37520d0c5.RegistroSeleccionado)
+                                        Me_OnRegistroChange(__n4f8865abeddbfab37520d0c5, __n4f8865abeddbfab37520d0c5.RegistroSeleccionado)
                                     Else
                                         ' The picker shows the Ag.htv and Ag.htw columns at widths
                                         ' of 100 and 300.
@@ -169,7 +169,7 @@ Namespace Formularios.Inventarios
                                         __n4f8865abeddbfab37520d0c5.Focus()
                                     ElseIf arg.Resultado IsNot Nothing AndAlso CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 1 AndAlso CallByName(arg.Resultado(0), Ag.htv, CallType.Get) = __n4f8865abeddbfab37520d0c5.Text Then
                                         __n4f8865abeddbfab37520d0c5.RegistroSeleccionado = arg.Resultado(0)
-                                        __nabfbd10daf8965c8860b3582(__n4f8865abeddbfab37520d0c5, __n4f8865abeddbfab37520d0c5.RegistroSeleccionado)
+                                        Me_OnRegistroChange(__n4f8865abeddbfab37520d0c5, __n4f8865abeddbfab37520d0c5.RegistroSeleccionado)
                                     Else
                                         __n4f8865abeddbfab37520d0c5.Seleccionar(arg.Resultado, New String() {Ag.htv, Ag.htw}, New Integer() {100, 300})
                                     End If
@@ -185,7 +185,7 @@ Namespace Formularios.Inventarios
                             ' else goes to the picker.
                             If arg.Resultado IsNot Nothing AndAlso CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 1 AndAlso CallByName(arg.Resultado(0), Ag.htv, CallType.Get) = __nc9f6b6a204f9322f702088b6.Text Then
                                 __nc9f6b6a204f9322f702088b6.RegistroSeleccionado = arg.Resultado(0)
-                                __nabfbd10daf8965c8860b3582(__nc9f6b6a204f9322f702088b6, __nc9f6b6a204f9322f702088b6.RegistroSeleccionado)
+                                Me_OnRegistroChange(__nc9f6b6a204f9322f702088b6, __nc9f6b6a204f9322f702088b6.RegistroSeleccionado)
                             Else
                                 __nc9f6b6a204f9322f702088b6.Seleccionar(arg.Resultado, New String() {Ag.htv, Ag.htw}, New Integer() {100, 300})
                             End If
@@ -221,7 +221,7 @@ Namespace Formularios.Inventarios
                         If __n883d1905340555c7ce0468f0.Text.Length > 0 Then
                             If arg.Resultado IsNot Nothing AndAlso CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 1 AndAlso CallByName(arg.Resultado(0), Ag.htv, CallType.Get) = __n883d1905340555c7ce0468f0.Text Then
                                 __n883d1905340555c7ce0468f0.RegistroSeleccionado = arg.Resultado(0)
-                                __nabfbd10daf8965c8860b3582(__n883d1905340555c7ce0468f0, __n883d1905340555c7ce0468f0.RegistroSeleccionado)
+                                Me_OnRegistroChange(__n883d1905340555c7ce0468f0, __n883d1905340555c7ce0468f0.RegistroSeleccionado)
                             Else
                                 __n883d1905340555c7ce0468f0.Seleccionar(arg.Resultado, New String() {Ag.htv, Ag.htw}, New Integer() {100, 300})
                             End If
@@ -233,7 +233,7 @@ Namespace Formularios.Inventarios
                         If __nc1f4d4a5ff2f9c68ec6c91cc.Text.Length > 0 Then
                             If arg.Resultado IsNot Nothing AndAlso CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 1 AndAlso CallByName(arg.Resultado(0), Ag.htv, CallType.Get) = __nc1f4d4a5ff2f9c68ec6c91cc.Text Then
                                 __nc1f4d4a5ff2f9c68ec6c91cc.RegistroSeleccionado = arg.Resultado(0)
-                                __nabfbd10daf8965c8860b3582(__nc1f4d4a5ff2f9c68ec6c91cc, __nc1f4d4a5ff2f9c68ec6c91cc.RegistroSeleccionado)
+                                Me_OnRegistroChange(__nc1f4d4a5ff2f9c68ec6c91cc, __nc1f4d4a5ff2f9c68ec6c91cc.RegistroSeleccionado)
                             Else
                                 __nc1f4d4a5ff2f9c68ec6c91cc.Seleccionar(arg.Resultado, New String() {Ag.htv, Ag.htw}, New Integer() {100, 300})
                             End If

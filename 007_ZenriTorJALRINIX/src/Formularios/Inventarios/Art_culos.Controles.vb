@@ -133,6 +133,10 @@ Namespace Formularios.Inventarios
         Friend WithEvents bgwProceso As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
         Friend WithEvents ctrPanelInformación As ZenriTor.Core.Forms.Controles.ShadowPanel
         Friend WithEvents lblTitulo As DevComponents.DotNetBar.LabelX
+        Friend WithEvents __n883d1905340555c7ce0468f0 As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents __nc1f4d4a5ff2f9c68ec6c91cc As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Private ctrNoVisible1 As Object
+        Private ctrNoVisible2 As Object
         Private ctrCampo1 As Control
         Private ctrCampo2 As Control
         Private ctrCampo3 As Control
@@ -250,6 +254,10 @@ Namespace Formularios.Inventarios
             ctrPanelInformación = ctrPanelGenerales
             ctrButtonsBar = ctrPanelBotones
             lblTitulo = ctrLabel24
+            __n883d1905340555c7ce0468f0 = TextBoxClaveUnidadSat
+            __nc1f4d4a5ff2f9c68ec6c91cc = ctrTextBoxClaveProductoServicio
+            ctrNoVisible1 = ctrStatusBarArea4 ' two spare status-bar areas
+            ctrNoVisible2 = ctrStatusBarArea5
             ctrCampo1 = ctrTextBoxDescripción
             ctrCampo2 = ctrLabel3A
             ctrCampo3 = ctrLabel1A

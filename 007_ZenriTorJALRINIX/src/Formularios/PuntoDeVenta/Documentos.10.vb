@@ -2,6 +2,7 @@ Imports c = ZenriTor.Core.Funciones
 Imports d = ZenriTor.JALRINIX.Módulos
 Imports i = ZenriTor.Core.Forms
 Imports j = DevComponents.AdvTree
+Imports Ventas = ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos.ColumnasNota
 
 Namespace Formularios.PuntoDeVenta
 

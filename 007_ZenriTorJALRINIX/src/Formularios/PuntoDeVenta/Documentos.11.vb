@@ -33,6 +33,8 @@ Imports ZenriTor.JALRINIX.Módulos.Cortes
 Imports ZenriTor.Core.Base
 Imports DevComponents.Editors
 Imports MySql.Data.MySqlClient
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos

@@ -75,7 +75,7 @@ Partial Public Class Documentos
   ''' created there.
   ''' </summary>
   Public Sub New()
-    InitializeComponent()
+    InitializeComponent() : UneControles()
     MyBase.InicializaControles()
 
     ' The size comes from the working area of the screen holding the main form, so it leaves out

@@ -11,6 +11,10 @@ Imports ZenriTor.JALRINIX.Módulos.Constantes
 Imports ZenriTor.JALRINIX.Módulos.Inventarios
 Imports ZenriTor.JALRINIX.Módulos.Restaurantes
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports Artículos = ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos
+Imports Descuentos = ZenriTor.JALRINIX.Database.Módulos.Inventarios.Descuentos
 
 Namespace Formularios.PuntoDeVenta
 	Partial Public Class Documentos

@@ -16,6 +16,8 @@ Imports System.Math
 Imports ZenriTor.Core.Office
 Imports System.IO.Ports
 Imports CFDI4_VB
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos

@@ -28,6 +28,8 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones
 Imports System.ComponentModel
 Imports System.Web
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos

@@ -14,6 +14,8 @@ Imports ZenriTor.JALRINIX.Formularios.Generales
 Imports ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales
 Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Formularios.Configuración
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos
     Inherits CatalogForm

@@ -22,11 +22,11 @@ Partial Public Class Historial
     Public Sub New()
         MyBase.New()
 
-        InitializeComponent()
+        InitializeComponent() : UneControles()
         MyBase.InicializaControles()
-        ' The height is 95% of the working area of the screen holding Proveedores, e.g. 1040 px
+        ' The height is 95% of the working area of the screen holding the form, e.g. 1040 px
         ' gives 988 px.
-        Me.Size = New System.Drawing.Size(Me.Width, (Screen.FromControl(My.Forms.Proveedores).WorkingArea.Height * 0.95))
+        Me.Size = New System.Drawing.Size(Me.Width, (Screen.FromControl(Me).WorkingArea.Height * 0.95))
         Me.StartPosition = Windows.Forms.FormStartPosition.CenterScreen
         ' Tree height is the list height minus the tree's top, the balance box and a 30 px margin,
         ' e.g. 600 - 40 - 20 - 30 = 510.
@@ -98,7 +98,7 @@ Partial Public Class Historial
         ' Backslashes and single quotes in the code are doubled so it can sit inside the quoted
         ' literal of the filter. objRegistro must be assigned before the form is shown, or reading
         ' Código fails here.
-        tblDatos = clsHistorial.FillRecordsForFindRecord(New Core.Database.Parámetros With {.Where = Database.Global_Textos.txtWherePertenencia1 & Replace(Replace(CStr(objRegistro.Código), "\", "\\"), "'", "''") & Database.Global_Textos.txtWherePertenencia2}, True)
+        tblDatos = clsHistorial.FillRecordsForFindRecord(New Core.Database.Parámetros With {.Where = Database.Global_Textos.txtWherePertenencia1 & Strings.Replace(Strings.Replace(CStr(objRegistro.Código), "\", "\\"), "'", "''") & Database.Global_Textos.txtWherePertenencia2}, True)
 
         If tblDatos IsNot Nothing Then
             ' Each row overwrites dblSaldo, so only the last row's Cargo is kept. With no rows or

@@ -30,11 +30,9 @@ Partial Public Class Historial
 
 #Region " Properties "
 
-    ''' <summary>
-    ''' This must be set before switching to Modificar or running a search. Both read it without a
-    ''' null check: the With block here and Código in the WHERE clause.
-    ''' </summary>
+#If False ' Historial (007): repeats .2's objRegistro (one copy, .2's)
     Public Overridable Property objRegistro As Database.Módulos.Ventas.Clientes.Registro
+#End If
 
 #End Region
 
@@ -43,7 +41,7 @@ Partial Public Class Historial
     Private Sub FormularioAcciónChanged()
 
         Select Case Me.FormularioAcción
-            Case Templates.CatalogForm.FormularioAcciónEnum.Mostrar
+            Case Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Mostrar
                 ' Mostrar blanks and locks everything. Close stays enabled because ToolbarState
                 ' defaults CanCloseForm to True.
                 ToolbarState(CanSave:=False, CanAddNew:=False, CanEdit:=False, CanDelete:=False, CanSearch:=False, CanPrint:=False)
@@ -102,14 +100,14 @@ Partial Public Class Historial
                 ' Objetos
 
                 Modificado = False
-            Case Templates.CatalogForm.FormularioAcciónEnum.Crear
+            Case Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Crear
                 ' Search is offered only while the database action is Eliminar or Modificar. Save
                 ' and print stay off in this mode.
                 ToolbarState(CanSave:=False,
                              CanAddNew:=Me.CanAddNew,
                              CanEdit:=Me.CanEdit,
                              CanDelete:=Me.CanDelete,
-                             CanSearch:=Me.CanSearch AndAlso (Me.DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Eliminar OrElse Me.DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Modificar),
+                             CanSearch:=Me.CanSearch AndAlso (Me.DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar OrElse Me.DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Modificar),
                              CanPrint:=False)
 
                 ' Textboxes
@@ -144,7 +142,7 @@ Partial Public Class Historial
 
                 Modificado = False
 
-            Case Templates.CatalogForm.FormularioAcciónEnum.Modificar
+            Case Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Modificar
                 ' Modificar is read-only too. It differs from Mostrar by loading objRegistro and
                 ' the balance into the fields.
                 ToolbarState(CanSave:=False, CanAddNew:=False, CanEdit:=False, CanDelete:=False, CanSearch:=False, CanPrint:=False)
@@ -219,18 +217,18 @@ Partial Public Class Historial
     Private Sub DatabaseAcciónChanged() Handles Me.DatabaseActionChanged
 
         Select Case Me.DatabaseAcción
-            Case Templates.CatalogForm.DatabaseAcciónEnum.Crear
+            Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Crear
                 With txtCódigo.ButtonCustom
                     ' gom must hold a Color. Any other boxed type makes CType throw
                     ' InvalidCastException. Crear shows the Nuevo icon; Eliminar and Modificar
                     ' show Lupa. All icons are resized to 12x12.
                     .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Nuevo, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
                 End With
-            Case Templates.CatalogForm.DatabaseAcciónEnum.Eliminar
+            Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar
                 With txtCódigo.ButtonCustom
                     .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
                 End With
-            Case Templates.CatalogForm.DatabaseAcciónEnum.Modificar
+            Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Modificar
                 With txtCódigo.ButtonCustom
                     .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
                 End With
@@ -267,9 +265,8 @@ Partial Public Class Historial
 
     Private Sub ModificadoEvent(sender As Object, e As EventArgs)
 
-        ' sender is late-bound, so every control wired here must expose NoEvaluateGrid or this
-        ' line throws at run time. The handler does nothing unless that property is True.
-        If Not sender.NoEvaluateGrid Then
+        ' The handler does nothing for a disabled control.
+        If Not sender.Enabled Then
             Exit Sub
         End If
 
@@ -285,9 +282,8 @@ Partial Public Class Historial
 
     Private Sub NodoEvaluateGrid(ByVal sender As Object, ByVal e As EventArgs)
 
-        ' This uses the same late-bound NoEvaluateGrid gate as ModificadoEvent. Buttons whose flag
-        ' is False are ignored.
-        If Not sender.NoEvaluateGrid Then
+        ' Disabled buttons are ignored, as in ModificadoEvent.
+        If Not sender.Enabled Then
             Exit Sub
         End If
 
@@ -349,11 +345,11 @@ Partial Public Class Historial
                             With DB
                                 Parámetros = New Core.Database.Parámetros With
                                 {
-                                    .Where = Registro.Campos.Estatus.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, 3) _
+                                    .Where = Registro.Campos.Estatus.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, Constantes.EstatusActivo) & Sqls.And _
                                            & Registros.Campos.Fecha.ToSqlWhere(4) _
                                            & Format(dtpFechaInicial.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
                                            & Sqls.And _
-                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
+                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaFinal).ToSqlValue() _
                                            & Sqls.And _
                                            & Registros.Campos.Cliente.ToSqlWhere(Me.objRegistro.Código) _
                                            & Sqls.And _
@@ -368,12 +364,12 @@ Partial Public Class Historial
                             With DB
                                 Parámetros = New Core.Database.Parámetros With
                                 {
-                                    .Where = Registro.Campos.Sucursal.ToSqlWhere(EstructuraGlobal.SucursalDeTrabajo.Código) _
-                                           & Registro.Campos.Estatus.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, 3) _
+                                    .Where = Registro.Campos.Sucursal.ToSqlWhere(EstructuraGlobal.SucursalDeTrabajo.Código) & Sqls.And _
+                                           & Registro.Campos.Estatus.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, Constantes.EstatusActivo) & Sqls.And _
                                            & Registros.Campos.Fecha.ToSqlWhere(4) _
                                            & Format(dtpFechaInicial.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
                                            & Sqls.And _
-                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
+                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaFinal).ToSqlValue() _
                                            & Sqls.And _
                                            & Registros.Campos.Cliente.ToSqlWhere(Me.objRegistro.Código) _
                                            & Sqls.And _
@@ -395,7 +391,7 @@ Partial Public Class Historial
                                     .Where = Registros.Campos.FechaCancelación.ToSqlWhere(3) _
                                            & Format(dtpFechaInicial.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
                                            & Sqls.And _
-                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
+                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaFinal).ToSqlValue() _
                                            & Sqls.And _
                                            & Registros.Campos.Cliente.ToSqlWhere(Me.objRegistro.Código) _
                                            & Sqls.And _
@@ -415,7 +411,7 @@ Partial Public Class Historial
                                            & Registros.Campos.FechaCancelación.ToSqlWhere(3) _
                                            & Format(dtpFechaInicial.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
                                            & Sqls.And _
-                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaInicial).ToSqlValue() _
+                                           & Format(dtpFechaFinal.Value, Core.Constantes.FormatoFechaFinal).ToSqlValue() _
                                            & Sqls.And _
                                            & Registros.Campos.Cliente.ToSqlWhere(Me.objRegistro.Código) _
                                            & Sqls.And _

@@ -2,6 +2,26 @@ Namespace Formularios.Inventarios.Artículo
 
     Partial Class NúmerosDeSerieMasivo
 
+        ' Números de serie (007): constantes que la forma lee; reenvía las que ya existen en Módulos.Constantes.
+        Private NotInheritable Class Constantes
+            Public Shared ReadOnly ParámetroAgregar As String = Módulos.Constantes.ParámetroAgregar
+            Public Shared ReadOnly ParámetroEditar As String = Módulos.Constantes.ParámetroEditar
+            Public Shared ReadOnly ParámetroEliminar As String = Módulos.Constantes.ParámetroEliminar
+            Public Shared ReadOnly MensajeCargandoInformación As String = Módulos.Constantes.MensajeCargandoInformación
+            Public Shared ReadOnly MensajeErrorInesperado As String = Módulos.Constantes.MensajeErrorInesperado
+            ' Valor sin definir (nombre de referencia, formato de la columna, ayuda): vacío.
+            Public Const SinDefinir As String = ""
+            ' Título de la selección, seguido del nombre del artículo.
+            Public Const MensajeEspecificaNúmerosDeSerie As String = "Especifique los números de serie de "
+            ' Título de la columna.
+            Public Const Serie As String = "Serie"
+            ' Barra de estado, como en NúmerosDeSerie: "Faltan " & cuántas & " Serie(s)".
+            Public Const SeriesFaltantes As String = "Faltan "
+            Public Const Series As String = " Serie(s)"
+            ' Notificación de la forma lista para trabajar.
+            Public Const MensajeBienvenida As String = "Bienvenido"
+        End Class
+
         ' Números de serie (007): el diseñador lee los nombres de estilos, textos y constantes de la forma
         ' como Globalization.Documentación/Constantes/Iconos; dentro de la clase esta clase anidada los
         ' atiende (fuera de ella el nombre es el de System.Globalization).
@@ -29,7 +49,7 @@ Namespace Formularios.Inventarios.Artículo
             End Class
 
             Friend NotInheritable Class Constantes
-                Friend Const SinDefinir As String = Módulos.Constantes.SinDefinir
+                Friend Const SinDefinir As String = NúmerosDeSerieMasivo.Constantes.SinDefinir
                 Friend Const FontName As String = "Segoe UI"
                 Friend Const FontNamePrimaria As String = "Segoe UI"
                 Friend Const CatalogRegeditFolder As String = "\Capturas"

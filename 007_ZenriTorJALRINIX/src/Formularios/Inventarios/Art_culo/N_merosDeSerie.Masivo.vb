@@ -8,8 +8,8 @@ Imports ZenriTor.Core.Forms
 Imports MySql.Data.MySqlClient
 Imports ZenriTor.Core.Database
 Imports MessageBox = ZenriTor.JALRINIX.Módulos.Mensajes
-Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
+Imports CaptureGrid = ZenriTor.Core.Forms.Controles.CaptureGrid
 Imports DevComponents.AdvTree
 Imports DevComponents.DotNetBar
 

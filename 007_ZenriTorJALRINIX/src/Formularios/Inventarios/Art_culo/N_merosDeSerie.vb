@@ -566,7 +566,7 @@ Public Class NúmerosDeSerie
                 ' The range may not exceed the remaining count, and its start field gets the same
                 ' length limit as the serial field.
                 objForm.CantidadMáxima = TotalSeriesNecesarias - ctrCaptureGrid.Nodes.Count
-                objForm.ctrInicio.MaxLength = ctrNúmeroDeSerie.MaxLength
+                objForm.ctrNúmeroDeSerie.MaxLength = ctrNúmeroDeSerie.MaxLength
 
                 If objForm.ShowDialog(Me.ParentForm) = DialogResult.Yes Then
                     objListado = objForm.objColección
@@ -687,7 +687,7 @@ Public Class NúmerosDeSerie
 
                             Beep(True)
 
-                            ctrNúmeroDeSerie.MostrarResultados(SpecialWorkerArgs.Resultado, {ctrTextoCampoNúmero}, {300}, ctrNúmeroDeSerie.Width, 10, ctrTextoCampoNúmero, True, True, Nothing, Nothing)
+                            ctrNúmeroDeSerie.MostrarResultados(SpecialWorkerArgs.Resultado, {ctrTextoCampoNúmero}, {300}, ctrNúmeroDeSerie.Width, 10, ctrTextoCampoNúmero, True, True)
 
                         End If
 
@@ -696,7 +696,7 @@ Public Class NúmerosDeSerie
                         If SpecialWorkerArgs.Resultado IsNot Nothing Then
 
                             Beep(True)
-                            ctrNúmeroDeSerie.MostrarResultados(SpecialWorkerArgs.Resultado, {ctrTextoCampoNúmero}, {300}, ctrNúmeroDeSerie.Width, 10, ctrTextoCampoNúmero, True, True, Nothing, Nothing)
+                            ctrNúmeroDeSerie.MostrarResultados(SpecialWorkerArgs.Resultado, {ctrTextoCampoNúmero}, {300}, ctrNúmeroDeSerie.Width, 10, ctrTextoCampoNúmero, True, True)
 
                         End If
 

@@ -1,0 +1,154 @@
+Imports ZenriTor.JALRINIX.Database.Módulos.Generales
+
+' Artículos (007): holders the pieces name that no file holds (values from their names and uses) and the
+' routines they call under names never written, joined to the piece that does the job.
+Namespace Formularios.Inventarios
+    Partial Public Class Artículos
+
+#Region "Joins"
+        ' State applier (.3): ActualizarEstadoFormulario (.2), ActualizaControlador (.4) and ecz (.7) apply FormularioAcción.
+        Private Sub ActualizarEstadoFormulario()
+            Form_FormularioAcciónChanged()
+        End Sub
+        Private Sub ActualizaControlador()
+            Form_FormularioAcciónChanged()
+        End Sub
+        Private Sub ecz()
+            Form_FormularioAcciónChanged()
+        End Sub
+        ' eda (.7, after the load): applies the DatabaseAcción the form was opened with (.3).
+        Private Sub eda()
+            Forms_DatabaseAcciónChanged()
+        End Sub
+        ' The 7-flag toolbar routine of .3 is .4's HabilitaToolBar.
+        Private Sub OnToolBarItemActionChange(Guardar As Boolean, Cerrar As Boolean, Nuevo As Boolean, Editar As Boolean, Eliminar As Boolean, Buscar As Boolean, Imprimir As Boolean)
+            HabilitaToolBar(Guardar, Cerrar, Nuevo, Editar, Eliminar, Buscar, Imprimir)
+        End Sub
+        ' A lookup box accepted its value (.4): the record changed.
+        Private Sub Me_TextBoxValidado(sender As Object, e As EventArgs)
+            If FormularioAcción = FormularioAcciónEnum.Agregar OrElse FormularioAcción = FormularioAcciónEnum.Modificar Then Modificado = True
+        End Sub
+        ' .4 forwards Enter to the form's key handler (.2).
+        Private Sub Me_KeyPress(sender As Object, e As KeyPressEventArgs)
+            Artículos_KeyPress(sender, e)
+        End Sub
+        ' The code box's text changed (.3 calls it after each state): the status bar's character counter (.4).
+        Private Sub txtArtCodigo_TextChanged(sender As Object, e As EventArgs)
+            Me_KeyUp(sender, e)
+        End Sub
+        ' Worker load (.6): the taxes for the two combos (.7 binds the first collection and copies it into the second).
+        Private Sub GetImpuestosTraslado(Impuestos As Impuestos.Colección)
+            Impuestos.FillRecords()
+            colImpuestosA = Impuestos
+        End Sub
+        Private Sub GetImpuestosRetenido(Impuestos As Impuestos.Colección)
+            colImpuestosB = Impuestos
+        End Sub
+        Private ReadOnly Property __n2bfa6925fac698945f41f412 As Impuestos.Colección
+            Get
+                Return colImpuestosA
+            End Get
+        End Property
+        Private ReadOnly Property __nb6939136f2578ab7d1a9d082 As Impuestos.Colección
+            Get
+                Return colImpuestosB
+            End Get
+        End Property
+        ' Worker load (.6): the price-list names of the new article's prices.
+        Private ReadOnly Property GetRegistro As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+            Get
+                If objListaPreciosSeleccionado Is Nothing Then objListaPreciosSeleccionado = New Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+                Return objListaPreciosSeleccionado
+            End Get
+        End Property
+        Private Const IDActivo As String = " IS NOT NULL"
+#End Region
+
+#Region "Holders"
+        ''' <summary>Catalogue read by Cooperativas/CambioDePrecios (Artículos.Colección.FillRecords' list argument): the articles' own price list, 1.</summary>
+        Public Enum TipoCatálogoEnum As Short
+            Artículos = 1
+        End Enum
+
+        Private NotInheritable Class M
+            Friend NotInheritable Class Inventarios
+                Friend NotInheritable Class Artículos
+                    Friend Const Código As String = "ForeColor"   ' style attribute of the lookup icons' colour
+                End Class
+            End Class
+            Friend NotInheritable Class General
+                Friend Const Guion As String = "_"
+                Friend Const Vacio As String = " "
+                Friend Const PreguntarGuardarCambios As String = Módulos.Constantes.PreguntarGuardarCambios
+            End Class
+        End Class
+
+        Private NotInheritable Class I
+            Friend Shared ReadOnly Property SearchByExample As Image
+                Get
+                    Return My.Resources.Iconos.Buscar
+                End Get
+            End Property
+        End Class
+
+        Private NotInheritable Class P
+            Friend Const VieneDeMenuPrincipal As String = "Menu"
+        End Class
+
+        Private NotInheritable Class Nombres
+            Friend Const TituloBaseDeDatos As String = "Artículos"
+            Friend Const TituloBaseDeDatosClon As String = "Artículos (copia)"
+        End Class
+
+        Private NotInheritable Class Program
+            Friend NotInheritable Class MySqlDatabaseName
+                Friend Const ID As String = "iart_cod"
+                Friend Const Código As String = "iart_cod"
+                Friend NotInheritable Class UnidadSAT
+                    Friend Const ID As String = "suni_cod"
+                    Friend Const Código As String = "suni_cod"
+                End Class
+                Friend NotInheritable Class ProductoSAT
+                    Friend Const ID As String = "spro_cod"
+                    Friend Const Código As String = "spro_cod"
+                End Class
+            End Class
+            Friend Const ListadoArtículosPreciosCatálogo As String = "SELECT ilpr_cod, ilpr_art, ilpr_pre FROM invlispre ORDER BY ilpr_art, ilpr_cod"
+            Friend Const MaxRows As String = " LIMIT 100"
+        End Class
+#End Region
+
+    End Class
+
+    Partial Public Class Clasificaciones
+        Friend Const CódigoRegistroVacio As String = "" ' Artículos (007): no classification stands for "none"
+    End Class
+
+End Namespace
+
+Namespace Database.Módulos.Sat.Unidad
+    ''' <summary>Artículos (007): the code of the "no SAT unit" record (none).</summary>
+    Public Module Artículos_Unidad
+        Public Const CódigoRegistroVacio As String = ""
+    End Module
+End Namespace
+
+Namespace Database.Módulos.Sat.Producto
+    ''' <summary>Artículos (007): the code of the "no SAT product" record (none).</summary>
+    Public Module Artículos_Producto
+        Public Const CódigoRegistroVacio As String = ""
+    End Module
+End Namespace
+
+Namespace Módulos
+    Partial Public Module Constantes
+        ' Artículos (007)
+        Public Const MensajeSeleccioneRegistro As String = "Seleccione un registro"
+        Public Const CaracterSeparador As String = " / "
+        Public NotInheritable Class LinkAplicaciones
+            Public NotInheritable Class Search
+                Public Const GetCode As String = "GetCode"
+            End Class
+        End Class
+    End Module
+End Namespace
