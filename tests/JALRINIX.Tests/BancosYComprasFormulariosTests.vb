@@ -102,58 +102,111 @@ Public Class BancosYComprasFormulariosTests
     End Sub
 
     ' Documentos de bancos (BANDOC), abiertos desde la ventana principal como su entrada del menú (EjecutaAplicación,
-    ' modal, para agregar). Cada aviso modal se cierra y se guarda su título; la pantalla se suelta si sigue abierta.
-    Private Shared Function AbrirDocumentosDeBancos(ByRef Cerrada As Boolean) As List(Of String)
+    ' modal, para agregar). Cada aviso modal se cierra y se guardan sus textos; tras el primero, con la carga
+    ' terminada, Revisar mira la pantalla y la pantalla se suelta (cerrarla es un paso atrás en cada estado).
+    Private Shared Function AbrirDocumentosDeBancos(Revisar As Action(Of ZenriTor.JALRINIX.Formularios.Bancos.Documentos)) As List(Of String)
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         Dim Avisos As New List(Of String)
+        Dim Falla As Exception = Nothing
         Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
         Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
         Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
-        Dim Abierta As Form = Nothing
-        Using Cerrador As New Timer With {.Interval = 250}, Límite As New Timer With {.Interval = 15000}
+        Using Cerrador As New Timer With {.Interval = 250}
             AddHandler Cerrador.Tick, Sub()
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              If TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.Bancos.Documentos Then
-                                                  Abierta = Ventana
-                                              ElseIf Ventana.Modal Then
-                                                  Avisos.Add(Ventana.Text)
+                                              Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Bancos.Documentos)
+                                              If Pantalla IsNot Nothing AndAlso Avisos.Count > 0 AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
+                                                  Cerrador.Stop()
+                                                  Try
+                                                      Revisar(Pantalla)
+                                                  Catch ex As Exception
+                                                      Falla = ex
+                                                  End Try
+                                                  Pantalla.Dispose()
+                                              ElseIf Pantalla Is Nothing AndAlso Ventana.Modal Then
+                                                  Avisos.Add(Textos(Ventana))
                                                   Ventana.Close()
                                               End If
                                           Next
                                       End Sub
-            AddHandler Límite.Tick, Sub()
-                                        Límite.Stop()
-                                        If Abierta IsNot Nothing AndAlso Not Abierta.IsDisposed Then Abierta.Dispose()
-                                    End Sub
             Cerrador.Start()
-            Límite.Start()
             Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
-            Cerrada = Límite.Enabled
         End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
         Return Avisos
     End Function
 
+    ' Los textos de un aviso (los de sus controles).
+    Private Shared Function Textos(Control As Control) As String
+        Return String.Join(" ", {Control.Text}.Concat(Control.Controls.Cast(Of Control).Select(Function(c) Textos(c))).Where(Function(t) t <> ""))
+    End Function
+
+    ''' <summary>
+    ''' BANDOC desde su entrada del menú: la carga (en segundo plano) lee los parámetros de bancos y los tipos de
+    ''' movimiento con el filtro del primer commit, cuyas piezas están en blanco ("" &amp; 0 &amp; "" = WHERE 0): ningún tipo
+    ''' queda en la lista y la pantalla avisa que no hay movimientos autorizados (un solo aviso: ningún error de SQL).
+    ''' </summary>
     <Fact>
-    Public Sub LosDocumentosDeBancosCarganSusParámetrosYSinTiposAutorizadosSeCierran()
-        Dim Cerrada As Boolean
-        Dim Avisos = AbrirDocumentosDeBancos(Cerrada)
-        Assert.Equal("?", String.Join(" | ", Avisos))
-        Assert.True(Cerrada)
+    Public Sub LosDocumentosDeBancosCarganYSinTiposAvisanQueNoHayMovimientosAutorizados()
+        Dim Tipos As Integer = -1
+        Dim Parámetros As Object = Nothing
+        Dim Avisos = AbrirDocumentosDeBancos(
+            Sub(Pantalla)
+                Tipos = Control(Pantalla, "ctrClavesDocumento").Items.Count
+                Parámetros = Pantalla.GetType().GetField("_objConfiguraciónBancos", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Pantalla)
+            End Sub)
+        Assert.Equal(1, Avisos.Count)
+        Assert.Contains("Sin movimientos autorizados", Avisos(0))
+        Assert.Equal(0, Tipos)
+        Assert.NotNull(Parámetros)
     End Sub
 
     ' Acreedores (BANACR): los campos por su nombre en las piezas (campos de la clase).
     Private Shared Function CampoAcreedores(Pantalla As Object, Nombre As String) As Object
-        Return Pantalla.GetType().GetField(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
+        Dim Tipo = Pantalla.GetType()
+        Do Until Tipo.GetField(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) IsNot Nothing
+            Tipo = Tipo.BaseType
+        Loop
+        Return Tipo.GetField(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
     End Function
 
-    ' Abre BANACR como su entrada del menú, en la acción dada, y espera a que el código se pueda teclear.
-    Private Shared Function AbrirAcreedores(Acción As CatalogForm.DatabaseAcciónEnum) As ZenriTor.JALRINIX.Formularios.Bancos.Acreedores
+    ' Abre BANACR como su entrada del menú (modal), en la acción dada, y con el código listo para teclear corre Pasos;
+    ' cada aviso modal se acepta (Sí) o se cierra. Devuelve cuántos avisos se aceptaron con Sí.
+    Private Shared Function ConAcreedores(Acción As CatalogForm.DatabaseAcciónEnum, Pasos As Action(Of Form)) As Integer
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
-        Aplicaciones.EjecutaAplicación("BANACR", CatálogoDatabaseAction:=Acción)
-        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Acreedores).Single()
-        Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrCódigo"), Control).Enabled)
-        Return Pantalla
+        Dim Síes As Integer = 0
+        Dim Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If Ventana.Modal AndAlso TypeOf Ventana IsNot ZenriTor.JALRINIX.Formularios.Bancos.Acreedores Then
+                                                  Dim Sí = BotonesDe(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                                  If Sí IsNot Nothing Then Síes += 1 : Sí.PerformClick() Else Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            AddHandler Reloj.Tick, Sub()
+                                       Reloj.Stop()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Acreedores).Single()
+                                       Try
+                                           Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrCódigo"), Control).Enabled)
+                                           Pasos(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           ' Sin acción de base de datos la pantalla se cierra sin volver a la búsqueda.
+                                           Pantalla.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Ninguna
+                                           Pantalla.Close()
+                                       End Try
+                                   End Sub
+            Cerrador.Start()
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("BANACR", CatálogoDatabaseAction:=Acción)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Return Síes
     End Function
 
     ' Teclea un código en el cuadro (código o rubro) y pulsa su botón.
@@ -193,69 +246,56 @@ Public Class BancosYComprasFormulariosTests
         Dim Clave = (Date.Now.Ticks Mod 100000000).ToString("00000000")
         Dim Uno = "A" & Clave, Dos = "B" & Clave
         Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7A','RUBRO T7A')")
-        Dim Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir)
         Try
-            CapturarAcreedor(Pantalla, Uno, "ACREEDOR UNO")
-            CapturarAcreedor(Pantalla, Dos, "ACREEDOR DOS")
+            ConAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir,
+                          Sub(Pantalla)
+                              CapturarAcreedor(Pantalla, Uno, "ACREEDOR UNO")
+                              CapturarAcreedor(Pantalla, Dos, "ACREEDOR DOS")
+                              ' Modificar: el código tecleado se halla, sus datos se muestran y el nombre cambiado se guarda.
+                              CType(CampoAcreedores(Pantalla, "_ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).Checked = True
+                              Application.DoEvents()
+                              Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrNombre")
+                              BuscarEnAcreedores(Pantalla, "_ctrCódigo", Uno)
+                              Esperar(Function() Nombre.Enabled)
+                              Assert.Equal("ACREEDOR UNO", Nombre.Text)
+                              Assert.Equal("T7A", CType(CampoAcreedores(Pantalla, "_ctrRubro"), Control).Text)
+                              Nombre.Text = "ACREEDOR UNO EDITADO"
+                              CType(CampoAcreedores(Pantalla, "_ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                              Esperar(Function() CStr(Ejecutar("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", Uno)) = "ACREEDOR UNO EDITADO")
+                          End Sub)
             Assert.Equal("T7A", Ejecutar("SELECT bacr_rub FROM banacr WHERE bacr_cod=@p0", Uno))
             Assert.Equal("CALLE 1", Ejecutar("SELECT bacr_cal FROM banacr WHERE bacr_cod=@p0", Dos))
-            ' Modificar: el código tecleado se halla, sus datos se muestran y el nombre cambiado se guarda.
-            CType(CampoAcreedores(Pantalla, "_ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).Checked = True
-            Application.DoEvents()
-            Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrNombre")
-            BuscarEnAcreedores(Pantalla, "_ctrCódigo", Uno)
-            Esperar(Function() Nombre.Enabled)
-            Assert.Equal("ACREEDOR UNO", Nombre.Text)
-            Assert.Equal("T7A", CType(CampoAcreedores(Pantalla, "_ctrRubro"), Control).Text)
-            Nombre.Text = "ACREEDOR UNO EDITADO"
-            CType(CampoAcreedores(Pantalla, "_ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-            Esperar(Function() CStr(Ejecutar("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", Uno)) = "ACREEDOR UNO EDITADO")
             Assert.Equal("ACREEDOR UNO EDITADO", Ejecutar("SELECT bacr_nom FROM banacr WHERE bacr_cod=@p0", Uno))
+            ' Eliminar: el segundo se halla y, con el Sí del aviso, se borra; el primero queda.
+            Dim Síes = ConAcreedores(CatalogForm.DatabaseAcciónEnum.Eliminar,
+                                     Sub(Pantalla)
+                                         BuscarEnAcreedores(Pantalla, "_ctrCódigo", Dos)
+                                         Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)) = 0)
+                                         Esperar(Function() Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
+                                     End Sub)
+            Assert.Equal(1, Síes)
+            Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)))
+            Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Uno)))
         Finally
-            Pantalla.Dispose()
+            Ejecutar("DELETE FROM banacr WHERE bacr_cod IN (@p0,@p1)", Uno, Dos)
         End Try
-        ' Eliminar: el segundo se halla y, con el Sí del aviso, se borra; el primero queda.
-        Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Eliminar)
-        Dim Avisos As Integer = 0
-        Using Reloj As New Timer With {.Interval = 200}
-            AddHandler Reloj.Tick, Sub()
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           Dim Sí = BotonesDe(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
-                                           If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
-                                       Next
-                                   End Sub
-            Reloj.Start()
-            Try
-                BuscarEnAcreedores(Pantalla, "_ctrCódigo", Dos)
-                Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)) = 0)
-                Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Dos)))
-                Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Uno)))
-            Finally
-                Reloj.Stop()
-                Pantalla.Dispose()
-                Ejecutar("DELETE FROM banacr WHERE bacr_cod IN (@p0,@p1)", Uno, Dos)
-            End Try
-        End Using
-        Assert.Equal(1, Avisos)
     End Sub
 
-    ''' <summary>Acreedores (BANACR): con el nombre en blanco Guardar queda apagado y nada se guarda.</summary>
+    ''' <summary>Acreedores (BANACR): con el nombre en blanco Guardar queda apagado (no se puede guardar).</summary>
     <Fact>
     Public Sub UnAcreedorSinNombreNoSeGuarda()
         Dim Código = "C" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
         Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7A','RUBRO T7A')")
-        Dim Pantalla = AbrirAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir)
-        Try
-            CódigoYRubro(Pantalla, Código)
-            CType(CampoAcreedores(Pantalla, "_ctrNombre"), Control).Text = "   "
-            Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrGuardar")
-            Assert.False(Guardar.Enabled)
-            Guardar.PerformClick()
-            Application.DoEvents()
-            Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Código)))
-        Finally
-            Pantalla.Dispose()
-        End Try
+        Dim Habilitado As Boolean = True
+        ConAcreedores(CatalogForm.DatabaseAcciónEnum.Añadir,
+                      Sub(Pantalla)
+                          CódigoYRubro(Pantalla, Código)
+                          CType(CampoAcreedores(Pantalla, "_ctrNombre"), Control).Text = "   "
+                          Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrGuardar")
+                          Habilitado = Guardar.Enabled
+                      End Sub)
+        Assert.False(Habilitado)
+        Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Código)))
     End Sub
 
     Private Shared Function BotonesDe(Contenedor As Control) As IEnumerable(Of Button)

@@ -7,9 +7,11 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' Historial del cliente (Formularios/Ventas/Historial) abierto como lo abre el programa: Punto de venta crea la
 ''' forma con el cliente actual (objRegistro) y la muestra modal (VENCLIHIS no tiene entrada en
 ''' Aplicaciones.FillAplicaciones, así que EjecutaAplicación no abre nada con esa clave). Cliente propio T10HI con
-''' una factura (tipo 4, un renglón) y un pago (tipo 5, aplicado a la factura), del día.
+''' una factura (tipo 4, un renglón) y un pago (tipo 5, aplicado a la factura) en la sucursal de trabajo 01 y una
+''' factura sin renglones en la sucursal propia HI, todos del día.
 ''' </summary>
 Public Class HistorialTests
+    Implements IDisposable
 
     Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T10HI"
@@ -24,10 +26,16 @@ Public Class HistorialTests
         For Each Tabla In {"venapl WHERE vapl_ref_cli", "venren WHERE vren_cli", "vendoc WHERE vdoc_cli", "vensal WHERE vsal_cli"}
             Ejecutar("DELETE FROM " & Tabla & "=@p0", Cliente)
         Next
-        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_dsc, vdoc_imp, vdoc_tot, vdoc_sal) VALUES ('01', 4, 'HI1', @p0, NOW(), 'A', 100, 0, 16, 116, 66), ('01', 5, 'HI2', @p0, NOW(), 'A', 50, 0, 0, 50, 0)", Cliente)
+        Ejecutar("REPLACE INTO gensuc (gsuc_cod, gsuc_nom) VALUES ('HI', 'SUCURSAL HI')")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_dsc, vdoc_imp, vdoc_tot, vdoc_sal) VALUES ('01', 4, 'HI1', @p0, NOW(), 'A', 100, 0, 16, 116, 66), ('01', 5, 'HI2', @p0, NOW(), 'A', 50, 0, 0, 50, 0), ('HI', 4, 'HI3', @p0, NOW(), 'A', 10, 0, 0, 10, 10)", Cliente)
         Ejecutar("INSERT INTO venren (vren_suc, vren_tip, vren_fol, vren_cli, vren_ren, vren_can, vren_uni, vren_art, vren_des, vren_sub_uni, vren_imp_uni, vren_sub_tot, vren_dsc, vren_imp_tot, vren_tot) VALUES ('01', 4, 'HI1', @p0, 1, 2, 'PZA', 'T7S', 'ARTICULO HI', 50, 8, 100, 0, 16, 116)", Cliente)
         Ejecutar("INSERT INTO venapl (vapl_suc, vapl_tip, vapl_fol, vapl_ref_suc, vapl_ref_tip, vapl_ref_fol, vapl_ref_cli, vapl_imp, vapl_num_par, vapl_sal_ant) VALUES ('01', 5, 'HI2', '01', 4, 'HI1', @p0, 50, 1, 116)", Cliente)
-        Ejecutar("INSERT INTO vensal (vsal_suc, vsal_cli, vsal_sal) VALUES ('01', @p0, 66)", Cliente)
+        Ejecutar("INSERT INTO vensal (vsal_suc, vsal_cli, vsal_sal) VALUES ('01', @p0, 66), ('HI', @p0, 10)", Cliente)
+    End Sub
+
+    ''' <summary>La sucursal propia y lo suyo se borran (otras pruebas listan las sucursales).</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_suc='HI'; DELETE FROM vensal WHERE vsal_suc='HI'; DELETE FROM gensuc WHERE gsuc_cod='HI'")
     End Sub
 
     Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
@@ -60,8 +68,11 @@ Public Class HistorialTests
         Return Nothing
     End Function
 
-    <Fact>
-    Public Sub ElHistorialMuestraElDocumentoYElPagoDelCliente()
+    ''' <summary>
+    ''' Abre el historial del cliente, con el interruptor de todas las sucursales como se pide, y carga los documentos
+    ''' (Enter en la fecha final). Devuelve el nombre fiscal, el saldo, cada documento (clave|total) y sus renglones.
+    ''' </summary>
+    Private Shared Function Historial(TodasLasSucursales As Boolean) As (Nombre As String, Saldo As String, Nodos As List(Of String), Renglones As List(Of String))
         Dim Clientes As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes.Colección
         Clientes.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vcli_cod='" & Cliente & "'"})
         Dim Nombre = "", Saldo = "", Nodos As New List(Of String), Renglones As New List(Of String)
@@ -73,6 +84,7 @@ Public Class HistorialTests
                                        Try
                                            Nombre = CType(Campo(Pantalla, "ctrNombreFiscal"), Control).Text
                                            Saldo = CType(Campo(Pantalla, "ctrSaldo"), Control).Text
+                                           CType(Campo(Pantalla, "ctrTodasLasSucursales"), DevComponents.DotNetBar.Controls.SwitchButton).Value = TodasLasSucursales
                                            ' Enter en la fecha final carga los documentos del periodo (hoy está dentro).
                                            Pantalla.ActiveControl = Campo(Pantalla, "ctrFechaFinal")
                                            Pantalla.GetType().GetMethod("Form_KeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Pantalla, {Pantalla, New KeyPressEventArgs(ChrW(13))})
@@ -97,10 +109,22 @@ Public Class HistorialTests
             Pantalla.ShowDialog()
         End Using
         If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
-        Assert.Equal("CLIENTE T10HI", Nombre)
-        Assert.Equal(FormatNumber(66, 2), Saldo)
-        Assert.Equal({"01-FAC-HI1|" & FormatNumber(116), "01-PAG-HI2|" & FormatNumber(50)}, Nodos)
-        Assert.Equal({"ARTICULO HI"}, Renglones)
+        Return (Nombre, Saldo, Nodos, Renglones)
+    End Function
+
+    <Fact>
+    Public Sub ElHistorialMuestraElDocumentoYElPagoDelCliente()
+        Dim Vista = Historial(True)
+        Assert.Equal("CLIENTE T10HI", Vista.Nombre)
+        ' El saldo es el de todas las sucursales: 66 en la 01 y 10 en la HI.
+        Assert.Equal(FormatNumber(76, 2), Vista.Saldo)
+        Assert.Equal({"01-FAC-HI1|" & FormatNumber(116), "01-PAG-HI2|" & FormatNumber(50), "HI-FAC-HI3|" & FormatNumber(10)}, Vista.Nodos)
+        Assert.Equal({"ARTICULO HI"}, Vista.Renglones)
+    End Sub
+
+    <Fact>
+    Public Sub SinTodasLasSucursalesSoloListaLaDeTrabajo()
+        Assert.Equal({"01-FAC-HI1|" & FormatNumber(116), "01-PAG-HI2|" & FormatNumber(50)}, Historial(False).Nodos)
     End Sub
 
 End Class

@@ -52,6 +52,37 @@ Public Class InicioTests
     End Function
 
     ''' <summary>
+    ''' El arranque tal como se entrega (Inicio.Main → Principal → splash): la tarea de la licencia
+    ''' pregunta al servidor de licencias (el sustituto de stubs/, que siempre rechaza), el programa muestra
+    ''' el rechazo y termina. Se corre el ejecutable (con su .config) bajo el mismo Xvfb de las pruebas;
+    ''' xdotool contesta con Enter cada aviso, como lo haría el usuario.
+    ''' </summary>
+    <Fact>
+    Public Sub ElArranqueMuestraElRechazoDeLaLicenciaYTermina()
+        Dim Carpeta = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(InicioTests).Assembly.Location),
+                                                          "..", "..", "..", "..", "007_ZenriTorJALRINIX", "src", "bin", "Debug"))
+        Dim Inicio As New ProcessStartInfo("mono", "ZenriTor.JALRINIX.exe") With {.WorkingDirectory = Carpeta, .UseShellExecute = False}
+        Inicio.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Programa = Process.Start(Inicio)
+            Dim Avisos As Integer = 0
+            Dim Límite = Now.AddSeconds(120)
+            Do Until Programa.WaitForExit(2000) OrElse Now > Límite
+                ' Un aviso del programa (su cuadro de mensajes) está a la vista: se acepta con Enter.
+                Dim Buscar = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --pid " & Programa.Id & " --name COPIAR") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim Visible = Buscar.StandardOutput.ReadToEnd.Trim <> ""
+                Buscar.WaitForExit()
+                If Visible Then
+                    Avisos += 1
+                    Process.Start("xdotool", "key Return").WaitForExit()
+                End If
+            Loop
+            If Not Programa.HasExited Then Programa.Kill()
+            Assert.True(Avisos > 0, "No se mostró el rechazo de la licencia")
+            Assert.True(Programa.HasExited AndAlso Programa.ExitCode = 0, "El programa no terminó tras el rechazo")
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' El manejador del menú de la ventana principal (construida, sin cargar: su splash es el que revisa
     ''' la licencia) abre la pantalla de la entrada por la clave de su Tag, a través de EjecutaAplicación.
     ''' </summary>

@@ -426,4 +426,116 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaSelecciónMasivaOfreceLasSeriesDelArtículoEnLaSucursal()
+        Ejecutar("DELETE FROM invser WHERE iser_art='T9M'")
+        For Each Serie In {"SN-A|01", "SN-C|01", "SN-Z|02"}
+            Ejecutar("INSERT INTO invser (iser_art, iser_ser, iser_suc) VALUES ('T9M', @p0, @p1)", Serie.Split("|"c)(0), Serie.Split("|"c)(1))
+        Next
+        ' Como la abre NúmerosDeSerie (botón de la caja vacía, en edición): por las series que aún faltan.
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Artículo.NúmerosDeSerieMasivo With {
+            .objRegistro = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro With {.Código = "T9M"},
+            .TotalSeriesNecesarias = 1, .ClaveAutorizada = "INVNUMSER"}
+        Try
+            Pantalla.Show()
+            Dim Rejilla = CType(Control(Pantalla, "ctrCaptureGrid"), ZenriTor.Core.Forms.Controles.CaptureGrid)
+            Dim Guardar = CType(Control(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX)
+            ' Leídas, la primera (la más reciente) queda elegida y completa la cantidad.
+            Esperar(Function() Guardar.Enabled)
+            Assert.Equal(2, Rejilla.Nodes.Count)
+            Guardar.PerformClick()
+            Assert.Equal(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Equal({"SN-C"}, Pantalla.objColección.ToArray())
+        Finally
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invser WHERE iser_art='T9M'")
+        End Try
+    End Sub
+
+    ' ---- Artículos (INVART) ----
+
+    ''' <summary>La ventana principal del programa (My.Forms.Principal), desde cuyo menú se abren las pantallas.</summary>
+    Private Shared Function VentanaPrincipal() As Form
+        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Return CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+    End Function
+
+    ''' <summary>
+    ''' Abre la entrada del menú Clave desde la ventana principal y, con su carga de fondo (el trabajador Trabajo) terminada,
+    ''' corre Pasos sobre la pantalla de tipo T (los avisos modales se cierran). Devuelve si la pantalla seguía abierta.
+    ''' </summary>
+    Private Shared Function ConLaPantalla(Of T As ZenriTor.Core.Forms.Templates.CatalogForm)(Clave As String, Trabajo As String, Pasos As Action(Of T)) As Boolean
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Falla As Exception = Nothing, Abierta As Boolean = False
+        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If Ventana.Modal AndAlso TypeOf Ventana IsNot T Then Ventana.Close()
+                                          Next
+                                      End Sub
+            AddHandler Reloj.Tick, Sub()
+                                       Reloj.Stop()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of T).FirstOrDefault()
+                                       If Pantalla Is Nothing Then Return
+                                       Try
+                                           Dim Campo = GetType(T).GetField("_" & Trabajo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                           Dim Hilo As ComponentModel.BackgroundWorker = CType(Campo.GetValue(Pantalla), ComponentModel.BackgroundWorker)
+                                           Esperar(Function() Not Hilo.IsBusy AndAlso Pantalla.Cursor = Cursors.Default)
+                                           Abierta = Not Pantalla.IsDisposed AndAlso Pantalla.Visible
+                                           If Abierta Then Pasos(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           If Not Pantalla.IsDisposed Then
+                                               Pantalla.DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Leer
+                                               Pantalla.Close()
+                                           End If
+                                       End Try
+                                   End Sub
+            Cerrador.Start()
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación(Clave, "", VentanaPrincipal(), ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir)
+            Esperar(Function() Not Application.OpenForms.OfType(Of T).Any())
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Return Abierta
+    End Function
+
+    <Fact>
+    Public Sub LaPantallaDeArtículosCargaLosImpuestosDeCompraYVenta()
+        Dim Impuestos = CInt(Ejecutar("SELECT COUNT(*) FROM genimp"))
+        Dim Compra = -1, Venta = -1
+        Dim Abierta = ConLaPantalla(Of ZenriTor.JALRINIX.Formularios.Inventarios.Artículos)("INVART", "ctrWorker",
+            Sub(Pantalla)
+                Compra = CType(Control(Pantalla, "ComboBoxUnidadPresentacion"), ComboBox).Items.Count
+                Venta = CType(Control(Pantalla, "ComboBoxClaveTeneduria"), ComboBox).Items.Count
+            End Sub)
+        Assert.True(Abierta)
+        Assert.Equal(Impuestos, Compra)
+        Assert.Equal(Impuestos, Venta)
+    End Sub
+
+    <Fact>
+    Public Sub AlAgregarUnArtículoSeProponeUnCódigoYSinDescripciónNoSeGuarda()
+        ' El siguiente código sale de leer el último artículo (Registro.FillRecord lee sus parámetros especiales, texto
+        ' oculto: falla), así que la pantalla propone su código por omisión; lo que se prueba es el paso a captura.
+        Dim Código = "", DescripciónHabilitada = False, Guardar = True
+        ConLaPantalla(Of ZenriTor.JALRINIX.Formularios.Inventarios.Artículos)("INVART", "ctrWorker",
+            Sub(Pantalla)
+                ' La caja del código, vacía, se deja: al agregar, la pantalla pide el siguiente código.
+                Dim Caja As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "TextBoxTratoEspecial")
+                Caja.Text = ""
+                GetType(Windows.Forms.Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
+                Esperar(Function() Caja.Text.Length > 0 AndAlso Pantalla.Cursor = Cursors.Default)
+                Código = Caja.Text
+                DescripciónHabilitada = CType(Control(Pantalla, "ctrTextBoxDescripción"), Windows.Forms.Control).Enabled
+                Guardar = CType(Control(Pantalla, "ctrButtonAceptar"), Windows.Forms.Control).Enabled
+            End Sub)
+        Assert.NotEqual("", Código.Trim())
+        Assert.True(DescripciónHabilitada)
+        Assert.False(Guardar)
+    End Sub
+
 End Class

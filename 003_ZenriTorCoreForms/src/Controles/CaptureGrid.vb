@@ -20,6 +20,7 @@ Public Class CaptureGrid
             MiddleLeft = Izquierda : MiddleCenter = Centro : MiddleRight = Derecha ' WhatsApp (007)
             Texto_Izquierda = Izquierda : Texto_Derecha = Derecha ' Inventarios (007)
             Central = Centro ' Ventas Documentos (007)
+            Left = Izquierda : Right = Derecha ' Ticket (007)
         End Enum
 
         Private _Alineación As AlineaciónColumnaEnum = AlineaciónColumnaEnum.Izquierda

@@ -444,5 +444,12 @@ SiguienteLinea:
 
 #End Region
 
+#Region " Ticket window (Formularios/PuntoDeVenta/Documentos) "
+    ''' <summary>Hidden accessor Documentos.3.vb names (meaningless name): returns its own name.</summary>
+    Public Function mbg() As String
+        Return "mbg"
+    End Function
+#End Region
+
 End Module
 End Namespace

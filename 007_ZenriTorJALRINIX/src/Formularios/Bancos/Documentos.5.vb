@@ -190,7 +190,7 @@ Partial Public Class Documentos
           With ColecciónMovimientos
             .FillRecords(New ZenriTor.Core.Database.Parámetros() With {
                 .Where = "" & CStr(pCuantasAlter) & "" & pFiltro & "",
-                .OrderBy = "Tipo"
+                .OrderBy = "bcm_tip"
               }
             )
           End With

@@ -92,8 +92,13 @@ Partial Public Class Documentos
         Comandos()
     End Sub
 
+    ''' <summary>.2: al cargar (Normal) los campos quedan en blanco (None); después, como ActualizarControles.</summary>
     Private Sub RefreshWindow()
-        ActualizarControles()
+        If FormularioAcción = CatalogForm.FormularioAcciónEnum.Normal Then
+            InicializarControles()
+        Else
+            ActualizarControles()
+        End If
     End Sub
 
     ''' <summary>Deja los campos en blanco (.3 Comandos, estado None).</summary>

@@ -224,7 +224,7 @@ Namespace Formularios.Inventarios
             ctrBloquearMovimientos = ctrTextBoxUnidadMedida
             panelEstado = ctrFlashLabelValor
             ctrMensajePrecios = ctrFlashLabelValor
-            btnAceptar = ctrButtonAceptar
+            btnAceptar = ctrButtonPredeterminar
             ctrGuardar = ctrButtonAceptar
             ctrButtonSave = ctrButtonAceptar
             btnCancelar = ctrBotonCancelar
@@ -239,7 +239,7 @@ Namespace Formularios.Inventarios
             ctrToolSucursal = ctrButtonVaciar
             btnPaquete = ctrButtonPredeterminar
             ctrToolPaquete = ctrButtonPredeterminar
-            btnSeries = ctrButtonPredeterminar
+            btnSeries = ctrButtonOpciones
             btnListaDePrecios = ctrButtonActualizarPrecios
             ctrToolPrecios = ctrButtonActualizarPrecios
             btnMárgenes = ctrButtonImportarProductosServicios
@@ -272,6 +272,18 @@ Namespace Formularios.Inventarios
             ctrCampo12 = ctrVentanaElección
             ctrCampo13 = SwitchEsImportacion
             ctrCampo14 = ctrTextBoxEmbalaje
+            ' Handlers the pieces wrote without Handles (.4): lookups on leaving a box and on a pick, the character counter,
+            ' the name's upper case and Enter.
+            For Each Caja In {TextBoxTratoEspecial, ctrTextBoxClaveServicio, TextBoxClaveUnidadSat, ctrTextBoxClaveProductoServicio}
+                AddHandler Caja.Leave, AddressOf ctrTextBoxID_Leave
+                AddHandler Caja.RegistroChanged, AddressOf Me_OnRegistroChange
+            Next
+            For Each Caja In {ctrTextBoxDescripción, ctrLabel3A, ctrLabel1A}
+                AddHandler Caja.KeyUp, AddressOf Me_KeyUp
+                AddHandler Caja.Leave, AddressOf Me_TextBoxNoDisponible
+            Next
+            AddHandler ctrTextBoxDescripción.KeyPress, AddressOf Me_TextBoxInvertirLetras
+            AddHandler ctrTextBoxDescripción.KeyDown, AddressOf Me_TextBoxEnterPresionado
         End Sub
 
     End Class

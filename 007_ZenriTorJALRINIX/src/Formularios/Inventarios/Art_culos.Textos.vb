@@ -13,7 +13,13 @@ Namespace Formularios.Inventarios
         Private Sub ActualizaControlador()
             Form_FormularioAcciónChanged()
         End Sub
+        ' .7 names its states in its own generation: ActualizandoRegistro is the reset (.3's Inicial) and SeleccionandoRegistro
+        ' the wait for a code (.3's Visualizar); their shared enum values stand the other way round, so ecz names them on .3's.
         Private Sub ecz()
+            Select Case FormularioAcción
+                Case FormularioAcciónEnum.ActualizandoRegistro : FormularioAcción = FormularioAcciónEnum.Inicial
+                Case FormularioAcciónEnum.SeleccionandoRegistro : FormularioAcción = FormularioAcciónEnum.Visualizar
+            End Select
             Form_FormularioAcciónChanged()
         End Sub
         ' eda (.7, after the load): applies the DatabaseAcción the form was opened with (.3).
@@ -54,13 +60,14 @@ Namespace Formularios.Inventarios
                 Return colImpuestosB
             End Get
         End Property
-        ' Worker load (.6): the price-list names of the new article's prices.
-        Private ReadOnly Property GetRegistro As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+        ' Worker load (.6): the articles (its Where is the article code column, Program.MySqlDatabaseName.ID).
+        Private ReadOnly Property GetRegistro As Database.Módulos.Inventarios.Artículos.Colección
             Get
-                If objListaPreciosSeleccionado Is Nothing Then objListaPreciosSeleccionado = New Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
-                Return objListaPreciosSeleccionado
+                If colArtículos Is Nothing Then colArtículos = New Database.Módulos.Inventarios.Artículos.Colección
+                Return colArtículos
             End Get
         End Property
+        Private colArtículos As Database.Módulos.Inventarios.Artículos.Colección
         Private Const IDActivo As String = " IS NOT NULL"
 #End Region
 

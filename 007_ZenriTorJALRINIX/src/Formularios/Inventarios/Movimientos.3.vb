@@ -328,7 +328,7 @@ Namespace Formularios.Inventarios
         ''' </summary>
         Private Sub CambiarEstadoBarra(Optional guardar As Boolean = True, _
                                   Optional cerrar As Boolean = True, Optional nuevo As Boolean = True, Optional editar As Boolean = True, _
-                                  Optional eliminar As Boolean = True, Optional buscar As Boolean = True, Optional imprimir As Boolean = True) Handles Me.FormClosing, Me.ToolBarItemActionChange
+                                  Optional eliminar As Boolean = True, Optional buscar As Boolean = True, Optional imprimir As Boolean = True)
 
             ctrToolItemSave.Enabled = guardar
             ctrButtonSave.Enabled = ctrToolItemSave.Enabled

@@ -133,7 +133,7 @@ Namespace Formularios.Inventarios
         ''' Excepción with OperaciónCorrecta False, so the completion handler always receives an
         ''' Argumentos.
         ''' </summary>
-        Private Sub ctrBackgrounWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub ctrBackgrounWorker_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
             Dim objArgumentos As Clases.BackgroundWorker.Argumentos = CType(e.Argument, Clases.BackgroundWorker.Argumentos)
             Try
                 Select Case objArgumentos.Operación

@@ -49,7 +49,7 @@ Namespace Formularios.Inventarios
         ''' operation clears Modificado and restores progress and controls before its own case runs.
         ''' A failed one only shows an error.
         ''' </summary>
-        Private Sub backgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub backgroundWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
 
             ' e.Result must be a BackgroundWorker.Argumentos. Anything else makes CType throw, and
             ' Nothing fails on the next line.

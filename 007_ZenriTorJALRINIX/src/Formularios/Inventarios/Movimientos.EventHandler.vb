@@ -10,12 +10,14 @@ Namespace Formularios.Inventarios
     Partial Public Class Movimientos
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
+#If False Then ' objRegistro: one copy (Movimientos.2.vb)
         Public Overridable Property objRegistro As Documentos.Registro
+#End If
 
 #Region "Declaraciones FormController "
 
 
-        Private Sub formController_ObjetoSeleccionado(ByVal sender As System.Object, ByVal e As System.Object) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub formController_ObjetoSeleccionado(ByVal sender As System.Object, ByVal e As System.Object)
 
             Select Case True
                 Case sender Is txtFolio

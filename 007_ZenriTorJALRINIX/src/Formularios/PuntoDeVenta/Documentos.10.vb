@@ -2,7 +2,6 @@ Imports c = ZenriTor.Core.Funciones
 Imports d = ZenriTor.JALRINIX.Módulos
 Imports i = ZenriTor.Core.Forms
 Imports j = DevComponents.AdvTree
-Imports Ventas = ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos.ColumnasNota
 
 Namespace Formularios.PuntoDeVenta
 
@@ -122,9 +121,9 @@ Partial Public Class Documentos
             .ReferenciaMódulo = TextBox3.Text.Entero
             .ReferenciaTipo = -1
             .ReferenciaFolio = TextBox3.Text.Entero
-            .MétodoDePago.Código = Database.Módulos.Ventas.Constantes.CFDI.MétodoDePago.Diferencias
-            .FormaDePago.Código = Database.Módulos.Ventas.Constantes.CFDI.FormaDePago.CréditoMercantil
-            .UsoDelCFDI.Código = Database.Módulos.Ventas.Constantes.CFDI.UsoPorDefinir
+            .MétodoDePago.Código = CFDIPorDefinir.MétodoDePago.Diferencias
+            .FormaDePago.Código = CFDIPorDefinir.FormaDePago.CréditoMercantil
+            .UsoDelCFDI.Código = CFDIPorDefinir.UsoPorDefinir
             .FechaDePago = e
             .Caja = ÚltimaCaja
 
@@ -137,8 +136,8 @@ Partial Public Class Documentos
                 .Cliente = Actual.Código,
                 .Renglón = 1,
                 .Cantidad = 1,
-                .Unidad = Database.Módulos.Ventas.Constantes.CFDI.Unidad.PorDefinir,
-                .Artículo = New Database.Módulos.Inventarios.Artículos.Registro With {.Código = Database.Módulos.Ventas.Constantes.CFDI.Artículo.PorDefinir},
+                .Unidad = CFDIPorDefinir.Unidad.PorDefinir,
+                .Artículo = New Database.Módulos.Inventarios.Artículos.Registro With {.Código = CFDIPorDefinir.Artículo.PorDefinir},
                 .Descripción = TextBox3.Text.Entero,
                 .SubTotalUnitario = FormatNumber(subTotal),
                 .ImpuestoUnitario = FormatNumber(iva),
@@ -159,13 +158,13 @@ Partial Public Class Documentos
         With elXML
 
             Dim nodo = New c.XML.Nodo With {.Nombre = "DatosDelDocumento"}
-            nodo.Atributos.Add(New c.XML.Atributo With {.Nombre = Database.Módulos.Ventas.Documentos.XML.NombreAtributos.Tipo, .Valor = TipoDeDocumento.Código})
+            nodo.Atributos.Add(New c.XML.Atributo With {.Nombre = NombreAtributos.Tipo, .Valor = TipoDeDocumento.Código})
             .Nodos.Add(nodo)
 
             ' Cliente -> Requerido para la inserción en caso de que se cambie de Venta a Venta por Almacén,
             ' Venta a Crédito o Devolución. (para #2097)
 
-            Dim subNodo = New c.XML.Nodo With {.Nombre = Database.Tablas.Clientes}
+            Dim subNodo = New c.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Clientes)}
             Dim atributo = New c.XML.Atributo With {.Nombre = "Código", .Valor = Actual.Código}
             subNodo.Atributos.Add(atributo)
 
@@ -176,7 +175,7 @@ Partial Public Class Documentos
 
             ' Artículos -> #2741
 
-            Dim bRaíz = New c.XML.Nodo With {.Nombre = Database.Tablas.Artículos}
+            Dim bRaíz = New c.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Artículos)}
 
             ' Each grid row becomes one Artículo node, with one attribute per column, named by the
             ' column header text.

@@ -33,7 +33,7 @@ Imports ZenriTor.JALRINIX.Módulos.Cortes
 Imports ZenriTor.Core.Base
 Imports DevComponents.Editors
 Imports MySql.Data.MySqlClient
-Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Constantes = ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos.ConstantesArchivo
 Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta
@@ -142,7 +142,7 @@ Partial Public Class Documentos
             If Cliente.Código = ClienteMostrador.Código Then
                 ClienteMostrador.Clonar(Cliente)
             Else
-                Cliente.FillRecord(New Parámetros With {.Where = Tablas.Clientes.CampoCódigo & MySqlHelper.EscapeString(If(Cliente.Código, String.Empty)) & ZenriTor.JALRINIX.Constantes.Comillas})
+                Cliente.FillRecord(New Parámetros With {.Where = Tablas.Clientes.CampoCódigo & MySqlHelper.EscapeString(If(Cliente.Código, String.Empty)) & Constantes.Comillas})
                 ' A lookup that finds nothing leaves the default code. In that case the counter
                 ' customer replaces the unknown one.
                 If Cliente.Código = Constantes.ValoresDefault.Código Then
@@ -161,11 +161,11 @@ Partial Public Class Documentos
                 Dim codigoArtículo As String = advD1.GetColumnaValue(renglón, Constantes.Columnas.Artículo)
                 If codigoArtículo <> Constantes.ValoresDefault.Código Then
                     Dim artículo As New Database.Módulos.Inventarios.Artículos.Registro
-                    artículo.FillRecord(New Parámetros With {.Where = ZenriTor.JALRINIX.Constantes.CampoCódigo & MySqlHelper.EscapeString(If(codigoArtículo, String.Empty)) & ZenriTor.JALRINIX.Constantes.Comillas}, 1)
+                    artículo.FillRecord(New Parámetros With {.Where = Constantes.CampoCódigo & MySqlHelper.EscapeString(If(codigoArtículo, String.Empty)) & Constantes.Comillas}, 1)
                     ' The loaded record is stored on the row even when the article was not found.
                     renglón.Tag = artículo
                     If artículo.Código = Constantes.ValoresDefault.Código Then
-                        Mensajes.Show("El artículo '" & FormatNumber(CDbl(advD1.GetColumnaValue(renglón, ZenriTor.JALRINIX.Constantes.Columnas.Cantidad)), 2) & " " & advD1.GetColumnaValue(renglón, ZenriTor.JALRINIX.Constantes.Columnas.Artículo) & " " & advD1.GetColumnaValue(renglón, Constantes.Columnas.Nombre) & " " & FormatNumber(CDbl(advD1.GetColumnaValue(renglón, Constantes.Nombres.Precio)), 2) & "' no fue encontrado.", Me, NombreFormularioParaMensajes, VariablesGlobales.EstructuraGlobal.MensajesExpandidos)
+                        Mensajes.Show("El artículo '" & FormatNumber(CDbl(advD1.GetColumnaValue(renglón, Constantes.Columnas.Cantidad)), 2) & " " & advD1.GetColumnaValue(renglón, Constantes.Columnas.Artículo) & " " & advD1.GetColumnaValue(renglón, Constantes.Columnas.Nombre) & " " & FormatNumber(CDbl(advD1.GetColumnaValue(renglón, Constantes.Nombres.Precio)), 2) & "' no fue encontrado.", Me, NombreFormularioParaMensajes, VariablesGlobales.EstructuraGlobal.MensajesExpandidos)
                         renglonesEliminados.Add(renglón)
                     End If
 
@@ -225,7 +225,7 @@ Partial Public Class Documentos
         End With
 
         If fgy <> Constantes.Nulos.Código Then
-            ImprimeTicket(Me, ConfiguraciónPuntoDeVenta.ConfiguraciónTicket, fgy, registro, fhe, Impuestos)
+            ImprimeTicket(Me, ConfiguraciónPuntoDeVenta.ConfiguraciónTicket, fgy, registro, fhe, TiposDeCambio)
         End If
 
         registro = Nothing

@@ -323,7 +323,7 @@ Namespace Formularios.PuntoDeVenta
                         If temporales.Count > 0 AndAlso Not Mensajes.ShowTicketEnMemoria(Me) Then
                             Me.DesbloquearControles(True)
                             Me.ChangeProgresoControl(False, True)
-                            Me.ChangeNotificación(MensajeListo)
+                            Me.ChangeNotificación(Módulos.Constantes.MensajeListo)
                             fhd = False
                             ' The state passes through Ninguno before Nuevo, with CambiaEstatus on
                             ' each step, so both transitions are applied.

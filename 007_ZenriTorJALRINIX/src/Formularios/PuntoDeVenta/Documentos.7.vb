@@ -28,7 +28,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Enumeraciones
 Imports System.ComponentModel
 Imports System.Web
-Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Constantes = ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos.ConstantesCaptura
 Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.PuntoDeVenta

@@ -106,8 +106,8 @@ Partial Public Class Documentos
                 If Licencia.EsRestaurante Then
                     ' The preparation ticket is printed before the record is built and before the
                     ' background save starts.
-                    If RenglonesPreparación IsNot Nothing Then
-                        ImprimeTicketPreparación(Me, abjRenglonesPreparación, ConfiguraciónCaja.ConfiguraciónPreparación, RenglonesPreparación, Referencia)
+                    If fhm IsNot Nothing Then
+                        Módulos.Restaurantes.ImprimeTicketPreparación(Me, abjRenglonesPreparación, ConfiguraciónCaja.ConfiguraciónPreparación, fhm, Referencia)
                     End If
                 End If
 
@@ -281,7 +281,7 @@ Partial Public Class Documentos
                 ' Inactive customers are listed too. Customers of other branches are included only
                 ' when the application has CobrarDeOtrasSucursales. A Nothing result leaves the
                 ' current customer unchanged.
-                Dim objCliente = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.VENCLI, ModificadoresSqlEnum.MostrarInactivos,
+                Dim objCliente = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.VENCLI, Global.ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.MostrarInactivos,
                                                                 Constantes.FiltroBúsquedaClientes, 0, ReferenciaUnica,
                                                                 RegistroAplicación.ParámetrosEspeciales.Contains(Constantes.ParámetrosEspeciales_VTA_CobrarDeOtrasSucursales)), Clientes.Registro)
 
@@ -294,7 +294,7 @@ Partial Public Class Documentos
 
             Case sender Is ButtonImprimirTicket
                 If Licencia.EsRestaurante Then
-                    ImprimeTicketPreparación(Me, abjRenglonesPreparación, ConfiguraciónCaja.ConfiguraciónPreparación, RenglonesPreparación, Referencia)
+                    Módulos.Restaurantes.ImprimeTicketPreparación(Me, abjRenglonesPreparación, ConfiguraciónCaja.ConfiguraciónPreparación, fhm, Referencia)
                 End If
                 Cursor = Cursors.WaitCursor
 
@@ -468,7 +468,7 @@ Partial Public Class Documentos
                 End With
             Case sender Is ButtonPVHistorialVentasCliente
                 Cursor = Cursors.WaitCursor
-                With New Ventas.Historial
+                With New Formularios.Ventas.Historial
                     .objRegistro = Actual
                     .HelpId = AplicacionesEnum.VENCLIHIS.ToString
                     .ShowDialog(Me)

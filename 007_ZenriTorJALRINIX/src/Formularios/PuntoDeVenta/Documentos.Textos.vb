@@ -22,7 +22,7 @@ Partial Public Class Documentos
     ''' <summary>El siguiente folio de ticket de la caja (lo calcula la carga).</summary>
     Private FolioRemisión As String
     ''' <summary>El siguiente folio de la nota (tipo 3) que guarda el ticket; vacío hasta que la carga lo pide.</summary>
-    Private FolioFactura As String = Módulos.Constantes.Nulos.Código
+    Private FolioFactura As String = ""
     ''' <summary>El nombre del ticket (NombreTicket), vacío mientras nadie lo nombra.</summary>
     Private Referencia As String = ""
     ''' <summary>Cuándo empezó el ticket: el día al que se graba.</summary>
@@ -248,27 +248,27 @@ Partial Public Class Documentos
     Private Const CantidadFormat As String = "N3"
     Private Const FormatoFloat As String = "N2"
     ''' <summary>Encabezados de la lista de renglones, en el orden en que AgregarNodo los llena (AddNewRow).</summary>
-    Private Const Cantidad As String = ColumnasNota.Cantidad
-    Private Const Artículo As String = ColumnasNota.Unidad
-    Private Const Sku As String = ColumnasNota.Artículo
-    Private Const CódigoDeBarras As String = ColumnasNota.Descripción
-    Private Const Existencia As String = ColumnasNota.SubTotalUnitario
-    Private Const Precio As String = ColumnasNota.IvaUnitario
-    Private Const Costo As String = ColumnasNota.SubTotalTotal
-    Private Const Neto As String = ColumnasNota.Descuento
-    Private Const DescuentoPorcentaje As String = ColumnasNota.ImpuestoTotal
-    Private Const Descuento As String = ColumnasNota.ISRRetenido
-    Private Const IvaPorcentaje As String = ColumnasNota.IVARetenido
-    Private Const Iva As String = ColumnasNota.Total
-    Private Const ColumnaCantidad As String = ColumnasNota.Cantidad
-    Private Const ColumnaPrecio As String = ColumnasNota.SubTotalUnitario
-    Private Const ColumnaPrecioLista As String = ColumnasNota.SubTotalUnitario
-    Private Const ColumnaDescuento As String = ColumnasNota.Descuento
+    Private Const Cantidad As String = Ventas.Cantidad
+    Private Const Artículo As String = Ventas.Unidad
+    Private Const Sku As String = Ventas.Artículo
+    Private Const CódigoDeBarras As String = Ventas.Descripción
+    Private Const Existencia As String = Ventas.SubTotalUnitario
+    Private Const Precio As String = Ventas.IvaUnitario
+    Private Const Costo As String = Ventas.SubTotalTotal
+    Private Const Neto As String = Ventas.Descuento
+    Private Const DescuentoPorcentaje As String = Ventas.ImpuestoTotal
+    Private Const Descuento As String = Ventas.ISRRetenido
+    Private Const IvaPorcentaje As String = Ventas.IVARetenido
+    Private Const Iva As String = Ventas.Total
+    Private Const ColumnaCantidad As String = Ventas.Cantidad
+    Private Const ColumnaPrecio As String = Ventas.SubTotalUnitario
+    Private Const ColumnaPrecioLista As String = Ventas.SubTotalUnitario
+    Private Const ColumnaDescuento As String = Ventas.Descuento
     ''' <summary>No hay columna de porcentaje de descuento en la lista: no coincide con ninguna.</summary>
     Private Const ColumnaDescuentoPorcentaje As String = "% Descuento"
 
     ''' <summary>Los encabezados por lo que guarda cada columna (Documentos.10.vb los lee como Ventas.*).</summary>
-    Friend Class ColumnasNota
+    Friend Class Ventas
         Public Const Cantidad As String = "Cantidad"
         Public Const Unidad As String = "Unidad"
         Public Const Artículo As String = "Artículo"
@@ -285,25 +285,20 @@ Partial Public Class Documentos
 
     ''' <summary>Los mismos encabezados con los nombres de Documentos.6.vb.</summary>
     Private Class SysNameColumnasOp
-        Public Const Ingresos As String = ColumnasNota.Cantidad
-        Public Const IdArtículo As String = ColumnasNota.Artículo
-        Public Const Pub As String = ColumnasNota.SubTotalUnitario
-        Public Const ImporteIVAUnitario As String = ColumnasNota.IvaUnitario
-        Public Const ImporteIVATrasladado As String = ColumnasNota.SubTotalTotal
-        Public Const ImporteDescuento As String = ColumnasNota.Descuento
-        Public Const TrasladadoIVA_Importe As String = ColumnasNota.ImpuestoTotal
-        Public Const EleIsr_Importe As String = ColumnasNota.ISRRetenido
-        Public Const EleIva_Importe As String = ColumnasNota.IVARetenido
-        Public Const ImporteTotal As String = ColumnasNota.Total
+        Public Const Ingresos As String = Ventas.Cantidad
+        Public Const IdArtículo As String = Ventas.Artículo
+        Public Const Pub As String = Ventas.SubTotalUnitario
+        Public Const ImporteIVAUnitario As String = Ventas.IvaUnitario
+        Public Const ImporteIVATrasladado As String = Ventas.SubTotalTotal
+        Public Const ImporteDescuento As String = Ventas.Descuento
+        Public Const TrasladadoIVA_Importe As String = Ventas.ImpuestoTotal
+        Public Const EleIsr_Importe As String = Ventas.ISRRetenido
+        Public Const EleIva_Importe As String = Ventas.IVARetenido
+        Public Const ImporteTotal As String = Ventas.Total
     End Class
 
     Private Class SysNameCommandKeys
         Public Const F3 As String = "{F3}"
-    End Class
-
-    Private Class Nulos
-        Public Const [String] As String = ""
-        Public Const Código As String = ""
     End Class
 
     Private Class ValoresPredeterminados
@@ -354,5 +349,371 @@ Partial Public Class Documentos
     End Class
 #End Region
 
+#Region "Piezas de SQL, nombres del archivo de ticket y del CFDI de la nota de crédito"
+    ''' <summary>El puerto de la báscula que Load arma (Documentos.4.vb); el módulo Báscula guarda sólo su nombre.</summary>
+    Private PuertoBáscula As ZenriTor.Core.Funciones.PuertoSerial
+
+    Private Class Nulos
+        Public Const [String] As String = ""
+        Public Const Código As String = ""
+    End Class
+
+    ''' <summary>Comienzos de WHERE (columna y operador) de las consultas de Documentos.11.vb, con los nombres reales del esquema.</summary>
+    Private Class Tablas
+        Public Class Clientes
+            Public Const CampoCódigo As String = "vcli_cod='"
+            Public Const CampoNombreFiscal As String = "vcli_nom_fis="
+        End Class
+        Public Class Artículos
+            ''' <summary>El código del artículo es el que se escanea (invart no tiene otra columna de barras).</summary>
+            Public Const CampoCódigoBarras As String = "iart_cod="
+            Public Const CampoCódigo As String = "iart_cod="
+        End Class
+        Public Class ArtículosProveedor
+            Public Const CampoCodigoBarras As String = "iart_cod="
+        End Class
+        Public Class ListaDePrecios
+            Public Const CampoNombreDefault As String = "iart_nom"
+        End Class
+        Public Class TiposDeCambio
+            Public Const CampoSoloPuntoDeVenta As String = "gtc_pvta"
+            Public Const CampoCódigo As String = "gtc_cod"
+        End Class
+        Public Class Configuración
+            Public Const CampoCódigo As String = "vcm_cod="
+        End Class
+        Public Class Documentos
+            Public Const CampoFecha As String = "pvdoc_fch"
+            Public Const CampoCaja As String = "pvdoc_caj"
+            Public Const CampoCódigo As String = "pvdoc_suc"
+        End Class
+        Public Class Pagos
+            Public Const CampoFecha As String = "vdoc_fch"
+            Public Const CampoCorte As String = "vdoc_caj"
+            Public Const CampoCódigo As String = "vdoc_suc"
+        End Class
+    End Class
+
+    ''' <summary>Lo que Documentos.11.vb lee de Constantes (su alias apunta aquí): comparadores, nombres del archivo de ticket.</summary>
+    Friend Class ConstantesArchivo
+        Public Const Comillas As String = "'"
+        Public Const CampoCódigo As String = "iart_cod='"
+        Public Const EqualsThan As String = "='"
+        Public Const GreatherEqualThan As String = ">='"
+        Public Const GreatherThan As String = ">'"
+        Public Const LessEqualThan As String = "<='"
+        Public Const FormatoDeFechaParaMySql As String = "yyyy-MM-dd HH:mm:ss"
+        ''' <summary>El nombre fiscal del cliente de mostrador.</summary>
+        Public Const NombreDefaultClientes As String = "PUBLICO EN GENERAL"
+        Public Class Nulos
+            Public Const Código As String = ""
+            Public Const [String] As String = ""
+        End Class
+        Public Class ValoresDefault
+            Public Const Código As String = ""
+        End Class
+        Public Class NombresRegistroWindows
+            Public Const Restaurante As String = "Restaurante"
+        End Class
+        ''' <summary>Encabezados de la lista de renglones que lee la importación.</summary>
+        Public Class Columnas
+            Public Const Artículo As String = Ventas.Artículo
+            Public Const Cantidad As String = Ventas.Cantidad
+            Public Const Nombre As String = Ventas.Descripción
+        End Class
+        ''' <summary>Nombres de nodos y atributos del archivo: los que escribe ObtenerDatosXML (Documentos.10.vb).</summary>
+        Public Class Nombres
+            Public Const Parámetros As String = "Parámetros"
+            Public Const Cliente As String = "Clientes"
+            Public Const CódigoCliente As String = "Código"
+            Public Const NombreFiscal As String = "NombreFiscal"
+            Public Const Detalle As String = "Artículos"
+            Public Const Cantidad As String = Ventas.Cantidad
+            Public Const CodigoAlmacen As String = "Almacén"
+            Public Const Artículo As String = Ventas.Artículo
+            Public Const Nombre As String = Ventas.Descripción
+            Public Const Tipo As String = "Tipo"
+            Public Const Descuento As String = Ventas.Descuento
+            Public Const CostoPromedio As String = "CostoPromedio"
+            Public Const Fecha As String = "Fecha"
+            Public Const Total As String = Ventas.Total
+            Public Const PrecioCompraFinal As String = "PrecioCompraFinal"
+            Public Const Serie As String = "Serie"
+            Public Const Precio As String = Ventas.SubTotalUnitario
+        End Class
+    End Class
+
+    Private Class NombreAtributos
+        Public Const Tipo As String = "Tipo"
+    End Class
+
+    ''' <summary>Claves SAT de la nota de crédito por diferencia (Documentos.10.vb).</summary>
+    Private Class CFDIPorDefinir
+        Public Class MétodoDePago
+            Public Const Diferencias As String = "PPD"
+        End Class
+        Public Class FormaDePago
+            Public Const CréditoMercantil As String = "99"
+        End Class
+        Public Const UsoPorDefinir As String = "P01"
+        Public Class Unidad
+            Public Const PorDefinir As String = "ACT"
+        End Class
+        Public Class Artículo
+            Public Const PorDefinir As String = ""
+        End Class
+    End Class
+#End Region
+
+#Region "Rutinas llamadas y nunca escritas, unidas a la pieza que hace el trabajo"
+    Private objÚltimoRegistro As Database.Módulos.PuntoDeVenta.Documentos.Registro
+
+    ''' <summary>Las listas de precios por número (el cliente guarda el suyo, empezando en 1).</summary>
+    Private ReadOnly Property ListaDePrecios As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+        Get
+            Return ListasDePrecios
+        End Get
+    End Property
+    Private ReadOnly Property Sesion As Database.Módulos.Generales.Usuarios.Registro
+        Get
+            Return Módulos.VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo
+        End Get
+    End Property
+    ''' <summary>Las retenciones de Documentos.6.vb se toman del cliente del ticket (lo único que las tiene).</summary>
+    Private ReadOnly Property __DatosEmpresa As Clientes.Registro
+        Get
+            Return Cliente
+        End Get
+    End Property
+    Private ReadOnly Property _SerialPort As ZenriTor.Core.Funciones.PuertoSerial
+        Get
+            Return objPuertoSerial
+        End Get
+    End Property
+    Private ReadOnly Property abjRenglonesPreparación As List(Of Módulos.Restaurantes.RenglonesPreparación)
+        Get
+            Return renglonesPreparación
+        End Get
+    End Property
+    ''' <summary>El cambio del último cobro (se imprime en el ticket).</summary>
+    Private ReadOnly Property ImporteCambio As Double
+        Get
+            Return If(objRegistro Is Nothing, 0, objRegistro.PagoCambio)
+        End Get
+    End Property
+    ''' <summary>El tipo de la nota de crédito por diferencia (ventas).</summary>
+    Private ReadOnly Property TipoNotaDeCréditoPorDiferencia As Database.Módulos.Ventas.Configuración.Movimientos.Registro
+        Get
+            Return New Database.Módulos.Ventas.Configuración.Movimientos.Registro With {.Código = Database.Módulos.Ventas.Documentos.Constantes.TipoNotaDeCrédito}
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Pregunta si sigue a pesar de la advertencia (pago menor al importe, etc.): True sólo si el usuario dice Sí.
+    ''' </summary>
+    Private ReadOnly Property MostrarAdvertenciaInversa As Boolean
+        Get
+            Return MessageBox.Show(Me, Módulos.Constantes.PagoMenorAImporteCliente, NombreFormularioParaMensajes, MessageBoxButtons.YesNo,
+                                   MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = DialogResult.Yes
+        End Get
+    End Property
+
+    ''' <summary>El estado de la pantalla según FormularioAcción (Documentos.5.vb).</summary>
+    Private Sub CambiaEstatus()
+        CambiarEstado()
+    End Sub
+    Private Sub ActualizarFormulario()
+        CambiarEstado()
+    End Sub
+    Private Sub CargarMostrar()
+        CambiarEstado()
+    End Sub
+    Private Sub CargarDetalles()
+        CambiarEstado()
+    End Sub
+
+    ''' <summary>Termina la edición de una celda de la lista de renglones (las opciones no cambian nada más).</summary>
+    Private Sub CancelarEdición(ParamArray Opciones() As Boolean)
+        ctrDgvDetalles.SelectedNode = ctrDgvDetalles.SelectedNode
+    End Sub
+
+    Private Sub ÚltimoRegistro(Registro As Database.Módulos.PuntoDeVenta.Documentos.Registro)
+        objÚltimoRegistro = Registro
+    End Sub
+
+    Private Function ObtenerSiguienteFolio() As String
+        Return FolioRemisión
+    End Function
+
+    ''' <summary>Los tipos de cambio del punto de venta: su botón sirve sólo si hay alguno.</summary>
+    Private Sub CambiarEstadoMonedas()
+        ButtonPVTiposDeCambio.Enabled = TiposDeCambio IsNot Nothing AndAlso TiposDeCambio.Count > 0
+    End Sub
+
+    Private Sub AsignarTiposDeCambio(Colección As Database.Módulos.Generales.TiposDeCambio.Colección)
+        TiposDeCambio = Colección
+        CambiarEstadoMonedas()
+    End Sub
+
+    ''' <summary>Recalcula los importes del renglón (o de todos con -1) y los totales (Documentos.6.vb).</summary>
+    Private Sub CalcularTotales(Renglón As Integer)
+        Documentos_CargarImpuestoDeVenta(Renglón)
+    End Sub
+    Private Sub tvwDetalles_AfterNodeInsertOrDeleteOrExpandCollapse(Renglón As Integer)
+        CalcularTotales(Renglón)
+    End Sub
+    Private Sub ActualizarResumen()
+        __ResumenMovimientos()
+    End Sub
+
+    Private Sub tvwDetalles_SelectedIndexChanged(sender As Object, e As EventArgs)
+        dtgDetalle_SelectionChanged(sender, e)
+    End Sub
+
+    ''' <summary>Lleva el foco a la caja de captura y selecciona su contenido.</summary>
+    Private Sub ControlCaptura_Enter(sender As Object, e As EventArgs)
+        Dim Control = TryCast(sender, Control)
+        If Control Is Nothing OrElse Not Control.CanFocus Then Exit Sub
+        Control.Focus()
+        If TypeOf Control Is TextBoxBase Then CType(Control, TextBoxBase).SelectAll()
+    End Sub
+    Private Sub Control_Enter(sender As Object, e As EventArgs)
+        ControlCaptura_Enter(sender, e)
+    End Sub
+    Private Sub txtCantidad_GotFocus(sender As Object, e As EventArgs)
+        ControlCaptura_Enter(sender, e)
+    End Sub
+
+    ''' <summary>Deja seleccionado el renglón actual (el último si no hay ninguno).</summary>
+    Private Sub BuscarNodoActual()
+        If ctrDgvDetalles.SelectedNode Is Nothing AndAlso ctrDgvDetalles.Nodes.Count > 0 Then
+            ctrDgvDetalles.SelectedNode = ctrDgvDetalles.Nodes(ctrDgvDetalles.Nodes.Count - 1)
+        End If
+    End Sub
+
+    ''' <summary>El artículo escogido en la caja de búsqueda entra como renglón con la cantidad capturada (Documentos.5.vb).</summary>
+    Private Sub txtArtículo_RegistroSeleccionado(sender As Object, Registro As Object)
+        If Registro Is Nothing OrElse Not TypeOf Registro Is Database.Módulos.Inventarios.Artículos.Registro Then Exit Sub
+        AgregarArtículo()
+    End Sub
+    Private Sub objBuscarPorCódigo_RegistroSeleccionado(sender As Object, Registro As Object)
+        txtArtículo_RegistroSeleccionado(sender, Registro)
+    End Sub
+
+    Private Function AgregarRenglón(Cantidad As Double, UnidadDeVenta As String, Código As String, Nombre As String, Precio As Double,
+                                    Impuestos As Double, Importe As Double, Descuento As Double, IVARetenido As Double, ISRRetenido As Double,
+                                    Neto As Double, Total As Double, objArtículo As Database.Módulos.Inventarios.Artículos.Registro,
+                                    Optional GetImportes As Boolean = False) As DevComponents.AdvTree.Node
+        Return AgregarNodo(Cantidad, UnidadDeVenta, Código, Nombre, Precio, Impuestos, Importe, Descuento, IVARetenido, ISRRetenido, Neto, Total, objArtículo, GetImportes)
+    End Function
+    Private Function AgregarRegistro(Cantidad As Double, UnidadDeVenta As String, Código As String, Nombre As String, Precio As Double,
+                                     Impuestos As Double, Importe As Double, Descuento As Double, IVARetenido As Double, ISRRetenido As Double,
+                                     Neto As Double, Total As Double, objArtículo As Database.Módulos.Inventarios.Artículos.Registro,
+                                     Optional GetImportes As Boolean = False) As DevComponents.AdvTree.Node
+        Return AgregarNodo(Cantidad, UnidadDeVenta, Código, Nombre, Precio, Impuestos, Importe, Descuento, IVARetenido, ISRRetenido, Neto, Total, objArtículo, GetImportes)
+    End Function
+
+    Private Function ValidarExistencias(Artículo As Database.Módulos.Inventarios.Artículos.Registro, Cantidad As Double, Descripción As String) As Boolean
+        Return __ValidarExistencia(Artículo, Cantidad, Descripción)
+    End Function
+    ''' <summary>Lee el artículo por su código y valida su existencia para la cantidad.</summary>
+    Private Function VerificarExistencia(Código As String, Cantidad As Double, Descripción As String) As Boolean
+        Dim Artículo As New Database.Módulos.Inventarios.Artículos.Registro
+        Artículo.FillRecord(New Parámetros With {.Where = "iart_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Código) & "'"})
+        Return __ValidarExistencia(Artículo, Cantidad, Descripción)
+    End Function
+    Private Function SolicitarAutorización() As Boolean
+        Return __ValidarClavesDeSeguridad()
+    End Function
+    Private Function PermitirTomarTemporal(Usuario As String) As Boolean
+        Return Usuario = Módulos.VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Código
+    End Function
+
+    ''' <summary>Limpia el ticket: sin renglones, cantidad 1, caja del artículo vacía, nueva hora del ticket.</summary>
+    Private Sub ctxLimpiar_Click(sender As Object, e As EventArgs)
+        ctrDgvDetalles.Nodes.Clear()
+        txtCantidad.Value = 1
+        txtArtículo.Text = ""
+        txtArtículo.RegistroSeleccionado = Nothing
+        Referencia = ""
+        FechaHora = Now
+        __ResumenMovimientos()
+    End Sub
+    Private Sub ctxEncabezadoColumna_Click(sender As Object, e As EventArgs)
+        CambiarVisibilidad(sender, e)
+    End Sub
+    Private Sub btnCliente_Click(sender As Object, e As EventArgs)
+        ToolStripButtonAcciones_Click(ButtonBuscarCliente, e)
+    End Sub
+    Private Sub BotónBuscarCliente_Click(sender As Object, e As EventArgs)
+        ToolStripButtonAcciones_Click(ButtonBuscarCliente, e)
+    End Sub
+
+    Private Function XMLNuevo() As ZenriTor.Core.Funciones.XML
+        Return ObtenerDatosXML()
+    End Function
+    Private Function XMLNoVacía(Información As String) As Boolean
+        Return Not String.IsNullOrWhiteSpace(Información)
+    End Function
+    Private Sub PonerReferencia()
+        TextBoxEditarNombre.Text = Referencia
+    End Sub
+    ''' <summary>La nota del ticket a la fecha (Documentos.10.vb).</summary>
+    Private Function GenerarCódigoParaControlDeFolios(Fecha As Date) As Database.Módulos.Ventas.Documentos.Registro
+        Return DetalleMovimiento(Fecha)
+    End Function
+
+    Private Sub SetCódigo(Folio As String)
+        FolioRemisión = Folio
+    End Sub
+    Private Sub SetFolioRemisión(Folio As String)
+        FolioFactura = Folio
+    End Sub
+    Private Sub SetArtículoAdicional(Artículo As Database.Módulos.Inventarios.Artículos.Registro)
+        objArtículoAdicional = Artículo
+    End Sub
+    Private Sub EstablecerVendedor(Vendedor As Database.Módulos.Ventas.Vendedores.Registro)
+        objVendedor = Vendedor
+    End Sub
+    Private Sub EstablecerTipoDeMovimiento(Movimiento As Database.Módulos.PuntoDeVenta.Configuración.Movimientos.Registro)
+        objTipoDocumento = Movimiento
+    End Sub
+#End Region
+
+#Region "Acciones especiales (las que el usuario tiene negadas)"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaPrevio As String = "VentanaPrevio"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaPrevioEnviarEmail As String = "VentanaPrevioEnviarEmail"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaPrevioEnviarWhatsapp As String = "VentanaPrevioEnviarWhatsapp"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaImprimir As String = "VentanaImprimir"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaLimpiar As String = "VentanaLimpiar"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaEliminarComprobanteNoFiscal As String = "VentanaEliminarComprobanteNoFiscal"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaEliminarComprobanteFiscal As String = "VentanaEliminarComprobanteFiscal"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaEliminarComprobanteFiscal2 As String = "VentanaEliminarComprobanteFiscal2"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CorteDeCaja As String = "CorteDeCaja"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_GenerarCorteDeCaja As String = "GenerarCorteDeCaja"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaCorteDeCaja As String = "VentanaCorteDeCaja"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaMovimientoDeSdoAFavor As String = "VentanaMovimientoDeSdoAFavor"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaPruebasDeCancelación As String = "VentanaPruebasDeCancelación"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_ForzarCerrarProceso As String = "ForzarCerrarProceso"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CapturaEditarUsuario As String = "CapturaEditarUsuario"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CapturaCambiarLista As String = "CapturaCambiarLista"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_ArticulosVentanaBuscar As String = "ArticulosVentanaBuscar"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CapturaEditarCheckBoxExistencia As String = "CapturaEditarCheckBoxExistencia"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CapturaEditarCheckBoxPrecioIvaIncluido As String = "CapturaEditarCheckBoxPrecioIvaIncluido"
+    Private Const AccionEsp_PuntoDeVenta_Documentos_CerrarSinGuardarTicket As String = "CerrarSinGuardarTicket"
+#End Region
+
 End Class
+End Namespace
+
+Namespace Formularios.PuntoDeVenta
+    ''' <summary>El folio escrito en una caja de texto como número (Documentos.10.vb: TextBox3.Text.Entero).</summary>
+    Friend Module DocumentosExtensiones
+        <System.Runtime.CompilerServices.Extension>
+        Friend Function Entero(Texto As String) As Integer
+            Dim Valor As Integer
+            Integer.TryParse(Texto, Valor)
+            Return Valor
+        End Function
+    End Module
 End Namespace

@@ -314,7 +314,7 @@ Namespace Formularios.Inventarios.Artículo
 
         Private Sub ctrCallerButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrCancelar.Click, ctrGuardar.Click
 
-            If Not CBool(Not sender.Tag) Then
+            If Not CBool(sender.Tag) Then
 
                 Select Case True
 
@@ -364,8 +364,8 @@ Namespace Formularios.Inventarios.Artículo
                         ' Only serials of objRegistro's article at the working branch are loaded,
                         ' newest serie first. objRegistro must be assigned before the form is
                         ' shown. Otherwise the exception is caught below and the form closes.
-                        pobjArgumentos.Resultado.Fill(New Object() {New Parámetros With {.Where = "códigodelartículo=" & objRegistro.Código & "AND sucursal=" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & ";",
-                                                                             .OrderBy = "serie DESC;"}})
+                        pobjArgumentos.Resultado.FillRecords(New Parámetros With {.Where = "iser_art='" & MySqlHelper.EscapeString(objRegistro.Código) & "' AND iser_suc='" & MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "'",
+                                                                             .OrderBy = "iser_ser DESC"})
 
                 End Select
 

@@ -417,8 +417,8 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
                 Unidad = CStr(DataReader(vren_uni))
             End If
 
-            ' The article reads its own columns from the same current row.
-            Artículo.FillRecordFromDataReader(DataReader)
+            ' The line's select (venren alone) carries the article's code only.
+            If Not IsDBNull(DataReader(vren_art)) Then Artículo.Código = CStr(DataReader(vren_art))
 
             If Not IsDBNull(DataReader(vren_des)) Then
                 Descripción = CStr(DataReader(vren_des))
