@@ -11,7 +11,7 @@ Partial Public Class Cuentas
     ''' Runs when a background operation finishes and updates the form according to which operation
     ''' it was.
     ''' </summary>
-    Private Sub Cuentas_ToolBarItemActionChange(ByVal sender As Object, ByVal o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub Cuentas_ToolBarItemActionChange(ByVal sender As Object, ByVal o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim oArgumentos As BackgroundWorker.Argumentos = o.Result
         ' On success, the progress indicator is stopped and controls are unlocked before any
         ' branch moves focus or changes the form mode.

@@ -3,7 +3,7 @@ Partial Class Cuentas
   Inherits Core.Forms.Templates.CatalogForm
 
   <System.Diagnostics.DebuggerStepThrough()>
-  Private Sub InitializeComponent() Handles MyBase.Load
+  Private Sub InitializeComponent()
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Cuentas))
     Me.ctrPanelBotones = New DevComponents.DotNetBar.PanelEx()
     Me.ctrBotónAceptar = New DevComponents.DotNetBar.ButtonX()

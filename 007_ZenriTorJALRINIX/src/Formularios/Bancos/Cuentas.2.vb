@@ -29,11 +29,11 @@ Partial Public Class Cuentas
 
 #Region " Eventos Públicos "
 
-    Private Sub Cuentas_Load(sender As Object) Handles MyBase.Load
+    Private Sub Cuentas_Load(sender As Object) Handles ctrCódigo.EsperandoSelección, ctrBanco.EsperandoSelección
         ChangeNotificación(Módulos.Constantes.MensajeEsperandoSelección)
     End Sub
 
-    Private Sub ctrClaveEstadoDeCuenta_ClaveLocalizada(sender As Object) Handles Me.KeyPress, Me.KeyDown
+    Private Sub ctrClaveEstadoDeCuenta_ClaveLocalizada(sender As Object) Handles ctrTeléfono1.ErrorClaveLada, ctrTeléfono2.ErrorClaveLada
         Call Módulos.Mensajes.ShowClaveLadaNoLocalizada(Me, 0)
     End Sub
 
@@ -130,7 +130,7 @@ Partial Public Class Cuentas
     ''' Dispatches on sender. A code selection loads the record and acts on the pending database
     ''' action (delete or update). A bank selection shows the bank's code.
     ''' </summary>
-    Private Sub txtCódigo_RegistroSeleccionado(sender As Object, Valor As Object) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub txtCódigo_RegistroSeleccionado(sender As Object, Valor As Object) Handles ctrCódigo.RegistroChanged, ctrBanco.RegistroChanged
         Select Case True
             Case sender Is txtCódigo
                 objRegistro = CType(Valor, Database.Módulos.Bancos.Cuentas.Registro)
@@ -194,7 +194,7 @@ Partial Public Class Cuentas
     ''' <summary>
     ''' Clicks the search button of whichever field raised the call.
     ''' </summary>
-    Private Sub PresionarBotónBúsqueda(sender As Object) Handles Me.Shown
+    Private Sub PresionarBotónBúsqueda(sender As Object) Handles ctrCódigo.IniciarBúsqueda, ctrBanco.IniciarBúsqueda
         Select Case True
             Case sender Is txtCódigo
                 txtCódigo.PerformButtonCustomClick()

@@ -152,7 +152,7 @@ Namespace Formularios.Bancos
 #End Region
 
 #Region "Eventos Background"
-        Private Sub ctrBackgroundWorker_DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub ctrBackgroundWorker_DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
             Dim fwArguments As BackgroundWorker.Argumentos = o.Argument
 
             Try

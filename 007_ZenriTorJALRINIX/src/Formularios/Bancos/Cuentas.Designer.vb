@@ -56,7 +56,9 @@ Partial Class Cuentas
 
 #Region "Variables Privadas"
 
+#If False Then ' Cuentas (007): objRegistro es la propiedad de Cuentas.2.vb (una sola copia).
     Private WithEvents objRegistro As Global.ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Registro
+#End If
     Private Identificador As Object
 
 #End Region

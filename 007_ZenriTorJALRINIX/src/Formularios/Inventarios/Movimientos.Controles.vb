@@ -38,7 +38,141 @@ Namespace Formularios.Inventarios
         Friend WithEvents hiloObtenerProducto As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
         Friend WithEvents cmdAyudaInventarios As DevComponents.DotNetBar.ButtonItem
 
+        Friend WithEvents ctrComboBoxTipoMovimiento As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents cmbTipoMovimiento As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents ctrCboTipoMovimiento As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents ctrComboBoxTipoDocumento As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents CtrCmbSucursal As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents txtFolio As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxFolioDocumento As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxFolio As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents CtrTxtFolio As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents CtrTxtFolioEntrada As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxConcepto As DevComponents.DotNetBar.Controls.TextBoxX
+        Friend WithEvents ctrDateTimeInput1 As DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Friend WithEvents ctrDateTimeFecha As DevComponents.Editors.DateTimeAdv.DateTimeInput
+        Friend WithEvents txtCantidad As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrTextBoxCantidad As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrDblCantidad As DevComponents.Editors.DoubleInput
+        Friend WithEvents txtBuscarArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTxtCódigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxCódigoBarras As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents btnBuscarExistencia As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrTextBoxFiltrarArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents txtArtículo As DevComponents.DotNetBar.Controls.TextBoxX
+        Friend WithEvents txtCosto As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrDblCosto As DevComponents.Editors.DoubleInput
+        Friend WithEvents txtPrecio As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrTxtPrecioSinIVA As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrDoubleInputImporte As DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrButtonAgregar As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents ctrBtnAgregarRenglón As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents btnBuscarProveedor As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents ctrBuscarProveedores As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents ctrGrid As ZenriTor.Core.Forms.Controles.CaptureGrid
+        Friend WithEvents ctrGridDetalle As ZenriTor.Core.Forms.Controles.CaptureGrid
+        Friend WithEvents ctrGrd As ZenriTor.Core.Forms.Controles.CaptureGrid
+        Friend WithEvents ctrAdvTree As ZenriTor.Core.Forms.Controles.CaptureGrid
+        Friend WithEvents objDetalles As ZenriTor.Core.Forms.Controles.CaptureGrid
+        Friend WithEvents FlashEstatus As ZenriTor.Core.Forms.Controles.FlashLabelX
+        Friend WithEvents ctrTextBoxError As DevComponents.DotNetBar.LabelX
+        Friend WithEvents ctrLabelErrorDiscontinuo As DevComponents.DotNetBar.LabelX
+        Friend WithEvents ctrButtonSave As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents ctrButtonExit As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents ctrBarAcciones As DevComponents.DotNetBar.PanelEx
+        Friend WithEvents ctrPanelDetalle As ZenriTor.Core.Forms.Controles.ShadowPanel
+        Friend WithEvents ctrBackgrounWorker As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
+        Friend WithEvents bkwJALRINIX As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
+        Friend WithEvents bgwProceso As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
+        Friend WithEvents ctrItemColumnas As DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrToolItemTituloColumnas As DevComponents.DotNetBar.ButtonItem
+
+        ' Named by the pieces, with no place on this screen: kept off the form (set, never shown).
+        Friend WithEvents ctrDoubleInputFactor As New DevComponents.Editors.DoubleInput
+        Friend WithEvents ctrCboUnidad As New ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents ctrFraGastosDeEnvío As New DevComponents.DotNetBar.PanelEx
+        Friend WithEvents ctrPanelListadoDeSeries As New DevComponents.DotNetBar.PanelEx
+        Friend WithEvents ctrTableLayoutPanelHeader_Costo As New DevComponents.DotNetBar.PanelEx
+        Friend WithEvents ctrToolItemDocumentAction_Normal As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrToolItemDocumentAction_Cancelar As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrToolItemDocumentAction_Afectar As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrToolItemFind As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrCMS_objDetalles_ELIMINAR_RENGLONES As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents cmsMovimientos_MenuOffice As New DevComponents.DotNetBar.ButtonItem
+        Friend WithEvents ctrStatusBarCtl_Guardar As New DevComponents.DotNetBar.ButtonItem
+
         Private Sub UneControles()
+            ctrTipo = cmbTipoRelacionCFDI
+            ctrComboBoxTipoMovimiento = cmbTipoRelacionCFDI
+            cmbTipoMovimiento = cmbTipoRelacionCFDI
+            ctrCboTipoMovimiento = cmbTipoRelacionCFDI
+            ctrComboBoxTipoDocumento = cmbTipoRelacionCFDI
+            CtrCmbSucursal = cmbTipoRelacionCFDI
+            ctrFolio = stxtRFC
+            txtFolio = stxtRFC
+            ctrTextBoxFolioDocumento = stxtRFC
+            ctrTextBoxFolio = stxtRFC
+            CtrTxtFolio = stxtRFC
+            CtrTxtFolioEntrada = stxtRFC
+            ctrConcepto = txtFactura
+            ctrTextBoxConcepto = txtFactura
+            ctrFecha = dtFecha
+            ctrDateTimeInput1 = dtFecha
+            ctrDateTimeFecha = dtFecha
+            ctrCantidad = ntxtCantidad
+            txtCantidad = ntxtCantidad
+            ctrTextBoxCantidad = ntxtCantidad
+            ctrDblCantidad = ntxtCantidad
+            ctrArtículo = stxtProveedor
+            txtBuscarArtículo = stxtProveedor
+            ctrTextBoxArtículo = stxtProveedor
+            ctrTxtCódigo = stxtProveedor
+            ctrTextBoxCódigoBarras = stxtProveedor
+            btnBuscarExistencia = stxtProveedor
+            ctrTextBoxFiltrarArtículo = stxtProveedor
+            ctrDescripción = txtObserrvaciones
+            txtArtículo = txtObserrvaciones
+            ctrCosto = ntxtTipoCambio
+            txtCosto = ntxtTipoCambio
+            ctrDblCosto = ntxtTipoCambio
+            ctrPrecioDeVenta = ntxtDiasVencimiento
+            txtPrecio = ntxtDiasVencimiento
+            ctrTxtPrecioSinIVA = ntxtDiasVencimiento
+            ctrDoubleInputImporte = ntxtDiasVencimiento
+            ctrAgregarComentario = ButtonX3
+            ctrButtonAgregar = ButtonX3
+            ctrBtnAgregarRenglón = ButtonX3
+            btnBuscarProveedor = ButtonX3
+            ctrBuscarProveedores = ButtonX3
+            ctrCaptureGrid = grdMovimientos
+            ctrGrid = grdMovimientos
+            ctrGridDetalle = grdMovimientos
+            ctrGrd = grdMovimientos
+            ctrAdvTree = grdMovimientos
+            objDetalles = grdMovimientos
+            ctrEstatus = ShadowTotal
+            FlashEstatus = ShadowTotal
+            ctrAyuda = LabelX12
+            ctrTextBoxError = LabelX12
+            ctrLabelErrorDiscontinuo = LabelX12
+            ctrGuardar = btnDetalleMenosTodos
+            ctrButtonSave = btnDetalleMenosTodos
+            ctrCancelar = ButtonX2
+            ctrButtonExit = ButtonX2
+            ctrButtonsBar = PanelEx1
+            ctrBarAcciones = PanelEx1
+            ctrShadowPanel = pnlHeader
+            ctrPanelDetalle = pnlHeader
+            ctrBackgroundWorker = hiloObtenerProducto
+            ctrBackgrounWorker = hiloObtenerProducto
+            bkwJALRINIX = hiloObtenerProducto
+            bgwProceso = hiloObtenerProducto
+            ctrStatusBarVisibilidad = cmdAyudaInventarios
+            ctrItemColumnas = cmdAyudaInventarios
+            ctrToolItemTituloColumnas = cmdAyudaInventarios
+            NodeConnector1 = AdvTree1
+            ElementStyle2 = ElementStyle1
         End Sub
 
     End Class

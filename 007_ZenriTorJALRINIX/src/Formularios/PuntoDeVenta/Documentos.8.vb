@@ -60,12 +60,12 @@ Namespace Formularios.PuntoDeVenta
             dgbCantidad.Enabled = FormularioAcción = CatalogForm.FormularioAcciónEnum.Modificación AndAlso ctrLista.SelectedNodes.Count = 1
             ' Having ModificarPrecio in AccionesEspeciales disables price editing, and so does
             ' ModificarPrecio set to Bloquear.
-            dgbPrecio.Enabled = FormularioAcción = CatalogForm.FormularioAcciónEnum.Modificación AndAlso ctrLista.SelectedNodes.Count = 1 AndAlso (Not AccionesEspeciales.Contains(Módulos.Constantes.AccionesEspecialesVentas_ModificarPrecio)) AndAlso Parámetros.ModificarPrecio <> Módulos.Enumeraciones.ModificarPrecioEnum.Bloquear
+            dgbPrecio.Enabled = FormularioAcción = CatalogForm.FormularioAcciónEnum.Modificación AndAlso ctrLista.SelectedNodes.Count = 1 AndAlso (Not AccionesEspeciales.Contains(Módulos.Constantes.AccionesEspecialesVentas_ModificarPrecio)) AndAlso ConfiguraciónVentas.ModificarPrecio <> Módulos.Enumeraciones.ModificarPrecioEnum.Bloquear
             'Primero si no esta habilitado, ahora ya puede cambiar los precios
             If dgbPrecio.Enabled = False AndAlso Cliente.ParámetrosEspeciales.Parámetros.Contains(Módulos.Constantes.ParámetrosEspeciales_VENCLI_CambiarPrecios) Then
                 ' The customer's CambiarPrecios parameter overrides the AccionesEspeciales block,
                 ' but Bloquear still applies.
-                dgbPrecio.Enabled = FormularioAcción = CatalogForm.FormularioAcciónEnum.Modificación AndAlso ctrLista.SelectedNodes.Count = 1 AndAlso Parámetros.ModificarPrecio <> Módulos.Enumeraciones.ModificarPrecioEnum.Bloquear
+                dgbPrecio.Enabled = FormularioAcción = CatalogForm.FormularioAcciónEnum.Modificación AndAlso ctrLista.SelectedNodes.Count = 1 AndAlso ConfiguraciónVentas.ModificarPrecio <> Módulos.Enumeraciones.ModificarPrecioEnum.Bloquear
             End If
 
             ' Inline editing of column 4 follows the menu button, so clicking the cell obeys the
@@ -158,7 +158,7 @@ Namespace Formularios.PuntoDeVenta
                     ' VenderPrecioCero, or PrecioAceptaCero is present.
                     If CDbl(e.NewText) = 0 Then
                         ' Verificamos si el artículo pertenece al artículo de Precio de 0, para permitir que se ponga un precio de 0 
-                        If Not Parámetros.VenderACero Then
+                        If Not ConfiguraciónVentas.VenderACero Then
                             If Not ArtículoIntento.ParámetrosEspeciales.Parámetros.Contains(Módulos.Constantes.ParámetrosEspeciales_INVART_VenderPrecioCero) Then
                                 If Not AccionesEspeciales.Contains(Módulos.Constantes.AccionesEspecialesVentas_PrecioAceptaCero) Then
                                     Módulos.Mensajes.Show(Módulos.Constantes.MensajeNoSePuedeCambiarPrecioACero, Me, Módulos.Constantes.MensajeNormal, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Sesion.Nombre, True, Nothing, Módulos.Constantes.MensajeBoxInformation)
@@ -173,7 +173,7 @@ Namespace Formularios.PuntoDeVenta
                         ' PrecioAceptaCero also skips the minimum-price rules below.
                         If Not AccionesEspeciales.Contains(Módulos.Constantes.AccionesEspecialesVentas_PrecioAceptaCero) Then
 
-                            Select Case Parámetros.ModificarPrecio
+                            Select Case ConfiguraciónVentas.ModificarPrecio
                                 Case Módulos.Enumeraciones.ModificarPrecioEnum.Superior_Al_Costo
 
                                     Dim Costo_Intento As Double = CDbl(CType(e.Cell.Parent.Tag, Artículos.Registro).Costo)

@@ -19,7 +19,7 @@ Partial Public Class Documentos
     Private ReadOnly ctrSueltoImpuesto As New DoubleInput
     Private ReadOnly ctrSueltoISR As New DoubleInput
     Private ReadOnly ctrSueltoIVA As New DoubleInput
-    Private ReadOnly ctrSueltoFechaHora As New LabelX
+    Private ReadOnly ctrSueltoFechaHora As New FlashLabelX
     Private ReadOnly ctrSueltoNotas As New DevComponents.DotNetBar.Controls.TextBoxX
     Private ReadOnly ctrSueltoFolio As New DevComponents.DotNetBar.Controls.TextBoxX
     Private ReadOnly ctrSueltoFecha As New DevComponents.DotNetBar.Controls.TextBoxX
@@ -303,7 +303,7 @@ Partial Public Class Documentos
             Return ctrPanelWorkAreaCostos
         End Get
     End Property
-    Private ReadOnly Property __lblFechaHora As LabelX
+    Private ReadOnly Property __lblFechaHora As FlashLabelX
         Get
             Return ctrSueltoFechaHora
         End Get

@@ -58,9 +58,10 @@ Partial Public Class Documentos
             Return ConfiguraciónPuntoDeVenta
         End Get
     End Property
-    Private ReadOnly Property ConfiguraciónCaja As Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro
+    ''' <summary>La impresión de preparación (restaurantes) lee su reporte de los parámetros de restaurantes.</summary>
+    Private ReadOnly Property ConfiguraciónCaja As Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
         Get
-            Return ConfiguraciónPuntoDeVenta
+            Return ConfiguraciónParámetrosRestaurante
         End Get
     End Property
     Private ReadOnly Property ConfiguraciónEmpresarial As Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro
@@ -424,6 +425,7 @@ Partial Public Class Documentos
         ''' <summary>Nombres de nodos y atributos del archivo: los que escribe ObtenerDatosXML (Documentos.10.vb).</summary>
         Public Class Nombres
             Public Const Parámetros As String = "Parámetros"
+            Public Const CódigoMovimiento As String = "Movimiento"
             Public Const Cliente As String = "Clientes"
             Public Const CódigoCliente As String = "Código"
             Public Const NombreFiscal As String = "NombreFiscal"
@@ -465,6 +467,44 @@ Partial Public Class Documentos
     End Class
 #End Region
 
+
+#Region "Otros nombres de lo cargado"
+    ''' <summary>El cliente que es la empresa misma: el de mostrador.</summary>
+    Private ReadOnly Property Empresa As Clientes.Registro
+        Get
+            Return ClienteMostrador
+        End Get
+    End Property
+
+    ''' <summary>La columna de pvtatem de un campo (sin campo: la sucursal), como la piden las consultas de tickets en espera.</summary>
+    Private Function Campos(Of T)(Optional Campo As Database.Módulos.PuntoDeVenta.Temporales.Registro.CamposEnum = Database.Módulos.PuntoDeVenta.Temporales.Registro.CamposEnum.Sucursal) As String
+        Return Database.Módulos.PuntoDeVenta.Temporales.Registro.Columna(Campo)
+    End Function
+
+    ''' <summary>Lo que Documentos.7.vb lee de Constantes (su alias apunta aquí).</summary>
+    Friend Class ConstantesCaptura
+        Public Shared ReadOnly MensajeCargandoInformación As String = Módulos.Constantes.MensajeCargandoInformación
+        Public Shared ReadOnly MensajeEsperandoNombreReferencia As String = Módulos.Constantes.MensajeEsperandoNombreReferencia
+        Public Shared ReadOnly MensajeEsperandoSelección As String = Módulos.Constantes.MensajeEsperandoSelección
+        Public Shared ReadOnly ParámetrosEspeciales_INVART_VenderPrecioCero As String = Módulos.Constantes.ParámetrosEspeciales_INVART_VenderPrecioCero
+        Public Const Vacío As String = ""
+        Public Const ClienteAlMenudeo As String = Módulos.Constantes.ClienteAlMenudeo
+        Public Class PuntoDeVenta
+            ''' <summary>Acciones especiales de la captura del ticket (la lista del usuario nombra las negadas).</summary>
+            Public Class EspecialesDocumentos
+                Public Const BloquearAsignar As String = "BloquearAsignar"
+                Public Const BloquearCliente As String = "BloquearCliente"
+                Public Const BloquearDescuento As String = "BloquearDescuento"
+                Public Const BloquearRecuperar As String = "BloquearRecuperar"
+                Public Const ClienteAlMenudeo As String = "ClienteAlMenudeo"
+                Public Const EliminarSinAutorización As String = "EliminarSinAutorización"
+                Public Const PermitirFracciones As String = "PermitirFracciones"
+                Public Const VenderPrecioCero As String = "VenderPrecioCero"
+            End Class
+        End Class
+    End Class
+#End Region
+
 #Region "Rutinas llamadas y nunca escritas, unidas a la pieza que hace el trabajo"
     Private objÚltimoRegistro As Database.Módulos.PuntoDeVenta.Documentos.Registro
 
@@ -495,10 +535,10 @@ Partial Public Class Documentos
             Return renglonesPreparación
         End Get
     End Property
-    ''' <summary>El cambio del último cobro (se imprime en el ticket).</summary>
-    Private ReadOnly Property ImporteCambio As Double
+    ''' <summary>Los tipos de cambio con que se imprime el ticket (último argumento de ImprimeTicket).</summary>
+    Private ReadOnly Property ImporteCambio As Database.Módulos.Generales.TiposDeCambio.Colección
         Get
-            Return If(objRegistro Is Nothing, 0, objRegistro.PagoCambio)
+            Return TiposDeCambio
         End Get
     End Property
     ''' <summary>El tipo de la nota de crédito por diferencia (ventas).</summary>
@@ -616,10 +656,7 @@ Partial Public Class Documentos
     Private Function ValidarExistencias(Artículo As Database.Módulos.Inventarios.Artículos.Registro, Cantidad As Double, Descripción As String) As Boolean
         Return __ValidarExistencia(Artículo, Cantidad, Descripción)
     End Function
-    ''' <summary>Lee el artículo por su código y valida su existencia para la cantidad.</summary>
-    Private Function VerificarExistencia(Código As String, Cantidad As Double, Descripción As String) As Boolean
-        Dim Artículo As New Database.Módulos.Inventarios.Artículos.Registro
-        Artículo.FillRecord(New Parámetros With {.Where = "iart_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Código) & "'"})
+    Private Function VerificarExistencia(Artículo As Database.Módulos.Inventarios.Artículos.Registro, Cantidad As Double, Descripción As String) As Boolean
         Return __ValidarExistencia(Artículo, Cantidad, Descripción)
     End Function
     Private Function SolicitarAutorización() As Boolean
