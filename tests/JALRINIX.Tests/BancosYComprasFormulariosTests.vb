@@ -298,6 +298,69 @@ Public Class BancosYComprasFormulariosTests
         Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM banacr WHERE bacr_cod=@p0", Código)))
     End Sub
 
+    ''' <summary>
+    ''' Cuentas (BANCTA) desde su entrada del menú, en Agregar: el código tecleado está libre, el banco se halla por su
+    ''' clave, con nombre y calle Guardar se enciende y graba la cuenta en bancta (con la sucursal de trabajo).
+    ''' </summary>
+    <Fact>
+    Public Sub UnaCuentaSeCreaEnSuPantalla()
+        Dim Código = "K" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Falla As Exception = Nothing
+        Dim GuardarApagadoSinNombre As Boolean = False
+        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If Ventana.Modal AndAlso TypeOf Ventana IsNot ZenriTor.JALRINIX.Formularios.Bancos.Cuentas Then Ventana.Close()
+                                          Next
+                                      End Sub
+            AddHandler Reloj.Tick, Sub()
+                                       Reloj.Stop()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas).Single()
+                                       Try
+                                           Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
+                                           Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
+                                           Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
+                                           Esperar(Function() Cuadro.Enabled)
+                                           Cuadro.Text = Código
+                                           Cuadro.PerformButtonCustomClick()
+                                           Esperar(Function() Nombre.Enabled)
+                                           Banco.Text = "012"
+                                           Banco.PerformButtonCustomClick()
+                                           Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+                                           Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrBotónCancelar")
+                                           GuardarApagadoSinNombre = Not Guardar.Enabled
+                                           Nombre.Text = "CUENTA DE PRUEBA"
+                                           CType(CampoAcreedores(Pantalla, "_ctrMunicipioDelegacion"), Control).Text = "CALLE 2"
+                                           Assert.True(Guardar.Enabled)
+                                           Guardar.PerformClick()
+                                           Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bancta WHERE bcta_cod=@p0", Código)) = 1)
+                                           Esperar(Function() Cuadro.Enabled)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           ' Tras grabar, la pantalla vuelve a esperar una cuenta; con la acción Nuevo se cierra.
+                                           Pantalla.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Nuevo
+                                           Pantalla.Close()
+                                       End Try
+                                   End Sub
+            Cerrador.Start()
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("BANCTA", CatálogoDatabaseAction:=CatalogForm.DatabaseAcciónEnum.Añadir)
+        End Using
+        Try
+            If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+            Assert.True(GuardarApagadoSinNombre)
+            Assert.Equal("CUENTA DE PRUEBA", Ejecutar("SELECT bcta_nom FROM bancta WHERE bcta_cod=@p0", Código))
+            Assert.Equal("012", Ejecutar("SELECT bcta_ban FROM bancta WHERE bcta_cod=@p0", Código))
+            Assert.Equal("01", Ejecutar("SELECT bcta_suc FROM bancta WHERE bcta_cod=@p0", Código))
+            Assert.Equal("CALLE 2", Ejecutar("SELECT bcta_cal FROM bancta WHERE bcta_cod=@p0", Código))
+        Finally
+            Ejecutar("DELETE FROM bancta WHERE bcta_cod=@p0", Código)
+        End Try
+    End Sub
+
     Private Shared Function BotonesDe(Contenedor As Control) As IEnumerable(Of Button)
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) BotonesDe(C)))
     End Function

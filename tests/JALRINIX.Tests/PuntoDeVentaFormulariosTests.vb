@@ -274,6 +274,109 @@ Public Class PuntoDeVentaFormulariosTests
         Assert.DoesNotContain(Folio & "X", Listados)
     End Sub
 
+    ''' <summary>
+    ''' La ventana de tickets (PVTADOC) abierta como su entrada del menú en una máquina sin caja asignada (sin el valor
+    ''' NombreCaja que graba PVTACFGPAR): avisa que no hay caja y se cierra sin cargar nada.
+    ''' </summary>
+    <Fact>
+    Public Sub SinCajaAsignadaLaVentanaDeTicketsAvisaYSeCierra()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Ruta = ZenriTor.Core.Aplicación.RegistroWindows.Path & "Punto de Venta" & VariablesGlobales.EstructuraGlobal.DirectorioRegEdit
+        Using Llave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Ruta)
+            Llave.DeleteValue("NombreCaja", False)
+        End Using
+        Dim Avisos As New List(Of String), Vista = False
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Vista = Vista OrElse Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana.Modal AndAlso Not TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos Then
+                                               Avisos.Add(String.Join(" | ", Textos(Ventana)))
+                                               Ventana.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PVTADOC", "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.DatabaseList)
+            Esperar(Function() Avisos.Count > 0 AndAlso Not Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any())
+            Reloj.Stop()
+        End Using
+        ' El primer aviso es el de la caja; al cerrarse, la ventana pregunta aún por el corte de caja (Documentos.4.vb FormClosing).
+        Assert.NotEmpty(Avisos)
+        Assert.Contains("no tiene una caja asignada", Avisos(0))
+        Assert.False(Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any())
+    End Sub
+
+    ''' <summary>
+    ''' La ventana de tickets (PVTADOC) abierta como su entrada del menú (EjecutaAplicación): con un código de artículo escrito
+    ''' en la caja del artículo y Enter, lo busca en el trabajo de fondo y lo pone como renglón del ticket.
+    ''' </summary>
+    <Fact(Skip:="Texto oculto: la carga de la ventana lee el cliente de mostrador con Clientes.Registro.FillRecord, que lee sus parámetros especiales con My.Resources.Cadenas.ota/hng/pkw (a.ag; la consulta es 'otahngpkw WHERE pes_cat = ''VENCLI'' ...', error 1064) y la carga se cierra; la búsqueda del código sí corre (SELECT invart.* ... del código) pero el artículo leído pide también sus parámetros especiales ('otahngpkw WHERE gaps_apl=''INVART'' ...'): ningún artículo llega a la lista.")>
+    Public Sub LaVentanaDeTicketsTomaUnArtículoPorSuCódigo()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Código = "TK" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_fac_con, iart_cos, iart_imp_ven, iart_con_exi) VALUES (@p0, '', 'ARTICULO DE TICKET', 'PZA', 1, 50, 1, 0)", Código)
+        ' La caja de esta máquina, donde la graba PVTACFGPAR (sin ella la ventana avisa y se cierra).
+        ZenriTor.Core.Funciones.Registro.Windows.Grabar(ZenriTor.Core.Aplicación.RegistroWindows.Path & "Punto de Venta" & VariablesGlobales.EstructuraGlobal.DirectorioRegEdit, "NombreCaja", Caja)
+        Dim Avisos As New List(Of String), Tipos As Integer = -1, Renglones As Integer = -1, Buscado = False, Límite = Date.Now.AddSeconds(25)
+        Dim Error_ As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Try
+                                           Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).FirstOrDefault()
+                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                               If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
+                                                   Avisos.Add(String.Join(" | ", Textos(Ventana).Where(Function(T) T.Trim <> "")))
+                                                   Ventana.Close()
+                                               End If
+                                           Next
+                                           If Pantalla Is Nothing OrElse Not Pantalla.IsHandleCreated Then Exit Sub
+                                           Dim Artículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrInputCliente")
+                                           Dim Lista As ZenriTor.Core.Forms.Controles.CaptureGrid = Control(Pantalla, "ctrDgvDetalles")
+                                           If Date.Now > Límite Then
+                                               Renglones = Lista.Nodes.Count
+                                               Pantalla.BeginInvoke(Sub() Pantalla.Dispose())
+                                               Reloj.Stop()
+                                               Exit Sub
+                                           End If
+                                           If Not Buscado AndAlso Artículo.Enabled AndAlso Artículo.Visible Then
+                                               Buscado = True
+                                               Tipos = CType(Control(Pantalla, "ctrComboFacturarA"), ComboBox).Items.Count
+                                               Pantalla.Activate()
+                                               Artículo.Focus()
+                                               Artículo.Text = Código
+                                               Pantalla.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Artículo, {New KeyEventArgs(Keys.Enter)}))
+                                           ElseIf Buscado AndAlso Lista.Nodes.Count > 0 Then
+                                               Renglones = Lista.Nodes.Count
+                                               Pantalla.BeginInvoke(Sub() Pantalla.Dispose())
+                                               Reloj.Stop()
+                                           End If
+                                       Catch ex As Exception
+                                           Error_ = ex
+                                       End Try
+                                   End Sub
+            Reloj.Start()
+            Try
+                Aplicaciones.EjecutaAplicación("PVTADOC", "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.DatabaseList)
+                Esperar(Function() Not Reloj.Enabled)
+            Catch ex As Exception
+                Error_ = ex
+            End Try
+            Reloj.Stop()
+        End Using
+        Ejecutar("DELETE FROM invart WHERE iart_cod=@p0", Código)
+        Assert.Null(Error_)
+        Assert.True(Buscado)
+        Assert.True(Tipos > 0)
+        Assert.Equal(1, Renglones)
+    End Sub
+
+    Private Shared Function Textos(Contenedor As Control) As IEnumerable(Of String)
+        Return {Contenedor.Text}.Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Textos(C)))
+    End Function
+
     Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
     End Function

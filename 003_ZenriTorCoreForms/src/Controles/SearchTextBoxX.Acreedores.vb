@@ -16,4 +16,13 @@ Partial Public Class SearchTextBoxX
     End Sub
 
 End Class
+
+Partial Public Class SearchTextBoxX
+    ''' <summary>JALRINIX Bancos/Cuentas: si el texto del control es válido (lo que dice IsValid).</summary>
+    Public ReadOnly Property TextValid As Boolean
+        Get
+            Return IsValid()
+        End Get
+    End Property
+End Class
 End Namespace

@@ -26,6 +26,7 @@ Public Class ShadowPanel
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra : Invertido = Sombra : ShadowCenter = Sombra ' Inventarios (007)
         sinEfecto = Sombra ' Bancos formularios (007)
         cuadro3d = Sombra ' Acreedores (007)
+        Borde = Sombra ' Cuentas (007)
         BordesSombreados = Sombra ' Especiales (007)
         EstiloBorderComponentes = Sombra : InnerShadow = Sombra ' Clientes (007)
         Simulacion = Sombra : Espejo = Sombra : ForeColor = Sombra ' Bancos y Compras (007)

@@ -44,6 +44,7 @@ Public Class CatalogForm
         Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
         Leer = Visualizar : Add_New_Record = Añadir : Update_Current_Record = Modificar : Visualizar_Registro = DatabaseList : NoAcción = Ninguna ' Artículos (007); NoAcción: Cooperativas CambioDePrecios: Visualizar_Registro (the list from the menu) is tested apart from Visualizar/Buscar
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
+        Guardar = Añadir : CreatingDataBase = Añadir : UpdatingDataBase = Modificar : DeletingDataBase = Eliminar : Inicializando = Ninguna ' Cuentas (007): Cuentas.vb's add action is Guardar (its Nuevo is the menu's Añadir)
         View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
         Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
         SólamenteConsultas = Visualizar ' Historial (007): the customer history only reads
@@ -121,6 +122,7 @@ Public Class CatalogForm
         Browsing = Ninguna : Frisked = Mostrando : Editing = Capturando1 ' Cooperativas (007): Parámetros starts empty (Browsing), shows (Frisked), edits (Editing)
         AgregandoNuevoRegistro = Capturando2 : CargandoObjetoRegistro = Mostrando ' Cooperativas (007): Pescadores tests them apart from Inicializando and Editando
         Unknown = Ninguna : [Select] = Capturando2 : ConNingunRegistroEnPantalla = Ninguna : ConAlgunRegistroEnPantalla = Capturando2 : EditarRegistro = Mostrando : VerificarRegistro = Mostrando + 9 ' Acreedores (007): cleared (= Limpiar of .5), waiting for a code (= Agregar of .5), editing (= NuevoRegistro, the save rule's state), a creditor shown locked
+        CreandoRegistro = Capturando1 : Modify = Capturando1 ' Cuentas (007): editing (= Editar of Bancos.Cuentas), the state .3's save rule asks for
         Añadir = Ninguna : Inicial = Capturando1 : CapturandoEncabezado = Capturando1 : CapturandoDetalle = Capturando3 : AgregarNuevo = Capturando3 : EdiciónDeDetalles = Capturando3 : Insertando = Capturando3 : Revisando = Capturando6 : Detalle = Capturando6 : HistorialFiscal = Mostrando + 6 : Salir = Mostrando + 7 ' Ventas Documentos (007): header (= Editar/Buscar of .4), lines (= Agregando), a document shown (= Consultando); HistorialFiscal and Salir are set by no piece
         LimpiarInterfaz = Ninguna : NingunaAcción = Ninguna : Navegando = Capturando1 : SeleccionandoRegistro = Capturando1 : CapturandoInformación = Mostrando + 1 : EjecutandoAcción = Mostrando + 8 : DatosCargados = Mostrando + 8 ' Proveedores (007): clear (= Inicio), waiting for a code (= Edición of .8), capturing (= Nuevo of .8), a supplier shown
         EditarDetalle = Capturando3 : Captura = Capturando4 : Navegacion = Capturando5 : ConsultaEspecial = Capturando6 ' Bancos Documentos (007): account, folio, capture and shown steps of Comandos (.3), distinct from its None/Agregar/Editar

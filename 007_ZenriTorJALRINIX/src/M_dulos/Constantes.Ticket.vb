@@ -38,6 +38,8 @@ Namespace Módulos
         ''' <summary>La ayuda del mensaje (argumento HelpId de Mensajes.Show): ninguna.</summary>
         Public Const MensajeBoxInformation As Integer = 0
         Public Const MensajeNoSePuedeCambiarPrecioACero As String = "No se puede cambiar el precio a cero."
+        Public Const MensajeNoSePuedeCambiarPrecioACostoIgualOMenor As String = "No se puede cambiar el precio a uno igual o menor al costo."
+        Public Const MensajeNoSePuedeCambiarPrecioACostoIgualOMenorAlActual As String = "No se puede cambiar el precio a uno igual o menor al actual."
         Public Const MensajeDescuentoPorcentaje As String = "Descuento"
         Public Const MensajeDescuentoPorcentajeInvalido As String = "El porcentaje de descuento debe estar entre 0 y 100."
         Public Const MensajeDescuentoInvalido As String = "El descuento no puede ser mayor al importe."

@@ -109,7 +109,7 @@ Partial Public Class Cuentas
                                     ChangeNotificación(Notificaciones.CargaFinalizada)
                                     Me.Cursor = Cursors.Default
                                     txtCveCuenta.Focus()
-                                ElseIf oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Clave = txtCveCuenta.Text Then
+                                ElseIf oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Código = txtCveCuenta.Text Then
                                     txtCveCuenta.RegistroSeleccionado = oArgumentos.Resultado(0)
                                     ' The key's own selection handler is called directly, so a
                                     ' record found by typing goes through the same path as one
@@ -133,7 +133,7 @@ Partial Public Class Cuentas
                                     ChangeNotificación(Notificaciones.CargaFinalizada)
                                     Me.Cursor = Cursors.Default
                                     txtCveCuenta.Focus()
-                                ElseIf oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Clave = txtCveCuenta.Text Then
+                                ElseIf oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Código = txtCveCuenta.Text Then
                                     txtCveCuenta.RegistroSeleccionado = oArgumentos.Resultado(0)
                                     txtCveCuenta_ToolBarItemActionChange(txtCveCuenta, txtCveCuenta.RegistroSeleccionado)
                                 Else
@@ -151,7 +151,7 @@ Partial Public Class Cuentas
                     If txtBancoSAT.Text.Length > 0 Then
                         ' The bank is taken directly only on an exact single match with the typed
                         ' key. Otherwise the results are offered in the search list.
-                        If Not (oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Clave = txtBancoSAT.Text) Then
+                        If Not (oArgumentos.Resultado IsNot Nothing AndAlso oArgumentos.Resultado.Count = 1 AndAlso oArgumentos.Resultado(0).Código = txtBancoSAT.Text) Then
                             'Seleccionar registro, si no existe buscar
                             txtBancoSAT.Buscar(oArgumentos.Resultado, New String() {"Clave", "Descripción"}, New Int32() {100, 300})
                         Else

@@ -31,7 +31,7 @@ Partial Class Cuentas
     Me.ctrCiudadText = New DevComponents.DotNetBar.LabelX()
     Me.ctrReferencíasText = New DevComponents.DotNetBar.LabelX()
     Me.ctrMonedaEtiqueta = New DevComponents.DotNetBar.LabelX()
-    Me.ctrCódigoPostal = New DevComponents.DotNetBar.Controls.TextBoxX()
+    Me.ctrMunicipio = New DevComponents.DotNetBar.Controls.TextBoxX()
     Me.ctrCalleNumeroSugerencia = New DevComponents.DotNetBar.LabelX()
     Me.ctrCódigoPostalText = New DevComponents.DotNetBar.LabelX()
     Me.ctrCódigoPostalControl = New Core.Forms.Controles.CódigoPostalControl()
@@ -266,7 +266,7 @@ Partial Class Cuentas
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrCiudadText)
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrReferencíasText)
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrMonedaEtiqueta)
-    Me.ctrContenedorSombreado.Controls.Add(Me.ctrCódigoPostal)
+    Me.ctrContenedorSombreado.Controls.Add(Me.ctrMunicipio)
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrCalleNumeroSugerencia)
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrCódigoPostalText)
     Me.ctrContenedorSombreado.Controls.Add(Me.ctrCódigoPostalControl)
@@ -734,29 +734,29 @@ Partial Class Cuentas
     Me.ctrMonedaEtiqueta.TabIndex = 0
     Me.ctrMonedaEtiqueta.Text = Ag.con(2668)
     '
-    'ctrCódigoPostal
+    'ctrMunicipio
     '
-    Me.ctrCódigoPostal.AutoSelectAll = True
-    Me.ctrCódigoPostal.BackColor = System.Drawing.Color.White
+    Me.ctrMunicipio.AutoSelectAll = True
+    Me.ctrMunicipio.BackColor = System.Drawing.Color.White
     '
     '
     '
-    Me.ctrCódigoPostal.Border.Class = Ag.con(268)
-    Me.ctrCódigoPostal.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
-    Me.ctrCódigoPostal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-    Me.ctrCódigoPostal.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-    Me.ctrEstiloProvider.SetEstilo(Me.ctrCódigoPostal, Ag.con(2484))
-    Me.ctrCódigoPostal.FocusHighlightEnabled = True
-    Me.ctrCódigoPostal.Font = New System.Drawing.Font(Ag.con(2198), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-    Me.ctrCódigoPostal.ForeColor = System.Drawing.SystemColors.ControlText
-    Me.ctrCódigoPostal.Location = New System.Drawing.Point(182, 224)
-    Me.ctrCódigoPostal.MaxLength = 50
-    Me.ctrCódigoPostal.Name = Ag.con(2699)
-    Me.ctrCódigoPostal.PreventEnterBeep = True
-    Me.ctrCódigoPostal.Size = New System.Drawing.Size(272, 25)
-    Me.ctrCódigoPostal.TabIndex = 18
-    Me.ctrCódigoPostal.WatermarkFont = New System.Drawing.Font(Ag.con(2198), 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-    Me.ctrCódigoPostal.WatermarkText = Ag.con(2700)
+    Me.ctrMunicipio.Border.Class = Ag.con(268)
+    Me.ctrMunicipio.Border.CornerType = DevComponents.DotNetBar.eCornerType.Square
+    Me.ctrMunicipio.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+    Me.ctrMunicipio.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
+    Me.ctrEstiloProvider.SetEstilo(Me.ctrMunicipio, Ag.con(2484))
+    Me.ctrMunicipio.FocusHighlightEnabled = True
+    Me.ctrMunicipio.Font = New System.Drawing.Font(Ag.con(2198), 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.ctrMunicipio.ForeColor = System.Drawing.SystemColors.ControlText
+    Me.ctrMunicipio.Location = New System.Drawing.Point(182, 224)
+    Me.ctrMunicipio.MaxLength = 50
+    Me.ctrMunicipio.Name = Ag.con(2699)
+    Me.ctrMunicipio.PreventEnterBeep = True
+    Me.ctrMunicipio.Size = New System.Drawing.Size(272, 25)
+    Me.ctrMunicipio.TabIndex = 18
+    Me.ctrMunicipio.WatermarkFont = New System.Drawing.Font(Ag.con(2198), 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+    Me.ctrMunicipio.WatermarkText = Ag.con(2700)
     '
     'ctrCalleNumeroSugerencia
     '

@@ -12,16 +12,16 @@ Namespace Formularios.Bancos
 
 #Region "Eventos Generales"
         Private Sub ToolBarItemActionChange_Handler(ByVal e As Object, ByVal o As System.EventArgs)
-            If Not e.Parent.ReadOnly Then
-                If DatabaseAcción <> Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Trim.Length = 0 Then
-                    objRegistro = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.BANCTA, Enumeraciones.ModificadoresSqlEnum.Like, "Cuentas bancarias", 0, Datos.CadenaVacia, False)
+            If Not e.ReadOnly Then
+                If DatabaseAcción <> Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Trim.Length = 0 Then
+                    objRegistro = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.BANCTA, Core.Database.Enumeraciones.ModificadoresSqlEnum.Like, "Cuentas bancarias", 0, Datos.CadenaVacia, False)
                     If objRegistro IsNot Nothing Then
                         txtCódigo.RegistroSeleccionado = objRegistro
                         CodigoTextBoxX_Handler(txtCódigo, txtCódigo.RegistroSeleccionado)
                         Exit Sub
                     End If
                 ElseIf e Is cbxBanco AndAlso cbxBanco.Text.Trim.Length = 0 Then
-                    Dim objRegistro As Object = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.SATBAN, Enumeraciones.ModificadoresSqlEnum.Like, "Bancos", 0, Datos.CadenaVacia, False)
+                    Dim objRegistro As Object = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.SATBAN, Core.Database.Enumeraciones.ModificadoresSqlEnum.Like, "Bancos", 0, Datos.CadenaVacia, False)
                     If objRegistro IsNot Nothing Then
                         CodigoTextBoxX_Handler(cbxBanco, objRegistro)
                         cbxBanco.RegistroSeleccionado = objRegistro
@@ -38,7 +38,7 @@ Namespace Formularios.Bancos
 
                     Select Case True
                         Case e Is txtCódigo
-                            If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Length = 0 Then
+                            If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Length = 0 Then
                                 fwArguments = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
                             Else
                                 fwArguments = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetRegistro}
@@ -55,7 +55,7 @@ Namespace Formularios.Bancos
         End Sub
 
         Private Sub ToolBarItmemAnyTextBox_GotFocus(ByVal e As Object, ByVal o As System.EventArgs)
-            If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Controles.PasswordTextBoxX Then
+            If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
                 ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(e.MaxLength, 0)
                 If Not ctrStatusBarCaracteresDisponibles.Visible Then
                     ctrStatusBarCaracteresDisponibles.Visible = True
@@ -78,7 +78,7 @@ Namespace Formularios.Bancos
             If Not e.ReadOnly Then
                 Modificado = True
 
-                If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Controles.PasswordTextBoxX Then
+                If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
                     ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(e.MaxLength, 0)
                 End If
 
@@ -88,7 +88,7 @@ Namespace Formularios.Bancos
 
                 ChangeNotificación(NotificaciónInformaciónModificada)
 
-                CanSave = CanEdit AndAlso FormularioAcción = Templates.CatalogForm.FormularioAcciónEnum.Modify
+                CanSave = CanEdit AndAlso FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Modify
                 CanSave = CanSave AndAlso Not cbxBanco.RegistroSeleccionado Is Nothing AndAlso cbxBanco.RegistroSeleccionado.Código <> Datos.CadenaVacia
                 CanSave = CanSave AndAlso txtNombre.Text.Trim.Length > 0
                 CanSave = CanSave AndAlso txtTeléfono1.IsValid AndAlso txtTeléfono2.IsValid
@@ -163,9 +163,9 @@ Namespace Formularios.Bancos
                         ' Funciones de edición de registros
                     Case BackgroundWorker.OperacionesEnum.GrabandoInformación
                         Select Case DatabaseAcción
-                            Case Templates.CatalogForm.DatabaseAcciónEnum.Insert
+                            Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert
                                 objRegistro.AddRecord()
-                            Case Templates.CatalogForm.DatabaseAcciónEnum.Update
+                            Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Update
                                 objRegistro.UpdateRecord()
                         End Select
                     Case BackgroundWorker.OperacionesEnum.EliminandoInformación
@@ -177,7 +177,7 @@ Namespace Formularios.Bancos
                             fwArguments.Resultado = New Database.Módulos.Bancos.Cuentas.Colección
                             fwArguments.Resultado.SeleccionarTodos()
                         Else
-                            If DatabaseAcción = Templates.CatalogForm.DatabaseAcciónEnum.Insert Then
+                            If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert Then
                                 fwArguments.Resultado = New Database.Módulos.Bancos.Cuentas.Colección
                                 fwArguments.Resultado.SeleccionarTodos(New Parámetros With {.Where = String.Concat(Database.Reservados.CampoCódigo, Datos.IgualQue, txtCódigo.Text.Replace("\", "\\").Replace("'", "''"), Operadores.ComillasSimples)})
                             Else
@@ -189,7 +189,7 @@ Namespace Formularios.Bancos
 
                     Case BackgroundWorker.OperacionesEnum.GetBancoSAT
                         fwArguments.Resultado = New Database.Módulos.Sat.Banco.Colección
-                        fwArguments.Resultado.SeleccionarTodos(New Parámetros With {.Where = String.Concat(Sat.Banco.NombreColumnas.Código, Datos.Igual, cbxBanco.Text.Replace("\", "\\").Replace("'", "''"), Operadores.O, Sat.Banco.NombreColumnas.Nombre, Datos.IgualQue, cbxBanco.Text.Replace("\", "\\").Replace("'", "''"), Operadores.ComillasSimples), .OrderBy = Sat.Banco.NombreColumnas.Nombre})
+                        fwArguments.Resultado.SeleccionarTodos(New Parámetros With {.Where = String.Concat(Database.Módulos.Sat.Banco.NombreColumnas.Código, Datos.Igual, cbxBanco.Text.Replace("\", "\\").Replace("'", "''"), Operadores.O, Database.Módulos.Sat.Banco.NombreColumnas.Nombre, Datos.IgualQue, cbxBanco.Text.Replace("\", "\\").Replace("'", "''"), Operadores.ComillasSimples), .OrderBy = Database.Módulos.Sat.Banco.NombreColumnas.Nombre})
                 End Select
 
                 fwArguments.OperaciónCorrecta = True

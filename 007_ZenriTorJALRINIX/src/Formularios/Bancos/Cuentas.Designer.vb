@@ -23,7 +23,7 @@ Partial Class Cuentas
     Private WithEvents ctrGuardar As DevComponents.DotNetBar.ButtonX
     Private WithEvents ctrShadowPanel As Core.Forms.Controles.ShadowPanel
     Private WithEvents ctrBackgroundWorker As Core.Forms.Controles.SpecialBackgroundWorker
-    Private WithEvents ctrPaís As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents ctrPaís As Core.Forms.Controles.PhoneControl
     Private WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
     Private WithEvents ctrNúmeroInterior As DevComponents.DotNetBar.Controls.TextBoxX
     Private WithEvents ctrNúmeroExterior As DevComponents.DotNetBar.Controls.TextBoxX
@@ -37,13 +37,13 @@ Partial Class Cuentas
     Private WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
     Private WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
     Private WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
-    Private WithEvents ctrEstado As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents ctrEstado As DevComponents.DotNetBar.LabelX
     Private WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
     Private WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
     Private WithEvents ctrCódigoPostal As Core.Forms.Controles.CódigoPostalControl
     Private WithEvents ctrMunicipio As DevComponents.DotNetBar.Controls.TextBoxX
     Private WithEvents ctrColonia As DevComponents.DotNetBar.Controls.TextBoxX
-    Private WithEvents ctrCiudad As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents ctrCiudad As DevComponents.DotNetBar.LabelX
     Private WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
     Private WithEvents ctrCódigo As Core.Forms.Controles.SearchTextBoxX
     Private WithEvents LabelX2 As DevComponents.DotNetBar.LabelX

@@ -78,7 +78,7 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
     Me.ctrInstrucciones.Text = Instrucciones
     Me.ctrListado.Columns.Clear()
     '
-    Columnas = CType(TipoRegistroRetorno.ColumnasVisibles(CarpetaRegEdit), List(Of ZenriTor.Core.Database.Bases.Columna))
+    Columnas = CType(TipoRegistroRetorno.GetColumnasForFindRecord(CarpetaRegEdit), List(Of ZenriTor.Core.Database.Bases.Columna))
     '
     For Each clm As ZenriTor.Core.Database.Bases.Columna In Columnas
       Dim Texto As String = clm.Texto
@@ -360,15 +360,15 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
         Case Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio
           Dim Resultado As New DataTable
           If TypeOf Me.TipoColecciónRetorno Is Database.Módulos.Ventas.Clientes.Colección Then
-            Resultado = CType(Me.TipoColecciónRetorno.EjecuteConsultas(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = VariablesGlobales.EstructuraGlobal.PermisoWhereCliente, .OrderBy = Me.ConsultaSentenciaOrderBy, .NúmeroRegistros = 0}, Me.SaldosGlobales), DataTable)
+            Resultado = CType(Me.TipoColecciónRetorno.FillRecordsForFindRecord(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = VariablesGlobales.EstructuraGlobal.PermisoWhereCliente, .OrderBy = Me.ConsultaSentenciaOrderBy, .NúmeroRegistros = 0}, Me.SaldosGlobales), DataTable)
           Else
-            Resultado = CType(Me.TipoColecciónRetorno.EjecuteConsultas(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = VariablesGlobales.EstructuraGlobal.PermisoWhereCliente, .OrderBy = Me.ConsultaSentenciaOrderBy, .NúmeroRegistros = 0}), DataTable)
+            Resultado = CType(Me.TipoColecciónRetorno.FillRecordsForFindRecord(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = VariablesGlobales.EstructuraGlobal.PermisoWhereCliente, .OrderBy = Me.ConsultaSentenciaOrderBy, .NúmeroRegistros = 0}), DataTable)
           End If
           Argumento.Resultado = Resultado
         Case Clases.BackgroundWorker.OperacionesEnum.InicializandoBúsqueda
           ' This builds the count statement for the current filter. It runs on the local server
           ' through the global connection.
-          Dim Sentencia As String = CStr(TipoRegistroRetorno.EjecuteScalarPrevio_SiguienteFolioSentencia(EstructuraGlobal.UsuarioDeTrabajo.Id, New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereFiltro}))
+          Dim Sentencia As String = "SELECT COUNT(*) FROM (" & CStr(TipoRegistroRetorno.GetSentenciaSelectForFindRecord(Parámetros:=New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereFiltro})).TrimEnd(";"c) & ") Total"
           Dim Resultado As DataTable = ZenriTor.Core.Database.Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión.ToString, Sentencia, ZenriTor.Core.Database.Enumeraciones.ServidoresEnum.Local)
           Argumento.Resultado = Resultado
         Case Clases.BackgroundWorker.OperacionesEnum.IniciandoBúsqueda
@@ -376,18 +376,18 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
           ' Article records pass CódigoDeReferencia and customer records pass SaldosGlobales as an
           ' extra argument; every other type gets only the parameters.
           If TypeOf Me.TipoRegistroRetorno Is Database.Módulos.Inventarios.Artículos.Registro Then
-            Resultado = CType(Me.TipoColecciónRetorno.EjecuteConsultas(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}, CódigoDeReferencia), DataTable)
+            Resultado = CType(Me.TipoColecciónRetorno.FillRecordsForFindRecord(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}, CódigoDeReferencia), DataTable)
           ElseIf TypeOf Me.TipoRegistroRetorno Is Database.Módulos.Ventas.Clientes.Registro Then
-            Resultado = CType(Me.TipoColecciónRetorno.EjecuteConsultas(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}, SaldosGlobales), DataTable)
+            Resultado = CType(Me.TipoColecciónRetorno.FillRecordsForFindRecord(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}, SaldosGlobales), DataTable)
           Else
-            Resultado = CType(Me.TipoColecciónRetorno.EjecuteConsultas(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}), DataTable)
+            Resultado = CType(Me.TipoColecciónRetorno.FillRecordsForFindRecord(New ZenriTor.Core.Database.Parámetros With {.Modificador = Me.ModificadorSelect, .Where = Me.SentenciaWhereFiltro, .OrderBy = Me.SentenciaOrderByFiltro, .RangoRegistros = Me.ConsultaSentenciaRangoRegistros}), DataTable)
           End If
           Argumento.Resultado = Resultado
         Case Clases.BackgroundWorker.OperacionesEnum.GetRegistro
           If TypeOf Me.TipoRegistroRetorno Is Database.Módulos.Inventarios.Artículos.Registro Then
-            Me.TipoRegistroRetorno.CargueRegistro(New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereListado}, CódigoDeReferencia)
+            Me.TipoRegistroRetorno.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereListado}, CódigoDeReferencia)
           Else
-            Me.TipoRegistroRetorno.CargueRegistro(New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereListado})
+            Me.TipoRegistroRetorno.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = Me.SentenciaWhereListado})
           End If
       End Select
       '- operación correcta

@@ -52,7 +52,7 @@ Partial Public Class Movimientos
 
     Public Sub New()
 
-        InitializeComponent()
+        InitializeComponent() : UneControles()
 
         MyBase.InicializaControles()
 
@@ -123,19 +123,19 @@ Partial Public Class Movimientos
         ' authorized key keeps its own layout.
         ctrGridDetalle.CarpetaRegEdit = "" & ClaveAutorizada
 
-        Dim Columnas As New List(Of Controles.CaptureGrid.Columna)
+        Dim Columnas As New List(Of Core.Forms.Controles.CaptureGrid.Columna)
 
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = ""})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = "", .ShowInGrid = False})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = "", .ChecarDuplicados = True})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = "", .UseHostControl = True})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
-        Columnas.Add(New Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = ""})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = "", .ShowInGrid = False})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = "", .ChecarDuplicados = True})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Izquierda, .Formato = "", .UseHostControl = True})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
+        Columnas.Add(New Core.Forms.Controles.CaptureGrid.Columna With {.Texto = "", .Alineación = Core.Forms.Controles.CaptureGrid.Columna.AlineaciónColumnaEnum.Derecha, .Formato = ""})
 
         ctrGridDetalle.InicializaColumnas(Columnas)
 
-        For Each Columna As Controles.CaptureGrid.Columna In Columnas
+        For Each Columna As Core.Forms.Controles.CaptureGrid.Columna In Columnas
             ' Columns hidden from the grid get no menu entry and cannot be switched on by the
             ' user.
             If Columna.ShowInGrid Then

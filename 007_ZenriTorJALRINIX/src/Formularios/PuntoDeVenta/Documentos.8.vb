@@ -293,9 +293,9 @@ Namespace Formularios.PuntoDeVenta
         End Sub
 
         Private Sub objBuscarPorCódigo_TextChanged(sender As Object, e As EventArgs)
-            ' Text changes made while the field's parent lacks focus are ignored, so programmatic
+            ' Text changes made while the field lacks focus are ignored, so programmatic
             ' text updates do not start a search.
-            If sender Is objBuscarPorCódigo AndAlso Not sender.Parent.Focused Then
+            If sender Is objBuscarPorCódigo AndAlso Not sender.Focused Then
                 Exit Sub
             End If
 

@@ -298,9 +298,10 @@ Partial Public Class Documentos
             Return ctrFormDesignPanel
         End Get
     End Property
-    Private ReadOnly Property ctrPanelCapturaLeft As PanelEx
+    ''' <summary>El renglón de captura bajo la lista (Utilidad, Pago recibido, Nota, Precio, Pagará, Total, y=546): la lista llega hasta él.</summary>
+    Private ReadOnly Property ctrPanelCapturaLeft As LabelX
         Get
-            Return ctrPanelWorkAreaCostos
+            Return ctrLabelUtilidad
         End Get
     End Property
     Private ReadOnly Property __lblFechaHora As FlashLabelX
@@ -846,6 +847,26 @@ Partial Public Class Documentos
             Return ItemSuelto("tlbCliente")
         End Get
     End Property
+    Private ReadOnly Property ctxAlineadoPorPantalla As ButtonItem
+        Get
+            Return ItemSuelto("ctxAlineadoPorPantalla")
+        End Get
+    End Property
+    Private ReadOnly Property ctxAlineadoHaciaArriba As ButtonItem
+        Get
+            Return ItemSuelto("ctxAlineadoHaciaArriba")
+        End Get
+    End Property
+    Private ReadOnly Property ctxAlineadoHaciaAbajo As ButtonItem
+        Get
+            Return ItemSuelto("ctxAlineadoHaciaAbajo")
+        End Get
+    End Property
+    Private ReadOnly Property __btnCerrar As ButtonX
+        Get
+            Return ctrButtonCancelar
+        End Get
+    End Property
 #End Region
 
     ''' <summary>
@@ -879,6 +900,11 @@ Partial Public Class Documentos
         AddHandler ctrBackgroundWorkerReportes.DoWork, AddressOf DoWork
         AddHandler ctrBackgroundWorkerReportes.RunWorkerCompleted, AddressOf bgwWorker_RunWorkerCompleted
         AddHandler ctrInputCliente.RegistroChanged, AddressOf txtArtículo_RegistroSeleccionado
+        ' Enter con un código (o F6 con la caja vacía) busca el artículo: Documentos.8.vb.
+        AddHandler ctrInputCliente.IniciarBúsqueda, Sub(Caja) objBuscarPorCódigo_TextChanged(Caja, EventArgs.Empty)
+        AddHandler ctrInputCliente.ButtonCustomClick, AddressOf objBuscarPorCódigo_TextChanged
+        AddHandler ctrInputCliente.GotFocus, AddressOf objBuscarPorCódigo_GotFocus
+        AddHandler ctrInputCliente.LostFocus, AddressOf objBuscarPorCódigo_LostFocus
         AddHandler ctrButtonCobrar.Click, AddressOf ToolStripButtonAcciones_Click
         AddHandler ctrButtonAceptar.Click, AddressOf ToolStripButtonAcciones_Click
         AddHandler ctrButtonCancelar.Click, AddressOf ToolStripButtonAcciones_Click

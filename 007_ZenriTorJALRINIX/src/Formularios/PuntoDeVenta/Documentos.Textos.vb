@@ -25,8 +25,15 @@ Partial Public Class Documentos
     Private FolioFactura As String = ""
     ''' <summary>El nombre del ticket (NombreTicket), vacío mientras nadie lo nombra.</summary>
     Private Referencia As String = ""
-    ''' <summary>Cuándo empezó el ticket: el día al que se graba.</summary>
-    Private FechaHora As Date = Now
+    ''' <summary>Cuándo empezó el ticket: el día al que se graba (la fecha de trabajo que vigila el reloj de Documentos.6.vb).</summary>
+    Private Property FechaHora As Date
+        Get
+            Return _FechaDeTrabajo
+        End Get
+        Set(value As Date)
+            _FechaDeTrabajo = value
+        End Set
+    End Property
 
     Private ReadOnly Property Actual As Clientes.Registro
         Get
@@ -223,11 +230,11 @@ Partial Public Class Documentos
     Private Const NoSePuedeAbrirLaVentana As String = "No se puede abrir la ventana"
     Private Const MensajeVentaSinGuardar As String = "La venta no se ha guardado. ¿Desea salir?"
     Private Const ErrorAlLeerTicketsEnMemoria As String = "Error al leer los tickets en memoria"
-    ''' <summary>Carpeta del registro de Windows (bajo Aplicación.RegistroWindows.Path) del punto de venta.</summary>
-    Private Const RegistroEstatico As String = "\Punto de Venta"
-    Private Const DirectorioRestaurantes As String = "\Restaurantes"
-    ''' <summary>Valores del registro de Windows de la máquina: la caja, los puertos, las carpetas.</summary>
-    Private Const RegistroUsuarios As String = "Caja"
+    ''' <summary>Carpeta del registro de Windows (bajo Aplicación.RegistroWindows.Path) del punto de venta, la que escriben Parámetros y Cancelación.</summary>
+    Private Const RegistroEstatico As String = "Punto de Venta"
+    Private Const DirectorioRestaurantes As String = "Restaurantes"
+    ''' <summary>Valores del registro de Windows de la máquina: la caja, los puertos, las impresoras (los nombres que graba PVTACFGPAR).</summary>
+    Private Const RegistroUsuarios As String = "NombreCaja"
     Private Const PuertoDeCorteDeCaja As String = "PuertoCorteDeCaja"
     Private Const PuertoDeCorteDeCajaPorDefecto As String = "LPT1"
     Private Const PuertoDeAlturaDelDisplay As String = "AlturaDisplay"
@@ -716,6 +723,35 @@ Partial Public Class Documentos
         objTipoDocumento = Movimiento
     End Sub
 #End Region
+
+    ''' <summary>WHERE de los tickets en espera de la sucursal y la caja (pvtatem).</summary>
+    Private Const WhereTemporalesSucursal As String = "pvtem_suc='"
+    Private Const WhereTemporalesTienda As String = "' AND pvtem_caj='"
+    Private Const WhereTemporalesFin As String = "'"
+
+    ''' <summary>
+    ''' Guarda el ticket en captura como ticket en espera (pvtatem: sucursal, caja, nombre y los renglones en XML, como
+    ''' los escribe ObtenerDatosXML). False si no se pudo (el cierre se cancela).
+    ''' </summary>
+    Private Function GuardaTicketTemporal() As Boolean
+        Try
+            Dim Temporal As New Database.Módulos.PuntoDeVenta.Temporales.Registro
+            Temporal.Sucursal = Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código
+            Temporal.Caja = Caja
+            Temporal.Nombre = If(Referencia = "", FolioRemisión, Referencia)
+            Temporal.Información = ObtenerDatosXML().ToString
+            Temporal.AddRecord()
+            Return True
+        Catch ex As Exception
+            Módulos.Mensajes.Show(ex.Message, Me, ErrorAlLeerTicketsEnMemoria, True)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>El reporte del ticket: su impresión (Documentos.11.vb).</summary>
+    Private Sub GenerarReporteTickets()
+        ImprimirTicket()
+    End Sub
 
 #Region "Acciones especiales (las que el usuario tiene negadas)"
     Private Const AccionEsp_PuntoDeVenta_Documentos_VentanaPrevio As String = "VentanaPrevio"
