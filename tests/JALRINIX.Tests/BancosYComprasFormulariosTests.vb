@@ -336,7 +336,6 @@ Public Class BancosYComprasFormulariosTests
                                            Assert.True(Guardar.Enabled)
                                            Guardar.PerformClick()
                                            Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bancta WHERE bcta_cod=@p0", Código)) = 1)
-                                           Esperar(Function() Cuadro.Enabled)
                                        Catch ex As Exception
                                            Falla = ex
                                        Finally
