@@ -188,8 +188,10 @@ Public Class BancosYComprasFormulariosTests
                                           Next
                                       End Sub
             AddHandler Reloj.Tick, Sub()
+                                       ' Hasta que la pantalla esté abierta (su construcción puede tardar más que un tic).
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Acreedores).SingleOrDefault()
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
                                        Reloj.Stop()
-                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Acreedores).Single()
                                        Try
                                            Esperar(Function() CType(CampoAcreedores(Pantalla, "_ctrCódigo"), Control).Enabled)
                                            Pasos(Pantalla)
@@ -316,8 +318,10 @@ Public Class BancosYComprasFormulariosTests
                                           Next
                                       End Sub
             AddHandler Reloj.Tick, Sub()
+                                       ' Hasta que la pantalla esté abierta (su construcción puede tardar más que un tic).
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas).SingleOrDefault()
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
                                        Reloj.Stop()
-                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas).Single()
                                        Try
                                            Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
                                            Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
@@ -364,5 +368,73 @@ Public Class BancosYComprasFormulariosTests
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) BotonesDe(C)))
     End Function
 
+    ''' <summary>
+    ''' COMDOC desde su entrada del menú (modal): tras la carga se captura el encabezado (tipo COMPRA, folio,
+    ''' proveedor, fecha y totales) y Guardar de la barra lo graba por el trabajo de fondo: comdoc con subtotal,
+    ''' impuesto, total y saldo (= total). Los avisos modales de la carga se cierran.
+    ''' </summary>
+    <Fact>
+    Public Sub LosDocumentosDeComprasGuardanElEncabezadoConSusTotales()
+        ' Sin folios de compras tipo 1, el documento se graba con el folio tecleado (y deja el siguiente en folios).
+        Ejecutar("DELETE FROM comdoc WHERE cdoc_pro='T7CD'")
+        Ejecutar("DELETE FROM compro WHERE cpro_cod='T7CD'")
+        Ejecutar("DELETE FROM folios WHERE fol_mod='COMPRAS' AND fol_mov=1 AND fol_sig LIKE 'T7CD%'")
+        Dim Proveedor As New ZenriTor.JALRINIX.Database.Módulos.Compras.Proveedores.Registro With {.Código = "T7CD", .NombreFiscal = "PROVEEDOR T7CD", .RFC = "XAXX010101000", .DíasDeCrédito = 30}
+        Assert.Equal(1, Proveedor.AddRecord())
+        Dim Tipos As New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Movimientos.Colección
+        Tipos.FillRecords()
+        Dim Compra = Tipos.Single(Function(t) t.Código = 1)
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+        Dim Falla As Exception = Nothing
+        Dim Avisos As New List(Of String)
+        Dim Listo As Boolean = False
+        Using Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Compras.Documentos)
+                                              If Pantalla IsNot Nothing AndAlso Not Listo AndAlso Pantalla.Visible AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
+                                                  Listo = True
+                                                  Cerrador.Stop()
+                                                  Try
+                                                      Dim Tipo = Control(Pantalla, "ctrComboTipo")
+                                                      Tipo.Items.Add(Compra)
+                                                      Tipo.SelectedItem = Compra
+                                                      Control(Pantalla, "ctrTextFolio").Text = "T7CD1"
+                                                      Control(Pantalla, "ctrTextProveedoresNo").RegistroSeleccionado = Proveedor
+                                                      Control(Pantalla, "ctrDateFecha").Value = New Date(2026, 12, 1)
+                                                      Control(Pantalla, "ctrNumberSubtotal").Value = 100.0
+                                                      Control(Pantalla, "ctrNumberImpuesto").Value = 16.0
+                                                      Control(Pantalla, "ctrNumberTotal").Value = 116.0
+                                                      Dim Guardar = Control(Pantalla, "ctrToolItemSave")
+                                                      Guardar.Enabled = True
+                                                      Guardar.RaiseClick()
+                                                      Esperar(Function() Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                                                  Catch ex As Exception
+                                                      Falla = ex
+                                                  End Try
+                                                  Pantalla.Dispose()
+                                                  Cerrador.Start()
+                                              ElseIf Pantalla Is Nothing AndAlso Ventana.Modal Then
+                                                  Avisos.Add(Textos(Ventana))
+                                                  Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            Cerrador.Start()
+            Aplicaciones.EjecutaAplicación("COMDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message & " | avisos: " & String.Join(" / ", Avisos), Falla)
+        Assert.True(Listo, "avisos: " & String.Join(" / ", Avisos))
+        Assert.Equal("T7CD", Ejecutar("SELECT cdoc_pro FROM comdoc WHERE cdoc_suc='01' AND cdoc_tip=1 AND cdoc_fol='T7CD1'"))
+        Assert.Equal(116D, CDec(Ejecutar("SELECT cdoc_tot FROM comdoc WHERE cdoc_fol='T7CD1'")))
+        Assert.Equal(16D, CDec(Ejecutar("SELECT cdoc_imp FROM comdoc WHERE cdoc_fol='T7CD1'")))
+        Assert.Equal(100D, CDec(Ejecutar("SELECT cdoc_sub FROM comdoc WHERE cdoc_fol='T7CD1'")))
+        Assert.Equal(116D, CDec(Ejecutar("SELECT cdoc_sal FROM comdoc WHERE cdoc_fol='T7CD1'")))
+        Ejecutar("DELETE FROM folios WHERE fol_mod='COMPRAS' AND fol_mov=1 AND fol_sig LIKE 'T7CD%'")
+    End Sub
 
 End Class

@@ -26,6 +26,10 @@ Public Class UsuariosFormulariosTests
     End Class
 
     Public Sub New()
+        ' My.Application.MainForm es la primera ventana abierta: se cierran los globos de aviso que otras pruebas dejaron.
+        For Each Globo In Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType.Name = "BalloonWindow").ToList
+            Globo.Dispose()
+        Next
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}

@@ -13,6 +13,7 @@ Public Class ConsultasGrid
         Public Enum SpecialColumnType As Integer
             Etiqueta = 0
             CheckBox = 1
+            Text = Etiqueta : Generico = Etiqueta ' Conteos (007): the count windows' plain text columns
         End Enum
 
 #Region "Properties"

@@ -21,6 +21,7 @@ Public Class ShadowPanel
         Efecto6 = Sombra ' Cooperativas 2 (007)
         ConRayos = Sombra ' Números de serie (007)
         Hundido = Sombra ' Artículos (007)
+        Principal = Sombra ' Movimientos de inventario (007)
         Acentuado = Sombra : Centerlight = Brillo : Create3d = Sombra : InferiorIzquierda = Sombra : Cóncavo = Sombra : Línea = Sombra : NNegative = Sombra : Ninguno = Sombra : Out = Sombra : Simple = Sombra ' Filtros (007)
         Radial = Sombra : Smooth = Sombra : Efecto3D = Sombra : Aplastar = Sombra : InvertCentral = Sombra : Moderno = Sombra ' Reportes y Consultas (007)
         BajoRelieve = Sombra : LadoDerecho = Sombra : Raised = Sombra : Resaltar = Brillo : Suave = Sombra : Tipo5 = Sombra : ShadowVertical = Sombra : Invertido = Sombra : ShadowCenter = Sombra ' Inventarios (007)
@@ -40,6 +41,7 @@ Public Class ShadowPanel
         Curveado = Sombra ' ParaCopiar (007, start chain)
         Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra : ShadowOnt = Sombra : DropShadow = Sombra : CuadroRedondo = Sombra ' Cooperativas, WhatsApp y SAT (007)
         Elevacion = Sombra ' Historial (007)
+        Ripple = Sombra ' Transacciones (007)
     End Enum
 
     Private _Efecto As TipoEfectosEnum = TipoEfectosEnum.Sombra

@@ -28,6 +28,7 @@ Public Class CatalogForm
         NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Generales cuarto (007): Sucursales
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
+        Show = Añadir ' Compras Documentos (007): the serial-number capture .4 opens
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
         Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
@@ -43,11 +44,14 @@ Public Class CatalogForm
         Inicial = Ninguna : Cambios = Modificar : SeleccionandoDocumento = DatabaseList ' ClientesResumido (007): Form_Shown tests SeleccionandoDocumento apart from Inicial, Nuevo, Cambios and Eliminar
         Actualizar_Registro = Modificar : Agregar_Registro = Añadir : Eliminar_Registro = Eliminar : actualizando = Modificar ' Cooperativas, WhatsApp y SAT (007)
         Leer = Visualizar : Add_New_Record = Añadir : Update_Current_Record = Modificar : Visualizar_Registro = DatabaseList : NoAcción = Ninguna ' Artículos (007); NoAcción: Cooperativas CambioDePrecios: Visualizar_Registro (the list from the menu) is tested apart from Visualizar/Buscar
+        Comentario = Añadir ' Movimientos de inventario (007): a line's comment is written (added) in NPCOMENTARIOS
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
         Guardar = Añadir : CreatingDataBase = Añadir : UpdatingDataBase = Modificar : DeletingDataBase = Eliminar : Inicializando = Ninguna ' Cuentas (007): Cuentas.vb's add action is Guardar (its Nuevo is the menu's Añadir)
         View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
         Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
         SólamenteConsultas = Visualizar ' Historial (007): the customer history only reads
+        Posición = Modificar : Mover = DatabaseList ' Transacciones (007): a fisherman found (Posición) or moved to; both distinct from Buscando
+        Seleccionar = Visualizar : Inserción = Añadir ' Conteos y parámetros especiales (007): the count detail only reads; Inserción is the special parameters' add
     End Enum
 
     ''' <summary>
@@ -127,6 +131,9 @@ Public Class CatalogForm
         LimpiarInterfaz = Ninguna : NingunaAcción = Ninguna : Navegando = Capturando1 : SeleccionandoRegistro = Capturando1 : CapturandoInformación = Mostrando + 1 : EjecutandoAcción = Mostrando + 8 : DatosCargados = Mostrando + 8 ' Proveedores (007): clear (= Inicio), waiting for a code (= Edición of .8), capturing (= Nuevo of .8), a supplier shown
         EditarDetalle = Capturando3 : Captura = Capturando4 : Navegacion = Capturando5 : ConsultaEspecial = Capturando6 ' Bancos Documentos (007): account, folio, capture and shown steps of Comandos (.3), distinct from its None/Agregar/Editar
         Vacio = Ninguna : VisualizarRegistro = Mostrando + 10 : SelectReady = Mostrando + 10 : ActualizandoRegistro = Capturando4 : SearchReady = Capturando4 : CancelReady = Capturando1 : EditReady = Capturando6 : ManualReady = Mostrando + 11 : Seleccionar = Mostrando + 12 ' Artículos (007): wait for a code (= Visualizar of .3), reset (= Inicial), edit (= Modificar), a record shown; typed code and pick-for-caller apart
+        _5_Modificar_Registro = Capturando1 : ModoEscritura = Capturando1 : ModoEdicion = Capturando1 : _12_Consultar_Registro = Capturando4 : ModoLectura = Capturando4 : BusquedaFolio = Mostrando + 1 : ActualizarGrid = Mostrando + 13 : BaseDeDatos = Mostrando + 14 ' Movimientos de inventario (007): capturing lines (= Editar of .3), a movement shown, waiting for a folio (= Nuevo of .3), grid refresh and save steps of .3
+        Explorador = Mostrando + 1 ' Transacciones (007): waiting for a fisherman's code (= Nuevo of .4), distinct from Edición and Ninguna
+        [Default] = Ninguna : Add = Capturando2 : Modifying = Capturando7 : New_ = Capturando7 : Procesar = Capturando8 : ModifyItem = Capturando9 : AddItem = Capturando10 : Inserción = Capturando10 : Read = Mostrando + 15 : ShowProperties = Mostrando + 15 : ConsultaInicial = Mostrando + 15 ' Compras Documentos (007): .4's steps by .3's (type = Consultar, supplier = Editar/Modify, folio = Eliminar, lines = Cancelar/Guardar), a document shown
     End Enum
 
     ''' <summary>

@@ -114,6 +114,7 @@ Namespace Módulos
             No_Recalcular = 0
             Si_Costo_Cambia
             Si_Costo_Es_Superior
+            Ninguno = No_Recalcular ' Movimientos de inventario (007)
         End Enum
 
         Enum TipoMargenEnum

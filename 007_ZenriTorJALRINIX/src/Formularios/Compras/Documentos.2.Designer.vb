@@ -20,7 +20,7 @@ Namespace Formularios.Compras
         Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
         Friend WithEvents ctrFecha As DevComponents.Editors.DateTimeAdv.DateTimeInput
         Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
-        Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+        Friend WithEvents LabelX4 As Core.Forms.Controles.FlashLabelX
         Friend WithEvents ctrNombreProveedor As DevComponents.DotNetBar.Controls.TextBoxX
         Friend WithEvents ctrTipo As Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX

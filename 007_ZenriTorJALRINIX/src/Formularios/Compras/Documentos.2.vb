@@ -27,6 +27,7 @@ Namespace Formularios.Compras
 
             ' Llamada necesaria para el diseñador.
             InitializeComponent()
+            UneControles()
 
             ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
             MyBase.InicializaControles()

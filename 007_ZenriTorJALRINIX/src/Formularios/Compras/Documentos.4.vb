@@ -1,6 +1,8 @@
 Imports ZenriTor.Core
 Imports ZenriTor.Core.Forms
 Imports ZenriTor.Core.Database
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 Imports ZenriTor.JALRINIX.Módulos
 Imports DevComponents.DotNetBar

@@ -45,7 +45,7 @@ Partial Public Class Documentos
                     TipoReporte = 4
             End Select
 
-            Entidad = CType(Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.COMDOC, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.NumeroExacto,
+            Entidad = CType(Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.COMDOC, ZenriTor.Core.Database.Enumeraciones.ModificadoresSqlEnum.NumeroExacto,
                  a.ag.hxf, TipoReporte, cbxFromBtn.RegistroSeleccionado.Código, False), Database.Módulos.Compras.Documentos.Registro)
 #End Region
 
@@ -73,13 +73,13 @@ Partial Public Class Documentos
 
         Else
 
-            Aplicaciones.EjecutaAplicación(Etiqueta, a.ag.hen, Me, DatabaseAcciónEnum.Ninguno, False, Nothing)
+            Módulos.Aplicaciones.EjecutaAplicación(Etiqueta, a.ag.hen, Me, DatabaseAcciónEnum.Ninguno, False, Nothing)
 
         End If
     End Sub
 
     Private Sub Formulario_ToolBarItemActionChange(Optional Enabled As Boolean = True, Optional Close As Boolean = True, Optional New1 As Boolean = True,
-            Optional Edit As Boolean = True, Optional Delete As Boolean = True, Optional Search As Boolean = True, Optional Print As Boolean = True) Handles Me.ToolBarItemActionChange
+            Optional Edit As Boolean = True, Optional Delete As Boolean = True, Optional Search As Boolean = True, Optional Print As Boolean = True)
         ctrToolItemSave.Enabled = Enabled
         ctrContextItemSave.Enabled = ctrToolItemSave.Enabled
 
@@ -144,7 +144,7 @@ Partial Public Class Documentos
                             ' For a modifiable article, the Tag takes the value returned by the
                             ' application. The duplicate lookup below matches on this Tag, so the
                             ' same article with a different description counts as a separate row.
-                            txtDescripciónBtn.Tag = Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.MERMAT, a.ag.isw, Me, DatabaseAcciónEnum.Consultar, False, New Aplicaciones.Referencias With {.Objeto = txtDescripciónBtn.Tag, .ObjetoAdicional = 1000, .Nombre = .Nombre})
+                            txtDescripciónBtn.Tag = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.MERMAT, a.ag.isw, Me, DatabaseAcciónEnum.Consultar, False, New Módulos.Aplicaciones.Referencias With {.Objeto = txtDescripciónBtn.Tag, .ObjetoAdicional = 1000, .Nombre = .Nombre})
                         End If
 
                         Dim Node As Node = Nothing

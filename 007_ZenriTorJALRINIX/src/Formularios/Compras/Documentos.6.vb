@@ -58,7 +58,7 @@ Namespace Formularios.Compras
 
                 'Obtener Registro
                 objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.COMDOC, Core.Database.Enumeraciones.ModificadoresSqlEnum.Todos,
-                                                             Compras.NotaDeCompra.Modificadores, CInt(cmbAlmacén.SelectedItem.Identificador), CStr(cmbProveedor.RegistroSeleccionado.Identificador), False), 
+                                                             Compras.Documentos.Modificadores, CInt(cmbAlmacén.SelectedItem.Identificador), CStr(cmbProveedor.RegistroSeleccionado.Identificador), False), 
                                     ZenriTor.JALRINIX.Database.Módulos.Compras.Documentos.Registro)
 
                 'Validar 

@@ -2,6 +2,8 @@ Imports System.ComponentModel
 Imports DevComponents.AdvTree
 Imports MySql.Data.MySqlClient
 Imports ZenriTor.Core.Database
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.Aplicaciones
@@ -48,7 +50,7 @@ Partial Public Class Documentos
                         ' no balance and are saved with Saldo 0.
                         .Saldo = CType(ctrNumberTotal.Value, Decimal)
 
-                        If ctrComboTipo.SelectedItem.TipoMovimiento = Enumeraciones.TipoMovimientosEnum.Ninguno Then
+                        If ctrComboTipo.SelectedItem.Tipo = Enumeraciones.TipoMovimientosEnum.Ninguno Then
                             .Saldo = 0D
                         End If
 
@@ -119,8 +121,8 @@ Partial Public Class Documentos
 
                     ' RunWorkerAsync throws when the worker is already running, so it is only
                     ' called while the worker is idle.
-                    If Not BackgroundWorker.IsBusy Then
-                        BackgroundWorker.RunWorkerAsync(objArgumentos)
+                    If Not ctrBackgroundWorker.IsBusy Then
+                        ctrBackgroundWorker.RunWorkerAsync(objArgumentos)
                     End If
 
                 Case sender Is ctrToolItemExit
@@ -136,7 +138,7 @@ Partial Public Class Documentos
                     ' application returns something different.
                     Dim strComentarios As String = My.Resources.Helps.HelpDeskDefault
 
-                    strComentarios = CStr(EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPCOMENTARIOS, My.Resources.Helps.FormularioPrincipal_Documentos_Renglones_Renglón,
+                    strComentarios = CStr(EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPCOMENTARIOS, My.Resources.Helps.FormularioPrincipal_Documentos_Renglones_Renglón,
                                                      Me, CType(3, DatabaseAcciónEnum),
                                                      False, New Referencias() With {.Objeto = My.Resources.Helps.HelpDeskDefault,
                                                                                     .ObjetoAdicional = 1000,
@@ -162,7 +164,7 @@ Partial Public Class Documentos
                     ctrSiguienteControl.Focus()
 
                 Case sender Is ctrToolItemDelete
-                    If ctrComboTipo.SelectedItem.TipoMovimiento <> Enumeraciones.TipoMovimientosEnum.Ninguno Then
+                    If ctrComboTipo.SelectedItem.Tipo <> Enumeraciones.TipoMovimientosEnum.Ninguno Then
                         ' For types whose movement is not Ninguno, Saldo starts equal to Total.
                         ' Any difference means a payment was applied, so cancelling is refused.
                         If objRegistro.Total <> objRegistro.Saldo Then
@@ -181,8 +183,8 @@ Partial Public Class Documentos
                             .Operación = Clases.BackgroundWorker.OperacionesEnum.EliminandoInformación
                        }
 
-                        If Not BackgroundWorker.IsBusy Then
-                            BackgroundWorker.RunWorkerAsync(objArgumentos)
+                        If Not ctrBackgroundWorker.IsBusy Then
+                            ctrBackgroundWorker.RunWorkerAsync(objArgumentos)
                         End If
 
                     End If

@@ -3,6 +3,8 @@ Imports DevComponents.DotNetBar
 Imports DevComponents.DotNetBar.Controls
 Imports MySql.Data.MySqlClient
 Imports ZenriTor.Core.Database
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras.Documentos
 Imports ZenriTor.JALRINIX.Database.Módulos.Configuración
@@ -90,7 +92,7 @@ Namespace Formularios.Compras
 
                         'Actualización de los costos en la ventana
                         For Each objNode In tvwRegistros.Nodes
-                            With DirectCast(objNode.Tag, Inventarios.Artículos.Registro)
+                            With DirectCast(objNode.Tag, Database.Módulos.Inventarios.Artículos.Registro)
                                 .UpdateCosto(tvwRegistros.GetColumnaValue(objNode, tctCostoUnitario))
                             End With
                         Next
@@ -99,7 +101,7 @@ Namespace Formularios.Compras
                         For Each objRenglon As Renglones.Registro In objRegistro.Renglones
                             ' Package costs are recalculated once per document line, keyed by each
                             ' line's article code.
-                            Inventarios.Artículos.Registro.RecalcularCostoPaquetes(NoFound, objRenglon.Artículo.Código)
+                            Database.Módulos.Inventarios.Artículos.Registro.RecalcularCostoPaquetes(NoFound, objRenglon.Artículo.Código)
                         Next
 
                         ' RecalcularPrecios is tested here as a Boolean, so any nonzero setting
@@ -111,20 +113,20 @@ Namespace Formularios.Compras
                                     ' Take a stored cost of 10. A grid cost of 12 recalculates in
                                     ' both modes. A grid cost of 8 recalculates only under
                                     ' Si_Costo_Cambia.
-                                    If tvwRegistros.GetColumnaValue(objNode, tctCostoUnitario) <> DirectCast(objNode.Tag, Inventarios.Artículos.Registro).Costo Then
-                                        Inventarios.Artículos.Registro.RecalcularPrecios(tvwRegistros.GetColumnaValue(objNode, tncArticuloCodigo))
+                                    If tvwRegistros.GetColumnaValue(objNode, tctCostoUnitario) <> DirectCast(objNode.Tag, Database.Módulos.Inventarios.Artículos.Registro).Costo Then
+                                        Database.Módulos.Inventarios.Artículos.Registro.RecalcularPrecios(tvwRegistros.GetColumnaValue(objNode, tncArticuloCodigo))
                                     End If
                                 ElseIf VariablesGlobales.EstructuraGlobal.RecalcularPrecios = Enumeraciones.RecalcularPreciosEnum.Si_Costo_Es_Superior Then
-                                    If tvwRegistros.GetColumnaValue(objNode, tctCostoUnitario) > DirectCast(objNode.Tag, Inventarios.Artículos.Registro).Costo Then
-                                        Inventarios.Artículos.Registro.RecalcularPrecios(tvwRegistros.GetColumnaValue(objNode, tncArticuloCodigo))
+                                    If tvwRegistros.GetColumnaValue(objNode, tctCostoUnitario) > DirectCast(objNode.Tag, Database.Módulos.Inventarios.Artículos.Registro).Costo Then
+                                        Database.Módulos.Inventarios.Artículos.Registro.RecalcularPrecios(tvwRegistros.GetColumnaValue(objNode, tncArticuloCodigo))
                                     End If
                                 End If
                             Next
                         End If
 
 
-                        ' A report value of 0 means the branch prints nothing after saving.
-                        If cmbSucursales.SelectedItem.iy_Reporte <> 0 Then
+                        ' A report value of 0 means the document type prints nothing after saving.
+                        If ctrComboTipo.SelectedItem.Reporte <> 0 Then
                             ChangeNotificación(MensajeGenerandoReporte)
                             'Impresión del reporte
 
@@ -140,7 +142,7 @@ Namespace Formularios.Compras
                             Dim sql As String = Renglones.Registro.GetSentenciaSelectForReports(param)
                             ' Int drops any fractional part of the report value before printing.
                             ' Serial numbers are always included.
-                            Reportes.Print(Int(cmbSucursales.SelectedItem.iy_Reporte), , Me, sql, , , , , New FiltrosReturn With {.IncluirNúmerosDeSerie = True})
+                            Módulos.Reportes.IniciaReporte(Int(ctrComboTipo.SelectedItem.Reporte), , Me, sql, , , , , New FiltrosReturn With {.IncluirNúmerosDeSerie = True})
 
                         End If
 

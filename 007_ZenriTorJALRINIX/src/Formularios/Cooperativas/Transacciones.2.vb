@@ -28,7 +28,7 @@ Partial Public Class Transacciones
 
     Public Sub New()
         ' Llamada necesaria para el diseñador.
-        InitializeComponent()
+        InitializeComponent() : UneControles()
 
         ' Inicializar los catálogos del formulario
         Me.InicializaControles()
@@ -40,7 +40,7 @@ Partial Public Class Transacciones
         ' The height is 95% of the working area of the screen holding the main form, rounded to
         ' Integer. For example, a 1040 px working area gives 988 px. The width keeps its designer
         ' value.
-        Dim intHeight As Integer = Screen.FromControl(frmPrincipal).WorkingArea.Height * 0.95
+        Dim intHeight As Integer = Screen.FromControl(Me).WorkingArea.Height * 0.95
         Me.Size = New Drawing.Size(intWidth, intHeight)
         Me.StartPosition = FormStartPosition.CenterScreen
 
@@ -122,8 +122,8 @@ Partial Public Class Transacciones
         Dim objArgumentos As New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.CargandoInformación}
         ' RunWorkerAsync throws if the worker is already running, so a request made while busy is
         ' dropped rather than queued.
-        If Not Me.BackgroundWorker.IsBusy Then
-            Me.BackgroundWorker.RunWorkerAsync(objArgumentos)
+        If Not Me.ctrBackgroundWorker.IsBusy Then
+            Me.ctrBackgroundWorker.RunWorkerAsync(objArgumentos)
         End If
     End Sub
 
@@ -150,8 +150,8 @@ Partial Public Class Transacciones
                     Me.treeConceptosRecepción.Nodes.Clear()
 
                     Dim objArgumentos As New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.OtrosUsos1}
-                    If Not Me.BackgroundWorker.IsBusy Then
-                        Me.BackgroundWorker.RunWorkerAsync(objArgumentos)
+                    If Not Me.ctrBackgroundWorker.IsBusy Then
+                        Me.ctrBackgroundWorker.RunWorkerAsync(objArgumentos)
                     End If
 
                 Case Me.treeConceptosRecepción Is Me.ActiveControl
@@ -168,7 +168,7 @@ Partial Public Class Transacciones
     Private Sub CerrandoVentana(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A running background load keeps the form open; the close request is simply refused until
         ' the worker finishes.
-        If Me.BackgroundWorker.IsBusy Then
+        If Me.ctrBackgroundWorker.IsBusy Then
             e.Cancel = True
             Exit Sub
         End If

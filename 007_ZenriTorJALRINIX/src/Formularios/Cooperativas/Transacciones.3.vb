@@ -9,6 +9,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
 Imports DevComponents.DotNetBar.Controls
 Imports ZenriTor.Core.Forms.Controles
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 
 Namespace Formularios.Cooperativas
 Partial Public Class Transacciones
@@ -30,7 +31,9 @@ Partial Public Class Transacciones
         Return Convert.ToString(valor).Replace("\", "\\").Replace("'", "''")
     End Function
 
+#If False Then ' Transacciones (007): repite el objRegistro de .2 (una copia)
     Public Overridable Property objRegistro As Database.Módulos.Cooperativas.Pescadores.Registro
+#End If
 
     ''' <summary>
     ''' Every flag defaults to True. A hidden toolbar item always stays disabled whatever flag is
@@ -453,7 +456,7 @@ Partial Public Class Transacciones
                         ' Sales shown are the saved, non-deleted sale documents of the working
                         ' branch for the member's customer code, with no destination branch.
                         ' BETWEEN includes both ends of the date range.
-                        .FillRecords(New Parámetros With {.Where = Database.Tablas.Ventas.Documentos.Fields.Sucursal.ToString & "=" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & " AND " & Database.Tablas.Ventas.Documentos.Fields.Tipo.ToString & "=" & CInt(Database.Módulos.TipoDocumento.Venta) & " AND " & Database.Tablas.Ventas.Documentos.Fields.Estatus.ToString & "=" & CInt(Database.Módulos.Estatus.Guardado) & " AND " & Database.Tablas.Ventas.Documentos.Fields.Fecha.ToString & " BETWEEN '" & Format(Me.ctrFooterSaleDateBefore.Value, Constantes.FormatoFechaHora) & "' AND '" & Format(Me.ctrFooterSaleDateAfter.Value, Constantes.FormatoFechaHora) & "' AND " & Database.Tablas.Ventas.Documentos.Fields.Cliente.ToString & "='" & TextoSql(objRegistro.Cliente.Código) & "' AND " & Database.Tablas.Ventas.Documentos.Fields.Eliminado.ToString & "=" & Constantes.EstatusActivo & Constantes.SqlAnd & Database.Tablas.Ventas.Documentos.Fields.IdSucursalDestino.ToString & " IS NULL", .OrderBy = Database.Tablas.Ventas.Documentos.Fields.Fecha.ToString}, True, False, False)
+                        .FillRecords(New Parámetros With {.Where = Database.Tablas.Ventas.Documentos.Fields.Sucursal.ToString & "=" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & " AND " & Database.Tablas.Ventas.Documentos.Fields.Tipo.ToString & "=" & CInt(Database.Módulos.TipoDocumento.Venta) & " AND " & Database.Tablas.Ventas.Documentos.Fields.Estatus.ToString & "=" & CInt(Database.Módulos.EstatusDocumento.Guardado) & " AND " & Database.Tablas.Ventas.Documentos.Fields.Fecha.ToString & " BETWEEN '" & Format(Me.ctrFooterSaleDateBefore.Value, Constantes.FormatoFechaHora) & "' AND '" & Format(Me.ctrFooterSaleDateAfter.Value, Constantes.FormatoFechaHora) & "' AND " & Database.Tablas.Ventas.Documentos.Fields.Cliente.ToString & "='" & TextoSql(objRegistro.Cliente.Código) & "' AND " & Database.Tablas.Ventas.Documentos.Fields.Eliminado.ToString & "=" & Constantes.EstatusActivo & Constantes.SqlAnd & Database.Tablas.Ventas.Documentos.Fields.IdSucursalDestino.ToString & " IS NULL", .OrderBy = Database.Tablas.Ventas.Documentos.Fields.Fecha.ToString}, True, False, False)
 
                     End With
 
@@ -461,7 +464,7 @@ Partial Public Class Transacciones
                     With objCompras
 
                         ' Same filter on purchases, using the member's supplier code.
-                        .FillRecords(New Parámetros With {.Where = Database.Tablas.Compras.Documentos.Fields.Sucursal.ToString & "=" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & " AND " & Database.Tablas.Compras.Documentos.Fields.Tipo.ToString & "=" & CInt(Database.Módulos.TipoDocumento.Compra) & " AND " & Database.Tablas.Compras.Documentos.Fields.Estatus.ToString & "=" & CInt(Database.Módulos.Estatus.Guardado) & " AND " & Database.Tablas.Compras.Documentos.Fields.Fecha.ToString & " BETWEEN '" & Format(Me.ctrFooterSaleDateBefore.Value, Constantes.FormatoFechaHora) & "' AND '" & Format(Me.ctrFooterSaleDateAfter.Value, Constantes.FormatoFechaHora) & "' AND " & Database.Tablas.Compras.Documentos.Fields.Proveedor.ToString & "='" & TextoSql(objRegistro.Proveedor.Código) & "' AND " & Database.Tablas.Compras.Documentos.Fields.Eliminado.ToString & "=" & Constantes.EstatusActivo & Constantes.SqlAnd & Database.Tablas.Compras.Documentos.Fields.IdSucursalDestino.ToString & " IS NULL", .OrderBy = Database.Tablas.Compras.Documentos.Fields.Fecha.ToString}, True)
+                        .FillRecords(New Parámetros With {.Where = Database.Tablas.Compras.Documentos.Fields.Sucursal.ToString & "=" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & " AND " & Database.Tablas.Compras.Documentos.Fields.Tipo.ToString & "=" & CInt(Database.Módulos.TipoDocumento.Compra) & " AND " & Database.Tablas.Compras.Documentos.Fields.Estatus.ToString & "=" & CInt(Database.Módulos.EstatusDocumento.Guardado) & " AND " & Database.Tablas.Compras.Documentos.Fields.Fecha.ToString & " BETWEEN '" & Format(Me.ctrFooterSaleDateBefore.Value, Constantes.FormatoFechaHora) & "' AND '" & Format(Me.ctrFooterSaleDateAfter.Value, Constantes.FormatoFechaHora) & "' AND " & Database.Tablas.Compras.Documentos.Fields.Proveedor.ToString & "='" & TextoSql(objRegistro.Proveedor.Código) & "' AND " & Database.Tablas.Compras.Documentos.Fields.Eliminado.ToString & "=" & Constantes.EstatusActivo & Constantes.SqlAnd & Database.Tablas.Compras.Documentos.Fields.IdSucursalDestino.ToString & " IS NULL", .OrderBy = Database.Tablas.Compras.Documentos.Fields.Fecha.ToString}, True)
 
                     End With
 
@@ -480,7 +483,7 @@ Partial Public Class Transacciones
                     ' Only a single matching row updates cxh. With zero or several rows it keeps
                     ' its earlier value.
                     If Not dtbDatos Is Nothing AndAlso dtbDatos.Rows.Count = 1 Then
-                        Me.cxh = dtbDatos(0).Item(Database.Tablas.Ventas.Clientes.Fields.Balance.ToString)
+                        Me.cxh = dtbDatos.Rows(0).Item(Database.Tablas.Ventas.Clientes.Fields.Balance.ToString)
                     End If
 
                     dtbDatos = Nothing
@@ -490,7 +493,7 @@ Partial Public Class Transacciones
                     If Not dtbDatos Is Nothing AndAlso dtbDatos.Rows.Count = 1 Then
                         ' The supplier balance is subtracted from whatever cxh holds at this
                         ' point.
-                        Me.cxh -= dtbDatos(0).Item(Database.Tablas.Compras.Proveedores.Fields.Balance.ToString)
+                        Me.cxh -= dtbDatos.Rows(0).Item(Database.Tablas.Compras.Proveedores.Fields.Balance.ToString)
                     End If
 
                     dtbDatos = Nothing

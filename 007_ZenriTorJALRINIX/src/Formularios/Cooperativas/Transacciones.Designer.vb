@@ -5,7 +5,7 @@ Partial Public Class Transacciones
     Inherits CatalogForm
 
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Transacciones))
         Me.Panel1 = New DevComponents.DotNetBar.PanelEx()

@@ -365,7 +365,7 @@ Public Class ConteosDetalle
                 Case EliminandoInformación
 
                     'Realizamos la petición de actualización de la información
-                    Argumentos.Resultado = JSON.SendPostRequest(New Uri(Host), ag.kfw & UUID & ag.ket & SucursalDeTrabajo.Código & ag.kfa & CStr(CódigoConteo) & ag.kfx & UUIDDetalle)
+                    Argumentos.Resultado = JSON.SendPostRequest(New Uri(Host), ag.kfw & UUID & ag.ket & EstructuraGlobal.SucursalDeTrabajo.Código & ag.kfa & CStr(CódigoConteo) & ag.kfx & UUIDDetalle)
 
                     'Validamos el resultado de la petición
                     If Argumentos.Resultado Is Nothing OrElse CallByName(Argumentos.Resultado(0)(ag.kew), ag.keq, CallType.Get).ToString = ag.hjr Then
@@ -378,7 +378,7 @@ Public Class ConteosDetalle
                 Case OtrosUsos1
 
                     'Realizamos la petición de actualización de la información
-                    Argumentos.Resultado = JSON.SendPostRequest(New Uri(Host), ag.kfu & UUID & ag.ket & SucursalDeTrabajo.Código & ag.kfa & CStr(CódigoConteo) & ag.kfv & CStr(FullReturn))
+                    Argumentos.Resultado = JSON.SendPostRequest(New Uri(Host), ag.kfu & UUID & ag.ket & EstructuraGlobal.SucursalDeTrabajo.Código & ag.kfa & CStr(CódigoConteo) & ag.kfv & CStr(FullReturn))
 
                     'Validamos el resultado de la petición
                     If Argumentos.Resultado Is Nothing OrElse CallByName(Argumentos.Resultado(0)(ag.kew), ag.keq, CallType.Get).ToString = ag.hjr Then

@@ -8,6 +8,7 @@ Imports DevComponents.DotNetBar
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database
 Imports ZenriTor.JALRINIX.Módulos.Constantes
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal
 Imports ZenriTor.JALRINIX.Database.Módulos.Generales
 Imports ZenriTor.JALRINIX.Database.Módulos

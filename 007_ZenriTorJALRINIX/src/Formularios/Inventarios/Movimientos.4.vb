@@ -95,7 +95,7 @@ Namespace Formularios.Inventarios
                                                                             .Objeto = Módulos.Constantes.All,
                                                                             .ObjetoAdicional = 1000,
                                                                             .Nombre = ctrGrid.GetColumnaValue(ctrGrid.SelectedNode, Database.Módulos.Inventarios.Documentos.Renglones.Registro.Columnas.Descripción)}))
-                    ChangeNotificación(Database.Módulos.Generales.Parámetros.Registro.Columnas.NotificaciónMovimientosCanceladSucursalPredeterminadaHigiene)
+                    ChangeNotificación(Módulos.Constantes.MensajeListo)
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
@@ -115,7 +115,7 @@ Namespace Formularios.Inventarios
                         Exit Sub
                     End If
                     ' Deletion runs only when the answer is Yes.
-                    Dim objResultado As Forms.Mensajes.ResultMessage = Módulos.Mensajes.ShowCancelarRegistro(Me, 0)
+                    Dim objResultado As Core.Forms.Mensaje.MensajeResultStruct = Módulos.Mensajes.ShowCancelarRegistro(Me, 0)
                     If objResultado.Resultado = Windows.Forms.DialogResult.Yes Then
                         BloquearControles(True)
                         ChangeProgresoControl(True, True)

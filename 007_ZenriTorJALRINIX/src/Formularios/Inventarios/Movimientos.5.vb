@@ -120,7 +120,7 @@ Namespace Formularios.Inventarios
 
                             ' Runs once per saved line, so an article on several lines is
                             ' recalculated once for each of them.
-                            Call Artículos.Registro.RecalcularCostoPaquetes("", renglón.Artículo)
+                            Call Database.Módulos.Inventarios.Artículos.Registro.RecalcularCostoPaquetes("", renglón.Artículo)
 
                         Next
 
@@ -138,18 +138,18 @@ Namespace Formularios.Inventarios
                                 If VariablesGlobales.EstructuraGlobal.RecalcularPrecios = RecalcularPreciosEnum.Si_Costo_Cambia Then
 
                                     'El costo es diferente.
-                                    If CDbl(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.CostoC)) <> CDbl(Decimal.Divide(CType(NodoX.Tag, Artículos.Registro).Costo, CType(NodoX.Tag, Artículos.Registro).FactorDeConversión)) Then
+                                    If CDbl(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.CostoC)) <> CDbl(Decimal.Divide(CType(NodoX.Tag, Database.Módulos.Inventarios.Artículos.Registro).Costo, CType(NodoX.Tag, Database.Módulos.Inventarios.Artículos.Registro).FactorDeConversión)) Then
 
-                                        Call Artículos.Registro.RecalcularPrecios(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.Artículo))
+                                        Call Database.Módulos.Inventarios.Artículos.Registro.RecalcularPrecios(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.Columnas.Artículo))
 
                                     End If
 
                                 ElseIf VariablesGlobales.EstructuraGlobal.RecalcularPrecios = RecalcularPreciosEnum.Si_Costo_Es_Superior Then
 
                                     'El costo es mayor.
-                                    If CDbl(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.CostoC)) > CDbl(Decimal.Divide(CType(NodoX.Tag, Artículos.Registro).Costo, CType(NodoX.Tag, Artículos.Registro).FactorDeConversión)) Then
+                                    If CDbl(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.CostoC)) > CDbl(Decimal.Divide(CType(NodoX.Tag, Database.Módulos.Inventarios.Artículos.Registro).Costo, CType(NodoX.Tag, Database.Módulos.Inventarios.Artículos.Registro).FactorDeConversión)) Then
 
-                                        Call Artículos.Registro.RecalcularPrecios(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.Artículo))
+                                        Call Database.Módulos.Inventarios.Artículos.Registro.RecalcularPrecios(Me.ctrGrd.GetColumnaValue(NodoX, Documentos.Renglones.Registro.Columnas.Artículo))
 
                                     End If
 
@@ -172,11 +172,11 @@ Namespace Formularios.Inventarios
                             ' Folio, each preceded by SearchColumn and closed by SearchRow.
                             objParámetros.Where = Me.ctrGrd.SearchColumn & objRegistro.Sucursal.Código & Me.ctrGrd.SearchColumn & objRegistro.Tipo.Código &
                                                   Me.ctrGrd.SearchColumn & objRegistro.Folio & Me.ctrGrd.SearchRow
-                            objParámetros.GroupBy = Documentos.Renglones.Registro.Artículo
-                            objParámetros.OrderBy = Documentos.Renglones.Registro.Artículo
+                            objParámetros.GroupBy = Documentos.Renglones.NombresCampos.GetArtículo
+                            objParámetros.OrderBy = Documentos.Renglones.NombresCampos.GetArtículo
                             Dim Tabla = Documentos.Renglones.Registro.GetSentenciaSelectForReports(objParámetros)
 
-                            Reportes.Render(Int(Me.CtrCmbSucursal.SelectedItem.Código), , Me, Tabla, , , , , New Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
+                            Módulos.Reportes.Render(Int(Me.CtrCmbSucursal.SelectedItem.Código), , Me, Tabla, , , , , New Aplicaciones.FiltrosReturn With {.IncluirNúmerosDeSerie = True})
 
                         End If
 
@@ -284,7 +284,7 @@ Namespace Formularios.Inventarios
                             Else
 
                                 ' Columns Folio and Nombre, 100 and 300 wide.
-                                Me.CtrTxtFolioEntrada.RenderSearchBox(objArgumentos.Resultado, New String() {Artículos.Registro.Folio, Artículos.Registro.Nombre},
+                                Me.CtrTxtFolioEntrada.RenderSearchBox(objArgumentos.Resultado, New String() {ColumnaFolio, ColumnaNombre},
                                                                       New Integer() {100, 300})
 
                             End If
@@ -294,7 +294,7 @@ Namespace Formularios.Inventarios
                             ' With an empty box, a Nothing result shows no search box.
                             If objArgumentos.Resultado IsNot Nothing Then
 
-                                Me.CtrTxtFolioEntrada.RenderSearchBox(objArgumentos.Resultado, New String() {Artículos.Registro.Folio, Artículos.Registro.Nombre},
+                                Me.CtrTxtFolioEntrada.RenderSearchBox(objArgumentos.Resultado, New String() {ColumnaFolio, ColumnaNombre},
                                                                       New Integer() {100, 300})
 
                             End If

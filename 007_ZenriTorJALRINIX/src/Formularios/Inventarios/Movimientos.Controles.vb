@@ -68,7 +68,7 @@ Namespace Formularios.Inventarios
         Friend WithEvents ctrDoubleInputImporte As DevComponents.Editors.DoubleInput
         Friend WithEvents ctrButtonAgregar As DevComponents.DotNetBar.ButtonX
         Friend WithEvents ctrBtnAgregarRenglón As DevComponents.DotNetBar.ButtonX
-        Friend WithEvents btnBuscarProveedor As DevComponents.DotNetBar.ButtonX
+        Friend WithEvents btnBuscarProveedor As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrBuscarProveedores As DevComponents.DotNetBar.ButtonX
         Friend WithEvents ctrGrid As ZenriTor.Core.Forms.Controles.CaptureGrid
         Friend WithEvents ctrGridDetalle As ZenriTor.Core.Forms.Controles.CaptureGrid
@@ -76,7 +76,7 @@ Namespace Formularios.Inventarios
         Friend WithEvents ctrAdvTree As ZenriTor.Core.Forms.Controles.CaptureGrid
         Friend WithEvents objDetalles As ZenriTor.Core.Forms.Controles.CaptureGrid
         Friend WithEvents FlashEstatus As ZenriTor.Core.Forms.Controles.FlashLabelX
-        Friend WithEvents ctrTextBoxError As DevComponents.DotNetBar.LabelX
+        Friend WithEvents ctrTextBoxError As DevComponents.Editors.DoubleInput
         Friend WithEvents ctrLabelErrorDiscontinuo As DevComponents.DotNetBar.LabelX
         Friend WithEvents ctrButtonSave As DevComponents.DotNetBar.ButtonX
         Friend WithEvents ctrButtonExit As DevComponents.DotNetBar.ButtonX
@@ -143,7 +143,7 @@ Namespace Formularios.Inventarios
             ctrAgregarComentario = ButtonX3
             ctrButtonAgregar = ButtonX3
             ctrBtnAgregarRenglón = ButtonX3
-            btnBuscarProveedor = ButtonX3
+            btnBuscarProveedor = stxtProveedor
             ctrBuscarProveedores = ButtonX3
             ctrCaptureGrid = grdMovimientos
             ctrGrid = grdMovimientos
@@ -154,8 +154,8 @@ Namespace Formularios.Inventarios
             ctrEstatus = ShadowTotal
             FlashEstatus = ShadowTotal
             ctrAyuda = LabelX12
-            ctrTextBoxError = LabelX12
-            ctrLabelErrorDiscontinuo = LabelX12
+            ctrTextBoxError = ntxtTipoCambio
+            ctrLabelErrorDiscontinuo = LabelX15
             ctrGuardar = btnDetalleMenosTodos
             ctrButtonSave = btnDetalleMenosTodos
             ctrCancelar = ButtonX2

@@ -24,7 +24,7 @@ Namespace Formularios.Inventarios
 
                 Case sender Is txtBuscarArtículo
                     If txtBuscarArtículo.RegistroSeleccionado IsNot Nothing AndAlso txtBuscarArtículo.RegistroSeleccionado.Código <> Constantes.ValorPredeterminadoBusquedas Then
-                        Dim objArtículo As Artículos.Registro = txtBuscarArtículo.RegistroSeleccionado
+                        Dim objArtículo As Database.Módulos.Inventarios.Artículos.Registro = txtBuscarArtículo.RegistroSeleccionado
                         If Not objArtículo.ControlDeExistencias Then
                             txtBuscarArtículo.Text = Constantes.ValorPredeterminadoBusquedas
                             txtBuscarArtículo.Focus()
@@ -153,7 +153,7 @@ Namespace Formularios.Inventarios
             Dim dblCantidadTotal As Double = CDbl(objDetalles.GetColumnaValue(Node, DB_CANTIDAD)) + Me.txtCantidad.Value
             Me.objDetalles.SelectedNode = Node
             Me.objDetalles.SetColumnaValue(DB_CANTIDAD, dblCantidadTotal)
-            Me.objDetalles.SetColumnaValue(Artículos.Registro.DB_TOTAL_COSTO, dblCantidadTotal * CDbl(objDetalles.GetColumnaValue(DB_COSTO)))
+            Me.objDetalles.SetColumnaValue(Database.Módulos.Inventarios.Artículos.Registro.DB_TOTAL_COSTO, dblCantidadTotal * CDbl(objDetalles.GetColumnaValue(DB_COSTO)))
 
             Me.objDetalles.SelectedNode.EnsureVisible()
 
@@ -230,7 +230,7 @@ Namespace Formularios.Inventarios
                             objListaDePrecios.Artículo = txtBuscarArtículo.RegistroSeleccionado.Código
                             ' Reverses the tax markup from the cost entry step, so the list stores
                             ' the price before tax. Example: 116 / (1 + 16 / 100) = 100.
-                            objListaDePrecios.Precio = txtPrecio.Value / (1 + (TasasDeImpuesto(CType(txtBuscarArtículo.RegistroSeleccionado, Artículos.Registro).ImpuestoDeVenta - 1).Factor / 100))
+                            objListaDePrecios.Precio = txtPrecio.Value / (1 + (TasasDeImpuesto(CType(txtBuscarArtículo.RegistroSeleccionado, Database.Módulos.Inventarios.Artículos.Registro).ImpuestoDeVenta - 1).Factor / 100))
 
                             objListaDePrecios.RegistroOriginal = New ListaDePrecios.Registro
                             objListaDePrecios.RegistroOriginal.Código = 1

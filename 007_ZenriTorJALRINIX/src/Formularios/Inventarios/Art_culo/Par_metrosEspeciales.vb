@@ -90,7 +90,7 @@ Public Class ParámetrosEspeciales
     Private Sub Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Controls stay locked until the load completes and unlocks them.
         Me.BloquearControles()
-        Me.ChangeProgresoControl(Progreso:=True)
+        Me.ChangeProgresoControl(Visible:=True)
         Me.ChangeNotificación(MensajeCargandoInformación)
         Me.Refresh()
 
@@ -206,7 +206,7 @@ Public Class ParámetrosEspeciales
             Select Case True
                 Case sender Is Me.ctrGuardar
                     Me.BloquearControles()
-                    Me.ChangeProgresoControl(Progreso:=True)
+                    Me.ChangeProgresoControl(Visible:=True)
                     Me.ChangeNotificación(MensajeGrabandoInformación)
                     Me.Refresh()
                     ' A new record is built from the controls on every save. Its parameters start
@@ -289,7 +289,7 @@ Public Class ParámetrosEspeciales
         'Ha concluido la transacción
         Me.Modificado = False
 
-        Me.ChangeProgresoControl(Progreso:=False)
+        Me.ChangeProgresoControl(Visible:=False)
         Me.DesbloquearControles()
 
         'Compara que operación se ha hecho
@@ -311,7 +311,7 @@ Public Class ParámetrosEspeciales
                         ' A malformed commission is ignored here and keeps the defaults, or a
                         ' matched type with amount 0.
                         Try
-                            Dim strComisión = GetSubCadena(objParámetrosEspeciales.Parámetros, ParámetrosEspeciales_INVART_Comisión, String_Sello)
+                            Dim strComisión = Core.Funciones.Textos.GetSubCadena(objParámetrosEspeciales.Parámetros, ParámetrosEspeciales_INVART_Comisión, String_Sello)
                             Dim strTipo = strComisión.Split(CChar(MENSAJE_PARAMETRO))(0)
                             For Each item In Me.ctrTipoComisión.Items
                                 If item.ToString = strTipo Then
@@ -346,13 +346,13 @@ Error_:
             ' Only MySQL errors show a message. Other exceptions just restore the controls.
             If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 Me.ChangeNotificación(MensajeMarcadoCambios)
-                Me.ChangeProgresoControl(Progreso:=False)
+                Me.ChangeProgresoControl(Visible:=False)
                 Me.DesbloquearControles()
                 Me.Cursor = Cursors.Default
                 ShowErrorMessage(CType(Argumentos.Excepción, MySql.Data.MySqlClient.MySqlException), Me, MensajeErrorInesperado)
             Else
                 Me.ChangeNotificación(MensajeMarcadoCambios)
-                Me.ChangeProgresoControl(Progreso:=False)
+                Me.ChangeProgresoControl(Visible:=False)
                 Me.DesbloquearControles()
                 Me.Cursor = Cursors.Default
             End If
