@@ -175,7 +175,7 @@ Public Class UsuariosFormulariosTests
             Assert.True(Restablecer.Visible)
             Using Reloj As New Timer With {.Interval = 200}
                 AddHandler Reloj.Tick, Sub()
-                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) Not F.IsDisposed AndAlso F.Visible).ToList()
                                                If Ventana.Modal Then Ventana.Close()
                                            Next
                                        End Sub
@@ -200,7 +200,7 @@ Public Class UsuariosFormulariosTests
         Dim Avisos As Integer = 0
         Using Reloj As New Timer With {.Interval = 200}
             AddHandler Reloj.Tick, Sub()
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) Not F.IsDisposed AndAlso F.Visible).ToList()
                                            Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
                                            If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
                                        Next

@@ -306,9 +306,7 @@ Namespace Módulos
                                Optional ByVal AutoGenerarPDF As Boolean = False, Optional ByVal ArchivoPDF As String = "",
                                Optional ByVal ObjetoVariables As Object = Nothing,
                                Optional ByRef StiReport As Stimulsoft.Report.StiReport = Nothing, Optional ByRef Filtros As FiltrosReturn = Nothing) As Boolean
-            Dim Registro As New Database.Módulos.Comunes.Reportes.Registro
-            If Registro.FillRecord(True, New Core.Database.Parámetros With {.Where = "rep_cod=" & CInt(Reporte)}) = 0 Then Return False
-            Return IniciaReporte(Registro, Parámetros, ParentForm, SentenciaSql, AutoGenerarPDF, ArchivoPDF, ObjetoVariables, StiReport, Filtros)
+            Return IniciaReporte(Reporte, Parámetros, ParentForm, SentenciaSql, AutoGenerarPDF, ArchivoPDF, ObjetoVariables, StiReport, Filtros)
         End Function
     End Module
 End Namespace
