@@ -27,6 +27,7 @@ Public Class HistorialTests
             Ejecutar("DELETE FROM " & Tabla & "=@p0", Cliente)
         Next
         Ejecutar("REPLACE INTO gensuc (gsuc_cod, gsuc_nom) VALUES ('HI', 'SUCURSAL HI')")
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (5, 'PAGO', 'PAG', 2, 0)")
         Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_dsc, vdoc_imp, vdoc_tot, vdoc_sal) VALUES ('01', 4, 'HI1', @p0, NOW(), 'A', 100, 0, 16, 116, 66), ('01', 5, 'HI2', @p0, NOW(), 'A', 50, 0, 0, 50, 0), ('HI', 4, 'HI3', @p0, NOW(), 'A', 10, 0, 0, 10, 10)", Cliente)
         Ejecutar("INSERT INTO venren (vren_suc, vren_tip, vren_fol, vren_cli, vren_ren, vren_can, vren_uni, vren_art, vren_des, vren_sub_uni, vren_imp_uni, vren_sub_tot, vren_dsc, vren_imp_tot, vren_tot) VALUES ('01', 4, 'HI1', @p0, 1, 2, 'PZA', 'T7S', 'ARTICULO HI', 50, 8, 100, 0, 16, 116)", Cliente)
         Ejecutar("INSERT INTO venapl (vapl_suc, vapl_tip, vapl_fol, vapl_ref_suc, vapl_ref_tip, vapl_ref_fol, vapl_ref_cli, vapl_imp, vapl_num_par, vapl_sal_ant) VALUES ('01', 5, 'HI2', '01', 4, 'HI1', @p0, 50, 1, 116)", Cliente)
