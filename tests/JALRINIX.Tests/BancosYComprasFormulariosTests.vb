@@ -373,7 +373,7 @@ Public Class BancosYComprasFormulariosTests
     ''' proveedor, fecha y totales) y Guardar de la barra lo graba por el trabajo de fondo: comdoc con subtotal,
     ''' impuesto, total y saldo (= total). Los avisos modales de la carga se cierran.
     ''' </summary>
-    <Fact(Skip:="Bajo Mono, desechar la ventana modal de compras deja su menú desplegable creando su ventana sin fin y el ejecutor de pruebas cae (ver NEEDS.md, Compras Documentos).")>
+    <Fact>
     Public Sub LosDocumentosDeComprasGuardanElEncabezadoConSusTotales()
         ' Sin folios de compras tipo 1, el documento se graba con el folio tecleado (y deja el siguiente en folios).
         Ejecutar("DELETE FROM comdoc WHERE cdoc_pro='T7CD'")
@@ -396,6 +396,7 @@ Public Class BancosYComprasFormulariosTests
             AddHandler Cerrador.Tick, Sub()
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Compras.Documentos)
+                                              IO.File.AppendAllText("/tmp/com/diag.log", Now.ToString("HH:mm:ss.fff") & " " & Ventana.GetType().FullName & " vis=" & Ventana.Visible & " modal=" & Ventana.Modal & " listo=" & Listo & If(Pantalla IsNot Nothing, " acc=" & Pantalla.FormularioAcción.ToString() & " busy=" & Control(Pantalla, "ctrBackgroundWorker").IsBusy.ToString(), "") & " " & Textos(Ventana) & vbLf)
                                               If Pantalla IsNot Nothing AndAlso Not Listo AndAlso Pantalla.Visible AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
                                                   Listo = True
                                                   Cerrador.Stop()
@@ -416,7 +417,7 @@ Public Class BancosYComprasFormulariosTests
                                                   Catch ex As Exception
                                                       Falla = ex
                                                   End Try
-                                                  Pantalla.Dispose()
+                                                  Pantalla.Close()
                                                   Cerrador.Start()
                                               ElseIf Pantalla Is Nothing AndAlso Ventana.Modal Then
                                                   Avisos.Add(Textos(Ventana))

@@ -6636,11 +6636,10 @@ Namespace My.Resources
     End Class
 
     Friend Class EstiloApp
-        Friend Shared ReadOnly Property GetEstilo() As String
-            Get
-                Return ResourceManager.GetString("EstiloApp.GetEstilo", resourceCulture)
-            End Get
-        End Property
+        ''' <summary>Ventas (segunda sesión): el estilo de un control por su nombre (Ventas/Configuración/Giros lo pide así).</summary>
+        Friend Shared Function GetEstilo(Control As String) As String
+            Return ResourceManager.GetString("EstiloApp." & Control, resourceCulture)
+        End Function
     End Class
 
     Friend Class EstiloFormas

@@ -99,7 +99,7 @@ Partial Public Class Documentos
         ChangeNotificación(Constantes.MensajeEsperandoSelección)
     End Sub
 
-    Private Sub Butoneado(sender As Object, e As Object) Handles Me.FormClosing
+    Private Sub Butoneado(sender As Object, e As Object)
         Select Case True
             Case sender Is cbxFromBtn
                 ' Nothing is done unless the sender's a.ag.hlm property reads True.

@@ -498,11 +498,10 @@ Public Class VerificadorDePrecios
                     End If
 
                     objArgumentos.Resultado = New Database.Módulos.Inventarios.Artículos.Colección()
-                    ' A row matches when the typed text equals either the code or the alternate
-                    ' code. The text is passed through MySqlHelper.EscapeString before it goes
-                    ' inside the quoted literals. Because of the OR, several rows can come back
-                    ' for one entry.
-                    objArgumentos.Resultado.FillRecords(New Core.Database.Parámetros With {.Where = "A.Código='" & MySqlHelper.EscapeString(ctrArtículo.Text) & "' OR A.CódigoAlterno='" & MySqlHelper.EscapeString(ctrArtículo.Text) & "'", .OrderBy = "A.Código ASC"}, intIndex)
+                    ' A row matches when the typed text equals the article code (iart_cod, as the
+                    ' data class names it; the schema keeps no alternate code). The text is passed
+                    ' through MySqlHelper.EscapeString before it goes inside the quoted literal.
+                    objArgumentos.Resultado.FillRecords(New Core.Database.Parámetros With {.Where = "iart_cod='" & MySqlHelper.EscapeString(ctrArtículo.Text) & "'", .OrderBy = "iart_cod ASC"}, intIndex)
             End Select
 
             '

@@ -22,21 +22,20 @@ Namespace Formularios.WhatsApp
       InicializaControles()
 
       'Colores a las etiquetas de los cambos
-      ' (Cooperativas, WhatsApp y SAT, 007: estos controles son de otro diseño del control WhatsAppConfiguración; ni él ni este formulario los declaran, igual que los estilos _estilo*.)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiIdEmpresa, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiVigencia, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrLicencia, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrTokenTitulo, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrIntaciaTitulo, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrInstancia, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrToken, _estiloDesactivado)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiIdEmpresa, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiIdEmpresa, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiVigencia, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrLicencia, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrTokenTitulo, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrIntaciaTitulo, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrInstancia, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrToken, _estiloDesactivado)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEtiIdEmpresa, _estiloDesactivado)
 
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEstado, _estiloCampoRequerido)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrTelefonos, _estiloCampoRequerido)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrMensaje, _estiloCampoRequerido)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrArchivo, _estiloCampoRequerido)
-      ' ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEnviarTitulo, _estiloBotonPositivo)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEstado, _estiloCampoRequerido)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrTelefonos, _estiloCampoRequerido)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrMensaje, _estiloCampoRequerido)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrArchivo, _estiloCampoRequerido)
+      ctrEstiloProvider.SetEstilo(Me.ctrWhatsAppConfiguración.ctrEnviarTitulo, _estiloBotonPositivo)
     End Sub
 
     ''' <summary>

@@ -190,7 +190,7 @@ Public Class ListaDePrecios
         Dim HasNameModified As Boolean
         Dim HasMarginModified As Boolean
 
-        If Not sender.symbol Then Exit Sub
+        If sender.Symbol = "" Then Exit Sub
 
         Select Case True
             Case (sender Is ctrGuardar)

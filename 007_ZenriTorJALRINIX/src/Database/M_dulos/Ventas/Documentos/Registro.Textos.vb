@@ -27,7 +27,7 @@ Namespace Database.Módulos.Ventas.Documentos
         Public Const BETWEEN As String = " BETWEEN '"
         ' Ventas formularios: la lista de vendoc que lee FillRecordFromDataReader; JOIN_MOVIMIENTOS añade las columnas
         ' unidas que leen Sucursal, Tipo ("Folio" = fol_sig), Cliente, MétodoDePago (smpa_*), FormaDePago (sfpa_*),
-        ' UsoDelCFDI (suso_*) y Vendedor (lee columnas "" en el primer commit: recibe vdoc_ven).
+        ' UsoDelCFDI (suso_*) y Vendedor (vven_* de venven; el código es vdoc_ven aunque el vendedor no exista).
         Public Const CAMPOS_LISTA_FE As String = "vdoc_suc,vdoc_tip,vdoc_fol,vdoc_cli,vdoc_fch,vdoc_sta,vdoc_sub,vdoc_dsc,vdoc_imp,vdoc_tot,vdoc_sal,vdoc_ref_mod,vdoc_ref_tip,vdoc_ref_fol,vdoc_ref_esp,vdoc_fch_ven,vdoc_fch_can,vdoc_met_pag,vdoc_for_pag,vdoc_uso_cfd,vdoc_fch_pag,vdoc_ven,vdoc_pag_efe,vdoc_pag_tar,vdoc_pag_tb,vdoc_pag_td,vdoc_pag_cam,vdoc_isr_ret,vdoc_iva_ret,vdoc_uuid_sus,vdoc_uuid_can,vdoc_caj,vdoc_cos"
         Public Const CAMPO_MOVIMIENTO_CLIENTE As String = "@vdoc_cli"
         Public Const CAMPO_MOVIMIENTO_ESTATUS As String = "@vdoc_sta"
@@ -119,7 +119,7 @@ Namespace Database.Módulos.Ventas.Documentos
         Public Const INVENTARIOS_WHERE_REFERENCIA_TIPO As String = "' AND idoc_ref_tip="
         Public Const INVENTARIOS_WHERE_SUCURSAL As String = "idoc_suc='"
         Public Const JOIN_COBRANZAS_A_DOCUMENTOS As String = "JOIN_COBRANZAS_A_DOCUMENTOS"
-        Public Const JOIN_MOVIMIENTOS As String = ",gensuc.*,vcm_cod,vcm_nom,vcm_abr,vcm_tip,vcm_rep,fol_sig,IFNULL(fol_sig,'') AS Folio,vencli.*,vct_cod,vct_nom,vcg_cod,vcg_nom,srfi_cod,srfi_nom,smpa_cod,smpa_nom,sfpa_cod,sfpa_nom,suso_cod,suso_nom,vdoc_ven AS '' FROM vendoc INNER JOIN gensuc ON gsuc_cod=vdoc_suc INNER JOIN vencfgmov ON vcm_cod=vdoc_tip INNER JOIN vencli ON vcli_cod=vdoc_cli LEFT JOIN vencfgtip ON vct_cod=vcli_tip LEFT JOIN vencfggir ON vcg_cod=vcli_gir LEFT JOIN satregfis ON srfi_cod=vcli_reg_fis LEFT JOIN satmetpag ON smpa_cod=vdoc_met_pag LEFT JOIN satforpag ON sfpa_cod=vdoc_for_pag LEFT JOIN satuso ON suso_cod=vdoc_uso_cfd LEFT JOIN folios ON fol_mov=vdoc_tip AND fol_suc='"
+        Public Const JOIN_MOVIMIENTOS As String = ",gensuc.*,vcm_cod,vcm_nom,vcm_abr,vcm_tip,vcm_rep,fol_sig,IFNULL(fol_sig,'') AS Folio,vencli.*,vct_cod,vct_nom,vcg_cod,vcg_nom,srfi_cod,srfi_nom,smpa_cod,smpa_nom,sfpa_cod,sfpa_nom,suso_cod,suso_nom,vdoc_ven AS vven_cod,vven_nom,vven_cal,vven_num_ext,vven_num_int,vven_col,vven_cp,vven_ciu,vven_mun,vven_est,vven_pai,vven_tel1,vven_tel2,vven_app_suc,vven_app_pas FROM vendoc INNER JOIN gensuc ON gsuc_cod=vdoc_suc INNER JOIN vencfgmov ON vcm_cod=vdoc_tip INNER JOIN vencli ON vcli_cod=vdoc_cli LEFT JOIN vencfgtip ON vct_cod=vcli_tip LEFT JOIN vencfggir ON vcg_cod=vcli_gir LEFT JOIN satregfis ON srfi_cod=vcli_reg_fis LEFT JOIN satmetpag ON smpa_cod=vdoc_met_pag LEFT JOIN satforpag ON sfpa_cod=vdoc_for_pag LEFT JOIN satuso ON suso_cod=vdoc_uso_cfd LEFT JOIN venven ON venven.vven_cod=vdoc_ven LEFT JOIN folios ON fol_mov=vdoc_tip AND fol_suc='"
         Public Const JOIN_MOVIMIENTOS_WHERE_COMPAÑÍA_CÓDIGO As String = " FROM vendoc INNER JOIN vencfgmov ON vcm_cod=vdoc_tip INNER JOIN vencli ON vcli_cod=vdoc_cli"
         Public Const KITS_ORDER_BY As String = "ikit_com"
         Public Const KITS_WHERE_ARTÍCULO As String = "ikit_art='"

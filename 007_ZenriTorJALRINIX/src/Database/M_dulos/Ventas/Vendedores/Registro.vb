@@ -46,7 +46,7 @@ Namespace Database.Módulos.Ventas.Vendedores
 				' Reads a single row. Its Código is the base for the next folio.
 				Registro.FillRecord(New Core.Database.Parámetros With
 									{
-										.OrderBy = "",
+										.OrderBy = "vven_cod DESC",
 										.NúmeroRegistros = 1
 									})
 				' If the table is empty, this stays Cadena.Vacía and that value is passed to
@@ -89,19 +89,19 @@ Namespace Database.Módulos.Ventas.Vendedores
 		Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Core.Database.Bases.Columna)
 			Return New List(Of Core.Database.Bases.Columna) From
 				{
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
-					New Core.Database.Bases.Columna With {.Texto = "", .Campo = "", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía}
+					New Core.Database.Bases.Columna With {.Texto = "Código", .Campo = "Código", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Nombre", .Campo = "Nombre", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Calle", .Campo = "Calle", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "NúmeroExterior", .Campo = "NúmeroExterior", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "NúmeroInterior", .Campo = "NúmeroInterior", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Colonia", .Campo = "Colonia", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "CódigoPostal", .Campo = "CódigoPostal", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Ciudad", .Campo = "Ciudad", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Municipio", .Campo = "Municipio", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Estado", .Campo = "Estado", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "País", .Campo = "País", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Teléfono1", .Campo = "Teléfono1", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía},
+					New Core.Database.Bases.Columna With {.Texto = "Teléfono2", .Campo = "Teléfono2", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Cadena.Vacía}
 				}
 		End Function
 
@@ -111,34 +111,34 @@ Namespace Database.Módulos.Ventas.Vendedores
 		''' </summary>
 		Public Shared Sub AddParámetros(ByVal MySqlComando As MySql.Data.MySqlClient.MySqlCommand, ByVal Objeto As Registro, Optional ByVal Sufijo As String = "")
 			With Objeto
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Código)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Nombre)
+				MySqlComando.Parameters.AddWithValue("@vven_cod" & Sufijo, .Código)
+				MySqlComando.Parameters.AddWithValue("@vven_nom" & Sufijo, .Nombre)
 				With .Domicilio
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .Calle)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .NúmeroExterior)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .NúmeroInterior)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .Colonia)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .CódigoPostal)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .Ciudad)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .Municipio)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .Estado)
-					MySqlComando.Parameters.AddWithValue("" & Sufijo, .País)
+					MySqlComando.Parameters.AddWithValue("@vven_cal" & Sufijo, .Calle)
+					MySqlComando.Parameters.AddWithValue("@vven_num_ext" & Sufijo, .NúmeroExterior)
+					MySqlComando.Parameters.AddWithValue("@vven_num_int" & Sufijo, .NúmeroInterior)
+					MySqlComando.Parameters.AddWithValue("@vven_col" & Sufijo, .Colonia)
+					MySqlComando.Parameters.AddWithValue("@vven_cp" & Sufijo, .CódigoPostal)
+					MySqlComando.Parameters.AddWithValue("@vven_ciu" & Sufijo, .Ciudad)
+					MySqlComando.Parameters.AddWithValue("@vven_mun" & Sufijo, .Municipio)
+					MySqlComando.Parameters.AddWithValue("@vven_est" & Sufijo, .Estado)
+					MySqlComando.Parameters.AddWithValue("@vven_pai" & Sufijo, .País)
 				End With
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Teléfono1)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Teléfono2)
+				MySqlComando.Parameters.AddWithValue("@vven_tel1" & Sufijo, .Teléfono1)
+				MySqlComando.Parameters.AddWithValue("@vven_tel2" & Sufijo, .Teléfono2)
 				' This changes the record passed in, not only the parameter. VB string comparison
 				' treats Nothing and an empty string as equal, so GetSentenciaUpdate does not
 				' count this as a change.
 				If .SucursalParaAplicaciones = Cadena.Vacía Then
 					.SucursalParaAplicaciones = Nothing
 				End If
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .SucursalParaAplicaciones)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .ContraseñaParaAplicaciones)
+				MySqlComando.Parameters.AddWithValue("@vven_app_suc" & Sufijo, .SucursalParaAplicaciones)
+				MySqlComando.Parameters.AddWithValue("@vven_app_pas" & Sufijo, .ContraseñaParaAplicaciones)
 			End With
 		End Sub
 
 		Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "vven_cod,vven_nom,vven_cal,vven_num_ext,vven_num_int,vven_col,vven_cp,vven_ciu,vven_mun,vven_est,vven_pai,vven_tel1,vven_tel2,vven_app_suc,vven_app_pas", Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-			Return Core.Database.Funciones.GetSentenciaSelect("" & ListaCampos & "", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+			Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM venven", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
 		End Function
 
 		''' <summary>
@@ -146,19 +146,19 @@ Namespace Database.Módulos.Ventas.Vendedores
 		''' branch or password.
 		''' </summary>
 		Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = "vven_cod AS Código,vven_nom AS Nombre,vven_cal AS Calle,vven_num_ext AS NúmeroExterior,vven_num_int AS NúmeroInterior,vven_col AS Colonia,vven_cp AS CódigoPostal,vven_ciu AS Ciudad,vven_mun AS Municipio,vven_est AS Estado,vven_pai AS País,vven_tel1 AS Teléfono1,vven_tel2 AS Teléfono2", Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-			Return Core.Database.Funciones.GetSentenciaSelect("" & ListaCamposForFindRecord & "", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+			Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForFindRecord & " FROM venven", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
 		End Function
 
 		Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-			Return Core.Database.Funciones.GetSentenciaSelect("", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
+			Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForReports & " FROM venven", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
 		End Function
 
 		Public Shared Function GetSentenciaInsert() As String
-			Return ""
+			Return "INSERT INTO venven (" & ListaCampos & ") VALUES (@vven_cod,@vven_nom,@vven_cal,@vven_num_ext,@vven_num_int,@vven_col,@vven_cp,@vven_ciu,@vven_mun,@vven_est,@vven_pai,@vven_tel1,@vven_tel2,@vven_app_suc,@vven_app_pas);"
 		End Function
 
 		Public Shared Function GetSentenciaDelete() As String
-			Return ""
+			Return "DELETE FROM venven WHERE vven_cod=@vven_cod;"
 		End Function
 
 		Public Function GetSentenciaUpdate() As String
@@ -181,56 +181,56 @@ Namespace Database.Módulos.Ventas.Vendedores
 				Teléfono2 <> RegistroOriginal.Teléfono2 OrElse
 				SucursalParaAplicaciones <> RegistroOriginal.SucursalParaAplicaciones OrElse
 				ContraseñaParaAplicaciones <> RegistroOriginal.ContraseñaParaAplicaciones Then
-				Sentencia = ""
+				Sentencia = "UPDATE venven SET "
 				If Código <> RegistroOriginal.Código Then
-					Sentencia &= ""
+					Sentencia &= "vven_cod=@vven_cod,"
 				End If
 				If Nombre <> RegistroOriginal.Nombre Then
-					Sentencia &= ""
+					Sentencia &= "vven_nom=@vven_nom,"
 				End If
 				If Domicilio.Calle <> RegistroOriginal.Domicilio.Calle Then
-					Sentencia &= ""
+					Sentencia &= "vven_cal=@vven_cal,"
 				End If
 				If Domicilio.NúmeroExterior <> RegistroOriginal.Domicilio.NúmeroExterior Then
-					Sentencia &= ""
+					Sentencia &= "vven_num_ext=@vven_num_ext,"
 				End If
 				If Domicilio.NúmeroInterior <> RegistroOriginal.Domicilio.NúmeroInterior Then
-					Sentencia &= ""
+					Sentencia &= "vven_num_int=@vven_num_int,"
 				End If
 				If Domicilio.Colonia <> RegistroOriginal.Domicilio.Colonia Then
-					Sentencia &= ""
+					Sentencia &= "vven_col=@vven_col,"
 				End If
 				If Domicilio.CódigoPostal <> RegistroOriginal.Domicilio.CódigoPostal Then
-					Sentencia &= ""
+					Sentencia &= "vven_cp=@vven_cp,"
 				End If
 				If Domicilio.Ciudad <> RegistroOriginal.Domicilio.Ciudad Then
-					Sentencia &= ""
+					Sentencia &= "vven_ciu=@vven_ciu,"
 				End If
 				If Domicilio.Municipio <> RegistroOriginal.Domicilio.Municipio Then
-					Sentencia &= ""
+					Sentencia &= "vven_mun=@vven_mun,"
 				End If
 				If Domicilio.Estado <> RegistroOriginal.Domicilio.Estado Then
-					Sentencia &= ""
+					Sentencia &= "vven_est=@vven_est,"
 				End If
 				If Domicilio.País <> RegistroOriginal.Domicilio.País Then
-					Sentencia &= ""
+					Sentencia &= "vven_pai=@vven_pai,"
 				End If
 				If Teléfono1 <> RegistroOriginal.Teléfono1 Then
-					Sentencia &= ""
+					Sentencia &= "vven_tel1=@vven_tel1,"
 				End If
 				If Teléfono2 <> RegistroOriginal.Teléfono2 Then
-					Sentencia &= ""
+					Sentencia &= "vven_tel2=@vven_tel2,"
 				End If
 				If SucursalParaAplicaciones <> RegistroOriginal.SucursalParaAplicaciones Then
-					Sentencia &= ""
+					Sentencia &= "vven_app_suc=@vven_app_suc,"
 				End If
 				If ContraseñaParaAplicaciones <> RegistroOriginal.ContraseñaParaAplicaciones Then
-					Sentencia &= ""
+					Sentencia &= "vven_app_pas=@vven_app_pas,"
 				End If
 				' Drops the last character of the accumulated field list. The outer condition
 				' ensures at least one branch appended to it first.
 				Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
-				Sentencia &= ""
+				Sentencia &= " WHERE vven_cod=@vven_cod" & EstructuraGlobal.Sufijo_Original & ";"
 			End If
 			Return Sentencia
 		End Function
@@ -241,7 +241,7 @@ Namespace Database.Módulos.Ventas.Vendedores
 		Public Function FillRecord(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer
 			RaiseEvent EstatusChanged("")
 			Dim Registros As Integer = 0
-			Dim Sentencia As String = GetSentenciaSelect("", Parámetros)
+			Dim Sentencia As String = GetSentenciaSelect(ListaCampos, Parámetros)
 			Dim Conexión As New MySql.Data.MySqlClient.MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
 			Dim Comando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, Conexión)
 			Dim DataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
@@ -279,52 +279,52 @@ Namespace Database.Módulos.Ventas.Vendedores
 		Public Sub FillRecordFromDataReader(ByVal DataReader As MySql.Data.MySqlClient.MySqlDataReader)
 			' A NULL column leaves the field untouched, so it keeps its constructor value or the
 			' value from the previous row.
-			If Not IsDBNull(DataReader("")) Then
-				Código = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_cod")) Then
+				Código = CStr(DataReader("vven_cod"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				Nombre = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_nom")) Then
+				Nombre = CStr(DataReader("vven_nom"))
 			End If
 			With Domicilio
-				If Not IsDBNull(DataReader("")) Then
-					.Calle = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_cal")) Then
+					.Calle = CStr(DataReader("vven_cal"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.NúmeroExterior = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_num_ext")) Then
+					.NúmeroExterior = CStr(DataReader("vven_num_ext"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.NúmeroInterior = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_num_int")) Then
+					.NúmeroInterior = CStr(DataReader("vven_num_int"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.Colonia = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_col")) Then
+					.Colonia = CStr(DataReader("vven_col"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.CódigoPostal = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_cp")) Then
+					.CódigoPostal = CStr(DataReader("vven_cp"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.Ciudad = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_ciu")) Then
+					.Ciudad = CStr(DataReader("vven_ciu"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.Municipio = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_mun")) Then
+					.Municipio = CStr(DataReader("vven_mun"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.Estado = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_est")) Then
+					.Estado = CStr(DataReader("vven_est"))
 				End If
-				If Not IsDBNull(DataReader("")) Then
-					.País = CStr(DataReader(""))
+				If Not IsDBNull(DataReader("vven_pai")) Then
+					.País = CStr(DataReader("vven_pai"))
 				End If
 			End With
-			If Not IsDBNull(DataReader("")) Then
-				Teléfono1 = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_tel1")) Then
+				Teléfono1 = CStr(DataReader("vven_tel1"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				Teléfono2 = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_tel2")) Then
+				Teléfono2 = CStr(DataReader("vven_tel2"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				SucursalParaAplicaciones = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_app_suc")) Then
+				SucursalParaAplicaciones = CStr(DataReader("vven_app_suc"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				ContraseñaParaAplicaciones = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("vven_app_pas")) Then
+				ContraseñaParaAplicaciones = CStr(DataReader("vven_app_pas"))
 			End If
 		End Sub
 
@@ -398,7 +398,7 @@ Namespace Database.Módulos.Ventas.Vendedores
 					' The values as loaded are bound first under their own suffix, then the edited
 					' values. The statement can then refer to both, including the stored Código
 					' when Código itself was edited.
-					AddParámetros(Comando, RegistroOriginal, "")
+					AddParámetros(Comando, RegistroOriginal, EstructuraGlobal.Sufijo_Original)
 					AddParámetros(Comando, Me, Cadena.Vacía)
 					Registros = Comando.ExecuteNonQuery
 					Transacción.Commit()

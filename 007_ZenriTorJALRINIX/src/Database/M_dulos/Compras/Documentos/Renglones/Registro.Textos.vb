@@ -9,6 +9,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         Public Const NombreColumnRenglón As String = "cren_ren"
         Public Const NombreColumnCantidad As String = "cren_can"
         Public Const NombreColumnUnidad As String = "cren_uni"
+        Public Const NombreColumnArtículo As String = "cren_art"
         Public Const NombreColumnDescripción As String = "cren_des"
         Public Const NombreColumnSubTotalUnitario As String = "cren_sub_uni"
         Public Const NombreColumnImpuestoUnitario As String = "cren_imp_uni"
@@ -18,9 +19,10 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         ''' <summary>Inicio del SELECT (antes de la lista de campos).</summary>
         Private Const Tablas As String = "SELECT "
         ''' <summary>
-        ''' Tabla de los renglones con la de artículos, cuyas columnas lee Artículo del mismo renglón.
+        ''' Tabla de los renglones con la de artículos (y las que lee Artículo: clasificación, producto y unidad SAT),
+        ''' cuyas columnas lee Artículo del mismo renglón.
         ''' </summary>
-        Private Const INICIO_CONDICIONES As String = " FROM comren LEFT JOIN invart ON iart_cod=cren_art"
+        Private Const INICIO_CONDICIONES As String = " FROM comren LEFT JOIN invart ON iart_cod=cren_art LEFT JOIN invclf ON iclf_cod=iart_clf LEFT JOIN satpro ON spro_cod=iart_sat_pro LEFT JOIN satuni ON suni_cod=iart_sat_uni"
     End Class
 
 End Namespace

@@ -222,7 +222,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         ''' </summary>
         ''' <returns>String</returns>
         Public Shared Function GetSentenciaInsert() As String
-            Return ""
+            Return "INSERT INTO comren (" & Estructura.ListaCampos & ") VALUES (@" & Estructura.ListaCampos.Replace(",", ",@").Replace("@" & NombreColumnArtículo, "@" & Artículos.Registro.NombreColumnCódigo) & ")"
         End Function
 
         ''' <summary>
@@ -235,52 +235,52 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             ' UpdateRecord treat an empty statement as nothing to do. Decimal amounts are compared
             ' exactly, so any change in scale or rounding counts as a change.
             If Sucursal <> RegistroOriginal.Sucursal OrElse Tipo <> RegistroOriginal.Tipo OrElse Folio <> RegistroOriginal.Folio OrElse Proveedor <> RegistroOriginal.Proveedor OrElse Renglón <> RegistroOriginal.Renglón OrElse Cantidad <> RegistroOriginal.Cantidad OrElse Unidad <> RegistroOriginal.Unidad OrElse Artículo.Código <> RegistroOriginal.Artículo.Código OrElse Descripción <> RegistroOriginal.Descripción OrElse SubTotalUnitario <> RegistroOriginal.SubTotalUnitario OrElse ImpuestoUnitario <> RegistroOriginal.ImpuestoUnitario OrElse SubTotalTotal <> RegistroOriginal.SubTotalTotal OrElse ImpuestoTotal <> RegistroOriginal.ImpuestoTotal OrElse Total <> RegistroOriginal.Total Then
-                Sentencia = ""
+                Sentencia = "UPDATE comren SET "
                 If Sucursal <> RegistroOriginal.Sucursal Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnSucursal & "=@" & NombreColumnSucursal & ","
                 End If
                 If Tipo <> RegistroOriginal.Tipo Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnTipo & "=@" & NombreColumnTipo & ","
                 End If
                 If Folio <> RegistroOriginal.Folio Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnFolio & "=@" & NombreColumnFolio & ","
                 End If
                 If Proveedor <> RegistroOriginal.Proveedor Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnProveedor & "=@" & NombreColumnProveedor & ","
                 End If
                 If Renglón <> RegistroOriginal.Renglón Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnRenglón & "=@" & NombreColumnRenglón & ","
                 End If
                 If Cantidad <> RegistroOriginal.Cantidad Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnCantidad & "=@" & NombreColumnCantidad & ","
                 End If
                 If Unidad <> RegistroOriginal.Unidad Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnUnidad & "=@" & NombreColumnUnidad & ","
                 End If
                 If Artículo.Código <> RegistroOriginal.Artículo.Código Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnArtículo & "=@" & Artículos.Registro.NombreColumnCódigo & ","
                 End If
                 If Descripción <> RegistroOriginal.Descripción Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnDescripción & "=@" & NombreColumnDescripción & ","
                 End If
                 If SubTotalUnitario <> RegistroOriginal.SubTotalUnitario Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnSubTotalUnitario & "=@" & NombreColumnSubTotalUnitario & ","
                 End If
                 If ImpuestoUnitario <> RegistroOriginal.ImpuestoUnitario Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnImpuestoUnitario & "=@" & NombreColumnImpuestoUnitario & ","
                 End If
                 If SubTotalTotal <> RegistroOriginal.SubTotalTotal Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnSubTotalTotal & "=@" & NombreColumnSubTotalTotal & ","
                 End If
                 If ImpuestoTotal <> RegistroOriginal.ImpuestoTotal Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnImpuestoTotal & "=@" & NombreColumnImpuestoTotal & ","
                 End If
                 If Total <> RegistroOriginal.Total Then
-                    Sentencia += ""
+                    Sentencia += NombreColumnTotal & "=@" & NombreColumnTotal & ","
                 End If
                 ' Trims the last character added by the per-field clauses above.
                 Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
-                Sentencia += ""
+                Sentencia += " WHERE cren_suc=@cren_suc" & My.Resources.Constantes.Old & " AND cren_tip=@cren_tip" & My.Resources.Constantes.Old & " AND cren_fol=@cren_fol" & My.Resources.Constantes.Old & " AND cren_ren=@cren_ren" & My.Resources.Constantes.Old
             End If
             Return Sentencia
         End Function
@@ -380,7 +380,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
                     Comando.Parameters.Clear()
                     ' Both the snapshot values and the current values are bound to the same
                     ' command, the snapshot first.
-                    AddParámetros(Comando, RegistroOriginal, "")
+                    AddParámetros(Comando, RegistroOriginal, My.Resources.Constantes.Old)
                     AddParámetros(Comando, Me, "")
                     Registros = Comando.ExecuteNonQuery()
                     Transacción.Commit()
@@ -438,7 +438,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         ''' <param name="Parámetros">Parámetros de la sentencia SELECT.</param>
         ''' <returns>String</returns>
         Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = "cren_suc AS Sucursal,cren_tip AS Tipo,cren_fol AS Folio,cren_pro AS Proveedor,cren_ren AS Renglón,cren_can AS Cantidad,cren_uni AS Unidad,cren_art AS Artículo,cren_des AS Descripción,cren_sub_uni AS SubTotalUnitario,cren_imp_uni AS ImpuestoUnitario,cren_sub_tot AS SubTotalTotal,cren_imp_tot AS ImpuestoTotal,cren_tot AS Total", Optional Parámetros As Parámetros = Nothing) As String
-            Return ""
+            Return Funciones.GetSentenciaSelect(Tablas + ListaCamposForFindRecord + INICIO_CONDICIONES, Parámetros, ServidoresEnum.MySql, True)
         End Function
 
         ''' <summary>
@@ -463,7 +463,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             Dim Lector As MySqlDataReader
             RaiseEvent EstatusChanged("")
             Registros = 0
-            Sentencia = GetSentenciaSelect("", Parámetros)
+            Sentencia = GetSentenciaSelect(My.Resources.Constantes.TodosLosCampos, Parámetros)
             Conexión = New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString())
             Comando = New MySqlCommand(Sentencia, Conexión)
             Lector = Nothing
@@ -539,8 +539,8 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             If Not IsDBNull(DataReader(NombreColumnImpuestoUnitario)) Then
                 ImpuestoUnitario = CDec(DataReader(NombreColumnImpuestoUnitario))
             End If
-            If Not IsDBNull(DataReader("")) Then
-                SubTotalTotal = CDec(DataReader(""))
+            If Not IsDBNull(DataReader(NombreColumnSubTotalTotal)) Then
+                SubTotalTotal = CDec(DataReader(NombreColumnSubTotalTotal))
             End If
             If Not IsDBNull(DataReader(NombreColumnImpuestoTotal)) Then
                 ImpuestoTotal = CDec(DataReader(NombreColumnImpuestoTotal))
@@ -557,7 +557,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         ''' </summary>
         ''' <returns>String</returns>
         Public Shared Function GetSentenciaDelete() As String
-            Return ""
+            Return "DELETE FROM comren WHERE cren_suc=@cren_suc AND cren_tip=@cren_tip AND cren_fol=@cren_fol AND cren_ren=@cren_ren"
         End Function
 
         ''' <summary>

@@ -1,0 +1,154 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
+
+''' <summary>
+''' El PAC de prueba (stubs/PacServer, compilado) en un puerto libre de 127.0.0.1 con su propio almacén, y un
+''' certificado y llave de prueba (openssl, RFC EKU9003173C9, llave PKCS#8 cifrada) hechos para la prueba.
+''' </summary>
+Public Class PacDePrueba
+    Implements IDisposable
+
+    Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "sat007-" & Guid.NewGuid().ToString("N"))
+    Public Const ClaveLlave As String = "12345678a"
+    Private ReadOnly Servidor As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Carpeta, "SellosDigitales"))
+        Directory.CreateDirectory(Path.Combine(Carpeta, "XSLT"))
+        File.Copy(Path.Combine("001_CFDI4VB", "src", "XSLT", "cadenaoriginal_4_0.xslt"), Path.Combine(Carpeta, "XSLT", "cadenaoriginal_4_0.xslt"))
+        Dim Pem = Path.Combine(Carpeta, "llave.pem")
+        Openssl("req -x509 -newkey rsa:2048 -nodes -days 30 -set_serial 0x3330303031303030303030353030303033343136 -subj ""/CN=ESCUELA KEMPER URGATE/x500UniqueIdentifier=EKU9003173C9"" -keyout """ & Pem & """ -outform DER -out """ & Path.Combine(Carpeta, "SellosDigitales", "prueba.cer") & """")
+        Openssl("pkcs8 -topk8 -v2 des3 -in """ & Pem & """ -outform DER -out """ & Path.Combine(Carpeta, "SellosDigitales", "prueba.key") & """ -passout pass:" & ClaveLlave)
+        Dim Escucha As New TcpListener(IPAddress.Loopback, 0)
+        Escucha.Start()
+        Dim Puerto = CType(Escucha.LocalEndpoint, IPEndPoint).Port
+        Escucha.Stop()
+        Servidor = Process.Start(New ProcessStartInfo("mono", """" & Path.GetFullPath(Path.Combine("stubs", "PacServer", "bin", "Debug", "PacServer.exe")) & """ " & Puerto & " """ & Path.Combine(Carpeta, "almacen") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Servidor.StandardOutput.ReadLine()
+        ' Como el .config del programa: los servicios de DLLZaltafen en este PAC.
+        Dim Ajustes = CType(GetType(DLLZaltafen.zaltafen).Assembly.GetType("DLLZaltafen.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
+        For Each Servicio In {"timbrado_StampSOAP|stamp", "registration_RegistrationSOAP|registration", "utilities_UtilitiesSOAP|utilities", "cancelacion_CancelSOAP|cancel"}
+            Ajustes("DLLZaltafen_" & Servicio.Split("|"c)(0)) = "http://127.0.0.1:" & Puerto & "/servicios/soap/" & Servicio.Split("|"c)(1)
+        Next
+    End Sub
+
+    Private Shared Sub Openssl(Argumentos As String)
+        Using p = Process.Start(New ProcessStartInfo("openssl", Argumentos) With {.UseShellExecute = False, .RedirectStandardError = True})
+            Dim Err = p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New InvalidOperationException("openssl " & Argumentos & ": " & Err)
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Servidor.HasExited Then Servidor.Kill()
+    End Sub
+
+End Class
+
+''' <summary>
+''' Facturas electrónicas de ventas (issue 16): el documento tipo 4 se arma como CFDI 4.0 (001), se sella con los
+''' sellos de la empresa (carpeta SellosDigitales del programa, archivos de la configuración) y se timbra en el PAC
+''' de prueba por 006/004; lo timbrado queda en vensat. Cliente propio T16SAT sobre la base de sql/crear-base.sh.
+''' </summary>
+Public Class SatSeccionTests
+    Implements IClassFixture(Of PacDePrueba)
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    Private Const Cliente As String = "T16SAT"
+    Private ReadOnly Pac As PacDePrueba
+
+    Public Sub New(Pac As PacDePrueba)
+        Me.Pac = Pac
+        With VariablesGlobales.EstructuraGlobal
+            .MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+            .SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+            .SucursalDeTrabajo.Domicilio.CódigoPostal = "06000"
+            .EmpresaDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro With {.RFC = "EKU9003173C9", .NombreFiscal = "ESCUELA KEMPER URGATE"}
+            .EmpresaDeTrabajo.RégimenFiscal.Código = "601"
+            ' La licencia como la deja el rechazo (demostrativa).
+            .Licencia = New Licencia.DatosLicencia
+            .PAC = New Estructuras.PACStruct With {.Usuario = "usuario.prueba", .Contraseña = "clave.prueba", .Frase = ""}
+            .Configuración = New ZenriTor.JALRINIX.Database.Módulos.Comunes.Configuración.Registro With {.FEArchivoKey = "prueba.key", .FEArchivoCer = "prueba.cer", .FEContraseña = PacDePrueba.ClaveLlave}
+        End With
+        ' Las carpetas de trabajo del programa (Emitidas, SellosDigitales, XSLT), en la de la prueba.
+        Constantes.PathEmitidas = Path.Combine(Pac.Carpeta, "Emitidas")
+        Constantes.PathSellosDigitales = Path.Combine(Pac.Carpeta, "SellosDigitales")
+        Constantes.PathXslt = Path.Combine(Pac.Carpeta, "XSLT")
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis, vcli_cp) VALUES (@p0, 'CLIENTE T16SAT', 'XAXX010101000', '01', '01', '616', '06000')", Cliente)
+        Ejecutar("DELETE FROM vensat WHERE (vsat_suc, vsat_tip, vsat_fol) IN (SELECT vdoc_suc, vdoc_tip, vdoc_fol FROM vendoc WHERE vdoc_cli=@p0)", Cliente)
+        Ejecutar("DELETE FROM venren WHERE vren_cli=@p0", Cliente)
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_cli=@p0", Cliente)
+        Ejecutar("DELETE FROM vensal WHERE vsal_cli=@p0", Cliente)
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Una factura (tipo 4) hecha desde un pedido de ventas, con lo que pide InformaciónTimbradoFactura.</summary>
+    Private Shared Function Factura(ParamArray Renglones() As (Cantidad As Decimal, Precio As Decimal, Tasa As Decimal)) As Documentos.Registro
+        Dim D As New Documentos.Registro
+        D.Sucursal.Código = "01"
+        Assert.Equal(1, D.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 4"}))
+        D.Cliente.Código = Cliente
+        D.Cliente.NombreFiscal = "CLIENTE T16SAT"
+        D.Cliente.RFC = "XAXX010101000"
+        D.Cliente.RégimenFiscal.Código = "616"
+        D.Cliente.Domicilio.CódigoPostal = "06000"
+        D.Fecha = Now
+        D.Estatus = "A"
+        D.MétodoDePago.Código = "PUE"
+        D.FormaDePago.Código = "03"
+        D.UsoDelCFDI.Código = "S01"
+        D.ReferenciaMódulo = ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas
+        Dim Número = 0
+        For Each R In Renglones
+            Número += 1
+            Dim Renglón As New Documentos.Renglones.Registro With {.Sucursal = "01", .Cliente = Cliente, .Tipo = 4, .Renglón = Número,
+                .Cantidad = R.Cantidad, .Unidad = "PZA", .Descripción = "SERVICIO " & Número, .SubTotalUnitario = R.Precio,
+                .ImpuestoUnitario = R.Precio * R.Tasa, .SubTotalTotal = R.Cantidad * R.Precio, .ImpuestoTotal = R.Cantidad * R.Precio * R.Tasa}
+            Renglón.Total = Renglón.SubTotalTotal + Renglón.ImpuestoTotal
+            Renglón.Artículo.Código = "T16SERV"
+            Renglón.Artículo.SatProducto.Código = "01010101"
+            Renglón.Artículo.SatUnidad.Código = "H87"
+            D.Renglones.Add(Renglón)
+            D.SubTotal += Renglón.SubTotalTotal
+            D.Impuesto += Renglón.ImpuestoTotal
+        Next
+        D.Total = D.SubTotal + D.Impuesto
+        D.Saldo = D.Total
+        Return D
+    End Function
+
+    <Fact>
+    Public Sub LaFacturaSeSellaSeTimbraYSuTimbreQuedaConElDocumento()
+        Dim Documento = Factura((2D, 100D, 0.16D), (1D, 50D, 0D))
+        Dim Archivo = CStr(Documento.AddRecord())
+
+        Dim Sat As New Documentos.SAT.Registro
+        Assert.Equal(1, Sat.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vsat_suc='01' AND vsat_tip=4 AND vsat_fol='" & Documento.Folio & "'"}))
+        Assert.Equal(36, Sat.UUID.Length)
+        Assert.NotEqual("", Sat.FechaTimbrado)
+        Dim Timbrado = XDocument.Parse(Sat.XML)
+        Dim Tfd = Timbrado.Descendants(XName.Get("TimbreFiscalDigital", "http://www.sat.gob.mx/TimbreFiscalDigital")).Single()
+        Assert.Equal(Sat.UUID, Tfd.@UUID)
+        Assert.Equal(Sat.Sello, Timbrado.Root.@Sello)
+        ' Totales del CFDI desde el documento: 250 + IVA 16 % de 200.
+        Assert.Equal("250.00", Timbrado.Root.@SubTotal)
+        Assert.Equal("282.00", Timbrado.Root.@Total)
+        Assert.True(File.Exists(Archivo))
+    End Sub
+
+End Class

@@ -1,0 +1,228 @@
+Imports MySql.Data.MySqlClient
+Imports Xunit
+Imports ZenriTor.JALRINIX.Módulos
+Imports ZenriTor.Core.Forms.Templates
+
+''' <summary>
+''' Sección de Ventas (issue 10, segunda sesión): pantallas abiertas desde su clave del menú con
+''' EjecutaAplicación, sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1) y el estado
+''' global que llenaría el arranque tras la licencia. Cada prueba crea sus propias filas (códigos T7…).
+''' </summary>
+<Collection("Vendedores")>
+Public Class VentasSeccionTests
+
+    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+
+    Public Sub New()
+        VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad = "zenritor"
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Ejecutar("DELETE FROM venven WHERE vven_cod LIKE 'T7V%'")
+        Ejecutar("DELETE FROM vencfgtip WHERE vct_cod LIKE 'T7T%'")
+        Ejecutar("DELETE FROM vencfggir WHERE vcg_cod LIKE 'T7G%'")
+    End Sub
+
+    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
+        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
+            Conexión.Open()
+            Return Comando.ExecuteScalar()
+        End Using
+    End Function
+
+    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        If Date.Now > Límite Then IO.File.AppendAllText("/tmp/ven/timeouts.txt", "TIMEOUT " & Environment.StackTrace & vbLf)
+    End Sub
+
+    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
+        Return Pantalla.Controls.Find(Nombre, True).Single()
+    End Function
+
+    Private Shared Iterator Function BotonesDe(Raíz As Control) As IEnumerable(Of IButtonControl)
+        For Each Hijo As Control In Raíz.Controls
+            If TypeOf Hijo Is IButtonControl Then Yield CType(Hijo, IButtonControl)
+            For Each Botón In BotonesDe(Hijo)
+                Yield Botón
+            Next
+        Next
+    End Function
+
+    ' Abre la clave como su entrada del menú (modal), en la acción dada, y corre Pasos sobre la pantalla T;
+    ' cada aviso modal se acepta (Sí) o se cierra. Devuelve cuántos avisos se aceptaron con Sí.
+    Private Shared Function ConPantalla(Of T As Form)(Clave As String, Acción As CatalogForm.DatabaseAcciónEnum, Pasos As Action(Of T)) As Integer
+        Dim Síes As Integer = 0
+        Dim Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If TypeOf Ventana Is ZenriTor.Core.Forms.Templates.SearchResultForm Then
+                                                  ' La lista de búsqueda: se elige el primer renglón.
+                                                  Dim Listado = Ventana.GetType.GetProperty("ctrListado", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Ventana)
+                                                  If Listado.Nodes.Count > 0 Then Listado.SelectedNode = Listado.Nodes(0)
+                                                  Ventana.GetType.GetProperty("ctrSeleccionar", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Ventana).PerformClick()
+                                              ElseIf Ventana.Modal AndAlso TypeOf Ventana IsNot T Then
+                                                  Dim Sí = BotonesDe(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                                  If Sí IsNot Nothing Then Síes += 1 : Sí.PerformClick() Else Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of T).SingleOrDefault()
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
+                                       Reloj.Stop()
+                                       Try
+                                           Pasos(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           If Not Pantalla.IsDisposed Then
+                                               CType(CObj(Pantalla), CatalogForm).DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Ninguna
+                                               Pantalla.Close()
+                                           End If
+                                       End Try
+                                   End Sub
+            Cerrador.Start()
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación(Clave, CatálogoDatabaseAction:=Acción)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Return Síes
+    End Function
+
+    ' El trabajo de fondo de la pantalla (miembro Friend: por reflexión).
+    Private Shared Function Ocupada(Pantalla As Form) As Boolean
+        Dim Trabajo = Pantalla.GetType.GetProperty("ctrBackgroundWorker", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
+        Return CType(Trabajo, ComponentModel.BackgroundWorker).IsBusy
+    End Function
+
+    ' Vendedores: teclea el código y pulsa su botón (alta: se comprueba libre; edición/baja: se busca).
+    Private Shared Sub CódigoDeVendedor(Pantalla As Form, Código As String)
+        Dim Caja = Control(Pantalla, "ctrNombreSearchTextBox")
+        Esperar(Function() Caja.Enabled AndAlso Not Ocupada(Pantalla))
+        Caja.Text = Código
+        Caja.PerformButtonCustomClick()
+    End Sub
+
+    ''' <summary>
+    ''' VENVEN: dos vendedores se dan de alta (código tecleado, nombre, calle), uno se halla por su código en
+    ''' Modificar y se renombra, y el otro se halla por su nombre en Eliminar y se borra tras el Sí del aviso.
+    ''' </summary>
+    <Fact>
+    Public Sub UnVendedorSeCreaSeEditaSeHallaYSeElimina()
+        Dim Uno = "T7V" & (Date.Now.Ticks Mod 1000000).ToString("000000"), Dos = Uno & "B"
+        Try
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Ventas.Vendedores)("VENVEN", CatalogForm.DatabaseAcciónEnum.Agregar,
+                Sub(Pantalla)
+                    For Each Par In {({Uno, "VENDEDOR T7 UNO"}), ({Dos, "VENDEDOR T7 DOS"})}
+                        Dim Nombre = Control(Pantalla, "ctrNotasTextBox")
+                        CódigoDeVendedor(Pantalla, Par(0))
+                        Esperar(Function() Nombre.Enabled)
+                        Nombre.Text = Par(1)
+                        Control(Pantalla, "ctrCódigoPostalTextBox1").Text = "CALLE 7"
+                        Assert.True(Control(Pantalla, "ctrAceptarControlesTextBoxX").Enabled)
+                        Control(Pantalla, "ctrAceptarControlesTextBoxX").PerformClick()
+                        Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM venven WHERE vven_cod=@p0", Par(0))) = 1)
+                    Next
+                End Sub)
+            Assert.Equal("VENDEDOR T7 UNO", Ejecutar("SELECT vven_nom FROM venven WHERE vven_cod=@p0", Uno))
+            Assert.Equal("CALLE 7", Ejecutar("SELECT vven_cal FROM venven WHERE vven_cod=@p0", Dos))
+            ' Modificar: el código tecleado se halla, sus datos se muestran y el nombre cambiado se guarda.
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Ventas.Vendedores)("VENVEN", CatalogForm.DatabaseAcciónEnum.Modificar,
+                Sub(Pantalla)
+                    Dim Nombre = Control(Pantalla, "ctrNotasTextBox")
+                    CódigoDeVendedor(Pantalla, Uno)
+                    Esperar(Function() Nombre.Enabled)
+                    Assert.Equal("VENDEDOR T7 UNO", Nombre.Text)
+                    Assert.Equal("CALLE 7", Control(Pantalla, "ctrCódigoPostalTextBox1").Text)
+                    Nombre.Text = "VENDEDOR T7 EDITADO"
+                    Control(Pantalla, "ctrAceptarControlesTextBoxX").PerformClick()
+                    Esperar(Function() "VENDEDOR T7 EDITADO".Equals(Ejecutar("SELECT vven_nom FROM venven WHERE vven_cod=@p0", Uno)))
+                End Sub)
+            Assert.Equal("VENDEDOR T7 EDITADO", Ejecutar("SELECT vven_nom FROM venven WHERE vven_cod=@p0", Uno))
+            ' Eliminar: el segundo se halla por el final de su nombre (la lista de búsqueda lo muestra y se elige) y,
+            ' con el Sí del aviso, se borra; el primero queda.
+            Dim Síes = ConPantalla(Of ZenriTor.JALRINIX.Formularios.Ventas.Vendedores)("VENVEN", CatalogForm.DatabaseAcciónEnum.Eliminar,
+                Sub(Pantalla)
+                    CódigoDeVendedor(Pantalla, "T7 DOS")
+                    Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM venven WHERE vven_cod=@p0", Dos)) = 0)
+                    Esperar(Function() Pantalla.IsDisposed OrElse Not Ocupada(Pantalla))
+                End Sub)
+            Assert.True(Síes >= 1)
+            Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM venven WHERE vven_cod=@p0", Dos)))
+            Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM venven WHERE vven_cod=@p0", Uno)))
+        Finally
+            Ejecutar("DELETE FROM venven WHERE vven_cod IN (@p0,@p1)", Uno, Dos)
+        End Try
+    End Sub
+
+    ' Como al teclear: el texto cambia marcado como modificado por el usuario.
+    Private Shared Sub Escribir(Caja As Object, Texto As String)
+        Caja.Modificado = True
+        Caja.SelectAll()
+        Caja.SelectedText = Texto
+        Caja.Modificado = True
+    End Sub
+
+    ' Tipos de cliente / giros: código tecleado en Agregar, nombre y Guardar.
+    Private Sub AltaEnCatálogo(Of T As Form)(Clave As String, Código As String, Nombre As String)
+        ConPantalla(Of T)(Clave, CatalogForm.DatabaseAcciónEnum.Agregar,
+            Sub(Pantalla)
+                Dim CajaCódigo = Control(Pantalla, "ctrCódigo"), CajaNombre = Control(Pantalla, "ctrNombre")
+                Esperar(Function() CajaCódigo.Enabled)
+                CajaCódigo.Text = Código
+                CajaCódigo.PerformButtonCustomClick()
+                Esperar(Function() CajaNombre.Enabled)
+                Escribir(CajaNombre, "   ")
+                Assert.False(Control(Pantalla, "ctrGuardar").Enabled)
+                Escribir(CajaNombre, Nombre)
+                Control(Pantalla, "ctrGuardar").PerformClick()
+                Esperar(Function() CajaCódigo.Enabled AndAlso Not Ocupada(Pantalla))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' VENCFGTIP, VENCFGGIR y VENCFGMOV desde su clave del menú: un tipo de cliente y un giro se dan de alta (sin
+    ''' nombre no se puede guardar), y en la lista de tipos de movimiento un tipo propio se renombra y se guarda.
+    ''' </summary>
+    <Fact>
+    Public Sub LaConfiguraciónDeVentasDaDeAltaTiposGirosYTiposDeMovimiento()
+        Dim Sufijo = (Date.Now.Ticks Mod 10000000).ToString("0000000")
+        Ejecutar("REPLACE INTO vencfgmov (vcm_cod,vcm_nom,vcm_abr,vcm_tip,vcm_rep) VALUES (97,'MOVIMIENTO T7','T7',1,0)")
+        Try
+            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Tipos)("VENCFGTIP", "T7T" & Sufijo, "TIPO T7")
+            Assert.Equal("TIPO T7", Ejecutar("SELECT vct_nom FROM vencfgtip WHERE vct_cod=@p0", "T7T" & Sufijo))
+            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Giros)("VENCFGGIR", "T7G" & Sufijo, "GIRO T7")
+            Assert.Equal("GIRO T7", Ejecutar("SELECT vcg_nom FROM vencfggir WHERE vcg_cod=@p0", "T7G" & Sufijo))
+            ' Tipos de movimiento: la lista se carga, el renglón 97 se elige, se renombra y Guardar lo escribe.
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Movimientos)("VENCFGMOV", CatalogForm.DatabaseAcciónEnum.Ninguna,
+                Sub(Pantalla)
+                    Dim Listado As ListView = Control(Pantalla, "ctrListado")
+                    Esperar(Function() Listado.Enabled AndAlso Listado.Items.Count > 0)
+                    Dim Renglón = Listado.Items.Cast(Of ListViewItem).Single(Function(R) CObj(R.Tag).Código = 97)
+                    Renglón.Selected = True
+                    Escribir(Control(Pantalla, "ctrNombre"), "MOVIMIENTO T7 EDITADO")
+                    Escribir(Control(Pantalla, "ctrAbreviatura"), "T7E")
+                    Control(Pantalla, "ctrGuardar").PerformClick()
+                    Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible)
+                End Sub)
+            Assert.Equal("MOVIMIENTO T7 EDITADO", Ejecutar("SELECT vcm_nom FROM vencfgmov WHERE vcm_cod=97"))
+            Assert.Equal("T7E", Ejecutar("SELECT vcm_abr FROM vencfgmov WHERE vcm_cod=97"))
+        Finally
+            Ejecutar("DELETE FROM vencfgmov WHERE vcm_cod=97")
+            Ejecutar("DELETE FROM vencfgtip WHERE vct_cod=@p0", "T7T" & Sufijo)
+            Ejecutar("DELETE FROM vencfggir WHERE vcg_cod=@p0", "T7G" & Sufijo)
+        End Try
+    End Sub
+
+End Class
