@@ -101,66 +101,10 @@ Public Class BancosYComprasFormulariosTests
         End Try
     End Sub
 
-    ' Documentos de bancos (BANDOC), abiertos desde la ventana principal como su entrada del menú (EjecutaAplicación,
-    ' modal, para agregar). Cada aviso modal se cierra y se guardan sus textos; tras el primero, con la carga
-    ' terminada, Revisar mira la pantalla y la pantalla se suelta (cerrarla es un paso atrás en cada estado).
-    Private Shared Function AbrirDocumentosDeBancos(Revisar As Action(Of ZenriTor.JALRINIX.Formularios.Bancos.Documentos)) As List(Of String)
-        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
-        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
-        Dim Avisos As New List(Of String)
-        Dim Falla As Exception = Nothing
-        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
-        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
-        Using Cerrador As New Timer With {.Interval = 250}
-            AddHandler Cerrador.Tick, Sub()
-                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Bancos.Documentos)
-                                              If Pantalla IsNot Nothing AndAlso Avisos.Count > 0 AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
-                                                  Cerrador.Stop()
-                                                  Try
-                                                      Revisar(Pantalla)
-                                                  Catch ex As Exception
-                                                      Falla = ex
-                                                  End Try
-                                                  Pantalla.Dispose()
-                                              ElseIf Pantalla Is Nothing AndAlso Ventana.Modal Then
-                                                  Avisos.Add(Textos(Ventana))
-                                                  Ventana.Close()
-                                              End If
-                                          Next
-                                      End Sub
-            Cerrador.Start()
-            Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
-        End Using
-        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
-        Return Avisos
-    End Function
-
     ' Los textos de un aviso (los de sus controles).
     Private Shared Function Textos(Control As Control) As String
         Return String.Join(" ", {Control.Text}.Concat(Control.Controls.Cast(Of Control).Select(Function(c) Textos(c))).Where(Function(t) t <> ""))
     End Function
-
-    ''' <summary>
-    ''' BANDOC desde su entrada del menú: la carga (en segundo plano) lee los parámetros de bancos y los tipos de
-    ''' movimiento con el filtro del primer commit, cuyas piezas están en blanco ("" &amp; 0 &amp; "" = WHERE 0): ningún tipo
-    ''' queda en la lista y la pantalla avisa que no hay movimientos autorizados (un solo aviso: ningún error de SQL).
-    ''' </summary>
-    <Fact>
-    Public Sub LosDocumentosDeBancosCarganYSinTiposAvisanQueNoHayMovimientosAutorizados()
-        Dim Tipos As Integer = -1
-        Dim Parámetros As Object = Nothing
-        Dim Avisos = AbrirDocumentosDeBancos(
-            Sub(Pantalla)
-                Tipos = Control(Pantalla, "ctrClavesDocumento").Items.Count
-                Parámetros = Pantalla.GetType().GetField("_objConfiguraciónBancos", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Pantalla)
-            End Sub)
-        Assert.Equal(1, Avisos.Count)
-        Assert.Contains("Sin movimientos autorizados", Avisos(0))
-        Assert.Equal(0, Tipos)
-        Assert.NotNull(Parámetros)
-    End Sub
 
     ' Acreedores (BANACR): los campos por su nombre en las piezas (campos de la clase).
     Private Shared Function CampoAcreedores(Pantalla As Object, Nombre As String) As Object
@@ -419,6 +363,9 @@ Public Class BancosYComprasFormulariosTests
                                                   End Try
                                                   Pantalla.Close()
                                                   Cerrador.Start()
+                                              ElseIf Pantalla IsNot Nothing AndAlso Listo AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
+                                                  ' Cerrar (no desechar) hasta que la pantalla lo acepte: cada cierre retrocede un paso.
+                                                  Pantalla.Close()
                                               ElseIf Pantalla Is Nothing AndAlso Ventana.Modal Then
                                                   Avisos.Add(Textos(Ventana))
                                                   Ventana.Close()

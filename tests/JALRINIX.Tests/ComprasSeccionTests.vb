@@ -95,4 +95,126 @@ Public Class ComprasSeccionTests
         Assert.Equal(3D, Leída.Renglones(1).Cantidad)
     End Sub
 
+    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
+        Return Pantalla.Controls.Find(Nombre, True).Single()
+    End Function
+
+    ' Abre la pantalla de la clave como su entrada del menú (EjecutaAplicación, modal); ya visible corre Pasos; luego la
+    ' cierra sin acción de base de datos (cerrar, no desechar: cada cierre puede retroceder un paso). Los avisos
+    ' modales se cierran.
+    Private Shared Sub ConPantalla(Of T As Form)(Clave As String, Acción As ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum, Pasos As Action(Of T))
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Falla As Exception = Nothing
+        Dim Hecho As Boolean = False
+        Using Reloj As New Timer With {.Interval = 250}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           Dim Pantalla = TryCast(Ventana, T)
+                                           If Pantalla Is Nothing Then
+                                               If Ventana.Modal Then Ventana.Close()
+                                           ElseIf Pantalla.Visible Then
+                                               If Hecho Then
+                                                   CType(Pantalla, Object).DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna
+                                                   Pantalla.Close()
+                                               Else
+                                                   Hecho = True
+                                                   Reloj.Stop()
+                                                   Try
+                                                       Pasos(Pantalla)
+                                                   Catch ex As Exception
+                                                       Falla = ex
+                                                   End Try
+                                                   Reloj.Start()
+                                               End If
+                                           End If
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación(Clave, CatálogoDatabaseAction:=Acción)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Clave & ": " & Falla.Message, Falla)
+        Assert.True(Hecho, Clave)
+    End Sub
+
+    ''' <summary>
+    ''' La configuración de Compras desde sus claves del menú: parámetros (COMCFGPAR: solicitar documentos), tipos de
+    ''' movimiento (COMCFGMOV: nombre de la remisión), tipos de proveedor (COMCFGTIP: uno nuevo por su código) y giros
+    ''' (COMCFGGIR: uno nuevo con el código que propone); cada cambio queda en su tabla.
+    ''' </summary>
+    <Fact>
+    Public Sub LaConfiguraciónSeGuardaDesdeSusClaves()
+        Dim Antes = CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar"))
+        Dim NombreRemisión = CStr(Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=3"))
+        Ejecutar("DELETE FROM comcfgtip WHERE cct_cod='T7R1'")
+        Ejecutar("DELETE FROM comcfggir WHERE ccg_nom='GIRO T7R'")
+        Try
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Parámetros)("COMCFGPAR", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna,
+                Sub(Pantalla)
+                    Dim Solicitar As Object = Control(Pantalla, "ctrSolicitarDocumentos")
+                    Esperar(Function() Solicitar.Enabled)
+                    Assert.Equal(Antes, CBool(Solicitar.Value))
+                    Solicitar.Value = Not Antes
+                    Control(Pantalla, "ctrGuardar").PerformClick()
+                    Esperar(Function() CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar")) <> Antes)
+                End Sub)
+            Assert.Equal(Not Antes, CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar")))
+
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Movimientos)("COMCFGMOV", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna,
+                Sub(Pantalla)
+                    Dim Listado = CType(Control(Pantalla, "ctrListado"), ListView)
+                    Esperar(Function() Listado.Items.Count >= 3)
+                    Listado.Items.Cast(Of ListViewItem)().Single(Function(i) i.Tag.Código = 3).Selected = True
+                    Control(Pantalla, "ctrNombre").Text = "REMISION T7R"
+                    Control(Pantalla, "ctrGuardar").PerformClick()
+                    Esperar(Function() "REMISION T7R".Equals(Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=3")))
+                End Sub)
+            Assert.Equal("REMISION T7R", Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=3"))
+
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Tipos)("COMCFGTIP", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregando,
+                Sub(Pantalla)
+                    Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre")
+                    Esperar(Function() Código.Enabled)
+                    Código.Text = "T7R1"
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Nombre.Text = "TIPO T7R"
+                    Control(Pantalla, "ctrGuardar").PerformClick()
+                    Esperar(Function() Ejecutar("SELECT cct_nom FROM comcfgtip WHERE cct_cod='T7R1'") IsNot Nothing)
+                End Sub)
+            Assert.Equal("TIPO T7R", Ejecutar("SELECT cct_nom FROM comcfgtip WHERE cct_cod='T7R1'"))
+
+            Dim Propuesto As String = Nothing
+            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Giros)("COMCFGGIR", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar,
+                Sub(Pantalla)
+                    Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre")
+                    Esperar(Function() Código.Enabled)
+                    Código.Text = ""
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Propuesto = Código.Text
+                    Nombre.Modificado = True
+                    Nombre.SelectAll()
+                    Nombre.SelectedText = "GIRO T7R"
+                    Control(Pantalla, "ctrGuardar").PerformClick()
+                    Esperar(Function() Ejecutar("SELECT ccg_cod FROM comcfggir WHERE ccg_nom='GIRO T7R'") IsNot Nothing)
+                End Sub)
+            Assert.Equal(Propuesto, Ejecutar("SELECT ccg_cod FROM comcfggir WHERE ccg_nom='GIRO T7R'"))
+        Finally
+            Ejecutar("UPDATE comcfgpar SET ccp_sol_doc=@p0", Antes)
+            Ejecutar("UPDATE comcfgmov SET ccm_nom=@p0, ccm_tip=1 WHERE ccm_cod=3", NombreRemisión)
+            Ejecutar("DELETE FROM comcfgtip WHERE cct_cod='T7R1'")
+            Ejecutar("DELETE FROM comcfggir WHERE ccg_nom='GIRO T7R'")
+        End Try
+    End Sub
+
 End Class

@@ -55,19 +55,30 @@ Public Class InventariosSeccionTests
     ''' pantalla sigue abierta al acabar, se cierra.
     ''' </summary>
     Private Shared Sub EnLaPantalla(Of T As Form)(Clave As String, Pasos As Action(Of T), Optional Avisos As List(Of String) = Nothing, Optional Referencias As Aplicaciones.Referencias = Nothing)
-        Dim Falla As Exception = Nothing
+        Dim Falla As Exception = Nothing, Límite = Date.Now.AddSeconds(20)
         Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
             AddHandler Cerrador.Tick, Sub()
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               If Ventana.Modal AndAlso TypeOf Ventana IsNot T Then
                                                   If Avisos IsNot Nothing Then Avisos.Add(TextosDe(Ventana))
+                                                  Console.WriteLine("AVISO " & Ventana.GetType().Name & ": " & TextosDe(Ventana))
                                                   Ventana.Close()
                                               End If
                                           Next
                                       End Sub
             AddHandler Reloj.Tick, Sub()
                                        Dim Pantalla = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(V) V.Visible)
-                                       If Pantalla Is Nothing Then Return
+                                       If Pantalla Is Nothing Then
+                                           ' Sin pantalla visible a tiempo: se cierran las de tipo T que hubiera.
+                                           If Date.Now > Límite Then
+                                               Reloj.Stop()
+                                               Falla = New TimeoutException("La pantalla " & GetType(T).Name & " no se mostró")
+                                               For Each Ventana In Application.OpenForms.OfType(Of T).ToList()
+                                                   Ventana.Close()
+                                               Next
+                                           End If
+                                           Return
+                                       End If
                                        Reloj.Stop()
                                        Try
                                            Pasos(Pantalla)

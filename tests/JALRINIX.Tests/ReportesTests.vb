@@ -167,4 +167,148 @@ Public Class ReportesTests
         Assert.Contains("(PRUEBAREP007X) Tj", Texto)
     End Sub
 
+    ' --- Reportes (second session): el camino del usuario, ventana por ventana ---
+
+    ' Corre Acción atendiendo las ventanas que se abren: cada tipo de Pasos recibe su paso (una vez por ventana);
+    ' cualquier otra ventana modal (avisos) se anota en Avisos y se cierra. Lo que falle en un paso se relanza.
+    Private Shared Sub ConVentanas(Acción As Action, Avisos As List(Of String), Pasos As Dictionary(Of Type, Action(Of Form)))
+        Dim Atendidas As New HashSet(Of Form)
+        Dim Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Not Ventana.Visible OrElse Atendidas.Contains(Ventana) Then Continue For
+                                           If Pasos.ContainsKey(Ventana.GetType) Then
+                                               Atendidas.Add(Ventana)
+                                               Try
+                                                   Pasos(Ventana.GetType)(Ventana)
+                                               Catch ex As Exception
+                                                   If Falla Is Nothing Then Falla = ex
+                                               End Try
+                                               If Not Ventana.IsDisposed AndAlso Ventana.Visible Then
+                                                   CType(CObj(Ventana), ZenriTor.Core.Forms.Templates.CatalogForm).Modificado = False
+                                                   Ventana.Close()
+                                               End If
+                                           ElseIf Ventana.Modal Then
+                                               Atendidas.Add(Ventana)
+                                               Avisos.Add(Ventana.GetType.Name & ": " & String.Join(" | ", Textos(Ventana)))
+                                               Ventana.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Acción()
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+    End Sub
+
+    Private Shared Iterator Function Textos(Raíz As Control) As IEnumerable(Of String)
+        For Each Hijo As Control In Raíz.Controls
+            If Hijo.Text <> "" Then Yield Hijo.Text
+            For Each Texto In Textos(Hijo)
+                Yield Texto
+            Next
+        Next
+    End Function
+
+    Private Shared Function Control(Ventana As Form, Nombre As String) As Object
+        Return Ventana.Controls.Find(Nombre, True).First()
+    End Function
+
+    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
+    Private Shared Sub Esperar(Condición As Func(Of Boolean))
+        Dim Límite = Date.Now.AddSeconds(10)
+        Do Until Condición() OrElse Date.Now > Límite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ' El visor del motor de reportes: la tabla que muestra (primera columna de cada renglón).
+    Private Shared Function RenglonesDelVisor(Ventana As Form) As List(Of String)
+        Dim Rejilla = CType(Control(Ventana, "panelView"), DataGridView)
+        Return Rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList
+    End Function
+
+    Private Shared Sub EstadoDelArranque()
+        With VariablesGlobales.EstructuraGlobal
+            .SucursalDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
+            .UsuarioDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+            .EmpresaDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro
+            .EmpresaDeTrabajo.FillRecord()
+            .CadenaDeSeguridad = "zenritor"
+        End With
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ' CreateReportData carga tipos por el nombre del ensamblado, relativo a la carpeta del programa.
+        Environment.CurrentDirectory = IO.Path.GetDirectoryName(GetType(Constantes).Assembly.Location)
+    End Sub
+
+    ''' <summary>
+    ''' Un reporte nuevo de Punto de venta (la acción Nuevo de la lista: CrearReporte → REPCONFIG → Diseñador),
+    ''' con su SQL escrito en la captura de SQL personalizado (NPSQLPERSONALIADO, que abre el asistente), se
+    ''' guarda; la lista de la sección (PVTAREP) lo muestra; al generarlo, el filtro de SQL personalizado
+    ''' (REPFILTRO, tipo 99) pide el rango de fechas y el visor muestra sólo los renglones del rango.
+    ''' </summary>
+    <Fact>
+    Public Sub ReporteConSuSqlSeAgregaSeEligeSeFiltraPorFechasYSeMuestra()
+        EstadoDelArranque()
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
+        Valor("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7REP',1,'2024-05-05 10:00:00','ENTRADA 2024',100),('01','T7REP',1,@p0,'ENTRADA RECIENTE',50)", Date.Now.AddDays(-10))
+        Dim Sql = "SELECT pvefe_com AS Comentario, pvefe_tot AS Total FROM pvtaefe WHERE pvefe_caj='T7REP' AND pvefe_fch BETWEEN '{FECHA_INICIAL}' AND '{FECHA_FINAL}' ORDER BY pvefe_fch"
+        Dim Avisos As New List(Of String), OperacionesDelAsistente As Integer = -1, Vistos As New List(Of List(Of String))
+        Dim Pasos As New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Configurar), Sub(V)
+                Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
+                CType(Control(V, "ctrNombre"), Control).Text = "PRUEBAREP007P"
+                CType(Control(V, "ctrDescripción"), Control).Text = "Entradas de efectivo"
+                Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
+                Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "PERSONALIZABLE")
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() Not V.Visible)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Diseñador), Sub(V)
+                CType(Control(V, "ctrSQL"), DevComponents.DotNetBar.ButtonX).PerformClick() ' abre la captura de SQL (paso siguiente)
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() Not V.Visible)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Especiales.Comentarios), Sub(V)
+                CType(Control(V, "ctrGetSQL"), DevComponents.DotNetBar.ButtonX).PerformClick() ' el asistente (paso siguiente)
+                CType(Control(V, "ctrComentarios"), Control).Focus()
+                CType(Control(V, "ctrComentarios"), Control).Text = Sql
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.AsistenteSql), Sub(V)
+                Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
+                Esperar(Function() Listado.Nodes.Count > 0)
+                OperacionesDelAsistente = Listado.Nodes.Count
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado), Sub(V)
+                CType(Control(V, "ctrDelFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 1, 1)
+                CType(Control(V, "ctrAlFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 12, 31)
+                CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Visualizador), Sub(V) Vistos.Add(RenglonesDelVisor(V))}}
+
+        Dim Nuevo As Comunes.Reportes.Registro = Nothing
+        ConVentanas(Sub() Nuevo = Global.ZenriTor.JALRINIX.Módulos.Reportes.CrearReporte(Constantes.MóduloPuntoDeVenta), Avisos, Pasos)
+        Assert.True(OperacionesDelAsistente > 0, String.Join(vbLf, Avisos))
+        Assert.NotNull(Nuevo)
+        Assert.Equal(Sql, Valor("SELECT rep_sql_per FROM reportes WHERE rep_nom='PRUEBAREP007P' AND rep_tip=99 AND rep_mod=@p0", Constantes.MóduloPuntoDeVenta))
+
+        ' Elegido en la lista de su sección y generado.
+        Dim EnLista As New List(Of String)
+        Pasos(GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar)) = Sub(V)
+            Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
+            Esperar(Function() Listado.Nodes.Count > 0)
+            EnLista.AddRange(Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(n) n.Text))
+        End Sub
+        ConVentanas(Sub() Aplicaciones.EjecutaAplicación("PVTAREP"), Avisos, Pasos)
+        Assert.Contains("PRUEBAREP007P", EnLista)
+
+        ConVentanas(Sub() Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Nuevo.Código), Avisos, Pasos)
+        Assert.Equal({"ENTRADA 2024"}, Vistos.Single().ToArray)
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
+    End Sub
+
 End Class

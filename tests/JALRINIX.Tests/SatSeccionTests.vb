@@ -7,7 +7,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
 
 ''' <summary>
-''' El PAC de prueba (stubs/PacServer, compilado) en un puerto libre de 127.0.0.1 con su propio almacén, y un
+''' El PAC de prueba (stubs/PacServer, en este proceso) en un puerto libre de 127.0.0.1 con su propio almacén, y un
 ''' certificado y llave de prueba (openssl, RFC EKU9003173C9, llave PKCS#8 cifrada) hechos para la prueba.
 ''' </summary>
 Public Class PacDePrueba
@@ -15,21 +15,25 @@ Public Class PacDePrueba
 
     Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "sat007-" & Guid.NewGuid().ToString("N"))
     Public Const ClaveLlave As String = "12345678a"
-    Private ReadOnly Servidor As Process
+    Private ReadOnly Servidor As HttpListener
 
     Public Sub New()
         Directory.CreateDirectory(Path.Combine(Carpeta, "SellosDigitales"))
         Directory.CreateDirectory(Path.Combine(Carpeta, "XSLT"))
-        File.Copy(Path.Combine("001_CFDI4VB", "src", "XSLT", "cadenaoriginal_4_0.xslt"), Path.Combine(Carpeta, "XSLT", "cadenaoriginal_4_0.xslt"))
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(PacDePrueba).Assembly.Location), "XSLT", "cadenaoriginal_4_0.xslt"), Path.Combine(Carpeta, "XSLT", "cadenaoriginal_4_0.xslt"))
         Dim Pem = Path.Combine(Carpeta, "llave.pem")
         Openssl("req -x509 -newkey rsa:2048 -nodes -days 30 -set_serial 0x3330303031303030303030353030303033343136 -subj ""/CN=ESCUELA KEMPER URGATE/x500UniqueIdentifier=EKU9003173C9"" -keyout """ & Pem & """ -outform DER -out """ & Path.Combine(Carpeta, "SellosDigitales", "prueba.cer") & """")
         Openssl("pkcs8 -topk8 -v2 des3 -in """ & Pem & """ -outform DER -out """ & Path.Combine(Carpeta, "SellosDigitales", "prueba.key") & """ -passout pass:" & ClaveLlave)
+        ' Un certificado de otra llave (con el mismo RFC): el sello hecho con prueba.key no corresponde a él.
+        Openssl("req -x509 -newkey rsa:2048 -nodes -days 30 -subj ""/CN=ESCUELA KEMPER URGATE/x500UniqueIdentifier=EKU9003173C9"" -keyout """ & Path.Combine(Carpeta, "otra.pem") & """ -outform DER -out """ & Path.Combine(Carpeta, "SellosDigitales", "otra.cer") & """")
+        ' La carpeta Documentos del usuario, donde DLLZaltafen deja sus copias de la petición y los PEM (en Mono con
+        ' MONO_IOMAP=all, C:\Users\<usuario>\Documents\ es ./C:/Users/<usuario>/Documents bajo la carpeta actual).
+        Directory.CreateDirectory(Path.Combine("C:", "Users", Environment.UserName, "Documents"))
         Dim Escucha As New TcpListener(IPAddress.Loopback, 0)
         Escucha.Start()
         Dim Puerto = CType(Escucha.LocalEndpoint, IPEndPoint).Port
         Escucha.Stop()
-        Servidor = Process.Start(New ProcessStartInfo("mono", """" & Path.GetFullPath(Path.Combine("stubs", "PacServer", "bin", "Debug", "PacServer.exe")) & """ " & Puerto & " """ & Path.Combine(Carpeta, "almacen") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Servidor.StandardOutput.ReadLine()
+        Servidor = PacServer.Programa.Iniciar(Puerto, Path.Combine(Carpeta, "almacen"))
         ' Como el .config del programa: los servicios de DLLZaltafen en este PAC.
         Dim Ajustes = CType(GetType(DLLZaltafen.zaltafen).Assembly.GetType("DLLZaltafen.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)
         For Each Servicio In {"timbrado_StampSOAP|stamp", "registration_RegistrationSOAP|registration", "utilities_UtilitiesSOAP|utilities", "cancelacion_CancelSOAP|cancel"}
@@ -46,7 +50,7 @@ Public Class PacDePrueba
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not Servidor.HasExited Then Servidor.Kill()
+        Servidor.Close()
     End Sub
 
 End Class
@@ -148,7 +152,123 @@ Public Class SatSeccionTests
         ' Totales del CFDI desde el documento: 250 + IVA 16 % de 200.
         Assert.Equal("250.00", Timbrado.Root.@SubTotal)
         Assert.Equal("282.00", Timbrado.Root.@Total)
+        Dim Impuestos = Timbrado.Root.Elements().Single(Function(e) e.Name.LocalName = "Impuestos")
+        Assert.Equal("32.00", Impuestos.@TotalImpuestosTrasladados)
         Assert.True(File.Exists(Archivo))
+    End Sub
+
+    <Fact>
+    Public Sub UnSelloQueElPacRechazaMuestraSuErrorYNoGuardaNada()
+        ' El certificado de la empresa no es el de su llave: el PAC rechaza el sello (302).
+        VariablesGlobales.EstructuraGlobal.Configuración.FEArchivoCer = "otra.cer"
+        Dim Documento = Factura((1D, 100D, 0.16D))
+        Dim Rechazo = Assert.ThrowsAny(Of Exception)(Sub() Documento.AddRecord())
+        Assert.Equal("302 - Sello mal formado o inválido: no fue hecho con la llave del certificado (RSA-SHA256)", Rechazo.Message)
+        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM vendoc WHERE vdoc_cli=@p0", Cliente))
+        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0", Cliente))
+        Assert.Equal(0L, Ejecutar("SELECT COUNT(*) FROM vensat WHERE vsat_tip=4 AND vsat_fol=@p0", Documento.Folio))
+    End Sub
+
+    Private Shared Function Timbrada() As Documentos.Registro
+        Dim Documento = Factura((1D, 500D, 0.16D))
+        Documento.AddRecord()
+        Dim Leída As New Documentos.Registro
+        Assert.Equal(1, Leída.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vdoc_cli='" & Cliente & "' AND vdoc_tip=4 AND vdoc_fol='" & Documento.Folio & "'"}, FillRenglones:=False))
+        Return Leída
+    End Function
+
+    <Fact>
+    Public Sub LaFacturaTimbradaSeCancelaConSuMotivo()
+        Dim Documento = Timbrada()
+        Dim Argumentos As New ZenriTor.JALRINIX.Clases.BackgroundWorker.Argumentos
+        Assert.True(Documento.PreCancelarCFDI(Argumentos, "02"), Argumentos.Excepción?.Message)
+        Assert.Equal("C", Ejecutar("SELECT vdoc_sta FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Documento.Folio))
+        Dim Estado = ZenriTor.Core.FElectrónica.Zaltafen.SAT.GetSATStatus("usuario.prueba", "clave.prueba", "EKU9003173C9", "XAXX010101000", Documento.InformaciónSAT.UUID, 580, True)
+        Assert.Equal(ZenriTor.Core.FElectrónica.Zaltafen.SAT.EstatusEnum.Cancelado, Estado.Estatus)
+    End Sub
+
+    <Fact>
+    Public Sub ElMotivo01SinUUIDQueLaSustituyaNoCancela()
+        Dim Documento = Timbrada()
+        Dim Argumentos As New ZenriTor.JALRINIX.Clases.BackgroundWorker.Argumentos
+        Assert.False(Documento.PreCancelarCFDI(Argumentos, "01"))
+        Assert.Equal("Motivo de cancelación no válido: 01", Argumentos.Excepción.Message)
+        Assert.Equal("A", Ejecutar("SELECT vdoc_sta FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=4 AND vdoc_fol=@p1", Cliente, Documento.Folio))
+    End Sub
+
+    <Fact>
+    Public Sub ElPagoDeUnaFacturaEnParcialidadesLlevaSuComplementoTimbrado()
+        Dim Documento = Factura((1D, 500D, 0.16D))
+        Documento.MétodoDePago.Código = "PPD"
+        Documento.FormaDePago.Código = "99"
+        Documento.AddRecord()
+        Dim UUIDFactura = CStr(Ejecutar("SELECT vsat_uuid FROM vensat WHERE vsat_suc='01' AND vsat_tip=4 AND vsat_fol=@p0", Documento.Folio))
+
+        ' El pago (tipo 5) de 290 de los 580 de la factura, como lo arma la pantalla de movimientos con la factura leída.
+        Dim Pago As New Documentos.Registro
+        Pago.Sucursal.Código = "01"
+        Assert.Equal(1, Pago.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 5"}))
+        Pago.Cliente = Documento.Cliente
+        Pago.Fecha = Now
+        Pago.FechaDePago = Now
+        Pago.Estatus = "A"
+        Pago.MétodoDePago.Código = "PPD"
+        Pago.FormaDePago.Código = "03"
+        Pago.UsoDelCFDI.Código = "CP01"
+        Pago.SubTotal = 290D
+        Pago.Total = 290D
+        Pago.Aplicaciones = New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
+        Pago.Aplicaciones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01",
+            .ReferenciaTipo = 4, .ReferenciaFolio = Documento.Folio, .ReferenciaCliente = Cliente, .ReferenciaUUID = UUIDFactura, .Importe = 290D,
+            .NúmeroDeParcialidad = 1, .SaldoAnterior = 580D, .DocumentoRelacionado = Documento})
+        ' El cliente ya tiene su renglón de saldo (sin él, CreateDocument inserta uno y pierde los parámetros del encabezado:
+        ' falla anotada en NEEDS.md, sección SAT (second session)).
+        Ejecutar("INSERT INTO vensal (vsal_suc, vsal_cli, vsal_sal) VALUES ('01', @p0, 580)", Cliente)
+        Pago.AddRecord()
+        Assert.Equal(290D, CDec(Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_suc='01' AND vsal_cli=@p0", Cliente)))
+
+        Dim Xml = XDocument.Parse(CStr(Ejecutar("SELECT vsat_xml FROM vensat WHERE vsat_suc='01' AND vsat_tip=5 AND vsat_fol=@p0", Pago.Folio)))
+        Assert.Equal("P", Xml.Root.@TipoDeComprobante)
+        Assert.Single(Xml.Descendants().Where(Function(e) e.Name.LocalName = "TimbreFiscalDigital"))
+        Dim Relacionado = Xml.Descendants().Single(Function(e) e.Name.LocalName = "DoctoRelacionado")
+        Assert.Equal(UUIDFactura, Relacionado.@IdDocumento)
+        Assert.Equal("290.00", Relacionado.@ImpPagado)
+        Assert.Equal("290.00", Relacionado.@ImpSaldoInsoluto)
+    End Sub
+
+    <Fact>
+    Public Sub LasUtileríasDelPacListanLosUUIDTimbradosHoy()
+        Dim Documento = Timbrada()
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ' PACUTIS desde su entrada del menú: se elige "Obtener UUIDs" (el reporte del día) y se acepta.
+        Dim Resultados As String = Nothing, Pedido = False
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.SAT.UtileríasPAC).FirstOrDefault()
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
+                                       Dim Listado As Object = Pantalla.Controls.Find("ctrListado", True).Single(), Texto = Pantalla.Controls.Find("ctrResultados", True).Single()
+                                       If Not Pedido Then
+                                           If Listado.Nodes.Count < 2 OrElse Not Listado.Enabled Then Exit Sub
+                                           Listado.SelectedNode = Listado.Nodes(1)
+                                           Pedido = True
+                                           CObj(Pantalla.Controls.Find("ctrAceptar", True).Single()).PerformClick()
+                                       ElseIf Texto.Text.Contains(Documento.InformaciónSAT.UUID) OrElse Texto.Text.Contains("Error") Then
+                                           Resultados = Texto.Text
+                                           Pantalla.Close()
+                                       End If
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PACUTIS")
+            Dim Límite = Date.Now.AddSeconds(20)
+            Do Until Resultados IsNot Nothing OrElse Date.Now > Límite
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
+        Assert.NotNull(Resultados)
+        Assert.Contains(Documento.InformaciónSAT.UUID, Resultados)
     End Sub
 
 End Class

@@ -42,7 +42,6 @@ Public Class VentasSeccionTests
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
-        If Date.Now > Límite Then IO.File.AppendAllText("/tmp/ven/timeouts.txt", "TIMEOUT " & Environment.StackTrace & vbLf)
     End Sub
 
     Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
@@ -175,7 +174,7 @@ Public Class VentasSeccionTests
     End Sub
 
     ' Tipos de cliente / giros: código tecleado en Agregar, nombre y Guardar.
-    Private Sub AltaEnCatálogo(Of T As Form)(Clave As String, Código As String, Nombre As String)
+    Private Sub AltaEnCatálogo(Of T As Form)(Clave As String, Código As String, Nombre As String, Consulta As String)
         ConPantalla(Of T)(Clave, CatalogForm.DatabaseAcciónEnum.Agregar,
             Sub(Pantalla)
                 Dim CajaCódigo = Control(Pantalla, "ctrCódigo"), CajaNombre = Control(Pantalla, "ctrNombre")
@@ -183,11 +182,13 @@ Public Class VentasSeccionTests
                 CajaCódigo.Text = Código
                 CajaCódigo.PerformButtonCustomClick()
                 Esperar(Function() CajaNombre.Enabled)
+                Assert.True(CajaNombre.Enabled)
                 Escribir(CajaNombre, "   ")
                 Assert.False(Control(Pantalla, "ctrGuardar").Enabled)
                 Escribir(CajaNombre, Nombre)
+                Assert.True(Control(Pantalla, "ctrGuardar").Enabled)
                 Control(Pantalla, "ctrGuardar").PerformClick()
-                Esperar(Function() CajaCódigo.Enabled AndAlso Not Ocupada(Pantalla))
+                Esperar(Function() Nombre.Equals(Ejecutar(Consulta, Código)) AndAlso Not Ocupada(Pantalla))
             End Sub)
     End Sub
 
@@ -200,9 +201,9 @@ Public Class VentasSeccionTests
         Dim Sufijo = (Date.Now.Ticks Mod 10000000).ToString("0000000")
         Ejecutar("REPLACE INTO vencfgmov (vcm_cod,vcm_nom,vcm_abr,vcm_tip,vcm_rep) VALUES (97,'MOVIMIENTO T7','T7',1,0)")
         Try
-            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Tipos)("VENCFGTIP", "T7T" & Sufijo, "TIPO T7")
+            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Tipos)("VENCFGTIP", "T7T" & Sufijo, "TIPO T7", "SELECT vct_nom FROM vencfgtip WHERE vct_cod=@p0")
             Assert.Equal("TIPO T7", Ejecutar("SELECT vct_nom FROM vencfgtip WHERE vct_cod=@p0", "T7T" & Sufijo))
-            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Giros)("VENCFGGIR", "T7G" & Sufijo, "GIRO T7")
+            AltaEnCatálogo(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Giros)("VENCFGGIR", "T7G" & Sufijo, "GIRO T7", "SELECT vcg_nom FROM vencfggir WHERE vcg_cod=@p0")
             Assert.Equal("GIRO T7", Ejecutar("SELECT vcg_nom FROM vencfggir WHERE vcg_cod=@p0", "T7G" & Sufijo))
             ' Tipos de movimiento: la lista se carga, el renglón 97 se elige, se renombra y Guardar lo escribe.
             ConPantalla(Of ZenriTor.JALRINIX.Formularios.Ventas.Configuración.Movimientos)("VENCFGMOV", CatalogForm.DatabaseAcciónEnum.Ninguna,
@@ -214,7 +215,7 @@ Public Class VentasSeccionTests
                     Escribir(Control(Pantalla, "ctrNombre"), "MOVIMIENTO T7 EDITADO")
                     Escribir(Control(Pantalla, "ctrAbreviatura"), "T7E")
                     Control(Pantalla, "ctrGuardar").PerformClick()
-                    Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible)
+                    Esperar(Function() "T7E".Equals(Ejecutar("SELECT vcm_abr FROM vencfgmov WHERE vcm_cod=97")))
                 End Sub)
             Assert.Equal("MOVIMIENTO T7 EDITADO", Ejecutar("SELECT vcm_nom FROM vencfgmov WHERE vcm_cod=97"))
             Assert.Equal("T7E", Ejecutar("SELECT vcm_abr FROM vencfgmov WHERE vcm_cod=97"))

@@ -418,8 +418,8 @@ Public Class Auxiliar : Inherits CatalogForm
                     Dim Cuenta As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrDelRegistro.Text)
                     arguments.Resultado = New Cuentas.Colección
                     arguments.Resultado.GetRegistro(New ZenriTor.Core.Database.Parámetros With {
-                        .Where = "cuentas.Código = '" & Cuenta & "' OR cuentas.Nombre LIKE '%" & Cuenta & "%'",
-                        .OrderBy = "cuentas.Código"})
+                        .Where = "bcta_cod = '" & Cuenta & "' OR bcta_nom LIKE '%" & Cuenta & "%'",
+                        .OrderBy = "bcta_cod"})
 
             End Select
 

@@ -178,18 +178,18 @@ Partial Public Class Documentos
               If pFiltro = "" Then
                 pFiltro = "" & CStr(pIndex)
               Else
-                pFiltro = pFiltro & "" & CStr(pIndex)
+                pFiltro = pFiltro & "," & CStr(pIndex)
               End If
             End If
           Next
 
           If pFiltro = "" Then
-            pFiltro = ""
+            pFiltro = "0"
           End If
 
           With ColecciónMovimientos
             .FillRecords(New ZenriTor.Core.Database.Parámetros() With {
-                .Where = "" & CStr(pCuantasAlter) & "" & pFiltro & "",
+                .Where = "bcm_cod>" & CStr(pCuantasAlter) & " OR bcm_cod NOT IN (" & pFiltro & ")",
                 .OrderBy = "bcm_tip"
               }
             )
@@ -238,7 +238,7 @@ Partial Public Class Documentos
             _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Colección()
 
             Dim pParámetros As New ZenriTor.Core.Database.Parámetros() With {
-                .Where = "" & cboTipo.SelectedItem.Código & "" & "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtFolio.Text) & "" & "" & EstructuraGlobal.SucursalDeTrabajo.Código & ""
+                .Where = "bdoc_tip=" & cboTipo.SelectedItem.Código & " AND " & "bdoc_fol='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtFolio.Text) & "'" & " AND bcta_suc='" & EstructuraGlobal.SucursalDeTrabajo.Código & "'"
               }
 
             _Argumentos.Resultado.GetRecord(pParámetros)
@@ -256,7 +256,7 @@ Partial Public Class Documentos
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Colección()
           _Argumentos.Resultado.GetRecord(New ZenriTor.Core.Database.Parámetros() With
                                           {
-                                            .Where = "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "",
+                                            .Where = "bcta_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "' OR bcta_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "%'",
                                             .OrderBy = "Código1AAAACC"
                                           }
           )
@@ -265,7 +265,7 @@ Partial Public Class Documentos
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Colección()
           _Argumentos.Resultado.GetRecord(New ZenriTor.Core.Database.Parámetros() With
                                          {
-                                           .Where = "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "",
+                                           .Where = "bcr_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "' OR bcr_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "%'",
                                            .OrderBy = "Código"
                                          }
           )

@@ -86,7 +86,7 @@ Partial Public Class Documentos
                         ' String values are escaped and Nothing is turned into an empty string
                         ' before going into the filter. The type code is numeric and is only
                         ' converted to text.
-                        parámetros.Where = "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Cuenta.Sucursal.Código, "")) & "" & CStr(objRegistro.Tipo.Código) & "" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Folio, "")) & ""
+                        parámetros.Where = "bcta_suc='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Cuenta.Sucursal.Código, "")) & "' AND bdoc_tip=" & CStr(objRegistro.Tipo.Código) & " AND bdoc_fol='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Folio, "")) & "'"
                         parámetros.OrderBy = ""
                         Dim sentencia As String = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(parámetros)
                         Dim reporteStimulsoft As Stimulsoft.Report.StiReport = Nothing

@@ -206,7 +206,7 @@ Public Class Parámetros
     End Sub
 
     Private Sub ctrButtonsBar_Click(sender As Object, e As EventArgs) Handles ctrGuardar.Click, ctrCancelar.Click
-        If sender.Hidden Then
+        If Not sender.Hidden Then
             Select Case True
                 Case sender Is Me.ctrGuardar
                     Me.BloquearControles(True)

@@ -84,7 +84,11 @@ Namespace Database.Módulos.Bancos.Documentos
         Public Const sysFROM As String = " FROM bandoc INNER JOIN bancta ON bcta_cod=bdoc_cta LEFT JOIN gensuc ON gsuc_cod=bcta_suc LEFT JOIN satban ON sban_cod=bcta_ban INNER JOIN bancfgmov ON bcm_cod=bdoc_tip LEFT JOIN bancfgrub ON bcr_cod=bdoc_rub LEFT JOIN folios ON fol_mov=bdoc_tip AND fol_suc='"
         Public Const sysT As String = "' AND fol_mod='"
         Public Const sysFROMForFindRecord As String = " FROM bandoc INNER JOIN bancta ON bcta_cod=bdoc_cta INNER JOIN bancfgmov ON bcm_cod=bdoc_tip"
-        Public Const sysSELECTForReports As String = "SELECT " & Estructura.ListaCamposForReports & " FROM bandoc"
+        ''' <summary>
+        ''' Los filtros de reportes (Filtros/Bancos/Auxiliar) condicionan y ordenan por la vista documentos
+        ''' (documentos.Sucursal/Cuenta/Fecha/Estatus, sql/01-esquema.sql) y BANMOV por bcta_suc: se unen ambas.
+        ''' </summary>
+        Public Const sysSELECTForReports As String = "SELECT " & Estructura.ListaCamposForReports & " FROM bandoc INNER JOIN bancta ON bcta_cod=bdoc_cta INNER JOIN documentos ON documentos.Cuenta=bdoc_cta AND documentos.Tipo=bdoc_tip AND documentos.Folio=bdoc_fol"
         Public Const sysINSERTINTO As String = "INSERT INTO bandoc ("
         Public Const sysPARÉNTESIS_DER As String = ")"
         Public Const sysCierraSQL As String = ";"

@@ -8,5 +8,15 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
             Return FillRecords(Parámetros)
         End Function
 
+        ''' <summary>
+        ''' Ventas (segunda sesión): cuántos registros trae la lista (= Count); el formulario de giros lo lee
+        ''' para saber si el código tecleado existe.
+        ''' </summary>
+        Public ReadOnly Property Registros As Integer
+            Get
+                Return Count
+            End Get
+        End Property
+
     End Class
 End Namespace
