@@ -255,4 +255,41 @@ Public Class BancosSeccionTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Tipos de movimiento de bancos (BANCFGMOV) desde su entrada del menú: la carga en segundo plano lista los tipos de
+    ''' bancfgmov (DEPOSITO y CHEQUE del sembrado) en la lista de la pantalla.
+    ''' </summary>
+    <Fact>
+    Public Sub LaPantallaDeTiposDeMovimientoListaLosTipos()
+        Dim Textos As New List(Of String)
+        Dim Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 300}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Configuración.Movimientos).SingleOrDefault()
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible OrElse Control(Pantalla, "ctrBackgroundWorker").IsBusy Then Exit Sub
+                                       Dim Listado As ListView = Control(Pantalla, "ctrListado")
+                                       If Listado.Items.Count = 0 Then Exit Sub
+                                       Reloj.Stop()
+                                       Try
+                                           For Each Renglón As ListViewItem In Listado.Items
+                                               Textos.Add(String.Join("|", Renglón.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text)))
+                                           Next
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       End Try
+                                       Pantalla.Dispose()
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("BANCFGMOV", CatálogoDatabaseAction:=CatalogForm.DatabaseAcciónEnum.Editar)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Assert.Contains(Textos, Function(t) t.Contains("DEPOSITO"))
+        Assert.Contains(Textos, Function(t) t.Contains("CHEQUE"))
+    End Sub
+
+    ''' <summary>Cambiar un tipo en BANCFGMOV: cada cambio de un campo y Guardar leen propiedades de nombre oculto.</summary>
+    <Fact(Skip:="Texto oculto: Control_TextChanged lee CallByName(sender, ag.hlm) y Guardar CallByName(sender, ag.hfw); el cambio de tipos se prueba por la clase de datos (BancosTests).")>
+    Public Sub LaPantallaDeTiposDeMovimientoCambiaUnTipo()
+    End Sub
+
 End Class

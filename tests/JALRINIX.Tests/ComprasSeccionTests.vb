@@ -17,11 +17,13 @@ Public Class ComprasSeccionTests
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         Ejecutar("INSERT IGNORE INTO invclf (iclf_cod, iclf_nom, iclf_dia_gar, iclf_app_inc) VALUES ('T7R', 'CLASIFICACION T7R', 0, 0)")
+        Ejecutar("DELETE FROM comapl WHERE capl_ref_pro LIKE 'T7R%'")
         Ejecutar("DELETE FROM comren WHERE cren_pro LIKE 'T7R%'")
         Ejecutar("DELETE FROM comdoc WHERE cdoc_pro LIKE 'T7R%'")
         Ejecutar("DELETE FROM comsal WHERE csal_pro LIKE 'T7R%'")
         Ejecutar("DELETE FROM compro WHERE cpro_cod LIKE 'T7R%'")
         Ejecutar("DELETE FROM invren WHERE iren_art LIKE 'T7R%'")
+        Ejecutar("DELETE FROM invdoc WHERE idoc_ref_mod='COMPRAS' AND idoc_ref_esp LIKE 'T7R%'")
         Ejecutar("DELETE FROM invexi WHERE iexi_art LIKE 'T7R%'")
         Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T7R%'")
     End Sub
@@ -57,6 +59,27 @@ Public Class ComprasSeccionTests
         Return R
     End Function
 
+    ' Factura de compra (tipo 4) T7RF1 del proveedor T7R con dos renglones: 2 x 10 de T7RA y 3 x 20 de T7RB, IVA 16 %.
+    Private Shared Function Factura() As Documentos.Registro
+        NuevoProveedor("T7R")
+        Dim Uno = NuevoArtículo("T7RA", 10D), Dos = NuevoArtículo("T7RB", 20D)
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Tipos.FillRecords()
+        Dim Documento As New Documentos.Registro With {.Folio = "T7RF1", .Fecha = Now, .FechaDeVencimiento = Now, .Estatus = Constantes.EstatusActivo}
+        Documento.Sucursal.Código = "01"
+        Documento.Tipo = Tipos.Single(Function(t) t.Código = 4)
+        Documento.Proveedor.Código = "T7R"
+        Documento.Proveedor.NombreFiscal = "PROVEEDOR T7R"
+        Documento.Renglones.Add(Renglón(1, Uno, 2D, 10D))
+        Documento.Renglones.Add(Renglón(2, Dos, 3D, 20D))
+        Documento.SubTotal = Documento.Renglones.Sum(Function(r) r.SubTotalTotal)
+        Documento.Impuesto = Documento.Renglones.Sum(Function(r) r.ImpuestoTotal)
+        Documento.Total = Documento.Renglones.Sum(Function(r) r.Total)
+        Documento.Saldo = Documento.Total
+        Documento.AddRecord()
+        Return Documento
+    End Function
+
     ''' <summary>
     ''' Una factura de compra (tipo 4) con dos renglones se guarda con ellos: comren tiene ambos, el saldo del proveedor
     ''' (comsal) sube por el total, la existencia de cada artículo (invexi) por su cantidad, y el documento se lee de
@@ -64,22 +87,7 @@ Public Class ComprasSeccionTests
     ''' </summary>
     <Fact>
     Public Sub UnaFacturaConRenglonesSubeElSaldoYLaExistencia()
-        NuevoProveedor("T7R")
-        Dim Uno = NuevoArtículo("T7RA", 10D), Dos = NuevoArtículo("T7RB", 20D)
-        Dim Tipos As New Configuración.Movimientos.Colección
-        Tipos.FillRecords()
-        Dim Factura As New Documentos.Registro With {.Folio = "T7RF1", .Fecha = Now, .FechaDeVencimiento = Now, .Estatus = Constantes.EstatusActivo}
-        Factura.Sucursal.Código = "01"
-        Factura.Tipo = Tipos.Single(Function(t) t.Código = 4)
-        Factura.Proveedor.Código = "T7R"
-        Factura.Proveedor.NombreFiscal = "PROVEEDOR T7R"
-        Factura.Renglones.Add(Renglón(1, Uno, 2D, 10D))
-        Factura.Renglones.Add(Renglón(2, Dos, 3D, 20D))
-        Factura.SubTotal = Factura.Renglones.Sum(Function(r) r.SubTotalTotal)
-        Factura.Impuesto = Factura.Renglones.Sum(Function(r) r.ImpuestoTotal)
-        Factura.Total = Factura.Renglones.Sum(Function(r) r.Total)
-        Factura.Saldo = Factura.Total
-        Factura.AddRecord()
+        Factura()
 
         Assert.Equal(2L, Ejecutar("SELECT COUNT(*) FROM comren WHERE cren_suc='01' AND cren_tip=4 AND cren_fol='T7RF1' AND cren_pro='T7R'"))
         Assert.Equal(60D, CDec(Ejecutar("SELECT cren_sub_tot FROM comren WHERE cren_fol='T7RF1' AND cren_art='T7RB'")))
@@ -93,6 +101,26 @@ Public Class ComprasSeccionTests
         Assert.Equal(2, Leída.Renglones.Count)
         Assert.Equal("ARTICULO T7RB", Leída.Renglones(1).Artículo.Nombre)
         Assert.Equal(3D, Leída.Renglones(1).Cantidad)
+    End Sub
+
+    ''' <summary>
+    ''' Un pago (tipo 5) que aplica 50 a la factura baja el saldo de la factura (cdoc_sal) y el del proveedor. El INSERT
+    ''' de la aplicación (Aplicaciones.Registro.GetSentenciaInsert) se arma con piezas de nombre oculto (CAR15, CASS3…).
+    ''' </summary>
+    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (CAR3, CAR15, CASS3…); ver NEEDS.md, Compras (second session).")>
+    Public Sub UnPagoAplicadoBajaElSaldoDeLaFactura()
+        Factura()
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Tipos.FillRecords()
+        Dim Pago As New Documentos.Registro With {.Folio = "T7RP1", .Fecha = Now, .FechaDeVencimiento = Now, .Estatus = Constantes.EstatusActivo,
+                                                  .SubTotal = 50D, .Total = 50D, .Saldo = 0D, .Aplicaciones = New ZenriTor.JALRINIX.Database.Módulos.Compras.Aplicaciones.Colección}
+        Pago.Sucursal.Código = "01"
+        Pago.Tipo = Tipos.Single(Function(t) t.Código = 5)
+        Pago.Proveedor.Código = "T7R"
+        Pago.Aplicaciones.Add(New ZenriTor.JALRINIX.Database.Módulos.Compras.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaTipo = 4, .ReferenciaFolio = "T7RF1", .ReferenciaProveedor = "T7R", .Importe = 50D})
+        Pago.AddRecord()
+        Assert.Equal(42.8D, CDec(Ejecutar("SELECT cdoc_sal FROM comdoc WHERE cdoc_suc='01' AND cdoc_tip=4 AND cdoc_fol='T7RF1' AND cdoc_pro='T7R'")))
+        Assert.Equal(42.8D, CDec(Ejecutar("SELECT csal_sal FROM comsal WHERE csal_suc='01' AND csal_pro='T7R'")))
     End Sub
 
     ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.

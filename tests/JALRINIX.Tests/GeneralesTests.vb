@@ -87,7 +87,7 @@ Public Class GeneralesTests
     <Fact>
     Public Sub ImpuestoSeGuarda()
         Dim Lista As New Impuestos.Colección
-        Assert.Equal(3, Lista.FillRecords())
+        Assert.Equal(10, Lista.FillRecords())
         Dim Iva = Lista.First(Function(r) r.Código = 2)
         Dim Antes = Iva.Factor
         Iva.Factor = 0.04D

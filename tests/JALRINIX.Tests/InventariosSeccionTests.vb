@@ -61,7 +61,6 @@ Public Class InventariosSeccionTests
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               If Ventana.Modal AndAlso TypeOf Ventana IsNot T Then
                                                   If Avisos IsNot Nothing Then Avisos.Add(TextosDe(Ventana))
-                                                  Console.WriteLine("AVISO " & Ventana.GetType().Name & ": " & TextosDe(Ventana))
                                                   Ventana.Close()
                                               End If
                                           Next
@@ -90,7 +89,12 @@ Public Class InventariosSeccionTests
                                                    Pantalla.GetType().GetProperty("Modificado").SetValue(Pantalla, False)
                                                Catch
                                                End Try
-                                               Pantalla.DialogResult = DialogResult.Cancel
+                                               ' Algunas pantallas sólo limpian al primer intento de cierre y cierran al segundo.
+                                               For Intento = 1 To 3
+                                                   If Pantalla.IsDisposed OrElse Not Pantalla.Visible Then Exit For
+                                                   Pantalla.DialogResult = DialogResult.Cancel
+                                                   Esperar(Function() Pantalla.IsDisposed OrElse Not Pantalla.Visible, 1)
+                                               Next
                                            End If
                                        End Try
                                    End Sub
@@ -179,6 +183,29 @@ Public Class InventariosSeccionTests
         Ajustar("T6A", 12D)
         Assert.Equal(12D, Existencia("T6A"))
         Assert.Equal("4,3", CStr(Ejecutar("SELECT GROUP_CONCAT(iren_tip ORDER BY iren_can) FROM invren WHERE iren_art='T6A'")))
+    End Sub
+
+    <Fact>
+    Public Sub ElAjusteRápidoRechazaUnArtículoSinControlDeExistencias()
+        NuevoArtículo("T6N", 4D, 10D)
+        Ejecutar("UPDATE invart SET iart_con_exi=0 WHERE iart_cod='T6N'")
+        Dim Avisos As New List(Of String)
+        Dim Capturable = True, Texto = "?"
+        EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Inventarios.AjustesRápidos)("INVAJU",
+            Sub(Pantalla)
+                Dim Caja As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrArtículo")
+                Esperar(Function() Caja.Enabled)
+                Caja.Text = "T6N"
+                Caja.PerformButtonCustomClick()
+                Esperar(Function() Avisos.Count > 0 AndAlso Pantalla.Cursor = Cursors.Default)
+                Capturable = CType(Control(Pantalla, "ctrNuevaExistencia"), Windows.Forms.Control).Enabled
+                Texto = Caja.Text
+            End Sub, Avisos)
+        ' Un aviso, la caja vacía para otro código y la existencia sin tocar.
+        Assert.Single(Avisos)
+        Assert.False(Capturable)
+        Assert.Equal("", Texto)
+        Assert.Equal(10D, Existencia("T6N"))
     End Sub
 
     ' ---- INVVERPRE: el verificador muestra el precio de la lista (la 1 desde el menú; otra si quien lo abre la nombra) ----

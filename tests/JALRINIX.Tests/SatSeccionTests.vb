@@ -271,4 +271,76 @@ Public Class SatSeccionTests
         Assert.Contains(Documento.InformaciónSAT.UUID, Resultados)
     End Sub
 
+    ' Como al teclear: el texto cambia marcado como modificado por el usuario.
+    Private Shared Sub Escribir(Caja As Object, Texto As String)
+        Caja.Modificado = True
+        Caja.SelectAll()
+        Caja.SelectedText = Texto
+        Caja.Modificado = True
+    End Sub
+
+    ''' <summary>
+    ''' Cada catálogo desde su entrada del menú, en edición: el código exacto trae su renglón y el nombre cambiado se
+    ''' guarda (Aduanas y Formas de pago tienen ya su prueba en SatFormulariosTests).
+    ''' </summary>
+    <Theory>
+    <InlineData("SATBAN", "satban", "sban")>
+    <InlineData("SATPRO", "satpro", "spro")>
+    <InlineData("SATREGFIS", "satregfis", "srfi")>
+    <InlineData("SATUNI", "satuni", "suni")>
+    <InlineData("SATUSO", "satuso", "suso")>
+    Public Sub CadaCatálogoHallaSuRenglónPorCódigoYLoEdita(Clave As String, Tabla As String, Prefijo As String)
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Nombre = "SELECT " & Prefijo & "_nom FROM " & Tabla & " WHERE " & Prefijo & "_cod='T16Z'"
+        Ejecutar("DELETE FROM " & Tabla & " WHERE " & Prefijo & "_cod LIKE 'T16Z%'")
+        Ejecutar("INSERT INTO " & Tabla & " (" & Prefijo & "_cod, " & Prefijo & "_nom) VALUES ('T16Z', 'RENGLON T16'), ('T16Z2', 'OTRO T16')")
+        Dim Paso = 0, Mostrado As String = Nothing, Falla As Exception = Nothing
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.Core.Forms.Templates.CatalogForm).FirstOrDefault(Function(f) f.ClaveAutorizada = Clave)
+                                       Console.WriteLine("DBG " & Clave & " forms=" & String.Join(",", Application.OpenForms.OfType(Of Form).Select(Function(f) f.GetType().Name & ":" & f.Visible)) & " paso=" & Paso)
+                                       If Pantalla IsNot Nothing Then Console.WriteLine("DBG cod.enabled=" & CObj(Pantalla.Controls.Find("ctrCódigo", True).Single()).Enabled & " nom.enabled=" & CObj(Pantalla.Controls.Find("ctrNombre", True).Single()).Enabled)
+                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
+                                       Try
+                                           Dim Código As Object = Pantalla.Controls.Find("ctrCódigo", True).Single(), Texto As Object = Pantalla.Controls.Find("ctrNombre", True).Single()
+                                           Select Case Paso
+                                               Case 0
+                                                   If Not Código.Enabled Then Exit Sub
+                                                   Código.Text = "T16Z"
+                                                   Paso = 1
+                                                   Código.PerformButtonCustomClick()
+                                               Case 1
+                                                   If Not Texto.Enabled Then Exit Sub
+                                                   Mostrado = Texto.Text
+                                                   Escribir(Texto, "RENGLON T16 EDITADO")
+                                                   Paso = 2
+                                                   CObj(Pantalla.Controls.Find("ctrGuardar", True).Single()).PerformClick()
+                                               Case 2
+                                                   If "RENGLON T16 EDITADO".Equals(Ejecutar(Nombre)) Then Paso = 3 : Pantalla.Close()
+                                           End Select
+                                       Catch ex As Exception
+                                           Falla = ex
+                                           Paso = 3
+                                           Pantalla.Close()
+                                       End Try
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación(Clave, "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.EditarInformación)
+            Dim Límite = Date.Now.AddSeconds(5)
+            Do Until Paso = 3 OrElse Date.Now > Límite
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+        End Using
+        For Each Pantalla In Application.OpenForms.OfType(Of ZenriTor.Core.Forms.Templates.CatalogForm).Where(Function(f) f.ClaveAutorizada = Clave).ToList()
+            Pantalla.Dispose()
+        Next
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Assert.Equal("RENGLON T16", Mostrado)
+        Assert.Equal("RENGLON T16 EDITADO", Ejecutar(Nombre))
+        Assert.Equal("OTRO T16", Ejecutar("SELECT " & Prefijo & "_nom FROM " & Tabla & " WHERE " & Prefijo & "_cod='T16Z2'"))
+    End Sub
+
 End Class

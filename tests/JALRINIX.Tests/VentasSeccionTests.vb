@@ -226,4 +226,117 @@ Public Class VentasSeccionTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Renglón de aplicación de un pago (Controles/AplicaciónPagos, el que Aplicaciones pone por documento): el importe
+    ''' aplicado no pasa del saldo del documento; tecleado de más queda en el saldo, y si el saldo baja después, al
+    ''' dejar el importe se recorta al saldo nuevo. Un importe menor se respeta.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPagoMayorQueElSaldoDelDocumentoSeRecortaAlSaldo()
+        Using Ventana As New Form, Renglón As New ZenriTor.JALRINIX.Controles.AplicaciónPagos, Otro As New TextBox
+            Ventana.Controls.Add(Renglón)
+            Ventana.Controls.Add(Otro)
+            Otro.Top = Renglón.Bottom + 5
+            Ventana.Show()
+            Dim Saldo As DevComponents.Editors.DoubleInput = Renglón.Controls.Find("ctrSaldo", True).Single()
+            Dim Importe As DevComponents.Editors.DoubleInput = Renglón.Controls.Find("ctrImporte", True).Single()
+            Saldo.Value = 100
+            Importe.Text = "150"
+            Assert.Equal(100.0, Importe.Value)
+            Importe.Text = "60"
+            Assert.Equal(60.0, Importe.Value)
+            ' El saldo baja a 50 con 60 ya puestos: al dejar el importe queda en 50.
+            Importe.Focus()
+            Application.DoEvents()
+            Saldo.Value = 50
+            Otro.Focus()
+            Application.DoEvents()
+            Assert.Equal(50.0, Importe.Value)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Auxiliar de Ventas (REPFILTRO del módulo de ventas, tipo Auxiliar, como lo abre un reporte): con el código del cliente
+    ''' y el periodo, lo devuelto arma una consulta que corre en MariaDB y lista el cargo y el pago del cliente (activos, de
+    ''' la sucursal de trabajo), con su saldo, y no los documentos de otro cliente.
+    ''' </summary>
+    <Fact>
+    Public Sub ElAuxiliarDeVentasListaElDocumentoYElPagoDelCliente()
+        Dim Activo = ZenriTor.JALRINIX.Módulos.Constantes.EstatusActivo
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T7VA', 'CLIENTE T7VA', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_fol LIKE 'T7VA%'")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc,vdoc_tip,vdoc_fol,vdoc_cli,vdoc_fch,vdoc_sta,vdoc_tot,vdoc_sal) VALUES " &
+                 "('01',7,'T7VA1','T7VA',NOW(),@p0,116,66),('01',2,'T7VA2','T7VA',NOW(),@p0,50,0),('01',7,'T7VA3','PUBLICO',NOW(),@p0,10,10)", Activo)
+        Try
+            Dim Resultado As Aplicaciones.FiltrosReturn = Nothing
+            Using Reloj As New Timer With {.Interval = 300}
+                AddHandler Reloj.Tick, Sub()
+                                           Dim Filtro = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Filtros.Ventas.Auxiliar).SingleOrDefault()
+                                           If Filtro Is Nothing OrElse Not Filtro.Visible Then Exit Sub
+                                           Reloj.Stop()
+                                           Dim Cliente As Control = Control(Filtro, "ctrDelRegistro")
+                                           Cliente.Focus()
+                                           Application.DoEvents()
+                                           Cliente.Text = "T7VA"
+                                           Control(Filtro, "ctrAceptar").PerformClick()
+                                           If Filtro.Visible Then Filtro.Close()
+                                       End Sub
+                Reloj.Start()
+                Resultado = Aplicaciones.EjecutaAplicación("REPFILTRO", Referencias:=New Aplicaciones.Referencias With {
+                    .Objeto = ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas, .ObjetoAdicional = ZenriTor.JALRINIX.Módulos.Enumeraciones.TipoReportesYConsultasVentasEnum.Auxiliar})
+            End Using
+            Assert.Equal("T7VA", Resultado.RegistroInicial)
+            Dim Sentencia = ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Resultado.ConsultaSql, Resultado.Parámetros)
+            Dim Tabla = ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, Sentencia)
+            Dim Folios = Tabla.Rows.Cast(Of DataRow).Select(Function(R) R("Documento_Folio").ToString).OrderBy(Function(F) F).ToArray()
+            Assert.Equal({"T7VA1", "T7VA2"}, Folios)
+            Assert.Equal(116D, CDec(Tabla.Select("Documento_Folio='T7VA1'")(0)("Documento_Total")))
+            Assert.Equal("PAGO", Tabla.Select("Documento_Folio='T7VA2'")(0)("Documento_TipoNombre").ToString)
+        Finally
+            Ejecutar("DELETE FROM vendoc WHERE vdoc_fol LIKE 'T7VA%'")
+            Ejecutar("DELETE FROM vencli WHERE vcli_cod='T7VA'")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Un pago con dos aplicaciones a un cliente sin renglón de saldo en la sucursal (vensal): el primer abono crea el saldo
+    ''' (negativo) y el segundo lo sigue bajando; cada documento baja por lo que se le aplicó.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPagoSinSaldoPrevioCreaElSaldoYAplicaCadaAbono()
+        Dim Activo = ZenriTor.JALRINIX.Módulos.Constantes.EstatusActivo
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T7VP', 'CLIENTE T7VP', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (7,'NOTA DE CARGO','CAR',1,0),(5,'PAGO','PAG',2,0)")
+        Ejecutar("DELETE FROM venapl WHERE vapl_ref_cli='T7VP'")
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_cli='T7VP'")
+        Ejecutar("DELETE FROM vensal WHERE vsal_cli='T7VP'")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc,vdoc_tip,vdoc_fol,vdoc_cli,vdoc_fch,vdoc_sta,vdoc_tot,vdoc_sal) VALUES " &
+                 "('01',7,'T7VP1','T7VP',NOW(),@p0,100,100),('01',7,'T7VP2','T7VP',NOW(),@p0,100,100)", Activo)
+        Try
+            Dim Pago As New ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro
+            Pago.Sucursal.Código = "01"
+            Assert.Equal(1, Pago.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 5"}))
+            Pago.Cliente.Código = "T7VP"
+            Pago.Fecha = Now
+            Pago.Estatus = Activo
+            Pago.MétodoDePago.Código = "PUE"
+            Pago.SubTotal = 50D
+            Pago.Total = 50D
+            Pago.Aplicaciones = New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
+            For Each Abono In {({"T7VP1", 30D}), ({"T7VP2", 20D})}
+                Pago.Aplicaciones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01",
+                    .ReferenciaTipo = 7, .ReferenciaFolio = CStr(Abono(0)), .ReferenciaCliente = "T7VP", .Importe = CDec(Abono(1)), .NúmeroDeParcialidad = 1, .SaldoAnterior = 100D})
+            Next
+            Pago.AddRecord()
+            Assert.Equal(-50D, CDec(Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_suc='01' AND vsal_cli='T7VP'")))
+            Assert.Equal(70D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_tip=7 AND vdoc_fol='T7VP1'")))
+            Assert.Equal(80D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_tip=7 AND vdoc_fol='T7VP2'")))
+        Finally
+            Ejecutar("DELETE FROM venapl WHERE vapl_ref_cli='T7VP'")
+            Ejecutar("DELETE FROM vendoc WHERE vdoc_cli='T7VP'")
+            Ejecutar("DELETE FROM vensal WHERE vsal_cli='T7VP'")
+            Ejecutar("DELETE FROM vencli WHERE vcli_cod='T7VP'")
+        End Try
+    End Sub
+
 End Class

@@ -332,9 +332,9 @@ Public Class Auxiliar
 
                         Status = Status.Trim
                         If strStatus = "" Then
-                            strStatus = Constantes.Estatus & sandee & Status & llavee
+                            strStatus = ábrulee & Constantes.Estatus & sandee & Status & comillae
                         Else
-                            strStatus &= oore & Constantes.Estatus & sandee & Status & llavee
+                            strStatus &= oore & Constantes.Estatus & sandee & Status & comillae
                         End If
                     Next
 

@@ -899,8 +899,8 @@ Namespace Database.Módulos.Ventas.Documentos
         Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing, Optional ByVal SaldoDeLaSucursalDeTrabajo As Boolean = True) As String
             ' The working-branch balance column is included only when SaldoDeLaSucursalDeTrabajo
             ' is True.
-            Return Funciones.GetSentenciaSelect(SENTENCIA_SELECT & CAMPO_SUCURSAL & PUNTO & CAMPO_SUCURSAL_NOMBRE & CAMPO_SEPARADOR &
-                                                IIf(SaldoDeLaSucursalDeTrabajo, REPORTES_SALDO_SUCURSAL & MySqlHelper.EscapeString(EstructuraGlobal.SucursalDeTrabajo.Código) & CAMPO_MOVIMIENTO_SALDO & PUNTO_Y_COMA, NOBAN) &
+            Return Funciones.GetSentenciaSelect(SENTENCIA_SELECT & REPORTES_TABLA_SUCURSAL & PUNTO & CAMPO_SUCURSAL_NOMBRE & CAMPO_SEPARADOR &
+                                                IIf(SaldoDeLaSucursalDeTrabajo, REPORTES_SALDO_SUCURSAL & MySqlHelper.EscapeString(EstructuraGlobal.SucursalDeTrabajo.Código) & REPORTES_SALDO_CIERRE, NOBAN) &
                                                 CAMPO_SEPARADOR & REPORTES_SENTENCIA_01 & REPORTES_SENTENCIA_02 &
                                                 CAMPO_SEPARADOR & REPORTES_SENTENCIA_03 & REPORTES_SENTENCIA_04 &
                                                 CAMPO_SEPARADOR & REPORTES_SENTENCIA_05 & REPORTES_SENTENCIA_06 &
@@ -1049,6 +1049,7 @@ Namespace Database.Módulos.Ventas.Documentos
                                     Sentencia = Ventas.Saldos.Registro.GetSentenciaInsert()
                                     MySqlComando.CommandText = Sentencia
                                     MySqlComando.ExecuteNonQuery()
+                                    MySqlComando.Parameters.Clear() : AddParámetros(MySqlComando, Objeto, NOBAN) : MySqlComando.Parameters.AddWithValue(CAMPO_SALDO_IMPORTE, 0D)
                                 End If
                             Next
                             ' Puts the header's branch back in CAMPO_SUCURSAL after the loop
