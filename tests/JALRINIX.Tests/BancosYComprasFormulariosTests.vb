@@ -315,7 +315,8 @@ Public Class BancosYComprasFormulariosTests
     ''' <summary>
     ''' COMDOC desde su entrada del menú (modal): tras la carga se captura el encabezado (tipo COMPRA, folio,
     ''' proveedor, fecha y totales) y Guardar de la barra lo graba por el trabajo de fondo: comdoc con subtotal,
-    ''' impuesto, total y saldo (= total). Los avisos modales de la carga se cierran.
+    ''' impuesto, total y saldo (= total). Los avisos modales de la carga se cierran; la pantalla se cierra (no se desecha:
+    ''' desecharla dentro de su bucle modal dejaba a Mono recreando su menú sin fin) y vuelve por EjecutaAplicación.
     ''' </summary>
     <Fact>
     Public Sub LosDocumentosDeComprasGuardanElEncabezadoConSusTotales()
@@ -340,7 +341,6 @@ Public Class BancosYComprasFormulariosTests
             AddHandler Cerrador.Tick, Sub()
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Compras.Documentos)
-                                              IO.File.AppendAllText("/tmp/com/diag.log", Now.ToString("HH:mm:ss.fff") & " " & Ventana.GetType().FullName & " vis=" & Ventana.Visible & " modal=" & Ventana.Modal & " listo=" & Listo & If(Pantalla IsNot Nothing, " acc=" & Pantalla.FormularioAcción.ToString() & " busy=" & Control(Pantalla, "ctrBackgroundWorker").IsBusy.ToString(), "") & " " & Textos(Ventana) & vbLf)
                                               If Pantalla IsNot Nothing AndAlso Not Listo AndAlso Pantalla.Visible AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
                                                   Listo = True
                                                   Cerrador.Stop()
