@@ -101,6 +101,14 @@ Public Class ComprasSeccionTests
         Assert.Equal(2, Leída.Renglones.Count)
         Assert.Equal("ARTICULO T7RB", Leída.Renglones(1).Artículo.Nombre)
         Assert.Equal(3D, Leída.Renglones(1).Cantidad)
+
+        ' La consulta de reportes de los renglones (la que imprime tras guardar y usa el filtro de documentos) los trae con su documento.
+        Dim Reporte = ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, Documentos.Renglones.Registro.GetSentenciaSelectForReports(
+            New ZenriTor.Core.Database.Parámetros With {.Where = "comren.cren_fol='T7RF1' AND comren.cren_pro='T7R'", .OrderBy = "comren.cren_art"}))
+        Assert.Equal(2, Reporte.Rows.Count)
+        Assert.Equal("T7RB", Reporte.Rows(1)("Renglón_Artículo"))
+        Assert.Equal(69.6D, CDec(Reporte.Rows(1)("Renglón_Total")))
+        Assert.Equal("PROVEEDOR T7R", Reporte.Rows(1)("Documento_ProveedorNombre"))
     End Sub
 
     ''' <summary>

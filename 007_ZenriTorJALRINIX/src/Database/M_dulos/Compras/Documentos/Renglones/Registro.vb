@@ -447,7 +447,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
         ''' <param name="Parámetros">Parámetros de la sentencia SELECT.</param>
         ''' <returns>String</returns>
         Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Parámetros = Nothing) As String
-            Return Funciones.GetSentenciaSelect("" + "".Replace("", "").Replace("", "") + "" + "".Replace("", "").Replace("", "") + "" + Constantes.MóduloCompras + "", Parámetros, ServidoresEnum.MySql, True)
+            Return Funciones.GetSentenciaSelect("SELECT " + Documentos.Estructura.ListaCamposForReportsWithAlias.Replace("[Alias].", "comdoc.").Replace("[Alias]_", "") + "," + Estructura.ListaCamposForReportsWithAlias.Replace("[Alias].", "comren.").Replace("[Alias]_", "") + REPORTES_UNIONES + Constantes.MóduloCompras + "')", Parámetros, ServidoresEnum.MySql, True)
         End Function
 
         ''' <summary>
