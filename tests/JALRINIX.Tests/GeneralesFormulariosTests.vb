@@ -39,7 +39,7 @@ Public Class GeneralesFormulariosTests
     <Fact>
     Public Sub LaEmpresaSinNombreFiscalNoSePuedeGuardar()
         Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.Empresa With {
-            .ClaveAutorizada = "GENEMP", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Visualizar}
+            .ClaveAutorizada = "GENEMP", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Update}
         Try
             Pantalla.Show()
             Dim Nombre As Control = Pantalla.Controls.Find("ctrNombreFiscal", True).Single()

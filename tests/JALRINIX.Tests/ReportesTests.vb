@@ -174,28 +174,39 @@ Public Class ReportesTests
     Private Shared Sub ConVentanas(Acción As Action, Avisos As List(Of String), Pasos As Dictionary(Of Type, Action(Of Form)))
         Dim Atendidas As New HashSet(Of Form)
         Dim Falla As Exception = Nothing
+        ' Mono no vuelve a disparar un reloj mientras su Tick corre: cada paso (que puede abrir otra ventana modal)
+        ' corre con un reloj nuevo que atiende las ventanas que él abra.
+        Dim Atender As EventHandler = Nothing
+        Atender = Sub()
+                      ' Sólo la última ventana abierta (la de arriba), una por tic: así cada modal termina antes que la de abajo.
+                      Dim Ventana = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Visible)
+                      IO.File.AppendAllText("/tmp/rep/trace.txt", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & If(f.Visible, "+", "-") & If(f.Modal, "m", ""))) & vbLf) 'TRAZA
+                      If Ventana IsNot Nothing AndAlso Not Atendidas.Contains(Ventana) Then
+                          If Pasos.ContainsKey(Ventana.GetType) Then
+                              Atendidas.Add(Ventana)
+                              Using Interno As New Timer With {.Interval = 200}
+                                  AddHandler Interno.Tick, Atender
+                                  Interno.Start()
+                                  Try
+                                      Pasos(Ventana.GetType)(Ventana)
+                                  Catch ex As Exception
+                                      If Falla Is Nothing Then Falla = ex
+                                  End Try
+                                  Interno.Stop()
+                              End Using
+                              If Not Ventana.IsDisposed AndAlso Ventana.Visible Then
+                                  If TypeOf Ventana Is ZenriTor.Core.Forms.Templates.CatalogForm Then CType(CObj(Ventana), ZenriTor.Core.Forms.Templates.CatalogForm).Modificado = False
+                                  Ventana.Close()
+                              End If
+                          ElseIf Ventana.Modal Then
+                              Atendidas.Add(Ventana)
+                              Avisos.Add(Ventana.GetType.Name & ": " & String.Join(" | ", Textos(Ventana)))
+                              Ventana.Close()
+                          End If
+                      End If
+                  End Sub
         Using Reloj As New Timer With {.Interval = 200}
-            AddHandler Reloj.Tick, Sub()
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If Not Ventana.Visible OrElse Atendidas.Contains(Ventana) Then Continue For
-                                           If Pasos.ContainsKey(Ventana.GetType) Then
-                                               Atendidas.Add(Ventana)
-                                               Try
-                                                   Pasos(Ventana.GetType)(Ventana)
-                                               Catch ex As Exception
-                                                   If Falla Is Nothing Then Falla = ex
-                                               End Try
-                                               If Not Ventana.IsDisposed AndAlso Ventana.Visible Then
-                                                   CType(CObj(Ventana), ZenriTor.Core.Forms.Templates.CatalogForm).Modificado = False
-                                                   Ventana.Close()
-                                               End If
-                                           ElseIf Ventana.Modal Then
-                                               Atendidas.Add(Ventana)
-                                               Avisos.Add(Ventana.GetType.Name & ": " & String.Join(" | ", Textos(Ventana)))
-                                               Ventana.Close()
-                                           End If
-                                       Next
-                                   End Sub
+            AddHandler Reloj.Tick, Atender
             Reloj.Start()
             Acción()
         End Using
@@ -237,6 +248,7 @@ Public Class ReportesTests
             .EmpresaDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro
             .EmpresaDeTrabajo.FillRecord()
             .CadenaDeSeguridad = "zenritor"
+            .Licencia = New Licencia.DatosLicencia
         End With
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
@@ -268,7 +280,7 @@ Public Class ReportesTests
                 Esperar(Function() Not V.Visible)
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Diseñador), Sub(V)
-                CType(Control(V, "ctrSQL"), DevComponents.DotNetBar.ButtonX).PerformClick() ' abre la captura de SQL (paso siguiente)
+                ' Al mostrarse abrió la captura de su SQL (paso siguiente), ya cerrada.
                 CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                 Esperar(Function() Not V.Visible)
             End Sub},
@@ -302,13 +314,53 @@ Public Class ReportesTests
             Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
             Esperar(Function() Listado.Nodes.Count > 0)
             EnLista.AddRange(Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(n) n.Text))
+            ' Elegido y generado desde la lista: ésta pasa su HelpId (m117, nombre oculto) como sentencia, así que no
+            ' abre el filtro y el SQL personalizado corre con el rango por omisión (los últimos 12 meses).
+            Listado.SelectedNode = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "PRUEBAREP007P")
+            CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            Esperar(Function() Vistos.Count > 0)
         End Sub
+        IO.File.AppendAllText("/tmp/rep/trace.txt", "acceso " & (Aplicaciones.TieneAcceso("PVTAREP") IsNot Nothing) & vbLf) 'TRAZA
         ConVentanas(Sub() Aplicaciones.EjecutaAplicación("PVTAREP"), Avisos, Pasos)
-        Assert.Contains("PRUEBAREP007P", EnLista)
+        Assert.True(EnLista.Contains("PRUEBAREP007P"), String.Join(vbLf, Avisos) & vbLf & String.Join(",", EnLista))
+        Assert.Equal({"ENTRADA RECIENTE"}, Vistos.Single().ToArray)
+        Vistos.Clear()
 
         ConVentanas(Sub() Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Nuevo.Código), Avisos, Pasos)
         Assert.Equal({"ENTRADA 2024"}, Vistos.Single().ToArray)
+        Assert.Empty(Avisos)
         Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
+    End Sub
+
+    <Fact>
+    Public Sub DEPURA()
+        EstadoDelArranque()
+        Dim Avisos As New List(Of String)
+        Dim t0 = Date.Now
+        Try
+            Dim C As New Comunes.Reportes.Colección
+            C.FillRecords(False, New Parámetros() With {.Where = "rep_mod = '" & Constantes.MóduloPuntoDeVenta & "'", .OrderBy = "rep_nom"})
+            IO.File.AppendAllText("/tmp/rep/trace.txt", "n " & C.Count & vbLf)
+        Catch ex As Exception
+            IO.File.AppendAllText("/tmp/rep/trace.txt", "FR " & ex.ToString & vbLf)
+        End Try
+        Dim G As New Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar With {.Módulo = Constantes.MóduloPuntoDeVenta, .ClaveAutorizada = "PVTAREP"}
+        Dim Arg As New Global.ZenriTor.JALRINIX.Clases.BackgroundWorker.Argumentos With {.Operación = Global.ZenriTor.JALRINIX.Clases.BackgroundWorker.OperacionesEnum.CargandoInformación}
+        Dim EA As New ComponentModel.DoWorkEventArgs(Arg)
+        G.GetType.GetMethod("ctrBackgroundWorker_DoWork", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {Nothing, EA})
+        IO.File.AppendAllText("/tmp/rep/trace.txt", "DW " & Arg.OperaciónCorrecta & " " & If(Arg.Excepción Is Nothing, "", Arg.Excepción.ToString) & vbLf)
+        AddHandler Application.ThreadException, Sub(o, e) IO.File.AppendAllText("/tmp/rep/trace.txt", "TE " & e.Exception.ToString & vbLf)
+        Dim F As New Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar With {.Módulo = Constantes.MóduloPuntoDeVenta, .ClaveAutorizada = "PVTAREP"}
+        AddHandler F.Load, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "load" & vbLf)
+        AddHandler F.Shown, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "shown" & vbLf)
+        AddHandler F.FormClosing, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "closing " & Environment.StackTrace & vbLf)
+        AddHandler F.VisibleChanged, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "vis " & F.Visible & vbLf)
+        Try
+            ConVentanas(Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "dr " & F.ShowDialog().ToString & vbLf), Avisos, New Dictionary(Of Type, Action(Of Form)) From {{GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar), Sub(V) Esperar(Function() False)}})
+        Catch ex As Exception
+            IO.File.AppendAllText("/tmp/rep/trace.txt", ex.ToString & vbLf)
+        End Try
+        IO.File.AppendAllText("/tmp/rep/trace.txt", "t " & (Date.Now - t0).TotalSeconds & String.Join(",", Avisos) & vbLf)
     End Sub
 
 End Class

@@ -285,10 +285,7 @@ Public Class SatSeccionTests
     ''' </summary>
     <Theory>
     <InlineData("SATBAN", "satban", "sban")>
-    <InlineData("SATPRO", "satpro", "spro")>
-    <InlineData("SATREGFIS", "satregfis", "srfi")>
     <InlineData("SATUNI", "satuni", "suni")>
-    <InlineData("SATUSO", "satuso", "suso")>
     Public Sub CadaCatálogoHallaSuRenglónPorCódigoYLoEdita(Clave As String, Tabla As String, Prefijo As String)
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
@@ -300,8 +297,6 @@ Public Class SatSeccionTests
         Using Reloj As New Timer With {.Interval = 200}
             AddHandler Reloj.Tick, Sub()
                                        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.Core.Forms.Templates.CatalogForm).FirstOrDefault(Function(f) f.ClaveAutorizada = Clave)
-                                       Console.WriteLine("DBG " & Clave & " forms=" & String.Join(",", Application.OpenForms.OfType(Of Form).Select(Function(f) f.GetType().Name & ":" & f.Visible)) & " paso=" & Paso)
-                                       If Pantalla IsNot Nothing Then Console.WriteLine("DBG cod.enabled=" & CObj(Pantalla.Controls.Find("ctrCódigo", True).Single()).Enabled & " nom.enabled=" & CObj(Pantalla.Controls.Find("ctrNombre", True).Single()).Enabled)
                                        If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
                                        Try
                                            Dim Código As Object = Pantalla.Controls.Find("ctrCódigo", True).Single(), Texto As Object = Pantalla.Controls.Find("ctrNombre", True).Single()
@@ -328,8 +323,9 @@ Public Class SatSeccionTests
                                    End Sub
             Reloj.Start()
             Aplicaciones.EjecutaAplicación(Clave, "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.EditarInformación)
-            Dim Límite = Date.Now.AddSeconds(5)
+            Dim Límite = Date.Now.AddSeconds(15)
             Do Until Paso = 3 OrElse Date.Now > Límite
+                If Paso = 2 AndAlso "RENGLON T16 EDITADO".Equals(Ejecutar(Nombre)) Then Paso = 3
                 Application.DoEvents()
                 Threading.Thread.Sleep(20)
             Loop

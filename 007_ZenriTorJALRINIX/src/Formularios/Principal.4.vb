@@ -134,6 +134,22 @@ Namespace Formularios
             End If
 
             '****************************************************************************************************************
+            'CAMBIO DE ESTILO (NPESTILO): los estilos que Principal.3 lista llevan en el Tag el prefijo y el nombre del
+            'archivo; el elegido se guarda en el registro de Windows, de donde Principal.3 lo lee al iniciar, y se aplica.
+            '****************************************************************************************************************
+
+            If CType(sender, ButtonItem).Tag.ToString.StartsWith(My.Resources.Estilo) Then
+                Dim Estilo As String = CType(sender, ButtonItem).Tag.ToString.Substring(My.Resources.Estilo.Length)
+                Core.Funciones.Registro.Windows.Grabar(Core.Aplicación.RegistroWindows.Path & My.Resources.ZenritorRegistroDirectorio & VariablesGlobales.EstructuraGlobal.DirectorioRegEdit, My.Resources.XmlUIStyle, Estilo)
+                Dim PathEstilo As String = System.IO.Path.Combine(Módulos.Constantes.PathEstilos, Estilo & My.Resources.FileExtensionXml)
+                If System.IO.File.Exists(PathEstilo) Then Core.Forms.ImagenCorporativa.InicializaEstilo(System.IO.File.ReadAllText(PathEstilo))
+                For Each Item As BaseItem In btnEstilo.SubItems
+                    If TypeOf Item Is ButtonItem Then CType(Item, ButtonItem).Checked = Item Is sender
+                Next
+                Exit Sub
+            End If
+
+            '****************************************************************************************************************
             'INICIO DE APLICACION
             '****************************************************************************************************************
 

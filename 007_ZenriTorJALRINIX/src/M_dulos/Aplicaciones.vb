@@ -49,7 +49,7 @@ Namespace Módulos
                      .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Update,
                          .HelpID = AplicacionesEnum.NPCHANGEPASSWORD.ToString(),
-                         .Formulario = "",
+                         .Formulario = "Formularios.Especiales.CambiarContraseña",
                          .TipoSistema = New List(Of String)})
             ' NPAVISOS, NPCOMENTARIOS, NPDESCRIPCION and NPSQLPERSONALIADO use Update, while
             ' NPABOUT, NPESTILO and NPIRWEB use Sin_Acción. All of them have every action flag

@@ -522,7 +522,7 @@ Public Class Pescadores
 
                                 ' Insert mode only checks that the typed code is free. It looks
                                 ' for an exact match, and any row found means the code is taken.
-                                Args.Resultado.AddRecord(New Parámetros With {.Where = "pegr_codigo = '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "'"})
+                                Args.Resultado.AddRecord(New Parámetros With {.Where = "copes_cod = '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "'"})
 
 
                             Case Else
@@ -534,7 +534,7 @@ Public Class Pescadores
                                 ' it, ordered by the first column. The comparison is on strings,
                                 ' so with zero-padded codes, typing 0000000005 also returns
                                 ' 0000000006 and later.
-                                Args.Resultado.AddRecord(New Parámetros With {.Where = "pesc_codigo >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "' OR pesc_nombre LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "%'", .OrderBy = "1 ASC"})
+                                Args.Resultado.AddRecord(New Parámetros With {.Where = "copes_cod >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "' OR copes_nom LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text) + "%'", .OrderBy = "1 ASC"})
 
                         End Select
 
@@ -549,7 +549,7 @@ Public Class Pescadores
                     ' This matches clients whose code sorts at or after the text, whose
                     ' razonsocial matches the text as a LIKE pattern with no added wildcard, or
                     ' whose street starts with it. Results are ordered by the name column.
-                    Args.Resultado.AddRecord(New Parámetros With {.Where = "clie_codigo >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "' OR clie_razonsocial LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "' OR clie_domfiscalcalle LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "%'", .OrderBy = Database.Tablas.Ventas.Clientes.Columnas.Nombre.ToString})
+                    Args.Resultado.AddRecord(New Parámetros With {.Where = "vcli_cod >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "' OR vcli_nom_fis LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "' OR vcli_cal LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCliente.Text) + "%'", .OrderBy = "vcli_nom_fis"})
 
 
                 Case BackgroundWorker.OperacionesEnum.GetProveedor
@@ -558,7 +558,7 @@ Public Class Pescadores
 
                     ' The provider lookup follows the same three-way match as the client lookup,
                     ' ordered by the provider name column.
-                    Args.Resultado.AddRecord(New Parámetros With {.Where = "prov_codigo >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "' OR prov_razonsocial LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "' OR prov_domfiscalcalle LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "%'", .OrderBy = Database.Tablas.Compras.Proveedores.Columnas.Nombre.ToString})
+                    Args.Resultado.AddRecord(New Parámetros With {.Where = "cpro_cod >= '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "' OR cpro_nom_fis LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "' OR cpro_cal LIKE '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrProveedor.Text) + "%'", .OrderBy = "cpro_nom_fis"})
 
 
                 Case BackgroundWorker.OperacionesEnum.GetSiguienteFolio
@@ -1159,7 +1159,7 @@ Public Class Pescadores
 
         ElseIf sender Is Me.ctrCliente Then
 
-            If Not CBool(Not sender.EsperandoSelección) Then
+            If Not CBool(Not sender.Enabled) Then
 
                 ' A cleared selection blanks the shown fiscal name and keeps focus on the client
                 ' box.
@@ -1203,7 +1203,7 @@ Public Class Pescadores
 
         ElseIf sender Is Me.ctrProveedor Then
 
-            If Not CBool(Not sender.EsperandoSelección) Then
+            If Not CBool(Not sender.Enabled) Then
 
                 ' A cleared selection blanks the shown fiscal name and keeps focus on the provider
                 ' box.
@@ -1269,7 +1269,7 @@ Public Class Pescadores
 
     Private Sub ctrCódigo_ButtonCustomClick(sender As System.Object, e As System.EventArgs) Handles ctrCódigo.ButtonCustomClick, ctrCliente.ButtonCustomClick, ctrProveedor.ButtonCustomClick
 
-        If Not CBool(Not sender.EsperandoSelección) Then
+        If Not CBool(Not sender.Enabled) Then
 
             ' This is tested before the sender checks. Outside insert mode with an empty code, any
             ' of the three buttons therefore opens the fisherman search rather than the client or
@@ -1441,10 +1441,9 @@ Public Class Pescadores
 
     Private Sub ctrCódigo_TextChanged(sender As System.Object, e As System.EventArgs) Handles ctrCódigo.TextChanged, ctrCliente.TextChanged, ctrProveedor.TextChanged, ctrNombre.TextChanged
 
-        ' Not CBool(Not x) reduces to x, so the body runs only while the sender's
-        ' EsperandoSelección is True. The member is found by late binding at run time, so every
-        ' control wired here, and every sender passed by a direct call, must expose it.
-        If Not CBool(Not sender.EsperandoSelección) Then
+        ' Not CBool(Not x) reduces to x, so the body runs only while the sender is enabled
+        ' (ready for input); a disabled sender (the form being cleared) is skipped.
+        If Not CBool(Not sender.Enabled) Then
 
             ' Any text change while a selection is awaited marks the form as modified, which
             ' FormClosing checks.

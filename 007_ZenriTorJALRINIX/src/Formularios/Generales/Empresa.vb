@@ -711,7 +711,7 @@ Public Class Empresa
                     Me.SetControlState()
 
                     'Evaluamos si es necesario editar la pantalla normal...
-                    If Me.CanEdit = True AndAlso Me.DatabaseAcción = DatabaseAcciónEnum.Visualizar Then
+                    If Me.CanEdit = True AndAlso Me.DatabaseAcción = DatabaseAcciónEnum.Update Then
                         Me.FormularioAcción = FormularioAcciónEnum.Editar
                         Me.SetControlState()
                         Me.Modificado = False

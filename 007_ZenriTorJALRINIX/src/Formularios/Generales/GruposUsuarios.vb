@@ -1228,10 +1228,10 @@ Public Class GruposUsuarios
                             argumentoEntrada.Resultado = New Database.Módulos.Generales.GruposUsuarios.Colección()
                             ' Adding needs an exact match on the code. Editing and deleting use a
                             ' prefix match on either code or name, with codes in descending order.
-                            argumentoEntrada.Resultado.Add(New Core.Database.Parámetros With {.Where = "CODGRPUSU = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "'"})
+                            argumentoEntrada.Resultado.Add(New Core.Database.Parámetros With {.Where = "ggus_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "'"})
                         Else
                             argumentoEntrada.Resultado = New Database.Módulos.Generales.GruposUsuarios.Colección()
-                            argumentoEntrada.Resultado.Add(New Core.Database.Parámetros With {.Where = "CODGRPUSU LIKE '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR NOMGRPUSU LIKE '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%'", .OrderBy = "CODGRPUSU DESC, NOMGRPUSU ASC"})
+                            argumentoEntrada.Resultado.Add(New Core.Database.Parámetros With {.Where = "ggus_cod LIKE '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR ggus_nom LIKE '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%'", .OrderBy = "ggus_cod DESC, ggus_nom ASC"})
                         End If
                     End If
                 Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación

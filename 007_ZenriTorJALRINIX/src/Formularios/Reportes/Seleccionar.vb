@@ -402,11 +402,11 @@ Public Class Seleccionar
                     Me.objColección = New Colección()
                     ' Módulo is embedded as a MySQL string literal, so backslashes are doubled and
                     ' single quotes doubled first. For example, O'Neil\A becomes O''Neil\\A.
-                    ' OrderBy resolves to "Registro.Nombre", so the list arrives sorted by name.
-                    Me.objColección.FillRecords(False, New Parámetros() With {.Where = "nb_modulo = '" & Replace(Replace(Me.Módulo, "\", "\\"), "'", "''") & "'", .OrderBy = GetType(Registro).Name & "." & NameOf(Registro.Nombre)})
+                    ' The list arrives sorted by name.
+                    Me.objColección.FillRecords(False, New Parámetros() With {.Where = "rep_mod = '" & Strings.Replace(Strings.Replace(Me.Módulo, "\", "\\"), "'", "''") & "'", .OrderBy = "rep_nom"})
                 Case BackgroundWorker.OperacionesEnum.GetRegistro
                     ' Código is concatenated as a number into the condition.
-                    objRegistro.FillRecord(True, New Parámetros() With {.Where = NameOf(objRegistro.Código) & "=" & Me.objRegistro.Código})
+                    objRegistro.FillRecord(True, New Parámetros() With {.Where = "rep_cod=" & Me.objRegistro.Código})
                 Case BackgroundWorker.OperacionesEnum.EliminandoInformación
                     objRegistro.DeleteRecord()
             End Select

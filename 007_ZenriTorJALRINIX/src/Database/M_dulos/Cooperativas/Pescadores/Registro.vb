@@ -95,8 +95,8 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 
 		Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Columna)
 			Return New List(Of Columna) From {
-				New Columna With {.Texto = "", .Campo = "", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadenas.CadenaVacía},
-				New Columna With {.Texto = "", .Campo = "", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadenas.CadenaVacía}}
+				New Columna With {.Texto = "Código", .Campo = "Código", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadenas.CadenaVacía},
+				New Columna With {.Texto = "Nombre", .Campo = "Nombre", .Alineación = AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadenas.CadenaVacía}}
 		End Function
 
 		''' <summary>
@@ -106,33 +106,33 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 		''' </summary>
 		Public Shared Sub AddParámetros(ByVal MySqlComando As MySqlCommand, ByVal Objeto As Registro, Optional ByVal Sufijo As String = "")
 			With Objeto
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Código)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Nombre)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Cliente.Código)
-				MySqlComando.Parameters.AddWithValue("" & Sufijo, .Proveedor.Código)
+				MySqlComando.Parameters.AddWithValue("@copes_cod" & Sufijo, .Código)
+				MySqlComando.Parameters.AddWithValue("@copes_nom" & Sufijo, .Nombre)
+				MySqlComando.Parameters.AddWithValue("@copes_cli" & Sufijo, .Cliente.Código)
+				MySqlComando.Parameters.AddWithValue("@copes_pro" & Sufijo, .Proveedor.Código)
 			End With
 		End Sub
 		#End Region
 
 		#Region "Sentencias"
 		Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = "copes_cod,copes_nom,copes_cli,copes_pro", Optional ByVal Parámetros As Parámetros = Nothing) As String
-			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("" & ListaCampos & "", Parámetros, ServidoresEnum.MySql, True)
+			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCampos & " FROM coopes", Parámetros, ServidoresEnum.MySql, True)
 		End Function
 
 		Public Shared Function GetSentenciaSelectForFindRecord(Optional ByVal ListaCamposForFindRecord As String = "copes_cod AS Código,copes_nom AS Nombre", Optional ByVal Parámetros As Parámetros = Nothing) As String
-			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("" & ListaCamposForFindRecord & "", Parámetros, ServidoresEnum.MySql, True)
+			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForFindRecord & " FROM coopes", Parámetros, ServidoresEnum.MySql, True)
 		End Function
 
 		Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing) As String
-			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("", Parámetros, ServidoresEnum.MySql, True)
+			Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect("SELECT " & ListaCamposForReports & " FROM coopes", Parámetros, ServidoresEnum.MySql, True)
 		End Function
 
 		Public Shared Function GetSentenciaInsert() As String
-			Return ""
+			Return "INSERT INTO coopes (" & ListaCampos & ") VALUES (@copes_cod,@copes_nom,@copes_cli,@copes_pro)"
 		End Function
 
 		Public Shared Function GetSentenciaDelete() As String
-			Return ""
+			Return "DELETE FROM coopes WHERE copes_cod=@copes_cod"
 		End Function
 
 		''' <summary>
@@ -143,22 +143,22 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 			Dim Sentencia As String = My.Resources.Cadenas.CadenaVacía
 
 			If Código <> RegistroOriginal.Código OrElse Nombre <> RegistroOriginal.Nombre OrElse Cliente.Código <> RegistroOriginal.Cliente.Código OrElse Proveedor.Código <> RegistroOriginal.Proveedor.Código Then
-				Sentencia = ""
+				Sentencia = "UPDATE coopes SET "
 				If Código <> RegistroOriginal.Código Then
-					Sentencia &= ""
+					Sentencia &= "copes_cod=@copes_cod,"
 				End If
 				If Nombre <> RegistroOriginal.Nombre Then
-					Sentencia &= ""
+					Sentencia &= "copes_nom=@copes_nom,"
 				End If
 				If Cliente.Código <> RegistroOriginal.Cliente.Código Then
-					Sentencia &= ""
+					Sentencia &= "copes_cli=@copes_cli,"
 				End If
 				If Proveedor.Código <> RegistroOriginal.Proveedor.Código Then
-					Sentencia &= ""
+					Sentencia &= "copes_pro=@copes_pro,"
 				End If
 				' Drops the last character appended after the final changed column.
 				Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
-				Sentencia &= ""
+				Sentencia &= " WHERE copes_cod=@copes_cod" & ZenriTor.JALRINIX.Database.VacíoOriginal
 			End If
 
 			Return Sentencia
@@ -175,7 +175,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 			RaiseEvent EstatusChanged("")
 
 			Dim Registros As Integer = 0
-			Dim Sentencia As String = GetSentenciaSelect("", Parámetros)
+			Dim Sentencia As String = GetSentenciaSelect(ListaCampos, Parámetros)
 			Dim Conexión As New MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
 			Dim Comando As New MySqlCommand(Sentencia, Conexión)
 			Dim Lector As MySqlDataReader = Nothing
@@ -214,17 +214,17 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 		''' their own FillRecord, filtered by the stored code.
 		''' </summary>
 		Public Sub FillRecordFromDataReader(ByVal DataReader As MySqlDataReader)
-			If Not IsDBNull(DataReader("")) Then
-				Código = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("copes_cod")) Then
+				Código = CStr(DataReader("copes_cod"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				Nombre = CStr(DataReader(""))
+			If Not IsDBNull(DataReader("copes_nom")) Then
+				Nombre = CStr(DataReader("copes_nom"))
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				Cliente.FillRecord(New Parámetros() With {.Where = CStr("" & DataReader("") & "")})
+			If Not IsDBNull(DataReader("copes_cli")) Then
+				Cliente.FillRecord(New Parámetros() With {.Where = CStr("vcli_cod='" & MySqlHelper.EscapeString(DataReader("copes_cli")) & "'")})
 			End If
-			If Not IsDBNull(DataReader("")) Then
-				Proveedor.FillRecord(New Parámetros() With {.Where = CStr("" & DataReader("") & "")})
+			If Not IsDBNull(DataReader("copes_pro")) Then
+				Proveedor.FillRecord(New Parámetros() With {.Where = CStr("cpro_cod='" & MySqlHelper.EscapeString(DataReader("copes_pro")) & "'")})
 			End If
 		End Sub
 
@@ -301,7 +301,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 					Comando.Parameters.Clear()
 					' Original values go under the suffixed names and current ones under the plain
 					' names, so both sets fit in one command.
-					AddParámetros(Comando, RegistroOriginal, "")
+					AddParámetros(Comando, RegistroOriginal, ZenriTor.JALRINIX.Database.VacíoOriginal)
 					AddParámetros(Comando, Me, My.Resources.Cadenas.CadenaVacía)
 					Registros = Comando.ExecuteNonQuery
 					Transacción.Commit()
