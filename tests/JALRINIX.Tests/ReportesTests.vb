@@ -191,6 +191,7 @@ Public Class ReportesTests
                                       Pasos(Ventana.GetType)(Ventana)
                                   Catch ex As Exception
                                       If Falla Is Nothing Then Falla = ex
+                                      IO.File.AppendAllText("/tmp/rep/trace.txt", "FALLA " & ex.ToString & vbLf) 'TRAZA
                                   End Try
                                   Interno.Stop()
                               End Using
