@@ -13,3 +13,22 @@ Namespace DevComponents.DotNetBar
         End Property
     End Class
 End Namespace
+
+Namespace DevComponents.DotNetBar
+    ' Reportes (007): Filtros/Comunes/RangoFechas pregunta a sus botones y fechas, antes de atender su evento, si son de sólo lectura.
+    Partial Public Class ButtonX
+        ''' <summary>Un botón no se escribe: es de sólo lectura cuando está deshabilitado.</summary>
+        Public Function GetReadOnly() As Boolean
+            Return Not Enabled
+        End Function
+    End Class
+End Namespace
+
+Namespace DevComponents.Editors.DateTimeAdv
+    Partial Public Class DateTimeInput
+        ''' <summary>True cuando el teclado no cambia la fecha (IsInputReadOnly) o la fecha está deshabilitada.</summary>
+        Public Function GetReadOnly() As Boolean
+            Return IsInputReadOnly OrElse Not Enabled
+        End Function
+    End Class
+End Namespace

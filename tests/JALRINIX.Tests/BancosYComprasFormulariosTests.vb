@@ -142,7 +142,8 @@ Public Class BancosYComprasFormulariosTests
                                        Catch ex As Exception
                                            Falla = ex
                                        Finally
-                                           ' Sin acción de base de datos la pantalla se cierra sin volver a la búsqueda.
+                                           ' Sin acción de base de datos (y sin trabajo de fondo en curso) la pantalla se cierra sin volver a la búsqueda.
+                                           Esperar(Function() Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
                                            Pantalla.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Ninguna
                                            Pantalla.Close()
                                        End Try
@@ -287,7 +288,9 @@ Public Class BancosYComprasFormulariosTests
                                        Catch ex As Exception
                                            Falla = ex
                                        Finally
-                                           ' Tras grabar, la pantalla vuelve a esperar una cuenta; con la acción Nuevo se cierra.
+                                           ' Tras grabar, la pantalla vuelve a esperar una cuenta; con la acción Nuevo se cierra (con el
+                                           ' trabajo de fondo terminado: mientras corre, cerrar se rechaza).
+                                           Esperar(Function() Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
                                            Pantalla.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Nuevo
                                            Pantalla.Close()
                                        End Try

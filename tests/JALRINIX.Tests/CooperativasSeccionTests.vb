@@ -49,36 +49,108 @@ Public Class CooperativasSeccionTests
         Return Pantalla.Controls.Find(Nombre, True).Single()
     End Function
 
-    <Fact>
-    Public Sub Sonda()
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Cooperativas.Pescadores With {.ClaveAutorizada = "COOPES", .DatabaseAcción = Acción.Añadir}
+    ' Abre COOPES como el menú (EjecutaAplicación, modal) con la acción dada; un reloj del mismo hilo corre el
+    ' escenario sobre la pantalla ya cargada, atiende los diálogos que abre (lista de resultados: cuenta sus
+    ' renglones y la cierra; confirmación de borrado: Sí) y al final la cierra.
+    Private Shared Sub AbrirPescadores(Acción As Acción, Escenario As Action(Of Form), Listados As List(Of Integer))
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.Especiales = Constantes.LicenciaEspeciales_Cooperativas}
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Corrido As Boolean = False, Falla As Exception = Nothing
+        Dim Límite = Date.Now.AddSeconds(60)
+        Dim Reloj As New Timer With {.Interval = 150}
+        AddHandler Reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If TypeOf f Is ZenriTor.Core.Forms.Templates.SearchResultForm Then
+                                           Listados.Add(CObj(f.Controls.Find("ctrListado", True).Single()).Nodes.Count)
+                                           f.Close()
+                                       ElseIf TypeOf f Is ZenriTor.Core.Forms.Templates.MessageForm Then
+                                           f.DialogResult = DialogResult.Yes
+                                       ElseIf TypeOf f Is ZenriTor.JALRINIX.Formularios.Cooperativas.Pescadores AndAlso f.Visible AndAlso Not Corrido Then
+                                           Corrido = True
+                                           Try
+                                               Escenario(f)
+                                           Catch ex As Exception
+                                               Falla = ex
+                                           End Try
+                                           CType(f, ZenriTor.Core.Forms.Templates.CatalogForm).DatabaseAcción = Acción.Ninguna
+                                           f.Close()
+                                       ElseIf Date.Now > Límite Then
+                                           f.Dispose()
+                                       End If
+                                   Next
+                               End Sub
+        Reloj.Start()
         Try
-            Pantalla.Show()
-            Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre")
-            Dim Cliente = Control(Pantalla, "ctrCliente"), Proveedor = Control(Pantalla, "ctrProveedor"), Guardar = Control(Pantalla, "ctrGuardar")
-            Esperar(Function() Código.Enabled)
-            Console.WriteLine("codigo enabled " & Código.Enabled)
-            Código.Text = "T7P01"
-            Código.PerformButtonCustomClick()
-            Esperar(Function() Nombre.Enabled)
-            Console.WriteLine("nombre enabled " & Nombre.Enabled)
-            Nombre.Text = "PESCADOR T7 UNO"
-            Cliente.Text = "T7PC1"
-            Cliente.PerformButtonCustomClick()
-            Esperar(Function() Cliente.RegistroSeleccionado IsNot Nothing)
-            Console.WriteLine("cliente " & (Cliente.RegistroSeleccionado IsNot Nothing))
-            Proveedor.Text = "T7PP1"
-            Proveedor.PerformButtonCustomClick()
-            Esperar(Function() Proveedor.RegistroSeleccionado IsNot Nothing)
-            Console.WriteLine("proveedor " & (Proveedor.RegistroSeleccionado IsNot Nothing) & " guardar " & Guardar.Enabled)
-            Guardar.Focus()
-            Console.WriteLine("foco " & Guardar.HasFocus)
-            Guardar.PerformClick()
-            Esperar(Function() Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P01'").ToString = "1")
-            Console.WriteLine("guardado " & Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P01'").ToString)
+            Aplicaciones.EjecutaAplicación("COOPES", CatálogoDatabaseAction:=Acción)
         Finally
-            Pantalla.Dispose()
+            Reloj.Dispose()
         End Try
+        Assert.True(Corrido)
+        If Falla IsNot Nothing Then Throw New Exception("Escenario", Falla)
+    End Sub
+
+    ' Busca el código tecleado como lo hace el botón de la caja (en alta: si está libre; si no: el pescador).
+    Private Shared Sub Buscar(Pantalla As Form, Código As String, Listo As Func(Of Boolean))
+        Dim Caja = Control(Pantalla, "ctrCódigo")
+        Esperar(Function() Caja.Enabled)
+        Caja.Text = Código
+        Caja.PerformButtonCustomClick()
+        Esperar(Listo)
+    End Sub
+
+    Private Shared Sub Elegir(Pantalla As Form, Nombre As String, Código As String)
+        Dim Caja = Control(Pantalla, Nombre)
+        Caja.Text = Código
+        Caja.PerformButtonCustomClick()
+        Esperar(Function() Caja.RegistroSeleccionado IsNot Nothing)
+    End Sub
+
+    Private Shared Sub Guardar(Pantalla As Form, Consulta As String, Esperado As String)
+        Dim Botón = Control(Pantalla, "ctrGuardar")
+        Assert.True(Botón.Enabled)
+        Botón.Focus()
+        Botón.PerformClick()
+        Esperar(Function() Esperado.Equals(Convert.ToString(Valor(Consulta))))
+        Assert.Equal(Esperado, Convert.ToString(Valor(Consulta)))
+    End Sub
+
+    <Fact>
+    Public Sub DosPescadoresSeCreanSeEditanSeEncuentranYUnoSeBorraDesdeSuPantalla()
+        Dim Listados As New List(Of Integer)
+        ' Alta de dos pescadores con su cliente y su proveedor; sin nombre (o sólo espacios) no se puede guardar.
+        AbrirPescadores(Acción.Añadir,
+                        Sub(Pantalla)
+                            For Each Pescador In {"T7P01", "T7P02"}
+                                Dim Nombre = Control(Pantalla, "ctrNombre")
+                                Buscar(Pantalla, Pescador, Function() Nombre.Enabled)
+                                Elegir(Pantalla, "ctrCliente", "T7PC1")
+                                Elegir(Pantalla, "ctrProveedor", "T7PP1")
+                                Nombre.Text = "   "
+                                Assert.False(Control(Pantalla, "ctrGuardar").Enabled)
+                                Nombre.Text = "PESCADOR " & Pescador
+                                Guardar(Pantalla, "SELECT CONCAT(copes_nom,'/',copes_cli,'/',copes_pro) FROM coopes WHERE copes_cod='" & Pescador & "'", "PESCADOR " & Pescador & "/T7PC1/T7PP1")
+                            Next
+                        End Sub, Listados)
+        ' Edición: parte del código lista los dos; el código completo trae al pescador y se renombra.
+        AbrirPescadores(Acción.Modificar,
+                        Sub(Pantalla)
+                            Buscar(Pantalla, "T7P", Function() Listados.Count > 0)
+                            Assert.Equal({2}, Listados)
+                            Dim Nombre = Control(Pantalla, "ctrNombre")
+                            Buscar(Pantalla, "T7P02", Function() Nombre.Enabled)
+                            Assert.Equal("PESCADOR T7P02", Nombre.Text)
+                            Assert.Equal("CLIENTE PESCADOR T7", Control(Pantalla, "ctrNombreCliente").Text)
+                            Nombre.Text = "PESCADOR T7 EDITADO"
+                            Guardar(Pantalla, "SELECT copes_nom FROM coopes WHERE copes_cod='T7P02'", "PESCADOR T7 EDITADO")
+                        End Sub, Listados)
+        ' Baja: el código encontrado se confirma (Sí) y se borra; el otro queda.
+        AbrirPescadores(Acción.Eliminar,
+                        Sub(Pantalla)
+                            Buscar(Pantalla, "T7P02", Function() Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P02'").ToString = "0")
+                        End Sub, Listados)
+        Assert.Equal("0", Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P02'").ToString)
+        Assert.Equal("PESCADOR T7P01", Valor("SELECT copes_nom FROM coopes WHERE copes_cod='T7P01'"))
     End Sub
 
 End Class

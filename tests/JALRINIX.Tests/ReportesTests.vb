@@ -180,7 +180,6 @@ Public Class ReportesTests
         Atender = Sub()
                       ' Sólo la última ventana abierta (la de arriba), una por tic: así cada modal termina antes que la de abajo.
                       Dim Ventana = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Visible)
-                      IO.File.AppendAllText("/tmp/rep/trace.txt", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & If(f.Visible, "+", "-") & If(f.Modal, "m", ""))) & vbLf) 'TRAZA
                       If Ventana IsNot Nothing AndAlso Not Atendidas.Contains(Ventana) Then
                           If Pasos.ContainsKey(Ventana.GetType) Then
                               Atendidas.Add(Ventana)
@@ -191,13 +190,13 @@ Public Class ReportesTests
                                       Pasos(Ventana.GetType)(Ventana)
                                   Catch ex As Exception
                                       If Falla Is Nothing Then Falla = ex
-                                      IO.File.AppendAllText("/tmp/rep/trace.txt", "FALLA " & ex.ToString & vbLf) 'TRAZA
                                   End Try
                                   Interno.Stop()
                               End Using
                               If Not Ventana.IsDisposed AndAlso Ventana.Visible Then
                                   If TypeOf Ventana Is ZenriTor.Core.Forms.Templates.CatalogForm Then CType(CObj(Ventana), ZenriTor.Core.Forms.Templates.CatalogForm).Modificado = False
                                   Ventana.Close()
+                                  If Not Ventana.IsDisposed AndAlso Ventana.Visible Then Ventana.Close() ' el visor: la primera sólo detiene la generación
                               End If
                           ElseIf Ventana.Modal Then
                               Atendidas.Add(Ventana)
@@ -239,6 +238,8 @@ Public Class ReportesTests
     ' El visor del motor de reportes: la tabla que muestra (primera columna de cada renglón).
     Private Shared Function RenglonesDelVisor(Ventana As Form) As List(Of String)
         Dim Rejilla = CType(Control(Ventana, "panelView"), DataGridView)
+        ' El visor genera el reporte en otro hilo: se espera a que termine (oculta su avance).
+        Esperar(Function() Not CType(Control(Ventana, "ctrCompilandoProgress"), Control).Visible)
         Return Rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList
     End Function
 
@@ -321,7 +322,6 @@ Public Class ReportesTests
             CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
             Esperar(Function() Vistos.Count > 0)
         End Sub
-        IO.File.AppendAllText("/tmp/rep/trace.txt", "acceso " & (Aplicaciones.TieneAcceso("PVTAREP") IsNot Nothing) & vbLf) 'TRAZA
         ConVentanas(Sub() Aplicaciones.EjecutaAplicación("PVTAREP"), Avisos, Pasos)
         Assert.True(EnLista.Contains("PRUEBAREP007P"), String.Join(vbLf, Avisos) & vbLf & String.Join(",", EnLista))
         Assert.Equal({"ENTRADA RECIENTE"}, Vistos.Single().ToArray)
@@ -333,35 +333,54 @@ Public Class ReportesTests
         Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
     End Sub
 
+    ''' <summary>
+    ''' Un reporte de efectivo de Punto de venta (tipo Efectivo) se genera tras su filtro de sección, el rango de fechas
+    ''' (REPFILTRO → RangoFechas): la consulta del efectivo de la sucursal de trabajo en el rango llega al visor.
+    ''' </summary>
     <Fact>
-    Public Sub DEPURA()
+    Public Sub ReporteDeEfectivoSeFiltraConElRangoDeFechas()
         EstadoDelArranque()
-        Dim Avisos As New List(Of String)
-        Dim t0 = Date.Now
-        Try
-            Dim C As New Comunes.Reportes.Colección
-            C.FillRecords(False, New Parámetros() With {.Where = "rep_mod = '" & Constantes.MóduloPuntoDeVenta & "'", .OrderBy = "rep_nom"})
-            IO.File.AppendAllText("/tmp/rep/trace.txt", "n " & C.Count & vbLf)
-        Catch ex As Exception
-            IO.File.AppendAllText("/tmp/rep/trace.txt", "FR " & ex.ToString & vbLf)
-        End Try
-        Dim G As New Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar With {.Módulo = Constantes.MóduloPuntoDeVenta, .ClaveAutorizada = "PVTAREP"}
-        Dim Arg As New Global.ZenriTor.JALRINIX.Clases.BackgroundWorker.Argumentos With {.Operación = Global.ZenriTor.JALRINIX.Clases.BackgroundWorker.OperacionesEnum.CargandoInformación}
-        Dim EA As New ComponentModel.DoWorkEventArgs(Arg)
-        G.GetType.GetMethod("ctrBackgroundWorker_DoWork", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {Nothing, EA})
-        IO.File.AppendAllText("/tmp/rep/trace.txt", "DW " & Arg.OperaciónCorrecta & " " & If(Arg.Excepción Is Nothing, "", Arg.Excepción.ToString) & vbLf)
-        AddHandler Application.ThreadException, Sub(o, e) IO.File.AppendAllText("/tmp/rep/trace.txt", "TE " & e.Exception.ToString & vbLf)
-        Dim F As New Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar With {.Módulo = Constantes.MóduloPuntoDeVenta, .ClaveAutorizada = "PVTAREP"}
-        AddHandler F.Load, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "load" & vbLf)
-        AddHandler F.Shown, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "shown" & vbLf)
-        AddHandler F.FormClosing, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "closing " & Environment.StackTrace & vbLf)
-        AddHandler F.VisibleChanged, Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "vis " & F.Visible & vbLf)
-        Try
-            ConVentanas(Sub() IO.File.AppendAllText("/tmp/rep/trace.txt", "dr " & F.ShowDialog().ToString & vbLf), Avisos, New Dictionary(Of Type, Action(Of Form)) From {{GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar), Sub(V) Esperar(Function() False)}})
-        Catch ex As Exception
-            IO.File.AppendAllText("/tmp/rep/trace.txt", ex.ToString & vbLf)
-        End Try
-        IO.File.AppendAllText("/tmp/rep/trace.txt", "t " & (Date.Now - t0).TotalSeconds & String.Join(",", Avisos) & vbLf)
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REF'")
+        Valor("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7REF',1,'2024-12-31 18:00:00','DENTRO',10),('01','T7REF',1,'2025-01-01 09:00:00','FUERA',20),('02','T7REF',1,'2024-06-01 09:00:00','OTRA SUCURSAL',30)")
+        Dim Reporte As New Comunes.Reportes.Registro With {.Módulo = Constantes.MóduloPuntoDeVenta, .Tipo = 1, .Nombre = "PRUEBAREP007F",
+            .Descripción = "Efectivo", .Reporte = New Stimulsoft.Report.StiReport().SaveToString}
+        Assert.Equal(1, Reporte.AddRecord())
+        Dim Avisos As New List(Of String), Vistos As New List(Of List(Of String)), Filtro As Form = Nothing
+        ConVentanas(Sub() Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Reporte.Código), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.ZenriTor.JALRINIX.Filtros.Comunes.RangoFechas), Sub(V)
+                Filtro = V
+                CType(Control(V, "ctrDelFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 1, 1)
+                CType(Control(V, "ctrAlFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 12, 31)
+                CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Visualizador), Sub(V)
+                Dim Rejilla = CType(Control(V, "panelView"), DataGridView)
+                Esperar(Function() Not CType(Control(V, "ctrCompilandoProgress"), Control).Visible)
+                Vistos.Add(Rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("Efectivo_Caja").Value) = "T7REF").Select(Function(r) CStr(r.Cells("Efectivo_Comentario").Value)).ToList)
+            End Sub}})
+        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REF'")
+        Assert.NotNull(Filtro)
+        Assert.Empty(Avisos)
+        Assert.Equal({"DENTRO"}, Vistos.Single().ToArray)
+    End Sub
+
+    ''' <summary>
+    ''' El SQL personalizado que el servidor rechaza no genera reporte: tras el filtro, el error se avisa y el visor no se abre.
+    ''' </summary>
+    <Fact>
+    Public Sub ReporteConSqlQueElServidorRechazaAvisaYNoSeMuestra()
+        EstadoDelArranque()
+        Dim Reporte As New Comunes.Reportes.Registro With {.Módulo = Constantes.MóduloPuntoDeVenta, .Tipo = 99, .Nombre = "PRUEBAREP007M",
+            .Descripción = "Mal escrito", .Reporte = New Stimulsoft.Report.StiReport().SaveToString,
+            .SQLPersonalizado = "SELEC pvefe_com FROM pvtaefe WHERE pvefe_fch BETWEEN '{FECHA_INICIAL}' AND '{FECHA_FINAL}'"}
+        Assert.Equal(1, Reporte.AddRecord())
+        Dim Avisos As New List(Of String), Visor As Boolean = False, Generado As Boolean = True
+        ConVentanas(Sub() Generado = Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Reporte.Código), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado), Sub(V) CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Visualizador), Sub(V) Visor = True}})
+        Assert.False(Generado)
+        Assert.False(Visor)
+        Assert.True(Avisos.Count = 1 AndAlso Avisos(0).Contains("1064"), String.Join(vbLf, Avisos)) ' error de sintaxis del servidor
     End Sub
 
 End Class

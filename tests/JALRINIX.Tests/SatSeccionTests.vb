@@ -284,7 +284,8 @@ Public Class SatSeccionTests
     ''' guarda (Aduanas y Formas de pago tienen ya su prueba en SatFormulariosTests).
     ''' </summary>
     <Theory>
-    <InlineData("SATREGFIS", "satregfis", "srfi")>
+    <InlineData("SATBAN", "satban", "sban")>
+    <InlineData("SATUNI", "satuni", "suni")>
     Public Sub CadaCatálogoHallaSuRenglónPorCódigoYLoEdita(Clave As String, Tabla As String, Prefijo As String)
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"

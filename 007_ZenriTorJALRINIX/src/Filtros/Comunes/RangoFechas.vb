@@ -104,7 +104,7 @@ Public Class RangoFechas
     End Sub
 
     Private Sub ChangeModificado(sender As Object, e As EventArgs) Handles ctrDelFecha.TextChanged, ctrAlFecha.TextChanged
-        If CBool(Not sender.GetReadOnly) = False Then
+        If CBool(sender.GetReadOnly) = False Then
             Modificado = True
 
             If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
@@ -124,7 +124,7 @@ Public Class RangoFechas
     End Sub
 
     Private Sub ctrBotones_Click(sender As Object, e As EventArgs) Handles ctrAceptar.Click, ctrCancelar.Click, ctrDía.Click, ctrSemana.Click, ctrMes.Click, ctrAño.Click
-        If CBool(Not sender.GetReadOnly) = False Then
+        If CBool(sender.GetReadOnly) = False Then
             Select Case sender Is ctrAceptar
                 Case True
                     ' The work area and button bar, registered in Load, stay locked while the
@@ -187,7 +187,7 @@ Public Class RangoFechas
                                 Case 1
                                     ctrDatabaseObject = New Database.Módulos.PuntoDeVenta.Efectivo.Registro
                                     strWhere = My.Resources.PuntoDeVenta_Efectivo_Fecha & Format(ctrDelFecha.Value, My.Resources.str_FormatoFechaInterno) & My.Resources.str_y_less & Format(ctrAlFecha.Value, My.Resources.str_FormatoFechaInterno) & My.Resources.str_less
-                                    strWhere = strWhere & My.Resources.str_y_empresa & Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & ";"
+                                    strWhere = strWhere & My.Resources.str_y_empresa & Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & "'"
                                     strOrderBy = My.Resources.str_empresa_12
                             End Select
                     End Select
