@@ -21,7 +21,7 @@ INSERT INTO genusu (gusu_cod, gusu_nom, gusu_pas, gusu_par)
 VALUES ('ADMIN', 'ADMINISTRADOR', 'firou', ';SUCURSALESACCESO=NP_ALL;SUCURSALINICIO=01;GRUPOSUSUARIO=ADMIN;');
 
 -- Taxes and exchange rates
-INSERT INTO genimp (gimp_cod, gimp_fac) VALUES (0, 0), (1, 0.16), (2, 0.08);
+INSERT INTO genimp (gimp_cod, gimp_fac) VALUES (0, 0), (1, 16), (2, 8);
 INSERT INTO gentc (gtc_cod, gtc_nom, gtc_tc) VALUES (1, 'PESOS', 1), (2, 'DOLARES', 17.5);
 
 -- Configuration and parameters: one row each

@@ -102,16 +102,16 @@ Public Class GeneralesSeccionTests
                     Dim Tasa4 As DevComponents.Editors.DoubleInput = Campo(Pantalla, "ctrImpuesto4")
                     Esperar(Function() Tasa4.Enabled)
                     Mostrada = Tasa2.Value
-                    Tasa4.Value = 0.03
+                    Tasa4.Value = 3
                     Application.DoEvents()
                     Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
                     Assert.True(Guardar.Enabled)
                     Guardar.PerformClick()
                     Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
                 End Sub)
-            Assert.Equal(0.16, Mostrada, 6)
+            Assert.Equal(16, Mostrada, 6)
             Assert.Equal(DialogResult.Yes, Resultado)
-            Assert.Equal(0.03D, CDec(Valor("SELECT gimp_fac FROM genimp WHERE gimp_cod=3")))
+            Assert.Equal(3D, CDec(Valor("SELECT gimp_fac FROM genimp WHERE gimp_cod=3")))
         Finally
             Valor("UPDATE genimp SET gimp_fac=@p0 WHERE gimp_cod=3", Antes)
         End Try
@@ -194,7 +194,7 @@ Public Class GeneralesSeccionTests
                     Editable = Tasa2.Enabled
                     GuardarActivo = CType(Campo(Pantalla, "ctrGuardar"), Control).Enabled
                 End Sub)
-            Assert.Equal(0.16, Mostrada, 6)
+            Assert.Equal(16, Mostrada, 6)
             Assert.False(Editable)
             Assert.False(GuardarActivo)
         Finally
