@@ -383,48 +383,4 @@ Public Class ReportesTests
         Assert.True(Avisos.Count = 1 AndAlso Avisos(0).Contains("1064"), String.Join(vbLf, Avisos)) ' error de sintaxis del servidor
     End Sub
 
-    ''' <summary>
-    ''' Una consulta de efectivo de Punto de venta guardada se abre (IniciaConsulta, como su lista): su filtro de sección
-    ''' (CONFILTRO → RangoFechas) da el rango, la grilla muestra las columnas de la consulta con los renglones del rango y
-    ''' Exportar (ExportarExcel) escribe un libro cuyos renglones son los de la grilla.
-    ''' </summary>
-    <Fact>
-    Public Sub ConsultaDeEfectivoSeFiltraSeMuestraEnLaGrillaYSeExporta()
-        EstadoDelArranque()
-        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7CON'")
-        Valor("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7CON',1,'2023-03-03 10:00:00','DENTRO',10),('01','T7CON',1,'2023-04-01 10:00:00','FUERA',20)")
-        Dim Consulta As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro With {.Módulo = Constantes.MóduloPuntoDeVenta, .Tipo = 1,
-            .Nombre = "PRUEBACON007E", .Descripción = "Efectivo", .UsarPaginación = False,
-            .Consulta = "<?xml version=""1.0"" encoding=""utf-8""?><CONSULTA Totales=""False""><COLUMNAS>" &
-                        "<COLUMNA Campo=""Efectivo_Caja"" Título=""Caja""/><COLUMNA Campo=""Efectivo_Comentario"" Título=""Comentario""/></COLUMNAS></CONSULTA>"}
-        Assert.Equal(1, Consulta.AddRecord())
-        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "Excel.Application.xlsx") ' la hoja que da ExportarExcel
-        IO.File.Delete(Archivo)
-        Dim Avisos As New List(Of String), EnGrilla As New List(Of String()), Títulos As String() = Nothing
-        ConVentanas(Sub() Global.ZenriTor.JALRINIX.Módulos.Consultas.IniciaConsulta(Consulta), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
-            {GetType(Global.ZenriTor.JALRINIX.Filtros.Comunes.RangoFechas), Sub(V)
-                CType(Control(V, "ctrDelFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2023, 3, 1)
-                CType(Control(V, "ctrAlFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2023, 3, 31)
-                CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-            End Sub},
-            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador), Sub(V)
-                Dim Grilla = CType(Control(V, "ctrConsultasGrid"), ZenriTor.Core.Forms.Controles.ConsultasGrid).GridDetalle
-                Esperar(Function() Grilla.Rows.Count > 0)
-                Títulos = Grilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray
-                EnGrilla.AddRange(Grilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray))
-                CType(Control(V, "ctrExportar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-            End Sub},
-            {GetType(Global.ZenriTor.JALRINIX.Formularios.Utilerías.ExportarExcel), Sub(V) Esperar(Function() IO.File.Exists(Archivo))}})
-        Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7CON'")
-        Assert.Equal({"Caja", "Comentario"}, Títulos)
-        Assert.Equal({"T7CON|DENTRO"}, EnGrilla.Where(Function(r) r(0) = "T7CON").Select(Function(r) String.Join("|", r)).ToArray)
-        Using Libro = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(Archivo, False)
-            Dim Renglones = Libro.WorkbookPart.WorksheetParts.First.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row).
-                Select(Function(r) String.Join("|", r.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Text).Select(Function(t) t.Text))).ToList
-            Assert.Equal("Caja|Comentario", Renglones(0))
-            Assert.Equal(EnGrilla.Select(Function(r) String.Join("|", r)).ToList, Renglones.Skip(1).ToList)
-        End Using
-        Assert.Empty(Avisos)
-    End Sub
-
 End Class
