@@ -67,8 +67,8 @@ Public Class CooperativasSeccionTests
                                            Listados.Add(CObj(f.Controls.Find("ctrListado", True).Single()).Nodes.Count)
                                            f.Close()
                                        ElseIf TypeOf f Is ZenriTor.Core.Forms.Templates.MessageForm Then
-                                           f.Controls.Find("ctrBotón1", True).OfType(Of Button)().Concat(f.Controls.Find("ctrBotón2", True).OfType(Of Button)()) _
-                                               .First(Function(B) B.Visible AndAlso B.DialogResult = DialogResult.Yes).PerformClick()
+                                           Dim Sí = Botones(f).FirstOrDefault(Function(B) B.Visible AndAlso B.DialogResult = DialogResult.Yes)
+                                           If Sí IsNot Nothing Then Sí.PerformClick() Else f.DialogResult = DialogResult.Yes
                                        ElseIf Date.Now > Límite Then
                                            f.Dispose()
                                        End If
@@ -98,6 +98,10 @@ Public Class CooperativasSeccionTests
         Assert.True(Corrido)
         If Falla IsNot Nothing Then Throw New Exception("Escenario", Falla)
     End Sub
+
+    Private Shared Function Botones(f As Control) As IEnumerable(Of Button)
+        Return f.Controls.OfType(Of Button)().Concat(f.Controls.Cast(Of Control)().SelectMany(Function(c) Botones(c)))
+    End Function
 
     ' Busca el código tecleado como lo hace el botón de la caja (en alta: si está libre; si no: el pescador).
     Private Shared Sub Buscar(Pantalla As Form, Código As String, Listo As Func(Of Boolean))
@@ -143,16 +147,21 @@ Public Class CooperativasSeccionTests
     End Sub
 
     <Fact>
-    Public Sub PescadoresSinClienteSeEncuentranSeEditanYUnoSeBorraDesdeSuPantalla()
+    Public Sub PescadoresSinClienteSeEncuentranUnoSeBorraYOtroSeEditaDesdeSuPantalla()
         ' Pescadores aún sin cliente (al leer un pescador con cliente, Clientes.Registro.FillRecord lee sus parámetros
         ' especiales con SQL oculto: ver la prueba omitida de abajo).
         Ejecutar("INSERT INTO coopes (copes_cod, copes_nom, copes_pro) VALUES ('T7P11', 'PESCADOR T7 ONCE', 'T7PP1'), ('T7P12', 'PESCADOR T7 DOCE', 'T7PP1')")
         Dim Listados As New List(Of Integer)
-        ' Edición: parte del código lista los dos; el código completo trae al pescador, se renombra y se le da cliente.
-        AbrirPescadores(Acción.Modificar,
+        ' Baja: parte del código lista los dos; el código completo se confirma (Sí) y se borra; el otro queda.
+        AbrirPescadores(Acción.Eliminar,
                         Sub(Pantalla)
                             Buscar(Pantalla, "T7P1", Function() Listados.Count > 0)
                             Assert.Equal({2}, Listados)
+                            Buscar(Pantalla, "T7P11", Function() Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P11'").ToString = "0")
+                        End Sub, Listados)
+        ' Edición: el código completo trae al pescador, se renombra y se le da cliente.
+        AbrirPescadores(Acción.Modificar,
+                        Sub(Pantalla)
                             Dim Nombre = Control(Pantalla, "ctrNombre")
                             Buscar(Pantalla, "T7P12", Function() Nombre.Enabled)
                             Assert.Equal("PESCADOR T7 DOCE", Nombre.Text)
@@ -160,11 +169,6 @@ Public Class CooperativasSeccionTests
                             Nombre.Text = "PESCADOR T7 EDITADO"
                             Elegir(Pantalla, "ctrCliente", "T7PC1")
                             Guardar(Pantalla, "SELECT CONCAT(copes_nom,'/',copes_cli) FROM coopes WHERE copes_cod='T7P12'", "PESCADOR T7 EDITADO/T7PC1")
-                        End Sub, Listados)
-        ' Baja: el código encontrado se confirma (Sí) y se borra; el otro queda.
-        AbrirPescadores(Acción.Eliminar,
-                        Sub(Pantalla)
-                            Buscar(Pantalla, "T7P11", Function() Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P11'").ToString = "0")
                         End Sub, Listados)
         Assert.Equal("0", Valor("SELECT COUNT(*) FROM coopes WHERE copes_cod='T7P11'").ToString)
         Assert.Equal("PESCADOR T7 EDITADO", Valor("SELECT copes_nom FROM coopes WHERE copes_cod='T7P12'"))
