@@ -9,8 +9,6 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Bancos
 ''' </summary>
 Public Class BancosDocumentosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}

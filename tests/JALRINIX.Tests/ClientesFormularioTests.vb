@@ -11,8 +11,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class ClientesFormularioTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
@@ -29,18 +27,6 @@ Public Class ClientesFormularioTests
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
-    End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
     End Function
 
     Private Shared Function Miembro(Objeto As Object, Tipo As Type, Nombre As String) As Object

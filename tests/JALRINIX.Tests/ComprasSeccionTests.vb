@@ -10,8 +10,6 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 ''' </summary>
 Public Class ComprasSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -27,16 +25,6 @@ Public Class ComprasSeccionTests
         Ejecutar("DELETE FROM invexi WHERE iexi_art LIKE 'T7R%'")
         Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T7R%'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function NuevoProveedor(Código As String) As Proveedores.Registro
         Dim Proveedor As New Proveedores.Registro With {.Código = Código, .NombreFiscal = "PROVEEDOR " & Código, .RFC = "XAXX010101000", .DíasDeCrédito = 30}
@@ -130,19 +118,6 @@ Public Class ComprasSeccionTests
         Assert.Equal(42.8D, CDec(Ejecutar("SELECT cdoc_sal FROM comdoc WHERE cdoc_suc='01' AND cdoc_tip=4 AND cdoc_fol='T7RF1' AND cdoc_pro='T7R'")))
         Assert.Equal(42.8D, CDec(Ejecutar("SELECT csal_sal FROM comsal WHERE csal_suc='01' AND csal_pro='T7R'")))
     End Sub
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
-    End Function
 
     ' Abre la pantalla de la clave como su entrada del menú (EjecutaAplicación, modal); ya visible corre Pasos; luego la
     ' cierra sin acción de base de datos (cerrar, no desechar: cada cierre puede retroceder un paso). Los avisos

@@ -10,23 +10,11 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 ''' </summary>
 Public Class ComprasTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         Ejecutar("DELETE FROM compro WHERE cpro_cod LIKE 'T7%'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function NuevoProveedor(Código As String, Nombre As String) As Proveedores.Registro
         Dim Proveedor As New Proveedores.Registro With {.Código = Código, .NombreFiscal = Nombre, .RFC = "XAXX010101000", .DíasDeCrédito = 30}
@@ -85,15 +73,6 @@ Public Class ComprasTests
 
         Assert.Equal(1, Hallados(1).DeleteRecord())
         Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM compro WHERE cpro_cod LIKE 'T7%'")))
-    End Sub
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
     <Fact>

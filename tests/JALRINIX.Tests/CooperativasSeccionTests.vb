@@ -10,8 +10,6 @@ Imports Acción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum
 ''' </summary>
 Public Class CooperativasSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -35,18 +33,6 @@ Public Class CooperativasSeccionTests
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
-    End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
     End Function
 
     ' Abre COOPES como el menú (EjecutaAplicación, modal) con la acción dada; un reloj del mismo hilo corre el

@@ -7,23 +7,12 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class FiltrosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         ' Acceso a todas las sucursales, como lo deja el grupo del administrador.
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {
             .Código = "ADMIN", .Parámetros = ";" & Constantes.AcciónSucursalesDeAcceso & "=" & Constantes.NP_ALL & ";"}
-    End Sub
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
     <Fact>

@@ -10,8 +10,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class GeneralesSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
@@ -25,34 +23,6 @@ Public Class GeneralesSeccionTests
             .EmpresaDeTrabajo.FillRecord()
         End With
     End Sub
-
-    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
-        Dim Tipo = Pantalla.GetType()
-        Do
-            Dim F = Tipo.GetField("_" & Nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-            If F IsNot Nothing Then Return F.GetValue(Pantalla)
-            Tipo = Tipo.BaseType
-        Loop Until Tipo Is Nothing
-        Return Nothing
-    End Function
 
     ''' <summary>
     ''' Abre la entrada del menú (modal): cuando aparece la pantalla de tipo T, un temporizador del mismo

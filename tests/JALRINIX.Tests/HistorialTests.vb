@@ -13,7 +13,6 @@ Imports ZenriTor.JALRINIX.Módulos
 Public Class HistorialTests
     Implements IDisposable
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T10HI"
 
     Public Sub New()
@@ -38,16 +37,6 @@ Public Class HistorialTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Ejecutar("DELETE FROM vendoc WHERE vdoc_suc='HI'; DELETE FROM vensal WHERE vsal_suc='HI'; DELETE FROM gensuc WHERE gsuc_cod='HI'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Sub Esperar(Condición As Func(Of Boolean), Optional Segundos As Integer = 10)
         Dim Límite = Date.Now.AddSeconds(Segundos)

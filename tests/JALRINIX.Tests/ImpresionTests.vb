@@ -10,7 +10,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class ImpresionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Directorio As String = "IMPRESIONTESTS"
 
     Public Sub New()
@@ -18,24 +17,6 @@ Public Class ImpresionTests
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         VariablesGlobales.EstructuraGlobal.DirectorioRegEdit = Directorio
-    End Sub
-
-    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
     Private Shared Function PuertoLibre() As Integer

@@ -9,8 +9,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class InicioTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         ' Tarea 1 del splash: la lista de aplicaciones y el espacio de nombres con que EjecutaAplicación
         ' arma el tipo de cada pantalla (el del programa, no el del ejecutor de pruebas). El arranque la

@@ -9,8 +9,6 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
 ''' </summary>
 Public Class InventariosDocumentosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -20,16 +18,6 @@ Public Class InventariosDocumentosTests
         Ejecutar("DELETE FROM invren WHERE iren_art LIKE 'T8%'")
         Ejecutar("DELETE FROM invdoc WHERE idoc_con LIKE 'T8%'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function Movimiento(Tipo As Integer, Artículo As String, Cantidad As Decimal, Costo As Decimal) As Documentos.Registro
         Dim Documento As New Documentos.Registro

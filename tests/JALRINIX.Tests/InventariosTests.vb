@@ -10,8 +10,6 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
 ''' </summary>
 Public Class InventariosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -24,16 +22,6 @@ Public Class InventariosTests
         Ejecutar("DELETE FROM invserhis WHERE iserh_art LIKE 'T7%'")
         Ejecutar("DELETE FROM invdoc WHERE idoc_con LIKE 'T7%'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function NuevoArtículo(Código As String, Costo As Decimal) As Artículos.Registro
         Dim Artículo As New Artículos.Registro With {.Código = Código, .Nombre = "ARTICULO " & Código, .UnidadDeCompra = "PZA",

@@ -11,8 +11,6 @@ Imports Acción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum
 ''' </summary>
 Public Class ProveedoresFormularioTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Private ReadOnly Sufijo As String = (Date.Now.Ticks Mod 10000000).ToString
 
     Public Sub New()
@@ -32,14 +30,6 @@ Public Class ProveedoresFormularioTests
             Return Comando.ExecuteScalar()
         End Using
     End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
         Dim Tipo = Pantalla.GetType()

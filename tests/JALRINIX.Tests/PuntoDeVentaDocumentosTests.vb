@@ -11,7 +11,6 @@ Imports Tickets = ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos
 ''' </summary>
 Public Class PuntoDeVentaDocumentosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Caja As String = "T14"
     Private Const Cliente As String = "T14PV"
 
@@ -28,16 +27,6 @@ Public Class PuntoDeVentaDocumentosTests
         Ejecutar("DELETE FROM invren WHERE iren_art='T14A'")
         Ejecutar("DELETE FROM invdoc WHERE idoc_con='T14 VENTA'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>Ticket de mostrador (tipo 1) por Total con IVA 16 %, pagado con Entregado en efectivo.</summary>
     Private Shared Function Ticket(Artículo As String, Cantidad As Decimal, Precio As Decimal, Entregado As Decimal) As Tickets.Registro

@@ -9,7 +9,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class PuntoDeVentaFormulariosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Caja As String = "T14F"
 
     Public Sub New()
@@ -19,29 +18,6 @@ Public Class PuntoDeVentaFormulariosTests
         VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro
         VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
-    End Function
 
     Private Shared Function AbrirPago(Total As Double) As ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Pago
         Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Pago With {.TotalVenta = Total}

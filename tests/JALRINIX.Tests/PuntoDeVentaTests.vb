@@ -9,22 +9,11 @@ Imports ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta
 ''' </summary>
 Public Class PuntoDeVentaTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Caja As String = "T14"
 
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
     End Sub
-
-    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function Movimiento(Tipo As Enumeraciones.TipoMovimientosEnum, Total As Decimal, Comentario As String) As Efectivo.Registro
         Dim Registro As New Efectivo.Registro With {.Caja = Caja, .Tipo = CShort(Tipo), .Fecha = Now, .Comentario = Comentario, .Total = Total}

@@ -383,4 +383,83 @@ Public Class ReportesTests
         Assert.True(Avisos.Count = 1 AndAlso Avisos(0).Contains("1064"), String.Join(vbLf, Avisos)) ' error de sintaxis del servidor
     End Sub
 
+    ' --- Reportes (second wave): la consulta, del configurador a Excel ---
+
+    ''' <summary>
+    ''' Una consulta de movimientos de Compras se configura (CrearConsulta: CONCONFIG, y el diseñador, donde se elige
+    ''' su columna), se abre desde la lista de su sección (COMCON), su filtro (CONFILTRO: rango de fechas) da los
+    ''' renglones de la grilla y la exportación escribe un libro con esos renglones.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsultaSeConfiguraSeFiltraPorFechasYSeExportaAExcel()
+        EstadoDelArranque()
+        Valor("DELETE FROM comdoc WHERE cdoc_pro='C7CON'; DELETE FROM compro WHERE cpro_cod='C7CON'")
+        Valor("INSERT INTO compro (cpro_cod,cpro_nom_fis) VALUES ('C7CON','PROVEEDOR DE LA CONSULTA');" &
+              "INSERT INTO comdoc (cdoc_suc,cdoc_tip,cdoc_fol,cdoc_pro,cdoc_fch,cdoc_sta) VALUES ('01',2,'C7CON1','C7CON','2024-05-05','A'),('01',2,'C7CON2','C7CON','2025-01-02','A')")
+        Dim Libro = IO.Path.Combine(IO.Path.GetTempPath(), "Excel.Application.xlsx") ' ExportarExcel: hoja "Excel.Application", a la carpeta temporal
+        IO.File.Delete(Libro)
+        Dim Avisos As New List(Of String), EnGrilla As New List(Of String), Títulos As New List(Of String), Filtros As Integer = 0
+        Dim Pasos As New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Configurar), Sub(V)
+                Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
+                CType(Control(V, "ctrNombre"), Control).Text = "PRUEBACON007M"
+                CType(Control(V, "ctrDescripción"), Control).Text = "Movimientos de compras"
+                Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
+                Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "MOVIMIENTOS")
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() Not V.Visible)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Diseñador), Sub(V)
+                ' Se elige la columna del folio (doble clic en las disponibles) y se guarda.
+                Dim Editor = Control(V, "ctrConsultasGridEditor")
+                Dim Nodo = CType(Control(V, "ctrListadoDisponibles"), DevComponents.AdvTree.AdvTree).Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "Documento_Folio")
+                Editor.GetType.GetMethod("ctrListadoDisponibles_NodeDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Editor,
+                    New Object() {Nothing, New DevComponents.AdvTree.TreeNodeMouseEventArgs(Nodo, MouseButtons.Left, 2, 0, 0, 0)})
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() Not V.Visible)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Seleccionar), Sub(V)
+                Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
+                Esperar(Function() Listado.Nodes.Count > 0)
+                Listado.SelectedNode = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "PRUEBACON007M")
+                CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() IO.File.Exists(Libro) AndAlso Filtros > 1)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Filtros.Compras.Movimientos), Sub(V)
+                Filtros += 1
+                If Filtros > 1 Then ' al cerrar el visor vuelve a pedir el filtro: se cancela y se cierra
+                    CType(Control(V, "ctrCancelar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                    Exit Sub
+                End If
+                CType(Control(V, "ctrDelFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 1, 1)
+                CType(Control(V, "ctrAlFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 12, 31)
+                CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador), Sub(V)
+                Dim Grilla = CType(Control(V, "ctrConsultasGrid"), ZenriTor.Core.Forms.Controles.ConsultasGrid).GridDetalle
+                Esperar(Function() CType(Control(V, "ctrExportar"), Control).Enabled)
+                Títulos.AddRange(Grilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText))
+                EnGrilla.AddRange(Grilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                CType(Control(V, "ctrExportar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Utilerías.ExportarExcel), Sub(V) Esperar(Function() Not V.Visible)}}
+
+        Dim Nueva As Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro = Nothing
+        ConVentanas(Sub() Nueva = Global.ZenriTor.JALRINIX.Módulos.Consultas.CrearConsulta(Constantes.MóduloCompras), Avisos, Pasos)
+        Assert.NotNull(Nueva)
+        Assert.Contains("Documento_Folio", CStr(Valor("SELECT con_con FROM consultas WHERE con_nom='PRUEBACON007M' AND con_mod=@p0", Constantes.MóduloCompras)))
+
+        ConVentanas(Sub() Aplicaciones.EjecutaAplicación("COMCON"), Avisos, Pasos)
+        Valor("DELETE FROM comdoc WHERE cdoc_pro='C7CON'; DELETE FROM compro WHERE cpro_cod='C7CON'")
+        Assert.Empty(Avisos)
+        Assert.Equal({"Documento_Folio"}, Títulos.ToArray)
+        Assert.Contains("C7CON1", EnGrilla)
+        Assert.DoesNotContain("C7CON2", EnGrilla)
+        Using Archivo = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(Libro, False)
+            Dim Renglones = Archivo.WorkbookPart.WorksheetParts.First.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row).
+                Select(Function(r) r.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Text).First.Text).ToList
+            Assert.Equal({"Documento_Folio"}.Concat(EnGrilla).ToArray, Renglones.ToArray)
+        End Using
+    End Sub
+
 End Class

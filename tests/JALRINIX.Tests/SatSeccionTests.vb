@@ -63,7 +63,6 @@ End Class
 Public Class SatSeccionTests
     Implements IClassFixture(Of PacDePrueba)
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T16SAT"
     Private ReadOnly Pac As PacDePrueba
 
@@ -90,16 +89,6 @@ Public Class SatSeccionTests
         Ejecutar("DELETE FROM vendoc WHERE vdoc_cli=@p0", Cliente)
         Ejecutar("DELETE FROM vensal WHERE vsal_cli=@p0", Cliente)
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     ''' <summary>Una factura (tipo 4) hecha desde un pedido de ventas, con lo que pide InformaciónTimbradoFactura.</summary>
     Private Shared Function Factura(ParamArray Renglones() As (Cantidad As Decimal, Precio As Decimal, Tasa As Decimal)) As Documentos.Registro

@@ -9,8 +9,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class SeguridadTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         With VariablesGlobales.EstructuraGlobal
             .MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)

@@ -10,8 +10,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class UsuariosFormulariosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     ''' <summary>
     ''' La ventana principal no compila aún: esta ventana hace sus veces con los dos menús cuyas
     ''' opciones (etiqueta = clave de la aplicación) arma GruposUsuarios en su árbol de permisos.
@@ -41,24 +39,6 @@ Public Class UsuariosFormulariosTests
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
-    End Function
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
-        Dim Tipo = Pantalla.GetType()
-        Do
-            Dim F = Tipo.GetField("_" & Nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-            If F IsNot Nothing Then Return F.GetValue(Pantalla)
-            Tipo = Tipo.BaseType
-        Loop Until Tipo Is Nothing
-        Return Nothing
     End Function
 
     <Fact>

@@ -14,7 +14,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class VentasDocumentosFormularioTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T10VF"
 
     Public Sub New()
@@ -30,16 +29,6 @@ Public Class VentasDocumentosFormularioTests
         Next
     End Sub
 
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
     Private Shared Sub Esperar(Condición As Func(Of Boolean), Optional Segundos As Integer = 10)
         Dim Límite = Date.Now.AddSeconds(Segundos)
         Do Until Condición() OrElse Date.Now > Límite
@@ -47,16 +36,6 @@ Public Class VentasDocumentosFormularioTests
             Threading.Thread.Sleep(20)
         Loop
     End Sub
-
-    Private Shared Function Campo(Pantalla As Object, Nombre As String) As Object
-        Dim Tipo = Pantalla.GetType()
-        Do
-            Dim F = Tipo.GetField("_" & Nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
-            If F IsNot Nothing Then Return F.GetValue(Pantalla)
-            Tipo = Tipo.BaseType
-        Loop Until Tipo Is Nothing
-        Return Nothing
-    End Function
 
     ''' <summary>La ventana principal del programa (My.Forms.Principal), desde cuyo menú se abre la pantalla.</summary>
     Private Shared Function VentanaPrincipal() As Form

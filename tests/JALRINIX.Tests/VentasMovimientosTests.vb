@@ -10,7 +10,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class VentasMovimientosTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private Const Cliente As String = "T7VM"
 
     Public Sub New()
@@ -23,16 +22,6 @@ Public Class VentasMovimientosTests
         Ejecutar("DELETE FROM vendoc WHERE vdoc_cli=@p0", Cliente)
         Ejecutar("DELETE FROM vensal WHERE vsal_cli=@p0", Cliente)
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
 
     Private Shared Function Saldo() As Decimal
         Dim Valor = Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_suc='01' AND vsal_cli=@p0", Cliente)

@@ -11,8 +11,6 @@ Imports ZenriTor.Core.Forms.Templates
 <Collection("Vendedores")>
 Public Class VentasSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -24,29 +22,6 @@ Public Class VentasSeccionTests
         Ejecutar("DELETE FROM vencfgtip WHERE vct_cod LIKE 'T7T%'")
         Ejecutar("DELETE FROM vencfggir WHERE vcg_cod LIKE 'T7G%'")
     End Sub
-
-    Private Shared Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            For i = 0 To Parámetros.Length - 1
-                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
-            Next
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
-    End Function
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
-    End Function
 
     Private Shared Iterator Function BotonesDe(Raíz As Control) As IEnumerable(Of IButtonControl)
         For Each Hijo As Control In Raíz.Controls

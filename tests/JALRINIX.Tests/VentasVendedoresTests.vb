@@ -8,8 +8,6 @@ Imports ZenriTor.JALRINIX.Módulos
 <Collection("Vendedores")>
 Public Class VentasVendedoresTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
@@ -22,19 +20,6 @@ Public Class VentasVendedoresTests
             Comando.ExecuteNonQuery()
         End Using
     End Sub
-
-    ' Atiende la pantalla (y su trabajo de fondo) hasta que se cumpla la condición o pasen 10 s.
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
-        Return Pantalla.Controls.Find(Nombre, True).Single()
-    End Function
 
     <Fact>
     Public Sub AlAgregarUnVendedorLaPantallaDaElCódigoYPideElNombreParaAceptar()

@@ -10,8 +10,6 @@ Imports ZenriTor.JALRINIX.Módulos
 Public Class WhatsAppTests
 
     Private Const Servicio As String = "http://127.0.0.1:8085/instance"
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
-
     Private Shared Sub Ejecutar(Sql As String)
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
             Conexión.Open()
@@ -32,14 +30,6 @@ Public Class WhatsAppTests
         VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.WhatsAppInstancia = "67890", .WhatsAppToken = "token-sucursal"}
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
         VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Empresa.Registro With {.NombreFiscal = "EMPRESA T7"}
-    End Sub
-
-    Private Shared Sub Esperar(Condición As Func(Of Boolean))
-        Dim Límite = Date.Now.AddSeconds(10)
-        Do Until Condición() OrElse Date.Now > Límite
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
     ' Los controles y pestañas del diseñador (campos WithEvents, Friend) se leen por reflexión.
