@@ -173,46 +173,89 @@ Public Class BancosSeccionTests
     End Sub
 
     ''' <summary>
-    ''' Documentos de bancos (BANDOC) desde su entrada del menú (EjecutaAplicación, modal, para agregar): la carga en
-    ''' segundo plano lee los parámetros de bancos y los tipos de movimiento con su filtro (bcm_cod mayor que el número de
-    ''' tipos que las acciones especiales pueden retirar, o no retirado): la lista de tipos trae DEPOSITO y CHEQUE en el
-    ''' orden de su naturaleza (bcm_tip), sin ningún aviso.
+    ''' Documentos de bancos (BANDOC) desde su entrada del menú (EjecutaAplicación, modal, para agregar), como lo haría
+    ''' el usuario: la lista de tipos trae DEPOSITO y CHEQUE; se elige el tipo, se teclea la cuenta y se busca (F6), se
+    ''' pide el siguiente folio (F2), se captura importe, rubro (F6) y concepto y se guarda; la ventana vuelve a pedir el
+    ''' tipo. Un cheque de 100 y un depósito de 250 quedan grabados y el saldo de la cuenta es 1000 + 250 − 100.
     ''' </summary>
     <Fact>
-    Public Sub LosDocumentosDeBancosListanLosTiposDeMovimiento()
+    Public Sub UnDepósitoYUnChequeSeGrabanEnDocumentosDeBancos()
+        Dim Rubro = "R" & Cuenta.Substring(1)
+        Ejecutar("UPDATE bancta SET bcta_sal=1000 WHERE bcta_cod=@p0", Cuenta)
+        Ejecutar("INSERT INTO bancfgrub (bcr_cod,bcr_nom) VALUES (@p0,'RUBRO T33')", Rubro)
+        If VariablesGlobales.EstructuraGlobal.Configuración Is Nothing Then VariablesGlobales.EstructuraGlobal.Configuración = New ZenriTor.JALRINIX.Database.Módulos.Comunes.Configuración.Registro
         Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
         Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
         Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
-        Dim Avisos As New List(Of String)
         Dim Tipos As New List(Of String)
+        Dim Avisos As New List(Of String)
         Dim Falla As Exception = Nothing
-        Using Cerrador As New Timer With {.Interval = 250}
-            AddHandler Cerrador.Tick, Sub()
-                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Bancos.Documentos)
-                                              If Pantalla IsNot Nothing Then
-                                                  If Not Pantalla.Visible OrElse Control(Pantalla, "ctrBackgroundWorker").IsBusy Then Continue For
-                                                  Dim Lista As ComboBox = Control(Pantalla, "ctrClavesDocumento")
-                                                  If Lista.Items.Count = 0 AndAlso Avisos.Count = 0 Then Continue For
-                                                  Cerrador.Stop()
-                                                  Try
-                                                      Tipos.AddRange(Lista.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
-                                                  Catch ex As Exception
-                                                      Falla = ex
-                                                  End Try
-                                                  Pantalla.Dispose()
-                                              ElseIf Ventana.Modal Then
-                                                  Avisos.Add(Ventana.Text)
-                                                  Ventana.Close()
-                                              End If
-                                          Next
-                                      End Sub
-            Cerrador.Start()
-            Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
-        End Using
-        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
-        Assert.Empty(Avisos)
-        Assert.Equal({"DEPOSITO", "CHEQUE"}, Tipos.Where(Function(t) t = "DEPOSITO" OrElse t = "CHEQUE").ToArray())
+        Dim Paso As Integer = 0
+        Try
+            Using Reloj As New Timer With {.Interval = 250}
+                AddHandler Reloj.Tick, Sub()
+                                           For Each Ventana In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal AndAlso TypeOf v IsNot ZenriTor.JALRINIX.Formularios.Bancos.Documentos).ToList()
+                                               Avisos.Add(Ventana.Text) : Ventana.Close()
+                                           Next
+                                           Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Documentos).SingleOrDefault()
+                                           If Pantalla Is Nothing OrElse Not Pantalla.Visible OrElse Control(Pantalla, "ctrBackgroundWorker").IsBusy Then Exit Sub
+                                           Dim Tipo As ComboBox = Control(Pantalla, "ctrClavesDocumento")
+                                           Dim CajaCuenta As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_ConceptoOperación")
+                                           Dim Folio As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_Cuenta")
+                                           Dim CajaRubro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrTxtBeneficiario")
+                                           Dim Guardar As DevComponents.DotNetBar.ButtonX = Control(Pantalla, "ctrBotónGuardar")
+                                           Dim Documento = {"CHEQUE", "DEPOSITO"}(Math.Min(Paso \ 5, 1))
+                                           Try
+                                               Select Case Paso Mod 5
+                                                   Case 0 ' Tipo (tras la carga o tras grabar el anterior).
+                                                       If Not Tipo.Enabled OrElse Tipo.Items.Count = 0 Then Exit Sub
+                                                       If Paso = 0 Then Tipos.AddRange(Tipo.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
+                                                       Assert.False(CajaCuenta.Enabled)
+                                                       Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(t) t.Nombre = Documento)
+                                                       Assert.True(CajaCuenta.Enabled)
+                                                       CajaCuenta.Text = Cuenta
+                                                       CajaCuenta.PerformButtonCustomClick()
+                                                   Case 1 ' Cuenta hallada: se pide el siguiente folio.
+                                                       Assert.Equal("CUENTA T33", Control(Pantalla, "ctr_Txt_Folio").Text)
+                                                       Assert.True(Folio.Enabled)
+                                                       Folio.PerformButtonCustomClick()
+                                                   Case 2 ' Folio puesto: captura.
+                                                       Assert.NotEqual("", Folio.Text)
+                                                       Assert.False(Guardar.Enabled)
+                                                       Control(Pantalla, "Ctr_Txt_Monto").Value = If(Documento = "CHEQUE", 100.0, 250.0)
+                                                       Control(Pantalla, "Ctr_Txt_NumeroReferencia").Text = "BENEFICIARIO T33"
+                                                       CajaRubro.Text = Rubro
+                                                       CajaRubro.PerformButtonCustomClick()
+                                                   Case 3 ' Rubro hallado: con el concepto se puede guardar.
+                                                       Assert.NotNull(CajaRubro.RegistroSeleccionado)
+                                                       Control(Pantalla, "ctr_Txt_Observaciones").Text = "T33 " & Documento
+                                                       Assert.True(Guardar.Enabled)
+                                                       Guardar.PerformClick()
+                                                   Case 4 ' Grabado: la ventana vuelve a pedir el tipo.
+                                                       If Not Tipo.Enabled Then Exit Sub
+                                                       If Paso = 9 Then Reloj.Stop() : Pantalla.Dispose() : Exit Sub
+                                               End Select
+                                               Paso += 1
+                                           Catch ex As Exception
+                                               Reloj.Stop()
+                                               Falla = ex
+                                               Pantalla.Dispose()
+                                           End Try
+                                       End Sub
+                Reloj.Start()
+                Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
+            End Using
+            If Falla IsNot Nothing Then Throw New Exception("Paso " & Paso & ": " & Falla.Message, Falla)
+            Assert.Empty(Avisos)
+            Assert.Equal({"DEPOSITO", "CHEQUE"}, Tipos.Where(Function(t) t = "DEPOSITO" OrElse t = "CHEQUE").ToArray())
+            Dim Grabados = Tabla("SELECT bdoc_tip, bdoc_imp, bdoc_con FROM bandoc WHERE bdoc_cta='" & Cuenta & "' ORDER BY bdoc_tip")
+            Assert.Equal({"1|250|T33 DEPOSITO", "2|100|T33 CHEQUE"}, Grabados.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & CDec(r(1)).ToString("0") & "|" & r(2)).ToArray())
+            Assert.Equal(1150D, CDec(Ejecutar("SELECT bcta_sal FROM bancta WHERE bcta_cod=@p0", Cuenta)))
+        Finally
+            Ejecutar("DELETE FROM bandoc WHERE bdoc_cta=@p0", Cuenta)
+            Ejecutar("DELETE FROM bancta WHERE bcta_cod=@p0", Cuenta)
+            Ejecutar("DELETE FROM bancfgrub WHERE bcr_cod=@p0", Rubro)
+        End Try
     End Sub
 
     ''' <summary>

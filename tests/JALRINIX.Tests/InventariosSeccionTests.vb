@@ -235,4 +235,73 @@ Public Class InventariosSeccionTests
         Assert.Equal(FormatNumber(87.5D), PrecioMostrado("T6V", 2))
     End Sub
 
+    ' ---- INVDOC: la pantalla de movimientos se abre desde la ventana principal y corre su carga ----
+
+    ''' <summary>
+    ''' INVDOC desde la ventana principal (su dueño, como el menú): la pantalla se muestra y su carga de fondo lee los tipos de
+    ''' movimiento; el usuario de prueba no tiene ninguno autorizado en sus acciones especiales, así que avisa y se cierra sola.
+    ''' </summary>
+    <Fact>
+    Public Sub LosMovimientosSinTiposAutorizadosAvisanYSeCierran()
+        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+        Dim Avisos As New List(Of String)
+        Dim Mostrada = False
+        Using Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.Inventarios.Movimientos Then
+                                                  Mostrada = Mostrada OrElse Ventana.Visible
+                                              ElseIf Ventana.Modal Then
+                                                  Avisos.Add(TextosDe(Ventana))
+                                                  Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            Cerrador.Start()
+            Aplicaciones.EjecutaAplicación("INVDOC", "", Principal)
+        End Using
+        Assert.True(Mostrada)
+        Assert.Single(Avisos)
+        Assert.Contains("Sin movimientos autorizados", Avisos(0))
+        Assert.False(Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Inventarios.Movimientos).Any())
+    End Sub
+
+    ''' <summary>
+    ''' Con la acción especial INVENTARIOS_CONCEPTO_02 de INVDOC (naturalezas hasta la 2, salidas) y la acción Agregar, la carga
+    ''' llena la lista de tipos de movimiento con los de invcfgmov y elige el primero; no hay aviso.
+    ''' </summary>
+    <Fact>
+    Public Sub LosMovimientosListanLosTiposAutorizados()
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";INVDOC=:INVENTARIOS_CONCEPTO_02;"
+        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
+        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+        Dim Avisos As New List(Of String)
+        Dim Tipos As New List(Of String)
+        Using Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Inventarios.Movimientos)
+                                              If Pantalla IsNot Nothing Then
+                                                  Dim Lista As ComboBox = Control(Pantalla, "cmbTipoRelacionCFDI")
+                                                  If Not Pantalla.Visible OrElse Pantalla.Cursor <> Cursors.Default OrElse (Lista.Items.Count = 0 AndAlso Avisos.Count = 0) Then Continue For
+                                                  Cerrador.Stop()
+                                                  Tipos.AddRange(Lista.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
+                                                  Tipos.Insert(0, Lista.Text)
+                                                  Pantalla.Dispose()
+                                              ElseIf Ventana.Modal Then
+                                                  Avisos.Add(TextosDe(Ventana))
+                                                  Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            Cerrador.Start()
+            Aplicaciones.EjecutaAplicación("INVDOC", "", Principal, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar)
+        End Using
+        Assert.Empty(Avisos)
+        Assert.Equal({"ENTRADA", "ENTRADA", "SALIDA", "ENTRADA POR AJUSTE", "SALIDA POR AJUSTE"}, Tipos.Take(5).ToArray())
+    End Sub
+
 End Class

@@ -33,7 +33,7 @@ Partial Public Class Documentos
         ' Only movement types that subtract from the balance are checked, and this happens before
         ' any control is locked. If the balance is short, focus returns to the amount and nothing
         ' is saved.
-        If cboTipo.SelectedItem.TipoMovimiento = Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo AndAlso Not ValidarSaldo(CType(txtCuenta.RegistroSeleccionado, ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Registro), txtImporte.Value) Then
+        If cboTipo.SelectedItem.Tipo = Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo AndAlso Not ValidarSaldo(CType(txtCuenta.RegistroSeleccionado, ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Registro), txtImporte.Value) Then
           txtImporte.Focus()
           Exit Sub
         End If
@@ -51,9 +51,9 @@ Partial Public Class Documentos
 
         With objRegistro
           .Tipo = CType(cboTipo.SelectedItem, ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Movimientos.Registro)
-          txtCuenta.RegistroSeleccionado.CopiarA(.Cuenta)
+          txtCuenta.RegistroSeleccionado.CopyTo(.Cuenta)
           .Folio = txtFolio.Text
-          .Fecha = CDate(dtpFecha.Value.ToString("") & "" & Now.ToString(""))
+          .Fecha = CDate(dtpFecha.Value.ToString("yyyy-MM-dd") & " " & Now.ToString("HH:mm:ss"))
           .Estatus = Constantes.EstatusActivo
           .Concepto = txtConcepto.Text
 
@@ -241,7 +241,7 @@ Partial Public Class Documentos
                 .Where = "bdoc_tip=" & cboTipo.SelectedItem.Código & " AND " & "bdoc_fol='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtFolio.Text) & "'" & " AND bcta_suc='" & EstructuraGlobal.SucursalDeTrabajo.Código & "'"
               }
 
-            _Argumentos.Resultado.GetRecord(pParámetros)
+            _Argumentos.Resultado.FillRecords(pParámetros)
           End If
 
         Case ZenriTor.JALRINIX.Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio
@@ -254,19 +254,19 @@ Partial Public Class Documentos
 
         Case ZenriTor.JALRINIX.Clases.BackgroundWorker.OperacionesEnum.GetCuenta
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Colección()
-          _Argumentos.Resultado.GetRecord(New ZenriTor.Core.Database.Parámetros() With
+          _Argumentos.Resultado.FillRecords(New ZenriTor.Core.Database.Parámetros() With
                                           {
                                             .Where = "bcta_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "' OR bcta_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "%'",
-                                            .OrderBy = "Código1AAAACC"
+                                            .OrderBy = "bcta_cod"
                                           }
           )
 
         Case ZenriTor.JALRINIX.Clases.BackgroundWorker.OperacionesEnum.GetRubro
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Colección()
-          _Argumentos.Resultado.GetRecord(New ZenriTor.Core.Database.Parámetros() With
+          _Argumentos.Resultado.FillRecords(New ZenriTor.Core.Database.Parámetros() With
                                          {
                                            .Where = "bcr_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "' OR bcr_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "%'",
-                                           .OrderBy = "Código"
+                                           .OrderBy = "bcr_cod"
                                          }
           )
       End Select

@@ -27,8 +27,8 @@ Partial Public Class Documentos
                         DatabaseAcción = DatabaseAcciónEnum.Ninguna
                         Me.Close()
                     End If
-                    cboTipo.DisplayMember = ""
-                    cboTipo.ValueMember = ""
+                    cboTipo.DisplayMember = "Nombre"
+                    cboTipo.ValueMember = "Código"
                     cboTipo.DataSource = lstTipos
                     ' AndAlso binds tighter than OrElse, so each permission is paired only with
                     ' its own action: add, edit or delete.
@@ -59,10 +59,10 @@ Partial Public Class Documentos
                         Me.Cursor = Cursors.Default
                         ctrSiguienteControl.Focus()
                     Else
-                        ' With no next folio, the field is filled with MaxLength - 1 zeros, so a
-                        ' MaxLength of 10 gives nine zeros. A MaxLength of 0 makes New String
+                        ' With no next folio, the first one: MaxLength - 1 zeros and a 1, so a
+                        ' MaxLength of 10 gives 0000000001. A MaxLength of 0 makes New String
                         ' throw.
-                        txtFolio.Text = New String("0"c, txtFolio.MaxLength - 1) & ""
+                        txtFolio.Text = New String("0"c, txtFolio.MaxLength - 1) & "1"
                         txtFolio.Focus()
                         FormularioAcción = FormularioAcciónEnum.Captura
                         ActualizarControles()
@@ -75,10 +75,10 @@ Partial Public Class Documentos
                     Dim reporte As Integer = 0
                     ' A type value of 1 means the report number comes from the selected account.
                     ' Any other value is the report number itself, and 0 prints nothing.
-                    If CallByName(cboTipo.SelectedItem, "", CallType.Get) = 1 Then
+                    If CallByName(cboTipo.SelectedItem, "Reporte", CallType.Get) = 1 Then
                         reporte = CType(txtCuenta.RegistroSeleccionado, Database.Módulos.Bancos.Cuentas.Registro).Reporte
                     Else
-                        reporte = CInt(CallByName(cboTipo.SelectedItem, "", CallType.Get))
+                        reporte = CInt(CallByName(cboTipo.SelectedItem, "Reporte", CallType.Get))
                     End If
                     If reporte <> 0 Then
                         ChangeNotificación(Módulos.Constantes.MensajeGenerandoReporte)
@@ -114,7 +114,7 @@ Partial Public Class Documentos
                     ' A record is loaded only when exactly one result came back and its key equals
                     ' the folio now typed. A result for a folio the user has since changed is
                     ' dropped, and the field is cleared.
-                    If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "", CallType.Get) = txtFolio.Text Then
+                    If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "Count", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "Folio", CallType.Get) = txtFolio.Text Then
                         objRegistro = CType(argumentos.Resultado(0), Database.Módulos.Bancos.Documentos.Registro)
                         FormularioAcción = FormularioAcciónEnum.Edición
                         ActualizarControles()
@@ -129,26 +129,26 @@ Partial Public Class Documentos
                     ' A single exact match for the typed text is selected. Otherwise the results
                     ' are shown in two columns of 100 and 300 pixels, even when the text is empty.
                     If txtCuenta.Text.Length > 0 Then
-                        If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "", CallType.Get) = txtCuenta.Text Then
+                        If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "Count", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "Código", CallType.Get) = txtCuenta.Text Then
                             txtCuenta.RegistroSeleccionado = argumentos.Resultado(0)
                             SearchTextBox_RegistroSeleccionado(txtCuenta, txtCuenta.RegistroSeleccionado)
                         Else
-                            CallByName(txtCuenta, "", CallType.Method, argumentos.Resultado, New String() {"", ""}, New Integer() {100, 300})
+                            CallByName(txtCuenta, "MostrarResultados", CallType.Method, argumentos.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                         End If
                     ElseIf argumentos.Resultado IsNot Nothing Then
-                        CallByName(txtCuenta, "", CallType.Method, argumentos.Resultado, New String() {"", ""}, New Integer() {100, 300})
+                        CallByName(txtCuenta, "MostrarResultados", CallType.Method, argumentos.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                     End If
 
                 Case Clases.BackgroundWorker.OperacionesEnum.GetRubro
                     If txtRubro.Text.Length > 0 Then
-                        If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "", CallType.Get) = txtRubro.Text Then
+                        If argumentos.Resultado IsNot Nothing AndAlso CallByName(argumentos.Resultado, "Count", CallType.Get) = 1 AndAlso CallByName(argumentos.Resultado(0), "Código", CallType.Get) = txtRubro.Text Then
                             txtRubro.RegistroSeleccionado = argumentos.Resultado(0)
                             SearchTextBox_RegistroSeleccionado(txtRubro, txtRubro.RegistroSeleccionado)
                         Else
-                            CallByName(txtRubro, "", CallType.Method, argumentos.Resultado, New String() {"", ""}, New Integer() {100, 300})
+                            CallByName(txtRubro, "MostrarResultados", CallType.Method, argumentos.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                         End If
                     ElseIf argumentos.Resultado IsNot Nothing Then
-                        CallByName(txtRubro, "", CallType.Method, argumentos.Resultado, New String() {"", ""}, New Integer() {100, 300})
+                        CallByName(txtRubro, "MostrarResultados", CallType.Method, argumentos.Resultado, New String() {"Código", "Nombre"}, New Integer() {100, 300})
                     End If
             End Select
         ElseIf argumentos.HasExcepción Then

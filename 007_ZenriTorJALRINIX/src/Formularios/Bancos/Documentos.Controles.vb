@@ -87,6 +87,17 @@ Partial Public Class Documentos
         AddHandler ctrBotónGuardar.Click, AddressOf Botones_Click
         AddHandler ctrBotónCancelar.Click, AddressOf Botones_Click
         AddHandler ctrBotónBeneficiario.Click, AddressOf Botones_Click
+        ' Los pasos de la captura (Documentos.Textos.vb): tipo, búsquedas de cuenta, folio y rubro, y los campos que
+        ' habilitan Guardar.
+        AddHandler ctrClavesDocumento.SelectedIndexChanged, AddressOf TipoElegido
+        AddHandler Ctr_Txt_ConceptoOperación.ButtonCustomClick, AddressOf Buscar_Click
+        AddHandler ctrTxtBeneficiario.ButtonCustomClick, AddressOf Buscar_Click
+        AddHandler Ctr_Txt_Cuenta.ButtonCustom2Click, AddressOf Buscar_Click
+        AddHandler Ctr_Txt_Cuenta.ButtonCustomClick, AddressOf SiguienteFolio_Click
+        AddHandler Ctr_Txt_ConceptoOperación.RegistroChanged, AddressOf SearchTextBox_RegistroSeleccionado
+        AddHandler ctrTxtBeneficiario.RegistroChanged, AddressOf SearchTextBox_RegistroSeleccionado
+        AddHandler Ctr_Txt_Monto.ValueChanged, AddressOf ctrLeave_Handler
+        AddHandler ctr_Txt_Observaciones.TextChanged, AddressOf ctrLeave_Handler
     End Sub
 
 End Class

@@ -83,11 +83,14 @@ Partial Public Class Documentos
 
     ''' <summary>
     ''' .2 y .6 ponen el estado y piden mostrarlo; .3 Comandos lo muestra. El inicio tras la carga (.6 Inicio),
-    ''' y el limpiar tras grabar, con derecho a agregar, es el primer paso de .3: escoger el tipo (Agregar).
+    ''' y el limpiar tras grabar, con derecho a agregar, es el primer paso de .3: escoger el tipo (Agregar); el
+    ''' documento leído (.6 Edición) se muestra como .3 Navegacion.
     ''' </summary>
     Private Sub ActualizarControles()
-        If FormularioAcción = CatalogForm.FormularioAcciónEnum.Inicio AndAlso CanAddNew AndAlso DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar Then
+        If (FormularioAcción = CatalogForm.FormularioAcciónEnum.Inicio OrElse FormularioAcción = CatalogForm.FormularioAcciónEnum.Limpiar) AndAlso CanAddNew AndAlso DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar Then
             FormularioAcción = CatalogForm.FormularioAcciónEnum.Agregar
+        ElseIf FormularioAcción = CatalogForm.FormularioAcciónEnum.Edición Then
+            FormularioAcción = CatalogForm.FormularioAcciónEnum.Navegacion
         End If
         Comandos()
     End Sub
@@ -120,9 +123,56 @@ Partial Public Class Documentos
         Modificado = True
     End Sub
 
-    ''' <summary>.6: la cuenta o el rubro tecleados se encontraron: se toman (.3 ctrLostFocus_Handler con el registro).</summary>
+    ''' <summary>
+    ''' .6 (y RegistroChanged de la lista de resultados): la cuenta o el rubro se encontraron. Con la cuenta se pasa al
+    ''' folio (.3 EditarDetalle); con el rubro se revisa si la captura está completa. (.3 ctrLostFocus_Handler lee
+    ''' Valor/RegistroRemoto/RazónSocial, miembros de otro diseño que estos controles no tienen.)
+    ''' </summary>
     Private Sub SearchTextBox_RegistroSeleccionado(sender As Object, Registro As Object)
-        ctrLostFocus_Handler(sender, Registro)
+        If Registro Is Nothing Then Exit Sub
+        If sender Is ctrCtaContable AndAlso FormularioAcción = CatalogForm.FormularioAcciónEnum.Editar Then
+            ctrNombreCuenta.Text = Registro.Nombre
+            FormularioAcción = CatalogForm.FormularioAcciónEnum.EditarDetalle
+            Comandos()
+            ctrFolio.Focus()
+        ElseIf sender Is ctrCtaContableImporte Then
+            ctrLeave_Handler(sender, EventArgs.Empty)
+            ctrConceptoGeneral.Focus()
+        End If
+    End Sub
+
+    ''' <summary>Con el tipo elegido (.3 Agregar) se pide la cuenta (.3 Editar).</summary>
+    Private Sub TipoElegido(sender As Object, e As EventArgs)
+        If FormularioAcción <> CatalogForm.FormularioAcciónEnum.Agregar OrElse cboTipo.SelectedItem Is Nothing Then Exit Sub
+        FormularioAcción = CatalogForm.FormularioAcciónEnum.Editar
+        Comandos()
+        ctrCtaContable.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Los botones de búsqueda piden al proceso (.5) lo que .6 recibe: la cuenta y el rubro tecleados (F6), el documento
+    ''' del folio tecleado (F6 del folio) y, con el primer botón del folio (F2), el siguiente folio.
+    ''' </summary>
+    Private Sub Buscar_Click(sender As Object, e As EventArgs)
+        Dim Operación As Clases.BackgroundWorker.OperacionesEnum = Clases.BackgroundWorker.OperacionesEnum.GetRegistro
+        If sender Is ctrCtaContable Then
+            Operación = Clases.BackgroundWorker.OperacionesEnum.GetCuenta
+        ElseIf sender Is ctrCtaContableImporte Then
+            Operación = Clases.BackgroundWorker.OperacionesEnum.GetRubro
+        End If
+        Solicitar(sender, Operación)
+    End Sub
+
+    Private Sub SiguienteFolio_Click(sender As Object, e As EventArgs)
+        Solicitar(sender, Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio)
+    End Sub
+
+    Private Sub Solicitar(sender As Object, Operación As Clases.BackgroundWorker.OperacionesEnum)
+        If Not sender.Enabled OrElse objBackgroundWorker.IsBusy Then Exit Sub
+        BloquearControles(True)
+        ChangeProgresoControl(True, True)
+        ChangeNotificación(Módulos.Constantes.MensajeBuscandoInformación)
+        objBackgroundWorker.RunWorkerAsync(New Clases.BackgroundWorker.Argumentos With {.Operación = Operación})
     End Sub
 
 End Class

@@ -262,6 +262,8 @@ Public Class Configurar
                 Me.ctrTipo.Enabled = (Me.DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar)
                 Me.ctrUsarPaginación.Enabled = True
                 Me.ctrDescripción.Enabled = True
+                ' Desde aquí sus cambios cuentan como captura (ctrNombre_TextChanged lee Tag).
+                Me.ctrNombre.Tag = True : Me.ctrTipo.Tag = True : Me.ctrUsarPaginación.Tag = True : Me.ctrDescripción.Tag = True
 
                 ' Evaluar el estado de la forma
                 Me.ctrNombre_TextChanged(Me.ctrNombre, EventArgs.Empty)

@@ -54,6 +54,7 @@ Public Class Visualizador
 
     Private Sub Visualizador_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         'Inicialmente la exportación se encuentra inhabilitada
         ctrExportar.Enabled = False
 
@@ -108,7 +109,9 @@ Public Class Visualizador
         Me.Cursor = Cursors.Default
 
         'Ejecutamos la consulta hasta el final de la carga del formulario para evitar parpadeos
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown " & Me.ctrFiltros.Enabled & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Me.ctrFiltros.PerformClick()
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown-end " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
 
     End Sub
     Private Sub Visualizador_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
@@ -364,7 +367,9 @@ Public Class Visualizador
         End If
 
         'Obtenemos la información del registro parcial
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS pagina " & strSentencia & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Dim dtsDatos As DataTable = Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia)
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS datos " & If(dtsDatos Is Nothing, -1, dtsDatos.Rows.Count) & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Me.ctrConsultasGrid.DataSource = dtsDatos
 
         'Verificamos la carga de datos y actualizamos el formulario
@@ -383,6 +388,7 @@ Public Class Visualizador
                                                                            ctrCancelar.Click
 
         'Si no está habilitado el botón, no realizamos ninguna acción
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS click " & sender.Name & " " & sender.Enabled & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         If Not sender.Enabled Then Exit Sub
 
 #Region "< Botones del Nivel :: 5 Arriba >"
@@ -400,6 +406,7 @@ Public Class Visualizador
                 'Mostramos la ventana de filtros
                 objFiltroReturnIn = CType(EjecutaAplicación(AplicacionesEnum.CONFILTRO, "", Me, Nothing, False, New Referencias With {.Objeto = objRegistro.Módulo, .ObjetoAdicional = objRegistro.Tipo}), FiltrosReturn)
 
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS filtro " & objFiltroReturnIn.ConsultaSql & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
                 'Verificamos si se realizó un filtrado
                 If objFiltroReturnIn.ConsultaSql = "" Then
 
@@ -507,6 +514,7 @@ Public Class Visualizador
                 End If
 
             Case sender Is Me.ctrExportar
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS exportar " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
                 'Visualizamos la interacción
                 Me.ChangeNotificación(Constantes.MensajeExportandoInformación)
                 Me.Cursor = Cursors.WaitCursor
@@ -523,6 +531,7 @@ Public Class Visualizador
                 ' A form shown with ShowDialog is not disposed when it closes, so it is disposed
                 ' here.
                 exporta.Dispose()
+IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS exportado " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
 
                 'Visualizamos la interacción
                 Me.ChangeNotificación("Preparado.")

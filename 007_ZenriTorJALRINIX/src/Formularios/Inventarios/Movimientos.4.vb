@@ -164,7 +164,7 @@ Namespace Formularios.Inventarios
                         ' With no match the list becomes Folio_0.
                         If strNaturalezas = Módulos.Constantes.All Then strNaturalezas = Folio_0
                         With objMovimientos
-                            .FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Naturaleza & " BETWEEN " & eqn & " AND " & strNaturalezas & Apostrofo, .OrderBy = Módulos.Constantes.Código})
+                            .FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Naturaleza & " BETWEEN " & eqn & " AND " & strNaturalezas, .OrderBy = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Código})
                         End With
                     Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
                         Dim objListadoDeSeries As List(Of Módulos.Inventarios.ListadoDeSeries) = New List(Of Módulos.Inventarios.ListadoDeSeries)

@@ -139,6 +139,7 @@ Namespace Formularios.Inventarios
             ctrPrecioDeVenta = ntxtDiasVencimiento
             txtPrecio = ntxtDiasVencimiento
             ctrTxtPrecioSinIVA = ntxtDiasVencimiento
+            ctrLblPrecioDeVenta = LabelX16
             ctrDoubleInputImporte = ntxtDiasVencimiento
             ctrAgregarComentario = ButtonX3
             ctrButtonAgregar = ButtonX3

@@ -135,7 +135,6 @@ Namespace Formularios.Inventarios
         Private Const Cancelado As String = "Cancelado"
 
         ' SQL pieces.
-        Private Const Apostrofo As String = "'"
         Private Const MenorQue As String = "<"
         Private Const PorcentajeYComillaSimple As String = "%'"
         Private Const Folio_0 As String = "0"
@@ -192,8 +191,10 @@ Namespace Módulos
         ' Movimientos de inventario (007)
         Public Const ValorPredeterminadoBusquedas As String = ""
         Public Const All As String = ""
-        Public Const Naturaleza As String = "Naturaleza"
-        Public Const Salidas As String = "Salidas"
+        ' Naturaleza & n & Salidas names the n-th INVDOC special action the rights window offers (Constantes.LstConceptosInv,
+        ' INVENTARIOS_CONCEPTO_01…); the load authorises the movement types whose nature (icm_tip) is up to that n.
+        Public Const Naturaleza As String = "INVENTARIOS_CONCEPTO_0"
+        Public Const Salidas As String = ""
         Public Const Tabulador As String = "{TAB}"
         Public Const Textos7ª1 As String = " de "
         Public Const txtArtículoNoPermiteMovimientoEntrada As String = "El artículo no lleva control de existencias: no permite movimientos de inventario"
@@ -232,6 +233,7 @@ Namespace Database.Módulos.Inventarios.Configuración.Movimientos
         ''' <summary>Movimientos de inventario (007): invcfgmov column of the movement's nature (entry/exit type).</summary>
         Public NotInheritable Class Columnas
             Public Const Naturaleza As String = "icm_tip"
+            Public Const Código As String = "icm_cod"
         End Class
     End Class
 End Namespace
