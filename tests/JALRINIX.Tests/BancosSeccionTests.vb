@@ -1,4 +1,4 @@
-Imports MySql.Data.MySqlClient
+﻿Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Bancos
@@ -22,6 +22,7 @@ Public Class BancosSeccionTests
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         Ejecutar("DELETE FROM bandoc WHERE bdoc_cta LIKE 'X%' AND bdoc_con LIKE 'T33 %'")
         Ejecutar("DELETE FROM bancta WHERE bcta_cod LIKE 'X%' AND bcta_nom='CUENTA T33'")
+        Ejecutar("DELETE FROM bancfgrub WHERE bcr_cod LIKE 'R%' AND bcr_nom='RUBRO T33'")
         Ejecutar("INSERT INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom,bcta_fol,bcta_sal) VALUES (@p0,'01','072','CUENTA T33','D-1',0)", Cuenta)
     End Sub
 

@@ -279,14 +279,14 @@ Public Class InventariosSeccionTests
         Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
         Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
         Dim Avisos As New List(Of String)
-        Dim Tipos As New List(Of String)
+        Dim Tipos As New List(Of String), Límite = Date.Now.AddSeconds(20)
         Using Cerrador As New Timer With {.Interval = 250}
             AddHandler Cerrador.Tick, Sub()
                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
                                               Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Inventarios.Movimientos)
                                               If Pantalla IsNot Nothing Then
                                                   Dim Lista As ComboBox = Control(Pantalla, "cmbTipoRelacionCFDI")
-                                                  If Not Pantalla.Visible OrElse Pantalla.Cursor <> Cursors.Default OrElse (Lista.Items.Count = 0 AndAlso Avisos.Count = 0) Then Continue For
+                                                  If Not Pantalla.Visible OrElse (Lista.Items.Count = 0 AndAlso Avisos.Count = 0 AndAlso Date.Now < Límite) Then Continue For
                                                   Cerrador.Stop()
                                                   Tipos.AddRange(Lista.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
                                                   Tipos.Insert(0, Lista.Text)

@@ -99,8 +99,8 @@ Public Class ReportesTests
     Public Sub ConsultaSeMuestraEnLaGrillaYSeExportaConSusRenglones()
         Dim Consulta As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro With {.Módulo = Constantes.MóduloBancos, .Tipo = 1, .Nombre = "PRUEBACON007V",
             .Descripción = "Rubros", .UsarPaginación = False,
-            .Consulta = "<?xml version=""1.0"" encoding=""utf-8""?><CONSULTA Totales=""False""><COLUMNAS>" &
-                        "<COLUMNA Campo=""Código"" Título=""Código""/><COLUMNA Campo=""Nombre"" Título=""Nombre""/></COLUMNAS></CONSULTA>"}
+            .Consulta = "<?xml version=""1.0"" encoding=""utf-8""?><CONSULTA Totales=""False""><Columnas>" &
+                        "<COLUMNA Campo=""Código"" Título=""Código""/><COLUMNA Campo=""Nombre"" Título=""Nombre""/></Columnas></CONSULTA>"}
         Valor("DELETE FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%'")
         Valor("INSERT INTO bancfgrub (bcr_cod, bcr_nom) VALUES ('R7A','PRUEBACON007 UNO'),('R7B','PRUEBACON007 DOS')")
         Dim Sentencia = "SELECT bcr_cod AS Código, bcr_nom AS Nombre FROM bancfgrub WHERE bcr_nom LIKE 'PRUEBACON007%' ORDER BY bcr_cod"

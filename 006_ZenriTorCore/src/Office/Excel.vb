@@ -26,7 +26,7 @@ Namespace Office
         ''' <summary>
         ''' Escribe Datos (DataTable, DataView o DataSet) en una hoja llamada Hoja. Archivo es la ruta
         ''' del .xlsx; si no termina en .xlsx el libro va a la carpeta temporal con el nombre de la
-        ''' hoja. Abrir lo abre con el programa del sistema. Devuelve la ruta escrita.
+        ''' hoja. Abrir lo abre con el programa del sistema, si hay uno. Devuelve la ruta escrita.
         ''' </summary>
         Public Function Exportar(Tipo As TipoExportaciónEnum, Datos As Object, Hoja As String, Archivo As String, Abrir As Boolean) As String
             Dim Tabla As System.Data.DataTable = Nothing
@@ -76,7 +76,13 @@ Namespace Office
 
             Me.ArchivoGenerado = Ruta
             RaiseEvent ExportaciónFinalizada(Me)
-            If Abrir Then Process.Start(New ProcessStartInfo(Ruta) With {.UseShellExecute = True})
+            If Abrir Then
+                Try
+                    Process.Start(New ProcessStartInfo(Ruta) With {.UseShellExecute = True})
+                Catch ex As System.ComponentModel.Win32Exception
+                    ' Sin programa asociado al .xlsx no se abre, pero el libro ya está escrito: se devuelve su ruta.
+                End Try
+            End If
             Return Ruta
         End Function
 

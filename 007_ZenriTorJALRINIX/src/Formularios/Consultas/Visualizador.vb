@@ -68,15 +68,18 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & 
         Me.ctrStatusBarRegistro.Visible = True
         Me.ctrStatusBar.RecalcLayout()
 
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L1" & vbLf) 'TRACE
         'Verificamos si el Reporte debe usar Paginación
         Me.ctrPaginationControl.Visible = objRegistro.UsarPaginación
 
         'Actualizamos el registro de Configuraciones de Windows
         CarpetaRegEdit = CarpetaRegEdit & objRegistro.Módulo & objRegistro.Código.ToString("")
 
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L2" & vbLf) 'TRACE
         'Establecemos el total de resultados que va a mostrar el Paginador
         Me.ctrPaginationControl.ChangeRango(4)
 
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L3" & vbLf) 'TRACE
         'Identificamos a los controles que serán afectados por Bloqueo de la Interfaz
         Me.Cursor = Cursors.WaitCursor
         Me.AccionesEspeciales = EstructuraGlobal.UsuarioDeTrabajo.GetAcciónEspecialParams(Me.ClaveAutorizada)
@@ -85,32 +88,52 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & 
         Me.CanAddNew = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroAgregar)
         Me.CanEdit = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroEditar)
         Me.CanDelete = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroEliminar)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L4" & vbLf) 'TRACE
         Me.ControlesABloquear.Add(Me.ctrPanelWorkArea)
         Me.ControlesABloquear.Add(Me.ctrButtonsBar)
 
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L5" & vbLf) 'TRACE
+        Try 'TRACE
         Me.Show()
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L6" & vbLf) 'TRACE
         Me.Refresh()
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L7" & vbLf) 'TRACE
+        Catch ex As Exception 'TRACE
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS EX " & ex.ToString & vbLf) 'TRACE
+        Throw 'TRACE
+        End Try 'TRACE
 
     End Sub
     Private Sub Visualizador_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' The form stays locked while the XML schema is read and the columns are built.
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS SHOWN" & vbLf) 'TRACE
         Me.BloquearControles(True)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S1" & vbLf) 'TRACE
         Me.ChangeProgresoControl(True, True)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S2" & vbLf) 'TRACE
         Me.ChangeNotificación(Constantes.MensajeCargandoInformación)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S3" & vbLf) 'TRACE
         Me.Refresh()
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S4" & vbLf) 'TRACE
 
         'Ejecutamos todas aquellas tareas que requieren tiempo
         InicializaEsquemaConsulta()
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S5" & vbLf) 'TRACE
 
         'Al finalizar desbloqueamos la forma
         Me.DesbloquearControles(True)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S6" & vbLf) 'TRACE
         Me.ChangeProgresoControl(False, True)
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S7" & vbLf) 'TRACE
         Me.ChangeNotificación("Preparado.")
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S8" & vbLf) 'TRACE
         Me.Cursor = Cursors.Default
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S9" & vbLf) 'TRACE
 
         'Ejecutamos la consulta hasta el final de la carga del formulario para evitar parpadeos
 IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown " & Me.ctrFiltros.Enabled & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Me.ctrFiltros.PerformClick()
+        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S10" & vbLf) 'TRACE
 IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown-end " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
 
     End Sub
@@ -220,8 +243,8 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown-end " & Date.Now.ToStrin
 
         'Leemos las Propiedades de cada una de las Columnas
         Dim lstColumnas As New List(Of ConsultasGrid.SpecialColumn)
-        ' Each child of the first COLUMNAS node becomes a column, in document order.
-        For Each objNodo As Core.Funciones.XML.Nodo In objXML.FindFirstNodo("COLUMNAS", Nothing, True).Nodos
+        ' Each child of the first Columnas node (as the designer's ConsultasGridEditor writes it) becomes a column, in document order.
+        For Each objNodo As Core.Funciones.XML.Nodo In objXML.FindFirstNodo("Columnas", Nothing, True).Nodos
             Dim objSpecialColumn As New ConsultasGrid.SpecialColumn
 
             'Obtenemos las propiedades de la columna
