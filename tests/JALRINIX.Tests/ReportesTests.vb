@@ -180,7 +180,6 @@ Public Class ReportesTests
         Atender = Sub()
                       ' Sólo la última ventana abierta (la de arriba), una por tic: así cada modal termina antes que la de abajo.
                       Dim Ventana = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(F) F.Visible)
-                      IO.File.AppendAllText("/tmp/rep2/trace.txt", "tic " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(F) F.GetType.Name & If(F.Visible, "+", "-"))) & " " & Date.Now.ToString("ss.fff") & vbLf) 'TRACE
                       If Ventana IsNot Nothing AndAlso Not Atendidas.Contains(Ventana) Then
                           If Pasos.ContainsKey(Ventana.GetType) Then
                               Atendidas.Add(Ventana)
@@ -402,18 +401,15 @@ Public Class ReportesTests
         Dim Avisos As New List(Of String), EnGrilla As New List(Of String), Títulos As New List(Of String), Filtros As Integer = 0
         Dim Pasos As New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Configurar), Sub(V)
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "PASO " & V.GetType.Name & " " & V.Handle.ToString & " " & Date.Now.ToString("HH:mm:ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & vbLf) 'TRACE
                 Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
                 CType(Control(V, "ctrNombre"), Control).Text = "PRUEBACON007M"
                 CType(Control(V, "ctrDescripción"), Control).Text = "Movimientos de compras"
                 Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
                 Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "MOVIMIENTOS")
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "guardar " & CType(Control(V, "ctrGuardar"), Control).Enabled & " tag " & CStr(CType(Control(V, "ctrNombre"), Control).Tag) & " tipo " & Tipo.Enabled & CStr(Tipo.SelectedItem IsNot Nothing) & " accion " & CType(V, Object).FormularioAcción.ToString & CType(V, Object).DatabaseAcción.ToString & vbLf) 'TRACE
                 CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                 Esperar(Function() V.DialogResult <> DialogResult.None)
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Diseñador), Sub(V)
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "PASO " & V.GetType.Name & " " & V.Handle.ToString & " " & Date.Now.ToString("HH:mm:ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & vbLf) 'TRACE
                 ' Se elige la columna del folio (doble clic en las disponibles) y se guarda.
                 Dim Editor = Control(V, "ctrConsultasGridEditor")
                 Dim Nodo = CType(Control(V, "ctrListadoDisponibles"), DevComponents.AdvTree.AdvTree).Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "Documento_Folio")
@@ -423,7 +419,6 @@ Public Class ReportesTests
                 Esperar(Function() V.DialogResult <> DialogResult.None)
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Seleccionar), Sub(V)
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "PASO " & V.GetType.Name & " " & V.Handle.ToString & " " & Date.Now.ToString("HH:mm:ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & vbLf) 'TRACE
                 Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
                 Esperar(Function() Listado.Nodes.Count > 0)
                 Listado.SelectedNode = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "PRUEBACON007M")
@@ -431,7 +426,6 @@ Public Class ReportesTests
                 Esperar(Function() IO.File.Exists(Libro) AndAlso Filtros > 1)
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Filtros.Compras.Movimientos), Sub(V)
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "PASO " & V.GetType.Name & " " & V.Handle.ToString & " " & Date.Now.ToString("HH:mm:ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & vbLf) 'TRACE
                 Filtros += 1
                 If Filtros > 1 Then ' al cerrar el visor vuelve a pedir el filtro: se cancela y se cierra
                     CType(Control(V, "ctrCancelar"), DevComponents.DotNetBar.ButtonX).PerformClick()
@@ -442,21 +436,19 @@ Public Class ReportesTests
                 CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Visualizador), Sub(V)
-                IO.File.AppendAllText("/tmp/rep2/trace.txt", "PASO " & V.GetType.Name & " " & V.Handle.ToString & " " & Date.Now.ToString("HH:mm:ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & vbLf) 'TRACE
                 Dim Grilla = CType(Control(V, "ctrConsultasGrid"), ZenriTor.Core.Forms.Controles.ConsultasGrid).GridDetalle
                 Esperar(Function() CType(Control(V, "ctrExportar"), Control).Enabled)
                 Títulos.AddRange(Grilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText))
                 EnGrilla.AddRange(Grilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
                 CType(Control(V, "ctrExportar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                V.Close() ' al cerrar vuelve a pedir el filtro (paso del filtro: se cancela)
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Utilerías.ExportarExcel), Sub(V) Esperar(Function() Not V.Visible)}}
 
         Dim Nueva As Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro = Nothing
         ConVentanas(Sub() Nueva = Global.ZenriTor.JALRINIX.Módulos.Consultas.CrearConsulta(Constantes.MóduloCompras), Avisos, Pasos)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "creada " & Date.Now.ToString("ss.fff") & vbLf) 'TRACE
         Assert.NotNull(Nueva)
-        Assert.True(True, String.Join(vbLf, Avisos))
-        Assert.Contains("Documento_Folio", String.Join(vbLf, Avisos) & CStr(Valor("SELECT con_con FROM consultas WHERE con_nom='PRUEBACON007M' AND con_mod=@p0", Constantes.MóduloCompras)))
+        Assert.Contains("Documento_Folio", CStr(Valor("SELECT con_con FROM consultas WHERE con_nom='PRUEBACON007M' AND con_mod=@p0", Constantes.MóduloCompras)))
 
         ConVentanas(Sub() Aplicaciones.EjecutaAplicación("COMCON"), Avisos, Pasos)
         Valor("DELETE FROM comdoc WHERE cdoc_pro='C7CON'; DELETE FROM compro WHERE cpro_cod='C7CON'")

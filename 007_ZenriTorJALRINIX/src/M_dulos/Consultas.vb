@@ -53,9 +53,7 @@ Public Module Consultas
 
         ' ShowDialog blocks until the viewer closes. A form shown modally is not disposed on
         ' close, so it is disposed here.
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS antes-show " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Ventana.ShowDialog(ParentForm)
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS despues-show " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Ventana.Dispose()
 
         If Not ParentForm Is Nothing Then

@@ -54,7 +54,6 @@ Public Class Visualizador
 
     Private Sub Visualizador_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         'Inicialmente la exportación se encuentra inhabilitada
         ctrExportar.Enabled = False
 
@@ -68,18 +67,15 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & 
         Me.ctrStatusBarRegistro.Visible = True
         Me.ctrStatusBar.RecalcLayout()
 
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L1" & vbLf) 'TRACE
         'Verificamos si el Reporte debe usar Paginación
         Me.ctrPaginationControl.Visible = objRegistro.UsarPaginación
 
         'Actualizamos el registro de Configuraciones de Windows
         CarpetaRegEdit = CarpetaRegEdit & objRegistro.Módulo & objRegistro.Código.ToString("")
 
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L2" & vbLf) 'TRACE
         'Establecemos el total de resultados que va a mostrar el Paginador
         Me.ctrPaginationControl.ChangeRango(4)
 
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L3" & vbLf) 'TRACE
         'Identificamos a los controles que serán afectados por Bloqueo de la Interfaz
         Me.Cursor = Cursors.WaitCursor
         Me.AccionesEspeciales = EstructuraGlobal.UsuarioDeTrabajo.GetAcciónEspecialParams(Me.ClaveAutorizada)
@@ -88,53 +84,31 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS load " & Me.Handle.ToString & 
         Me.CanAddNew = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroAgregar)
         Me.CanEdit = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroEditar)
         Me.CanDelete = Not EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(Me.ClaveAutorizada).Contains(Constantes.ParámetroEliminar)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L4" & vbLf) 'TRACE
         Me.ControlesABloquear.Add(Me.ctrPanelWorkArea)
         Me.ControlesABloquear.Add(Me.ctrButtonsBar)
 
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L5" & vbLf) 'TRACE
-        Try 'TRACE
         Me.Show()
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L6" & vbLf) 'TRACE
         Me.Refresh()
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS L7" & vbLf) 'TRACE
-        Catch ex As Exception 'TRACE
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS EX " & ex.ToString & vbLf) 'TRACE
-        Throw 'TRACE
-        End Try 'TRACE
 
     End Sub
     Private Sub Visualizador_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' The form stays locked while the XML schema is read and the columns are built.
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS SHOWN" & vbLf) 'TRACE
         Me.BloquearControles(True)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S1" & vbLf) 'TRACE
         Me.ChangeProgresoControl(True, True)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S2" & vbLf) 'TRACE
         Me.ChangeNotificación(Constantes.MensajeCargandoInformación)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S3" & vbLf) 'TRACE
         Me.Refresh()
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S4" & vbLf) 'TRACE
 
         'Ejecutamos todas aquellas tareas que requieren tiempo
         InicializaEsquemaConsulta()
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S5" & vbLf) 'TRACE
 
         'Al finalizar desbloqueamos la forma
         Me.DesbloquearControles(True)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S6" & vbLf) 'TRACE
         Me.ChangeProgresoControl(False, True)
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S7" & vbLf) 'TRACE
         Me.ChangeNotificación("Preparado.")
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S8" & vbLf) 'TRACE
         Me.Cursor = Cursors.Default
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S9" & vbLf) 'TRACE
 
         'Ejecutamos la consulta hasta el final de la carga del formulario para evitar parpadeos
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown " & Me.ctrFiltros.Enabled & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Me.ctrFiltros.PerformClick()
-        IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS S10" & vbLf) 'TRACE
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown-end " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
 
     End Sub
     Private Sub Visualizador_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
@@ -390,9 +364,7 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS shown-end " & Date.Now.ToStrin
         End If
 
         'Obtenemos la información del registro parcial
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS pagina " & strSentencia & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Dim dtsDatos As DataTable = Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia)
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS datos " & If(dtsDatos Is Nothing, -1, dtsDatos.Rows.Count) & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         Me.ctrConsultasGrid.DataSource = dtsDatos
 
         'Verificamos la carga de datos y actualizamos el formulario
@@ -411,7 +383,6 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS datos " & If(dtsDatos Is Nothi
                                                                            ctrCancelar.Click
 
         'Si no está habilitado el botón, no realizamos ninguna acción
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS click " & sender.Name & " " & sender.Enabled & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
         If Not sender.Enabled Then Exit Sub
 
 #Region "< Botones del Nivel :: 5 Arriba >"
@@ -429,7 +400,6 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS click " & sender.Name & " " & 
                 'Mostramos la ventana de filtros
                 objFiltroReturnIn = CType(EjecutaAplicación(AplicacionesEnum.CONFILTRO, "", Me, Nothing, False, New Referencias With {.Objeto = objRegistro.Módulo, .ObjetoAdicional = objRegistro.Tipo}), FiltrosReturn)
 
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS filtro " & objFiltroReturnIn.ConsultaSql & " " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
                 'Verificamos si se realizó un filtrado
                 If objFiltroReturnIn.ConsultaSql = "" Then
 
@@ -537,7 +507,6 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS filtro " & objFiltroReturnIn.C
                 End If
 
             Case sender Is Me.ctrExportar
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS exportar " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
                 'Visualizamos la interacción
                 Me.ChangeNotificación(Constantes.MensajeExportandoInformación)
                 Me.Cursor = Cursors.WaitCursor
@@ -554,7 +523,6 @@ IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS exportar " & Date.Now.ToString
                 ' A form shown with ShowDialog is not disposed when it closes, so it is disposed
                 ' here.
                 exporta.Dispose()
-IO.File.AppendAllText("/tmp/rep2/trace.txt", "VIS exportado " & Date.Now.ToString("ss.fff") & " hilo " & Threading.Thread.CurrentThread.ManagedThreadId & " " & If(Threading.SynchronizationContext.Current Is Nothing, "-", Threading.SynchronizationContext.Current.GetType.Name) & vbLf) 'TRACE
 
                 'Visualizamos la interacción
                 Me.ChangeNotificación("Preparado.")
