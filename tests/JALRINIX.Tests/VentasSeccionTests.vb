@@ -239,6 +239,7 @@ Public Class VentasSeccionTests
     Public Sub ElAuxiliarDeVentasListaElDocumentoYElPagoDelCliente()
         Dim Activo = ZenriTor.JALRINIX.Módulos.Constantes.EstatusActivo
         Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T7VA', 'CLIENTE T7VA', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (7,'NOTA DE CARGO','CAR',1,0),(5,'PAGO','PAG',2,0)")
         Ejecutar("DELETE FROM vendoc WHERE vdoc_fol LIKE 'T7VA%'")
         Ejecutar("INSERT INTO vendoc (vdoc_suc,vdoc_tip,vdoc_fol,vdoc_cli,vdoc_fch,vdoc_sta,vdoc_tot,vdoc_sal) VALUES " &
                  "('01',7,'T7VA1','T7VA',NOW(),@p0,116,66),('01',2,'T7VA2','T7VA',NOW(),@p0,50,0),('01',7,'T7VA3','PUBLICO',NOW(),@p0,10,10)", Activo)
