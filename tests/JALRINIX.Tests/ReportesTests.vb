@@ -171,7 +171,7 @@ Public Class ReportesTests
 
     ' Corre Acción atendiendo las ventanas que se abren: cada tipo de Pasos recibe su paso (una vez por ventana);
     ' cualquier otra ventana modal (avisos) se anota en Avisos y se cierra. Lo que falle en un paso se relanza.
-    Private Shared Sub ConVentanas(Acción As Action, Avisos As List(Of String), Pasos As Dictionary(Of Type, Action(Of Form)))
+    Friend Shared Sub ConVentanas(Acción As Action, Avisos As List(Of String), Pasos As Dictionary(Of Type, Action(Of Form)))
         Dim Atendidas As New HashSet(Of Form)
         Dim Falla As Exception = Nothing
         ' Mono no vuelve a disparar un reloj mientras su Tick corre: cada paso (que puede abrir otra ventana modal)
@@ -236,14 +236,14 @@ Public Class ReportesTests
     End Sub
 
     ' El visor del motor de reportes: la tabla que muestra (primera columna de cada renglón).
-    Private Shared Function RenglonesDelVisor(Ventana As Form) As List(Of String)
+    Friend Shared Function RenglonesDelVisor(Ventana As Form) As List(Of String)
         Dim Rejilla = CType(Control(Ventana, "panelView"), DataGridView)
         ' El visor genera el reporte en otro hilo: se espera a que termine (oculta su avance).
         Esperar(Function() Not CType(Control(Ventana, "ctrCompilandoProgress"), Control).Visible)
         Return Rejilla.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList
     End Function
 
-    Private Shared Sub EstadoDelArranque()
+    Friend Shared Sub EstadoDelArranque()
         With VariablesGlobales.EstructuraGlobal
             .SucursalDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
             .UsuarioDeTrabajo = New Global.ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}

@@ -172,7 +172,7 @@ Namespace Formularios
         ''' The handler does not toggle the panel. It follows ctrDashboards.Visible as it stands
         ''' when the click arrives.
         ''' </summary>
-        Private Sub btnMuestraDashboards_Click(sender As Object, e As EventArgs)
+        Private Sub btnMuestraDashboards_Click(sender As Object, e As EventArgs) Handles btnMuestraDashboards.Click
             btnMuestraDashboards.Checked = ctrDashboards.Visible
 
             If ctrDashboards.Visible = True Then
@@ -214,7 +214,7 @@ Namespace Formularios
             Try
                 Dim Registros As New Database.Módulos.Comunes.Reportes.Colección
 
-                Registros.FillRecords(False, New Core.Database.Parámetros With {.Where = Etiquetas.MÓDULO & " = " & Constantes.MóduloDashboards, .OrderBy = Etiquetas.Nombre})
+                Registros.FillRecords(False, New Core.Database.Parámetros With {.Where = Etiquetas.MÓDULO & " = '" & Constantes.MóduloDashboards & "'", .OrderBy = Etiquetas.Nombre})
 
                 '--------------------------------------------------------------------------------------------------------------
                 'Establece las categorias
@@ -264,7 +264,7 @@ Namespace Formularios
         ''' sender.Tag holds the report record set in LlenaConjuntoDashboard. A Nothing Tag ignores
         ''' the click.
         ''' </summary>
-        Private Sub ctrDashboards_AbrirItem(sender As Object)
+        Private Sub ctrDashboards_AbrirItem(sender As Object) Handles baseDatos.AbrirItem
 
             If sender.Tag IsNot Nothing Then
 
@@ -341,14 +341,14 @@ Namespace Formularios
 
         End Sub
 
-        Private Sub ctrDashboards_CreaItem(sender As Object)
+        Private Sub ctrDashboards_CreaItem(sender As Object) Handles baseDatos.CreaItem
             ' A Nothing result leaves the list as it is.
             If CrearReporte(Constantes.MóduloDashboards, Me) IsNot Nothing Then
                 LlenaConjuntoDashboard()
             End If
         End Sub
 
-        Private Sub ctrDashboards_EditaItem(sender As Object)
+        Private Sub ctrDashboards_EditaItem(sender As Object) Handles baseDatos.EditaItem
             Try
 
                 Dim Reporte As New Database.Módulos.Comunes.Reportes.Registro
@@ -372,7 +372,7 @@ Namespace Formularios
             End Try
         End Sub
 
-        Private Sub ctrDashboards_EliminaItem(sender As Object)
+        Private Sub ctrDashboards_EliminaItem(sender As Object) Handles baseDatos.EliminaItem
 
             ' Deletes the record held in the item's Tag without reloading it first.
             Dim Reporte As Database.Módulos.Comunes.Reportes.Registro = sender.Tag

@@ -613,13 +613,13 @@ Partial Public Class Productos
                     ElseIf Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.NuevoRegistro Then
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
                         Argumentos.Resultado.GetRecords(New Core.Database.Parámetros With {
-                            .Where = "" & clave & ""
+                            .Where = "spro_cod='" & clave & "'"
                         })
                     Else
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
                         Argumentos.Resultado.GetRecords(New Core.Database.Parámetros With {
-                            .Where = "" & clave & "" & clave & "",
-                            .OrderBy = ""
+                            .Where = "spro_cod LIKE '%" & clave & "%' OR spro_nom LIKE '%" & clave & "%'",
+                            .OrderBy = "spro_cod"
                         })
                     End If
             End Select

@@ -724,20 +724,20 @@ Public Class RegímenesFiscales
                         ' text.
                         Dim strCódigo As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text)
 
-                        ' Adding needs an exact match on rfi_cve to detect a duplicate code.
+                        ' Adding needs an exact match on srfi_cod to detect a duplicate code.
                         ' Modify and delete search by substring on code or name, ordered by code.
                         ' For example, 60 finds code 601 and any name containing 60.
                         If (Me.DatabaseAcción = DatabaseAcciónEnum.Agregar) Then
 
                             objArgumentos.Resultado = New Colección
-                            objArgumentos.Resultado.GetRecords(New Parámetros With {.Where = "rfi_cve='" & strCódigo & "'"})
+                            objArgumentos.Resultado.GetRecords(New Parámetros With {.Where = "srfi_cod='" & strCódigo & "'"})
 
                         Else
 
                             objArgumentos.Resultado = New Colección
-                            objArgumentos.Resultado.GetRecords(New Parámetros With {.Where = "rfi_cve Like '%" & strCódigo & "%' OR " &
-                                                                                                "rfi_nom Like '%" & strCódigo & "%'",
-                                                               .OrderBy = "rfi_cve ASC"})
+                            objArgumentos.Resultado.GetRecords(New Parámetros With {.Where = "srfi_cod Like '%" & strCódigo & "%' OR " &
+                                                                                                "srfi_nom Like '%" & strCódigo & "%'",
+                                                               .OrderBy = "srfi_cod ASC"})
 
                         End If
 
