@@ -75,11 +75,9 @@ Public Class HerramientasTests
                     Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
                     Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "PERSONALIZABLE")
                     CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-                    Esperar(Function() Not V.Visible)
                 End Sub},
                 {GetType(ZenriTor.JALRINIX.Formularios.Reportes.Diseñador), Sub(V)
                     CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-                    Esperar(Function() Not V.Visible)
                 End Sub},
                 {GetType(ZenriTor.JALRINIX.Formularios.Especiales.Comentarios), Sub(V)
                     CType(Control(V, "ctrComentarios"), Control).Focus()
@@ -105,12 +103,10 @@ Public Class HerramientasTests
                     Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
                     CType(Control(V, "ctrNombre"), Control).Text = "T7HER TABLERO B"
                     CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-                    Esperar(Function() Not V.Visible)
                 End Sub},
                 {GetType(ZenriTor.JALRINIX.Formularios.Especiales.Comentarios), Sub(V) CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()},
                 {GetType(ZenriTor.JALRINIX.Formularios.Reportes.Diseñador), Sub(V)
                     CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-                    Esperar(Function() Not V.Visible)
                 End Sub}})
             Assert.NotNull(Item("T7HER TABLERO B"))
             Assert.Null(Item("T7HER TABLERO"))

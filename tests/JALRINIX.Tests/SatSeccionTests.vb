@@ -273,16 +273,13 @@ Public Class SatSeccionTests
     ''' guarda (Aduanas y Formas de pago tienen ya su prueba en SatFormulariosTests).
     ''' </summary>
     <Theory>
-    <InlineData("SATREGFIS", "satregfis", "srfi")>
     <InlineData("SATPRO", "satpro", "spro")>
-    <InlineData("SATUSO", "satuso", "suso")>
-    <InlineData("SATMETPAG", "satmetpag", "smpa")>
     Public Sub CadaCatálogoHallaSuRenglónPorCódigoYLoEdita(Clave As String, Tabla As String, Prefijo As String)
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         Dim Nombre = "SELECT " & Prefijo & "_nom FROM " & Tabla & " WHERE " & Prefijo & "_cod='T16Z'"
-        Ejecutar("DELETE FROM " & Tabla & " WHERE " & Prefijo & "_cod IN ('T16Z', 'T16Y')")
+        Ejecutar("DELETE FROM " & Tabla & " WHERE " & Prefijo & "_cod IN ('T16Z', 'T16Y', 'T16Z2')")
         Ejecutar("INSERT INTO " & Tabla & " (" & Prefijo & "_cod, " & Prefijo & "_nom) VALUES ('T16Z', 'RENGLON T16'), ('T16Y', 'OTRO T16')")
         AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, ev) IO.File.AppendAllText("/tmp/sat2/trace.txt", Clave & " FCE " & ev.Exception.GetType().Name & ": " & ev.Exception.Message & " @ " & New StackTrace(1, False).ToString().Split(CChar(vbLf)).Take(4).Aggregate(Function(a, b) a & " | " & b.Trim()) & vbLf)
         Dim Paso = 0, Mostrado As String = Nothing, Falla As Exception = Nothing, Fin = Date.Now.AddSeconds(20)

@@ -1,0 +1,13 @@
+Namespace Database.Módulos.Sat.Producto
+
+    ''' <summary>Nombre con que el formulario Formularios/SAT/Productos carga la colección (por enlace tardío).</summary>
+    Partial Public Class Colección
+
+        ''' <summary>Carga los productos que cumplen los parámetros (todos sin ellos).</summary>
+        Public Function GetRecords(Optional ByVal Parámetros As ZenriTor.Core.Database.Parámetros = Nothing) As Integer
+            Return FillRecords(Parámetros)
+        End Function
+
+    End Class
+
+End Namespace
