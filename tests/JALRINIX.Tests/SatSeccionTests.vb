@@ -270,10 +270,17 @@ Public Class SatSeccionTests
 
     ''' <summary>
     ''' Cada catálogo desde su entrada del menú, en edición: el código exacto trae su renglón y el nombre cambiado se
-    ''' guarda (Aduanas y Formas de pago tienen ya su prueba en SatFormulariosTests).
+    ''' guarda (Aduanas y Formas de pago tienen ya su prueba en SatFormulariosTests). El otro renglón no contiene el código
+    ''' buscado (varios catálogos buscan por subcadena y con más de uno muestran la lista). Una ventana que se queda en un
+    ''' paso se desecha a los 20 s y la prueba falla en vez de colgarse.
     ''' </summary>
     <Theory>
+    <InlineData("SATBAN", "satban", "sban")>
+    <InlineData("SATUNI", "satuni", "suni")>
+    <InlineData("SATREGFIS", "satregfis", "srfi")>
     <InlineData("SATPRO", "satpro", "spro")>
+    <InlineData("SATUSO", "satuso", "suso")>
+    <InlineData("SATMETPAG", "satmetpag", "smpa")>
     Public Sub CadaCatálogoHallaSuRenglónPorCódigoYLoEdita(Clave As String, Tabla As String, Prefijo As String)
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
@@ -281,13 +288,11 @@ Public Class SatSeccionTests
         Dim Nombre = "SELECT " & Prefijo & "_nom FROM " & Tabla & " WHERE " & Prefijo & "_cod='T16Z'"
         Ejecutar("DELETE FROM " & Tabla & " WHERE " & Prefijo & "_cod IN ('T16Z', 'T16Y', 'T16Z2')")
         Ejecutar("INSERT INTO " & Tabla & " (" & Prefijo & "_cod, " & Prefijo & "_nom) VALUES ('T16Z', 'RENGLON T16'), ('T16Y', 'OTRO T16')")
-        AddHandler AppDomain.CurrentDomain.FirstChanceException, Sub(o, ev) IO.File.AppendAllText("/tmp/sat2/trace.txt", Clave & " FCE " & ev.Exception.GetType().Name & ": " & ev.Exception.Message & " @ " & New StackTrace(1, False).ToString().Split(CChar(vbLf)).Take(4).Aggregate(Function(a, b) a & " | " & b.Trim()) & vbLf)
         Dim Paso = 0, Mostrado As String = Nothing, Falla As Exception = Nothing, Fin = Date.Now.AddSeconds(20)
         Using Reloj As New Timer With {.Interval = 200}
             AddHandler Reloj.Tick, Sub()
                                        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.Core.Forms.Templates.CatalogForm).FirstOrDefault(Function(f) f.ClaveAutorizada = Clave)
                                        If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
-                                       IO.File.AppendAllText("/tmp/sat2/trace.txt", Clave & " paso " & Paso & " forms=" & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & ":" & f.GetType().Name)) & " cod=" & Pantalla.Controls.Find("ctrCódigo", True).Length & " nom=" & Pantalla.Controls.Find("ctrNombre", True).Length & " acc=" & Pantalla.DatabaseAcción.ToString() & " fa=" & CObj(Pantalla).FormularioAcción.ToString() & " btn=" & CObj(Pantalla.Controls.Find("ctrCódigo", True)(0)).ButtonCustom.Enabled & " txt=" & Pantalla.Controls.Find("ctrCódigo", True)(0).Text & " nomen=" & Pantalla.Controls.Find("ctrNombre", True)(0).Enabled & " nomtxt=" & Pantalla.Controls.Find("ctrNombre", True)(0).Text & vbLf)
                                        If Paso < 3 AndAlso Date.Now > Fin Then Falla = New TimeoutException(Clave & ": la ventana no pasó del paso " & Paso) : Paso = 3 : Pantalla.Dispose() : Exit Sub
                                        Try
                                            Dim Código As Object = Pantalla.Controls.Find("ctrCódigo", True).Single(), Texto As Object = Pantalla.Controls.Find("ctrNombre", True).Single()

@@ -455,7 +455,6 @@ Partial Public Class Productos
 
     Private Sub ___CustomClick(cntTextBoxX As Object, e As EventArgs) Handles ctrCódigo.ButtonCustomClick
         ' Revisar si la operación con el control está habilitada antes de proceder.
-        IO.File.AppendAllText("/tmp/sat2/trace.txt", "PR click " & Me.DatabaseAcción.ToString() & vbLf) 'TRAZA
         If ctrCódigo.ButtonCustom.Enabled = False Then Exit Sub
 
         Select Case Me.DatabaseAcción
@@ -652,7 +651,6 @@ Partial Public Class Productos
     Private Sub ___RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         ' Verificar que la operación realizada se haya efectuado de manera correcta.
         Dim Argumentos As BackgroundWorker.Argumentos = CType(e.Result, BackgroundWorker.Argumentos)
-        IO.File.AppendAllText("/tmp/sat2/trace.txt", "PR completed " & Argumentos.OperaciónCorrecta & " " & Argumentos.Operación.ToString() & " " & If(Argumentos.Excepción Is Nothing, "", Argumentos.Excepción.ToString()) & vbLf) 'TRAZA
 
         If Argumentos.OperaciónCorrecta Then
             ' Indicar que la información no se ha modificado por parte del usuario

@@ -611,7 +611,7 @@ Public Class Usos
 
     Private Sub ctrNombreCambiado(ByVal sender As Object, ByVal e As EventArgs) Handles ctrCódigo.TextChanged, ctrNombre.TextChanged
 
-        If (Not sender.ReadOnly) Then
+        If (sender.ReadOnly) Then
             Exit Sub
         End If
 
