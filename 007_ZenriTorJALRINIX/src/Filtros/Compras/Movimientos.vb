@@ -21,6 +21,15 @@ Public Class Movimientos
         Me.ctrAlFecha.Value = Now
     End Sub
 
+    ' El prefijo de las columnas de los documentos y su consulta de reportes: el filtro de ventas da los suyos.
+    Protected Overridable Function Prefijo() As String
+        Return "cdoc"
+    End Function
+
+    Protected Overridable Function ConsultaDeReportes() As String
+        Return Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
+    End Function
+
     Private Sub Botones_Click(sender As Object, e As EventArgs) Handles ctrAceptar.Click, ctrCancelar.Click
         If sender Is Me.ctrCancelar Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -32,10 +41,10 @@ Public Class Movimientos
         With objRetorno
             .FechaInicial = Del
             .FechaFinal = Al
-            .Parámetros.Where = "cdoc_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
-                "' AND DATE(cdoc_fch) BETWEEN '" & Del & "' AND '" & Al & "'"
-            .Parámetros.OrderBy = "cdoc_fch, cdoc_fol"
-            .ConsultaSql = Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
+            .Parámetros.Where = Prefijo() & "_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
+                "' AND DATE(" & Prefijo() & "_fch) BETWEEN '" & Del & "' AND '" & Al & "'"
+            .Parámetros.OrderBy = Prefijo() & "_fch, " & Prefijo() & "_fol"
+            .ConsultaSql = ConsultaDeReportes()
         End With
         Me.DialogResult = Windows.Forms.DialogResult.Yes
     End Sub

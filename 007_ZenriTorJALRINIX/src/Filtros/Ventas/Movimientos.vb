@@ -1,44 +1,23 @@
 Namespace Filtros.Ventas
 ''' <summary>
-''' Filtro de los reportes de movimientos de ventas (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Movimientos): un rango de
-''' fechas sobre los documentos de la sucursal de trabajo. Devuelve en objRetorno la consulta de reportes de los documentos
-''' y su condición; el llamador lo lee cuando el diálogo termina en Yes.
+''' Filtro de los reportes de movimientos de ventas (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Movimientos): el de compras,
+''' sobre los documentos de ventas de la sucursal de trabajo.
 ''' </summary>
 Public Class Movimientos
-
-    Public objRetorno As Módulos.Aplicaciones.FiltrosReturn = New Módulos.Aplicaciones.FiltrosReturn
+    Inherits Compras.Movimientos
 
     Public Sub New()
-        InitializeComponent()
-        MyBase.InicializaControles()
+        Me.Text = "Filtro de movimientos de ventas"
+        Me.ctrInformationItemTítulo.Text = Me.Text
     End Sub
 
-    Private Sub Movimientos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        MyBase.ControlesABloquear.Add(Me.ctrPanelWorkArea)
-        MyBase.ControlesABloquear.Add(Me.ctrButtonsBar)
-        ' Del 1 de enero del año en curso a hoy, como los demás filtros de fechas.
-        Me.ctrDelFecha.Value = DateSerial(Now.Year, 1, 1)
-        Me.ctrAlFecha.Value = Now
-    End Sub
+    Protected Overrides Function Prefijo() As String
+        Return "vdoc"
+    End Function
 
-    Private Sub Botones_Click(sender As Object, e As EventArgs) Handles ctrAceptar.Click, ctrCancelar.Click
-        If sender Is Me.ctrCancelar Then
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
-            Exit Sub
-        End If
-        ' Las fechas vienen de los selectores y la sucursal se escapa: la condición no lleva texto libre del usuario.
-        Dim Del As String = Me.ctrDelFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
-        Dim Al As String = Me.ctrAlFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
-        With objRetorno
-            .FechaInicial = Del
-            .FechaFinal = Al
-            .Parámetros.Where = "vdoc_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
-                "' AND DATE(vdoc_fch) BETWEEN '" & Del & "' AND '" & Al & "'"
-            .Parámetros.OrderBy = "vdoc_fch, vdoc_fol"
-            .ConsultaSql = Database.Módulos.Ventas.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
-        End With
-        Me.DialogResult = Windows.Forms.DialogResult.Yes
-    End Sub
+    Protected Overrides Function ConsultaDeReportes() As String
+        Return Database.Módulos.Ventas.Documentos.Registro.GetSentenciaSelectForReports(Nothing)
+    End Function
 
 End Class
 End Namespace
