@@ -204,7 +204,7 @@ Namespace DevComponents.DotNetBar.Controls
                 Return Checked
             End Get
             Set(v As Object)
-                Checked = v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v)
+                Checked = v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso If(TypeOf v Is String, CStr(v) = "Y", CBool(v)) ' the designers write "Y"/"N" (DotNetBar's ValueTrue/ValueFalse)
             End Set
         End Property
         Protected Overrides Sub OnClick(e As EventArgs)

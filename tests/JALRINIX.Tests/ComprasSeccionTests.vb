@@ -100,10 +100,112 @@ Public Class ComprasSeccionTests
     End Sub
 
     ''' <summary>
+    ''' Cancelar la factura leída (como la cancela COMDOC: objRegistro.CancelRecord) regresa el saldo del proveedor y la
+    ''' existencia de sus artículos, y cancela su entrada de inventario.
+    ''' </summary>
+    <Fact>
+    Public Sub CancelarUnaFacturaRegresaElSaldoYLaExistencia()
+        Factura()
+        Dim Leída As New Documentos.Registro
+        Leída.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "cdoc_suc='01' AND cdoc_tip=4 AND cdoc_fol='T7RF1' AND cdoc_pro='T7R'"})
+        Leída.CancelRecord()
+
+        Assert.Equal(Constantes.EstatusCancelado, Ejecutar("SELECT cdoc_sta FROM comdoc WHERE cdoc_fol='T7RF1' AND cdoc_pro='T7R'"))
+        Assert.Equal(0D, CDec(Ejecutar("SELECT csal_sal FROM comsal WHERE csal_suc='01' AND csal_pro='T7R'")))
+        Assert.Equal(0D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T7RA'")))
+        Assert.Equal(0D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T7RB'")))
+        Assert.Equal(Constantes.EstatusCancelado, Ejecutar("SELECT idoc_sta FROM invdoc WHERE idoc_ref_mod='COMPRAS' AND idoc_ref_fol='T7RF1' AND idoc_ref_esp='T7R'"))
+    End Sub
+
+    ' Abre el filtro de Compras del tipo dado como lo pide un reporte (REPFILTRO, módulo Compras); ya visible y cargado
+    ' corre Pasos. Devuelve lo que el filtro entrega.
+    Private Shared Function Filtrar(Of T As Form)(Tipo As Enumeraciones.TipoReportesYConsultasComprasEnum, Pasos As Action(Of T)) As Aplicaciones.FiltrosReturn
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Falla As Exception = Nothing
+        Dim Resultado As Object = Nothing
+        Dim Avisos As New List(Of String)
+        Using Reloj As New Timer With {.Interval = 300}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Aviso In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal AndAlso TypeOf v IsNot T).ToList()
+                                           Avisos.Add(Aviso.Text & " " & String.Join(" ", Aviso.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                           Aviso.Close()
+                                       Next
+                                       Dim Filtro = Application.OpenForms.OfType(Of T).SingleOrDefault()
+                                       If Filtro Is Nothing OrElse Not Filtro.Visible OrElse If(TryCast(Campo(Filtro, "ctrBackgroundWorker"), ComponentModel.BackgroundWorker)?.IsBusy, False) Then Exit Sub
+                                       Reloj.Stop()
+                                       Try
+                                           Pasos(Filtro)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       End Try
+                                       If Filtro.Visible Then Filtro.Close()
+                                   End Sub
+            Reloj.Start()
+            Resultado = Aplicaciones.EjecutaAplicación("REPFILTRO", Referencias:=New Aplicaciones.Referencias With {.Objeto = Constantes.MóduloCompras, .ObjetoAdicional = Tipo})
+        End Using
+        If Falla IsNot Nothing OrElse Avisos.Count > 0 Then Throw New Exception(Falla?.Message & " | avisos: " & String.Join(" / ", Avisos), Falla)
+        Return CType(Resultado, Aplicaciones.FiltrosReturn)
+    End Function
+
+    ' El código del proveedor tecleado en el filtro (como lo escribe el usuario: el cuadro queda modificado).
+    Private Shared Sub Teclear(Filtro As Form, Texto As String)
+        Dim Caja = Control(Filtro, "ctrDelRegistro")
+        Caja.Focus()
+        Caja.Modificado = True
+        Caja.SelectedText = Texto
+    End Sub
+
+    ' Las filas de la consulta que arma el reporte con lo que el filtro entrega.
+    Private Shared Function Filas(Filtro As Aplicaciones.FiltrosReturn) As DataRowCollection
+        Return ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Filtro.ConsultaSql, Filtro.Parámetros)).Rows
+    End Function
+
+    ''' <summary>
+    ''' Filtro de documentos de compras (REPFILTRO, tipo Documentos): con el tipo Factura, el proveedor tecleado y el periodo,
+    ''' la consulta del reporte lista los renglones de su factura, uno por artículo.
+    ''' </summary>
+    <Fact>
+    Public Sub ElFiltroDeDocumentosListaLosRenglonesDelProveedor()
+        Factura()
+        Dim Resultado = Filtrar(Of ZenriTor.JALRINIX.Filtros.Compras.Documentos)(Enumeraciones.TipoReportesYConsultasComprasEnum.Documentos,
+            Sub(Filtro)
+                Dim Tipo As ComboBox = Control(Filtro, "ctrTipo")
+                Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(t) t.Código = 4)
+                Teclear(Filtro, "T7R")
+                Control(Filtro, "ctrDelFecha").Value = Today.AddDays(-1)
+                Control(Filtro, "ctrAlFecha").Value = Today
+                Control(Filtro, "ctrAceptar").PerformClick()
+            End Sub)
+        Dim Renglones = Filas(Resultado)
+        Assert.Equal({"T7RA", "T7RB"}, Renglones.Cast(Of DataRow).Select(Function(r) CStr(r("Renglón_Artículo"))).ToArray)
+        Assert.Equal("T7RF1", Renglones(0)("Documento_Folio"))
+    End Sub
+
+    ''' <summary>
+    ''' Auxiliar de Compras (REPFILTRO, tipo Auxiliar): con el proveedor tecleado y el periodo, la consulta del reporte lista
+    ''' su factura activa de la sucursal de trabajo, con su total.
+    ''' </summary>
+    <Fact>
+    Public Sub ElAuxiliarListaLosDocumentosDelProveedor()
+        Factura()
+        Dim Resultado = Filtrar(Of ZenriTor.JALRINIX.Filtros.Compras.Auxiliar)(Enumeraciones.TipoReportesYConsultasComprasEnum.Auxiliar,
+            Sub(Filtro)
+                Teclear(Filtro, "T7R")
+                Control(Filtro, "ctrDelFecha").Value = Today.AddDays(-1)
+                Control(Filtro, "ctrAlFecha").Value = Today
+                Control(Filtro, "ctrAceptar").PerformClick()
+            End Sub)
+        Dim Documentos = Filas(Resultado)
+        Assert.Equal({"T7RF1"}, Documentos.Cast(Of DataRow).Select(Function(r) CStr(r("Documento_Folio"))).ToArray)
+        Assert.Equal(92.8D, CDec(Documentos(0)("Documento_Total")))
+    End Sub
+
+    ''' <summary>
     ''' Un pago (tipo 5) que aplica 50 a la factura baja el saldo de la factura (cdoc_sal) y el del proveedor. El INSERT
     ''' de la aplicación (Aplicaciones.Registro.GetSentenciaInsert) se arma con piezas de nombre oculto (CAR15, CASS3…).
     ''' </summary>
-    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (CAR3, CAR15, CASS3…); ver NEEDS.md, Compras (second session).")>
+    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (Database/M_dulos/Compras/Aplicaciones/Registro.vb:154-155 CAR15, CASS3…, :161-164 CARC1…, :183 CASS3, :195 CAR16); ver NEEDS.md, Compras (third session).")>
     Public Sub UnPagoAplicadoBajaElSaldoDeLaFactura()
         Factura()
         Dim Tipos As New Configuración.Movimientos.Colección

@@ -126,6 +126,7 @@ Public Class HerramientasTests
     ''' WhatsApp a un solo cliente: el envío masivo (TOOLWHATSAPPMASIVO) filtrado por el día en que se registró sólo él lo
     ''' manda por stubs/WhatsAppServer (una copia propia en un puerto libre, instancia 67890 de dispositivos.txt), y la
     ''' configuración (TOOLWHATSAPPCFG) muestra, con "Mostrar enviados", el mensaje con su teléfono, su texto y su estatus.
+    ''' Las dos ventanas se abren por su entrada del menú (EjecutaAplicación, modales).
     ''' </summary>
     <Fact>
     Public Sub UnMensajeAUnClienteSeEnvíaYSuEstatusSeMuestra()
@@ -136,44 +137,82 @@ Public Class HerramientasTests
             With VariablesGlobales.EstructuraGlobal.Licencia
                 .WhatsAppInstancia = "67890"
                 .WhatsAppToken = "token-sucursal"
+                .Especiales &= "," & Constantes.LicenciaEspeciales_WhatsApp
             End With
-            Dim Masivo As New ZenriTor.JALRINIX.Formularios.Herramientas.WhatsAppMasivo With {.ClaveAutorizada = "TOOLWHATSAPPMASIVO"}
-            Try
-                Masivo.Show()
-                Application.DoEvents()
-                Dim Lista = Campo(Masivo, "ctrMensajes"), Siguiente = Campo(Masivo, "ctrSiguiente")
-                For i = 0 To Lista.Items.Count - 1
-                    If Lista.Items(i).Nombre = "T7HER UNO" Then Lista.SelectedIndex = i
-                Next
-                Campo(Masivo, "ctrFiltro").SelectedIndex = 1
-                Campo(Masivo, "ctrDelFecha").Value = New Date(2001, 2, 3)
-                Campo(Masivo, "ctrAlFecha").Value = New Date(2001, 2, 3)
-                Siguiente.PerformClick()
-                Siguiente.PerformClick() ' el mensaje de prueba al propio dispositivo
-                Esperar(Function() Masivo.ProgresoActual = 3)
-                Siguiente.PerformClick()
-                Esperar(Function() Masivo.ProgresoActual = 4)
-                Assert.Equal(4, Masivo.ProgresoActual)
-            Finally
-                Masivo.Dispose()
-            End Try
-            Dim Pantalla As New ZenriTor.JALRINIX.Formularios.WhatsApp.Utilerías With {.ClaveAutorizada = "TOOLWHATSAPPCFG"}
-            Try
-                Pantalla.Show()
-                Dim Configuración = Campo(Pantalla, "ctrWhatsAppConfiguración")
-                Esperar(Function() Campo(Configuración, "ctrEnviarPrueba").Enabled)
-                Assert.Equal(2, CInt(Campo(Configuración, "ctrTotalEnviados").Text)) ' la prueba y el del cliente
-                Campo(Configuración, "ctrMostrarEnviados").PerformClick()
-                Dim Listado = CType(Campo(Configuración, "ctrListadoMensajes"), DevComponents.AdvTree.AdvTree)
-                Esperar(Function() Listado.Nodes.Count = 2)
-                Dim Renglones = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(n) String.Join("|", n.Cells.Cast(Of DevComponents.AdvTree.Cell).Take(3).Select(Function(c) c.Text))).ToList()
-                Assert.Contains("5216120007104|Hola CLIENTE WHATSAPP|sent", Renglones)
-            Finally
-                Pantalla.Dispose()
-                Ejecutar("DELETE FROM mensajes WHERE men_nom = 'T7HER UNO'")
-                Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T7H%'")
-            End Try
+            Dim Avisos As New List(Of String), Progreso As Integer = 0, Enviados As Integer = 0, Renglones As New List(Of String)
+            ReportesTests.ConVentanas(Sub() Aplicaciones.EjecutaAplicación("TOOLWHATSAPPMASIVO"), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+                {GetType(ZenriTor.JALRINIX.Formularios.Herramientas.WhatsAppMasivo), Sub(V)
+                    Dim Masivo = CType(V, ZenriTor.JALRINIX.Formularios.Herramientas.WhatsAppMasivo)
+                    Dim Lista = Campo(Masivo, "ctrMensajes"), Siguiente = Campo(Masivo, "ctrSiguiente")
+                    For i = 0 To Lista.Items.Count - 1
+                        If Lista.Items(i).Nombre = "T7HER UNO" Then Lista.SelectedIndex = i
+                    Next
+                    Campo(Masivo, "ctrFiltro").SelectedIndex = 1
+                    Campo(Masivo, "ctrDelFecha").Value = New Date(2001, 2, 3)
+                    Campo(Masivo, "ctrAlFecha").Value = New Date(2001, 2, 3)
+                    Siguiente.PerformClick()
+                    Siguiente.PerformClick() ' el mensaje de prueba al propio dispositivo
+                    Esperar(Function() Masivo.ProgresoActual = 3)
+                    Siguiente.PerformClick()
+                    Esperar(Function() Masivo.ProgresoActual = 4)
+                    Progreso = Masivo.ProgresoActual
+                End Sub}})
+            Assert.Equal(4, Progreso)
+            ReportesTests.ConVentanas(Sub() Aplicaciones.EjecutaAplicación("TOOLWHATSAPPCFG"), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+                {GetType(ZenriTor.JALRINIX.Formularios.WhatsApp.Utilerías), Sub(V)
+                    Dim Configuración = Campo(V, "ctrWhatsAppConfiguración")
+                    Esperar(Function() Campo(Configuración, "ctrEnviarPrueba").Enabled)
+                    Enviados = CInt(Campo(Configuración, "ctrTotalEnviados").Text)
+                    Campo(Configuración, "ctrMostrarEnviados").PerformClick()
+                    Dim Listado = CType(Campo(Configuración, "ctrListadoMensajes"), DevComponents.AdvTree.AdvTree)
+                    Esperar(Function() Listado.Nodes.Count = 2)
+                    Renglones.AddRange(Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(n) String.Join("|", n.Cells.Cast(Of DevComponents.AdvTree.Cell).Take(3).Select(Function(c) c.Text))))
+                End Sub}})
+            Ejecutar("DELETE FROM mensajes WHERE men_nom = 'T7HER UNO'")
+            Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T7H%'")
+            Assert.Equal(2, Enviados) ' la prueba y el del cliente
+            Assert.Contains("5216120007104|Hola CLIENTE WHATSAPP|sent", Renglones)
+            Assert.Empty(Avisos)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Regla de las variables de una plantilla llenadas con un registro (Templates.Replace, el que usan el envío masivo y los
+    ''' avisos): la plantilla de un pago de bancos toma folio (cada vez que aparece), importe, importe en letra, beneficiario y
+    ''' concepto del documento y la razón social de la empresa de trabajo; una variable de otra plantilla queda como está.
+    ''' </summary>
+    <Fact>
+    Public Sub LasVariablesDeLaPlantillaDePagoSeLlenanConElDocumento()
+        Dim Pago As New ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Registro With {.Folio = "T7-15", .Beneficiario = "PROVEEDOR T7",
+            .Importe = 1234.5D, .Concepto = "FACTURA 88", .Fecha = New Date(2026, 3, 4)}
+        Dim Texto = Constantes.EmpresaRazonSocial & " paga " & Constantes.DocumentoImporte & " (" & Constantes.DocumentoImporteEnLetra & ") a " &
+                    Constantes.DocumentoBeneficiario & " por " & Constantes.DocumentoConcepto & ", folio " & Constantes.DocumentoNo & "; folio " &
+                    Constantes.DocumentoNo & " " & Constantes.DocumentoClienteRazonSocial
+        Dim Resultado = Templates.Replace(Texto, Enumeraciones.TipoPlantillasEnum.AlGenerarPago, Pago)
+        Assert.Equal(VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo.NombreFiscal & " paga " & FormatNumber(1234.5D) & " (", Resultado.Substring(0, Resultado.IndexOf("(") + 1))
+        Assert.EndsWith(") a PROVEEDOR T7 por FACTURA 88, folio T7-15; folio T7-15 " & Constantes.DocumentoClienteRazonSocial, Resultado)
+        Assert.Contains("(UN MIL DOSCIENTOS TREINTA Y CUATRO PESOS CON CINCUENTA/100)", Resultado)
+    End Sub
+
+    ''' <summary>
+    ''' El filtro del auxiliar de artículos (reporte gerencial tipo Inventarios_Auxiliar_De_Artículos, REPFILTRO) se abre al
+    ''' generar su reporte y sólo deja aceptar con la clave de un artículo escrita.
+    ''' </summary>
+    <Fact>
+    Public Sub ElFiltroDelAuxiliarDeArtículosSeAbrePorSuReporteYPideElArtículo()
+        Dim Reporte As New Comunes.Reportes.Registro With {.Módulo = Constantes.MóduloGerenciales, .Nombre = "T7HER AUXILIAR", .Descripción = "Auxiliar",
+            .Tipo = Enumeraciones.TipoReportesYConsultasGerencialesEnum.Inventarios_Auxiliar_De_Artículos, .Reporte = New Stimulsoft.Report.StiReport().SaveToString}
+        Assert.Equal(1, Reporte.AddRecord())
+        Dim Avisos As New List(Of String), Aceptable As New List(Of Boolean)
+        ReportesTests.ConVentanas(Sub() Reportes.IniciaReporte(Reporte.Código), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(ZenriTor.JALRINIX.Filtros.Gerenciales.Inventarios.Auxiliar), Sub(V)
+                Dim Aceptar = CType(Control(V, "ctrAceptar"), Control)
+                Aceptable.Add(Aceptar.Enabled)
+                CType(Control(V, "ctrDelRegistro"), Control).Text = "T7ART"
+                Aceptable.Add(Aceptar.Enabled)
+            End Sub}})
+        Assert.Equal({False, True}, Aceptable.ToArray)
+        Assert.Empty(Avisos)
     End Sub
 
     ' Una copia de stubs/WhatsAppServer en un puerto libre (como ServiciosTests de Core.Tests); ZenriTor.Core apunta a ella.

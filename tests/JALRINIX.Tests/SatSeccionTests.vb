@@ -335,4 +335,67 @@ Public Class SatSeccionTests
         Assert.Equal("OTRO T16", Ejecutar("SELECT " & Prefijo & "_nom FROM " & Tabla & " WHERE " & Prefijo & "_cod='T16Y'"))
     End Sub
 
+    ''' <summary>
+    ''' Bancos desde su entrada del menú, en edición: el código vacío abre la búsqueda común (Búsquedas.BuscarRegistro) y
+    ''' Enter con el filtro vacío lista los renglones del catálogo. Buscar con texto y devolver el renglón elegido dependen
+    ''' de textos ocultos (M_dulos/ag.vb, caso SATBAN: ag.nra, ag.hyt, ag.htv): no se prueban.
+    ''' </summary>
+    <Fact>
+    Public Sub UnCódigoVacíoAbreLaBúsquedaQueListaLosBancos()
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Ejecutar("DELETE FROM satban WHERE sban_cod='T16L'")
+        Ejecutar("INSERT INTO satban (sban_cod, sban_nom) VALUES ('T16L', 'BANCO LISTADO T16')")
+        Dim Paso = 0, Listados As New List(Of String), Total = -1, Falla As Exception = Nothing, Fin = Date.Now.AddSeconds(20)
+        Using Reloj As New Timer With {.Interval = 200}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Catálogo = Application.OpenForms.OfType(Of ZenriTor.Core.Forms.Templates.CatalogForm).FirstOrDefault(Function(f) f.ClaveAutorizada = "SATBAN")
+                                       Dim Búsqueda = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Especiales.Búsquedas).FirstOrDefault()
+                                       If Paso < 9 AndAlso Date.Now > Fin Then Falla = New TimeoutException("SATBAN: no pasó del paso " & Paso) : Paso = 9 : Búsqueda?.Close() : Catálogo?.Close() : Exit Sub
+                                       Try
+                                           Select Case Paso
+                                               Case 0
+                                                   If Catálogo Is Nothing OrElse Not Catálogo.Visible OrElse Not Control(Catálogo, "ctrCódigo").Enabled Then Exit Sub
+                                                   Paso = 1
+                                                   Control(Catálogo, "ctrCódigo").Text = ""
+                                                   ' Después del Tick: la búsqueda es modal y Mono no repite un Tick que no ha terminado.
+                                                   Catálogo.BeginInvoke(Sub() Control(Catálogo, "ctrCódigo").PerformButtonCustomClick())
+                                               Case 1
+                                                   If Búsqueda Is Nothing OrElse Not Búsqueda.Visible OrElse Not Control(Búsqueda, "ctrFiltroBúsqueda").Enabled Then Exit Sub
+                                                   Paso = 2
+                                                   Control(Búsqueda, "ctrFiltroBúsqueda").Focus()
+                                                   ' Enter en el filtro vacío: la ventana ve la tecla antes que el control (KeyPreview).
+                                                   GetType(Form).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Búsqueda, {New KeyPressEventArgs(ChrW(Keys.Return))})
+                                               Case 2
+                                                   Dim Listado As Object = Control(Búsqueda, "ctrListado")
+                                                   If Listado.Nodes.Count = 0 Then Exit Sub
+                                                   For Each Nodo In Listado.Nodes
+                                                       Listados.Add(Nodo.Cells(0).Text & "|" & Nodo.Cells(1).Text)
+                                                   Next
+                                                   Total = Control(Búsqueda, "ctrPaginationControl").TotalRegistros
+                                                   Paso = 3
+                                                   Control(Búsqueda, "ctrFiltroBúsqueda").Focus()
+                                                   Control(Búsqueda, "ctrCancelar").PerformClick()
+                                               Case 3
+                                                   ' Cancelar: BuscarRegistro no devuelve nada y el catálogo sigue abierto.
+                                                   If Búsqueda IsNot Nothing Then Exit Sub
+                                                   Paso = 9
+                                                   Catálogo.Close()
+                                           End Select
+                                       Catch ex As Exception
+                                           Falla = ex
+                                           Paso = 9
+                                           Búsqueda?.Close()
+                                           Catálogo?.Close()
+                                       End Try
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("SATBAN", "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.EditarInformación)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Assert.Equal(CInt(CLng(Ejecutar("SELECT COUNT(*) FROM satban"))), Total)
+        Assert.Contains("T16L|BANCO LISTADO T16", Listados)
+    End Sub
+
 End Class

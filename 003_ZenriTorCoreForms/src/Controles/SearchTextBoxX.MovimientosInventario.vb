@@ -8,6 +8,13 @@ Namespace Controles
             MostrarResultados(Datos, NombreColumnas, AnchoColumnas)
         End Sub
 
+        ''' <summary>
+        ''' Movimientos de inventario (007): whether a change of the box counts for the screen's live save rule (the form's
+        ''' ChangeValue recomputes what can be saved only for such boxes), and the mark the form sets once a record is taken.
+        ''' </summary>
+        Public Property AccessFastControls As Boolean = True
+        Public Property ObjetoSeleccionado As Boolean
+
     End Class
 
     Partial Public Class CaptureGrid

@@ -28,6 +28,7 @@ Public Class CatalogForm
         NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Generales cuarto (007): Sucursales
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
+        Sin_accion = Ninguna ' Herramientas/Interfaz (007)
         Show = Añadir ' Compras Documentos (007): the serial-number capture .4 opens
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)

@@ -10,7 +10,7 @@ Namespace Database
         ''' <summary>
         ''' Completa la sentencia "SELECT ... FROM ..." con las opciones de Parámetros: DISTINCT del
         ''' Modificador, WHERE, GROUP BY, HAVING, ORDER BY y el límite de renglones (LIMIT, o TOP en
-        ''' SQL Server). RangoRegistros, si viene, se agrega tal cual en lugar del límite.
+        ''' SQL Server). RangoRegistros, si viene ("desplazamiento,renglones" del control de paginación), es el LIMIT.
         ''' PuntoYComa termina la sentencia con ";".
         ''' </summary>
         Public Shared Function GetSentenciaSelect(Sentencia As String, Optional Parámetros As Parámetros = Nothing,
@@ -31,7 +31,7 @@ Namespace Database
                     If Not String.IsNullOrWhiteSpace(.Having) Then Resultado &= " HAVING " & .Having.Trim
                     If Not String.IsNullOrWhiteSpace(.OrderBy) Then Resultado &= " ORDER BY " & .OrderBy.Trim
                     If Not String.IsNullOrWhiteSpace(.RangoRegistros) Then
-                        Resultado &= " " & .RangoRegistros.Trim
+                        Resultado &= " LIMIT " & .RangoRegistros.Trim
                     ElseIf Servidor = ServidoresEnum.SqlServer Then
                         If .NúmeroRegistros > 0 AndAlso .Desplazamiento > 0 Then
                             Resultado &= " OFFSET " & .Desplazamiento & " ROWS FETCH NEXT " & .NúmeroRegistros & " ROWS ONLY"

@@ -13,7 +13,7 @@ Namespace Database
         Public Property NúmeroRegistros As Integer = 0
         ''' <summary>Renglones que se saltan antes de los NúmeroRegistros (paginación).</summary>
         Public Property Desplazamiento As Integer = 0
-        ''' <summary>Cláusula de rango tal como la da el control de paginación (por ejemplo "LIMIT 0, 500").</summary>
+        ''' <summary>Rango tal como lo da el control de paginación, "desplazamiento,renglones" (por ejemplo "0,10"): va tras LIMIT.</summary>
         Public Property RangoRegistros As String = ""
         Public Property Modificador As Enumeraciones.ModificadoresSqlEnum = Enumeraciones.ModificadoresSqlEnum.Ninguno
     End Class

@@ -58,7 +58,7 @@ Namespace Enumeraciones
         Genérico
         Contable
         Cheque
-        MonedaAbreviatura_100_Deseleccionado
+        MonedaAbreviatura_100_Deseleccionado = Cheque ' Herramientas (007): el nombre con que Templates pide el importe "… PESOS CON …/100"
     End Enum
 
     ''' <summary>

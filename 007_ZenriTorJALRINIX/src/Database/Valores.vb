@@ -27,7 +27,7 @@ Namespace Database
         Public Const Fin As String = ""
         Public Const Listo As String = "Listo"
         Public Const Leído As String = "Leído"
-        Public Const Actualizado As String = "Actualizado"
+        Public Const Actualizado As String = "" ' only use, ListaDeMárgenes.Colección: the "no UPDATE" sentinel (= GetSentenciaUpdate's "") and the current values' parameter suffix
         Public Const Eliminado As String = "Eliminado"
         Public Const Borrando As String = "Borrando..."
         Public Const Consulta As String = "Consultando..."
@@ -37,7 +37,7 @@ Namespace Database
         Public Const UpdateAll As String = "Actualizando todos los registros..."
         Public Const Delete As String = "Eliminando..."
         Public Const DeleteAll As String = "Eliminando todos los registros..."
-        Public Const Where As String = " WHERE "
+        Public Const Where As String = Core.Database.Constantes.SufijoParámetrosWhere ' only use, ListaDeMárgenes.Colección: the original values' parameter suffix (@ilm_…Where)
         Public Const Lista_de_Precios_No_existe As String = "La lista de precios no existe"
         Public Const Lista_de_Precios_No_disponible_para_actualizar As String = "La lista de precios no está disponible para actualizar"
         Public Const Lista_de_Precios_No_disponible_para_eliminar As String = "La lista de precios no está disponible para eliminar"

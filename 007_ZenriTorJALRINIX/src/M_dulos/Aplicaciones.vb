@@ -492,7 +492,7 @@ Namespace Módulos
                          .Acciones = New Acciones() With {.AddNew = False, .Edit = False, .Delete = False, .Especiales = New List(Of String)},
                          .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList,
                          .HelpID = AplicacionesEnum.INVEXIGLO.ToString(),
-                         .Formulario = "",
+                         .Formulario = "Forms.FrmInvExi",
                          .TipoSistema = New List(Of String)})
 
             Apps.Add(AplicacionesEnum.PACUTIS.ToString(), New Aplicación With {

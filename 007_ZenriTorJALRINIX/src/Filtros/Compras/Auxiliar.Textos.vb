@@ -1,7 +1,7 @@
 Namespace Filtros.Compras
     ' Filtros (007, start chain): lo que el filtro auxiliar de Compras (OBSOLETO) nombra y no existía, valores de
-    ' sus nombres y usos (tabla comdoc). No revisado en ejecución: la condición que arma mezcla el texto que se
-    ' muestra con el SQL (primer commit), así que su WHERE no es SQL válido.
+    ' sus nombres y usos (tabla comdoc). Su WHERE (sucursal, proveedor, periodo, estatus) es SQL de MariaDB; su
+    ' ConsultaInicial sigue siendo una condición suelta (no una consulta que el reporte pueda correr).
     Partial Public Class Auxiliar
 
         ''' <summary>Constantes de este filtro (evita la ambigüedad entre Core.Database.Constantes y Módulos.Constantes).</summary>

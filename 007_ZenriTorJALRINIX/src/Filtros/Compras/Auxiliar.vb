@@ -270,28 +270,28 @@ Public Class Auxiliar
                         objRetorno.RegistroFinal = ctrDelRegistro.Text & Constantes.SQLCamposUnion & ctrNombreDelRegistro.Text
                     End If
                     '
-                    Parámetros = Constantes.CampoMostrarSQLAbrir & CódigoSql & Constantes.CampoMostrarSQLCerrar
+                    Parámetros = "(cdoc_pro = " & Constantes.CampoMostrarSQLAbrir & CódigoSql & Constantes.CampoMostrarSQLCerrar
                     '
                     objRetorno.FechaInicial = ctrDelFecha.Value.ToString(Constantes.FormatoServidor8)
                     objRetorno.FechaFinal = ctrAlFecha.Value.ToString(Constantes.FormatoServidor8)
                     '
                     If Parámetros = Constantes.ValorCadenaNula Then
-                        Parámetros = Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, Constantes.FormatoServidor6) & Constantes.CampoMostrarSQLCerrar & Constantes.SQLCamposSeparador & " a " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, Constantes.FormatoServidor6) & Constantes.CampoMostrarSQLCerrar
+                        Parámetros = "(DATE(cdoc_fch) BETWEEN " & Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar & " AND " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar
                     Else
-                        Parámetros = Parámetros & Constantes.SQLCamposSeparador & "De " & Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, Constantes.FormatoServidor6) & Constantes.CampoMostrarSQLCerrar & Constantes.SQLCamposSeparador & " a " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, Constantes.FormatoServidor6) & Constantes.CampoMostrarSQLCerrar
+                        Parámetros = Parámetros & " AND DATE(cdoc_fch) BETWEEN " & Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar & " AND " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar
                     End If
                     '
                     Dim ParámetrosTemp As String = Constantes.ValorCadenaNula
                     ' ctrEstatus.Tag is split on commas and each trimmed code becomes
-                    ' FuncionDeCampo + code + FuncionCerrarParéntesis, joined with Unir. With the
+                    ' FuncionDeCampo + code + FuncionCerrarParéntesis, joined with OR. With the
                     ' single Activo option this yields one clause followed by Abrir2.
                     Dim Arreglo() As String = ctrEstatus.Tag.ToString.Split(",")
                     For Each Cadena As String In Arreglo
                         Cadena = Cadena.Trim
                         If ParámetrosTemp = Constantes.ValorCadenaNula Then
-                            ParámetrosTemp = FiltroSql.FuncionDeCampo & Cadena & FiltroSql.FuncionCerrarParéntesis
+                            ParámetrosTemp = "(" & FiltroSql.FuncionDeCampo & Cadena & FiltroSql.FuncionCerrarParéntesis
                         Else
-                            ParámetrosTemp = ParámetrosTemp & FiltroSql.Unir & Cadena & FiltroSql.FuncionCerrarParéntesis
+                            ParámetrosTemp = ParámetrosTemp & " OR " & FiltroSql.FuncionDeCampo & Cadena & FiltroSql.FuncionCerrarParéntesis
                         End If
                     Next
                     If Not ParámetrosTemp = Constantes.ValorCadenaNula Then

@@ -205,7 +205,7 @@ Public Class Documentos
                 If mRegistro IsNot Nothing Then
                     If mRegistro.Código <> Constantes.Unknown Then
                         sender.Text = mRegistro.Código
-                        sender.Modificado = mRegistro
+                        sender.Tag = mRegistro
                         ctrNombreDelRegistro.Text = mRegistro.NombreFiscal
                         ' Simulates Enter so focus moves on after a supplier is picked.
                         Documentos_KeyPress(sender, New KeyPressEventArgs(Convert.ToChar(Keys.Return)))
@@ -219,7 +219,7 @@ Public Class Documentos
                 If mRegistro IsNot Nothing Then
                     If mRegistro.Folio <> Constantes.Unknown Then
                         sender.Text = mRegistro.Folio
-                        sender.Modificado = mRegistro
+                        sender.Tag = mRegistro
                         If sender Is ctrDelFolio Then
                             ' Dates only widen, never narrow. A start folio older than ctrDelFecha
                             ' pulls the start back, and an end folio newer than ctrAlFecha pushes
@@ -366,28 +366,28 @@ Public Class Documentos
                     objRetorno.RegistroFinal = ctrDelRegistro.Text & LeyendasGlobal.Coma & ctrNombreDelRegistro.Text
                 End If
                 ' SE CONCATENAN LAS CONDICIONANTES
-                mstrWhere = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Mostrador & Constantes.Igual & EscaparSql(ctrDelRegistro.Text) & Constantes.Punto
+                mstrWhere = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Mostrador & Constantes.Igual & "'" & EscaparSql(ctrDelRegistro.Text) & "'"
                 ' Only the date part goes to the report. Any time of day carried by the presets is
                 ' dropped here.
                 objRetorno.FechaInicial = ctrDelFecha.Value.ToString(Constantes.FechaSqlOnlyDate)
                 objRetorno.FechaFinal = ctrAlFecha.Value.ToString(Constantes.FechaSqlOnlyDate)
                 If mstrWhere = Constantes.Unknown Then
-                    mstrWhere = " {LeyendasGlobal.FechaDoc} " & Format(ctrDelFecha.Value, Constantes.FechaFormatoUsuario) & " {LeyendasGlobal.SelAl} " & Format(ctrAlFecha.Value, Constantes.FechaFormatoUsuario) & " {LeyendasGlobal.Inclusive}"
+                    mstrWhere = "DATE(comdoc.cdoc_fch) BETWEEN '" & objRetorno.FechaInicial & "' AND '" & objRetorno.FechaFinal & "'"
                 Else
-                    mstrWhere = mstrWhere & " {LeyendasGlobal.AdenmásSolo} {LeyendasGlobal.FechaDoc} " & Format(ctrDelFecha.Value, Constantes.FechaFormatoUsuario) & " {LeyendasGlobal.SelAl} " & Format(ctrAlFecha.Value, Constantes.FechaFormatoUsuario) & " {LeyendasGlobal.Inclusive}"
+                    mstrWhere = mstrWhere & " AND DATE(comdoc.cdoc_fch) BETWEEN '" & objRetorno.FechaInicial & "' AND '" & objRetorno.FechaFinal & "'"
                 End If
                 If ctrDelFolio.Text.Trim <> Constantes.Unknown Then
                     If mstrWhere = Constantes.Unknown Then
-                        mstrWhere = " {LeyendasGlobal.HastaAntesFolio} " & EscaparSql(ctrDelFolio.Text) & Constantes.Punto
+                        mstrWhere = "comdoc.cdoc_fol >= '" & EscaparSql(ctrDelFolio.Text) & "'"
                     Else
-                        mstrWhere = mstrWhere & " {LeyendasGlobal.AdemásHasta} " & EscaparSql(ctrDelFolio.Text) & " {LeyendasGlobal.Inclusive}"
+                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol >= '" & EscaparSql(ctrDelFolio.Text) & "'"
                     End If
                 End If
                 If ctrAlFolio.Text.Trim <> Constantes.Unknown Then
                     If mstrWhere = Constantes.Unknown Then
-                        mstrWhere = " {LeyendasGlobal.UnicamenteDelFolio} " & EscaparSql(ctrAlFolio.Text) & Constantes.Punto
+                        mstrWhere = "comdoc.cdoc_fol <= '" & EscaparSql(ctrAlFolio.Text) & "'"
                     Else
-                        mstrWhere = mstrWhere & " {LeyendasGlobal.AdenmásDesdeEl} " & EscaparSql(ctrAlFolio.Text) & " {LeyendasGlobal.Inclusive}"
+                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol <= '" & EscaparSql(ctrAlFolio.Text) & "'"
                     End If
                 End If
                 Dim mstrParams As String = Constantes.Unknown
@@ -395,24 +395,24 @@ Public Class Documentos
                 For Each par In ctrEstatus.Tag.ToString().Split(","c)
                     par = par.Trim()
                     If mstrParams = Constantes.Unknown Then
-                        mstrParams = "[" & par & Constantes.Punto
+                        mstrParams = "comdoc.cdoc_sta IN ('" & EscaparSql(par) & "'"
                     Else
-                        mstrParams = mstrParams & "[" & par & Constantes.Punto
+                        mstrParams = mstrParams & ",'" & EscaparSql(par) & "'"
                     End If
                 Next
                 If mstrParams <> Constantes.Unknown Then
-                    mstrParams = mstrParams & "]"
+                    mstrParams = mstrParams & ")"
                     If mstrWhere = Constantes.Unknown Then
                         mstrWhere = mstrParams
                     Else
-                        mstrWhere = mstrWhere & ", " & mstrParams
+                        mstrWhere = mstrWhere & " AND " & mstrParams
                     End If
                 End If
                 ' The base filter is always the working branch plus the selected document type.
                 ' Every other condition is appended with AND.
-                objRetorno.Parámetros.Where = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Sucursal & Constantes.Igual & Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & " AND " & Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Tipo & Constantes.Igual & ctrTipo.SelectedItem.Código & Constantes.Punto
+                objRetorno.Parámetros.Where = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Sucursal & Constantes.Igual & "'" & EscaparSql(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "' AND " & Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Tipo & Constantes.Igual & CInt(ctrTipo.SelectedItem.Código)
                 If mstrWhere <> Constantes.Unknown Then
-                    objRetorno.Parámetros.Where = objRetorno.Parámetros.Where & " AND " & mstrWhere & Constantes.Punto
+                    objRetorno.Parámetros.Where = objRetorno.Parámetros.Where & " AND " & mstrWhere
                 End If
                 ' Report rows are grouped and ordered by article on the row table.
                 objRetorno.Parámetros.GroupBy = Constantes.TablaAliasComDOR & Constantes.Punto & Database.Módulos.Compras.Documentos.Renglones.Registro.Columnas.Artículo
@@ -469,7 +469,7 @@ Public Class Documentos
             Select Case mobjArgumentos.Operación
                 Case Clases.BackgroundWorker.OperacionesEnum.CargandoInformación
                     ' Loads every document type, with no filter, ordered by short name.
-                    mclsCFDIs.FillRecords(New Core.Database.Parámetros() With {.Where = "", .OrderBy = "[Nombrecorto]"})
+                    mclsCFDIs.FillRecords(New Core.Database.Parámetros() With {.Where = "", .OrderBy = "ccm_abr"})
             End Select
             mobjArgumentos.OperaciónCorrecta = True
             e.Result = mobjArgumentos
@@ -491,7 +491,7 @@ Public Class Documentos
             DesbloquearControles(True)
             Select Case mobjArgumentos.Operación
                 Case Clases.BackgroundWorker.OperacionesEnum.CargandoInformación
-                    ctrTipo.DisplayMember = "Nombrecorto"
+                    ctrTipo.DisplayMember = "Abreviatura"
                     ctrTipo.ValueMember = "Código"
                     ctrTipo.DataSource = mclsCFDIs
                     ' Expects at least one document type to have been loaded.

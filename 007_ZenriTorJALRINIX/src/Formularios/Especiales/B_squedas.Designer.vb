@@ -501,7 +501,7 @@ Partial Class Búsquedas
     Me.ctrPaginationControl.Name = "ctrPaginationControl"
     Me.ctrPaginationControl.Padding = New System.Windows.Forms.Padding(8, 0, 10, 0)
     Me.ctrPaginationControl.PaginationVisible = True
-    Me.ctrPaginationControl.RangoRegistros = ""
+    Me.ctrPaginationControl.RangoRegistros = "10,25,50,100"
     Me.ctrPaginationControl.Size = New System.Drawing.Size(876, 29)
     Me.ctrPaginationControl.TabIndex = 1
     Me.ctrPaginationControl.TotalRegistros = 0

@@ -24,14 +24,14 @@ Partial Public Class Interfaz
             ' not refresh the buttons.
             If _progresoActual <> value AndAlso value > 0 Then
                 _progresoActual = value
-                Actualizarbarraprogreso()
+                Actualizarbarraprogreso() : ActualizarClase()
             End If
         End Set
     End Property
     Public Sub New()
         MyBase.New()
 
-        InitializeComponent()
+        InitializeComponent() : UneControles()
 
         InicializaControles()
 

@@ -39,7 +39,7 @@ Partial Public Class Interfaz
         End If
     End Sub
 
-    Private Sub ctrTabEstilo_TabStripTabChanged(sender As Object, e As DevComponents.DotNetBar.TabStripTabChangedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+    Private Sub ctrTabEstilo_TabStripTabChanged(sender As Object, e As DevComponents.DotNetBar.TabStripTabChangedEventArgs)
         Select Case True
             Case ctrTabEstilo.SelectedTab Is tabGeneral, ctrTabEstilo.SelectedTab Is tabDocumentos
             Case ctrTabEstilo.SelectedTab Is tabTrabajando

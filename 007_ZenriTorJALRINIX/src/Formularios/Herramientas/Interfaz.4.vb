@@ -8,6 +8,7 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Generales
 Imports ZenriTor.JALRINIX.Database.Módulos.Inventarios
 Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Módulos.VariablesGlobales
+Imports Constantes = ZenriTor.JALRINIX.Módulos.Constantes
 #End Region
 
 Namespace Formularios.Herramientas
@@ -23,7 +24,7 @@ Namespace Formularios.Herramientas
         ''' Every exception raised inside the Try is stored in args instead of propagating, and
         ''' e.Result is set on both paths.
         ''' </summary>
-        Private Sub Tarea_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+        Private Sub Tarea_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
 
             ' This cast is outside the Try, so an argument of another type fails here and is not
             ' stored in args.
@@ -481,7 +482,7 @@ Namespace Formularios.Herramientas
                                     ' as it is.
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -613,7 +614,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -848,7 +849,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -981,7 +982,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -1091,7 +1092,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -1212,7 +1213,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & PathDocumentos & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim OleAdapter As OleDb.OleDbDataAdapter = Nothing
@@ -1387,7 +1388,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing
@@ -1590,7 +1591,7 @@ Namespace Formularios.Herramientas
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
-                                    Using OleConnection As New OleDb.OleDbConnection(Conexión_IMP)
+                                    Dim OleConnection As New OleDb.OleDbConnection(Conexión_IMP) : Using OleConnection
 
                                         Dim MySqlConnection As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
                                         Dim MySqlTransaction As MySqlTransaction = Nothing

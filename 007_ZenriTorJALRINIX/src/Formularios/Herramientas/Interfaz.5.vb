@@ -5,13 +5,14 @@ Imports ZenriTor.JALRINIX.Clases
 Imports ZenriTor.JALRINIX.Módulos
 Imports System.ComponentModel
 Imports System.Runtime.CompilerServices
+Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 
 Namespace Formularios.Herramientas
 Partial Public Class Interfaz
     Inherits CatalogForm
 
     Private Sub BackgroundWorker_RunWorkerCompleted(sender As Object,
-                                                    e As RunWorkerCompletedEventArgs) Handles Me.FormClosing, Me.ToolBarItemActionChange
+                                                    e As RunWorkerCompletedEventArgs)
         ' e.Result must hold an Argumentos instance, because every later branch reads from it.
         Dim Argumentos As Clases.BackgroundWorker.Argumentos = CType(e.Result, Clases.BackgroundWorker.Argumentos)
         If Argumentos.OperaciónCorrecta Then
@@ -38,10 +39,11 @@ Partial Public Class Interfaz
                              Módulos.Aplicaciones.AplicacionesEnum.TOOLINTVENCLI.ToString
 
                             ' The result may be Nothing, or may name a file that is missing. Only
-                            ' an existing file is opened with Process.Start.
+                            ' an existing file is opened with Process.Start; with no program for .xlsx (Win32Exception)
+                            ' the workbook stays written and is not opened.
                             If Argumentos.Resultado IsNot Nothing AndAlso IO.File.Exists(CStr(Argumentos.Resultado)) Then
 
-                                Process.Start(Argumentos.Resultado)
+                                Try : Process.Start(Argumentos.Resultado) : Catch ex As System.ComponentModel.Win32Exception : End Try
 
                             End If
 
@@ -56,7 +58,7 @@ Partial Public Class Interfaz
 
                                     If IO.File.Exists(HojaCálculo) Then
 
-                                        Process.Start(HojaCálculo)
+                                        Try : Process.Start(HojaCálculo) : Catch ex As System.ComponentModel.Win32Exception : End Try
 
                                     End If
 

@@ -50,14 +50,14 @@ Namespace Formularios.Inventarios
 #Region "Eventos"
 
 		Private Sub Controles_Changed(sender As Object, e As EventArgs)
-			If Not CallByName(sender, "", CallType.Get) Then
+			If Not CallByName(sender, "IsDisposed", CallType.Get) Then
 				Modificado = True
 				If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is ZenriTor.Core.Forms.Controles.PasswordTextBoxX Then
-					ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(sender, "", CallType.Get), "", CallType.Get), 0) & "" & FormatNumber(CallByName(sender, "", CallType.Get), 0)
+					ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(sender, "Text", CallType.Get), "Length", CallType.Get), 0) & " / " & FormatNumber(CallByName(sender, "MaxLength", CallType.Get), 0)
 				End If
 				' The factor is editable only when the purchase and sale units differ. Equal units
 				' pin it to 1, so a quantity converts to itself.
-				ctrFactorDeConversión.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso ctrUnidadDeCompra.Text.Trim() <> ctrUnidadDeVenta.Text.Trim()
+				ctrFactorDeConversión.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso ctrUnidadDeCompra.Text.Trim() <> ctrUnidadDeVenta.Text.Trim()
 				If ctrUnidadDeCompra.Text.Trim() = ctrUnidadDeVenta.Text.Trim() Then
 					ctrFactorDeConversión.Value = 1
 				End If
@@ -66,31 +66,31 @@ Namespace Formularios.Inventarios
 				If ctrControlDeExistencias.Value Then
 					ctrEsKit.Value = False
 				End If
-				ctrEsKit.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso Not ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
-				ctrControlDeSeries.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso Not ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
-				btnPaquete.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso DatabaseAcción = DatabaseAcciónEnum.Modificar AndAlso ctrEsKit.Value AndAlso Not AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.INVARTKIT.ToString())
-				ctrControlDeSeries.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
-				ctrEtiquetable.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso ctrControlDeExistencias.Value
+				ctrEsKit.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso Not ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
+				ctrControlDeSeries.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso Not ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
+				btnPaquete.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso DatabaseAcción = DatabaseAcciónEnum.Modificar AndAlso ctrEsKit.Value AndAlso Not AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.INVARTKIT.ToString())
+				ctrControlDeSeries.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso ctrControlDeExistencias.Value AndAlso ctrUnidadDeCompra.Text = ctrUnidadDeVenta.Text
+				ctrEtiquetable.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso ctrControlDeExistencias.Value
 				' A disabled series option is cleared so that a hidden true value is never saved.
 				If Not ctrControlDeSeries.Enabled Then
 					ctrControlDeSeries.Value = False
 				End If
-				btnNiveles.Enabled = FormularioAcción = FormularioAcciónEnum.Edición AndAlso (DatabaseAcción = DatabaseAcciónEnum.Agregar OrElse DatabaseAcción = DatabaseAcciónEnum.Modificar) AndAlso ctrControlDeExistencias.Value AndAlso Not AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.INVARTSUC.ToString())
+				btnNiveles.Enabled = FormularioAcción = FormularioAcciónEnum.Agregar AndAlso (DatabaseAcción = DatabaseAcciónEnum.Agregar OrElse DatabaseAcción = DatabaseAcciónEnum.Modificar) AndAlso ctrControlDeExistencias.Value AndAlso Not AccionesEspeciales.Contains(Aplicaciones.AplicacionesEnum.INVARTSUC.ToString())
 				ctrLongitudDeSeries.Enabled = ctrControlDeSeries.Value
 				ChangeNotificación("")
 				' Saving needs edit mode, a classification, a name, both units and both
 				' tax-authority codes.
-				CanSave = FormularioAcción = FormularioAcciónEnum.Edición
-				CanSave = CanSave AndAlso ctrClasificación.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrClasificación.RegistroSeleccionado, "", CallType.Get) <> ""
+				CanSave = FormularioAcción = FormularioAcciónEnum.Agregar
+				CanSave = CanSave AndAlso ctrClasificación.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrClasificación.RegistroSeleccionado, "Código", CallType.Get) <> ""
 				CanSave = CanSave AndAlso ctrNombre.Text.Trim() <> "" AndAlso ctrUnidadDeCompra.Text.Trim() <> "" AndAlso ctrUnidadDeVenta.Text.Trim() <> ""
-				CanSave = CanSave AndAlso ctrSatUnidad.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrSatUnidad.RegistroSeleccionado, "", CallType.Get) <> ""
-				CanSave = CanSave AndAlso ctrSatProducto.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrSatProducto.RegistroSeleccionado, "", CallType.Get) <> ""
+				CanSave = CanSave AndAlso ctrSatUnidad.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrSatUnidad.RegistroSeleccionado, "Código", CallType.Get) <> ""
+				CanSave = CanSave AndAlso ctrSatProducto.RegistroSeleccionado IsNot Nothing AndAlso CallByName(ctrSatProducto.RegistroSeleccionado, "Código", CallType.Get) <> ""
 				btnAceptar.Enabled = CanSave
 			End If
 		End Sub
 
 		Private Sub Botones_Click(sender As Object, e As EventArgs)
-			If Not CallByName(sender, "", CallType.Get) Then
+			If Not CallByName(sender, "IsDisposed", CallType.Get) Then
 				Select Case True
 					Case sender Is btnAceptar
 						' Controls are locked and the form repainted before the background work
@@ -112,14 +112,14 @@ Namespace Formularios.Inventarios
 							.UnidadDeVenta = ctrUnidadDeVenta.Text
 							.FactorDeConversión = CDec(ctrFactorDeConversión.Value)
 							.Costo = CDec(ctrCosto.Value)
-							.ImpuestoDeCompra = CDec(CallByName(ctrImpuestoDeCompra.SelectedItem, "", CallType.Get))
-							.ImpuestoDeVenta = CDec(CallByName(ctrImpuestoDeVenta.SelectedItem, "", CallType.Get))
+							.ImpuestoDeCompra = CDec(CallByName(ctrImpuestoDeCompra.SelectedItem, "Código", CallType.Get))
+							.ImpuestoDeVenta = CDec(CallByName(ctrImpuestoDeVenta.SelectedItem, "Código", CallType.Get))
 							.EsModificable = ctrEsModificable.Value
 							.ControlDeExistencias = ctrControlDeExistencias.Value
 							.EsKit = ctrEsKit.Value
 							.SatUnidad = CType(ctrSatUnidad.RegistroSeleccionado, Database.Módulos.Sat.Unidad.Registro)
 							.SatProducto = CType(ctrSatProducto.RegistroSeleccionado, Database.Módulos.Sat.Producto.Registro)
-							.Descripción = ect
+							.Descripción = strDescripción
 							.Marca = ctrMarca.Text.Trim().ToUpper()
 							.ControlDeSeries = ctrControlDeSeries.Value
 							' CShort throws OverflowException above 32767.
@@ -155,7 +155,7 @@ Namespace Formularios.Inventarios
 						frmListaDePrecios.NombreReferencia = ctrNombre.Text
 						frmListaDePrecios.objImpuesto = CType(ctrImpuestoDeVenta.SelectedItem, Database.Módulos.Generales.Impuestos.Registro)
 						If frmListaDePrecios.ShowDialog(ParentForm) = DialogResult.Yes Then
-							ecw = frmListaDePrecios.objColección
+							objListasDePrecios = frmListaDePrecios.objColección
 						End If
 						frmListaDePrecios.Dispose()
 						frmListaDePrecios = Nothing
@@ -196,7 +196,7 @@ Namespace Formularios.Inventarios
 						frmNiveles.objRegistro = objRegistro
 						frmNiveles.NombreReferencia = ctrNombre.Text
 						If frmNiveles.ShowDialog(ParentForm) = DialogResult.Yes Then
-							ecv = frmNiveles.objExistencia
+							objExistenciasRegistro = frmNiveles.objExistencia
 						End If
 						frmNiveles.Dispose()
 						frmNiveles = Nothing
@@ -209,12 +209,12 @@ Namespace Formularios.Inventarios
 						ChangeProgresoControl(True, True)
 						ChangeNotificación(Módulos.Constantes.MensajeEsperando)
 						Refresh()
-						Dim strDescripción As String = ect
+						Dim strDescripción As String = Me.strDescripción
 						' The editor receives the current text. The result is compared below, so
 						' an unchanged text does not mark the form modified.
-						strDescripción = CStr(Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPDESCRIPCION, "", Me, DatabaseAcciónEnum.Modificar, False, New Aplicaciones.Referencias With {.Objeto = ect, .ObjetoAdicional = 1000, .Nombre = ctrNombre.Text}))
-						If strDescripción <> ect Then
-							ect = strDescripción
+						strDescripción = CStr(Aplicaciones.EjecutaAplicación(Aplicaciones.AplicacionesEnum.NPDESCRIPCION, "", Me, DatabaseAcciónEnum.Modificar, False, New Aplicaciones.Referencias With {.Objeto = Me.strDescripción, .ObjetoAdicional = 1000, .Nombre = ctrNombre.Text}))
+						If strDescripción <> Me.strDescripción Then
+							Me.strDescripción = strDescripción
 							Modificado = True
 						End If
 						ChangeNotificación("")

@@ -99,8 +99,8 @@ Partial Public Class Artículos
                             objRegistro.AddRecord()
                             ' When no price lists were chosen, the item is saved without price
                             ' rows.
-                            If Not objListaPreciosSeleccionado Is Nothing Then
-                                For Each objLista In objListaPreciosSeleccionado
+                            If Not objListasDePrecios Is Nothing Then
+                                For Each objLista In objListasDePrecios
                                     For Each objPrecio In objLista.Precios
                                         ' This runs after AddRecord, so each price row and the
                                         ' stock record get the item's Código as it stands after
@@ -109,7 +109,7 @@ Partial Public Class Artículos
                                         objPrecio.Artículo = objRegistro.Código
                                     Next
                                 Next
-                                objListaPreciosSeleccionado.UpdateRecords()
+                                objListasDePrecios.UpdateRecords()
                             End If
                             If Not objExistenciasRegistro Is Nothing Then
                                 objExistenciasRegistro.Artículo = objRegistro.Código

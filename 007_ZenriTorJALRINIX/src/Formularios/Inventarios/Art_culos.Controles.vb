@@ -224,14 +224,14 @@ Namespace Formularios.Inventarios
             ctrBloquearMovimientos = ctrTextBoxUnidadMedida
             panelEstado = ctrFlashLabelValor
             ctrMensajePrecios = ctrFlashLabelValor
-            btnAceptar = ctrButtonPredeterminar
+            btnAceptar = ctrButtonAceptar ' .5 saves with btnAceptar; .3's Agregar enables it and .5's rule (txtArtCodigo_TextChanged) then sets it
             ctrGuardar = ctrButtonAceptar
             ctrButtonSave = ctrButtonAceptar
             btnCancelar = ctrBotonCancelar
             ctrCancelar = ctrBotonCancelar
             ctrButtonClose = ctrBotonCancelar
             btnDescripción = ctrButtonOpciones
-            btnArtDescripción = ctrButtonOpciones
+            btnArtDescripción = ctrButtonActualizarPrecios ' .3 offers it by INVARTPRE, with the price notice
             ctrToolDescripción = ctrButtonOpciones
             btnOpciones = ctrButtonOpciones
             btnNiveles = ctrButtonVaciar
@@ -284,6 +284,27 @@ Namespace Formularios.Inventarios
             Next
             AddHandler ctrTextBoxDescripción.KeyPress, AddressOf Me_TextBoxInvertirLetras
             AddHandler ctrTextBoxDescripción.KeyDown, AddressOf Me_TextBoxEnterPresionado
+            ' .5's change rule (counter, dependent switches and buttons, CanSave and the save button) on every field, the
+            ' lookups' acceptance (.4's Me_TextBoxValidado) and .5's button handler on the bottom bar.
+            For Each Campo As Control In {ctrTextBoxDescripción, ctrLabel3A, ctrLabel1A, ctrTextBoxEmbalaje}
+                AddHandler Campo.TextChanged, AddressOf Controles_Changed
+            Next
+            For Each Entrada In {ctrLabel9, ctrTextBoxLote}
+                AddHandler Entrada.ValueChanged, AddressOf Controles_Changed
+            Next
+            AddHandler ctrVentanaElección.ValueChanged, AddressOf Controles_Changed
+            For Each Interruptor In {SwitchRegimenFiscal, SwitchEsInventariable, SwitchTraslados, ctrTextBoxEsServicio, SwitchEsImportacion}
+                AddHandler Interruptor.ValueChanged, AddressOf Controles_Changed
+            Next
+            For Each Lista In {ComboBoxUnidadPresentacion, ComboBoxClaveTeneduria, ctrTextBoxUnidadMedida}
+                AddHandler Lista.SelectedIndexChanged, AddressOf Controles_Changed
+            Next
+            For Each Caja In {ctrTextBoxClaveServicio, TextBoxClaveUnidadSat, ctrTextBoxClaveProductoServicio}
+                AddHandler Caja.Validated, AddressOf Me_TextBoxValidado
+            Next
+            For Each Botón In {ctrButtonAceptar, ctrBotonCancelar, ctrButtonOpciones, ctrButtonVaciar, ctrButtonPredeterminar, ctrButtonActualizarPrecios, ctrButtonImportarProductosServicios, ctrButtonAgregarComponenteArmado}
+                AddHandler Botón.Click, AddressOf Botones_Click
+            Next
         End Sub
 
     End Class

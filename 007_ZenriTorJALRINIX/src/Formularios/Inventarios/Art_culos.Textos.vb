@@ -30,17 +30,18 @@ Namespace Formularios.Inventarios
         Private Sub OnToolBarItemActionChange(Guardar As Boolean, Cerrar As Boolean, Nuevo As Boolean, Editar As Boolean, Eliminar As Boolean, Buscar As Boolean, Imprimir As Boolean)
             HabilitaToolBar(Guardar, Cerrar, Nuevo, Editar, Eliminar, Buscar, Imprimir)
         End Sub
-        ' A lookup box accepted its value (.4): the record changed.
+        ' A lookup box accepted its value (.4, also on its Validated): the record changed; .5's change rule runs.
         Private Sub Me_TextBoxValidado(sender As Object, e As EventArgs)
             If FormularioAcción = FormularioAcciónEnum.Agregar OrElse FormularioAcción = FormularioAcciónEnum.Modificar Then Modificado = True
+            Controles_Changed(sender, e)
         End Sub
         ' .4 forwards Enter to the form's key handler (.2).
         Private Sub Me_KeyPress(sender As Object, e As KeyPressEventArgs)
             Artículos_KeyPress(sender, e)
         End Sub
-        ' The code box's text changed (.3 calls it after each state): the status bar's character counter (.4).
+        ' A field's text changed (.3 calls it after each state): .5's change rule (character counter, CanSave, save button).
         Private Sub txtArtCodigo_TextChanged(sender As Object, e As EventArgs)
-            Me_KeyUp(sender, e)
+            Controles_Changed(sender, e)
         End Sub
         ' Worker load (.6): the taxes for the two combos (.7 binds the first collection and copies it into the second).
         Private Sub GetImpuestosTraslado(Impuestos As Impuestos.Colección)

@@ -170,7 +170,8 @@ Public Class Descuentos
                 For Each Objeto As Database.Módulos.Inventarios.Descuentos.Registro In objColección
                     CargaDescuento(Objeto)
                 Next
-                ' Selects the first row and fills the editors from it.
+                ' Selects the first row and fills the editors from it (none yet: the list stays empty).
+                If Me.ctrListado.Items.Count = 0 Then Modificado = False : Exit Select
                 Me.ctrListado.Items(0).Selected = True
                 ctrListado_SelectedIndexChanged(Me.ctrListado, EventArgs.Empty)
                 Me.ctrListado.SelectedItems(0).EnsureVisible()

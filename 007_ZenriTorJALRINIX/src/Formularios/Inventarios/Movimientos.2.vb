@@ -220,7 +220,7 @@ Partial Public Class Movimientos
 
             Select Case True
                 Case ActiveControl Is ctrCboTipoMovimiento
-                    FormularioAcción = FormularioAcciónEnum.Nuevo
+                    FormularioAcción = FormularioAcciónEnum.Editar ' the folio step (.3's Editar; .3's Nuevo is the type step)
                     ConfiguraFormulario()
                     btnBuscarExistencia.Focus()
 
@@ -252,10 +252,10 @@ Partial Public Class Movimientos
                     ' selected supplier is reset to that value and no row is added. The user must
                     ' press Enter again to accept it.
                     If objConfiguraciónCompras.ModificarCosto = ModificarCostoEnum.Inferior_Al_Actual Then
-                        Dim CostoActual As Double = CDbl(CallByName(btnBuscarProveedor.RegistroSeleccionado, "", CallType.Get) / CallByName(btnBuscarProveedor.RegistroSeleccionado, "", CallType.Get))
+                        Dim CostoActual As Double = CDbl(CallByName(btnBuscarProveedor.RegistroSeleccionado, "Costo", CallType.Get) / CallByName(btnBuscarProveedor.RegistroSeleccionado, "FactorDeConversión", CallType.Get))
 
                         If ctrDblCosto.Value > CostoActual Then
-                            Mensajes.Show("", Me, "", True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, "")
+                            Mensajes.Show("El costo no puede ser mayor al actual: se restablece el costo actual.", Me, "Costo", True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, "")
                             ctrDblCosto.Value = CostoActual
                             Exit Sub
                         End If
@@ -268,6 +268,7 @@ Partial Public Class Movimientos
                     ' After a row is added, capture restarts at the code field in Captura state.
                     FormularioAcción = FormularioAcciónEnum.Captura
                     ConfiguraFormulario()
+                    formController_ChangeValue(txtFolio, EventArgs.Empty) ' the live save rule, now that the detail has a row
                     Control_Enter(ctrTxtCódigo, EventArgs.Empty)
                     ctrTxtCódigo.Focus()
             End Select

@@ -20,7 +20,7 @@ Namespace Formularios.Inventarios
         Inherits CatalogForm
 
 #Region "Declaraciones"
-        Private eqm As List(Of Módulos.Inventarios.ListadoDeSeries)
+        Private eqm As New List(Of Módulos.Inventarios.ListadoDeSeries)
 
 #End Region
 

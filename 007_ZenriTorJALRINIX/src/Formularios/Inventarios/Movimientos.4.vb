@@ -172,8 +172,7 @@ Namespace Formularios.Inventarios
 
                         ' A node removed from the grid has Index -1, so its series are not saved.
                         ' Renglón is recomputed from the current index, so it matches the line
-                        ' numbering used at save time: index 2 gives 3. A null eqm throws here,
-                        ' and the error is reported through Excepción.
+                        ' numbering used at save time: index 2 gives 3.
                         For Each objListado As Módulos.Inventarios.ListadoDeSeries In eqm
                             If objListado.Nodo.Index <> -1 Then
                                 ' Series are copied into a new list, so later changes to eqm's
@@ -214,7 +213,7 @@ Namespace Formularios.Inventarios
                         Dim strFiltro As String = ctrTextBoxFiltrarArtículo.Text.Trim.Replace("\", "\\").Replace("'", "''")
                         ' The trimmed text is escaped the same way, then compared against both the
                         ' current and the previous part number. Results are ordered by Código.
-                        objArgumentos.Resultado.FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Artículos.Registro.Columnas.NumeroParte & Igual & strFiltro & " OR " & Database.Módulos.Inventarios.Artículos.Registro.Columnas.NumeroParteAnterior & [Like] & strFiltro & PorcentajeYComillaSimple, .OrderBy = Database.Módulos.Inventarios.Artículos.Registro.Columnas.Código})
+                        objArgumentos.Resultado.FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Artículos.Registro.Columnas.NumeroParte & Igual & strFiltro & "' OR " & Database.Módulos.Inventarios.Artículos.Registro.Columnas.NumeroParteAnterior & [Like] & strFiltro & PorcentajeYComillaSimple, .OrderBy = Database.Módulos.Inventarios.Artículos.Registro.Columnas.Código})
                     ' No work is done here, yet the operation still reports success.
                     Case Clases.BackgroundWorker.OperacionesEnum.CargandoNotificaciones
                 End Select

@@ -59,7 +59,7 @@ Namespace Formularios.Inventarios
 
                 Me.Modificado = False
 
-                Me.ChangeProgresoControl()
+                Me.ChangeProgresoControl(False) ' hides the progress and the wait cursor the operation showed
 
                 Me.DesbloquearControles()
 
@@ -98,7 +98,7 @@ Namespace Formularios.Inventarios
                             ' current mode.
                             Me.CargarComboMovimientos()
 
-                            Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.ModoEscritura
+                            Me.FormularioAcción = FormularioAcciónEnum.ModoEscritura
 
                             Me.ChangeFormularioAcción()
 
@@ -180,11 +180,11 @@ Namespace Formularios.Inventarios
 
                         End If
 
-                        Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.Ninguno
+                        Me.FormularioAcción = FormularioAcciónEnum.Ninguno
 
                         Me.ChangeFormularioAcción()
 
-                        Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.ModoLectura
+                        Me.FormularioAcción = FormularioAcciónEnum.ModoLectura
 
                         Me.ChangeFormularioAcción()
 
@@ -195,11 +195,11 @@ Namespace Formularios.Inventarios
 
                     Case BackgroundWorker.OperacionesEnum.EliminandoInformación
 
-                        Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.Ninguno
+                        Me.FormularioAcción = FormularioAcciónEnum.Ninguno
 
                         Me.ChangeFormularioAcción()
 
-                        Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.ModoLectura
+                        Me.FormularioAcción = FormularioAcciónEnum.ModoLectura
 
                         Me.ChangeFormularioAcción()
 
@@ -219,7 +219,7 @@ Namespace Formularios.Inventarios
                             Me.CtrTxtFolio.Focus()
 
                             'Folio para Modificar.
-                            Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.BusquedaFolio
+                            Me.FormularioAcción = FormularioAcciónEnum.BusquedaFolio
 
                             Me.ChangeFormularioAcción()
 
@@ -236,7 +236,7 @@ Namespace Formularios.Inventarios
                             Me.CtrTxtFolio.Focus()
 
                             'Folio para Modificar.
-                            Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.BusquedaFolio
+                            Me.FormularioAcción = FormularioAcciónEnum.BusquedaFolio
 
                             Me.ChangeFormularioAcción()
 
@@ -255,7 +255,7 @@ Namespace Formularios.Inventarios
 
                             Me.objRegistro = DirectCast(objArgumentos.Resultado(0), Documentos.Registro)
 
-                            Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.ModoEdicion
+                            Me.FormularioAcción = FormularioAcciónEnum.ModoEdicion
 
                             Me.ChangeFormularioAcción()
 
@@ -276,14 +276,14 @@ Namespace Formularios.Inventarios
                         ' search box.
                         If Me.CtrTxtFolioEntrada.Text.Length > 0 Then
 
-                            If objArgumentos.Resultado IsNot Nothing AndAlso objArgumentos.Resultado.Count = 1 AndAlso objArgumentos.Resultado(0).Folio = Me.CtrTxtFolioEntrada.Text.Trim Then
+                            If objArgumentos.Resultado IsNot Nothing AndAlso objArgumentos.Resultado.Count = 1 AndAlso objArgumentos.Resultado(0).Código = Me.CtrTxtFolioEntrada.Text.Trim Then
 
                                 Me.CtrTxtFolioEntrada.RegistroSeleccionado = objArgumentos.Resultado(0)
                                 Me.CtrTxtFolioEntrada_Validated(Me.CtrTxtFolioEntrada, Me.CtrTxtFolioEntrada.RegistroSeleccionado)
 
                             Else
 
-                                ' Columns Folio and Nombre, 100 and 300 wide.
+                                ' Columns Código and Nombre, 100 and 300 wide.
                                 Me.CtrTxtFolioEntrada.RenderSearchBox(objArgumentos.Resultado, New String() {ColumnaFolio, ColumnaNombre},
                                                                       New Integer() {100, 300})
 
@@ -314,7 +314,7 @@ Namespace Formularios.Inventarios
                         'Notificación
                         Me.ChangeNotificación(Notificación)
                         'Progreso
-                        Me.ChangeProgresoControl()
+                        Me.ChangeProgresoControl(False) ' hides the progress and the wait cursor the operation showed
                         'Desbloquear Controles
                         Me.DesbloquearControles()
                         'Cursor
@@ -327,7 +327,7 @@ Namespace Formularios.Inventarios
                         'Notificación
                         Me.ChangeNotificación(Notificación)
                         'Progreso
-                        Me.ChangeProgresoControl()
+                        Me.ChangeProgresoControl(False) ' hides the progress and the wait cursor the operation showed
                         'Desbloquear Controles
                         Me.DesbloquearControles()
                         'Ventanas de Mensajes

@@ -57,7 +57,6 @@ Namespace Formularios.Inventarios
         Friend WithEvents txtBuscarArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrTextBoxArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrTxtCódigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
-        Friend WithEvents ctrTextBoxCódigoBarras As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents btnBuscarExistencia As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrTextBoxFiltrarArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtArtículo As DevComponents.DotNetBar.Controls.TextBoxX
@@ -88,8 +87,14 @@ Namespace Formularios.Inventarios
         Friend WithEvents ctrItemColumnas As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents ctrToolItemTituloColumnas As DevComponents.DotNetBar.ButtonItem
 
-        ' Named by the pieces, with no place on this screen: kept off the form (set, never shown).
-        Friend WithEvents ctrDoubleInputFactor As New DevComponents.Editors.DoubleInput
+        ' .3's quantity (the lines it adds take it): the quantity box.
+        Friend WithEvents ctrDoubleInputFactor As DevComponents.Editors.DoubleInput
+        ' The save button of the bottom bar, which the live save rule (EventHandler's ChangeValue) enables.
+        Friend WithEvents ctrStatusBarCtl_Guardar As DevComponents.DotNetBar.ButtonX
+
+        ' Named by the pieces, with no place on this screen: kept off the form (set, never shown). The bar code box is .3's
+        ' second article box (it clears and disables it while the article box takes input).
+        Friend WithEvents ctrTextBoxCódigoBarras As New ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrCboUnidad As New ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents ctrFraGastosDeEnvío As New DevComponents.DotNetBar.PanelEx
         Friend WithEvents ctrPanelListadoDeSeries As New DevComponents.DotNetBar.PanelEx
@@ -100,7 +105,6 @@ Namespace Formularios.Inventarios
         Friend WithEvents ctrToolItemFind As New DevComponents.DotNetBar.ButtonItem
         Friend WithEvents ctrCMS_objDetalles_ELIMINAR_RENGLONES As New DevComponents.DotNetBar.ButtonItem
         Friend WithEvents cmsMovimientos_MenuOffice As New DevComponents.DotNetBar.ButtonItem
-        Friend WithEvents ctrStatusBarCtl_Guardar As New DevComponents.DotNetBar.ButtonItem
 
         Private Sub UneControles()
             ctrTipo = cmbTipoRelacionCFDI
@@ -114,7 +118,7 @@ Namespace Formularios.Inventarios
             ctrTextBoxFolioDocumento = stxtRFC
             ctrTextBoxFolio = stxtRFC
             CtrTxtFolio = stxtRFC
-            CtrTxtFolioEntrada = stxtRFC
+            CtrTxtFolioEntrada = stxtProveedor
             ctrConcepto = txtFactura
             ctrTextBoxConcepto = txtFactura
             ctrFecha = dtFecha
@@ -124,11 +128,11 @@ Namespace Formularios.Inventarios
             txtCantidad = ntxtCantidad
             ctrTextBoxCantidad = ntxtCantidad
             ctrDblCantidad = ntxtCantidad
+            ctrDoubleInputFactor = ntxtCantidad
             ctrArtículo = stxtProveedor
             txtBuscarArtículo = stxtProveedor
             ctrTextBoxArtículo = stxtProveedor
             ctrTxtCódigo = stxtProveedor
-            ctrTextBoxCódigoBarras = stxtProveedor
             btnBuscarExistencia = stxtProveedor
             ctrTextBoxFiltrarArtículo = stxtProveedor
             ctrDescripción = txtObserrvaciones
@@ -140,7 +144,7 @@ Namespace Formularios.Inventarios
             txtPrecio = ntxtDiasVencimiento
             ctrTxtPrecioSinIVA = ntxtDiasVencimiento
             ctrLblPrecioDeVenta = LabelX16
-            ctrDoubleInputImporte = ntxtDiasVencimiento
+            ctrDoubleInputImporte = ntxtTipoCambio
             ctrAgregarComentario = ButtonX3
             ctrButtonAgregar = ButtonX3
             ctrBtnAgregarRenglón = ButtonX3
@@ -159,6 +163,7 @@ Namespace Formularios.Inventarios
             ctrLabelErrorDiscontinuo = LabelX15
             ctrGuardar = btnDetalleMenosTodos
             ctrButtonSave = btnDetalleMenosTodos
+            ctrStatusBarCtl_Guardar = btnDetalleMenosTodos
             ctrCancelar = ButtonX2
             ctrButtonExit = ButtonX2
             ctrButtonsBar = PanelEx1
@@ -174,6 +179,12 @@ Namespace Formularios.Inventarios
             ctrToolItemTituloColumnas = cmdAyudaInventarios
             NodeConnector1 = AdvTree1
             ElementStyle2 = ElementStyle1
+            ' The FormController handlers (EventHandler) no piece attaches: the folio box's lookup (F2) and next folio (F6),
+            ' the article box's lookup (F6), and the save button (.4's save, the "Normal" document action).
+            AddHandler stxtRFC.ButtonCustomClick, AddressOf formController_LoadRegistro
+            AddHandler stxtRFC.ButtonCustom2Click, AddressOf formController_SiguienteFolio
+            AddHandler stxtProveedor.ButtonCustomClick, AddressOf formController_LoadRegistro
+            AddHandler btnDetalleMenosTodos.Click, AddressOf Guardar_Click
         End Sub
 
     End Class

@@ -39,8 +39,8 @@ Namespace Formularios.Inventarios
                         Else
                             ' Blocks the article when its lock matches the movement direction, or
                             ' when it is locked for every kind of movement.
-                            If (cmbTipoMovimiento.SelectedItem.Movimiento = TipoMovimientosEnum.SumarAlSaldo AndAlso txtBuscarArtículo.RegistroSeleccionado.Movimientos = TipoArtículosBloqueoMovimientosEnum.Compras_y_Entradas) OrElse
-                            (cmbTipoMovimiento.SelectedItem.Movimiento = TipoMovimientosEnum.DescontarDelSaldo AndAlso txtBuscarArtículo.RegistroSeleccionado.Movimientos = TipoArtículosBloqueoMovimientosEnum.Ventas_y_Salidas) OrElse txtBuscarArtículo.RegistroSeleccionado.Movimientos = TipoArtículosBloqueoMovimientosEnum.Todos Then
+                            If (cmbTipoMovimiento.SelectedItem.Tipo = TipoMovimientosEnum.SumarAlSaldo AndAlso txtBuscarArtículo.RegistroSeleccionado.BloquearMovimientos = TipoArtículosBloqueoMovimientosEnum.Compras_y_Entradas) OrElse
+                            (cmbTipoMovimiento.SelectedItem.Tipo = TipoMovimientosEnum.DescontarDelSaldo AndAlso txtBuscarArtículo.RegistroSeleccionado.BloquearMovimientos = TipoArtículosBloqueoMovimientosEnum.Ventas_y_Salidas) OrElse txtBuscarArtículo.RegistroSeleccionado.BloquearMovimientos = TipoArtículosBloqueoMovimientosEnum.Todos Then
                                 txtBuscarArtículo.Text = Constantes.ValorPredeterminadoBusquedas
                                 txtBuscarArtículo.Focus()
 
@@ -51,7 +51,7 @@ Namespace Formularios.Inventarios
                                 Exit Sub
 
                             Else
-                                If cmbTipoMovimiento.SelectedItem.TipoDeMovimiento = TipoMovimientosEnum.DescontarDelSaldo Then
+                                If cmbTipoMovimiento.SelectedItem.Tipo = TipoMovimientosEnum.DescontarDelSaldo Then
                                     ' The stock check covers what is already in the detail rows
                                     ' for this article plus the new quantity. Example: 3 already
                                     ' listed plus 2 typed means 5 is checked.
@@ -289,7 +289,8 @@ Namespace Formularios.Inventarios
 
         End Sub
         Private Sub formController_SiguienteFolio(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            If Not sender.ButtonCustom2.Enabled Then Exit Sub
+            ' Only the folio box asks, and only while it takes input (ChangeValue passes every box here).
+            If sender IsNot txtFolio OrElse Not sender.Enabled OrElse Not sender.ButtonCustom2.Enabled Then Exit Sub
 
             BloquearControles(True)
             ChangeProgresoControl(True, True)
@@ -299,8 +300,6 @@ Namespace Formularios.Inventarios
 
             Dim hWft_BackgroundWorker__Argumentos As BackgroundWorker.Argumentos = Nothing
 
-            ' Only txtFolio produces an operation; any other sender leaves the arguments empty and
-            ' nothing runs.
             Select Case sender Is txtFolio
 
                 Case True
@@ -351,8 +350,8 @@ Namespace Formularios.Inventarios
                     ' Cost is only editable on movements that add to stock, and only when the
                     ' inventory settings allow it. This visibility decides the branch taken when
                     ' an article is selected.
-                    Me.ctrTableLayoutPanelHeader_Costo.Visible = cmbTipoMovimiento.SelectedItem.TipoDeMovimiento = TipoMovimientosEnum.SumarAlSaldo
-                    Me.txtCosto.Visible = cmbTipoMovimiento.SelectedItem.TipoDeMovimiento = TipoMovimientosEnum.SumarAlSaldo
+                    Me.ctrTableLayoutPanelHeader_Costo.Visible = cmbTipoMovimiento.SelectedItem.Tipo = TipoMovimientosEnum.SumarAlSaldo
+                    Me.txtCosto.Visible = cmbTipoMovimiento.SelectedItem.Tipo = TipoMovimientosEnum.SumarAlSaldo
 
                 End If
 

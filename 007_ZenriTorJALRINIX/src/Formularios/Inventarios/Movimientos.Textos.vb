@@ -10,9 +10,40 @@ Namespace Formularios.Inventarios
         Private Const DB_CANTIDAD As Integer = 0
         Private Const DB_ARTICULO As Integer = 3
         Private Const DB_COSTO As Integer = 5
-        ' The columns a folio lookup shows (properties of a movement record).
-        Private Const ColumnaFolio As String = "Folio"
-        Private Const ColumnaNombre As String = "Concepto"
+        ' The columns the article lookup (.5's BuscandoInformaciónParaElGrid) shows (properties of an article record).
+        Private Const ColumnaFolio As String = "Código"
+        Private Const ColumnaNombre As String = "Nombre"
+        ' The article lookup's filter (.4's GetArtículo): code equal to the text, or starting with it.
+        Private Const Igual As String = "='"
+        Private Const [Like] As String = " LIKE '"
+
+        ''' <summary>
+        ''' Movimientos de inventario (007): the form's own states. .3's state routine (AplicarAcción) selects on Inicial, Nuevo,
+        ''' Editar, Buscar, ActualizarGrid and BaseDeDatos, which 003's shared FormularioAcciónEnum gives one value (Capturando1)
+        ''' for several; the other pieces' names are those steps: reset (load, after a save), type (after the load), folio
+        ''' (Enter on the type, after a save), lines (next folio read), next line (a line added), a movement shown.
+        ''' </summary>
+        Public Shadows Enum FormularioAcciónEnum
+            Inicial
+            Nuevo
+            Editar
+            Buscar
+            ActualizarGrid
+            BaseDeDatos
+            Ninguna = Inicial : Ninguno = Inicial
+            ModoEscritura = Nuevo : Consulta = Nuevo
+            ModoLectura = Editar
+            BusquedaFolio = Buscar : Búsqueda = Buscar
+            _5_Modificar_Registro = ActualizarGrid : Captura = ActualizarGrid : Edición = ActualizarGrid
+            ModoEdicion = BaseDeDatos : _12_Consultar_Registro = BaseDeDatos
+        End Enum
+
+        ' The save button: .4's save runs for the "Normal" document action once it is checked.
+        Private Sub Guardar_Click(sender As Object, e As EventArgs)
+            ctrToolItemDocumentAction_Normal.Checked = True
+            Me_ToolBarItemActionChange(ctrToolItemDocumentAction_Normal, e)
+            ctrToolItemDocumentAction_Normal.Checked = False
+        End Sub
 
         Private Const DB_TIPO_MOVIMIENTO As String = "idoc_tip"
         ' Articles offered in the empty-box search: those not locked for movements (iart_blo_mov = 0).
@@ -124,6 +155,7 @@ Namespace Formularios.Inventarios
         Private Sub CargarInformación(Parámetros As Database.Módulos.Compras.Configuración.Parámetros.Registro)
             Parámetros.FillRecord()
             objParámetrosCompras = Parámetros
+            objConfiguraciónCompras = Parámetros ' .2's name (the cost rule of a line)
         End Sub
 
         Private objSucursal As Database.Módulos.Generales.Sucursales.Registro

@@ -45,7 +45,7 @@ Public Class Auxiliar
         objAccion.AutoCheckOnClick = True
         objAccion.AutoCollapseOnClick = False
         objAccion.Text = "Estatus &" & JALRINIX.Módulos.Constantes.EstatusActivo & "(s)"
-        objAccion.Tag = JALRINIX.Módulos.Constantes.EstatusActivo & "(s)"
+        objAccion.Tag = JALRINIX.Módulos.Constantes.EstatusActivo & "|" & JALRINIX.Módulos.Constantes.EstatusActivo
         objAccion.Checked = True
         AddHandler objAccion.CheckedChanged, AddressOf ctrEstatusItemChecked
         ctrEstatus.SubItems.Add(objAccion)
@@ -183,7 +183,7 @@ Public Class Auxiliar
         End If
     End Sub
     Private Sub ctrSubcontroles_ValueChanged(sender As Object, e As EventArgs) Handles ctrDelRegistro.TextChanged, ctrAlFecha.ValueChanged, ctrDelFecha.ValueChanged
-        If Not sender.IsActivando Then Exit Sub
+        If Not sender.Enabled Then Exit Sub
 
         Modificado = True
 

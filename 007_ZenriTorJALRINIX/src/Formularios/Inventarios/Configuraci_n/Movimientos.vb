@@ -537,7 +537,7 @@ Namespace Formularios.Inventarios.Configuración
 
         Private Sub ctrControles_TextChanged(sender As Object, e As EventArgs) Handles ctrNombre.TextChanged, ctrAbreviatura.TextChanged, ctrFolio.TextChanged
 
-            If Not sender.Readonly Then Exit Sub
+            If sender.Readonly Then Exit Sub
 
             Modificado = True
 
@@ -743,6 +743,7 @@ Namespace Formularios.Inventarios.Configuración
                         ChangeNotificación(Constantes.MensajeCamposObligatoriosNuevo)
 
                         Me.Cursor = Cursors.Default
+                        Exit Sub
 
                     Case OperacionesEnum.GrabandoInformación
 
@@ -769,7 +770,8 @@ Namespace Formularios.Inventarios.Configuración
                 End If
             End If
 
-            ' A result with no operation resets the database action and closes the form.
+            ' Reached for a load only when it failed (CargandoInformación is 0, Nothing): the database action is reset and the
+            ' form closes.
             If objParams.Operación = Nothing Then
                 DatabaseAcción = Nothing
                 Me.Close()

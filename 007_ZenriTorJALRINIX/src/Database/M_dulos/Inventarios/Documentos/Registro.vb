@@ -157,15 +157,16 @@ Namespace Database.Módulos.Inventarios.Documentos
     End Sub
 
     ''' <summary>
-    ''' Reads the working branch's rows of invdoc, with their movement type from invcfgmov.
+    ''' Reads the working branch's rows of invdoc, with their movement type from invcfgmov, its
+    ''' branch (gensuc) and the type's next folio (folios), which the readers need.
     ''' A custom ListaCampos must still supply every column that FillRecordFromDataReader reads,
     ''' because the reader throws on a missing column.
     ''' </summary>
     Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = "idoc_suc,idoc_tip,idoc_fol,idoc_fch,idoc_sta,idoc_con,idoc_imp,idoc_ref_mod,idoc_ref_tip,idoc_ref_fol,idoc_ref_esp,idoc_fch_can",
                                               Optional Parámetros As Parámetros = Nothing) As String
 
-      Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCampos _
-                                  + " FROM invdoc JOIN invcfgmov ON idoc_tip = icm_cod " _
+      Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCampos + ",gensuc.*,invcfgmov.*,fol_sig" _
+                                  + " FROM invdoc JOIN invcfgmov ON idoc_tip = icm_cod JOIN gensuc ON gsuc_cod = idoc_suc LEFT JOIN folios ON fol_suc = idoc_suc AND fol_mod = """ + Constantes.MóduloInventarios + """ AND fol_mov = idoc_tip " _
                                   + " WHERE idoc_suc = """ + MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) + """", Parámetros, ServidoresEnum.MySql, True)
 
     End Function

@@ -173,13 +173,11 @@ Public Class Registro
     Public Shared Shadows Function GetSentenciaSelect(
         Optional ListaCampos As String = "iren_suc,iren_tip,iren_fol,iren_ren,iren_can,iren_uni,iren_fac_con,iren_art,iren_des,iren_imp_uni,iren_imp_tot",
         Optional Parámetros As Parámetros = Nothing) As String
-        ' Because of the inner join, only line rows whose tipo has a matching row in t025tip are
-        ' returned. That row's authorization column must also equal the transaction column of the
-        ' table on the authorization server.
+        ' The inner join brings each line's document (invdoc), so callers filter the lines by the
+        ' document's columns (idoc_suc, idoc_tip, idoc_fol).
         Return Funciones.GetSentenciaSelect([From] & TablaNegocios & ListaCampos & FromAlias & [Alias] & INNER_JOIN &
-                                  t025tip & InnerJoinAlias & AliasTipos & [ON] & [Alias] & Punto & NombresCampos.GetTipo &
-                                  IGUAL & AliasTipos & Punto & ModConexiones.Tablas.NombresCampos.GetTipo &
-                                  [AND] & AliasTipos & Punto & t025aut & IGUAL & NombreServidorAutorizaciones & Punto & BaseDatosAutorizaciones & Punto & NombreTablaTransacciones & Punto & NombresCamposTablaTransacciones.GetTransacción &
+                                  "invdoc" & InnerJoinAlias & AliasTipos & [ON] & [Alias] & Punto & NombresCampos.GetTipo &
+                                  " = t.idoc_tip AND r.iren_suc = t.idoc_suc AND r.iren_fol = t.idoc_fol" &
                                   Condiciones, Parámetros, ServidoresEnum.Negocios, True)
     End Function
     ''' <summary>
