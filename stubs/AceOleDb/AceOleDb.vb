@@ -15,12 +15,10 @@ Namespace ZenriTor.JALRINIX.Formularios.Herramientas.OleDb
     Public Class OleDbConnection
         Implements IDisposable
 
-        Public ReadOnly Property ConnectionString As String
         ''' <summary>The workbook's path (the connection string's Data Source).</summary>
         Public ReadOnly Property DataSource As String = ""
 
         Public Sub New(connectionString As String)
-            Me.ConnectionString = connectionString
             For Each Parte As String In connectionString.Split(";"c)
                 Dim Igual As Integer = Parte.IndexOf("="c)
                 If Igual > 0 AndAlso Parte.Substring(0, Igual).Trim().Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then
