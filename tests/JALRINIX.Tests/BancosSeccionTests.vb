@@ -11,7 +11,6 @@ Imports ZenriTor.Core.Forms.Templates
 ''' </summary>
 Public Class BancosSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
     Private ReadOnly Cuenta As String = "X" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
 
     Public Sub New()

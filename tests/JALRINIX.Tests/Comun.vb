@@ -7,7 +7,9 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Friend Module Comun
 
-    Friend Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
+    ''' <summary>La base sembrada; JALRINIX_CONEXION cambia la cadena.</summary>
+    Friend ReadOnly Cadena As String = If(Environment.GetEnvironmentVariable("JALRINIX_CONEXION"),
+                                          "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None")
 
     ''' <summary>Ejecuta la sentencia y devuelve el primer dato de su resultado.</summary>
     Friend Function Ejecutar(Sql As String, ParamArray Parámetros() As Object) As Object

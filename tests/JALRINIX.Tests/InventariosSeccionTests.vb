@@ -9,7 +9,6 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' </summary>
 Public Class InventariosSeccionTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
 
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)

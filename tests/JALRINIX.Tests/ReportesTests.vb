@@ -13,7 +13,6 @@ Imports MySqlConexión = ZenriTor.Core.Database.MySqlConexión
 ''' </summary>
 Public Class ReportesTests
 
-    Private Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=jalrinix;Uid=jalrinix;Pwd=jalrinix;SslMode=None"
 
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New MySqlConexión(Cadena)
