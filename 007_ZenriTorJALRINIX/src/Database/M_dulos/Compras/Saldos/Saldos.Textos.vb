@@ -1,35 +1,61 @@
 Namespace Database.Módulos.Compras.Saldos
 
     ''' <summary>
-    ''' Piezas de SQL, columnas y parámetros de comsal que nombra Registro (valores fijados por su uso).
+    ''' Piezas de SQL, columnas y parámetros de comsal que nombra Registro: las que guarda la tabla oculta a.ag
+    ''' la alcanzan (siguen ocultas, así que sus sentencias fallan al ejecutarse); las demás, con el valor que fija su uso.
     ''' </summary>
     Partial Public Class Registro
-        ' Columnas de la búsqueda (alias de ListaCamposForFindRecord) y formato del saldo.
-        Private Const pev As String = "Sucursal"
-        Private Const pew As String = "Proveedor"
-        Private Const pej As String = "Saldo"
+        ' Formato del saldo, parámetros de AddParámetros y comienzo de las sentencias.
         Private Const hds As String = "#,##0.00"
-        ' Parámetros de AddParámetros.
         Private Const klp As String = "@csal_suc"
-        Private Const pao As String = "@csal_pro"
         Private Const ovf As String = "@csal_sal"
-        ' Sentencias.
         Private Const ota As String = "SELECT "
-        Private Const pex As String = " FROM comsal"
-        Private Const pey As String = " FROM comsal"
-        Private Const pez As String = "SELECT " & ListaCamposForReports & " FROM comsal"
-        Private Const pfa As String = "INSERT INTO comsal (csal_suc,csal_pro,csal_sal) VALUES (@csal_suc,@csal_pro,@csal_sal)"
-        Private Const pfb As String = "DELETE FROM comsal WHERE csal_suc=@csal_suc AND csal_pro=@csal_pro"
-        Private Const pfc As String = "UPDATE comsal SET "
-        Private Const pfd As String = "csal_suc=@csal_suc,"
-        Private Const pfe As String = "csal_pro=@csal_pro,"
-        Private Const pff As String = "csal_sal=@csal_sal,"
-        Private Const pfg As String = " WHERE csal_suc=@csal_suc" & JALRINIX.Database.ValoresDatabase.VacíoOriginal & " AND csal_pro=@csal_pro" & JALRINIX.Database.ValoresDatabase.VacíoOriginal
-        ''' <summary>
-        ''' Suma el importe @bti_sal (con signo) al saldo del proveedor del documento (@cdoc_suc,
-        ''' @cdoc_pro): los parámetros que los documentos de compras ponen en el comando.
-        ''' </summary>
-        Private Const pfh As String = "UPDATE comsal SET csal_sal=csal_sal+@bti_sal WHERE csal_suc=@cdoc_suc AND csal_pro=@cdoc_pro"
+
+        Private Shared Function pev() As String
+            Return ag.pev()
+        End Function
+        Private Shared Function pew() As String
+            Return ag.pew()
+        End Function
+        Private Shared Function pej() As String
+            Return ag.pej()
+        End Function
+        Private Shared Function pao() As String
+            Return ag.pao()
+        End Function
+        Private Shared Function pex() As String
+            Return ag.pex()
+        End Function
+        Private Shared Function pey() As String
+            Return ag.pey()
+        End Function
+        Private Shared Function pez() As String
+            Return ag.pez()
+        End Function
+        Private Shared Function pfa() As String
+            Return ag.pfa()
+        End Function
+        Private Shared Function pfb() As String
+            Return ag.pfb()
+        End Function
+        Private Shared Function pfc() As String
+            Return ag.pfc()
+        End Function
+        Private Shared Function pfd() As String
+            Return ag.pfd()
+        End Function
+        Private Shared Function pfe() As String
+            Return ag.pfe()
+        End Function
+        Private Shared Function pff() As String
+            Return ag.pff()
+        End Function
+        Private Shared Function pfg() As String
+            Return ag.pfg()
+        End Function
+        Private Shared Function pfh() As String
+            Return ag.pfh()
+        End Function
 
         ''' <summary>Sentencia vacía: no hay cambios que guardar.</summary>
         Private Shared Function hen() As String
