@@ -121,17 +121,30 @@ Namespace DevComponents.DotNetBar
             End Get
         End Property
 
-        ''' <summary>The text, with markup; the button shows it without the tags.</summary>
+        ''' <summary>The text, with markup; the button draws it with its tags applied.</summary>
         <Browsable(True)>
         Public Overrides Property Text As String
             Get
-                Return _Text
+                Return If(_Pintando, "", _Text)
             End Get
             Set(value As String)
                 _Text = If(value, "")
                 MyBase.Text = MenuBuilder.QuitarMarcas(_Text)
             End Set
         End Property
+        Private _Pintando As Boolean
+
+        ' The button paints its face and image; the caption is drawn centred over the whole face, so a font
+        ' taller than the button's inner margins allow still shows.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            _Pintando = True
+            Try
+                MyBase.OnPaint(e)
+            Finally
+                _Pintando = False
+            End Try
+            Marcas.Dibujar(e.Graphics, _Text, Font, If(Enabled, ForeColor, SystemColors.GrayText), ClientRectangle, StringAlignment.Center, StringAlignment.Center, False)
+        End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             If AutoCheckOnClick Then Checked = Not Checked
@@ -218,13 +231,35 @@ Namespace DevComponents.DotNetBar
         <Browsable(True)>
         Public Overrides Property Text As String
             Get
-                Return _Text
+                Return If(_Pintando, "", _Text)
             End Get
             Set(value As String)
                 _Text = If(value, "")
                 MyBase.Text = MenuBuilder.QuitarMarcas(_Text)
             End Set
         End Property
+        Private _Pintando As Boolean
+
+        ' The label paints its background and image; the text is drawn with its markup, wrapped at the label's
+        ' width when WordWrap is set, or at its MaximumSize width when it sizes itself.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            _Pintando = True
+            Try
+                MyBase.OnPaint(e)
+            Finally
+                _Pintando = False
+            End Try
+            Dim r As New Rectangle(Padding.Left + PaddingLeft, Padding.Top + PaddingTop, Width - Padding.Horizontal - PaddingLeft - PaddingRight, Height - Padding.Vertical - PaddingTop - PaddingBottom)
+            Marcas.Dibujar(e.Graphics, _Text, Font, If(Enabled, ForeColor, SystemColors.GrayText), r, _TextAlignment, _TextLineAlignment, WordWrap OrElse (AutoSize AndAlso MaximumSize.Width > 0), UseMnemonic)
+        End Sub
+
+        ''' <summary>The size of the text with its markup and line breaks, wrapped at MaximumSize's width if it has one.</summary>
+        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+            Dim márgenes As New Size(Padding.Horizontal + PaddingLeft + PaddingRight + 1, Padding.Vertical + PaddingTop + PaddingBottom + 1)
+            Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
+                Return Marcas.Medir(g, _Text, Font, If(MaximumSize.Width > 0, MaximumSize.Width - márgenes.Width, 0), UseMnemonic) + márgenes
+            End Using
+        End Function
         Public Property TextAlignment As StringAlignment
             Get
                 Return _TextAlignment
@@ -307,12 +342,7 @@ Namespace DevComponents.DotNetBar
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            Dim t As String = MenuBuilder.QuitarMarcas(Text)
-            If t <> "" Then
-                Using b As New SolidBrush(ForeColor), f As New StringFormat With {.Alignment = Style.Alignment, .LineAlignment = StringAlignment.Center}
-                    e.Graphics.DrawString(t, Font, b, ClientRectangle, f)
-                End Using
-            End If
+            Marcas.Dibujar(e.Graphics, Text, Font, ForeColor, ClientRectangle, Style.Alignment, StringAlignment.Center, True, False)
             If Style.Border <> eBorderType.None Then
                 Using p As New Pen(Style.BorderColor.GetColor(SystemColors.ControlDark))
                     Dim r As Rectangle = ClientRectangle
