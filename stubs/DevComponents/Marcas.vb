@@ -113,9 +113,9 @@ Namespace DevComponents.DotNetBar
                 For Each línea In ls
                     Dim x As Single = r.Left + If(Horizontal = StringAlignment.Near, 0, (r.Width - línea.Ancho) / If(Horizontal = StringAlignment.Center, 2, 1))
                     For Each t In línea.Trozos
-                        Dim arriba As Single = y + línea.Alto - t.Fuente.GetHeight(g)
+                        Dim arriba As Single = CSng(Math.Round(y + línea.Alto - t.Fuente.GetHeight(g)))
                         Using b As New SolidBrush(t.Color), p As New Pen(t.Color)
-                            g.DrawString(t.Texto, t.Fuente, b, x, arriba, f)
+                            g.DrawString(t.Texto, t.Fuente, b, CSng(Math.Round(x)), arriba, f)
                             ' Underlined text gets its line drawn here too (Mono's GDI+ leaves it out).
                             If t.Fuente.Underline Then
                                 Dim renglón As Single = arriba + 1 + t.Fuente.GetHeight(g) * t.Fuente.FontFamily.GetCellAscent(t.Fuente.Style) / t.Fuente.FontFamily.GetLineSpacing(t.Fuente.Style)
