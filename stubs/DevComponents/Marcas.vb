@@ -1,7 +1,7 @@
 ' Stand-in for the text markup of DevComponents.DotNetBar (commercial suite, not served): lays out and draws the
-' tags the forms write in the texts of labels, buttons and panels: <b>, <i>, <u>, <font size="..." color="...">,
-' <br/> (and <br></br>) and <p> as line breaks. Other tags are not shown. With markup, line ends in the text are
-' spaces; without it they break the line. Lines wrap at the given width (0: only at the breaks).
+' tags the forms write in the texts of labels, buttons and panels: <b>, <i>, <u>, and <br/> (or <br></br>) and <p>
+' as line breaks. Other tags are not shown. With markup, line ends in the text are spaces; without it they break
+' the line. Lines wrap at the given width (0: only at the breaks).
 Imports System.Text.RegularExpressions
 
 Namespace DevComponents.DotNetBar
@@ -11,7 +11,6 @@ Namespace DevComponents.DotNetBar
         Private Class Trozo
             Public Texto As String
             Public Fuente As Font
-            Public Color As Color
             Public Ancho As Single
         End Class
 
@@ -28,34 +27,19 @@ Namespace DevComponents.DotNetBar
             Return f
         End Function
 
-        ''' <summary>The lines of the text: words in their font and colour, wrapped at Ancho (0: no wrapping).</summary>
-        Private Shared Function Líneas(g As Graphics, Texto As String, Base As Font, Tinta As Color, Ancho As Integer, f As StringFormat, Fuentes As List(Of Font)) As List(Of Línea)
+        ''' <summary>The lines of the text: words in their font, wrapped at Ancho (0: no wrapping).</summary>
+        Private Shared Function Líneas(g As Graphics, Texto As String, Base As Font, Ancho As Integer, f As StringFormat, Fuentes As List(Of Font)) As List(Of Línea)
             Dim conMarcas As Boolean = Regex.IsMatch(Texto, "</?[a-zA-Z][^<>]*>")
-            Dim estilo As FontStyle = Base.Style, tamaño As Single = Base.SizeInPoints
-            Dim tamaños As New Stack(Of Single), colores As New Stack(Of Color)
+            Dim estilo As FontStyle = Base.Style
             Dim resultado As New List(Of Línea) From {New Línea()}
-            For Each m As Match In Regex.Matches(Texto, "<(/?)([a-zA-Z]+)([^<>]*)>|\r\n|\r|\n|[^<\s]+[^\S\r\n]*|[^\S\r\n]+|<")
-                Dim etiqueta As String = m.Groups(2).Value.ToLowerInvariant()
+            For Each m As Match In Regex.Matches(Texto, "<(/?)([a-zA-Z]+)[^<>]*>|\r\n|\r|\n|[^<\s]+[^\S\r\n]*|[^\S\r\n]+|<")
                 Dim cierra As Boolean = m.Groups(1).Value = "/"
                 If m.Groups(2).Success Then
-                    Select Case etiqueta
-                        Case "b", "strong" : estilo = If(cierra, estilo And Not FontStyle.Bold, estilo Or FontStyle.Bold)
-                        Case "i", "em" : estilo = If(cierra, estilo And Not FontStyle.Italic, estilo Or FontStyle.Italic)
+                    Select Case m.Groups(2).Value.ToLowerInvariant()
+                        Case "b" : estilo = If(cierra, estilo And Not FontStyle.Bold, estilo Or FontStyle.Bold)
+                        Case "i" : estilo = If(cierra, estilo And Not FontStyle.Italic, estilo Or FontStyle.Italic)
                         Case "u" : estilo = If(cierra, estilo And Not FontStyle.Underline, estilo Or FontStyle.Underline)
                         Case "br", "p" : If Not cierra Then resultado.Add(New Línea())
-                        Case "font"
-                            If cierra Then
-                                If tamaños.Count > 0 Then tamaño = tamaños.Pop() : Tinta = colores.Pop()
-                            Else
-                                tamaños.Push(tamaño) : colores.Push(Tinta)
-                                Dim t = Regex.Match(m.Groups(3).Value, "size\s*=\s*[""']?([+-]?)(\d+(?:\.\d+)?)", RegexOptions.IgnoreCase)
-                                If t.Success Then
-                                    Dim n As Single = Single.Parse(t.Groups(2).Value, Globalization.CultureInfo.InvariantCulture)
-                                    tamaño = If(t.Groups(1).Value = "+", tamaño + n, If(t.Groups(1).Value = "-", Math.Max(1, tamaño - n), n))
-                                End If
-                                Dim c = Regex.Match(m.Groups(3).Value, "color\s*=\s*[""']?([#\w]+)", RegexOptions.IgnoreCase)
-                                If c.Success Then Tinta = ColorTranslator.FromHtml(c.Groups(1).Value)
-                            End If
                     End Select
                     Continue For
                 End If
@@ -64,9 +48,9 @@ Namespace DevComponents.DotNetBar
                     If Not conMarcas Then resultado.Add(New Línea()) : Continue For
                     palabra = " "
                 End If
-                Dim fuente As Font = Fuentes.Find(Function(x) x.Style = estilo AndAlso x.SizeInPoints = tamaño)
+                Dim fuente As Font = Fuentes.Find(Function(x) x.Style = estilo)
                 If fuente Is Nothing Then
-                    fuente = New Font(Base.FontFamily, tamaño, estilo, GraphicsUnit.Point)
+                    fuente = New Font(Base, estilo)
                     Fuentes.Add(fuente)
                 End If
                 Dim anchoPalabra As Single = g.MeasureString(palabra, fuente, PointF.Empty, f).Width
@@ -76,7 +60,7 @@ Namespace DevComponents.DotNetBar
                     resultado.Add(línea)
                 End If
                 If línea.Trozos.Count = 0 AndAlso palabra.Trim() = "" AndAlso conMarcas Then Continue For
-                línea.Trozos.Add(New Trozo With {.Texto = palabra, .Fuente = fuente, .Color = Tinta, .Ancho = anchoPalabra})
+                línea.Trozos.Add(New Trozo With {.Texto = palabra, .Fuente = fuente, .Ancho = anchoPalabra})
                 línea.Ancho += anchoPalabra
                 línea.Alto = Math.Max(línea.Alto, fuente.GetHeight(g))
             Next
@@ -96,7 +80,7 @@ Namespace DevComponents.DotNetBar
         Public Shared Function Medir(g As Graphics, Texto As String, Base As Font, Ancho As Integer, Optional Prefijo As Boolean = True) As Size
             Dim fuentes As New List(Of Font)
             Using f As StringFormat = Formato(Prefijo)
-                Dim ls = Líneas(g, Texto, Base, Color.Black, Ancho, f, fuentes)
+                Dim ls = Líneas(g, Texto, Base, Ancho, f, fuentes)
                 fuentes.ForEach(Sub(x) x.Dispose())
                 Return New Size(CInt(Math.Ceiling(ls.Max(Function(l) l.Ancho))), CInt(Math.Ceiling(ls.Sum(Function(l) l.Alto))))
             End Using
@@ -106,22 +90,20 @@ Namespace DevComponents.DotNetBar
         Public Shared Sub Dibujar(g As Graphics, Texto As String, Base As Font, Tinta As Color, r As Rectangle, Horizontal As StringAlignment, Vertical As StringAlignment, Ajustar As Boolean, Optional Prefijo As Boolean = True)
             If String.IsNullOrEmpty(Texto) Then Return
             Dim fuentes As New List(Of Font)
-            Using f As StringFormat = Formato(Prefijo)
-                Dim ls = Líneas(g, Texto, Base, Tinta, If(Ajustar, r.Width, 0), f, fuentes)
+            Using f As StringFormat = Formato(Prefijo), b As New SolidBrush(Tinta), p As New Pen(Tinta)
+                Dim ls = Líneas(g, Texto, Base, If(Ajustar, r.Width, 0), f, fuentes)
                 Dim alto As Single = ls.Sum(Function(l) l.Alto)
                 Dim y As Single = r.Top + If(Vertical = StringAlignment.Near, 0, (r.Height - alto) / If(Vertical = StringAlignment.Center, 2, 1))
                 For Each línea In ls
                     Dim x As Single = r.Left + If(Horizontal = StringAlignment.Near, 0, (r.Width - línea.Ancho) / If(Horizontal = StringAlignment.Center, 2, 1))
                     For Each t In línea.Trozos
                         Dim arriba As Single = CSng(Math.Round(y + línea.Alto - t.Fuente.GetHeight(g)))
-                        Using b As New SolidBrush(t.Color), p As New Pen(t.Color)
-                            g.DrawString(t.Texto, t.Fuente, b, CSng(Math.Round(x)), arriba, f)
-                            ' Underlined text gets its line drawn here too (Mono's GDI+ leaves it out).
-                            If t.Fuente.Underline Then
-                                Dim renglón As Single = arriba + 1 + t.Fuente.GetHeight(g) * t.Fuente.FontFamily.GetCellAscent(t.Fuente.Style) / t.Fuente.FontFamily.GetLineSpacing(t.Fuente.Style)
-                                g.DrawLine(p, x, renglón, x + g.MeasureString(t.Texto.TrimEnd(), t.Fuente, PointF.Empty, f).Width, renglón)
-                            End If
-                        End Using
+                        g.DrawString(t.Texto, t.Fuente, b, CSng(Math.Round(x)), arriba, f)
+                        ' Underlined text gets its line drawn here too (Mono's GDI+ leaves it out).
+                        If t.Fuente.Underline Then
+                            Dim renglón As Single = arriba + 1 + t.Fuente.GetHeight(g) * t.Fuente.FontFamily.GetCellAscent(t.Fuente.Style) / t.Fuente.FontFamily.GetLineSpacing(t.Fuente.Style)
+                            g.DrawLine(p, x, renglón, x + g.MeasureString(t.Texto.TrimEnd(), t.Fuente, PointF.Empty, f).Width, renglón)
+                        End If
                         x += t.Ancho
                     Next
                     y += línea.Alto
