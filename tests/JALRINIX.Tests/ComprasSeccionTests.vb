@@ -158,7 +158,7 @@ Public Class ComprasSeccionTests
 
     ' Las filas de la consulta que arma el reporte con lo que el filtro entrega.
     Private Shared Function Filas(Filtro As Aplicaciones.FiltrosReturn) As DataRowCollection
-        Return ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Filtro.ConsultaSql, Filtro.Parámetros)).Rows
+        Return ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Filtro.ConsultaSql, Filtro.Parámetros), , Filtro.Parámetros).Rows
     End Function
 
     ''' <summary>

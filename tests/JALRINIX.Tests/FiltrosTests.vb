@@ -63,10 +63,10 @@ Public Class FiltrosTests
             Filtro.Show()
             Aceptar(Filtro, New Date(2024, 1, 1), New Date(2024, 12, 31))
             Assert.Equal(DialogResult.Yes, Filtro.DialogResult)
-            Assert.Equal("cdoc_suc = '01' AND DATE(cdoc_fch) BETWEEN '2024-01-01' AND '2024-12-31'", Filtro.objRetorno.Parámetros.Where)
+            Assert.Equal("cdoc_suc = @Sucursal AND DATE(cdoc_fch) BETWEEN @Del AND @Al", Filtro.objRetorno.Parámetros.Where)
             ' La sentencia que arma el reporte con lo devuelto corre en MariaDB y sólo trae documentos del rango.
             Dim Sentencia = ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Filtro.objRetorno.ConsultaSql, Filtro.objRetorno.Parámetros)
-            Dim Tabla = ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, Sentencia)
+            Dim Tabla = ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, Sentencia, , Filtro.objRetorno.Parámetros)
             Dim Folios = Tabla.Rows.Cast(Of DataRow).Select(Function(R) R("Documento_Folio").ToString).ToList
             Assert.Contains("FILTRO1", Folios)
             Assert.DoesNotContain("FILTRO2", Folios)

@@ -45,6 +45,17 @@ Namespace Database
             Return Resultado
         End Function
 
+        ''' <summary>Pone en el comando los Valores de Parámetros (nada si no hay Parámetros).</summary>
+        Public Shared Sub AgregarValores(Comando As System.Data.Common.DbCommand, Parámetros As Parámetros)
+            If Parámetros Is Nothing Then Return
+            For Each Valor In Parámetros.Valores
+                Dim Parámetro = Comando.CreateParameter()
+                Parámetro.ParameterName = Valor.Key
+                Parámetro.Value = Valor.Value
+                Comando.Parameters.Add(Parámetro)
+            Next
+        End Sub
+
         ''' <summary>Indica si el lector trae una columna con ese nombre (sin distinguir mayúsculas).</summary>
         Public Shared Function ExisteColumna(Lector As System.Data.IDataRecord, Columna As String) As Boolean
             For i As Integer = 0 To Lector.FieldCount - 1
@@ -76,16 +87,19 @@ Namespace Database
             Return Sentencia
         End Function
 
-        ''' <summary>Ejecuta una consulta y devuelve sus renglones; los errores del servidor se lanzan.</summary>
+        ''' <summary>Ejecuta una consulta con los Valores de Parámetros y devuelve sus renglones; los errores del servidor se lanzan.</summary>
         Public Shared Function EjecutarConsulta(CadenaConexión As String, Sentencia As String,
-                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql) As DataTable
+                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql,
+                                                Optional Parámetros As Parámetros = Nothing) As DataTable
             Dim Tabla As New DataTable
             If Servidor = ServidoresEnum.SqlServer Then
                 Using Conexión As New SqlConnection(CadenaConexión), Adaptador As New SqlDataAdapter(Sentencia, Conexión)
+                    AgregarValores(Adaptador.SelectCommand, Parámetros)
                     Adaptador.Fill(Tabla)
                 End Using
             Else
                 Using Conexión As New MySqlConnection(CadenaConexión), Adaptador As New MySqlDataAdapter(Sentencia, Conexión)
+                    AgregarValores(Adaptador.SelectCommand, Parámetros)
                     Adaptador.Fill(Tabla)
                 End Using
             End If
@@ -93,8 +107,9 @@ Namespace Database
         End Function
 
         Public Shared Function EjecutarConsulta(Conexión As MySqlConexión, Sentencia As String,
-                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql) As DataTable
-            Return EjecutarConsulta(Conexión.ToString, Sentencia, Servidor)
+                                                Optional Servidor As ServidoresEnum = ServidoresEnum.MySql,
+                                                Optional Parámetros As Parámetros = Nothing) As DataTable
+            Return EjecutarConsulta(Conexión.ToString, Sentencia, Servidor, Parámetros)
         End Function
 
     End Class

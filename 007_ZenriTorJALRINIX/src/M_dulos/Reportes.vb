@@ -44,6 +44,7 @@ Namespace Módulos
 
       ResultFiltros.ConsultaSql = SentenciaSql
       ResultFiltros.IncluirNúmerosDeSerie = Filtros.IncluirNúmerosDeSerie
+      ResultFiltros.Parámetros.Valores = Filtros.Parámetros.Valores
 
       If ResultFiltros.ConsultaSql = "" Then ResultFiltros = EjecutaAplicación(AplicacionesEnum.REPFILTRO, , ParentForm, , , New Referencias With {.Objeto = Reporte.Módulo, .ObjetoAdicional = Reporte.Tipo, .ObjetoAdicional2 = Reporte.SQLPersonalizado})
 
@@ -1139,6 +1140,7 @@ Namespace Módulos
 #Region "Artículos"
         MyConexión = New MySql.Data.MySqlClient.MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
         MyArtículosDataAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter(SentenciaSql, MyConexión)
+        ZenriTor.Core.Database.Funciones.AgregarValores(MyArtículosDataAdapter.SelectCommand, ObjetoFiltros?.Parámetros)
         Try
           MyArtículosDataAdapter.Fill(Artículos)
           If MyArtículosDataAdapter IsNot Nothing Then MyArtículosDataAdapter.Dispose()

@@ -366,38 +366,45 @@ Public Class Documentos
                     objRetorno.RegistroFinal = ctrDelRegistro.Text & LeyendasGlobal.Coma & ctrNombreDelRegistro.Text
                 End If
                 ' SE CONCATENAN LAS CONDICIONANTES
-                mstrWhere = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Mostrador & Constantes.Igual & "'" & EscaparSql(ctrDelRegistro.Text) & "'"
+                mstrWhere = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Mostrador & Constantes.Igual & "@Registro"
+                objRetorno.Parámetros.Valores("@Registro") = ctrDelRegistro.Text
                 ' Only the date part goes to the report. Any time of day carried by the presets is
                 ' dropped here.
                 objRetorno.FechaInicial = ctrDelFecha.Value.ToString(Constantes.FechaSqlOnlyDate)
                 objRetorno.FechaFinal = ctrAlFecha.Value.ToString(Constantes.FechaSqlOnlyDate)
+                objRetorno.Parámetros.Valores("@FechaInicial") = objRetorno.FechaInicial
+                objRetorno.Parámetros.Valores("@FechaFinal") = objRetorno.FechaFinal
                 If mstrWhere = Constantes.Unknown Then
-                    mstrWhere = "DATE(comdoc.cdoc_fch) BETWEEN '" & objRetorno.FechaInicial & "' AND '" & objRetorno.FechaFinal & "'"
+                    mstrWhere = "DATE(comdoc.cdoc_fch) BETWEEN @FechaInicial AND @FechaFinal"
                 Else
-                    mstrWhere = mstrWhere & " AND DATE(comdoc.cdoc_fch) BETWEEN '" & objRetorno.FechaInicial & "' AND '" & objRetorno.FechaFinal & "'"
+                    mstrWhere = mstrWhere & " AND DATE(comdoc.cdoc_fch) BETWEEN @FechaInicial AND @FechaFinal"
                 End If
                 If ctrDelFolio.Text.Trim <> Constantes.Unknown Then
+                    objRetorno.Parámetros.Valores("@DelFolio") = ctrDelFolio.Text
                     If mstrWhere = Constantes.Unknown Then
-                        mstrWhere = "comdoc.cdoc_fol >= '" & EscaparSql(ctrDelFolio.Text) & "'"
+                        mstrWhere = "comdoc.cdoc_fol >= @DelFolio"
                     Else
-                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol >= '" & EscaparSql(ctrDelFolio.Text) & "'"
+                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol >= @DelFolio"
                     End If
                 End If
                 If ctrAlFolio.Text.Trim <> Constantes.Unknown Then
+                    objRetorno.Parámetros.Valores("@AlFolio") = ctrAlFolio.Text
                     If mstrWhere = Constantes.Unknown Then
-                        mstrWhere = "comdoc.cdoc_fol <= '" & EscaparSql(ctrAlFolio.Text) & "'"
+                        mstrWhere = "comdoc.cdoc_fol <= @AlFolio"
                     Else
-                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol <= '" & EscaparSql(ctrAlFolio.Text) & "'"
+                        mstrWhere = mstrWhere & " AND comdoc.cdoc_fol <= @AlFolio"
                     End If
                 End If
                 Dim mstrParams As String = Constantes.Unknown
                 ' Splits on the ", " join from ctrEstatus_ItemChanged and trims each code.
                 For Each par In ctrEstatus.Tag.ToString().Split(","c)
                     par = par.Trim()
+                    Dim Nombre As String = "@Estatus" & objRetorno.Parámetros.Valores.Count
+                    objRetorno.Parámetros.Valores(Nombre) = par
                     If mstrParams = Constantes.Unknown Then
-                        mstrParams = "comdoc.cdoc_sta IN ('" & EscaparSql(par) & "'"
+                        mstrParams = "comdoc.cdoc_sta IN (" & Nombre
                     Else
-                        mstrParams = mstrParams & ",'" & EscaparSql(par) & "'"
+                        mstrParams = mstrParams & "," & Nombre
                     End If
                 Next
                 If mstrParams <> Constantes.Unknown Then
@@ -410,7 +417,9 @@ Public Class Documentos
                 End If
                 ' The base filter is always the working branch plus the selected document type.
                 ' Every other condition is appended with AND.
-                objRetorno.Parámetros.Where = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Sucursal & Constantes.Igual & "'" & EscaparSql(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "' AND " & Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Tipo & Constantes.Igual & CInt(ctrTipo.SelectedItem.Código)
+                objRetorno.Parámetros.Where = Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Sucursal & Constantes.Igual & "@Sucursal AND " & Constantes.TablaAliasComDOC & Constantes.Punto & Database.Módulos.Compras.Documentos.Registro.Columnas.Tipo & Constantes.Igual & "@Tipo"
+                objRetorno.Parámetros.Valores("@Sucursal") = Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código
+                objRetorno.Parámetros.Valores("@Tipo") = CInt(ctrTipo.SelectedItem.Código)
                 If mstrWhere <> Constantes.Unknown Then
                     objRetorno.Parámetros.Where = objRetorno.Parámetros.Where & " AND " & mstrWhere
                 End If

@@ -35,14 +35,14 @@ Public Class Movimientos
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Exit Sub
         End If
-        ' Las fechas vienen de los selectores y la sucursal se escapa: la condición no lleva texto libre del usuario.
+        ' Las fechas vienen de los selectores; la sucursal y las fechas van como valores de la condición.
         Dim Del As String = Me.ctrDelFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
         Dim Al As String = Me.ctrAlFecha.Value.ToString(Módulos.Constantes.FormatoFechasSQL)
         With objRetorno
             .FechaInicial = Del
             .FechaFinal = Al
-            .Parámetros.Where = Prefijo() & "_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
-                "' AND DATE(" & Prefijo() & "_fch) BETWEEN '" & Del & "' AND '" & Al & "'"
+            .Parámetros.Where = Prefijo() & "_suc = @Sucursal AND DATE(" & Prefijo() & "_fch) BETWEEN @Del AND @Al"
+            .Parámetros.Valores = New Dictionary(Of String, Object) From {{"@Sucursal", Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código}, {"@Del", Del}, {"@Al", Al}}
             .Parámetros.OrderBy = Prefijo() & "_fch, " & Prefijo() & "_fol"
             .ConsultaSql = ConsultaDeReportes()
         End With

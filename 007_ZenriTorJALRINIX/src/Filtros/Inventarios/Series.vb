@@ -24,9 +24,10 @@ Public Class Series
             Exit Sub
         End If
         With objRetorno
-            ' La sucursal se escapa: la condición no lleva texto libre del usuario.
+            ' La sucursal va como valor de la condición.
             If Not Me.ctrTodasLasSucursales.Value Then
-                .Parámetros.Where = "iser_suc = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "'"
+                .Parámetros.Where = "iser_suc = @Sucursal"
+                .Parámetros.Valores = New Dictionary(Of String, Object) From {{"@Sucursal", Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código}}
             End If
             .Parámetros.OrderBy = "iser_suc, iser_art, iser_ser"
             .ConsultaSql = Database.Módulos.Inventarios.Series.Registro.GetSentenciaSelectForReports(Nothing)

@@ -189,7 +189,8 @@ Partial Public Class Documentos
 
           With ColecciónMovimientos
             .FillRecords(New ZenriTor.Core.Database.Parámetros() With {
-                .Where = "bcm_cod>" & CStr(pCuantasAlter) & " OR bcm_cod NOT IN (" & pFiltro & ")",
+                .Where = "bcm_cod>@CuantasAlter OR NOT FIND_IN_SET(bcm_cod,@Filtro)",
+                .Valores = New Dictionary(Of String, Object) From {{"@CuantasAlter", pCuantasAlter}, {"@Filtro", pFiltro}},
                 .OrderBy = "bcm_tip"
               }
             )
@@ -238,7 +239,8 @@ Partial Public Class Documentos
             _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Colección()
 
             Dim pParámetros As New ZenriTor.Core.Database.Parámetros() With {
-                .Where = "bdoc_tip=" & cboTipo.SelectedItem.Código & " AND " & "bdoc_fol='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(txtFolio.Text) & "'" & " AND bcta_suc='" & EstructuraGlobal.SucursalDeTrabajo.Código & "'"
+                .Where = "bdoc_tip=@Tipo AND bdoc_fol=@Folio AND bcta_suc=@Sucursal",
+                .Valores = New Dictionary(Of String, Object) From {{"@Tipo", cboTipo.SelectedItem.Código}, {"@Folio", txtFolio.Text}, {"@Sucursal", EstructuraGlobal.SucursalDeTrabajo.Código}}
               }
 
             _Argumentos.Resultado.FillRecords(pParámetros)
@@ -256,7 +258,8 @@ Partial Public Class Documentos
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Colección()
           _Argumentos.Resultado.FillRecords(New ZenriTor.Core.Database.Parámetros() With
                                           {
-                                            .Where = "bcta_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "' OR bcta_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtCuenta.Text) & "%'",
+                                            .Where = "bcta_cod=@Cuenta OR bcta_nom LIKE CONCAT('%',@Cuenta,'%')",
+                                            .Valores = New Dictionary(Of String, Object) From {{"@Cuenta", Me.txtCuenta.Text}},
                                             .OrderBy = "bcta_cod"
                                           }
           )
@@ -265,7 +268,8 @@ Partial Public Class Documentos
           _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Colección()
           _Argumentos.Resultado.FillRecords(New ZenriTor.Core.Database.Parámetros() With
                                          {
-                                           .Where = "bcr_cod='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "' OR bcr_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.txtRubro.Text) & "%'",
+                                           .Where = "bcr_cod=@Rubro OR bcr_nom LIKE CONCAT('%',@Rubro,'%')",
+                                           .Valores = New Dictionary(Of String, Object) From {{"@Rubro", Me.txtRubro.Text}},
                                            .OrderBy = "bcr_cod"
                                          }
           )

@@ -83,14 +83,13 @@ Partial Public Class Documentos
                     If reporte <> 0 Then
                         ChangeNotificación(Módulos.Constantes.MensajeGenerandoReporte)
                         Dim parámetros As New Core.Database.Parámetros()
-                        ' String values are escaped and Nothing is turned into an empty string
-                        ' before going into the filter. The type code is numeric and is only
-                        ' converted to text.
-                        parámetros.Where = "bcta_suc='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Cuenta.Sucursal.Código, "")) & "' AND bdoc_tip=" & CStr(objRegistro.Tipo.Código) & " AND bdoc_fol='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(objRegistro.Folio, "")) & "'"
+                        ' Nothing is turned into an empty string before going into the filter.
+                        parámetros.Where = "bcta_suc=@Sucursal AND bdoc_tip=@Tipo AND bdoc_fol=@Folio"
+                        parámetros.Valores = New Dictionary(Of String, Object) From {{"@Sucursal", If(objRegistro.Cuenta.Sucursal.Código, "")}, {"@Tipo", objRegistro.Tipo.Código}, {"@Folio", If(objRegistro.Folio, "")}}
                         parámetros.OrderBy = ""
                         Dim sentencia As String = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(parámetros)
                         Dim reporteStimulsoft As Stimulsoft.Report.StiReport = Nothing
-                        Dim filtros As Módulos.Aplicaciones.FiltrosReturn = Nothing
+                        Dim filtros As New Módulos.Aplicaciones.FiltrosReturn With {.Parámetros = parámetros}
                         Módulos.Reportes.IniciaReporte(Int(reporte), "", Me, sentencia, False, "", Nothing, reporteStimulsoft, filtros)
                     End If
                     ' The e-mail is sent whether or not a report was printed.

@@ -364,7 +364,7 @@ Public Class Visualizador
         End If
 
         'Obtenemos la información del registro parcial
-        Dim dtsDatos As DataTable = Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia)
+        Dim dtsDatos As DataTable = Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia, , objFiltroReturn.Parámetros)
         Me.ctrConsultasGrid.DataSource = dtsDatos
 
         'Verificamos la carga de datos y actualizamos el formulario
@@ -481,7 +481,7 @@ Public Class Visualizador
                         Dim strSentencia As String = Funciones.GetSentenciaSelect("SELECT COUNT(*)" & objFiltroReturn.ConsultaSql.Remove(0, intPosición), objFiltroReturn.Parámetros, Enumeraciones.ServidoresEnum.MySQL, True)
 
                         'Obtenemos el total de registros de la sentencia
-                        Me.ctrPaginationControl.TotalRegistros = CInt(Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia).Rows(0).Item(0))
+                        Me.ctrPaginationControl.TotalRegistros = CInt(Funciones.EjecutarConsulta(EstructuraGlobal.MySqlConexión, strSentencia, , objFiltroReturn.Parámetros).Rows(0).Item(0))
 
                         'Lanzamos la búsqueda a la página uno
                         If Me.ctrPaginationControl.TotalRegistros = 0 Then

@@ -29,6 +29,7 @@ Namespace Database.Módulos.Bancos.Cuentas
                                                               Parámetros)
       Dim MySqlConexión As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
       Dim MySqlComando As New MySqlCommand(MySqlCadena, MySqlConexión)
+      ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
       Dim DataReader As MySqlDataReader = Nothing
       Try
         MySqlConexión.Open()

@@ -21,6 +21,7 @@ Namespace Database.Módulos.Bancos.Documentos
       Dim SentenciaSQL As String = Registro.GetSentenciaSelect(ListaCamposRegistro, Parámetros)
       Dim Cnn As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
       Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand(SentenciaSQL, Cnn)
+      ZenriTor.Core.Database.Funciones.AgregarValores(Cmd, Parámetros)
       Dim Dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
       Try

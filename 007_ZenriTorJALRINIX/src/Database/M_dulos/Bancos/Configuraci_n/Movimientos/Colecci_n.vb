@@ -30,6 +30,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
 
             MySqlConexión = New MySql.Data.MySqlClient.MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
             MySqlComando = New MySql.Data.MySqlClient.MySqlCommand(SentenciaSQL, MySqlConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
             MySqlDataReader = Nothing
 
             Try
