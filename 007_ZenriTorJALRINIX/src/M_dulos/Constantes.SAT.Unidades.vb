@@ -6,7 +6,5 @@ Namespace Módulos
         ''' <summary>Columnas de satuni con que Unidades arma su WHERE ("LIKE", "=") y su orden.</summary>
         Public Const CampoCódigo As String = "suni_cod "
         Public Const CampoNombre As String = "suni_nom "
-        ''' <summary>Cierra el texto del código en el WHERE.</summary>
-        Public Const ComillaSimpleISQL As String = "'"
     End Module
 End Namespace

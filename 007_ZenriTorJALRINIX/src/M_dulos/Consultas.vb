@@ -86,7 +86,7 @@ Public Module Consultas
         Try
             ' FillRecord returns the number of rows read. Zero means no query has that code, so
             ' the viewer is not opened and the result is False.
-            If Consulta.FillRecord(True, New Parámetros With {.Where = English.cod & Código}) = 0 Then
+            If Consulta.FillRecord(True, New Parámetros With {.Where = English.cod, .Valores = New Dictionary(Of String, Object) From {{"@Código", Código}}}) = 0 Then
                 Consulta = Nothing
             End If
         Catch Ex As MySql.Data.MySqlClient.MySqlException
@@ -263,7 +263,8 @@ Public Module Consultas
         ' statement.
         If SentenciaSql = English.Modificar_esta_configuración AndAlso TipoCargaDatos = TipoCargaDatosConsultasEnum.Diseñador Then
             Parámetros = New Parámetros With {
-                .NúmeroRegistros = 10
+                .NúmeroRegistros = 10,
+                .Valores = New Dictionary(Of String, Object) From {{"@Sucursal", VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código}}
             }
             ' The statement is chosen by the record's Módulo and then its Tipo. A new report type
             ' needs a case here, and a matching entry in the empty-result check below if it may
@@ -280,18 +281,18 @@ Public Module Consultas
                         Case 3
                             ' Document queries are filtered by the working branch code, so the
                             ' sample rows belong to the branch the user is working in.
-                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal
+                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo
                             SentenciaSql = ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 4
-                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Tipo & 2
+                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & English.Tipo & 2
                             Parámetros.OrderBy = English.Código
                             SentenciaSql = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 5
-                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Tipo_auditoría & 2
+                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & English.Tipo_auditoría & 2
                             Parámetros.OrderBy = English.Código
                             SentenciaSql = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 6
-                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Estatus____ & Constantes.EstatusActivo & English.ConSucursal
+                            Parámetros.Where = English.where_Bancos_Documentos_Modulo_sucursal_codigo & English.Estatus____ & Constantes.EstatusActivo & English.ConSucursal
                             Parámetros.OrderBy = English.Código
                             SentenciaSql = Database.Módulos.Bancos.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                     End Select
@@ -314,17 +315,17 @@ Public Module Consultas
                             SentenciaSql = Database.Módulos.Inventarios.ListaDePrecios.Registro.GetSentenciaSelectForReports(
                                 1, Parámetros)
                         Case 5
-                            Parámetros.Where = English.where_ajuste_ & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal
+                            Parámetros.Where = English.where_ajuste_
                             Parámetros.OrderBy = English.codAs
                             SentenciaSql = Database.Módulos.Inventarios.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 6
-                            Parámetros.Where = English.where_ajuste_ & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Ajuste_estat_ & Constantes.EstatusActivo & English.ConSucursal
+                            Parámetros.Where = English.where_ajuste_ & English.Ajuste_estat_ & Constantes.EstatusActivo & English.ConSucursal
                             Parámetros.OrderBy = English.Artículo
                             SentenciaSql = Database.Módulos.Inventarios.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 7
                             SentenciaSql = Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 8
-                            Parámetros.Where = English.where_ajuste_ & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal
+                            Parámetros.Where = English.where_ajuste_
                             Parámetros.OrderBy = English.Artículo
                             SentenciaSql = Database.Módulos.Inventarios.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 9
@@ -341,15 +342,15 @@ Public Module Consultas
                         Case 2
                             SentenciaSql = Database.Módulos.Compras.Proveedores.Registro.GetSentenciaSelectForReports(Parámetros, True)
                         Case 3
-                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Compras_Documento__tipo__ & 5
+                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo & English.Compras_Documento__tipo__ & 5
                             Parámetros.OrderBy = English.Proveedor
                             SentenciaSql = Database.Módulos.Compras.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 4
-                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal
+                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo
                             Parámetros.OrderBy = English.Fecha
                             SentenciaSql = Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 5
-                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Compras_estatus_ & Constantes.EstatusActivo & English.ConSucursal
+                            Parámetros.Where = English.Comp_docu_modulo_sucursal_codigo & English.Compras_estatus_ & Constantes.EstatusActivo & English.ConSucursal
                             Parámetros.OrderBy = English.Fecha
                             SentenciaSql = Database.Módulos.Compras.Documentos.Registro.GetSentenciaSelectForReports(Parámetros)
                     End Select
@@ -366,19 +367,19 @@ Public Module Consultas
                         Case 4
                             SentenciaSql = Database.Módulos.Ventas.Clientes.Registro.GetSentenciaSelectForReports(Parámetros, True)
                         Case 5
-                            Parámetros.Where = English.modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Ventas_Documento__tipo__ & 6
+                            Parámetros.Where = English.modulo_sucursal_codigo & English.Ventas_Documento__tipo__ & 6
                             Parámetros.OrderBy = English.Cliente
                             SentenciaSql = Database.Módulos.Ventas.Documentos.Renglones.Registro.GetSentenciaSelectForReports(Parámetros)
                         Case 6
-                            Parámetros.Where = English.modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal
+                            Parámetros.Where = English.modulo_sucursal_codigo
                             Parámetros.OrderBy = English.Ventas_cliente
                             SentenciaSql = Database.Módulos.Ventas.Documentos.Registro.GetSentenciaSelectForReports(Parámetros, True)
                         Case 7
-                            Parámetros.Where = English.modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.ConSucursal__estat_ & Constantes.EstatusActivo & English.ConSucursal
+                            Parámetros.Where = English.modulo_sucursal_codigo & English.ConSucursal__estat_ & Constantes.EstatusActivo & English.ConSucursal
                             Parámetros.OrderBy = English.fch_alta
                             SentenciaSql = Database.Módulos.Ventas.Documentos.Registro.GetSentenciaSelectForReports(Parámetros, True)
                         Case 8
-                            Parámetros.Where = English.modulo_sucursal_codigo & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & English.Tipo_ & 5
+                            Parámetros.Where = English.modulo_sucursal_codigo & English.Tipo_ & 5
                             Parámetros.OrderBy = English.Aplicaciones_fecha
                             SentenciaSql = Database.Módulos.Ventas.Aplicaciones.Registro.GetSentenciaSelectForReports(Parámetros)
 
@@ -390,6 +391,7 @@ Public Module Consultas
         ' closes it afterwards, so no explicit Open is needed.
         Dim Conexión As New MySql.Data.MySqlClient.MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim Adaptador As New MySql.Data.MySqlClient.MySqlDataAdapter(SentenciaSql, Conexión)
+        ZenriTor.Core.Database.Funciones.AgregarValores(Adaptador.SelectCommand, Parámetros)
 
         Try
             ' Adapter and connection are disposed on success and on both error paths. A database

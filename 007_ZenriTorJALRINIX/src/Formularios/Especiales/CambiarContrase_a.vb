@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports ZenriTor.JALRINIX.Módulos
 
 Namespace Formularios.Especiales
@@ -22,7 +21,7 @@ Public Class CambiarContraseña
         ctrMensaje.Text = ""
         ' El usuario se lee de la base: el de trabajo lleva ya los parámetros de su grupo (UpdateFromGrupo).
         Dim Usuario As New Database.Módulos.Generales.Usuarios.Registro
-        If Usuario.FillRecord(New Core.Database.Parámetros With {.Where = "gusu_cod='" & MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Código) & "'"}) <> 1 OrElse
+        If Usuario.FillRecord(New Core.Database.Parámetros With {.Where = "gusu_cod=@Usuario", .Valores = New Dictionary(Of String, Object) From {{"@Usuario", VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Código}}}) <> 1 OrElse
             Usuario.Contraseña <> Core.Funciones.Seguridad.Cifrar(ctrContraseñaActual.Text, VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad) Then
             ctrMensaje.Text = Etiquetas.ContraseñaIncorrecta
             ctrContraseñaActual.Text = ""

@@ -1,4 +1,3 @@
-Imports MySql.Data.MySqlClient
 Imports ZenriTor.JALRINIX.Módulos
 
 Namespace Formularios
@@ -34,7 +33,7 @@ Public Class Seguridad
 
         ' El usuario se busca por su código; la contraseña se compara cifrada, como se guarda.
         Dim Usuario As New Database.Módulos.Generales.Usuarios.Registro
-        If Usuario.FillRecord(New Core.Database.Parámetros With {.Where = "gusu_cod='" & MySqlHelper.EscapeString(ctrUsuario.Text.Trim.ToUpper) & "'"}) <> 1 OrElse
+        If Usuario.FillRecord(New Core.Database.Parámetros With {.Where = "gusu_cod=@Usuario", .Valores = New Dictionary(Of String, Object) From {{"@Usuario", ctrUsuario.Text.Trim.ToUpper}}}) <> 1 OrElse
             Usuario.Contraseña <> Core.Funciones.Seguridad.Cifrar(ctrContraseña.Text, VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad) Then
             ctrMensaje.Text = Etiquetas.UsuarioOContraseñaIncorrectos
             ctrContraseña.Text = ""

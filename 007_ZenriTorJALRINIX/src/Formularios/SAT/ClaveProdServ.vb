@@ -474,10 +474,10 @@ Namespace Formularios.SAT
                             objArgumentos.Resultado.LoadRecords()
                         ElseIf DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                             objArgumentos.Resultado = New MétodoDePago.Colección
-                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod='" & MySqlHelper.EscapeString(ctrCódigo.Text) & "'"})
+                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}})
                         Else
                             objArgumentos.Resultado = New MétodoDePago.Colección
-                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod LIKE '%" & MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR smpa_nom LIKE '%" & MySqlHelper.EscapeString(ctrCódigo.Text) & "%'", .OrderBy = "smpa_cod"})
+                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod LIKE CONCAT('%',@Código,'%') OR smpa_nom LIKE CONCAT('%',@Código,'%')", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}, .OrderBy = "smpa_cod"})
                         End If
                 End Select
                 objArgumentos.OperaciónCorrecta = True

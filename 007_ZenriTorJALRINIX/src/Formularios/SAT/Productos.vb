@@ -605,7 +605,7 @@ Partial Public Class Productos
                 Case BackgroundWorker.OperacionesEnum.CargandoInformación, BackgroundWorker.OperacionesEnum.CargandoNotificaciones
                 Case BackgroundWorker.OperacionesEnum.GetRegistro
                     ' Obtener los registros del catálogo de acuerdo a la clave capturada.
-                    Dim clave As String = Me.ctrCódigo.Text.Replace("\", "\\").Replace("'", "''")
+                    Dim clave As String = Me.ctrCódigo.Text
                     ' An empty code loads the whole catalog with no filter.
                     If Me.ctrCódigo.Text.Length = 0 Then
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
@@ -613,12 +613,14 @@ Partial Public Class Productos
                     ElseIf Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.NuevoRegistro Then
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
                         Argumentos.Resultado.GetRecords(New Core.Database.Parámetros With {
-                            .Where = "spro_cod='" & clave & "'"
+                            .Where = "spro_cod=@Clave",
+                            .Valores = New Dictionary(Of String, Object) From {{"@Clave", clave}}
                         })
                     Else
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
                         Argumentos.Resultado.GetRecords(New Core.Database.Parámetros With {
-                            .Where = "spro_cod LIKE '%" & clave & "%' OR spro_nom LIKE '%" & clave & "%'",
+                            .Where = "spro_cod LIKE CONCAT('%',@Clave,'%') OR spro_nom LIKE CONCAT('%',@Clave,'%')",
+                            .Valores = New Dictionary(Of String, Object) From {{"@Clave", clave}},
                             .OrderBy = "spro_cod"
                         })
                     End If

@@ -531,7 +531,7 @@ Public Class Unidades
                         objArgumentos.Resultado.AddKnownType()
                     ElseIf DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                         objArgumentos.Resultado = New Unidad.Colección()
-                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & "= '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & Constantes.ComillaSimpleISQL})
+                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & "=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}})
                     Else
                         objArgumentos.Resultado = New Unidad.Colección()
                         objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = (Constantes.CampoCódigo & "LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR " &

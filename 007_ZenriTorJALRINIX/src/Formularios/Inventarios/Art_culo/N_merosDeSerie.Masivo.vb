@@ -364,7 +364,8 @@ Namespace Formularios.Inventarios.Artículo
                         ' Only serials of objRegistro's article at the working branch are loaded,
                         ' newest serie first. objRegistro must be assigned before the form is
                         ' shown. Otherwise the exception is caught below and the form closes.
-                        pobjArgumentos.Resultado.FillRecords(New Parámetros With {.Where = "iser_art='" & MySqlHelper.EscapeString(objRegistro.Código) & "' AND iser_suc='" & MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) & "'",
+                        pobjArgumentos.Resultado.FillRecords(New Parámetros With {.Where = "iser_art=@Artículo AND iser_suc=@Sucursal",
+                                                                             .Valores = New Dictionary(Of String, Object) From {{"@Artículo", objRegistro.Código}, {"@Sucursal", VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código}},
                                                                              .OrderBy = "iser_ser DESC"})
 
                 End Select

@@ -415,6 +415,7 @@ Namespace Database.Módulos.Compras.Proveedores
             Dim MySqlConexión = New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString),
                 MySqlComando As New MySqlCommand(Sentencia, MySqlConexión),
                 MySqlDataReader As MySqlDataReader = Nothing
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
 
             Try
                 MySqlConexión.Open()

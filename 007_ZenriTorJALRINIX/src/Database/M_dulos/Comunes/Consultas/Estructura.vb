@@ -209,6 +209,7 @@ Partial Public Class Registro
 
         Dim MySqlConexión As New MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim MySqlComando As New MySqlCommand(Sentencia, MySqlConexión)
+        ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
         Dim MySqlDataReader As MySqlDataReader = Nothing
 
         Try

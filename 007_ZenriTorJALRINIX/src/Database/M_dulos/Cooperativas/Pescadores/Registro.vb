@@ -221,10 +221,10 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 				Nombre = CStr(DataReader("copes_nom"))
 			End If
 			If Not IsDBNull(DataReader("copes_cli")) Then
-				Cliente.FillRecord(New Parámetros() With {.Where = CStr("vcli_cod='" & MySqlHelper.EscapeString(DataReader("copes_cli")) & "'")})
+				Cliente.FillRecord(New Parámetros() With {.Where = "vcli_cod=@Cliente", .Valores = New Dictionary(Of String, Object) From {{"@Cliente", DataReader("copes_cli")}}})
 			End If
 			If Not IsDBNull(DataReader("copes_pro")) Then
-				Proveedor.FillRecord(New Parámetros() With {.Where = CStr("cpro_cod='" & MySqlHelper.EscapeString(DataReader("copes_pro")) & "'")})
+				Proveedor.FillRecord(New Parámetros() With {.Where = "cpro_cod=@Proveedor", .Valores = New Dictionary(Of String, Object) From {{"@Proveedor", DataReader("copes_pro")}}})
 			End If
 		End Sub
 

@@ -264,6 +264,7 @@ Namespace Database.Módulos.Generales.GruposUsuarios
 
             Dim MySqlConexión As New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As New MySqlCommand(Sentencia, MySqlConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
 
             Dim MySqlDataReader As MySqlDataReader = Nothing
 

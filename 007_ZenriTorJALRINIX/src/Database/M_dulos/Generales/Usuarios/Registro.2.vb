@@ -145,6 +145,7 @@ Partial Public Class Registro
 
         Dim Conexión = New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim Comando As New MySqlCommand(Sentencia, Conexión)
+        ZenriTor.Core.Database.Funciones.AgregarValores(Comando, Parámetros)
         Dim DataReader As MySqlDataReader = Nothing
 
         Try

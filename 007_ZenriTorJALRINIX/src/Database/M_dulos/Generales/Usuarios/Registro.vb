@@ -47,7 +47,7 @@ Inherits Estructura
 
             Dim RegGrupoUsuarios As New Generales.GruposUsuarios.Registro
             With RegGrupoUsuarios
-                .FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "ggus_cod='" & MySqlHelper.EscapeString(GrupoUsuarios) & "' "})
+                .FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "ggus_cod=@Grupo", .Valores = New Dictionary(Of String, Object) From {{"@Grupo", GrupoUsuarios}}})
 
                 Dim SucursalesDeAcceso = ZenriTor.Core.Funciones.Textos.GetSubCadena(Parámetros, Constantes.Caracteres.SeparadorAcciones & Constantes.AcciónSucursalesDeAcceso & Constantes.Caracteres.SeparadorNombreParams, Constantes.Caracteres.SeparadorAcciones)  ' @2.2.0.13 20200615
                 ' An entry is removed only when its value is not blank. It matches only with its

@@ -27,6 +27,7 @@ Namespace Database.Módulos.Inventarios.Series
             Dim Sentencia As String = Registro.GetSentenciaSelect(, Parámetros)
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, MySqlConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
             Dim DataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
             Try
                 MySqlConexión.Open()

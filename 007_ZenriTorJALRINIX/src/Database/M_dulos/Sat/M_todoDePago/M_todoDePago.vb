@@ -105,6 +105,7 @@ Namespace Database.Módulos.Sat.MétodoDePago
             Dim cSentencia As String = Registro.GetSentenciaSelect(Estructura.ListaCampos, Parámetros)
             Dim oConexión As New MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim oComando As New MySqlCommand(cSentencia, oConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(oComando, Parámetros)
             Dim oDataReader As MySqlDataReader = Nothing
             Dim oRegistro As Registro
 

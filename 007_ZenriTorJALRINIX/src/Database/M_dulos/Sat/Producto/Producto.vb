@@ -840,6 +840,7 @@ Public Class Colección
         Dim MySqlConectar = New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
         ' Crea el comando SQL
         Dim MySqlComando As New MySqlCommand(Sentencia, MySqlConectar)
+        ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
         ' Crea el lector de registros
         Dim MySqlLeerRegistros As MySqlDataReader = Nothing
 

@@ -30,6 +30,7 @@ Namespace Database.Módulos.Sat.Unidad
 
             Dim MySqlConexión = New MySqlConnection(EstructuraGlobal.MySqlConexión.ToString())
             Dim MySqlComando = New MySqlCommand(Sentencia, MySqlConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
             Dim MySqlLector As MySqlDataReader = Nothing
 
             Try

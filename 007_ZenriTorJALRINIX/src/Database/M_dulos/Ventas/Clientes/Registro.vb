@@ -396,6 +396,7 @@ Namespace Database.Módulos.Ventas.Clientes
 
             Dim MySqlConexión As MySqlConnection = New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlComando As MySqlCommand = New MySqlCommand(Sentencia, MySqlConexión)
+            ZenriTor.Core.Database.Funciones.AgregarValores(MySqlComando, Parámetros)
             Dim MySqlDataReader As MySqlDataReader = Nothing
 
             Try

@@ -21,6 +21,7 @@ Public Class Colección
         Dim Sentencia As String = Registro.GetSentenciaSelect(JALRINIX.Bases.Actividades.Todos, Parámetros)
         Dim ConnectionSQL As New MySql.Data.MySqlClient.MySqlConnection(JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim Comando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, ConnectionSQL)
+        Comando.Parameters.AddWithValue("@SucursalDeTrabajo", JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código)
         Dim Lector As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try

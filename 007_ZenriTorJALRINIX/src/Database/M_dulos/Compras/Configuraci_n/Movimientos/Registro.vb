@@ -84,13 +84,12 @@ Public Class Registro
     'Lectura de datos
     Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Estructura.ListaCampos, Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
 
-        ' Codes above zero, each with the next folio of the working branch and the purchasing
-        ' module (folios). The final text comes from Funciones.GetSentenciaSelect together with
-        ' the optional Parámetros.
+        ' Codes above zero, each with the next folio of the working branch (@SucursalDeTrabajo,
+        ' which the command that runs it carries) and the purchasing module (folios). The final
+        ' text comes from Funciones.GetSentenciaSelect together with the optional Parámetros.
         Return Funciones.GetSentenciaSelect("SELECT " & ListaCampos &
                     " FROM " & TableName &
-                    " LEFT JOIN folios ON fol_suc='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) &
-                    "' AND fol_mod='" & JALRINIX.Módulos.Constantes.MóduloCompras &
+                    " LEFT JOIN folios ON fol_suc=@SucursalDeTrabajo AND fol_mod='" & JALRINIX.Módulos.Constantes.MóduloCompras &
                     "' AND fol_mov=ccm_cod WHERE ccm_cod>0 ", Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
 
     End Function
@@ -136,6 +135,7 @@ Public Class Registro
         Dim Sentencia As String = GetSentenciaSelect(JALRINIX.Bases.Actividades.Todos, Parámetros)
         Dim ConnectionSQL As New MySql.Data.MySqlClient.MySqlConnection(JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
         Dim Comando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, ConnectionSQL)
+        Comando.Parameters.AddWithValue("@SucursalDeTrabajo", JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código)
         Dim Lector As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         Try
