@@ -10,8 +10,6 @@ Namespace Filtros.Compras
             ''' <summary>Separa los estatus marcados: Aceptar divide el Tag de ctrEstatus por ",".</summary>
             Public Const SQLCamposSeparador As String = ","
             Public Const SQLCamposUnion As String = " - "
-            Public Const CampoMostrarSQLAbrir As String = "'"
-            Public Const CampoMostrarSQLCerrar As String = "'"
             Public Const FormatoServidor8 As String = "yyyyMMdd"
             Public Const FormatoServidor6 As String = "yyMMdd"
             Public Shared ReadOnly Property EstatusActivo As String

@@ -270,15 +270,18 @@ Public Class Auxiliar
                         objRetorno.RegistroFinal = ctrDelRegistro.Text & Constantes.SQLCamposUnion & ctrNombreDelRegistro.Text
                     End If
                     '
-                    Parámetros = "(cdoc_pro = " & Constantes.CampoMostrarSQLAbrir & CódigoSql & Constantes.CampoMostrarSQLCerrar
+                    Parámetros = "(cdoc_pro = @Proveedor"
+                    objRetorno.Parámetros.Valores("@Proveedor") = ctrDelRegistro.Text
                     '
                     objRetorno.FechaInicial = ctrDelFecha.Value.ToString(Constantes.FormatoServidor8)
                     objRetorno.FechaFinal = ctrAlFecha.Value.ToString(Constantes.FormatoServidor8)
                     '
+                    objRetorno.Parámetros.Valores("@DelFecha") = Format(ctrDelFecha.Value, "yyyy-MM-dd")
+                    objRetorno.Parámetros.Valores("@AlFecha") = Format(ctrAlFecha.Value, "yyyy-MM-dd")
                     If Parámetros = Constantes.ValorCadenaNula Then
-                        Parámetros = "(DATE(cdoc_fch) BETWEEN " & Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar & " AND " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar
+                        Parámetros = "(DATE(cdoc_fch) BETWEEN @DelFecha AND @AlFecha"
                     Else
-                        Parámetros = Parámetros & " AND DATE(cdoc_fch) BETWEEN " & Constantes.CampoMostrarSQLAbrir & Format(ctrDelFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar & " AND " & Constantes.CampoMostrarSQLAbrir & Format(ctrAlFecha.Value, "yyyy-MM-dd") & Constantes.CampoMostrarSQLCerrar
+                        Parámetros = Parámetros & " AND DATE(cdoc_fch) BETWEEN @DelFecha AND @AlFecha"
                     End If
                     '
                     Dim ParámetrosTemp As String = Constantes.ValorCadenaNula

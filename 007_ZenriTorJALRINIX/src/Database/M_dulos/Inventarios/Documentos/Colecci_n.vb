@@ -16,6 +16,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
       Dim MySqlConnection = New MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
       Dim MySqlCommand = New MySqlCommand(SentenciaSQL, MySqlConnection)
+      MySqlCommand.Parameters.AddWithValue("@SucursalDeTrabajo", ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código)
       Dim MySqlDataReader As MySqlDataReader = Nothing
       Try
         MySqlConnection.Open()

@@ -157,7 +157,8 @@ Namespace Database.Módulos.Inventarios.Documentos
     End Sub
 
     ''' <summary>
-    ''' Reads the working branch's rows of invdoc, with their movement type from invcfgmov, its
+    ''' Reads the working branch's rows of invdoc (@SucursalDeTrabajo, which the command that
+    ''' runs it carries), with their movement type from invcfgmov, its
     ''' branch (gensuc) and the type's next folio (folios), which the readers need.
     ''' A custom ListaCampos must still supply every column that FillRecordFromDataReader reads,
     ''' because the reader throws on a missing column.
@@ -167,7 +168,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
       Return Core.Database.Funciones.GetSentenciaSelect(" SELECT " + ListaCampos + ",gensuc.*,invcfgmov.*,fol_sig" _
                                   + " FROM invdoc JOIN invcfgmov ON idoc_tip = icm_cod JOIN gensuc ON gsuc_cod = idoc_suc LEFT JOIN folios ON fol_suc = idoc_suc AND fol_mod = """ + Constantes.MóduloInventarios + """ AND fol_mov = idoc_tip " _
-                                  + " WHERE idoc_suc = """ + MySqlHelper.EscapeString(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código) + """", Parámetros, ServidoresEnum.MySql, True)
+                                  + " WHERE idoc_suc = @SucursalDeTrabajo", Parámetros, ServidoresEnum.MySql, True)
 
     End Function
 
@@ -272,6 +273,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
       Dim MySqlConexión As New MySqlConnection(VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
       Dim MySqlComando As New MySqlCommand(MySqlSentencia, MySqlConexión)
+      MySqlComando.Parameters.AddWithValue("@SucursalDeTrabajo", VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código)
 
       Dim MySqlDataReader As MySqlDataReader = Nothing
 
