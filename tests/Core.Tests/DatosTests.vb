@@ -26,10 +26,10 @@ Public Class DatosTests
     <Fact>
     Public Sub Consulta_ConParámetrosOrdenaYPagina()
         Dim Conexión = MySqlConexión.GetConexión(Base.CadenaBase)
-        Dim Sentencia = Funciones.GetSentenciaSelect("SELECT cli_cod, cli_nom FROM clientes",
-            New Parámetros With {.Where = "cli_sal > 0", .OrderBy = "cli_nom DESC", .NúmeroRegistros = 2, .Desplazamiento = 1},
-            ServidoresEnum.MySql, True)
-        Dim Tabla = Funciones.EjecutarConsulta(Conexión, Sentencia)
+        Dim Opciones As New Parámetros With {.Where = "cli_sal > @Saldo", .Valores = New Dictionary(Of String, Object) From {{"@Saldo", 0}},
+                                             .OrderBy = "cli_nom DESC", .NúmeroRegistros = 2, .Desplazamiento = 1}
+        Dim Sentencia = Funciones.GetSentenciaSelect("SELECT cli_cod, cli_nom FROM clientes", Opciones, ServidoresEnum.MySql, True)
+        Dim Tabla = Funciones.EjecutarConsulta(Conexión, Sentencia, , Opciones)
         Assert.Equal(New String() {"C", "B"}, Tabla.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("cli_nom"))).ToArray)
     End Sub
 
