@@ -1,39 +1,118 @@
-' Stand-in for the OLE DB provider of Excel workbooks (Microsoft.ACE.OLEDB.12.0) that 007's Herramientas/Interfaz reads its
-' edited workbooks with through System.Data.OleDb on Windows. Mono has no OLE DB: its OleDbConnection throws "OleDb is not
-' implemented", even from the finalizer of a connection never opened, which ends the process. The types carry the names the
-' calls write (OleDb.OleDbConnection, OleDb.OleDbDataAdapter inside namespace ZenriTor.JALRINIX.Formularios.Herramientas bind
-' here before System.Data.OleDb), with the members the calls use: the connection string's Data Source, the query
-' "SELECT * FROM [Hoja$]" and Fill(DataSet, tabla), read as the provider reads with HDR=YES;IMEX=1: the sheet's first row gives
-' the column names and every other row a row of texts (a blank cell is DBNull).
+' Stand-in for the OLE DB providers of Access files (Microsoft.Jet.OLEDB.4.0, Microsoft.ACE.OLEDB.12.0) and of Excel
+' workbooks (ACE with Extended Properties 'Excel 12.0...'), reached through System.Data.OleDb on Windows. Mono has no OLE DB:
+' its OleDbConnection throws "OleDb is not implemented", even from the finalizer of a connection never opened, which ends the
+' process. The types carry the names the calls write: module ZenriTor.OleDb, so OleDb.OleDbConnection and the bare
+' OleDbConnection/OleDbCommand inside namespaces under ZenriTor bind here before System.Data.OleDb; with the members the
+' calls use. An Access file (the company list of 008 and 007) is an SQLite database handed on to the engine Mono ships
+' (Mono.Data.Sqlite over the system's libsqlite3); of Jet's dialect only SELECT @@IDENTITY needs mapping, to
+' last_insert_rowid(). A workbook is read from the .xlsx itself by the query "SELECT * FROM [Hoja$]" and Fill(DataSet, tabla),
+' as the provider reads with HDR=YES;IMEX=1: the sheet's first row gives the column names and every other row a row of
+' texts (a blank cell is DBNull).
 Imports System.Data
+Imports System.Data.Common
 Imports System.Text.RegularExpressions
 Imports DocumentFormat.OpenXml.Packaging
 Imports DocumentFormat.OpenXml.Spreadsheet
+Imports Mono.Data.Sqlite
 
-Namespace ZenriTor.JALRINIX.Formularios.Herramientas.OleDb
+Namespace ZenriTor
+
+Public Module OleDb
 
     Public Class OleDbConnection
         Implements IDisposable
 
-        ''' <summary>The workbook's path (the connection string's Data Source).</summary>
+        ''' <summary>The file's path (the connection string's Data Source).</summary>
         Public ReadOnly Property DataSource As String = ""
 
+        ''' <summary>The engine's connection to an Access file; Nothing for a workbook, which Fill reads itself.</summary>
+        Friend ReadOnly Motor As SqliteConnection
+
         Public Sub New(connectionString As String)
+            Dim Contraseña As String = ""
+            Dim Libro As Boolean = False
             For Each Parte As String In connectionString.Split(";"c)
                 Dim Igual As Integer = Parte.IndexOf("="c)
-                If Igual > 0 AndAlso Parte.Substring(0, Igual).Trim().Equals("Data Source", StringComparison.OrdinalIgnoreCase) Then
-                    DataSource = Parte.Substring(Igual + 1).Trim()
+                If Igual > 0 Then
+                    Dim Valor As String = Parte.Substring(Igual + 1).Trim()
+                    Select Case Parte.Substring(0, Igual).Trim().ToLowerInvariant()
+                        Case "data source" : DataSource = Valor
+                        Case "jet oledb:database password" : Contraseña = Valor
+                        Case "extended properties" : Libro = Valor.TrimStart("'"c, """"c).StartsWith("Excel", StringComparison.OrdinalIgnoreCase)
+                    End Select
                 End If
             Next
+            ' The engine opens the path itself, so the Windows separators the callers write become this system's.
+            If Not Libro Then Motor = New SqliteConnection("Data Source=" & DataSource.Replace("\"c, IO.Path.DirectorySeparatorChar) & ";FailIfMissing=True" & If(Contraseña = "", "", ";Password=" & Contraseña))
         End Sub
 
-        ''' <summary>The workbook is opened only while a Fill reads it: nothing stays open.</summary>
+        Public ReadOnly Property State As ConnectionState
+            Get
+                Return If(Motor Is Nothing, ConnectionState.Closed, Motor.State)
+            End Get
+        End Property
+
+        Public Sub Open()
+            If Motor IsNot Nothing Then Motor.Open()
+        End Sub
+
         Public Sub Close()
+            If Motor IsNot Nothing Then Motor.Close()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
         End Sub
+
+    End Class
+
+    ''' <summary>A statement on an Access file, run by the engine on the connection's file.</summary>
+    Public Class OleDbCommand
+
+        Private ReadOnly Comando As SqliteCommand
+
+        Public ReadOnly Property Parameters As OleDbParameterCollection
+
+        Public Sub New(cmdText As String, connection As OleDbConnection)
+            Comando = New SqliteCommand(connection.Motor)
+            Parameters = New OleDbParameterCollection(Comando.Parameters)
+            CommandText = cmdText
+        End Sub
+
+        Public Property CommandText As String
+            Get
+                Return Comando.CommandText
+            End Get
+            Set(value As String)
+                Comando.CommandText = Regex.Replace(value, "@@IDENTITY", "last_insert_rowid()", RegexOptions.IgnoreCase)
+            End Set
+        End Property
+
+        Public Function ExecuteReader(behavior As CommandBehavior) As DbDataReader
+            Return Comando.ExecuteReader(behavior)
+        End Function
+
+        Public Function ExecuteNonQuery() As Integer
+            Return Comando.ExecuteNonQuery()
+        End Function
+
+        Public Function ExecuteScalar() As Object
+            Return Comando.ExecuteScalar()
+        End Function
+
+    End Class
+
+    Public Class OleDbParameterCollection
+
+        Private ReadOnly Lista As SqliteParameterCollection
+
+        Friend Sub New(lista As SqliteParameterCollection)
+            Me.Lista = lista
+        End Sub
+
+        Public Function AddWithValue(parameterName As String, value As Object) As DbParameter
+            Return Lista.AddWithValue(parameterName, value)
+        End Function
 
     End Class
 
@@ -117,5 +196,7 @@ Namespace ZenriTor.JALRINIX.Formularios.Herramientas.OleDb
         End Function
 
     End Class
+
+End Module
 
 End Namespace

@@ -204,10 +204,10 @@ Partial Public Class Principal
                         ' directory, not _DirectorioActual. HDR=Yes takes column names such as
                         ' EmpleadoRFC from the first row. IMEX=1 reads mixed columns as text.
                         Dim ConnectionString As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & ArchivoPrestadores & ";Extended Properties='Excel 12.0;HDR=Yes;IMEX=1'"
-                        Dim Connection As New System.Data.OleDb.OleDbConnection(ConnectionString)
+                        Dim Connection As New OleDb.OleDbConnection(ConnectionString)
 
                         Try
-                            Dim Adapter As New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM [Hoja1$];", Connection)
+                            Dim Adapter As New OleDb.OleDbDataAdapter("SELECT * FROM [Hoja1$];", Connection)
                             Dim DataSet As New System.Data.DataSet
 
                             Adapter.Fill(DataSet, "[Hoja1$]")
