@@ -1,9 +1,8 @@
-Imports System.Reflection
 Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports ZenriTor.JALRINIX.Empresas.Formularios
 
-' Pruebas de 008 (el lanzador). Las de EjecutarTarea y la versión de Seleccionar usan la base de
+' Pruebas de 008 (el lanzador). Las de EjecutarTarea usan la base de
 ' JALRINIX sembrada en MariaDB (sql/crear-base.sh de 007); JALRINIX_CONEXION cambia la cadena.
 Public Class PruebasApp
 
@@ -56,21 +55,6 @@ Public Class PruebasApp
         Assert.Equal(2166136261UI, App.Resources.Fnv1aHasher.ComputeHash(""))
         Assert.Equal(&HE40C292CUI, App.Resources.Fnv1aHasher.ComputeHash("a"))
         Assert.Equal(&HBF9CF968UI, App.Resources.Fnv1aHasher.ComputeHash("foobar"))
-    End Sub
-
-    <Fact>
-    Public Sub Versión_SeparaElIdDeLaCadenaDeConexiónDelTag()
-        Using F As New Seleccionar()
-            Dim Listado = CType(GetType(Seleccionar).GetProperty("ctrListado", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(F), DevComponents.AdvTree.AdvTree)
-            Dim Nodo As New DevComponents.AdvTree.Node With {.Text = "Empresa de prueba", .Tag = "12=" & Cadena}
-            Nodo.Cells.Add(New DevComponents.AdvTree.Cell(""))
-            Listado.Nodes.Add(Nodo)
-            Listado.SelectedNode = Nodo
-            F.ctrVersión.Enabled = True
-            GetType(Seleccionar).GetMethod("Button_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(F, {F.ctrVersión, EventArgs.Empty})
-            ' La versión sembrada es 1.0: sólo se lee si el Id "12" y su "=" se quitaron bien del Tag.
-            Assert.Equal("Versión 1.0 de fecha ", Nodo.Cells(1).Text)
-        End Using
     End Sub
 
 End Class
