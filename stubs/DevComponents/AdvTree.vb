@@ -423,8 +423,10 @@ Namespace DevComponents.AdvTree
             Me.New()
             Me.Text = Text
         End Sub
+        ''' <summary>A node with its text and its style (the node's Style, also its first cell's).</summary>
         Public Sub New(Text As String, Style As ElementStyle)
             Me.New(Text)
+            Me.Style = Style
             _Cells(0).StyleNormal = Style
         End Sub
         Public Sub New(Text As String, Style As ElementStyle, Optional Extra As Object = Nothing)

@@ -204,24 +204,27 @@ Public Class AF02Tests
     End Sub
 
     <Fact>
-    Public Sub LoDelPrestadorDeServiciosSeRestaDeLoPropio()
+    Public Sub LosPrestadoresDeServiciosSeLeenDePrestadoresXlsxYSeRestanDeLoPropio()
+        ' Prestadores.xlsx, en la carpeta de trabajo del programa: un renglón de Bruno (empleado cargado) y otro de un RFC
+        ' que no está en la nómina.
+        Dim Anterior = Environment.CurrentDirectory
+        Dim Trabajo = Copia()
+        File.Copy(Path.Combine(Carpeta, "Prestadores", "Prestadores.xlsx"), Path.Combine(Trabajo, "Prestadores.xlsx"))
+        Environment.CurrentDirectory = Trabajo
         Dim f = AbrirPrincipal()
         Dim Directorio = Copia("Enero")
         Try
-            Ejecutar(f, Clases.BackgroundWorker.OperacionesEnum.CargandoInformación, Directorio)
-            ' Un renglón de cliente bajo Bruno, como lo agrega la hoja Prestadores.xlsx.
-            Dim Estilo = EstructuraGlobal.AdvTreeEstilos.AlineaciónNormalIzquierda
-            Dim Cliente As New Node("CLI010101AA1", Estilo)
-            For Each Texto In {"CLIENTE DE SERVICIOS", FormatNumber(5000), FormatNumber(0), FormatNumber(5000), "CUCCLIENTE"}
-                Cliente.Cells.Add(New Cell(Texto, Estilo))
-            Next
-            Fila(f, "DIRB900720KX3").Nodes.Add(Cliente)
-            GetType(Principal).GetMethod("ActualizaTotales", Instancia).Invoke(f, Nothing)
+            Assert.True(Ejecutar(f, Clases.BackgroundWorker.OperacionesEnum.CargandoInformación, Directorio).OperaciónCorrecta)
+            Dim Cliente = Fila(f, "DIRB900720KX3").Nodes.Cast(Of Node).Single()
+            Assert.Equal({"CLI010101AA1", "CLIENTE DE SERVICIOS", "CUCCLIENTE"}, {Cliente.Cells(0).Text, Cliente.Cells(1).Text, Cliente.Cells(5).Text})
+            Assert.Equal(5000.0, CDbl(Cliente.Cells(2).Text))
+            Assert.Equal(1, f.ctrCaptureGrid.Nodes.Cast(Of Node).Sum(Function(n) n.Nodes.Count))
             Assert.Equal(32600.0, f.ctrPercepcionesPropios.Value)
             Assert.Equal(32600.0, f.ctrGravadasPropios.Value)
             Assert.Equal(5000.0, f.ctrPercepcionesPS.Value)
             Assert.Equal(5000.0, f.ctrGravadasPS.Value)
             Assert.Equal(37600.0, f.ctrPercepciones.Value)
+            Assert.False(f.ctrEtiquetaError.Visible)
 
             f.ctrCUC.Text = "CUC0000001"
             Ejecutar(f, Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación, Directorio)
@@ -229,9 +232,11 @@ Public Class AF02Tests
             Assert.Contains("CUC0000001|CPE010101AB1|COMERCIAL DEL PACIFICO DE PRUEBA|DIRB900720KX3|BRUNO DIAZ RUIZ|8000.00|0.00|8000.00|S", Principales)
             Dim Prestadores = File.ReadAllLines(Path.Combine(Directorio, "PS_CPE010101AB1-AF02-202401-0.txt"))
             Assert.Equal(2, Prestadores.Length)
+            Assert.EndsWith("|202401", Prestadores(0))
             Assert.Equal("CUCCLIENTE|CLI010101AA1|CLIENTE DE SERVICIOS|DIRB900720KX3|BRUNO DIAZ RUIZ|5000.00|0.00|5000.00|S", Prestadores(1))
         Finally
             Cerrar(f)
+            Environment.CurrentDirectory = Anterior
         End Try
     End Sub
 
