@@ -132,7 +132,6 @@ Namespace Formularios
         Friend WithEvents btnMenúAcerca As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents btnMenúContextual As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents svcTrabajos As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
-        Friend WithEvents btnInfoAcceso As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents btnMenúHoy As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents baseDatos As ZenriTor.Core.Forms.Controles.Dashboard
 

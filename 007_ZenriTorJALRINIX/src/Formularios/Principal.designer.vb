@@ -139,7 +139,7 @@ Partial Class Principal
         Me.ctrMenúContextual = New DevComponents.DotNetBar.ContextMenuBar()
         Me.btnMenúContextual = New DevComponents.DotNetBar.ButtonItem()
         Me.svcTrabajos = New ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker(Me.components)
-        Me.btnInfoAcceso = New DevComponents.DotNetBar.ButtonItem()
+        Me.ctrInformationItemSucursal = New DevComponents.DotNetBar.ButtonItem()
         Me.btnMenúHoy = New DevComponents.DotNetBar.ButtonItem()
         Me.baseDatos = New ZenriTor.Core.Forms.Controles.Dashboard()
         CType(Me.ctrStatusBar, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -220,7 +220,7 @@ Partial Class Principal
         '
         Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationBar, Estilos.InformationBar)
         Me.ctrInformationBar.Font = New System.Drawing.Font(My.Resources.Tipografía.Principal, 14.25!)
-        Me.ctrInformationBar.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.btnInfoAcceso})
+        Me.ctrInformationBar.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.ctrInformationItemSucursal})
         Me.ctrInformationBar.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.ctrInformationBar.Size = New System.Drawing.Size(1161, 40)
         '
@@ -1691,17 +1691,17 @@ Partial Class Principal
         Me.ctrEstiloProvider.SetEstilo(Me.svcTrabajos, Nothing)
         Me.svcTrabajos.UsarMismoProceso = True
         '
-        'btnInfoAcceso
+        'ctrInformationItemSucursal
         '
-        Me.btnInfoAcceso.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
-        Me.ctrEstiloProvider.SetEstilo(Me.btnInfoAcceso, Estilos.Menú)
-        Me.btnInfoAcceso.ItemAlignment = DevComponents.DotNetBar.eItemAlignment.Far
-        Me.btnInfoAcceso.Name = "btnInfoAcceso"
-        Me.btnInfoAcceso.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F4)
-        Me.btnInfoAcceso.ShowSubItems = False
-        Me.btnInfoAcceso.Symbol = ""
-        Me.btnInfoAcceso.SymbolSize = 22.0!
-        Me.btnInfoAcceso.Text = "Información de acceso"
+        Me.ctrInformationItemSucursal.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText
+        Me.ctrEstiloProvider.SetEstilo(Me.ctrInformationItemSucursal, Estilos.Menú)
+        Me.ctrInformationItemSucursal.ItemAlignment = DevComponents.DotNetBar.eItemAlignment.Far
+        Me.ctrInformationItemSucursal.Name = "ctrInformationItemSucursal"
+        Me.ctrInformationItemSucursal.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F4)
+        Me.ctrInformationItemSucursal.ShowSubItems = False
+        Me.ctrInformationItemSucursal.Symbol = ""
+        Me.ctrInformationItemSucursal.SymbolSize = 22.0!
+        Me.ctrInformationItemSucursal.Text = "Información de acceso"
         '
         'btnMenúHoy
         '
