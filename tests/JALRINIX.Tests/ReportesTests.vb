@@ -258,7 +258,8 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>
-    ''' Un reporte nuevo de Punto de venta (la acción Nuevo de la lista: CrearReporte → REPCONFIG → Diseñador),
+    ''' Un reporte nuevo de Punto de venta (F2 Agregar de su lista, PVTAREP: CrearReporte → REPCONFIG, que no acepta el
+    ''' nombre "N/A", → Diseñador),
     ''' con su SQL escrito en la captura de SQL personalizado (NPSQLPERSONALIADO, que abre el asistente), se
     ''' guarda; la lista de la sección (PVTAREP) lo muestra; al generarlo, el filtro de SQL personalizado
     ''' (REPFILTRO, tipo 99) pide el rango de fechas y el visor muestra sólo los renglones del rango.
@@ -267,16 +268,18 @@ Public Class ReportesTests
     Public Sub ReporteConSuSqlSeAgregaSeEligeSeFiltraPorFechasYSeMuestra()
         EstadoDelArranque()
         Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
-        Valor("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7REP',1,'2024-05-05 10:00:00','ENTRADA 2024',100),('01','T7REP',1,@p0,'ENTRADA RECIENTE',50)", Date.Now.AddDays(-10))
+        Valor("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7REP',1,'2024-05-05 10:00:00','ENTRADA 2024',100),('01','T7REP',1,'2024-12-31 18:00:00','ENTRADA DEL ULTIMO DIA',70),('01','T7REP',1,@p0,'ENTRADA RECIENTE',50)", Date.Now.AddDays(-10))
         Dim Sql = "SELECT pvefe_com AS Comentario, pvefe_tot AS Total FROM pvtaefe WHERE pvefe_caj='T7REP' AND pvefe_fch BETWEEN '{FECHA_INICIAL}' AND '{FECHA_FINAL}' ORDER BY pvefe_fch"
-        Dim Avisos As New List(Of String), OperacionesDelAsistente As Integer = -1, Vistos As New List(Of List(Of String))
+        Dim Avisos As New List(Of String), OperacionesDelAsistente As Integer = -1, Vistos As New List(Of List(Of String)), RechazaNA As Boolean = False
         Dim Pasos As New Dictionary(Of Type, Action(Of Form)) From {
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Configurar), Sub(V)
                 Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
-                CType(Control(V, "ctrNombre"), Control).Text = "PRUEBAREP007P"
                 CType(Control(V, "ctrDescripción"), Control).Text = "Entradas de efectivo"
                 Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
                 Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "PERSONALIZABLE")
+                CType(Control(V, "ctrNombre"), Control).Text = "N/A"
+                RechazaNA = Not CType(Control(V, "ctrGuardar"), Control).Enabled
+                CType(Control(V, "ctrNombre"), Control).Text = "PRUEBAREP007P"
                 CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                 Esperar(Function() Not V.Visible)
             End Sub},
@@ -303,33 +306,26 @@ Public Class ReportesTests
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Visualizador), Sub(V) Vistos.Add(RenglonesDelVisor(V))}}
 
-        Dim Nuevo As Comunes.Reportes.Registro = Nothing
-        ConVentanas(Sub() Nuevo = Global.ZenriTor.JALRINIX.Módulos.Reportes.CrearReporte(Constantes.MóduloPuntoDeVenta), Avisos, Pasos)
-        Assert.True(OperacionesDelAsistente > 0, String.Join(vbLf, Avisos))
-        Assert.NotNull(Nuevo)
-        Assert.Equal(Sql, Valor("SELECT rep_sql_per FROM reportes WHERE rep_nom='PRUEBAREP007P' AND rep_tip=99 AND rep_mod=@p0", Constantes.MóduloPuntoDeVenta))
-
-        ' Elegido en la lista de su sección y generado.
+        ' Agregado (F2) y luego elegido en la lista de su sección y generado.
         Dim EnLista As New List(Of String)
         Pasos(GetType(Global.ZenriTor.JALRINIX.Formularios.Reportes.Seleccionar)) = Sub(V)
             Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
-            Esperar(Function() Listado.Nodes.Count > 0)
+            Dim Agregar = CType(Campo(V, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem)
+            Esperar(Function() Agregar.Enabled)
+            Agregar.PerformClick()
             EnLista.AddRange(Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(n) n.Text))
-            ' Elegido y generado desde la lista: ésta pasa su HelpId (m117, nombre oculto) como sentencia, así que no
-            ' abre el filtro y el SQL personalizado corre con el rango por omisión (los últimos 12 meses).
             Listado.SelectedNode = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "PRUEBAREP007P")
             CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
             Esperar(Function() Vistos.Count > 0)
         End Sub
         ConVentanas(Sub() Aplicaciones.EjecutaAplicación("PVTAREP"), Avisos, Pasos)
-        Assert.True(EnLista.Contains("PRUEBAREP007P"), String.Join(vbLf, Avisos) & vbLf & String.Join(",", EnLista))
-        Assert.Equal({"ENTRADA RECIENTE"}, Vistos.Single().ToArray)
-        Vistos.Clear()
-
-        ConVentanas(Sub() Global.ZenriTor.JALRINIX.Módulos.Reportes.IniciaReporte(Nuevo.Código), Avisos, Pasos)
-        Assert.Equal({"ENTRADA 2024"}, Vistos.Single().ToArray)
-        Assert.Empty(Avisos)
         Valor("DELETE FROM pvtaefe WHERE pvefe_caj='T7REP'")
+        Assert.True(OperacionesDelAsistente > 0, String.Join(vbLf, Avisos))
+        Assert.True(RechazaNA)
+        Assert.Equal(Sql, Valor("SELECT rep_sql_per FROM reportes WHERE rep_nom='PRUEBAREP007P' AND rep_tip=99 AND rep_mod=@p0", Constantes.MóduloPuntoDeVenta))
+        Assert.True(EnLista.Contains("PRUEBAREP007P"), String.Join(vbLf, Avisos) & vbLf & String.Join(",", EnLista))
+        Assert.Equal({"ENTRADA 2024", "ENTRADA DEL ULTIMO DIA"}, Vistos.Single().ToArray)
+        Assert.Empty(Avisos)
     End Sub
 
     ''' <summary>
@@ -385,16 +381,16 @@ Public Class ReportesTests
     ' --- Reportes (second wave): la consulta, del configurador a Excel ---
 
     ''' <summary>
-    ''' Una consulta de movimientos de Compras se configura (CrearConsulta: CONCONFIG, y el diseñador, donde se elige
-    ''' su columna), se abre desde la lista de su sección (COMCON), su filtro (CONFILTRO: rango de fechas) da los
-    ''' renglones de la grilla y la exportación escribe un libro con esos renglones.
+    ''' Una consulta de movimientos de Compras se agrega desde la lista de su sección (COMCON, F2 Agregar: CONCONFIG, y
+    ''' el diseñador, donde se elige su columna), se abre desde esa lista, su filtro (CONFILTRO: rango de fechas) da los
+    ''' renglones de la grilla (todos en una página) y la exportación escribe un libro con esos renglones.
     ''' </summary>
     <Fact>
     Public Sub ConsultaSeConfiguraSeFiltraPorFechasYSeExportaAExcel()
         EstadoDelArranque()
         Valor("DELETE FROM comdoc WHERE cdoc_pro='C7CON'; DELETE FROM compro WHERE cpro_cod='C7CON'")
         Valor("INSERT INTO compro (cpro_cod,cpro_nom_fis) VALUES ('C7CON','PROVEEDOR DE LA CONSULTA');" &
-              "INSERT INTO comdoc (cdoc_suc,cdoc_tip,cdoc_fol,cdoc_pro,cdoc_fch,cdoc_sta) VALUES ('01',2,'C7CON1','C7CON','2024-05-05','A'),('01',2,'C7CON2','C7CON','2025-01-02','A')")
+              "INSERT INTO comdoc (cdoc_suc,cdoc_tip,cdoc_fol,cdoc_pro,cdoc_fch,cdoc_sta) VALUES ('01',2,'C7CON1','C7CON','2024-05-05','A'),('01',2,'C7CON3','C7CON','2024-06-06','A'),('01',2,'C7CON2','C7CON','2025-01-02','A')")
         Dim Libro = IO.Path.Combine(IO.Path.GetTempPath(), "Excel.Application.xlsx") ' ExportarExcel: hoja "Excel.Application", a la carpeta temporal
         IO.File.Delete(Libro)
         Dim Avisos As New List(Of String), EnGrilla As New List(Of String), Títulos As New List(Of String), Filtros As Integer = 0
@@ -419,7 +415,9 @@ Public Class ReportesTests
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Seleccionar), Sub(V)
                 Dim Listado = CType(Control(V, "ctrListado"), DevComponents.AdvTree.AdvTree)
-                Esperar(Function() Listado.Nodes.Count > 0)
+                Dim Agregar = CType(Campo(V, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem)
+                Esperar(Function() Agregar.Enabled)
+                Agregar.PerformClick()
                 Listado.SelectedNode = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(n) n.Text = "PRUEBACON007M")
                 CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                 Esperar(Function() IO.File.Exists(Libro) AndAlso Filtros > 1)
@@ -444,17 +442,12 @@ Public Class ReportesTests
             End Sub},
             {GetType(Global.ZenriTor.JALRINIX.Formularios.Utilerías.ExportarExcel), Sub(V) Esperar(Function() Not V.Visible)}}
 
-        Dim Nueva As Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro = Nothing
-        ConVentanas(Sub() Nueva = Global.ZenriTor.JALRINIX.Módulos.Consultas.CrearConsulta(Constantes.MóduloCompras), Avisos, Pasos)
-        Assert.NotNull(Nueva)
-        Assert.Contains("Documento_Folio", CStr(Valor("SELECT con_con FROM consultas WHERE con_nom='PRUEBACON007M' AND con_mod=@p0", Constantes.MóduloCompras)))
-
         ConVentanas(Sub() Aplicaciones.EjecutaAplicación("COMCON"), Avisos, Pasos)
         Valor("DELETE FROM comdoc WHERE cdoc_pro='C7CON'; DELETE FROM compro WHERE cpro_cod='C7CON'")
         Assert.True(Avisos.Count = 0, String.Join(vbLf, Avisos))
+        Assert.Contains("Documento_Folio", CStr(Valor("SELECT con_con FROM consultas WHERE con_nom='PRUEBACON007M' AND con_mod=@p0", Constantes.MóduloCompras)))
         Assert.Equal({"Documento_Folio"}, Títulos.ToArray)
-        Assert.Contains("C7CON1", EnGrilla)
-        Assert.DoesNotContain("C7CON2", EnGrilla)
+        Assert.Equal({"C7CON1", "C7CON3"}, EnGrilla.Where(Function(f) f.StartsWith("C7CON")).ToArray)
         Using Archivo = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(Libro, False)
             Dim Renglones = Archivo.WorkbookPart.WorksheetParts.First.Worksheet.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Row).
                 Select(Function(r) r.Descendants(Of DocumentFormat.OpenXml.Spreadsheet.Text).First.Text).ToList

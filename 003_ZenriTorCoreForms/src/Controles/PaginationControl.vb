@@ -118,6 +118,7 @@ Public Class PaginationControl
                 ' Page 0 is used only while there are no records. Any nonzero total restarts at
                 ' page 1.
                 _PáginaActual = 1
+                If ctrRegistrosPorPágina.SelectedItem IsNot Nothing AndAlso ctrRegistrosPorPágina.SelectedItem.ToString.ToUpper = "TODOS" Then _RegistrosPorPágina = _TotalRegistros
                 _TotalPáginas = Math.Ceiling(_TotalRegistros / _RegistrosPorPágina)
             End If
 

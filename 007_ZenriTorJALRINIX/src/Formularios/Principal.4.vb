@@ -197,9 +197,9 @@ Namespace Formularios
         Private Sub LlenaConjuntoDashboard()
 
             ' Each permission is a substring test on the TOOLDASH action parameters.
-            Dim SinPermisoAgregar As Boolean = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroAgregar)
-            Dim SinPermisoEditar As Boolean = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroEditar)
-            Dim SinPermisoEliminar As Boolean = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroEliminar)
+            Dim SinPermisoAgregar As Boolean = VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroAgregar)
+            Dim SinPermisoEditar As Boolean = VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroEditar)
+            Dim SinPermisoEliminar As Boolean = VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(AplicacionesEnum.TOOLDASH.ToString).Contains(Constantes.ParámetroEliminar)
 
             ctrDashboards.Refresh()
             ctrDashboards.ClearItems()

@@ -11,11 +11,13 @@ Namespace Módulos
             Public Const PrefijoWhere As String = Core.Database.Constantes.SufijoParámetrosWhere
             ''' <summary>Rutina especial no dada.</summary>
             Public Const m18 As String = ""
+            ''' <summary>Panel del área de trabajo de Principal y, dentro de él, el de tableros (TOOLDASH los muestra u oculta).</summary>
+            Public Const m As String = "ctrPanelWorkArea"
+            Public Const t2 As String = "baseDatos"
+            ''' <summary>HelpId de las listas de reportes, que lo usan como grupo de sus botones y como sentencia del filtro: ninguno.</summary>
+            Public Const m117 As String = ""
             ' Nombres que no dicen su texto: cada uno devuelve su propio nombre.
-            Public Const m As String = "m"
-            Public Const t2 As String = "t2"
             Public Const m116 As String = "m116"
-            Public Const m117 As String = "m117"
             Public Const m57 As String = "m57"
             Public Const m70 As String = "m70"
             Public Const m85 As String = "m85"

@@ -339,7 +339,7 @@ Public Class SQLPersonalizado
                 ' Filter text is copied even for hidden filters.
                 With objRetorno
                     .FechaInicial = ctrDelFecha.Value.ToString(Padrones_Genéricos.UI.Fecha_SQL)
-                    .FechaFinal = ctrAlFecha.Value.ToString(Padrones_Genéricos.UI.Fecha_SQL)
+                    .FechaFinal = ctrAlFecha.Value.ToString(Padrones_Genéricos.UI.Fecha_SQL) & " 23:59:59" ' hasta el final del día
                     .FiltroSucursal = CType(ctrFiltroSucursal.RegistroControl, TextBox).Text
                     .FiltroCliente = CType(ctrFiltroCliente.RegistroControl, TextBox).Text
                     .FiltroVendedor = CType(ctrFiltroVendedor.RegistroControl, TextBox).Text

@@ -104,11 +104,10 @@ Public Class Seleccionar
         ControlesABloquear.Add(ctrButtonsBar)
 
         ' Asignamos el agrupador de botones para las acciones de la barra de botones
-        ctrToolItemNew.OptionGroup = Me.Name
-        ' Sharing one option group makes New, Edit and Delete a set in which at most one item is
-        ' checked; all three start unchecked.
-        ctrToolItemEdit.OptionGroup = Me.Name
-        ctrToolItemDelete.OptionGroup = Me.Name
+        ' Sin grupo: cada botón es un botón simple que la plantilla anuncia por ToolBarItemActionChange.
+        ctrToolItemNew.OptionGroup = String.Empty
+        ctrToolItemEdit.OptionGroup = String.Empty
+        ctrToolItemDelete.OptionGroup = String.Empty
 
         ' Desactivamos los botones para las acciones de la barra de botones
         ctrToolItemNew.Checked = False

@@ -313,7 +313,7 @@ Partial Class Visualizador
         Me.ctrPaginationControl.Margin = New System.Windows.Forms.Padding(3, 4, 3, 4)
         Me.ctrPaginationControl.Name = "ctrPaginationControl"
         Me.ctrPaginationControl.PaginationVisible = True
-        Me.ctrPaginationControl.RangoRegistros = "LIMIT  500"
+        Me.ctrPaginationControl.RangoRegistros = "500"
         Me.ctrPaginationControl.Size = New System.Drawing.Size(614, 29)
         Me.ctrPaginationControl.TabIndex = 1
         Me.ctrPaginationControl.TotalRegistros = 0

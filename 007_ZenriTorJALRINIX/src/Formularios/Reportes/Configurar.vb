@@ -310,7 +310,7 @@ Public Class Configurar
 
     Private Sub Control_ValueChanged(sender As Object, e As EventArgs) Handles ctrNombre.TextChanged, ctrTipo.SelectedIndexChanged, _
                                                                                ctrDescripción.TextChanged
-        If Not sender.ReadOnly Then
+        If sender.ReadOnly Then
             Exit Sub
         End If
 
