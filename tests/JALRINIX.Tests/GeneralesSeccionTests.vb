@@ -27,7 +27,7 @@ Public Class GeneralesSeccionTests
     ''' <summary>
     ''' Abre la entrada del menú (modal): cuando aparece la pantalla de tipo T, un temporizador del mismo
     ''' hilo se detiene y hace lo que haría el usuario; si la pantalla sigue abierta después, se cierra
-    ''' (los avisos que queden se cierran también). Devuelve lo que devolvió la pantalla (DialogResult).
+    ''' (los avisos que queden se cierran también) salvo que ya tenga su resultado. Devuelve lo que devolvió la pantalla (DialogResult).
     ''' </summary>
     Private Shared Function Abrir(Of T As Form)(Clave As String, Usuario As Action(Of T), Optional Acción As ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum = 0) As DialogResult
         Dim Resultado As DialogResult = DialogResult.None
@@ -43,7 +43,7 @@ Public Class GeneralesSeccionTests
                                        Catch ex As Exception
                                            Falla = ex
                                        End Try
-                                       If Not Pantalla.IsDisposed AndAlso Pantalla.Visible Then
+                                       If Not Pantalla.IsDisposed AndAlso Pantalla.Visible AndAlso Pantalla.DialogResult = DialogResult.None Then
                                            For Each Aviso In Application.OpenForms.Cast(Of Form).Where(Function(F) F.Modal AndAlso F IsNot Pantalla).ToList()
                                                Aviso.Close()
                                            Next
@@ -107,6 +107,10 @@ Public Class GeneralesSeccionTests
                 End Sub)
             Assert.Equal(DialogResult.Yes, Resultado)
             Assert.Equal(Nuevo, CStr(Valor("SELECT gemp_nom_com FROM genemp")))
+            ' La ventana principal (que sigue) muestra la empresa y la sucursal de trabajo.
+            Dim Formas = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+            Dim Título As DevComponents.DotNetBar.BaseItem = Campo(Formas.GetType().GetProperty("Principal").GetValue(Formas), "ctrInformationItemTítulo")
+            Assert.Equal(Nuevo, Título.Text)
         Finally
             Valor("UPDATE genemp SET gemp_nom_com=@p0", Antes)
         End Try
