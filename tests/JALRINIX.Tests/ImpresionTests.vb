@@ -45,20 +45,49 @@ Public Class ImpresionTests
         End Using
     End Function
 
+    ''' <summary>
+    ''' El puerto del servidor de comandas se graba desde la pantalla de parámetros (RESCFGPAR, como la abre el menú, con
+    ''' la empresa de trabajo de un acceso anterior); en el acceso siguiente (Principal → Seguridad) el servidor arranca
+    ''' en ese puerto y contesta a un cliente.
+    ''' </summary>
     <Fact>
-    Public Sub ElServidorDeComandasComoLoIniciaPrincipalContestaLasPeticionesDeUnCliente()
+    Public Sub ElServidorDeComandasArrancaAlEntrarYContestaLasPeticionesDeUnCliente()
+        ReportesTests.EstadoDelArranque()
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.EsDemostrativo = True}
+        VariablesGlobales.EstructuraGlobal.Licencia.Especiales = Constantes.LicenciaEspeciales_Restaurantes & "," & Constantes.LicenciaEspeciales_Restaurantes_Servidor_Comandas
+        VariablesGlobales.EstructuraGlobal.DirectorioRegEdit = VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo.RFC
+        VariablesGlobales.EstructuraGlobal.Configuración = New ZenriTor.JALRINIX.Database.Módulos.Comunes.Configuración.Registro ' como la deja SeleccionarEmpresa
+        VariablesGlobales.EstructuraGlobal.Configuración.FillRecord(Nothing)
+        Dim Llave = ZenriTor.Core.Aplicación.RegistroWindows.Path & VariablesGlobales.EstructuraGlobal.DirectorioRegEdit
         Dim Puerto = PuertoLibre()
-        ZenriTor.Core.Funciones.Registro.Windows.Grabar(ZenriTor.Core.Aplicación.RegistroWindows.Path & Directorio, ZenriTor.JALRINIX.Database.Módulos.Restaurantes.VariablesLocales.Root.Port, Puerto)
+        Dim Avisos As New List(Of String)
+        ReportesTests.ConVentanas(Sub() Aplicaciones.EjecutaAplicación("RESCFGPAR"), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(ZenriTor.JALRINIX.Formularios.Restaurantes.Configuración.Parámetros), Sub(V)
+                Dim Campo = DirectCast(V.Controls.Find("ctrPuertoServidor", True).Single(), Object)
+                Esperar(Function() Campo.Enabled)
+                Campo.Value = Puerto
+                DirectCast(V.Controls.Find("ctrGuardar", True).Single(), Object).PerformClick()
+                Esperar(Function() V.DialogResult <> DialogResult.None)
+            End Sub}})
 
-        Dim Control As New ZenriTor.JALRINIX.Controles.RestauranteServidor
-        Dim Ventana As New Form
-        Ventana.Controls.Add(Control)
-        Ventana.Show()
+        Dim Ventana As New ZenriTor.JALRINIX.Formularios.Principal, Cambiar As Reflection.MethodInfo = Nothing, Anterior As Object = Nothing
         Try
-            Control.Inicializar()
-            Esperar(Function() Control.Servidor IsNot Nothing AndAlso Control.Servidor.Estatus())
-            Assert.True(Control.Servidor.Estatus())
-            Assert.Equal(Puerto, Control.Servidor.Puerto)
+            ' Los clientes del servidor de licencias leen su dirección de la configuración del programa.
+            Cambiar = GetType(Configuration.ConfigurationManager).GetMethod("ChangeConfigurationSystem", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic)
+            Anterior = Cambiar.Invoke(Nothing, {New ConfiguraciónDelPrograma(Configuration.ConfigurationManager.OpenExeConfiguration(GetType(Aplicaciones).Assembly.Location))})
+            ' El cierre de la ventana principal (sin sesión: la que deja el arranque) lleva al acceso.
+            Dim Cierre As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            ReportesTests.ConVentanas(Sub() GetType(ZenriTor.JALRINIX.Formularios.Principal).GetMethod("Principal_FormClosing", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ventana, {Ventana, Cierre}), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
+                {GetType(ZenriTor.JALRINIX.Formularios.Seguridad), Sub(V)
+                    V.Controls.Find("ctrUsuario", True)(0).Text = "ADMIN"
+                    V.Controls.Find("ctrContraseña", True)(0).Text = "admin"
+                    DirectCast(V.Controls.Find("ctrAceptar", True)(0), Button).PerformClick()
+                End Sub}})
+            Assert.True(Cierre.Cancel, String.Join(vbLf, Avisos)) ' la ventana sigue abierta
+            Assert.Equal("ADMIN", VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Código)
+            Dim Servidor = CType(Campo(Ventana, "ctrRestauranteServidor"), ZenriTor.JALRINIX.Controles.RestauranteServidor)
+            Esperar(Function() Servidor.Servidor IsNot Nothing AndAlso Servidor.Servidor.Estatus())
+            Assert.True(Servidor.Servidor IsNot Nothing, String.Join(vbLf, Avisos))
 
             ' Sin cabecera ni instrucciones la petición se rechaza.
             Dim Respuesta = Pedir(Puerto, "{""Parametros"":{""Mesero"":""MESA 4""}}")
@@ -73,8 +102,12 @@ Public Class ImpresionTests
             Assert.Contains("""Estatus"":false", Respuesta)
             Assert.Contains("Usuario Inválido", Respuesta)
         Finally
-            Control.Detener()
+            If Anterior IsNot Nothing Then Cambiar.Invoke(Nothing, {Anterior})
+            CType(Campo(Ventana, "ctrRestauranteServidor"), ZenriTor.JALRINIX.Controles.RestauranteServidor).Detener()
             Ventana.Dispose()
+            Using Registro = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Llave, True)
+                If Registro IsNot Nothing Then Registro.DeleteValue("Port", False)
+            End Using
         End Try
     End Sub
 
@@ -255,5 +288,24 @@ Public Class ImpresionTests
             Pantalla.Dispose()
         End Try
     End Sub
+
+    ''' <summary>La configuración del programa (su .config) en lugar de la del ejecutor de pruebas.</summary>
+    Private Class ConfiguraciónDelPrograma
+        Implements Configuration.Internal.IInternalConfigSystem
+        Private ReadOnly Archivo As Configuration.Configuration
+        Public Sub New(Archivo As Configuration.Configuration)
+            Me.Archivo = Archivo
+        End Sub
+        Public Function GetSection(configKey As String) As Object Implements Configuration.Internal.IInternalConfigSystem.GetSection
+            Return Archivo.GetSection(configKey)
+        End Function
+        Public Sub RefreshConfig(sectionName As String) Implements Configuration.Internal.IInternalConfigSystem.RefreshConfig
+        End Sub
+        Public ReadOnly Property SupportsUserConfig As Boolean Implements Configuration.Internal.IInternalConfigSystem.SupportsUserConfig
+            Get
+                Return False
+            End Get
+        End Property
+    End Class
 
 End Class
