@@ -46,21 +46,25 @@ Public Class HerramientasTests
     End Sub
 
     ''' <summary>
-    ''' Un dashboard (reporte del módulo DASHBOARDS) en el panel de tableros de la ventana principal (LlenaConjuntoDashboard):
-    ''' "+" lo crea (Configurar → Diseñador con la captura de su SQL), su nombre lo abre (filtro de SQL personalizado →
-    ''' visor del tablero), "..." lo edita (Configurar) y "x" lo elimina tras confirmar. El panel (baseDatos) se muestra en
-    ''' una ventana propia: la principal no se muestra (su carga abre la pantalla de inicio).
+    ''' Un dashboard (reporte del módulo DASHBOARDS) en el panel de tableros de la ventana principal: TOOLDASH (la acción de
+    ''' su entrada) muestra el panel y el botón de tableros lo llena (LlenaConjuntoDashboard); para ADMIN, sin letras que
+    ''' le nieguen TOOLDASH, "+" lo crea (Configurar → Diseñador con la captura de su SQL), su nombre lo abre (filtro de SQL
+    ''' personalizado → visor del tablero, con los renglones del último día del rango), "..." lo edita (Configurar) y "x" lo
+    ''' elimina tras confirmar. La ventana principal se muestra sin su carga (el arranque, que ya corrió).
     ''' </summary>
     <Fact>
     Public Sub UnDashboardSeCreaSeAbreSeEditaYSeElimina()
-        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";TOOLDASH=" & Constantes.ParámetroAgregar & Constantes.ParámetroEditar & Constantes.ParámetroEliminar & ";"
-        Ejecutar("INSERT INTO vencli (vcli_cod, vcli_nom_fis) VALUES ('T7H3','CLIENTE DEL TABLERO')")
+        Ejecutar("DELETE FROM pvtaefe WHERE pvefe_caj='T7HER'")
+        Ejecutar("INSERT INTO pvtaefe (pvefe_suc,pvefe_caj,pvefe_tip,pvefe_fch,pvefe_com,pvefe_tot) VALUES ('01','T7HER',1,'2024-05-05 10:00:00','ENTRADA DE MAYO',1),('01','T7HER',1,'2024-12-31 18:00:00','ENTRADA DEL ULTIMO DIA',2),('01','T7HER',1,'2025-01-01 09:00:00','ENTRADA FUERA',3)")
         Dim Avisos As New List(Of String)
-        Using Ventana As New ZenriTor.JALRINIX.Formularios.Principal, Anfitrión As New Form With {.Width = 900, .Height = 500}
+        Using Ventana As New ZenriTor.JALRINIX.Formularios.Principal
+            ' El arranque (la carga con la pantalla de inicio y la licencia) ya corrió: la ventana se muestra sin él.
+            Dim Carga = [Delegate].CreateDelegate(GetType(EventHandler), Ventana, "Principal_Load")
+            GetType(Form).GetEvent("Load").RemoveEventHandler(Ventana, Carga)
+            Ventana.Show()
             Dim Panel As ZenriTor.Core.Forms.Controles.Dashboard = Campo(Ventana, "baseDatos")
-            Anfitrión.Controls.Add(Panel)
-            Anfitrión.Show()
-            Panel.Visible = True
+            Aplicaciones.EjecutaAplicación("TOOLDASH", "", Ventana)
+            Assert.True(Panel.Visible)
             Campo(Ventana, "btnMuestraDashboards").PerformClick()
             Dim Item = Function(Texto As String) Panel.Items.FirstOrDefault(Function(i) i.Texto = Texto)
             Dim Botón = Function(Texto As String, Símbolo As String) Item(Texto).Controls.OfType(Of Button).Single(Function(b) b.Text = Símbolo)
@@ -81,21 +85,25 @@ Public Class HerramientasTests
                 End Sub},
                 {GetType(ZenriTor.JALRINIX.Formularios.Especiales.Comentarios), Sub(V)
                     CType(Control(V, "ctrComentarios"), Control).Focus()
-                    CType(Control(V, "ctrComentarios"), Control).Text = "SELECT vcli_nom_fis AS Nombre FROM vencli WHERE vcli_cod LIKE 'T7H%'"
+                    CType(Control(V, "ctrComentarios"), Control).Text = "SELECT pvefe_com AS Comentario FROM pvtaefe WHERE pvefe_caj='T7HER' AND pvefe_fch BETWEEN '{FECHA_INICIAL}' AND '{FECHA_FINAL}' ORDER BY pvefe_fch"
                     CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                 End Sub}})
             Assert.NotNull(Item("T7HER TABLERO"))
-            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM reportes WHERE rep_nom='T7HER TABLERO' AND rep_mod=@p0 AND rep_tip=99 AND rep_sql_per LIKE 'SELECT vcli_nom_fis%'", Constantes.MóduloDashboards)))
+            Assert.Equal(1L, CLng(Valor("SELECT COUNT(*) FROM reportes WHERE rep_nom='T7HER TABLERO' AND rep_mod=@p0 AND rep_tip=99 AND rep_sql_per LIKE 'SELECT pvefe_com%'", Constantes.MóduloDashboards)))
 
             ' Abrir: clic en su nombre; el filtro de SQL personalizado pide las fechas y el visor del tablero se muestra.
             Dim Nombre = Item("T7HER TABLERO").Controls.OfType(Of Label).Single()
             ReportesTests.ConVentanas(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Nombre, {EventArgs.Empty}), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
-                {GetType(ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado), Sub(V) CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()}})
+                {GetType(ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado), Sub(V)
+                    CType(Control(V, "ctrDelFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 1, 1)
+                    CType(Control(V, "ctrAlFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2024, 12, 31)
+                    CType(Control(V, "ctrAceptar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                End Sub}})
             Assert.Same(Item("T7HER TABLERO"), Panel.Seleccionado)
             Dim Visor = Descendientes(Panel).OfType(Of Stimulsoft.Dashboard.Viewer.StiDashboardViewerControl).Single()
             Dim Rejilla = Descendientes(Visor).OfType(Of DataGridView).Single()
             Esperar(Function() Rejilla.Rows.Count > 0)
-            Assert.Equal({"CLIENTE DEL TABLERO"}, Rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
+            Assert.Equal({"ENTRADA DE MAYO", "ENTRADA DEL ULTIMO DIA"}, Rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
 
             ' Editar: "..." abre su configuración y el diseñador (con la captura de su SQL, que se deja); el nombre nuevo queda en la lista.
             ReportesTests.ConVentanas(Sub() Botón("T7HER TABLERO", "...").PerformClick(), Avisos, New Dictionary(Of Type, Action(Of Form)) From {
