@@ -117,9 +117,9 @@ Public Class GeneralesSeccionTests
     End Sub
 
     ''' <summary>
-    ''' Tipos de cambio: ninguna entrada del menú abre la pantalla (el punto de venta la abre sin grabar,
-    ''' DatabaseAcción Desconocida); abierta en Actualizar, como la graba su código, el tipo de cambio
-    ''' escrito en la celda se graba en gentc.
+    ''' Tipos de cambio: la pantalla abierta en Actualizar, como la abre su botón de la ventana de tickets (la carga de
+    ''' ésta se cierra por texto oculto, Cadenas.ota/hng/pkw: ver PuntoDeVentaFormulariosTests), graba en gentc el tipo
+    ''' de cambio escrito en la celda.
     ''' </summary>
     <Fact>
     Public Sub UnTipoDeCambioSeGraba()

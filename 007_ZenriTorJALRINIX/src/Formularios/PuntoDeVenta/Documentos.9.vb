@@ -595,7 +595,7 @@ Partial Public Class Documentos
                     Cursor = Cursors.WaitCursor
                     ChangeNotificación(Constantes.MensajeEsperando)
                     With New TiposDeCambio
-                        .DatabaseAcción = DatabaseAcciónEnum.Desconocida
+                        .DatabaseAcción = DatabaseAcciónEnum.Actualizar
                         .HelpId = HelpId
                         ' The exchange rates are applied only when the dialog returns Yes.
                         If .ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
