@@ -87,10 +87,10 @@ Public Class FiltrosTests
             Assert.False(Filtro.Controls.Find("ctrFiltroCliente", True).Single().Visible)
             Aceptar(Filtro, New Date(2024, 3, 1), New Date(2024, 3, 31))
             Assert.Equal(DialogResult.Yes, Filtro.DialogResult)
-            ' No ejecuta el SQL: devuelve la plantilla con las marcas que llena el llamador y el rango en formato de MariaDB.
+            ' No ejecuta el SQL: devuelve la plantilla con las marcas que llena el llamador y el rango en formato de MariaDB (el "Al" hasta el final de su día).
             Assert.Contains("$Criterios", Filtro.objRetorno.ConsultaSql)
             Assert.Equal("2024-03-01", Filtro.objRetorno.FechaInicial)
-            Assert.Equal("2024-03-31", Filtro.objRetorno.FechaFinal)
+            Assert.Equal("2024-03-31 23:59:59", Filtro.objRetorno.FechaFinal) ' hasta el final del último día
         Finally
             Filtro.Dispose()
         End Try

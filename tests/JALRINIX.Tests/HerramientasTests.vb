@@ -19,7 +19,7 @@ Public Class HerramientasTests
 
     ''' <summary>
     ''' Un reporte gerencial personalizable (tipo 99) con su SQL sobre los clientes: la entrada TOOLGERREP lo lista
-    ''' entre los de su sección, se elige, se genera y el visor muestra los clientes de la prueba.
+    ''' entre los de su sección, se elige, su filtro (SQL personalizado) se acepta y el visor muestra los clientes de la prueba.
     ''' </summary>
     <Fact>
     Public Sub ElReporteGerencialSeEligeDeSuListaYMuestraLosClientes()
@@ -38,6 +38,7 @@ Public Class HerramientasTests
                 CType(V.Controls.Find("ctrAceptar", True).First(), DevComponents.DotNetBar.ButtonX).PerformClick()
                 Esperar(Function() Vistos.Count > 0)
             End Sub},
+            {GetType(ZenriTor.JALRINIX.Filtros.Personalizados.SQLPersonalizado), Sub(V) CType(V.Controls.Find("ctrAceptar", True).First(), DevComponents.DotNetBar.ButtonX).PerformClick()},
             {GetType(ZenriTor.JALRINIX.Formularios.Reportes.Visualizador), Sub(V) Vistos.Add(ReportesTests.RenglonesDelVisor(V))}})
         Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T7H%'")
         Assert.Contains(Reporte.Nombre, EnLista)

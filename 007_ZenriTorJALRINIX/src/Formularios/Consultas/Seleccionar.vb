@@ -103,8 +103,7 @@ Public Class Seleccionar
         ControlesABloquear.Add(ctrPanelWorkArea)
         ControlesABloquear.Add(ctrButtonsBar)
 
-        ' Asignamos el agrupador de botones para las acciones de la barra de botones
-        ' Sin grupo: cada botón es un botón simple que la plantilla anuncia por ToolBarItemActionChange.
+        ' Sin agrupador: cada botón de acción es un botón simple que la plantilla anuncia por ToolBarItemActionChange.
         ctrToolItemNew.OptionGroup = String.Empty
         ctrToolItemEdit.OptionGroup = String.Empty
         ctrToolItemDelete.OptionGroup = String.Empty
