@@ -86,6 +86,16 @@ Public Class ControlesTests
         Assert.Equal(1, avisos)
     End Sub
 
+    ''' <summary>Con sólo TODOS en el rango (elegido mientras no hay registros), el total que llega después es el tamaño de la página.</summary>
+    <Fact>
+    Public Sub ConSóloTodosLaPáginaTomaElTotalQueLlega()
+        Dim p As New PaginationControl With {.RangoRegistros = ""}
+        Dim tamaños As New List(Of Integer)
+        AddHandler p.PáginaChanged, Sub(s, Página, PorPágina, Limit) tamaños.Add(PorPágina)
+        p.TotalRegistros = 2
+        Assert.Equal({2}, tamaños.ToArray())
+    End Sub
+
 End Class
 
 Public Class TeléfonoTests
