@@ -91,8 +91,6 @@ Namespace Formularios
 
         Public Sub New()
             InitializeComponent()
-            ' La sucursal de trabajo se muestra en el elemento de la barra de información (el único que tiene).
-            Me.ctrInformationItemSucursal = Me.btnInfoAcceso
 
             ' The notifications dock stays hidden until a login produces notices or the order
             ' server is configured.
