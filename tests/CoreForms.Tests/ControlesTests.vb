@@ -2,6 +2,9 @@ Imports Xunit
 Imports DevComponents.AdvTree
 Imports ZenriTor.Core.Forms.Controles
 
+' One test at a time: the WinForms of Mono (X11, GDI+, Pango) is not safe to use from several threads at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class ControlesTests
 
     Private Class Búsqueda
