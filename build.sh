@@ -9,12 +9,19 @@ export MONO_IOMAP=all
 passed=0; failed=0
 for dll in tests/*/bin/Debug/*.Tests.dll; do
     [ -e "$dll" ] || continue
-    out=$(timeout 1200 xvfb-run -a mono "$runner" "$dll" -noappdomain 2>&1)
+    # The runner writes to a file: a process a test leaves behind holds no pipe that this script waits on.
+    log=$(mktemp)
+    timeout 1200 xvfb-run -a mono "$runner" "$dll" -noappdomain >"$log" 2>&1
+    status=$?
+    out=$(cat "$log"); rm -f "$log"
     echo "$out"
     total=$(echo "$out" | sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' | tail -1)
-    if [ -z "$total" ]; then failed=$((failed + 1)); continue; fi
-    set -- $total
-    passed=$((passed + $1 - $2 - $3 - $4)); failed=$((failed + $2 + $3))
+    if [ -n "$total" ]; then
+        set -- $total
+        passed=$((passed + $1 - $2 - $3 - $4)); failed=$((failed + $2 + $3))
+    fi
+    # A runner that crashed or was stopped (no summary, or a status other than 0 or 1) counts as one failure.
+    if [ -z "$total" ] || [ "$status" -gt 1 ]; then echo "$dll: the runner ended with status $status"; failed=$((failed + 1)); fi
 done
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]

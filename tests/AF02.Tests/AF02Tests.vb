@@ -90,7 +90,7 @@ Public Class AF02Tests
         File.WriteAllText(Config, File.ReadAllText(Config).Replace("127.0.0.1:8083", $"127.0.0.1:{Puerto}"))
 
         Dim Bitácora As New Text.StringBuilder
-        Dim ProcesoServidor As New Process With {.StartInfo = New ProcessStartInfo("mono", $"""{Servidor}"" http://127.0.0.1:{Puerto}/") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+        Dim ProcesoServidor As New Process With {.StartInfo = ConElRunner(New ProcessStartInfo("mono", $"""{Servidor}"" http://127.0.0.1:{Puerto}/") With {.UseShellExecute = False, .RedirectStandardOutput = True})}
         AddHandler ProcesoServidor.OutputDataReceived, Sub(s, e)
                                                            SyncLock Bitácora
                                                                Bitácora.AppendLine(e.Data)
@@ -104,7 +104,7 @@ Public Class AF02Tests
                 If Leer(Bitácora).Contains("escuchando") Then Exit For
                 Threading.Thread.Sleep(100)
             Next
-            ProcesoPrograma = Process.Start(New ProcessStartInfo("mono", $"""{Path.Combine(CopiaPrograma, "ZenriTor.AF02.exe")}""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo})
+            ProcesoPrograma = Process.Start(ConElRunner(New ProcessStartInfo("mono", $"""{Path.Combine(CopiaPrograma, "ZenriTor.AF02.exe")}""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}))
             ' Toda ventana visible que no es el splash es el aviso de rechazo (Principal no llega a
             ' mostrarse); se acepta con Enter hasta que el programa termina.
             Dim Avisos As Integer = 0

@@ -89,7 +89,7 @@ Public Class CFDITests
         Dim doc As XDocument = Nothing
         Dim inicio As New ProcessStartInfo("mono", """" & Path.Combine(Base, "CFDI4_VB.exe") & """") With {.WorkingDirectory = d, .UseShellExecute = False}
         inicio.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using p As Process = Process.Start(inicio)
+        Using p As Process = Process.Start(ConElRunner(inicio))
             Dim limite As Date = Now.AddSeconds(60)
             Do While doc Is Nothing AndAlso Now < limite
                 Threading.Thread.Sleep(300)
@@ -165,7 +165,7 @@ Public Class CFDITests
     <Fact>
     Public Sub VerificarRFC_RechazaUnRFCNoRegistrado()
         ' The RFC check (stubs/SatRfcServer on 127.0.0.1:8082); if one is already running, that one answers.
-        Using servidor As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Base, "SatRfcServer.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Using servidor As Process = Process.Start(ConElRunner(New ProcessStartInfo("mono", """" & Path.Combine(Base, "SatRfcServer.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}))
             servidor.StandardOutput.ReadLine()
             Try
                 Dim x As CFDx = NuevaFactura("XIA190128J62")

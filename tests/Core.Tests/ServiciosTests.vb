@@ -97,7 +97,7 @@ Public MustInherit Class ServidorDePrueba
         Url = "http://127.0.0.1:" & CType(Libre.LocalEndpoint, IPEndPoint).Port & "/"
         Libre.Stop()
         Dim EnMono = Type.GetType("Mono.Runtime") IsNot Nothing
-        Proceso = Process.Start(New ProcessStartInfo(If(EnMono, "mono", Exe), If(EnMono, """" & Exe & """ ", "") & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Proceso = Process.Start(ConElRunner(New ProcessStartInfo(If(EnMono, "mono", Exe), If(EnMono, """" & Exe & """ ", "") & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True}))
         Do
             Dim Línea = Proceso.StandardOutput.ReadLine()
             If Línea Is Nothing Then Throw New InvalidOperationException(Nombre & " no arrancó")

@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 
 ''' <summary>
 ''' Arranca stubs/CodigosPostalesServer como proceso en un puerto libre de 127.0.0.1, apunta el ajuste
-''' CodigosPostalesService de ZenriTor.Core a él y lo termina al final, o cuando termina el runner.
+''' CodigosPostalesService de ZenriTor.Core a él y lo termina al final o con el runner (como ServidorDePrueba de Core.Tests).
 ''' </summary>
 Public Class ServidorCódigosPostales
     Implements IDisposable
@@ -21,8 +21,7 @@ Public Class ServidorCódigosPostales
         Libre.Start()
         Dim Url = "http://127.0.0.1:" & CType(Libre.LocalEndpoint, IPEndPoint).Port & "/"
         Libre.Stop()
-        ' Through sh, which ends the server once its input closes: at Dispose, or when the runner ends in any way.
-        Proceso = Process.Start(New ProcessStartInfo("sh", "-c '""$@"" & exec >&-; read x; kill $!; wait' sh mono """ & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
+        Proceso = Process.Start(ConElRunner(New ProcessStartInfo("mono", """" & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True}))
         Do
             Dim Línea = Proceso.StandardOutput.ReadLine()
             If Línea Is Nothing Then Throw New InvalidOperationException("CodigosPostalesServer no arrancó")
@@ -33,8 +32,7 @@ Public Class ServidorCódigosPostales
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Proceso.StandardInput.Close()
-        Proceso.WaitForExit()
+        If Not Proceso.HasExited Then Proceso.Kill()
         Proceso.Dispose()
     End Sub
 

@@ -222,7 +222,7 @@ Public Class HerramientasTests
         Libre.Start()
         Dim Url = "http://127.0.0.1:" & CType(Libre.LocalEndpoint, Net.IPEndPoint).Port & "/"
         Libre.Stop()
-        Dim Proceso = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Proceso = Process.Start(ConElRunner(New ProcessStartInfo("mono", """" & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True}))
         Do
             Dim Línea = Proceso.StandardOutput.ReadLine()
             If Línea Is Nothing Then Throw New InvalidOperationException("WhatsAppServer no arrancó")

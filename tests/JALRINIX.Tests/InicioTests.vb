@@ -61,7 +61,7 @@ Public Class InicioTests
                                                           "..", "..", "..", "..", "007_ZenriTorJALRINIX", "src", "bin", "Debug"))
         Dim Inicio As New ProcessStartInfo("mono", "ZenriTor.JALRINIX.exe") With {.WorkingDirectory = Carpeta, .UseShellExecute = False}
         Inicio.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using Programa = Process.Start(Inicio)
+        Using Programa = Process.Start(ConElRunner(Inicio))
             Dim Avisos As Integer = 0
             Dim Límite = Now.AddSeconds(120)
             Do Until Programa.WaitForExit(2000) OrElse Now > Límite
