@@ -83,6 +83,8 @@ Public Class SatSeccionTests
         Constantes.PathEmitidas = Path.Combine(Pac.Carpeta, "Emitidas")
         Constantes.PathSellosDigitales = Path.Combine(Pac.Carpeta, "SellosDigitales")
         Constantes.PathXslt = Path.Combine(Pac.Carpeta, "XSLT")
+        ' El tipo de movimiento del pago (5), que la base sembrada no trae.
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (5, 'PAGO', 'PAG', 2, 0)")
         Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis, vcli_cp) VALUES (@p0, 'CLIENTE T16SAT', 'XAXX010101000', '01', '01', '616', '06000')", Cliente)
         Ejecutar("DELETE FROM vensat WHERE (vsat_suc, vsat_tip, vsat_fol) IN (SELECT vdoc_suc, vdoc_tip, vdoc_fol FROM vendoc WHERE vdoc_cli=@p0)", Cliente)
         Ejecutar("DELETE FROM venren WHERE vren_cli=@p0", Cliente)
