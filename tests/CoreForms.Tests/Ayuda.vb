@@ -8,6 +8,15 @@ Friend Module Ayuda
         Return CType(Dueño.GetType().GetField(Nombre, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(Dueño), T)
     End Function
 
+    ''' <summary>
+    ''' Opens the display of WinForms (through Screen) before a control starts GDI+: libgdiplus opens and closes an X
+    ''' connection of its own as it starts, and under load Xvfb may reset the one opened right after it, so that
+    ''' WinForms finds no display. Each test class calls it first, whichever runs first.
+    ''' </summary>
+    Public Sub AbrePantalla()
+        Dim Tamaño = SystemInformation.PrimaryMonitorSize
+    End Sub
+
     Public Sub Eventos()
         For i As Integer = 1 To 5
             Application.DoEvents()

@@ -7,6 +7,10 @@ Imports ZenriTor.Core.Forms.Controles
 
 Public Class ControlesTests
 
+    Public Sub New()
+        AbrePantalla()
+    End Sub
+
     Private Class Búsqueda
         Inherits SearchTextBoxX
         Public Sub Tecla(k As Keys)
@@ -93,6 +97,10 @@ End Class
 
 Public Class TeléfonoTests
 
+    Public Sub New()
+        AbrePantalla()
+    End Sub
+
     ''' <summary>A phone box that receives typed characters as the window system sends them (WM_CHAR).</summary>
     Private Class Teléfono
         Inherits PhoneControl
@@ -135,6 +143,7 @@ Public Class CódigoPostalTests
     Implements IClassFixture(Of ServidorCódigosPostales)
 
     Public Sub New(Servidor As ServidorCódigosPostales)
+        AbrePantalla()
     End Sub
 
     <Fact>

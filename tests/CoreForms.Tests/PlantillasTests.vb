@@ -5,6 +5,10 @@ Imports ZenriTor.Core.Forms.Templates
 
 Public Class PlantillasTests
 
+    Public Sub New()
+        AbrePantalla()
+    End Sub
+
     ''' <summary>A search box that receives typed characters as the window system sends them (WM_CHAR).</summary>
     Private Class Teclado
         Inherits SearchTextBoxX
