@@ -2,7 +2,14 @@ Imports Xunit
 Imports DevComponents.AdvTree
 Imports ZenriTor.Core.Forms.Controles
 
+' One test at a time: the WinForms of Mono (X11, GDI+, Pango) is not safe to use from several threads at once.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class ControlesTests
+
+    Public Sub New()
+        AbrePantalla()
+    End Sub
 
     Private Class Búsqueda
         Inherits SearchTextBoxX
@@ -100,6 +107,10 @@ End Class
 
 Public Class TeléfonoTests
 
+    Public Sub New()
+        AbrePantalla()
+    End Sub
+
     ''' <summary>A phone box that receives typed characters as the window system sends them (WM_CHAR).</summary>
     Private Class Teléfono
         Inherits PhoneControl
@@ -142,6 +153,7 @@ Public Class CódigoPostalTests
     Implements IClassFixture(Of ServidorCódigosPostales)
 
     Public Sub New(Servidor As ServidorCódigosPostales)
+        AbrePantalla()
     End Sub
 
     <Fact>

@@ -4,7 +4,7 @@ Imports System.Net.Sockets
 
 ''' <summary>
 ''' Arranca stubs/CodigosPostalesServer como proceso en un puerto libre de 127.0.0.1, apunta el ajuste
-''' CodigosPostalesService de ZenriTor.Core a él y lo termina al final (como ServidorDePrueba de Core.Tests).
+''' CodigosPostalesService de ZenriTor.Core a él y lo termina al final o con el runner (como ServidorDePrueba de Core.Tests).
 ''' </summary>
 Public Class ServidorCódigosPostales
     Implements IDisposable
@@ -21,7 +21,7 @@ Public Class ServidorCódigosPostales
         Libre.Start()
         Dim Url = "http://127.0.0.1:" & CType(Libre.LocalEndpoint, IPEndPoint).Port & "/"
         Libre.Stop()
-        Proceso = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Proceso = Process.Start(ConElRunner(New ProcessStartInfo("mono", """" & Exe & """ " & Url) With {.UseShellExecute = False, .RedirectStandardOutput = True}))
         Do
             Dim Línea = Proceso.StandardOutput.ReadLine()
             If Línea Is Nothing Then Throw New InvalidOperationException("CodigosPostalesServer no arrancó")
