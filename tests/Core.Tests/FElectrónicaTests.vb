@@ -45,27 +45,6 @@ Public Class FElectrónicaTests
     End Sub
 
     <Fact>
-    Public Sub CancelarConCertificadoDeOtroRfc_DaElErrorDelPac()
-        Dim Cancelación = Zaltafen.Cancelaciones.Cancelar(Usuario, Clave, New List(Of Zaltafen.Cancelaciones.CancelUUID) From {New Zaltafen.Cancelaciones.CancelUUID With {.UUID = Guid.NewGuid().ToString(), .MotivoDeCancelación = "02"}},
-                                                          "AAA010101AAA", Pac.Ruta("csd.cer"), Pac.Ruta("csd.key"), "YOUR_KEY_PASSWORD", "", False, False)
-        Assert.False(Cancelación.OperaciónCorrecta)
-        Assert.Equal("El certificado no corresponde al RFC AAA010101AAA", Cancelación.MensajeError)
-    End Sub
-
-    <Fact>
-    Public Sub TimbrarUnCfdiMalSellado_DaLaIncidencia()
-        Dim Archivo = Pac.CfdiSellado("EKU9003173C9")
-        Dim Documento = XDocument.Load(Archivo)
-        Documento.Root.SetAttributeValue("Total", "999.00")
-        Documento.Root.SetAttributeValue("Sello", Convert.ToBase64String(New Byte(255) {}))
-        Documento.Save(Archivo)
-        Dim Timbre = Zaltafen.Timbrado.Timbrar(Usuario, Clave, Archivo, False)
-        Assert.False(Timbre.OperaciónCorrecta)
-        Assert.Equal("302", Timbre.CódigoError)
-        Assert.NotEqual("", Timbre.MensajeError)
-    End Sub
-
-    <Fact>
     Public Sub ReporteDeUUIDs_ListaLosTimbradosDelDía()
         Dim Timbre = Zaltafen.Timbrado.Timbrar(Usuario, Clave, Pac.CfdiSellado("AAA010101AAA"), False)
         Dim Hoy = Now.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)

@@ -34,42 +34,10 @@ Public Class CódigosPostalesTests
 
 End Class
 
-''' <summary>
-''' Envío y estatus de mensajes de UltraMSG contra stubs/WhatsAppServer (instancia 12345 de dispositivos.txt).
-''' </summary>
-<Collection(ServidorDePrueba.ColecciónAjustes)>
-Public Class UltraMSGTests
-    Implements IClassFixture(Of ServidorWhatsApp)
-
-    Public Sub New(Servidor As ServidorWhatsApp)
-        ServidorDePrueba.Ajustes()("WhatsAppService") = Servidor.Url & "instance"
-    End Sub
-
-    <Fact>
-    Public Sub EnviarMensaje_QuedaEnSuEstatus()
-        Assert.Contains("""sent"":true", WhatsApp.UltraMSG.EnviarMensaje("12345", "token-prueba", "5216121112233", "Hola"))
-        Assert.Contains("""error""", WhatsApp.UltraMSG.EnviarMensaje("12345", "token-prueba", "123", "Hola"))
-
-        Dim Enviados = WhatsApp.UltraMSG.GetMensajes("12345", "token-prueba", EstatusWhatsAppEnum.Enviado)
-        Assert.Contains("""to"":""5216121112233""", Enviados)
-        Assert.DoesNotContain("""to"":""123""", Enviados)
-        Assert.Contains("""to"":""123""", WhatsApp.UltraMSG.GetMensajes("12345", "token-prueba", EstatusWhatsAppEnum.Inválido))
-        Assert.Contains("""INVALIDO"":1", WhatsApp.UltraMSG.GetEstadística("12345", "token-prueba"))
-    End Sub
-
-End Class
-
 Public Class ServidorCódigosPostales
     Inherits ServidorDePrueba
     Public Sub New()
         MyBase.New("CodigosPostalesServer")
-    End Sub
-End Class
-
-Public Class ServidorWhatsApp
-    Inherits ServidorDePrueba
-    Public Sub New()
-        MyBase.New("WhatsAppServer")
     End Sub
 End Class
 

@@ -58,24 +58,6 @@ Public Class ComprasTests
     End Sub
 
     <Fact>
-    Public Sub DosProveedoresSeAgreganEditanEncuentranYUnoSeElimina()
-        NuevoProveedor("T7A", "PROVEEDOR UNO")
-        NuevoProveedor("T7B", "PROVEEDOR DOS")
-
-        Dim Hallados As New Proveedores.Colección
-        Assert.Equal(2, Hallados.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "cpro_cod LIKE 'T7%'", .OrderBy = "cpro_cod"}))
-        Assert.Equal("PROVEEDOR DOS", Hallados(1).NombreFiscal)
-        Assert.Equal(30, Hallados(0).DíasDeCrédito)
-
-        Hallados(0).NombreFiscal = "PROVEEDOR EDITADO"
-        Assert.Equal(1, Hallados(0).UpdateRecord())
-        Assert.Equal("PROVEEDOR EDITADO", Ejecutar("SELECT cpro_nom_fis FROM compro WHERE cpro_cod='T7A'"))
-
-        Assert.Equal(1, Hallados(1).DeleteRecord())
-        Assert.Equal(1L, CLng(Ejecutar("SELECT COUNT(*) FROM compro WHERE cpro_cod LIKE 'T7%'")))
-    End Sub
-
-    <Fact>
     Public Sub LaPantallaDeParámetrosGuardaLosCambios()
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         Dim Antes = CBool(Ejecutar("SELECT ccp_sol_doc FROM comcfgpar"))

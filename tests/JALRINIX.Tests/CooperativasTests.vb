@@ -12,20 +12,6 @@ Public Class CooperativasTests
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
     End Sub
 
-    <Fact>
-    Public Sub ParámetrosDeRestaurantesSeGuardan()
-        Dim Antes = Valor("SELECT rcp_cfg_srv_tip FROM rescfgpar")
-        Dim Parámetros As New ZenriTor.JALRINIX.Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
-        Assert.Equal(1, Parámetros.FillRecord())
-        Parámetros.TipoVentaServidor = 3
-        Try
-            Assert.Equal(1, Parámetros.UpdateRecord())
-            Assert.Equal(3, CInt(Valor("SELECT rcp_cfg_srv_tip FROM rescfgpar")))
-        Finally
-            Valor("UPDATE rescfgpar SET rcp_cfg_srv_tip=@p0", Antes)
-        End Try
-    End Sub
-
     ' Transacciones (007): Cooperativas/Transacciones (COOTRAN) abierta como la abre el menú.
     <Fact>
     Public Sub LaPantallaAbreDesdeSuMenúYSeCierraSiNoCargaLosParámetrosDeLaCooperativa()

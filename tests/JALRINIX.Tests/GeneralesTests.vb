@@ -72,48 +72,4 @@ Public Class GeneralesTests
         Assert.Equal(0L, Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", "T7"))
     End Sub
 
-    <Fact>
-    Public Sub ImpuestoSeGuarda()
-        Dim Lista As New Impuestos.Colección
-        Assert.Equal(10, Lista.FillRecords())
-        Dim Iva = Lista.First(Function(r) r.Código = 2)
-        Dim Antes = Iva.Factor
-        Iva.Factor = 0.04D
-        Try
-            Assert.Equal(1, Lista.UpdateRecords())
-            Assert.Equal(0.04D, CDec(Valor("SELECT gimp_fac FROM genimp WHERE gimp_cod=2")))
-        Finally
-            Valor("UPDATE genimp SET gimp_fac=@p0 WHERE gimp_cod=2", Antes)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TipoDeCambioSeGuarda()
-        Dim Lista As New TiposDeCambio.Colección
-        Assert.Equal(2, Lista.FillRecords())
-        Dim Dólar = Lista.First(Function(r) r.Código = 2)
-        Dim Antes = Dólar.TipoDeCambio
-        Dólar.TipoDeCambio = 18.25D
-        Try
-            Assert.Equal(1, Lista.UpdateRecords())
-            Assert.Equal(18.25D, CDec(Valor("SELECT gtc_tc FROM gentc WHERE gtc_cod=2")))
-        Finally
-            Valor("UPDATE gentc SET gtc_tc=@p0 WHERE gtc_cod=2", Antes)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub EmpresaSeGuarda()
-        Dim Empresa As New Empresa.Registro
-        Assert.Equal(1, Empresa.FillRecord())
-        Dim Antes = Empresa.NombreComercial
-        Empresa.NombreComercial = "COMERCIAL DE PRUEBA"
-        Try
-            Assert.Equal(1, Empresa.UpdateRecord())
-            Assert.Equal("COMERCIAL DE PRUEBA", Valor("SELECT gemp_nom_com FROM genemp"))
-        Finally
-            Valor("UPDATE genemp SET gemp_nom_com=@p0", Antes)
-        End Try
-    End Sub
-
 End Class

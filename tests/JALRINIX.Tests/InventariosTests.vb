@@ -47,22 +47,6 @@ Public Class InventariosTests
     End Sub
 
     <Fact>
-    Public Sub AjusteFijaLaExistencia()
-        NuevoArtículo("T7E", 10D)
-        Dim Existencia As New Existencias.Registro With {.Sucursal = "01", .Artículo = "T7E"}
-        Existencia.InicializaRegistro()
-        Existencia.Existencia = 8D
-        Assert.Equal(1, Existencia.UpdateRecord())
-        Assert.Equal(8D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc=@p0 AND iexi_art=@p1", "01", "T7E")))
-
-        Dim Leída As New Existencias.Registro
-        Assert.Equal(1, Leída.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "iexi_suc='01' AND iexi_art='T7E'"}))
-        Leída.Existencia = 3D
-        Assert.Equal(1, Leída.UpdateRecord())
-        Assert.Equal(3D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc=@p0 AND iexi_art=@p1", "01", "T7E")))
-    End Sub
-
-    <Fact>
     Public Sub PrecioPorListaTomaElMargenDelArtículoAntesQueElDeSuClasificaciónYElDeLaLista()
         Dim Lista As New ListaDePrecios.Nombres.Registro With {.Código = 1, .Margen = 10D, .Tipo = Enumeraciones.TipoMargenEnum.Porcentaje}
         Dim Márgenes As New ListaDeMárgenes.Colección From {

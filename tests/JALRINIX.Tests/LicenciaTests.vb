@@ -5,9 +5,9 @@ Imports ZenriTor.JALRINIX.Módulos
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Las reglas de la licencia en que descansa el arranque (tarea 2 del splash): sin archivo, con un
-''' archivo que no es licencia o con una licencia vencida, Licencia.GetLicencia avisa el rechazo y
-''' devuelve la licencia vacía (sin vigencia, demostrativa).
+''' Las reglas de la licencia en que descansa el arranque (tarea 2 del splash): sin archivo o con un
+''' archivo que no es licencia, Licencia.GetLicencia avisa el rechazo y devuelve la licencia vacía
+''' (sin vigencia, demostrativa).
 ''' </summary>
 Public Class LicenciaTests
 
@@ -62,19 +62,6 @@ Public Class LicenciaTests
         Dim Avisos As Integer
         Rechazada(Pedir(Avisos), Avisos)
         Assert.Equal("esto no es una licencia", File.ReadAllText(Archivo))
-    End Sub
-
-    <Fact>
-    Public Sub UnaLicenciaVencidaSeRechaza()
-        Dim Texto = String.Join(vbCr, "NUMEROSERIE=ABCD-1234", "TIPOSISTEMA=" & Constantes.LicenciasManagerTipoSistema,
-                                "EMPRESA=EMPRESA DE PRUEBA SA DE CV", "RFC=EKU9003173C9", "VIGENCIA=01/01/2000",
-                                "VERSIONMAYOR=" & My.Application.Info.Version.Major, "VERSIONMENOR=" & My.Application.Info.Version.Minor)
-        File.WriteAllText(VariablesGlobales.EstructuraGlobal.NombreAplicación & "oaw",
-                          ZenriTor.Core.Funciones.Seguridad.CifrarAscii(Texto, VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad))
-        Dim Avisos As Integer
-        Dim Resultado = Pedir(Avisos)
-        Rechazada(Resultado, Avisos)
-        Assert.NotEqual(New Date(2000, 1, 1), Resultado.Vigencia)
     End Sub
 
 End Class

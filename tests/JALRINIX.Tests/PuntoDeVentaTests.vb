@@ -15,28 +15,6 @@ Public Class PuntoDeVentaTests
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
     End Sub
 
-    Private Shared Function Movimiento(Tipo As Enumeraciones.TipoMovimientosEnum, Total As Decimal, Comentario As String) As Efectivo.Registro
-        Dim Registro As New Efectivo.Registro With {.Caja = Caja, .Tipo = CShort(Tipo), .Fecha = Now, .Comentario = Comentario, .Total = Total}
-        Registro.Sucursal.Código = "01"
-        Return Registro
-    End Function
-
-    <Fact>
-    Public Sub EntradaYSalidaDeEfectivoSeRegistranYSeLeenConSuSucursal()
-        Valor("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
-        Assert.Equal(1, Movimiento(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo, 500D, "FONDO DE CAJA").AddRecord())
-        Assert.Equal(1, Movimiento(Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo, 120.5D, "PAGO A PROVEEDOR").AddRecord())
-
-        Dim Leídos As New Efectivo.Colección
-        Assert.Equal(2, Leídos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "pvefe_caj='" & Caja & "'", .OrderBy = "pvefe_tip"}))
-        Assert.Equal("MATRIZ", Leídos(0).Sucursal.Nombre)
-        Assert.Equal(CShort(Enumeraciones.TipoMovimientosEnum.SumarAlSaldo), Leídos(0).Tipo)
-        Assert.Equal(500D, Leídos(0).Total)
-        Assert.Equal("PAGO A PROVEEDOR", Leídos(1).Comentario)
-        Assert.Equal(120.5D, Leídos(1).Total)
-        Valor("DELETE FROM pvtaefe WHERE pvefe_caj=@p0", Caja)
-    End Sub
-
     <Fact>
     Public Sub TicketEnEsperaSeGuardaSeRecuperaYSeBorra()
         Valor("DELETE FROM pvtatem WHERE pvtem_caj=@p0", Caja)

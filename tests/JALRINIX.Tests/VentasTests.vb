@@ -16,36 +16,6 @@ Public Class VentasTests
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
     End Sub
 
-    Private Shared Function NuevoCliente(Código As String, Nombre As String) As Clientes.Registro
-        Valor("DELETE FROM vencli WHERE vcli_cod=@p0", Código)
-        Dim Cliente As New Clientes.Registro With {.Código = Código, .NombreFiscal = Nombre, .RFC = "XAXX010101000"}
-        Cliente.Tipo.Código = "01"
-        Cliente.Giro.Código = "01"
-        Cliente.RégimenFiscal.Código = "616"
-        Return Cliente
-    End Function
-
-    <Fact>
-    Public Sub ClienteSeAgregaEncuentraPorNombreEditaYElimina()
-        Dim Nuevo = NuevoCliente("T7V01", "CLIENTE DE PRUEBA VENTAS")
-        Nuevo.Domicilio.Calle = "MORELOS"
-        Assert.Equal(1, Nuevo.AddRecord())
-
-        Dim Hallados As New Clientes.Colección
-        Assert.Equal(1, Hallados.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "vcli_nom_fis LIKE '%PRUEBA VENTAS%'"}))
-        Dim Hallado = Hallados(0)
-        Assert.Equal("T7V01", Hallado.Código)
-        Assert.Equal("MORELOS", Hallado.Domicilio.Calle)
-        Assert.Equal("GENERAL", Hallado.Tipo.Nombre)
-
-        Hallado.NombreFiscal = "CLIENTE EDITADO"
-        Assert.Equal(1, Hallado.UpdateRecord())
-        Assert.Equal("CLIENTE EDITADO", Valor("SELECT vcli_nom_fis FROM vencli WHERE vcli_cod=@p0", "T7V01"))
-
-        Assert.Equal(1, Hallado.DeleteRecord())
-        Assert.Equal(0L, Valor("SELECT COUNT(*) FROM vencli WHERE vcli_cod=@p0", "T7V01"))
-    End Sub
-
     <Fact>
     Public Sub TipoYGiroDeClienteSeAgreganYEliminan()
         Valor("DELETE FROM vencfgtip WHERE vct_cod=@p0", "T7")

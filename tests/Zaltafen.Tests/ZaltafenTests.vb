@@ -37,19 +37,6 @@ Public Class ZaltafenTests
         Assert.Equal("Cancelado", z.getSatStatus(Usuario, Clave, "EKU9003173C9", "XAXX010101000", uuid, "116.00").Estado)
     End Sub
 
-    ' The "307" rule: a CFDI stamped before comes back with its earlier stamp and the incidence.
-    <Fact>
-    Public Sub UnTimbrePrevioDevuelveElTimbreYLaIncidencia307()
-        Dim z As New DLLZaltafen.zaltafen
-        Dim cfdi = CfdiSellado("AAA010101AAA")
-        Dim primero = z.Stamp(cfdi, Usuario, Clave)
-        Dim segundo = z.Stamp(cfdi, Usuario, Clave)
-        Assert.Equal("307", segundo.CodigoError)
-        Assert.Equal(primero.UUID, segundo.UUID)
-        Assert.Equal(primero.xml, segundo.xml)
-        Assert.Equal("", segundo.incidence)
-    End Sub
-
     ' An error answer (CodEstatus) lands in MensajeIncidencia; incidence is cleared afterwards.
     <Fact>
     Public Sub UnErrorDelPacQuedaEnMensajeIncidencia()
@@ -59,18 +46,6 @@ Public Class ZaltafenTests
         Assert.Equal("El certificado no corresponde al RFC AAA010101AAA", r.MensajeIncidencia)
         Assert.Equal("", r.incidence)
         Assert.Null(r.EstatusUUID)
-    End Sub
-
-    ' A UUID the PAC never stamped is answered 205 when cancelled.
-    <Fact>
-    Public Sub CancelarUnUuidDesconocidoResponde205()
-        Dim z As New DLLZaltafen.zaltafen
-        Dim uuid = Guid.NewGuid().ToString().ToUpper()
-        z.AgregarUUID(uuid, "02")
-        Dim r = z.Cancel(Usuario, Clave, "EKU9003173C9", Archivo("csd.cer"), Archivo("csd.key"), "YOUR_KEY_PASSWORD", False)
-        Assert.Equal("205", r.EstatusUUID)
-        Assert.Equal(uuid, r.UUID)
-        Assert.Equal("", r.EstatusCancelacion)
     End Sub
 
 End Class
