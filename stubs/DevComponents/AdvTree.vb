@@ -19,14 +19,12 @@ Namespace DevComponents.AdvTree
     End Class
     Public Class TreeNodeCollectionEventArgs
         Inherits EventArgs
-        Public Sub New(Action As eTreeAction, Node As Node, ParentNode As Node)
+        Public Sub New(Action As eTreeAction, Node As Node)
             Me.Action = Action
             Me.Node = Node
-            Me.ParentNode = ParentNode
         End Sub
         Public ReadOnly Property Action As eTreeAction
         Public ReadOnly Property Node As Node
-        Public ReadOnly Property ParentNode As Node
     End Class
     Public Class AdvTreeNodeEventArgs
         Inherits EventArgs
@@ -67,7 +65,6 @@ Namespace DevComponents.AdvTree
         Public Property NewText As String
         Public Property NewValue As Object
         Public Property Cancel As Boolean
-        Public Property IsEditorValid As Boolean = True
     End Class
     Public Class PrepareCellEditorEventArgs
         Inherits EventArgs
@@ -77,14 +74,6 @@ Namespace DevComponents.AdvTree
         End Sub
         Public ReadOnly Property EditedCell As Cell
         Public ReadOnly Property Editor As Object
-    End Class
-    Public Class ColumnHeaderMouseEventArgs
-        Inherits MouseEventArgs
-        Public Sub New(Column As ColumnHeader, e As MouseEventArgs)
-            MyBase.New(e.Button, e.Clicks, e.X, e.Y, e.Delta)
-            Me.Column = Column
-        End Sub
-        Public ReadOnly Property Column As ColumnHeader
     End Class
 #End Region
 
@@ -127,7 +116,6 @@ Namespace DevComponents.AdvTree
             End Set
         End Property
         Public Property AutoSize As Boolean
-        Public Property AutoSizeMinHeader As Boolean
         Public Shared Widening Operator CType(Ancho As Integer) As ColumnWidth
             Return New ColumnWidth With {._Absolute = Ancho}
         End Operator
@@ -164,8 +152,6 @@ Namespace DevComponents.AdvTree
         Public Property TextAlign As HorizontalAlignment
         Public Property Tooltip As String = ""
         Public Property DataFieldName As String = ""
-        Public Property MinimumWidth As Integer
-        Public Property CellsBackColor As Color = Color.Empty
         Public ReadOnly Property StyleNormal As New ElementStyle()
         Public Property Text As String
             Get
@@ -275,11 +261,7 @@ Namespace DevComponents.AdvTree
         Public Property Enabled As Boolean = True
         Public Property CheckBoxVisible As Boolean
         Public Property CheckBoxStyle As eCheckBoxStyle
-        Public Property CheckBoxThreeState As Boolean
         Public Property StyleNormal As ElementStyle
-        Public Property StyleSelected As ElementStyle
-        Public Property StyleMouseOver As ElementStyle
-        Public Property StyleDisabled As ElementStyle
         Public Property TextDisplayFormat As String = ""
         Public Property Tooltip As String = ""
         Public Property WordWrap As Boolean
@@ -324,7 +306,7 @@ Namespace DevComponents.AdvTree
             End Set
         End Property
         ''' <summary>The text shown: numeric texts go through TextDisplayFormat.</summary>
-        Public ReadOnly Property DisplayText As String
+        Friend ReadOnly Property DisplayText As String
             Get
                 If TextDisplayFormat <> "" AndAlso IsNumeric(_Text) Then Return CDbl(_Text).ToString(TextDisplayFormat)
                 Return _Text
@@ -350,11 +332,6 @@ Namespace DevComponents.AdvTree
                 Return If(i >= 0 AndAlso i < cols.Count, cols(i), Nothing)
             End Get
         End Property
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return Tree IsNot Nothing AndAlso Tree.CeldaEditada Is Me
-            End Get
-        End Property
         Friend ReadOnly Property Tree As AdvTree
             Get
                 Return If(Parent Is Nothing, Nothing, Parent.TreeControl)
@@ -374,7 +351,6 @@ Namespace DevComponents.AdvTree
 
     Public Class CellImages
         Public Property Image As Image
-        Public Property ImageIndex As Integer = -1
     End Class
 
     Public Class CellCollection
@@ -433,24 +409,18 @@ Namespace DevComponents.AdvTree
 
         Public Property Name As String = ""
         Public Property Tag As Object
-        Public Property DataKey As Object
+        Friend Property DataKey As Object
         Public Property Image As Image
-        Public Property ImageExpanded As Image
         Public Property Tooltip As String = ""
         Public Property Enabled As Boolean = True
         Public Property Visible As Boolean = True
-        Public Property Selectable As Boolean = True
         Public Property Editable As Boolean = True
         Public Property Style As ElementStyle
-        Public Property StyleSelected As ElementStyle
         Public Property TextColor As Color = Color.Empty
         Public Property ProgressColors As Color() = {}
         Public Property CheckBoxStyle As eCheckBoxStyle
-        Public Property CheckBoxThreeState As Boolean
-        Public Property ExpandVisibility As Object
         Public Property Value As Object
         Public ReadOnly Property NodesColumns As New ColumnHeaderCollection()
-        Public Property NodesColumnsHeaderVisible As Boolean = True
         Public Property Parent As Node
         Friend Property Árbol As AdvTree
 
@@ -512,7 +482,7 @@ Namespace DevComponents.AdvTree
             End Set
         End Property
         ''' <summary>The tree that shows this node (through its parents).</summary>
-        Public ReadOnly Property TreeControl As AdvTree
+        Friend ReadOnly Property TreeControl As AdvTree
             Get
                 Dim n As Node = Me
                 While n.Parent IsNot Nothing
@@ -528,40 +498,13 @@ Namespace DevComponents.AdvTree
                 Return -1
             End Get
         End Property
-        Public ReadOnly Property Level As Integer
+        Friend ReadOnly Property Level As Integer
             Get
                 Return If(Parent Is Nothing, 0, Parent.Level + 1)
             End Get
         End Property
-        Public ReadOnly Property IsSelected As Boolean
-            Get
-                Return TreeControl IsNot Nothing AndAlso TreeControl.SelectedNodes.Contains(Me)
-            End Get
-        End Property
-        Public ReadOnly Property NextNode As Node
-            Get
-                Dim col As NodeCollection = If(Parent IsNot Nothing, Parent.Nodes, If(Árbol IsNot Nothing, Árbol.Nodes, Nothing))
-                If col Is Nothing Then Return Nothing
-                Dim i = col.IndexOf(Me)
-                Return If(i >= 0 AndAlso i + 1 < col.Count, col(i + 1), Nothing)
-            End Get
-        End Property
-        Public ReadOnly Property PrevNode As Node
-            Get
-                Dim col As NodeCollection = If(Parent IsNot Nothing, Parent.Nodes, If(Árbol IsNot Nothing, Árbol.Nodes, Nothing))
-                If col Is Nothing Then Return Nothing
-                Dim i = col.IndexOf(Me)
-                Return If(i > 0, col(i - 1), Nothing)
-            End Get
-        End Property
         Public Sub Expand()
             Expanded = True
-        End Sub
-        Public Sub Collapse()
-            Expanded = False
-        End Sub
-        Public Sub Toggle()
-            Expanded = Not Expanded
         End Sub
         Public Sub ExpandAll()
             _Expanded = True
@@ -609,13 +552,6 @@ Namespace DevComponents.AdvTree
             n.Image = Image
             n.Style = Style
             n.DataKey = DataKey
-            Return n
-        End Function
-        Public Function DeepCopy() As Node
-            Dim n = Copy()
-            For Each h In _Nodes
-                n.Nodes.Add(h.DeepCopy())
-            Next
             Return n
         End Function
         Public Overrides Function ToString() As String
@@ -727,31 +663,22 @@ Namespace DevComponents.AdvTree
         Public Event AfterNodeInsert As TreeNodeCollectionEventHandler
         Public Event AfterNodeRemove As TreeNodeCollectionEventHandler
         Public Event AfterNodeSelect As AdvTreeNodeEventHandler
-        Public Event BeforeNodeSelect As AdvTreeNodeCancelEventHandler
-        Public Event AfterExpand As AdvTreeNodeEventHandler
-        Public Event AfterCollapse As AdvTreeNodeEventHandler
         Public Event NodeClick As TreeNodeMouseEventHandler
         Public Event NodeDoubleClick As TreeNodeMouseEventHandler
         Public Event NodeMouseDown As TreeNodeMouseEventHandler
-        Public Event NodeMouseUp As TreeNodeMouseEventHandler
         Public Event SelectionChanged As EventHandler
         Public Event SelectedIndexChanged As EventHandler
         Public Event BeforeCheck As AdvTreeCellBeforeCheckEventHandler
         Public Event AfterCheck As AdvTreeCellEventHandler
-        Public Event BeforeCellEdit As CellEditEventHandler
         Public Event CellEditEnding As CellEditEventHandler
         Public Event AfterCellEdit As CellEditEventHandler
-        Public Event AfterCellEditComplete As AdvTreeCellEventHandler
         Public Event PrepareCellEditorControl As PrepareCellEditorEventHandler
-        Public Event ColumnHeaderMouseDown As MouseEventHandler
         Public Event ColumnHeaderMouseUp As MouseEventHandler
-        Public Event ColumnResized As EventHandler
         Public Event DataNodeCreated As DataNodeEventHandler
         Public Event DataSourceChanged As EventHandler
 
         Public Delegate Sub TreeNodeCollectionEventHandler(sender As Object, e As TreeNodeCollectionEventArgs)
         Public Delegate Sub AdvTreeNodeEventHandler(sender As Object, e As AdvTreeNodeEventArgs)
-        Public Delegate Sub AdvTreeNodeCancelEventHandler(sender As Object, e As AdvTreeNodeCancelEventArgs)
         Public Delegate Sub TreeNodeMouseEventHandler(sender As Object, e As TreeNodeMouseEventArgs)
         Public Delegate Sub AdvTreeCellBeforeCheckEventHandler(sender As Object, e As AdvTreeCellBeforeCheckEventArgs)
         Public Delegate Sub AdvTreeCellEventHandler(sender As Object, e As AdvTreeCellEventArgs)
@@ -794,15 +721,11 @@ Namespace DevComponents.AdvTree
         End Property
         Public ReadOnly Property Styles As New ElementStyleCollection()
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
-        Public ReadOnly Property ColumnStyleNormal As New ElementStyle()
         Public Property NodeStyle As ElementStyle
-        Public Property NodeStyleSelected As ElementStyle
-        Public Property CellStyleSelected As ElementStyle
         Public Property NodesConnector As NodeConnector
         Public Property LicenseKey As String = ""
         Public Property AllowExternalDrop As Boolean
         Public Property AllowUserToResizeColumns As Boolean = True
-        Public Property AllowUserToReorderColumns As Boolean
         Public Property CellEdit As Boolean
         Public Property ColumnsVisible As Boolean = True
         Public Property DoubleClickTogglesNode As Boolean = True
@@ -816,24 +739,16 @@ Namespace DevComponents.AdvTree
         Public Property GridRowLines As Boolean
         Public Property GridLinesColor As Color = SystemColors.ControlLight
         Public Property HScrollBarVisible As Boolean = True
-        Public Property VScrollBarVisible As Boolean = True
         Public Property HideSelection As Boolean
         Public Property Indent As Integer = 16
         Public Property MultiSelect As Boolean
         Public Property PathSeparator As String = ";"
         Public Property SelectionBoxStyle As eSelectionStyle = eSelectionStyle.FullRowSelect
-        Public Property SelectionPerCell As Boolean
         Public Property ValueMember As String = ""
         Public Property View As Object
-        Public Property KeyboardSearchEnabled As Boolean = True
         Public ReadOnly Property IsCellEditing As Boolean
             Get
                 Return _CeldaEditada IsNot Nothing
-            End Get
-        End Property
-        Friend ReadOnly Property CeldaEditada As Cell
-            Get
-                Return _CeldaEditada
             End Get
         End Property
         Public ReadOnly Property SelectedNodes As List(Of Node)
@@ -993,7 +908,7 @@ Namespace DevComponents.AdvTree
 
         Friend Sub NodoInsertado(n As Node, padre As Node)
             Redibujar()
-            RaiseEvent AfterNodeInsert(Me, New TreeNodeCollectionEventArgs(eTreeAction.Code, n, padre))
+            RaiseEvent AfterNodeInsert(Me, New TreeNodeCollectionEventArgs(eTreeAction.Code, n))
         End Sub
         Friend Sub NodoQuitado(n As Node, padre As Node)
             For Each c In n.Cells
@@ -1002,7 +917,7 @@ Namespace DevComponents.AdvTree
             If _CeldaEditada IsNot Nothing AndAlso _CeldaEditada.Parent Is n Then TerminarEdición(True)
             Dim estaba As Boolean = _Selección.Remove(n)
             Redibujar()
-            RaiseEvent AfterNodeRemove(Me, New TreeNodeCollectionEventArgs(eTreeAction.Code, n, padre))
+            RaiseEvent AfterNodeRemove(Me, New TreeNodeCollectionEventArgs(eTreeAction.Code, n))
             If estaba Then
                 RaiseEvent SelectionChanged(Me, EventArgs.Empty)
                 RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
@@ -1036,26 +951,6 @@ Namespace DevComponents.AdvTree
                 Next
             Next
             Return Nothing
-        End Function
-        Public Function FindNodeByText(Text As String) As Node
-            Return Todos().FirstOrDefault(Function(n) n.Text = Text)
-        End Function
-        Public Function FindNodeByName(Name As String) As Node
-            Return Todos().FirstOrDefault(Function(n) n.Name = Name)
-        End Function
-        Public Function FindNodeByDataKey(Key As Object) As Node
-            Return Todos().FirstOrDefault(Function(n) Object.Equals(n.DataKey, Key))
-        End Function
-        Public Function GetNodeByPath(Path As String) As Node
-            Dim partes = Path.Split(New String() {PathSeparator}, StringSplitOptions.None)
-            Dim col = _Nodes
-            Dim n As Node = Nothing
-            For Each p In partes
-                n = col.FirstOrDefault(Function(x) x.Text = p)
-                If n Is Nothing Then Return Nothing
-                col = n.Nodes
-            Next
-            Return n
         End Function
 
         Private Sub Seleccionar(n As Node, agregar As Boolean, acción As eTreeAction)
@@ -1154,7 +1049,7 @@ Namespace DevComponents.AdvTree
             Return New Rectangle(0, y, AnchoÚtil, AltoFila)
         End Function
 
-        Public Function GetCellBounds(c As Cell) As Rectangle
+        Private Function GetCellBounds(c As Cell) As Rectangle
             If c Is Nothing OrElse c.Parent Is Nothing Then Return Rectangle.Empty
             Dim pos = Visibles().IndexOf(c.Parent)
             If pos < 0 Then Return Rectangle.Empty
@@ -1280,14 +1175,8 @@ Namespace DevComponents.AdvTree
             Return System.Text.RegularExpressions.Regex.Replace(If(t, ""), "</?[a-zA-Z][^<>]*>", "").Replace(vbCrLf, " ")
         End Function
 
-        ''' <summary>The node at a point (client coordinates), or Nothing.</summary>
-        Public Function GetNodeAt(x As Integer, y As Integer) As Node
-            Return GetNodeAt(y)
-        End Function
-        Public Function GetNodeAt(p As Point) As Node
-            Return GetNodeAt(p.Y)
-        End Function
-        Public Function GetNodeAt(y As Integer) As Node
+        ''' <summary>The node shown at a height (client coordinates), or Nothing.</summary>
+        Private Function GetNodeAt(y As Integer) As Node
             If y < AltoEncabezado Then Return Nothing
             Dim pos = _Barra.Value + (y - AltoEncabezado) \ AltoFila
             Dim vis = Visibles()
@@ -1303,7 +1192,7 @@ Namespace DevComponents.AdvTree
             Next
             Return Nothing
         End Function
-        Public Function GetColumnAt(x As Integer) As ColumnHeader
+        Private Function GetColumnAt(x As Integer) As ColumnHeader
             Dim a = Anchos()
             For i As Integer = 0 To _Columns.Count - 1
                 If x >= a(i).Left AndAlso x < a(i).Right Then Return _Columns(i)
@@ -1329,21 +1218,12 @@ Namespace DevComponents.AdvTree
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
             If Not Focused Then Focus()
-            If e.Y < AltoEncabezado Then
-                Dim col = GetColumnAt(e.X)
-                If col IsNot Nothing Then RaiseEvent ColumnHeaderMouseDown(col, e)
-                Return
-            End If
+            If e.Y < AltoEncabezado Then Return
             Dim n = GetNodeAt(e.Y)
             If n Is Nothing Then Return
             Dim sangría = n.Level * Indent
             If n.Nodes.Count > 0 AndAlso e.X < sangría AndAlso e.X >= sangría - Indent Then
                 n.Expanded = Not n.Expanded
-                If n.Expanded Then
-                    RaiseEvent AfterExpand(Me, New AdvTreeNodeEventArgs(eTreeAction.Mouse, n))
-                Else
-                    RaiseEvent AfterCollapse(Me, New AdvTreeNodeEventArgs(eTreeAction.Mouse, n))
-                End If
                 Return
             End If
             Dim c = GetCellAt(e.X, e.Y)
@@ -1351,7 +1231,7 @@ Namespace DevComponents.AdvTree
                 Dim r = GetCellBounds(c)
                 If e.X < r.X + 18 Then CambiarCheck(c, eTreeAction.Mouse)
             End If
-            If n.Selectable AndAlso n.Enabled Then Seleccionar(n, (ModifierKeys And Keys.Control) = Keys.Control, eTreeAction.Mouse)
+            If n.Enabled Then Seleccionar(n, (ModifierKeys And Keys.Control) = Keys.Control, eTreeAction.Mouse)
             RaiseEvent NodeMouseDown(Me, New TreeNodeMouseEventArgs(n, e.Button, e.Clicks, e.Delta, e.X, e.Y))
         End Sub
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
@@ -1365,7 +1245,6 @@ Namespace DevComponents.AdvTree
             End If
             Dim n = GetNodeAt(e.Y)
             If n Is Nothing Then Return
-            RaiseEvent NodeMouseUp(Me, New TreeNodeMouseEventArgs(n, e.Button, e.Clicks, e.Delta, e.X, e.Y))
             RaiseEvent NodeClick(Me, New TreeNodeMouseEventArgs(n, e.Button, e.Clicks, e.Delta, e.X, e.Y))
         End Sub
         Protected Overrides Sub OnMouseDoubleClick(e As MouseEventArgs)
@@ -1470,9 +1349,6 @@ Namespace DevComponents.AdvTree
             If _CeldaEditada IsNot Nothing Then TerminarEdición(False)
             Dim col = c.ColumnHeader
             If Not CellEdit OrElse Not c.Editable OrElse (col IsNot Nothing AndAlso Not col.Editable) OrElse c.HostedControl IsNot Nothing Then Return
-            Dim antes As New CellEditEventArgs(c, eTreeAction.Code, c.Text)
-            RaiseEvent BeforeCellEdit(Me, antes)
-            If antes.Cancel Then Return
             Dim tipo = If(col Is Nothing, eCellEditorType.Default, col.EditorType)
             Dim ed As Control
             Select Case tipo
@@ -1541,33 +1417,13 @@ Namespace DevComponents.AdvTree
                 If Not args.Cancel Then
                     c.Text = args.NewText
                     RaiseEvent AfterCellEdit(Me, args)
-                    RaiseEvent AfterCellEditComplete(Me, New AdvTreeCellEventArgs(eTreeAction.Code, c))
                 End If
             End If
             Controls.Remove(ed)
             ed.Dispose()
             Redibujar()
         End Sub
-        Public Sub EndCellEditing(Action As eTreeAction)
-            TerminarEdición(False)
-        End Sub
-        Public Sub CancelCellEdit()
-            TerminarEdición(True)
-        End Sub
-        Public ReadOnly Property CellEditorControl As Control
-            Get
-                Return _Editor
-            End Get
-        End Property
 #End Region
-    End Class
-
-    Public Class AdvTreeNodeCancelEventArgs
-        Inherits AdvTreeNodeEventArgs
-        Public Sub New(Action As eTreeAction, Node As Node)
-            MyBase.New(Action, Node)
-        End Sub
-        Public Property Cancel As Boolean
     End Class
 
 End Namespace

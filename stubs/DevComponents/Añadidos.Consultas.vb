@@ -1,5 +1,7 @@
+' Stand-in for DevComponents DotNetBar (commercial suite): members of ComboBoxItem and of the advanced property grid that
+' 007's query windows and 003's query designer call.
 Namespace DevComponents.DotNetBar
-    ' Reportes (second wave, 007): Formularios/Consultas/Configurar llena su lista de tipos con New ComboBoxItem(valor, nombre)
+    ' Formularios/Consultas/Configurar llena su lista de tipos con New ComboBoxItem(valor, nombre)
     ' y guarda el tipo elegido desde el Value del elemento: sin uno puesto, Value es el valor con que se creó.
     Partial Public Class ComboBoxItem
         Private _Value As Object
@@ -15,7 +17,7 @@ Namespace DevComponents.DotNetBar
 End Namespace
 
 Namespace DevComponents.DotNetBar
-    ' Reportes (second wave, 007): 003's ConsultasGridEditor (the query designer) formats the property grids' trees through
+    ' 003's ConsultasGridEditor (the query designer) formats the property grids' trees through
     ' PropertyTree.Styles(0), the style of the grid's property nodes: the tree of a grid keeps one node style.
     Partial Public Class AdvPropertyGrid
         Protected Overrides Sub OnParentChanged(e As EventArgs)

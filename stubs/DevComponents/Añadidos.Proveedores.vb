@@ -1,4 +1,6 @@
 ' Stand-in for DevComponents DotNetBar (commercial suite): members that 007's Compras/Proveedores window calls.
+' IsBuscando answers False always: no search runs inside these boxes (Proveedores runs its look-ups on its own background
+' worker), and none of the program's own controls keeps a searching state of its own.
 Namespace DevComponents.DotNetBar.Controls
     ' Proveedores: sus manejadores leen sender.IsBuscando (late-bound) y no atienden un control que está
     ' buscando; ninguna búsqueda corre dentro de la caja (la hace el trabajo de fondo del formulario): nunca.

@@ -1,5 +1,6 @@
+' Stand-in for DevComponents DotNetBar (commercial suite): the member of ComboBoxItem that 007's Reportes/Configurar reads.
 Namespace DevComponents.DotNetBar
-    ' Reportes (007): Formularios/Reportes/Configurar llena su lista de tipos con New ComboBoxItem(valor, nombre) y lee el
+    ' Formularios/Reportes/Configurar llena su lista de tipos con New ComboBoxItem(valor, nombre) y lee el
     ' tipo elegido (y busca el del reporte) en el Symbol de cada elemento: sin uno puesto, Symbol es el valor con que se creó.
     Partial Public Class ComboBoxItem
         Private _Symbol As String

@@ -1,4 +1,6 @@
 ' Stand-in for DevComponents DotNetBar (commercial suite): members that 007's Generales windows call.
+' TextBoxX.IsValid answers True always: Usuarios asks it of its name box, a plain TextBoxX with no rule of its own (MaxLength
+' bounds it while typing); the program's own controls with a rule keep their own IsValid (003's PhoneControl checks phones).
 Namespace DevComponents.DotNetBar
     ' GruposUsuarios/Usuarios: Guardar y Cancelar leen sender.RadioChecked (late-bound) y sólo
     ' actúan sin él: un botón que no es de opción nunca está marcado.

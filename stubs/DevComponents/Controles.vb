@@ -340,8 +340,6 @@ Namespace DevComponents.DotNetBar
         Public Property CollapseDirection As eCollapseDirection
         Public Property HideControlsWhenCollapsed As Boolean
         Public ReadOnly Property TitleStyle As New ItemStyle()
-        Public ReadOnly Property TitleStyleMouseOver As New ItemStyle()
-        Public Property ExpandButtonVisible As Boolean = True
         Public Property TitleHeight As Integer
             Get
                 Return _Título.Height
@@ -401,7 +399,6 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Event ItemClick As EventHandler
-        Public Event ItemAdded As EventHandler
 
         Private ReadOnly _Raíz As New BaseItem()
         Protected ReadOnly Tira As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = True}
@@ -437,14 +434,12 @@ Namespace DevComponents.DotNetBar
         Public Property CanDockRight As Boolean = True
         Public Property CanDockTab As Boolean = True
         Public Property CanDockTop As Boolean = True
-        Public Property CanHide As Boolean
         Public Property CanMaximizeFloating As Boolean
         Public Property CanMove As Boolean
         Public Property CanReorderTabs As Boolean
         Public Property CanUndock As Boolean
         Public Property CloseSingleTab As Boolean
         Public Property DockLine As Integer
-        Public Property DockOffset As Integer
         Public Property DockSide As eDockSide
         Public Property DockTabAlignment As eTabStripAlignment
         Public Property EqualButtonSize As Boolean
@@ -460,7 +455,6 @@ Namespace DevComponents.DotNetBar
         Public Property SelectedDockTab As Integer
         Public Property Stretch As Boolean
         Public Property TabNavigation As Boolean
-        Public Property ItemSpacing As Integer
         Public Property MasterTabControl As TabControl
         Public Property SingleLineColor As Color = Color.Empty
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
@@ -549,17 +543,6 @@ Namespace DevComponents.DotNetBar
             End Try
         End Sub
 
-        Public Function GetItem(Name As String) As BaseItem
-            Return Buscar(Items, Name)
-        End Function
-        Private Shared Function Buscar(items As SubItemsCollection, Name As String) As BaseItem
-            For Each i In items
-                If i.Name = Name Then Return i
-                Dim r = Buscar(i.SubItems, Name)
-                If r IsNot Nothing Then Return r
-            Next
-            Return Nothing
-        End Function
     End Class
 
     ''' <summary>Colour scheme of a bar, kept as plain values.</summary>
@@ -572,18 +555,15 @@ Namespace DevComponents.DotNetBar
     ''' <summary>A bar whose items are context menus: SetContextMenuEx attaches one to a control.</summary>
     Public Class ContextMenuBar
         Inherits Bar
-        Private ReadOnly _Menús As New Dictionary(Of Control, BaseItem)
         Public Sub New()
             Visible = False
         End Sub
         Public Sub SetContextMenuEx(c As Control, item As BaseItem)
             If c Is Nothing Then Return
             If item Is Nothing Then
-                _Menús.Remove(c)
                 c.ContextMenuStrip = Nothing
                 Return
             End If
-            _Menús(c) = item
             Dim m = MenuBuilder.BuildMenu(item)
             AddHandler m.Opening, Sub()
                                       m.Items.Clear()
@@ -591,11 +571,6 @@ Namespace DevComponents.DotNetBar
                                   End Sub
             c.ContextMenuStrip = m
         End Sub
-        Public Function GetContextMenuEx(c As Control) As BaseItem
-            Dim i As BaseItem = Nothing
-            _Menús.TryGetValue(c, i)
-            Return i
-        End Function
     End Class
 
     ''' <summary>A docking area of a form (holds bars).</summary>
@@ -661,13 +636,11 @@ Namespace DevComponents.DotNetBar
         Public Property ToolbarTopDockSite As DockSite
         Public Property ToolbarLeftDockSite As DockSite
         Public Property ToolbarRightDockSite As DockSite
-        Public Property FillDockSite As DockSite
         Public Property EnableFullSizeDock As Boolean
         Public Property LicenseKey As String = ""
         Public Property ParentForm As Form
         Public Property Style As eDotNetBarStyle
         Public Property UseHook As Boolean
-        Public Property MdiSystemItemVisible As Boolean
     End Class
 
     ''' <summary>The forms' base: a Form with the suite's styling values.</summary>
@@ -675,8 +648,6 @@ Namespace DevComponents.DotNetBar
         Inherits Form
         Public Property EnableGlass As Boolean
         Public Property CaptionFont As Font
-        Public Property RenderFormIcon As Boolean = True
-        Public Property RenderFormText As Boolean = True
         Public Property TitleText As String = ""
         Public Property BottomLeftCornerSize As Integer
         Public Property TopLeftCornerSize As Integer
@@ -694,21 +665,13 @@ Namespace DevComponents.DotNetBar
             StartPosition = FormStartPosition.Manual
             TopMost = True
         End Sub
-        Public Property CaptionText As String = ""
         Public Property CaptionFont As Font
-        Public Property CaptionImage As Image
-        Public Property CaptionIcon As Icon
         Public Property BackColor2 As Color = Color.Empty
         Public Property BackColorGradientAngle As Integer
         Public Property BorderColor As Color = Color.Empty
         Public Property Style As eBallonStyle
-        Public Property AutoResize As Boolean
         Public Property AutoCloseTimeOut As Integer
-        Public Property AlertAnimation As Object
-        Public Property AlertAnimationDuration As Integer
         Public Property CloseButtonVisible As Boolean = True
-        Public Property TipPosition As Object
-        Public Property TipOffset As Integer
         Private _Temporizador As Timer
         ''' <summary>Shows the balloon without taking the focus; closes after AutoCloseTimeOut seconds.</summary>
         Public Overloads Sub Show(balloonFocus As Boolean)
@@ -771,8 +734,6 @@ Namespace DevComponents.DotNetBar
         Public Property DefaultTooltipSettings As New SuperTooltipInfo()
         Public Property LicenseKey As String = ""
         Public Property PositionBelowControl As Boolean = True
-        Public Property MinimumTooltipSize As Size
-        Public Property TooltipDuration As Integer
         Public Sub SetSuperTooltip(c As Object, info As SuperTooltipInfo)
             If info Is Nothing Then _Info.Remove(c) Else _Info(c) = info
             If TypeOf c Is Control Then _Tip.SetToolTip(CType(c, Control), If(info Is Nothing, Nothing, Texto(info)))
@@ -857,7 +818,6 @@ Namespace DevComponents.DotNetBar
     End Class
     Public Class AdvPropertyGridAppearance
         Public Property SuccessHighlightColor As Color
-        Public Property ErrorHighlightColor As Color
     End Class
     Public Class AdvPropertyGridLocalization
         Public Property AlphabeticalToolbarTooltip As String = ""

@@ -42,8 +42,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property WatermarkText As String = ""
         Public Property WatermarkFont As Font
         Public Property WatermarkColor As Color = SystemColors.GrayText
-        Public Property WatermarkEnabled As Boolean = True
-        Public Property WatermarkBehavior As Object
         Public Property FocusHighlightEnabled As Boolean
         Public Property FocusHighlightColor As Color = Color.FromArgb(255, 255, 213)
         Public Property DisabledBackColor As Color = Color.Empty
@@ -119,7 +117,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property FocusHighlightEnabled As Boolean
         Public Property FocusHighlightColor As Color = Color.FromArgb(255, 255, 213)
         Public Property AutoExpandOnFocus As Boolean
-        Public Property RenderBorder As Boolean
         Public Property PreventEnterBeep As Boolean
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -167,11 +164,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public Property Style As eDotNetBarStyle
         Public Property SwitchBorderColor As Color = Color.Empty
-        Public Property SwitchBackColor As Color = Color.Empty
-        Public Property OnBackColor As Color = Color.Empty
-        Public Property OffBackColor As Color = Color.Empty
-        Public Property OnTextColor As Color = Color.Empty
-        Public Property OffTextColor As Color = Color.Empty
         Public Property IsReadOnly As Boolean
         Public Property OnText As String
             Get
@@ -295,8 +287,6 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits DataGridView
         Public Property SelectAllSignVisible As Boolean = True
         Public Property HighlightSelectedColumnHeaders As Boolean = True
-        Public Property PaintEnhancedSelection As Boolean = True
-        Public Property UseCustomBackgroundColor As Boolean
     End Class
 
     ''' <summary>A horizontal or vertical line in the control's fore colour.</summary>
@@ -344,7 +334,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property Style As eDotNetBarStyle
         Public Property ChunkColor As Color = Color.Empty
         Public Property ChunkColor2 As Color = Color.Empty
-        Public Property ChunkGradientAngle As Single
         Public Property ColorTable As eProgressBarItemColor
         Public Property FocusCuesEnabled As Boolean = True
         Public Property TextVisible As Boolean
@@ -409,7 +398,6 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public ReadOnly Property ButtonCustom As New InputButtonSettings()
-        Public ReadOnly Property ButtonClear As New InputButtonSettings()
         Public Property Style As eDotNetBarStyle
         Public Property WatermarkText As String = ""
         Public Property WatermarkFont As Font
@@ -485,7 +473,6 @@ Namespace DevComponents.DotNetBar.Controls
     Public Class ReflectionImage
         Inherits PictureBox
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
-        Public Property ReflectionEnabled As Boolean = True
     End Class
 
     ''' <summary>A turning progress wheel while IsRunning.</summary>

@@ -55,9 +55,7 @@ Namespace DevComponents.Editors
         Public Property Shortcut As eShortcut
         Public Property Tooltip As String = ""
         Public Property Checked As Boolean
-        Public Property DisplayPosition As Integer
         Public Property Symbol As String = ""
-        Public Property ItemReference As String = ""
     End Class
 
     ''' <summary>Puts the custom buttons of an input inside its host control, as docked buttons.</summary>
@@ -117,7 +115,6 @@ Namespace DevComponents.Editors
         Public Property FontStyle As FontStyle
         Public Property TextAlignment As StringAlignment
         Public Property TextLineAlignment As StringAlignment
-        Public Property IsSeparator As Boolean
         Public Overrides Function ToString() As String
             Return Text
         End Function
@@ -136,7 +133,6 @@ Namespace DevComponents.Editors
         Public Event ValueChanged As EventHandler
         Public Event ButtonCustomClick As EventHandler
         Public Event ButtonCustom2Click As EventHandler
-        Public Event ButtonClearClick As CancelEventHandler
 
         Protected _Cambiando As Boolean
         Private _Vacío As Boolean
@@ -156,8 +152,6 @@ Namespace DevComponents.Editors
         Public ReadOnly Property ButtonCustom As New InputButtonSettings()
         Public ReadOnly Property ButtonCustom2 As New InputButtonSettings()
         Public ReadOnly Property ButtonFreeText As New InputButtonSettings()
-        Public ReadOnly Property ButtonClear As New InputButtonSettings()
-        Public ReadOnly Property ButtonCalculator As New InputButtonSettings()
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public ReadOnly Property Border As ElementStyle
             Get
@@ -165,10 +159,8 @@ Namespace DevComponents.Editors
             End Get
         End Property
         Public Property Style As eDotNetBarStyle
-        Public Property ShowUpDown As Boolean
         Public Property AllowEmptyState As Boolean = True
         Public Property AutoSelectAll As Boolean
-        Public Property AutoOverwrite As Boolean
         Public Property IsInputReadOnly As Boolean
             Get
                 Return [ReadOnly]
@@ -180,12 +172,10 @@ Namespace DevComponents.Editors
         Public Property WatermarkText As String = ""
         Public Property WatermarkFont As Font
         Public Property WatermarkColor As Color = SystemColors.GrayText
-        Public Property WatermarkEnabled As Boolean = True
         Public Property FocusHighlightColor As Color = Color.FromArgb(255, 255, 213)
         Public Property DisabledBackColor As Color = Color.Empty
         Public Property DisabledForeColor As Color = Color.Empty
         Public Property PreventEnterBeep As Boolean
-        Public Property LockUpdateChecked As Boolean
         Public Property InputHorizontalAlignment As eHorizontalAlignment
             Get
                 Return If(TextAlign = HorizontalAlignment.Left, eHorizontalAlignment.Left, If(TextAlign = HorizontalAlignment.Center, eHorizontalAlignment.Center, eHorizontalAlignment.Right))
@@ -442,15 +432,12 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public ReadOnly Property CommandsBackgroundStyle As New ElementStyle()
         Public ReadOnly Property NavigationBackgroundStyle As New ElementStyle()
-        Public ReadOnly Property DaySize As Size
         Public Property CalendarDimensions As Size = New Size(1, 1)
         Public Property ClearButtonVisible As Boolean
         Public Property TodayButtonVisible As Boolean
         Public Property DisplayMonth As Date = Date.Today
         Public Property Visible As Boolean = True
         Public Property Enabled As Boolean = True
-        Public Property FirstDayOfWeek As DayOfWeek
-        Public Property MarkedDates As Date() = {}
     End Class
 
     ''' <summary>A date input on a DateTimePicker: Value, MinDate/MaxDate, formats, ValueChanged;
@@ -480,11 +467,9 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public ReadOnly Property ButtonCustom2 As New InputButtonSettings()
         Public ReadOnly Property ButtonDropDown As New InputButtonSettings() With {.Visible = True}
         Public ReadOnly Property ButtonFreeText As New InputButtonSettings()
-        Public ReadOnly Property ButtonClear As New InputButtonSettings()
         Public ReadOnly Property MonthCalendar As New MonthCalendarAdv()
         Public Property Style As eDotNetBarStyle
         Public Property AutoAdvance As Boolean
-        Public Property AutoSelectDate As Boolean
         Public Property AllowEmptyState As Boolean = True
         Public Property IsPopupCalendarOpen As Boolean
         Public Property WatermarkText As String = ""
@@ -494,9 +479,7 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public Property DisabledBackColor As Color = Color.Empty
         Public Property DisabledForeColor As Color = Color.Empty
         Public Property InputHorizontalAlignment As eHorizontalAlignment
-        Public Property TimeSelectorType As Object
         Public Property ShowCheckBox As Boolean
-        Public Property LockUpdateChecked As Boolean
 
         Public Shadows Property Format As eDateTimePickerFormat
             Get

@@ -39,7 +39,6 @@ Namespace DevComponents.DotNetBar
         Public Property Tooltip As String = ""
         Public Property BeginGroup As Boolean
         Public Property GlobalItem As Boolean = True
-        Public Property GlobalName As String = ""
         Public Property ItemAlignment As eItemAlignment
         Public Property Stretch As Boolean
         Public Property CanCustomize As Boolean = True
@@ -132,9 +131,6 @@ Namespace DevComponents.DotNetBar
             Expanded = True
             RaiseEvent ExpandChange(Me, EventArgs.Empty)
         End Sub
-        Public Sub ClosePopup()
-            Expanded = False
-        End Sub
         Public Overrides Function ToString() As String
             Return Text
         End Function
@@ -225,7 +221,6 @@ Namespace DevComponents.DotNetBar
         Public Property AutoExpandOnClick As Boolean
         Public Property AutoCollapseOnClick As Boolean = True
         Public Property ShowSubItems As Boolean = True
-        Public Property PopupWidth As Integer
 
         Public Sub New()
         End Sub
@@ -277,7 +272,6 @@ Namespace DevComponents.DotNetBar
         Public Property ImagePaddingHorizontal As Integer
         Public Property ImagePaddingVertical As Integer
         Public Property ImagePosition As eImagePosition
-        Public Property ImageFixedSize As Size
         Public Property SplitButton As Boolean
         Public Property AutoCheckOnClick As Boolean
         Public Property OptionGroup As String = ""
@@ -354,7 +348,6 @@ Namespace DevComponents.DotNetBar
         Public Property PaddingRight As Integer
         Public Property PaddingTop As Integer
         Public Property PaddingBottom As Integer
-        Public Property BorderType As eBorderType
         Public Property BorderSide As eBorderSide
         Public Property BorderColor As Color = Color.Empty
         Public Property SingleLineColor As Color = Color.Empty
@@ -394,8 +387,6 @@ Namespace DevComponents.DotNetBar
                 RaiseEvent SelectedColorChanged(Me, EventArgs.Empty)
             End Set
         End Property
-        Public Property DisplayThemeColors As Boolean = True
-        Public Property DisplayStandardColors As Boolean = True
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
             Using d As New ColorDialog With {.Color = If(_SelectedColor.IsEmpty, Color.Black, _SelectedColor)}

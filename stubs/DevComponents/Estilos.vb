@@ -73,7 +73,6 @@ Namespace DevComponents.DotNetBar
                 OnStyleChanged()
             End Set
         End Property
-        Public Property TextColorSchemePart As eColorSchemePart
         Public Property Font As Font
             Get
                 Return _Font
@@ -87,35 +86,24 @@ Namespace DevComponents.DotNetBar
         Public Property TextLineAlignment As eStyleTextAlignment
         Public Property WordWrap As Boolean
         Public Property CornerType As eCornerType
-        Public Property CornerDiameter As Integer
         Public Property Border As eStyleBorderType
         Public Property BorderColor As Color = Color.Empty
-        Public Property BorderColor2 As Color = Color.Empty
-        Public Property BorderColorSchemePart As eColorSchemePart
         Public Property BorderWidth As Integer
         Public Property BorderTop As eStyleBorderType
         Public Property BorderTopColor As Color = Color.Empty
         Public Property BorderTopColorSchemePart As eColorSchemePart
         Public Property BorderTopWidth As Integer
         Public Property BorderBottom As eStyleBorderType
-        Public Property BorderBottomColor As Color = Color.Empty
         Public Property BorderBottomWidth As Integer
         Public Property BorderLeft As eStyleBorderType
-        Public Property BorderLeftColor As Color = Color.Empty
         Public Property BorderLeftWidth As Integer
         Public Property BorderRight As eStyleBorderType
-        Public Property BorderRightColor As Color = Color.Empty
         Public Property BorderRightWidth As Integer
         Public Property PaddingTop As Integer
         Public Property PaddingBottom As Integer
         Public Property PaddingLeft As Integer
         Public Property PaddingRight As Integer
-        Public Property MarginTop As Integer
-        Public Property MarginBottom As Integer
-        Public Property MarginLeft As Integer
-        Public Property MarginRight As Integer
         Public Property Size As Size = New Size(0, 20)
-        Public Property TextShadowColor As Color = Color.Empty
 
         Protected Overridable Sub OnStyleChanged()
             RaiseEvent StyleChanged(Me, EventArgs.Empty)
@@ -125,14 +113,6 @@ Namespace DevComponents.DotNetBar
             Return CType(Me.MemberwiseClone(), ElementStyle)
         End Function
 
-        ''' <summary>Alignment of this style as a StringAlignment.</summary>
-        Public Shared Function ToStringAlignment(a As eStyleTextAlignment) As StringAlignment
-            Select Case a
-                Case eStyleTextAlignment.Center : Return StringAlignment.Center
-                Case eStyleTextAlignment.Far : Return StringAlignment.Far
-                Case Else : Return StringAlignment.Near
-            End Select
-        End Function
     End Class
 
     ''' <summary>Colour of an item style, given as a colour or as a part of the colour scheme.</summary>
@@ -242,7 +222,6 @@ Namespace DevComponents.DotNetBar
         Public Property TabItemHotText As Color = Color.Empty
         Public Property TabItemSelectedText As Color = Color.Empty
         Public Property TabItemSelectedBorder As Color = Color.Empty
-        Public Property TabItemBorder As Color = Color.Empty
         Public ReadOnly Property TabItemBackgroundColorBlend As New BackgroundColorBlendCollection()
         Public ReadOnly Property TabItemHotBackgroundColorBlend As New BackgroundColorBlendCollection()
         Public ReadOnly Property TabItemSelectedBackgroundColorBlend As New BackgroundColorBlendCollection()
@@ -265,22 +244,6 @@ Namespace DevComponents.DotNetBar
         Public Shared Property ColorTint As Color = Color.Empty
         Public Shared Property MetroColorGeneratorParameters As Metro.ColorTables.MetroColorGeneratorParameters =
             New Metro.ColorTables.MetroColorGeneratorParameters(Color.White, Color.FromArgb(43, 87, 154))
-        Public Property ManagerStyle As eStyle
-            Get
-                Return Style
-            End Get
-            Set(value As eStyle)
-                Style = value
-            End Set
-        End Property
-        Public Property ManagerColorTint As Color
-            Get
-                Return ColorTint
-            End Get
-            Set(value As Color)
-                ColorTint = value
-            End Set
-        End Property
     End Class
 
     ''' <summary>Holds the renderer that the suite paints with.</summary>

@@ -45,7 +45,6 @@ Namespace DevComponents.DotNetBar
         Public Property Image As Image
         Public Property Icon As Icon
         Public Property Tooltip As String = ""
-        Public Property PredefinedColor As Object
         Public Property AttachedControl As Control
         Friend Property Parent As TabControl
         Public Property Text As String
@@ -65,11 +64,6 @@ Namespace DevComponents.DotNetBar
                 _Visible = value
                 If Parent IsNot Nothing Then Parent.RecalcLayout()
             End Set
-        End Property
-        Public ReadOnly Property IsSelected As Boolean
-            Get
-                Return Parent IsNot Nothing AndAlso Parent.SelectedTab Is Me
-            End Get
         End Property
         Public Overrides Function ToString() As String
             Return Text
@@ -152,8 +146,6 @@ Namespace DevComponents.DotNetBar
         Public Property SelectedTabFont As Font
         Public Property TabLayoutType As eTabLayoutType
         Public Property CloseButtonVisible As Boolean
-        Public Property FixedTabSize As Size
-        Public Property ThemeAware As Boolean
         Public Property TabAlignment As eTabStripAlignment
             Get
                 Return _TabAlignment
@@ -200,11 +192,6 @@ Namespace DevComponents.DotNetBar
             Set(value As Integer)
                 If value >= 0 AndAlso value < _Tabs.Count Then Seleccionar(_Tabs(value), eEventSource.Code)
             End Set
-        End Property
-        Public ReadOnly Property SelectedPanel As TabControlPanel
-            Get
-                Return If(_Selected Is Nothing, Nothing, TryCast(_Selected.AttachedControl, TabControlPanel))
-            End Get
         End Property
 
         Private Sub Seleccionar(t As TabItem, fuente As eEventSource)
@@ -261,12 +248,6 @@ Namespace DevComponents.DotNetBar
             End If
         End Sub
 
-        Public Function GetTabFromPoint(p As Point) As TabItem
-            For Each c As Control In _Tira.Controls
-                If c.Bounds.Contains(_Tira.PointToClient(PointToScreen(p))) Then Return CType(c.Tag, TabItem)
-            Next
-            Return Nothing
-        End Function
     End Class
 
     ''' <summary>A tab control of the newer kind; works as TabControl.</summary>
