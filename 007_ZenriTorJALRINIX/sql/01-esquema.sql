@@ -1,6 +1,6 @@
 -- JALRINIX company database: schema (MariaDB / MySQL).
 -- One table per Estructura of 007 (Database/M_dulos/**), with the columns its Registro reads and writes.
--- Generated from the code; see NOTES-for-007.md for SQL in the code that names no table here.
+-- Generated from the code; comprobar.py lists the SQL of the code that names no table or column here.
 
 CREATE TABLE avisos (
   avi_cat VARCHAR(40),

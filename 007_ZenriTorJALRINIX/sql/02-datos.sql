@@ -14,7 +14,7 @@ VALUES ('01', 'MATRIZ', 'AV. PRINCIPAL', '100', '', 'CENTRO', '23000', 'LA PAZ',
 
 -- Users: a group with every right (an empty parameter string denies nothing) and its administrator.
 -- The password is Core.Funciones.Seguridad.Cifrar("admin", CadenaDeSeguridad) with
--- CadenaDeSeguridad = "zenritor" (see NOTES-for-007.md); the parameters give access to every branch
+-- CadenaDeSeguridad = "zenritor" (My.Resources.XmlCadenaCSP); the parameters give access to every branch
 -- (NP_ALL), branch 01 at login and the group ADMIN.
 INSERT INTO gengpousu (ggus_cod, ggus_nom, ggus_par) VALUES ('ADMIN', 'ADMINISTRADORES', '');
 INSERT INTO genusu (gusu_cod, gusu_nom, gusu_pas, gusu_par)

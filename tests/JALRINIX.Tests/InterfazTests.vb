@@ -73,7 +73,7 @@ Public Class InterfazTests
     ''' <summary>
     ''' Movimientos: los tres libros (documentos, renglones, series) que exporta se leen de vuelta como un documento nuevo del
     ''' tipo y concepto del primer renglón, con sus renglones (importe unitario entre el factor). Sin series: grabar una serie
-    ''' de entrada falla en Documentos.Registro (NEEDS.md, Herramientas/Interfaz).
+    ''' de entrada falla en Documentos.Registro.
     ''' </summary>
     <Fact>
     Public Sub LosMovimientosSeExportanEnTresLibrosYSeImportanComoUnDocumento()

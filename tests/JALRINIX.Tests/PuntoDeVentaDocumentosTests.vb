@@ -83,7 +83,7 @@ Public Class PuntoDeVentaDocumentosTests
         Assert.Equal("1", Tickets.Registro.GetSiguienteCódigo(True, Caja & "X", Nothing))
     End Sub
 
-    <Fact(Skip:="Texto oculto: la nota se cancela con su salida de inventario, que Inventarios.Documentos.Registro.FillRecord lee con sus renglones; Renglones.GetSentenciaSelect une tablas de nombres ocultos (t025tip, m028mon…, ver NEEDS 'Inventarios documentos'), así que la cancelación falla y se deshace. (Antes aún: FillRecord pasa a Core GetSentenciaSelect un SELECT con WHERE propio y recibe un segundo WHERE.)")>
+    <Fact(Skip:="Texto oculto: la nota se cancela con su salida de inventario, que Inventarios.Documentos.Registro.FillRecord lee con sus renglones; Renglones.GetSentenciaSelect une tablas de nombres ocultos (t025tip, m028mon…), así que la cancelación falla y se deshace. (Además, FillRecord pasa a Core GetSentenciaSelect un SELECT con WHERE propio y recibe un segundo WHERE.)")>
     Public Sub CancelarElTicketCancelaSuNotaYDevuelveLaExistencia()
         ' Venta hecha: nota T14C1 por 2 piezas de T14A y su salida de inventario (tipo 2); quedan 8 de 10.
         Ejecutar("INSERT IGNORE INTO invart (iart_cod, iart_nom, iart_uni_ven, iart_fac_con, iart_con_exi) VALUES ('T14A', 'ARTICULO T14', 'PZA', 1, 1)")

@@ -210,8 +210,7 @@ Public Class SatSeccionTests
         Pago.Aplicaciones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro With {.Sucursal = "01", .ReferenciaSucursal = "01",
             .ReferenciaTipo = 4, .ReferenciaFolio = Documento.Folio, .ReferenciaCliente = Cliente, .ReferenciaUUID = UUIDFactura, .Importe = 290D,
             .NúmeroDeParcialidad = 1, .SaldoAnterior = 580D, .DocumentoRelacionado = Documento})
-        ' El cliente ya tiene su renglón de saldo (sin él, CreateDocument inserta uno y pierde los parámetros del encabezado:
-        ' falla anotada en NEEDS.md, sección SAT (second session)).
+        ' El cliente ya tiene su renglón de saldo (sin él, CreateDocument inserta uno y pierde los parámetros del encabezado).
         Ejecutar("INSERT INTO vensal (vsal_suc, vsal_cli, vsal_sal) VALUES ('01', @p0, 580)", Cliente)
         Pago.AddRecord()
         Assert.Equal(290D, CDec(Ejecutar("SELECT vsal_sal FROM vensal WHERE vsal_suc='01' AND vsal_cli=@p0", Cliente)))

@@ -1,10 +1,10 @@
 Namespace Formularios.Cooperativas
 Partial Public Class Transacciones
 
-    ' Historial (007), primer paso de Transacciones (COOTRAN): Transacciones.Designer.vb crea la pantalla sin declarar sus
+    ' Transacciones (COOTRAN): Transacciones.Designer.vb crea la pantalla sin declarar sus
     ' controles (nombres y textos desordenados u ocultos: se leen por lugar, tipo y orden de tabulación). Aquí se declaran
     ' y UneControles une los nombres de Transacciones.vb/.2.Designer.vb (ctr*), de .3 (ctrFooter*, ctrToolItemDocumentsLiquidation*…)
-    ' y de .2/.4 (treeConceptosRecepción, txtCuenta…) al control que ocupa su lugar (NEEDS.md, "Transacciones").
+    ' y de .2/.4 (treeConceptosRecepción, txtCuenta…) al control que ocupa su lugar.
 
     ' Controles que crea Transacciones.Designer.vb sin declararlos (LabelX1, LabelX2 y LabelX4 ya los declara .2.Designer.vb).
     Friend WithEvents Panel1 As DevComponents.DotNetBar.PanelEx
