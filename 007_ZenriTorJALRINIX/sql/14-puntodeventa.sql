@@ -1,4 +1,4 @@
--- Punto de venta (issue 14): what its data classes name beyond 01-esquema.sql, and the plainest seed.
+-- Punto de venta: what its data classes name beyond 01-esquema.sql, and the plainest seed.
 -- Movimientos.Registro.FillRecordFromDataReader reads the movement type's special parameters from pvcm_ale_par.
 ALTER TABLE pvtacfgmov ADD COLUMN IF NOT EXISTS pvcm_ale_par LONGTEXT;
 -- One ticket movement type (no extra article or amount, asks for neither customer nor name).

@@ -1,4 +1,4 @@
--- Start chain (helper 007 "start chain"): the SAT catalogue of CFDI relation types
+-- Program start: the SAT catalogue of CFDI relation types
 -- (Database/M_dulos/Sat/TipoDeRelaci_n, searched as SATTIPREL by Módulos.Búsquedas.BuscarRegistro).
 CREATE TABLE IF NOT EXISTS sattiprel (
   stre_cod VARCHAR(40) NOT NULL,

@@ -1,4 +1,4 @@
--- Cooperativas, WhatsApp y SAT (helper 007): columns the code names that 01-esquema.sql lacks.
+-- Cooperativas, WhatsApp y SAT: columns the code names that 01-esquema.sql lacks.
 -- Formularios/SAT/FormasDePago looks up the rows to edit or delete among the active ones
 -- ("UESTATUS = 'A'"); the catalogue keeps no status of its own, so every row is active.
 ALTER TABLE satforpag ADD COLUMN IF NOT EXISTS UESTATUS CHAR(1) NOT NULL DEFAULT 'A';

@@ -1,4 +1,4 @@
--- Formularios de Clientes (Ventas): columnas que nombran los WHERE de su carga (SQL del primer commit),
+-- Formularios de Clientes (Ventas): columnas que nombran los WHERE de su carga (SQL dado en el código),
 -- con las que esos WHERE eligen el tipo, giro y régimen fiscal por omisión del cliente nuevo.
 --   ClientesResumido.vb: WHERE VENTIP / WHERE VENGIR / WHERE VENRGF (marca del registro por omisión)
 --   Clientes.7.vb:       WHERE Registro = 1 (tipos, giros) / WHERE Registro = 9 (régimen fiscal)

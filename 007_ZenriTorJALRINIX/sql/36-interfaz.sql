@@ -1,4 +1,4 @@
--- Herramientas/Interfaz (issue 18): columns the interface's workbooks carry and the schema lacked. The import writes
+-- Herramientas/Interfaz: columns the interface's workbooks carry and the schema lacked. The import writes
 -- every column of its layout (defaults as the import gives them when a sheet lacks the column); the export reads them.
 ALTER TABLE invclf ADD COLUMN IF NOT EXISTS iclf_niv INT NOT NULL DEFAULT 1;
 ALTER TABLE invclf ADD COLUMN IF NOT EXISTS iclf_fil TINYINT(1) NOT NULL DEFAULT 0;

@@ -8,7 +8,7 @@ Public Class ReglasTests
     <Fact>
     Public Sub Ladas_ClaveConocidaDaSuEstado_YUnaAjenaNoDaEstado()
         Assert.Equal(EstadosMexicanosEnum.Tlaxcala, Ladas.GetClaveLada("424").Estado)
-        ' Una clave que el estado no tiene deja Estado en 0 (antes lanzaba InvalidCastException).
+        ' Una clave que el estado no tiene deja Estado en 0.
         Dim Fallo = Ladas.GetClaveLada("424", "Baja California Sur")
         Assert.Equal("", Fallo.ClaveLada)
         Assert.Equal(0, CInt(Fallo.Estado))

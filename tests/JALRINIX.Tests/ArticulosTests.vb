@@ -3,7 +3,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports Inv = ZenriTor.JALRINIX.Database.Módulos.Inventarios
 
 ''' <summary>
-''' Inventarios, tercera sesión: artículos y precios (artículos, sus precios, niveles y paquete; márgenes, clasificaciones,
+''' Inventarios: artículos y precios (artículos, sus precios, niveles y paquete; márgenes, clasificaciones,
 ''' tipos de movimiento y las pantallas de esta parte abiertas desde su clave), desde la ventana principal con
 ''' EjecutaAplicación o como las abre su pantalla, sobre la base de crear-base.sh (MariaDB en 127.0.0.1) y el estado global que
 ''' llenaría el arranque tras la licencia. Cada prueba crea sus renglones con códigos TA… (listas y tipos 63) y los borra.

@@ -5,7 +5,7 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Bancos
 Imports ZenriTor.Core.Forms.Templates
 
 ''' <summary>
-''' Sección Bancos (segunda sesión): el filtro auxiliar de bancos (Filtros/Bancos/Auxiliar) abierto como lo abre el
+''' Sección Bancos: el filtro auxiliar de bancos (Filtros/Bancos/Auxiliar) abierto como lo abre el
 ''' reporte (EjecutaAplicación REPFILTRO con el módulo de bancos y el tipo Auxiliar), sobre la base sembrada por
 ''' sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global que llenaría el arranque tras la licencia.
 ''' </summary>

@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 
 ''' <summary>
-''' Sección Compras (segunda sesión): documentos de compra con renglones, sobre la base sembrada por
+''' Sección Compras: documentos de compra con renglones, sobre la base sembrada por
 ''' sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global que llenaría el arranque tras la licencia.
 ''' Cada prueba usa sus propios códigos (T7R…) y los borra al empezar.
 ''' </summary>

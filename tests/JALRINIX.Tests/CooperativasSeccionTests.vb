@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports Acción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum
 
 ''' <summary>
-''' Cooperativas y Restaurantes (second session): pescadores por su pantalla (COOPES) y el servidor de
+''' Cooperativas y Restaurantes: pescadores por su pantalla (COOPES) y el servidor de
 ''' pedidos de Restaurantes, sobre la base de sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado
 ''' global que llenaría el arranque tras la licencia.
 ''' </summary>

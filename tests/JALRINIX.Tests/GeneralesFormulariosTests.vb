@@ -48,7 +48,7 @@ Public Class GeneralesFormulariosTests
         End Try
     End Sub
 
-    ' Generales cuarto (007): los controles de las pantallas son Friend: se leen por su campo (WithEvents: "_" & nombre).
+    ' Los controles de las pantallas son Friend: se leen por su campo (WithEvents: "_" & nombre).
     Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)
         Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
     End Function

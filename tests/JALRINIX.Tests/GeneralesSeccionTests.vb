@@ -4,7 +4,7 @@ Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
-''' Sección General (segunda sesión): las pantallas abiertas como las abre su entrada del menú
+''' Sección General: las pantallas abiertas como las abre su entrada del menú
 ''' (Aplicaciones.EjecutaAplicación con su clave), detrás de la licencia, sobre la base sembrada por
 ''' sql/crear-base.sh (MariaDB en 127.0.0.1): conexión, empresa, sucursal 01 y usuario ADMIN.
 ''' </summary>

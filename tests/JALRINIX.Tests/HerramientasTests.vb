@@ -3,7 +3,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports Comunes = ZenriTor.JALRINIX.Database.Módulos.Comunes
 
 ''' <summary>
-''' Herramientas (tercera ola): reportes gerenciales (TOOLGERREP) sobre la base sembrada por sql/crear-base.sh,
+''' Herramientas: reportes gerenciales (TOOLGERREP) sobre la base sembrada por sql/crear-base.sh,
 ''' con el estado global que llenaría el arranque tras la licencia (el de ReportesTests).
 ''' </summary>
 Public Class HerramientasTests

@@ -4,7 +4,7 @@ Imports DocumentFormat.OpenXml.Spreadsheet
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
-''' Herramientas/Interfaz (issue 18): cada entrada TOOLINT* abre el asistente (modal) desde su clave de menú; "Siguiente" pasa
+''' Herramientas/Interfaz: cada entrada TOOLINT* abre el asistente (modal) desde su clave de menú; "Siguiente" pasa
 ''' de la introducción al paso de exportar, el segundo corre CargandoInformación (la consulta del catálogo al libro de la
 ''' carpeta de interfaces, Application.StartupPath\Interfaces, que el arranque crea junto al programa) y el tercero
 ''' GrabandoInformación (lee el libro editado, aquí uno hecho por la prueba con la hoja y las columnas que lee, y graba sus

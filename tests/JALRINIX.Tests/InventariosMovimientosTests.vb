@@ -2,7 +2,7 @@ Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
-''' Inventarios, tercera sesión: movimientos de inventario (INVDOC) y existencia global (INVEXIGLO), abiertos con
+''' Inventarios: movimientos de inventario (INVDOC) y existencia global (INVEXIGLO), abiertos con
 ''' Aplicaciones.EjecutaAplicación como el menú, sobre la base de crear-base.sh y el estado global que llenaría el arranque
 ''' tras la licencia. Cada prueba crea sus renglones con códigos T9… y los borra antes de empezar.
 ''' </summary>

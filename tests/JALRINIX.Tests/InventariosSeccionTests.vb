@@ -3,7 +3,7 @@ Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
-''' Inventarios, segunda sesión: pantallas abiertas desde su clave de menú con Aplicaciones.EjecutaAplicación, sobre la
+''' Inventarios: pantallas abiertas desde su clave de menú con Aplicaciones.EjecutaAplicación, sobre la
 ''' base de crear-base.sh (MariaDB en 127.0.0.1) y el estado global que llenaría el arranque tras la licencia. Cada
 ''' prueba crea sus renglones con códigos T6… y los borra antes de empezar.
 ''' </summary>

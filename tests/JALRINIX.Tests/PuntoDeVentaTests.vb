@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta
 
 ''' <summary>
-''' Punto de venta (issue 14) sobre la base sembrada por sql/crear-base.sh y sql/14-puntodeventa.sql:
+''' Punto de venta sobre la base sembrada por sql/crear-base.sh y sql/14-puntodeventa.sql:
 ''' cada trabajo por las clases de datos de la primera versión, con el estado global del arranque.
 ''' </summary>
 Public Class PuntoDeVentaTests

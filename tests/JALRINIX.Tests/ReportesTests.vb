@@ -166,7 +166,7 @@ Public Class ReportesTests
         Assert.Contains("(PRUEBAREP007X) Tj", Texto)
     End Sub
 
-    ' --- Reportes (second session): el camino del usuario, ventana por ventana ---
+    ' --- Reportes: el camino del usuario, ventana por ventana ---
 
     ' Corre Acción atendiendo las ventanas que se abren: cada tipo de Pasos recibe su paso (una vez por ventana);
     ' cualquier otra ventana modal (avisos) se anota en Avisos y se cierra. Lo que falle en un paso se relanza.
@@ -382,7 +382,7 @@ Public Class ReportesTests
         Assert.True(Avisos.Count = 1 AndAlso Avisos(0).Contains("1064"), String.Join(vbLf, Avisos)) ' error de sintaxis del servidor
     End Sub
 
-    ' --- Reportes (second wave): la consulta, del configurador a Excel ---
+    ' --- Reportes: la consulta, del configurador a Excel ---
 
     ''' <summary>
     ''' Una consulta de movimientos de Compras se configura (CrearConsulta: CONCONFIG, y el diseñador, donde se elige

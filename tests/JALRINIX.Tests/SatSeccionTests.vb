@@ -56,7 +56,7 @@ Public Class PacDePrueba
 End Class
 
 ''' <summary>
-''' Facturas electrónicas de ventas (issue 16): el documento tipo 4 se arma como CFDI 4.0 (001), se sella con los
+''' Facturas electrónicas de ventas: el documento tipo 4 se arma como CFDI 4.0 (001), se sella con los
 ''' sellos de la empresa (carpeta SellosDigitales del programa, archivos de la configuración) y se timbra en el PAC
 ''' de prueba por 006/004; lo timbrado queda en vensat. Cliente propio T16SAT sobre la base de sql/crear-base.sh.
 ''' </summary>

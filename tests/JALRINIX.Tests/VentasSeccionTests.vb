@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.Core.Forms.Templates
 
 ''' <summary>
-''' Sección de Ventas (issue 10, segunda sesión): pantallas abiertas desde su clave del menú con
+''' Sección de Ventas: pantallas abiertas desde su clave del menú con
 ''' EjecutaAplicación, sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1) y el estado
 ''' global que llenaría el arranque tras la licencia. Cada prueba crea sus propias filas (códigos T7…).
 ''' </summary>

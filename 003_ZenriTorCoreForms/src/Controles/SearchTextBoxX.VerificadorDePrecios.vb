@@ -2,7 +2,7 @@ Namespace Controles
 Partial Public Class SearchTextBoxX
 
     ''' <summary>
-    ''' Inventarios (second session), named late-bound by JALRINIX's VerificadorDePrecios: True once the
+    ''' Named late-bound by JALRINIX's Inventarios/VerificadorDePrecios: True once the
     ''' form has shown the record picked for the typed code, so the box's button does not search it again;
     ''' any later change of the text clears it.
     ''' </summary>

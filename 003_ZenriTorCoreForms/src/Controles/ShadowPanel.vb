@@ -18,7 +18,7 @@ Public Class ShadowPanel
         Encendido = Brillo : Circular = Sombra ' Inicio (007)
         Normal = Sombra : Inset = Sombra : ForwardDiagonal = Sombra : Efecto02Diagonal = Sombra ' Compras (007)
         Sombreado = Sombra : LinearHorizontal = Sombra ' Bancos y Cooperativas (007)
-        Efecto6 = Sombra ' Cooperativas 2 (007)
+        Efecto6 = Sombra
         ConRayos = Sombra ' Números de serie (007)
         Hundido = Sombra ' Artículos (007)
         Principal = Sombra ' Movimientos de inventario (007)
@@ -34,12 +34,12 @@ Public Class ShadowPanel
         Simulacion = Sombra : Espejo = Sombra : ForeColor = Sombra ' Bancos y Compras (007)
         Sólido = Sombra ' Ventas Tipos (007)
         DropDown = Sombra : Blur = Sombra : AbovePanelAgiganted = Sombra : Inferior = Sombra : Central = Brillo : NormalGroup = Sombra ' Punto de venta formularios (007)
-        Shadow1Way = Sombra : EfectoFlotante = Sombra : TresDimensiones = Sombra : BorderGlowShadow = Brillo ' Generales cuarto (007)
+        Shadow1Way = Sombra : EfectoFlotante = Sombra : TresDimensiones = Sombra : BorderGlowShadow = Brillo
         Curvo = Sombra ' Ventas Documentos (007)
         ShadowLine = Sombra ' Ventas Movimientos (007)
         Border = Sombra ' Ventas Vendedores (007)
         IncresheNormal = Sombra ' Ventas formularios (007)
-        Curveado = Sombra ' ParaCopiar (007, start chain)
+        Curveado = Sombra ' ParaCopiar
         Solitario = Sombra : Iluminación = Brillo : JuntarExteriorInferiorDerecho = Sombra : Elevación = Sombra : SombraReducida = Sombra : ShadowTones = Sombra : Material = Sombra : Estándar = Sombra : ShadowOnt = Sombra : DropShadow = Sombra : CuadroRedondo = Sombra ' Cooperativas, WhatsApp y SAT (007)
         Elevacion = Sombra ' Historial (007)
         Ripple = Sombra ' Transacciones (007)

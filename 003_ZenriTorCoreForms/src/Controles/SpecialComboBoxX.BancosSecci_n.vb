@@ -1,5 +1,5 @@
 Namespace Controles
-    ''' <summary>Bancos (segunda sesión): lo que 007 (Formularios/Bancos/Configuración/Parámetros) lee por enlace tardío.</summary>
+    ''' <summary>Bancos: lo que 007 (Formularios/Bancos/Configuración/Parámetros) lee por enlace tardío.</summary>
     Partial Public Class SpecialComboBoxX
         ''' <summary>
         ''' Si el cambio de la selección viene del usuario: la ventana pone sus valores con el control apagado

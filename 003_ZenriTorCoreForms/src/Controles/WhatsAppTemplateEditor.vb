@@ -4,8 +4,7 @@ Namespace Controles
 ''' <summary>
 ''' Editor of a WhatsApp message template (007 Formularios/Utilerías/WhatsAppTemplatesEditor creates it): the message
 ''' box and, beside it, the list of the template's variables (double click or Enter inserts the variable's field).
-''' No file had this control; written for 007 (helper "Cooperativas 2") with the members the form uses, shaped as
-''' HtmlTemplateEditor (plain text instead of html).
+''' Shaped as HtmlTemplateEditor (plain text instead of html).
 ''' </summary>
 Public Class WhatsAppTemplateEditor
 	Inherits System.Windows.Forms.UserControl

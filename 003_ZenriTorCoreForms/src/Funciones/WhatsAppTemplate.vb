@@ -1,7 +1,7 @@
 Namespace Funciones
 ''' <summary>
 ''' Variables of the WhatsApp message templates (007 M_dulos/Templates.GetWhatsAppVariables lists them):
-''' the same shape as HtmlTemplate.Variable. Added for 007 (helper "Impresión").
+''' the same shape as HtmlTemplate.Variable.
 ''' </summary>
 Public Class WhatsAppTemplate
 

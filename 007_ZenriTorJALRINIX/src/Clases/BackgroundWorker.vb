@@ -87,7 +87,7 @@ Public Class BackgroundWorker
         ProcesandoRegistro = CargandoInformación : ActualizaciónHarvester = GrabandoInformación ' Inventarios (007)
         CheckIn = Ninguna ' Especiales SolicitarRegistro (007): sin operación
         Null = Ninguna : CargandoControlesBusquedaAvanzadaCampoTexto = InicializandoBúsqueda ' Punto de venta formularios (007)
-        ValidaExistencia = 900 ' Comentarios (007, start chain): operación propia (ningún otro valor la comparte)
+        ValidaExistencia = 900 ' Comentarios: operación propia (ningún otro valor la comparte)
         CancelarOperación = Ninguna ' Bancos y Compras (007): Compras/Movimientos closes on it; no operation sets it
         Recoverable = 901 : EjecutandoAccionGenerada = 902 : GuardarCFecha = 903 : Guardar = 904 : DeletePago = 905 ' Cooperativas, WhatsApp y SAT (007): InformaciónTimbradoPuntoDeVenta / TemplatesEditor / WhatsAppMasivo / InformaciónTimbradoFactura / InformaciónTimbradoPago close on them; no operation sets them (own values)
         ObteniendoClave = GetSiguienteFolio : BuscandoClave = GetRegistro : BuscandoConcepto = GetArtículo : BuscandoCliente = GetCliente : Buscando = 906 ' Ventas Documentos (007): the completion of Formularios/Ventas/Documentos names the operations its DoWork runs; Buscando (close after a search) has its own value

@@ -4,8 +4,8 @@ Imports ZenriTor.JALRINIX.Módulos
 Namespace Forms
 
     ''' <summary>
-    ''' Existencia global (INVEXIGLO; Punto de venta's global stock button opens the same key): the form the first commit's
-    ''' entry names (`New Forms.FrmInvExi`) and no file holds, written from the entry and its callers. It lists each
+    ''' Existencia global (INVEXIGLO; Punto de venta's global stock button opens the same key): the form its menu
+    ''' entry names (`New Forms.FrmInvExi`). It lists each
     ''' article's stock (invexi) in every branch (gensuc): one column per branch, then the total. It only reads.
     ''' </summary>
     Public Class FrmInvExi

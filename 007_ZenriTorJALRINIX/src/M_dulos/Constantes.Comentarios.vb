@@ -1,6 +1,6 @@
 Namespace Módulos
     Partial Public Module Constantes
-        ' Comentarios (007, start chain): la condición con que los avisos de un catálogo se buscan en la tabla
+        ' Comentarios: la condición con que los avisos de un catálogo se buscan en la tabla
         ' avisos. Comentarios la arma como Tabla_Campo_Igual_Condición & catálogo & Catalogos_Condición_Desarrollo
         ' & código [& Catalogos_Condición_Desarrollo & condición] & Caracter_Comillas: la clave compuesta de sus tres
         ' columnas, separadas por "|".
@@ -15,14 +15,14 @@ Namespace Módulos
     End Class
 
     Partial Public Module Mensajes
-        ' Comentarios (007, start chain): encabezado del aviso de cambios sin guardar al cerrar.
+        ' Comentarios: encabezado del aviso de cambios sin guardar al cerrar.
         Public MessageNotSaveBeforeLeaveForm As String = "Posible pérdida de datos..."
     End Module
 End Namespace
 
 Namespace Módulos
     Partial Public Module Constantes
-        ' ParaCopiar (007, start chain): textos de la plantilla de parámetros.
+        ' ParaCopiar: textos de la plantilla de parámetros.
         Public PalabraNo As String = "No"
         Public PalabraDe As String = " de "
         Public MensajeModificandoInformación As String = "Modificando información..."

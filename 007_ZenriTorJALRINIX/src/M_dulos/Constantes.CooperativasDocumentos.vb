@@ -1,5 +1,5 @@
 Namespace Módulos
-    ' Cooperativas 2 (007): Formularios/Cooperativas/Documentos.
+    ' Formularios/Cooperativas/Documentos.
     Partial Public Module Constantes
         ''' <summary>Valor sin establecer (clasificación, configuración de impresión, impresora, folio, UUID): vacío.</summary>
         Public Const cMotField As String = ""

@@ -1,5 +1,5 @@
 Namespace Módulos
-    ' Generales cuarto (007): Herramientas/ActivarSerial, Especiales/SolicitarRegistro, Sucursales, Usuarios, Configuración/Parámetros.
+    ' Herramientas/ActivarSerial, Especiales/SolicitarRegistro, Sucursales, Usuarios, Configuración/Parámetros.
     Partial Public Module Constantes
         ''' <summary>Va entre el largo máximo y el escrito en la barra de estado: "10 / 4".</summary>
         Public Const Characters As String = " / "

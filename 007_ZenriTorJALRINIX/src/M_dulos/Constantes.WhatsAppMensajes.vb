@@ -1,5 +1,5 @@
 Namespace Módulos
-    ' Cooperativas 2 (007): Formularios/WhatsApp/Mensajes.
+    ' Formularios/WhatsApp/Mensajes.
     Partial Public Module Constantes
         ''' <summary>Encabezado del aviso al cerrar la ventana de mensajes con cambios sin guardar.</summary>
         Public Const MensajeVentanaGrabarCerrarModificado As String = "¿ Desea cerrar la ventana sin guardar los cambios ?"

@@ -58,7 +58,7 @@ Namespace Módulos
             ''' </summary>
             AlGenerarTicketPVTA = 101
             Cotización3 ' Comunes/Plantillas (Generales): tipo con que nace un registro nuevo
-            Template = 0 ' Cooperativas 2: WhatsApp/Mensajes edita con él un mensaje (sin plantilla: las variables del código 0)
+            Template = 0 ' WhatsApp/Mensajes edita con él un mensaje (sin plantilla: las variables del código 0)
         End Enum
 
         Enum TipoCondiciónAvisoEnum

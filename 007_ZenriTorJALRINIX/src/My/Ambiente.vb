@@ -1,6 +1,6 @@
 Namespace Global.ZenriTor.My
     ''' <summary>
-    ''' Filtros (007, start chain): tipos de letra del ambiente que Filtros/Compras/Auxiliar.Designer nombra
+    ''' Filtros: tipos de letra del ambiente que Filtros/Compras/Auxiliar.Designer nombra
     ''' (ZenriTor.My.Ambiente.Estilo); no existe en 003/006: los de la fuente de la interfaz.
     ''' </summary>
     Public NotInheritable Class Ambiente

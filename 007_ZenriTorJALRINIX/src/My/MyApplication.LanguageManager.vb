@@ -1,6 +1,6 @@
 Namespace My
 
-    ' Herramientas/ActivarSerial (007, Generales cuarto): su Designer lee nombres, textos y estilos
+    ' Herramientas/ActivarSerial: su Designer lee nombres, textos y estilos
     ' de sus controles por clave ("ctrRFC.Name", "ctrAceptar.Text", "ctrToolBar.Kpn" …) desde el
     ' administrador de textos del programa: son recursos del proyecto (My/Resources.resx, bloque
     ' "ActivarSerial"); una clave que no está da Nothing.

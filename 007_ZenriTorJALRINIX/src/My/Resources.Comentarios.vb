@@ -1,5 +1,5 @@
 Namespace My.Resources
-    ' Comentarios (007, start chain): textos, formatos y símbolos (puntos de código de la fuente de símbolos de
+    ' Comentarios: textos, formatos y símbolos (puntos de código de la fuente de símbolos de
     ' la barra, como los ChrW del Designer) que Formularios/Especiales/Comentarios lee de Recursos. Los
     ' Tema_Ayuda_* son a la vez el Parámetros con que se abre la captura y su título.
     Partial Friend Class Recursos

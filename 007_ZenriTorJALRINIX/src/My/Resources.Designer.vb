@@ -6636,7 +6636,7 @@ Namespace My.Resources
     End Class
 
     Friend Class EstiloApp
-        ''' <summary>Ventas (segunda sesión): el estilo de un control por su nombre (Ventas/Configuración/Giros lo pide así).</summary>
+        ''' <summary>Ventas: el estilo de un control por su nombre (Ventas/Configuración/Giros lo pide así).</summary>
         Friend Shared Function GetEstilo(Control As String) As String
             Return ResourceManager.GetString("EstiloApp." & Control, resourceCulture)
         End Function

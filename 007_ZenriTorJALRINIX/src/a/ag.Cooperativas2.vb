@@ -1,7 +1,7 @@
 Imports ZenriTor.JALRINIX
 Namespace Global.a
 ''' <summary>
-''' Cooperativas 2: accessors of hidden texts that Formularios/Utilerías/WhatsAppTemplatesEditor, Formularios/WhatsApp/Mensajes
+''' Accessors of hidden texts that Formularios/Utilerías/WhatsAppTemplatesEditor, Formularios/WhatsApp/Mensajes
 ''' and Formularios/Cooperativas name and no part holds; each returns its own name (nothing is decoded).
 ''' </summary>
 Partial Friend Class ag

@@ -1,5 +1,5 @@
 Namespace Filtros.Bancos
-    ' Filtros (007, start chain): Documentos.vb nombra sin clase los textos ocultos ML_xxxx de My.Resources.Resources;
+    ' Filtros: Documentos.vb nombra sin clase los textos ocultos ML_xxxx de My.Resources.Resources;
     ' los que el recurso tiene se leen de él, los que no tiene devuelven su propio nombre.
     Partial Public Class Documentos
         Private Shared ReadOnly Property ML_0000 As String

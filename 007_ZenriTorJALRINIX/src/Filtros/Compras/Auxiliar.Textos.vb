@@ -1,5 +1,5 @@
 Namespace Filtros.Compras
-    ' Filtros (007, start chain): lo que el filtro auxiliar de Compras (OBSOLETO) nombra y no existía, valores de
+    ' Filtros: lo que el filtro auxiliar de Compras (OBSOLETO) nombra y no existía, valores de
     ' sus nombres y usos (tabla comdoc). Su WHERE (sucursal, proveedor, periodo, estatus) es SQL de MariaDB; su
     ' ConsultaInicial sigue siendo una condición suelta (no una consulta que el reporte pueda correr).
     Partial Public Class Auxiliar
@@ -66,7 +66,7 @@ Namespace Filtros.Compras
 End Namespace
 
 Namespace Database.Módulos.Compras.Documentos
-    ''' <summary>Filtros (007, start chain): lo que Filtros/Compras/Auxiliar nombra de los documentos de compras.</summary>
+    ''' <summary>Filtros: lo que Filtros/Compras/Auxiliar nombra de los documentos de compras.</summary>
     Public Module ConstantesFiltros
         ''' <summary>Título de la búsqueda del proveedor (BuscarRegistro lo recibe como TextoTítulo).</summary>
         Public Const CampoCódigo As String = "Código del proveedor"

@@ -1,4 +1,4 @@
-' Filtros (007, start chain): Filtros/Comunes/RangoRegitros nombra <catálogo>.Consultas de cada catálogo que filtra:
+' Filtros: Filtros/Comunes/RangoRegitros nombra <catálogo>.Consultas de cada catálogo que filtra:
 ' el título de su búsqueda y su ordenación por código (Parámetros.OrderBy; Core antepone ORDER BY).
 
 Namespace Database.Módulos.Sat.Banco

@@ -1,7 +1,7 @@
 Namespace Filtros.Comunes
-    ' Filtros (007, start chain): lo que el filtro de rangos de catálogos nombra y no existía, valores de sus nombres y
-    ' usos. No revisado en ejecución: el texto de Ordenación sirve a la vez de ORDER BY y de prefijo de los límites del
-    ' rango (primer commit), así que con un rango su WHERE no es SQL válido; la consulta la da CrearConsultaFiltro,
+    ' Filtros: lo que el filtro de rangos de catálogos nombra y no existía, valores de sus nombres y
+    ' usos. El texto de Ordenación sirve a la vez de ORDER BY y de prefijo de los límites del
+    ' rango, así que con un rango su WHERE no es SQL válido; la consulta la da CrearConsultaFiltro,
     ' que se llama sin tipo y ningún Registro tiene.
     Partial Public Class RangoRegitros
 

@@ -1,5 +1,5 @@
 Namespace Filtros.Inventarios
-    ' Filtros (007, start chain): lo que el filtro de artículos nombra y no existía, valores de sus nombres y usos
+    ' Filtros: lo que el filtro de artículos nombra y no existía, valores de sus nombres y usos
     ' (tablas invart/invexi). No revisado en ejecución: los rangos se arman como "(" & Tab & valor & ")" (primer
     ' commit), que no es una condición SQL.
     Partial Public Class Artículos
@@ -63,7 +63,7 @@ Namespace Filtros.Inventarios
 End Namespace
 
 Namespace Database.Módulos.Inventarios.Artículos
-    ''' <summary>Filtros (007, start chain): columnas de invart que nombra Filtros/Inventarios/Artículos (.Value de cada una).</summary>
+    ''' <summary>Filtros: columnas de invart que nombra Filtros/Inventarios/Artículos (.Value de cada una).</summary>
     Public NotInheritable Class ColumnasEnum
         Public NotInheritable Class Valor
             Public ReadOnly Property Value As String
@@ -79,7 +79,7 @@ Namespace Database.Módulos.Inventarios.Artículos
 End Namespace
 
 Namespace Database.Módulos.Inventarios.Artículos
-    ''' <summary>Filtros (007, start chain): columnas de invart que nombra Filtros/Inventarios/Etiquetas (.Value de cada una).</summary>
+    ''' <summary>Filtros: columnas de invart que nombra Filtros/Inventarios/Etiquetas (.Value de cada una).</summary>
     Public NotInheritable Class Campos
         Public Shared ReadOnly Codigo As New ColumnasEnum.Valor("iart_cod")
         Public Shared ReadOnly Nombre As New ColumnasEnum.Valor("iart_nom")
@@ -88,14 +88,14 @@ Namespace Database.Módulos.Inventarios.Artículos
 End Namespace
 
 Namespace Database.Módulos.Inventarios.Documentos
-    ''' <summary>Filtros (007, start chain): columna de los renglones (invren) por la que Etiquetas agrupa y ordena.</summary>
+    ''' <summary>Filtros: columna de los renglones (invren) por la que Etiquetas agrupa y ordena.</summary>
     Public NotInheritable Class Campos
         Public Shared ReadOnly TipoId As New Artículos.ColumnasEnum.Valor("iren_tip")
     End Class
 End Namespace
 
 Namespace Database.Módulos.Inventarios.Configuración.Movimientos
-    ''' <summary>Filtros (007, start chain): columna de invcfgmov por la que Etiquetas ordena los tipos de movimiento.</summary>
+    ''' <summary>Filtros: columna de invcfgmov por la que Etiquetas ordena los tipos de movimiento.</summary>
     Public NotInheritable Class Campos
         Public Shared ReadOnly Codigo As New Artículos.ColumnasEnum.Valor("icm_cod")
     End Class

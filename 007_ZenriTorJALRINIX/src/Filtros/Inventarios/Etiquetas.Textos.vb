@@ -1,5 +1,5 @@
 Namespace Filtros.Inventarios
-    ' Filtros (007, start chain): textos y piezas SQL que el filtro de etiquetas nombra y no existían, valores de
+    ' Filtros: textos y piezas SQL que el filtro de etiquetas nombra y no existían, valores de
     ' sus nombres y usos (invart/invclf, invren, invcfgmov). No revisado en ejecución.
     Partial Public Class Etiquetas
 
@@ -89,7 +89,7 @@ Namespace Filtros.Inventarios
 End Namespace
 
 Namespace My.Resources
-    ' Filtros (007, start chain): el icono de búsqueda de 16 que nombra Filtros/Inventarios/Etiquetas es Iconos.Buscar.
+    ' Filtros: el icono de búsqueda de 16 que nombra Filtros/Inventarios/Etiquetas es Iconos.Buscar.
     Partial Friend Class Iconos
         Friend Shared ReadOnly Property Busqueda16() As System.Drawing.Bitmap
             Get

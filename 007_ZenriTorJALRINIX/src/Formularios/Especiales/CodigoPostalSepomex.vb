@@ -1,6 +1,6 @@
 Namespace Formularios.Especiales
     ''' <summary>
-    ''' Generales cuarto (007): columnas de CódigoPostalControl.Colonias (la tabla "code" del servicio
+    ''' Columnas de CódigoPostalControl.Colonias (la tabla "code" del servicio
     ''' postalCodeSearch) y el país de los domicilios, como los lee Generales/Sucursales al validar un
     ''' código postal (las mismas de Módulos.Aplicaciones.FieldNombre*).
     ''' </summary>

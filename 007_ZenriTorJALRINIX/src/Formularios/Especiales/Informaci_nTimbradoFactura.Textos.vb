@@ -1,4 +1,4 @@
-' Especiales InformaciónTimbradoFactura (007, helper "Cooperativas, WhatsApp y SAT"): lo que el formulario nombra
+' Especiales InformaciónTimbradoFactura: lo que el formulario nombra
 ' y ningún archivo declara.
 Namespace Formularios.Especiales
 

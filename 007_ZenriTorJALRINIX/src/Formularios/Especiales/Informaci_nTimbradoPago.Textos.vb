@@ -1,4 +1,4 @@
-' Especiales InformaciónTimbradoPago (007, helper "Cooperativas, WhatsApp y SAT"): lo que el formulario nombra
+' Especiales InformaciónTimbradoPago: lo que el formulario nombra
 ' y ningún archivo declara, escrito a partir de sus nombres y usos.
 Namespace Formularios.Especiales
 

@@ -1,6 +1,6 @@
 Namespace Formularios.Especiales
 Partial Public Class SistemaEspecial
-    ' Generales cuarto (007): nombres de estilo que SistemaEspecial.Designer da a sus controles
+    ' Nombres de estilo que SistemaEspecial.Designer da a sus controles
     ' (el proveedor de estilos los busca por nombre en el archivo de estilos).
     Friend Class jalrinix
         Friend Const EstiloInformationBar As String = "BarraInformación"

@@ -1,4 +1,4 @@
-' Especiales SolicitarDocumentosSAT (007, helper "Cooperativas, WhatsApp y SAT"): lo que el formulario nombra y
+' Especiales SolicitarDocumentosSAT: lo que el formulario nombra y
 ' ningún archivo declara: nombres de nodos y atributos del CFDI 4.0 (con su prefijo, como los guarda Core XML).
 Namespace Formularios.Especiales
 

@@ -1,7 +1,7 @@
 Namespace Formularios.Generales
 Partial Public Class Sucursales
 
-    ' Generales cuarto (007): Sucursales.Designer.vb crea los controles (sus nombres, desordenados,
+    ' Sucursales.Designer.vb crea los controles (sus nombres, desordenados,
     ' no dicen el dato: se leen por su lugar en la pantalla), .2.Designer.vb declara otra generación
     ' de nombres y las piezas .2/.3/.4/.5 usan cuatro. Aquí se declaran los controles que crea el
     ' Designer y cada nombre de las piezas se une (UneControles, tras InitializeComponent) al control

@@ -1,4 +1,4 @@
-' SAT FormasDePago (007, helper "Cooperativas, WhatsApp y SAT"): lo que el formulario y su diseñador
+' SAT FormasDePago: lo que el formulario y su diseñador
 ' nombran y ningún archivo declara. Valores escritos a partir de sus nombres y usos.
 Namespace Global.ZenriTor.JALRINIX
 

@@ -1,4 +1,4 @@
-' Cooperativas Configuración/Parámetros (007, helper "Cooperativas, WhatsApp y SAT").
+' Cooperativas Configuración/Parámetros.
 Namespace Formularios.Cooperativas.Configuración
 
     Partial Public Class Parámetros

@@ -1,6 +1,6 @@
 Namespace Database.Módulos.Cooperativas.Pescadores
     ''' <summary>
-    ''' Cooperativas y Restaurantes (second session): nombres con que Formularios/Cooperativas/Pescadores llena sus
+    ''' Cooperativas y Restaurantes: nombres con que Formularios/Cooperativas/Pescadores llena sus
     ''' búsquedas (Args.Resultado.AddRecord(Parámetros), .NumeroDeRegistrosLeidos): lee los pescadores de la consulta
     ''' del registro (copes_cod, copes_nom, copes_cli, copes_pro) y cuenta los renglones leídos.
     ''' </summary>
@@ -28,7 +28,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 End Namespace
 
 Namespace Database.Módulos.Ventas.Clientes
-    ''' <summary>Cooperativas y Restaurantes (second session): la búsqueda del cliente de Cooperativas/Pescadores.</summary>
+    ''' <summary>Cooperativas y Restaurantes: la búsqueda del cliente de Cooperativas/Pescadores.</summary>
     Partial Public Class Colección
         Public ReadOnly Property NumeroDeRegistrosLeidos As Integer
             Get
@@ -43,7 +43,7 @@ Namespace Database.Módulos.Ventas.Clientes
 End Namespace
 
 Namespace Database.Módulos.Compras.Proveedores
-    ''' <summary>Cooperativas y Restaurantes (second session): la búsqueda del proveedor de Cooperativas/Pescadores.</summary>
+    ''' <summary>Cooperativas y Restaurantes: la búsqueda del proveedor de Cooperativas/Pescadores.</summary>
     Partial Public Class Colección
         Public ReadOnly Property NumeroDeRegistrosLeidos As Integer
             Get

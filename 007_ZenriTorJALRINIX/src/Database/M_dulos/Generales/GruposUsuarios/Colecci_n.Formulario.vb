@@ -1,7 +1,7 @@
 Namespace Database.Módulos.Generales.GruposUsuarios
 
     ''' <summary>
-    ''' Generales (second session): la pantalla GruposUsuarios busca un código con
+    ''' Generales: la pantalla GruposUsuarios busca un código con
     ''' `Resultado.Add(New Parámetros With {.Where…})` (y `Add()` sin código), enlazado en tiempo de
     ''' ejecución: es la carga de la colección, FillRecords.
     ''' </summary>

@@ -1,6 +1,6 @@
 Namespace Database.Módulos.Inventarios.Artículos
 
-    ' Inventarios (second session): la pantalla de ajustes rápidos llena la colección con Add(Parámetros) (late-bound).
+    ' Inventarios: la pantalla de ajustes rápidos llena la colección con Add(Parámetros) (late-bound).
     Partial Public Class Colección
 
         ''' <summary>Agrega a la colección los artículos que cumplen Parámetros (los de FillRecords).</summary>

@@ -1,6 +1,6 @@
 Namespace Database.Módulos.Inventarios.Artículos
 
-    ' Inventarios (second session): nombres con que la pantalla de ajustes rápidos (Formularios/Inventarios/AjustesRápidos)
+    ' Inventarios: nombres con que la pantalla de ajustes rápidos (Formularios/Inventarios/AjustesRápidos)
     ' lee, late-bound, el artículo elegido; cada uno es un dato que el registro ya tiene.
     Partial Public Class Registro
 

@@ -1,7 +1,7 @@
 Imports ZenriTor.Core.Database
 
 Namespace Database.Módulos.Inventarios.Clasificaciones
-    ' Clasificaciones (third session): the members the classification window's code lookup calls (Formularios/Inventarios/
+    ' Clasificaciones: the members the classification window's code lookup calls (Formularios/Inventarios/
     ' Clasificaciones.vb, its worker's GetRegistro and the completion that reads the result).
     Partial Public Class Colección
 

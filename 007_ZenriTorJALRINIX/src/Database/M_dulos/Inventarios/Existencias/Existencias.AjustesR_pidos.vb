@@ -3,7 +3,7 @@ Imports ZenriTor.JALRINIX.Módulos
 
 Namespace Database.Módulos.Inventarios.Existencias
 
-    ' Inventarios (second session): la pantalla de ajustes rápidos pide, late-bound, la existencia total de lo que
+    ' Inventarios: la pantalla de ajustes rápidos pide, late-bound, la existencia total de lo que
     ' cumple un filtro (sucursal y artículo) y la lee de ExistenciaTotal.
     Partial Public Class Registro
 

@@ -169,7 +169,7 @@ Namespace Database.Módulos.Ventas.Documentos
         Public Const RENGLONES_WHERE_FOLIO As String = " AND vren_fol='"
         Public Const RENGLONES_WHERE_SUCURSAL As String = "vren_suc='"
         Public Const RENGLONES_WHERE_TIPO As String = "' AND vren_tip="
-        ' Ventas (segunda sesión): GetSentenciaSelectForReports, uno por línea de documento (vendoc) con sucursal, tipo,
+        ' Ventas: GetSentenciaSelectForReports, uno por línea de documento (vendoc) con sucursal, tipo,
         ' cliente y el saldo del cliente en la sucursal de trabajo (columna opcional: por eso cada pieza lleva su coma y el
         ' separador es un espacio). En ese reporte CAMPO_SUCURSAL (un parámetro) nombraba la tabla y CAMPO_MOVIMIENTO_SALDO
         ' & PUNTO_Y_COMA el cierre de la columna: la tabla y el cierre tienen nombre propio.

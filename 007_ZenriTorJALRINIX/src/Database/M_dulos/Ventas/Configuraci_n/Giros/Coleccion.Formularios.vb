@@ -9,7 +9,7 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
         End Function
 
         ''' <summary>
-        ''' Ventas (segunda sesión): cuántos registros trae la lista (= Count); el formulario de giros lo lee
+        ''' Ventas: cuántos registros trae la lista (= Count); el formulario de giros lo lee
         ''' para saber si el código tecleado existe.
         ''' </summary>
         Public ReadOnly Property Registros As Integer
