@@ -194,6 +194,7 @@ Public Class SatSeccionTests
         Dim UUIDFactura = CStr(Ejecutar("SELECT vsat_uuid FROM vensat WHERE vsat_suc='01' AND vsat_tip=4 AND vsat_fol=@p0", Documento.Folio))
 
         ' El pago (tipo 5) de 290 de los 580 de la factura, como lo arma la pantalla de movimientos con la factura leída.
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (5, 'PAGO', 'PAG', 2, 0)")
         Dim Pago As New Documentos.Registro
         Pago.Sucursal.Código = "01"
         Assert.Equal(1, Pago.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "vcm_cod = 5"}))
