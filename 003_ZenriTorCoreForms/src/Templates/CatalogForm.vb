@@ -25,7 +25,7 @@ Public Class CatalogForm
         Sin_Acción = Ninguna
         Update = Modificar
         Agregar = Añadir : Editar = Modificar : Editando = Modificar : Actualizar = Modificar : Ninguno = Ninguna : Inicio = Ninguna ' Generales (007)
-        NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Generales cuarto (007): Sucursales
+        NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Sucursales (007)
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
         Sin_accion = Ninguna ' Herramientas/Interfaz (007)
@@ -39,7 +39,7 @@ Public Class CatalogForm
         Nuevo = Añadir : Inicializar = Ninguna ' Ventas Tipos (007)
         Null = Ninguna : Desconocida = Ninguna : Sin_Accíon = Ninguna : Alta = Añadir : AltaMensual = Añadir : Cancelación = Eliminar : Leyendo = Visualizar : Importando = Añadir : ImportaciónCorrecta = Modificar : Exportando = Eliminar : ExportaciónCorrecta = Visualizar : ErrorEnExportación = Ninguna ' Punto de venta formularios (007)
         Los_datos_han_sido_guardados = Ninguna ' Ventas formularios (007)
-        Grabado = Ninguna ' Filtros Etiquetas (007, start chain)
+        Grabado = Ninguna ' Filtros Etiquetas (007)
         Insert = Añadir : Busqueda = Modificar : ModoNormal = Ninguna ' Usuarios (007)
         CargandoInformación = Visualizar ' Clientes (007): Me_Shown tests it apart from Ninguna, Nuevo, Editar and Eliminar
         Inicial = Ninguna : Cambios = Modificar : SeleccionandoDocumento = DatabaseList ' ClientesResumido (007): Form_Shown tests SeleccionandoDocumento apart from Inicial, Nuevo, Cambios and Eliminar
@@ -48,7 +48,7 @@ Public Class CatalogForm
         Comentario = Añadir ' Movimientos de inventario (007): a line's comment is written (added) in NPCOMENTARIOS
         Eliminación = Eliminar : Irse = Eliminar ' Ventas Vendedores (007): Irse is the look-up that leads to the delete (its selection goes the Eliminación way)
         Guardar = Añadir : CreatingDataBase = Añadir : UpdatingDataBase = Modificar : DeletingDataBase = Eliminar : Inicializando = Ninguna ' Cuentas (007): Cuentas.vb's add action is Guardar (its Nuevo is the menu's Añadir)
-        View = Visualizar ' Cooperativas 2 (007): WhatsAppTemplatesEditor sets it after saving, before closing
+        View = Visualizar ' WhatsAppTemplatesEditor (007) sets it after saving, before closing
         Incorporar = Añadir ' Proveedores (007): adding (an empty code asks for the next one)
         SólamenteConsultas = Visualizar ' Historial (007): the customer history only reads
         Posición = Modificar : Mover = DatabaseList ' Transacciones (007): a fisherman found (Posición) or moved to; both distinct from Buscando
@@ -115,10 +115,10 @@ Public Class CatalogForm
         Null = Ninguna : Limpiar = Ninguna : Estado00Café = Ninguna : EnEdición = Capturando1 : Modificar = Capturando6 : Modificando = Capturando6 : Guardando = Capturando9 : Guardar = Capturando9 : Cerrar = Capturando10 : Cancelar = Capturando10 : Cancelando = Capturando10 : VerificandoCierreForm = Capturando10 : Tablero = Mostrando : Estado04ShowPanel = Mostrando : Registrar = Mostrando + 1 ' Punto de venta formularios (007)
         Exploración = Ninguna : FinalDeLoteAutorizado = Mostrando ' Bancos y Compras (007): Bancos movement types test them apart from Edición
         Vista = Capturando4 : NewCapture = Capturando2 : ContinueCapture = Capturando1 ' Números de serie (007): Masivo tests Vista apart from Edición; NúmerosDeSerie tests NewCapture apart from ContinueCapture
-        Navegar = Capturando2 : Mostrar = Capturando2 : AgregarEditar = Capturando1 : VisualizarEliminar = Capturando4 : Frm_Aceptar = Ninguna : Frm_Nuevo = Capturando2 : Frm_Editar = Capturando1 ' Generales cuarto (007): Sucursales (AgregarEditar is Editando, which its save rule tests)
+        Navegar = Capturando2 : Mostrar = Capturando2 : AgregarEditar = Capturando1 : VisualizarEliminar = Capturando4 : Frm_Aceptar = Ninguna : Frm_Nuevo = Capturando2 : Frm_Editar = Capturando1 ' Sucursales (007): AgregarEditar is Editando, which its save rule tests
         Show = Ninguna : Edit = Capturando1 : ChangeProperty = Mostrando ' Restaurantes Parámetros (007)
         Consultando = Capturando6 : Búsqueda = Capturando1 : BúsquedaDinámica = Capturando2 : Agregando = Capturando3 : Eliminando = Capturando4 : PreEliminación = Capturando5 : Consultado = Capturando7 : ConsultandoRegistro = Capturando8 ' Bancos y Compras (007): each movements form tests its states apart (Bancos: Ninguna, Editando, Mostrando and these three)
-        None = Ninguna : Browse = Mostrando ' ParaCopiar (007, start chain): Browse differs from Edit, which the form tests apart
+        None = Ninguna : Browse = Mostrando ' ParaCopiar (007): Browse differs from Edit, which the form tests apart
         Catalog = Mostrando + 1 : BuscarMostrar = Mostrando + 1 : MostrarEditar = Capturando6 : ResetearDatos = Ninguna : CargandoInformación = Mostrando + 5 : Cargar = Mostrando + 5 ' Usuarios (007): waiting for a code (= Nuevo), editing (= Modificar), reset (= Inicio), loading a record
         General = Ninguna : Desbloquear = Ninguna : Opciones = Capturando5 : Bloquear = Capturando5 : Nueva = Capturando5 ' Clientes (007): clear-and-lock (General) and wait-for-code (Opciones) of Clientes.5, distinct from its Edición and Visualización
         EstadoInicial = Ninguna : MostrandoLista = Capturando5 ' ClientesResumido (007): clear and wait-for-code, distinct from its Editando and MostrandoRegistro
