@@ -329,7 +329,6 @@ Namespace DevComponents.DotNetBar
     ''' <summary>A panel with a title bar that collapses it (click on the title).</summary>
     Public Class ExpandablePanel
         Inherits PanelEx
-        Public Event ExpandedChanged As EventHandler
         Private ReadOnly _Título As New Label With {.Dock = DockStyle.Top, .Height = 26, .TextAlign = ContentAlignment.MiddleLeft}
         Private _Expanded As Boolean = True
         Private _AlturaExpandida As Integer
@@ -374,7 +373,6 @@ Namespace DevComponents.DotNetBar
                         If c IsNot _Título Then c.Visible = value
                     Next
                 End If
-                RaiseEvent ExpandedChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
@@ -456,7 +454,6 @@ Namespace DevComponents.DotNetBar
         Public Property Stretch As Boolean
         Public Property TabNavigation As Boolean
         Public Property MasterTabControl As TabControl
-        Public Property SingleLineColor As Color = Color.Empty
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public ReadOnly Property ColorScheme As New ColorScheme()
 
@@ -552,24 +549,11 @@ Namespace DevComponents.DotNetBar
         Public Property ItemText As Color = Color.Empty
     End Class
 
-    ''' <summary>A bar whose items are context menus: SetContextMenuEx attaches one to a control.</summary>
+    ''' <summary>A bar that holds context menus; it is not shown.</summary>
     Public Class ContextMenuBar
         Inherits Bar
         Public Sub New()
             Visible = False
-        End Sub
-        Public Sub SetContextMenuEx(c As Control, item As BaseItem)
-            If c Is Nothing Then Return
-            If item Is Nothing Then
-                c.ContextMenuStrip = Nothing
-                Return
-            End If
-            Dim m = MenuBuilder.BuildMenu(item)
-            AddHandler m.Opening, Sub()
-                                      m.Items.Clear()
-                                      MenuBuilder.AddItems(m.Items, item.SubItems)
-                                  End Sub
-            c.ContextMenuStrip = m
         End Sub
     End Class
 
@@ -671,7 +655,6 @@ Namespace DevComponents.DotNetBar
         Public Property BorderColor As Color = Color.Empty
         Public Property Style As eBallonStyle
         Public Property AutoCloseTimeOut As Integer
-        Public Property CloseButtonVisible As Boolean = True
         Private _Temporizador As Timer
         ''' <summary>Shows the balloon without taking the focus; closes after AutoCloseTimeOut seconds.</summary>
         Public Overloads Sub Show(balloonFocus As Boolean)

@@ -15,7 +15,6 @@ Namespace DevComponents.DotNetBar
         Public Event TextChanged As EventHandler
         Public Event VisibleChanged As EventHandler
         Public Event EnabledChanged As EventHandler
-        Public Event ExpandChange As EventHandler
 
         Private _Text As String = ""
         Private _Visible As Boolean = True
@@ -129,7 +128,6 @@ Namespace DevComponents.DotNetBar
         End Sub
         Public Sub Expand()
             Expanded = True
-            RaiseEvent ExpandChange(Me, EventArgs.Empty)
         End Sub
         Public Overrides Function ToString() As String
             Return Text
@@ -215,8 +213,6 @@ Namespace DevComponents.DotNetBar
     ''' <summary>An item that can open its sub-items as a popup menu.</summary>
     Public Class PopupItem
         Inherits BaseItem
-        Public Event PopupOpen As EventHandler
-        Public Event PopupClose As EventHandler
         Public Property PopupSide As ePopupSide
         Public Property AutoExpandOnClick As Boolean
         Public Property AutoCollapseOnClick As Boolean = True
@@ -234,8 +230,6 @@ Namespace DevComponents.DotNetBar
         ''' <summary>Shows the sub-items as a context menu at a screen point.</summary>
         Public Sub Popup(p As Point)
             Dim m As ContextMenuStrip = MenuBuilder.BuildMenu(Me)
-            RaiseEvent PopupOpen(Me, EventArgs.Empty)
-            AddHandler m.Closed, Sub() RaiseEvent PopupClose(Me, EventArgs.Empty)
             Expanded = True
             m.Show(p)
         End Sub
@@ -350,7 +344,6 @@ Namespace DevComponents.DotNetBar
         Public Property PaddingBottom As Integer
         Public Property BorderSide As eBorderSide
         Public Property BorderColor As Color = Color.Empty
-        Public Property SingleLineColor As Color = Color.Empty
         Public Property TextAlignment As StringAlignment
         Public Property TextLineAlignment As StringAlignment
         Public Property WordWrap As Boolean

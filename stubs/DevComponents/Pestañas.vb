@@ -1,34 +1,17 @@
 ' Stand-in for DevComponents.DotNetBar's TabControl, TabControlPanel, TabItem and TabStripTabChangedEventArgs
 ' (commercial DotNetBar suite). A strip of tab buttons over the panels; selecting a tab shows its panel
-' and raises SelectedTabChanging/SelectedTabChanged.
+' and raises SelectedTabChanged.
 Imports System.ComponentModel
 
 Namespace DevComponents.DotNetBar
 
     Public Class TabStripTabChangedEventArgs
         Inherits EventArgs
-        Public Sub New(OldTab As TabItem, NewTab As TabItem, Action As eEventSource)
-            Me.OldTab = OldTab
+        Public Sub New(NewTab As TabItem)
             Me.NewTab = NewTab
-            Me.EventSource = Action
         End Sub
-        Public ReadOnly Property OldTab As TabItem
         Public ReadOnly Property NewTab As TabItem
-        Public ReadOnly Property EventSource As eEventSource
     End Class
-    Public Class TabStripTabChangingEventArgs
-        Inherits TabStripTabChangedEventArgs
-        Public Sub New(OldTab As TabItem, NewTab As TabItem, Action As eEventSource)
-            MyBase.New(OldTab, NewTab, Action)
-        End Sub
-        Public Property Cancel As Boolean
-    End Class
-    Public Enum eEventSource
-        Code
-        Mouse
-        Keyboard
-    End Enum
-
     ''' <summary>A tab of a TabControl: its text and the panel it shows.</summary>
     <ToolboxItem(False), DesignTimeVisible(False)>
     Public Class TabItem
@@ -119,9 +102,7 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Event SelectedTabChanged As SelectedTabChangedEventHandler
-        Public Event SelectedTabChanging As SelectedTabChangingEventHandler
         Public Delegate Sub SelectedTabChangedEventHandler(sender As Object, e As TabStripTabChangedEventArgs)
-        Public Delegate Sub SelectedTabChangingEventHandler(sender As Object, e As TabStripTabChangingEventArgs)
 
         Private ReadOnly _Tira As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 26, .WrapContents = False, .AutoScroll = False, .Padding = New Padding(0)}
         Private _Tabs As TabsCollection
@@ -145,7 +126,6 @@ Namespace DevComponents.DotNetBar
         Public Property CanReorderTabs As Boolean
         Public Property SelectedTabFont As Font
         Public Property TabLayoutType As eTabLayoutType
-        Public Property CloseButtonVisible As Boolean
         Public Property TabAlignment As eTabStripAlignment
             Get
                 Return _TabAlignment
@@ -182,7 +162,7 @@ Namespace DevComponents.DotNetBar
                 Return _Selected
             End Get
             Set(value As TabItem)
-                Seleccionar(value, eEventSource.Code)
+                Seleccionar(value)
             End Set
         End Property
         Public Property SelectedTabIndex As Integer
@@ -190,19 +170,15 @@ Namespace DevComponents.DotNetBar
                 Return If(_Selected Is Nothing, -1, _Tabs.IndexOf(_Selected))
             End Get
             Set(value As Integer)
-                If value >= 0 AndAlso value < _Tabs.Count Then Seleccionar(_Tabs(value), eEventSource.Code)
+                If value >= 0 AndAlso value < _Tabs.Count Then Seleccionar(_Tabs(value))
             End Set
         End Property
 
-        Private Sub Seleccionar(t As TabItem, fuente As eEventSource)
+        Private Sub Seleccionar(t As TabItem)
             If t Is _Selected Then Return
-            Dim anterior = _Selected
-            Dim cambio As New TabStripTabChangingEventArgs(anterior, t, fuente)
-            RaiseEvent SelectedTabChanging(Me, cambio)
-            If cambio.Cancel Then Return
             _Selected = t
             MostrarPanel()
-            RaiseEvent SelectedTabChanged(Me, New TabStripTabChangedEventArgs(anterior, t, fuente))
+            RaiseEvent SelectedTabChanged(Me, New TabStripTabChangedEventArgs(t))
         End Sub
 
         Private Sub MostrarPanel()
@@ -233,7 +209,7 @@ Namespace DevComponents.DotNetBar
                 Dim b As New Button With {.Text = MenuBuilder.QuitarMarcas(t.Text), .AutoSize = True, .Height = 24, .Margin = New Padding(0), .FlatStyle = FlatStyle.Flat, .Tag = t, .TabStop = False}
                 b.Font = If(t Is _Selected AndAlso SelectedTabFont IsNot Nothing, SelectedTabFont, Font)
                 b.BackColor = If(t Is _Selected, SystemColors.Window, SystemColors.Control)
-                AddHandler b.Click, Sub() Seleccionar(tb2, eEventSource.Mouse)
+                AddHandler b.Click, Sub() Seleccionar(tb2)
                 _Tira.Controls.Add(b)
             Next
             _Tira.ResumeLayout()
