@@ -359,7 +359,6 @@ Namespace DevComponents.DotNetBar
     ''' <summary>A panel with a title bar that collapses it (click on the title).</summary>
     Public Class ExpandablePanel
         Inherits PanelEx
-        Public Event ExpandedChanged As EventHandler
         Private ReadOnly _Título As New Label With {.Dock = DockStyle.Top, .Height = 26, .TextAlign = ContentAlignment.MiddleLeft}
         Private _Expanded As Boolean = True
         Private _AlturaExpandida As Integer
@@ -370,8 +369,6 @@ Namespace DevComponents.DotNetBar
         Public Property CollapseDirection As eCollapseDirection
         Public Property HideControlsWhenCollapsed As Boolean
         Public ReadOnly Property TitleStyle As New ItemStyle()
-        Public ReadOnly Property TitleStyleMouseOver As New ItemStyle()
-        Public Property ExpandButtonVisible As Boolean = True
         Public Property TitleHeight As Integer
             Get
                 Return _Título.Height
@@ -406,7 +403,6 @@ Namespace DevComponents.DotNetBar
                         If c IsNot _Título Then c.Visible = value
                     Next
                 End If
-                RaiseEvent ExpandedChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Protected Overrides Sub OnControlAdded(e As ControlEventArgs)
@@ -431,7 +427,6 @@ Namespace DevComponents.DotNetBar
         End Sub
 
         Public Event ItemClick As EventHandler
-        Public Event ItemAdded As EventHandler
 
         Private ReadOnly _Raíz As New BaseItem()
         Protected ReadOnly Tira As New ToolStrip With {.Dock = DockStyle.Fill, .GripStyle = ToolStripGripStyle.Hidden, .CanOverflow = True}
@@ -467,14 +462,12 @@ Namespace DevComponents.DotNetBar
         Public Property CanDockRight As Boolean = True
         Public Property CanDockTab As Boolean = True
         Public Property CanDockTop As Boolean = True
-        Public Property CanHide As Boolean
         Public Property CanMaximizeFloating As Boolean
         Public Property CanMove As Boolean
         Public Property CanReorderTabs As Boolean
         Public Property CanUndock As Boolean
         Public Property CloseSingleTab As Boolean
         Public Property DockLine As Integer
-        Public Property DockOffset As Integer
         Public Property DockSide As eDockSide
         Public Property DockTabAlignment As eTabStripAlignment
         Public Property EqualButtonSize As Boolean
@@ -490,9 +483,7 @@ Namespace DevComponents.DotNetBar
         Public Property SelectedDockTab As Integer
         Public Property Stretch As Boolean
         Public Property TabNavigation As Boolean
-        Public Property ItemSpacing As Integer
         Public Property MasterTabControl As TabControl
-        Public Property SingleLineColor As Color = Color.Empty
         Public ReadOnly Property BackgroundStyle As New ElementStyle()
         Public ReadOnly Property ColorScheme As New ColorScheme()
 
@@ -579,17 +570,6 @@ Namespace DevComponents.DotNetBar
             End Try
         End Sub
 
-        Public Function GetItem(Name As String) As BaseItem
-            Return Buscar(Items, Name)
-        End Function
-        Private Shared Function Buscar(items As SubItemsCollection, Name As String) As BaseItem
-            For Each i In items
-                If i.Name = Name Then Return i
-                Dim r = Buscar(i.SubItems, Name)
-                If r IsNot Nothing Then Return r
-            Next
-            Return Nothing
-        End Function
     End Class
 
     ''' <summary>Colour scheme of a bar, kept as plain values.</summary>
@@ -599,33 +579,12 @@ Namespace DevComponents.DotNetBar
         Public Property ItemText As Color = Color.Empty
     End Class
 
-    ''' <summary>A bar whose items are context menus: SetContextMenuEx attaches one to a control.</summary>
+    ''' <summary>A bar that holds context menus; it is not shown.</summary>
     Public Class ContextMenuBar
         Inherits Bar
-        Private ReadOnly _Menús As New Dictionary(Of Control, BaseItem)
         Public Sub New()
             Visible = False
         End Sub
-        Public Sub SetContextMenuEx(c As Control, item As BaseItem)
-            If c Is Nothing Then Return
-            If item Is Nothing Then
-                _Menús.Remove(c)
-                c.ContextMenuStrip = Nothing
-                Return
-            End If
-            _Menús(c) = item
-            Dim m = MenuBuilder.BuildMenu(item)
-            AddHandler m.Opening, Sub()
-                                      m.Items.Clear()
-                                      MenuBuilder.AddItems(m.Items, item.SubItems)
-                                  End Sub
-            c.ContextMenuStrip = m
-        End Sub
-        Public Function GetContextMenuEx(c As Control) As BaseItem
-            Dim i As BaseItem = Nothing
-            _Menús.TryGetValue(c, i)
-            Return i
-        End Function
     End Class
 
     ''' <summary>A docking area of a form (holds bars).</summary>
@@ -691,13 +650,11 @@ Namespace DevComponents.DotNetBar
         Public Property ToolbarTopDockSite As DockSite
         Public Property ToolbarLeftDockSite As DockSite
         Public Property ToolbarRightDockSite As DockSite
-        Public Property FillDockSite As DockSite
         Public Property EnableFullSizeDock As Boolean
         Public Property LicenseKey As String = ""
         Public Property ParentForm As Form
         Public Property Style As eDotNetBarStyle
         Public Property UseHook As Boolean
-        Public Property MdiSystemItemVisible As Boolean
     End Class
 
     ''' <summary>The forms' base: a Form with the suite's styling values.</summary>
@@ -705,8 +662,6 @@ Namespace DevComponents.DotNetBar
         Inherits Form
         Public Property EnableGlass As Boolean
         Public Property CaptionFont As Font
-        Public Property RenderFormIcon As Boolean = True
-        Public Property RenderFormText As Boolean = True
         Public Property TitleText As String = ""
         Public Property BottomLeftCornerSize As Integer
         Public Property TopLeftCornerSize As Integer
@@ -724,21 +679,12 @@ Namespace DevComponents.DotNetBar
             StartPosition = FormStartPosition.Manual
             TopMost = True
         End Sub
-        Public Property CaptionText As String = ""
         Public Property CaptionFont As Font
-        Public Property CaptionImage As Image
-        Public Property CaptionIcon As Icon
         Public Property BackColor2 As Color = Color.Empty
         Public Property BackColorGradientAngle As Integer
         Public Property BorderColor As Color = Color.Empty
         Public Property Style As eBallonStyle
-        Public Property AutoResize As Boolean
         Public Property AutoCloseTimeOut As Integer
-        Public Property AlertAnimation As Object
-        Public Property AlertAnimationDuration As Integer
-        Public Property CloseButtonVisible As Boolean = True
-        Public Property TipPosition As Object
-        Public Property TipOffset As Integer
         Private _Temporizador As Timer
         ''' <summary>Shows the balloon without taking the focus; closes after AutoCloseTimeOut seconds.</summary>
         Public Overloads Sub Show(balloonFocus As Boolean)
@@ -801,8 +747,6 @@ Namespace DevComponents.DotNetBar
         Public Property DefaultTooltipSettings As New SuperTooltipInfo()
         Public Property LicenseKey As String = ""
         Public Property PositionBelowControl As Boolean = True
-        Public Property MinimumTooltipSize As Size
-        Public Property TooltipDuration As Integer
         Public Sub SetSuperTooltip(c As Object, info As SuperTooltipInfo)
             If info Is Nothing Then _Info.Remove(c) Else _Info(c) = info
             If TypeOf c Is Control Then _Tip.SetToolTip(CType(c, Control), If(info Is Nothing, Nothing, Texto(info)))
@@ -887,7 +831,6 @@ Namespace DevComponents.DotNetBar
     End Class
     Public Class AdvPropertyGridAppearance
         Public Property SuccessHighlightColor As Color
-        Public Property ErrorHighlightColor As Color
     End Class
     Public Class AdvPropertyGridLocalization
         Public Property AlphabeticalToolbarTooltip As String = ""

@@ -15,7 +15,6 @@ Namespace DevComponents.DotNetBar
         Public Event TextChanged As EventHandler
         Public Event VisibleChanged As EventHandler
         Public Event EnabledChanged As EventHandler
-        Public Event ExpandChange As EventHandler
 
         Private _Text As String = ""
         Private _Visible As Boolean = True
@@ -39,7 +38,6 @@ Namespace DevComponents.DotNetBar
         Public Property Tooltip As String = ""
         Public Property BeginGroup As Boolean
         Public Property GlobalItem As Boolean = True
-        Public Property GlobalName As String = ""
         Public Property ItemAlignment As eItemAlignment
         Public Property Stretch As Boolean
         Public Property CanCustomize As Boolean = True
@@ -130,10 +128,6 @@ Namespace DevComponents.DotNetBar
         End Sub
         Public Sub Expand()
             Expanded = True
-            RaiseEvent ExpandChange(Me, EventArgs.Empty)
-        End Sub
-        Public Sub ClosePopup()
-            Expanded = False
         End Sub
         Public Overrides Function ToString() As String
             Return Text
@@ -219,13 +213,10 @@ Namespace DevComponents.DotNetBar
     ''' <summary>An item that can open its sub-items as a popup menu.</summary>
     Public Class PopupItem
         Inherits BaseItem
-        Public Event PopupOpen As EventHandler
-        Public Event PopupClose As EventHandler
         Public Property PopupSide As ePopupSide
         Public Property AutoExpandOnClick As Boolean
         Public Property AutoCollapseOnClick As Boolean = True
         Public Property ShowSubItems As Boolean = True
-        Public Property PopupWidth As Integer
 
         Public Sub New()
         End Sub
@@ -239,8 +230,6 @@ Namespace DevComponents.DotNetBar
         ''' <summary>Shows the sub-items as a context menu at a screen point.</summary>
         Public Sub Popup(p As Point)
             Dim m As ContextMenuStrip = MenuBuilder.BuildMenu(Me)
-            RaiseEvent PopupOpen(Me, EventArgs.Empty)
-            AddHandler m.Closed, Sub() RaiseEvent PopupClose(Me, EventArgs.Empty)
             Expanded = True
             m.Show(p)
         End Sub
@@ -277,7 +266,6 @@ Namespace DevComponents.DotNetBar
         Public Property ImagePaddingHorizontal As Integer
         Public Property ImagePaddingVertical As Integer
         Public Property ImagePosition As eImagePosition
-        Public Property ImageFixedSize As Size
         Public Property SplitButton As Boolean
         Public Property AutoCheckOnClick As Boolean
         Public Property OptionGroup As String = ""
@@ -354,10 +342,8 @@ Namespace DevComponents.DotNetBar
         Public Property PaddingRight As Integer
         Public Property PaddingTop As Integer
         Public Property PaddingBottom As Integer
-        Public Property BorderType As eBorderType
         Public Property BorderSide As eBorderSide
         Public Property BorderColor As Color = Color.Empty
-        Public Property SingleLineColor As Color = Color.Empty
         Public Property TextAlignment As StringAlignment
         Public Property TextLineAlignment As StringAlignment
         Public Property WordWrap As Boolean
@@ -394,8 +380,6 @@ Namespace DevComponents.DotNetBar
                 RaiseEvent SelectedColorChanged(Me, EventArgs.Empty)
             End Set
         End Property
-        Public Property DisplayThemeColors As Boolean = True
-        Public Property DisplayStandardColors As Boolean = True
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
             Using d As New ColorDialog With {.Color = If(_SelectedColor.IsEmpty, Color.Black, _SelectedColor)}

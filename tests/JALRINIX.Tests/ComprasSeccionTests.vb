@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Compras
 
 ''' <summary>
-''' Sección Compras (segunda sesión): documentos de compra con renglones, sobre la base sembrada por
+''' Sección Compras: documentos de compra con renglones, sobre la base sembrada por
 ''' sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global que llenaría el arranque tras la licencia.
 ''' Cada prueba usa sus propios códigos (T7R…) y los borra al empezar.
 ''' </summary>
@@ -205,7 +205,7 @@ Public Class ComprasSeccionTests
     ''' Un pago (tipo 5) que aplica 50 a la factura baja el saldo de la factura (cdoc_sal) y el del proveedor. El INSERT
     ''' de la aplicación (Aplicaciones.Registro.GetSentenciaInsert) se arma con piezas de nombre oculto (CAR15, CASS3…).
     ''' </summary>
-    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (Database/M_dulos/Compras/Aplicaciones/Registro.vb:154-155 CAR15, CASS3…, :161-164 CARC1…, :183 CASS3, :195 CAR16); ver NEEDS.md, Compras (third session).")>
+    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (Database/M_dulos/Compras/Aplicaciones/Registro.vb:154-155 CAR15, CASS3…, :161-164 CARC1…, :183 CASS3, :195 CAR16).")>
     Public Sub UnPagoAplicadoBajaElSaldoDeLaFactura()
         Factura()
         Dim Tipos As New Configuración.Movimientos.Colección
