@@ -8,10 +8,10 @@ Namespace DevComponents.DotNetBar
         Public Property DesBloquearEvento As Boolean = True
         ''' <summary>
         ''' Como el ButtonX de la suite (que no es un Button de WinForms), lanza Click aunque el botón
-        ''' esté oculto: las pantallas usan botones ocultos como acciones (ctrActualizar).
+        ''' esté oculto (las pantallas usan botones ocultos como acciones: ctrActualizar), pero no si está deshabilitado.
         ''' </summary>
         Public Shadows Sub PerformClick()
-            OnClick(EventArgs.Empty)
+            If Enabled Then OnClick(EventArgs.Empty)
         End Sub
     End Class
 End Namespace

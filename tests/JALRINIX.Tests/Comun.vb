@@ -51,3 +51,72 @@ Friend Module Comun
     End Function
 
 End Module
+
+''' <summary>Abre una clave como su entrada del menú y corre Pasos sobre su pantalla, como lo haría el usuario.</summary>
+Friend Module Menú
+
+    ''' <summary>La ventana principal, dueña de las pantallas que abre el menú.</summary>
+    Friend Function Principal() As Form
+        Dim Proyecto = GetType(ZenriTor.JALRINIX.Módulos.Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
+        Dim Formas = Proyecto.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        Return CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+    End Function
+
+    ''' <summary>
+    ''' Abre la clave con EjecutaAplicación en la acción que da su entrada y corre Pasos sobre la primera pantalla de tipo T que
+    ''' se muestre; los avisos modales de otro tipo se cierran (Sí si lo tienen) y su texto se guarda en Avisos. Al acabar la pantalla se cierra.
+    ''' </summary>
+    Friend Sub EnLaPantalla(Of T As Form)(Clave As String, Pasos As Action(Of T), Optional Avisos As List(Of String) = Nothing)
+        Dim Falla As Exception = Nothing, Hecho = False, Límite = Date.Now.AddSeconds(30)
+        Using Reloj As New Timer With {.Interval = 250}, Cerrador As New Timer With {.Interval = 250}
+            AddHandler Cerrador.Tick, Sub()
+                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                              If TypeOf Ventana IsNot T AndAlso Ventana.Modal AndAlso Ventana.Visible Then
+                                                  If Avisos IsNot Nothing Then Avisos.Add(Textos(Ventana))
+                                                  Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                                  If Sí IsNot Nothing Then Sí.PerformClick() Else Ventana.Close()
+                                              End If
+                                          Next
+                                      End Sub
+            AddHandler Reloj.Tick, Sub()
+                                       If Hecho Then Return
+                                       Dim Pantalla = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(V) V.Visible)
+                                       If Pantalla Is Nothing Then
+                                           If Date.Now > Límite Then Hecho = True : Falla = New TimeoutException(GetType(T).Name & " no se mostró")
+                                           Return
+                                       End If
+                                       Hecho = True
+                                       Try
+                                           Pasos(Pantalla)
+                                       Catch ex As Exception
+                                           Falla = ex
+                                       Finally
+                                           Pantalla.Dispose()
+                                       End Try
+                                   End Sub
+            Cerrador.Start()
+            Reloj.Start()
+            ZenriTor.JALRINIX.Módulos.Aplicaciones.EjecutaAplicación(Clave, "", Principal())
+            Esperar(Function() Hecho)
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+    End Sub
+
+    Friend Function Textos(Contenedor As Control) As String
+        Return Contenedor.Text & " " & String.Join(" ", Contenedor.Controls.Cast(Of Control).Select(Function(C) Textos(C)))
+    End Function
+
+    Friend Function Botones(Contenedor As Control) As IEnumerable(Of Button)
+        Return Contenedor.Controls.OfType(Of Button).Concat(Contenedor.Controls.Cast(Of Control).SelectMany(Function(C) Botones(C)))
+    End Function
+
+    ''' <summary>Lo que hace una tecla pulsada en el control activo de la pantalla: KeyDown y, si la tecla da un carácter, KeyPress.</summary>
+    Friend Sub Tecla(Pantalla As Form, Control As Control, Tecla As Keys)
+        Pantalla.ActiveControl = Control
+        Dim Evento As New KeyEventArgs(Tecla)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Control, {Evento})
+        If Pantalla.KeyPreview AndAlso Not Evento.Handled Then GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Pantalla, {Evento})
+        If Tecla = Keys.Enter Then GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+End Module

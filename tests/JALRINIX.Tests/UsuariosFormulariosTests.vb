@@ -97,109 +97,94 @@ Public Class UsuariosFormulariosTests
     End Sub
 
     ''' <summary>
-    ''' Usuarios (GENUSU): un usuario se crea con su grupo y su sucursal, se edita, se le restablece la
-    ''' contraseña y se elimina desde su pantalla; cada paso se ve en genusu, y el acceso (Formularios.Seguridad) lo acepta.
+    ''' Usuarios (GENUSU) como lo abre su entrada del menú: un usuario se crea con su grupo y su sucursal, se edita y se le
+    ''' restablece la contraseña en su pantalla; cada paso se ve en genusu, el acceso (Formularios.Seguridad) lo acepta, y
+    ''' vuelto a abrir GENUSU se elimina.
     ''' </summary>
     <Fact>
     Public Sub UnUsuarioCreadoEnSuPantallaEntraAlSistema()
         VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad = "zenritor"
-        Dim Clave = "U" & (Date.Now.Ticks Mod 100000000).ToString
-        ' Se abre como su entrada del menú, en Agregar: EjecutaAplicación("GENUSU", …, Añadir) (con el espacio de nombres que deja el splash).
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
-        Aplicaciones.EjecutaAplicación("GENUSU", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir)
-        Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Generales.Usuarios).Single()
-        Try
-            Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
-            Dim Nombre As Control = Campo(Pantalla, "ctrNombre")
-            Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
-            Dim Sucursales As DevComponents.AdvTree.AdvTree = Campo(Pantalla, "ctrSucursales")
-            Dim Grupo As ComboBox = Campo(Pantalla, "ctrGrupo"), Inicial As ComboBox = Campo(Pantalla, "ctrSucursal")
-            Esperar(Function() Código.Enabled)
-            ' Agregar: el código escrito está libre y pasa a captura.
-            Assert.Equal(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir, Pantalla.DatabaseAcción)
-            Código.Text = Clave
-            Código.PerformButtonCustomClick()
-            Esperar(Function() Nombre.Enabled)
-            Nombre.Text = "USUARIO DE PRUEBA"
-            ' La sucursal 01 se marca como con el ratón (el árbol avisa el cambio y la lista de la inicial se rehace).
-            Dim Matriz = Sucursales.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(N) N.Tag.Código = "01")
-            GetType(DevComponents.AdvTree.AdvTree).GetMethod("CambiarCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Sucursales, {Matriz.Cells(0), DevComponents.AdvTree.eTreeAction.Mouse})
-            Inicial.SelectedIndex = 1
-            Grupo.SelectedItem = Grupo.Items.Cast(Of Object).First(Function(G) G.Código = "ADMIN")
-            Application.DoEvents()
-            Assert.True(Guardar.Enabled)
-            Guardar.PerformClick()
-            Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "1")
-            Dim Parámetros = CStr(Valor("SELECT gusu_par FROM genusu WHERE gusu_cod='" & Clave & "'"))
-            Assert.Contains(";" & Constantes.AcciónGrupoUsuarios & "=ADMIN;", Parámetros)
-            Assert.Contains(";" & Constantes.AcciónSucursalesDeAcceso & "=01;", Parámetros)
-            ' Modificar: el código escrito se halla y su usuario pasa a edición.
-            Campo(Pantalla, "ctrToolItemEdit").Checked = True
-            Application.DoEvents()
-            Código.Text = Clave
-            Código.PerformButtonCustomClick()
-            Esperar(Function() Nombre.Enabled)
-            Assert.Equal("USUARIO DE PRUEBA", Nombre.Text)
-            Assert.Equal("ADMIN", Grupo.SelectedItem.Código)
-            Nombre.Text = "USUARIO EDITADO"
-            Application.DoEvents()
-            Guardar.PerformClick()
-            Esperar(Function() CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")) = "USUARIO EDITADO")
-            Assert.Equal("USUARIO EDITADO", CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")))
-            ' El usuario cambió su contraseña; Restablecer la devuelve a la de omisión (el aviso se acepta).
-            Valor("UPDATE genusu SET gusu_pas='" & ZenriTor.Core.Funciones.Seguridad.Cifrar("propia", "zenritor") & "' WHERE gusu_cod='" & Clave & "'")
-            Código.Text = Clave
-            Código.PerformButtonCustomClick()
-            Esperar(Function() Nombre.Enabled)
-            Dim Restablecer As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrRestablecerContraseña")
-            Assert.True(Restablecer.Visible)
-            Using Reloj As New Timer With {.Interval = 200}
-                AddHandler Reloj.Tick, Sub()
-                                           For Each Ventana As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) Not F.IsDisposed AndAlso F.Visible).ToList()
-                                               If Ventana.Modal Then Ventana.Close()
-                                           Next
-                                       End Sub
-                Reloj.Start()
+        Dim Clave = "U" & (Date.Now.Ticks Mod 100000000).ToString
+        Dim Avisos As New List(Of String)
+        EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.Usuarios)("GENUSU",
+            Sub(Pantalla)
+                Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
+                Dim Nombre As Control = Campo(Pantalla, "ctrNombre")
+                Dim Guardar As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrGuardar")
+                Dim Sucursales As DevComponents.AdvTree.AdvTree = Campo(Pantalla, "ctrSucursales")
+                Dim Grupo As ComboBox = Campo(Pantalla, "ctrGrupo"), Inicial As ComboBox = Campo(Pantalla, "ctrSucursal")
+                Esperar(Function() Código.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                ' Abierta desde el menú, la pantalla espera el código de un usuario nuevo: el escrito está libre y pasa a captura.
+                Assert.True(CType(Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem).Checked)
+                Código.Text = Clave
+                Código.PerformButtonCustomClick()
+                Esperar(Function() Nombre.Enabled)
+                Nombre.Text = "USUARIO DE PRUEBA"
+                ' La sucursal 01 se marca como con el ratón (el árbol avisa el cambio y la lista de la inicial se rehace).
+                Dim Matriz = Sucursales.Nodes.Cast(Of DevComponents.AdvTree.Node).First(Function(N) N.Tag.Código = "01")
+                GetType(DevComponents.AdvTree.AdvTree).GetMethod("CambiarCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Sucursales, {Matriz.Cells(0), DevComponents.AdvTree.eTreeAction.Mouse})
+                Inicial.SelectedIndex = 1
+                Grupo.SelectedItem = Grupo.Items.Cast(Of Object).First(Function(G) G.Código = "ADMIN")
+                Application.DoEvents()
+                Assert.True(Guardar.Enabled)
+                Guardar.PerformClick()
+                Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "1")
+                Dim Parámetros = CStr(Valor("SELECT gusu_par FROM genusu WHERE gusu_cod='" & Clave & "'"))
+                Assert.Contains(";" & Constantes.AcciónGrupoUsuarios & "=ADMIN;", Parámetros)
+                Assert.Contains(";" & Constantes.AcciónSucursalesDeAcceso & "=01;", Parámetros)
+                ' Modificar (F3): el código escrito se halla y su usuario pasa a edición.
+                Dim Editar As DevComponents.DotNetBar.ButtonItem = Campo(Pantalla, "ctrToolItemEdit")
+                Assert.True(Editar.Enabled)
+                Editar.Checked = True
+                Application.DoEvents()
+                Código.Text = Clave
+                Código.PerformButtonCustomClick()
+                Esperar(Function() Nombre.Enabled)
+                Assert.Equal("USUARIO DE PRUEBA", Nombre.Text)
+                Assert.Equal("ADMIN", Grupo.SelectedItem.Código)
+                Nombre.Text = "USUARIO EDITADO"
+                Application.DoEvents()
+                Guardar.PerformClick()
+                Esperar(Function() CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")) = "USUARIO EDITADO")
+                Assert.Equal("USUARIO EDITADO", CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")))
+                ' El usuario cambió su contraseña; Restablecer la devuelve a la de omisión (el aviso se acepta).
+                Valor("UPDATE genusu SET gusu_pas='" & ZenriTor.Core.Funciones.Seguridad.Cifrar("propia", "zenritor") & "' WHERE gusu_cod='" & Clave & "'")
+                Código.Text = Clave
+                Código.PerformButtonCustomClick()
+                Esperar(Function() Nombre.Enabled)
+                Dim Restablecer As DevComponents.DotNetBar.ButtonX = Campo(Pantalla, "ctrRestablecerContraseña")
+                Assert.True(Restablecer.Visible AndAlso Restablecer.Enabled)
                 Restablecer.PerformClick()
-                Reloj.Stop()
-            End Using
-            Assert.Equal(ZenriTor.Core.Funciones.Seguridad.Cifrar(VariablesGlobales.EstructuraGlobal.ContraseñaPorDefault, "zenritor"),
-                         CStr(Valor("SELECT gusu_pas FROM genusu WHERE gusu_cod='" & Clave & "'")))
-        Finally
-            Pantalla.Dispose()
-        End Try
+            End Sub, Avisos)
+        Assert.Equal(ZenriTor.Core.Funciones.Seguridad.Cifrar(VariablesGlobales.EstructuraGlobal.ContraseñaPorDefault, "zenritor"),
+                     CStr(Valor("SELECT gusu_pas FROM genusu WHERE gusu_cod='" & Clave & "'")))
         ' El acceso acepta al usuario nuevo con la contraseña restablecida, no con la anterior.
         Assert.NotEqual("", Entrar(Clave, "propia"))
         Assert.Equal("", Entrar(Clave, VariablesGlobales.EstructuraGlobal.ContraseñaPorDefault))
         Assert.Equal(Clave, VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Código)
         Assert.Equal("01", VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código)
-        ' Eliminar (de vuelta el administrador): el código escrito se halla y, aceptado el aviso (Sí), se borra.
+        ' Eliminar (F4, de vuelta el administrador): el código escrito se halla y, aceptado el aviso (Sí), se borra.
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
-        Aplicaciones.EjecutaAplicación("GENUSU", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar)
-        Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Generales.Usuarios).Single()
-        Dim Avisos As Integer = 0
-        Using Reloj As New Timer With {.Interval = 200}
-            AddHandler Reloj.Tick, Sub()
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) Not F.IsDisposed AndAlso F.Visible).ToList()
-                                           Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
-                                           If Ventana.Modal AndAlso Sí IsNot Nothing Then Avisos += 1 : Sí.PerformClick()
-                                       Next
-                                   End Sub
-            Reloj.Start()
-            Try
-                Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
-                Esperar(Function() Código.Enabled)
-                Código.Text = Clave
-                Código.PerformButtonCustomClick()
-                Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "0")
-                Assert.Equal("0", Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString)
-            Finally
-                Reloj.Stop()
-                Pantalla.Dispose()
-                Valor("DELETE FROM genusu WHERE gusu_cod='" & Clave & "'")
-            End Try
-        End Using
-        Assert.Equal(1, Avisos)
+        Avisos.Clear()
+        Try
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.Usuarios)("GENUSU",
+                Sub(Pantalla)
+                    Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
+                    Esperar(Function() Código.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Dim Eliminar As DevComponents.DotNetBar.ButtonItem = Campo(Pantalla, "ctrToolItemDelete")
+                    Assert.True(Eliminar.Enabled)
+                    Eliminar.Checked = True
+                    Application.DoEvents()
+                    Código.Text = Clave
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "0")
+                End Sub, Avisos)
+            Assert.Equal("0", Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString)
+            Assert.Single(Avisos)
+        Finally
+            Valor("DELETE FROM genusu WHERE gusu_cod='" & Clave & "'")
+        End Try
     End Sub
 
     Private Shared Function Botones(Contenedor As Control) As IEnumerable(Of Button)

@@ -57,9 +57,6 @@ Partial Public Class Usuarios
 
         objColorEstilo = Nothing
 
-        ' Inicializacion also handles Load, so its steps run here and again when the form loads.
-        Call Inicializacion()
-
         'Implementado para la Búsqueda Dinámica
         Call InicializaControles()
 
@@ -152,10 +149,10 @@ Partial Public Class Usuarios
         ' Picks the database action to start with. A current action that is still allowed is kept.
         ' Otherwise the next allowed one is taken, wrapping around in the order Insert, Update,
         ' Delete. For example, Update with edit denied but delete allowed becomes Delete. With
-        ' nothing allowed the action ends as None.
+        ' nothing allowed the action ends as None. The menu's list (DatabaseList) starts as None.
         Select Case DatabaseAcción
 
-            Case DatabaseAcciónEnum.None
+            Case DatabaseAcciónEnum.None, DatabaseAcciónEnum.DatabaseList
 
                 ' From None the first allowed action wins, checked in the order add, edit, delete.
                 Select Case True
