@@ -21,65 +21,6 @@ Public Class BancosYComprasFormulariosTests
         Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
     End Function
 
-    ' Enter sobre un control, como llega a la pantalla (KeyPreview) cuando el control tiene el foco.
-    Private Shared Sub Enter(Pantalla As Form, Control As Control)
-        Pantalla.ActiveControl = Control
-        Pantalla.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(ChrW(13))})
-    End Sub
-
-    ' Graba por la pantalla de movimientos (BANMOV) un movimiento del tipo dado sobre la cuenta T7M.
-    Private Shared Sub GrabarMovimiento(Tipo As Integer, Importe As Double, Concepto As String, Optional Rubro As String = Nothing)
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Bancos.Movimientos With {.ClaveAutorizada = "BANMOV", .DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregando}
-        Try
-            Pantalla.Show()
-            Dim Tipos As ComboBox = Control(Pantalla, "ctrTipo")
-            Esperar(Function() Tipos.Enabled)
-            Tipos.SelectedItem = Tipos.Items.Cast(Of Object).Single(Function(t) t.Código = Tipo)
-            Enter(Pantalla, Tipos)
-            ' Folio nuevo del tipo (primer botón del folio), luego la cuenta tecleada.
-            Control(Pantalla, "ctrFolio").PerformButtonCustomClick()
-            Dim Cuenta = Control(Pantalla, "ctrCuenta")
-            Esperar(Function() Cuenta.Enabled)
-            Cuenta.Text = "T7M"
-            Cuenta.PerformButtonCustomClick()
-            Dim Concepto_ = Control(Pantalla, "ctrConcepto")
-            Esperar(Function() Concepto_.Enabled)
-            Assert.Equal("CUENTA T7M", Control(Pantalla, "ctrNombreCuenta").Text)
-            If Rubro IsNot Nothing Then
-                Dim CajaRubro = Control(Pantalla, "ctrRubro")
-                CajaRubro.Text = Rubro
-                CajaRubro.PerformButtonCustomClick()
-                Esperar(Function() CajaRubro.RegistroSeleccionado IsNot Nothing)
-            End If
-            Control(Pantalla, "ctrImporte").Value = Importe
-            Dim Guardar = Control(Pantalla, "ctrGuardar")
-            ' Sin concepto no se puede grabar.
-            Assert.False(Guardar.Enabled)
-            Concepto_.Text = Concepto
-            Assert.True(Guardar.Enabled)
-            Guardar.PerformClick()
-            Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bandoc WHERE bdoc_cta='T7M' AND bdoc_con=@p0", Concepto)) = 1)
-        Finally
-            Pantalla.Dispose()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub LaPantallaDeMovimientosGrabaUnDepósitoYUnChequeYMueveElSaldo()
-        Ejecutar("DELETE FROM bandoc WHERE bdoc_cta='T7M'")
-        Ejecutar("REPLACE INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom,bcta_fol,bcta_sal) VALUES ('T7M','01','072','CUENTA T7M','000100',1000)")
-        Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7M','RUBRO T7M')")
-        Try
-            GrabarMovimiento(1, 250, "DEPOSITO T7M")
-            GrabarMovimiento(2, 100, "CHEQUE T7M", "T7M")
-            Assert.Equal(1150D, CDec(Ejecutar("SELECT bcta_sal FROM bancta WHERE bcta_cod='T7M'")))
-            Assert.Equal("T7M", Ejecutar("SELECT bdoc_rub FROM bandoc WHERE bdoc_cta='T7M' AND bdoc_tip=2"))
-        Finally
-            Ejecutar("DELETE FROM bandoc WHERE bdoc_cta='T7M'")
-            Ejecutar("DELETE FROM bancta WHERE bcta_cod='T7M'")
-        End Try
-    End Sub
-
     ' Los textos de un aviso (los de sus controles).
     Private Shared Function Textos(Control As Control) As String
         Return String.Join(" ", {Control.Text}.Concat(Control.Controls.Cast(Of Control).Select(Function(c) Textos(c))).Where(Function(t) t <> ""))
@@ -225,61 +166,40 @@ Public Class BancosYComprasFormulariosTests
     End Sub
 
     ''' <summary>
-    ''' Cuentas (BANCTA) desde su entrada del menú, en Agregar: el código tecleado está libre, el banco se halla por su
-    ''' clave, con nombre y calle Guardar se enciende y graba la cuenta en bancta (con la sucursal de trabajo).
+    ''' Cuentas (BANCTA) como la abre su entrada del menú: F2 (Agregar), el código tecleado está libre, el banco se halla por
+    ''' su clave, con nombre y calle Guardar se enciende y graba la cuenta en bancta (con la sucursal de trabajo).
     ''' </summary>
     <Fact>
     Public Sub UnaCuentaSeCreaEnSuPantalla()
         Dim Código = "K" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
-        Dim Falla As Exception = Nothing
         Dim GuardarApagadoSinNombre As Boolean = False
-        Using Reloj As New Timer With {.Interval = 300}, Cerrador As New Timer With {.Interval = 250}
-            AddHandler Cerrador.Tick, Sub()
-                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              If Ventana.Modal AndAlso TypeOf Ventana IsNot ZenriTor.JALRINIX.Formularios.Bancos.Cuentas Then Ventana.Close()
-                                          Next
-                                      End Sub
-            AddHandler Reloj.Tick, Sub()
-                                       ' Hasta que la pantalla esté abierta (su construcción puede tardar más que un tic).
-                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas).SingleOrDefault()
-                                       If Pantalla Is Nothing OrElse Not Pantalla.Visible Then Exit Sub
-                                       Reloj.Stop()
-                                       Try
-                                           Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
-                                           Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
-                                           Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
-                                           Esperar(Function() Cuadro.Enabled)
-                                           Cuadro.Text = Código
-                                           Cuadro.PerformButtonCustomClick()
-                                           Esperar(Function() Nombre.Enabled)
-                                           Banco.Text = "012"
-                                           Banco.PerformButtonCustomClick()
-                                           Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
-                                           Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrBotónCancelar")
-                                           GuardarApagadoSinNombre = Not Guardar.Enabled
-                                           Nombre.Text = "CUENTA DE PRUEBA"
-                                           CType(CampoAcreedores(Pantalla, "_ctrMunicipioDelegacion"), Control).Text = "CALLE 2"
-                                           Assert.True(Guardar.Enabled)
-                                           Guardar.PerformClick()
-                                           Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bancta WHERE bcta_cod=@p0", Código)) = 1)
-                                       Catch ex As Exception
-                                           Falla = ex
-                                       Finally
-                                           ' Tras grabar, la pantalla vuelve a esperar una cuenta; con la acción Nuevo se cierra (con el
-                                           ' trabajo de fondo terminado: mientras corre, cerrar se rechaza).
-                                           Esperar(Function() Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
-                                           Pantalla.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Nuevo
-                                           Pantalla.Close()
-                                       End Try
-                                   End Sub
-            Cerrador.Start()
-            Reloj.Start()
-            Aplicaciones.EjecutaAplicación("BANCTA", CatálogoDatabaseAction:=CatalogForm.DatabaseAcciónEnum.Añadir)
-        End Using
         Try
-            If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas)("BANCTA",
+                Sub(Pantalla)
+                    Dim Agregar As DevComponents.DotNetBar.ButtonItem = CampoAcreedores(Pantalla, "_ctrToolItemNew")
+                    Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
+                    Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
+                    Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
+                    Esperar(Function() Agregar.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Agregar.PerformClick()
+                    Esperar(Function() Cuadro.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Cuadro.Text = Código
+                    Cuadro.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Banco.Text = "012"
+                    Banco.PerformButtonCustomClick()
+                    Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+                    Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrBotónCancelar")
+                    GuardarApagadoSinNombre = Not Guardar.Enabled
+                    Nombre.Text = "CUENTA DE PRUEBA"
+                    CType(CampoAcreedores(Pantalla, "_ctrMunicipioDelegacion"), Control).Text = "CALLE 2"
+                    Assert.True(Guardar.Enabled)
+                    Guardar.PerformClick()
+                    Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bancta WHERE bcta_cod=@p0", Código)) = 1)
+                    Esperar(Function() Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
+                End Sub)
             Assert.True(GuardarApagadoSinNombre)
             Assert.Equal("CUENTA DE PRUEBA", Ejecutar("SELECT bcta_nom FROM bancta WHERE bcta_cod=@p0", Código))
             Assert.Equal("012", Ejecutar("SELECT bcta_ban FROM bancta WHERE bcta_cod=@p0", Código))

@@ -136,7 +136,7 @@ Public Class UsuariosFormulariosTests
                 ' Modificar (F3): el código escrito se halla y su usuario pasa a edición.
                 Dim Editar As DevComponents.DotNetBar.ButtonItem = Campo(Pantalla, "ctrToolItemEdit")
                 Assert.True(Editar.Enabled)
-                Editar.Checked = True
+                Editar.PerformClick()
                 Application.DoEvents()
                 Código.Text = Clave
                 Código.PerformButtonCustomClick()
@@ -174,7 +174,7 @@ Public Class UsuariosFormulariosTests
                     Esperar(Function() Código.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
                     Dim Eliminar As DevComponents.DotNetBar.ButtonItem = Campo(Pantalla, "ctrToolItemDelete")
                     Assert.True(Eliminar.Enabled)
-                    Eliminar.Checked = True
+                    Eliminar.PerformClick()
                     Application.DoEvents()
                     Código.Text = Clave
                     Código.PerformButtonCustomClick()

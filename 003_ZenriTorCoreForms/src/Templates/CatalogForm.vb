@@ -22,7 +22,8 @@ Public Class CatalogForm
         DatabaseList
         ''' <summary>Todas las acciones permitidas.</summary>
         Todos
-        Sin_Acción = Ninguna
+        ''' <summary>Ninguna elegida aún (la que da el menú): la pantalla espera a que el usuario elija; Ninguna la deja quieta.</summary>
+        Sin_Acción
         Update = Modificar
         Agregar = Añadir : Editar = Modificar : Editando = Modificar : Actualizar = Modificar : Ninguno = Ninguna : Inicio = Ninguna ' Generales (007)
         NotSet = Ninguna : Nulo = Ninguna : [Nothing] = Ninguna : Mostrar = DatabaseList : Anterior = Añadir : Siguiente = Modificar : New_Insert = Añadir : Select_Load = Modificar : Select_Report = Modificar : Select_Get = Modificar : Single_Verify = Visualizar ' Generales cuarto (007): Sucursales
