@@ -35,24 +35,6 @@ Public Class BancosDocumentosTests
     End Function
 
     <Fact>
-    Public Sub DepósitoYChequeMuevenElSaldoDeLaCuenta()
-        Documento(1, "D-1", 250D).AddRecord()
-        Documento(2, "C-1", 100D).AddRecord()
-
-        Assert.Equal(1150D, CDec(Valor("SELECT bcta_sal FROM bancta WHERE bcta_cod='T19'")))
-        ' Los folios avanzan: el del depósito en la cuenta, el del cheque en folios del módulo.
-        Assert.Equal("D-2", Valor("SELECT bcta_fol FROM bancta WHERE bcta_cod='T19'"))
-        Assert.Equal("C-2", Valor("SELECT fol_sig FROM folios WHERE fol_suc='01' AND fol_mod='BANCOS' AND fol_mov=2"))
-
-        Dim Leídos As New Documentos.Colección
-        Assert.Equal(2, Leídos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "bdoc_cta='T19'", .OrderBy = "bdoc_tip"}))
-        Assert.Equal("CUENTA T19", Leídos(0).Cuenta.Nombre)
-        Assert.Equal(250D, Leídos(0).Importe)
-        Assert.Equal("CH", Leídos(1).Tipo.Abreviatura)
-        Assert.Equal("C-2", Leídos(1).Tipo.Folio)
-    End Sub
-
-    <Fact>
     Public Sub CancelarUnChequeDevuelveSuImporteALaCuenta()
         Dim Cheque = Documento(2, "C-7", 300D)
         Cheque.AddRecord()

@@ -173,10 +173,10 @@ Public Class BancosSeccionTests
     End Sub
 
     ''' <summary>
-    ''' Documentos de bancos (BANDOC) desde su entrada del menú (EjecutaAplicación, modal, para agregar), como lo haría
-    ''' el usuario: la lista de tipos trae DEPOSITO y CHEQUE; se elige el tipo, se teclea la cuenta y se busca (F6), se
-    ''' pide el siguiente folio (F2), se captura importe, rubro (F6) y concepto y se guarda; la ventana vuelve a pedir el
-    ''' tipo. Un cheque de 100 y un depósito de 250 quedan grabados y el saldo de la cuenta es 1000 + 250 − 100.
+    ''' Documentos de bancos (BANDOC) desde su entrada del menú (EjecutaAplicación, modal, en la acción de su entrada), como lo
+    ''' haría el usuario: la lista de tipos trae DEPOSITO y CHEQUE; se elige el tipo, se teclea la cuenta y se busca, se pide
+    ''' el siguiente folio, se captura importe, rubro y concepto y se guarda; la ventana vuelve a pedir el tipo. Un cheque de
+    ''' 100 y un depósito de 250 quedan grabados y el saldo de la cuenta es 1000 + 250 − 100.
     ''' </summary>
     <Fact>
     Public Sub UnDepósitoYUnChequeSeGrabanEnDocumentosDeBancos()
@@ -184,68 +184,48 @@ Public Class BancosSeccionTests
         Ejecutar("UPDATE bancta SET bcta_sal=1000 WHERE bcta_cod=@p0", Cuenta)
         Ejecutar("INSERT INTO bancfgrub (bcr_cod,bcr_nom) VALUES (@p0,'RUBRO T33')", Rubro)
         If VariablesGlobales.EstructuraGlobal.Configuración Is Nothing Then VariablesGlobales.EstructuraGlobal.Configuración = New ZenriTor.JALRINIX.Database.Módulos.Comunes.Configuración.Registro
-        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
-        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
         Dim Tipos As New List(Of String)
         Dim Avisos As New List(Of String)
-        Dim Falla As Exception = Nothing
-        Dim Paso As Integer = 0
         Try
-            Using Reloj As New Timer With {.Interval = 250}
-                AddHandler Reloj.Tick, Sub()
-                                           For Each Ventana In Application.OpenForms.Cast(Of Form).Where(Function(v) v.Modal AndAlso TypeOf v IsNot ZenriTor.JALRINIX.Formularios.Bancos.Documentos).ToList()
-                                               Avisos.Add(Ventana.Text) : Ventana.Close()
-                                           Next
-                                           Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.Bancos.Documentos).SingleOrDefault()
-                                           If Pantalla Is Nothing OrElse Not Pantalla.Visible OrElse Control(Pantalla, "ctrBackgroundWorker").IsBusy Then Exit Sub
-                                           Dim Tipo As ComboBox = Control(Pantalla, "ctrClavesDocumento")
-                                           Dim CajaCuenta As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_ConceptoOperación")
-                                           Dim Folio As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_Cuenta")
-                                           Dim CajaRubro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrTxtBeneficiario")
-                                           Dim Guardar As DevComponents.DotNetBar.ButtonX = Control(Pantalla, "ctrBotónGuardar")
-                                           Dim Documento = {"CHEQUE", "DEPOSITO"}(Math.Min(Paso \ 5, 1))
-                                           Try
-                                               Select Case Paso Mod 5
-                                                   Case 0 ' Tipo (tras la carga o tras grabar el anterior).
-                                                       If Not Tipo.Enabled OrElse Tipo.Items.Count = 0 Then Exit Sub
-                                                       If Paso = 0 Then Tipos.AddRange(Tipo.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
-                                                       Assert.False(CajaCuenta.Enabled)
-                                                       Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(t) t.Nombre = Documento)
-                                                       Assert.True(CajaCuenta.Enabled)
-                                                       CajaCuenta.Text = Cuenta
-                                                       CajaCuenta.PerformButtonCustomClick()
-                                                   Case 1 ' Cuenta hallada: se pide el siguiente folio.
-                                                       Assert.Equal("CUENTA T33", Control(Pantalla, "ctr_Txt_Folio").Text)
-                                                       Assert.True(Folio.Enabled)
-                                                       Folio.PerformButtonCustomClick()
-                                                   Case 2 ' Folio puesto: captura.
-                                                       Assert.NotEqual("", Folio.Text)
-                                                       Assert.False(Guardar.Enabled)
-                                                       Control(Pantalla, "Ctr_Txt_Monto").Value = If(Documento = "CHEQUE", 100.0, 250.0)
-                                                       Control(Pantalla, "Ctr_Txt_NumeroReferencia").Text = "BENEFICIARIO T33"
-                                                       CajaRubro.Text = Rubro
-                                                       CajaRubro.PerformButtonCustomClick()
-                                                   Case 3 ' Rubro hallado: con el concepto se puede guardar.
-                                                       Assert.NotNull(CajaRubro.RegistroSeleccionado)
-                                                       Control(Pantalla, "ctr_Txt_Observaciones").Text = "T33 " & Documento
-                                                       Assert.True(Guardar.Enabled)
-                                                       Guardar.PerformClick()
-                                                   Case 4 ' Grabado: la ventana vuelve a pedir el tipo.
-                                                       If Not Tipo.Enabled Then Exit Sub
-                                                       If Paso = 9 Then Reloj.Stop() : Pantalla.Dispose() : Exit Sub
-                                               End Select
-                                               Paso += 1
-                                           Catch ex As Exception
-                                               Reloj.Stop()
-                                               Falla = ex
-                                               Pantalla.Dispose()
-                                           End Try
-                                       End Sub
-                Reloj.Start()
-                Aplicaciones.EjecutaAplicación("BANDOC", "", Principal, CatalogForm.DatabaseAcciónEnum.Agregar)
-            End Using
-            If Falla IsNot Nothing Then Throw New Exception("Paso " & Paso & ": " & Falla.Message, Falla)
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Bancos.Documentos)("BANDOC",
+                Sub(Pantalla)
+                    Dim Tipo As ComboBox = Control(Pantalla, "ctrClavesDocumento")
+                    Dim CajaCuenta As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_ConceptoOperación")
+                    Dim Folio As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_Cuenta")
+                    Dim CajaRubro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrTxtBeneficiario")
+                    Dim Guardar As DevComponents.DotNetBar.ButtonX = Control(Pantalla, "ctrBotónGuardar")
+                    For Each Clase In {"CHEQUE", "DEPOSITO"}
+                        ' Tipo (tras la carga o tras grabar el anterior).
+                        Esperar(Function() Tipo.Enabled AndAlso Tipo.Items.Count > 0 AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                        If Tipos.Count = 0 Then Tipos.AddRange(Tipo.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
+                        Assert.False(CajaCuenta.Enabled)
+                        Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(t) t.Nombre = Clase)
+                        Assert.True(CajaCuenta.Enabled)
+                        CajaCuenta.Text = Cuenta
+                        CajaCuenta.PerformButtonCustomClick()
+                        ' Cuenta hallada: se pide el siguiente folio.
+                        Esperar(Function() Folio.Enabled AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                        Assert.Equal("CUENTA T33", Control(Pantalla, "ctr_Txt_Folio").Text)
+                        Folio.PerformButtonCustomClick()
+                        ' Folio puesto: captura.
+                        Esperar(Function() Folio.Text <> "" AndAlso CajaRubro.Enabled AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                        Assert.NotEqual("", Folio.Text)
+                        Assert.False(Guardar.Enabled)
+                        Control(Pantalla, "Ctr_Txt_Monto").Value = If(Clase = "CHEQUE", 100.0, 250.0)
+                        Control(Pantalla, "Ctr_Txt_NumeroReferencia").Text = "BENEFICIARIO T33"
+                        CajaRubro.Text = Rubro
+                        CajaRubro.PerformButtonCustomClick()
+                        ' Rubro hallado: con el concepto se puede guardar.
+                        Esperar(Function() CajaRubro.RegistroSeleccionado IsNot Nothing AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                        Control(Pantalla, "ctr_Txt_Observaciones").Text = "T33 " & Clase
+                        Assert.True(Guardar.Enabled)
+                        Guardar.PerformClick()
+                        Esperar(Function() CLng(Ejecutar("SELECT COUNT(*) FROM bandoc WHERE bdoc_cta=@p0 AND bdoc_con=@p1", Cuenta, "T33 " & Clase)) = 1)
+                    Next
+                    ' Grabado: la ventana vuelve a pedir el tipo.
+                    Esperar(Function() Tipo.Enabled AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
+                    Assert.True(Tipo.Enabled)
+                End Sub, Avisos)
             Assert.Empty(Avisos)
             Assert.Equal({"DEPOSITO", "CHEQUE"}, Tipos.Where(Function(t) t = "DEPOSITO" OrElse t = "CHEQUE").ToArray())
             Dim Grabados = Tabla("SELECT bdoc_tip, bdoc_imp, bdoc_con FROM bandoc WHERE bdoc_cta='" & Cuenta & "' ORDER BY bdoc_tip")

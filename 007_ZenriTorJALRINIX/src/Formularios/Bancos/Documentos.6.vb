@@ -30,6 +30,8 @@ Partial Public Class Documentos
                     cboTipo.DisplayMember = "Nombre"
                     cboTipo.ValueMember = "Código"
                     cboTipo.DataSource = lstTipos
+                    ' The menu opens the window on its list of documents (DatabaseList): it starts by adding one.
+                    If DatabaseAcción = DatabaseAcciónEnum.DatabaseList Then DatabaseAcción = DatabaseAcciónEnum.Agregar
                     ' AndAlso binds tighter than OrElse, so each permission is paired only with
                     ' its own action: add, edit or delete.
                     If CanAddNew AndAlso DatabaseAcción = DatabaseAcciónEnum.Agregar OrElse (CanEdit AndAlso DatabaseAcción = DatabaseAcciónEnum.Modificar OrElse CanDelete AndAlso DatabaseAcción = DatabaseAcciónEnum.Eliminar) Then
