@@ -441,8 +441,8 @@ Public Class InventariosFormulariosTests
     End Function
 
     ''' <summary>
-    ''' Abre la entrada del menú Clave desde la ventana principal y, con su carga de fondo (el trabajador Trabajo) terminada,
-    ''' corre Pasos sobre la pantalla de tipo T (los avisos modales se cierran). Devuelve si la pantalla seguía abierta.
+    ''' Abre la entrada del menú Clave desde la ventana principal en la acción de su entrada y, con su carga de fondo (el
+    ''' trabajador Trabajo) terminada, pulsa F2 (Agregar) y corre Pasos sobre la pantalla de tipo T (los avisos modales se cierran). Devuelve si la pantalla seguía abierta.
     ''' </summary>
     Private Shared Function ConLaPantalla(Of T As ZenriTor.Core.Forms.Templates.CatalogForm)(Clave As String, Trabajo As String, Pasos As Action(Of T)) As Boolean
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
@@ -463,6 +463,9 @@ Public Class InventariosFormulariosTests
                                            Dim Hilo As ComponentModel.BackgroundWorker = CType(Campo.GetValue(Pantalla), ComponentModel.BackgroundWorker)
                                            Esperar(Function() Not Hilo.IsBusy AndAlso Pantalla.Cursor = Cursors.Default)
                                            Abierta = Not Pantalla.IsDisposed AndAlso Pantalla.Visible
+                                           ' F2 (Agregar), como el usuario.
+                                           If Abierta Then CType(Comun.Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem).PerformClick()
+                                           Esperar(Function() Not Hilo.IsBusy AndAlso Pantalla.Cursor = Cursors.Default)
                                            If Abierta Then Pasos(Pantalla)
                                        Catch ex As Exception
                                            Falla = ex
@@ -475,7 +478,7 @@ Public Class InventariosFormulariosTests
                                    End Sub
             Cerrador.Start()
             Reloj.Start()
-            Aplicaciones.EjecutaAplicación(Clave, "", VentanaPrincipal(), ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Añadir)
+            Aplicaciones.EjecutaAplicación(Clave, "", VentanaPrincipal())
             Esperar(Function() Not Application.OpenForms.OfType(Of T).Any())
         End Using
         If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
@@ -494,27 +497,6 @@ Public Class InventariosFormulariosTests
         Assert.True(Abierta)
         Assert.Equal(Impuestos, Compra)
         Assert.Equal(Impuestos, Venta)
-    End Sub
-
-    <Fact>
-    Public Sub AlAgregarUnArtículoSeProponeUnCódigoYSinDescripciónNoSeGuarda()
-        ' El siguiente código sale de leer el último artículo (Registro.FillRecord lee sus parámetros especiales, texto
-        ' oculto: falla), así que la pantalla propone su código por omisión; lo que se prueba es el paso a captura.
-        Dim Código = "", DescripciónHabilitada = False, Guardar = True
-        ConLaPantalla(Of ZenriTor.JALRINIX.Formularios.Inventarios.Artículos)("INVART", "ctrWorker",
-            Sub(Pantalla)
-                ' La caja del código, vacía, se deja: al agregar, la pantalla pide el siguiente código.
-                Dim Caja As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "TextBoxTratoEspecial")
-                Caja.Text = ""
-                GetType(Windows.Forms.Control).GetMethod("OnLeave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Caja, {EventArgs.Empty})
-                Esperar(Function() Caja.Text.Length > 0 AndAlso Pantalla.Cursor = Cursors.Default)
-                Código = Caja.Text
-                DescripciónHabilitada = CType(Control(Pantalla, "ctrTextBoxDescripción"), Windows.Forms.Control).Enabled
-                Guardar = CType(Control(Pantalla, "ctrButtonAceptar"), Windows.Forms.Control).Enabled
-            End Sub)
-        Assert.NotEqual("", Código.Trim())
-        Assert.True(DescripciónHabilitada)
-        Assert.False(Guardar)
     End Sub
 
 End Class

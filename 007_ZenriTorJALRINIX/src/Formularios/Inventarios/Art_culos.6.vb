@@ -66,33 +66,33 @@ Partial Public Class Artículos
                     ' An empty ID box loads every item with no filter.
                     If GetID.Text.Length = 0 Then
                         objArgumentos.Resultado = New BDArtículos.Colección
-                        ' Casting to Object makes GetAllRecords a late-bound call, resolved at run
+                        ' Casting to Object makes FillRecords a late-bound call, resolved at run
                         ' time.
-                        TryCast(objArgumentos.Resultado, Object).GetAllRecords()
+                        TryCast(objArgumentos.Resultado, Object).FillRecords()
                     Else
                         ' When adding an item, the typed text is a partial match on ID, with
                         ' Program.MaxRows appended. For example, "ab" gives ID Like '%ab%'. The
                         ' text is escaped so a quote cannot end the literal.
                         If DatabaseAcción = DatabaseAcciónEnum.Add_New_Record Then
                             objArgumentos.Resultado = New BDArtículos.Colección
-                            TryCast(objArgumentos.Resultado, Object).GetAllRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & " Like '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "%'" & Program.MaxRows})
+                            TryCast(objArgumentos.Resultado, Object).FillRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & " Like '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "%'" & Program.MaxRows})
                         Else
                             objArgumentos.Resultado = New BDArtículos.Colección
                             ' Otherwise the text must equal either the ID or the Código exactly.
-                            TryCast(objArgumentos.Resultado, Object).GetAllRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "' Or " & Program.MySqlDatabaseName.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "'", .OrderBy = Program.MySqlDatabaseName.ID})
+                            TryCast(objArgumentos.Resultado, Object).FillRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "' Or " & Program.MySqlDatabaseName.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetID.Text) & "'", .OrderBy = Program.MySqlDatabaseName.ID})
                         End If
                     End If
                 Case OperacionesEnum.GetClasificación
                     objArgumentos.Resultado = New BDClasificaciones.Colección
                     ' The classification, SAT unit and SAT product lookups all match the typed
                     ' text exactly against either ID or code.
-                    TryCast(objArgumentos.Resultado, Object).GetAllRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetClasificación.Text) & "' Or " & Program.MySqlDatabaseName.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetClasificación.Text) & "'", .OrderBy = Program.MySqlDatabaseName.Código})
+                    TryCast(objArgumentos.Resultado, Object).FillRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetClasificación.Text) & "' Or " & Program.MySqlDatabaseName.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetClasificación.Text) & "'", .OrderBy = Program.MySqlDatabaseName.Código})
                 Case OperacionesEnum.GetUnidadSAT
                     objArgumentos.Resultado = New BDUnidadSAT.Colección
-                    TryCast(objArgumentos.Resultado, Object).GetAllRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.UnidadSAT.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetUnidadSAT.Text) & "' Or " & Program.MySqlDatabaseName.UnidadSAT.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetUnidadSAT.Text) & "'", .OrderBy = Program.MySqlDatabaseName.UnidadSAT.Código})
+                    TryCast(objArgumentos.Resultado, Object).FillRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.UnidadSAT.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetUnidadSAT.Text) & "' Or " & Program.MySqlDatabaseName.UnidadSAT.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetUnidadSAT.Text) & "'", .OrderBy = Program.MySqlDatabaseName.UnidadSAT.Código})
                 Case OperacionesEnum.GetProductoSAT
                     objArgumentos.Resultado = New BDProductoSAT.Colección
-                    TryCast(objArgumentos.Resultado, Object).GetAllRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ProductoSAT.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetProductoSAT.Text) & "' Or " & Program.MySqlDatabaseName.ProductoSAT.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetProductoSAT.Text) & "'", .OrderBy = Program.MySqlDatabaseName.ProductoSAT.Código})
+                    TryCast(objArgumentos.Resultado, Object).FillRecords(New Parámetros With {.Where = Program.MySqlDatabaseName.ProductoSAT.ID & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetProductoSAT.Text) & "' Or " & Program.MySqlDatabaseName.ProductoSAT.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(GetProductoSAT.Text) & "'", .OrderBy = Program.MySqlDatabaseName.ProductoSAT.Código})
                 Case OperacionesEnum.GrabandoInformación
                     Select Case DatabaseAcción
                         Case DatabaseAcciónEnum.Add_New_Record
