@@ -82,7 +82,7 @@ Public Class InventariosMovimientosTests
     ' ---- INVDOC: un movimiento capturado en su pantalla como lo haría el usuario ----
 
     ''' <summary>
-    ''' Abre INVDOC desde la ventana principal con la acción Agregar (usuario con INVENTARIOS_CONCEPTO_02: entradas y salidas),
+    ''' Abre INVDOC desde la ventana principal en la acción de su entrada (usuario con INVENTARIOS_CONCEPTO_02: entradas y salidas),
     ''' elige el tipo (Enter en la lista), pide el siguiente folio (F6 de la caja del folio), escribe concepto, cantidad y
     ''' artículo (F6 de la caja del artículo: lo busca y agrega el renglón) y graba. Devuelve el folio grabado.
     ''' </summary>
@@ -136,7 +136,7 @@ Public Class InventariosMovimientosTests
                 ' Grabado, la pantalla vuelve al folio del mismo tipo.
                 Esperar(Function() CajaFolio.Enabled AndAlso Renglones_.Nodes.Count = 0 AndAlso Pantalla.Cursor = Cursors.Default)
                 Paso = 5
-            End Sub, Avisos, Principal, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar)
+            End Sub, Avisos, Principal)
         If Avisos.Count > 0 Then Return Nothing
         Assert.True(Paso = 5, "Se detuvo en el paso " & Paso)
         Assert.Equal(1, Renglones)
@@ -151,10 +151,14 @@ Public Class InventariosMovimientosTests
         Assert.Equal(10D, Existencia("T9M"))
         Dim Salida = Capturar("SALIDA", "T9M", 4, Avisos)
         Assert.Equal(6D, Existencia("T9M"))
+        ' La entrada que sigue lleva el folio siguiente al de la primera.
+        Dim Otra = Capturar("ENTRADA", "T9M", 1, Avisos)
+        Assert.Equal(CLng(Entrada) + 1, CLng(Otra))
+        Assert.Equal(7D, Existencia("T9M"))
         Assert.Empty(Avisos)
         ' Cada documento con su folio, su tipo y su renglón al costo del artículo.
         Assert.Equal("1:" & Entrada & ":10.000000:40.000000,2:" & Salida & ":4.000000:16.000000",
-                     CStr(Ejecutar("SELECT GROUP_CONCAT(CONCAT(idoc_tip, ':', idoc_fol, ':', iren_can, ':', iren_imp_tot) ORDER BY idoc_tip) FROM invdoc JOIN invren ON iren_suc=idoc_suc AND iren_tip=idoc_tip AND iren_fol=idoc_fol WHERE idoc_con LIKE 'T9 MOVIMIENTO%'")))
+                     CStr(Ejecutar("SELECT GROUP_CONCAT(CONCAT(idoc_tip, ':', idoc_fol, ':', iren_can, ':', iren_imp_tot) ORDER BY idoc_tip) FROM invdoc JOIN invren ON iren_suc=idoc_suc AND iren_tip=idoc_tip AND iren_fol=idoc_fol WHERE idoc_con LIKE 'T9 MOVIMIENTO%' AND NOT (idoc_tip=1 AND idoc_fol=@p0)", Otra)))
     End Sub
 
     ''' <summary>Un artículo bloqueado para salidas se rechaza en la salida con un aviso: no se agrega renglón ni se graba.</summary>

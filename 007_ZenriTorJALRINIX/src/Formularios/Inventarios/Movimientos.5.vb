@@ -89,6 +89,8 @@ Namespace Formularios.Inventarios
                         Me.CtrCmbSucursal.DataSource = Me.dtMovimientosAutorizados
 
                         'CargarComboDefault
+                        ' The menu opens the window on its list of movements (DatabaseList): it starts by adding one.
+                        If Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.DatabaseList Then Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar
                         If (Me.CanAddNew AndAlso Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar) OrElse _
                            (Me.CanEdit AndAlso Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Editar) OrElse _
                            (Me.CanDelete AndAlso Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Eliminar) Then
