@@ -612,7 +612,7 @@ Namespace Formularios.Compras.Configuración
                                 ' In add mode a typed code that already exists is rejected and the
                                 ' form returns to search. Otherwise the typed code is kept and the
                                 ' name is unlocked.
-                                If objArguments.Resultado Is Nothing OrElse objArguments.Resultado.NumberOfRecords = 0 Then
+                                If objArguments.Resultado Is Nothing OrElse objArguments.Resultado.Count = 0 Then
                                     Me.FormularioAcción = FormularioAcciónEnum.Agregar
                                     Me.ControlReSet()
 
@@ -642,7 +642,7 @@ Namespace Formularios.Compras.Configuración
                                 ' search box for the user to pick.
                                 If Me.ctrCódigo.Text.Length > 0 Then
                                     If objArguments.Resultado Is Nothing OrElse _
-                                            objArguments.Resultado.NumberOfRecords = 0 Then
+                                            objArguments.Resultado.Count = 0 Then
 
                                         Mensajes.ShowRegistroNoExiste(Constantes.NombreCampoCódigo, Me, True, 0)
 
@@ -657,7 +657,7 @@ Namespace Formularios.Compras.Configuración
 
                                         Me.ctrCódigo.Focus()
                                     ElseIf Not objArguments.Resultado Is Nothing AndAlso _
-                                            objArguments.Resultado.NumberOfRecords = 1 AndAlso _
+                                            objArguments.Resultado.Count = 1 AndAlso _
                                             objArguments.Resultado(0).Código = Me.ctrCódigo.Text Then
                                         Me.ctrCódigo.RegistroSeleccionado = objArguments.Resultado(0)
                                         ctrCódigo_RegistroChanged(Me.ctrCódigo, Me.ctrCódigo.RegistroSeleccionado)
@@ -672,7 +672,7 @@ Namespace Formularios.Compras.Configuración
                             Case DatabaseAcciónEnum.Eliminando
                                 If Me.ctrCódigo.Text.Length > 0 Then
                                     If objArguments.Resultado Is Nothing OrElse _
-                                            objArguments.Resultado.NumberOfRecords = 0 Then
+                                            objArguments.Resultado.Count = 0 Then
 
                                         Mensajes.ShowRegistroNoExiste(Constantes.NombreCampoCódigo, Me, True, 0)
 
@@ -687,7 +687,7 @@ Namespace Formularios.Compras.Configuración
 
                                         Me.ctrCódigo.Focus()
                                     ElseIf Not objArguments.Resultado Is Nothing AndAlso _
-                                            objArguments.Resultado.NumberOfRecords = 1 AndAlso _
+                                            objArguments.Resultado.Count = 1 AndAlso _
                                             objArguments.Resultado(0).Código = Me.ctrCódigo.Text Then
                                         Me.ctrCódigo.RegistroSeleccionado = objArguments.Resultado(0)
                                         ctrCódigo_RegistroChanged(Me.ctrCódigo, Me.ctrCódigo.RegistroSeleccionado)
