@@ -293,24 +293,28 @@ Public Class ComprasSeccionTests
                 End Sub)
             Assert.Equal("REMISION T7R", Ejecutar("SELECT ccm_nom FROM comcfgmov WHERE ccm_cod=3"))
 
-            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Tipos)("COMCFGTIP", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregando,
+            ' Tipos como la abre su entrada del menú (la lista): F2 Agregar, el código nuevo tecleado y Enter pasan a captura del nombre.
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Tipos)("COMCFGTIP",
                 Sub(Pantalla)
-                    Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre")
-                    Esperar(Function() Código.Enabled)
+                    Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre"), Guardar = Control(Pantalla, "ctrGuardar")
+                    Esperar(Function() Código.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Campo(Pantalla, "ctrToolItemNew").PerformClick()
                     Código.Text = "T7R1"
-                    Código.PerformButtonCustomClick()
+                    Tecla(Pantalla, Código, Keys.Enter)
                     Esperar(Function() Nombre.Enabled)
                     Nombre.Text = "TIPO T7R"
-                    Control(Pantalla, "ctrGuardar").PerformClick()
-                    Esperar(Function() Ejecutar("SELECT cct_nom FROM comcfgtip WHERE cct_cod='T7R1'") IsNot Nothing)
+                    Assert.True(Guardar.Enabled)
+                    Guardar.PerformClick()
+                    Esperar(Function() Ejecutar("SELECT cct_nom FROM comcfgtip WHERE cct_cod='T7R1'") IsNot Nothing AndAlso Not Campo(Pantalla, "ctrBackgroundWorker").IsBusy)
                 End Sub)
             Assert.Equal("TIPO T7R", Ejecutar("SELECT cct_nom FROM comcfgtip WHERE cct_cod='T7R1'"))
 
             Dim Propuesto As String = Nothing
-            ConPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Giros)("COMCFGGIR", ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar,
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Compras.Configuración.Giros)("COMCFGGIR",
                 Sub(Pantalla)
                     Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombre")
-                    Esperar(Function() Código.Enabled)
+                    Esperar(Function() Código.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Campo(Pantalla, "ctrToolItemNew").PerformClick()
                     Código.Text = ""
                     Código.PerformButtonCustomClick()
                     Esperar(Function() Nombre.Enabled)
@@ -319,7 +323,7 @@ Public Class ComprasSeccionTests
                     Nombre.SelectAll()
                     Nombre.SelectedText = "GIRO T7R"
                     Control(Pantalla, "ctrGuardar").PerformClick()
-                    Esperar(Function() Ejecutar("SELECT ccg_cod FROM comcfggir WHERE ccg_nom='GIRO T7R'") IsNot Nothing)
+                    Esperar(Function() Ejecutar("SELECT ccg_cod FROM comcfggir WHERE ccg_nom='GIRO T7R'") IsNot Nothing AndAlso Not Campo(Pantalla, "ctrBackgroundWorker").IsBusy)
                 End Sub)
             Assert.Equal(Propuesto, Ejecutar("SELECT ccg_cod FROM comcfggir WHERE ccg_nom='GIRO T7R'"))
         Finally
