@@ -30,51 +30,6 @@ Public Class InventariosMovimientosTests
         Assert.Equal(1, Artículo.AddRecord())
     End Sub
 
-    ''' <summary>
-    ''' Abre la clave como el programa y corre Pasos sobre la primera pantalla de tipo T que se muestre; los avisos modales
-    ''' de otro tipo se cierran y se guardan en Avisos. La pantalla se cierra al acabar.
-    ''' </summary>
-    Private Shared Sub EnLaPantalla(Of T As Form)(Clave As String, Pasos As Action(Of T), Optional Avisos As List(Of String) = Nothing,
-                                                  Optional Dueño As IWin32Window = Nothing,
-                                                  Optional Acción As ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Ninguna)
-        Dim Falla As Exception = Nothing, Hecho = False, Límite = Date.Now.AddSeconds(30)
-        ' Dos relojes: el que cierra los avisos sigue corriendo mientras Pasos espera dentro del otro.
-        Using Reloj As New Timer With {.Interval = 250}, Cerrador As New Timer With {.Interval = 250}
-            AddHandler Cerrador.Tick, Sub()
-                                          For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                              If TypeOf Ventana IsNot T AndAlso Ventana.Modal Then
-                                                  If Avisos IsNot Nothing Then Avisos.Add(TextosDe(Ventana))
-                                                  Ventana.Close()
-                                              End If
-                                          Next
-                                      End Sub
-            AddHandler Reloj.Tick, Sub()
-                                       If Hecho Then Return
-                                       Dim Pantalla = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(V) V.Visible)
-                                       If Pantalla Is Nothing Then
-                                           If Date.Now > Límite Then Hecho = True : Falla = New TimeoutException(GetType(T).Name & " no se mostró")
-                                           Return
-                                       End If
-                                       Hecho = True
-                                       Try
-                                           Pasos(Pantalla)
-                                       Catch ex As Exception
-                                           Falla = ex
-                                       Finally
-                                           Pantalla.Dispose()
-                                       End Try
-                                   End Sub
-            Cerrador.Start()
-            Reloj.Start()
-            Aplicaciones.EjecutaAplicación(Clave, "", Dueño, Acción)
-        End Using
-        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
-    End Sub
-
-    Private Shared Function TextosDe(Contenedor As Control) As String
-        Return Contenedor.Text & " " & String.Join(" ", Contenedor.Controls.Cast(Of Control).Select(Function(C) TextosDe(C)))
-    End Function
-
     Private Shared Function Propiedad(Pantalla As Form, Nombre As String) As Object
         Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
     End Function
@@ -88,9 +43,6 @@ Public Class InventariosMovimientosTests
     ''' </summary>
     Private Shared Function Capturar(Tipo As String, Artículo As String, Cantidad As Double, Avisos As List(Of String)) As String
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";INVDOC=:INVENTARIOS_CONCEPTO_02;"
-        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
-        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Dim Principal = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
         Dim Folio As String = Nothing, Renglones = -1, Paso = 0
         EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Inventarios.Movimientos)("INVDOC",
             Sub(Pantalla)
@@ -136,7 +88,7 @@ Public Class InventariosMovimientosTests
                 ' Grabado, la pantalla vuelve al folio del mismo tipo.
                 Esperar(Function() CajaFolio.Enabled AndAlso Renglones_.Nodes.Count = 0 AndAlso Pantalla.Cursor = Cursors.Default)
                 Paso = 5
-            End Sub, Avisos, Principal)
+            End Sub, Avisos)
         If Avisos.Count > 0 Then Return Nothing
         Assert.True(Paso = 5, "Se detuvo en el paso " & Paso)
         Assert.Equal(1, Renglones)
