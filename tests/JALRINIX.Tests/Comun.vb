@@ -55,18 +55,27 @@ End Module
 ''' <summary>Abre una clave como su entrada del menú y corre Pasos sobre su pantalla, como lo haría el usuario.</summary>
 Friend Module Menú
 
-    ''' <summary>La ventana principal, dueña de las pantallas que abre el menú.</summary>
-    Friend Function Principal() As Form
+    ''' <summary>
+    ''' La ventana principal, dueña de las pantallas que abre el menú, con su menú de aplicaciones lleno como lo deja el paso 1
+    ''' del arranque (Principal.3) tras registrar las aplicaciones.
+    ''' </summary>
+    Friend Function Principal() As ZenriTor.JALRINIX.Formularios.Principal
         Dim Proyecto = GetType(ZenriTor.JALRINIX.Módulos.Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
         Dim Formas = Proyecto.GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
-        Return CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
+        Dim Ventana = CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), ZenriTor.JALRINIX.Formularios.Principal)
+        If ZenriTor.JALRINIX.Módulos.VariablesGlobales.Aplicaciones.Count > 0 AndAlso Ventana.ctrMenúParámetros.Items.Count = 0 Then
+            GetType(ZenriTor.JALRINIX.Formularios.Principal).GetMethod("LlenaMenúAplicaciones", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ventana, Nothing)
+        End If
+        Return Ventana
     End Function
 
     ''' <summary>
-    ''' Abre la clave con EjecutaAplicación en la acción que da su entrada y corre Pasos sobre la primera pantalla de tipo T que
-    ''' se muestre; los avisos modales de otro tipo se cierran (Sí si lo tienen) y su texto se guarda en Avisos. Al acabar la pantalla se cierra.
+    ''' Abre la clave con EjecutaAplicación en la acción que da su entrada (o pulsa Opción, la del menú de la ventana principal) y
+    ''' corre Pasos sobre la primera pantalla de tipo T que se muestre; los avisos modales de otro tipo se cierran (Sí si lo tienen)
+    ''' y su texto se guarda en Avisos. Al acabar la pantalla se cierra.
     ''' </summary>
-    Friend Sub EnLaPantalla(Of T As Form)(Clave As String, Pasos As Action(Of T), Optional Avisos As List(Of String) = Nothing)
+    Friend Sub EnLaPantalla(Of T As Form)(Clave As String, Pasos As Action(Of T), Optional Avisos As List(Of String) = Nothing,
+                                          Optional Opción As DevComponents.DotNetBar.ButtonItem = Nothing)
         Dim Falla As Exception = Nothing, Hecho = False, Límite = Date.Now.AddSeconds(30)
         Using Reloj As New Timer With {.Interval = 250}, Cerrador As New Timer With {.Interval = 250}
             AddHandler Cerrador.Tick, Sub()
@@ -96,7 +105,7 @@ Friend Module Menú
                                    End Sub
             Cerrador.Start()
             Reloj.Start()
-            ZenriTor.JALRINIX.Módulos.Aplicaciones.EjecutaAplicación(Clave, "", Principal())
+            If Opción IsNot Nothing Then Opción.PerformClick() Else ZenriTor.JALRINIX.Módulos.Aplicaciones.EjecutaAplicación(Clave, "", Principal())
             Esperar(Function() Hecho)
         End Using
         If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)

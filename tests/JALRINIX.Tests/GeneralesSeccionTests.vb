@@ -275,9 +275,9 @@ Public Class GeneralesSeccionTests
         Dim Clave = "G" & (Date.Now.Ticks Mod 10000000).ToString
         Dim Derechos = ";GENGPOUSU=" & Constantes.ParámetroAgregar & ":;"
         Valor("INSERT INTO gengpousu (ggus_cod,ggus_nom,ggus_par) VALUES (@p0,'GRUPO DE PRUEBA',@p1)", Clave, Derechos)
-        Dim Principal As New UsuariosFormulariosTests.VentanaConMenús
+        ' El árbol de derechos lista el menú de la ventana principal.
+        Principal()
         Try
-            Principal.Show()
             For Each Acción In {ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Editar, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar}
                 Using Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios With {.ClaveAutorizada = "GENGPOUSU", .DatabaseAcción = Acción}
                     Dim Avisos As Integer = 0
@@ -314,7 +314,6 @@ Public Class GeneralesSeccionTests
                 End Using
             Next
         Finally
-            Principal.Dispose()
             Valor("DELETE FROM gengpousu WHERE ggus_cod=@p0", Clave)
         End Try
     End Sub

@@ -433,13 +433,6 @@ Public Class InventariosFormulariosTests
 
     ' ---- Artículos (INVART) ----
 
-    ''' <summary>La ventana principal del programa (My.Forms.Principal), desde cuyo menú se abren las pantallas.</summary>
-    Private Shared Function VentanaPrincipal() As Form
-        Dim Proyecto = GetType(Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")
-        Dim Formas = Proyecto.GetProperty("Forms", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Nothing)
-        Return CType(Formas.GetType().GetProperty("Principal").GetValue(Formas), Form)
-    End Function
-
     ''' <summary>
     ''' Abre la entrada del menú Clave desde la ventana principal en la acción de su entrada y, con su carga de fondo (el
     ''' trabajador Trabajo) terminada, pulsa F2 (Agregar) y corre Pasos sobre la pantalla de tipo T (los avisos modales se cierran). Devuelve si la pantalla seguía abierta.
@@ -478,7 +471,7 @@ Public Class InventariosFormulariosTests
                                    End Sub
             Cerrador.Start()
             Reloj.Start()
-            Aplicaciones.EjecutaAplicación(Clave, "", VentanaPrincipal())
+            Aplicaciones.EjecutaAplicación(Clave, "", Principal())
             Esperar(Function() Not Application.OpenForms.OfType(Of T).Any())
         End Using
         If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)

@@ -1,98 +1,88 @@
 Imports System.Reflection
-Imports MySql.Data.MySqlClient
 Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
 ''' Grupos de usuarios (Formularios/Generales/GruposUsuarios) abierto como su entrada del menú
 ''' (GENGPOUSU), sobre la base sembrada por sql/crear-base.sh, con el estado global que llenaría el
-''' arranque tras la licencia: conexión, sucursal 01, usuario ADMIN.
+''' arranque tras la licencia: conexión, licencia como la deja el rechazo, sucursal 01, usuario ADMIN.
 ''' </summary>
 Public Class UsuariosFormulariosTests
 
-    ''' <summary>
-    ''' La ventana principal no compila aún: esta ventana hace sus veces con los dos menús cuyas
-    ''' opciones (etiqueta = clave de la aplicación) arma GruposUsuarios en su árbol de permisos.
-    ''' </summary>
-    Public Class VentanaConMenús
-        Inherits Form
-        Public ctrMenúParámetros As New DevComponents.DotNetBar.Bar
-        Public ctrMenúParámetros2 As New DevComponents.DotNetBar.Bar
-        Public Sub New()
-            ctrMenúParámetros.Items.Add(New DevComponents.DotNetBar.ButtonItem With {.Text = "Grupos de usuarios...", .Tag = "GENGPOUSU"})
-        End Sub
-    End Class
-
     Public Sub New()
-        ' My.Application.MainForm es la primera ventana abierta: se cierran los globos de aviso que otras pruebas dejaron.
+        ' Se cierran los globos de aviso que otras pruebas dejaron.
         For Each Globo In Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType.Name = "BalloonWindow").ToList
             Globo.Dispose()
         Next
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
     End Sub
 
-    Private Shared Function Valor(Sql As String) As Object
-        Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
-            Conexión.Open()
-            Return Comando.ExecuteScalar()
-        End Using
+    ''' <summary>La opción del menú de aplicaciones de la ventana principal que lleva la clave.</summary>
+    Private Shared Function Opción(Clave As String) As DevComponents.DotNetBar.ButtonItem
+        Dim Todas As Func(Of IEnumerable(Of DevComponents.DotNetBar.BaseItem), IEnumerable(Of DevComponents.DotNetBar.BaseItem)) = Nothing
+        Todas = Function(Items) Items.Concat(Items.SelectMany(Function(I) Todas(I.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem))))
+        Return Todas(Principal().ctrMenúParámetros.Items.Cast(Of DevComponents.DotNetBar.BaseItem)).OfType(Of DevComponents.DotNetBar.ButtonItem).Single(Function(I) CStr(I.Tag) = Clave)
     End Function
 
+    ''' <summary>
+    ''' Grupos de usuarios (GENGPOUSU) desde su opción del menú: el árbol lista el menú de aplicaciones; un grupo nuevo se
+    ''' graba sin ver GENEMP ni agregar en GENGPOUSU; un usuario de ese grupo ya no ve GENEMP en el menú y, abierto
+    ''' GENGPOUSU, no puede agregar.
+    ''' </summary>
     <Fact>
-    Public Sub UnDerechoNegadoApagaSuAcción()
-        ' El usuario tiene negado agregar en grupos de usuarios: ";GENGPOUSU=|C|:;".
-        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";GENGPOUSU=" & Constantes.ParámetroAgregar & ":;"
-        Dim Principal As New VentanaConMenús
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios With {.ClaveAutorizada = "GENGPOUSU"}
+    Public Sub LosDerechosDeUnGrupoSeFijanEnSuPantallaYSeAplican()
+        Dim Ventana = Principal()
+        Ventana.UpdateAccesos()
+        Assert.True(Opción("GENEMP").Visible AndAlso Opción("GENGPOUSU").Visible)
+        Dim Clave As String = Nothing
         Try
-            Principal.Show()
-            Pantalla.Show()
-            Application.DoEvents()
-            Assert.False(CType(Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem).Enabled)
-            Assert.True(CType(Campo(Pantalla, "ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).Enabled)
-        Finally
-            Pantalla.Dispose()
-            Principal.Dispose()
-        End Try
-    End Sub
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios)("GENGPOUSU",
+                Sub(Pantalla)
+                    Dim Árbol = CType(Campo(Pantalla, "ctrParámetros"), DevComponents.AdvTree.AdvTree)
+                    Esperar(Function() Árbol.Nodes.Count > 0)
+                    Dim Nodo = Function(K As String) Árbol.Nodes.Cast(Of DevComponents.AdvTree.Node).Single(Function(N) CStr(N.Tag) = K)
+                    Dim Código = CType(Campo(Pantalla, "ctrCódigo"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+                    Dim Nombre As Control = Pantalla.Controls.Find("ctrNombre", True).Single()
+                    ' Nuevo (F2) y, sin código, el botón del código pide el siguiente libre y pasa a captura.
+                    Dim Nuevo = CType(Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem)
+                    Assert.True(Nuevo.Enabled)
+                    Nuevo.PerformClick()
+                    Esperar(Function() Código.Enabled)
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Código.Text.Length > 0 AndAlso Nombre.Enabled)
+                    Clave = Código.Text
+                    Nombre.Text = "GRUPO DE PRUEBA"
+                    ' Un grupo nuevo no tiene derechos: se dan todos (menú del árbol, Todas) y se quitan dos.
+                    CType(Campo(Pantalla, "ctrMenúContextualParámetrosTodasLista"), DevComponents.DotNetBar.ButtonItem).PerformClick()
+                    Nodo("GENEMP").Checked = False
+                    Nodo("GENGPOUSU").Cells(1).Checked = False
+                    CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                    Esperar(Function() Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString = "1")
+                End Sub, Opción:=Opción("GENGPOUSU"))
+            Assert.Equal("1", Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString)
 
-    <Fact>
-    Public Sub LosDerechosDeUnGrupoSeGuardanYSeLeen()
-        Dim Principal As New VentanaConMenús
-        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios With {
-            .ClaveAutorizada = "GENGPOUSU", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar}
-        Try
-            Principal.Show()
-            Pantalla.Show()
-            Dim Árbol = CType(Campo(Pantalla, "ctrParámetros"), DevComponents.AdvTree.AdvTree)
-            Esperar(Function() Árbol.Nodes.Count > 0)
-            Dim Código = CType(Campo(Pantalla, "ctrCódigo"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
-            ' Sin código, el botón del código pide el siguiente libre y pasa a edición.
-            Código.PerformButtonCustomClick()
-            Dim Nombre As Control = Pantalla.Controls.Find("ctrNombre", True).Single()
-            Esperar(Function() Código.Text.Length > 0 AndAlso Nombre.Enabled)
-            Dim Clave = Código.Text
-            Nombre.Text = "GRUPO DE PRUEBA"
-            ' Ver y editar concedidos, agregar negado (casilla de la celda 1 sin marcar).
-            Árbol.Nodes(0).Checked = True
-            Árbol.Nodes(0).Cells(1).Checked = False
-            Árbol.Nodes(0).Cells(2).Checked = True
-            Árbol.Nodes(0).Cells(3).Checked = True
-            CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
-            Esperar(Function() Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod='" & Clave & "'").ToString = "1")
-            Dim Guardados = CStr(Valor("SELECT ggus_par FROM gengpousu WHERE ggus_cod='" & Clave & "'"))
-            Valor("DELETE FROM gengpousu WHERE ggus_cod='" & Clave & "'")
-
-            ' El usuario con esos derechos no puede agregar, sí editar.
-            Dim Usuario As New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Parámetros = Guardados}
-            Assert.Contains(Constantes.ParámetroAgregar, Usuario.GetAcciónParams("GENGPOUSU"))
-            Assert.DoesNotContain(Constantes.ParámetroEditar, Usuario.GetAcciónParams("GENGPOUSU"))
+            Dim Usuario As New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {
+                .Código = "ADMIN", .Parámetros = ";" & Constantes.AcciónGrupoUsuarios & "=" & Clave & ";"}
+            Usuario.UpdateFromGrupo()
+            VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = Usuario
+            Ventana.UpdateAccesos()
+            Assert.False(Opción("GENEMP").Visible)
+            Assert.True(Opción("GENGPOUSU").Visible)
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios)("GENGPOUSU",
+                Sub(Pantalla)
+                    Application.DoEvents()
+                    Assert.False(CType(Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem).Enabled)
+                    Assert.True(CType(Campo(Pantalla, "ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).Enabled)
+                End Sub, Opción:=Opción("GENGPOUSU"))
         Finally
-            Pantalla.Dispose()
-            Principal.Dispose()
+            VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+            Ventana.UpdateAccesos()
+            Valor("DELETE FROM gengpousu WHERE ggus_cod=@p0", Clave)
         End Try
     End Sub
 
@@ -104,7 +94,6 @@ Public Class UsuariosFormulariosTests
     <Fact>
     Public Sub UnUsuarioCreadoEnSuPantallaEntraAlSistema()
         VariablesGlobales.EstructuraGlobal.CadenaDeSeguridad = "zenritor"
-        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         Dim Clave = "U" & (Date.Now.Ticks Mod 100000000).ToString
         Dim Avisos As New List(Of String)
         EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.Usuarios)("GENUSU",

@@ -51,6 +51,7 @@ Partial Public Class Principal
                 Core.Aplicación.TítuloFormularios.CustomFormat = My.Resources.AutorFechaDelCodigoFuente & Core.Aplicación.VersiónArchivo.GetVersión(Core.Enumeraciones.VersiónFormatEnum.NumeroPunto)
 
                 Aplicaciones.FillAplicaciones()
+                Me.LlenaMenúAplicaciones()
             Case 2
                 VariablesGlobales.EstructuraGlobal.Licencia = GetLicencia(SplashScreen, True)
 

@@ -136,7 +136,7 @@ Namespace Formularios
         Friend WithEvents baseDatos As ZenriTor.Core.Forms.Controles.Dashboard
 
         '{Controles que nombran Principal.2, .3 y .4 y que el diseñador no crea}
-        Friend WithEvents btnAdministración As New Bar With {.Visible = False}
+        Friend WithEvents btnAdministración As New Bar With {.Visible = False, .Dock = DockStyle.Top}
         Friend WithEvents btnInformacion As New Bar With {.Visible = False}
         Friend WithEvents btnEstilo As New ButtonItem
         Friend WithEvents btnMuestraDashboards As New ButtonItem
@@ -163,6 +163,27 @@ Namespace Formularios
                 Return Me.btnInformacion
             End Get
         End Property
+
+        ''' <summary>
+        ''' Llena el menú de aplicaciones (btnAdministración) con las registradas en VariablesGlobales.Aplicaciones: una opción
+        ''' por clave, con la clave por texto y por Tag, dentro de la aplicación sin formulario de clave más larga que empieza la
+        ''' suya (GEN, GENCFG, GENCFGPAR). Principal.3 muestra las que el usuario puede ver, Principal.4 abre la pulsada y
+        ''' Generales/GruposUsuarios arma con ellas su árbol de permisos.
+        ''' </summary>
+        Private Sub LlenaMenúAplicaciones()
+            Dim Carpetas As New Dictionary(Of String, ButtonItem)
+            For Each App In VariablesGlobales.Aplicaciones
+                Dim Opción As New ButtonItem With {.Text = App.Key, .Tag = App.Key}
+                Dim Padre = Carpetas.Keys.Where(Function(Clave) App.Key.StartsWith(Clave)).OrderByDescending(Function(Clave) Clave.Length).FirstOrDefault()
+                If Padre Is Nothing Then Me.btnAdministración.Items.Add(Opción) Else Carpetas(Padre).SubItems.Add(Opción)
+                If App.Value.Formulario = "" Then Carpetas(App.Key) = Opción
+            Next
+            Me.Controls.Add(Me.btnAdministración)
+        End Sub
+
+        Private Sub btnAdministración_ItemClick(sender As Object, e As EventArgs) Handles btnAdministración.ItemClick
+            Me.ctrControles_ItemClick(sender, e)
+        End Sub
 
         ''' <summary>El panel de tableros del área de trabajo (baseDatos en el diseñador).</summary>
         Friend ReadOnly Property ctrDashboards As Core.Forms.Controles.Dashboard
