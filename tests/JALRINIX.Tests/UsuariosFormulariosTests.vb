@@ -118,8 +118,8 @@ Public Class UsuariosFormulariosTests
                 Application.DoEvents()
                 Assert.True(Guardar.Enabled)
                 Guardar.PerformClick()
-                Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "1")
-                Dim Parámetros = CStr(Valor("SELECT gusu_par FROM genusu WHERE gusu_cod='" & Clave & "'"))
+                Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod=@p0", Clave).ToString = "1")
+                Dim Parámetros = CStr(Valor("SELECT gusu_par FROM genusu WHERE gusu_cod=@p0", Clave))
                 Assert.Contains(";" & Constantes.AcciónGrupoUsuarios & "=ADMIN;", Parámetros)
                 Assert.Contains(";" & Constantes.AcciónSucursalesDeAcceso & "=01;", Parámetros)
                 ' Modificar (F3): el código escrito se halla y su usuario pasa a edición.
@@ -135,10 +135,10 @@ Public Class UsuariosFormulariosTests
                 Nombre.Text = "USUARIO EDITADO"
                 Application.DoEvents()
                 Guardar.PerformClick()
-                Esperar(Function() CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")) = "USUARIO EDITADO")
-                Assert.Equal("USUARIO EDITADO", CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod='" & Clave & "'")))
+                Esperar(Function() CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod=@p0", Clave)) = "USUARIO EDITADO")
+                Assert.Equal("USUARIO EDITADO", CStr(Valor("SELECT gusu_nom FROM genusu WHERE gusu_cod=@p0", Clave)))
                 ' El usuario cambió su contraseña; Restablecer la devuelve a la de omisión (el aviso se acepta).
-                Valor("UPDATE genusu SET gusu_pas='" & ZenriTor.Core.Funciones.Seguridad.Cifrar("propia", "zenritor") & "' WHERE gusu_cod='" & Clave & "'")
+                Valor("UPDATE genusu SET gusu_pas=@p0 WHERE gusu_cod=@p1", ZenriTor.Core.Funciones.Seguridad.Cifrar("propia", "zenritor"), Clave)
                 Código.Text = Clave
                 Código.PerformButtonCustomClick()
                 Esperar(Function() Nombre.Enabled)
@@ -147,7 +147,7 @@ Public Class UsuariosFormulariosTests
                 Restablecer.PerformClick()
             End Sub, Avisos)
         Assert.Equal(ZenriTor.Core.Funciones.Seguridad.Cifrar(VariablesGlobales.EstructuraGlobal.ContraseñaPorDefault, "zenritor"),
-                     CStr(Valor("SELECT gusu_pas FROM genusu WHERE gusu_cod='" & Clave & "'")))
+                     CStr(Valor("SELECT gusu_pas FROM genusu WHERE gusu_cod=@p0", Clave)))
         ' El acceso acepta al usuario nuevo con la contraseña restablecida, no con la anterior.
         Assert.NotEqual("", Entrar(Clave, "propia"))
         Assert.Equal("", Entrar(Clave, VariablesGlobales.EstructuraGlobal.ContraseñaPorDefault))
@@ -167,12 +167,12 @@ Public Class UsuariosFormulariosTests
                     Application.DoEvents()
                     Código.Text = Clave
                     Código.PerformButtonCustomClick()
-                    Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString = "0")
+                    Esperar(Function() Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod=@p0", Clave).ToString = "0")
                 End Sub, Avisos)
-            Assert.Equal("0", Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod='" & Clave & "'").ToString)
+            Assert.Equal("0", Valor("SELECT COUNT(*) FROM genusu WHERE gusu_cod=@p0", Clave).ToString)
             Assert.Single(Avisos)
         Finally
-            Valor("DELETE FROM genusu WHERE gusu_cod='" & Clave & "'")
+            Valor("DELETE FROM genusu WHERE gusu_cod=@p0", Clave)
         End Try
     End Sub
 
