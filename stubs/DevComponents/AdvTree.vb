@@ -1071,6 +1071,12 @@ Namespace DevComponents.AdvTree
         End Function
 
         Private Sub ColocarHospedados()
+            ' Desde otro hilo (un BackgroundWorker que llena el árbol) el acomodo pasa al hilo del árbol: la ventana de
+            ' un control hospedado es del hilo que la crea, y sólo ese hilo atiende su dibujo y su ratón.
+            If InvokeRequired Then
+                BeginInvoke(New MethodInvoker(AddressOf ColocarHospedados))
+                Return
+            End If
             Dim vivos As New HashSet(Of Control)
             For Each n In Todos()
                 For Each c In n.Cells

@@ -159,6 +159,16 @@ Public Class AF02Tests
             Assert.Equal(New Date(2024, 1, 1), f.ctrPeriodo.Value.Date)
             Assert.Equal(0, f.ctrPeriodiocidad.SelectedIndex)
             Assert.False(f.ctrEtiquetaError.Visible)
+            ' Como Examinar, la carga en el BackgroundWorker: los combos de Tipo quedan en el hilo de la ventana,
+            ' que los dibuja y atiende su clic.
+            f.ctrCaptureGrid.Nodes.Clear()
+            f.ctrBackgroundWorker.RunWorkerAsync(New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.CargandoInformación})
+            While f.ctrBackgroundWorker.IsBusy
+                Application.DoEvents()
+            End While
+            Application.DoEvents()
+            Assert.Equal(3, f.ctrCaptureGrid.Nodes.Count)
+            Assert.All(f.ctrCaptureGrid.Nodes.Cast(Of Node), Sub(n) Assert.False(n.Cells(5).HostedControl.InvokeRequired))
         Finally
             Cerrar(f)
         End Try
