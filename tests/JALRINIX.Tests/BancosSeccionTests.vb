@@ -174,9 +174,10 @@ Public Class BancosSeccionTests
 
     ''' <summary>
     ''' Documentos de bancos (BANDOC) desde su entrada del menú (EjecutaAplicación, modal, en la acción de su entrada), como lo
-    ''' haría el usuario: la lista de tipos trae DEPOSITO y CHEQUE; se elige el tipo, se teclea la cuenta y se busca, se pide
-    ''' el siguiente folio, se captura importe, rubro y concepto y se guarda; la ventana vuelve a pedir el tipo. Un cheque de
-    ''' 100 y un depósito de 250 quedan grabados y el saldo de la cuenta es 1000 + 250 − 100.
+    ''' haría el usuario: la lista de tipos trae DEPOSITO y CHEQUE; se elige el tipo (el depósito, que la lista abierta ya
+    ''' muestra, con Enter), se teclea la cuenta y se busca, se pide el siguiente folio, se captura importe, rubro y concepto y
+    ''' se guarda; la ventana vuelve a pedir el tipo. Un depósito de 250 y un cheque de 100 quedan grabados y el saldo de la
+    ''' cuenta es 1000 + 250 − 100.
     ''' </summary>
     <Fact>
     Public Sub UnDepósitoYUnChequeSeGrabanEnDocumentosDeBancos()
@@ -194,12 +195,20 @@ Public Class BancosSeccionTests
                     Dim Folio As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "Ctr_Txt_Cuenta")
                     Dim CajaRubro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Control(Pantalla, "ctrTxtBeneficiario")
                     Dim Guardar As DevComponents.DotNetBar.ButtonX = Control(Pantalla, "ctrBotónGuardar")
-                    For Each Clase In {"CHEQUE", "DEPOSITO"}
+                    For Each Clase In {"DEPOSITO", "CHEQUE"}
                         ' Tipo (tras la carga o tras grabar el anterior).
                         Esperar(Function() Tipo.Enabled AndAlso Tipo.Items.Count > 0 AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy)
                         If Tipos.Count = 0 Then Tipos.AddRange(Tipo.Items.Cast(Of Object).Select(Function(t) CStr(t.Nombre)))
                         Assert.False(CajaCuenta.Enabled)
-                        Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(t) t.Nombre = Clase)
+                        If Clase = "DEPOSITO" Then
+                            ' La lista se abre sola al tomar el foco; Enter toma el primer tipo, que ya muestra.
+                            Assert.Equal(Clase, Tipo.Text)
+                            Esperar(Function() Tipo.DroppedDown)
+                            Process.Start("xdotool", "key Return").WaitForExit()
+                            Esperar(Function() CajaCuenta.Enabled)
+                        Else
+                            Tipo.SelectedIndex = Tipo.Items.Cast(Of Object).ToList().FindIndex(Function(t) t.Nombre = Clase)
+                        End If
                         Assert.True(CajaCuenta.Enabled)
                         CajaCuenta.Text = Cuenta
                         CajaCuenta.PerformButtonCustomClick()

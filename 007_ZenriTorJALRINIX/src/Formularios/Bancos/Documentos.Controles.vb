@@ -90,6 +90,7 @@ Partial Public Class Documentos
         ' Los pasos de la captura (Documentos.Textos.vb): tipo, búsquedas de cuenta, folio y rubro, y los campos que
         ' habilitan Guardar.
         AddHandler ctrClavesDocumento.SelectedIndexChanged, AddressOf TipoElegido
+        AddHandler ctrClavesDocumento.KeyUp, AddressOf TipoTecleado
         AddHandler Ctr_Txt_ConceptoOperación.ButtonCustomClick, AddressOf Buscar_Click
         AddHandler ctrTxtBeneficiario.ButtonCustomClick, AddressOf Buscar_Click
         AddHandler Ctr_Txt_Cuenta.ButtonCustom2Click, AddressOf Buscar_Click

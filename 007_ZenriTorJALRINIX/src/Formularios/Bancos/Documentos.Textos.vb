@@ -150,6 +150,14 @@ Partial Public Class Documentos
     End Sub
 
     ''' <summary>
+    ''' Enter en la lista elige el tipo que muestra, también el que ya mostraba (el primero tras la carga, el anterior tras
+    ''' grabar). Al soltar la tecla: su KeyPress (.2 ctrControles_KeyPress) ya pasó, y no sigue a la cuenta.
+    ''' </summary>
+    Private Sub TipoTecleado(sender As Object, e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then TipoElegido(sender, e)
+    End Sub
+
+    ''' <summary>
     ''' Los botones de búsqueda piden al proceso (.5) lo que .6 recibe: la cuenta y el rubro tecleados (F6), el documento
     ''' del folio tecleado (F6 del folio) y, con el primer botón del folio (F2), el siguiente folio.
     ''' </summary>
