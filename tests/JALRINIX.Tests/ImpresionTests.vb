@@ -101,6 +101,8 @@ Public Class ImpresionTests
                                       """Parametros"":{""Mesero"":""MESA 4"",""Artículos"":[""X""],""Cantidad"":[""""]}}")
             Assert.Contains("""Estatus"":false", Respuesta)
             Assert.Contains("Usuario Inválido", Respuesta)
+            ' El cliente cerró: el hilo de cada conexión la quita de la lista antes de que el servidor se detenga y la recorra.
+            Esperar(Function() Servidor.Servidor.ClientesConectados.Count = 0)
         Finally
             If Anterior IsNot Nothing Then Cambiar.Invoke(Nothing, {Anterior})
             CType(Campo(Ventana, "ctrRestauranteServidor"), ZenriTor.JALRINIX.Controles.RestauranteServidor).Detener()
