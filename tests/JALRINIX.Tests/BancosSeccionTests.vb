@@ -35,9 +35,12 @@ Public Class BancosSeccionTests
         End Using
     End Function
 
-    Private Shared Function Tabla(Sql As String) As DataTable
+    Private Shared Function Tabla(Sql As String, ParamArray Parámetros() As Object) As DataTable
         Dim Resultado As New DataTable
         Using Adaptador As New MySqlDataAdapter(Sql, Cadena)
+            For i = 0 To Parámetros.Length - 1
+                Adaptador.SelectCommand.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
             Adaptador.Fill(Resultado)
         End Using
         Return Resultado
@@ -237,7 +240,7 @@ Public Class BancosSeccionTests
                 End Sub, Avisos)
             Assert.Empty(Avisos)
             Assert.Equal({"DEPOSITO", "CHEQUE"}, Tipos.Where(Function(t) t = "DEPOSITO" OrElse t = "CHEQUE").ToArray())
-            Dim Grabados = Tabla("SELECT bdoc_tip, bdoc_imp, bdoc_con FROM bandoc WHERE bdoc_cta='" & Cuenta & "' ORDER BY bdoc_tip")
+            Dim Grabados = Tabla("SELECT bdoc_tip, bdoc_imp, bdoc_con FROM bandoc WHERE bdoc_cta=@p0 ORDER BY bdoc_tip", Cuenta)
             Assert.Equal({"1|250|T33 DEPOSITO", "2|100|T33 CHEQUE"}, Grabados.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & CDec(r(1)).ToString("0") & "|" & r(2)).ToArray())
             Assert.Equal(1150D, CDec(Ejecutar("SELECT bcta_sal FROM bancta WHERE bcta_cod=@p0", Cuenta)))
         Finally

@@ -28,8 +28,11 @@ Public Class CooperativasSeccionTests
         End Using
     End Sub
 
-    Private Shared Function Valor(Sql As String) As Object
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
@@ -105,13 +108,13 @@ Public Class CooperativasSeccionTests
         Esperar(Function() Caja.RegistroSeleccionado IsNot Nothing)
     End Sub
 
-    Private Shared Sub Guardar(Pantalla As Form, Consulta As String, Esperado As String)
+    Private Shared Sub Guardar(Pantalla As Form, Consulta As String, Esperado As String, ParamArray Parámetros() As Object)
         Dim Botón = Control(Pantalla, "ctrGuardar")
         Assert.True(Botón.Enabled)
         Botón.Focus()
         Botón.PerformClick()
-        Esperar(Function() Esperado.Equals(Convert.ToString(Valor(Consulta))))
-        Assert.Equal(Esperado, Convert.ToString(Valor(Consulta)))
+        Esperar(Function() Esperado.Equals(Convert.ToString(Valor(Consulta, Parámetros))))
+        Assert.Equal(Esperado, Convert.ToString(Valor(Consulta, Parámetros)))
     End Sub
 
     <Fact>
@@ -127,7 +130,7 @@ Public Class CooperativasSeccionTests
                                 Nombre.Text = "   "
                                 Assert.False(Control(Pantalla, "ctrGuardar").Enabled)
                                 Nombre.Text = "PESCADOR " & Pescador
-                                Guardar(Pantalla, "SELECT CONCAT(copes_nom,'/',copes_cli,'/',copes_pro) FROM coopes WHERE copes_cod='" & Pescador & "'", "PESCADOR " & Pescador & "/T7PC1/T7PP1")
+                                Guardar(Pantalla, "SELECT CONCAT(copes_nom,'/',copes_cli,'/',copes_pro) FROM coopes WHERE copes_cod=@p0", "PESCADOR " & Pescador & "/T7PC1/T7PP1", Pescador)
                             Next
                         End Sub, New List(Of Integer))
     End Sub

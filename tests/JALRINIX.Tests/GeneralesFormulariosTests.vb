@@ -18,8 +18,11 @@ Public Class GeneralesFormulariosTests
         VariablesGlobales.EstructuraGlobal.EmpresaDeTrabajo.FillRecord()
     End Sub
 
-    Private Shared Function Valor(Sql As String) As Object
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
@@ -84,17 +87,17 @@ Public Class GeneralesFormulariosTests
             Esperar(Function() Nombre.Enabled)
             Dim Nuevo As String = Código.Text
             Assert.True(Nuevo.Length > 0)
-            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
             Nombre.Text = "SUCURSAL DE PRUEBA " & Nuevo
             Calle.Text = "AV. JUÁREZ"
             Campo(Pantalla, "ctrColonia").Text = "CENTRO"
             Application.DoEvents()
             Assert.True(Guardar.Enabled)
             Guardar.PerformClick()
-            Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = 1 AndAlso Not Nombre.Enabled)
-            Assert.Equal("SUCURSAL DE PRUEBA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
-            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
-            Assert.Equal("CENTRO", CStr(Valor("SELECT gsuc_col FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod=@p0", Nuevo)) = 1 AndAlso Not Nombre.Enabled)
+            Assert.Equal("SUCURSAL DE PRUEBA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
+            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
+            Assert.Equal("CENTRO", CStr(Valor("SELECT gsuc_col FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
             ' Modificar: el código escrito se busca y la sucursal hallada pasa a edición.
             Campo(Pantalla, "ctrToolItemEdit").Checked = True
             Application.DoEvents()
@@ -105,9 +108,9 @@ Public Class GeneralesFormulariosTests
             Nombre.Text = "SUCURSAL EDITADA " & Nuevo
             Application.DoEvents()
             Guardar.PerformClick()
-            Esperar(Function() CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = "SUCURSAL EDITADA " & Nuevo)
-            Assert.Equal("SUCURSAL EDITADA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
-            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Esperar(Function() CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod=@p0", Nuevo)) = "SUCURSAL EDITADA " & Nuevo)
+            Assert.Equal("SUCURSAL EDITADA " & Nuevo, CStr(Valor("SELECT gsuc_nom FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
+            Assert.Equal("AV. JUÁREZ", CStr(Valor("SELECT gsuc_cal FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
             ' Eliminar: el código escrito se busca y, confirmado el aviso (Sí), la sucursal se borra.
             Campo(Pantalla, "ctrToolItemDelete").Checked = True
             Application.DoEvents()
@@ -124,11 +127,11 @@ Public Class GeneralesFormulariosTests
                 Reloj.Start()
                 Código.Text = Nuevo
                 Código.PerformButtonCustomClick()
-                Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")) = 0)
+                Esperar(Function() CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod=@p0", Nuevo)) = 0)
                 Reloj.Stop()
             End Using
             Assert.Equal(1, Avisos)
-            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod='" & Nuevo & "'")))
+            Assert.Equal(0L, CLng(Valor("SELECT COUNT(*) FROM gensuc WHERE gsuc_cod=@p0", Nuevo)))
         Finally
             Pantalla.Dispose()
         End Try

@@ -19,13 +19,16 @@ Public Class ProveedoresFormularioTests
         VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "01"}
         VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
-        Valor("INSERT INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('R" & Sufijo & "','RUBRO DE PRUEBA')")
-        Valor("INSERT INTO comcfgtip (cct_cod,cct_nom) VALUES ('T" & Sufijo & "','TIPO DE PRUEBA')")
-        Valor("INSERT INTO comcfggir (ccg_cod,ccg_nom) VALUES ('G" & Sufijo & "','GIRO DE PRUEBA')")
+        Valor("INSERT INTO bancfgrub (bcr_cod,bcr_nom) VALUES (@p0,'RUBRO DE PRUEBA')", "R" & Sufijo)
+        Valor("INSERT INTO comcfgtip (cct_cod,cct_nom) VALUES (@p0,'TIPO DE PRUEBA')", "T" & Sufijo)
+        Valor("INSERT INTO comcfggir (ccg_cod,ccg_nom) VALUES (@p0,'GIRO DE PRUEBA')", "G" & Sufijo)
     End Sub
 
-    Private Shared Function Valor(Sql As String) As Object
+    Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
             Conexión.Open()
             Return Comando.ExecuteScalar()
         End Using
@@ -86,7 +89,7 @@ Public Class ProveedoresFormularioTests
     End Sub
 
     Private Function Proveedor(Código As String, Columna As String) As String
-        Return CStr(Valor("SELECT " & Columna & " FROM compro WHERE cpro_cod='" & Código & "'"))
+        Return CStr(Valor("SELECT " & Columna & " FROM compro WHERE cpro_cod=@p0", Código))
     End Function
 
     ''' <summary>
@@ -116,13 +119,13 @@ Public Class ProveedoresFormularioTests
                 Assert.False(Guardar.Enabled)
                 Guardar.PerformClick()
                 Application.DoEvents()
-                Assert.Equal("0", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Clave & "'").ToString)
+                Assert.Equal("0", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Clave).ToString)
                 Nombre.Text = "PROVEEDOR " & Clave
                 CType(Campo(Pantalla, "ctrRFC"), Control).Text = "XAXX010101000"
                 Application.DoEvents()
                 Assert.True(Guardar.Enabled)
                 Guardar.PerformClick()
-                Esperar(Function() Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Clave & "'").ToString = "1" AndAlso Código.Enabled)
+                Esperar(Function() Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Clave).ToString = "1" AndAlso Código.Enabled)
                 Assert.Equal("PROVEEDOR " & Clave, Proveedor(Clave, "cpro_nom_fis"))
                 Assert.Equal("R" & Sufijo, Proveedor(Clave, "cpro_rub"))
                 Assert.Equal("G" & Sufijo, Proveedor(Clave, "cpro_gir"))
@@ -161,18 +164,18 @@ Public Class ProveedoresFormularioTests
                 Reloj.Start()
                 Código.Text = Dos
                 Código.PerformButtonCustomClick()
-                Esperar(Function() Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Dos & "'").ToString = "0")
+                Esperar(Function() Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Dos).ToString = "0")
                 Reloj.Stop()
             End Using
             Assert.Equal(1, Avisos)
-            Assert.Equal("0", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Dos & "'").ToString)
-            Assert.Equal("1", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod='" & Uno & "'").ToString)
+            Assert.Equal("0", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Dos).ToString)
+            Assert.Equal("1", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Uno).ToString)
                                      End Sub)
         Finally
-            Valor("DELETE FROM compro WHERE cpro_cod IN ('" & Uno & "','" & Dos & "')")
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod='R" & Sufijo & "'")
-            Valor("DELETE FROM comcfgtip WHERE cct_cod='T" & Sufijo & "'")
-            Valor("DELETE FROM comcfggir WHERE ccg_cod='G" & Sufijo & "'")
+            Valor("DELETE FROM compro WHERE cpro_cod IN (@p0,@p1)", Uno, Dos)
+            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
+            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
+            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
         End Try
     End Sub
 
@@ -200,10 +203,10 @@ Public Class ProveedoresFormularioTests
                                      Assert.True(Guardar.Enabled)
                                  End Sub)
         Finally
-            Valor("DELETE FROM compro WHERE cpro_cod='" & Clave & "'")
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod='R" & Sufijo & "'")
-            Valor("DELETE FROM comcfgtip WHERE cct_cod='T" & Sufijo & "'")
-            Valor("DELETE FROM comcfggir WHERE ccg_cod='G" & Sufijo & "'")
+            Valor("DELETE FROM compro WHERE cpro_cod=@p0", Clave)
+            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
+            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
+            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
         End Try
     End Sub
 

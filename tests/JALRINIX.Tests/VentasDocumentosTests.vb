@@ -71,13 +71,13 @@ Public Class VentasDocumentosTests
         Dim Cargo = Documento(TipoCargo, Renglón(1, 2D, 100D, 0.16D, 20D, 21.33D), Renglón(2, 1D, 50D, 0.16D, 5D, 5.34D), Renglón(3, 3D, 10D, 0D))
         Cargo.AddRecord()
 
-        Dim Fila = "FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=" & TipoCargo & " AND vdoc_fol=@p1"
+        Dim Fila = "FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=@p1 AND vdoc_fol=@p2"
         Assert.Equal(3L, Ejecutar("SELECT COUNT(*) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Cargo.Folio))
-        Assert.Equal(280D, CDec(Ejecutar("SELECT vdoc_sub " & Fila, Cliente, Cargo.Folio)))
-        Assert.Equal(40D, CDec(Ejecutar("SELECT vdoc_imp " & Fila, Cliente, Cargo.Folio)))
-        Assert.Equal(25D, CDec(Ejecutar("SELECT vdoc_isr_ret " & Fila, Cliente, Cargo.Folio)))
-        Assert.Equal(26.67D, CDec(Ejecutar("SELECT vdoc_iva_ret " & Fila, Cliente, Cargo.Folio)))
-        Assert.Equal(268.33D, CDec(Ejecutar("SELECT vdoc_tot " & Fila, Cliente, Cargo.Folio)))
+        Assert.Equal(280D, CDec(Ejecutar("SELECT vdoc_sub " & Fila, Cliente, TipoCargo, Cargo.Folio)))
+        Assert.Equal(40D, CDec(Ejecutar("SELECT vdoc_imp " & Fila, Cliente, TipoCargo, Cargo.Folio)))
+        Assert.Equal(25D, CDec(Ejecutar("SELECT vdoc_isr_ret " & Fila, Cliente, TipoCargo, Cargo.Folio)))
+        Assert.Equal(26.67D, CDec(Ejecutar("SELECT vdoc_iva_ret " & Fila, Cliente, TipoCargo, Cargo.Folio)))
+        Assert.Equal(268.33D, CDec(Ejecutar("SELECT vdoc_tot " & Fila, Cliente, TipoCargo, Cargo.Folio)))
         Assert.Equal(268.33D, CDec(Ejecutar("SELECT SUM(vren_tot) FROM venren WHERE vren_cli=@p0 AND vren_fol=@p1", Cliente, Cargo.Folio)))
         Assert.Equal(268.33D, Saldo())
     End Sub
@@ -104,7 +104,7 @@ Public Class VentasDocumentosTests
         Pago.AddRecord()
 
         Assert.Equal(380D, Saldo())
-        Assert.Equal(380D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=" & TipoCargo & " AND vdoc_fol=@p1", Cliente, Cargo.Folio)))
+        Assert.Equal(380D, CDec(Ejecutar("SELECT vdoc_sal FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=@p1 AND vdoc_fol=@p2", Cliente, TipoCargo, Cargo.Folio)))
         Assert.Equal(Pago.Folio, CStr(Ejecutar("SELECT vapl_fol FROM venapl WHERE vapl_ref_cli=@p0 AND vapl_ref_fol=@p1 AND vapl_tip=5", Cliente, Cargo.Folio)))
         Assert.Equal(2, Aplicación.GetNextNúmeroDeParcialidad("01", TipoCargo, Cargo.Folio))
     End Sub

@@ -10,8 +10,11 @@ Imports ZenriTor.JALRINIX.Módulos
 Public Class WhatsAppTests
 
     Private Const Servicio As String = "http://127.0.0.1:8085/instance"
-    Private Shared Sub Ejecutar(Sql As String)
+    Private Shared Sub Ejecutar(Sql As String, ParamArray Parámetros() As Object)
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
+            For i = 0 To Parámetros.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Parámetros(i))
+            Next
             Conexión.Open()
             Comando.ExecuteNonQuery()
         End Using
@@ -186,7 +189,7 @@ Public Class WhatsAppTests
         If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
         Dim Nombre = "T7 MSJ " & (Date.Now.Ticks Mod 100000000).ToString
         Dim Texto = "Hola " & Constantes.DocumentoClienteRazonSocial
-        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES ('" & Nombre & "', 'Hola')")
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES (@p0, 'Hola')", Nombre)
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         ' La entrada y el editor son modales (ShowDialog): un temporizador los trabaja desde su ciclo de mensajes.
         Dim Paso = 0, Límite = Date.Now.AddSeconds(30)
@@ -233,7 +236,7 @@ Public Class WhatsAppTests
             End Using
         Finally
             Reloj.Dispose()
-            Ejecutar("DELETE FROM mensajes WHERE men_nom LIKE '" & Nombre & "%'")
+            Ejecutar("DELETE FROM mensajes WHERE men_nom LIKE @p0", Nombre & "%")
         End Try
     End Sub
 
