@@ -96,17 +96,18 @@ Public Class SeleccionarEmpresaTests
                                        Dim Selección = Abierta(Of ZenriTor.JALRINIX.Formularios.Especiales.SeleccionarEmpresa)()
                                        Dim Acceso = Abierta(Of ZenriTor.JALRINIX.Formularios.Seguridad)()
                                        Dim Aviso = Abierta(Of ZenriTor.Core.Forms.Templates.MessageForm)()
-                                       If Acceso IsNot Nothing Then
+                                       ' Primero la selección y el acceso de esta prueba (ya con conexión); un aviso no los detiene.
+                                       If Acceso IsNot Nothing AndAlso VariablesGlobales.EstructuraGlobal.MySqlConexión IsNot Nothing Then
                                            BaseAlAcceso = VariablesGlobales.EstructuraGlobal.MySqlConexión.Conexión.Database
                                            Acceso.Close()
-                                       ElseIf Aviso IsNot Nothing Then
-                                           ' El aviso de versión (la base sembrada es 1.0; el programa que corre, el de pruebas).
-                                           Aviso.BeginInvoke(New Action(AddressOf Aviso.Close))
                                        ElseIf Selección IsNot Nothing AndAlso Not Aceptada AndAlso Selección.Cursor = Cursors.Default Then
                                            Dim Listado = CType(Selección.Controls.Find("ctrListado", True).Single(), AdvTree)
                                            Listadas = Listado.Nodes.Cast(Of Node).Select(Function(N) N.Text).ToList()
                                            Aceptada = True
                                            CType(Selección.Controls.Find("ctrAceptar", True).Single(), Button).PerformClick()
+                                       ElseIf Aviso IsNot Nothing Then
+                                           ' El aviso de versión (la base sembrada es 1.0; el programa que corre, el de pruebas).
+                                           Aviso.BeginInvoke(New Action(AddressOf Aviso.Close))
                                        End If
                                    End Sub
             Reloj.Start()
