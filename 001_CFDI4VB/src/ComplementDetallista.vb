@@ -650,8 +650,9 @@ Public Class ComplementDetallista
             End With
         End If
 
-        ' DIQuantityTexto is never cleared. The n-th line item's invoiced quantity therefore
-        ' carries all n quantity texts given so far, in call order.
+        ' DIQuantityTexto is emptied first, so each line item's invoiced quantity carries only
+        ' its own quantity text.
+        DIQuantityTexto.Clear()
         DIQuantityTexto.Add(IQtexto)
         Dim invoicedQuantity As New detallistaLineItemInvoicedQuantity With {
             .unitOfMeasure = unitOfMeasure,
@@ -684,6 +685,7 @@ Public Class ComplementDetallista
             }
         Dim description As New detallistaLineItemPalletInformationDescription
         If LIPIdescriptionTexto IsNot Nothing And LIPIdescriptionTexto <> "" Then
+            DLIPIdescriptionTexto.Clear()
             DLIPIdescriptionTexto.Add(LIPIdescriptionTexto)
             With description
                 .type = LIPIdescriptionType
@@ -771,8 +773,7 @@ Public Class ComplementDetallista
             }
         ' Every lineItem call copies all the accumulated lists (alternate IDs, additional
         ' quantities, customs, lots, charges, tax info). The Agregar* calls for a line therefore
-        ' have to come before its lineItem call, and those entries also appear on every later
-        ' line.
+        ' have to come before its lineItem call; the lists are emptied after each line.
         DLineItem.Add(New detallistaLineItem() With {
                       .number = linumber,
                       .type = "SimpleInvoiceLineItemType",
@@ -793,6 +794,12 @@ Public Class ComplementDetallista
                       .totalLineAmount = totalLineAmount
                       })
         Me.cCDlineItem = DLineItem.ToArray
+        AlternateTIIdent.Clear()
+        AQuantity.Clear()
+        DLICustoms.Clear()
+        DLIExtendedAttribues.Clear()
+        DLItemAllowanceCharge.Clear()
+        DLItradeItemTaxInformation.Clear()
 
     End Sub
 
@@ -1190,8 +1197,9 @@ Public Class ComplementDetallista
                     End If
 
                 Catch ex As Exception
-                    ' If the lookup call throws, the method returns False and leaves both Errores
-                    ' and ErrorE unchanged.
+                    ' If the lookup call throws, the method returns False with the exception in
+                    ' ErrorE.
+                    ErrorE = ex
                     Return False
                 End Try
         End Select
@@ -1324,6 +1332,8 @@ Public Class ComplementDetallista
         If String.IsNullOrEmpty(xsdNameSpace) Then
             xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
         End If
+        settings.Schemas.Add(xsdNameSpace, CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(1))
+        TotErrores.Clear()
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         ' Validation messages are gathered in TotErrores instead of raising exceptions. Reading
@@ -1338,9 +1348,9 @@ Public Class ComplementDetallista
             End While
 
         End Using
-        ' TotErrores is never cleared, so a second validation on the same instance still reports
-        ' the first one's messages. Warnings are collected too, so a warning alone makes the
-        ' result False.
+        System.IO.File.Delete(tmp)
+        ' TotErrores is cleared at the start of each validation. Warnings are collected too, so a
+        ' warning alone makes the result False.
         If TotErrores.ToString <> "" Then
             Resultado = False
             Errores = TotErrores.ToString
