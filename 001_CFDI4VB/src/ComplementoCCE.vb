@@ -189,6 +189,7 @@ Public Class ComplementoCCE
             writer.Close()
             Dim document = New XmlDocument
             document.Load(filepath)
+            File.Delete(filepath)
             ' Removing the prefix declaration from the fragment leaves the embedded element
             ' relying on the cce11 declaration on the Comprobante root, so the prefix is declared
             ' only once.
@@ -206,6 +207,7 @@ Public Class ComplementoCCE
                 writer1.Close()
                 Dim document1 = New XmlDocument
                 document1.Load(filepath1)
+                File.Delete(filepath1)
                 document1.DocumentElement.RemoveAttribute("xmlns:implocal")
                 Dim ImpLoc As XmlElement = document1.DocumentElement 'Asignación del elemento nuevo
                 'RECORRIDO PARA ADDRESS LEYENDAS FISCALES
@@ -219,6 +221,7 @@ Public Class ComplementoCCE
                     writer3.Close()
                     Dim document3 = New XmlDocument
                     document3.Load(filepath3)
+                    File.Delete(filepath3)
                     document3.DocumentElement.RemoveAttribute("xmlns:leyendasFisc")
                     Dim LeyFis As XmlElement = document3.DocumentElement 'Asignación del elemento nuevo
                     'RECORRIDO PARA ADDRESS PAGOS
@@ -229,10 +232,9 @@ Public Class ComplementoCCE
                         .Version = "2.0"
                         .Totales = cPagosTotales
                         .Pago = cPago
-                        ' impuestosP is one shared instance that every PagosPago added by nodoPago
-                        ' points to. Its arrays are assigned here, at build time, so every payment
-                        ' carries the same RetencionesP and TrasladosP. These hold everything
-                        ' added through AgregarRetencionesP and AgregarTrasladosP.
+                        ' Each PagosPago gets its own ImpuestosP in nodoPago, holding the taxes
+                        ' added since the previous payment. impuestosP is not attached to any
+                        ' payment.
                         With impuestosP
                             .RetencionesP = impRetencionesIP
                             .TrasladosP = impTrasladosIP
@@ -248,6 +250,7 @@ Public Class ComplementoCCE
                         writer7.Close()
                         Dim document7 = New XmlDocument
                         document7.Load(filepath7)
+                        File.Delete(filepath7)
                         document7.DocumentElement.RemoveAttribute("xmlns:pago20")
                         Dim pagarle As XmlElement = document7.DocumentElement 'Asignación del elemento nuevo
 
@@ -257,7 +260,7 @@ Public Class ComplementoCCE
                         ' schemaLocation entry, which are always emitted.
                         Complementos.Add(Addenda) 'Agrega elemento a complemento
                         'Si se ingreso el Nodo ImpuestosLocales, le añade el metodo completo de la addenda al XML final
-                        If cImpLocal.TotaldeRetenciones.ToString <> "0" Then
+                        If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then
                             Complementos.Add(ImpLoc) 'Agrega elemento a complemento
                         End If
                         'Si se ingreso el Nodo LeyendasFiscales, le añade el metodo completo de la addenda al XML final
@@ -516,9 +519,14 @@ Public Class ComplementoCCE
                         Optional ByVal CertPago As Byte() = Nothing,
                         Optional CadPago As String = Nothing, Optional SelloPago As Byte() = Nothing)
         f.Add(New PagosPago() With {.FechaPago = FechaP, .FormaDePagoP = FormaDePagoP, .MonedaP = MonedaP, .Monto = Monto, .TipoCambioP = TipoCambio, .NumOperacion = NumOperacion, .RfcEmisorCtaOrd = RfcEmisorCtaOrd, .NomBancoOrdExt = NomBancoOrdExt, .CtaOrdenante = CtaOrdenante,
-                .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario, .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago, .DoctoRelacionado = nwDoR, .ImpuestosP = impuestosP})
+                .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario, .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago, .DoctoRelacionado = nwDoR,
+                .ImpuestosP = New PagosPagoImpuestosP() With {.RetencionesP = impRetencionesIP, .TrasladosP = impTrasladosIP}})
         cPago = f.ToArray()
         s.Clear()
+        RetencionesIP.Clear()
+        TrasladosIP.Clear()
+        impRetencionesIP = Nothing
+        impTrasladosIP = Nothing
     End Sub
 
     ''' <summary>
@@ -592,7 +600,7 @@ Public Class ComplementoCCE
 
             If sc.ContainsKey("CFDv40") Then 'Revisa si el CFDv4.0 está en el arreglo
                 'verificaciones
-                If cImpLocal.TotaldeRetenciones.ToString <> "0" Then 'Revisa si el Complemento de ImpuestoLocal será utilizado
+                If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal será utilizado
                     a &= " http://www.sat.gob.mx/implocal http://www.sat.gob.mx/sitio_internet/cfd/implocal/implocal.xsd" 'Añade el namespace de la Addenda a la declaración del CFDI si se utiliza
                     sc.Item("CFDv40") = a 'Actualiza el arreglo
                 End If
@@ -922,7 +930,10 @@ Public Class ComplementoCCE
                     Return False
                 End If
             Catch ex As Exception
-                ' A failure of the service call returns False without setting Errores or ErrorE.
+                ' A failure of the service call returns False with the exception in ErrorE and its
+                ' message in Errores.
+                ErrorE = ex
+                Errores = ex.Message
                 Return False
             End Try
         End If
@@ -978,7 +989,7 @@ Public Class ComplementoCCE
             namespaces.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11") 'Se agrega el cce11 como namespace
 
             'Namespaces Addendas
-            If cImpLocal.TotaldeRetenciones.ToString <> "0" Then 'Revisa si el Complemento de ImpuestoLocal Será Utilizado
+            If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal Será Utilizado
                 namespaces.Add("implocal", "http://www.sat.gob.mx/implocal")  'Se agrega el namespace de Impuestos Locales
             End If
             If cPago IsNot Nothing Then 'Revisa si el Complemento de Pago será utilizado
@@ -988,8 +999,11 @@ Public Class ComplementoCCE
                 namespaces.Add("leyendasFisc", "http://www.sat.gob.mx/leyendasFiscales")  'Se agrega el namespace de Leyendas Fiscales
             End If
 
-            serializer.Serialize(writer, oComprobante, namespaces) 'Serialización y escritura del XML
-            writer.Close()
+            Try
+                serializer.Serialize(writer, oComprobante, namespaces) 'Serialización y escritura del XML
+            Finally
+                writer.Close()
+            End Try
 
             Dim XMLstring As XDocument = XDocument.Load(ArchivoXML)
 
@@ -1081,6 +1095,7 @@ Public Class ComplementoCCE
         ' and reading continues to the end of the document.
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        Me.TotErrores.Clear()
         Dim path As String = System.IO.Path.GetTempFileName
         xml.Save(path)
 
@@ -1088,9 +1103,10 @@ Public Class ComplementoCCE
             Do While reader.Read
             Loop
         End Using
+        File.Delete(path)
 
-        ' TotErrores is never cleared in this class, so messages from earlier validations on the
-        ' same instance are still reported.
+        ' TotErrores is cleared at the start of each validation, so only this document's messages
+        ' are reported.
         If Me.TotErrores.ToString <> "" Then
             result = False
             Errores = Me.TotErrores.ToString
@@ -1194,6 +1210,8 @@ Public Class ComplementoCCE
         Dim param As New CspParameters
         param.KeyContainerName = CerFile
         Dim rsa As New RSACryptoServiceProvider(param)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
         Dim cert As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
         Dim Certificado As String = cert.ToString(True)
         ' Debug.WriteLine is compiled only in builds that define DEBUG.
