@@ -255,6 +255,7 @@ Public Class ComplementoCartaPorteV2
         xmlWriter.Close()
         Dim xmlDoc As New XmlDocument
         xmlDoc.Load(temp)
+        System.IO.File.Delete(temp)
         ' The element keeps its namespace after this removal. Without it, the namespace would be
         ' declared a second time on the complement inside the final XML.
         xmlDoc.DocumentElement.RemoveAttribute("xmlns:cartaporte20")
@@ -274,6 +275,7 @@ Public Class ComplementoCartaPorteV2
         'Cargamos el documento en el XmlDocument
         Dim xmlDoc5 As New XmlDocument
         xmlDoc5.Load(temp5)
+        System.IO.File.Delete(temp5)
         xmlDoc5.DocumentElement.RemoveAttribute("xmlns:cce11")
         Dim XMLCCE As XmlElement = xmlDoc5.DocumentElement
 
@@ -293,6 +295,7 @@ Public Class ComplementoCartaPorteV2
 
         Dim xmlDoc6 As New XmlDocument
         xmlDoc6.Load(temp6)
+        System.IO.File.Delete(temp6)
         xmlDoc6.DocumentElement.RemoveAttribute("xmlns:pfic")
         Dim XMLPIC As XmlElement = xmlDoc6.DocumentElement
 
@@ -1605,7 +1608,8 @@ Public Class ComplementoCartaPorteV2
 
             Catch ex As Exception
                 ' Any exception during the lookup, including a missing users array, returns False
-                ' without setting Errores or ErrorE.
+                ' with the exception in ErrorE.
+                ErrorE = ex
                 Return False
             End Try
         End If
@@ -1671,9 +1675,11 @@ Public Class ComplementoCartaPorteV2
             End If
 
             Dim xmlSerializer As New XmlSerializer(GetType(Comprobante))
-            xmlSerializer.Serialize(xmlWriter, XML_A_CrearTemp, xmlSerializerNamespaces)
-
-            xmlWriter.Close()
+            Try
+                xmlSerializer.Serialize(xmlWriter, XML_A_CrearTemp, xmlSerializerNamespaces)
+            Finally
+                xmlWriter.Close()
+            End Try
 
             Dim doc As XDocument = XDocument.Load(tempr)
             Dim xdoc As XDocument = XDocument.Parse(doc.ToString)
