@@ -16,7 +16,7 @@ Imports System.Xml.Xsl
 Imports CFDI4_VB.Comprobante
 
 ''' <summary>
-''' Stateful builder for one invoice. The lists below only grow and are never cleared, so each
+''' Stateful builder for one invoice. Most lists below only grow and are never cleared, so each
 ''' instance should build a single invoice. Call the Agregar and nodo methods first, then
 ''' CrearFacturaXML.
 ''' </summary>
@@ -154,6 +154,7 @@ Public Class ComplementoConsumoCombustible
 
         Dim docx = New Xml.XmlDocument()
         docx.Load(Archivo)
+        File.Delete(Archivo)
 
         ' Dropping the local declaration lets the prefix resolve against the one the outer
         ' serializer writes on the cfdi root. That root declaration is added in CrearFacturaXML.
@@ -194,14 +195,15 @@ Public Class ComplementoConsumoCombustible
                             ByVal rfc As String, ByVal claveEstacion As String, ByVal tipoCombustible As String,
                             ByVal cantidad As Decimal, ByVal nombreCombustible As String,
                             ByVal folioOperacion As String, ByVal valorUnitario As Decimal, ByVal importe As Decimal)
-        ' Every Determinado added so far is attached here. Because the list is never cleared, this
-        ' includes those already attached to earlier concepts.
+        ' Every Determinado added since the previous concept is attached here, and the list is
+        ' then cleared.
         Conceptos_.Add(New ConsumoDeCombustiblesConceptoConsumoDeCombustibles With {.Determinados = Determinados.ToArray,
                        .cantidad = cantidad, .fecha = fecha, .claveEstacion = claveEstacion, .folioOperacion = folioOperacion,
                        .identificador = identificador, .importe = importe, .nombreCombustible = nombreCombustible,
                        .rfc = rfc, .tipoCombustible = tipoCombustible, .valorUnitario = valorUnitario})
 
         cCDConcepto = Conceptos_.ToArray
+        Determinados.Clear()
     End Sub
 #End Region
 
@@ -309,9 +311,10 @@ Public Class ComplementoConsumoCombustible
     End Sub
 
     Public Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
-        ' Each group takes every UUID added so far, and Cfdis is never cleared. Add the UUIDs for
-        ' one TipoRelacion before calling this.
+        ' Each group takes every UUID added since the previous group, and Cfdis is then cleared.
+        ' Add the UUIDs for one TipoRelacion before calling this.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {.TipoRelacion = TipoRelacion, .CfdiRelacionado = Cfdis.ToArray})
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
     End Sub
 
@@ -506,8 +509,10 @@ Public Class ComplementoConsumoCombustible
                 End If
 
             Catch ex As Exception
-                ' Any exception in the check returns False and leaves Errores and ErrorE
-                ' unchanged.
+                ' Any exception in the check returns False with its message in Errores and the
+                ' exception in ErrorE.
+                Errores = ex.Message
+                ErrorE = ex
                 Return False
             End Try
 
@@ -554,16 +559,17 @@ Public Class ComplementoConsumoCombustible
                 File.Delete(filePath)
             End If
 
-            Dim Escritor As New XmlTextWriter(filePath, Encoding.UTF8)
-            Dim serie As XmlSerializerNamespaces = New XmlSerializerNamespaces()
-            serie.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
-            serie.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
-            serie.Add("consumodecombustibles11", "http://www.sat.gob.mx/ConsumoDeCombustibles11")
+            Using Escritor As New XmlTextWriter(filePath, Encoding.UTF8)
+                Dim serie As XmlSerializerNamespaces = New XmlSerializerNamespaces()
+                serie.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
+                serie.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
+                serie.Add("consumodecombustibles11", "http://www.sat.gob.mx/ConsumoDeCombustibles11")
 
-            Dim Documento As New XmlSerializer(GetType(Comprobante))
+                Dim Documento As New XmlSerializer(GetType(Comprobante))
 
-            Documento.Serialize(Escritor, C, serie)
-            Escritor.Close()
+                Documento.Serialize(Escritor, C, serie)
+                Escritor.Close()
+            End Using
             ' The file is reloaded as an XDocument so the certificate and seal attributes can be
             ' set on the root.
             Dim Factura As XDocument = XDocument.Load(filePath)
