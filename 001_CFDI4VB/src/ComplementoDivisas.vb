@@ -114,6 +114,7 @@ Public Class ComplementoDivisas
 
         Dim doc As New XmlDocument
         doc.Load(TEMP)
+        File.Delete(TEMP)
         doc.DocumentElement.RemoveAttribute("xmlns:divisas")
         Dim Element As XmlElement = doc.DocumentElement
         Dim Array() As XmlElement = {Element}
@@ -155,6 +156,7 @@ Public Class ComplementoDivisas
             .Receptor = cReceptor
             .Conceptos = cConceptos
             .Impuestos = cImpuestos
+            .Complemento = crearComplemto()
 
             If Traslados IsNot Nothing Then
                 If Retenciones IsNot Nothing Then
@@ -252,13 +254,14 @@ Public Class ComplementoDivisas
     End Sub
     ''' <summary>
     ''' Takes a snapshot of every UUID added so far, so AgregarCFDIRelacionado has to be called
-    ''' first. Cfdis is never cleared, so a later group also repeats the earlier UUIDs.
+    ''' first. Cfdis is cleared after each group, so a later group holds only the UUIDs added since.
     ''' </summary>
     Public Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {
                   .TipoRelacion = TipoRelacion,
            .CfdiRelacionado = Cfdis.ToArray
            })
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
     End Sub
 
@@ -464,6 +467,8 @@ Public Class ComplementoDivisas
                         End If
                     End If
                 Catch ex As Exception
+                    ErrorE = ex
+                    Errores = ex.Message
                     CrearFacturaXML = False
                     Return False
                 End Try
@@ -497,19 +502,19 @@ Public Class ComplementoDivisas
             Dim fileNameXML As String = Path.Combine(carpeta, nameFile & ".xml")
 
             If File.Exists(fileNameXML) = True Then File.Delete(fileNameXML)
-            Dim writer As New XmlTextWriter(fileNameXML, Encoding.UTF8)
+            Using writer As New XmlTextWriter(fileNameXML, Encoding.UTF8)
 
 
-            Dim xmlnameSpaces As XmlSerializerNamespaces = New XmlSerializerNamespaces()
-            xmlnameSpaces.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
-            xmlnameSpaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
-            ' The divisas prefix is declared on the root so the complement can use it without its
-            ' own declaration.
-            xmlnameSpaces.Add("divisas", "http://www.sat.gob.mx/divisas")
-            Dim serializer As XmlSerializer = New XmlSerializer(GetType(Comprobante))
-            serializer.Serialize(writer, cfdi, xmlnameSpaces)
+                Dim xmlnameSpaces As XmlSerializerNamespaces = New XmlSerializerNamespaces()
+                xmlnameSpaces.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
+                xmlnameSpaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
+                ' The divisas prefix is declared on the root so the complement can use it without its
+                ' own declaration.
+                xmlnameSpaces.Add("divisas", "http://www.sat.gob.mx/divisas")
+                Dim serializer As XmlSerializer = New XmlSerializer(GetType(Comprobante))
+                serializer.Serialize(writer, cfdi, xmlnameSpaces)
 
-            writer.Close()
+            End Using
 
             'convertimos a XDocument 
             Dim xml As XDocument = XDocument.Load(fileNameXML)
@@ -595,12 +600,14 @@ Public Class ComplementoDivisas
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim tempXML As String = Path.GetTempFileName
         xml.Save(tempXML)
         Using reader As XmlReader = XmlReader.Create(tempXML, settings)
             Do While reader.Read()
             Loop
         End Using
+        File.Delete(tempXML)
         If TotErrores.ToString <> "" Then
             valida = False
             Errores = TotErrores.ToString
@@ -693,6 +700,8 @@ Public Class ComplementoDivisas
 
         ArchCertif.KeyContainerName = CerFile
         Dim RSAKey As New System.Security.Cryptography.RSACryptoServiceProvider(ArchCertif)
+        RSAKey.PersistKeyInCsp = False
+        RSAKey.Clear()
 
         Dim Certif As System.Security.Cryptography.X509Certificates.X509Certificate
         Certif = Certif.CreateFromCertFile(CerFile)
