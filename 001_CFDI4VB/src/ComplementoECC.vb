@@ -112,15 +112,20 @@ Public Class ComplementoECC
         Dim writer As XmlTextWriter
 
         writer = New XmlTextWriter(targetFile, Encoding.UTF8)
-        Dim ns As New XmlSerializerNamespaces()
-        ns.Add("ecc12", "http://www.sat.gob.mx/EstadoDeCuentaCombustible12")
-
-        Dim xs As New XmlSerializer(GetType(EstadoDeCuentaCombustible))
-        xs.Serialize(writer, Estad, ns)
-        writer.Close()
-
         Dim doc As New XmlDocument
-        doc.Load(targetFile)
+        Try
+            Dim ns As New XmlSerializerNamespaces()
+            ns.Add("ecc12", "http://www.sat.gob.mx/EstadoDeCuentaCombustible12")
+
+            Dim xs As New XmlSerializer(GetType(EstadoDeCuentaCombustible))
+            xs.Serialize(writer, Estad, ns)
+            writer.Close()
+
+            doc.Load(targetFile)
+        Finally
+            writer.Close()
+            File.Delete(targetFile)
+        End Try
         ' The ecc12 declaration is dropped here because CrearFacturaXML declares that prefix on
         ' the root Comprobante. This keeps it from being repeated on the complement element.
         doc.DocumentElement.RemoveAttribute("xmlns:ecc12")
@@ -144,16 +149,17 @@ Public Class ComplementoECC
         End With
     End Sub
     ''' <summary>
-    ''' Call this for a concept's taxes before its nodoConcepto call. The list is never emptied, so
-    ''' every later concept also receives these rows.
+    ''' Call this for a concept's taxes before its nodoConcepto call. The list is emptied by
+    ''' nodoConcepto, so these rows go only to the next concept.
     ''' </summary>
     Public Sub Trasdados(impuesto As EstadoDeCuentaCombustibleConceptoEstadoDeCuentaCombustibleTrasladoImpuesto, tasaOCuota As Decimal, importe As Decimal)
         Trastados.Add(New EstadoDeCuentaCombustibleConceptoEstadoDeCuentaCombustibleTraslado() With {.Impuesto = impuesto, .TasaOCuota = tasaOCuota, .Importe = importe})
     End Sub
     Public Sub nodoConcepto(identificador As String, fecha As String, rfc As String, claveEstacion As String, cantidad As Decimal, tipoCombustible As c_ClaveTipoCombustible, nombreCombustible As String, folioOperacion As String, valorUnitario As Decimal, importe As Decimal, Optional unidad As String = Nothing)
-        ' Copies every traslado added so far into this concept.
+        ' Copies every traslado added since the previous concept into this concept.
         Conceptos_ECC.Add(New EstadoDeCuentaCombustibleConceptoEstadoDeCuentaCombustible() With {.Traslados = Trastados.ToArray, .Cantidad = cantidad, .Fecha = fecha, .ClaveEstacion = claveEstacion, .FolioOperacion = folioOperacion, .Identificador = identificador, .Importe = importe, .NombreCombustible = nombreCombustible, .Rfc = rfc, .TipoCombustible = tipoCombustible, .ValorUnitario = valorUnitario, .Unidad = unidad})
         cCDConcepto = Conceptos_ECC.ToArray
+        Trastados.Clear()
     End Sub
     ''' <summary>
     ''' A new table is built on each read. The value is schemaLocation pairs (namespace, then XSD
@@ -248,8 +254,8 @@ Public Class ComplementoECC
     End Sub
 
     ''' <summary>
-    ''' Add every UUID first, then call AgregarCFDIRelacionados. Cfdis is never emptied, so a second
-    ''' group also carries the UUIDs of the first.
+    ''' Add every UUID first, then call AgregarCFDIRelacionados. Cfdis is emptied by
+    ''' AgregarCFDIRelacionados, so each group carries only its own UUIDs.
     ''' </summary>
     Public Sub AgregarCFDIRelacionado(Optional UUID As String = Nothing)
         'Los CFDI Relacionados
@@ -260,6 +266,7 @@ Public Class ComplementoECC
     Public Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados() With {.TipoRelacion = TipoRelacion, .CfdiRelacionado = Cfdis.ToArray})
         cCFDIRelacionados = CFDIRelacionados.ToArray
+        Cfdis.Clear()
     End Sub
 
     Public Sub AgregarEmisor(ByVal Rfc As String, ByVal RegimenFiscal As String, ByVal Nombre As String, Optional FacAtrAdquirente As String = Nothing)
@@ -356,7 +363,7 @@ Public Class ComplementoECC
     End Sub
     ''' <summary>
     ''' The part receives every InformacionAduanerap added so far, so call
-    ''' AgregarInformacionAduaneraP before it. That list is never emptied.
+    ''' AgregarInformacionAduaneraP before it. That list is emptied after each part.
     ''' </summary>
     Public Sub AgregarParte(ClaveProdServ As String, Cantidad As String, Descripcion As String, Optional NoIdentificacion As String = Nothing,
                                  Optional Unidad As String = Nothing, Optional ValorUnitario As String = Nothing, Optional ValorUnitarioSpecified As Boolean = Nothing,
@@ -364,10 +371,11 @@ Public Class ComplementoECC
         Parte.Add(New ComprobanteConceptoParte() With {.ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .Descripcion = Descripcion, .NoIdentificacion = NoIdentificacion,
                           .Unidad = Unidad, .ValorUnitario = ValorUnitario, .ValorUnitarioSpecified = ValorUnitarioSpecified, .Importe = Importe, .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray})
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
     End Sub
     ''' <summary>
     ''' Returns False with Errores set when the RFC check rejects the issuer. If the check call
-    ''' itself throws, it returns False and leaves both Errores and ErrorE untouched. Any later
+    ''' itself throws, it returns False with that exception in ErrorE. Any later
     ''' failure, such as a bad key password, comes back in ErrorE.
     ''' </summary>
     Public Function CrearFacturaXML(ByVal ZaltafenUser As String, ByVal ZaltafenPass As String, ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef Errores As String, Optional ByVal Ruta As String = Nothing, Optional ByVal nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
@@ -408,6 +416,7 @@ Public Class ComplementoECC
                     End If
                 End If
             Catch ex As Exception
+                ErrorE = ex
                 Return False
             End Try
         End If
@@ -439,16 +448,19 @@ Public Class ComplementoECC
             End If
 
             Dim writer As XmlTextWriter = New XmlTextWriter(rutaXML, Encoding.UTF8)
-            'Los namespaces dentro del xml
-            Dim ns As XmlSerializerNamespaces = New XmlSerializerNamespaces()
-            ' xsi carries schemaLocation. ecc12 is declared here so the complement element can use
-            ' it, see crearComplemento.
-            ns.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
-            ns.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
-            ns.Add("ecc12", "http://www.sat.gob.mx/EstadoDeCuentaCombustible12")
-            Dim xs As XmlSerializer = New XmlSerializer(GetType(Comprobante))
-            xs.Serialize(writer, oComprobante, ns)
-            writer.Close()
+            Try
+                'Los namespaces dentro del xml
+                Dim ns As XmlSerializerNamespaces = New XmlSerializerNamespaces()
+                ' xsi carries schemaLocation. ecc12 is declared here so the complement element can use
+                ' it, see crearComplemento.
+                ns.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
+                ns.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
+                ns.Add("ecc12", "http://www.sat.gob.mx/EstadoDeCuentaCombustible12")
+                Dim xs As XmlSerializer = New XmlSerializer(GetType(Comprobante))
+                xs.Serialize(writer, oComprobante, ns)
+            Finally
+                writer.Close()
+            End Try
 
             Dim doc As XDocument = XDocument.Load(rutaXML)
 
@@ -529,14 +541,19 @@ Public Class ComplementoECC
 
         Dim tmpFile As String = System.IO.Path.GetTempFileName
         xml.Save(tmpFile)
+        TotErrores.Clear()
 
         'Parseamos con datos
-        Using reader As XmlReader = XmlReader.Create(tmpFile, settings)
-            ' Reading to the end drives the validation. With a handler attached, schema errors
-            ' arrive in TotErrores rather than as exceptions.
-            While reader.Read
-            End While
-        End Using
+        Try
+            Using reader As XmlReader = XmlReader.Create(tmpFile, settings)
+                ' Reading to the end drives the validation. With a handler attached, schema errors
+                ' arrive in TotErrores rather than as exceptions.
+                While reader.Read
+                End While
+            End Using
+        Finally
+            File.Delete(tmpFile)
+        End Try
         If TotErrores.ToString <> "" Then
             resp = False
             Errores = TotErrores.ToString
@@ -619,6 +636,8 @@ Public Class ComplementoECC
         csp.KeyContainerName = CerFile
         Dim rsa As RSACryptoServiceProvider
         rsa = New RSACryptoServiceProvider(csp)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
 
         'Obtención del Certificado para ponerlo dentro del XML
         Dim cert As X509Certificate
