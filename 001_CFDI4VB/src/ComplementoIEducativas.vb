@@ -392,12 +392,13 @@ Public Class ComplementoIEducativas
 
     Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
 
-        ' The group gets every UUID added so far, because Cfdis is never cleared. Adding A and B,
-        ' grouping, then adding C and grouping again gives a second group with A, B and C.
+        ' The group gets the UUIDs added since the previous group, and Cfdis is then cleared.
+        ' Adding A and B, grouping, then adding C and grouping again gives a second group with C.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With _
                              {.TipoRelacion = TipoRelacion, _
                               .CfdiRelacionado = Cfdis.ToArray _
                              })
+        Cfdis.Clear()
         Me.cCFDIRelacionados = CFDIRelacionados.ToArray
 
     End Sub
@@ -576,7 +577,7 @@ Public Class ComplementoIEducativas
                            Optional ByVal TrasladoImporte As Decimal = 0)
 
         ' Traslados
-        If TrasladoImporte <> 0 Then
+        If TrasladoImporte <> 0 OrElse TrasladoBase IsNot Nothing Then
             Me.TrasladosI.Add(New ComprobanteImpuestosTraslado With _
                     {.Base = TrasladoBase, _
                      .Impuesto = TrasladoImpuesto, _
@@ -716,7 +717,9 @@ Public Class ComplementoIEducativas
                     Return False
                 End If
             Catch ex As Exception
-                ' A failed call returns False without setting Errores or ErrorE.
+                ' A failed call returns False with the message in Errores and the exception in ErrorE.
+                Errores = ex.Message
+                ErrorE = ex
                 Return False
             End Try
         End If
@@ -772,8 +775,11 @@ Public Class ComplementoIEducativas
 
             ' Serializar
             Dim xmls As New XmlSerializer(GetType(Comprobante))
-            xmls.Serialize(oXtr, cfd, ns2)
-            oXtr.Close()
+            Try
+                xmls.Serialize(oXtr, cfd, ns2)
+            Finally
+                oXtr.Close()
+            End Try
 
 
             ' DOCUMENTO XML SIN CERTIFICAR EN MEMORIA
@@ -894,6 +900,7 @@ Public Class ComplementoIEducativas
         oSet.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
 
         ' Manejador de Errores
+        TotErrores.Clear()
         AddHandler oSet.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
         ' Copiar XML To File
@@ -901,14 +908,18 @@ Public Class ComplementoIEducativas
         xml.Save(sFile)
 
         ' Validate Using reader
-        Using reader As XmlReader = XmlReader.Create(sFile, oSet)
+        Try
+            Using reader As XmlReader = XmlReader.Create(sFile, oSet)
 
-            ' Recorrer nodos
-            While reader.Read
+                ' Recorrer nodos
+                While reader.Read
 
-            End While
+                End While
 
-        End Using
+            End Using
+        Finally
+            File.Delete(sFile)
+        End Try
 
         ' Imprime Errores
         If TotErrores.ToString <> "" Then
@@ -922,7 +933,7 @@ Public Class ComplementoIEducativas
 
     Private Sub settings_ValidationEventHandler(ByVal sender As Object, ByVal e As ValidationEventArgs)
 
-        ' Messages pile up for the life of the instance, and ValidarXML treats any text here as
+        ' Messages pile up during one ValidarXML call, and ValidarXML treats any text here as
         ' failure.
         TotErrores.Append(e.Message + vbCrLf)
 
@@ -960,7 +971,7 @@ Public Class ComplementoIEducativas
 
         ' ruta is joined to the file name by plain concatenation, so it must end with a separator.
         ' CrearFacturaXML always passes a Folder that ends with "\". The temporary files are
-        ' deleted only inside this branch.
+        ' deleted in both branches.
         If ruta <> "" Then
             File.WriteAllText(ruta & "cadenaPrueba_" & nameXML & ".txt", CadenaOriginal)
             File.Delete(archivoXSLT)
@@ -971,6 +982,8 @@ Public Class ComplementoIEducativas
             myXslTrans = Nothing
             sReader.Dispose()
         Else
+            File.Delete(archivoXSLT)
+            File.Delete(fileXML)
         End If
 
         Return CadenaOriginal
@@ -1018,6 +1031,8 @@ Public Class ComplementoIEducativas
         Dim cspParams As New System.Security.Cryptography.CspParameters()
         cspParams.KeyContainerName = CerFile
         Dim rsaKey As New System.Security.Cryptography.RSACryptoServiceProvider(cspParams)
+        rsaKey.PersistKeyInCsp = False
+        rsaKey.Clear()
         Dim objX509 As System.Security.Cryptography.X509Certificates.X509Certificate
         objX509 = System.Security.Cryptography.X509Certificates.
             X509Certificate.
