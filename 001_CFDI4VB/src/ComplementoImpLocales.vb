@@ -84,10 +84,15 @@ Public Class ComplementoImpLocales
             Dim namespaces2 As XmlSerializerNamespaces = New XmlSerializerNamespaces
             namespaces2.Add("implocal", "http://www.sat.gob.mx/implocal")
             Dim serializer2 As Serialization.XmlSerializer = New Serialization.XmlSerializer(GetType(ImpuestosLocales))
-            serializer2.Serialize(textWriter, cImpLocal, namespaces2)
-            textWriter.Close()
             Dim docimplocal As New Xml.XmlDocument
-            docimplocal.Load(Xml_Inf)
+            Try
+                serializer2.Serialize(textWriter, cImpLocal, namespaces2)
+                textWriter.Close()
+                docimplocal.Load(Xml_Inf)
+            Finally
+                textWriter.Close()
+                File.Delete(Xml_Inf)
+            End Try
             ' The implocal prefix is already declared on the root by the namespaces passed in
             ' CrearFacturaXML. Dropping the declaration here keeps it from being repeated on the
             ' complement element.
@@ -264,6 +269,7 @@ Public Class ComplementoImpLocales
                   .TipoRelacion = TipoRelacion,
                   .CfdiRelacionado = Cfdis.ToArray()}
                   )
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
 
     End Sub
@@ -485,6 +491,7 @@ Public Class ComplementoImpLocales
                   .NoIdentificacion = NoIdentificacion, .Unidad = Unidad, .ValorUnitario = ValorUnitario,
                   .ValorUnitarioSpecified = ValorUnitarioSpecified, .Importe = Importe,
                   .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray})
+        InformacionAduanerap.Clear()
         cParte = Parte.ToArray
 
     End Sub
@@ -537,8 +544,8 @@ Public Class ComplementoImpLocales
                     End If
                 End If
             Catch ex2 As Exception
-                ' A failure of the call itself returns False with Errores and ErrorE left
-                ' unchanged.
+                ' A failure of the call itself returns False with ErrorE set to the exception.
+                ErrorE = ex2
                 CrearFacturaXML = False
                 Exit Function
             End Try
@@ -638,14 +645,18 @@ Public Class ComplementoImpLocales
 
         Dim files As String = Path.GetTempFileName
         xml.Save(files)
-        Using r As System.Xml.XmlReader = System.Xml.XmlReader.Create(files, settings)
-            Do While r.Read()
-                'No code needed. Reading is sufficient.
-            Loop
-        End Using
+        TotErrores.Clear()
+        Try
+            Using r As System.Xml.XmlReader = System.Xml.XmlReader.Create(files, settings)
+                Do While r.Read()
+                    'No code needed. Reading is sufficient.
+                Loop
+            End Using
+        Finally
+            File.Delete(files)
+        End Try
 
-        ' TotErrores is never cleared here, so messages from an earlier call make later calls
-        ' return False too.
+        ' TotErrores is cleared before reading, so only messages from this call count.
         If TotErrores.ToString <> "" Then
             status = False
             Errores = TotErrores.ToString
