@@ -110,11 +110,15 @@ Public Class ComplementoPagos20
         Dim xmlnsEspecial As New Serialization.XmlSerializerNamespaces
         xmlnsEspecial.Add("pago20", "http://www.sat.gob.mx/Pagos20")
         Dim Serializador As New XmlSerializer(GetType(Pagos))
-        Serializador.Serialize(xmlSW, cPagos, xmlnsEspecial)
-        xmlSW.Close()
-
         Dim o As XmlDocument = New XmlDocument
-        o.Load(x)
+        Try
+            Serializador.Serialize(xmlSW, cPagos, xmlnsEspecial)
+            xmlSW.Close()
+            o.Load(x)
+        Finally
+            xmlSW.Close()
+            File.Delete(x)
+        End Try
 
         ' The pago20 declaration is dropped from the complement root because the Comprobante root
         ' declares the same prefix when serialized.
@@ -329,7 +333,7 @@ Public Class ComplementoPagos20
 
     Sub AgregarCFDIRelacionado(Optional UUID As String = Nothing)
 
-        ' UUIDs accumulate across calls and Cfdis is never cleared.
+        ' UUIDs accumulate until the next AgregarCFDIRelacionados call, which clears Cfdis.
         Cfdis.Add(New ComprobanteCfdiRelacionadosCfdiRelacionado With {
                   .UUID = UUID
               })
@@ -338,12 +342,13 @@ Public Class ComplementoPagos20
     End Sub
 
     Sub AgregarCFDIRelacionados(TipoRelacion As String)
-        ' Each group takes every UUID added so far, so add the group's UUIDs with
+        ' Each group takes every UUID added since the previous group, so add the group's UUIDs with
         ' AgregarCFDIRelacionado before calling this.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {
             .TipoRelacion = TipoRelacion,
             .CfdiRelacionado = Cfdis.ToArray
         })
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
 
     End Sub
@@ -397,7 +402,7 @@ Public Class ComplementoPagos20
 
     ''' <summary>
     ''' Returns True only after the signed XML is saved. Tax ID rejections set Errores, while
-    ''' exceptions raised during building or signing set ErrorE.
+    ''' exceptions raised during the tax ID check, building or signing set ErrorE.
     ''' </summary>
     Function CrearFacturaXML(ZaltafenUser As String, ZaltafenPass As String, KeyFile As String, Pass As String, CerFile As String, ByRef Errores As String,
                              Optional Ruta As String = Nothing, Optional nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
@@ -453,6 +458,7 @@ Public Class ComplementoPagos20
                         End If
                     End If
                 Catch ex As Exception
+                    ErrorE = ex
                     Return False
                 End Try
         End Select
@@ -496,8 +502,11 @@ Public Class ComplementoPagos20
             xmlnsEspecial.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
             xmlnsEspecial.Add("pago20", "http://www.sat.gob.mx/Pagos20")
             Dim Serializador As New XmlSerializer(GetType(Comprobante))
-            Serializador.Serialize(xmlSW, cInfo, xmlnsEspecial)
-            xmlSW.Close()
+            Try
+                Serializador.Serialize(xmlSW, cInfo, xmlnsEspecial)
+            Finally
+                xmlSW.Close()
+            End Try
 
 
             ' Load the passed XML file into the document.
@@ -546,6 +555,8 @@ Public Class ComplementoPagos20
         Dim cspParams As CspParameters = New CspParameters()
         cspParams.KeyContainerName = CerFile
         Dim rsaProvider As RSACryptoServiceProvider = New RSACryptoServiceProvider(cspParams)
+        rsaProvider.PersistKeyInCsp = False
+        rsaProvider.Clear()
         Dim certificate As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
         Dim strCertificateData As String = certificate.[ToString](True)
         Debug.WriteLine(strCertificateData)
