@@ -13,7 +13,7 @@ Imports System.Diagnostics
 Imports System.Environment
 ''' <summary>
 ''' Collects the invoice data through the Agregar methods, then CrearFacturaXML serializes,
-''' certifies and seals it. Use one instance per invoice: the lists only grow and are never reset.
+''' certifies and seals it. Use one instance per invoice: most lists only grow and are never reset.
 ''' </summary>
 Public Class ComplementoTerceros
     'Variables comprobante
@@ -149,6 +149,7 @@ Public Class ComplementoTerceros
 #Region "Metodos Utilizados en Complemento de Terceros y PCT"
     'Metodos Utilizados por PCT----------------------------------------------------------
     Public Sub InformacionAduanera(ByVal numero As String, ByVal fecha As Date, Optional aduana As String = Nothing)
+        Me.InfAduanera = New PorCuentadeTercerosInformacionAduanera
         With Me.InfAduanera
             .numero = numero
             .fecha = fecha
@@ -164,9 +165,10 @@ Public Class ComplementoTerceros
     End Sub
 
     Public Sub AgregarParte(ByVal cantidad As String, ByVal descripcion As String, Optional unidad As String = Nothing, Optional noIdentificacion As String = Nothing, Optional valorUnitario As String = Nothing, Optional importe As String = Nothing)
+        Me.Parte_PCT = New PorCuentadeTercerosParte
         With Me.Parte_PCT
-            ' InfAduaneraParte is never cleared, so each part gets every customs entry added so
-            ' far. Call ParteInformacionAduanera before AgregarParte.
+            ' InfAduaneraParte is cleared after each part, so each part gets the customs entries
+            ' added since the previous part. Call ParteInformacionAduanera before AgregarParte.
             .InformacionAduanera = IIf(Me.InfAduaneraParte.ToArray.Length > 0, Me.InfAduaneraParte.ToArray, Nothing)
             .cantidad = cantidad
             .unidad = unidad
@@ -180,9 +182,11 @@ Public Class ComplementoTerceros
             .importeSpecified = IIf(importe <> "", True, Nothing)
         End With
         Me.cItems.Add(Me.Parte_PCT)
+        Me.InfAduaneraParte.Clear()
     End Sub
 
     Public Sub CuentaPredialT(ByVal numero As String)
+        Me.CuentaPredial = New PorCuentadeTercerosCuentaPredial
         With Me.CuentaPredial
             .numero = numero
         End With
@@ -343,8 +347,9 @@ Public Class ComplementoTerceros
 #Region "CFDIRelacionados"
     Public Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
         ' Copies the UUIDs added so far, so the AgregarCFDIRelacionado calls must come first. That
-        ' list is not cleared, so a later group also carries the earlier UUIDs.
+        ' list is then cleared, so a later group carries only the UUIDs added after this one.
         Me.CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {.TipoRelacion = TipoRelacion, .CfdiRelacionado = Me.Cfdis.ToArray})
+        Me.Cfdis.Clear()
         Me.cCFDIRelacionados = CFDIRelacionados.ToArray
 
     End Sub
