@@ -179,9 +179,8 @@ Public Class CaptureGrid
                 nc.Visible = CBool(Core.Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & CarpetaRegEdit, nc.Text & "_Visible", True))
             Else
                 nc.Width.Absolute = 0
-                ' Hidden columns get zero width. Their visibility is the opposite of the control's
-                ' Visible value at the time of this call.
-                nc.Visible = Not Me.Visible
+                ' Hidden columns get zero width and are not visible.
+                nc.Visible = False
             End If
             Me.Columns.Add(nc)
         Next
@@ -372,10 +371,11 @@ Public Class CaptureGrid
         ' An unknown column name arrives as -1 and yields 0.
         If Columna <= -1 Then Return Valor
         For Each Nodo As Node In Me.Nodes
-            ' This reads Cell.Text, not the hosted label text that GetColumnaValue returns.
+            ' This reads the value that GetColumnaValue returns, so hosted label text is used.
             ' Non-numeric cells are skipped. For example, "10", "abc" and "2.5" sum to 12.5 when
             ' the culture uses "." as the decimal separator.
-            If IsNumeric(Nodo.Cells(Columna).Text) Then Valor += CDbl(Nodo.Cells(Columna).Text)
+            Dim Texto As String = GetColumnaValue(Nodo, Columna)
+            If IsNumeric(Texto) Then Valor += CDbl(Texto)
         Next
         Return Valor
     End Function
@@ -389,10 +389,12 @@ Public Class CaptureGrid
         Dim Valor As Double = 0
         If Columna > -1 AndAlso ColumnaFiltro > -1 Then
             For Each Nodo As Node In Me.Nodes
-                ' The filter is a plain string comparison against the cell text. If either column
-                ' is unknown, the result is 0.
-                If Nodo.Cells(ColumnaFiltro).Text = ValorFiltro Then
-                    If IsNumeric(Nodo.Cells(Columna).Text) Then Valor += CDbl(Nodo.Cells(Columna).Text)
+                ' The filter is a plain string comparison, and both columns are read through
+                ' GetColumnaValue, so hosted label text is used. If either column is unknown, the
+                ' result is 0.
+                If GetColumnaValue(Nodo, ColumnaFiltro) = ValorFiltro Then
+                    Dim Texto As String = GetColumnaValue(Nodo, Columna)
+                    If IsNumeric(Texto) Then Valor += CDbl(Texto)
                 End If
             Next
         End If
