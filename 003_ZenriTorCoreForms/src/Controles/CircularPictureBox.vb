@@ -44,17 +44,22 @@ Public Class CircularPictureBox
         'Draw outer circle border
 
         If BorderWidth > 0 Then
-            e.Graphics.DrawEllipse(New Pen(BorderColor, BorderWidth), DisplayArea)
+            Using BorderPen As New Pen(BorderColor, BorderWidth)
+                e.Graphics.DrawEllipse(BorderPen, DisplayArea)
+            End Using
         End If
 
         'Determine circular area
 
-        Dim GraPat As GraphicsPath = New GraphicsPath()
+        Using GraPat As GraphicsPath = New GraphicsPath()
         GraPat.AddEllipse(DisplayArea)
 
         ' Clips the control to the ellipse, hiding the square corners. The pen straddles the
         ' outline, so only the inner half of the ring stays visible.
+        Dim OldRegion As Region = Me.Region
         Me.Region = New Region(GraPat)
+        If OldRegion IsNot Nothing Then OldRegion.Dispose()
+        End Using
 
     End Sub
 
