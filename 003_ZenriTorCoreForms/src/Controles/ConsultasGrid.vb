@@ -374,18 +374,10 @@ Public Class ConsultasGrid
 
     Private Sub ctrDataGridDetalle_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles ctrDataGridDetalle.ColumnWidthChanged
 
-        Dim Ocultos = 0
-        For Each Columna As DataGridViewColumn In ctrDataGridDetalle.Columns
-            If Columna.Visible Then
-                Exit For
-            End If
-            Ocultos += 1
-        Next
-
-        ' Leading hidden columns are skipped when mapping. For example, with one hidden column
-        ' first, index 3 maps to list entry 2 and totals column 3. The width is saved back into
+        ' Hidden columns keep their place in both grids. For example, index 3 maps to list
+        ' entry 3 and totals column 4. The width is saved back into
         ' the caller's SpecialColumn objects, since the list is held by reference.
-        Dim ColumnaEspecial = e.Column.Index - Ocultos + 1
+        Dim ColumnaEspecial = e.Column.Index + 1
         _ColumnasEspeciales(ColumnaEspecial - 1).Ancho = e.Column.Width
         ctrDataGridTotales.Columns(ColumnaEspecial).Width = e.Column.Width
 
@@ -516,7 +508,7 @@ Public Class ConsultasGrid
             If FrozenColumns > 0 Then
                 If ctrDataGridDetalle.Columns.Count >= FrozenColumns Then
                     ctrDataGridDetalle.Columns(FrozenColumns - 1).Frozen = True
-                    ctrDataGridTotales.Columns(FrozenColumns - 1).Frozen = True
+                    ctrDataGridTotales.Columns(FrozenColumns).Frozen = True
                 End If
             End If
 
@@ -595,9 +587,11 @@ Public Class ConsultasGrid
         Dim Cols() = Columnas.Keys.ToArray
 
         For Each RW As DataGridViewRow In ctrDataGridDetalle.Rows
+            If RW.DataBoundItem Is Nothing Then Continue For
             For Each C In Cols
                 ' Example: values 5, 3, 2 show as 5, 8, 10, and the totals cell gets 10.
-                Columnas(C) += CDbl(RW.DataBoundItem(_ColumnasEspeciales(C).Campo))
+                Dim Valor = RW.DataBoundItem(_ColumnasEspeciales(C).Campo)
+                If Not IsDBNull(Valor) Then Columnas(C) += CDbl(Valor)
                 RW.Cells(C).Value = Columnas(C).ToString(_ColumnasEspeciales(C).Formato)
             Next
         Next
@@ -614,7 +608,7 @@ Public Class ConsultasGrid
 
         Dim Columnas As New Dictionary(Of Integer, Double)
         For N = 0 To _ColumnasEspeciales.Count - 1
-            If _ColumnasEspeciales(N).Totalizable AndAlso Not Columnas.ContainsKey(N) Then
+            If _ColumnasEspeciales(N).Totalizable AndAlso Not _ColumnasEspeciales(N).Acumulado AndAlso Not Columnas.ContainsKey(N) Then
                 Columnas.Add(N, 0)
             End If
         Next
