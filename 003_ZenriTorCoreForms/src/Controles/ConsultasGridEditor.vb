@@ -322,10 +322,11 @@ Public Class ConsultasGridEditor
                 'Deja seleccionada la primera columna.
                 If ctrListadoSeleccionadas.Nodes.Count > 0 Then
                     ' Each added node was selected in turn, so selection is reset to the first
-                    ' column. The NodeClick handler is not called here, so the button states and
-                    ' column property grid keep their previous values.
+                    ' column. The NodeClick handler is then called to refresh the button states and
+                    ' column property grid.
                     ctrListadoSeleccionadas.SelectedNode = ctrListadoSeleccionadas.Nodes(0)
                 End If
+                ctrListadoSeleccionadas_NodeClick(ctrListadoSeleccionadas, Nothing)
 
             End If
 
