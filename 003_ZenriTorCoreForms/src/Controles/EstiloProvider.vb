@@ -28,7 +28,7 @@ Public Class EstiloProvider
 
     <Category("ZenriTor")>
     <Description("Devuelve o establece el estilo del control que será utilizado al inicializar los controles con la imagen corporativa")>
-    <DefaultValue("Prueba")>
+    <DefaultValue(CType(Nothing, String))>
     <Editor(GetType(EstiloProviderEditor), GetType(UITypeEditor))>
     Public Function GetEstilo(ByVal control As Component) As String
         If Controles.ContainsKey(control) Then
