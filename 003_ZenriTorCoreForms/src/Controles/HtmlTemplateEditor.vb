@@ -134,9 +134,9 @@ Public Class HtmlTemplateEditor
 			Return ctrEstiloNegritas.SymbolColor
 		End Get
 		Set(value As Color)
-			ctrEstiloNegritas.ForeColor = value
-			ctrEstiloItálica.ForeColor = value
-			ctrEstiloSubrayado.ForeColor = value
+			ctrEstiloNegritas.SymbolColor = value
+			ctrEstiloItálica.SymbolColor = value
+			ctrEstiloSubrayado.SymbolColor = value
 			ctrTabla.SymbolColor = value
 			ctrColor.SymbolColor = value
 		End Set
