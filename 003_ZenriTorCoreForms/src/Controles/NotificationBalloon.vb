@@ -22,6 +22,10 @@ Public Class NotificationBalloon
         End Set
     End Property
 
+    Private Sub NotificationBalloon_LoadInformación(sender As Object, e As EventArgs) Handles MyBase.Load
+        ctrInformación.Visible = _InformaciónText <> ""
+    End Sub
+
     <Category("ZenriTor"), Description("Devuelve o establece el título del control.")> _
     Public Property Título As String
         Get
