@@ -166,7 +166,7 @@ Public Class SearchTextBoxX
         ' StartShortCut starts a search in any case.
         If Me.Activo AndAlso Me.Enabled AndAlso ((e.KeyCode = Keys.Enter AndAlso Me.Text.Trim = "" AndAlso Not Me.CanBeEmpty) OrElse
                                                         (e.KeyCode = Keys.Enter AndAlso Me.Text.Trim <> "" AndAlso Me.RegistroSeleccionado Is Nothing) OrElse
-                                                        e.KeyCode = Me.StartShortCut) Then
+                                                        e.KeyData = CType(Me.StartShortCut, Keys)) Then
             ' Suppressing the key keeps Enter or the shortcut from also producing a KeyPress once
             ' the search has been requested.
             e.Handled = True
@@ -204,8 +204,12 @@ Public Class SearchTextBoxX
                 r = Datos.Select(Datos.Columns(ColumnIndexToShow).ColumnName & " = '" & Me.Text.Trim.Replace("'", "''") & "'")
             Else
                 ' The text goes in unquoted, so it must be a valid literal for the column's type
-                ' or Select throws.
-                r = Datos.Select(Datos.Columns(ColumnIndexToShow).ColumnName & " = " & Me.Text.Trim)
+                ' or no row is matched and the picker opens.
+                Try
+                    r = Datos.Select(Datos.Columns(ColumnIndexToShow).ColumnName & " = " & Me.Text.Trim)
+                Catch ex As Exception
+                    r = New DataRow() {}
+                End Try
             End If
 
             If r.Count = 1 Then
