@@ -108,6 +108,7 @@ Public Class ShadowPanel
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
+        Me.SetStyle(ControlStyles.ResizeRedraw, True)
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
     End Sub
 
@@ -141,9 +142,11 @@ Public Class ShadowPanel
                         e.Graphics.DrawPath(p1, p)
                     End Using
                 Next
-                e.Graphics.FillPath(New SolidBrush(Me.EfectoColor), p)
-                e.Graphics.FillRectangle(New SolidBrush(Me.EfectoCentralColor), r)
-                e.Graphics.DrawRectangle(New Pen(Me.EfectoBorderColor), r)
+                Using b1 As New SolidBrush(Me.EfectoColor), b2 As New SolidBrush(Me.EfectoCentralColor), pb As New Pen(Me.EfectoBorderColor)
+                    e.Graphics.FillPath(b1, p)
+                    e.Graphics.FillRectangle(b2, r)
+                    e.Graphics.DrawRectangle(pb, r)
+                End Using
             End Using
         Else
             Using p As New GraphicsPath
@@ -164,10 +167,12 @@ Public Class ShadowPanel
                         e.Graphics.DrawPath(p1, p)
                     End Using
                 Next
-                e.Graphics.FillPath(New SolidBrush(Me.EfectoColor), p)
-                r.Offset(-5, -5)
-                e.Graphics.FillRectangle(New SolidBrush(Me.EfectoCentralColor), r)
-                e.Graphics.DrawRectangle(New Pen(Me.EfectoBorderColor), r)
+                Using b1 As New SolidBrush(Me.EfectoColor), b2 As New SolidBrush(Me.EfectoCentralColor), pb As New Pen(Me.EfectoBorderColor)
+                    e.Graphics.FillPath(b1, p)
+                    r.Offset(-5, -5)
+                    e.Graphics.FillRectangle(b2, r)
+                    e.Graphics.DrawRectangle(pb, r)
+                End Using
             End Using
         End If
     End Sub
