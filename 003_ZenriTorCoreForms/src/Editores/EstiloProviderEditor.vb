@@ -121,9 +121,9 @@ Public Class EstiloProviderEditor
         ' quotes.
         ctrEstilo.Text = AjustaEstilo()
 
-        ' FindString matches a prefix without regard to case, so "barra" matches "BarraAviso" and
-        ' is not saved.
-        If ctrListado.FindString(ctrEstilo.Text) = -1 Then
+        ' FindStringExact matches the whole name without regard to case, so "barraaviso" matches
+        ' "BarraAviso" and is not saved.
+        If ctrListado.FindStringExact(ctrEstilo.Text) = -1 Then
             Try
                 Dim Cadena As String = ""
 
