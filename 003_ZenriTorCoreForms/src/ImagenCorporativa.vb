@@ -165,13 +165,14 @@ Public Class ImagenCorporativa
         StyleManager.Style = pe
         StyleManager.ColorTint = pt
         StyleManager.MetroColorGeneratorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(pc, pb)
+        Estilo.Clear()
         For Each n As Nodo In m.Nodos(0).Nodos
           Dim At As New List(Of Atributo)
           For Each a In n.Atributos
             At.Add(New Atributo With {.Nombre = a.Nombre, .Valor = GetSpecialValue(a.Valor)})
           Next
-          ' Node names must be unique across calls: Estilo is not cleared here, and Dictionary.Add
-          ' throws on an existing key.
+          ' Estilo is cleared before this loop, so node names need only be unique within one style:
+          ' Dictionary.Add throws on an existing key.
           Estilo.Add(n.Nombre, At)
         Next
       End If
