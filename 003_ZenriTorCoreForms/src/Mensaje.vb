@@ -97,6 +97,7 @@ Public Class Mensaje
     r.Resultado = F.ShowDialog(ParentForm)
     r.CheckBoxChecked = F.ctrCheckBox.Checked
     r.Expandido = F.Expandido
+    F.Dispose()
     F = Nothing
 
     Return r
