@@ -78,10 +78,13 @@ Public Class CatalogForm
                 Case DatabaseAcciónEnum.Ninguna
                 Case DatabaseAcciónEnum.Añadir
                     ctrToolItemNew.Checked = True
+                    ctrToolItemSearch.Enabled = False
                 Case DatabaseAcciónEnum.Modificar
                     ctrToolItemEdit.Checked = True
+                    ctrToolItemSearch.Enabled = CanSearch
                 Case DatabaseAcciónEnum.Eliminar
                     ctrToolItemDelete.Checked = True
+                    ctrToolItemSearch.Enabled = CanSearch
             End Select
         End Set
         Get
