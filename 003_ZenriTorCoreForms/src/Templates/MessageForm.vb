@@ -62,7 +62,7 @@ Public Class MessageForm
 
         InicializaControles()
         ' Expandido is read here, so set it before loading to reopen expanded.
-        If Expandido = False Then ctrMoreInformation_Click(ctrMoreInformation, EventArgs.Empty)
+        If Expandido = False AndAlso ctrInformation.Text.Length > 0 Then ctrMoreInformation_Click(ctrMoreInformation, EventArgs.Empty)
         Show()
         Refresh()
         BotónDefault.Focus()
@@ -103,7 +103,7 @@ Public Class MessageForm
         Dim Mensaje As String = ctrInformation.Text.Replace("<b>", "").Replace("</b>", "")
         Mensaje = Mensaje.Replace("<br></br>", vbCrLf)
         If Trace <> "" Then Mensaje += vbCrLf & vbCrLf & "Traza: " & Trace
-        Clipboard.SetText(Mensaje)
+        If Mensaje <> "" Then Clipboard.SetText(Mensaje)
 
     End Sub
 
