@@ -15,7 +15,7 @@ Module Module1
             MsgBox(respuesta.Estado)
             MsgBox(respuesta.EstatusCancelacion)
         ElseIf respuesta.EstatusCancelacion <> Nothing Then
-            MsgBox(respuesta.EsCancelable)
+            MsgBox(respuesta.EstatusCancelacion)
             MsgBox(respuesta.CodigoEstatus)
             MsgBox(respuesta.Estado)
         Else
