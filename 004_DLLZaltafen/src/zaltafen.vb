@@ -147,12 +147,23 @@ Public Class zaltafen
                         record.SatSeal = sr.stampResult.SatSeal
                         record.NoCertificadoSAT = sr.stampResult.NoCertificadoSAT
                         record.incidence = ""
+                        ' The incidence fields of the answer are still copied when present.
+                        Try
+                            record.IdIncidencia = sr.stampResult.Incidencias(0).IdIncidencia
+                            record.CodigoError = sr.stampResult.Incidencias(0).CodigoError
+                            record.WorkProcessId = sr.stampResult.Incidencias(0).WorkProcessId
+                            record.MensajeIncidencia = sr.stampResult.Incidencias(0).MensajeIncidencia
+                            record.RfcEmisor = sr.stampResult.Incidencias(0).RfcEmisor
+                            record.FechaRegistro = sr.stampResult.Incidencias(0).FechaRegistro
+                        Catch ex3 As Exception
+                        End Try
                     End Try
-                Catch ex As Exception
-                    ' Catches everything from loading the file through the SOAP call, network and
-                    ' service faults included, and reports all of them with this one structure
-                    ' message. The exception itself is not kept.
+                Catch ex As Xml.XmlException
+                    ' An empty or malformed file is reported with this structure message.
                     record.incidence = "El xml no cuenta con la estructura de un CFDI o se encuentra vacío"
+                Catch ex As Exception
+                    ' Network and service faults are reported with their own message.
+                    record.incidence = ex.Message
                 End Try
             Else
                 ' File.Exists returns False for a Nothing or empty path, for a directory and for a
@@ -233,7 +244,8 @@ Public Class zaltafen
                         End If
                     Catch ex2 As Exception
                         ' As in Stamp, this catch also runs when Incidencias is Nothing or empty,
-                        ' and it returns the stamp fields with incidence cleared.
+                        ' and it returns the stamp fields with incidence cleared and the
+                        ' incidence fields of the answer when present.
                         record.xml = sr.sign_stampResult.xml
                         record.UUID = sr.sign_stampResult.UUID
                         record.Fecha = sr.sign_stampResult.Fecha
@@ -241,9 +253,20 @@ Public Class zaltafen
                         record.SatSeal = sr.sign_stampResult.SatSeal
                         record.NoCertificadoSAT = sr.sign_stampResult.NoCertificadoSAT
                         record.incidence = ""
+                        Try
+                            record.IdIncidencia = sr.sign_stampResult.Incidencias(0).IdIncidencia
+                            record.CodigoError = sr.sign_stampResult.Incidencias(0).CodigoError
+                            record.WorkProcessId = sr.sign_stampResult.Incidencias(0).WorkProcessId
+                            record.MensajeIncidencia = sr.sign_stampResult.Incidencias(0).MensajeIncidencia
+                            record.RfcEmisor = sr.sign_stampResult.Incidencias(0).RfcEmisor
+                            record.FechaRegistro = sr.sign_stampResult.Incidencias(0).FechaRegistro
+                        Catch ex3 As Exception
+                        End Try
                     End Try
-                Catch ex As Exception
+                Catch ex As Xml.XmlException
                     record.incidence = "El xml no cuenta con la estructura de un CFDI o se encuentra vacío"
+                Catch ex As Exception
+                    record.incidence = ex.Message
                 End Try
             Else
                 record.incidence = "Verifique la ruta ingresada del xml, documento no existente"
@@ -600,6 +623,7 @@ Public Class zaltafen
                    )
         ' CONVERTIMOS LA LISTA DE UUIDS EN UN ARRAY PARA PASARSELO COMO PARAMETRO A LA FUNCION
         cUUID = UUIDss.ToArray
+        Return UUIDss
     End Function
     ''' <summary>
     ''' Funcion que se encarga de la cancelacion de los UUIDs contenidos dentro del archivo xml
@@ -667,9 +691,10 @@ Public Class zaltafen
                                 ' account password.
                                 KeyPEM(ArchivoKey, pathKey, passCSD, password)
                             Catch ex As Exception
-                                ' Same rule as for the certificate: the flow goes on, and a
-                                ' missing key PEM throws later into the outer catch.
+                                ' Unlike the certificate, the flow stops here, so no key PEM
+                                ' left from an earlier run is read or sent.
                                 record.incidence = "Error, verifique el archivo key y la contraseña de la misma"
+                                Return record
                             End Try
                             ' The read paths add a second separator after rutaDocumentos. Windows
                             ' treats the doubled backslash as one, so these open the files CertPEM
@@ -751,10 +776,8 @@ Public Class zaltafen
                                     x2.Serialize(file2, Resp)
                                     file2.Close()
 
-                                    ' Same rule as with Acuse: incidence ends up empty even after
-                                    ' a CodEstatus error, which survives only in
-                                    ' MensajeIncidencia.
-                                    record.incidence = ""
+                                    ' A CodEstatus error set above stays in incidence.
+                                    record.incidence = If(Resp.cancelResult.CodEstatus, "")
                                     Dim archivoLoad = XDocument.Load(rutaDocumentos & "SOAP_Request.xml").ToString()
                                     Dim archivoS As String = Replace(Replace(archivoLoad, username, ""), password, "")
                                     File.WriteAllText(rutaDocumentos & "SOAP_Request.xml", archivoS)
@@ -847,8 +870,7 @@ Public Class zaltafen
                 record.UUID = Resp.sign_cancelResult.Folios(0).UUID
                 record.EstatusCancelacion = Resp.sign_cancelResult.Folios(0).EstatusCancelacion
                 ' Here Acuse is also copied on the success branch. The check below copies it again
-                ' and clears incidence, which drops a CodEstatus error in the same way as in
-                ' Cancel.
+                ' and, when Acuse is non-empty, clears incidence.
                 record.Acuse = Resp.sign_cancelResult.Acuse
                 record.Fecha = Resp.sign_cancelResult.Fecha
                 record.RfcEmisor = Resp.sign_cancelResult.RfcEmisor
@@ -873,7 +895,7 @@ Public Class zaltafen
                     x2.Serialize(file2, Resp)
                     file2.Close()
 
-                    record.incidence = ""
+                    record.incidence = If(Resp.sign_cancelResult.CodEstatus, "")
                     Dim archivoLoad = XDocument.Load(rutaDocumentos & "SOAP_Request.xml").ToString()
                     Dim archivoS As String = Replace(Replace(archivoLoad, username, ""), password, "")
                     File.WriteAllText(rutaDocumentos & "SOAP_Request.xml", archivoS)
@@ -961,6 +983,7 @@ Public Class zaltafen
                                     KeyPEM(ArchivoKey, pathKey, passCSD, passphrase)
                                 Catch ex As Exception
                                     record.incidence = "Error, verifique el archivo key y la contraseña de la misma"
+                                    Return record
                                 End Try
                                 Dim certificados64 As String
                                 Dim key64 As String
@@ -1022,7 +1045,7 @@ Public Class zaltafen
                                         x2.Serialize(file2, Resp)
                                         file2.Close()
 
-                                        record.incidence = ""
+                                        record.incidence = If(Resp.cancelResult.CodEstatus, "")
                                         Dim archivoLoad = XDocument.Load(rutaDocumentos & "SOAP_Request.xml").ToString()
                                         Dim archivoS As String = Replace(Replace(archivoLoad, username, ""), password, "")
                                         File.WriteAllText(rutaDocumentos & "SOAP_Request.xml", archivoS)
@@ -1194,7 +1217,7 @@ Public Class zaltafen
                             Dim archivoLoad = XDocument.Load(rutaDocumentos & "SOAP_Request.xml").ToString()
                             Dim archivoS As String = Replace(Replace(archivoLoad, username, ""), password, "")
                             File.WriteAllText(rutaDocumentos & "SOAP_Request.xml", archivoS)
-                            record.incidence = Resp.get_sat_statusResult.[error].ToString
+                            If Resp.get_sat_statusResult IsNot Nothing Then record.incidence = Resp.get_sat_statusResult.[error]
                             record.incidence = ex.ToString
                         End Try
                     Else
@@ -1226,6 +1249,7 @@ Public Class zaltafen
         Dim pr As X509CertificateParser = New X509CertificateParser()
         'Objeto que almacena los datos del certificado
         Dim cer As Object = pr.ReadCertificate(sr)
+        sr.Close()
         'Instancia para extraer la llave pública del archivo
         Dim pk = cer.GetPublicKey
         'Mecanismo para almacenar datos 
@@ -1476,7 +1500,8 @@ Public Class zaltafen
                 ' VB treats Nothing and "" as equal here, so an empty path counts as not given.
                 ' Both files are read before passphrase is checked, so a missing file throws even
                 ' when no passphrase was passed. cer, key and passphrase are set together or not
-                ' at all, and when any of them is missing the account is added without them.
+                ' at all. With no cer the account is added without them; with a cer but no key or
+                ' no passphrase nothing is sent and incidence says what is missing.
                 If ArchivoCer <> Nothing Then
                     bCer = File.ReadAllBytes(ArchivoCer)
                     If ArchivoKey <> Nothing Then
@@ -1485,9 +1510,13 @@ Public Class zaltafen
                             ObjAdd.cer = bCer
                             ObjAdd.key = bKey
                             ObjAdd.passphrase = passphrase
+                        Else
+                            record.incidence = "Verificar la contraseña del archivo " + ArchivoKey
+                            Return record
                         End If
                     Else
                         record.incidence = "Verificar que el archivo" + ArchivoCer + "se acorrecto"
+                        Return record
                     End If
                 Else
                     record.incidence = "Verificar que el archivo" + ArchivoKey + "Sea correcto"
@@ -1506,8 +1535,8 @@ Public Class zaltafen
 
                 record.message = Resp.addResult.message
                 record.success = Resp.addResult.success
-                ' incidence is cleared after every answer, including the two path messages set
-                ' above, so the outcome is reported by success and message. The exchange is logged
+                ' incidence is cleared after every answer, including the path message set above
+                ' when no cer is given, so the outcome is reported by success and message. The exchange is logged
                 ' only when success is the exact text "False".
                 record.incidence = ""
 
@@ -1518,6 +1547,9 @@ Public Class zaltafen
                     Dim rutaDocumentos = "C:\Users\" & usuario & "\Documents\"
                     'Crear un objeto serializer 
                     Dim file1 As StreamWriter = New StreamWriter(rutaDocumentos & "SOAP_Request.xml")
+                    ' The key and its passphrase are left out of the logged copy.
+                    ObjAdd.key = Nothing
+                    ObjAdd.passphrase = Nothing
                     Dim x1 As New Xml.Serialization.XmlSerializer(ObjAdd.GetType)
                     'Serializar 
                     x1.Serialize(file1, ObjAdd)
@@ -1646,8 +1678,8 @@ Public Class zaltafen
                 Dim bKey As Byte()
 
                 ' As in Add, an empty path counts as not given, and the files are read before
-                ' passphrase is checked. When any of the three is missing, only the status change
-                ' is sent, with no message.
+                ' passphrase is checked. With no cer only the status change is sent; with a cer
+                ' but no key or no passphrase nothing is sent and incidence says what is missing.
                 If ArchivoCer <> Nothing Then
                     bCer = File.ReadAllBytes(ArchivoCer)
                     If ArchivoKey <> Nothing Then
@@ -1656,7 +1688,13 @@ Public Class zaltafen
                             ObjEdit.cer = bCer
                             ObjEdit.key = bKey
                             ObjEdit.passphrase = passphrase
+                        Else
+                            record.incidence = "Verificar la contraseña del archivo " + ArchivoKey
+                            Return record
                         End If
+                    Else
+                        record.incidence = "Verificar que el archivo" + ArchivoCer + "se acorrecto"
+                        Return record
                     End If
                 End If
                 'CREAMOS UNA INSTANCIA DEL RESPONSE DEL SOAP
@@ -1680,6 +1718,9 @@ Public Class zaltafen
                     Dim rutaDocumentos = "C:\Users\" & usuario & "\Documents\"
                     'Crear un objeto serializer 
                     Dim file1 As StreamWriter = New StreamWriter(rutaDocumentos & "SOAP_Request.xml")
+                    ' The key and its passphrase are left out of the logged copy.
+                    ObjEdit.key = Nothing
+                    ObjEdit.passphrase = Nothing
                     Dim x1 As New Xml.Serialization.XmlSerializer(ObjEdit.GetType)
                     'Serializar 
                     x1.Serialize(file1, ObjEdit)
@@ -1998,14 +2039,13 @@ Public Class zaltafen
                                     If path(position) <> "\" Then
                                         path = path + "\"
                                     End If
-                                    ' hh is the 12-hour clock, so 02:05:09 and 14:05:09 both give
-                                    ' "T02-05-09". The file name is path & taxpayer_id & this
-                                    ' stamp & ".xml".
-                                    Dim Fecha As String = Now.ToString("_yyyy-MM-ddThh-mm-ss")
+                                    ' HH is the 24-hour clock, so 02:05:09 gives "T02-05-09" and
+                                    ' 14:05:09 gives "T14-05-09". The file name is path &
+                                    ' taxpayer_id & this stamp & ".xml".
+                                    Dim Fecha As String = Now.ToString("_yyyy-MM-ddTHH-mm-ss")
                                     Dim pathC As String = path + s.taxpayer_id + Fecha + ".xml"
                                     ' The file is opened in append mode. A second run in the same
-                                    ' second, or twelve hours later with the same stamp, adds to
-                                    ' the existing file instead of replacing it.
+                                    ' second adds to the existing file instead of replacing it.
                                     Dim writer As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
                                     For i As Integer = 0 To lengthXML - 1
                                         ' The header is written only for the first entry: singular
@@ -2252,11 +2292,11 @@ Public Class zaltafen
                                             If path(position) <> "\" Then
                                                 path = path + "\"
                                             End If
-                                            ' Same 12-hour stamp as in Report_credit. A credit
+                                            ' The same 24-hour stamp as in Report_credit. A credit
                                             ' report and a UUID report for the same RFC in the
                                             ' same second get the same file name and are appended
                                             ' into one file.
-                                            Dim Fecha As String = Now.ToString("_yyyy-MM-ddThh-mm-ss")
+                                            Dim Fecha As String = Now.ToString("_yyyy-MM-ddTHH-mm-ss")
                                             Dim pathC As String = path + s.taxpayer_id + Fecha + ".xml"
                                             Dim writer As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(path + s.taxpayer_id + Fecha + ".xml", True)
                                             For i As Integer = 0 To lengthXML - 1

@@ -37,14 +37,14 @@ Public Class ZaltafenTests
         Assert.Equal("Cancelado", z.getSatStatus(Usuario, Clave, "EKU9003173C9", "XAXX010101000", uuid, "116.00").Estado)
     End Sub
 
-    ' An error answer (CodEstatus) lands in MensajeIncidencia; incidence is cleared afterwards.
+    ' An error answer (CodEstatus) lands in MensajeIncidencia and in incidence.
     <Fact>
     Public Sub UnErrorDelPacQuedaEnMensajeIncidencia()
         Dim z As New DLLZaltafen.zaltafen
         z.AgregarUUID(Guid.NewGuid().ToString(), "02")
         Dim r = z.Cancel(Usuario, Clave, "AAA010101AAA", Archivo("csd.cer"), Archivo("csd.key"), "YOUR_KEY_PASSWORD", False)
         Assert.Equal("El certificado no corresponde al RFC AAA010101AAA", r.MensajeIncidencia)
-        Assert.Equal("", r.incidence)
+        Assert.Equal("El certificado no corresponde al RFC AAA010101AAA", r.incidence)
         Assert.Null(r.EstatusUUID)
     End Sub
 
