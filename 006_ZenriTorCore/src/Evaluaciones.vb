@@ -175,15 +175,15 @@ Namespace Funciones
 
             Dim Largo As Integer = Texto.Length
 
-            Dim Parte1 As Integer = 0
-            Dim Parte2 As Integer = 0
-            Dim Parte3 As Integer = 1
+            Dim Parte1 As Double = 0
+            Dim Parte2 As Double = 0
+            Dim Parte3 As Double = 1
             Dim bEncontrePunto As Boolean = False
             Dim bHayNúmero As Boolean = False
 
 
             ' The loop reads the text into pieces; any character that isn't a level mark, letter,
-            ' digit or point becomes an operator piece.
+            ' digit, point or white space becomes an operator piece.
             For Iterador As Integer = 0 To Largo - 1 Step 1
                 Dim cActual As Char = Texto.Chars(Iterador)
 
@@ -207,7 +207,7 @@ Namespace Funciones
                         Dim cSiguiente As Char = Texto.Chars(Iterador + 1)
 
                         If cSiguiente >= a.l.fx AndAlso cSiguiente <= a.l.fy Then
-                            Dim Tercera As Char = Texto.Chars(Iterador + 2)
+                            Dim Tercera As Char = If(Iterador + 2 < Largo, Texto.Chars(Iterador + 2), ChrW(0))
                             Dim v As Integer = 1
 
                             ' Compares the three letters against each three-character slot of
@@ -223,6 +223,11 @@ Namespace Funciones
 
                                 v += 1
                             Next
+
+                            If v > TamañoDerecho \ 3 + 1 Then
+                                OReturn.EvaluaciónCorrecta = False
+                                Return OReturn
+                            End If
 
                             Dim p1 As New Pieza(v, Nivel, a.l.fz)
                             arList.Add(p1)
@@ -266,8 +271,7 @@ Namespace Funciones
 
                             '' Si ya he encontrado el punto, estoy construyendo la parte fraccional.
                             Parte2 = Parte2 * 10 + Asc(cActual) - Cero
-                            ' Parte3 is an Integer multiplied by 10 for each fractional digit, so
-                            ' ten fractional digits overflow it.
+                            ' Parte3 is multiplied by 10 for each fractional digit.
                             Parte3 = Parte3 * 10
                         End If
                     End If
@@ -287,11 +291,13 @@ Namespace Funciones
                     '' Esta validación siguiente es solo por seguridad, porque
                     '' no puedo llegar aquí sin tener una pila de operadores
                     '' y piezas previamente.
-                    If arList.Count = 0 Then arList.Add(New Pieza(0, Nivel))
+                    If Not Char.IsWhiteSpace(cActual) Then
+                        If arList.Count = 0 Then arList.Add(New Pieza(0.0, Nivel))
 
-                    '' Lo mío ahora es cargar el operador
-                    Dim p1 As New Pieza(cActual, Nivel)
-                    arList.Add(p1)
+                        '' Lo mío ahora es cargar el operador
+                        Dim p1 As New Pieza(cActual, Nivel)
+                        arList.Add(p1)
+                    End If
 
                     ' Resets the number buffers so the next digits start a new number.
                     Parte1 = 0 : Parte2 = 0 : Parte3 = 1 : bEncontrePunto = False : bHayNúmero = False
@@ -409,9 +415,12 @@ Namespace Funciones
                                     Return OReturn
                                 End If
                             Case 13
-                                ' For a negative argument this power gives NaN, and
-                                ' EvaluaciónCorrecta stays True.
-                                arList.Item(Indice1).setAcumula(arList.Item(Indice1 + 1).getAcumula ^ (1 / 3))
+                                ' A negative argument takes the root of its magnitude, negated.
+                                If arList.Item(Indice1 + 1).getAcumula < 0 Then
+                                    arList.Item(Indice1).setAcumula(-((-arList.Item(Indice1 + 1).getAcumula) ^ (1 / 3)))
+                                Else
+                                    arList.Item(Indice1).setAcumula(arList.Item(Indice1 + 1).getAcumula ^ (1 / 3))
+                                End If
                         End Select
 
                         arList.Item(Indice1 + 1).setEvaluado(True)
