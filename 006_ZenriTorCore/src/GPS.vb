@@ -22,18 +22,19 @@ Public Class Gps
            .Longitud = 0.0
         }
         Try
-            Dim watcher As New Device.Location.GeoCoordinateWatcher
-            watcher.TryStart(False, TimeSpan.FromMilliseconds(2000))
-            ' Always waits two more seconds after TryStart, so each call takes at least two
-            ' seconds.
-            Threading.Thread.Sleep(2000)
-            Dim Posición As Device.Location.GeoCoordinate
-            Posición = watcher.Position.Location
-            ' An unknown location leaves the zeros in place.
-            If Not Posición.IsUnknown Then
-                Coordenadas.Latitud = Posición.Latitude
-                Coordenadas.Longitud = Posición.Longitude
-            End If
+            Using watcher As New Device.Location.GeoCoordinateWatcher
+                watcher.TryStart(False, TimeSpan.FromMilliseconds(2000))
+                ' Always waits two more seconds after TryStart, so each call takes at least two
+                ' seconds.
+                Threading.Thread.Sleep(2000)
+                Dim Posición As Device.Location.GeoCoordinate
+                Posición = watcher.Position.Location
+                ' An unknown location leaves the zeros in place.
+                If Not Posición.IsUnknown Then
+                    Coordenadas.Latitud = Posición.Latitude
+                    Coordenadas.Longitud = Posición.Longitude
+                End If
+            End Using
         Catch ex As Exception
         End Try
         Return Coordenadas

@@ -21,6 +21,7 @@ Namespace Global.System.Device.Location
     End Class
 
     Public Class GeoCoordinateWatcher
+        Implements IDisposable
 
         Public ReadOnly Property Position As New GeoPosition(Of GeoCoordinate)(GeoCoordinate.Unknown)
 
@@ -32,6 +33,12 @@ Namespace Global.System.Device.Location
             If timeout < TimeSpan.Zero Then Throw New ArgumentOutOfRangeException(NameOf(timeout))
             Return False
         End Function
+
+        ''' <summary>
+        ''' Releases the watcher; with no location device there is nothing to release.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
     End Class
 
 End Namespace
