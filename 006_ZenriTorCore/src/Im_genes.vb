@@ -42,7 +42,7 @@ Public Class Imágenes
     End Function
     ''' <summary>
     ''' A Nothing image returns Nothing. Without a format, the image is saved in its original
-    ''' RawFormat.
+    ''' RawFormat, or as PNG when it was built in memory.
     ''' </summary>
     Public Shared Function ToBytes(Imagen As Image, Optional Formato As ImageFormat = Nothing) As Byte()
         If Imagen IsNot Nothing Then
@@ -51,7 +51,9 @@ Public Class Imágenes
                 If Formato IsNot Nothing Then
                     Imagen.Save(ms, Formato)
                 Else
-                    Imagen.Save(ms, Imagen.RawFormat)
+                    Dim Raw As ImageFormat = Imagen.RawFormat
+                    If Raw.Guid = ImageFormat.MemoryBmp.Guid Then Raw = ImageFormat.Png
+                    Imagen.Save(ms, Raw)
                 End If
 
                 Return ms.ToArray
@@ -65,9 +67,9 @@ Public Class Imágenes
         If Bytes Is Nothing Then
             Return Nothing
         Else
-            Using ms As New MemoryStream(Bytes)
-                Return Image.FromStream(ms)
-            End Using
+            ' The stream stays open for the lifetime of the image.
+            Dim ms As New MemoryStream(Bytes)
+            Return Image.FromStream(ms)
         End If
     End Function
     Public Shared Function ToBase64(Imagen As Image, Optional Formato As ImageFormat = Nothing) As String
@@ -198,26 +200,27 @@ Public Class Imágenes
     Public Shared Function ChangeOpacidad(Imagen As Image, Opacidad As Single) As Bitmap
 
         Dim BitmapOpacidad = New Bitmap(Imagen.Width, Imagen.Height)
-        Dim g As Graphics = Graphics.FromImage(BitmapOpacidad)
-        Dim cm As ColorMatrix = New ColorMatrix()
+        Using g As Graphics = Graphics.FromImage(BitmapOpacidad)
+            Dim cm As ColorMatrix = New ColorMatrix()
 
-        ' Matrix33 multiplies the alpha channel. 0.5 halves every pixel's alpha, and 1 leaves it
-        ' unchanged.
-        cm.Matrix33 = Opacidad
+            ' Matrix33 multiplies the alpha channel. 0.5 halves every pixel's alpha, and 1 leaves it
+            ' unchanged.
+            cm.Matrix33 = Opacidad
 
-        Dim ia As New ImageAttributes()
+            Using ia As New ImageAttributes()
 
-        ia.SetColorMatrix(cm, ColorMatrixFlag.[Default], ColorAdjustType.Bitmap)
-        g.DrawImage(Imagen,
-            New Rectangle(0, 0, BitmapOpacidad.Width, BitmapOpacidad.Height),
-            0,
-            0,
-            Imagen.Width,
-            Imagen.Height,
-            GraphicsUnit.Pixel,
-            ia)
+                ia.SetColorMatrix(cm, ColorMatrixFlag.[Default], ColorAdjustType.Bitmap)
+                g.DrawImage(Imagen,
+                    New Rectangle(0, 0, BitmapOpacidad.Width, BitmapOpacidad.Height),
+                    0,
+                    0,
+                    Imagen.Width,
+                    Imagen.Height,
+                    GraphicsUnit.Pixel,
+                    ia)
 
-        g.Dispose()
+            End Using
+        End Using
 
         Return BitmapOpacidad
 
