@@ -223,6 +223,11 @@ Partial Public Class ImpresiónDirecta : Implements IDisposable
 
         GráficosImagen.DrawImage(Lienzo, New Point(0, 0))
 
+        GráficosImagen.Dispose()
+        GráficosLienzo.Dispose()
+        Me.mGráficos = Nothing
+        Me.mFuente.Dispose()
+        Me.mFuente = Nothing
         Lienzo.Dispose()
 
         Return Imagen
@@ -244,10 +249,11 @@ Partial Public Class ImpresiónDirecta : Implements IDisposable
     End Sub
 
     ''' <summary>
-    ''' Draws every row at the current vertical offset. Returns the widest measured line and the
+    ''' Draws every row starting at the top margin. Returns the widest measured line and the
     ''' final Y position, in the units of the current graphics.
     ''' </summary>
     Private Function DibujarRenglones() As Point
+        Me.mDesplazamientoY = 0
 
         Dim AnchoMáximo As Integer = 0
 
@@ -287,12 +293,12 @@ Partial Public Class ImpresiónDirecta : Implements IDisposable
                             Operador = OPERADOR_IGUAL()
                         End If
 
-                        ' Condición is rewritten in place on the field. The operator found first,
+                        ' Condición is rewritten into a local copy. The operator found first,
                         ' in the order checked above, is used. The split below then needs a '|'
                         ' separator between the two sides.
-                        Dato.Condición = Dato.Condición.Replace(Operador, CARACTER_REEMPLAZO_CONDICION())
-                        Dim ExpresiónIzquierda As String = Dato.Condición.Split("|"c)(0)
-                        Dim ExpresiónDerecha As String = Dato.Condición.Split("|"c)(1)
+                        Dim CondiciónSeparada As String = Dato.Condición.Replace(Operador, CARACTER_REEMPLAZO_CONDICION())
+                        Dim ExpresiónIzquierda As String = CondiciónSeparada.Split("|"c)(0)
+                        Dim ExpresiónDerecha As String = CondiciónSeparada.Split("|"c)(1)
                         ' Both sides go through Evaluaciones.Evaluar and are compared with
                         ' late-bound operators, so the comparison follows the types of the
                         ' evaluated results.
@@ -368,6 +374,7 @@ Partial Public Class ImpresiónDirecta : Implements IDisposable
                     If ModifNegrita Then fs = fs Or FontStyle.Bold
                     If ModifItálica Then fs = fs Or FontStyle.Italic
 
+                    If Me.mFuente IsNot Nothing Then Me.mFuente.Dispose()
                     Me.mFuente = New Font(Me.FontName, Me.FontSize, fs)
 
                     PuedeImprimir = False
@@ -409,7 +416,7 @@ Partial Public Class ImpresiónDirecta : Implements IDisposable
             End If
 
             If Me.mPaginar Then
-                If Me.PosiciónY * Me.mFuente.GetHeight(Me.mGráficos) > (Me.mArgumentosPágina.MarginBounds.Bottom - 150) Then
+                If Me.PosiciónY() * 100 / 25.4 > (Me.mArgumentosPágina.MarginBounds.Bottom - 150) Then
                     ' Rows already drawn are removed from Renglones so the next PrintPage event
                     ' continues at the following row. Printing with paging therefore consumes the
                     ' list.
