@@ -14,12 +14,14 @@ Namespace Funciones
             Dim propiedades As System.Reflection.PropertyInfo() = ObjetoOrigen.GetType().GetProperties()
 
             ' Each PropertyInfo comes from the source type, so ObjetoDestino must be that type or
-            ' derive from the property's declaring type, or SetValue throws. A read-only or
-            ' indexed property also throws. Nothing is caught, so an exception stops the copy and
+            ' derive from the property's declaring type, or SetValue throws. Read-only and
+            ' indexed properties are skipped. Nothing is caught, so an exception stops the copy and
             ' leaves the destination partly updated.
             For Each propiedad As System.Reflection.PropertyInfo In propiedades
 
-                propiedad.SetValue(ObjetoDestino, propiedad.GetValue(ObjetoOrigen, Nothing), Nothing)
+                If propiedad.CanWrite AndAlso propiedad.GetIndexParameters().Length = 0 Then
+                    propiedad.SetValue(ObjetoDestino, propiedad.GetValue(ObjetoOrigen, Nothing), Nothing)
+                End If
 
             Next
         End Sub
@@ -40,10 +42,18 @@ Namespace Funciones
             'Obtener las propiedades del objeto Propiedades.
             For Each propiedad As System.Reflection.PropertyInfo In ObjetoOrigen.GetType().GetProperties()
 
-                ' The late-bound <> compares numbers, strings and dates by value, and property
-                ' types it does not support make it throw. Only public properties are compared,
-                ' not fields.
-                If propiedad.GetValue(ObjetoOrigen, Nothing) <> propiedad.GetValue(ObjetoDestino, Nothing) Then
+                ' The late-bound <> compares numbers, strings and dates by value; property types it
+                ' does not support are compared with Object.Equals. Only public properties are
+                ' compared, not fields.
+                Dim valorOrigen As Object = propiedad.GetValue(ObjetoOrigen, Nothing)
+                Dim valorDestino As Object = propiedad.GetValue(ObjetoDestino, Nothing)
+                Dim distintos As Boolean
+                Try
+                    distintos = valorOrigen <> valorDestino
+                Catch ex As InvalidCastException
+                    distintos = Not Object.Equals(valorOrigen, valorDestino)
+                End Try
+                If distintos Then
                     Return False
                 End If
             Next
