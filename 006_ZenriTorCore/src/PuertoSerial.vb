@@ -165,7 +165,7 @@ Public Class PuertoSerial
     Public Sub EnviarDatos(ByVal Datos As String)
         Try
             If m_objSP.IsOpen = False Then
-                m_objSP.Open()
+                If Not AbrirPuerto() Then Return
             End If
 
             ' Enviamos los datos al puesto serie, caracter a caracter
@@ -198,10 +198,10 @@ Public Class PuertoSerial
         Dim sMensaje As String = m_objSP.ReadExisting().Trim()
 
         ' si hay algo que eliminar al principio de la cadena, lo eliminamos
-        sMensaje = sMensaje.Substring(CaracteresInicialesSinUso)
+        sMensaje = sMensaje.Substring(Math.Min(CaracteresInicialesSinUso, sMensaje.Length))
 
         ' si hay algo que eliminar al final de la cadena, lo eliminamos
-        sMensaje = sMensaje.Substring(0, sMensaje.Length - CaracteresFinalesSinUso).Trim
+        sMensaje = sMensaje.Substring(0, Math.Max(0, sMensaje.Length - CaracteresFinalesSinUso)).Trim
 
         ' Lanzamos el evento
         RaiseEvent DatosRecibidos(Me, sMensaje)
@@ -214,7 +214,7 @@ Public Class PuertoSerial
     ''' <returns>Devuelve un array de bytes</returns>
     ''' <remarks></remarks>
     Private Function SerialPortHexStringToByteArray(ByVal input As String) As Byte()
-        If (input.Length Mod 2) = 0 Then
+        If (input.Replace(" ", String.Empty).Length Mod 2) = 0 Then
             Dim newString As String = String.Empty
             newString = input
             newString = input.Replace(" ", String.Empty)
