@@ -32,10 +32,11 @@ Public Class Registro
                 Try
                     FileOpen(intFileNumber, Archivo, OpenMode.Append)
                     Print(intFileNumber, Mensaje & vbCrLf)
-                    FileClose(intFileNumber)
                 Catch Err As Exception
                     Resultado = ""
                     Throw Err
+                Finally
+                    FileClose(intFileNumber)
                 End Try
 
                 Return Resultado
