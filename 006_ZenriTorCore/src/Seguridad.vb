@@ -153,7 +153,7 @@ Public Class Seguridad
         Dim cadenaCifrada As String = String.Empty
 
         ' Válidar cadenas
-        If Len(CadenaDeSeguridad) > 0 Then
+        If Len(CadenaDeSeguridad) > 0 AndAlso Len(Texto) > 0 Then
             CadenaDeSeguridad = CadenaDeSeguridad.ToUpper()
 
             Dim cadena As String = "@,O.L#AÑB!*CDZ?EF+McñG^HHK=IJQ{WX&UYN(V]PR/ST_$éóáådef%ghijk0123456789)uvíwxlqýz@[øßæáñç"
@@ -174,6 +174,7 @@ Public Class Seguridad
                 Else
                     ' Redefine el indice
                     indice = indice \ CadenaDeSeguridad.Length
+                    If Texto.Length = 1 AndAlso CadenaDeSeguridad.Length = 1 Then indice = indice \ 2
                 End If
 
             Loop While indice > cadena.Length \ 2
@@ -191,7 +192,7 @@ Public Class Seguridad
                 Else
 
                     indiceP += indice + iCadDesp
-                    cadenaCifrada += cadena.Substring(indiceP, 1)
+                    cadenaCifrada += cadena.Substring(indiceP Mod cadena.Length, 1)
                 End If
             Next
         Else
@@ -213,7 +214,7 @@ Public Class Seguridad
         Dim cadenaDescifrada As String = String.Empty
 
         ' Válidar cadena
-        If Len(CadenaDeSeguridad) > 0 Then
+        If Len(CadenaDeSeguridad) > 0 AndAlso Len(Texto) > 0 Then
             CadenaDeSeguridad = CadenaDeSeguridad.ToUpper()
 
             Dim cadena As String = "@,O.L#AÑB!*CDZ?EF+McñG^HHK=IJQ{WX&UYN(V]PR/ST_$éóáådef%ghijk0123456789)uvíwxlqýz@[øßæáñç"
@@ -235,6 +236,7 @@ Public Class Seguridad
                 Else
                     ' Redefine el indice
                     indice = indice \ CadenaDeSeguridad.Length
+                    If Texto.Length = 1 AndAlso CadenaDeSeguridad.Length = 1 Then indice = indice \ 2
                 End If
 
             Loop While indice > cadena.Length \ 2
@@ -252,7 +254,7 @@ Public Class Seguridad
                 Else
 
                     indiceP -= (indice + iCadDesp)
-                    cadenaDescifrada += cadena.Substring(indiceP, 1)
+                    cadenaDescifrada += cadena.Substring(((indiceP Mod cadena.Length) + cadena.Length) Mod cadena.Length, 1)
                 End If
 
             Next
