@@ -35,6 +35,7 @@ Public Class Sockets
         End Structure
 
         Private TerminalRemota As IPEndPoint
+        Private TerminalLeida As New AutoResetEvent(False)
 
         ''' <summary>
         ''' Evento lanzado cuando llega un mensaje al servidor
@@ -132,15 +133,20 @@ Public Class Sockets
         Private Sub MonitorearConexiones()
             Dim ConectandoCliente As New Cliente
             While True
+                Dim Aceptado As Net.Sockets.Socket = Nothing
                 Try
-                    ConectandoCliente.Socket = Me.myServer.AcceptSocket
+                    Aceptado = Me.myServer.AcceptSocket
+                    ConectandoCliente.Socket = Aceptado
                     TerminalRemota = ConectandoCliente.Socket.RemoteEndPoint
                     ConectandoCliente.Hilo = New Thread(AddressOf clientes)
                     Me._ClientesConectados.Add(TerminalRemota, ConectandoCliente)
+                    Aceptado = Nothing
                     ConectandoCliente.Hilo.Start()
+                    TerminalLeida.WaitOne()
                     RaiseEvent ClientesChanged(Me._ClientesConectados)
                 Catch ex As Exception
-
+                    If Aceptado IsNot Nothing Then Aceptado.Close()
+                    If Not Me.Estatus() Then Exit While
                 End Try
             End While
         End Sub
@@ -154,6 +160,7 @@ Public Class Sockets
             Dim Cliente As New Cliente
             Dim buffer() As Byte
             Dim CTRemota As IPEndPoint = TerminalRemota
+            TerminalLeida.Set()
             Cliente = Me.ClientesConectados(CTRemota)
 
             While True
@@ -184,6 +191,8 @@ Public Class Sockets
                     Catch ex As Exception
                         Exit While
                     End Try
+                Else
+                    Exit While
                 End If
             End While
             ' Salimos del While porque el socket esta cerrado
@@ -239,12 +248,17 @@ Public Class Sockets
         ''' <param name="IDTerminal">Identificador de terminal</param>
         ''' <remarks></remarks>
         Public Sub CerrarCliente(IDTerminal As IPEndPoint)
-            Dim clienteActual As Cliente = CType(Me.ClientesConectados(IDTerminal), Cliente)
+            Dim clienteActual As Cliente
+            SyncLock Me.ClientesConectados.SyncRoot
+                If Not Me.ClientesConectados.ContainsKey(IDTerminal) Then Exit Sub
+                clienteActual = CType(Me.ClientesConectados(IDTerminal), Cliente)
+                Me.ClientesConectados.Remove(IDTerminal)
+            End SyncLock
+            clienteActual.Socket.Close()
+            RaiseEvent ClientesChanged(Me._ClientesConectados)
             Try
                 clienteActual.Hilo.Abort()
             Catch exp As Exception
-                Me.ClientesConectados.Remove(IDTerminal)
-                RaiseEvent ClientesChanged(Me._ClientesConectados)
             End Try
         End Sub
 
@@ -254,8 +268,13 @@ Public Class Sockets
         ''' <remarks></remarks>
         Public Sub CerrarTodos()
             Dim clienteActual As Cliente
+            Dim Copia As ArrayList
 
-            For Each obj As Object In Me.ClientesConectados.Values
+            SyncLock Me.ClientesConectados.SyncRoot
+                Copia = New ArrayList(Me.ClientesConectados.Values)
+                Me.ClientesConectados.Clear()
+            End SyncLock
+            For Each obj As Object In Copia
                 clienteActual = CType(obj, Cliente)
                 clienteActual.Socket.Close()
                 clienteActual.Hilo.Abort()
