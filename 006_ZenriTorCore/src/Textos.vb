@@ -50,7 +50,7 @@ Namespace Funciones
                             ' The +1 counts the joining space. Example: with Longitud 10, "hola"
                             ' (4) and "mundo" (5) give 4 + 5 + 1 = 10, which still fits as "hola
                             ' mundo".
-                            If Valor2.Length + Valor.Length + 1 <= Longitud Then
+                            If Valor2.Length = 0 OrElse Valor2.Length + Valor.Length + 1 <= Longitud Then
                                 If Valor2.Length = 0 Then
                                     Valor2 = Valor
                                 Else
@@ -82,7 +82,7 @@ Namespace Funciones
         Public Shared Function QuitarAcentos(Texto As String) As String
             ' Only these listed lowercase characters are replaced. Uppercase and any other
             ' accented letters pass through unchanged.
-            Return Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Texto, "á", "a"), "è", "e"), "ì", "i"), "ò", "o"), "ù", "u"), "ä", "a"), "ë", "e"), "ï", "i"), "ö", "o"), "ü", "u")
+            Return Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Replace(Texto, "á", "a"), "è", "e"), "ì", "i"), "ò", "o"), "ù", "u"), "ä", "a"), "ë", "e"), "ï", "i"), "ö", "o"), "ü", "u"), "é", "e"), "í", "i"), "ó", "o"), "ú", "u")
         End Function
         Public Shared Function QuitarHTMLTags(Texto As String) As String
             ' The lazy .*? stops at the first '>', so each tag is removed on its own and the text
