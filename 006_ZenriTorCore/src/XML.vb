@@ -29,16 +29,19 @@ Namespace Funciones
         ''' </summary>
         Public Sub Grabar(ArchivoXML As String)
             Dim Stream As New System.Xml.XmlTextWriter(ArchivoXML, System.Text.Encoding.UTF8)
-            With Stream
-                .WriteStartDocument()
-                .Formatting = System.Xml.Formatting.Indented
-                .Indentation = 2
-                For Each Nodo As Nodo In Nodos
-                    Grabar(Nodo, Stream)
-                Next
-                .WriteEndDocument()
-                .Close()
-            End With
+            Try
+                With Stream
+                    .WriteStartDocument()
+                    .Formatting = System.Xml.Formatting.Indented
+                    .Indentation = 2
+                    For Each Nodo As Nodo In Nodos
+                        Grabar(Nodo, Stream)
+                    Next
+                    .WriteEndDocument()
+                End With
+            Finally
+                Stream.Close()
+            End Try
         End Sub
         ''' <summary>
         ''' Attributes must be written before text and children, because XmlWriter accepts
@@ -95,7 +98,7 @@ Namespace Funciones
                 Contenido = Contenido.Remove(0, Lenght)
             End If
             If Not Contenido.StartsWith("<?xml") Then
-                Contenido = "<?xml" & Contenido
+                Contenido = "<?xml version=""1.0"" encoding=""utf-8""?>" & Contenido
             End If
             Dim XMLArchivo As New System.Xml.XmlDocument
             XMLArchivo.LoadXml(Contenido)
