@@ -27,9 +27,15 @@ Partial Public Class RestauranteServidor
             Dim Serializador = New JavaScriptSerializer()
             Dim Serializado As JsonClass
 
-            Serializado = Serializador.Deserialize(Of JsonClass)(JSon)
+            Try
+                Serializado = Serializador.Deserialize(Of JsonClass)(JSon)
+            Catch ex As Exception
+                ReturnClass.Estatus = False
+                ReturnClass.ErrorMessage = ex.Message
+                Return ReturnClass.Serializar
+            End Try
 
-            If Serializado.Cabecera Is Nothing OrElse Serializado.Instrucciones Is Nothing Then
+            If Serializado Is Nothing OrElse Serializado.Cabecera Is Nothing OrElse Serializado.Instrucciones Is Nothing Then
                 ReturnClass.Estatus = False
                 ReturnClass.ErrorMessage = "No se puede enviar petición sin cabecera e instrucciones"
                 Return ReturnClass.Serializar
@@ -207,7 +213,7 @@ Partial Public Class RestauranteServidor
                             End If
                     End Select
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 Return IsValid
@@ -286,6 +292,10 @@ Partial Public Class RestauranteServidor
             Dim Mesero As String = ""
 
             Dim TipoVenta As Integer
+            If Configuración Is Nothing Then
+                Configuración = New Database.Módulos.Restaurantes.Configuración.Parámetros.Registro
+                Configuración.FillRecord()
+            End If
             TipoVenta = Configuración.TipoVentaServidor
             Dim ClientePrincipal As String = Comunes.General.ClientePrincipal
             Dim Mesa As String = Core.Funciones.Registro.Windows.Leer(Core.Aplicación.RegistroWindows.Path & EstructuraGlobal.DirectorioRegEdit, Restaurantes.VariablesLocales.Root.TableSelected, "")
