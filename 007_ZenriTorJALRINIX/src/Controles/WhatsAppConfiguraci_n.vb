@@ -23,6 +23,8 @@ Public Class WhatsAppConfiguración
     ''' </summary>
     Private _EstatusVisualizar As EstatusWhatsAppEnum
 
+    Private _TextoActualizar As String
+
 #End Region
 
 #Region "Propiedades"
@@ -91,7 +93,7 @@ Public Class WhatsAppConfiguración
         Dim _JObject As JObject
         '
         If Me.ctrTabControl.SelectedTab Is Me.ctrTabItemProgresoMensajes Then
-            Me.ctrActualizar.Text = My.Resources.Titulos.Salir
+            Me.ctrActualizar.Text = Me._TextoActualizar
             '
             Me.ctrTabControl.SelectedTab = Me.ctrTabItemProgresoConectado
             Me.ctrTabControl.RecalcLayout()
@@ -327,15 +329,20 @@ Public Class WhatsAppConfiguración
 
     ''' <summary>
     ''' Reply keys are upper-case Spanish: "NO ENVIADO" has a space and "INVALIDO" has no accent. A
-    ''' missing key keeps the label's previous text. That is 0 after a full refresh, but after a
-    ''' clear or resend it can be an old count. Each "show" button is visible only when its count
-    ''' parses above 0; a non-numeric label throws.
+    ''' key missing from a reply that has "messages" shows 0. Each "show" button is visible only
+    ''' when its count parses above 0; a non-numeric label throws.
     ''' </summary>
     Private Sub ActualizarEstadísticas()
         Dim _JObject As JObject
         _JObject = CType(JsonConvert.DeserializeObject(CStr(UltraMSG.GetEstadística(Me.Instancia, Me.Token))), JObject)
         '
         If Not _JObject.Item("messages") Is Nothing Then
+            Me.ctrTotalEnviados.Text = 0
+            Me.ctrTotalEnCola.Text = 0
+            Me.ctrTotalNoEnviados.Text = 0
+            Me.ctrTotalInválidos.Text = 0
+            Me.ctrTotalCaducados.Text = 0
+            '
             If Not _JObject.Item("messages").Item("ENVIADO") Is Nothing Then
                 Me.ctrTotalEnviados.Text = _JObject.Item("messages").Item("ENVIADO").ToString
             End If
@@ -394,6 +401,7 @@ Public Class WhatsAppConfiguración
         If Not _JObject.Item("total") Is Nothing Then
             ' The refresh button now reads "back". Its handler sees the message tab and returns to
             ' the connected view.
+            Me._TextoActualizar = Me.ctrActualizar.Text
             Me.ctrActualizar.Text = My.Resources.Titulos.Atrás
             '
             Me.ctrPaginationControl.TotalRegistros = CInt(_JObject.Item("total"))
