@@ -66,6 +66,7 @@ Public Class Colección
         Finally
             If xDataReader IsNot Nothing Then xDataReader.Close()
             If xCommand IsNot Nothing Then xCommand.Dispose()
+            If xConnection IsNot Nothing Then xConnection.Dispose()
         End Try
 
         RaiseEvent EstatusChanged("")
@@ -111,6 +112,7 @@ Public Class Colección
         Finally
             If xDataReader IsNot Nothing Then xDataReader.Close()
             If xCommand IsNot Nothing Then xCommand.Dispose()
+            If xConnection IsNot Nothing Then xConnection.Dispose()
         End Try
 
         RaiseEvent EstatusChanged("")
