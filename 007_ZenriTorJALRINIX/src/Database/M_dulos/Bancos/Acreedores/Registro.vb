@@ -72,6 +72,18 @@ Namespace Database.Módulos.Bancos.Acreedores
         End Sub
 
         ''' <summary>
+        ''' Devuelve los datos del Acreedor a sus valores iniciales
+        ''' </summary>
+        Private Sub Limpiar()
+            Código = Constantes.Vacío
+            Rubro = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Registro()
+            Nombre = Constantes.Vacío
+            Domicilio = New Domicilio()
+            Teléfono1 = Constantes.Vacío
+            Teléfono2 = Constantes.Vacío
+        End Sub
+
+        ''' <summary>
         ''' Devuelve el siguiente código disponible para un Acreedor
         ''' </summary>
         ''' <returns>Texto en mayúsculas con el siguiente código</returns>
@@ -283,9 +295,11 @@ Namespace Database.Módulos.Bancos.Acreedores
                 ' With CommandBehavior.CloseConnection, closing the reader in Finally also closes
                 ' the connection.
                 MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
-                ' Each row overwrites the same properties and resets RegistroOriginal. After the
-                ' loop, the object holds the last row read, and the return value counts every row.
+                ' Each row after the first starts from initial values, then overwrites the same
+                ' properties and resets RegistroOriginal. After the loop, the object holds the last
+                ' row read, and the return value counts every row.
                 While (MySqlDataReader.Read)
+                    If NúmeroRegistros > 0 Then Limpiar()
                     FillRecordFromDataReader(MySqlDataReader)
                     InicializaRegistro()
                     NúmeroRegistros += 1
@@ -299,6 +313,7 @@ Namespace Database.Módulos.Bancos.Acreedores
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Constantes.Vacío)
             Return NúmeroRegistros
