@@ -64,6 +64,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
             Finally
                 If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Constantes.MsgFinalizaSinError)
@@ -142,7 +143,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
 
                             Dim FilasAfectadas As Integer = MySqlComando.ExecuteNonQuery()
 
-                            UpdateRecords = FilasAfectadas
+                            UpdateRecords += FilasAfectadas
 
                             If FilasAfectadas = 0 Then
                                 '..Es posible que el registro en la tabla folios no exista, en esta situación hay que crearlo.
