@@ -166,6 +166,7 @@ Namespace Database.Módulos.Bancos.Configuración.Movimientos
             Finally
                 If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Constantes.MsgFinalizaSinError)
