@@ -140,6 +140,7 @@ Namespace Database.Módulos.Bancos.Configuración.Parámetros
             Finally
                 If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Constantes.MsgFinalizaSinError)
@@ -163,7 +164,7 @@ Namespace Database.Módulos.Bancos.Configuración.Parámetros
 
             UpdateRecord = 0
 
-            Dim SentenciaSQL As String = GetSentenciaUpdate()
+            Dim SentenciaSQL As String = Constantes.VACIO
             Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(EstructuraGlobal.MySqlConexión.ToString)
             Dim MySqlTransacción As MySql.Data.MySqlClient.MySqlTransaction = Nothing
             Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(SentenciaSQL, MySqlConexión, MySqlTransacción)
