@@ -55,6 +55,7 @@ Namespace Database.Módulos.Bancos.Cuentas
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Estatus.Vacío)
       Return R
@@ -85,6 +86,7 @@ Namespace Database.Módulos.Bancos.Cuentas
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Estatus.Vacío)
       Return R
