@@ -307,6 +307,7 @@ Public Class Registro
         Finally
             If Not MySqlRegistros Is Nothing Then MySqlRegistros.Close()
             If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+            If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(ZenriTor.Core.Funciones.Cadenas.Vacía)
         Return NúmeroRegistros
