@@ -57,6 +57,9 @@ Namespace Database.Módulos.Bancos.Documentos
         If Cmd IsNot Nothing Then
           Cmd.Dispose()
         End If
+        If Cnn IsNot Nothing Then
+          Cnn.Dispose()
+        End If
       End Try
 
       RaiseEvent EstatusChanged(cEstatusLecturaExitosa)
@@ -100,6 +103,9 @@ Namespace Database.Módulos.Bancos.Documentos
         End If
         If Cmd IsNot Nothing Then
           Cmd.Dispose()
+        End If
+        If Cnn IsNot Nothing Then
+          Cnn.Dispose()
         End If
       End Try
 
