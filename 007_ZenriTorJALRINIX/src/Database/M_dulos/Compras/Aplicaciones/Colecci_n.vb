@@ -61,6 +61,7 @@ Public Class Colección
 
             If Not DataReader Is Nothing Then DataReader.Close()
             If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+            MySqlConexión.Dispose()
 
         End Try
 
@@ -104,6 +105,7 @@ Public Class Colección
 
             If Not DataReader Is Nothing Then DataReader.Close()
             If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+            MySqlConexión.Dispose()
 
         End Try
 
