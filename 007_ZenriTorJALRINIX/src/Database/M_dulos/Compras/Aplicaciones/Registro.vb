@@ -161,7 +161,7 @@ Public Class Registro
         GetSentenciaDelete = SDELETE +
             CARC1 + CAO + CAS + CIG + CASP2 + CaY +
             CARC2 + CAO + CAP + CIG + CASP3 + CaY +
-            CARC3 + CAO + CAS + CIG + CASP4
+            CARC3 + CAO + CAF + CIG + CASP4
 
     End Function
 
@@ -184,11 +184,11 @@ Public Class Registro
 
             If Sucursal <> RegistroOriginal.Sucursal Then GetSentenciaUpdate += CAS + CAI + CAS + CaComa
             If Tipo <> RegistroOriginal.Tipo Then GetSentenciaUpdate += CAP + CAI + CAP + CaComa
-            If Folio <> RegistroOriginal.Folio Then GetSentenciaUpdate += CAS + CAI + CAP + CaComa
-            If ReferenciaTipo <> RegistroOriginal.ReferenciaTipo Then GetSentenciaUpdate += CAR + CAI + CAP + CaComa
+            If Folio <> RegistroOriginal.Folio Then GetSentenciaUpdate += CAF + CAI + CAF + CaComa
+            If ReferenciaTipo <> RegistroOriginal.ReferenciaTipo Then GetSentenciaUpdate += CAR + CAI + CAR + CaComa
             If ReferenciaFolio <> RegistroOriginal.ReferenciaFolio Then GetSentenciaUpdate += CARF + CAI + CARF + CaComa
-            If ReferenciaProveedor <> RegistroOriginal.ReferenciaProveedor Then GetSentenciaUpdate += CAP + CAI + CAR + CaComa
-            If Importe <> RegistroOriginal.Importe Then GetSentenciaUpdate += CAN + CAI + CAP + CaComa
+            If ReferenciaProveedor <> RegistroOriginal.ReferenciaProveedor Then GetSentenciaUpdate += CARV + CAI + CARV + CaComa
+            If Importe <> RegistroOriginal.Importe Then GetSentenciaUpdate += CAN + CAI + CAN + CaComa
 
             GetSentenciaUpdate = GetSentenciaUpdate.Substring(0, GetSentenciaUpdate.Length - 1)
 
@@ -238,6 +238,7 @@ Public Class Registro
 
             If Not DataReader Is Nothing Then DataReader.Close()
             If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+            If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
 
         End Try
 
