@@ -44,7 +44,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
             Try
                 MySQLConexión.Open()
                 ' CloseConnection ties the connection to the reader, so closing the reader in
-                ' Finally is what closes the connection.
+                ' Finally also closes the connection; Finally disposes it when no reader exists.
                 MySQLReader = MySQLComando.ExecuteReader(CommandBehavior.CloseConnection)
                 While MySQLReader.Read()
                     Dim Temp As New Registro
@@ -68,6 +68,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
                 If MySQLComando IsNot Nothing Then
                     MySQLComando.Dispose()
                 End If
+                MySQLConexión.Dispose()
             End Try
             ' Only reached on success; after an error the last status raised is the error one.
             RaiseEvent EstatusChanged("")
@@ -100,6 +101,7 @@ Namespace Database.Módulos.Compras.Configuración.Giros
                 If MySQLComando IsNot Nothing Then
                     MySQLComando.Dispose()
                 End If
+                MySQLConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged("")
             Return ResultDt
