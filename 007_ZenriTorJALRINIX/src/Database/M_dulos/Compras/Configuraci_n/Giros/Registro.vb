@@ -217,6 +217,9 @@ Namespace Database.Módulos.Compras.Configuración.Giros
                 If MySQLComando IsNot Nothing Then
                     MySQLComando.Dispose()
                 End If
+                If MySQLConexión IsNot Nothing Then
+                    MySQLConexión.Dispose()
+                End If
             End Try
             RaiseEvent EstatusChanged("")
             Return FillRecord
