@@ -26,8 +26,8 @@ Public Class Colección
 
         Try
             ConnectionSQL.Open()
-            ' CloseConnection makes closing the reader also close the connection, which is why the
-            ' Finally block closes only the reader.
+            ' CloseConnection makes closing the reader also close the connection. The Finally block
+            ' also disposes the connection in case no reader was created.
             Lector = Comando.ExecuteReader(CommandBehavior.CloseConnection)
 
             While Lector.Read
@@ -52,6 +52,7 @@ Public Class Colección
         Finally
             If Lector IsNot Nothing Then Lector.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If ConnectionSQL IsNot Nothing Then ConnectionSQL.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(Bases.Actividades.Ninguna)
@@ -125,11 +126,12 @@ Public Class Colección
                         Database.Módulos.Comunes.Folios.Registro.AddParámetros(Comando, RegistroFolio.RegistroOriginal, JALRINIX.Módulos.Constantes.SufijoRegistroOriginal)
                         Database.Módulos.Comunes.Folios.Registro.AddParámetros(Comando, RegistroFolio, Bases.Actividades.Ninguna)
 
-                        UpdateRecords = Comando.ExecuteNonQuery
+                        Dim FilasFolio As Integer = Comando.ExecuteNonQuery
+                        UpdateRecords = UpdateRecords + FilasFolio
 
                         ' When no counter row matched, one is inserted using the parameters
                         ' already on the command.
-                        If Comando.ExecuteNonQuery = 0 Then
+                        If FilasFolio = 0 Then
                             Sentencia = Database.Módulos.Comunes.Folios.Registro.GetSentenciaInsert
                             Comando.CommandText = Sentencia
                             Comando.ExecuteNonQuery()
