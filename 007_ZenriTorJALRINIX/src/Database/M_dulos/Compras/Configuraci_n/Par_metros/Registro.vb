@@ -127,6 +127,7 @@ Public Class Registro
         Finally
             If Lector IsNot Nothing Then Lector.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If ConnectionSQL IsNot Nothing Then ConnectionSQL.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(Bases.Actividades.Ninguna)
