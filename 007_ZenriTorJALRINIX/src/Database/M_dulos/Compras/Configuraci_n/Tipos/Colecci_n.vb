@@ -66,6 +66,7 @@ Public Class Colección
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(ConstStrEmpty)
@@ -101,6 +102,7 @@ Public Class Colección
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(ConstStrEmpty)
