@@ -70,6 +70,7 @@ Namespace Database.Módulos.Compras.Documentos
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Aviso_Listo)
         End Function
@@ -101,6 +102,7 @@ Namespace Database.Módulos.Compras.Documentos
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Aviso_Listo)
         End Function
