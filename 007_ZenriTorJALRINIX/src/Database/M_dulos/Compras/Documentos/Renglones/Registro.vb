@@ -469,8 +469,8 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             Lector = Nothing
             Try
                 Conexión.Open()
-                ' CloseConnection makes closing the reader also close the connection, which is why
-                ' Finally closes Lector and never touches Conexión directly.
+                ' CloseConnection makes closing the reader also close the connection. Finally also
+                ' disposes Conexión, since no reader exists when ExecuteReader fails.
                 Lector = Comando.ExecuteReader(CommandBehavior.CloseConnection)
                 While Lector.Read()
                     FillRecordFromDataReader(Lector)
@@ -491,6 +491,9 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
                 End If
                 If Comando IsNot Nothing Then
                     Comando.Dispose()
+                End If
+                If Conexión IsNot Nothing Then
+                    Conexión.Dispose()
                 End If
             End Try
             RaiseEvent EstatusChanged("")
