@@ -54,6 +54,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             Finally
                 If Reader IsNot Nothing Then Reader.Close()
                 If mySqlCmd IsNot Nothing Then mySqlCmd.Dispose()
+                If mySqlCnn IsNot Nothing Then mySqlCnn.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(My.Resources.Constantes.Listo)
@@ -91,6 +92,7 @@ Namespace Database.Módulos.Compras.Documentos.Renglones
             Finally
                 If Reader IsNot Nothing Then Reader.Close()
                 If mySqlCmd IsNot Nothing Then mySqlCmd.Dispose()
+                If mySqlCnn IsNot Nothing Then mySqlCnn.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(My.Resources.Constantes.Listo)
