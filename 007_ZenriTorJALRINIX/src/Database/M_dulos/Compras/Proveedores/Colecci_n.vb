@@ -58,6 +58,7 @@ Namespace Database.Módulos.Compras.Proveedores
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If Comando IsNot Nothing Then Comando.Dispose()
+        Conexión.Dispose()
       End Try
 
       ' Only reached when the query succeeded.
@@ -92,6 +93,7 @@ Namespace Database.Módulos.Compras.Proveedores
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If Comando IsNot Nothing Then Comando.Dispose()
+        Conexión.Dispose()
       End Try
 
       RaiseEvent EstatusChanged(JALRINIX.Cadenas.SentenciaSelectEjecutada)
