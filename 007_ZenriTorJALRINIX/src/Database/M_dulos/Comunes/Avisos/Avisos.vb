@@ -34,7 +34,7 @@ Namespace Database.Módulos.Comunes.Avisos
                 'Abrimos la conexión
                 mySqlConexión.Open()
                 ' With CloseConnection, closing the reader in Finally also closes the connection.
-                ' The connection is not closed anywhere else here.
+                ' Finally also disposes the connection itself, even when no reader was created.
                 DataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 'Recorremos el DataReader
@@ -64,6 +64,8 @@ Namespace Database.Módulos.Comunes.Avisos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                'Eliminamos la conexión
+                mySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(hen)
@@ -104,6 +106,8 @@ Namespace Database.Módulos.Comunes.Avisos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                'Eliminamos la conexión
+                mySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(hen)
@@ -329,6 +333,8 @@ Namespace Database.Módulos.Comunes.Avisos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                'Eliminamos la conexión
+                mySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(hen)
