@@ -386,6 +386,7 @@ Namespace Database.Módulos.Comunes.Configuración
       Finally
         If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
       End Try
 
       RaiseEvent EstatusChanged(String.Empty)
@@ -456,6 +457,7 @@ Namespace Database.Módulos.Comunes.Configuración
         ' The transaction is opened before the statement is built. If there is nothing to update,
         ' it is rolled back and no command runs.
         MySqlTransacción = MySqlConexión.BeginTransaction
+        MySqlCommand.Transaction = MySqlTransacción
 
         MySqlStatement = GetSentenciaUpdate()
 
