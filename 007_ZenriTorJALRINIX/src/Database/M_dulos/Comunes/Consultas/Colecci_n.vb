@@ -97,6 +97,7 @@ Namespace Database.Módulos.Comunes.Consultas
       Finally
         If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
       End Try
 
       RaiseEvent EstatusChanged(String.Empty)
@@ -151,6 +152,7 @@ Namespace Database.Módulos.Comunes.Consultas
       Finally
         If Not MySqlDataReader Is Nothing Then MySqlDataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
       End Try
 
       ' There is no explicit Return. The table assigned to the function name is the value
