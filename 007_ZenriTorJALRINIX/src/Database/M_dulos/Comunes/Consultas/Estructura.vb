@@ -96,7 +96,7 @@ Partial Public Class Registro
             New ZenriTor.Core.Database.Bases.Columna With {.Texto = Registro.CapTipo, .Campo = Registro.ColTipo, .Alineación = ZenriTor.Core.Database.Enumeraciones.AlineaciónColumnaEnum.Derecha, .Formato = Registro.FormatoNumérico},
             New ZenriTor.Core.Database.Bases.Columna With {.Texto = Registro.CapNombre, .Campo = Registro.ColNombre, .Alineación = ZenriTor.Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Registro.FormatoNulo},
             New ZenriTor.Core.Database.Bases.Columna With {.Texto = Registro.CapDescripción, .Campo = Registro.ColDescripción, .Alineación = ZenriTor.Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Registro.FormatoNulo},
-            New ZenriTor.Core.Database.Bases.Columna With {.Texto = Registro.CapUsarPaginación, .Campo = Registro.ColConsulta, .Alineación = ZenriTor.Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Registro.FormatoNulo}
+            New ZenriTor.Core.Database.Bases.Columna With {.Texto = Registro.CapUsarPaginación, .Campo = Registro.ColUsarPaginación, .Alineación = ZenriTor.Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = Registro.FormatoNulo}
         }
     End Function
 
@@ -235,6 +235,9 @@ Partial Public Class Registro
             If MySqlDataReader IsNot Nothing Then
                 MySqlDataReader.Close()
             End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
+            End If
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
@@ -369,7 +372,9 @@ Partial Public Class Registro
                 UpdateRecord = MySqlComando.ExecuteNonQuery()
 
                 MySqlTransacción.Commit()
+                Dim ConsultaOriginal As String = RegistroOriginal.Consulta
                 Me.InicializaRegistro()
+                RegistroOriginal.Consulta = ConsultaOriginal
             Else
                 MySqlTransacción.Rollback()
             End If
@@ -427,7 +432,7 @@ Partial Public Class Registro
                 UpdateConsulta = MySqlComando.ExecuteNonQuery()
 
                 MySqlTransacción.Commit()
-                Me.InicializaRegistro()
+                RegistroOriginal.Consulta = Consulta
             Else
                 MySqlTransacción.Rollback()
             End If
