@@ -47,6 +47,7 @@ Public Class Colección
             If Comando IsNot Nothing Then
                 Comando.Dispose()
             End If
+            Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(Constantes.Estatus.Listo)
         Return RecordsCount
@@ -80,6 +81,7 @@ Public Class Colección
             If Comando IsNot Nothing Then
                 Comando.Dispose()
             End If
+            Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(Constantes.Estatus.Listo)
         Return TablaResultados
