@@ -254,6 +254,7 @@ Namespace Database.Módulos.Comunes.Dashboards
             Finally
                 If (MySqlDataReader IsNot Nothing) Then MySqlDataReader.Close()
                 If (MySqlComando IsNot Nothing) Then MySqlComando.Dispose()
+                If (MySqlConexión IsNot Nothing) Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(vbNullString)
             Return RecordCount
