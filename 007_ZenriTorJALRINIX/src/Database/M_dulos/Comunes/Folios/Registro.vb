@@ -184,7 +184,7 @@ Namespace Database.Módulos.Comunes.Folios
                 MySqlconexión.Open()
 
                 ' With CloseConnection, closing the reader in Finally also closes the connection,
-                ' which is not closed anywhere else.
+                ' which Finally then disposes as well.
                 MySqlLeerDatos = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 ' Every row is loaded into this same instance. With several rows only the last one
@@ -233,6 +233,12 @@ Namespace Database.Módulos.Comunes.Folios
                 If MySqlComando IsNot Nothing Then
 
                     MySqlComando.Dispose()
+
+                End If
+
+                If MySqlconexión IsNot Nothing Then
+
+                    MySqlconexión.Dispose()
 
                 End If
 
