@@ -160,6 +160,12 @@ Namespace Database.Módulos.Comunes.Mensajes
 
                 End If
 
+                If MySqlconexión IsNot Nothing Then
+
+                    MySqlconexión.Dispose()
+
+                End If
+
             End Try
 
             RaiseEvent EstatusChanged(My.Resources.Cadena_vacía)
@@ -215,6 +221,12 @@ Namespace Database.Módulos.Comunes.Mensajes
                 If MySqlComando IsNot Nothing Then
 
                     MySqlComando.Dispose()
+
+                End If
+
+                If MySqlconexión IsNot Nothing Then
+
+                    MySqlconexión.Dispose()
 
                 End If
 
