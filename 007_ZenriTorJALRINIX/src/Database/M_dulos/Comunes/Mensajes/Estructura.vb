@@ -278,7 +278,7 @@ Namespace Database.Módulos.Comunes.Mensajes
                             ' row binds its original key with the suffix and its new values
                             ' without it.
                             MySqlComando.Parameters.Clear()
-                            Registro.AddParámetros(MySqlComando, Dato.RegistroOriginal, My.Resources.SUFIJO_LLAVE_ORIGINAL)
+                            Registro.AddParámetros(MySqlComando, Dato.RegistroOriginal, ZenriTor.Core.Database.Constantes.SufijoParámetrosWhere)
                             Registro.AddParámetros(MySqlComando, Dato, My.Resources.Cadena_vacía)
 
                             MySqlComando.CommandText = strSQL

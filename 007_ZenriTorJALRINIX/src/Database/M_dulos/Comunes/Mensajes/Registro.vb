@@ -97,7 +97,7 @@ Partial Public Class Registro
             ' only Nombre changed, the list is one clause with one trailing comma, and that comma
             ' is removed.
             SentenciaUpdate = SentenciaUpdate.Substring(0, SentenciaUpdate.Length - 1)
-            SentenciaUpdate &= ZenriTor.Core.Database.Sentencias.WHERE & Campos.Código & " = " & Campos.CódigoParámetroSalvar & ";"
+            SentenciaUpdate &= ZenriTor.Core.Database.Sentencias.WHERE & Campos.Código & " = " & Campos.CódigoParámetroSalvar & ZenriTor.Core.Database.Constantes.SufijoParámetrosWhere & ";"
         End If
 
         Return SentenciaUpdate
@@ -140,6 +140,7 @@ Partial Public Class Registro
         Finally
             If (Not MySqlLectorDatos Is Nothing) Then MySqlLectorDatos.Close()
             If (Not MySqlComando Is Nothing) Then MySqlComando.Dispose()
+            If (Not MySqlConexión Is Nothing) Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(Estatus.Listo)
