@@ -51,6 +51,7 @@ Public Class Colección
         Finally
             If (Not MySqlLectorDatos Is Nothing) Then MySqlLectorDatos.Close()
             If (Not MySqlComando Is Nothing) Then MySqlComando.Dispose()
+            If (Not MySqlConexión Is Nothing) Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(Estatus.Listo)
@@ -85,6 +86,7 @@ Public Class Colección
         Finally
             If (Not MySqlLectorDatos Is Nothing) Then MySqlLectorDatos.Close()
             If (Not MySqlComando Is Nothing) Then MySqlComando.Dispose()
+            If (Not MySqlConexión Is Nothing) Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(Estatus.Listo)
