@@ -139,8 +139,8 @@ My.Resources.Cadenas.pkz
 		Try
 			SQLConexión.Open
 			
-			' CloseConnection makes closing the reader also close the connection. That is why the
-			' Finally block never closes SQLConexión itself.
+			' CloseConnection makes closing the reader also close the connection. The Finally
+			' block also disposes SQLConexión, for when no reader was created.
 			SQLDataReader = SQLComando.ExecuteReader(CommandBehavior.CloseConnection)
 			
 			' Each matching row overwrites the fields and the snapshot. With three rows the record
@@ -164,6 +164,7 @@ My.Resources.Cadenas.pkz
 		Finally
 			If (SQLDataReader IsNot Nothing) Then SQLDataReader.Close
 			If (SQLComando IsNot Nothing) Then SQLComando.Dispose
+			If (SQLConexión IsNot Nothing) Then SQLConexión.Dispose
 		End Try
 		
 		RaiseEvent EstatusChanged(My.Resources.Cadenas.hen)
