@@ -55,6 +55,7 @@ Public Class Colección
 		Finally
 			If (SQLDataReader IsNot Nothing) Then SQLDataReader.Close
 			If (SQLComando IsNot Nothing) Then SQLComando.Dispose
+			If (SQLConexión IsNot Nothing) Then SQLConexión.Dispose
 		End Try
 		
 		RaiseEvent EstatusChanged(My.Resources.Cadenas.hen)
@@ -92,6 +93,7 @@ Public Class Colección
 		Finally
 			If (SQLDataReader IsNot Nothing) Then SQLDataReader.Close
 			If (SQLComando IsNot Nothing) Then SQLComando.Dispose
+			If (SQLConexión IsNot Nothing) Then SQLConexión.Dispose
 		End Try
 		
 		RaiseEvent EstatusChanged(My.Resources.Cadenas.hen)
