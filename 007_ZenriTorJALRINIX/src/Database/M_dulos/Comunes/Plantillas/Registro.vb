@@ -153,6 +153,7 @@ My.Resources.Cadenas.plj
 		Finally
 			If (SQLDataReader IsNot Nothing) Then SQLDataReader.Close
 			If (SQLComando IsNot Nothing) Then SQLComando.Dispose
+			If (SQLConexión IsNot Nothing) Then SQLConexión.Dispose
 		End Try
 		
 		RaiseEvent EstatusChanged(My.Resources.Cadenas.hen)
