@@ -300,8 +300,8 @@ Namespace Database.Módulos.Comunes.Versión
 
                 'Realiza la consulta
                 SQLConection.Open()
-                ' Because of CloseConnection, closing the reader in Finally is what closes the
-                ' connection opened above.
+                ' Because of CloseConnection, closing the reader in Finally also closes the
+                ' connection opened above; Finally disposes it when no reader exists.
                 MySQLReader = MySqlComando.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
                 While MySQLReader.Read
 
@@ -323,6 +323,7 @@ Namespace Database.Módulos.Comunes.Versión
             Finally
                 If MySQLReader IsNot Nothing Then MySQLReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If SQLConection IsNot Nothing Then SQLConection.Dispose()
             End Try
 
             'El inicio de la ejecución de un evento en el servidor
