@@ -62,7 +62,7 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
         ''' Lista de campos para la búsqueda de registros anexando el alias de la tabla al campo.
         ''' </summary>
         ''' -------------------------------------------------------------------------------
-        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].cocp_clf_env AS ClasificaciónEnvíos," &
+        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].cocp_clf_env AS [Alias]_ClasificaciónEnvíos," &
                                                                    "[Alias].cocp_clf_rec AS [Alias]_ClasificaciónRecepciones," &
                                                                    "[Alias].cocp_cfg_env AS [Alias]_ConfiguraciónEnvíos," &
                                                                    "[Alias].cocp_cfg_rec AS [Alias]_ConfiguraciónRecepciones," &
