@@ -181,6 +181,7 @@ Namespace Database.Módulos.Cooperativas.Configuración.Parámetros
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(String.Empty)
@@ -316,6 +317,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(String.Empty)
@@ -347,6 +349,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(String.Empty)
