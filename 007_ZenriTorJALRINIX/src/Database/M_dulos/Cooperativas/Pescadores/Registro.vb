@@ -182,8 +182,8 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 
 			Try
 				Conexión.Open()
-				' CloseConnection closes the connection along with the reader, which is why
-				' Finally closes the reader and not the connection.
+				' CloseConnection closes the connection along with the reader; Finally also
+				' disposes the connection in case the reader was never opened.
 				Lector = Comando.ExecuteReader(CommandBehavior.CloseConnection)
 				While Lector.Read
 					FillRecordFromDataReader(Lector)
@@ -202,6 +202,9 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 				End If
 				If Comando IsNot Nothing Then
 					Comando.Dispose()
+				End If
+				If Conexión IsNot Nothing Then
+					Conexión.Dispose()
 				End If
 			End Try
 
