@@ -277,6 +277,8 @@ Namespace Database.Módulos.Generales.Empresa
 
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
 
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
+
             End Try
 
             ' Reached only on success. The error paths raise Error and rethrow before this point.
