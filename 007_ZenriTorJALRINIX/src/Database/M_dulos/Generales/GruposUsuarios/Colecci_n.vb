@@ -66,6 +66,8 @@ Namespace Database.Módulos.Generales.GruposUsuarios
 
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
 
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
+
             End Try
 
             RaiseEvent EstatusChanged(Core.Database.Constantes.Estatus.Vacío)
@@ -115,6 +117,8 @@ Namespace Database.Módulos.Generales.GruposUsuarios
                 If Not DataReader Is Nothing Then DataReader.Close()
 
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
 
             End Try
 
