@@ -273,7 +273,7 @@ Namespace Database.Módulos.Generales.GruposUsuarios
                 MySqlConexión.Open()
 
                 ' CloseConnection makes closing the reader in Finally also close the connection,
-                ' which is not disposed any other way.
+                ' which Finally then disposes as well.
                 MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 ' Every row overwrites this same instance, so with several rows the last one wins.
@@ -307,6 +307,8 @@ Namespace Database.Módulos.Generales.GruposUsuarios
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
 
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 
             End Try
 
