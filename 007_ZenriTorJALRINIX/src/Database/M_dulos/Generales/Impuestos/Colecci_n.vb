@@ -95,6 +95,8 @@ Namespace Database.Módulos.Generales.Impuestos
 
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
 
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
+
             End Try
 
             RaiseEvent EstatusChanged(NPConstantes.Cadenas.Vacía)
