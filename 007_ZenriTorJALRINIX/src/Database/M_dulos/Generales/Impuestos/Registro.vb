@@ -114,6 +114,7 @@ Public Class Registro : Inherits Estructura
             If Not CmdJALRINIX Is Nothing Then
                 CmdJALRINIX.Dispose()
             End If
+            CnxJALRINIX.Dispose()
         End Try
         ' An empty status clears the loading message after a successful load.
         RaiseEvent EstatusChanged(Mapper.Identifiers.Empty)
