@@ -49,6 +49,7 @@ Public Class Colección : Inherits List(Of Registro)
             If Not CmdJALRINIX Is Nothing Then
                 CmdJALRINIX.Dispose()
             End If
+            CnxJALRINIX.Dispose()
         End Try
         RaiseEvent EstatusChanged(Generador.Registros.Text)
         Return Recuperados
@@ -81,6 +82,7 @@ Public Class Colección : Inherits List(Of Registro)
             If Not CmdJALRINIX Is Nothing Then
                 CmdJALRINIX.Dispose()
             End If
+            CnxJALRINIX.Dispose()
         End Try
         RaiseEvent EstatusChanged(Generador.Registros.Text)
         Return Información
