@@ -13,8 +13,8 @@ Namespace Database.Módulos.Generales.Sucursales
 
     ''' <summary>
     ''' Reads a single branch in ordencódigo order and passes its code to Folios.GetSiguienteFolio.
-    ''' On an empty table the code is still "" from the constructor. Any failure is swallowed, and
-    ''' the result is whatever Código held at that point, upper-cased.
+    ''' On an empty table the code is still "" from the constructor. Any failure is passed on to
+    ''' the caller.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
       Dim Código As String = ""
@@ -27,7 +27,9 @@ Namespace Database.Módulos.Generales.Sucursales
         Código = Sucursal.Código
         Código = Folios.GetSiguienteFolio(Código, True)
       Catch exMySQL As MySqlException
+        Throw exMySQL
       Catch ex As Exception
+        Throw ex
       End Try
 
       ' ToUpper can be applied safely here because Código starts as "" and is never Nothing before
@@ -344,6 +346,9 @@ Namespace Database.Módulos.Generales.Sucursales
         End If
         If Not (MySqlComando Is Nothing) Then
           MySqlComando.Dispose()
+        End If
+        If Not (MySqlConexión Is Nothing) Then
+          MySqlConexión.Dispose()
         End If
       End Try
       ' The blank status is raised only on success. After an error the last status seen stays
