@@ -53,6 +53,9 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
+            End If
         End Try
 
         RaiseEvent EstatusChanged(Listo)
