@@ -57,6 +57,9 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
+            End If
         End Try
 
         RaiseEvent EstatusChanged(Listo)
@@ -95,6 +98,9 @@ Public Class Colección
             End If
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
+            End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
             End If
         End Try
 
