@@ -168,6 +168,7 @@ Partial Public Class Registro
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged("")
 
