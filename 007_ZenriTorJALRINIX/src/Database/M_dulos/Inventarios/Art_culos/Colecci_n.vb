@@ -61,6 +61,7 @@ Inherits List(Of Registro)
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged("")
 
@@ -93,6 +94,7 @@ Inherits List(Of Registro)
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged("")
 
