@@ -674,6 +674,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                 If MySqlDataReader IsNot Nothing Then
                     MySqlDataReader.Close()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
@@ -738,7 +739,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                     Me.AddParámetros(MySqlComando, Me)
                     NúmeroRegistros = MySqlComando.ExecuteNonQuery()
                     If Not ParámetrosEspeciales Is Nothing Then
-                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.VENCLI.ToString Then
+                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.INVART.ToString Then
                             ParámetrosEspeciales.AddRecord(True)
                         End If
                     End If
@@ -792,7 +793,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                     Me.AddParámetros(MySqlComando, Me)
                     NúmeroRegistros = MySqlComando.ExecuteNonQuery()
                     If Not ParámetrosEspeciales Is Nothing Then
-                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.VENCLI.ToString Then
+                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.INVART.ToString Then
                             ParámetrosEspeciales.AddRecord(True)
                         End If
                     End If
@@ -839,7 +840,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                     MySqlTransacción = MySqlConexión.BeginTransaction
                     NúmeroRegistros = MySqlComando.ExecuteNonQuery()
                     If Not ParámetrosEspeciales Is Nothing Then
-                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.VENCLI.ToString Then
+                        If ParámetrosEspeciales.Catálogo = AplicacionesEnum.INVART.ToString Then
                             ParámetrosEspeciales.DeleteRecord()
                         End If
                     End If
