@@ -61,6 +61,7 @@ Namespace Database.Módulos.Inventarios.Clasificaciones
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                MySqlConexión.Dispose()
             End Try
             ' An empty status clears the display. On error the exception propagates, so this event
             ' is skipped and ErrorAlConectar stays shown.
@@ -89,6 +90,7 @@ Namespace Database.Módulos.Inventarios.Clasificaciones
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Vacio)
         End Function
