@@ -169,6 +169,7 @@ Namespace Database.Módulos.Inventarios.Clasificaciones
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Vacio)
         End Function
