@@ -43,6 +43,7 @@ Namespace Database.Módulos.Inventarios.Configuración.Movimientos
       Finally
         If Not DataReader Is Nothing Then DataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Cadenas.Vacío)
     End Function
@@ -294,6 +295,7 @@ Namespace Database.Módulos.Inventarios.Configuración.Movimientos
       Finally
         If Not DataReader Is Nothing Then DataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Cadenas.Vacío)
     End Function
