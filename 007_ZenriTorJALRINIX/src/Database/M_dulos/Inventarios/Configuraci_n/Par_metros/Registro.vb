@@ -236,6 +236,8 @@ Namespace Database.Módulos.Inventarios.Configuración.Parámetros
 
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose() ' Liberar el MySqlComando
 
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
+
             End Try
 
             ' Reached only on success. A failure leaves the error status raised before the
