@@ -80,6 +80,8 @@ Namespace Database.Módulos.Inventarios.Descuentos
 
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose() ' Liberar el MySqlComando
 
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose() ' Liberar la conexión
+
             End Try
 
             RaiseEvent EstatusChanged(Cadena_Vacía)
@@ -125,6 +127,8 @@ Namespace Database.Módulos.Inventarios.Descuentos
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close() ' Cerrar el DataReader
 
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose() ' Liberar el MySqlComando
+
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose() ' Liberar la conexión
 
             End Try
 
