@@ -300,6 +300,10 @@ Namespace Database.Módulos.Inventarios.Descuentos
                 If (Not MySqlComando Is Nothing) Then
                     MySqlComando.Dispose()
                 End If
+
+                If (Not MySqlConexión Is Nothing) Then
+                    MySqlConexión.Dispose()
+                End If
             End Try
 
             RaiseEvent EstatusChanged(tcAplicación)
@@ -432,7 +436,9 @@ Namespace Database.Módulos.Inventarios.Descuentos
                     ' row.
                     Resultado = MySqlComando.ExecuteNonQuery()
                     MySqlTransacción.Commit()
-                    Me.InicializaRegistro()
+                    If (Resultado > 0) Then
+                        Me.InicializaRegistro()
+                    End If
                 Else
                     ' No column changed, so nothing is sent and 0 is returned.
                     MySqlTransacción.Rollback()
