@@ -50,6 +50,7 @@ Namespace Database.Módulos.Inventarios.Documentos
       Finally
         If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
         If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+        If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
       End Try
 
       RaiseEvent EstatusChanged(My.Application.Traduccion.CargaTerminada)
@@ -78,6 +79,7 @@ Namespace Database.Módulos.Inventarios.Documentos
       Finally
         If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
         If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+        If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
       End Try
 
       RaiseEvent EstatusChanged(My.Application.Traduccion.CargaTerminada)
