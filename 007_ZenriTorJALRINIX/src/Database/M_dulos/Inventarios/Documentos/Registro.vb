@@ -18,8 +18,8 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     ''' <summary>
     ''' Returns the next folio stored for a branch, the inventory module and a movement type. If
-    ''' there is no counter row or the read fails, the default Texto.String is returned instead of
-    ''' an exception.
+    ''' there is no counter row, the default Texto.String is returned. A database error while
+    ''' reading is rethrown; other read failures also return Texto.String.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo(Tipo As Integer, Optional Sucursal As String = Texto.Vacío) As String
 
@@ -42,6 +42,8 @@ Namespace Database.Módulos.Inventarios.Documentos
         End If
 
       Catch exMy As MySqlException
+
+        Throw exMy
 
       Catch ex As Exception
 
@@ -203,7 +205,9 @@ Namespace Database.Módulos.Inventarios.Documentos
 
     ''' <summary>
     ''' Returns the default Texto.String when no column differs, so a caller must not execute it in
-    ''' that case. Otherwise it updates only the changed columns.
+    ''' that case. Otherwise it updates only the changed columns. The row is found by its stored
+    ''' key, so the caller binds RegistroOriginal with the Database.VacíoOriginal suffix besides
+    ''' the current values.
     ''' </summary>
     Public Function GetSentenciaUpdate() As String
 
@@ -242,7 +246,9 @@ Namespace Database.Módulos.Inventarios.Documentos
         ' appended.
         GetSentenciaUpdate = GetSentenciaUpdate.Substring(0, GetSentenciaUpdate.Length - 1)
 
-        GetSentenciaUpdate += " WHERE idoc_suc = @Sucursal AND idoc_tip = @Tipo AND idoc_fol = @Folio"
+        GetSentenciaUpdate += " WHERE idoc_suc = @Sucursal" + Database.VacíoOriginal +
+                              " AND idoc_tip = @Tipo" + Database.VacíoOriginal +
+                              " AND idoc_fol = @Folio" + Database.VacíoOriginal
 
       End If
 
@@ -312,6 +318,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
         If Not MySqlDataReader Is Nothing Then Call MySqlDataReader.Close()
         If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+        If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
 
       End Try
 
@@ -620,8 +627,8 @@ Namespace Database.Módulos.Inventarios.Documentos
             .ReferenciaTipo = CShort(Objeto.Tipo.Código)
             .ReferenciaEspecial = Objeto.Sucursal.Código
             ' The entry shares the same Renglones collection rather than a copy. The loop below
-            ' re-keys the caller's own line objects, so after a type 5 save, Objeto.Renglones
-            ' carry the receiving branch, type and folio, not the origin's.
+            ' re-keys the caller's own line objects for the entry, and they get the origin's
+            ' branch, type and folio back once the entry has been created.
             .Renglones = Objeto.Renglones
 
             For Each Renglón As Documentos.Renglones.Registro In .Renglones
@@ -636,6 +643,12 @@ Namespace Database.Módulos.Inventarios.Documentos
           ' skips them for type 5 itself, so each serial is moved exactly once. SucursalReceptora
           ' can be Nothing here because the entry is not type 5.
           If Entrada.Renglones.Count > 0 Then Call CreateDocument(MySqlComando, Entrada, Nothing, NúmerosDeSerie)
+
+          For Each Renglón As Documentos.Renglones.Registro In Objeto.Renglones
+            Renglón.Sucursal = Objeto.Sucursal.Código
+            Renglón.Tipo = CShort(Objeto.Tipo.Código)
+            Renglón.Folio = Objeto.Folio
+          Next
 
         End If
 
@@ -861,8 +874,8 @@ Namespace Database.Módulos.Inventarios.Documentos
 
           ' The matching entry is found by the same reference fields that CreateDocument wrote on
           ' it: ReferenciaTipo and ReferenciaFolio of this document, and ReferenciaEspecial set to
-          ' this branch. Entrada.CancelRecord opens its own connection and transaction, separate
-          ' from the command passed in here.
+          ' this branch. The entry is cancelled on the command passed in here, inside the same
+          ' transaction.
           If Objeto.Tipo.Código = 5 Then
 
             Dim Entrada As New Registro
@@ -873,7 +886,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                                                                  " AND idoc_ref_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) +
                                                                  """ AND idoc_ref_esp = """ + MySqlHelper.EscapeString(Objeto.Sucursal.Código) + """"})
 
-            Call Entrada.CancelRecord()
+            Call CancelDocument(MySqlComando, Entrada)
 
           End If
 
