@@ -54,6 +54,9 @@ Namespace Database.Módulos.Inventarios.Documentos.Renglones
 				If Not MySqlCommand Is Nothing Then
 					MySqlCommand.Dispose()
 				End If
+				If Not MySqlConnection Is Nothing Then
+					MySqlConnection.Dispose()
+				End If
 			End Try
 			RaiseEvent EstatusChanged(EN.Listo)
 		End Function
@@ -85,6 +88,9 @@ Namespace Database.Módulos.Inventarios.Documentos.Renglones
 				End If
 				If Not MySqlCommand Is Nothing Then
 					MySqlCommand.Dispose()
+				End If
+				If Not MySqlConnection Is Nothing Then
+					MySqlConnection.Dispose()
 				End If
 			End Try
 			RaiseEvent EstatusChanged(EN.Listo)
