@@ -53,6 +53,7 @@ Namespace Database.Módulos.Inventarios.Existencias
             Finally
                 If MySqlLector IsNot Nothing Then MySqlLector.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(EstatusFillRecordsFin)
             Return RecordsCount
@@ -84,6 +85,7 @@ Namespace Database.Módulos.Inventarios.Existencias
             Finally
                 If MySqlLector IsNot Nothing Then MySqlLector.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(EstatusFillRecordsFin)
             Return Tabla
@@ -380,6 +382,7 @@ Namespace Database.Módulos.Inventarios.Existencias
             Finally
                 If MySqlLector IsNot Nothing Then MySqlLector.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(EstatusFillRecordFin)
             Return RecordsCount
