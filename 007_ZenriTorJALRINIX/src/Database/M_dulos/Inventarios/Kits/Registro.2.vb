@@ -163,6 +163,7 @@ Namespace Database.Módulos.Inventarios.Kits
             Finally
                 If Not IsNothing(MySqlLector) Then MySqlLector.Close()
                 If Not IsNothing(MySqlComando) Then MySqlComando.Dispose()
+                If Not IsNothing(MySqlConexión) Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Constantes.Nada)
             Return Registros
