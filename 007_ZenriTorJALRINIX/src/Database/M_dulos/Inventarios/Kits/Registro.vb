@@ -43,6 +43,7 @@ Namespace Database.Módulos.Inventarios.Kits
             Finally
                 If Not IsNothing(MySqlLector) Then MySqlLector.Close()
                 If Not IsNothing(MySqlComando) Then MySqlComando.Dispose()
+                If Not IsNothing(MySqlConexión) Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Constantes.Nada)
             Return Registros
@@ -72,6 +73,7 @@ Namespace Database.Módulos.Inventarios.Kits
             Finally
                 If Not IsNothing(MySqlLector) Then MySqlLector.Close()
                 If Not IsNothing(MySqlComando) Then MySqlComando.Dispose()
+                If Not IsNothing(MySqlConexión) Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Constantes.Nada)
             Return DataTable
