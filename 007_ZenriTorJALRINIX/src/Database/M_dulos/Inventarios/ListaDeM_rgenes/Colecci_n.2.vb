@@ -49,6 +49,7 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            MySqlConexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(ZenriTor.JALRINIX.Módulos.Menciones.Vacía)
         Return RegistrosAfectados
@@ -82,6 +83,7 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            MySqlConexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(ZenriTor.JALRINIX.Módulos.Menciones.Vacía)
         Return Tabla
@@ -109,13 +111,14 @@ Public Class Colección
                     ' command sent.
                     MySqlSentencia = Registro.GetSentenciaUpdate()
                     If MySqlSentencia <> "" Then
-                        RegistrosAfectados = 0
+                        Dim AfectadosRegistro As Integer = 0
                         MySqlComando.Parameters.Clear()
                         Registro.AddParámetros(MySqlComando, Registro.RegistroOriginal, NombreSufijoParámetroWhere)
                         Registro.AddParámetros(MySqlComando, Registro)
                         MySqlComando.CommandText = MySqlSentencia
-                        RegistrosAfectados = RegistrosAfectados + MySqlComando.ExecuteNonQuery
-                        If RegistrosAfectados = 0 Then
+                        AfectadosRegistro = MySqlComando.ExecuteNonQuery
+                        RegistrosAfectados = RegistrosAfectados + AfectadosRegistro
+                        If AfectadosRegistro = 0 Then
                             'Si no afectó campos insertamos el registro
                             MySqlSentencia = Registro.GetSentenciaInsert()
                             ' The insert reuses the parameters already on the command. The
