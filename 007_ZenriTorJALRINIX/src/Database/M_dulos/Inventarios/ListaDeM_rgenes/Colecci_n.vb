@@ -46,6 +46,7 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
                 If MySqlCommand IsNot Nothing Then
                     MySqlCommand.Dispose()
                 End If
+                MySqlConexión.Dispose()
             End Try
             ' Reached only when the read succeeds; on failure callers get the error status and the
             ' exception instead.
@@ -80,6 +81,7 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
                 If MySqlCommand IsNot Nothing Then
                     MySqlCommand.Dispose()
                 End If
+                MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Database.Estatus.Leído)
             Return Tabla
