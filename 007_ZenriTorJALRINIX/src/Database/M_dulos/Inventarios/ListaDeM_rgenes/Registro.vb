@@ -156,8 +156,8 @@ Public Class Registro
 
         Try
             MySqlConexión.Open()
-            ' CloseConnection makes closing the reader also close the connection, which is why the
-            ' Finally block closes the reader and not the connection.
+            ' CloseConnection makes closing the reader also close the connection. The Finally
+            ' block also disposes the connection, in case no reader was opened.
             MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
             Do While MySqlDataReader.Read
                 FillRecordFromDataReader(MySqlDataReader)
@@ -176,6 +176,9 @@ Public Class Registro
             End If
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
+            End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
             End If
         End Try
 
