@@ -78,6 +78,35 @@ Public Class ControlesTests
     End Sub
 
     <Fact>
+    Public Sub LaSumaLeeElTextoDeLaEtiquetaDeLaCelda()
+        Dim g = Rejilla(New CaptureGrid.Columna With {.Texto = "Código"},
+                        New CaptureGrid.Columna With {.Texto = "Importe"})
+        Dim n = g.AddNewRow("A", "10")
+        g.AddNewRow("B", "2")
+        g.AddComentario(n, "Importe", "5", False)
+        Assert.Equal("5", g.GetColumnaValue(n, "Importe"))
+        Assert.Equal(7.0, g.SumarColumna("Importe"))
+        Assert.Equal(5.0, g.SumarColumnaWhere("Importe", "Código", "A"))
+    End Sub
+
+    <Fact>
+    Public Sub UnSegundoEstiloReemplazaAlPrimero()
+        Dim Estilo = DevComponents.DotNetBar.StyleManager.Style
+        Dim Tinte = DevComponents.DotNetBar.StyleManager.ColorTint
+        Dim Metro = DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters
+        Try
+            ZenriTor.Core.Forms.ImagenCorporativa.InicializaEstilo("<Estilo><Barra Alto=""CInt(1)"" /></Estilo>")
+            ZenriTor.Core.Forms.ImagenCorporativa.InicializaEstilo("<Estilo><Barra Alto=""CInt(2)"" /></Estilo>")
+            Assert.Equal(Of Object)(2, ZenriTor.Core.Forms.ImagenCorporativa.GetEstiloValue("Barra", "Alto"))
+        Finally
+            ZenriTor.Core.Forms.ImagenCorporativa.Estilo.Clear()
+            DevComponents.DotNetBar.StyleManager.Style = Estilo
+            DevComponents.DotNetBar.StyleManager.ColorTint = Tinte
+            DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters = Metro
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BorrarRenglonesSeleccionaElQueOcupaSuLugar()
         Dim g = Rejilla(New CaptureGrid.Columna With {.Texto = "Código"})
         g.PermitirDuplicados = True
