@@ -278,6 +278,9 @@ Namespace Database.Módulos.Bancos.Documentos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then
+                    MySqlConexión.Dispose()
+                End If
             End Try
 
             RaiseEvent EstatusChanged("")
