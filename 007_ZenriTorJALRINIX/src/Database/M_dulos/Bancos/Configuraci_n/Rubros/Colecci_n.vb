@@ -56,6 +56,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Estatus.Vacío)
       Return R
@@ -86,6 +87,7 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
       Finally
         If DataReader IsNot Nothing Then DataReader.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(Estatus.Vacío)
       Return R
