@@ -131,6 +131,9 @@ Public Class Registro
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If MySqlConexión IsNot Nothing Then
+                MySqlConexión.Dispose()
+            End If
         End Try
 
         RaiseEvent EstatusChanged(Listo)
