@@ -39,6 +39,22 @@ Public Class BancosTests
     End Sub
 
     <Fact>
+    Public Sub ElÚltimoDeVariosAcreedoresLeídosNoConservaDatosDelAnterior()
+        Valor("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7','RUBRO DE PRUEBA')")
+        Valor("DELETE FROM banacr WHERE bacr_cod IN ('T7N','T7O')")
+        Valor("INSERT INTO banacr (bacr_cod,bacr_rub,bacr_nom,bacr_cal,bacr_tel1) VALUES ('T7N','T7','ACREEDOR N','JUAREZ','5551234'),('T7O','T7','ACREEDOR O',NULL,NULL)")
+        Try
+            Dim Leído As New Acreedores.Registro
+            Assert.Equal(2, Leído.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "bacr_cod IN ('T7N','T7O')", .OrderBy = "bacr_cod"}))
+            Assert.Equal("T7O", Leído.Código)
+            Assert.Equal("", Leído.Domicilio.Calle)
+            Assert.Equal("", Leído.Teléfono1)
+        Finally
+            Valor("DELETE FROM banacr WHERE bacr_cod IN ('T7N','T7O')")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ParámetrosDeBancosSeGuardan()
         Dim Antes = Valor("SELECT bcp_val_sal FROM bancfgpar")
         Dim Parámetros As New Configuración.Parámetros.Registro
