@@ -71,8 +71,7 @@ Inherits Estructura
 
     ''' <summary>
     ''' Takes the highest gusu_cod in descending sort order and passes it to GetSiguienteFolio.
-    ''' Every exception is swallowed. A failed read returns "", and a failure inside
-    ''' GetSiguienteFolio returns the last code unchanged.
+    ''' Any failure is passed on to the caller.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
         GetSiguienteCódigo = ""
@@ -82,7 +81,9 @@ Inherits Estructura
             GetSiguienteCódigo = Reg.Código
             GetSiguienteCódigo = ZenriTor.Core.Funciones.Folios.GetSiguienteFolio(GetSiguienteCódigo, True)
         Catch ex As MySqlException
+            Throw ex
         Catch ex As Exception
+            Throw ex
         End Try
         Return GetSiguienteCódigo.ToUpper   ' @2.2.0.9 20200403
     End Function
