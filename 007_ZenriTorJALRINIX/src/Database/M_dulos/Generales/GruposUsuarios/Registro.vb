@@ -114,8 +114,7 @@ Namespace Database.Módulos.Generales.GruposUsuarios
 
             Dim MiRegistro As New Database.Módulos.Generales.GruposUsuarios.Registro
 
-            ' Every exception is swallowed. If the read fails the result is empty; if only the
-            ' folio step fails, the last code read is returned.
+            ' Any failure is passed on to the caller.
             Try
 
                 MiRegistro.FillRecord(Parámetros:=New ZenriTor.Core.Database.Parámetros With _
@@ -129,7 +128,9 @@ Namespace Database.Módulos.Generales.GruposUsuarios
                 Código = ZenriTor.Core.Funciones.Folios.GetSiguienteFolio(Código, True)
 
             Catch ex As MySqlException
+                Throw ex
             Catch ex As Exception
+                Throw ex
             End Try
 
             Return Código.ToUpper()
