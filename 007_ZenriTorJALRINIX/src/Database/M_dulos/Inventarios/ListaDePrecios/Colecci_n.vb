@@ -22,6 +22,7 @@ Namespace Database.Módulos.Inventarios.ListaDePrecios
             Finally
                 If DataReader IsNot Nothing Then DataReader.Close()
                 MySqlComando.Dispose()
+                MySqlConexión.Dispose()
             End Try
             Return Me.Count
         End Function
