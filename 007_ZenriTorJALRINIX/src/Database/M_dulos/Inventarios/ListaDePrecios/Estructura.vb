@@ -91,8 +91,8 @@ Public Class Colección
         Dim MySqlLector As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             MySqlConecta.Open()
-            ' With CloseConnection, closing the reader also closes the connection, which is why
-            ' Finally closes the reader and not the connection.
+            ' With CloseConnection, closing the reader also closes the connection. Finally also
+            ' disposes the connection, for when no reader was opened.
             MySqlLector = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
             Do While MySqlLector.Read()
                 Dim Registro As Registro = New Registro()
@@ -112,6 +112,7 @@ Public Class Colección
         Finally
             If MySqlLector IsNot Nothing Then MySqlLector.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConecta IsNot Nothing Then MySqlConecta.Dispose()
         End Try
         RaiseEvent EstatusChanged(VariablesGlobales.KNulo)
     End Function
@@ -150,6 +151,7 @@ Public Class Colección
         Finally
             If MySqlLector IsNot Nothing Then MySqlLector.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConecta IsNot Nothing Then MySqlConecta.Dispose()
         End Try
         RaiseEvent EstatusChanged(VariablesGlobales.KNulo)
     End Function
@@ -218,6 +220,7 @@ Public Class Colección
         Finally
             If MySqlLector IsNot Nothing Then MySqlLector.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConecta IsNot Nothing Then MySqlConecta.Dispose()
         End Try
         RaiseEvent EstatusChanged(VariablesGlobales.KNulo)
     End Function
@@ -517,6 +520,7 @@ Inherits Estructura
         Finally
             If MySqlLector IsNot Nothing Then MySqlLector.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConecta IsNot Nothing Then MySqlConecta.Dispose()
         End Try
         RaiseEvent EstatusChanged(VariablesGlobales.KNulo)
     End Function
