@@ -195,7 +195,7 @@ Namespace Database.Módulos.Inventarios.ListaDePrecios
             Try
                 MySqlConexión.Open()
                 ' With CloseConnection, closing the reader in Finally also closes the connection.
-                ' That is why the connection is not disposed here.
+                ' Finally also disposes the connection, for when no reader was opened.
                 DataReader = MySqlComando.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
                 Do While DataReader.Read
                     Me.FillRecordFromDataReader(DataReader)
@@ -213,6 +213,7 @@ Namespace Database.Módulos.Inventarios.ListaDePrecios
             Finally
                 If DataReader IsNot Nothing Then DataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(cHN)
