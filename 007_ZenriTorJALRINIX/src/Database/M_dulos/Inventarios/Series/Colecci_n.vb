@@ -50,6 +50,7 @@ Namespace Database.Módulos.Inventarios.Series
             Finally
                 If DataReader IsNot Nothing Then DataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(cHN)
@@ -83,6 +84,7 @@ Namespace Database.Módulos.Inventarios.Series
             Finally
                 If DataReader IsNot Nothing Then DataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(cHN)
