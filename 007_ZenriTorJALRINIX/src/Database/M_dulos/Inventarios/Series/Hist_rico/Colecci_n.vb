@@ -68,6 +68,10 @@ Namespace Database.Módulos.Inventarios.Series.Histórico
                 If Not MySqlCommand Is Nothing Then
                     MySqlCommand.Dispose()
                 End If
+
+                If Not MySqlConnection Is Nothing Then
+                    MySqlConnection.Dispose()
+                End If
             End Try
 
             ' Reached only on success, because both Catch blocks rethrow.
@@ -112,6 +116,10 @@ Namespace Database.Módulos.Inventarios.Series.Histórico
 
                 If Not MySqlCommand Is Nothing Then
                     MySqlCommand.Dispose()
+                End If
+
+                If Not MySqlConnection Is Nothing Then
+                    MySqlConnection.Dispose()
                 End If
             End Try
 
