@@ -355,8 +355,8 @@ Namespace Database.Módulos.Inventarios.Series.Histórico
             Try
                 MySqlConexión.Open()
                 ' CloseConnection ties the connection to the reader. Closing the reader in Finally
-                ' also closes the connection, which is why the connection is not disposed
-                ' separately here.
+                ' also closes the connection, and Finally also disposes the connection, for when
+                ' no reader was opened.
                 MySqlLectorDeDatos = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
                 ' Each row overwrites this same object, so after several rows the fields hold the
                 ' last row and the return value is the row count. A query with no rows leaves
@@ -375,6 +375,7 @@ Namespace Database.Módulos.Inventarios.Series.Histórico
             Finally
                 If Not MySqlLectorDeDatos Is Nothing Then MySqlLectorDeDatos.Close()
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+                If Not MySqlConexión Is Nothing Then MySqlConexión.Dispose()
             End Try
 
             ' The status is cleared only on success; after an error it stays at ErrorGeneral and
