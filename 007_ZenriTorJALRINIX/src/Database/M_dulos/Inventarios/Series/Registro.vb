@@ -156,6 +156,9 @@ Namespace Database.Módulos.Inventarios.Series
 				If (MySqlComando IsNot Nothing) Then
 					MySqlComando.Dispose()
 				End If
+				If (MySqlConexión IsNot Nothing) Then
+					MySqlConexión.Dispose()
+				End If
 			End Try
 			RaiseEvent EstatusChanged("")
 			Return (RegistrosLeídos)
