@@ -107,9 +107,9 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
                     For Each RegistroImportado As Registro In Me
                         SQLSentence = RegistroImportado.GetSentenciaUpdate
                         If SQLSentence <> Database.Estatus.Actualizado Then
-                            ' Reset per record so the check below sees only this record's UPDATE
-                            ' result, and the returned count is that of the last record written.
-                            RegistrosInsertados = 0
+                            ' Counted per record so the check below sees only this record's UPDATE
+                            ' result; the returned count adds up every record written.
+                            Dim AfectadosRegistro As Integer = 0
                             MySqlCommand.Parameters.Clear()
                             ' The WHERE values come from the original record, so a row whose key
                             ' was edited is still found; the new values come from the current
@@ -117,10 +117,11 @@ Namespace Database.Módulos.Inventarios.ListaDeMárgenes
                             Registro.AddParámetros(MySqlCommand, RegistroImportado.RegistroOriginal, Database.Estatus.Where)
                             Registro.AddParámetros(MySqlCommand, RegistroImportado, Database.Estatus.Actualizado)
                             MySqlCommand.CommandText = SQLSentence
-                            RegistrosInsertados += MySqlCommand.ExecuteNonQuery
+                            AfectadosRegistro = MySqlCommand.ExecuteNonQuery
+                            RegistrosInsertados += AfectadosRegistro
                             ' No stored row matched the original key, so the record is inserted
                             ' with the parameters already bound.
-                            If RegistrosInsertados = 0 Then
+                            If AfectadosRegistro = 0 Then
                                 SQLSentence = Registro.GetSentenciaInsert
                                 MySqlCommand.CommandText = SQLSentence
                                 RegistrosInsertados += MySqlCommand.ExecuteNonQuery
