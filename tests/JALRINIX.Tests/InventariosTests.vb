@@ -84,4 +84,29 @@ Public Class InventariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UnTraspasoCanceladoSinReleerloDevuelveLaExistenciaALaSucursalQueLoEnvió()
+        Ejecutar("INSERT IGNORE INTO gensuc (gsuc_cod, gsuc_nom) VALUES ('T7', 'SUCURSAL T7')")
+        Ejecutar("INSERT IGNORE INTO invcfgmov (icm_cod, icm_nom, icm_abr, icm_tip, icm_rep) VALUES (5, 'T7 SALIDA POR TRASPASO', 'ST', 2, 0), (6, 'T7 ENTRADA POR TRASPASO', 'ET', 1, 0)")
+        Try
+            NuevoArtículo("T7T", 10D)
+            Dim Traspaso As New Documentos.Registro With {.Folio = "T7T01", .Fecha = New Date(2026, 3, 1), .Concepto = "T7 TRASPASO", .Importe = 30D}
+            Traspaso.Sucursal.Código = "01"
+            Assert.Equal(1, Traspaso.Tipo.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "icm_cod = 5"}))
+            Traspaso.Renglones.Add(New Documentos.Renglones.Registro With {.Sucursal = "01", .Tipo = 5, .Folio = "T7T01", .Renglón = 1, .Cantidad = 3D,
+                .Unidad = "PZA", .FactorDeConversión = 1, .Artículo = "T7T", .Descripción = "ARTICULO T7T", .ImporteUnitario = 10D, .ImporteTotal = 30D})
+            Traspaso.AddRecord(New ZenriTor.JALRINIX.Database.Módulos.Generales.Sucursales.Registro With {.Código = "T7"})
+            Assert.Equal(-3D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T7T'")))
+
+            Traspaso.CancelRecord()
+            Assert.Equal(0D, CDec(Ejecutar("SELECT iexi_exi FROM invexi WHERE iexi_suc='01' AND iexi_art='T7T'")))
+        Finally
+            Ejecutar("DELETE FROM invren WHERE iren_art LIKE 'T7%'")
+            Ejecutar("DELETE FROM invdoc WHERE idoc_con LIKE 'T7%'")
+            Ejecutar("DELETE FROM folios WHERE fol_suc IN ('01', 'T7') AND fol_mov IN (5, 6)")
+            Ejecutar("DELETE FROM invcfgmov WHERE icm_cod IN (5, 6) AND icm_nom LIKE 'T7%'")
+            Ejecutar("DELETE FROM gensuc WHERE gsuc_cod='T7'")
+        End Try
+    End Sub
+
 End Class
