@@ -59,8 +59,8 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
     End Sub
 
     ''' <summary>
-    ''' Parameter names are column names plus Sufijo. pvcm_id, which the update's WHERE needs, is
-    ''' not added here.
+    ''' Parameter names are column names plus Sufijo. The update's WHERE takes pvcm_id with the
+    ''' Comunes.Sufijos.Original suffix, so the snapshot must be added with that suffix.
     ''' </summary>
     Public Shared Sub AddParámetros(ByVal MySqlComando As MySql.Data.MySqlClient.MySqlCommand, ByVal Objeto As Movimientos.Registro, Optional ByVal Sufijo As String = "")
       With Objeto
@@ -112,7 +112,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
 
           ' Drops the trailing separator left by the last assignment.
           Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
-          Sentencia += Where_ + pvcm_id + asignacion + "@" + pvcm_id
+          Sentencia += Where_ + pvcm_id + asignacion + "@" + pvcm_id + Comunes.Sufijos.Original
         End If
       End With
       Return Sentencia
@@ -150,6 +150,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
         If MySqlComando IsNot Nothing Then
           MySqlComando.Dispose()
         End If
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       ' The status is cleared only on success. Errors are rethrown after reporting.
       RaiseEvent EstatusChanged(String.Empty)
