@@ -10,7 +10,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
         Friend Const pvcm_sol_nom As String = "pvcm_sol_nom"
         ''' <summary>Parámetros especiales del tipo de movimiento (columna agregada por sql/13-puntodeventa.sql).</summary>
         Friend Const pvcm_ale_par As String = "pvcm_ale_par"
-        ''' <summary>La llave de la tabla: el WHERE del UPDATE la compara con su propio parámetro.</summary>
+        ''' <summary>La llave de la tabla: el WHERE del UPDATE la compara con su parámetro de valor original.</summary>
         Friend Const pvcm_id As String = "pvcm_cod"
         Friend Const Coma As String = ","
         Friend Const Coma_separadora As String = ","
