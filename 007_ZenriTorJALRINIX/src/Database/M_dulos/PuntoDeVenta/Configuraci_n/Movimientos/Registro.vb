@@ -51,6 +51,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Movimientos
 				If (MySqlComando IsNot Nothing) Then
 					MySqlComando.Dispose()
 				End If
+				If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 			End Try
 			RaiseEvent EstatusChanged("")
 			Return (RegistrosLeídos)
