@@ -152,6 +152,7 @@ Public Class Registro
     Finally
       If IsNothing(DBDataReader) = False Then DBDataReader.Close()
       If IsNothing(DBComando) = False Then DBComando.Dispose()
+      If DBConexión IsNot Nothing Then DBConexión.Dispose()
     End Try
     ' Failures while loading the special parameters are swallowed, and ParámetrosEspeciales keeps
     ' its previous value.
