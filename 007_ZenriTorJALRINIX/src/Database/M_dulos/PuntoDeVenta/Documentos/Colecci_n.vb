@@ -95,6 +95,7 @@ Public Class Colección
     Finally
       If IsNothing(DBDataReader) = False Then DBDataReader.Close()
       If IsNothing(DBComando) = False Then DBComando.Dispose()
+      If DBConexión IsNot Nothing Then DBConexión.Dispose()
     End Try
     RaiseEvent EstatusChanged("")
     Return Afectados
@@ -119,6 +120,7 @@ Public Class Colección
     Finally
       If IsNothing(DBDataReader) = False Then DBDataReader.Close()
       If IsNothing(DBComando) = False Then DBComando.Dispose()
+      If DBConexión IsNot Nothing Then DBConexión.Dispose()
     End Try
     RaiseEvent EstatusChanged("")
     Return Tabla
