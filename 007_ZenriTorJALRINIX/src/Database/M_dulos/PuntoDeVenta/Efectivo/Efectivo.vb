@@ -25,8 +25,8 @@ Namespace Database.Módulos.PuntoDeVenta.Efectivo
             Dim DataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
             Try
                 Conexión.Open()
-                ' CloseConnection ties the connection to the reader, which is why the Finally
-                ' block closes only the reader.
+                ' CloseConnection ties the connection to the reader. The Finally block also
+                ' disposes the connection, for when no reader was created.
                 DataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
                 While DataReader.Read
                     Dim Objeto As New Registro()
@@ -50,6 +50,7 @@ Namespace Database.Módulos.PuntoDeVenta.Efectivo
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             ' The empty status is raised only on success; after an error the error message stays
             ' shown.
@@ -83,6 +84,7 @@ Namespace Database.Módulos.PuntoDeVenta.Efectivo
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Cadena_Vacía)
         End Function
@@ -271,6 +273,7 @@ Namespace Database.Módulos.PuntoDeVenta.Efectivo
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Cadena_Vacía)
         End Function
