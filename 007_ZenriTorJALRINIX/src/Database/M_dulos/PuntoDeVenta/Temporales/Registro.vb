@@ -246,7 +246,7 @@ Namespace Database.Módulos.PuntoDeVenta.Temporales
             Try
                 MySqlConexión.Open()
                 ' CloseConnection ties the connection to the reader. Closing the reader in Finally
-                ' also closes the connection, and nothing else here closes it.
+                ' also closes the connection; Finally disposes it too, for when no reader exists.
                 MySqlLectorDatos = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 ' Each row overwrites the fields and retakes the snapshot. With several matching
@@ -271,6 +271,7 @@ Namespace Database.Módulos.PuntoDeVenta.Temporales
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(sEstatusÉxito)
             Return RecordsAffected
