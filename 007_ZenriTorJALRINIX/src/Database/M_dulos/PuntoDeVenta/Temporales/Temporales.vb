@@ -44,6 +44,7 @@ Namespace Database.Módulos.PuntoDeVenta.Temporales
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             ' Reached only on success; errors leave the error status in place and propagate.
             RaiseEvent EstatusChanged(My.Resources.Cadena_Vacía)
@@ -73,6 +74,7 @@ Namespace Database.Módulos.PuntoDeVenta.Temporales
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(My.Resources.Cadena_Vacía)
         End Function
