@@ -324,7 +324,7 @@ Namespace Database.Módulos.Restaurantes.Configuración.Parámetros
             Try
                 MySqlConexión.Open()
                 ' CloseConnection means that closing the reader in Finally also closes the
-                ' connection; nothing else here closes it.
+                ' connection; Finally disposes it too, for when no reader exists.
                 MySqlLectorDatos = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 ' Each row overwrites both fields and retakes the snapshot, so the last row wins
@@ -348,6 +348,7 @@ Namespace Database.Módulos.Restaurantes.Configuración.Parámetros
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(sEstatusÉxito)
             Return RecordsAffected
