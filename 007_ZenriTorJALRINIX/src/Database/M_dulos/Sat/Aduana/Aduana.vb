@@ -33,8 +33,8 @@ Namespace Database.Módulos.Sat.Aduana
             Try
                 MySqlConexión.Open()
 
-                ' CommandBehavior.CloseConnection closes the connection when the reader closes, so
-                ' the Finally block only needs to close the reader and dispose the command.
+                ' CommandBehavior.CloseConnection closes the connection when the reader closes. The
+                ' Finally block also disposes the connection, for when no reader was created.
                 MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
                 Do While MySqlDataReader.Read
                     Dim Objeto As New Registro()
@@ -64,6 +64,7 @@ Namespace Database.Módulos.Sat.Aduana
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Etiquetas.Vacío)
@@ -101,6 +102,7 @@ Namespace Database.Módulos.Sat.Aduana
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Etiquetas.Vacío)
@@ -456,6 +458,7 @@ Namespace Database.Módulos.Sat.Aduana
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(Etiquetas.Vacío)
