@@ -188,6 +188,7 @@ Namespace Database.Módulos.Sat.Banco
                 If Not IsNothing(MySqlComando) Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(CadenaVacía)
