@@ -65,6 +65,7 @@ Namespace Database.Módulos.Sat.FormaDePago
 
                 'Liberar recursos.
                 If Comando IsNot Nothing Then Comando.Dispose()
+                If conección IsNot Nothing Then conección.Dispose()
             End Try
 
             'Crear evento.
@@ -114,6 +115,7 @@ Namespace Database.Módulos.Sat.FormaDePago
 
                 'Liberar recursos.
                 If Comando IsNot Nothing Then Comando.Dispose()
+                If conección IsNot Nothing Then conección.Dispose()
             End Try
 
             'Crear evento.
