@@ -208,6 +208,7 @@ Namespace Database.Módulos.Sat.FormaDePago
                 If Comando IsNot Nothing Then
                     Comando.Dispose()
                 End If
+                If conección IsNot Nothing Then conección.Dispose()
             End Try
 
             'Crear evento.
