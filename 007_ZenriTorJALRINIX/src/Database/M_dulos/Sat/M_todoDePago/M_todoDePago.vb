@@ -142,6 +142,7 @@ Namespace Database.Módulos.Sat.MétodoDePago
                 If oComando IsNot Nothing Then
                     oComando.Dispose()
                 End If
+                If oConexión IsNot Nothing Then oConexión.Dispose()
 
             End Try
 
@@ -185,6 +186,7 @@ Namespace Database.Módulos.Sat.MétodoDePago
                 If oComando IsNot Nothing Then
                     oComando.Dispose()
                 End If
+                If oConexión IsNot Nothing Then oConexión.Dispose()
 
             End Try
 
@@ -541,6 +543,7 @@ Namespace Database.Módulos.Sat.MétodoDePago
                 If oComando IsNot Nothing Then
                     oComando.Dispose()
                 End If
+                If oConexión IsNot Nothing Then oConexión.Dispose()
 
             End Try
 
