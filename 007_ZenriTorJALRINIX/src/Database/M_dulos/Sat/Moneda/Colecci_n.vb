@@ -46,6 +46,7 @@ Public Class Colección
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
 			If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+			If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 		End Try
 
 		' Raised only on success. An empty result counts as success and returns 0.
@@ -78,6 +79,7 @@ Public Class Colección
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
 			If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+			If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 		End Try
 
 		RaiseEvent EstatusChanged(My.Resources.NingunError)
