@@ -139,6 +139,7 @@ Public Class Registro
 		Finally
 			If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
 			If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+			If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 		End Try
 
 		RaiseEvent EstatusChanged(My.Resources.NingunError)
