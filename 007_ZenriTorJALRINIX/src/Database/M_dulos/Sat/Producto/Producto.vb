@@ -325,7 +325,7 @@ Public Class Registro
         Dim MySqlLeerRegistros As MySqlDataReader = Nothing
 
         ' The reader is opened with CommandBehavior.CloseConnection, so closing it in Finally also
-        ' closes the connection. The connection is not disposed separately here.
+        ' closes the connection. Finally disposes the connection too, for when no reader exists.
         Try
             ' Abre la conexión
             MySqlConectar.Open()
@@ -363,6 +363,7 @@ Public Class Registro
 
             ' Cierra el comando SQL
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConectar IsNot Nothing Then MySqlConectar.Dispose()
         End Try
 
         ' Indica que se ha terminado de ejecutar la sentencia
@@ -888,6 +889,7 @@ Public Class Colección
 
             ' Cierra el comando SQL
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConectar IsNot Nothing Then MySqlConectar.Dispose()
         End Try
 
         ' Indica que se ha terminado de ejecutar la sentencia
@@ -952,6 +954,7 @@ Public Class Colección
 
             ' Cierra el comando SQL
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConectar IsNot Nothing Then MySqlConectar.Dispose()
         End Try
 
         ' Indica que se ha terminado de ejecutar la sentencia
