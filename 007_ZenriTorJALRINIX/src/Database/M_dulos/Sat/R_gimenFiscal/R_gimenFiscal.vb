@@ -55,7 +55,7 @@ Public Class Colección
             mySQLConexión.Open()
 
             ' With CloseConnection, closing the reader in Finally also closes the connection. The
-            ' connection is not closed anywhere else in this method.
+            ' Finally block disposes the connection too, for when no reader was created.
             MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
             Do While MySqlDataReader.Read()
@@ -90,6 +90,7 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If mySQLConexión IsNot Nothing Then mySQLConexión.Dispose()
         End Try
 
         ' The empty status tells listeners the operation finished. It is not raised when an
@@ -149,6 +150,7 @@ Public Class Colección
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If mySQLConexión IsNot Nothing Then mySQLConexión.Dispose()
         End Try
 
         'Lista para usarse.
@@ -676,6 +678,7 @@ Public Class Registro
             If MySqlComando IsNot Nothing Then
                 MySqlComando.Dispose()
             End If
+            If mySQLConexión IsNot Nothing Then mySQLConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(String.Empty)
