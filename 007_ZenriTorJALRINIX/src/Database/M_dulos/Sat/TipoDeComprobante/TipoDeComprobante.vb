@@ -28,8 +28,8 @@ Public Class Colección : Inherits Generic.List(Of Registro)
 
     'Crear objetos
     Dim MySqlConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
-    ' The connection is never disposed directly here. It closes through
-    ' CommandBehavior.CloseConnection when the reader is closed in Finally.
+    ' The connection closes through CommandBehavior.CloseConnection when the reader is closed in
+    ' Finally, and Finally disposes it too, for when no reader was created.
     Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(Sentencia, MySqlConexión)
     Dim MySqlDataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
@@ -78,6 +78,7 @@ Public Class Colección : Inherits Generic.List(Of Registro)
 
       'Liberar Recursos
       If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+      If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 
     End Try
 
@@ -139,6 +140,7 @@ Public Class Colección : Inherits Generic.List(Of Registro)
 
       'Liberar Recursos
       If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+      If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 
     End Try
 
@@ -623,6 +625,7 @@ Public Class Registro : Inherits Estructura
 
       'Liberar Recursos
       If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+      If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 
     End Try
 
