@@ -37,7 +37,7 @@ Namespace Database.Módulos.Sat.Unidad
                 MySqlConexión.Open()
 
                 ' CloseConnection makes the reader's Close in Finally also close the connection,
-                ' which is not disposed separately here.
+                ' which Finally disposes too, for when no reader was created.
                 MySqlLector = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
                 While MySqlLector.Read()
                     Dim Objeto As New Registro()
@@ -59,6 +59,7 @@ Namespace Database.Módulos.Sat.Unidad
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             ' Clears the progress text. On failure this line is skipped and the error status
             ' stays.
@@ -93,6 +94,7 @@ Namespace Database.Módulos.Sat.Unidad
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(MensajeNulo)
         End Function
@@ -391,6 +393,7 @@ Namespace Database.Módulos.Sat.Unidad
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(MensajeNulo)
         End Function
