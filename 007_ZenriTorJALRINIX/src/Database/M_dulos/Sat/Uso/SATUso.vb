@@ -153,7 +153,7 @@ Namespace Database.Módulos.Sat.Uso
             Try
                 MySqlConnection.Open()
                 ' CloseConnection ties the connection to the reader. Closing the reader in Finally
-                ' is what closes the connection here.
+                ' closes the connection, and Finally disposes it for when no reader exists.
                 MySqlDataReader = MySqlCommand.ExecuteReader(System.Data.CommandBehavior.CloseConnection)
                 While MySqlDataReader.Read
                     Me.FillRecordFromDataReader(MySqlDataReader)
@@ -169,6 +169,7 @@ Namespace Database.Módulos.Sat.Uso
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+                If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
             End Try
             ' The status is cleared only on success. On an exception the error message stays and
             ' the exception is rethrown.
@@ -347,6 +348,7 @@ Namespace Database.Módulos.Sat.Uso
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+                If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
             End Try
             RaiseEvent EstatusChanged(Cadena.Vacía)
             Return Registros
@@ -375,6 +377,7 @@ Namespace Database.Módulos.Sat.Uso
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlCommand IsNot Nothing Then MySqlCommand.Dispose()
+                If MySqlConnection IsNot Nothing Then MySqlConnection.Dispose()
             End Try
             RaiseEvent EstatusChanged(Cadena.Vacía)
             Return Tabla
