@@ -44,6 +44,7 @@ Namespace Database.Módulos.Ventas.Aplicaciones
             Finally
                 If Lector IsNot Nothing Then Lector.Close()
                 If Comando IsNot Nothing Then Comando.Dispose()
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Lenguaje.CaptionAsString(Mensajes.Listo))
         End Function
@@ -71,6 +72,7 @@ Namespace Database.Módulos.Ventas.Aplicaciones
             Finally
                 If Lector IsNot Nothing Then Lector.Close()
                 If Comando IsNot Nothing Then Comando.Dispose()
+                If Conexión IsNot Nothing Then Conexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(Lenguaje.CaptionAsString(Mensajes.Listo))
         End Function
