@@ -224,7 +224,7 @@ Public Class Registro
         Try
             MySqlConexión.Open()
             ' CloseConnection ties the connection's lifetime to the reader. Closing the reader in
-            ' Finally is what releases the connection here.
+            ' Finally releases the connection; Finally also disposes it, for when no reader exists.
             MySqlLector = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
             ' Each row overwrites the same fields, so with several matches the last row wins. The
             ' return value counts every row read.
@@ -246,6 +246,7 @@ Public Class Registro
             ' exception.
             If MySqlLector IsNot Nothing Then MySqlLector.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(String.Empty)
         Return RecordsAffected
@@ -470,6 +471,7 @@ Public Class Registro
         Finally
             If Lector IsNot Nothing Then Lector.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
 
         Return NextNúmeroDeParcialidad
