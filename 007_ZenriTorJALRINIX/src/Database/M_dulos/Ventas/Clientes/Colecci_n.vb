@@ -60,6 +60,7 @@ Public Class Colección
         Finally
             If Lector IsNot Nothing Then Lector.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         ' This status is skipped on failure, so the error text stays as the last status.
         RaiseEvent EstatusChanged(Textos.ListoParaBuscar)
@@ -90,6 +91,7 @@ Public Class Colección
         Finally
             If Lector IsNot Nothing Then Lector.Close()
             If Comando IsNot Nothing Then Comando.Dispose()
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(Textos.ListoParaBuscar)
         Return Tabla
