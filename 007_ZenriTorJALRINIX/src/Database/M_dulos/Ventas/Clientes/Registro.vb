@@ -403,7 +403,7 @@ Namespace Database.Módulos.Ventas.Clientes
                 MySqlConexión.Open()
 
                 ' With CloseConnection, closing the reader in Finally also closes the connection.
-                ' That is the only place this method releases it.
+                ' Finally disposes the connection too, for when no reader was created.
                 MySqlDataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 While MySqlDataReader.Read()
@@ -446,6 +446,7 @@ Namespace Database.Módulos.Ventas.Clientes
                 If Not MySqlComando Is Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(String.Empty)
