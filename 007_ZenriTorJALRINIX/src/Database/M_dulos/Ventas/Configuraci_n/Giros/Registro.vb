@@ -152,6 +152,7 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
             Finally
                 If MySqlReader IsNot Nothing Then MySqlReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged("")
 
