@@ -49,6 +49,7 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(DatosCompartidos.EstatusEnum.TablaAbiertaConÉxito)
@@ -113,8 +114,9 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
                             MySqlComando.Parameters.Clear()
                             Comunes.Folios.Registro.AddParámetros(MySqlComando, RegistroFolios.RegistroOriginal, EstatusEnum.ValorOriginalCapturado)
                             Comunes.Folios.Registro.AddParámetros(MySqlComando, RegistroFolios, EstatusEnum.TablaActualizadaConÉxito)
-                            AfectedRecords = MySqlComando.ExecuteNonQuery
-                            If MySqlComando.ExecuteNonQuery = 0 Then
+                            Dim FilasFolio As Integer = MySqlComando.ExecuteNonQuery
+                            AfectedRecords += FilasFolio
+                            If FilasFolio = 0 Then
                                 Sentencia = Comunes.Folios.Registro.GetSentenciaInsert()
                                 MySqlComando.CommandText = Sentencia
                                 MySqlComando.ExecuteNonQuery()
