@@ -154,6 +154,7 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(DatosCompartidos.EstatusEnum.TablaLeídaConÉxito)
