@@ -206,6 +206,7 @@ Namespace Database.Módulos.Ventas.Configuración.Parámetros
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             ' The extra parameters load separately. A failure here leaves ParámetrosEspeciales
             ' unchanged and does not fail the load.
