@@ -57,6 +57,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged("")
             Return ContadorRegistros
@@ -93,6 +94,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged("")
             Return Tabla
