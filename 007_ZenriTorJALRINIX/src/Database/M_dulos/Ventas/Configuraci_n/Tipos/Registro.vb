@@ -186,6 +186,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
       Finally
         If MySqlLector IsNot Nothing Then MySqlLector.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(_Inicializador)
       Return _RegistrosAfectados
