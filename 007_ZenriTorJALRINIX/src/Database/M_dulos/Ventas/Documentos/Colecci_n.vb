@@ -91,6 +91,7 @@ Namespace Database.Módulos.Ventas.Documentos
       Finally
         If MySqlLector IsNot Nothing Then MySqlLector.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(_Inicializador)
       Return _RegistrosAfectados
@@ -120,6 +121,7 @@ Namespace Database.Módulos.Ventas.Documentos
       Finally
         If MySqlLector IsNot Nothing Then MySqlLector.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(_Inicializador)
       Return _DataTable
@@ -166,6 +168,7 @@ Namespace Database.Módulos.Ventas.Documentos
       Finally
         If MySqlLector IsNot Nothing Then MySqlLector.Close()
         If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+        If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
       End Try
       RaiseEvent EstatusChanged(_Inicializador)
       Return _RegistrosAfectados
