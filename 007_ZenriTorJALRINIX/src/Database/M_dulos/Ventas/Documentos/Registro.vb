@@ -817,6 +817,7 @@ Namespace Database.Módulos.Ventas.Documentos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión1 IsNot Nothing Then MySqlConexión1.Dispose()
             End Try
 
             Return Importe
@@ -2059,6 +2060,7 @@ Namespace Database.Módulos.Ventas.Documentos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión1 IsNot Nothing Then MySqlConexión1.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(NOBAN)
@@ -2102,6 +2104,7 @@ Namespace Database.Módulos.Ventas.Documentos
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión1 IsNot Nothing Then MySqlConexión1.Dispose()
             End Try
 
             RaiseEvent EstatusChanged(NOBAN)
