@@ -55,13 +55,14 @@ Public Class Colección
             Throw Exception
         Finally
             ' Because of CloseConnection, closing the reader also closes the connection; the
-            ' connection is not disposed anywhere else.
+            ' connection is disposed as well, for when no reader was created.
             If DataReader IsNot Nothing Then
                 DataReader.Close()
             End If
             If Comando IsNot Nothing Then
                 Comando.Dispose()
             End If
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(ZenriTor.Core.MIVOTRACore.Globalization.Translations.Ready())
     End Function
@@ -98,6 +99,7 @@ Public Class Colección
             If Comando IsNot Nothing Then
                 Comando.Dispose()
             End If
+            If Conexión IsNot Nothing Then Conexión.Dispose()
         End Try
         RaiseEvent EstatusChanged(ZenriTor.Core.MIVOTRACore.Globalization.Translations.Ready())
     End Function
