@@ -344,7 +344,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
 
                 MySqlConexión.Open()
                 ' CommandBehavior.CloseConnection closes the connection when the reader closes in
-                ' Finally. That is why the connection is not disposed separately here.
+                ' Finally. Finally disposes the connection too, for when no reader was created.
                 DataReader = MySqlComando.ExecuteReader(CommandBehavior.CloseConnection)
 
                 While DataReader.Read
@@ -373,6 +373,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
 
                 If Not DataReader Is Nothing Then DataReader.Close()
                 If Not MySqlComando Is Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
 
             End Try
 
