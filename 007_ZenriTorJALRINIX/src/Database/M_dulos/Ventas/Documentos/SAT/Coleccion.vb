@@ -74,6 +74,7 @@ Public Class Colección
 
       If MySQLDataReader IsNot Nothing Then MySQLDataReader.Close()
       If MySQLCommand IsNot Nothing Then MySQLCommand.Dispose()
+      If MySQLConnection IsNot Nothing Then MySQLConnection.Dispose()
 
     End Try
 
@@ -125,6 +126,7 @@ Public Class Colección
 
       If MySQLDataReader IsNot Nothing Then MySQLDataReader.Close()
       If MySQLCommand IsNot Nothing Then MySQLCommand.Dispose()
+      If MySQLConnection IsNot Nothing Then MySQLConnection.Dispose()
 
     End Try
 
