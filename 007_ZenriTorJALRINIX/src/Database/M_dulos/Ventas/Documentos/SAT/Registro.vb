@@ -229,6 +229,7 @@ Namespace Database.Módulos.Ventas.Documentos.SAT
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 '  Liberamos el Comando.
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             ' The status is cleared only when no exception occurred.
             RaiseEvent EstatusChanged(CadenaVacía)
