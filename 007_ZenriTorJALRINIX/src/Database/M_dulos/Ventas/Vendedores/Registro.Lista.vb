@@ -56,6 +56,7 @@ Namespace Database.Módulos.Ventas.Vendedores
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(String.Empty)
             Return RecordsAffected
@@ -89,6 +90,7 @@ Namespace Database.Módulos.Ventas.Vendedores
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
             RaiseEvent EstatusChanged(String.Empty)
             Return DataTable
