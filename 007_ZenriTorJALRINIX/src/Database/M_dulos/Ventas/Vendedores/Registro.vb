@@ -269,6 +269,7 @@ Namespace Database.Módulos.Ventas.Vendedores
 				If Comando IsNot Nothing Then
 					Comando.Dispose()
 				End If
+				If Conexión IsNot Nothing Then Conexión.Dispose()
 			End Try
 			' An empty status marks completion. On failure a status is raised before the exception
 			' propagates.
