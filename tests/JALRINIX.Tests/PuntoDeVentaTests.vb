@@ -44,6 +44,18 @@ Public Class PuntoDeVentaTests
     End Sub
 
     <Fact>
+    Public Sub UnTipoDeMovimientoCambiaDeCódigo()
+        Valor("DELETE FROM pvtacfgmov WHERE pvcm_cod IN (97,98)")
+        Valor("INSERT INTO pvtacfgmov (pvcm_cod, pvcm_nom) VALUES (97, 'PRUEBA')")
+        Dim Tipos As New Configuración.Movimientos.Colección
+        Assert.Equal(1, Tipos.FillRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "pvcm_cod=97"}))
+        Tipos(0).Código = 98
+        Assert.Equal(1, Tipos.UpdateRecords())
+        Assert.Equal(1L, Valor("SELECT COUNT(*) FROM pvtacfgmov WHERE pvcm_cod=98"))
+        Valor("DELETE FROM pvtacfgmov WHERE pvcm_cod IN (97,98)")
+    End Sub
+
+    <Fact>
     Public Sub ParámetrosDePuntoDeVentaSeLeen()
         Valor("UPDATE pvtacfgpar SET pvcp_fac_art=@p0", "VARIOS")
         Dim Parámetros As New Configuración.Parámetros.Registro
