@@ -158,12 +158,13 @@ Public Class CFDx
         cCFDIRelacionado = Cfdis.ToArray()
     End Sub
     Sub AgregarCFDIRelacionados(TipoRelacion As String)
-        ' The group takes every UUID added so far, because Cfdis is never cleared.
+        ' The group takes the UUIDs added since the previous group, and Cfdis is then cleared.
         Dim cfdirelas As New ComprobanteCfdiRelacionados With {
             .TipoRelacion = TipoRelacion,
             .CfdiRelacionado = Cfdis.ToArray
         }
         CFDIRelacionados.Add(cfdirelas)
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray()
 
     End Sub
@@ -349,9 +350,9 @@ Public Class CFDx
                                  Optional TrasladoTipoFactor As String = Nothing,
                                  Optional TrasladoTasa As String = Nothing,
                                  Optional TrasladoImporte As Decimal = 0)
-        ' A transfer is only listed when its amount is not zero, but the total is still written
-        ' whenever a base is given, as "0.00" if nothing is listed.
-        If TrasladoImporte <> 0 Then
+        ' A transfer is listed when its amount is not zero or a base is given, so a zero-rate
+        ' transfer with a base is listed too. The total is written whenever a base is given.
+        If TrasladoImporte <> 0 OrElse TrasladoBase IsNot Nothing Then
             TrasladosI.Add(New ComprobanteImpuestosTraslado() With {
                 .Base = TrasladoBase,
                 .Impuesto = TrasladoImpuesto,
@@ -431,6 +432,7 @@ Public Class CFDx
             .InformacionAduanera = InformacionAduanerap.ToArray()
         })
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
     End Sub
 #End Region
     Dim TotErrores As New StringBuilder
