@@ -172,8 +172,8 @@ Public Class [CFD_Nx]
         Cfdis.Add(New ComprobanteCfdiRelacionadosCfdiRelacionado _
                   With {.UUID = UUID})
 
-        ' The UUID list is never cleared, so the array holds every UUID added so far, in call
-        ' order.
+        ' The UUID list is cleared by AgregarCFDIRelacionados, so the array holds the UUIDs added
+        ' since the previous group, in call order.
         cCFDIRelacionado = Cfdis.ToArray
 
     End Sub
@@ -187,6 +187,7 @@ Public Class [CFD_Nx]
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados _
                                  With {.TipoRelacion = TipoRelacion,
                                             .CfdiRelacionado = Cfdis.ToArray()})
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray()
 
     End Sub
