@@ -949,12 +949,13 @@ Public Class ComplementDetallista
         cCFDIRelacionado = Cfdis.ToArray
     End Sub
     Public Sub AgregarCFDIRelacionados(TipoRelacion As String)
-        ' The CfdiRelacionado UUIDs are copied from Cfdis, which is never cleared. Add the UUIDs
-        ' first. A second group repeats the first group's UUIDs.
+        ' The CfdiRelacionado UUIDs are copied from Cfdis, which is then cleared. Add the UUIDs
+        ' first. A second group holds only the UUIDs added after the first.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {
                              .TipoRelacion = TipoRelacion,
                              .CfdiRelacionado = Cfdis.ToArray
                              })
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
     End Sub
     Public Sub AgregarEmisor(Rfc As String, RegimenFiscal As String, Nombre As String,
@@ -1082,8 +1083,8 @@ Public Class ComplementDetallista
 
     End Sub
     Private Sub AgregarTraslados(TrasladoBase As String, TrasladoImpuesto As String, TrasladoTipoFactor As String, Optional TrasladoTasa As String = Nothing, Optional TrasladoImporte As Decimal = Nothing)
-        'SI EL IMPORTE TRASLADADO NO ES 0...
-        If TrasladoImporte <> Nothing Then
+        'SI EL IMPORTE TRASLADADO NO ES 0 O SE DA UNA BASE...
+        If TrasladoImporte <> Nothing OrElse TrasladoBase IsNot Nothing Then
             TrasladosI.Add(New ComprobanteImpuestosTraslado() With {
                        .Base = TrasladoBase,
                        .Impuesto = TrasladoImpuesto,
@@ -1149,6 +1150,7 @@ Public Class ComplementDetallista
                 .InformacionAduanera = InformacionAduanerap.ToArray
         })
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
     End Sub
 #End Region
     ''' <summary>
