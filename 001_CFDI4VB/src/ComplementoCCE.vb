@@ -13,7 +13,7 @@ Imports Org.BouncyCastle.Crypto
 
 ''' <summary>
 ''' Builds one CFDI 4.0. The public setter methods accumulate nodes in the fields below, and
-''' CrearFacturaXML assembles, checks, signs and saves the invoice. The lists only grow and no
+''' CrearFacturaXML assembles, checks, signs and saves the invoice. Most lists only grow and no
 ''' method here empties them, so repeated calls on the same instance keep adding to the earlier
 ''' nodes.
 ''' </summary>
@@ -732,9 +732,10 @@ Public Class ComplementoCCE
     End Sub
 
     Public Sub AgregarCFDIRelacionados(ByVal TipoRelacion As String)
-        ' Takes a snapshot of the UUIDs added so far. Cfdis is never cleared, so the UUIDs must be
-        ' added before this call, and each later group repeats the earlier UUIDs.
+        ' Takes a snapshot of the UUIDs added so far and then clears Cfdis, so the UUIDs must be
+        ' added before this call, and each later group holds only the UUIDs added after it.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {.TipoRelacion = TipoRelacion, .CfdiRelacionado = Cfdis.ToArray()}) 'Agrega nodo CFDiRelacionado
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray() 'Actualiza el arreglo
     End Sub
 
@@ -870,11 +871,12 @@ Public Class ComplementoCCE
 
     Public Sub AgregarParte(ByVal ClaveProdServ As String, ByVal Cantidad As String, ByVal Descripcion As String, Optional ByVal NoIdentificacion As String = Nothing, Optional ByVal Unidad As String = Nothing,
                             Optional ByVal ValorUnitario As String = Nothing, Optional ByVal ValorUnitarioSpecified As Boolean = False, Optional ByVal Importe As String = Nothing, Optional ByVal ImporteSpecified As Boolean = False)
-        ' Takes a snapshot of InformacionAduanerap. That list is never cleared, so each later part
-        ' also carries the customs entries added for earlier parts.
+        ' Takes a snapshot of InformacionAduanerap and then clears it, so each part carries only
+        ' the customs entries added since the previous part.
         Parte.Add(New ComprobanteConceptoParte With {.ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .Descripcion = Descripcion, .NoIdentificacion = NoIdentificacion, .Unidad = Unidad, .ValorUnitario = ValorUnitario, .ValorUnitarioSpecified = ValorUnitarioSpecified,
                            .Importe = Importe, .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray()})
         cParte = Parte.ToArray()
+        InformacionAduanerap.Clear()
     End Sub
 
     Public Function CrearFacturaXML(ByVal ZaltafenUser As String, ByVal ZaltafenPass As String, ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef Errores As String, Optional ByVal Ruta As String = Nothing, Optional ByVal nameXML As String = Nothing,
