@@ -470,7 +470,7 @@ Public Class ComplementoCartaPorteV2
 
     'CFDI
     Public Sub AgregarCFDIRelacionado(Optional UUID As String = Nothing)
-        ' UUIDs accumulate in Cfdis and are never removed.
+        ' UUIDs accumulate in Cfdis until AgregarCFDIRelacionados groups them.
         Cfdis.Add(New ComprobanteCfdiRelacionadosCfdiRelacionado With {
                   .UUID = UUID})
         cCFDIRelacionado = Cfdis.ToArray
@@ -478,11 +478,12 @@ Public Class ComplementoCartaPorteV2
 
     'CFDIsRelacionados
     Public Sub AgregarCFDIRelacionados(TipoRelacion As String)
-        ' Takes every UUID added so far, so a group created later repeats the UUIDs of earlier
-        ' groups. Call AgregarCFDIRelacionado for a group's UUIDs before calling this.
+        ' Takes every UUID added since the previous group and then clears Cfdis. Call
+        ' AgregarCFDIRelacionado for a group's UUIDs before calling this.
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {
                              .TipoRelacion = TipoRelacion,
                              .CfdiRelacionado = Cfdis.ToArray()})
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray()
 
     End Sub
@@ -622,10 +623,10 @@ Public Class ComplementoCartaPorteV2
     End Sub
 
     Private Sub AgregarTraslados(Optional TrasladoBase As String = Nothing, Optional TrasladoImpuesto As String = Nothing, Optional TrasladoTipoFactor As String = Nothing, Optional TrasladoTasa As String = Nothing, Optional TrasladoImporte As Decimal = 0)
-        ' A traslado with a zero importe is not listed, but a given TrasladoBase still marks the
-        ' total as present. Example: base "100.00" with importe 0 and no earlier traslado yields
-        ' TotalImpuestosTrasladados "0.00" and no Traslado entry.
-        If TrasladoImporte <> 0 Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
+        ' A traslado is listed when its importe is not zero or a TrasladoBase is given, which also
+        ' marks the total as present. Example: base "100.00" with importe 0 and no earlier
+        ' traslado yields TotalImpuestosTrasladados "0.00" and one Traslado entry of 0.
+        If TrasladoImporte <> 0 OrElse TrasladoBase IsNot Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
         With cImpuestos
 
             If TrasladoBase IsNot Nothing Then
@@ -703,6 +704,7 @@ Public Class ComplementoCartaPorteV2
                   .ImporteSpecified = ImporteSpecified,
                   .InformacionAduanera = InformacionAduanerap.ToArray})
         cParte = Parte.ToArray()
+        InformacionAduanerap.Clear()
     End Sub
 
 #End Region
