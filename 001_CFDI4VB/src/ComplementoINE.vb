@@ -341,6 +341,7 @@ Public Class ComplementoINE
                              .TipoRelacion = TipoRelacion,
                              .CfdiRelacionado = Cfdis.ToArray
                              })
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray()
     End Sub
 
@@ -486,10 +487,9 @@ Public Class ComplementoINE
     ''' <param name="TrasladoTasa">Tasa de impueto Iva 0.16</param>
     ''' <param name="TrasladoImporte">ImporteValorUnitario * Cantidad * Tasa</param>
     Private Sub AgregarTraslados(TrasladoBase As String, TrasladoImpuesto As String, TrasladoTipoFactor As String, Optional TrasladoTasa As String = Nothing, Optional TrasladoImporte As Decimal = Nothing)
-        ' A transfer is listed only when its importe is non-zero, so a 0.00 transfer adds no
-        ' entry. A non-null base still marks the total specified, which becomes "0.00" when
-        ' there are no entries.
-        If TrasladoImporte <> Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {
+        ' A transfer is listed when its importe is non-zero or a base is given, so a 0.00
+        ' transfer with a base adds an entry. A non-null base also marks the total specified.
+        If TrasladoImporte <> Nothing OrElse TrasladoBase IsNot Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {
                                                        .Base = TrasladoBase,
                                                        .Impuesto = TrasladoImpuesto,
                                                        .TipoFactor = TrasladoTipoFactor,
@@ -568,6 +568,7 @@ Public Class ComplementoINE
              .InformacionAduanera = InformacionAduanerap.ToArray
              })
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
     End Sub
     ''' <summary>
     '''  Crear Factura XML este metodo nos servira  para crear el XML 
