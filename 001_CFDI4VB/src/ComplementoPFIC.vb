@@ -5,7 +5,7 @@ Imports System.Xml.Serialization
 
 ''' <summary>
 ''' Builds one invoice per instance. The Agregar* calls fill in the parts, then CrearFacturaXML
-''' writes, chains and signs the invoice. The lists only grow, so reusing an instance adds to the
+''' writes, chains and signs the invoice. Most lists only grow, so reusing an instance adds to the
 ''' data already entered.
 ''' </summary>
 Public Class ComplementoPFIC
@@ -210,11 +210,12 @@ Public Class ComplementoPFIC
         cCFDIRelacionado = Cfdis.ToArray
     End Sub
     ''' <summary>
-    ''' Call AgregarCFDIRelacionado for each UUID first. The group copies every UUID added so far on
-    ''' this instance, not only the ones added since the last group.
+    ''' Call AgregarCFDIRelacionado for each UUID first. The group copies the UUIDs added since the
+    ''' last group, and Cfdis is then cleared.
     ''' </summary>
     Public Sub AgregarCFDIRelacionados(TipoRelacion As String)
         CFDIRelacionados.Add(New ComprobanteCfdiRelacionados With {.TipoRelacion = TipoRelacion, .CfdiRelacionado = Cfdis.ToArray})
+        Cfdis.Clear()
         cCFDIRelacionados = CFDIRelacionados.ToArray
     End Sub
     Public Sub AgregarEmisor(Rfc As String, RegimenFiscal As String, Nombre As String, Optional FacAtrAdquirente As String = Nothing)
@@ -287,9 +288,9 @@ Public Class ComplementoPFIC
 
     End Sub
     Private Sub AgregarTraslados(TrasladoBase As String, TrasladoImpuesto As String, TrasladoTipoFactor As String, Optional TrasladoTasa As String = Nothing, Optional TrasladoImporte As Decimal = Nothing)
-        ' A zero importe is not listed. A given base still marks the transfer total as present,
-        ' and it is written as "0.00" when no entry exists.
-        If TrasladoImporte <> 0 Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
+        ' A zero importe is listed only when a base is given. A given base also marks the transfer
+        ' total as present.
+        If TrasladoImporte <> 0 OrElse TrasladoBase IsNot Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
 
         With cImpuestos
             If TrasladoBase IsNot Nothing Then
@@ -327,6 +328,7 @@ Public Class ComplementoPFIC
     Public Sub AgregarParte(ClaveProdServ As String, Cantidad As String, Descripcion As String, Optional NoIdentificacion As String = Nothing, Optional Unidad As String = Nothing, Optional ValorUnitario As String = Nothing, Optional ValorUnitarioSpecified As Boolean = False, Optional Importe As String = Nothing, Optional ImporteSpecified As Boolean = False)
         Parte.Add(New ComprobanteConceptoParte With {.ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .Descripcion = Descripcion, .NoIdentificacion = NoIdentificacion, .Unidad = Unidad, .ValorUnitario = ValorUnitario, .ValorUnitarioSpecified = ValorUnitarioSpecified, .Importe = Importe, .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray})
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
     End Sub
     ''' <summary>
     ''' version is fixed at "1.0". Leaving RFCPF as Nothing makes the serializer omit that
