@@ -400,9 +400,9 @@ Public Class ComplementoConsumoCombustible
     End Sub
 
     Private Sub AgregarTraslados(ByVal TrasladoBase As String, ByVal TrasladoImpuesto As String, ByVal TrasladoTipoFactor As String, Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = Nothing)
-        ' A zero amount compares equal to Nothing, so a zero-amount transfer is not added. If a
-        ' base was passed, the total is still set, to "0.00".
-        If TrasladoImporte <> Nothing Then
+        ' A zero amount compares equal to Nothing, so a zero-amount transfer is added only when a
+        ' base was passed. A base also sets the total.
+        If TrasladoImporte <> Nothing OrElse TrasladoBase IsNot Nothing Then
             TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase,
                                .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
         End If
@@ -446,6 +446,7 @@ Public Class ComplementoConsumoCombustible
         Parte.Add(New ComprobanteConceptoParte With {.ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .Descripcion = Descripcion, .NoIdentificacion = NoIdentificacion, .Unidad = Unidad,
                   .ValorUnitario = ValorUnitario, .ValorUnitarioSpecified = ValorUnitarioSpecified, .Importe = Importe, .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray})
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
 
     End Sub
 
