@@ -359,9 +359,9 @@ Public Class ComplementoDivisas
 
     Private Sub AgregarTraslados(ByVal TrasladoBase As String, ByVal TrasladoImpuesto As String, ByVal TrasladoTipoFactor As String,
                                   Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = 0)
-        ' A transfer with a zero import is not listed, but it still marks the total as present
-        ' through TrasladoBase.
-        If TrasladoImporte <> 0 Then
+        ' A transfer with a zero import is listed only when TrasladoBase is given, which also
+        ' marks the total as present.
+        If TrasladoImporte <> 0 OrElse TrasladoBase IsNot Nothing Then
             TrasladosI.Add(New ComprobanteImpuestosTraslado With {
                                             .Base = TrasladoBase,
                                .Impuesto = TrasladoImpuesto,
@@ -410,12 +410,13 @@ Public Class ComplementoDivisas
 
     Public Sub AgregarParte(ByVal ClaveProdServ As String, ByVal Cantidad As String, ByVal Descripcion As String, Optional ByVal NoIdentificacion As String = Nothing, Optional ByVal Unidad As String = Nothing, Optional ByVal ValorUnitario As String = Nothing, Optional ByVal ValorUnitarioSpecified As Boolean = False, Optional ByVal Importe As String = Nothing, Optional ByVal ImporteSpecified As Boolean = False)
 
-        ' Each part gets every customs number added so far, because that list is never cleared
-        ' between parts.
+        ' Each part gets the customs numbers added since the previous part, because that list is
+        ' cleared after each part.
         Parte.Add(New ComprobanteConceptoParte With {
                 .ClaveProdServ = ClaveProdServ, .Cantidad = Cantidad, .Descripcion = Descripcion, .NoIdentificacion = NoIdentificacion,
                   .Unidad = Unidad, .ValorUnitario = ValorUnitario, .ValorUnitarioSpecified = ValorUnitarioSpecified, .Importe = Importe, .ImporteSpecified = ImporteSpecified, .InformacionAduanera = InformacionAduanerap.ToArray})
         cParte = Parte.ToArray
+        InformacionAduanerap.Clear()
 
     End Sub
 
