@@ -334,9 +334,9 @@ Public Class ComplementoECC
     End Sub
     Private Sub AgregarTraslados(ByVal TrasladoBase As String, ByVal TrasladoImpuesto As String, ByVal TrasladoTipoFactor As String, Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = Nothing)
         ' Comparing a Decimal with Nothing compares it with 0, so a traslado whose Importe is 0 is
-        ' not added. The total is still written ("0.00" if no rows exist) whenever TrasladoBase is
+        ' added only when TrasladoBase is given. The total is written whenever TrasladoBase is
         ' given.
-        If TrasladoImporte <> Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado() With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
+        If TrasladoImporte <> Nothing OrElse TrasladoBase IsNot Nothing Then TrasladosI.Add(New ComprobanteImpuestosTraslado() With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
         With cImpuestos
             If Not TrasladoBase Is Nothing Then
                 .TotalImpuestosTrasladadosSpecified = True
