@@ -428,9 +428,9 @@ Public Class ComplementoImpLocales
     End Sub
     Private Sub AgregarTraslados(Optional ByVal TrasladoBase As String = Nothing, Optional ByVal TrasladoImpuesto As String = Nothing,
                 Optional ByVal TrasladoTipoFactor As String = Nothing, Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = Nothing)
-        ' A zero or missing amount adds no line, but a given base still marks the total. With no
-        ' lines it becomes "0.00".
-        If TrasladoImporte <> Nothing Then
+        ' A zero or missing amount adds a line only when a base is given. A given base also marks
+        ' the total.
+        If TrasladoImporte <> Nothing OrElse TrasladoBase IsNot Nothing Then
 
 
             TrasladosI.Add(New ComprobanteImpuestosTraslado With {
