@@ -665,6 +665,7 @@ Public Class ComplementoIEducativas
                           })
 
         Me.cParte = Parte.ToArray
+        Me.InformacionAduanerap.Clear()
 
 
     End Sub
