@@ -162,8 +162,8 @@ Public Class ComplementoPagos20
                 .ImporteP = ImporteP
             })
             If RetencionesIP.Count <> 0 Then
-                ' The array is rebuilt from the whole list, so it always holds every retention
-                ' added by earlier calls.
+                ' The array is rebuilt from the whole list, so it holds every retention added
+                ' since the previous payment.
                 ImpuestoPI.RetencionesP = RetencionesIP.ToArray()
             End If
 
@@ -246,7 +246,8 @@ Public Class ComplementoPagos20
 
     ''' <summary>
     ''' Arma el pago con los documentos relacionados agregados y los impuestos del pago
-    ''' (AgregarImpuestosPago): los traslados si Traslados, las retenciones si Retenciones.
+    ''' (AgregarImpuestosPago): los traslados si Traslados, las retenciones si Retenciones, y deja
+    ''' esos impuestos vacíos para el pago siguiente.
     ''' </summary>
     Sub nodoPago(FechaPago As String, FormaDePagoP As String, MonedaP As String, Monto As String, Optional TipoCambioP As String = Nothing,
                  Optional NumOperacion As String = Nothing, Optional RfcEmisorCtaOrd As String = Nothing, Optional NomBancoOrdExt As String = Nothing,
@@ -266,6 +267,9 @@ Public Class ComplementoPagos20
         End If
         listaPagos.Add(pago)
         firstnode = pago
+        RetencionesIP.Clear()
+        TrasladosIP.Clear()
+        ImpuestoPI = New PagosPagoImpuestosP
     End Sub
 
     Sub AgregarRetencionesP(ImpuestoP As String, ImporteP As String)
