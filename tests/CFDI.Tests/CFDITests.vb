@@ -247,4 +247,48 @@ Public Class CFDITests
         Assert.True(SelloValido(doc))
     End Sub
 
+    <Fact>
+    Public Sub CfdiRelacionados_CadaGrupoLlevaSoloSusUUID()
+        Dim x As CFDx = NuevaFactura("EKU9003173C9")
+        x.AgregarConcepto("10101500", "1", "H87", "A", "300.00", "300.00", "01")
+        x.AgregarCFDIRelacionado("A39DA66B-52CA-49E3-879B-5C05185B0EF7")
+        x.AgregarCFDIRelacionados("01")
+        x.AgregarCFDIRelacionado("5FB2822E-396D-4725-8521-CDC4BDD20CCF")
+        x.AgregarCFDIRelacionados("04")
+        Dim errores As String = Nothing
+        Dim doc As XDocument = Sellar(x, errores)
+        Assert.True(doc IsNot Nothing, errores)
+        Dim grupos = doc.Root.Elements(Cfdi + "CfdiRelacionados").ToList()
+        Assert.Equal(2, grupos.Count)
+        Assert.Equal("A39DA66B-52CA-49E3-879B-5C05185B0EF7", Assert.Single(grupos(0).Elements()).@UUID)
+        Assert.Equal("5FB2822E-396D-4725-8521-CDC4BDD20CCF", Assert.Single(grupos(1).Elements()).@UUID)
+    End Sub
+
+    <Fact>
+    Public Sub ImpLocales_LaTasaCeroQuedaEnLosTrasladosDelComprobante()
+        ' As 007's GeneraFacturaXML: one header transfer per rate, the 0 % rate with amount 0.00.
+        Dim x As New ComplementoImpLocales
+        x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA", Nothing)
+        x.AgregarReceptor("TUCA2107035N9", "G03", "RECEPTOR DE PRUEBA", "58160", "612", Nothing, Nothing)
+        x.AgregarImpuestosConcepto("002", "1000.0000", "0.160000", "Tasa", "160.0000", Nothing, Nothing, Nothing, Nothing, Nothing)
+        x.AgregarConcepto("10101500", "1.0000", "H87", "ACERO", "1000.0000", "1000.0000", "02", "0.0000", "PIEZA", Nothing, Nothing, Nothing, Nothing, Nothing, True, False)
+        x.AgregarImpuestosConcepto("002", "500.0000", "0.000000", "Tasa", "0.0000", Nothing, Nothing, Nothing, Nothing, Nothing)
+        x.AgregarConcepto("50221101", "1.0000", "H87", "MAIZ", "500.0000", "500.0000", "02", "0.0000", "PIEZA", Nothing, Nothing, Nothing, Nothing, Nothing, True, False)
+        x.AgregarImpuesto("1000.00", "002", "Tasa", "0.160000", "160.00", Nothing, Nothing)
+        x.AgregarImpuesto("500.00", "002", "Tasa", "0.000000", "0.00", Nothing, Nothing)
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "1500.00", "MXN", "1660.00", "I", "01", "67800", "F", "10", "01", Nothing, "0.00", "1", "PUE", Nothing)
+
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "factura", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Dim imp As XElement = XDocument.Load(Path.Combine(d, "FACTURA.xml")).Root.Element(Cfdi + "Impuestos")
+        Assert.Equal("160.00", imp.@TotalImpuestosTrasladados)
+        Dim traslados = imp.Element(Cfdi + "Traslados").Elements().ToList()
+        Assert.Equal(2, traslados.Count)
+        Assert.Equal("0.000000", traslados(1).@TasaOCuota)
+        Assert.Equal("500.00", traslados(1).@Base)
+    End Sub
+
 End Class
