@@ -263,11 +263,15 @@ Public Class [CFD_Nx]
         Dim Names As New System.Xml.Serialization.XmlSerializerNamespaces
         Names.Add("nomina12", "http://www.sat.gob.mx/nomina12")
         Dim serializer As New XmlSerializer(GetType(Nomina))
-        serializer.Serialize(Xmlwriter, _Nomina, Names)
-        Xmlwriter.Close()
+        Try
+            serializer.Serialize(Xmlwriter, _Nomina, Names)
+        Finally
+            Xmlwriter.Close()
+        End Try
 
         Dim XMLCDoc As New XmlDocument
         XMLCDoc.Load(File)
+        IO.File.Delete(File)
 
         Dim Cnode = XMLCDoc.DocumentElement()
         ' The nomina12 prefix is declared again on the outer Comprobante (see CrearFacturaXML), so
@@ -598,8 +602,8 @@ Public Class [CFD_Nx]
 
     ''' <summary>
     ''' Returns True only when the XML was written and signed. On failure after the RFC check,
-    ''' ErrorE holds the exception. The early RFC-check failures return False without setting
-    ''' ErrorE.
+    ''' ErrorE holds the exception. An RFC that the check does not find returns False without
+    ''' setting ErrorE; a failure of the check call itself sets it.
     ''' </summary>
     Public Function CrearFacturaXML(ZaltafenUser As String, ZaltafenPass As String, KeyFile As String, Pass As String, CerFile As String, ByRef Errores As String, Optional Ruta As String = "", Optional nameXML As String = "", Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
 
@@ -635,8 +639,9 @@ Public Class [CFD_Nx]
                     End If
 
                 Catch ex As Exception
-                    ' Any service or network failure rejects the invoice, with the same False
-                    ' result as an unknown RFC.
+                    ' Any service or network failure rejects the invoice, with the exception in
+                    ' ErrorE.
+                    ErrorE = ex
                     Return False
                 End Try
 
@@ -686,8 +691,11 @@ Public Class [CFD_Nx]
             ' own nomina12 declaration.
             Names.Add("nomina12", "http://www.sat.gob.mx/nomina12")
             Dim serializer As New XmlSerializer(GetType(Comprobante))
-            serializer.Serialize(Xmlwriter, _Comprobante, Names)
-            Xmlwriter.Close()
+            Try
+                serializer.Serialize(Xmlwriter, _Comprobante, Names)
+            Finally
+                Xmlwriter.Close()
+            End Try
 
             Dim _CFDI As XDocument = XDocument.Load(Filepath)
 
@@ -784,6 +792,7 @@ Public Class [CFD_Nx]
 
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim TempFile As String = System.IO.Path.GetTempFileName()
 
         xml.Save(TempFile)
@@ -795,6 +804,7 @@ Public Class [CFD_Nx]
             End While
 
         End Using
+        System.IO.File.Delete(TempFile)
 
         ' Any collected message, warning or error, makes the result False.
         If TotErrores.ToString <> "" Then
@@ -844,6 +854,8 @@ Public Class [CFD_Nx]
             xslt = Nothing
             s.Dispose()
         Else
+            IO.File.Delete(tmpCad)
+            IO.File.Delete(tmpXML)
         End If
         Return CadenaOriginal
     End Function
@@ -896,6 +908,8 @@ Public Class [CFD_Nx]
         Dim provider As New CspParameters()
         provider.KeyContainerName = CerFile
         Dim rsa As New RSACryptoServiceProvider(provider)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
 
         Dim _X509Certificate As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
 
