@@ -483,6 +483,7 @@ Public Class CFDx
                     End If
 
                 Catch ex As Exception
+                    ErrorE = ex
                     Return False
                 End Try
         End Select
@@ -514,8 +515,11 @@ Public Class CFDx
             ns.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
 
             Dim xs As New XmlSerializer(GetType(Comprobante))
-            xs.Serialize(writer, cfdiSinCertificado, ns)
-            writer.Close()
+            Try
+                xs.Serialize(writer, cfdiSinCertificado, ns)
+            Finally
+                writer.Close()
+            End Try
             ' The serialized file is reloaded as an XDocument so the certificate, serial and seal
             ' can be set as attributes on the root.
             Dim XMLstring As XDocument = XDocument.Parse(File.ReadAllText(ArchivofullXml))
@@ -593,6 +597,7 @@ Public Class CFDx
 
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim tempName As String = Path.GetTempFileName()
         xml.Save(tempName)
 
@@ -601,9 +606,9 @@ Public Class CFDx
                 ''Do while not errors. Dowhile read end of data.  
             End While
         End Using
+        File.Delete(tempName)
 
-        ' TotErrores is a class field that is never cleared, so messages pile up across calls, and
-        ' once one is recorded every later call returns False.
+        ' TotErrores is cleared at the start of each call, so only this document's messages count.
         If TotErrores.ToString <> "" Then
             ValXml = False
             Errores = TotErrores.ToString
@@ -650,6 +655,8 @@ Public Class CFDx
             t = Nothing
             sr.Dispose()
         Else
+            File.Delete(oname)
+            File.Delete(iname)
         End If
 
         Return TotCadenaOriginal
@@ -687,6 +694,8 @@ Public Class CFDx
         Dim cspParams As New CspParameters()
         cspParams.KeyContainerName = CerFile
         Dim rsa As New RSACryptoServiceProvider(cspParams)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
         Dim cert1 As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
 
         Dim SCert As String = cert1.ToString(True)
