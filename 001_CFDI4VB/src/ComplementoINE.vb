@@ -134,11 +134,15 @@ Public Class ComplementoINE
 
         Dim serWriter2 As XmlSerializer
         serWriter2 = New XmlSerializer(GetType(INE))
-        serWriter2.Serialize(writer2, cINE, [nameSpace])
-        writer2.Close()
+        Try
+            serWriter2.Serialize(writer2, cINE, [nameSpace])
+        Finally
+            writer2.Close()
+        End Try
 
         Dim xDoc2 = New XmlDocument
         xDoc2.Load(pathEnCache)
+        System.IO.File.Delete(pathEnCache)
         ' Only the explicit declaration attribute is dropped. The element keeps its namespace
         ' in its name when it is placed under Complemento.
         xDoc2.DocumentElement.RemoveAttribute("xmlns:ine")
@@ -628,8 +632,9 @@ Public Class ComplementoINE
                         End If
                     End If
                 Catch ex As Exception
-                    ' On any exception during the check, the method returns False. Errores and
-                    ' ErrorE are left unchanged.
+                    ' On any exception during the check, the method returns False with the
+                    ' exception in ErrorE.
+                    ErrorE = ex
                     Return False
                 End Try
 
@@ -670,8 +675,11 @@ Public Class ComplementoINE
             nameSpace2.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
             Dim serWriter2 As XmlSerializer
             serWriter2 = New XmlSerializer(GetType(Comprobante))
-            serWriter2.Serialize(writer2, XML, nameSpace2)
-            writer2.Close()
+            Try
+                serWriter2.Serialize(writer2, XML, nameSpace2)
+            Finally
+                writer2.Close()
+            End Try
 
             'Cargar el archivo XML en un Documento Temporal
             Dim XMLstring = XDocument.Load(rutaFinalXML)
@@ -769,6 +777,7 @@ Public Class ComplementoINE
         XSDsettings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler XSDsettings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim fileXML As String = Path.GetTempFileName()
         xml.Save(fileXML)
         ' Reading to the end drives the validation. Each problem is reported through
@@ -777,8 +786,9 @@ Public Class ComplementoINE
             While XMLreader.Read
             End While
         End Using
-        ' TotErrores is never cleared. Messages from every earlier validation on this instance
-        ' remain, and they make later calls return False as well.
+        File.Delete(fileXML)
+        ' TotErrores is cleared at the start of each validation, so only this document's
+        ' messages count.
         If (TotErrores.ToString <> "") Then
             ok = False
             Errores = TotErrores.ToString
@@ -819,7 +829,7 @@ Public Class ComplementoINE
         'Se guarda, ya que se usa en la regeneración del PDF
         If ruta <> "" Then
             ' The chain is saved as cadenaPrueba_<name>.txt in ruta, because it is needed
-            ' again to regenerate the PDF. The temp files are deleted only on this path.
+            ' again to regenerate the PDF. The temp files are deleted on both paths.
             File.WriteAllText(ruta & "cadenaPrueba_" & nameXML & ".txt", cadena)
             File.Delete(FileXSLTcadena)
             File.Delete(fileXML)
@@ -828,6 +838,9 @@ Public Class ComplementoINE
             fileXML = Nothing
             xslt = Nothing
             sr.Dispose()
+        Else
+            File.Delete(FileXSLTcadena)
+            File.Delete(fileXML)
         End If
         Return cadena
     End Function
@@ -871,6 +884,8 @@ Public Class ComplementoINE
 
         Dim rsa As RSACryptoServiceProvider
         rsa = New RSACryptoServiceProvider(paramsCSP)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
 
         'Obtenim el certificado en si.
         Dim Cert As X509Certificates.X509Certificate
