@@ -61,12 +61,16 @@ Public Class ComplementoPFIC
             ns.Add("pfic", "http://www.sat.gob.mx/pfic")
             Dim serializer As New XmlSerializer(GetType(PFintegranteCoordinado))
             'serializamos
-            serializer.Serialize(TextWriter, cPFintegranteCoordinado, ns)
-            'cerramos nuestro archivo Xml
-            TextWriter.Close()
+            Try
+                serializer.Serialize(TextWriter, cPFintegranteCoordinado, ns)
+            Finally
+                'cerramos nuestro archivo Xml
+                TextWriter.Close()
+            End Try
             'siguiente paso cargar el archivo Xml y traspasarlo a un XmlElement
             Dim doc As New System.Xml.XmlDocument
             doc.Load(TmpFileName)
+            File.Delete(TmpFileName)
             'removemos el namespace que se genero de manera automatica
             doc.DocumentElement.RemoveAttribute("xmlns:pfic")
             'proceo para convertirlo a XMlElement
@@ -380,7 +384,8 @@ Public Class ComplementoPFIC
                     End If
                 End If
             Catch ex As Exception
-                ' Any failure during the check returns False without setting Errores or ErrorE.
+                ' Any failure during the check returns False with the exception in ErrorE.
+                ErrorE = ex
                 Return False
             End Try
 
@@ -429,8 +434,11 @@ Public Class ComplementoPFIC
             Dim serializer As New XmlSerializer(GetType(Comprobante))
 
             ' Serializas el objeto Comprobante y se guarda en el archivo Xml
-            serializer.Serialize(TextWriter, NewComprobante, ns)
-            TextWriter.Close()
+            Try
+                serializer.Serialize(TextWriter, NewComprobante, ns)
+            Finally
+                TextWriter.Close()
+            End Try
 
 
             Dim docXml As System.Xml.Linq.XDocument = System.Xml.Linq.XDocument.Load(archivo)
@@ -520,6 +528,7 @@ Public Class ComplementoPFIC
         AddHandler XmlSettings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
         ' Create the XmlReader object.
+        TotErrores.Clear()
         Dim swTempFile As String = Path.GetTempFileName
 
         xml.Save(swTempFile)
@@ -530,6 +539,7 @@ Public Class ComplementoPFIC
             While lector.Read()
             End While
         End Using
+        File.Delete(swTempFile)
 
 
         If TotErrores.ToString <> "" Then
@@ -584,6 +594,9 @@ Public Class ComplementoPFIC
             fileTempXML = Nothing
             myXslTrans = Nothing
             fil.Dispose()
+        Else
+            System.IO.File.Delete(fileOutPut)
+            System.IO.File.Delete(fileTempXML)
         End If
         Return cadena
     End Function
@@ -621,6 +634,8 @@ Public Class ComplementoPFIC
         Dim Cifr As New System.Security.Cryptography.CspParameters
         Cifr.KeyContainerName = CerFile
         Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider(Cifr)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
         Dim cers As System.Security.Cryptography.X509Certificates.X509Certificate = System.Security.Cryptography.X509Certificates.X509Certificate.CreateFromCertFile(CerFile)
         sCert = cers.ToString(True)
 
