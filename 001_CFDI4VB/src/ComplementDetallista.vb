@@ -228,11 +228,15 @@ Public Class ComplementDetallista
         xmlnamespaces = New XmlSerializerNamespaces
         xmlnamespaces.Add("detallista", "http://www.sat.gob.mx/detallista")
         remisSerializer = New XmlSerializer(GetType(detallista))
-        remisSerializer.Serialize(xr, cCD, xmlnamespaces)
-        xr.Close()
+        Try
+            remisSerializer.Serialize(xr, cCD, xmlnamespaces)
+        Finally
+            xr.Close()
+        End Try
         ''''''
         Dim doc As New XmlDocument
         doc.Load(xmlDOC)
+        System.IO.File.Delete(xmlDOC)
         ' Only the declaration attribute is removed from the root. The element keeps its
         ' detallista namespace.
         doc.DocumentElement.RemoveAttribute("xmlns:detallista")
@@ -1243,8 +1247,11 @@ Public Class ComplementDetallista
             xmlnamespaces.Add("cfdi", "http://www.sat.gob.mx/cfd/4")
             xmlnamespaces.Add("xsi", "http://www.w3.org/2001/XMLSchema-instance")
             remisSerializer = New XmlSerializer(GetType(Comprobante))
-            remisSerializer.Serialize(xr, cxml, xmlnamespaces)
-            xr.Close()
+            Try
+                remisSerializer.Serialize(xr, cxml, xmlnamespaces)
+            Finally
+                xr.Close()
+            End Try
             Dim ds As XDocument = XDocument.Load(nameXMLs)
             Dim pathAppDomain = System.AppDomain.CurrentDomain.BaseDirectory
             ' RutaCadena names a folder; the XSLT file name is appended to it. When it is empty,
@@ -1385,7 +1392,7 @@ Public Class ComplementDetallista
         objReader.Close()
         ' The string is written to a file only when ruta is given, and ruta must end in a
         ' separator. For example, "C:\x\" with "CFDI" writes C:\x\cadenaPrueba_CFDI.txt. The
-        ' temporary files are deleted only on this branch.
+        ' temporary files are deleted on both branches.
         If ruta <> "" Then
             System.IO.File.WriteAllText(ruta & "cadenaPrueba_" & nameXML & ".txt", cadena)
             System.IO.File.Delete(nameTmp2)
@@ -1396,7 +1403,8 @@ Public Class ComplementDetallista
             xslt = Nothing
             objReader.Dispose()
         Else
-
+            System.IO.File.Delete(nameTmp2)
+            System.IO.File.Delete(nameTmp)
         End If
 
         Return cadena
@@ -1428,6 +1436,8 @@ Public Class ComplementDetallista
         Dim cspParameters As New CspParameters()
         cspParameters.KeyContainerName = CerFile
         Dim CryptoServices As New RSACryptoServiceProvider(cspParameters)
+        CryptoServices.PersistKeyInCsp = False
+        CryptoServices.Clear()
         Dim cerFirma As Security.Cryptography.X509Certificates.X509Certificate = Security.Cryptography.X509Certificates.X509Certificate.CreateFromCertFile(CerFile)
         Dim CadenaCert As String = cerFirma.ToString(True)
         Debug.WriteLine(CadenaCert)
