@@ -185,8 +185,11 @@ Public Class ComplementoCCE
             Dim namespaces As New XmlSerializerNamespaces
             Dim serializer As New XmlSerializer(GetType(ComercioExterior))      'Se instancia el serializador
             namespaces.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")  'Se agrega el namespace de Comercio Exterior
-            serializer.Serialize(writer, cCCE, namespaces) 'Serialización y escritura del XML
-            writer.Close()
+            Try
+                serializer.Serialize(writer, cCCE, namespaces) 'Serialización y escritura del XML
+            Finally
+                writer.Close()
+            End Try
             Dim document = New XmlDocument
             document.Load(filepath)
             File.Delete(filepath)
@@ -203,8 +206,11 @@ Public Class ComplementoCCE
                 Dim namespaces1 As New XmlSerializerNamespaces
                 Dim serializer1 As New XmlSerializer(GetType(ImpuestosLocales))    'Se instancia el serializador
                 namespaces1.Add("implocal", "http://www.sat.gob.mx/implocal")  'Se agrega el namespace de Impuestos Locales
-                serializer1.Serialize(writer1, cImpLocal, namespaces1) 'Serialización y escritura del XML
-                writer1.Close()
+                Try
+                    serializer1.Serialize(writer1, cImpLocal, namespaces1) 'Serialización y escritura del XML
+                Finally
+                    writer1.Close()
+                End Try
                 Dim document1 = New XmlDocument
                 document1.Load(filepath1)
                 File.Delete(filepath1)
@@ -217,8 +223,11 @@ Public Class ComplementoCCE
                     Dim namespaces3 As New XmlSerializerNamespaces
                     Dim serializer3 As New XmlSerializer(GetType(LeyendasFiscales))     'Se instancia el serializador
                     namespaces3.Add("leyendasFisc", "http://www.sat.gob.mx/leyendasFiscales")  'Se agrega el namespace de Leyendas Fiscales
-                    serializer3.Serialize(writer3, cLeyendasFisc, namespaces3) 'Serialización y escritura del XML
-                    writer3.Close()
+                    Try
+                        serializer3.Serialize(writer3, cLeyendasFisc, namespaces3) 'Serialización y escritura del XML
+                    Finally
+                        writer3.Close()
+                    End Try
                     Dim document3 = New XmlDocument
                     document3.Load(filepath3)
                     File.Delete(filepath3)
@@ -246,8 +255,11 @@ Public Class ComplementoCCE
                         Dim namespaces7 As New XmlSerializerNamespaces
                         Dim serializer7 As New XmlSerializer(GetType(Pagos))     'Se instancia el serializador
                         namespaces7.Add("pago20", "http://www.sat.gob.mx/Pagos20")  'Se agrega el namespace de Pagos
-                        serializer7.Serialize(writer7, cPagos, namespaces7) 'Serialización y escritura del XML
-                        writer7.Close()
+                        Try
+                            serializer7.Serialize(writer7, cPagos, namespaces7) 'Serialización y escritura del XML
+                        Finally
+                            writer7.Close()
+                        End Try
                         Dim document7 = New XmlDocument
                         document7.Load(filepath7)
                         File.Delete(filepath7)
@@ -1158,6 +1170,9 @@ Public Class ComplementoCCE
             pathtempxml = Nothing
             xslt = Nothing
             reader.Dispose()
+        Else
+            File.Delete(pathtempxsl)
+            File.Delete(pathtempxml)
         End If
 
         Return cadena 'Devuelve la cadena ya procesada
