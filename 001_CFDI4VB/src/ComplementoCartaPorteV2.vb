@@ -133,7 +133,7 @@ Public Class ComplementoCartaPorteV2
         dest As New List(Of ComercioExteriorDestinatario),
         mer As New List(Of ComercioExteriorMercancia)
     ''' <summary>
-    ''' Accumulates validation messages across every ValidarXML call on this instance.
+    ''' Collects the validation messages of the current ValidarXML call on this instance.
     ''' </summary>
     Dim TotErrores As New StringBuilder
 
@@ -251,8 +251,11 @@ Public Class ComplementoCartaPorteV2
         ' binds it.
         xmlSerializeNameSpace.Add("cartaporte20", "http://www.sat.gob.mx/CartaPorte20")
         Dim xSerial As New XmlSerializer(GetType(CartaPorte))
-        xSerial.Serialize(xmlWriter, cCartaporte, xmlSerializeNameSpace)
-        xmlWriter.Close()
+        Try
+            xSerial.Serialize(xmlWriter, cCartaporte, xmlSerializeNameSpace)
+        Finally
+            xmlWriter.Close()
+        End Try
         Dim xmlDoc As New XmlDocument
         xmlDoc.Load(temp)
         System.IO.File.Delete(temp)
@@ -269,8 +272,11 @@ Public Class ComplementoCartaPorteV2
         Dim xmlSerializeNameSpace5 As New XmlSerializerNamespaces
         xmlSerializeNameSpace5.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")
         Dim xserial5 As New XmlSerializer(GetType(ComercioExterior))
-        xserial5.Serialize(xmlWriter5, ComercioExteriorXML, xmlSerializeNameSpace5)
-        xmlWriter5.Close()
+        Try
+            xserial5.Serialize(xmlWriter5, ComercioExteriorXML, xmlSerializeNameSpace5)
+        Finally
+            xmlWriter5.Close()
+        End Try
 
         'Cargamos el documento en el XmlDocument
         Dim xmlDoc5 As New XmlDocument
@@ -288,8 +294,11 @@ Public Class ComplementoCartaPorteV2
 
         xmlSerializeNameSpace6.Add("pfic", "http://www.sat.gob.mx/pfic")
         Dim xSerial6 As New XmlSerializer(GetType(PFintegranteCoordinado))
-        xSerial6.Serialize(xmlWriter6, PFIC, xmlSerializeNameSpace6)
-        xmlWriter6.Close()
+        Try
+            xSerial6.Serialize(xmlWriter6, PFIC, xmlSerializeNameSpace6)
+        Finally
+            xmlWriter6.Close()
+        End Try
 
         'Cargamos el documento en el XmlDocument
 
@@ -1783,6 +1792,7 @@ Public Class ComplementoCartaPorteV2
         ' validation fail.
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
+        TotErrores.Clear()
         Dim tmpFilePath As String = Path.GetTempFileName()
         xml.Save(tmpFilePath)
         ' Reading to the end is what drives validation; every problem reaches
@@ -1791,8 +1801,8 @@ Public Class ComplementoCartaPorteV2
             While reader.Read()
             End While
         End Using
-        ' TotErrores is never cleared, so messages from an earlier call make later calls fail as
-        ' well.
+        System.IO.File.Delete(tmpFilePath)
+        ' TotErrores is cleared at the start of each call, so only this document's messages count.
         If Not TotErrores.ToString = "" Then
             b = False
             Errores = TotErrores.ToString
@@ -1834,8 +1844,7 @@ Public Class ComplementoCartaPorteV2
         Dim Cadena As String = srCadena.ReadToEnd 'se obtiene el resultado y se guarda en una cadena de texto
         srCadena.Close() 'se cierra el proceso de lectura de la cadena 
         ' When a folder is given, a copy of the chain goes to cadenaPrueba_<nameXML>.txt there and
-        ' the temporary files are deleted; otherwise they remain in the temp folder. ruta must end
-        ' in a backslash.
+        ' the temporary files are deleted either way. ruta must end in a backslash.
         If Not ruta = "" Then
             System.IO.File.WriteAllText(ruta & "cadenaPrueba_" & nameXML & ".txt", Cadena) 'se crea y guarda el resultado 
             System.IO.File.Delete(tempCadena) 'se borra el archivo temporal 
@@ -1846,6 +1855,9 @@ Public Class ComplementoCartaPorteV2
             tempXML = Nothing
             objXSLT = Nothing
             srCadena.Dispose()
+        Else
+            System.IO.File.Delete(tempCadena)
+            System.IO.File.Delete(tempXML)
         End If
 
         Return Cadena 'se regresa el resultado
@@ -1887,6 +1899,8 @@ Public Class ComplementoCartaPorteV2
         cars.KeyContainerName = CerFile
 
         Dim rsa As RSACryptoServiceProvider = New RSACryptoServiceProvider(cars)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
         Dim cerlibrary As System.Security.Cryptography.X509Certificates.X509Certificate
         cerlibrary = X509Certificate.CreateFromCertFile(CerFile)
         Dim strcer As String = cerlibrary.ToString(True)
