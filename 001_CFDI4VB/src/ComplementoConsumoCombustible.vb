@@ -149,8 +149,11 @@ Public Class ComplementoConsumoCombustible
         Dim serie As New XmlSerializerNamespaces
         serie.Add("consumodecombustibles11", "http://www.sat.gob.mx/ConsumoDeCombustibles11")
         Dim Documento As New XmlSerializer(GetType(ConsumoDeCombustibles))
-        Documento.Serialize(Escritor, cCDC, serie)
-        Escritor.Close()
+        Try
+            Documento.Serialize(Escritor, cCDC, serie)
+        Finally
+            Escritor.Close()
+        End Try
 
         Dim docx = New Xml.XmlDocument()
         docx.Load(Archivo)
@@ -666,6 +669,7 @@ Public Class ComplementoConsumoCombustible
 
         Dim fileXML As String
 
+        TotErrores.Clear()
         fileXML = System.IO.Path.GetTempFileName()
 
         xml.Save(fileXML)
@@ -677,6 +681,7 @@ Public Class ComplementoConsumoCombustible
                 ' Parse XML
             End While
         End Using
+        System.IO.File.Delete(fileXML)
 
         If TotErrores.ToString <> "" Then
             Ok = False
@@ -713,8 +718,8 @@ Public Class ComplementoConsumoCombustible
         OutputString = sReader.ReadToEnd()
         sReader.Close()
         If ruta <> "" Then
-            ' A copy of the chain is written next to the invoice. The temp files are deleted only
-            ' in this branch.
+            ' A copy of the chain is written next to the invoice. The temp files are deleted in
+            ' both branches.
             System.IO.File.WriteAllText(ruta + "cadenaPrueba_" & nameXML & ".txt", OutputString)
             System.IO.File.Delete(Cadena)
             System.IO.File.Delete(Text_xml)
@@ -724,6 +729,9 @@ Public Class ComplementoConsumoCombustible
             Text_xml = Nothing
             myXslTrans = Nothing
             sReader.Dispose()
+        Else
+            System.IO.File.Delete(Cadena)
+            System.IO.File.Delete(Text_xml)
         End If
         Return OutputString
     End Function
@@ -757,6 +765,8 @@ Public Class ComplementoConsumoCombustible
         Dim Parms As New CspParameters
         Parms.KeyContainerName = CerFile
         Dim objrsa As New RSACryptoServiceProvider(Parms)
+        objrsa.PersistKeyInCsp = False
+        objrsa.Clear()
 
         Dim objX509 As X509Certificate
         objX509 = X509Certificate.CreateFromCertFile(CerFile)
