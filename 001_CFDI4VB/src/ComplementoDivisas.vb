@@ -109,8 +109,11 @@ Public Class ComplementoDivisas
         Dim xmlnameSpace As XmlSerializerNamespaces = New XmlSerializerNamespaces()
         xmlnameSpace.Add("divisas", "http://www.sat.gob.mx/divisas")
         Dim serializer As XmlSerializer = New XmlSerializer(GetType(Divisas))
-        serializer.Serialize(writer, xmlBooks, xmlnameSpace)
-        writer.Close()
+        Try
+            serializer.Serialize(writer, xmlBooks, xmlnameSpace)
+        Finally
+            writer.Close()
+        End Try
 
         Dim doc As New XmlDocument
         doc.Load(TEMP)
@@ -648,7 +651,7 @@ Public Class ComplementoDivisas
 
         If ruta <> "" Then
             ' The original string is kept beside the XML as "cadenaPrueba_<name>.txt". The
-            ' temporary files are deleted only when a folder is given.
+            ' temporary files are deleted in both cases.
             System.IO.File.WriteAllText(ruta & "cadenaPrueba_" & nameXML & ".txt", CadenaOriginal)
             File.Delete(fileXMLtemp)
             File.Delete(fileXSLTfile)
@@ -659,6 +662,8 @@ Public Class ComplementoDivisas
             xslt = Nothing
             sr.Dispose()
         Else
+            File.Delete(fileXMLtemp)
+            File.Delete(fileXSLTfile)
         End If
 
         Return CadenaOriginal
