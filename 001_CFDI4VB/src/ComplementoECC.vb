@@ -565,8 +565,8 @@ Public Class ComplementoECC
     End Sub
 
     ''' <summary>
-    ''' Mutates the given document by removing its empty attributes. The temp files are deleted only
-    ''' when ruta is non-empty, and ruta must end with a separator.
+    ''' Mutates the given document by removing its empty attributes. The temp files are deleted in
+    ''' both cases; a non-empty ruta must end with a separator.
     ''' </summary>
     Public Function GetCadenaOriginal(XMLstring As XDocument, fileXSLT As String, ruta As String, nameXML As String) As String
         'Generación de la cadena original, pues aún no existe al construirse el Xml
@@ -596,6 +596,9 @@ Public Class ComplementoECC
             xmlTmpNormal = Nothing
             trans = Nothing
             strm.Dispose()
+        Else
+            File.Delete(xmlTmp)
+            File.Delete(xmlTmpNormal)
         End If
 
         Return Cadena
