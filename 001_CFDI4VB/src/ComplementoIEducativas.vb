@@ -144,12 +144,16 @@ Public Class ComplementoIEducativas
             Dim xmls As New XmlSerializer(GetType(instEducativas))
             ' This writes to a temporary file and reads it back, so the complement can be stored
             ' as an XmlElement in Any.
-            xmls.Serialize(oXtr, cIEdu, ns2)
-            oXtr.Close()
+            Try
+                xmls.Serialize(oXtr, cIEdu, ns2)
+            Finally
+                oXtr.Close()
+            End Try
 
             ' Quitar NameSpace
             Dim doc As New XmlDocument()
             doc.Load(strFichero)
+            File.Delete(strFichero)
             ' Only the xmlns:iedu declaration is removed. The element keeps its iedu namespace,
             ' and the prefix is declared again on the Comprobante root through ns2 in
             ' CrearFacturaXML.
