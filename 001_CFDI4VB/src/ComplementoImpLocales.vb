@@ -579,8 +579,11 @@ Public Class ComplementoImpLocales
             namespaces.Add("implocal", "http://www.sat.gob.mx/implocal")
 
             Dim serializer As Serialization.XmlSerializer = New Serialization.XmlSerializer(GetType(Comprobante))
-            serializer.Serialize(textWriter, cXml, namespaces)
-            textWriter.Close()
+            Try
+                serializer.Serialize(textWriter, cXml, namespaces)
+            Finally
+                textWriter.Close()
+            End Try
 
             Dim xmldoc = Xml.Linq.XDocument.Parse(File.ReadAllText(xml_file))
             Dim CurrentDirXSLT As String = AppDomain.CurrentDomain.BaseDirectory
@@ -700,6 +703,8 @@ Public Class ComplementoImpLocales
             cdd = Nothing
             objReader.Dispose()
         Else
+            System.IO.File.Delete(Cadena)
+            System.IO.File.Delete(Comprobante)
         End If
 
 
@@ -734,6 +739,8 @@ Public Class ComplementoImpLocales
         Dim objCsp As New CspParameters()
         objCsp.KeyContainerName = CerFile
         Dim objRSA As New RSACryptoServiceProvider(objCsp)
+        objRSA.PersistKeyInCsp = False
+        objRSA.Clear()
         Dim objX509 As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
         Dim strSerialNumber As String = objX509.ToString(True)
         System.Diagnostics.Debug.WriteLine(strSerialNumber)
