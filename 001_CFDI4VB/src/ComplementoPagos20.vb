@@ -623,6 +623,8 @@ Public Class ComplementoPagos20
             myXslTrans = Nothing
             objReader.Dispose()
         Else
+            File.Delete(FileOriginal)
+            File.Delete(FileXML)
         End If
         Return CadenaOriginal
     End Function
