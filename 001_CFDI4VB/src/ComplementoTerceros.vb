@@ -80,12 +80,16 @@ Public Class ComplementoTerceros
             ns.Add("terceros", "http://www.sat.gob.mx/terceros")
             Dim serializer As System.Xml.Serialization.XmlSerializer
             serializer = New System.Xml.Serialization.XmlSerializer(GetType(PorCuentadeTerceros))
-            serializer.Serialize(writer, Me.cPCtaTerceros, ns)
-            writer.Close()
+            Try
+                serializer.Serialize(writer, Me.cPCtaTerceros, ns)
+            Finally
+                writer.Close()
+            End Try
             'Load the xml file
             Dim doc As Xml.XmlDocument
             doc = New XmlDocument
             doc.Load(strPath)
+            System.IO.File.Delete(strPath)
             ' The terceros prefix is declared on the Comprobante root when the invoice is
             ' serialized, so the copy on this element is removed to avoid repeating the
             ' declaration.
@@ -490,13 +494,15 @@ Public Class ComplementoTerceros
                 Dim registrationsoap As New VerificarRFC.RegistrationSOAP
                 ValidaRFCEmisorResponse = registrationsoap.get(ValiRFCEmisorRequest)
 
-                ' Any answer other than exactly one registered user ends with False. So does any
-                ' exception from the call. Neither Errores nor ErrorE is set on this path.
+                ' Any answer other than exactly one registered user ends with False, without
+                ' setting Errores or ErrorE. An exception from the call also ends with False, with
+                ' the exception in ErrorE.
                 If Not ValidaRFCEmisorResponse.getResult.users.Length = 1 Then
                     Return False
                 End If
 
             Catch ex As Exception
+                ErrorE = ex
                 Return False
             End Try
         End If
@@ -540,8 +546,11 @@ Public Class ComplementoTerceros
            
 
             serializer = New XmlSerializer(GetType(Comprobante))
-            serializer.Serialize(writer, comprobante, ns)
-            writer.Close()
+            Try
+                serializer.Serialize(writer, comprobante, ns)
+            Finally
+                writer.Close()
+            End Try
             ' Reloaded as an XDocument so the certificate, its number and the seal can be set as
             ' root attributes before the final Save.
             Dim xml As XDocument = XDocument.Load(FILE_NAME)
@@ -639,6 +648,7 @@ Public Class ComplementoTerceros
 
         AddHandler xmlReaderSettings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
 
+        TotErrores.Clear()
         Dim strPath As String = System.IO.Path.GetTempFileName()
         xml.Save(strPath)
         ' Reading to the end is what drives validation. Problems go to the handler instead of
@@ -648,8 +658,8 @@ Public Class ComplementoTerceros
                 'this code is intentionally left blank
             End While
         End Using
-        ' TotErrores is a class field and is not cleared here, so messages from an earlier call
-        ' still count.
+        System.IO.File.Delete(strPath)
+        ' TotErrores is cleared at the start of each call, so only this document's messages count.
         If TotErrores.ToString <> "" Then
             ESVAlido = False
             Errores = TotErrores.ToString
@@ -704,7 +714,9 @@ Public Class ComplementoTerceros
             tmpfn1 = Nothing
             transform = Nothing
             sr.Dispose()
-
+        Else
+            System.IO.File.Delete(tmpfn2)
+            System.IO.File.Delete(tmpfn1)
         End If
 
     End Function
@@ -747,6 +759,8 @@ Public Class ComplementoTerceros
         Dim cs As New System.Security.Cryptography.CspParameters
         cs.KeyContainerName = CerFile
         Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider(cs)
+        rsa.PersistKeyInCsp = False
+        rsa.Clear()
 
         Dim objCer As System.Security.Cryptography.X509Certificates.X509Certificate = _
               System.Security.Cryptography.X509Certificates.X509Certificate.CreateFromCertFile _
