@@ -48,13 +48,13 @@ Namespace Funciones
                 Dim Lector As New IO.StreamReader(HttpWebRequest.GetResponse.GetResponseStream)
 
                 Try
-                    Using MS = New IO.MemoryStream
-                        Lector.BaseStream.CopyTo(MS)
-                        Lector.Close()
-                        ' Rewinds so decoding starts at the first copied byte.
-                        MS.Position = 0
-                        Return Image.FromStream(MS)
-                    End Using
+                    ' The stream stays open for the lifetime of the image.
+                    Dim MS = New IO.MemoryStream
+                    Lector.BaseStream.CopyTo(MS)
+                    Lector.Close()
+                    ' Rewinds so decoding starts at the first copied byte.
+                    MS.Position = 0
+                    Return Image.FromStream(MS)
                 Catch ex As Exception
                     Return "[Sin respuesta]"
                 End Try
