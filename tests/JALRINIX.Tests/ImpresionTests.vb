@@ -95,6 +95,11 @@ Public Class ImpresionTests
             Assert.Contains("""Estatus"":false", Respuesta)
             Assert.Contains("No se puede enviar petición sin cabecera e instrucciones", Respuesta)
 
+            ' Un mensaje que no es JSON también recibe su respuesta.
+            Respuesta = Pedir(Puerto, "hola")
+            Assert.EndsWith(Chr(3), Respuesta)
+            Assert.Contains("""Estatus"":false", Respuesta)
+
             ' Una comanda con usuario: el mesero se valida contra los vendedores antes de guardarla.
             Respuesta = Pedir(Puerto, "{""Cabecera"":{""Usuario"":""NADIE"",""Password"":""x"",""TipoAcceso"":1}," &
                                       """Instrucciones"":{""Modulo"":""Restaurantes"",""Clase"":""Comanda"",""Funcion"":""Guardar""}," &
