@@ -351,6 +351,7 @@ Public Class Registro
         Finally
             If MySqlLectorDeDatos IsNot Nothing Then MySqlLectorDeDatos.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
         End Try
         ' An empty status tells listeners the load has finished.
         RaiseEvent EstatusChanged(Cadena_Vacía)
