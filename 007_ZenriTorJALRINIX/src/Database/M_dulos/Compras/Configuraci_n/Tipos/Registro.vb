@@ -209,6 +209,7 @@ Public Class Registro
         Finally
             If DataReader IsNot Nothing Then DataReader.Close()
             If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+            If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
         End Try
 
         RaiseEvent EstatusChanged(ConstStrEmpty)
