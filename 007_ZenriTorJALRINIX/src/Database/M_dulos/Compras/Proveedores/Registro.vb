@@ -453,6 +453,9 @@ Namespace Database.Módulos.Compras.Proveedores
                 If MySqlComando IsNot Nothing Then
                     MySqlComando.Dispose()
                 End If
+                If MySqlConexión IsNot Nothing Then
+                    MySqlConexión.Dispose()
+                End If
 
             End Try
 
