@@ -249,6 +249,7 @@ Namespace Database.Módulos.Comunes.Reportes
             Finally
                 If MySqlDataReader IsNot Nothing Then MySqlDataReader.Close()
                 If MySqlComando IsNot Nothing Then MySqlComando.Dispose()
+                If MySqlConexión IsNot Nothing Then MySqlConexión.Dispose()
             End Try
 
             ' Clears the status message shown while loading.
