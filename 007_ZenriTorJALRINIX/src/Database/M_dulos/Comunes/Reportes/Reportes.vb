@@ -92,6 +92,9 @@ Namespace Database.Módulos.Comunes.Reportes
         If mMySqlCommand IsNot Nothing Then
           mMySqlCommand.Dispose()
         End If
+        If mMySqlConnection IsNot Nothing Then
+          mMySqlConnection.Dispose()
+        End If
       End Try
 
       ' Reached only when no exception occurred.
@@ -130,6 +133,9 @@ Namespace Database.Módulos.Comunes.Reportes
         End If
         If mMySqlCommand IsNot Nothing Then
           mMySqlCommand.Dispose()
+        End If
+        If mMySqlConnection IsNot Nothing Then
+          mMySqlConnection.Dispose()
         End If
       End Try
 
