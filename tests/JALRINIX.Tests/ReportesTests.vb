@@ -89,6 +89,30 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>
+    ''' Con el nombre y el texto de la consulta editados a la vez, UpdateRecord guarda el nombre y UpdateConsulta
+    ''' el texto, en cualquier orden.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsultaGuardaNombreYTextoEditadosJuntos()
+        Dim Consulta As New Global.ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro With {.Módulo = Constantes.MóduloInventarios, .Tipo = 3, .Nombre = "PRUEBACON007J",
+            .Descripción = "Artículos", .UsarPaginación = False, .Consulta = "<Consulta/>"}
+        Assert.Equal(1, Consulta.AddRecord())
+
+        Consulta.Nombre = "PRUEBACON007J1"
+        Consulta.Consulta = "<Consulta1/>"
+        Assert.Equal(1, Consulta.UpdateRecord())
+        Assert.Equal(1, Consulta.UpdateConsulta())
+        Assert.Equal("<Consulta1/>", Valor("SELECT con_con FROM consultas WHERE con_cod=@p0", Consulta.Código))
+
+        Consulta.Nombre = "PRUEBACON007J2"
+        Consulta.Consulta = "<Consulta2/>"
+        Assert.Equal(1, Consulta.UpdateConsulta())
+        Assert.Equal(1, Consulta.UpdateRecord())
+        Assert.Equal("PRUEBACON007J2", Valor("SELECT con_nom FROM consultas WHERE con_cod=@p0", Consulta.Código))
+        Assert.Equal("<Consulta2/>", Valor("SELECT con_con FROM consultas WHERE con_cod=@p0", Consulta.Código))
+    End Sub
+
+    ''' <summary>
     ''' Una consulta se muestra (el Visualizador carga en su grilla los renglones de la sentencia que el
     ''' filtro devolvió, como lo hace al cambiar de página) y se exporta: el libro tiene los renglones de la grilla.
     ''' El filtro (CONFILTRO) y la ventana de exportación, que abre el libro con el programa del sistema, se

@@ -240,4 +240,25 @@ Public Class WhatsAppTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Un mensaje leído al que se le cambia el código se guarda sobre su renglón (el del código original), sin
+    ''' dejar un segundo renglón.
+    ''' </summary>
+    <Fact>
+    Public Sub UnMensajeConOtroCódigoSeGuardaSobreSuRenglón()
+        Dim Nombre = "T7 MSJ COD " & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT INTO mensajes (men_nom, men_con) VALUES (@p0, 'Hola')", Nombre)
+        Try
+            Dim Mensaje As New ZenriTor.JALRINIX.Database.Módulos.Comunes.Mensajes.Registro
+            Assert.Equal(1, Mensaje.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "men_nom='" & Nombre & "'"}))
+            Dim Nuevo = CInt(Comun.Ejecutar("SELECT MAX(men_cod) + 1000 FROM mensajes"))
+            Mensaje.Código = Nuevo
+            Assert.Equal(1, Mensaje.UpdateRecord())
+            Assert.Equal(1L, CLng(Comun.Ejecutar("SELECT COUNT(*) FROM mensajes WHERE men_nom = @p0", Nombre)))
+            Assert.Equal(Nuevo, CInt(Comun.Ejecutar("SELECT men_cod FROM mensajes WHERE men_nom = @p0", Nombre)))
+        Finally
+            Ejecutar("DELETE FROM mensajes WHERE men_nom = @p0", Nombre)
+        End Try
+    End Sub
+
 End Class
