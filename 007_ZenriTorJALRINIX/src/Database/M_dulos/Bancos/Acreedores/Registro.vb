@@ -98,7 +98,9 @@ Namespace Database.Módulos.Bancos.Acreedores
                 SiguienteCódigo = Acreedor.Código
                 SiguienteCódigo = Folios.GetSiguienteFolio(SiguienteCódigo, True)
             Catch MySQLExcepción As MySql.Data.MySqlClient.MySqlException
+                Throw MySQLExcepción
             Catch Excepción As Exception
+                Throw Excepción
             End Try
             ' The result is always upper case. An empty result stays empty.
             Return SiguienteCódigo.ToUpper
