@@ -16,9 +16,8 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
     Inherits Estructura
 
     ''' <summary>
-    ''' Proposes the next code from the highest existing one. Errors are swallowed. A failed read
-    ''' returns Estatus.Vacío, and a failed GetSiguienteFolio returns the highest existing code
-    ''' unchanged. The result is uppercased either way.
+    ''' Proposes the next code from the highest existing one. Errors are passed on to the caller.
+    ''' The result is uppercased.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
 
@@ -32,9 +31,9 @@ Namespace Database.Módulos.Bancos.Configuración.Rubros
         Resultado = Folios.GetSiguienteFolio(Resultado,
                                              True)
       Catch ExceptionMySql As MySqlException
-        ' No atrapamos la excepción a propósito
+        Throw ExceptionMySql
       Catch Exception As Exception
-        ' No atrapamos la excepción a propósito
+        Throw Exception
       End Try
       Return Resultado.ToUpper
     End Function
