@@ -14,7 +14,7 @@ Public Class Registro
 
     ''' <summary>
     ''' Loads a single account in ORDER_BY_CÓDIGO order and derives the next code from its Código.
-    ''' If the lookup or the derivation throws, the error is discarded and the result stays empty.
+    ''' If the lookup or the derivation throws, the error is passed on to the caller.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
         Dim CódigoSiguiente As String = ""
@@ -26,7 +26,9 @@ Public Class Registro
             CódigoSiguiente = NklRegistroBuscar.Código
             CódigoSiguiente = Folios.GetSiguienteFolio(CódigoSiguiente, True)
         Catch mEx As MySqlException
+            Throw mEx
         Catch ex As Exception
+            Throw ex
         End Try
         ' The proposed code is always returned in upper case.
         Return CódigoSiguiente.ToUpper
