@@ -25,14 +25,15 @@ Namespace Database.Módulos.Compras.Configuración.Giros
         Public Shared Function GetSiguienteCódigo() As String
             GetSiguienteCódigo = ""
             Dim Temp As New Registro
-            ' Any error is swallowed. If the read fails the result is empty; if the folio step
-            ' fails it is the current highest code.
+            ' Any error is passed on to the caller.
             Try
                 Temp.FillRecord(New Core.Database.Parámetros With {.OrderBy = OrderByCódigoDesc, .NúmeroRegistros = 1})
                 GetSiguienteCódigo = Temp.Código
                 GetSiguienteCódigo = Folios.GetSiguienteFolio(GetSiguienteCódigo, True)
             Catch Ex As MySqlException
+                Throw Ex
             Catch ex As Exception
+                Throw ex
             End Try
             Return GetSiguienteCódigo.ToUpper()
         End Function
