@@ -24,8 +24,7 @@ Public Class Registro
 
     ''' <summary>
     ''' Reads the single row with the highest code, ordered by the code text, and passes that code
-    ''' to Folios.GetSiguienteFolio. Errors are swallowed: if the read fails the result is empty,
-    ''' and if only the folio step fails it is the highest existing code. The result is always
+    ''' to Folios.GetSiguienteFolio. Errors are passed on to the caller. The result is always
     ''' upper-cased.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
@@ -38,9 +37,9 @@ Public Class Registro
             SiguienteCódigo = MiembroTemporal.Código
             SiguienteCódigo = Folios.GetSiguienteFolio(SiguienteCódigo, True)
         Catch ex As MySqlException
-            'No hay registro.
+            Throw ex
         Catch ex As Exception
-            'No hay registro.
+            Throw ex
         End Try
 
         Return SiguienteCódigo.ToUpper
