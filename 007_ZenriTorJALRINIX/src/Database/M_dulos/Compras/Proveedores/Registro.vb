@@ -22,8 +22,8 @@ Namespace Database.Módulos.Compras.Proveedores
 
 #Region "Funciones y Rutinas"
         ''' <summary>
-        ''' Proposes the next supplier code from the highest existing code. Any failure is swallowed
-        ''' and the initial value is returned unchanged, so callers must handle a blank proposal.
+        ''' Proposes the next supplier code from the highest existing code. Any failure is passed on
+        ''' to the caller.
         ''' </summary>
         Public Shared Function GetSiguienteCódigo() As String
             Dim SiguienteCódigo = Cadena_Vacía
@@ -43,7 +43,9 @@ Namespace Database.Módulos.Compras.Proveedores
 
                 SiguienteCódigo = Core.Funciones.Folios.GetSiguienteFolio(SiguienteCódigo, True)
             Catch ex As MySqlException
+                Throw ex
             Catch ex As Exception
+                Throw ex
             End Try
 
             ' Proposed codes are always returned in upper case.
