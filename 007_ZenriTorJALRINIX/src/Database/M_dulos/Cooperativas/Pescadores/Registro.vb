@@ -15,8 +15,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 		#Region "Funciones para el registro en general"
 		''' <summary>
 		''' Reads one row ordered by the code field and derives the next folio from its code. Every
-		''' exception is caught here, so the caller gets whatever RegistroTemp held at that point
-		''' instead of an error: the initial value, or the last code read.
+		''' exception is passed on to the caller.
 		''' </summary>
 		Public Shared Function GetSiguienteCódigo() As String
 
@@ -36,7 +35,9 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 				RegistroTemp = Folios.GetSiguienteFolio(RegistroTemp, True)
 
 			Catch ex As MySql.Data.MySqlClient.MySqlException
+				Throw ex
 			Catch ex As Exception
+				Throw ex
 			End Try
 
 			'Aplica formatos de mayúsculas para la salida de los valores generados
