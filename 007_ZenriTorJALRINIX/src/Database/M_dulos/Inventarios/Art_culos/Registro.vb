@@ -37,7 +37,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         End Function
         ''' <summary>
         ''' Reads the first record by OrderBy and derives the next code from it through Folios. Any
-        ''' error skips the rest, and the code reached so far is returned, or cadenaVacia.
+        ''' error is passed on to the caller.
         ''' </summary>
         Public Shared Function GetSiguienteCódigo() As String
             Dim Código As String = cadenaVacia
@@ -50,10 +50,12 @@ Namespace Database.Módulos.Inventarios.Artículos
 
                 Código = Folios.GetSiguienteFolio(Código, True)
             Catch myEx As MySqlException
+                Throw myEx
             Catch ex As Exception
+                Throw ex
             End Try
 
-            ' The result is always upper-cased, on the error path as well.
+            ' The result is always upper-cased.
             Return Código.ToUpper
         End Function
         ''' <summary>
