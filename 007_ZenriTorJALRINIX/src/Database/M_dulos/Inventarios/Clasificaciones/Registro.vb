@@ -50,13 +50,12 @@ Namespace Database.Módulos.Inventarios.Clasificaciones
                 ' what gets passed on.
                 GetSiguienteCódigo = Core.Funciones.Folios.GetSiguienteFolio(GetSiguienteCódigo, True)
             Catch MySqlException As MySqlException
-                'No hacer nada
+                Throw MySqlException
             Catch Exception As Exception
-                'No hacer nada
+                Throw Exception
             End Try
 
-            ' Any error is swallowed, so on failure the result is the empty resource value. The
-            ' result is always upper-cased.
+            ' Any error is passed on to the caller. The result is always upper-cased.
             Return GetSiguienteCódigo.ToUpper
         End Function
 
