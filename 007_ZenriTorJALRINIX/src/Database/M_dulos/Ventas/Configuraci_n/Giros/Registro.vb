@@ -15,7 +15,7 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
         ''' <summary>
         ''' Reads the single highest code (descending order, one row) and returns the next folio
         ''' after it, upper-cased. On an empty table the code passed on is "", as set in New. Errors
-        ''' are not thrown to the caller; the result is then "" or the last code read.
+        ''' are passed on to the caller.
         ''' </summary>
         Public Shared Function GetSiguienteCódigo() As String
             Dim Código As String = ""
@@ -25,9 +25,9 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
                 Código = Objeto.Código
                 Código = Core.Funciones.Folios.GetSiguienteFolio(Código, True)
             Catch ex As MySql.Data.MySqlClient.MySqlException
-
+                Throw ex
             Catch ex As Exception
-
+                Throw ex
             End Try
             Return Código.ToUpper
         End Function
