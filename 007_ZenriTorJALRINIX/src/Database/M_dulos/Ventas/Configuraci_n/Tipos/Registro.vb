@@ -14,8 +14,8 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
     Inherits Estructura
 
     ''' <summary>
-    ''' Returns the code that follows the numerically highest type code. Errors are not passed to
-    ''' the caller; the value returned is whatever Código held when the failure occurred.
+    ''' Returns the code that follows the numerically highest type code. Errors are passed on to
+    ''' the caller.
     ''' </summary>
     Public Shared Function GetSiguienteCódigo() As String
       Dim Código As String = _Inicializador
@@ -31,7 +31,9 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
         Código = ZenriTor.Core.Funciones.Folios.GetSiguienteFolio(Código, True)
 
       Catch ex As MySqlException
+        Throw ex
       Catch ex As Exception
+        Throw ex
       End Try
 
       ' The result is always upper case, whatever case the stored code or the folio routine
