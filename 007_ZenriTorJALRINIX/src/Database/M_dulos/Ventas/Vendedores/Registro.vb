@@ -35,8 +35,8 @@ Namespace Database.Módulos.Ventas.Vendedores
 #End Region
 #Region "Funciones/Rutinas"
 		''' <summary>
-		''' Returns the code that follows the one read. Any exception is caught, and the value held
-		''' so far is returned, upper-cased.
+		''' Returns the code that follows the one read, upper-cased. Any exception is passed on to
+		''' the caller.
 		''' </summary>
 		Public Shared Function GetSiguienteCódigo() As String
 			' Función para obtener el siguiente registro.
@@ -54,7 +54,9 @@ Namespace Database.Módulos.Ventas.Vendedores
 				Siguiente = Registro.Código
 				Siguiente = Core.Funciones.Folios.GetSiguienteFolio(Siguiente, True)
 			Catch excepción As MySql.Data.MySqlClient.MySqlException
+				Throw excepción
 			Catch excepción As Exception
+				Throw excepción
 			End Try
 			Return Siguiente.ToUpper
 		End Function
