@@ -19,7 +19,7 @@ Namespace Database.Módulos.PuntoDeVenta.Configuración.Parámetros
     ''' Report names carry a Parámetros_ prefix, which keeps them apart from same-named columns of
     ''' other tables in one result.
     ''' </summary>
-    Public Const ListaCamposForReports As String = "pvcp_ini_fol AS Parámetros_IniciarFoliaciónDiariamente,pvcp_fac_art AS ParámetrosArtículoFacturación,pvcp_uno_def AS Parámetros_UnoDefault,pvcp_pag_tot AS Parámetros_PagoTotalDefault,pvcp_cfg_tic AS Parámetros_ConfiguraciónTicket,pvcp_cfg_cor AS Parámetros_ConfiguraciónCorte,pvcp_cfg_pag AS Parámetros_ConfiguraciónPago,pvcp_cfg_seg AS Parámetros_ClavesDeSeguridad,pvcp_cfg_efe AS Parámetros_ConfiguraciónEfectivo"
+    Public Const ListaCamposForReports As String = "pvcp_ini_fol AS Parámetros_IniciarFoliaciónDiariamente,pvcp_fac_art AS Parámetros_ArtículoFacturación,pvcp_uno_def AS Parámetros_UnoDefault,pvcp_pag_tot AS Parámetros_PagoTotalDefault,pvcp_cfg_tic AS Parámetros_ConfiguraciónTicket,pvcp_cfg_cor AS Parámetros_ConfiguraciónCorte,pvcp_cfg_pag AS Parámetros_ConfiguraciónPago,pvcp_cfg_seg AS Parámetros_ClavesDeSeguridad,pvcp_cfg_efe AS Parámetros_ConfiguraciónEfectivo"
 
     ''' <summary>
     ''' "[Alias]" is not valid MySQL, so the caller must replace it with a table alias before the
