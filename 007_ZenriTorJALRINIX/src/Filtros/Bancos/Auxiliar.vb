@@ -196,10 +196,10 @@ Public Class Auxiliar : Inherits CatalogForm
 
             ChangeNotificación("Bienvenido")
         End If
-        ' Runs even when the sender is not ctrDelRegistro, so Aceptar's state is always
-        ' recalculated.
+        ' Runs for senders other than ctrDelRegistro, whose case recalculated Aceptar's state
+        ' above, so Aceptar's state is always recalculated.
         sender.Activo = True
-        Cambiar_TextChanged(sender, System.EventArgs.Empty)
+        If sender IsNot ctrDelRegistro Then Cambiar_TextChanged(sender, System.EventArgs.Empty)
     End Sub
 
     Private Sub ctrSearchTextBoxX_IniciarBúsqueda(ByVal sender As Object) Handles ctrDelRegistro.IniciarBúsqueda
