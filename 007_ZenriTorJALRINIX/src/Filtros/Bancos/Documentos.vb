@@ -596,7 +596,7 @@ Public Class Documentos
 
                     ' Selecting the first type gives ctrTipo.SelectedItem a value, which the folio
                     ' search and the Where clause both read.
-                    Me.ctrTipo.SelectedIndex = 0
+                    If Me.ctrTipo.Items.Count > 0 Then Me.ctrTipo.SelectedIndex = 0
 
                     Me.ctrDelRegistro.Focus()
 
@@ -614,7 +614,7 @@ Public Class Documentos
                 Call Me.ChangeProgresoControl(False, True)
                 Call Me.DesbloquearControles(True)
                 Me.Cursor = Cursors.Default
-                ' Only MySQL errors show a message, and other exceptions just restore the UI. Both
+                ' MySQL errors show this message, and other exceptions show their own text. Both
                 ' then fall through to the Close below.
                 Call Mensajes.ShowErrorMessage(DirectCast(w.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado)
             Else
@@ -623,6 +623,7 @@ Public Class Documentos
                 Call Me.ChangeProgresoControl(False, True)
                 Call Me.DesbloquearControles(True)
                 Me.Cursor = Cursors.Default
+                MessageBox.Show(Me, w.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
 
