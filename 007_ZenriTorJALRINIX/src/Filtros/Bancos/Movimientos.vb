@@ -301,16 +301,15 @@ Public Class Movimientos
             Case sender Is ctrDía
                 ' ctrDelFecha is set first. Its ValueChanged moves ctrAlFecha.MinDate before
                 ' ctrAlFecha gets Now, and Now is never earlier than the new start.
-                ctrDelFecha.Value = DateAndTime.Now
+                ctrDelFecha.Value = DateAndTime.Today
                 ctrAlFecha.Value = DateAndTime.Now
             Case sender Is ctrSemana
-                Dim dia As Date = DateAndTime.Now
+                Dim dia As Date = DateAndTime.Today
                 While dia.DayOfWeek <> DayOfWeek.Monday
                     dia = dia.AddDays(-1)
                 End While
                 ' The loop walks back to the most recent Monday, which is today when today is
-                ' Monday. A Sunday steps back 6 days. The time of day from Now is kept, not reset
-                ' to midnight.
+                ' Monday. A Sunday steps back 6 days. The start is at midnight of that Monday.
                 ctrDelFecha.Value = dia
                 ctrAlFecha.Value = DateAndTime.Now
             Case sender Is ctrMes
