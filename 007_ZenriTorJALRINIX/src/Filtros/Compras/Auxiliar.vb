@@ -53,7 +53,7 @@ Public Class Auxiliar
         btnEstatus.AutoCheckOnClick = True
         btnEstatus.AutoCollapseOnClick = False
         btnEstatus.Text = "Sólo " & Constantes.EstatusActivo & ""
-        btnEstatus.Tag = Constantes.EstatusActivo & "|"
+        btnEstatus.Tag = Constantes.EstatusActivo & "|" & Constantes.EstatusActivo
         btnEstatus.Checked = True
         AddHandler btnEstatus.CheckedChanged, AddressOf ctrEstatus_CheckedChanged
         ctrEstatus.SubItems.Add(btnEstatus)
