@@ -118,8 +118,8 @@ Public Class RangoRegitros
         With ctrOrdenación
             ' Item order matters. Botones_Click maps SelectedIndex 0 and 1 to ordering constants,
             ' and OrdenaciónDefault indexes this list.
-            .Items.Add(Constantes.OrdenandorAscendente)
             .Items.Add(Constantes.OrdenadorDescendente)
+            .Items.Add(Constantes.OrdenandorAscendente)
         End With
 
         ' The labels start at NTD, so RegistroInicial and RegistroFinal hold only the code until a
