@@ -227,7 +227,7 @@ Public Class Documentos
                         ' With a record picked from the search, the match is exact on the
                         ' fisherman, customer and provider codes of that record instead of a
                         ' prefix match on the typed text.
-                        objRetorno.ConsultaSql = Format$(Me.ctrDelFecha.Value, "yyyy-MM-dd") & "' AND '" & Format$(Me.ctrAlFecha.Value, "yyyy-MM-dd") & " 23:59:59' AND A.CodPescador = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Código) & "' AND A.CodCliente = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Cliente.Código) & "' AND A.CodProveedor = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Proveedor.Código)
+                        objRetorno.ConsultaSql = Format$(Me.ctrDelFecha.Value, "yyyy-MM-dd") & "' AND '" & Format$(Me.ctrAlFecha.Value, "yyyy-MM-dd") & " 23:59:59' AND A.CodPescador = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Código) & "' AND A.CodCliente = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Cliente.Código) & "' AND A.CodProveedor = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(drTmp.Proveedor.Código) & "'"
                         drTmp = Nothing
                     End If
 
