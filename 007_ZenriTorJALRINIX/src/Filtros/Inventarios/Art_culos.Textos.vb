@@ -71,7 +71,7 @@ Namespace Database.Módulos.Inventarios.Artículos
                 Me.Value = Value
             End Sub
         End Class
-        ''' <summary>Sucursal: invart no la tiene (la existencia por sucursal está en invexi); la condición sólo queda si no hay rango.</summary>
+        ''' <summary>Sucursal: invart no la tiene (la existencia por sucursal está en invexi); la condición va con o sin rango.</summary>
         Public Shared ReadOnly InvArtSUCCLV As New Valor("iart_suc")
         Public Shared ReadOnly InvArtCTGCLV As New Valor("iart_clf")
         Public Shared ReadOnly InvArtCTGDSC As New Valor("iclf_nom")

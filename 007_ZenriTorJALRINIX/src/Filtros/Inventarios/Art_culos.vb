@@ -256,19 +256,19 @@ Public Class Artículos
                 ' A bound comes from the picked record in Tag when there is one. With
                 ' SelectedIndex 0 it uses the code; otherwise it uses the description with a
                 ' greater-than comparison.
-                If ctrDelClasificación.Tag IsNot Nothing Then StrSQLClasificacionInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelClasificación.Tag.Código & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelClasificación.Tag.Descripción & Constantes.CierraParéntesis)
+                If ctrDelClasificación.Tag IsNot Nothing Then StrSQLClasificacionInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelClasificación.Tag.Código.Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelClasificación.Tag.Descripción.Replace("'", "''") & Constantes.CierraParéntesis)
                 ' Typed text is used only when no record was picked. Single quotes are doubled for
                 ' the SQL literal, so O'NEIL becomes O''NEIL.
                 If StrSQLClasificacionInicial = Constantes.ValorCadenaVacía AndAlso ctrDelClasificación.Text.Trim <> Constantes.ValorCadenaVacía Then StrSQLClasificacionInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelClasificación.Text.Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelClasificación.Text.Replace("'", "''") & Constantes.CierraParéntesis)
                 ' The end bound goes through Folios.GetSiguienteFolio before the less-than
                 ' comparison; ranges built from the start bound do not.
-                If ctrAlClasificación.Tag IsNot Nothing Then StrSQLClasificacionFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Código, True) & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Descripción, True) & Constantes.CierraParéntesis)
+                If ctrAlClasificación.Tag IsNot Nothing Then StrSQLClasificacionFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Código, True).Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Descripción, True).Replace("'", "''") & Constantes.CierraParéntesis)
                 ' The quotes are doubled on the value GetSiguienteFolio returns, so the text
                 ' actually placed in the query is the one that gets escaped.
                 If StrSQLClasificacionFinal = Constantes.ValorCadenaVacía AndAlso ctrAlClasificación.Text.Trim <> Constantes.ValorCadenaVacía Then StrSQLClasificacionFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlClasificación.Text, True).Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlClasificación.Text, True).Replace("'", "''") & Constantes.CierraParéntesis)
-                If ctrDelArtículo.Tag IsNot Nothing Then StrSQLArtículoInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelArtículo.Tag.Código & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelArtículo.Tag.Descripción & Constantes.CierraParéntesis)
+                If ctrDelArtículo.Tag IsNot Nothing Then StrSQLArtículoInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelArtículo.Tag.Código.Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelArtículo.Tag.Descripción.Replace("'", "''") & Constantes.CierraParéntesis)
                 If StrSQLArtículoInicial = Constantes.ValorCadenaVacía AndAlso ctrDelArtículo.Text.Trim <> Constantes.ValorCadenaVacía Then StrSQLArtículoInicial = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & ctrDelArtículo.Text.Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.GreaterThan & Constantes.ComparerQuoted & ctrDelArtículo.Text.Replace("'", "''") & Constantes.CierraParéntesis)
-                If ctrAlArtículo.Tag IsNot Nothing Then StrSQLArtículoFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Código, True) & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Descripción, True) & Constantes.CierraParéntesis)
+                If ctrAlArtículo.Tag IsNot Nothing Then StrSQLArtículoFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Código, True).Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Descripción, True).Replace("'", "''") & Constantes.CierraParéntesis)
                 If StrSQLArtículoFinal = Constantes.ValorCadenaVacía AndAlso ctrAlArtículo.Text.Trim <> Constantes.ValorCadenaVacía Then StrSQLArtículoFinal = IIf(ctrOrdenación.SelectedIndex = 0, "(" & Constantes.Tab & Folios.GetSiguienteFolio(ctrAlArtículo.Text, True).Replace("'", "''") & Constantes.CierraParéntesis, "(" & Constantes.Tab & Constantes.LessThan & Constantes.ComparerQuoted & Folios.GetSiguienteFolio(ctrAlArtículo.Text, True).Replace("'", "''") & Constantes.CierraParéntesis)
 
                 'Unir todas las expresiones del rango
@@ -280,13 +280,12 @@ Public Class Artículos
                 ' range was given.
                 If ctrSoloExistencia.Value Then StrSQLTotal = IIf(StrSQLTotal = Constantes.ValorCadenaVacía, Constantes.FiltroSoloExistencia, StrSQLTotal & Constantes.FiltroSoloExistenciaAnd)
                 objRetorno.Parámetros.Where = StrSQLTotal & Constantes.And & Constantes.Parentesis & AplicacionesTableEnum.INVART.Value & Constantes.Punto & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtSUCCLV.Value & Constantes.Igual & SucursalDeTrabajo.Código & Constantes.Apostrofe
-                If StrSQLTotal <> Constantes.ValorCadenaVacía Then objRetorno.Parámetros.Where = StrSQLTotal
                 ' Results are always grouped by the classification key, whatever ordering is
                 ' chosen.
                 objRetorno.Parámetros.GroupBy = Constantes.GroupBy & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtCTGCLV.Value
                 Select Case True
-                    Case ctrOrdenación.SelectedIndex = 1 : objRetorno.Parámetros.OrderBy = Constantes.OrderBy & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtCTGCLV.Value
-                    Case ctrOrdenación.SelectedIndex = 2 : objRetorno.Parámetros.OrderBy = Constantes.OrderBy & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtCTGDSC.Value
+                    Case ctrOrdenación.SelectedIndex = 0 : objRetorno.Parámetros.OrderBy = Constantes.OrderBy & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtCTGCLV.Value
+                    Case ctrOrdenación.SelectedIndex = 1 : objRetorno.Parámetros.OrderBy = Constantes.OrderBy & ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.ColumnasEnum.InvArtCTGDSC.Value
                 End Select
                 objRetorno.ConsultaSql = ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro.GetSentenciaSelectForReports(Nothing, 1, True)
                 objRetorno.IncluirNúmerosDeSerie = ctrIncluirSeries.Value
