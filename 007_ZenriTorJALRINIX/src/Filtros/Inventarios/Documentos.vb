@@ -275,7 +275,7 @@ Public Class Documentos
                     EstatusSelTxt = oButtonItem.Tag.ToString.Split("|"c)(1)
                 Else
                     EstatusSelTxt = EstatusSel
-                    EstatusSel &= " + " & oButtonItem.Tag.ToString.Split("|"c)(0)
+                    EstatusSel &= ", " & oButtonItem.Tag.ToString.Split("|"c)(0)
                     EstatusSelTxt &= " + " & oButtonItem.Tag.ToString.Split("|"c)(0)
                 End If
             End If
@@ -586,8 +586,8 @@ Public Class Documentos
                         .DisplayMember = "Nombre"
                         .ValueMember = "Clave"
                         .DataSource = tmpTiposMovdimientos
-                        ' Preselects the third type, so the load must return at least three rows.
-                        .SelectedIndex = 2
+                        ' Preselects the third type, or the last one when fewer rows are loaded.
+                        .SelectedIndex = Math.Min(2, .Items.Count - 1)
                         .Focus()
                     End With
                     '-------------------------------------------------------------------------------------------------------------------------------------------
