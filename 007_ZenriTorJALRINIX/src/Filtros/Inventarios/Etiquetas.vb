@@ -474,7 +474,7 @@ Public Class Etiquetas
                         End If
                         If CondiciónInicialDuda1 = Constantes.ValorCampoVacio AndAlso ctrDelClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Desde
-                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 1, Textos.CondicionClasificación1 & EscaparSql(ctrDelClasificación.Text) & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & EscaparSql(ctrDelClasificación.Text) & Textos.CondicionClasificación2)
+                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación1 & EscaparSql(ctrDelClasificación.Text) & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & EscaparSql(ctrDelClasificación.Text) & Textos.CondicionClasificación2)
                         End If
 
                         If ctrAlClasificación.Tag IsNot Nothing Then
@@ -482,7 +482,7 @@ Public Class Etiquetas
                         End If
                         If CondiciónFinDuda1 = Constantes.ValorCampoVacio AndAlso ctrAlClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Hasta
-                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 1, Textos.CondicionClasificación4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Text, True)) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Text, True)) & Textos.CondicionClasificación2)
+                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Text, True)) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Text, True)) & Textos.CondicionClasificación2)
                         End If
 
                         If ctrDelArtículo.Tag IsNot Nothing Then
@@ -490,7 +490,7 @@ Public Class Etiquetas
                         End If
                         If CondiciónInicialDuda2 = Constantes.ValorCampoVacio AndAlso ctrDelArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Desde
-                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 1, Textos.CondicionArtículos1 & EscaparSql(ctrDelArtículo.Text) & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & EscaparSql(ctrDelArtículo.Text) & Textos.CondicionArtículos2)
+                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos1 & EscaparSql(ctrDelArtículo.Text) & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & EscaparSql(ctrDelArtículo.Text) & Textos.CondicionArtículos2)
                         End If
 
                         If ctrAlArtículo.Tag IsNot Nothing Then
@@ -498,7 +498,7 @@ Public Class Etiquetas
                         End If
                         If CondiciónFinDuda2 = Constantes.ValorCampoVacio AndAlso ctrAlArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Hasta
-                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 1, Textos.CondicionArtículos4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Text, True)) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Text, True)) & Textos.CondicionArtículos2)
+                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Text, True)) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Text, True)) & Textos.CondicionArtículos2)
                         End If
 
                         TextoCondición = CondiciónInicialDuda1
