@@ -260,7 +260,7 @@ Public Class ListaDePrecios
             If sender Is ctrDelLista Then ctrDelLista.Tag = TextLocalizado
 
             'Validar que el botón de buscar esté habilitado
-            ctrAceptar.Enabled = IsNumeric(ctrDelLista.Text) AndAlso InStr(ctrDelLista.Text, Constantes.Mensaje_BusquedaSimple) = 0 AndAlso CInt(ctrDelLista.Text) > 0
+            ctrAceptar.Enabled = IsNumeric(ctrDelLista.Text) AndAlso InStr(ctrDelLista.Text, Constantes.Mensaje_BusquedaSimple) = 0 AndAlso CDbl(ctrDelLista.Text) > 0 AndAlso CDbl(ctrDelLista.Text) <= Integer.MaxValue AndAlso CInt(ctrDelLista.Text) > 0
 
         End If
     End Sub
