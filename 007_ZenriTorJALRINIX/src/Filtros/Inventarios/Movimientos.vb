@@ -304,7 +304,7 @@ Public Class Movimientos
 
                     'Updaetar titulos
                     Dim Valorcondicion As String = Global.a.ag.hen()
-                    For Each condicion As String In Me.ctrTipo.Tag.ToString.Split(",")
+                    For Each condicion As String In Me.ctrTipo.Tag.ToString.Split("|")
                         ' Backslashes are doubled and single quotes are doubled before the value
                         ' goes inside a quoted literal. For example, O'Neil becomes O''Neil.
                         condicion = condicion.Trim.Replace("\", "\\").Replace("'", "''")
@@ -343,7 +343,7 @@ Public Class Movimientos
                     'Updaetar titulos
                     Dim ValorcondicionCheckBoxEstatus As String = Global.a.ag.hen()
 
-                    For Each condicion As String In Me.ctrEstatus.Tag.ToString.Split(",")
+                    For Each condicion As String In Me.ctrEstatus.Tag.ToString.Split("|")
                         condicion = condicion.Trim.Replace("\", "\\").Replace("'", "''")
                         If ValorcondicionCheckBoxEstatus = Global.a.ag.hen() Then
                             ValorcondicionCheckBoxEstatus = Global.a.ag.ibi() & condicion & "'"
