@@ -329,7 +329,7 @@ Public Class Paquetes
                     ' IIf evaluates both branches, so Tag.Código and Tag.Subcódigo are both read
                     ' whatever the sort order is. Any record placed in Tag must expose both
                     ' members.
-                    strFiltroDel = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.icq & Me.ctrDelClasificación.Tag.Código & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.icr & Me.ctrDelClasificación.Tag.Subcódigo & My.Resources.Idiomas.ag.hmp)
+                    strFiltroDel = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.icq & CStr(Me.ctrDelClasificación.Tag.Código).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.icr & CStr(Me.ctrDelClasificación.Tag.Subcódigo).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
                 End If
                 If strFiltroDel = My.Resources.Idiomas.ag.hen AndAlso Me.ctrDelClasificación.Text.Trim <> My.Resources.Idiomas.ag.hen Then
                     ' Backslashes and single quotes are doubled so the typed text stays inside a
@@ -340,7 +340,7 @@ Public Class Paquetes
                 If Not Me.ctrAlClasificación.Tag Is Nothing Then
                     ' The upper bound is built from GetSiguienteFolio of the chosen code, not from
                     ' the code itself.
-                    strFiltroAl = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ics & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlClasificación.Tag.Código, True) & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.ict & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlClasificación.Tag.Subcódigo, True) & My.Resources.Idiomas.ag.hmp)
+                    strFiltroAl = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ics & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlClasificación.Tag.Código, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.ict & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlClasificación.Tag.Subcódigo, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
                 End If
                 If strFiltroAl = My.Resources.Idiomas.ag.hen AndAlso Me.ctrAlClasificación.Text.Trim <> My.Resources.Idiomas.ag.hen Then
                     ' GetSiguienteFolio runs on the raw typed text, and the escaping is applied to
@@ -349,14 +349,14 @@ Public Class Paquetes
                 End If
 
                 If Not Me.ctrDelArtículo.Tag Is Nothing Then
-                    strFiltroDelArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ifc & Me.ctrDelArtículo.Tag.Código & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.ifd & Me.ctrDelArtículo.Tag.Subcódigo & My.Resources.Idiomas.ag.hmp)
+                    strFiltroDelArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ifc & CStr(Me.ctrDelArtículo.Tag.Código).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.ifd & CStr(Me.ctrDelArtículo.Tag.Subcódigo).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
                 End If
                 If strFiltroDelArticulo = My.Resources.Idiomas.ag.hen AndAlso Me.ctrDelArtículo.Text.Trim <> My.Resources.Idiomas.ag.hen Then
                     strFiltroDelArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ifc & Me.ctrDelArtículo.Text.Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.ifd & Me.ctrDelArtículo.Text.Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
                 End If
 
                 If Not Me.ctrAlArtículo.Tag Is Nothing Then
-                    strFiltroAlArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ife & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Tag.Código, True) & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.iff & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Tag.Subcódigo, True) & My.Resources.Idiomas.ag.hmp)
+                    strFiltroAlArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ife & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Tag.Código, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.iff & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Tag.Subcódigo, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
                 End If
                 If strFiltroAlArticulo = My.Resources.Idiomas.ag.hen AndAlso Me.ctrAlArtículo.Text.Trim <> My.Resources.Idiomas.ag.hen Then
                     strFiltroAlArticulo = IIf(Me.ctrOrdenación.SelectedIndex = 0, My.Resources.Idiomas.ag.ife & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Text, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp, My.Resources.Idiomas.ag.iff & Core.Funciones.Folios.GetSiguienteFolio(Me.ctrAlArtículo.Text, True).Replace("\", "\\").Replace("'", "''") & My.Resources.Idiomas.ag.hmp)
