@@ -386,13 +386,13 @@ Public Class Auxiliar
                 Case sender Is ctrCancelar
                     DialogResult = DialogResult.Cancel
                 Case sender Is ctrDía
-                    ctrDelFecha.Value = Now
+                    ctrDelFecha.Value = Today
                     ctrAlFecha.Value = Now
                 Case sender Is ctrSemana
 
-                    ' This walks back at most six days and keeps the current time of day. On a
+                    ' This walks back at most six days, starting at midnight today. On a
                     ' Monday it stays at today; on a Thursday it goes back three days.
-                    Dim dtmLunes As DateTime = Now
+                    Dim dtmLunes As DateTime = Today
 
                     'Buscamos el día lunes ANTES de la fecha de hoy
                     Do
