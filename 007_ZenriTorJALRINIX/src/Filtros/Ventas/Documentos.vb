@@ -509,7 +509,9 @@ Public Class Documentos
                     ctrTipo.DataSource = colMovimientos
                     ' Selecting the first type here is what gives the folio search a document type
                     ' to work with.
-                    ctrTipo.SelectedIndex = 0
+                    If ctrTipo.Items.Count > 0 Then
+                        ctrTipo.SelectedIndex = 0
+                    End If
 
                     ctrDelRegistro.Focus()
 
@@ -524,8 +526,8 @@ Public Class Documentos
             End Select
         Else
             If resultados.HasExcepción Then
-                ' Only MySQL errors are shown to the user. Any other failure just restores the
-                ' screen, and the dialog then closes below without a message.
+                ' MySQL errors are shown through the error dialog. Any other failure restores the
+                ' screen and shows its message, and the dialog then closes below.
                 If TypeOf resultados.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     'Notificación
                     ChangeNotificación(MensajeListoParaIniciarOperacion)
@@ -552,6 +554,8 @@ Public Class Documentos
 
                     'Cursor Normal
                     Me.Cursor = Cursors.Default
+
+                    MessageBox.Show(Me, resultados.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
