@@ -446,9 +446,8 @@ Partial Public Class RecepciónDePagos
                     statusSel = item.Tag.ToString.Split("|"c)(0)
                     status2 = item.Tag.ToString.Split("|"c)(1)
                 Else
-                    status2 = statusSel
                     statusSel &= Constantes.SeparadorDeElementos & item.Tag.ToString.Split("|"c)(0)
-                    status2 &= Constantes.SeparadorDeElementos & item.Tag.ToString.Split("|"c)(0)
+                    status2 &= Constantes.SeparadorDeElementos & item.Tag.ToString.Split("|"c)(1)
                 End If
             End If
         Next
@@ -580,7 +579,7 @@ Partial Public Class RecepciónDePagos
                     End If
 
                     If Me.ctrDelRegistro.Text.Trim <> Constantes.TextoVacío Then
-                        textoSql = "(`Ventas_Documentos`.`Referencia` >= """ & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrDelRegistro.Text) & "-"")"
+                        textoSql = "(`Ventas_Documentos`.`Referencia` LIKE """ & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrDelRegistro.Text).Replace("%", "\%").Replace("_", "\_") & "-%"")"
                     End If
 
                     ' In these patterns "/" is the culture's date separator and not a literal
@@ -606,7 +605,7 @@ Partial Public Class RecepciónDePagos
                         If textoSql = Constantes.TextoVacío Then
                             textoSql = "(`Ventas_Documentos`.`Folio` >= """ & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrDelFolio.Text) & """)"
                         Else
-                            textoSql &= " AND (`Ventas_Documentos`.`Folio` >= """ & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrDelFolio.Text) & "-"")"
+                            textoSql &= " AND (`Ventas_Documentos`.`Folio` >= """ & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrDelFolio.Text) & """)"
                         End If
                     End If
 
