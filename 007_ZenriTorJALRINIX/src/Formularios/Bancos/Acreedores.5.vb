@@ -189,6 +189,7 @@ Partial Public Class Acreedores
                 DesbloquearControles(True)
                 ChangeNotificación(My.Resources.Catálogos.MensajeAppNotificación)
                 Cursor = Cursors.Default
+                MessageBox.Show(Me, Argumento.Excepción.Message, My.Resources.Catálogos.TituloForm, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
         ' This check runs whether or not the operation succeeded, so TerminarFormulario closes the
