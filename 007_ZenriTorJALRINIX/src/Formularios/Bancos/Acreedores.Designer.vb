@@ -712,7 +712,7 @@ Partial Class Acreedores
         Me.TextBoxX7.Size = New System.Drawing.Size(399, 25)
         Me.TextBoxX7.TabIndex = 13
         Me.TextBoxX7.WatermarkFont = New System.Drawing.Font(ZenriTor.Core.My.Resources.RecursoCore.FontDefaultControl, 8.25!, System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextBoxX7.WatermarkText = ZenriTor.Core.My.Resources.RecursoEstilo.[DefaultForm_TextBoxX]
+        Me.TextBoxX7.WatermarkText = "Colonia"
         '
         'TextBoxX9
         '
