@@ -566,7 +566,7 @@ Public Class Movimientos
         Call UpdateItemList(TMovimiento)
 
         'Verificamos el siguiente elemento para seleccionarlo
-        If ctrListado.SelectedIndices(0) + 1 >= ctrListado.Items.Count - 1 OrElse TMovimiento.Nombre = Constantes.EnBlanco Then
+        If ctrListado.SelectedIndices(0) + 1 >= ctrListado.Items.Count OrElse TMovimiento.Nombre = Constantes.EnBlanco Then
             ' MultiSelect is False, so setting Selected replaces the current selection.
             ctrListado.Items(0).Selected = True
         Else
@@ -758,12 +758,13 @@ Public Class Movimientos
             Else
                 'Reestablecemos cualquier mensaje
                 Call ChangeNotificación(ag.hts)
-                ' Exceptions other than MySqlException only restore the controls and show no
+                ' Exceptions other than MySqlException restore the controls and show their own
                 ' message.
                 Call ChangeProgresoControl(False, True)
                 Call DesbloquearControles(True)
                 'Ajustamos el cursor a su estado original
                 Me.Cursor = Cursors.Default
+                Call Mensajes.ShowErrorMessage(IOParams.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
