@@ -686,6 +686,8 @@ Public Class Rubros
                 ChangeNotificación(Translate.Traduccion.Listo)
                 Me.Cursor = Cursors.Default
 
+                MessageBox.Show(Me, .Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
             End If
 
             ' After any delete attempt the form closes. Setting Paginando first makes FormClosing
