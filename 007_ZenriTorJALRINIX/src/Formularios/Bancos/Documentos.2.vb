@@ -156,11 +156,11 @@ Partial Public Class Documentos
                 e.SuppressKeyPress = True
 
                 If Me.ActiveControl Is Me.ctrFolio Then
-                    ' The folio lookup is the second custom button, while the other fields use
-                    ' their first.
+                    ' The folio's first custom button asks for the next folio and the contact's
+                    ' adds one, so both lookups are their second.
                     Me.ctrFolio.PerformButtonCustom2Click()
                 ElseIf Me.ActiveControl Is Me.ctrContacto Then
-                    Me.ctrContacto.PerformButtonCustomClick()
+                    Me.ctrContacto.PerformButtonCustom2Click()
                 ElseIf Me.ActiveControl Is Me.ctrNumeroCuenta AndAlso Me.ctrCargarCFDI.Visible Then
                     Me.ctrCargarCFDI.PerformClick()
                 ElseIf Me.ActiveControl Is Me.ctrFolioInterno Then
