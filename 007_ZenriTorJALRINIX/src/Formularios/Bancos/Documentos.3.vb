@@ -414,10 +414,10 @@ Namespace Formularios.Bancos
                     Else
                         ctrCtaContableImporte.Text = Comunes.Constantes.CadenaVacía
                         ctrCtaContableImporte.Focus()
+                        ChangeNotificación(SQL.Mensajes.ErrorSinRegistro)
                     End If
 
                     ctrLeave_Handler(sender, System.EventArgs.Empty)
-                    ChangeNotificación(SQL.Mensajes.ErrorSinRegistro)
             End Select
 
             ' Every sender that did not exit early is re-enabled here, including controls disabled
