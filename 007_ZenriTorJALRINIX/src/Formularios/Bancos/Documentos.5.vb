@@ -204,7 +204,8 @@ Partial Public Class Documentos
           If pListaDocumentos IsNot Nothing Then
             ChangeNotificación("")
 
-            ' A failure while copying files is caught here, so the record saved above stays saved.
+            ' A failure while copying files is caught here, so the record saved above stays saved;
+            ' the failure is kept in Excepción and shown once the save completes.
             Try
               Dim pRuta As String = System.IO.Path.Combine(Constantes.PathRecibidas, EstructuraGlobal.SucursalDeTrabajo.Código)
 
@@ -222,6 +223,7 @@ Partial Public Class Documentos
                 System.IO.File.Copy(pItem.XML, System.IO.Path.Combine(pRuta, pArchivoXML), True)
               Next
             Catch pExcepciónArchivos As Exception
+              _Argumentos.Excepción = pExcepciónArchivos
             End Try
           End If
 
@@ -234,7 +236,7 @@ Partial Public Class Documentos
           If txtFolio.Text.Length() <> 0 Then
             ' The folio is left-padded with zeros to the box's MaxLength. With MaxLength 8, "123"
             ' becomes "00000123". Longer input keeps only its rightmost characters.
-            txtFolio.Text = Microsoft.VisualBasic.Strings.Right(New String("0"c, txtFolio.MaxLength) & txtFolio.Text.Trim, txtFolio.MaxLength)
+            Me.Invoke(New Action(Sub() txtFolio.Text = Microsoft.VisualBasic.Strings.Right(New String("0"c, txtFolio.MaxLength) & txtFolio.Text.Trim, txtFolio.MaxLength)))
 
             _Argumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Colección()
 

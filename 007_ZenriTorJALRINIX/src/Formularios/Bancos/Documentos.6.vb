@@ -74,6 +74,9 @@ Partial Public Class Documentos
                     End If
 
                 Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
+                    ' The record is saved even when its invoice files could not be copied; that
+                    ' failure is shown here.
+                    If argumentos.Excepción IsNot Nothing Then Módulos.Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, 0)
                     Dim reporte As Integer = 0
                     ' A type value of 1 means the report number comes from the selected account.
                     ' Any other value is the report number itself, and 0 prints nothing.
