@@ -265,7 +265,7 @@ Partial Class Movimientos
         Me.LabelX1.Name = "LabelX1"
         Me.LabelX1.Size = New System.Drawing.Size(40, 20)
         Me.LabelX1.TabIndex = 15
-        Me.LabelX1.Text = "ctrShadowPanel"
+        Me.LabelX1.Text = "Rubro"
         '
         'LabelX11
         '
@@ -354,7 +354,7 @@ Partial Class Movimientos
         Me.ctrImporte.ButtonCustom.Enabled = False
         Me.ctrImporte.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
         Me.ctrImporte.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-        Me.ctrImporte.DisplayFormat = "0"
+        Me.ctrImporte.DisplayFormat = "0.00"
         Me.ctrImporte.Enabled = False
         Me.ctrEstiloProvider.SetEstilo(Me.ctrImporte, resources.GetString("ctrImporte.Estilo"))
         Me.ctrImporte.FocusHighlightEnabled = True
