@@ -452,6 +452,8 @@ Namespace Formularios.Compras
                     Call ChangeNotificación(Constantes.MensajeInformaciónCargada)
                     ' Cursor
                     Me.Cursor = Cursors.Default
+                    ' Mensaje de error inesperado
+                    MessageBox.Show(Me, oArgs.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
             '------------------------------------------------------------------
