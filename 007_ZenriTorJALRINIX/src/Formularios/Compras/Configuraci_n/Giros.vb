@@ -28,6 +28,11 @@ Public Class Giros : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
     Private objColorBotón As Object = Nothing
 
     ''' <summary>
+    ''' Texto del código capturado para la búsqueda en segundo plano
+    ''' </summary>
+    Private sCódigoBúsqueda As String = ""
+
+    ''' <summary>
     ''' Inicializa una nueva instancia del Formulario
     ''' </summary>
     Public Sub New()
@@ -365,6 +370,7 @@ Public Class Giros : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                 Else
                     Dim objArgumentos As New BackgroundWorker.Argumentos
                     objArgumentos.Operación = BackgroundWorker.OperacionesEnum.GetRegistro
+                    Me.sCódigoBúsqueda = Me.ctrCódigo.Text
                     If Me.ctrBackgroundWorker.IsBusy Then
 
                     Else
@@ -478,16 +484,16 @@ Public Class Giros : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                 Case BackgroundWorker.OperacionesEnum.GetSiguienteFolio
                     objArgumentos.Resultado = ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Registro.GetSiguienteCódigo()
                 Case BackgroundWorker.OperacionesEnum.GetRegistro
-                    If 0 = Me.ctrCódigo.Text.Length Then
+                    If 0 = Me.sCódigoBúsqueda.Length Then
                         objArgumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Colección
                         objArgumentos.Resultado.FillTable()
                     Else
                         If Me.DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                             objArgumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Colección
-                            objArgumentos.Resultado.FillTable(New Core.Database.Parámetros With {.Where = "Código='" & EscaparSql(Me.ctrCódigo.Text) & "'"})
+                            objArgumentos.Resultado.FillTable(New Core.Database.Parámetros With {.Where = "Código='" & EscaparSql(Me.sCódigoBúsqueda) & "'"})
                         Else
                             objArgumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Colección
-                            objArgumentos.Resultado.FillTable(New Core.Database.Parámetros With {.Where = "Código='" & EscaparSql(Me.ctrCódigo.Text) & "' OR Nombre LIKE '%" & EscaparSql(Me.ctrCódigo.Text) & "%'", .OrderBy = "Nombre"})
+                            objArgumentos.Resultado.FillTable(New Core.Database.Parámetros With {.Where = "Código='" & EscaparSql(Me.sCódigoBúsqueda) & "' OR Nombre LIKE '%" & EscaparSql(Me.sCódigoBúsqueda) & "%'", .OrderBy = "Nombre"})
                         End If
                     End If
                 Case BackgroundWorker.OperacionesEnum.GrabandoInformación
@@ -654,6 +660,7 @@ Public Class Giros : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
                     Me.DesbloquearControles(True)
                     Me.ChangeNotificación(MensajeListoParaComenzar)
                     Me.Cursor = Cursors.Default
+                    MessageBox.Show(Me, objArgumentos.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
