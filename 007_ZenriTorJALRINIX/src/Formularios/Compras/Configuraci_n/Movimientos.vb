@@ -474,7 +474,7 @@ Public Class Movimientos
     ActualizarElementoListado(objElemento)
 
     ' Seleccionar el siguiente elemento del listview. Si no existe ningún elemento seleccionar el primero o el último
-    If (ctrListado.SelectedIndices.Item(0) + 1 >= ctrListado.Items.Count - 1) OrElse objElemento.Nombre = My.Resources.Constantes.cStrCadenaVacía Then
+    If (ctrListado.SelectedIndices.Item(0) + 1 >= ctrListado.Items.Count) OrElse objElemento.Nombre = My.Resources.Constantes.cStrCadenaVacía Then
       ctrListado.Items(0).Selected = True
     Else
       ctrListado.Items(ctrListado.SelectedIndices.Item(0) + 1).Selected = True
@@ -581,8 +581,8 @@ Public Class Movimientos
       End Select
 
     ElseIf objArgumentos.HasExcepción Then
-      ' Only database errors are reported to the user. Any other exception just restores the
-      ' controls.
+      ' Database errors and any other exception restore the controls and are reported to the
+      ' user.
       If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
         ChangeNotificación(Módulos.Constantes.MensajeEstadoListo)
         ChangeProgresoControl(False, True)
@@ -594,6 +594,7 @@ Public Class Movimientos
         ChangeProgresoControl(False, True)
         DesbloquearControles(True)
         Me.Cursor = Cursors.Default
+        Módulos.Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.Etiquetas.PalabraGracias, True, Nothing, 0)
       End If
     End If
 
