@@ -96,7 +96,7 @@ Public Class Parámetros
             If Modificado Then
                 ' Closing goes ahead only on a Yes answer; any other answer keeps the form open.
                 ' This handler does not save anything.
-                If ShowNotSaveMessage(Me, "¿Desea guardar los cambios realizados?", True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2).Resultado <> DialogResult.Yes Then e.Cancel = True
+                If ShowNotSaveMessage(Me, "¿Desea salir sin guardar los cambios realizados?", True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2).Resultado <> DialogResult.Yes Then e.Cancel = True
             End If
         End If
     End Sub
@@ -353,8 +353,8 @@ Public Class Parámetros
 
         Else
             If ListaParámetros.HasExcepción Then
-                ' Only database errors are reported to the user; other failures just unlock the
-                ' form.
+                ' Database errors are reported with their details; other failures unlock the form
+                ' and show the exception message.
                 If TypeOf ListaParámetros.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación(MensajeCambiosSinGuardar)
                     ChangeProgresoControl(False, True)
@@ -366,6 +366,7 @@ Public Class Parámetros
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    MessageBox.Show(Me, ListaParámetros.Excepción.Message, MensajeErrorInesperado, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
