@@ -545,8 +545,8 @@ Namespace Formularios.Compras.Configuración
             Dim objArguments As BackgroundWorker.Argumentos = e.Result
 
             ' On success the form is unlocked before the per-operation state changes. On failure a
-            ' MySqlException is reported to the user. Any other exception only unlocks the form
-            ' and leaves its state as it was.
+            ' MySqlException is reported to the user. Any other exception unlocks the form, is
+            ' reported in a message box and leaves the form's state as it was.
             If objArguments.OperaciónCorrecta Then
                 Me.Modificado = False
                 Me.ChangeProgresoControl(False, True)
@@ -714,6 +714,7 @@ Namespace Formularios.Compras.Configuración
                             Me.DesbloquearControles(True)
                             Me.ChangeNotificación(Constantes.ConsultarCatálogo)
                             Me.Cursor = Cursors.Default
+                            MessageBox.Show(Me, Constantes.MensajeErrorInesperado & vbCrLf & objArguments.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Select
                 End If
             End If
