@@ -270,8 +270,8 @@ Partial Public Class Proveedores
 
         ElseIf args.HasExcepción Then
 
-            ' Only MySqlException is reported to the user. Other exceptions just unlock the form
-            ' and restore the cursor.
+            ' Every exception is reported to the user after the form is unlocked and the cursor is
+            ' restored.
             If TypeOf args.Excepción Is MySqlException Then
                 ChangeNotificación(Textos.PreparadoListo)
                 ChangeProgresoControl(False)
@@ -285,6 +285,8 @@ Partial Public Class Proveedores
 
                 ChangeNotificación(Textos.PreparadoListo)
                 Cursor = Cursors.Default
+
+                ShowErrorMessage(args.Excepción, Me, MensajeErrorInesperado, True)
             End If
 
         End If
