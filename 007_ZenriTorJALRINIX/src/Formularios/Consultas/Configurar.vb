@@ -20,6 +20,10 @@ Public Class Configurar
     ''' Set by the caller to one of the module constants. It selects which report types are listed.
     ''' </summary>
     Public Módulo As String
+    ''' <summary>
+    ''' Database action in force before a failed save switched it to Buscar.
+    ''' </summary>
+    Private DatabaseAcciónPrevia As Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Buscar
 
 #Region " Constructores y destructores "
 
@@ -203,6 +207,7 @@ Public Class Configurar
             ' Enter keeps the form open.
             If Mensajes.ShowNotSaveMessage(Me, Constantes.MensajeModificacion, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, "Guardar", True).Resultado <> DialogResult.Yes Then
                 e.Cancel = True
+                If Me.DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Buscar Then Me.DatabaseAcción = Me.DatabaseAcciónPrevia
                 Exit Sub
             End If
         End If
@@ -391,15 +396,15 @@ Public Class Configurar
 
         ' Evaluar el modo
         If Me.Módulo = Constantes.MóduloInventarios Then
-            ' In the inventory and sales modules, every edit turns paging off, not only a change
-            ' of type. Paging is locked only for the listed type. SelectedItem must not be Nothing
+            ' In the inventory and sales modules, paging is turned off only when the type locks
+            ' it. Paging is locked only for the listed type. SelectedItem must not be Nothing
             ' here, or the late-bound Value access fails.
             Me.ctrUsarPaginación.Enabled = Me.ctrTipo.SelectedItem.Value <> Enumeraciones.TipoReportesYConsultasInventariosEnum.Números_De_Serie
-            Me.ctrUsarPaginación.Value = False
+            If Not Me.ctrUsarPaginación.Enabled Then Me.ctrUsarPaginación.Value = False
 
         ElseIf Me.Módulo = Constantes.MóduloVentas Then
             Me.ctrUsarPaginación.Enabled = Me.ctrTipo.SelectedItem.Value <> Enumeraciones.TipoReportesYConsultasVentasEnum.Movimientos
-            Me.ctrUsarPaginación.Value = False
+            If Not Me.ctrUsarPaginación.Enabled Then Me.ctrUsarPaginación.Value = False
 
         End If
 
@@ -609,6 +614,9 @@ Public Class Configurar
                     ' Cambiar el puntero del mouse
                     Me.Cursor = Cursors.Default
 
+                    ' Mostrar el mensaje de error
+                    Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True)
+
                 End If
 
             End If
@@ -617,8 +625,9 @@ Public Class Configurar
 
         ' Cambiar la acción de la base de datos
         If argumentos.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación Then
-            ' Buscar is set so that a later DatabaseAcción check does not treat this record as
-            ' still being added or updated.
+            ' Buscar is set so that a DatabaseAcción check during the close does not treat this
+            ' record as still being added or updated.
+            Me.DatabaseAcciónPrevia = Me.DatabaseAcción
             Me.DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Buscar
             ' This block runs only after a failed save. Modificado is still True there, so
             ' FormClosing asks the user again and the form stays open unless the answer is Yes.
