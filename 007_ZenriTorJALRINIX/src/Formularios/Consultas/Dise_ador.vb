@@ -297,6 +297,8 @@ Public Class Diseñador
                 ChangeProgresoControl(False, True)
                 DesbloquearControles(True)
                 Cursor = Cursors.Default
+
+                MessageBox.Show(Me, Objeto.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Else
