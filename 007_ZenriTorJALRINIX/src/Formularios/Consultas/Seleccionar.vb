@@ -709,8 +709,8 @@ Public Class Seleccionar
             ' Si hubo alguna excepcion de Mysql entonces desplegamos el mensaje en la barra de estado y un mensaje
             If TypeOf objArgumentos.Excepción Is MySqlException Then
 
-                ' Only MySQL errors are reported to the user; any other failure just unlocks the
-                ' form. Both cases then reach the check below.
+                ' MySQL errors are reported with their own message and any other failure with a
+                ' plain message box. Both cases then reach the check below.
                 ChangeNotificación(Constantes.MensajeDesbloqueandoControles)
                 ChangeProgresoControl(False)
                 DesbloquearControles()
@@ -731,6 +731,8 @@ Public Class Seleccionar
                 ' Cambiamos el cursor a seleccionar
                 Me.Cursor = Cursors.Default
 
+                MessageBox.Show(Me, objArgumentos.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
             End If
 
         End If
@@ -738,6 +740,8 @@ Public Class Seleccionar
         ' Every successful branch above ends with Exit Sub, so this point is reached only after a
         ' failure. A failed initial load closes the form, since there is no list to work with. A
         ' failed read or delete leaves the form open with the list as it was.
+        blnModificarRegistro = False
+
         Select Case objArgumentos.Operación
 
             Case Clases.BackgroundWorker.OperacionesEnum.CargandoInformación
