@@ -279,7 +279,7 @@ Public Class CambioDePrecios
         If (e.Cell.ColumnHeader Is ctrColumnaCostoNuevo OrElse e.Cell.ColumnHeader Is ctrColumnaPrecioNuevo) Then
             ' New costs and prices must be numeric and lie between 0 and 99999999.9999. Anything
             ' else cancels the edit and the cell keeps its previous text.
-            If (Not IsNumeric(e.NewText) OrElse CInt(e.NewText) < 0 OrElse CDec(e.NewText) > 99999999.9999) Then
+            If (Not IsNumeric(e.NewText) OrElse CDbl(e.NewText) < 0 OrElse CDbl(e.NewText) > 99999999.9999) Then
                 ' Cancel for this cell
                 e.Cancel = True
                 Exit Sub
