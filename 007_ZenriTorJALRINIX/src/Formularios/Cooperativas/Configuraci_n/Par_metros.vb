@@ -770,8 +770,8 @@ Public Class Parámetros
 
         Else
 
-            ' Only a MySqlException shows an error message. Any other exception just restores the
-            ' screen and the cursor.
+            ' A MySqlException shows the database error message. Any other exception restores the
+            ' screen and the cursor and shows the exception's own message.
             If Argumentos.HasExcepción Then
                 If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
@@ -792,6 +792,8 @@ Public Class Parámetros
                     Me.DesbloquearControles(True)
                     'Cambiamos la forma del cursor...
                     Me.Cursor = Cursors.Default
+                    'Desplegamos el mensaje de error...
+                    Windows.Forms.MessageBox.Show(Me, Argumentos.Excepción.Message, Me.Text, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
 
                 End If
             End If
