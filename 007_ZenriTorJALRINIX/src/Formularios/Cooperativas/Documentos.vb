@@ -259,7 +259,7 @@ Namespace Formularios.Cooperativas
             ' 999999.999. A rejected edit keeps the old text and leaves the totals untouched.
             If e.Cell.ColumnHeader Is ctrColumnaCantidad Then
                 If IsNumeric(e.NewText) Then
-                    If CInt(e.NewText) >= 0 AndAlso CDec(e.NewText) <= 999999.999 Then
+                    If CDec(e.NewText) >= 0 AndAlso CDec(e.NewText) <= 999999.999 Then
                         ' El Dato es correcto actualizamos el subtotal
                     Else
                         ' Cancelamos la edición por que el valor es incorrecto.
