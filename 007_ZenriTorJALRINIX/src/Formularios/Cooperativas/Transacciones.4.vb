@@ -206,8 +206,8 @@ Partial Public Class Transacciones
                     txtConcepto.Focus()
             End Select
         ElseIf argumentos.HasExcepción Then
-            ' Only a MySqlException shows an error message. Other exceptions just restore the
-            ' progress display, the controls and the cursor.
+            ' A MySqlException shows the detailed error message. Other exceptions restore the
+            ' progress display, the controls and the cursor, then show their message.
             If TypeOf argumentos.Excepción Is MySqlException Then
                 MyBase.ChangeNotificación("")
                 MyBase.ChangeProgresoControl(False, True)
@@ -219,6 +219,7 @@ Partial Public Class Transacciones
                 MyBase.DesbloquearControles(True)
                 MyBase.ChangeNotificación("")
                 Me.Cursor = Cursors.Default
+                MessageBox.Show(Me, argumentos.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
         ' A successful load has already returned above, so this runs only when loading failed or
