@@ -712,7 +712,7 @@ Partial Public Class Transacciones
         Me.btnEliminarConcepto.Location = New System.Drawing.Point(5, 96)
         Me.btnEliminarConcepto.Name = a.ag.jev
         Me.btnEliminarConcepto.PopupSide = DevComponents.DotNetBar.ePopupSide.Right
-        Me.btnEliminarConcepto.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F3)
+        Me.btnEliminarConcepto.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.F7)
         Me.btnEliminarConcepto.Size = New System.Drawing.Size(248, 40)
         Me.btnEliminarConcepto.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         Me.btnEliminarConcepto.SubItemsExpandWidth = 20
