@@ -137,6 +137,13 @@ Public Class CancelarDocumentosSAT
     ''' </summary>
     Private Sub PreCancelarFactura(Describción As String, Estado As Registro.PreCancelarCFDIOperaciónResultEnum) Handles objRegistro.PreCancelarCFDIChanged
 
+        If Me.InvokeRequired Then
+
+            Me.Invoke(New Action(Of String, Registro.PreCancelarCFDIOperaciónResultEnum)(AddressOf PreCancelarFactura), Describción, Estado)
+            Exit Sub
+
+        End If
+
         Try
 
             If Describción = My.Resources.NoAttributeLocalizedTextCode Then
