@@ -418,8 +418,9 @@ Partial Public Class Comentarios
                     If Me.TipoCaptura = TipoCapturaEnum.Avisos Then
                         If Me.objComentarios <> Recursos.Registro_Nulo Then
                             ' Spaces become delimiters. For example, "a b" becomes a, delimiter,
-                            ' b. Only one leading and one trailing delimiter are removed.
+                            ' b. Consecutive delimiters collapse into one, and empty entries are dropped.
                             Me.objComentarios = Me.objComentarios.Replace(Recursos.Espacio_Vacío, Constantes_Smtp.Delimitador_Usuarios)
+                            Me.objComentarios = String.Join(Constantes_Smtp.Delimitador_Usuarios, Me.objComentarios.Split(New String() {Constantes_Smtp.Delimitador_Usuarios}, StringSplitOptions.RemoveEmptyEntries))
                             If Me.objComentarios.StartsWith(Constantes_Smtp.Delimitador_Usuarios) Then _
                                 Me.objComentarios = Me.objComentarios.Substring(1)
                             If Me.objComentarios.EndsWith(Constantes_Smtp.Delimitador_Usuarios) Then _
@@ -574,7 +575,7 @@ Partial Public Class Comentarios
                     Me.DialogResult = Windows.Forms.DialogResult.Yes
             End Select
         Else
-            ' Only MySQL errors show a message; any other exception just unlocks the form.
+            ' MySQL errors show the database error; any other exception shows its own message.
             If objArgumentos.HasExcepción Then
                 If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     Me.ChangeNotificación(Recursos.Mensaje_ListoParaEditar)
@@ -587,6 +588,7 @@ Partial Public Class Comentarios
                     Me.ChangeProgresoControl(False)
                     Me.DesbloquearControles()
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
