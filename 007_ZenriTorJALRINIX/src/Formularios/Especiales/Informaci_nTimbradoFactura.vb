@@ -23,6 +23,7 @@ Public Class InformaciónTimbradoFactura
     Public _EsFacturaGlobal As Boolean = False
 
     Dim cColorFuenteIcono = Nothing
+    Dim cTextoBúsqueda As String = String.Empty
 
     Public Sub New()
         ' InicializaComponentes must run before InicializaControles and before the button images
@@ -314,6 +315,7 @@ Public Class InformaciónTimbradoFactura
             End Select
 
             If Not Argumento Is Nothing Then
+                Me.cTextoBúsqueda = sender.Text
                 Me.ctrBackgroundWorker.RunWorkerAsync(Argumento)
             End If
         End If
@@ -397,15 +399,15 @@ Public Class InformaciónTimbradoFactura
                     ' Matches an exact code or any description containing the text. For example,
                     ' typing PU queries Código = 'PU' OR Descripción LIKE '%PU%'. EscapeString
                     ' escapes quotes in the typed text before it goes into the literal.
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "smpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "' OR smpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrMétodoDePago.Text) & "%'", .OrderBy = Configuraciones.orMétodoDePagoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "smpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "' OR smpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "%'", .OrderBy = Configuraciones.orMétodoDePagoSAT})
 
                 Case OperacionesEnum.GetFormaDePagoSAT
                     Argumento.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.FormaDePago.Colección()
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "sfpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "' OR sfpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text) & "%'", .OrderBy = Configuraciones.orFormaDePagoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "sfpa_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "' OR sfpa_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "%'", .OrderBy = Configuraciones.orFormaDePagoSAT})
 
                 Case OperacionesEnum.GetUsoSAT
                     Argumento.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.Uso.Colección()
-                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "suso_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "' OR suso_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrUsoDelCFDI.Text) & "%'", .OrderBy = Configuraciones.orUsoSAT})
+                    Call Argumento.Resultado.Seleccionar(New ZenriTor.Core.Database.Parámetros() With {.Where = "suso_cod = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "' OR suso_nom LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.cTextoBúsqueda) & "%'", .OrderBy = Configuraciones.orUsoSAT})
 
             End Select
 
@@ -481,8 +483,8 @@ Public Class InformaciónTimbradoFactura
 
         ElseIf Argumento.HasExcepción Then
 
-            ' Only MySqlException is reported to the user. Other exceptions just unlock the form
-            ' and restore the notification.
+            ' MySqlException shows the database error; any other exception shows its own message.
+            ' Both unlock the form and restore the notification.
             If TypeOf Argumento.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
                 Me.ChangeNotificación(My.Resources.Lenguaje.Lenguaje.Notificación_Usar_F6_Para_Buscar)
@@ -500,6 +502,8 @@ Public Class InformaciónTimbradoFactura
 
                 Me.DesbloquearControles(True)
                 Cursor = Cursors.Default
+
+                Call Mensajes.ShowErrorMessage(Argumento.Excepción, Me, Constantes.MensajeErrorInesperado)
 
             End If
         End If
