@@ -13,7 +13,7 @@ Namespace Formularios.Especiales
                 Public Const CienPorCiento As String = "100%"
                 ''' <summary>Entre los caracteres escritos y los máximos ("3 de 10").</summary>
                 Public Const Cadena_Separador As String = " de "
-                ''' <summary>La búsqueda arma "(clave=clave)": trae todas las formas de pago (ver el selector).</summary>
+                ''' <summary>La búsqueda arma "(sfpa_cod='clave')": trae la forma de pago con la clave escrita.</summary>
                 Public Const Cadena_Inicio_Parentesis As String = "("
                 Public Const Igualdad As String = "="
                 Public Const Cadena_Fin_Paréntesis As String = ")"
@@ -22,7 +22,7 @@ Namespace Formularios.Especiales
 
         Private NotInheritable Class ConstantesDatabase
             Public NotInheritable Class UnidadMedida
-                ''' <summary>Orden de la búsqueda de formas de pago (satforpag): su clave.</summary>
+                ''' <summary>Clave de las formas de pago (satforpag): condición y orden de su búsqueda.</summary>
                 Public Const ColumnasDefault As String = "sfpa_cod"
             End Class
             ''' <summary>Columnas del selector: propiedades del registro de forma de pago.</summary>

@@ -272,9 +272,9 @@ Public Class InformaciónTimbradoPago
                     args.Resultado = New Database.Módulos.Sat.FormaDePago.Colección()
 
                     ' The typed key is escaped before being concatenated into the WHERE text.
-                    Dim sFormaDePago As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrFormaDePago.Text)
+                    Dim sFormaDePago As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(CStr(Me.Invoke(New Func(Of String)(Function() ctrFormaDePago.Text))))
 
-                    args.Resultado.GetData(New ZenriTor.Core.Database.Parámetros() With {.Where = Traducción.IdiomaActual.Cadena_Inicio_Parentesis & sFormaDePago & Traducción.IdiomaActual.Igualdad & sFormaDePago & Traducción.IdiomaActual.Cadena_Fin_Paréntesis,
+                    args.Resultado.GetData(New ZenriTor.Core.Database.Parámetros() With {.Where = Traducción.IdiomaActual.Cadena_Inicio_Parentesis & ConstantesDatabase.UnidadMedida.ColumnasDefault & Traducción.IdiomaActual.Igualdad & "'" & sFormaDePago & "'" & Traducción.IdiomaActual.Cadena_Fin_Paréntesis,
                                                                                        .OrderBy = ConstantesDatabase.UnidadMedida.ColumnasDefault})
             End Select
 
@@ -317,8 +317,8 @@ Public Class InformaciónTimbradoPago
                     End If
             End Select
         ElseIf args.HasExcepción Then
-            ' Only MySQL errors are reported to the user. Any other exception just unlocks the
-            ' form and restores the cursor.
+            ' MySQL errors show the database error; any other exception shows its own message.
+            ' Both unlock the form and restore the cursor.
             If TypeOf args.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación()
                 ChangeProgresoControl(False)
@@ -333,6 +333,8 @@ Public Class InformaciónTimbradoPago
                 DesbloquearControles()
 
                 Me.Cursor = Cursors.Default
+
+                Mensajes.ShowErrorMessage(args.Excepción, Me, Constantes.MensajeErrorInesperado, True)
             End If
         End If
 
