@@ -193,6 +193,7 @@ Public Class InformaciónTimbradoPuntoDeVenta
                     Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetUsoSAT}
             End Select
             If Not Argumentos Is Nothing Then
+                Me.pTextoBúsqueda = Me.ctrUsoDelCFDI.Text
                 Me.ctrBackgroundWorker.RunWorkerAsync(Argumentos)
             End If
         End If
@@ -265,7 +266,7 @@ Public Class InformaciónTimbradoPuntoDeVenta
                     Argumentos.Resultado = New Database.Módulos.Sat.Uso.Colección
                     ' The typed text is escaped with MySqlHelper.EscapeString because it is
                     ' concatenated inside single-quoted SQL literals.
-                    Argumentos.Resultado.Recuperar(New ZenriTor.Core.Database.Parámetros With {.Where = My.Resources.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrUsoDelCFDI.Text) & "' OR " & My.Resources.Nombre & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrUsoDelCFDI.Text) & My.Resources.AggLikePrimero, .OrderBy = My.Resources.Nombre & My.Resources.AggAgregaDescendente})
+                    Argumentos.Resultado.Recuperar(New ZenriTor.Core.Database.Parámetros With {.Where = My.Resources.Código & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.pTextoBúsqueda) & "' OR " & My.Resources.Nombre & "='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.pTextoBúsqueda) & My.Resources.AggLikePrimero, .OrderBy = My.Resources.Nombre & My.Resources.AggAgregaDescendente})
             End Select
             Argumentos.OperaciónCorrecta = True
             e.Result = Argumentos
@@ -315,6 +316,7 @@ Public Class InformaciónTimbradoPuntoDeVenta
                     Me.ChangeProgresoControl(False, True)
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Módulos.Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
@@ -333,5 +335,6 @@ Public Class InformaciónTimbradoPuntoDeVenta
     Public _UsoDelCFDIDefault As String = My.Resources.Ninguna
     Public _EsFacturaGlobal As Boolean = False
     Private pColorEstilo As Object = Nothing
+    Private pTextoBúsqueda As String = String.Empty
 End Class
 End Namespace
