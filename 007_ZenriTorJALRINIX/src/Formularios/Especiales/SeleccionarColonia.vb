@@ -95,7 +95,7 @@ Public Class SeleccionarColonia
         ' Only these keys start the jump. ChrW of a key code gives the uppercase letter or digit
         ' (for example Keys.D5 is 53, which is "5"), so the matching is case-sensitive against
         ' node text.
-        If "ÑPQRSTUVWXYZ1234567890".Contains(ChrW(e.KeyCode)) Then
+        If "ABCDEFGHIJKLMNÑOPQRSTUVWXYZ1234567890".Contains(ChrW(e.KeyCode)) Then
 
             Dim ENC As Boolean = False
             Dim LetraPresionada As String = ChrW(e.KeyCode)
