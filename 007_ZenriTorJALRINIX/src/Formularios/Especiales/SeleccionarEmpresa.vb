@@ -155,6 +155,8 @@ Public Class SeleccionarEmpresa
 
                 Case sender Is Me.ctrAceptar
 
+                    If Me.ctrBackgroundWorker.IsBusy Then Exit Sub
+
                     Try
                         Me.BloquearControles(True)
                         Me.ChangeProgresoControl(True, True)
@@ -220,20 +222,22 @@ Public Class SeleccionarEmpresa
             ' DirectCast throws and the load fails.
             If mVersiónStruct.ToString <> Core.Aplicación.Versión.GetVersión(Core.Enumeraciones.VersiónFormatEnum.SoloDosDígitos) Then
 
-                Me.ChangeProgresoControl(False, True)
-                Me.DesbloquearControles(True)
-                Módulos.Mensajes.Show(String.Concat(Textos.VersiónEjecutable, Core.Aplicación.Versión.GetVersión(Core.Enumeraciones.VersiónFormatEnum.SoloDosDígitos), Textos.VersiónEjecutableFaltaEjecutar, mVersiónStruct.ToString, Textos.VersiónEjecutablePreguntaContinuar), Me, Textos.TituloValidacionVersion, EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
+                Me.Invoke(New MethodInvoker(Sub()
+                    Me.ChangeProgresoControl(False, True)
+                    Me.DesbloquearControles(True)
+                    Módulos.Mensajes.Show(String.Concat(Textos.VersiónEjecutable, Core.Aplicación.Versión.GetVersión(Core.Enumeraciones.VersiónFormatEnum.SoloDosDígitos), Textos.VersiónEjecutableFaltaEjecutar, mVersiónStruct.ToString, Textos.VersiónEjecutablePreguntaContinuar), Me, Textos.TituloValidacionVersion, EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
 
-                DirectCast(Me.Owner, Principal).ShowMenúAndTools = False
+                    DirectCast(Me.Owner, Principal).ShowMenúAndTools = False
 
-                If IDE.EjecutadoEnIDE() Then
-                    Módulos.Mensajes.Show(Textos.VersiónEjecutableEnIDE, Me, Textos.TituloValidacionVersion, EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
-                    DirectCast(Me.Owner, Principal).ShowMenúAndTools = True
-                End If
+                    If IDE.EjecutadoEnIDE() Then
+                        Módulos.Mensajes.Show(Textos.VersiónEjecutableEnIDE, Me, Textos.TituloValidacionVersion, EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
+                        DirectCast(Me.Owner, Principal).ShowMenúAndTools = True
+                    End If
+                End Sub))
 
             End If
 
-            Me.ChangeNotificación(Constantes.MensajeCargandoInformación)
+            Me.Invoke(New MethodInvoker(Sub() Me.ChangeNotificación(Constantes.MensajeCargandoInformación)))
 
             'Cargar la estructura de la empresa
             EstructuraGlobal.EmpresaDeTrabajo = New Database.Módulos.Generales.Empresa.Registro
