@@ -158,23 +158,23 @@ Public Class SolicitarDocumentosSAT
 
         'cargando el archivo PDF cuando Carguen el archivo XML
         If objeto Is ctrXMLDragDropControl AndAlso ctrPDFDragDropControl.InformaciónArchivo.Archivo = Constantes.Ninguno Then
-            Dim nombrePDF As String = objeto.InformaciónArchivo.FileName
-            Dim newNombrePDF As String = nombrePDF.Substring(0, nombrePDF.Length - 3) & ".pdf"
+            Dim nombrePDF As String = objeto.InformaciónArchivo.Archivo
+            Dim newNombrePDF As String = nombrePDF.Substring(0, nombrePDF.Length - 3) & "pdf"
             If File.Exists(newNombrePDF) Then
                 ctrPDFDragDropControl.CargarArchivo(newNombrePDF)
             End If
         ElseIf objeto Is ctrPDFDragDropControl AndAlso ctrXMLDragDropControl.InformaciónArchivo.Archivo = Constantes.Ninguno Then
             'cargando el archivo XML cuando Carguen el archivo PDF
-            Dim nombreXML As String = objeto.InformaciónArchivo.FileName
-            Dim newNombreXML As String = nombreXML.Substring(0, nombreXML.Length - 3) & ".xml"
+            Dim nombreXML As String = objeto.InformaciónArchivo.Archivo
+            Dim newNombreXML As String = nombreXML.Substring(0, nombreXML.Length - 3) & "xml"
             If File.Exists(newNombreXML) Then
                 ctrXMLDragDropControl.CargarArchivo(newNombreXML)
             End If
         End If
 
         ' Accept is enabled only when both the XML and the PDF are present.
-        Dim phXML As Boolean = ctrXMLDragDropControl.InformaciónArchivo.Archivo <> Constantes.Ninguno OrElse ctrXMLDragDropControl.InformaciónArchivo.Tamaño > 0
-        Dim phPDF As Boolean = ctrPDFDragDropControl.InformaciónArchivo.Archivo <> Constantes.Ninguno OrElse ctrPDFDragDropControl.InformaciónArchivo.Tamaño > 0
+        Dim phXML As Boolean = ctrXMLDragDropControl.InformaciónArchivo.Archivo <> Constantes.Ninguno AndAlso ctrXMLDragDropControl.InformaciónArchivo.Tamaño > 0
+        Dim phPDF As Boolean = ctrPDFDragDropControl.InformaciónArchivo.Archivo <> Constantes.Ninguno AndAlso ctrPDFDragDropControl.InformaciónArchivo.Tamaño > 0
         ctrAceptar.Enabled = If(phXML, phPDF, False)
     End Sub
 
@@ -201,6 +201,9 @@ Public Class SolicitarDocumentosSAT
     ''' nook image. The 300 ms pause keeps each step visible long enough to read.
     ''' </summary>
     Public Function CrearTarea(Texto As String, Imagen As Bitmap) As Node
+        If ctrListado.InvokeRequired Then
+            Return CType(ctrListado.Invoke(New Func(Of String, Bitmap, Node)(AddressOf CrearTarea), Texto, Imagen), Node)
+        End If
         Dim ni As New Node
         ni.Text = ControlChars.Tab & Texto
         ni.Image = Imagen
@@ -285,7 +288,7 @@ Public Class SolicitarDocumentosSAT
                     '*********************************************************
                     'Verificando que sea un XML el documento que se sube
                     newTarea = CrearTarea("Verificando el archivo XML", tareaWait)
-                    archivoXML = ctrXMLDragDropControl.InformaciónArchivo.Archivo
+                    archivoXML = CStr(Invoke(New Func(Of String)(Function() ctrXMLDragDropControl.InformaciónArchivo.Archivo)))
                     If File.Exists(archivoXML) Then
                         newTarea.Image = tareaOk
                     Else
@@ -301,7 +304,7 @@ Public Class SolicitarDocumentosSAT
                     '*********************************************************
                     'Verificando que sea un PDF el documento que se sube
                     newTarea = CrearTarea("Verificando el archivo PDF", tareaWait)
-                    archivoPDF = ctrPDFDragDropControl.InformaciónArchivo.Archivo
+                    archivoPDF = CStr(Invoke(New Func(Of String)(Function() ctrPDFDragDropControl.InformaciónArchivo.Archivo)))
                     If File.Exists(archivoPDF) Then
                         newTarea.Image = tareaOk
                     Else
@@ -440,13 +443,13 @@ Public Class SolicitarDocumentosSAT
                         Try
                             Dim objStatus As FElectrónica.Sat.CFDI.CFDIStatusStruct = FElectrónica.Sat.CFDI.GetStatus(claveArchivoPrV, claveArchivoCfD, CDbl(montoTotal), uuid)
                             ' This step passes only when the authority reports the CFDI as located
-                            ' and its status is Cancelado. Any other result, or an exception from
+                            ' and its status is not Cancelado. Any other result, or an exception from
                             ' the query, fails it.
-                            If objStatus.Localizado = FElectrónica.Sat.CFDI.LocalizadoEnum.Yes AndAlso objStatus.Estatus = FElectrónica.Sat.CFDI.EstatusEnum.Cancelado Then
+                            If objStatus.Localizado = FElectrónica.Sat.CFDI.LocalizadoEnum.Yes AndAlso objStatus.Estatus <> FElectrónica.Sat.CFDI.EstatusEnum.Cancelado Then
                                 newTarea.Image = tareaOk
                             Else
                                 newTarea.Image = tareaNoOk
-                                arg.Excepción = New Exception("El estatus del UUID no es Cancelado (No se puede reutilizar el UUID)")
+                                arg.Excepción = New Exception("El estatus del UUID es Cancelado o no fue localizado")
                                 arg.HasExcepción = True
                                 arg.OperaciónCorrecta = False
                                 e.Result = arg
