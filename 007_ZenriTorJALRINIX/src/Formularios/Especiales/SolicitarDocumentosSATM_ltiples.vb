@@ -139,7 +139,7 @@ Public Class SolicitarDocumentosSATMúltiples
         ' chose is never replaced.
         Select Case True
             Case sender Is ctrXMLDragDropControl AndAlso ctrPDFDragDropControl.InformaciónArchivo.Archivo = My.Resources.Constantes.Vacío
-                Dim stNombreArchivoXML As String = sender.InformaciónArchivo.ArchivoCompleto
+                Dim stNombreArchivoXML As String = sender.InformaciónArchivo.Archivo
                 ' Drops the last three characters of the full path and appends the PDF control's
                 ' extension resource. Example: a 40-character path keeps its first 37 characters.
                 ' The sibling file is loaded only if it exists.
@@ -148,17 +148,17 @@ Public Class SolicitarDocumentosSATMúltiples
                     ctrPDFDragDropControl.CargarArchivo(stNombreArchivoPDF)
                 End If
             Case sender Is ctrPDFDragDropControl AndAlso ctrXMLDragDropControl.InformaciónArchivo.Archivo = My.Resources.Constantes.Vacío
-                Dim stNombreArchivoPDF As String = sender.InformaciónArchivo.ArchivoCompleto
+                Dim stNombreArchivoPDF As String = sender.InformaciónArchivo.Archivo
                 Dim stNombreArchivoXML As String = stNombreArchivoPDF.Substring(0, stNombreArchivoPDF.Length - 3) & My.Resources.Cadenas.jor
                 If System.IO.File.Exists(stNombreArchivoXML) Then
                     ctrXMLDragDropControl.CargarArchivo(stNombreArchivoXML)
                 End If
         End Select
 
-        ' A side counts as loaded when it has a name or a size above zero. Agregar is enabled only
+        ' A side counts as loaded when it has a name and a size above zero. Agregar is enabled only
         ' when both sides count.
-        Dim XML As Boolean = ctrXMLDragDropControl.InformaciónArchivo.Archivo <> My.Resources.Constantes.Vacío OrElse ctrXMLDragDropControl.InformaciónArchivo.Tamaño > 0
-        Dim PDF As Boolean = ctrPDFDragDropControl.InformaciónArchivo.Archivo <> My.Resources.Constantes.Vacío OrElse ctrPDFDragDropControl.InformaciónArchivo.Tamaño > 0
+        Dim XML As Boolean = ctrXMLDragDropControl.InformaciónArchivo.Archivo <> My.Resources.Constantes.Vacío AndAlso ctrXMLDragDropControl.InformaciónArchivo.Tamaño > 0
+        Dim PDF As Boolean = ctrPDFDragDropControl.InformaciónArchivo.Archivo <> My.Resources.Constantes.Vacío AndAlso ctrPDFDragDropControl.InformaciónArchivo.Tamaño > 0
 
         ctrAgregar.Enabled = XML AndAlso PDF
 
@@ -189,6 +189,9 @@ Public Class SolicitarDocumentosSATMúltiples
     ''' steps, so the pause is paid nine times.
     ''' </summary>
     Public Function CrearTarea(Texto As String, Imagen As System.Drawing.Bitmap) As DevComponents.AdvTree.Node
+        If Me.InvokeRequired Then
+            Return DirectCast(Me.Invoke(New Func(Of String, System.Drawing.Bitmap, DevComponents.AdvTree.Node)(AddressOf CrearTarea), Texto, Imagen), DevComponents.AdvTree.Node)
+        End If
         Dim oitem As New DevComponents.AdvTree.Node
         oitem.Text = My.Resources.Constantes.ile & Texto
         oitem.Image = Imagen
@@ -408,15 +411,15 @@ Public Class SolicitarDocumentosSATMúltiples
                     End If
                     If Parámetros.HasExcepción Then Exit Select
 
-                    ' The candidate is compared against the accepted list. Matching the PDF path
-                    ' or the UUID of an existing entry marks it as a duplicate.
+                    ' The candidate is compared against the accepted list. Matching the PDF path,
+                    ' the XML path or the UUID of an existing entry marks it as a duplicate.
                     stStatus = CrearTarea(My.Resources.Mensajes.jpz, BMP_Tarea)
                     Try
                         Dim Existe As Boolean = False
                         For Each oNode As DevComponents.AdvTree.Node In ctrListadoDocumentos.Nodes
                             Dim odocumento As DocumentosStruct = DirectCast(oNode.Tag, DocumentosStruct)
                             If odocumento.PDF = stArchivoPDF OrElse
-                                odocumento.XML = stArchivoPDF OrElse
+                                odocumento.XML = stArchivoXML OrElse
                                 odocumento.UUID = stTimbreFiscalDigital Then
                                 Existe = True
                                 Exit For
