@@ -277,7 +277,7 @@ Partial Public Class SolicitarRegistro
             Select Case objeto.Operación
 
                 Case Clases.BackgroundWorker.OperacionesEnum.GetRegistro
-                    Dim número As String = Me.ctrRegistro.Text.Replace("\", "\\").Replace("'", "''")
+                    Dim número As String = CStr(Me.Invoke(New Func(Of String)(Function() Me.ctrRegistro.Text))).Replace("\", "\\").Replace("'", "''")
                     Select Case Me.Acción
                         Case Enumeraciones.AplicacionesEnum.GENSUC
                             objeto.Resultado = New GenSuc.Colección
@@ -353,6 +353,7 @@ Partial Public Class SolicitarRegistro
                 MyBase.ChangeProgresoControl(False, True)
                 MyBase.DesbloquearControles(True)
                 Me.Cursor = System.Windows.Forms.Cursors.Default
+                Mensajes.ShowErrorMessage(objeto.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
