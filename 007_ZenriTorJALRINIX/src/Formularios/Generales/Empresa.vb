@@ -755,8 +755,8 @@ Public Class Empresa
                     End If
             End Select
         ElseIf objArgumentos.HasExcepción = True Then
-            ' Only MySQL errors produce a message box. Any other exception just unlocks the form
-            ' and clears the progress indicator.
+            ' MySQL errors use the application's error message box. Any other exception unlocks the
+            ' form, clears the progress indicator and shows the exception's message.
             If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 'Mensaje de Operación correcta...
                 Me.ChangeNotificación(Módulos.Constantes.VerificaciónTerminada)
@@ -772,6 +772,9 @@ Public Class Empresa
                 Me.ChangeProgresoControl(False, True)
                 Me.DesbloquearControles(True)
                 Me.Cursor = Cursors.Default
+
+                'Mostramos un mensaje con el error.
+                MessageBox.Show(Me, objArgumentos.Excepción.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
 
