@@ -479,8 +479,8 @@ Public Class Impuestos
     Else
       'Hubo error
       If Argumentos.HasExcepción = True Then
-        ' A message is shown only for database errors. Any other exception just unlocks the form
-        ' without telling the user.
+        ' Database errors are shown through the error dialog. Any other exception unlocks the form
+        ' and shows its message.
         If TypeOf Argumentos.Excepción Is MySqlException Then
           'Se borra el mensaje en la barra de estado
           ChangeNotificación(Constantes.NotificaciónCambios)
@@ -511,6 +511,11 @@ Public Class Impuestos
           DesbloquearControles(True)
           'Modificando la imagen del cursor
           Me.Cursor = Cursors.Default
+          MessageBox.Show(Me,
+                          Argumentos.Excepción.Message,
+                          Constantes.MensajeErrorInesperado,
+                          MessageBoxButtons.OK,
+                          MessageBoxIcon.Error)
         End If
       End If
     End If
