@@ -235,6 +235,7 @@ Partial Public Class Sucursales
             For Each Colonia As DataRow In Me.ctrCódigoPostal.Colonias.Select(Cadena.Vacia, ConfigCódigoPostal)
                 objListadoColonias.CargarColonia(Colonia(Especiales.CodigoPostalSepomex.ConfigColonia).ToString.ToUpper)
             Next
+            Me.ctrColonia.Text = Cadena.Vacia
             If objListadoColonias.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
                 Me.ctrColonia.Text = objListadoColonias._Colonia
             End If
