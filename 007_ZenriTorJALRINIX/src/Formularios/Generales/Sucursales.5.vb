@@ -95,9 +95,9 @@ Namespace Formularios.Generales
 
                         Else
                             ' With no result, the code is padded with zeros to one less than
-                            ' MaxLength and then gets SQL_Notificación appended. For example, a
-                            ' MaxLength of 4 gives "000" followed by that text.
-                            txtCódigo.Text = New String("0", txtCódigo.MaxLength - 1) & DataBase.SQL_Notificación
+                            ' MaxLength and then gets "1" appended. For example, a
+                            ' MaxLength of 4 gives "0001".
+                            txtCódigo.Text = New String("0", txtCódigo.MaxLength - 1) & "1"
                             txtCódigo.Focus()
 
 
@@ -222,8 +222,8 @@ Namespace Formularios.Generales
             Else
                 ' A failure that carries no exception changes nothing on screen here.
                 If obj.HasExcepción Then
-                    ' Only MySQL errors produce a message. Other exceptions just restore the
-                    ' progress bar, controls and cursor.
+                    ' Both branches restore the progress bar, controls and cursor, and show
+                    ' the error message.
                     If TypeOf (obj.Excepción) Is MySql.Data.MySqlClient.MySqlException Then
                         Cursor = Cursors.Default
                         ChangeNotificación(DataBase.SQL_Notificación)
@@ -236,6 +236,7 @@ Namespace Formularios.Generales
 
                         ChangeNotificación(DataBase.SQL_Notificación)
                         Cursor = Cursors.Default
+                        ShowErrorMessage(obj.Excepción, Me, MensajeErrorInesperado)
                     End If
 
                 End If
