@@ -63,7 +63,7 @@ Public Class TiposDeCambio : Inherits Core.Forms.Templates.CatalogForm
             e.Cancel = True
         Else
             If Modificado Then
-                Dim respuesta = ShowNotSaveMessage(Me, My.Resources.Recursos.ToleranciaInválidaEnElContador, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.Recursos.TitleMessageValidateForm, True, Nothing, 0)
+                Dim respuesta = ShowNotSaveMessage(Me, "Existen cambios sin guardar. ¿Desea salir sin guardar los cambios?", True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.Recursos.TitleMessageValidateForm, True, Nothing, 0)
                 ' Only Yes closes the form with unsaved changes.
                 If Not respuesta.Resultado = Windows.Forms.DialogResult.Yes Then e.Cancel = True
             End If
@@ -233,7 +233,7 @@ Public Class TiposDeCambio : Inherits Core.Forms.Templates.CatalogForm
                     Exit Sub
             End Select
         Else
-            ' Only MySQL errors show a message. Other exceptions just unlock the form.
+            ' MySQL errors show a detailed message. Other exceptions unlock the form and show a general message.
             If argumentos.HasExcepción Then
                 If TypeOf argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación(My.Resources.Recursos.MensajeListoParaTrabajar)
@@ -246,6 +246,7 @@ Public Class TiposDeCambio : Inherits Core.Forms.Templates.CatalogForm
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    MessageBox.Show(Me, Constantes.MensajeErrorInesperado & vbCrLf & argumentos.Excepción.Message, My.Resources.Recursos.TitleMessageValidateForm, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
