@@ -156,9 +156,9 @@ Namespace Formularios.Generales
             If e.Action = DevComponents.AdvTree.eTreeAction.Code Then Exit Sub
             If sender Is tvwAccionesEspeciales Then
 
-                ' This acts on the selected node, not on the cell in the event args. If no node is
-                ' selected, nothing is recorded.
-                Dim oNode = tvwAccionesEspeciales.SelectedNode
+                ' This acts on the node that owns the cell in the event args. If there is no such
+                ' node, nothing is recorded.
+                Dim oNode = If(e.Cell Is Nothing, Nothing, e.Cell.Parent)
                 If oNode Is Nothing Then Exit Sub
 
                 If oNode.Checked Then
