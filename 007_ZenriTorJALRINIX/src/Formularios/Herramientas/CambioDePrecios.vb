@@ -355,10 +355,10 @@ Partial Class CambioDePrecios
                 For Each fila As DataRow In TryCast(ctrListado.DataSource, DataTable).Rows
                     Dim precio As Decimal = CDec(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaNuevoPrecio).ToString())
                     ' Rounds up to the next half unit: 12.30 becomes 12.50 and 12.70 becomes 13. A
-                    ' fraction of exactly zero also passes the test, so 12.00 becomes 12.50, and
+                    ' fraction of exactly zero fails the test, so 12.00 stays 12, and
                     ' 12.50 stays as it is.
                     Dim entero As Decimal = Int(precio)
-                    If CDbl(precio - entero) <= 0.5 Then
+                    If CDbl(precio - entero) > 0 AndAlso CDbl(precio - entero) <= 0.5 Then
                         precio = CDec(CDbl(entero) + 0.5)
                     Else
                         precio = Math.Ceiling(precio)
@@ -405,7 +405,7 @@ Partial Class CambioDePrecios
                     ' Same half-unit rounding as for the price, applied to the net: 115.20 becomes
                     ' 115.50. The price is then derived from that net.
                     Dim entero As Decimal = Int(precioNeto)
-                    If CDbl(precioNeto - entero) <= 0.5 Then
+                    If CDbl(precioNeto - entero) > 0 AndAlso CDbl(precioNeto - entero) <= 0.5 Then
                         precioNeto = CDec(CDbl(entero) + 0.5)
                     Else
                         precioNeto = Math.Ceiling(precioNeto)
@@ -585,7 +585,9 @@ Partial Class CambioDePrecios
                                 parámetros.Where = Global.ZenriTor.JALRINIX.My.Resources.Constantes.FiltroMárgenesLista & CStr(ctrDatoCambiar.SelectedIndex) & Global.ZenriTor.JALRINIX.My.Resources.Constantes.FiltroMárgenesClasificaciones & listaClasificaciones & Global.ZenriTor.JALRINIX.My.Resources.Constantes.FiltroMárgenesArtículos & códigos & Global.ZenriTor.JALRINIX.My.Resources.Constantes.ParéntesisCierreMárgenes
                                 márgenes.FillRecords(parámetros)
                             Catch ex As MySqlException
+                                Throw ex
                             Catch ex As Exception
+                                Throw ex
                             End Try
 
                             ' A list code of 0 counts as no list found.
@@ -666,8 +668,10 @@ Partial Class CambioDePrecios
                             For Each fila As DataRow In TryCast(ctrListado.DataSource, DataTable).Rows
                                 Dim sentencia As String = ""
 
-                                ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoPrecio & ctrDatoCambiar.SelectedItem & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoArtículo & fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaDescripción).ToString() & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoFin
-                                ctrImportarMensaje.Refresh()
+                                Me.Invoke(New Action(Sub()
+                                                         ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoPrecio & ctrDatoCambiar.SelectedItem & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoArtículo & fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaDescripción).ToString() & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoFin
+                                                         ctrImportarMensaje.Refresh()
+                                                     End Sub))
 
                                 If ctrDatoCambiar.SelectedIndex = 0 Then
                                     sentencia = Global.ZenriTor.JALRINIX.My.Resources.Constantes.SentenciaActualizarCosto
@@ -701,18 +705,20 @@ Partial Class CambioDePrecios
                             ' package.
                             transacción.Commit()
 
-                            If Módulos.Mensajes.Show(Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeRecalcularPaquetes, Me, Global.ZenriTor.JALRINIX.My.Resources.Constantes.TítuloRecalcularPaquetes, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button1, False, Global.ZenriTor.JALRINIX.My.Resources.Constantes.TítuloMensajes, True, Nothing, 0).Resultado = DialogResult.Yes Then
+                            If CBool(Me.Invoke(New Func(Of Boolean)(Function() Módulos.Mensajes.Show(Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeRecalcularPaquetes, Me, Global.ZenriTor.JALRINIX.My.Resources.Constantes.TítuloRecalcularPaquetes, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button1, False, Global.ZenriTor.JALRINIX.My.Resources.Constantes.TítuloMensajes, True, Nothing, 0).Resultado = DialogResult.Yes))) Then
                                 For Each fila As DataRow In TryCast(ctrListado.DataSource, DataTable).Rows
                                     ' Only items flagged as having packages are recalculated.
                                     If CBool(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaTienePaquetes).ToString()) Then
-                                        ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeRecalculandoPaquete & fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaDescripción).ToString() & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoFin
-                                        ctrImportarMensaje.Refresh()
+                                        Me.Invoke(New Action(Sub()
+                                                                 ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeRecalculandoPaquete & fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaDescripción).ToString() & Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeGrabandoFin
+                                                                 ctrImportarMensaje.Refresh()
+                                                             End Sub))
                                         Artículos.Registro.RecalcularCostoPaquetes(fila(Global.ZenriTor.JALRINIX.My.Resources.Constantes.ColumnaCódigo).ToString(), "")
                                     End If
                                 Next
                             End If
 
-                            ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeActualizaciónTerminada
+                            Me.Invoke(New Action(Sub() ctrImportarMensaje.Text = Global.ZenriTor.JALRINIX.My.Resources.Constantes.MensajeActualizaciónTerminada))
                         Catch ex As MySqlException
                             If transacción IsNot Nothing Then transacción.Rollback()
                             Throw ex
