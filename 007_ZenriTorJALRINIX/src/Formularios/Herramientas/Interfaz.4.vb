@@ -593,6 +593,10 @@ Namespace Formularios.Herramientas
 
                                             Throw ex
 
+                                        Finally
+
+                                            MySqlConnection.Dispose()
+
                                         End Try
 
                                     End Using
@@ -828,6 +832,10 @@ Namespace Formularios.Herramientas
 
                                             Throw ex
 
+                                        Finally
+
+                                            MySqlConnection.Dispose()
+
                                         End Try
 
                                     End Using
@@ -961,6 +969,10 @@ Namespace Formularios.Herramientas
 
                                             Throw ex
 
+                                        Finally
+
+                                            MySqlConnection.Dispose()
+
                                         End Try
 
                                     End Using
@@ -1070,6 +1082,10 @@ Namespace Formularios.Herramientas
                                             If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
                                             Throw ex
+
+                                        Finally
+
+                                            MySqlConnection.Dispose()
 
                                         End Try
 
@@ -1181,6 +1197,10 @@ Namespace Formularios.Herramientas
                                             If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
                                             Throw ex
+
+                                        Finally
+
+                                            MySqlConnection.Dispose()
 
                                         End Try
 
@@ -1570,6 +1590,10 @@ Namespace Formularios.Herramientas
 
                                             Throw ex
 
+                                        Finally
+
+                                            MySqlConnection.Dispose()
+
                                         End Try
 
                                     End Using
@@ -1781,6 +1805,10 @@ Namespace Formularios.Herramientas
                                             If MySqlTransaction IsNot Nothing Then MySqlTransaction.Rollback()
 
                                             Throw ex
+
+                                        Finally
+
+                                            MySqlConnection.Dispose()
 
                                         End Try
 
