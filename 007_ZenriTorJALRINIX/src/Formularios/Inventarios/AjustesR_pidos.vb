@@ -134,11 +134,11 @@ Public Class AjustesRápidos
     ''' <summary>
     ''' While the worker is running, closing is always refused. When the focus is away from the
     ''' article field, the first close request only resets the form and returns focus there. The
-    ''' form closes only from the article field.
+    ''' form closes from the article field, or when it closes itself (Cerrando) after a load.
     ''' </summary>
     Private Sub Formulario_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If Not ctrBackgroundWorker.IsBusy Then
-            If Not Me.ActiveControl Is ctrArtículo Then                                                      'Situación cuando el control activo no es el control por defecto.
+            If Not Me.ActiveControl Is ctrArtículo AndAlso DatabaseAcción <> DatabaseAcciónEnum.Cerrando Then 'Situación cuando el control activo no es el control por defecto.
                 FormularioAcción = FormularioAcciónEnum.EstablecerRegistrosPorDefecto
                 Call CambiaFormularioAcción()
                 Call ctrArtículo.Focus()
@@ -526,6 +526,7 @@ Public Class AjustesRápidos
 
                         DatabaseAcción = DatabaseAcciónEnum.Cerrando
                         Me.Close()
+                        Return
                     End If
 
                     FormularioAcción = FormularioAcciónEnum.InformaciónCargada
@@ -582,7 +583,7 @@ Public Class AjustesRápidos
                     Return
             End Select
         Else
-            ' Only MySQL errors show a message. Other exceptions just restore the controls.
+            ' MySQL errors show the database error message. Other exceptions show their own message.
             If Argumento.HasExcepción Then
                 If TypeOf Argumento.Excepción Is MySqlException Then
                     Call ChangeNotificación(MensajeListoParaAcciones)
@@ -597,6 +598,8 @@ Public Class AjustesRápidos
                     Call ChangeProgresoControl(False, True)
                     Call DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+
+                    Call Módulos.Mensajes.Show(Argumento.Excepción.Message, Me, "Error", True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
                 End If
             End If
         End If
