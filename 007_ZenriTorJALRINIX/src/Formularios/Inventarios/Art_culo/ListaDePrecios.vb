@@ -174,6 +174,7 @@ Namespace Formularios.Inventarios.Artículo
                         ChangeProgresoControl(False, True)
                         DesbloquearControles(True)
                         Cursor = Cursors.Default
+                        System.Windows.Forms.MessageBox.Show(Me, Parametros.Excepción.Message, Kernel.Constantes.TituloSistema, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                     End If
 
                 End If
