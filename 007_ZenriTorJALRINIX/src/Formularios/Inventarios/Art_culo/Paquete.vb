@@ -621,8 +621,8 @@ Public Class Paquete
         Dim objArgumentos As BackgroundWorker.Argumentos = CType(e.Result, BackgroundWorker.Argumentos)
 
         If objArgumentos.OperaciónCorrecta Then
-            ' Any successful operation, including an item lookup, clears the modified flag.
-            Modificado = False
+            ' Any successful operation other than an item lookup clears the modified flag.
+            If objArgumentos.Operación <> BackgroundWorker.OperacionesEnum.GetArtículo Then Modificado = False
             ChangeProgresoControl(False, True)
             DesbloquearControles(True)
 
@@ -677,7 +677,8 @@ Public Class Paquete
             End Select
         Else
             If objArgumentos.HasExcepción Then
-                ' Only MySQL errors are shown to the user. Other exceptions just unlock the form.
+                ' MySQL errors use the detailed error message. Other exceptions unlock the form and
+                ' show a plain message.
                 If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación("Listo")
                     ChangeProgresoControl(False, True)
@@ -689,6 +690,7 @@ Public Class Paquete
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    MessageBox.Show(Me, Constantes.MensajeErrorInesperado & vbCrLf & objArgumentos.Excepción.Message, "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
