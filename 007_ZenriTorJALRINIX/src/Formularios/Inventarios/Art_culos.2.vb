@@ -63,6 +63,7 @@ Namespace Formularios.Inventarios
             Cursor = Cursors.WaitCursor
             ' -----------------------------------------------------
             txtCódigo.ButtonCustom.Image = Imágenes.Resize(I.SearchByExample, 12, 12)
+            If ecu IsNot Nothing Then txtCódigo.ButtonCustom.Image = ChangeColor(txtCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
             ' ------------------------------------------------- >
             ' Cargamos los permisos de acceso del formulario
             AccionesEspeciales = EstructuraGlobal.UsuarioDeTrabajo.GetAcciónEspecialParams(ClaveAutorizada)
