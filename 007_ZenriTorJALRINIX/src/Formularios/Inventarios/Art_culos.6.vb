@@ -56,8 +56,9 @@ Partial Public Class Artículos
                         Try
                             MyDta.Fill(dtPrecios)
                         Catch Ex As MySql.Data.MySqlClient.MySqlException
+                            Throw
                         Catch ex As Exception
-
+                            Throw
                         End Try
                     End Using
                 Case OperacionesEnum.GetSiguienteFolio
