@@ -542,7 +542,7 @@ Partial Public Class Clasificaciones
                     Else
                         If Me.DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                             args.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Clasificaciones.Colección
-                            args.Resultado.Load(New ZenriTor.Core.Database.Parámetros With {.Where = "COD LIKE '" & EscaparSql(Me.ctrCódigo.Text) & "%'"})
+                            args.Resultado.Load(New ZenriTor.Core.Database.Parámetros With {.Where = "COD = '" & EscaparSql(Me.ctrCódigo.Text) & "'"})
                         Else
                             args.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Inventarios.Clasificaciones.Colección
 
@@ -722,8 +722,8 @@ Partial Public Class Clasificaciones
         Else
             'Validar si la salida fue por error de excepción'
             If args.HasExcepción Then
-                ' Only MySQL errors show a message. Other exceptions just unlock the form and
-                ' clear the notification.
+                ' MySQL errors show the detailed error message. Other exceptions unlock the form,
+                ' clear the notification and show the exception message.
                 If TypeOf args.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     Me.ChangeNotificación(Textos.SinNotificación)
                     Me.ChangeProgresoControl(False, True)
@@ -735,6 +735,7 @@ Partial Public Class Clasificaciones
                     Me.DesbloquearControles(True)
                     Me.ChangeNotificación(Textos.SinNotificación)
                     Me.Cursor = Cursors.Default
+                    MessageBox.Show(Me, args.Excepción.Message, Textos.TítuloMensaje, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
         End If
