@@ -283,10 +283,6 @@ Public Class Parámetros
                     .ModificarCostoEnEntradas = ctrModificarCostoEnEntradas.Value
                     .ConteoHost = ctrConteoHost.Text
                     .ConteoUUID = ctrConteoUUID.Text
-
-                    ' Also copies the chosen index into the global structure, so the rest of the
-                    ' session sees it.
-                    VariablesGlobales.EstructuraGlobal.RecalcularPrecios = ctrCalcularPrecios.SelectedIndex
                 End With
                 Dim objEvents As New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación}
                 If Not ctrBackgroundWorker.IsBusy Then ctrBackgroundWorker.RunWorkerAsync(objEvents)
@@ -360,7 +356,7 @@ Public Class Parámetros
         Dim objEvents As Clases.BackgroundWorker.Argumentos = CType(e.Result, Clases.BackgroundWorker.Argumentos)
 
         If objEvents.OperaciónCorrecta Then
-            Modificado = False
+            If objEvents.Operación <> Clases.BackgroundWorker.OperacionesEnum.OtrosUsos1 Then Modificado = False
             ChangeProgresoControl(False, True)
             DesbloquearControles(True)
 
@@ -388,6 +384,9 @@ Public Class Parámetros
                 Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
                     ' Setting DialogResult closes the dialog and tells the caller the save
                     ' succeeded.
+                    ' Also copies the chosen index into the global structure, so the rest of the
+                    ' session sees it.
+                    VariablesGlobales.EstructuraGlobal.RecalcularPrecios = ctrCalcularPrecios.SelectedIndex
                     DialogResult = Windows.Forms.DialogResult.Yes
                     Exit Sub
 
@@ -401,7 +400,7 @@ Public Class Parámetros
                         DesbloquearControles(True)
 
                         Cursor = Cursors.Default
-                    ElseIf objEvents.Resultado(0)(JSON.PeticionPHP.ResultMessage).Val.ToString.StartsWith(JSON.PeticionPHP.ConnectionOK) Then
+                    ElseIf objEvents.Resultado IsNot Nothing AndAlso objEvents.Resultado(0)(JSON.PeticionPHP.ResultMessage).Val.ToString.StartsWith(JSON.PeticionPHP.ConnectionOK) Then
                         ShowAviso("Verificación exitosa", CStr(objEvents.Resultado(0)(JSON.PeticionPHP.ResultData).Val), 2, True)
                         ChangeNotificación(Constantes.MensajeCambiosSinGuardar)
                         ChangeProgresoControl(False, True)
@@ -420,8 +419,8 @@ Public Class Parámetros
             End Select
 
         ElseIf objEvents.HasExcepción Then
-            ' MySQL errors are shown to the user. Any other exception only unlocks the form and
-            ' shows no message.
+            ' MySQL errors are shown to the user. Any other exception unlocks the form and is
+            ' also shown.
             If TypeOf objEvents.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(Constantes.MensajeCambiosSinGuardar)
                 ChangeProgresoControl(False, True)
@@ -435,6 +434,7 @@ Public Class Parámetros
                 DesbloquearControles(True)
 
                 Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(objEvents.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
