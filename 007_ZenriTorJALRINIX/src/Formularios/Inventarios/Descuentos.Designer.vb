@@ -417,7 +417,7 @@ Partial Class Descuentos
         Me.ctrPorcentaje.ButtonCustom.Enabled = False
         Me.ctrPorcentaje.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
         Me.ctrPorcentaje.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-        Me.ctrPorcentaje.DisplayFormat = "0.00 %"
+        Me.ctrPorcentaje.DisplayFormat = "0.00 \%"
         Me.ctrEstiloProvider.SetEstilo(Me.ctrPorcentaje, resources.GetString("ctrPorcentaje.Estilo"))
         Me.ctrPorcentaje.FocusHighlightEnabled = True
         Me.ctrPorcentaje.ForeColor = System.Drawing.SystemColors.ControlText
