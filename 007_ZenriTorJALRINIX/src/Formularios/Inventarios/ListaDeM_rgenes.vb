@@ -57,7 +57,7 @@ Public Class ListaDeMárgenes
         End If
         If DatabaseAcción = DatabaseAcciónEnum.Add Then
             Me.ctrGuardar.Symbol = ChrW(CInt(My.Resources.F2))
-            Me.ctrGuardar.Text = My.Resources.CancelarTexto
+            Me.ctrGuardar.Text = My.Resources.GuardarTexto
         ElseIf DatabaseAcción = DatabaseAcciónEnum.Edit Then
             Me.ctrGuardar.Symbol = ChrW(CInt(My.Resources.escape))
             Me.ctrGuardar.Text = My.Resources.GuardarTexto
@@ -201,7 +201,7 @@ Public Class ListaDeMárgenes
         If e.Cell.ColumnHeader Is ctrColumnaMargen Then
             ' IsNumeric runs first so the conversions after it only see numeric text. Accepted
             ' margins lie between 0 and 99999999.9999.
-            If Not IsNumeric(e.NewText) OrElse CInt(e.NewText) < 0 OrElse CDec(e.NewText) > 99999999.9999 Then
+            If Not IsNumeric(e.NewText) OrElse CDec(e.NewText) < 0 OrElse CDec(e.NewText) > 99999999.9999 Then
                 e.Cancel = True
                 Exit Sub
             End If
@@ -357,8 +357,8 @@ Public Class ListaDeMárgenes
 
             End Select
         ElseIf Datos.HasExcepción Then
-            ' Only MySQL errors show a message. Other failures just unlock the form and restore
-            ' the cursor.
+            ' MySQL errors show the error dialog. Other failures unlock the form, restore the
+            ' cursor and show the exception message.
             If TypeOf (Datos.Excepción) Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(My.Resources.LugoListo)
                 ChangeProgresoControl(False)
@@ -370,6 +370,7 @@ Public Class ListaDeMárgenes
                 ChangeProgresoControl(False)
                 DesbloquearControles()
                 Cursor = Cursors.Default
+                MessageBox.Show(Me, Datos.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
 
