@@ -186,8 +186,9 @@ Public Class VerificadorDePrecios
         '
         ' Verificamos los controles para saber si el usuario puede salir de éste formulario
         '
-        If Not Me.ActiveControl Is ctrArtículo OrElse ctrArtículo.Text.Trim <> Constantes.Vacío Then
-            ' Leaving is allowed only while the article box has focus and is empty. Any other
+        If FormularioAcción <> Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Ninguna AndAlso (Not Me.ActiveControl Is ctrArtículo OrElse ctrArtículo.Text.Trim <> Constantes.Vacío) Then
+            ' Leaving is allowed while the form is still in Ninguna (the taxes never loaded) or
+            ' while the article box has focus and is empty. Any other
             ' close attempt resets the screen to Visualizar, clears the entry and cancels, so the
             ' first Salir clears and the second one closes.
             FormularioAcción = Core.Forms.Templates.CatalogForm.FormularioAcciónEnum.Visualizar
@@ -640,8 +641,6 @@ Public Class VerificadorDePrecios
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
-                    ' Only MySQL errors are reported in a dialog. Other exceptions just unlock the
-                    ' screen without a message.
                     ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                 Else
 
@@ -650,11 +649,10 @@ Public Class VerificadorDePrecios
                     ' el mensaje por default
                     '
                     ChangeNotificación(Constantes.Vacío)
-                    ' Unlocks the screen and restores the cursor without telling the user what
-                    ' failed.
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 
                 End If
             End If
