@@ -458,7 +458,7 @@ Partial Class ParaCopiar
         Me.ctrTabItemOtros.AttachedControl = Me.ctrTabControlPanelOtros
         Me.ctrEstiloProvider.SetEstilo(Me.ctrTabItemOtros, Nothing)
         Me.ctrTabItemOtros.Name = "ctrTabItemOtros"
-        Me.ctrTabItemOtros.Text = "Generales"
+        Me.ctrTabItemOtros.Text = "Otros"
         '
         'ctrBackgroundWorker
         '
