@@ -418,8 +418,8 @@ Public Class ParaCopiar
             'Puede ser porque hubo una excepción de tipo específico
             If WorkerArguments.HasExcepción Then
 
-                ' Only MySqlException is shown to the user. Every failure path restores the
-                ' progress bar, controls and cursor.
+                ' MySqlException is shown through Mensajes and any other exception through a
+                ' message box. Every failure path restores the progress bar, controls and cursor.
                 If TypeOf WorkerArguments.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
                     'Mysql
@@ -437,6 +437,9 @@ Public Class ParaCopiar
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+
+                    'Mostramos el error al usuario
+                    MessageBox.Show(Me, WorkerArguments.Excepción.Message, Constantes.MensajeErrorInesperado, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
 
             End If
