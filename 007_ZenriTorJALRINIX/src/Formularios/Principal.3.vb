@@ -357,10 +357,11 @@ Partial Public Class Principal
         VisibleAdmin = False
 
         For Each BI As DevComponents.DotNetBar.ButtonItem In Me.btnInformacion.Items
-            ' NPABOUT and NPESTILO are always shown, but they do not set VisibleAdmin. The
-            ' information menu therefore appears only when some other item is visible.
+            ' NPABOUT and NPESTILO are always shown, and they set VisibleAdmin so the
+            ' information menu always appears.
             If BI.Tag = Aplicaciones.AplicacionesEnum.NPABOUT.ToString() Or BI.Tag = Aplicaciones.AplicacionesEnum.NPESTILO.ToString() Then
                 BI.Visible = True
+                VisibleAdmin = True
             Else
                 BI.Visible = Not VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.GetAcciónParams(BI.Tag).Contains(Constantes.ParámetroVer)
                 If BI.Visible Then BI.Visible = Aplicaciones.TieneAcceso(BI.Tag) IsNot Nothing
