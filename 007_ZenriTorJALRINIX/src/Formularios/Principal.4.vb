@@ -130,6 +130,7 @@ Namespace Formularios
 
                 Modificado = False
                 Application.Restart()
+                Exit Sub
 
             End If
 
@@ -481,6 +482,8 @@ Namespace Formularios
         Private Sub Notificacion_Cerrar(sender As Object)
             Notificaciones.Remove(CType(sender, Controles.Notification).Notificación)
             ctrNotifications.Controls.Remove(sender)
+            RemoveHandler CType(sender, Controles.Notification).Close, AddressOf Notificacion_Cerrar
+            BeginInvoke(New MethodInvoker(AddressOf CType(sender, Controles.Notification).Dispose))
             ctrNotificaciones()
             ctrPanelWorkArea.Focus()
         End Sub
