@@ -220,10 +220,11 @@ Public Class Cancelación
                 Case BackgroundWorker.OperacionesEnum.CargandoInformación
                     Dim Resultados As New Database.Módulos.PuntoDeVenta.Documentos.Colección
                     ' Text values are escaped with MySqlHelper.EscapeString, while numeric codes
-                    ' are joined in directly. Both BETWEEN bounds come from the same picked date.
+                    ' are joined in directly. Both bounds come from the picked date: from its start
+                    ' up to, but not including, the start of the next day.
                     ' The active and paid filters are applied later, in RunWorkerCompleted, not in
                     ' this query.
-                    Resultados.FillRecords(New Core.Database.Parámetros With {.Where = "documentos.Sucursales_Código = " & EstructuraGlobal.SucursalDeTrabajo.Código & " AND documentos.Nombre = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(REGEDIT_ÚltimaSucursal) & "' AND documentos.Timestamp BETWEEN '" & Format(Me.ctrFechaFinal.Value, Constantes.FormatoFechaYMD) & "' AND '" & Format(Me.ctrFechaFinal.Value, Constantes.FormatoFechaYMD) & "'", .OrderBy = "documentos.Fecha_Hora DESC"}, True, False, True, True)
+                    Resultados.FillRecords(New Core.Database.Parámetros With {.Where = "documentos.Sucursales_Código = " & EstructuraGlobal.SucursalDeTrabajo.Código & " AND documentos.Nombre = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(REGEDIT_ÚltimaSucursal) & "' AND documentos.Timestamp >= '" & Format(Me.ctrFechaFinal.Value, Constantes.FormatoFechaYMD) & "' AND documentos.Timestamp < '" & Format(Me.ctrFechaFinal.Value.Date.AddDays(1), Constantes.FormatoFechaYMD) & "'", .OrderBy = "documentos.Fecha_Hora DESC"}, True, False, True, True)
                     Argumento.Resultado = Resultados
                 Case BackgroundWorker.OperacionesEnum.CancelandoDocumento
                     Dim CollecciónRemisiones As New Database.Módulos.Ventas.Aplicaciones.Colección
