@@ -467,7 +467,7 @@ Partial Class Movimientos
 		Me.LabelX9.Name = "LabelX9"
 		Me.LabelX9.Size = New System.Drawing.Size(130, 18)
 		Me.LabelX9.TabIndex = 4
-		Me.LabelX9.Text = "Reporte de Pagaré :"
+		Me.LabelX9.Text = "Importe Adicional :"
 		'
 		'ctrCódigo
 		'
