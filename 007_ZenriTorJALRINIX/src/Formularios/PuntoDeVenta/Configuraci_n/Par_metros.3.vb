@@ -388,12 +388,12 @@ Partial Public Class Parámetros
     End Sub
 
     ''' <summary>
-    ''' The toolbar's enabled state follows Save, and the status bar's follows Close. So disabling
-    ''' Save also disables the whole toolbar, including Close.
+    ''' The toolbar stays enabled while any of its buttons is requested, and the status bar's
+    ''' enabled state follows Close.
     ''' </summary>
     Private Sub ActivarControles(Optional ByVal Guardar As Boolean = True, Optional ByVal Cerrar As Boolean = True, Optional ByVal Nuevo As Boolean = True, Optional ByVal Editar As Boolean = True, Optional ByVal Eliminar As Boolean = True, Optional ByVal Buscar As Boolean = True, Optional ByVal Imprimir As Boolean = True)
         ctrToolItemSave.Enabled = Guardar
-        ctrBarBarraHerramientas.Enabled = ctrToolItemSave.Enabled
+        ctrBarBarraHerramientas.Enabled = Guardar OrElse Cerrar OrElse Nuevo OrElse Editar OrElse Eliminar OrElse Buscar OrElse Imprimir
         ctrToolItemClose.Enabled = Cerrar
         ctrBarBarraDeEstado.Enabled = ctrToolItemClose.Enabled
         ' A hidden button is always disabled, whatever argument is passed for it.
