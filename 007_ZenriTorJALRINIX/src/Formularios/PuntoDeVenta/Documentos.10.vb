@@ -97,6 +97,7 @@ Partial Public Class Documentos
             ' Diferencia.
 
             subTotal = FormatNumber(subTotal * fac)
+            descuento = FormatNumber(descuento * fac)
             iva = FormatNumber(iva * fac)
             importe = o
 
@@ -113,6 +114,7 @@ Partial Public Class Documentos
             .FechaDeVencimiento = e
             .Estatus = d.Constantes.EstatusActivo
             .SubTotal = FormatNumber(subTotal)
+            .Descuento = FormatNumber(descuento)
             .Impuesto = FormatNumber(iva)
             .Total = FormatNumber(importe)
             ' The note is created with nothing pending, unlike the sale document, whose balance
@@ -142,6 +144,7 @@ Partial Public Class Documentos
                 .SubTotalUnitario = FormatNumber(subTotal),
                 .ImpuestoUnitario = FormatNumber(iva),
                 .SubTotalTotal = FormatNumber(subTotal),
+                .Descuento = FormatNumber(descuento),
                 .ImpuestoTotal = FormatNumber(iva),
                 .Total = FormatNumber(importe)
             })
