@@ -171,11 +171,10 @@ Partial Public Class Documentos
 
                     'Verificar existencia
                     If artículo.ControlDeExistencias Then
-                        ' The sum covers every row with this article, including this one, plus
-                        ' txtExistencia.Value. For example, rows of 3 and 2 with an existence
-                        ' value of 1 check stock for 6.
+                        ' The sum covers every row with this article, including this one. For
+                        ' example, rows of 3 and 2 check stock for 5.
                         Dim vendidoAnteriormente As Double = advD1.SumarColumnaWhere(Constantes.Columnas.Cantidad, Constantes.Columnas.Artículo, artículo.Código)
-                        Dim existenciaAVender As Double = vendidoAnteriormente + txtExistencia.Value
+                        Dim existenciaAVender As Double = vendidoAnteriormente
                         If Not VerificarExistencia(artículo, existenciaAVender, advD1.GetColumnaValue(renglón, Constantes.Columnas.Nombre)) Then
                             renglonesEliminados.Add(renglón)
                         End If
