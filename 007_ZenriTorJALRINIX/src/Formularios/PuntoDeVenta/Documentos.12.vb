@@ -42,6 +42,7 @@ Partial Public Class Documentos
                         Módulos.Mensajes.ShowSinMovimientosAutorizados(Me, 0)
                         DatabaseAcción = DatabaseAcciónEnum.Ninguna
                         Close()
+                        Exit Sub
                     End If
 
                     If ClientePredeterminado IsNot Nothing Then
