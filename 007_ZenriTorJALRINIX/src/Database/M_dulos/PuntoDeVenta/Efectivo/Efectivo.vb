@@ -162,10 +162,10 @@ Namespace Database.Módulos.PuntoDeVenta.Efectivo
         ''' </summary>
         Public Shared Function GetColumnasForFindRecord(ByVal CarpetaRegEdit As String) As List(Of Columna)
             Return New List(Of Columna) From {
-                New Columna With {.Texto = My.Resources._Sucursal, .Campo = My.Resources.pvefe_caj, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
-                New Columna With {.Texto = My.Resources._Caja, .Campo = My.Resources.pvefe_tip, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Derecha, .Formato = My.Resources.Formato_Entero2},
-                New Columna With {.Texto = My.Resources._Tipo, .Campo = My.Resources.pvefe_fch, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
-                New Columna With {.Texto = My.Resources._Fecha, .Campo = My.Resources.pvefe_com, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
+                New Columna With {.Texto = My.Resources._Sucursal, .Campo = "pvefe_suc", .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
+                New Columna With {.Texto = My.Resources._Caja, .Campo = My.Resources.pvefe_caj, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
+                New Columna With {.Texto = My.Resources._Tipo, .Campo = My.Resources.pvefe_tip, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Derecha, .Formato = My.Resources.Formato_Entero2},
+                New Columna With {.Texto = My.Resources._Fecha, .Campo = My.Resources.pvefe_fch, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Izquierda, .Formato = My.Resources.Cadena_Vacía},
                 New Columna With {.Texto = My.Resources._Total, .Campo = My.Resources.pvefe_tot, .Alineación = Core.Database.Enumeraciones.AlineaciónColumnaEnum.Derecha, .Formato = My.Resources.Formato_Moneda2}
             }
         End Function
