@@ -407,9 +407,9 @@ Namespace Database.Módulos.Sat.FormaDePago
 
                 'Obtener parámetros.
                 Comando.Parameters.Clear()
-                ' Delete parameters come from the current values, not from RegistroOriginal. Edits
-                ' made since loading therefore change which row is matched.
-                AddParámetros(Comando, Me)
+                ' Delete parameters come from RegistroOriginal when it exists, so edits made since
+                ' loading do not change which row is matched.
+                AddParámetros(Comando, If(RegistroOriginal, Me))
 
                 'Iniciar proceso para eliminación de datos por medio de la llave primaria.
                 Try
