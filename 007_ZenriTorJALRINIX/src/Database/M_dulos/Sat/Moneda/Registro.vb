@@ -76,7 +76,7 @@ Public Class Registro
 	End Function
 
 	Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Core.Database.Parámetros = Nothing) As String
-		Return Core.Database.Funciones.GetSentenciaSelect(" FROM satmon", Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
+		Return Core.Database.Funciones.GetSentenciaSelect("SELECT " & JALRINIX.Database.Módulos.Sat.Moneda.Estructura.ListaCamposForReports & " FROM satmon", Parámetros, Enumeraciones.ServidoresEnum.MySql, True)
 	End Function
 
 	Public Shared Function GetSentenciaInsert() As String
