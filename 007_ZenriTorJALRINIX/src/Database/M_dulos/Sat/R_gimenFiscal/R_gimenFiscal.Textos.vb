@@ -1,8 +1,7 @@
 Namespace Database.Módulos.Sat.RégimenFiscal
     ''' <summary>
     ''' SQL pieces, parameter prefix, column captions and status texts that Colección and Registro of
-    ''' the tax regimes (satregfis) build their statements and messages from. CONDICION_WHERE is both
-    ''' the WHERE keyword and the suffix of the original-value parameters.
+    ''' the tax regimes (satregfis) build their statements and messages from.
     ''' </summary>
     Public Module TextosRégimenFiscal
         Public Const [SELECT] As String = "SELECT "

@@ -205,11 +205,11 @@ Public Class Colección
 
                         'Recrea el comando SQL.
                         MySqlComando.Parameters.Clear()
-                        ' Original values go in under names ending in CONDICION_WHERE and current
+                        ' Original values go in under names ending in Sufijo_Original and current
                         ' values under the plain names, so both sets live on one command without a
                         ' name clash. Parameters are cleared first because each record adds the
                         ' same names again.
-                        Registro.AddParámetros(MySqlComando, objRegistro.RegistroOriginal, CONDICION_WHERE)
+                        Registro.AddParámetros(MySqlComando, objRegistro.RegistroOriginal, EstructuraGlobal.Sufijo_Original)
                         Registro.AddParámetros(MySqlComando, objRegistro)
                         MySqlComando.CommandText = strSQL
 
@@ -532,7 +532,8 @@ Public Class Registro
     '*************************************************************************************
     Public Shared Function GetSentenciaSelectForReports(Optional ByVal Parámetros As Parámetros = Nothing) As String
 
-        Return Funciones.GetSentenciaSelect(ListaCamposForReports +
+        Return Funciones.GetSentenciaSelect([SELECT] +
+                                             ListaCamposForReports +
                                              FROM + Estructura.TableName + " " + TABLE_ALIAS,
                                              Parámetros,
                                              ServidoresEnum.MySql,
@@ -609,10 +610,10 @@ Public Class Registro
             ' the SET part holds the single srfi_nom assignment.
             strSelect = strSelect.Substring(0, strSelect.Length - 1)
 
-            ' The key is matched through the unsuffixed srfi_cod parameter, which AddParámetros
-            ' fills from the object passed without a suffix.
+            ' The key is matched through the srfi_cod parameter suffixed with Sufijo_Original,
+            ' which AddParámetros fills from the original values.
             strSelect = strSelect +
-                                CONDICION_WHERE + "srfi_cod" + IGUAL + PARÁMETRO + "srfi_cod;"
+                                CONDICION_WHERE + "srfi_cod" + IGUAL + PARÁMETRO + "srfi_cod" + EstructuraGlobal.Sufijo_Original + ";"
 
         End If
 
@@ -827,8 +828,8 @@ Public Class Registro
 
                 MySqlComando.Parameters.Clear()
                 ' Same layout as UpdateRecords: original values under names ending in
-                ' CONDICION_WHERE, current values under plain names.
-                AddParámetros(MySqlComando, RegistroOriginal, CONDICION_WHERE)
+                ' Sufijo_Original, current values under plain names.
+                AddParámetros(MySqlComando, RegistroOriginal, EstructuraGlobal.Sufijo_Original)
                 AddParámetros(MySqlComando, Me)
 
                 intTotalRegistrosInsertados = MySqlComando.ExecuteNonQuery()
