@@ -322,7 +322,7 @@ Namespace Database.Módulos.Sat.Unidad
         End Function
 
         Public Overloads Shared Function GetSentenciaSelectForReports(Optional Parámetros As Parámetros = Nothing) As String
-            Return Funciones.GetSentenciaSelect(ListaCamposForReports & From & TableName, Parámetros, ServidoresEnum.MySql, True)
+            Return Funciones.GetSentenciaSelect(FromSelect & ListaCamposForReports & From & TableName, Parámetros, ServidoresEnum.MySql, True)
         End Function
 
         Public Overloads Shared Function GetSentenciaInsert() As String
