@@ -376,9 +376,9 @@ Namespace Database.Módulos.Ventas.Clientes
                 ' last character of the Update prefix instead.
                 Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
 
-                ' The row is located by the parameter named after Código with no suffix.
+                ' The row is located by the parameter named after Código with the Original suffix.
                 Sentencia += Tablas.Clientes.Sentencias.Where &
-                    Tablas.Clientes.Columnas.Código & Tablas.Constantes.Igual & Textos.Símbolos.ParámetroPV & Tablas.Clientes.Columnas.Código
+                    Tablas.Clientes.Columnas.Código & Tablas.Constantes.Igual & Textos.Símbolos.ParámetroPV & Tablas.Clientes.Columnas.Código & Textos.Constantes.Original
             End If
 
             Return Sentencia
