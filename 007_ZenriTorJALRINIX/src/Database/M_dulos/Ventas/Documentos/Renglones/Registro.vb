@@ -207,7 +207,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
         End Function
 
         Overloads Shared Function GetSentenciaDelete() As String
-            Return sqlDELETE_FROM & vren_fol & " = @vren_fol"
+            Return sqlDELETE_FROM & vren_suc & " = @" & pSucursal & " AND " & vren_tip & " = @" & pTipo & " AND " & vren_fol & " = @" & pFolio & " AND " & vren_ren & " = @" & pRenglón
         End Function
 
         ''' <summary>
@@ -308,13 +308,13 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
                 Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
                 ' The row is located by its original key values, so Sucursal, Tipo, Folio, Cliente
                 ' or Renglón can themselves be changed in the SET list. UpdateRecord binds these
-                ' @original_ values from _RegistroOriginal using Sufijo_Original.
+                ' suffixed values from _RegistroOriginal using Sufijo_Original.
                 Sentencia &= " WHERE " &
-                             vren_suc & " = @original_vren_suc AND " &
-                             vren_tip & " = @original_vren_tip AND " &
-                             vren_fol & " = @original_vren_fol AND " &
-                             vren_cli & " = @original_vren_cli AND " &
-                             vren_ren & " = @original_vren_ren"
+                             vren_suc & " = @" & pSucursal & Sufijo_Original & " AND " &
+                             vren_tip & " = @" & pTipo & Sufijo_Original & " AND " &
+                             vren_fol & " = @" & pFolio & Sufijo_Original & " AND " &
+                             vren_cli & " = @" & pCliente & Sufijo_Original & " AND " &
+                             vren_ren & " = @" & pRenglón & Sufijo_Original
 
             End If
 
@@ -624,7 +624,7 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
                 Dim MySqlManejadorTransacciones As MySql.Data.MySqlClient.MySqlTransaction = Nothing
                 Dim MySqlComando As New MySql.Data.MySqlClient.MySqlCommand(Instrucción, MySqlConexión, MySqlManejadorTransacciones)
 
-                ' All fields are bound, but only @vren_fol appears in the statement. Binding
+                ' All fields are bound, but only the key fields appear in the statement. Binding
                 ' happens before the connection opens, so a failure here is outside the Try.
                 MySqlComando.Parameters.Clear()
                 AddParámetros(MySqlComando, Me)
