@@ -503,16 +503,16 @@ Public Class Documentos
                     ctrTipo.DisplayMember = "Abreviatura"
                     ctrTipo.ValueMember = "Código"
                     ctrTipo.DataSource = mclsCFDIs
-                    ' Expects at least one document type to have been loaded.
-                    ctrTipo.SelectedIndex = 0
+                    ' Selects the first document type, when any was loaded.
+                    If ctrTipo.Items.Count > 0 Then ctrTipo.SelectedIndex = 0
                     ctrDelRegistro.Focus()
                     ChangeNotificación(Constantes.StatusBarTextListo)
                     Cursor = Cursors.Default
                     Exit Sub
             End Select
         ElseIf mobjArgumentos.HasExcepción Then
-            ' Only MySQL errors are reported to the user. Other exceptions close the form without
-            ' a message.
+            ' MySQL errors show the error dialog and other exceptions show their own message.
+            ' Both then close the form.
             If TypeOf mobjArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(Constantes.StatusBarTextListo)
                 ChangeProgresoControl(False, True)
@@ -524,6 +524,7 @@ Public Class Documentos
                 ChangeProgresoControl(False, True)
                 DesbloquearControles(True)
                 Cursor = Cursors.Default
+                MessageBox.Show(Me, mobjArgumentos.Excepción.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         End If
