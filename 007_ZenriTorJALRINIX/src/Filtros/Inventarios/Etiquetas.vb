@@ -384,7 +384,7 @@ Public Class Etiquetas
                         If ctrDelClasificación.Tag IsNot Nothing Then
                             ' Sort index 0 filters on the record's Codigo, and any other index
                             ' filters on its Nombre, so the bound follows the chosen ordering.
-                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación1 & ctrDelClasificación.Tag.Codigo & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & ctrDelClasificación.Tag.Nombre & Textos.CondicionClasificación2)
+                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación1 & EscaparSql(ctrDelClasificación.Tag.Codigo) & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & EscaparSql(ctrDelClasificación.Tag.Nombre) & Textos.CondicionClasificación2)
                         End If
                         If CondiciónInicialDuda1 = Constantes.ValorCampoVacio AndAlso ctrDelClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Desde
@@ -394,7 +394,7 @@ Public Class Etiquetas
                         If ctrAlClasificación.Tag IsNot Nothing Then
                             ' The upper bound passes the value through GetSiguienteFolio before it
                             ' goes into the condition; the lower bound uses the value as entered.
-                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación4 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Codigo, True) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Nombre, True) & Textos.CondicionClasificación2)
+                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Codigo, True)) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Nombre, True)) & Textos.CondicionClasificación2)
                         End If
                         If CondiciónFinDuda1 = Constantes.ValorCampoVacio AndAlso ctrAlClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Hasta
@@ -402,7 +402,7 @@ Public Class Etiquetas
                         End If
 
                         If ctrDelArtículo.Tag IsNot Nothing Then
-                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos1 & ctrDelArtículo.Tag.Codigo & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & ctrDelArtículo.Tag.Nombre & Textos.CondicionArtículos2)
+                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos1 & EscaparSql(ctrDelArtículo.Tag.Codigo) & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & EscaparSql(ctrDelArtículo.Tag.Nombre) & Textos.CondicionArtículos2)
                         End If
                         If CondiciónInicialDuda2 = Constantes.ValorCampoVacio AndAlso ctrDelArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Desde
@@ -410,7 +410,7 @@ Public Class Etiquetas
                         End If
 
                         If ctrAlArtículo.Tag IsNot Nothing Then
-                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos4 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Codigo, True) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Nombre, True) & Textos.CondicionArtículos2)
+                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Codigo, True)) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Nombre, True)) & Textos.CondicionArtículos2)
                         End If
                         If CondiciónFinDuda2 = Constantes.ValorCampoVacio AndAlso ctrAlArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Hasta
@@ -470,7 +470,7 @@ Public Class Etiquetas
                         Dim TextoCondición As String = Constantes.ValorCampoVacio
 
                         If ctrDelClasificación.Tag IsNot Nothing Then
-                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación1 & ctrDelClasificación.Tag.Codigo & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & ctrDelClasificación.Tag.Nombre & Textos.CondicionClasificación2)
+                            CondiciónInicialDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación1 & EscaparSql(ctrDelClasificación.Tag.Codigo) & Textos.CondicionClasificación2, Textos.CondicionClasificación3 & EscaparSql(ctrDelClasificación.Tag.Nombre) & Textos.CondicionClasificación2)
                         End If
                         If CondiciónInicialDuda1 = Constantes.ValorCampoVacio AndAlso ctrDelClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Desde
@@ -478,7 +478,7 @@ Public Class Etiquetas
                         End If
 
                         If ctrAlClasificación.Tag IsNot Nothing Then
-                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación4 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Codigo, True) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Nombre, True) & Textos.CondicionClasificación2)
+                            CondiciónFinDuda1 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionClasificación4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Codigo, True)) & Textos.CondicionClasificación2, Textos.CondicionClasificación5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlClasificación.Tag.Nombre, True)) & Textos.CondicionClasificación2)
                         End If
                         If CondiciónFinDuda1 = Constantes.ValorCampoVacio AndAlso ctrAlClasificación.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Clasificación Hasta
@@ -486,7 +486,7 @@ Public Class Etiquetas
                         End If
 
                         If ctrDelArtículo.Tag IsNot Nothing Then
-                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos1 & ctrDelArtículo.Tag.Codigo & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & ctrDelArtículo.Tag.Nombre & Textos.CondicionArtículos2)
+                            CondiciónInicialDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos1 & EscaparSql(ctrDelArtículo.Tag.Codigo) & Textos.CondicionArtículos2, Textos.CondicionArtículos3 & EscaparSql(ctrDelArtículo.Tag.Nombre) & Textos.CondicionArtículos2)
                         End If
                         If CondiciónInicialDuda2 = Constantes.ValorCampoVacio AndAlso ctrDelArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Desde
@@ -494,7 +494,7 @@ Public Class Etiquetas
                         End If
 
                         If ctrAlArtículo.Tag IsNot Nothing Then
-                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos4 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Codigo, True) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Nombre, True) & Textos.CondicionArtículos2)
+                            CondiciónFinDuda2 = IIf(ctrOrdenación.SelectedIndex = 0, Textos.CondicionArtículos4 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Codigo, True)) & Textos.CondicionArtículos2, Textos.CondicionArtículos5 & EscaparSql(Core.Funciones.Folios.GetSiguienteFolio(ctrAlArtículo.Tag.Nombre, True)) & Textos.CondicionArtículos2)
                         End If
                         If CondiciónFinDuda2 = Constantes.ValorCampoVacio AndAlso ctrAlArtículo.Text.Trim <> Constantes.ValorCampoVacio Then
                             'Artículo Hasta
