@@ -275,6 +275,45 @@ Public Class VentasSeccionTests
     End Sub
 
     ''' <summary>
+    ''' Auxiliar de Ventas con el botón Día: el periodo empieza a la medianoche de hoy, así que el cargo del cliente de hoy
+    ''' a las 00:00 entra en la consulta.
+    ''' </summary>
+    <Fact>
+    Public Sub ElAuxiliarDeVentasConElBotónDíaListaElDocumentoDeHoy()
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T7VH', 'CLIENTE T7VH', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (7,'NOTA DE CARGO','CAR',1,0)")
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_fol LIKE 'T7VH%'")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc,vdoc_tip,vdoc_fol,vdoc_cli,vdoc_fch,vdoc_sta,vdoc_tot,vdoc_sal) VALUES ('01',7,'T7VH1','T7VH',@p0,@p1,116,116)",
+                 Today, ZenriTor.JALRINIX.Módulos.Constantes.EstatusActivo)
+        Try
+            Dim Resultado As Aplicaciones.FiltrosReturn = Nothing
+            Using Reloj As New Timer With {.Interval = 300}
+                AddHandler Reloj.Tick, Sub()
+                                           Dim Filtro = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Filtros.Ventas.Auxiliar).SingleOrDefault()
+                                           If Filtro Is Nothing OrElse Not Filtro.Visible Then Exit Sub
+                                           Reloj.Stop()
+                                           Dim Cliente As Control = Control(Filtro, "ctrDelRegistro")
+                                           Cliente.Focus()
+                                           Application.DoEvents()
+                                           Cliente.Text = "T7VH"
+                                           Control(Filtro, "ctrDía").PerformClick()
+                                           Control(Filtro, "ctrAceptar").PerformClick()
+                                           If Filtro.Visible Then Filtro.Close()
+                                       End Sub
+                Reloj.Start()
+                Resultado = Aplicaciones.EjecutaAplicación("REPFILTRO", Referencias:=New Aplicaciones.Referencias With {
+                    .Objeto = ZenriTor.JALRINIX.Módulos.Constantes.MóduloVentas, .ObjetoAdicional = ZenriTor.JALRINIX.Módulos.Enumeraciones.TipoReportesYConsultasVentasEnum.Auxiliar})
+            End Using
+            Assert.Equal(Today.ToString("yyyy-MM-dd"), Resultado.FechaInicial)
+            Dim Tabla = ZenriTor.Core.Database.Funciones.EjecutarConsulta(Cadena, ZenriTor.Core.Database.Funciones.GetSentenciaSelect(Resultado.ConsultaSql, Resultado.Parámetros))
+            Assert.Equal({"T7VH1"}, Tabla.Rows.Cast(Of DataRow).Select(Function(R) R("Documento_Folio").ToString).ToArray())
+        Finally
+            Ejecutar("DELETE FROM vendoc WHERE vdoc_fol LIKE 'T7VH%'")
+            Ejecutar("DELETE FROM vencli WHERE vcli_cod='T7VH'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Un pago con dos aplicaciones a un cliente sin renglón de saldo en la sucursal (vensal): el primer abono crea el saldo
     ''' (negativo) y el segundo lo sigue bajando; cada documento baja por lo que se le aplicó.
     ''' </summary>
