@@ -570,10 +570,10 @@ Public Class Movimientos
         ' Copia el objeto sobre el listItem
         Me.CopiaObjetoAItemListView(objMovimiento)
 
-        ' Moves to the next row unless that row is the last one or the name is empty; in those
-        ' cases it goes back to row 0. For example, with 5 rows, row 2 moves to row 3, while rows
-        ' 3 and 4 go back to row 0.
-        If Me.ctrListado.SelectedIndices(0) + 1 >= Me.ctrListado.Items.Count - 1 OrElse objMovimiento.Nombre = String.Empty Then
+        ' Moves to the next row unless the current row is the last one or the name is empty; in
+        ' those cases it goes back to row 0. For example, with 5 rows, row 3 moves to row 4, while
+        ' row 4 goes back to row 0.
+        If Me.ctrListado.SelectedIndices(0) + 1 >= Me.ctrListado.Items.Count OrElse objMovimiento.Nombre = String.Empty Then
             Me.ctrListado.Items(0).Selected = True
         Else
             Me.ctrListado.Items(Me.ctrListado.SelectedIndices(0) + 1).Selected = True
