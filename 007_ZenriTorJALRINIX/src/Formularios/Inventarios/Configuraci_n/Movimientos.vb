@@ -601,10 +601,10 @@ Namespace Formularios.Inventarios.Configuración
 
                 'Se actualiza el elemento de la lista con las propiedades del objeto Movimientos.
                 ActualizarElementoListado(objMovimiento)
-                ' With 5 items, updating index 2 moves the selection to index 3, while updating
-                ' index 3 or 4 returns it to index 0. A name equal to the N/A term also returns to
-                ' the first item.
-                If ctrListado.SelectedIndices(0) + 1 >= ctrListado.Items.Count - 1 OrElse .Nombre = My.Resources.Generales.TerminoNa Then
+                ' With 5 items, updating index 3 moves the selection to index 4, while updating
+                ' index 4 returns it to index 0. A name equal to the N/A term also returns to the
+                ' first item.
+                If ctrListado.SelectedIndices(0) + 1 >= ctrListado.Items.Count OrElse .Nombre = My.Resources.Generales.TerminoNa Then
                     ctrListado.Items(0).Selected = True
                 Else
                     ctrListado.Items(CInt(ctrListado.SelectedIndices(0) + 1)).Selected = True
