@@ -405,7 +405,7 @@ Public Class Movimientos
         Me.ActualizaListaViewItem(Linea)
 
         ' Hay más filas del Registro a Modificar
-        If Me.ctrListado.SelectedIndices(0) + 1 >= Me.ctrListado.Items.Count - 1 OrElse Linea.Nombre = Constantes.ValorCadenaCero Then
+        If Me.ctrListado.SelectedIndices(0) + 1 >= Me.ctrListado.Items.Count OrElse Linea.Nombre = Constantes.ValorCadenaCero Then
             Me.ctrListado.Items(0).Selected = True
         Else
             Me.ctrListado.Items(Me.ctrListado.SelectedIndices(0) + 1).Selected = True
