@@ -156,7 +156,7 @@ Partial Public Class Documentos
                     End If
             End Select
         ElseIf argumentos.HasExcepción Then
-            ' Only MySQL errors are shown to the user. Other exceptions just restore the form.
+            ' Every error restores the form and is shown to the user.
             If TypeOf argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación("")
                 ChangeProgresoControl(False, True)
@@ -168,6 +168,7 @@ Partial Public Class Documentos
                 ChangeProgresoControl(False, True)
                 DesbloquearControles(True)
                 Me.Cursor = Cursors.Default
+                Módulos.Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, 0)
             End If
         End If
         ' A successful load returned earlier, so only an unsuccessful load reaches this point, and
