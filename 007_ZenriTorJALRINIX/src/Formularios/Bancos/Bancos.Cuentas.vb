@@ -165,8 +165,7 @@ Partial Public Class Cuentas
             End Select
         Else
             If oArgumentos.HasExcepción Then
-                ' Only MySQL errors are reported to the user. Other exceptions just restore the
-                ' controls and the cursor.
+                ' Every error restores the controls and the cursor and is reported to the user.
                 If TypeOf oArgumentos.Excepción Is MySqlException Then
                     ChangeNotificación(Notificaciones.CargaFinalizada)
                     ChangeProgresoControl(False, True)
@@ -178,6 +177,7 @@ Partial Public Class Cuentas
                     DesbloquearControles(True)
                     ChangeNotificación(Notificaciones.CargaFinalizada)
                     Me.Cursor = Cursors.Default
+                    ShowErrorMessage(oArgumentos.Excepción, Me, MensajeErrorInesperado)
                 End If
             End If
         End If
