@@ -1366,8 +1366,7 @@ Public Class Movimientos
         Else
             'Terminado
             If bk.HasExcepción Then
-                ' MySQL errors show an error message. Other exceptions only restore the controls
-                ' and cursor.
+                ' Every error restores the controls and cursor and shows an error message.
                 If TypeOf bk.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     Me.ChangeNotificación(Constantes.MensajeListo)
                     Call Me.ChangeProgresoControl(False, True)
@@ -1382,6 +1381,8 @@ Public Class Movimientos
 
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+
+                    Mensajes.ShowErrorMessage(bk.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "JALRINIX", True, Nothing, 0)
                 End If
             End If
         End If
