@@ -288,8 +288,8 @@ Public Class Parámetros
             End Select
 
         Else
-            ' Both branches restore the controls and cursor so the user can retry. Only a
-            ' MySqlException shows a message box.
+            ' Both branches restore the controls and cursor so the user can retry, and show the
+            ' error in a message box.
             If Argumentos.HasExcepción Then
                 If TypeOf Argumentos.Excepción Is MySqlException Then
                     Me.ChangeNotificación(Constantes.MensajeInformaciónModificada)
@@ -304,6 +304,7 @@ Public Class Parámetros
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
 
+                    Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, 0)
                 End If
             End If
         End If
