@@ -471,6 +471,8 @@ Public Class Auxiliar : Inherits CatalogForm
                 DesbloquearControles(True)
 
                 Me.Cursor = System.Windows.Forms.Cursors.Default
+                ShowErrorMessage(arguments.Excepción, Me, Constantes.MensajeErrorInesperado, True,
+                                 MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "Error", True, Nothing, 0)
             End If
         End If
 
