@@ -312,6 +312,54 @@ Public Class InventariosFormulariosTests
     End Sub
 
     <Fact>
+    Public Sub RedondearAMedioPesoDejaIgualElPrecioEntero()
+        Ejecutar("INSERT IGNORE INTO invlisprenam (ilpn_cod, ilpn_nom, ilpn_mar, ilpn_tip) VALUES (1, 'LISTA 1', 0, 0)")
+        Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8R%'")
+        Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8R%'")
+        For Each Fila In {({"T8R1", 100D}), ({"T8R2", 35.25D})}
+            Ejecutar("INSERT INTO invart (iart_cod, iart_clf, iart_nom, iart_uni_ven, iart_cos, iart_imp_ven) VALUES (@p0, '', @p1, 'PZA', 10, 16)", Fila(0), "ARTICULO " & CStr(Fila(0)))
+            Ejecutar("INSERT INTO invlispre (ilpr_cod, ilpr_art, ilpr_pre) VALUES (1, @p0, @p1)", Fila(0), Fila(1))
+        Next
+        Dim Pantalla = CType(Activator.CreateInstance(GetType(VariablesGlobales).Assembly.GetType("ZenriTor.JALRINIX.Formularios.Herramientas.CambioDePrecios")),
+                             ZenriTor.Core.Forms.Templates.CatalogForm)
+        Pantalla.ClaveAutorizada = "TOOLUTIINVPRE"
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim DatoCambiar As Object = Control(Pantalla, "ctrDatoCambiar")
+            Esperar(Function() DatoCambiar.Items.Count > 1)
+            Dim Siguiente As Object = Control(Pantalla, "ctrSiguiente")
+            Siguiente.PerformClick()
+            Control(Pantalla, "ctrCampoFiltro").SelectedIndex = 0
+            Control(Pantalla, "ctrOperadorFiltro").SelectedIndex = 1
+            Control(Pantalla, "ctrFiltro").Text = "T8R"
+            ' Lista 1 más 10: 110 y 45.25.
+            DatoCambiar.SelectedIndex = 1
+            Control(Pantalla, "ctrOperador1").SelectedIndex = 3
+            Control(Pantalla, "ctrOperador").SelectedIndex = 2
+            Control(Pantalla, "ctrOperador2").Value = 10
+            Siguiente.PerformClick()
+            Esperar(Function() CObj(Pantalla).ProgresoActual = 3)
+            Dim Decimales As DevComponents.DotNetBar.ButtonX = Control(Pantalla, "ctrToolDecimales")
+            Assert.True(Decimales.Visible AndAlso Decimales.Enabled, String.Join(" | ", Avisos))
+            Decimales.PerformClick()
+            CType(Control(Pantalla, "ctrToolDecimales50"), DevComponents.DotNetBar.ButtonItem).PerformClick()
+            Siguiente.PerformClick()
+            Esperar(Function() Pantalla.DialogResult = DialogResult.Yes)
+            ' 110 ya está en medio peso; 45.25 sube a 45.50.
+            Assert.Equal(110D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art='T8R1'")))
+            Assert.Equal(45.5D, CDec(Ejecutar("SELECT ilpr_pre FROM invlispre WHERE ilpr_cod=1 AND ilpr_art='T8R2'")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8R%'")
+            Ejecutar("DELETE FROM invart WHERE iart_cod LIKE 'T8R%'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ElCambioDePreciosPorCostoMásMargenTomaElMargenDeLaClasificación()
         Ejecutar("INSERT IGNORE INTO invlisprenam (ilpn_cod, ilpn_nom, ilpn_mar, ilpn_tip) VALUES (1, 'LISTA 1', 0, 0)")
         Ejecutar("DELETE FROM invlispre WHERE ilpr_art LIKE 'T8M%'")
