@@ -705,8 +705,8 @@ Public Class Movimientos
 
             If objArgumentos.HasExcepción Then
 
-                ' Only MySQL errors are reported to the user. Other exceptions just restore the
-                ' controls.
+                ' MySQL errors are reported with their details; other exceptions restore the
+                ' controls and are reported with their message.
                 If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
                     Me.ChangeNotificación(Resources.MensajeTerminadoCambios)
@@ -734,6 +734,8 @@ Public Class Movimientos
                     Me.ChangeProgresoControl(False, True)
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True)
 
                 End If
 
