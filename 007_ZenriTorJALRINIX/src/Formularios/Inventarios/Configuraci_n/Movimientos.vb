@@ -753,8 +753,8 @@ Namespace Formularios.Inventarios.Configuración
                 End Select
             Else
                 If objParams.HasExcepción Then
-                    ' Only a MySQL exception shows an error message. Other failures just restore
-                    ' the controls and cursor.
+                    ' A MySQL exception shows its details. Other failures restore the controls and
+                    ' cursor and show their message.
                     If TypeOf objParams.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                         ChangeNotificación(Constantes.MensajeCamposObligatoriosNuevo)
                         ChangeProgresoControl(False, True)
@@ -766,6 +766,7 @@ Namespace Formularios.Inventarios.Configuración
                         ChangeProgresoControl(False, True)
                         DesbloquearControles(True)
                         Me.Cursor = Cursors.Default
+                        Mensajes.ShowErrorMessage(objParams.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.Forms.IDZenriTor, True, Nothing, 0)
                     End If
                 End If
             End If
