@@ -516,8 +516,8 @@ Public Class Movimientos
 
             If Argumentos.HasExcepción Then
 
-                ' Only MySqlException shows a message. Any other exception just unlocks the form,
-                ' and a failed load then closes it without one.
+                ' A MySqlException shows its details and any other exception its message; a
+                ' failed load then closes the form.
                 If TypeOf Argumentos.Excepción Is MySqlException Then
                     Me.ChangeNotificación(Constantes.MensajeLecturaHecha)
                     Me.ChangeProgresoControl(False, True)   'Quitamos el control de Progreso
@@ -531,6 +531,7 @@ Public Class Movimientos
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
 
+                    Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
 
             End If
