@@ -517,8 +517,8 @@ Public Class Giros
                     End Select
             End Select
         Else
-            ' Only MySQL errors are shown to the user. Any other exception just restores the
-            ' status, progress bar, controls and cursor.
+            ' MySQL errors are shown with their details. Any other exception restores the status,
+            ' progress bar, controls and cursor and is shown with its message.
             If objArgumentos.HasExcepción Then
                 If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación(Constantes.MensajeListo)
@@ -537,6 +537,7 @@ Public Class Giros
                     DesbloquearControles(True)
                     'Cursor normal.
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.Constantes.Sistema, True, Nothing, 0)
                 End If
             End If
         End If
