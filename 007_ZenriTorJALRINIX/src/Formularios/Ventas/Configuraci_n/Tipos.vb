@@ -640,8 +640,8 @@ Namespace Formularios.Ventas.Configuración
                         End Select
                 End Select
             Else
-                ' Only MySQL errors are shown to the user; other exceptions just unlock the form.
-                ' Form state and Modificado are left as they were.
+                ' MySQL errors are shown with their details; other exceptions unlock the form and
+                ' are shown with their message. Form state and Modificado are left as they were.
                 If args.HasExcepción Then
                     If TypeOf args.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                         ChangeNotificación(Lenguaje.EstadoPreparado)
@@ -654,6 +654,7 @@ Namespace Formularios.Ventas.Configuración
                         ChangeProgresoControl(False)
                         DesbloquearControles()
                         Me.Cursor = Cursors.Default
+                        ShowErrorMessage(args.Excepción, Me, Constantes.MensajeErrorInesperado, True)
                     End If
                 End If
             End If
