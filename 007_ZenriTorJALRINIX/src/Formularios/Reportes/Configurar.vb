@@ -150,7 +150,7 @@ Public Class Configurar
             If Modificado Then
                 ' Any answer other than Yes keeps the form open. This also applies after Cancelar,
                 ' which sets DialogResult.Cancel and so passes through here.
-                If ShowNotSaveMessage(Me, "¿Guardar los cambios hechos?").Resultado <> DialogResult.Yes Then
+                If ShowNotSaveMessage(Me, "¿Salir sin guardar los cambios hechos?").Resultado <> DialogResult.Yes Then
                     ' Cancelamos la salida del formulario
                     e.Cancel = True
                 End If
@@ -470,8 +470,8 @@ Public Class Configurar
                     ' Se indica al sistema que se puede usar el Mouse
                     Me.Cursor = Cursors.Default
 
-                    ' Only a MySqlException is shown to the user; any other failure just restores
-                    ' the interface and leaves the dialog open.
+                    ' A MySqlException is shown with its details; any other failure restores the
+                    ' interface, is shown with its message and leaves the dialog open.
                     ShowErrorMessage(CType(args.Excepción, MySqlException), Me, MensajeErrorInesperado)
                 Else
                     ' Acción Realizada
@@ -481,6 +481,8 @@ Public Class Configurar
                     DesbloquearControles(True)
 
                     Me.Cursor = Cursors.Default
+
+                    ShowErrorMessage(args.Excepción, Me, MensajeErrorInesperado)
                 End If
             End If
         End If
