@@ -329,8 +329,8 @@ Public Class Diseñador
             ' Se generó una excepción, identifica el tipo.
             If Argumentos.HasExcepción Then
 
-                ' Only database errors show a message; any other exception just returns the window
-                ' to its idle state.
+                ' Database errors show their details; any other exception returns the window to its
+                ' idle state and shows its message.
                 If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     'Listo...
                     Me.ChangeNotificación(My.Resources.Lenguaje.Mensaje_Listo)
@@ -345,6 +345,7 @@ Public Class Diseñador
                     Me.ChangeProgresoControl(False, True)
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Call Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True)
                 End If
             End If
         End If
