@@ -514,8 +514,8 @@ Public Class Seleccionar
             Exit Sub
         End If
 
-        ' MySQL errors are shown to the user; any other exception only restores the controls and
-        ' cursor.
+        ' MySQL errors are shown with their details; any other exception restores the controls
+        ' and cursor and is shown with its message.
         If objArgumentos.HasExcepción Then
             'Dependiendo de la excepción
             If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
@@ -544,12 +544,15 @@ Public Class Seleccionar
                 DesbloquearControles()
                 'El formulario se actualizará a modo de búsqueda
                 Cursor = Cursors.Default
+
+                Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
         ' This is reached only when the operation failed, because the success path exits earlier.
         ' If the initial load failed, the form closes because it has no list to work with; failed
         ' edits, runs and deletes leave it open.
+        blnEdit = False
         If objArgumentos.Operación = BackgroundWorker.OperacionesEnum.CargandoInformación Then
             DatabaseAcción = DatabaseAcciónEnum.Inicialización
             'Cerrar Forma
