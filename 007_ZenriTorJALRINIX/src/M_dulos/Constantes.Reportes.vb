@@ -10,7 +10,7 @@ Namespace Módulos
         Public Const MensajeValorInicial As String = "N/A"
         Public Const MensajeOperaciónRealizadaConÉxito As String = "Operación realizada con éxito"
         Public Const MensajeListoParaCapturarDatos As String = "Listo para capturar datos"
-        Public Const MensajeModificacion As String = "¿Guardar los cambios hechos?"
+        Public Const MensajeModificacion As String = "¿Salir sin guardar los cambios hechos?"
         Public Const MensajeModificacionesPendientesDeGuardar As String = "Hay modificaciones pendientes de guardar. ¿Desea guardarlas?"
         ''' <summary>
         ''' Plantilla de la descripción del reporte elegido; Reportes/Seleccionar cambia cada marca por
