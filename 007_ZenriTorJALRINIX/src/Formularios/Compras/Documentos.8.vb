@@ -284,8 +284,8 @@ Namespace Formularios.Compras
                 If arg.HasExcepción Then
 
 
-                    ' Only MySqlException is reported to the user. Any other exception just
-                    ' restores the controls, cursor and notification without a message.
+                    ' A MySqlException is reported with its details. Any other exception restores
+                    ' the controls, cursor and notification and is reported with its message.
                     If TypeOf arg.Excepción Is MySqlException Then
                         ChangeNotificación(Nothing)
                         ChangeProgresoControl()
@@ -299,6 +299,7 @@ Namespace Formularios.Compras
                         ChangeProgresoControl()
                         MyBase.DesbloquearControles(True)
                         Cursor = Cursors.Default
+                        ShowErrorMessage(arg.Excepción, Me, MensajeErrorInesperado)
 
                     End If
                 End If
