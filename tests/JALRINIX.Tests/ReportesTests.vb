@@ -479,4 +479,36 @@ Public Class ReportesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Una consulta de giros de Ventas (VENCON, F2 Agregar: CONCONFIG) con la paginación encendida se guarda paginada.
+    ''' </summary>
+    <Fact>
+    Public Sub ConsultaDeVentasGuardaSuPaginación()
+        EstadoDelArranque()
+        Dim Avisos As New List(Of String), Paginación As Boolean = False
+        Dim Pasos As New Dictionary(Of Type, Action(Of Form)) From {
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Configurar), Sub(V)
+                Esperar(Function() CType(Control(V, "ctrNombre"), Control).Enabled)
+                CType(Control(V, "ctrNombre"), Control).Text = "PRUEBACON007P"
+                Dim Tipo = CType(Control(V, "ctrTipo"), ComboBox)
+                Tipo.SelectedItem = Tipo.Items.Cast(Of Object).Single(Function(i) i.Text = "GIROS")
+                Dim Paginar = CType(Control(V, "ctrUsarPaginación"), DevComponents.DotNetBar.Controls.SwitchButton)
+                Paginar.Value = True
+                Paginación = Paginar.Value
+                CType(Control(V, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                Esperar(Function() V.DialogResult <> DialogResult.None)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Diseñador), Sub(V)
+            End Sub},
+            {GetType(Global.ZenriTor.JALRINIX.Formularios.Consultas.Seleccionar), Sub(V)
+                Dim Agregar = CType(Campo(V, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem)
+                Esperar(Function() Agregar.Enabled)
+                Agregar.PerformClick()
+            End Sub}}
+        ConVentanas(Sub() Aplicaciones.EjecutaAplicación("VENCON"), Avisos, Pasos)
+        Assert.True(Avisos.Count = 0, String.Join(vbLf, Avisos))
+        Assert.True(Paginación)
+        Assert.True(CBool(Valor("SELECT con_use_pag FROM consultas WHERE con_nom='PRUEBACON007P' AND con_mod=@p0", Constantes.MóduloVentas)))
+    End Sub
+
 End Class
