@@ -226,14 +226,14 @@ Partial Public Class Vendedores
             For Each Fila As DataRow In Colonias
                 frmSeleccionarColonia.CargarColonia(Fila(NombreColumnasGen.Colonia).ToString.ToUpper)
             Next
+            ctrTextBoxDomicilioColonia.Text = ""
             If frmSeleccionarColonia.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
                 ctrTextBoxDomicilioColonia.Text = frmSeleccionarColonia._Colonia
             End If
             frmSeleccionarColonia.Dispose()
             frmSeleccionarColonia = Nothing
-            ' If the selection dialog is cancelled, the colonia box keeps whatever text it already
-            ' had. Only when it is still empty is the postal code reset to 0 and focus sent back
-            ' to it.
+            ' If the selection dialog is cancelled, the colonia box stays empty, so the postal
+            ' code is reset to 0 and focus sent back to it.
             If ctrTextBoxDomicilioColonia.Text = "" Then
                 ctrIntInputDomicilioCódigoPostal.Value = 0
                 Me.ChangeNotificación(EstadoListo)
