@@ -83,6 +83,7 @@ Partial Public Class Cuentas
             For Each drItem As DataRow In drColonia
                 Colonia.CargarColonia(drItem.Item(Database.CodigoPostal.Colonia).ToString.ToUpper)
             Next
+            txtColonia.Text = String.Empty
             If Colonia.ShowDialog(Me) = DialogResult.Yes Then txtColonia.Text = Colonia._Colonia
             Colonia.Dispose()
             Colonia = Nothing
