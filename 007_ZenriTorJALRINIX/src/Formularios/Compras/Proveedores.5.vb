@@ -316,7 +316,8 @@ Namespace Formularios.Compras
                     frmSeleccionarColonia.CargarColonia(drwColonia.Item(ObtenerNombreCampoColoniaLocalizacion).ToString.ToUpper)
                 Next
                 ' Only DialogResult.Yes copies the choice. Any other way of closing leaves
-                ' txtColonia as it was.
+                ' txtColonia empty.
+                txtColonia.Text = ObtenerCadenaVacía()
                 If frmSeleccionarColonia.ShowDialog(Me) = DialogResult.Yes Then
                     txtColonia.Text = frmSeleccionarColonia._Colonia
                 End If
