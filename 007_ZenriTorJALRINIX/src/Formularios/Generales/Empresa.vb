@@ -405,6 +405,7 @@ Public Class Empresa
                 Next
 
                 'Mostramos y destruimos la ventana.
+                Me.ctrColonia.Text = Módulos.Constantes.ValorNulo
                 If objColonias.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
                     Me.ctrColonia.Text = objColonias._Colonia
                 End If
