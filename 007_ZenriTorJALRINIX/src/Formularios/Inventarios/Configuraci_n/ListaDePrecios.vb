@@ -166,9 +166,9 @@ Public Class ListaDePrecios
         e.NewText = e.NewText.ToUpper.Trim
 
         If e.Cell.ColumnHeader Is Me.ctrColumnaMargen Then
-            ' OrElse stops at the first failing test, so CInt and CDec only run on numeric text.
+            ' OrElse stops at the first failing test, so CDec only runs on numeric text.
             ' The accepted range is 0 to 99999999.9999: 8 integer digits and 4 decimals.
-            If Not IsNumeric(e.NewText) OrElse CInt(e.NewText) < 0 OrElse CDec(e.NewText) > 99999999.9999 Then
+            If Not IsNumeric(e.NewText) OrElse CDec(e.NewText) < 0 OrElse CDec(e.NewText) > 99999999.9999 Then
                 e.Cancel = True
                 Exit Sub
             End If
