@@ -1187,12 +1187,13 @@ Public Class GruposUsuarios
                     Cursor = Cursors.Default
                     Mensajes.ShowErrorMessage(DirectCast(argumento.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, FormatoCatálogoFormularioTítulo, True, Nothing, 0)
                 Else
-                    ' Exceptions that are not MySqlException restore the controls without showing
-                    ' a message.
+                    ' Exceptions that are not MySqlException restore the controls and show the
+                    ' exception's message.
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     ChangeNotificación(Constantes.ctMensajeInicio)
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(argumento.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
