@@ -302,8 +302,8 @@ Partial Public Class Usuarios
             End Select
         Else
             If Resultado.HasExcepción Then
-                ' Only MySQL errors are shown to the user. Other exceptions just unlock the
-                ' screen.
+                ' MySQL errors show the database error. Other exceptions unlock the screen and
+                ' show their own message.
                 If TypeOf Resultado.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación("Listo.")
 
@@ -320,6 +320,7 @@ Partial Public Class Usuarios
                     ChangeNotificación("Listo.")
 
                     Me.Cursor = System.Windows.Forms.Cursors.Default
+                    Mensajes.ShowErrorMessage(Resultado.Excepción, Me, MensajeErrorInesperado)
                 End If
             End If
         End If
