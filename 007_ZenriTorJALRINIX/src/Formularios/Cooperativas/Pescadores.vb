@@ -992,8 +992,8 @@ Public Class Pescadores
 
         ElseIf Args.HasExcepción Then
 
-            ' Only MySQL errors are shown to the user. Any other exception just unblocks the form
-            ' and restores the ready notice.
+            ' MySQL errors show the database error. Any other exception unblocks the form,
+            ' restores the ready notice and shows its own message.
             If TypeOf Args.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
 
@@ -1025,6 +1025,7 @@ Public Class Pescadores
 
                 Me.ChangeNotificación(Constantes.MensajeFormularioListo)
                 Me.Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(Args.Excepción, Me, Constantes.MensajeErrorInesperado)
 
             End If
 
