@@ -542,7 +542,8 @@ Public Class Parámetros
             End Select
         Else
             If omArgumentos.HasExcepción Then
-                ' Only MySQL errors show a message. Other exceptions just unlock the form.
+                ' MySQL errors show the database error. Other exceptions unlock the form and show
+                ' their own message.
                 If TypeOf omArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     Me.ChangeNotificación(Constantes.MensajeModificado)
                     Me.ChangeProgresoControl(False)
@@ -554,6 +555,7 @@ Public Class Parámetros
                     Me.ChangeProgresoControl(False)
                     Me.DesbloquearControles()
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(omArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
