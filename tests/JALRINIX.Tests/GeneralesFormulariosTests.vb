@@ -175,6 +175,46 @@ Public Class GeneralesFormulariosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Sucursales (GENSUC): al editar una sucursal de la colonia CENTRO se escribe un código postal de varias colonias
+    ''' (23040) y la lista de colonias se cierra sin elegir: la colonia anterior no se queda con el código postal nuevo,
+    ''' que vuelve a 0.
+    ''' </summary>
+    <Fact>
+    Public Sub SinElegirColoniaDelNuevoCódigoPostalNoQuedaLaAnterior()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        VariablesGlobales.EstructuraGlobal.SucursalDeTrabajoInicial = "01"
+        VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia
+        ' ZenriTor.Core busca los códigos postales en el sustituto de stubs/servers.sh (127.0.0.1:8084, como app.config de 007),
+        ' que pide un usuario del servicio.
+        VariablesGlobales.EstructuraGlobal.CódigoPostal.Usuario = "jalrinix"
+        CType(GetType(ZenriTor.Core.Funciones.CódigosPostales).Assembly.GetType("ZenriTor.Core.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)("CodigosPostalesService") = "http://127.0.0.1:8084/"
+        Valor("INSERT INTO gensuc (gsuc_cod, gsuc_nom, gsuc_col, gsuc_cp, gsuc_ciu) VALUES ('T7COL', 'SUCURSAL DE PRUEBA', 'CENTRO', '23000', 'LA PAZ')")
+        Dim Avisos As New List(Of String), Colonia As String = Nothing, Postal As Integer = -1
+        Try
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.Sucursales)("GENSUC",
+                Sub(Pantalla)
+                    Dim Código = Campo(Pantalla, "ctrCódigo"), Nombre = Campo(Pantalla, "ctrNombre"), CódigoPostal = Campo(Pantalla, "ctrCódigoPostal")
+                    Campo(Pantalla, "ctrToolItemEdit").Checked = True
+                    Application.DoEvents()
+                    Código.Text = "T7COL"
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Assert.Equal("CENTRO", Campo(Pantalla, "ctrColonia").Text)
+                    CódigoPostal.Value = 23040
+                    CódigoPostal.IniciaValidación()
+                    Esperar(Function() Avisos.Count > 0 AndAlso Nombre.Enabled)
+                    Colonia = Campo(Pantalla, "ctrColonia").Text
+                    Postal = CódigoPostal.Value
+                End Sub, Avisos)
+        Finally
+            Valor("DELETE FROM gensuc WHERE gsuc_cod='T7COL'")
+        End Try
+        Assert.Equal("", Colonia)
+        Assert.Equal(0, Postal)
+    End Sub
+
     ''' <summary>Parámetros generales (GENCFGPAR): lo escrito en la pestaña de avisos se graba en el renglón de configuracion.</summary>
     <Fact>
     Public Sub LosParámetrosGeneralesSeGuardan()
