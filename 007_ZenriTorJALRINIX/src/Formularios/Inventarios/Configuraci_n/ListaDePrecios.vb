@@ -351,7 +351,7 @@ Public Class ListaDePrecios
 
         ElseIf Argumentos.HasExcepción Then
 
-            ' Only MySQL errors show a message. Any other exception unlocks the form silently.
+            ' MySQL errors and any other exception unlock the form and show a message.
             If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
                 MyBase.ChangeNotificación(JALRINIX.Módulos.Constantes.MensajeListo)
@@ -366,6 +366,7 @@ Public Class ListaDePrecios
                 MyBase.ChangeProgresoControl(False)
                 MyBase.DesbloquearControles()
                 Me.Cursor = Cursors.Default
+                JALRINIX.Módulos.Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, JALRINIX.Módulos.Constantes.MensajeErrorInesperado)
 
             End If
 
