@@ -448,8 +448,7 @@ Public Class Descuentos
             End Select
         Else
             If objArgumentos.HasExcepción Then
-                ' Only MySqlException shows an error dialog. Other failures only restore the
-                ' controls.
+                ' Every failure restores the controls and shows an error dialog.
                 If TypeOf (objArgumentos.Excepción) Is MySqlException Then
                     ChangeNotificación(Constantes.MensajeListoParaPrepararse)
                     ChangeProgresoControl(False, True)
@@ -461,6 +460,7 @@ Public Class Descuentos
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
