@@ -343,7 +343,7 @@ Public Class ParámetrosEspeciales
 Error_:
         'Compara se ha presentado un error
         If Argumentos.HasExcepción Then
-            ' Only MySQL errors show a message. Other exceptions just restore the controls.
+            ' MySQL errors and any other exception restore the controls and show a message.
             If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 Me.ChangeNotificación(MensajeMarcadoCambios)
                 Me.ChangeProgresoControl(Visible:=False)
@@ -355,6 +355,7 @@ Error_:
                 Me.ChangeProgresoControl(Visible:=False)
                 Me.DesbloquearControles()
                 Me.Cursor = Cursors.Default
+                ShowErrorMessage(Argumentos.Excepción, Me, MensajeErrorInesperado)
             End If
         End If
 Cerrar:
