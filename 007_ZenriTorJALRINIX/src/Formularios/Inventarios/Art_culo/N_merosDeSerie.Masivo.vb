@@ -456,8 +456,6 @@ Namespace Formularios.Inventarios.Artículo
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
-                    ' Only database errors show a message. Any other error just restores the
-                    ' controls before the form closes below.
                     Mensajes.ShowErrorMessage(DirectCast(pobjArgumentos.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 
                 Else
@@ -466,6 +464,7 @@ Namespace Formularios.Inventarios.Artículo
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(pobjArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 
                 End If
 
