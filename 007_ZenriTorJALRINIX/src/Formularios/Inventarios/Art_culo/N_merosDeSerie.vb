@@ -708,8 +708,7 @@ Public Class NúmerosDeSerie
 
             If SpecialWorkerArgs.HasExcepción Then
 
-                ' Only database errors show a message box. Other exceptions only update the
-                ' notification area.
+                ' Database errors and any other exception show a message box.
                 If TypeOf SpecialWorkerArgs.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
                     ChangeNotificación(ctrTextoNotificaciónError)
@@ -724,6 +723,7 @@ Public Class NúmerosDeSerie
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Módulos.Mensajes.ShowErrorMessage(SpecialWorkerArgs.Excepción, Me, MensajeErrorInesperado)
 
                 End If
 
