@@ -428,8 +428,8 @@ Public Class Niveles
       End Select
     Else
       If ÁrgsBgw.HasExcepción Then
-        ' Only database errors show a message; any other exception just unlocks the form and
-        ' restores the cursor.
+        ' Database errors and any other exception unlock the form, restore the cursor and show
+        ' a message.
         If TypeOf ÁrgsBgw.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
           'Colocamos a la barra de progreso al 0% para indicarle al usuario
@@ -456,6 +456,7 @@ Public Class Niveles
 
           'Cambiamos el Cursor a su estado natural
           Me.Cursor = Cursors.Default
+          Módulos.Mensajes.ShowErrorMessage(ÁrgsBgw.Excepción, Me, Constantes.MensajeErrorInesperado)
 
         End If
       End If
