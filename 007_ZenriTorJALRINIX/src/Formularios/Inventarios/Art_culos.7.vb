@@ -243,8 +243,8 @@ Namespace Formularios.Inventarios
 
                 End Select
             ElseIf arg.HasExcepción Then
-                ' Only a MySqlException shows an error message. Any other exception restores the
-                ' controls silently.
+                ' A MySqlException and any other exception restore the controls and show an error
+                ' message.
                 If TypeOf arg.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     ChangeNotificación(Ag.hts)
                     ChangeProgresoControl(False, True)
@@ -264,6 +264,7 @@ Namespace Formularios.Inventarios
                     ChangeNotificación(Ag.hts)
 
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(arg.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
 
