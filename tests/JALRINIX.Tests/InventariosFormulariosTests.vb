@@ -68,6 +68,36 @@ Public Class InventariosFormulariosTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LaPantallaDeClasificacionesAgregaUnCódigoConElQueEmpiezaOtro()
+        Ejecutar("DELETE FROM invclf WHERE iclf_cod IN ('T8C', 'T8CA')")
+        Ejecutar("INSERT INTO invclf (iclf_cod, iclf_nom, iclf_dia_gar, iclf_app_inc) VALUES ('T8CA', 'CLASIFICACION T8CA', 0, 0)")
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.Inventarios.Clasificaciones With {
+            .ClaveAutorizada = "INVCLF", .DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar}
+        Dim Avisos As New List(Of String)
+        Dim Reloj As Timer = Nothing
+        Try
+            Reloj = CerrarAvisos(Avisos)
+            Pantalla.Show()
+            Dim CódigoCaja = CType(Control(Pantalla, "ctrCódigo"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+            Dim Nombre As Object = Control(Pantalla, "ctrNombre")
+            Esperar(Function() CódigoCaja.Enabled)
+            ' T8C no existe aunque T8CA empiece con él: la pantalla pasa a capturar el nombre.
+            CódigoCaja.Text = "T8C"
+            CódigoCaja.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled OrElse Avisos.Count > 0)
+            Assert.True(Nombre.Enabled, String.Join(" | ", Avisos))
+            Nombre.Text = "CLASIFICACION T8C"
+            Control(Pantalla, "ctrGuardar").PerformClick()
+            Esperar(Function() CódigoCaja.Enabled AndAlso Not Nombre.Enabled)
+            Assert.Equal("CLASIFICACION T8C", CStr(Ejecutar("SELECT iclf_nom FROM invclf WHERE iclf_cod='T8C'")))
+        Finally
+            If Reloj IsNot Nothing Then Reloj.Dispose()
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM invclf WHERE iclf_cod IN ('T8C', 'T8CA')")
+        End Try
+    End Sub
+
     ' Control de una pantalla por el nombre de su campo (Friend WithEvents): las pantallas nombran sus controles con textos de recursos.
     Private Shared Function Control(Pantalla As Form, Nombre As String) As Object
         Return Pantalla.GetType().GetProperty(Nombre, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(Pantalla)
