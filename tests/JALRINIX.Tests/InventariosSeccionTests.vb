@@ -207,6 +207,40 @@ Public Class InventariosSeccionTests
         Assert.Equal(10D, Existencia("T6N"))
     End Sub
 
+    ''' <summary>
+    ''' Sin el movimiento de salida por ajuste (código 4) la pantalla avisa y se cierra sola: no queda lista para capturar.
+    ''' </summary>
+    <Fact>
+    Public Sub ElAjusteRápidoSinMovimientosDeAjusteAvisaYSeCierra()
+        Ejecutar("DELETE FROM invcfgmov WHERE icm_cod=4")
+        Dim Avisos As New List(Of String)
+        Dim Forzada = False, Límite = Date.Now.AddSeconds(10)
+        Try
+            Using Cerrador As New Timer With {.Interval = 250}
+                AddHandler Cerrador.Tick, Sub()
+                                              For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                  If TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.Inventarios.AjustesRápidos Then
+                                                      If Ventana.Visible AndAlso Date.Now > Límite Then
+                                                          Forzada = True
+                                                          Ventana.DialogResult = DialogResult.Cancel
+                                                      End If
+                                                  ElseIf Ventana.Modal Then
+                                                      Avisos.Add(TextosDe(Ventana))
+                                                      Ventana.Close()
+                                                  End If
+                                              Next
+                                          End Sub
+                Cerrador.Start()
+                Aplicaciones.EjecutaAplicación("INVAJU", "")
+            End Using
+        Finally
+            Ejecutar("INSERT IGNORE INTO invcfgmov (icm_cod, icm_nom, icm_abr, icm_tip, icm_rep) VALUES (4, 'SALIDA POR AJUSTE', 'AS', 2, 0)")
+        End Try
+        Assert.Single(Avisos)
+        Assert.Contains("movimientos de almacén", Avisos(0))
+        Assert.False(Forzada)
+    End Sub
+
     ' ---- INVVERPRE: el verificador muestra el precio de la lista (la 1 desde el menú; otra si quien lo abre la nombra) ----
 
     Private Shared Function PrecioMostrado(Artículo As String, Optional Lista As Object = Nothing) As String
