@@ -48,6 +48,7 @@ Namespace Formularios.Ventas
                             Mensajes.ShowSinMovimientosAutorizados(Me, Mensajes.AccionAnterior.Busqueda)
                             DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Cerrando
                             Close()
+                            Exit Sub
                         End If
 
                         'Asigna parámetros a los controles
