@@ -164,9 +164,8 @@ Namespace Formularios.Ventas
 
                             Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Ninguno
 
-                            ' Close does not end this method, so the combo binding and
-                            ' notification below still run before the Exit Sub.
                             Me.Close()
+                            Exit Sub
                         End If
 
                         'Llenamos el combo con los tipos de movimiento
