@@ -76,9 +76,8 @@ Namespace Formularios.Inventarios
                             'Ventanas de Mensajes
                             ShowSinMovimientosAutorizados(Me)
                             Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Ninguno
-                            ' Close() returns, so the rest of this case still runs on the closing
-                            ' form.
                             Me.Close()
+                            Exit Sub
                         End If
 
                         Me.ctrGrd.PermitirDuplicados = Me.objRegistro_Sys.PermitirDuplicados
