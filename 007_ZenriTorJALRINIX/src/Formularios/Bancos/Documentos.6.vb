@@ -26,6 +26,7 @@ Partial Public Class Documentos
                         Módulos.Mensajes.ShowSinMovimientosAutorizados(Me, 0)
                         DatabaseAcción = DatabaseAcciónEnum.Ninguna
                         Me.Close()
+                        Return
                     End If
                     cboTipo.DisplayMember = "Nombre"
                     cboTipo.ValueMember = "Código"
