@@ -1178,6 +1178,7 @@ Public Class Movimientos
                         ' this close go through. The user is told first that no movement types are
                         ' authorized.
                         Me.Close()
+                        Return
                     End If
 
                     ' The types are bound by name and code. Movimientos_SelectedIndexChanged later
