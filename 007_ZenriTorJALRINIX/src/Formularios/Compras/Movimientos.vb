@@ -831,6 +831,7 @@ Partial Public Class Movimientos
                         ShowSinMovimientosAutorizados(Me)
                         DatabaseAcción = DatabaseAcciónEnum.Inicio
                         Close()
+                        Exit Sub
                     End If
 
                     ctrTipo.DisplayMember = My.Resources.Movimientos_ctrTipo_Value
