@@ -53,6 +53,7 @@ Namespace Formularios.Compras
                             ShowSinMovimientosAutorizados(Me)
                             DatabaseAcción = CatalogForm.DatabaseAcciónEnum.None
                             Close()
+                            Exit Sub
 
                         End If
 
