@@ -560,8 +560,8 @@ Public Class Movimientos
 
             If ArgumentosWorker.HasExcepción Then
 
-                ' Only database errors show a message. Any failure then falls through to close the
-                ' dialog below.
+                ' Database errors and any other error show a message. Any failure then falls through
+                ' to close the dialog below.
                 If TypeOf ArgumentosWorker.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     'Cambiando el texto de información
                     Me.ChangeNotificación(Constantes.ValorNulo)
@@ -582,6 +582,7 @@ Public Class Movimientos
                     Me.DesbloquearControles(True)
 
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(ArgumentosWorker.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.Resources.TítuloError, True, Nothing, 0)
 
                 End If
 
