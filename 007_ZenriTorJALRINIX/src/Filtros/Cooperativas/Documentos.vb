@@ -303,7 +303,7 @@ Public Class Documentos
                     Exit Sub
             End Select
         ElseIf Operaciones.HasExcepción = True Then
-            ' Database errors show a message, and other exceptions only restore the form.
+            ' Database errors and other exceptions restore the form and show a message.
             If TypeOf Operaciones.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 'Manejo de errores personalizado para la clase en cuestión, de lo contrario usamos el manejo de errores predeterminado
                 Call ChangeNotificación()
@@ -317,6 +317,7 @@ Public Class Documentos
                 Call ChangeProgresoControl(False)
                 Call DesbloquearControles()
                 Me.Cursor = Cursors.Default
+                Call Mensajes.ShowErrorMessage(Operaciones.Excepción, Me, MensajeErrorInesperado)
             End If
         End If
 
