@@ -290,7 +290,7 @@ Partial Public Class Análisis
                     Exit Sub
             End Select
         ElseIf p_Param.HasExcepción Then
-            ' Only MySQL errors show a message. Any other failure just unlocks the controls, and
+            ' MySQL errors and any other failure unlock the controls and show a message, and
             ' the form then closes below.
             If TypeOf p_Param.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 Me.ChangeNotificación(Módulos.Constantes.NotificaciónCambiosEfectuados)
@@ -308,6 +308,7 @@ Partial Public Class Análisis
                 'Desbloqueando controles
                 Me.DesbloquearControles()
                 Me.Cursor = Cursors.Default
+                Módulos.Mensajes.ShowErrorMessage(p_Param.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado)
             End If
         End If
         ' Reaching this point during the load means it failed, because the success branch exits
