@@ -597,7 +597,7 @@ Public Class Documentos
                     Exit Sub
             End Select
         ElseIf oArgumentos.HasExcepción Then
-            ' Only MySQL errors are shown to the user. Any other error just unlocks the form
+            ' MySQL errors and any other error unlock the form and are shown to the user
             ' before it closes.
             If TypeOf oArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(NotificaciónDeListo)
@@ -608,6 +608,7 @@ Public Class Documentos
                 ChangeNotificación(NotificaciónDeListo)
                 ChangeProgresoControl(False, True)
                 DesbloquearControles(True) : Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(oArgumentos.Excepción, Me, MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "Error", True, Nothing, 0)
             End If
         End If
         '-------------------------------------------------------------------------------------------------------------------------------------------
