@@ -654,8 +654,8 @@ Public Class Etiquetas
             End Select
 
         ElseIf Argumentos.HasExcepción Then
-            ' Only MySQL errors are shown to the user. Any other exception unlocks the form
-            ' silently and then falls through to close it.
+            ' MySQL errors and any other exception unlock the form and are shown to the user,
+            ' and then fall through to close it.
             If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 'Si hay error en el proceso entonces deshabilitar las opciones adecuadas
                 Call ChangeNotificación(Constantes.MensajeEsperandoDeInformación)
@@ -673,6 +673,7 @@ Public Class Etiquetas
                 Call ChangeProgresoControl(False, True)
                 Call DesbloquearControles(True)
                 Cursor = Cursors.Default
+                Call Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Constantes.TituloMensajeFallaEliminación, True, Nothing, 0)
             End If
         End If
 
