@@ -503,12 +503,13 @@ Public Class Movimientos
                     MyBase.ChangeProgresoControl(False, True)
                     MyBase.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Módulos.Mensajes.ShowErrorMessage(objArg.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
 
-        ' Any failed load ends here and closes the dialog. That includes a database error, after
-        ' its message is shown, and any other exception, which closes with no message.
+        ' Any failed load ends here and closes the dialog. That includes a database error and
+        ' any other exception, after its message is shown.
         If objArg.Operación = Clases.BackgroundWorker.OperacionesEnum.CargandoInformación Then
             ' The database action is reset before the failed dialog closes.
             MyBase.DatabaseAcción = DatabaseAcciónEnum.Ninguno
