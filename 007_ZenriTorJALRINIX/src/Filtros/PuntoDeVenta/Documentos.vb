@@ -276,6 +276,7 @@ Public Class Documentos
                     Me.ChangeProgresoControl(False, True)
                     Me.DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Módulos.Mensajes.ShowErrorMessage(Arg.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 
                 End If
             End If
