@@ -798,7 +798,7 @@ Partial Public Class RecepciónDePagos
 
             End Select
         ElseIf argumentos.HasExcepción Then
-            ' Only MySQL errors show a message. Any other exception just unlocks the form before
+            ' MySQL errors and any other exception unlock the form and show a message before
             ' it closes at 1543.
             If TypeOf argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 'Verificación de errores de mysql
@@ -829,11 +829,12 @@ Partial Public Class RecepciónDePagos
 
                 'Actualizar el cursor
                 Me.Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
         ' Only a failed load reaches this point, because the successful load path returns at 1503.
-        ' A load error therefore always closes the form, after any MySQL message has been shown.
+        ' A load error therefore always closes the form, after its error message has been shown.
         Select Case argumentos.Operación
             Case BackgroundWorker.OperacionesEnum.CargandoInformación
                 'Salir del formulario
