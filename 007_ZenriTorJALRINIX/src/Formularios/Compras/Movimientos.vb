@@ -935,7 +935,7 @@ Partial Public Class Movimientos
             End Select
         Else
             ' DoWork sets HasExcepción whenever OperaciónCorrecta is False, so both branches
-            ' restore progress, controls and cursor. Only MySQL errors are shown to the user.
+            ' restore progress, controls and cursor, and the error is shown to the user.
             If objParams.HasExcepción Then
                 If (TypeOf (objParams.Excepción) Is MySql.Data.MySqlClient.MySqlException) Then
                     ChangeNotificación(Constantes.MensajeListo)
@@ -951,6 +951,7 @@ Partial Public Class Movimientos
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    ShowErrorMessage(objParams.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
