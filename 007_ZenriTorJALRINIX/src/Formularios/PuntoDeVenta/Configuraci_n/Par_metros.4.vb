@@ -122,8 +122,8 @@ Namespace Formularios.PuntoDeVenta.Configuración
 
             Else
                 If objArguments.HasExcepción Then
-                    ' Only database errors show a message; other failures just restore the
-                    ' controls and cursor.
+                    ' Database errors and other failures restore the controls and cursor and
+                    ' show a message.
                     If TypeOf objArguments.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                         ChangeNotificación(My.Resources.sñ.IDLE)
                         ChangeProgresoControl(False, True)
@@ -137,6 +137,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
                         ChangeProgresoControl(False, True)
                         DesbloquearControles(True)
                         Me.Cursor = Cursors.Default
+                        ShowErrorMessage(objArguments.Excepción, Me, MensajeErrorInesperado)
                     End If
                 End If
 
