@@ -327,7 +327,7 @@ Public Class Efectivo
     ''' <summary>
     ''' Runs on the UI thread after DoWork. A save reaches here only after AddRecord has returned,
     ''' so the ticket is printed only for a stored movement. A MySqlException shows a message; any
-    ''' other exception just unlocks the form without one.
+    ''' other exception unlocks the form and shows one too.
     ''' </summary>
     Private Sub ctrBackgroundWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim argumentos As BackgroundWorker.Argumentos = e.Result
@@ -385,6 +385,7 @@ Public Class Efectivo
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(argumentos.Excepción, Me, MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                 End If
             End If
         End If
