@@ -360,6 +360,7 @@ Public Class ReimpresiónPagos
                     DesbloquearControles()
                     ChangeNotificación(Constantes.ListoParaIniciar)
                     Me.Cursor = Cursors.Default
+                    Módulos.Mensajes.ShowErrorMessage(oArgumentosTareaBackgroundWorker.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
