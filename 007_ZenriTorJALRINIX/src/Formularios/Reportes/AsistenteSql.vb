@@ -385,6 +385,7 @@ Public Class AsistenteSql
                 Me.DesbloquearControles()
                 ' Cambiar el puntero para indicar que está ocioso
                 Me.Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(Exception:=myArgs.Excepción, ParentForm:=Me, Encabezado:=Constantes.MensajeErrorInesperado)
 
             End If
 
