@@ -702,6 +702,7 @@ Public Class Aduanas
                 DesbloquearControles(True)
                 ChangeNotificación(My.Resources.Comun_MensajeListo)
                 Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(args.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
             End If
         End If
 
