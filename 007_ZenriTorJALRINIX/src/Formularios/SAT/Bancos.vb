@@ -646,8 +646,8 @@ Public Class Bancos
                     End Select
             End Select
         Else
-            ' Only MySqlException shows a message. Other exceptions just unlock the form and reset
-            ' the status text.
+            ' MySqlException and other exceptions unlock the form, reset the status text and show
+            ' a message.
             If Argumentos.HasExcepción Then
                 If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                     'ocurrio una excepción de MySQL
@@ -663,6 +663,7 @@ Public Class Bancos
                     DesbloquearControles(True)
                     ChangeNotificación(Constantes.MensajeInicio)
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                 End If
             End If
         End If
