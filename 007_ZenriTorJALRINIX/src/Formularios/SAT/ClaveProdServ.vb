@@ -585,8 +585,8 @@ Namespace Formularios.SAT
                         End Select
                 End Select
             ElseIf objArgumentos.HasExcepción Then
-                ' Only a MySqlException is reported to the user. Any other exception just unlocks
-                ' the form and clears the notice.
+                ' A MySqlException or any other exception unlocks the form, clears the notice and
+                ' is reported to the user.
                 If TypeOf objArgumentos.Excepción Is MySqlException Then
                     ChangeNotificación("")
                     ChangeProgresoControl(False, True)
@@ -598,6 +598,7 @@ Namespace Formularios.SAT
                     DesbloquearControles(True)
                     ChangeNotificación("")
                     Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, "", True, Nothing, 0)
                 End If
             End If
 
