@@ -1091,8 +1091,8 @@ Public Class FormasDePago
 
         Else
 
-            ' Only exceptions are handled here. MySQL errors are shown to the user. Other
-            ' exceptions just unlock the form and reset the notice.
+            ' Only exceptions are handled here. MySQL errors and other exceptions unlock the
+            ' form, reset the notice and are shown to the user.
             If objArgumentos.HasExcepción Then
 
                 ' Revisamos el tipo de error
@@ -1126,6 +1126,7 @@ Public Class FormasDePago
 
                     ' Reestablecemos el cursor.
                     Me.Cursor = Cursors.Default
+                    ShowErrorMessage(objArgumentos.Excepción, Me, MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 
                 End If
 
