@@ -796,8 +796,8 @@ Partial Public Class Productos
                     End Select
             End Select
         Else
-            ' Only MySQL errors are shown to the user. Any other exception just unblocks the
-            ' controls.
+            ' MySQL errors and any other exception unblock the controls and are shown to the
+            ' user.
             If Argumentos.HasExcepción Then
                 ' Manejar el error ocurrido dentro de la base de datos
                 If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
@@ -814,6 +814,7 @@ Partial Public Class Productos
                     ' Detener la animación en el estatus bar del formulario.
                     Me.ChangeNotificación(vocabulario.Controles_Barra_Listo)
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
 
                 End If
             End If
