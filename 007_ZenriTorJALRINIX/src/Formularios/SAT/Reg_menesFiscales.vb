@@ -952,8 +952,8 @@ Public Class RegímenesFiscales
 
         Else
 
-            ' MySQL errors are reported with a message. Any other exception only restores the
-            ' form, without showing a message.
+            ' MySQL errors and any other exception restore the form and are reported with a
+            ' message.
             If (objArgumentos.HasExcepción) Then
 
                 If (TypeOf (objArgumentos.Excepción) Is MySql.Data.MySqlClient.MySqlException) Then
@@ -970,6 +970,7 @@ Public Class RegímenesFiscales
                     Call Me.DesbloquearControles(True)
                     Call Me.ChangeNotificación(Constantes.MensajePreparado)
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True)
 
                 End If
 
