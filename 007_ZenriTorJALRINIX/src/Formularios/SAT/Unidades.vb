@@ -711,6 +711,7 @@ Public Class Unidades
 
                 ChangeNotificación(Idiomas.MENSAJEINICIOMODULO)
                 Me.Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
             End If
 
         End If
