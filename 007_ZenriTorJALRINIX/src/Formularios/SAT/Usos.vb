@@ -942,12 +942,13 @@ Public Class Usos
 
         ElseIf objArgumentos.HasExcepción Then
 
-            ' Exceptions other than MySqlException unlock the form without showing a message.
+            ' Exceptions other than MySqlException unlock the form and then show a message.
             ChangeProgresoControl(False, True)
             DesbloquearControles(True)
 
             ChangeNotificación(Constantes.MensajeEsperándose)
             Cursor = Cursors.Default
+            Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Constantes.cMensajeString, True, Nothing, 0)
 
         End If
 
