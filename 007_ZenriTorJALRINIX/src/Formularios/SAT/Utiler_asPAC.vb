@@ -275,8 +275,8 @@ Public Class UtileríasPAC
 		Else
 			' Evaluar excepción.
 			If argumentos.HasExcepción Then
-				' Only a MySqlException shows a message. Other exceptions just restore the
-				' interface, and in both cases the window closes afterwards.
+				' A MySqlException and any other exception restore the interface and show a
+				' message, and in both cases the window closes afterwards.
 				If TypeOf argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 					' Mensaje de error
 					Me.ChangeNotificación(Constantes.Listo)
@@ -304,6 +304,7 @@ Public Class UtileríasPAC
 
 					' Mostrar elmouse como flecha.
 					Me.Cursor = Cursors.Default
+					Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
 				End If
 			End If
 		End If
