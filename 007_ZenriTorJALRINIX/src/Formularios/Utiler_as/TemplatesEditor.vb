@@ -407,6 +407,7 @@ Public Class TemplatesEditor
                     ChangeProgresoControl(False, True)
                     DesbloquearControles(True)
                     Cursor = Cursors.Default
+                    ShowErrorMessage(objParams.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                 End If
             End If
         End If
