@@ -386,6 +386,7 @@ Public Class WhatsAppTemplatesEditor
                 Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
                 Me.DesbloquearControles(DesbloquearControlBox:=True)
                 Me.Cursor = Cursors.Default
+                Módulos.Mensajes.ShowErrorMessage(Exception:=objArguments.Excepción, ParentForm:=Me)
             End If
         End If
 
