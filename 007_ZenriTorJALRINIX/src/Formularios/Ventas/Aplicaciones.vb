@@ -383,6 +383,7 @@ Public Class Aplicaciones
                 DesbloquearControles(True)
                 ChangeNotificación(Etiquetas.hts)
                 Cursor = Cursors.Default
+                Mensajes.ShowErrorMessage(objArgumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
             End If
         End If
 
