@@ -332,8 +332,8 @@ Partial Public Class Clientes
                     GetRégimenFiscalSAT(Argumentos.Resultado)
             End Select
         ElseIf Argumentos.HasExcepción Then
-            ' Only database errors are shown to the user and logged. Any other failure just
-            ' restores the screen without a message.
+            ' Database errors are shown to the user and logged. Any other failure restores
+            ' the screen and is shown to the user too.
             If TypeOf Argumentos.Excepción Is MySqlException Then
                 ChangeNotificación(Constantes.NotificaciónListo)
                 ChangeProgresoControl(False, True)
@@ -347,6 +347,7 @@ Partial Public Class Clientes
                 DesbloquearControles(True)
                 ChangeNotificación(Constantes.NotificaciónListo)
                 Me.Cursor = Cursors.Default
+                ShowErrorMessage(Argumentos.Excepción, Me, MensajeErrorInesperado)
             End If
         End If
 
