@@ -828,8 +828,8 @@ Public Class ClientesResumido
                     End Select
             End Select
         Else
-            ' Only MySqlException gets an error dialog. Any other exception just unlocks the
-            ' controls and restores the cursor without a message.
+            ' MySqlException and any other exception unlock the controls, restore the cursor
+            ' and get an error dialog.
             If argumentos.HasExcepción Then
                 'Verifica si la Excepción recibida es una MySqlException.
                 If TypeOf (argumentos.Excepción) Is MySql.Data.MySqlClient.MySqlException Then
@@ -857,6 +857,7 @@ Public Class ClientesResumido
                     Call Me.ChangeNotificación(Constantes.MensajeInicial)
                     '
                     Me.Cursor = Cursors.Default
+                    Mensajes.ShowErrorMessage(argumentos.Excepción, Me, Constantes.MensajeErrorInesperado)
                 End If
             End If
         End If
