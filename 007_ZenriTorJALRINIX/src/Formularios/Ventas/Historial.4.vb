@@ -163,8 +163,8 @@ Namespace Formularios.Ventas
 
             Else
                 If Resultado.HasExcepción Then
-                    ' Only MySQL errors are shown to the user. Any other exception just restores
-                    ' the controls and the cursor, with no message.
+                    ' MySQL errors and any other exception restore the controls and the cursor
+                    ' and are shown to the user.
                     If TypeOf Resultado.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                         ChangeNotificación(Mensajes.ReadyMessage)
                         ChangeProgresoControl(False, True)
@@ -179,6 +179,7 @@ Namespace Formularios.Ventas
 
                         ChangeNotificación(Mensajes.ReadyMessage)
                         Me.Cursor = Cursors.Default
+                        Mensajes.ShowErrorMessage(Resultado.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, , True, Nothing, 0)
                     End If
                 End If
             End If
