@@ -254,7 +254,7 @@ Namespace Formularios.Ventas
         End Select
       Else
         If Argumentos.HasExcepción Then
-          ' Only MySQL errors show a message. Other exceptions just restore the controls.
+          ' MySQL errors and other exceptions restore the controls and show a message.
           If TypeOf Argumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
             ChangeNotificación(My.Resources.Recursos.MensajeModificado)
             ChangeProgresoControl(False, True)
@@ -266,6 +266,7 @@ Namespace Formularios.Ventas
             ChangeProgresoControl(False, True)
             DesbloquearControles(True)
             Cursor = Cursors.Default
+            Módulos.Mensajes.ShowErrorMessage(Argumentos.Excepción, Me, Módulos.Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
           End If
 
         End If
