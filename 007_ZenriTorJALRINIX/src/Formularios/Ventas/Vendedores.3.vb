@@ -395,8 +395,8 @@ Partial Public Class Vendedores
                     End Select
             End Select
         ElseIf objArgumentos.HasExcepción Then 'Si hay un error
-            ' Only MySQL errors show a message box. Any other exception just unlocks the form and
-            ' restores the ready status without telling the user.
+            ' MySQL errors and any other exception unlock the form, restore the ready status and
+            ' show a message box.
             If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(MensajeEstadoListo)
                 ChangeProgresoControl(False, True)
@@ -411,6 +411,7 @@ Partial Public Class Vendedores
                 DesbloquearControles(True)
                 ChangeNotificación(MensajeEstadoListo)
                 Me.Cursor = Cursors.Default
+                ShowErrorMessage(objArgumentos.Excepción, Me, MensajeErrorInesperado)
             End If
         End If
         ' Runs after both the success and the error branches, so a delete closes the form and
