@@ -514,7 +514,7 @@ Public Class Mensajes
                     Exit Sub
             End Select
         ElseIf Parámetros.HasExcepción Then
-            ' Only MySqlException is reported to the user; other failures just unlock the form.
+            ' MySqlException and other failures unlock the form and are reported to the user.
             If TypeOf Parámetros.Excepción Is MySql.Data.MySqlClient.MySqlException Then
                 ChangeNotificación(MensajeCambiahechos)
                 ChangeProgresoControl(False, True)
@@ -527,6 +527,7 @@ Public Class Mensajes
                 ChangeProgresoControl(False, True)
                 DesbloquearControles(True)
                 Cursor = Cursors.Default
+                Módulos.Mensajes.ShowErrorMessage(Parámetros.Excepción, Me, Constantes.MensajeErrorInesperado, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False)
             End If
         End If
 
