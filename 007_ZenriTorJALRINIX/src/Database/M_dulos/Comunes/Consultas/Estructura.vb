@@ -18,8 +18,8 @@ Public Class Estructura
     Public Const ListaCamposForFindRecord As String = "con_cod AS Código,con_mod AS Módulo,con_tip AS Tipo,con_nom AS Nombre,con_des AS Descripción,con_use_pag AS UsarPaginación,con_con AS Consulta"
     Public Const ListaCamposForFindRecordSmall As String = "con_cod AS Código,con_mod AS Módulo,con_tip AS Tipo,con_nom AS Nombre,con_des AS Descripción,con_use_pag AS UsarPaginación"
 
-    Public Const ListaCamposForReports As String = "con_cod AS Consulta_Código,con_mod AS Consulta_Módulo,con_tip AS Consulta_Tipo,con_nom AS Consulta_Nombre,con_des AS Consulta_Descripción,con_use_pag AS UsarPaginación,con_con AS Consulta_Consulta"
-    Public Const ListaCamposForReportsSmall As String = "con_cod AS Consulta_Código,con_mod AS Consulta_Módulo,con_tip AS Consulta_Tipo,con_nom AS Consulta_Nombre,con_des AS Consulta_Descripción,con_use_pag AS UsarPaginación"
+    Public Const ListaCamposForReports As String = "con_cod AS Consulta_Código,con_mod AS Consulta_Módulo,con_tip AS Consulta_Tipo,con_nom AS Consulta_Nombre,con_des AS Consulta_Descripción,con_use_pag AS Consulta_UsarPaginación,con_con AS Consulta_Consulta"
+    Public Const ListaCamposForReportsSmall As String = "con_cod AS Consulta_Código,con_mod AS Consulta_Módulo,con_tip AS Consulta_Tipo,con_nom AS Consulta_Nombre,con_des AS Consulta_Descripción,con_use_pag AS Consulta_UsarPaginación"
 
     ''' <summary>
     ''' [Alias] appears as literal text in every column prefix. In the labelled lists it also
