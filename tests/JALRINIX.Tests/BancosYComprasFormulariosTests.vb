@@ -287,4 +287,72 @@ Public Class BancosYComprasFormulariosTests
         Ejecutar("DELETE FROM folios WHERE fol_mod='COMPRAS' AND fol_mov=1 AND fol_sig LIKE 'T7CD%'")
     End Sub
 
+    ''' <summary>
+    ''' COMDOC desde su entrada del menú con los parámetros que piden los archivos del SAT: Guardar una factura (tipo 4)
+    ''' abre SolicitarDocumentosSAT; soltar el XML carga también el PDF del mismo nombre que está a su lado y enciende
+    ''' Aceptar. Cancelar deja la factura sin guardar.
+    ''' </summary>
+    <Fact>
+    Public Sub ElXMLDeUnaFacturaDeCompraTraeElPDFDeSuMismoNombre()
+        Dim Antes = Ejecutar("SELECT ccp_sol_doc FROM comcfgpar")
+        Ejecutar("UPDATE comcfgpar SET ccp_sol_doc=1")
+        Ejecutar("DELETE FROM compro WHERE cpro_cod='T7SD'")
+        Dim Carpeta = IO.Path.Combine(IO.Path.GetTempPath(), "T7SD-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Carpeta)
+        IO.File.WriteAllText(IO.Path.Combine(Carpeta, "FACTURA T7SD.xml"), "<cfdi:Comprobante " & New String(" "c, 200) & "/>")
+        IO.File.WriteAllText(IO.Path.Combine(Carpeta, "FACTURA T7SD.pdf"), "%PDF-1.4 " & New String("x"c, 200))
+        Dim Proveedor As New ZenriTor.JALRINIX.Database.Módulos.Compras.Proveedores.Registro With {.Código = "T7SD", .NombreFiscal = "PROVEEDOR T7SD", .RFC = "XAXX010101000", .DíasDeCrédito = 30}
+        Assert.Equal(1, Proveedor.AddRecord())
+        Dim Tipos As New ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Movimientos.Colección
+        Tipos.FillRecords()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Falla As Exception = Nothing, Guardado = False, PDF As String = Nothing, Aceptar As Boolean = False
+        Using Reloj As New Timer With {.Interval = 250}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           Dim Pantalla = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Compras.Documentos)
+                                           Dim Diálogo = TryCast(Ventana, ZenriTor.JALRINIX.Formularios.Especiales.SolicitarDocumentosSAT)
+                                           Try
+                                               If Diálogo IsNot Nothing AndAlso Diálogo.Visible AndAlso PDF Is Nothing Then
+                                                   ' Lo que hace soltar el archivo en el recuadro del XML.
+                                                   Control(Diálogo, "ctrXMLDragDropControl").CargarArchivo(IO.Path.Combine(Carpeta, "FACTURA T7SD.xml"))
+                                                   PDF = Control(Diálogo, "ctrPDFDragDropControl").InformaciónArchivo.Archivo
+                                                   Aceptar = Control(Diálogo, "ctrAceptar").Enabled
+                                                   Control(Diálogo, "ctrCancelar").PerformClick()
+                                               ElseIf Pantalla IsNot Nothing AndAlso Pantalla.Visible AndAlso Not Control(Pantalla, "ctrBackgroundWorker").IsBusy Then
+                                                   If Guardado Then Pantalla.Close() : Continue For
+                                                   Guardado = True
+                                                   Dim Factura = Tipos.Single(Function(t) t.Código = 4)
+                                                   Control(Pantalla, "ctrComboTipo").Items.Add(Factura)
+                                                   Control(Pantalla, "ctrComboTipo").SelectedItem = Factura
+                                                   Control(Pantalla, "ctrTextFolio").Text = "T7SD1"
+                                                   Control(Pantalla, "ctrTextProveedoresNo").RegistroSeleccionado = Proveedor
+                                                   Control(Pantalla, "ctrNumberTotal").Value = 116.0
+                                                   Control(Pantalla, "ctrToolItemSave").Enabled = True
+                                                   ' Después del Tick: el diálogo es modal y Mono no repite un Tick que no ha terminado.
+                                                   Pantalla.BeginInvoke(Sub() Control(Pantalla, "ctrToolItemSave").RaiseClick())
+                                               ElseIf Pantalla Is Nothing AndAlso Diálogo Is Nothing AndAlso Ventana.Modal Then
+                                                   Ventana.Close()
+                                               End If
+                                           Catch ex As Exception
+                                               If Falla Is Nothing Then Falla = ex
+                                               If Diálogo IsNot Nothing Then Diálogo.DialogResult = DialogResult.Cancel
+                                           End Try
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Try
+                Aplicaciones.EjecutaAplicación("COMDOC", "", Menú.Principal(), ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Agregar)
+            Finally
+                Ejecutar("UPDATE comcfgpar SET ccp_sol_doc=@p0", Antes)
+                IO.Directory.Delete(Carpeta, True)
+            End Try
+        End Using
+        If Falla IsNot Nothing Then Throw New Exception(Falla.Message, Falla)
+        Assert.Equal(IO.Path.Combine(Carpeta, "FACTURA T7SD.pdf"), PDF)
+        Assert.True(Aceptar)
+        Assert.Equal(0L, CLng(Ejecutar("SELECT COUNT(*) FROM comdoc WHERE cdoc_pro='T7SD'")))
+    End Sub
+
 End Class
