@@ -834,7 +834,7 @@ Partial Public Class Documentos
         Me.ctrItemPrecioOpcion3.GlobalItem = False
         Me.ctrItemPrecioOpcion3.Name = "ctrItemPrecioOpcion3"
         Me.ctrItemPrecioOpcion3.OptionGroup = "Precios"
-        Me.ctrItemPrecioOpcion3.Text = "Precio 1"
+        Me.ctrItemPrecioOpcion3.Text = "Precio 3"
         '
         'ctrComboFacturarA
         '
