@@ -93,7 +93,7 @@ Namespace Formularios.PuntoDeVenta
 					pnlCliente.Text = S.Predeterminado_VarónSingular_
 					pnlCliente.Tag = S.Predeterminado_VarónSingular_
 					cmbListaPrecios.Text = S.Predeterminado_VarónSingular_
-					ÚltimoCliente.Clonar(Cliente)
+					If ÚltimoCliente IsNot Nothing Then ÚltimoCliente.Clonar(Cliente)
 					If Cliente IsNot Nothing Then
 						pnlCliente.Text = S.DatosCliente(0) + Cliente.Código + S.DatosCliente(1) + Cliente.NombreFiscal + S.DatosCliente(2) + Cliente.RFC + S.DatosCliente(3)
 						pnlCliente.Tag = Cliente
@@ -112,7 +112,7 @@ Namespace Formularios.PuntoDeVenta
 					btnNuevo.Enabled = Not AccionesEspeciales.Contains(S.AccionNuevo)
 					btnCancelar.Enabled = Not AccionesEspeciales.Contains(S.AccionCancelar)
 					btnQuitar.Enabled = btnQuitar.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso Not AccionesEspeciales.Contains(S.AccionRenglones)
-					btnQuitarTodos.Enabled = btnQuitarTodos.Visible AndAlso tvwDetalles.Nodes.Count = 0 AndAlso Not AccionesEspeciales.Contains(S.AccionModificarLista)
+					btnQuitarTodos.Enabled = btnQuitarTodos.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso Not AccionesEspeciales.Contains(S.AccionModificarLista)
 					btnDivTodos.Enabled = btnDivTodos.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso fgy <> S.Predeterminado_VarónSingular_ AndAlso Not AccionesEspeciales.Contains(S.AccionFacturar)
 					btnDocRel.Enabled = btnDocRel.Visible AndAlso tvwDetalles.Nodes.Count > 0
 					mnuPersonalizar.Enabled = True
@@ -178,7 +178,7 @@ Namespace Formularios.PuntoDeVenta
 				objNodo.Tag = objArtículo
 				If objArtículo IsNot Nothing Then
 					With objArtículo.ParámetrosEspeciales
-						.FillRecord(New Parámetros() With {.Where = S.ArticuloCodigo + AplicacionesEnum.INVART.ToString() + " AND " + S.Código + " = " + objArtículo.Código + ";"})
+						.FillRecord(New Parámetros() With {.Where = S.ArticuloCodigo + "'" + AplicacionesEnum.INVART.ToString() + "' AND " + S.Código + " = '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(objArtículo.Código) + "';"})
 					End With
 					If GetImportes AndAlso Licencia.EsRestaurante() AndAlso fhm.ContainsKey(objArtículo.Clasificación.Código) Then
 						If fhe = S.Predeterminado_VarónSingular_ OrElse fhe = S.Todas_VaronIneutro_ Then
