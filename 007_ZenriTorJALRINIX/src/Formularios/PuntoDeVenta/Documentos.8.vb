@@ -232,7 +232,7 @@ Namespace Formularios.PuntoDeVenta
                     Dim Precio As Double = CType(Me.ctrLista.SelectedNode.Cells(6).Text, Double)
                     'Descuento
 
-                    If Not IsNumeric(e.NewText) OrElse CDbl(e.NewText) < 0 OrElse CDec(e.NewText) >= Precio Then
+                    If Not IsNumeric(e.NewText) OrElse CDbl(e.NewText) < 0 OrElse CDec(e.NewText) >= 100 Then
                         e.Cancel = True
                         Me.ctrLista.SelectedNode.EndEdit(True)
                         Exit Sub
@@ -250,6 +250,8 @@ Namespace Formularios.PuntoDeVenta
 
 
                 End If
+            Else
+                Exit Sub
             End If
             ' Rejected values exit earlier. Only accepted text reaches the cell, and the form is
             ' marked modified only when the text really changed.
