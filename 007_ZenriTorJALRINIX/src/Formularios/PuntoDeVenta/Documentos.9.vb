@@ -57,8 +57,8 @@ Partial Public Class Documentos
                         .Dispose()
                     End With
 
-                    ' After a cancelled dialog the sum here is -4, so it also enters this check.
-                    ' The -1 exit further down still stops that case.
+                    ' A cancelled dialog leaves every amount at -1 and exits here, before this check.
+                    If dblPagoEfectivo = -1 AndAlso dblPagoTarjeta = -1 AndAlso dblPagoDébito = -1 AndAlso dblPagoTransferencia = -1 Then Exit Sub
                     If dblPagoEfectivo + dblPagoTarjeta + dblPagoDébito + dblPagoTransferencia < ImporteTextBox.Value Then
                         If Not AccionesEspeciales.Contains(Constantes.AccionesEspecialesPuntoDeVenta_Cobrar_PagoMenorAImporte) AndAlso
                             Not MostrarAdvertenciaInversa Then
@@ -229,9 +229,9 @@ Partial Public Class Documentos
                 ' MostrarAdvertenciaInversa decides.
                 If AccionesEspeciales.Contains(Constantes.AccionesEspecialesPuntoDeVenta_PermitirEditarCantidadProdPrecio) OrElse
                     MostrarAdvertenciaInversa Then
-                    ' Opens cell 4 of the selected row for editing. This assumes a row is
+                    ' Opens cell 4 of the selected row for editing, when a row is
                     ' selected.
-                    Lista.SelectedNode.BeginEdit(4)
+                    If Lista.SelectedNode IsNot Nothing Then Lista.SelectedNode.BeginEdit(4)
                 End If
             Case sender Is ButtonComentarios
                 If AccionesEspeciales.Contains(Constantes.AccionesEspecialesPuntoDeVenta_PermitirEditarCantidadProdExistencia) OrElse
@@ -426,8 +426,8 @@ Partial Public Class Documentos
                         ' quotes are doubled. For example, O'Neil becomes O''Neil. The search is
                         ' limited to the working branch and this caja.
                         objTicket.FillRecord(New Parámetros With {.Where = Campos(Of Temporales.Registro.CamposEnum)() & " = '" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & "' AND " &
-                                             Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Caja) & " = " & Caja & " AND " & Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Nombre) & " = '" &
-                                             strReferencia.Replace("\", "\\").Replace("'", "''") &
+                                             Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Caja) & " = '" & Caja & "' AND " & Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Nombre) & " = '" &
+                                             strReferencia.Replace("\", "\\").Replace("'", "''") & "'" &
                                              Constantes.SqlCondicionesListadoTemporales})
                         ' The new name is accepted only when the lookup's Nombre equals
                         ' ReferenciaUnica. Otherwise the "reference already exists" message is
