@@ -50,7 +50,7 @@ Partial Class Efectivo
         Me.ctrToolBar.Size = New System.Drawing.Size(691, 56)
         Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSeradorTítuloIzquierdo, Nothing)
         Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemDescription, Global.ZenriTor.JALRINIX.My.Resources.Cadenas.EstiloToolBarItemDescripción)
-        Me.ctrToolItemDescription.Text = Global.ZenriTor.JALRINIX.My.Resources.Cadenas.TítuloFormularioDeImpresiónDePresupuesto
+        Me.ctrToolItemDescription.Text = Global.ZenriTor.JALRINIX.My.Resources.Cadenas.TítuloInformationBarItemGenerarEfectivo
         Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemSave, Global.ZenriTor.JALRINIX.My.Resources.Cadenas.EstiloToolBarItem)
         Me.ctrToolItemSave.Visible = False
         Me.ctrEstiloProvider.SetEstilo(Me.ctrToolItemClose, Global.ZenriTor.JALRINIX.My.Resources.Cadenas.EstiloToolBarItem)
