@@ -217,7 +217,8 @@ Public Class NombreTicket
             fForm.CargarTicket(Registro)
         Next
 
-        If fForm.ShowDialog(Me) = DialogResult.Yes Then
+        Dim TicketElegido As Boolean = fForm.ShowDialog(Me) = DialogResult.Yes
+        If TicketElegido Then
             ctrNombre.Tag = fForm._Ticket
             ' Upper-cased to match the box's CharacterCasing.
             ctrNombre.Text = fForm._Ticket.Nombre.ToUpper
@@ -227,9 +228,9 @@ Public Class NombreTicket
         fForm.Dispose()
         fForm = Nothing
 
-        ' After the picker closes, the dialog saves straight away unless the name still equals the
+        ' After a ticket is picked, the dialog saves straight away unless the name still equals the
         ' placeholder text.
-        If ctrNombre.Text.Trim <> "Sin descripción." Then ctrGuardar.PerformClick()
+        If TicketElegido AndAlso ctrNombre.Text.Trim <> "Sin descripción." Then ctrGuardar.PerformClick()
 
     End Sub
 
