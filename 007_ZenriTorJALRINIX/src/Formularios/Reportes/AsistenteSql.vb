@@ -232,7 +232,7 @@ Public Class AsistenteSql
     Private Sub ctrEvent_ClickBoton(sender As Object, e As EventArgs) Handles ctrCancelar.Click
 
         ' Evitar que pueda ser null el valor
-        If Not sender.DialogResult Then Exit Sub
+        If sender Is Nothing Then Exit Sub
 
         ' Si no se le ha asignado un resultado, asignar el resultado del elemento, en caso de necesitarlo
         If sender Is Me.ctrCancelar Then Me.DialogResult = DialogResult.Cancel
