@@ -111,10 +111,11 @@ Public Class Visualizador
 
     ' The first close request while rendering only stops the report and keeps the window open; a
     ' second request closes it.
-    If Not GenerarReporte Is Nothing Then
-      If GenerarReporte.IsAlive Then
+    Dim hiloReporte As Thread = GenerarReporte
+    If Not hiloReporte Is Nothing Then
+      If hiloReporte.IsAlive Then
         'Aborta el reporte que estaba siendo generado
-        GenerarReporte.Interrupt()
+        hiloReporte.Interrupt()
         ' Setting IsStopped asks the render loop to end early, so the pages already made stay
         ' visible.
         Me.ctrVisualizador.Report.IsStopped = True
@@ -204,31 +205,45 @@ Public Class Visualizador
     ' CompiledReport exists only after Compile in the Shown handler, so this thread must start
     ' after compilation.
     AddHandler ctrVisualizador.Report.CompiledReport.Rendering, AddressOf Reporte_Rendering
+    Dim errorReporte As Exception = Nothing
     Try
       ' False keeps Stimulsoft's own progress window hidden; the bar in the buttons bar reports
       ' progress instead.
       ctrVisualizador.Report.Render(False)
+    Catch ex As ThreadInterruptedException
     Catch ex As Exception
+      errorReporte = ex
     End Try
     ' Clearing the reference tells FormClosing that rendering is no longer running, so the next
     ' close goes on to the unsaved-changes check.
     GenerarReporte = Nothing
-    Me.ctrVisualizador.PageViewMode = Stimulsoft.Report.Viewer.StiPageViewMode.Continuous
-    Me.ctrVisualizador.SetZoomPageWidth()
-    Me.ctrCompilandoProgress.Visible = False
-    Me.ctrCompilandoLabel.Visible = False
-    ' Failures while unlocking controls or updating the status are ignored, so the cursor and
-    ' focus are still restored.
+    ' The window may be closed before rendering ends; then nothing is left to update.
     Try
-      Me.DesbloquearControles(True)
-      Me.ChangeProgresoControl(False, True)
-      Me.ChangeNotificación(Traducciones.MensajeListoParaUsar)
-    Catch ex As Exception
-    End Try
+      Me.BeginInvoke(New MethodInvoker(Sub()
+        Me.ctrVisualizador.PageViewMode = Stimulsoft.Report.Viewer.StiPageViewMode.Continuous
+        Me.ctrVisualizador.SetZoomPageWidth()
+        Me.ctrCompilandoProgress.Visible = False
+        Me.ctrCompilandoLabel.Visible = False
+        ' Failures while unlocking controls or updating the status are ignored, so the cursor and
+        ' focus are still restored.
+        Try
+          Me.DesbloquearControles(True)
+          Me.ChangeProgresoControl(False, True)
+          Me.ChangeNotificación(If(errorReporte Is Nothing, Traducciones.MensajeListoParaUsar, errorReporte.Message))
+        Catch ex As Exception
+        End Try
 
-    Cursor = Cursors.Default
-    'Enfoca el control
-    ctrVisualizador.Focus()
+        Cursor = Cursors.Default
+        'Enfoca el control
+        ctrVisualizador.Focus()
+        If errorReporte IsNot Nothing Then
+          MessageBox.Show(Me, errorReporte.Message, "JALRINIX", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+      End Sub))
+    Catch ex As InvalidOperationException
+    Catch ex As ThreadInterruptedException
+      ' FormClosing interrupted the render and has already restored the window.
+    End Try
   End Sub
 #End Region
 
@@ -237,7 +252,7 @@ Public Class Visualizador
   ''' Cancela la carga de nuevos elementos que estaba siendo generado
   ''' </summary>
   Private Sub ctrCancelar_Click(sender As Object, e As EventArgs) Handles ctrCancelar.Click
-    If Not CBool(Not sender.DialogResult) Then
+    If Not CBool(sender.DialogResult) Then
       If sender Is ctrCancelar Then
         Me.DialogResult = DialogResult.Cancel
       End If
