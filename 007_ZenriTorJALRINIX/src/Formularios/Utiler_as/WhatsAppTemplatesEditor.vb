@@ -325,9 +325,9 @@ Public Class WhatsAppTemplatesEditor
 
         'Si la operación fue correcta
         If objArguments.OperaciónCorrecta Then
-            ' This is reset after every successful operation, including the sample send, not only
-            ' after saving.
-            Me.Modificado = False       'No ha habido modificaciones posteriores al guardar los cambios en la BD
+            ' This is reset after every successful operation except the sample send, which leaves
+            ' pending edits unsaved.
+            If objArguments.Operación <> OperacionesEnum.OtrosUsos1 Then Me.Modificado = False       'No ha habido modificaciones posteriores al guardar los cambios en la BD
             Me.ChangeProgresoControl(Visible:=False, ChangeCursor:=True)
             Me.DesbloquearControles(DesbloquearControlBox:=True)
 
