@@ -153,7 +153,7 @@ Public Class ClientesNombre
                 Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & " de " & FormatNumber(sender.MaxLength, 0)
             End If
 
-            Me.ChangeNotificación(Constantes.MensajeGrabandoInformación)
+            Me.ChangeNotificación(String.Empty)
 
             ' Index 1 uses the single-name field. Any other index needs the first name and
             ' paternal surname, and the maternal surname is optional.
