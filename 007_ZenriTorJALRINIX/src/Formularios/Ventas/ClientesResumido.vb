@@ -518,11 +518,13 @@ Public Class ClientesResumido
                     .NombreFiscal = Me.ctrNombreFiscal.Text.Trim()
                     .Teléfono1 = Me.ctrTeléfono1.Text.Trim()
                     .Teléfono2 = Me.ctrTeléfono2.Text.Trim()
-                    ' Tipo, Giro and RégimenFiscal are not typed by the user. They are the records
-                    ' loaded by CargandoInformación when the form opened.
-                    .Tipo = Me.objRegistroConfiguraciónTipos
-                    .Giro = Me.objRegistroConfiguraciónGiros
-                    .RégimenFiscal = Me.objRegistroCaracterísticaRégimenFiscal
+                    ' Tipo, Giro and RégimenFiscal are not typed by the user. A new customer takes
+                    ' the records loaded by CargandoInformación when the form opened.
+                    If Me.DatabaseAcción = DatabaseAcciónEnum.Nuevo Then
+                        .Tipo = Me.objRegistroConfiguraciónTipos
+                        .Giro = Me.objRegistroConfiguraciónGiros
+                        .RégimenFiscal = Me.objRegistroCaracterísticaRégimenFiscal
+                    End If
                 End With
                 '
                 Dim argumentos As New Clases.BackgroundWorker.Argumentos With {
@@ -766,7 +768,7 @@ Public Class ClientesResumido
                                 '
                                 Me.Cursor = Cursors.Default
                                 '
-                                Call Me.ctrNombreFiscal.Focus()
+                                Call Me.ctrCódigo.Focus()
                             End If
                         Case Is = DatabaseAcciónEnum.Cambios
                             If Me.ctrCódigo.Text.Length > Constantes.Cero Then
@@ -945,7 +947,7 @@ Public Class ClientesResumido
                      Me.ctrTeléfono1.IsValid() AndAlso
                      Me.ctrTeléfono2.IsValid()
         '**
-        If Me.objRegistroConfiguraciónParámetros.TeléfonoObligado Then
+        If Me.objRegistroConfiguraciónParámetros IsNot Nothing AndAlso Me.objRegistroConfiguraciónParámetros.TeléfonoObligado Then
             Me.CanSave = Me.CanSave AndAlso
                          Me.ctrTeléfono1.Text <> Constantes.TextoVacío
         End If
