@@ -47,13 +47,13 @@ Private Sub Documentos_Load(ByVal sender As System.Object, ByVal e As System.Eve
         _Columnas.Add(New Columna() With {.Texto = FacultadosReales, .Alineación = AlineaciónColumnaEnum.Central, .Formato = Precisión2decimales})
         grdGrid.InicializaColumnas(_Columnas)
         ' Counting the list above from zero, indexes 7, 9 and 10 fall on DescuentoMonetario,
-        ' Promotor and Gerente. Reordering or inserting columns moves these integer editors onto
-        ' other columns.
-        CType(grdGrid, AdvTree).Columns(7).EditorType = eCellEditorType.NumericInteger
+        ' Promotor and Gerente (discount, ISR and IVA withheld), amounts with cents. Reordering or
+        ' inserting columns moves these decimal editors onto other columns.
+        CType(grdGrid, AdvTree).Columns(7).EditorType = eCellEditorType.NumericDouble
         CType(grdGrid, AdvTree).Columns(7).Editable = True
-        CType(grdGrid, AdvTree).Columns(9).EditorType = eCellEditorType.NumericInteger
+        CType(grdGrid, AdvTree).Columns(9).EditorType = eCellEditorType.NumericDouble
         CType(grdGrid, AdvTree).Columns(9).Editable = True
-        CType(grdGrid, AdvTree).Columns(10).EditorType = eCellEditorType.NumericInteger
+        CType(grdGrid, AdvTree).Columns(10).EditorType = eCellEditorType.NumericDouble
         CType(grdGrid, AdvTree).Columns(10).Editable = True
         For Each _Columna As Columna In _Columnas
             If _Columna.ShowInGrid Then
