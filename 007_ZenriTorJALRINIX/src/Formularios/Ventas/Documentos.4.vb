@@ -172,7 +172,9 @@ Namespace Formularios.Ventas
                     Me.ctrTextBoxCategoria.Enabled = False
                     Me.ctrSpecialValueDescuentoDocumento.Enabled = False
                     Me.ctrAdvTreeDetalleDocumento.Enabled = False
+                    Me.ctrTextBoxFolio.Text = Base.GetMessage("CAPTIONEMPTY")
                     Me.ctrTextBoxClientCode.Text = Base.GetMessage("CAPTIONEMPTY")
+                    Me.ctrTextBoxClientCode.RegistroSeleccionado = Nothing
                     Me.ctrTextBoxBusiness.Text = Base.GetMessage("CAPTIONEMPTY")
                     Me.ctrSpecialDateTimeFecha.Value = Now
                     Me.ctrSpecialValueDescuentoPorcentual.Value = 1.0
