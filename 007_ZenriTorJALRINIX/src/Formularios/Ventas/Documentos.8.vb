@@ -278,6 +278,7 @@ Namespace Formularios.Ventas
 						objCancelarFormularios._MotivoDeCancelación = UUIDSustitución
 						blnTimbrado = objCancelarFormularios.ShowDialog(Me) = DialogResult.Yes
 						objCancelarFormularios.Close()
+						objCancelarFormularios.Dispose()
 
 						'Valido si no timbro y salimos
 						If blnTimbrado Then
