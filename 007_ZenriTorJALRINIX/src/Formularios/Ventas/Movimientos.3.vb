@@ -499,11 +499,11 @@ Partial Public Class Movimientos
 
                     If ctxCliente.Text <> ctxCliente.RegistroSeleccionado.Código Then
                         ctxCliente.Enabled = False
-                        ctxCliente.Text = ctxClave.RegistroSeleccionado.Código
+                        ctxCliente.Text = ctxCliente.RegistroSeleccionado.Código
                         ctxCliente.RegistroSeleccionado = objSeleccionado
                     End If
 
-                    FormularioAcción = CatalogForm.FormularioAcciónEnum.Seleccionando
+                    FormularioAcción = CatalogForm.FormularioAcciónEnum.Seleccionado
                     InicializarControles()
                     ctxClave.Focus()
                 Else                    'Algo salió mal y entonces mostraba un acreedor nulo... ¡Error!
