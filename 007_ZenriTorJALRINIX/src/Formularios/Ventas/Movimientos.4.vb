@@ -148,7 +148,7 @@ Partial Public Class Movimientos
 
     Me.Modificado = True
     If TypeOf e Is TextBoxX OrElse TypeOf e Is PasswordTextBoxX Then
-      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.MaxLength - e.TextLength) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(e.TextLength)
+      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(e.MaxLength, 0)
     End If
     Me.ChangeNotificación(TipoCambio)
 
