@@ -123,11 +123,11 @@ Namespace Formularios.Ventas
                                 frm.Dispose()
                                 frm = Nothing
 
-                                ' The tender split must add up exactly to the document total. If
+                                ' The tender split, rounded to cents, must match the document total. If
                                 ' the dialog was cancelled, every amount is zero, so any non-zero
                                 ' total aborts here. A zero total would still pass.
-                                Select Case (dblPagoEfectivo + dblPagoTarjeta + dblPagoDebito + dblPagoTransferencia)
-                                    Case Is <> Me.dbxTotal.Value
+                                Select Case CDbl(FormatNumber(dblPagoEfectivo + dblPagoTarjeta + dblPagoDebito + dblPagoTransferencia))
+                                    Case Is <> CDbl(FormatNumber(Me.dbxTotal.Value))
                                         'Simplemente mostramos una notificacion en la que indicamos que la operacion fue cancelada por el usuario.
                                         Me.ChangeNotificación(Notificaciones.OperaciónCancelada)
                                         'Refrescamos la información del formulario.
