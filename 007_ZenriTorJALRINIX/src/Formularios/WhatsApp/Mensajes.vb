@@ -157,14 +157,16 @@ Public Class Mensajes
                     CrearListViewItem(objRegistro)
                 Next
 
-                'Se coloca el enfoque dentro del listview
-                ctrListado.Items(0).Selected = True
-                'Se cargan los datos del objeto seleccionado
-                ctrListado_SelectedIndexChanged(ctrListado, EventArgs.Empty)
-                'Se hace visible el elemento seleccionado
-                ctrListado.SelectedItems(0).EnsureVisible()
-                'Se pone el enfoque dentro del listview
-                ctrListado.SelectedItems(0).Focused = True
+                If ctrListado.Items.Count > 0 Then
+                    'Se coloca el enfoque dentro del listview
+                    ctrListado.Items(0).Selected = True
+                    'Se cargan los datos del objeto seleccionado
+                    ctrListado_SelectedIndexChanged(ctrListado, EventArgs.Empty)
+                    'Se hace visible el elemento seleccionado
+                    ctrListado.SelectedItems(0).EnsureVisible()
+                    'Se pone el enfoque dentro del listview
+                    ctrListado.SelectedItems(0).Focused = True
+                End If
 
                 'Se desmarcará que no hay cambios en el catálogo
                 Modificado = False
