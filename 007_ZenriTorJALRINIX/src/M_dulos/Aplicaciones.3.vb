@@ -631,7 +631,8 @@ Namespace Módulos
                                     dlgR = .Mostrar(ParentForm)
                                 End If
                             Catch ex As System.Exception
-
+                                If appTieneAcceso.Modal = True AndAlso c IsNot Nothing Then c.Dispose()
+                                Mensajes.ShowErrorMessage(ex, ParentForm)
                             End Try
                         End With
                     End If
@@ -664,8 +665,8 @@ Namespace Módulos
                             'Caso especial por si se hace referencia a un Artículo desde OrdenarCódigo(ctrlListaDeArtículos}
                             If Aplicación = AplicacionesEnum.INVART.ToString AndAlso Parámetros = EstructuraGlobal.m70 AndAlso Referencias IsNot Nothing _
                                AndAlso Referencias.Objeto IsNot Nothing Then .Filtro = Referencias.Objeto
-                            ' If showing throws, dlgR keeps its default value, DialogResult.None
-                            ' (0). The GENEMP refresh then does not run and Objeto is unchanged.
+                            ' If showing throws, a modal form is disposed and the error is
+                            ' shown; Objeto is returned unchanged.
                             Try
                                 ' A modal form is disposed and released here. A non-modal one is
                                 ' shown through Mostrar and left alive, so its lifetime belongs to
@@ -678,7 +679,8 @@ Namespace Módulos
                                     dlgR = .Mostrar(ParentForm)
                                 End If
                             Catch ex As Exception
-
+                                If appTieneAcceso.Modal = True AndAlso c IsNot Nothing Then c.Dispose()
+                                Mensajes.ShowErrorMessage(ex, ParentForm)
                             End Try
                         End With
                         ' The main window's company and user are refreshed only after a Yes. For a
