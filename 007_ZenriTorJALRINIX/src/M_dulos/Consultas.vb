@@ -55,9 +55,10 @@ Public Module Consultas
         ' close, so it is disposed here.
         Ventana.ShowDialog(ParentForm)
         Ventana.Dispose()
+        IniciaConsulta = True
 
         If Not ParentForm Is Nothing Then
-            TryCast(ParentForm, Form).UseWaitCursor = False
+            TryCast(ParentForm, Form).Cursor = Cursors.Default
         End If
 
     End Function
@@ -93,13 +94,13 @@ Public Module Consultas
             ' Errors while reading the record are shown here and not rethrown. The function then
             ' returns False without opening the viewer.
             If Not ParentForm Is Nothing Then
-                TryCast(ParentForm, Form).UseWaitCursor = False
+                TryCast(ParentForm, Form).Cursor = Cursors.Default
             End If
             Mensajes.ShowErrorMessage(Ex, ParentForm, English.TítuloError, VariablesGlobales.EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, English.ClaveMensaje, True, Nothing, 0)
             Return IniciaConsulta
         Catch Ex As Exception
             If Not ParentForm Is Nothing Then
-                TryCast(ParentForm, Form).UseWaitCursor = False
+                TryCast(ParentForm, Form).Cursor = Cursors.Default
             End If
             Mensajes.ShowErrorMessage(Ex, ParentForm, English.TítuloError, VariablesGlobales.EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, English.ClaveMensaje, True, Nothing, 0)
             Return IniciaConsulta
@@ -114,7 +115,7 @@ Public Module Consultas
         End If
 
         If Not ParentForm Is Nothing Then
-            TryCast(ParentForm, Form).UseWaitCursor = False
+            TryCast(ParentForm, Form).Cursor = Cursors.Default
         End If
 
     End Function
@@ -150,7 +151,7 @@ Public Module Consultas
         End If
 
         If Not ParentForm Is Nothing Then
-            TryCast(ParentForm, Form).UseWaitCursor = False
+            TryCast(ParentForm, Form).Cursor = Cursors.Default
         End If
 
     End Function
@@ -222,11 +223,12 @@ Public Module Consultas
             ' The record returned is the designer's objRegistro after the dialog closes, which
             ' carries any changes the designer made.
             ModificaConsulta = Diseñador.objRegistro
+            Diseñador.Dispose()
 
         End If
 
         If Not ParentForm Is Nothing Then
-            TryCast(ParentForm, Form).UseWaitCursor = False
+            TryCast(ParentForm, Form).Cursor = Cursors.Default
         End If
 
     End Function
@@ -412,7 +414,7 @@ Public Module Consultas
                 Conexión.Dispose()
             End If
             If Not ParentForm Is Nothing Then
-                TryCast(ParentForm, Form).UseWaitCursor = False
+                TryCast(ParentForm, Form).Cursor = Cursors.Default
             End If
             Mensajes.ShowErrorMessage(Ex, ParentForm, English.TítuloError, VariablesGlobales.EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, English.ClaveMensaje, True, Nothing, 0)
             Return Nothing
@@ -424,7 +426,7 @@ Public Module Consultas
                 Conexión.Dispose()
             End If
             If Not ParentForm Is Nothing Then
-                TryCast(ParentForm, Form).UseWaitCursor = False
+                TryCast(ParentForm, Form).Cursor = Cursors.Default
             End If
             Mensajes.ShowErrorMessage(Ex, ParentForm, English.TítuloError, VariablesGlobales.EstructuraGlobal.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, English.ClaveMensaje, True, Nothing, 0)
             Return Nothing
