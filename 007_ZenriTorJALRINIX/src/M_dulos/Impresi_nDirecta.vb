@@ -163,7 +163,7 @@ Namespace Módulos
 
                     Dim CopiasTMP As String = Regex.Replace(Lín, ConstantesCampos.ImpresiónCopias, ConstantesCampos.Vacío, RegexOptions.IgnoreCase)
                     If CopiasTMP.Contains(ConstantesCampos.Slash) Then
-                        Dim c = CopiasTMP.Split(","c)
+                        Dim c = CopiasTMP.Split(CChar(ConstantesCampos.Slash))
                         ' With two counts, a document whose Folio is -1 uses the second count and
                         ' any other document uses the first.
                         If Documento.Folio = -1 Then
@@ -275,7 +275,7 @@ Namespace Módulos
                             ' 10 and 25 characters of text, the rows hold 10, 10 and 5 characters.
                             Do While SIGUIENTE_TEXTO.Length > 0
                                 Dim LÍNEA_TEXTO As String = ConstantesCampos.Vacío
-                                If SIGUIENTE_TEXTO.Length <= c.LongitudMáxima Then
+                                If c.LongitudMáxima <= 0 OrElse SIGUIENTE_TEXTO.Length <= c.LongitudMáxima Then
                                     LÍNEA_TEXTO = SIGUIENTE_TEXTO
                                     SIGUIENTE_TEXTO = ConstantesCampos.Vacío
                                 Else
@@ -400,7 +400,7 @@ Namespace Módulos
                                         Dim tmp As String = detalle.Comentario
                                         Do While tmp.Length > 0
                                             Dim TextoLínea As String = ConstantesCampos.Vacío
-                                            If tmp.Length <= cp.LongitudMáxima Then
+                                            If cp.LongitudMáxima <= 0 OrElse tmp.Length <= cp.LongitudMáxima Then
                                                 TextoLínea = tmp
                                                 tmp = ConstantesCampos.Vacío
                                             Else
@@ -1127,11 +1127,12 @@ Namespace Módulos
                 ImprimeFooter(Imp)
             End If
 
+            Dim ImpImagen As Core.Funciones.ImpresiónDirecta = Nothing
             Try
                 ' A field-by-field copy is taken before Imp prints, so the saved image is built
                 ' from rows that the printing call does not touch. The copy is made even when
                 ' GuardarPago is false.
-                Dim ImpImagen As New Core.Funciones.ImpresiónDirecta
+                ImpImagen = New Core.Funciones.ImpresiónDirecta
                 ImpImagen.Logotipo = Imp.Logotipo
                 ImpImagen.CaracteresPorRenglón = Imp.CaracteresPorRenglón
                 ImpImagen.MargenSuperior = Imp.MargenSuperior
@@ -1158,12 +1159,16 @@ Namespace Módulos
                     ' file. A missing folder is reported as a print error even though the paper
                     ' already printed.
                     Dim ImageFile As String = IO.Path.Combine(Constantes.PathImagenesPagos, Documento.Tipo.Abreviatura & ConstantesCampos.Guión & Documento.Folio & ConstantesGeneralesDelSistema.Punto & ConstantesExtensionesArchivo.jpg)
-                    ImpImagen.ImprimirToImage().Save(ImageFile, Imaging.ImageFormat.Jpeg)
+                    Using Imagen = ImpImagen.ImprimirToImage()
+                        Imagen.Save(ImageFile, Imaging.ImageFormat.Jpeg)
+                    End Using
                     ImpImagen.Dispose() : ImpImagen = Nothing
                 End If
 
             Catch ex As Exception
                 ShowErrorMessage(ex, ParentForm, Errores.TituloImprimir, True, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, Errores.DetalleError, True, Nothing, 0)
+            Finally
+                If ImpImagen IsNot Nothing Then ImpImagen.Dispose()
             End Try
 
             Imp.Dispose() : Imp = Nothing
