@@ -11,14 +11,14 @@ Public Module Inicio
         ' exists. When it is missing, a script is built from settings text. When it is present, an
         ' embedded helper executable is written out and started with arguments.
         If My.Resources.ResourceManager.GetObject(My.Settings.WindowSetup) Is Nothing Then
-            ' This is only a file name with no folder, so the script is created in the current
-            ' working directory, which need not be the executable's folder.
-            Dim rutaActualización As String = System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) + My.Settings.VBScriptNombre
+            ' The script file is placed in the executable's folder, whatever the current
+            ' working directory is.
+            Dim rutaActualización As String = IO.Path.Combine(Application.StartupPath, System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) + My.Settings.VBScriptNombre)
             'Verificar si  hay actualizaciones
-            If IO.Directory.Exists(Constantes.PathActualizaciones) Then
+            If IO.Directory.Exists(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)) Then
                 ' Updates count as pending only when the updates folder holds at least one file or
                 ' subfolder. An empty folder lets the application start normally.
-                If IO.Directory.GetFiles(Constantes.PathActualizaciones).Count > 0 OrElse IO.Directory.GetDirectories(Constantes.PathActualizaciones).Count > 0 Then
+                If IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)).Count > 0 OrElse IO.Directory.GetDirectories(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)).Count > 0 Then
                     Try
                         ' If PathActualizaciones is already rooted, Combine returns it unchanged.
                         ' Otherwise it is resolved against the startup folder.
@@ -47,7 +47,7 @@ Public Module Inicio
                         sb.AppendLine(My.Settings.VBScript_Línea14)
                         sb.AppendLine(My.Settings.VBScript_Línea07)
                         sb.AppendLine(My.Settings.VBScript_Línea15)
-                        Dim ManifestUri As String = IO.Path.Combine(Constantes.PathActualizaciones, My.Settings.ManifestUri)
+                        Dim ManifestUri As String = IO.Path.Combine(scriptenc, My.Settings.ManifestUri)
                         ' The manifest lines are added only when the manifest file exists. Its
                         ' path is embedded twice, each time between a different prefix and the
                         ' shared Línea18 suffix.
@@ -87,10 +87,10 @@ Public Module Inicio
             ' Si llegamos hasta aquí es porque algo falló
             If IO.File.Exists(rutaActualización) Then IO.File.Delete(rutaActualización)
         Else
-            Dim rutaActualización As String = System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) + My.Settings.VB6DLLNombre
+            Dim rutaActualización As String = IO.Path.Combine(Application.StartupPath, System.IO.Path.GetFileNameWithoutExtension(Application.ExecutablePath) + My.Settings.VB6DLLNombre)
             'Verificar si  hay actualizaciones
-            If IO.Directory.Exists(Constantes.PathActualizaciones) Then
-                If IO.Directory.GetFiles(Constantes.PathActualizaciones).Count > 0 OrElse IO.Directory.GetDirectories(Constantes.PathActualizaciones).Count > 0 Then
+            If IO.Directory.Exists(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)) Then
+                If IO.Directory.GetFiles(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)).Count > 0 OrElse IO.Directory.GetDirectories(IO.Path.Combine(Application.StartupPath, Constantes.PathActualizaciones)).Count > 0 Then
                     Try
                         ' WriteAllBytes overwrites any earlier helper with the same name.
                         IO.File.WriteAllBytes(rutaActualización, My.Resources.ActualizacionesExe)
