@@ -22,17 +22,19 @@ Public Module JSON
         Solicitud.ContentLength = bytesParámetros.Length
 
 
-        Dim rsm As IO.Stream = Solicitud.GetRequestStream()
-        rsm.Write(bytesParámetros, 0, bytesParámetros.Length)
-        rsm.Close()
+        Using rsm As IO.Stream = Solicitud.GetRequestStream()
+            rsm.Write(bytesParámetros, 0, bytesParámetros.Length)
+        End Using
 
         Dim sR As String
         Respuesta = Solicitud.GetResponse()
-        Dim s As IO.Stream = Respuesta.GetResponseStream()
-        Dim lector As New IO.StreamReader(s)
-        sR = lector.ReadToEnd()
-        lector.Close()
-        s.Close()
+        Using Respuesta
+            Using s As IO.Stream = Respuesta.GetResponseStream()
+                Using lector As New IO.StreamReader(s)
+                    sR = lector.ReadToEnd()
+                End Using
+            End Using
+        End Using
         If Not sR = My.Settings.NoExistenRegistros Then
             Return ToJSon(sR)
         Else
