@@ -27,7 +27,10 @@ Namespace Módulos
       If ParentForm IsNot Nothing Then DirectCast(ParentForm, Form).Cursor = Cursors.WaitCursor
 
       If AutoGenerarPDF Then
-        CreateReportData(StiReporte, Reporte, ParentForm, SentenciaSql, TipoCargaDatosReportesEnum.Ejecución, ObjetoVariables, , , , , Filtros.IncluirNúmerosDeSerie)
+        If Not CreateReportData(StiReporte, Reporte, ParentForm, SentenciaSql, TipoCargaDatosReportesEnum.Ejecución, ObjetoVariables, , , , , Filtros.IncluirNúmerosDeSerie) Then
+          If ParentForm IsNot Nothing Then DirectCast(ParentForm, Form).Cursor = Cursors.Default
+          Return Resultado
+        End If
 
         Dim PdfExportSettings As New Stimulsoft.Report.Export.StiPdfExportSettings
         PdfExportSettings.ImageResolution = 500
@@ -37,6 +40,7 @@ Namespace Módulos
         StiReporte.Render(False)
         StiReporte.ExportDocument(StiExportFormat.Pdf, ArchivoPDF, PdfExportSettings)
 
+        If ParentForm IsNot Nothing Then DirectCast(ParentForm, Form).Cursor = Cursors.Default
         Return True
       End If
 
@@ -80,6 +84,7 @@ Namespace Módulos
       Visualizador.HelpId = 80150
       Visualizador.ShowDialog(ParentForm)
       Visualizador.Dispose()
+      Resultado = True
 
       If ParentForm IsNot Nothing Then DirectCast(ParentForm, Form).Cursor = Cursors.Default
       Return Resultado
@@ -166,6 +171,7 @@ Namespace Módulos
 
         Diseñador.ShowDialog(ParentForm)
         ModificaReporte = Diseñador.objRegistro
+        Diseñador.Dispose()
 
         StiReporte = Nothing
       End If
