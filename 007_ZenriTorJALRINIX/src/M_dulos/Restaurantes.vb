@@ -26,6 +26,7 @@ Namespace Módulos
         End With
         If Registro IsNot Nothing AndAlso Registro.Sucursal = VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código Then Return Registro
       Catch ex As Exception
+        Throw
       End Try
       Return ts
     End Function
