@@ -156,6 +156,7 @@ Namespace Módulos
             _RichText.Text = Core.Forms.Funciones.HtmlTemplate.ReplaceFórmulas(_RichText.Text)
 
             Replace = _RichText.Text
+            _RichText.Dispose()
             _RichText = Nothing
         End Function
 
@@ -421,8 +422,8 @@ Namespace Módulos
                     ReplaceText(_RichText, Constantes.DocumentoCajeroPagoConDebito, FormatNumber(_Documento.PagoDébito))
                     ReplaceText(_RichText, Constantes.DocumentoCajeroPagoConTransferencia, FormatNumber(_Documento.PagoTransferencia))
                     ReplaceText(_RichText, Constantes.DocumentoCajeroCambio, FormatNumber(_Documento.PagoCambio))
-                    ReplaceText(_RichText, Constantes.DocumentoCambio, IIf(_Documento.PagoEfectivo + _Documento.PagoTarjeta + _Documento.PagoDébito + _Documento.PagoTransferencia >= _Documento.Remisión.Total, FormatNumber(0),
-                                                                                                                                                             FormatNumber(_Documento.Remisión.Total - _Documento.PagoEfectivo - _Documento.PagoTarjeta - _Documento.PagoDébito - _Documento.PagoTransferencia)))
+                    ReplaceText(_RichText, Constantes.DocumentoCambio, IIf(_Documento.PagoEfectivo + _Documento.PagoTarjeta + _Documento.PagoDébito + _Documento.PagoTransferencia >= _Documento.Remisión.Total, FormatNumber(_Documento.PagoEfectivo + _Documento.PagoTarjeta + _Documento.PagoDébito + _Documento.PagoTransferencia - _Documento.Remisión.Total),
+                                                                                                                                                             FormatNumber(0)))
                     'Mónedero
                     If _RichText.Text.Contains(Constantes.DocumentoMoneroCliente) Then
                         Dim _Saldo As Double = 0.0
@@ -598,7 +599,7 @@ Namespace Módulos
                     ReplaceText(_RichText, Constantes.DocumentoTotalTodasIVARetenido, FormatNumber(_TotalIVARetenido))
                     ReplaceText(_RichText, Constantes.DocumentoTotalTodasTotal, FormatNumber(_TotalTotal))
                 ElseIf TypeOf ObjetoRemplazo Is PuntoDeVenta.Efectivo.Colección Then
-                    Dim _CantidadTotalIngresos As Integer = 0
+                    Dim _CantidadTotalIngresos As Decimal = 0
                     Dim _TotalRetiros As Decimal = 0
 
                     For Each _Detalle In DirectCast(ObjetoRemplazo, PuntoDeVenta.Efectivo.Colección)
