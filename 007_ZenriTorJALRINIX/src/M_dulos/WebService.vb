@@ -519,7 +519,7 @@ Namespace Módulos
             End If
 
             Dim RegistroConfiguraciónParámetros As New Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro
-            RegistroConfiguraciónParámetros.FillRecord()
+            If RegistroConfiguraciónParámetros.FillRecord() = 0 Then RegistroConfiguraciónParámetros = Nothing
             If RegistroConfiguraciónParámetros Is Nothing Then
                 Respuesta.Estatus = False
                 Respuesta.ErrorMessage = My.Resources.Må785
@@ -583,7 +583,7 @@ Namespace Módulos
 
                 '<<REGISTRO>>
                 With .Remisión
-                    If ParámetrosValues.ContainsKey(ParámetrosGlobales.Registro) Then
+                    If ParámetrosValues IsNot Nothing AndAlso ParámetrosValues.ContainsKey(ParámetrosGlobales.Registro) Then
                         .Sucursal.Código = ParámetrosValues.Item(ParámetrosGlobales.Registro)(ParámetrosGlobales.Sucursal)(CampoCódigo)
                         .Cliente.Código = ParámetrosValues.Item(ParámetrosGlobales.Registro)(ParámetrosGlobales.Cliente)(CampoCódigo)
                         .Fecha = Now
@@ -598,7 +598,7 @@ Namespace Módulos
 
                     '<<RENGLONES>>
                     With .Renglones
-                        If ParámetrosValues.ContainsKey(ParámetrosGlobales.Renglones) Then
+                        If ParámetrosValues IsNot Nothing AndAlso ParámetrosValues.ContainsKey(ParámetrosGlobales.Renglones) Then
                             For Each itCartItem As Object In ParámetrosValues.Item(ParámetrosGlobales.Renglones)
                                 Dim IMP As Double = 0.0
                                 '<<BUSCAR INFORMACION DEL ARTICULO>>
