@@ -667,6 +667,7 @@ Public Module Búsquedas
 
         End If
 
+        FBúsquedas.Dispose()
         FBúsquedas = Nothing
 
         Return Retorno
