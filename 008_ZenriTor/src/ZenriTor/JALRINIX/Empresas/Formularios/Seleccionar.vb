@@ -96,7 +96,7 @@ Partial Public Class Seleccionar
                 ' The tag layout is Id, one separator character, then the connection string. Edit,
                 ' delete and version read the Id up to the first "=" and skip its digits plus one
                 ' character, so this layout must stay the same everywhere the tag is written.
-                Node.Tag = CStr(Id) + UiResources.STR_TAG__3() + oAcceso.Split("|"c)(1)
+                Node.Tag = CStr(Id) + UiResources.STR_TAG__3() + oAcceso.Split(New Char() {"|"c}, 2)(1)
                 oNode = Node
 
                 ' The empty second cell is where the version text goes later, so every node must
