@@ -144,10 +144,9 @@ Public Class Principal
                 If Linea.StartsWith("'") Then Continue For
 
                 'Si no está en blanco o comentada, entonces la linea tiene que tener un formato "Tarea"-"Contenido"
-                Dim _Linea As String() = Linea.Split("-")
-                ' Every "-" splits the line, so a dash in the content gives more than two parts
-                ' and the line is skipped without notice. For example, "DelFile-C:\Mi-archivo.txt"
-                ' yields three parts.
+                Dim _Linea As String() = Linea.Split(New Char() {"-"c}, 2)
+                ' Only the first "-" splits the line, so the content may contain dashes. For
+                ' example, "DelFile-C:\Mi-archivo.txt" yields two parts.
                 If _Linea.Length <> 2 Then Continue For
 
                 Dim _Tarea As String = _Linea(0)
@@ -389,6 +388,7 @@ Public Class Principal
                             cancelar = True
                             'Notificamos que no hubo un deleteo completo
                             todobien = False
+                            Return todobien
                         End If
                     End Try
                 Loop While Not cancelar AndAlso todobien
@@ -419,6 +419,7 @@ Public Class Principal
                             cancelar = True
                             'Notificamos que no hubo un deleteo completo
                             todobien = False
+                            Return todobien
                         End If
                     End Try
                 Loop While Not cancelar AndAlso todobien
