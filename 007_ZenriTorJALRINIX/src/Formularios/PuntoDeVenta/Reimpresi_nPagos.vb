@@ -280,10 +280,9 @@ Public Class ReimpresiónPagos
                     Dim oDocumentosColección As New Database.Módulos.Ventas.Documentos.Colección()
                     With oDocumentosColección
                         Dim oParámetros As New Core.Database.Parámetros
-                        ' Both bounds are inclusive and compared with the time of day held by the
-                        ' pickers. Shown sets both to Now, so without editing, a start and an end
-                        ' of 09:00 on the same day match only that second.
-                        oParámetros.Where = "documentos.cia = " & CStr(EstructuraGlobal.SucursalDeTrabajo.Código) & " AND documentos.tipo = " & CStr(5) & " AND documentos.fecha >= '" & Format(ctrFechaInicial.Value, "yyyy-MM-dd HH:mm:ss") & "' AND documentos.fecha <= '" & Format(ctrFechaFinal.Value, "yyyy-MM-dd HH:mm:ss") & "' AND documentos.status <> 3"
+                        ' Both bounds are inclusive and cover whole days, from the start of the
+                        ' start day to the last second of the end day, whatever time the pickers hold.
+                        oParámetros.Where = "documentos.cia = " & CStr(EstructuraGlobal.SucursalDeTrabajo.Código) & " AND documentos.tipo = " & CStr(5) & " AND documentos.fecha >= '" & Format(ctrFechaInicial.Value, "yyyy-MM-dd") & " 00:00:00' AND documentos.fecha <= '" & Format(ctrFechaFinal.Value, "yyyy-MM-dd") & " 23:59:59' AND documentos.status <> 3"
                         oParámetros.OrderBy = "documentos.id"
                         .FillRecords(oParámetros)
                         For Each oRegistro As Database.Módulos.Ventas.Documentos.Registro In oDocumentosColección
