@@ -520,8 +520,8 @@ Public Class Seleccionar
             'Dependiendo de la excepción
             If TypeOf objArgumentos.Excepción Is MySql.Data.MySqlClient.MySqlException Then
 
-                'Visualiza el mensaje de operación realizada con éxito
-                ChangeNotificación(Constantes.MensajeOperaciónRealizadaConÉxito)
+                'Visualiza el mensaje de error
+                ChangeNotificación(Constantes.MensajeErrorInesperado)
 
                 'Oculta el progreso ya que se espera la respuesta del servidor
                 ChangeProgresoControl(False)
@@ -536,8 +536,8 @@ Public Class Seleccionar
                 Mensajes.ShowErrorMessage(CType(objArgumentos.Excepción, MySql.Data.MySqlClient.MySqlException), Me, Constantes.MensajeErrorInesperado)
             Else
 
-                'Visualiza el mensaje de operación realizada con éxito
-                ChangeNotificación(Constantes.MensajeOperaciónRealizadaConÉxito)
+                'Visualiza el mensaje de error
+                ChangeNotificación(Constantes.MensajeErrorInesperado)
                 'Oculta el progreso ya que se espera la respuesta del servidor
                 ChangeProgresoControl(False)
                 'Desbloquea los controles
