@@ -284,11 +284,11 @@ Public Class Aduanas
         ' icon.
         Select Case DatabaseAcción
             Case ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Add
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_add, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True)
+                ctrCódigo.ButtonCustom.Image = If(colorCerradoCandadoOriginal Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_add, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_add, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True))
             Case ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Update
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True)
+                ctrCódigo.ButtonCustom.Image = If(colorCerradoCandadoOriginal Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True))
             Case ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Delete
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True)
+                ctrCódigo.ButtonCustom.Image = If(colorCerradoCandadoOriginal Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.property_edit, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(colorCerradoCandadoOriginal, Color), True))
         End Select
 
     End Sub
@@ -707,7 +707,7 @@ Public Class Aduanas
         End If
 
         ' Se va si es guardar información
-        If args.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación Then
+        If args.OperaciónCorrecta AndAlso args.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación Then
             ' Clearing the action makes AlClosing skip its confirm-and-reset branch, so Close
             ' really closes the form instead of returning to the code step.
             DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Nada
