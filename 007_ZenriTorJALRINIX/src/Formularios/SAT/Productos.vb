@@ -328,13 +328,13 @@ Partial Public Class Productos
             Case CatalogForm.DatabaseAcciónEnum.Consulta
             Case CatalogForm.DatabaseAcciónEnum.NuevoRegistro
                 ' Establecer las propiedades de iconos de acceso por defecto
-                Me.ctrCódigo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Magnifier_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True)
+                Me.ctrCódigo.ButtonCustom.Image = If(Me.iconoOriginalBotonCustomTextBoxXClave Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Magnifier_16x16, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Magnifier_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True))
             Case CatalogForm.DatabaseAcciónEnum.Edición
                 ' Establecer las propiedades de iconos de acceso para la edición de un registro
-                Me.ctrCódigo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True)
+                Me.ctrCódigo.ButtonCustom.Image = If(Me.iconoOriginalBotonCustomTextBoxXClave Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True))
             Case CatalogForm.DatabaseAcciónEnum.Baja
                 ' Establecer las propiedades de iconos de acceso para la baja de un registro
-                Me.ctrCódigo.ButtonCustom.Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True)
+                Me.ctrCódigo.ButtonCustom.Image = If(Me.iconoOriginalBotonCustomTextBoxXClave Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.Iconos.Iconos.Buscador_Search2_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(Me.iconoOriginalBotonCustomTextBoxXClave, System.Drawing.Color), True))
         End Select
     End Sub
 
@@ -824,9 +824,10 @@ Partial Public Class Productos
         ' poner este catalogo en modo lectura, de lo contrario, cerrarlo.
         Select Case Argumentos.Operación
             Case BackgroundWorker.OperacionesEnum.GrabandoInformación
-                ' This runs whether or not the save succeeded. Setting Consulta before Close makes
+                ' This runs only when the save succeeded. Setting Consulta before Close makes
                 ' ___FormClosing skip both the unsaved-changes prompt and the return-to-search
-                ' step, so the window closes after every save attempt.
+                ' step, so the window closes after every successful save.
+                If Not Argumentos.OperaciónCorrecta Then Exit Select
                 Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Consulta
                 Me.Close()
         End Select
