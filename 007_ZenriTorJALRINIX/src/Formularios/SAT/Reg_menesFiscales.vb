@@ -332,7 +332,7 @@ Public Class RegímenesFiscales
                 Dim lColorNuevo As Color = Color.FromArgb(255, 255, 255, 255)
                 Dim objColorOriginal As Object = _lColorOriginal
 
-                Me.ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True)
+                Me.ctrCódigo.ButtonCustom.Image = If(objColorOriginal Is Nothing, objImage, Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True))
 
             Case DatabaseAcciónEnum.Modificar
 
@@ -341,7 +341,7 @@ Public Class RegímenesFiscales
                 Dim lColorNuevo As Color = Color.FromArgb(255, 255, 255, 255)
                 Dim objColorOriginal As Object = _lColorOriginal
 
-                Me.ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True)
+                Me.ctrCódigo.ButtonCustom.Image = If(objColorOriginal Is Nothing, objImage, Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True))
 
             Case DatabaseAcciónEnum.Eliminar
 
@@ -350,7 +350,7 @@ Public Class RegímenesFiscales
                 Dim lColorNuevo As Color = Color.FromArgb(255, 255, 255, 255)
                 Dim objColorOriginal As Object = _lColorOriginal
 
-                Me.ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True)
+                Me.ctrCódigo.ButtonCustom.Image = If(objColorOriginal Is Nothing, objImage, Imágenes.ChangeColor(objImage, lColorOriginal, lColorNuevo, objColorOriginal, True))
 
         End Select
 
@@ -537,9 +537,9 @@ Public Class RegímenesFiscales
 
         If (Not Me.ctrCódigo.ButtonCustom.Enabled) Then Exit Sub
 
-        ' Skips only when adding with an empty code. A code consisting only of spaces still passes
-        ' this test.
-        If Not (Me.DatabaseAcción = DatabaseAcciónEnum.Agregar) OrElse (Not (Me.ctrCódigo.Text.Length = 0)) Then
+        ' Skips only when adding with an empty code. A code consisting only of spaces counts as
+        ' empty here.
+        If Not (Me.DatabaseAcción = DatabaseAcciónEnum.Agregar) OrElse (Not (Me.ctrCódigo.Text.Trim.Length = 0)) Then
 
             If (Not (Me.DatabaseAcción = DatabaseAcciónEnum.Agregar) AndAlso (Me.ctrCódigo.Text.Trim.Length = 0)) Then
 
@@ -722,7 +722,7 @@ Public Class RegímenesFiscales
 
                         ' The typed code is escaped before being placed inside the quoted WHERE
                         ' text.
-                        Dim strCódigo As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text)
+                        Dim strCódigo As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(Me.ctrCódigo.Text.Trim)
 
                         ' Adding needs an exact match on srfi_cod to detect a duplicate code.
                         ' Modify and delete search by substring on code or name, ordered by code.
