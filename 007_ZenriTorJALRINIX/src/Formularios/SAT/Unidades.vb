@@ -284,13 +284,16 @@ Public Class Unidades
     Private Sub CargarEstadoBúsqueda() Handles MyBase.DatabaseActionChanged
         Select Case DatabaseAcción
             Case DatabaseAcciónEnum.Agregar
-                ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.SearchIcon, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
+                ctrCódigo.ButtonCustom.Image = Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.SearchIcon, 12, 12)
+                If objColorImagen IsNot Nothing Then ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(ctrCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
 
             Case DatabaseAcciónEnum.Editar
-                ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.delete_search_icon, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
+                ctrCódigo.ButtonCustom.Image = Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.delete_search_icon, 12, 12)
+                If objColorImagen IsNot Nothing Then ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(ctrCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
 
             Case DatabaseAcciónEnum.Eliminar
-                ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.delete_search_icon, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
+                ctrCódigo.ButtonCustom.Image = Imágenes.Resize(Global.ZenriTor.JALRINIX.My.Resources.delete_search_icon, 12, 12)
+                If objColorImagen IsNot Nothing Then ctrCódigo.ButtonCustom.Image = Imágenes.ChangeColor(ctrCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(objColorImagen, Color), True)
 
         End Select
     End Sub
