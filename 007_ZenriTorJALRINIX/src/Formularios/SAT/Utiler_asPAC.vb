@@ -159,7 +159,7 @@ Public Class UtileríasPAC
 
 		Select Case True
 			Case sender Is Me.ctrAceptar
-				Me.ctrResultados.Text = Constantes.ClaveOptionGroupAcción
+				Me.ctrResultados.Text = String.Empty
 
 				' Bloquear controles.
 				Me.BloquearControles(True)
@@ -247,8 +247,7 @@ Public Class UtileríasPAC
 								' TimbresAsignados of -1 is shown as "N/A".
 								Me.ctrResultados.Text = Constantes.MensajeOperaciónCorrecta & "El PAC reporta que el cliente se encuentra """ & IIf(respuesta.Estatus = "Pagado", "Pagado", "Cancelado") & """." & (vbNewLine & vbNewLine & "Se le ha asignado el siguiente número de Timbres: ") & IIf(respuesta.TimbresAsignados = -1, "N/A", respuesta.TimbresAsignados)
 							Else
-								' This appends to the text already set when Aceptar was pressed,
-								' rather than replacing it.
+								' Aceptar emptied the box, so only the error is shown.
 								Me.ctrResultados.Text &= Constantes.MensajeErrorAlRealizarLaOperación & respuesta.MensajeError
 							End If
 						Case 1
