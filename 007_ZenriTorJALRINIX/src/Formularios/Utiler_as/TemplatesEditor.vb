@@ -241,7 +241,7 @@ Public Class TemplatesEditor
     ''' Inicializamos la bandera de encontramos cambios sin salvar no deseados
     ''' </summary>
     Private Sub ctrControl_Changed(sender As Object) Handles ctrHtmlTemplateEditor.Changed
-        If sender.ReadOnly Then
+        If Not sender.ReadOnly Then
             Modificado = True
 
             If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX _
