@@ -143,7 +143,7 @@ Public Class Aplicaciones
                             If tmpABonos >= .ctrSaldo.Value Then
                                 .ctrImporte.Value = .ctrSaldo.Value
                             Else
-                                .ctrImporte.Value = tmpABonos
+                                .ctrImporte.Value = Math.Max(tmpABonos, 0.0)
                             End If
                         Else
                             .ctrImporte.Value = .ctrSaldo.Value
