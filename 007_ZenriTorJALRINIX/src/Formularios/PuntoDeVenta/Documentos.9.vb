@@ -237,8 +237,8 @@ Partial Public Class Documentos
                 If AccionesEspeciales.Contains(Constantes.AccionesEspecialesPuntoDeVenta_PermitirEditarCantidadProdExistencia) OrElse
                     MostrarAdvertenciaInversa Then
                     ' Opens cell 7 of the selected row for editing, under the existence-edit
-                    ' permission.
-                    Lista.SelectedNode.BeginEdit(7)
+                    ' permission, when a row is selected.
+                    If Lista.SelectedNode IsNot Nothing Then Lista.SelectedNode.BeginEdit(7)
                 End If
 
             Case sender Is ButtonVerPrecios
@@ -341,7 +341,7 @@ Partial Public Class Documentos
                 Dim objColección As New Temporales.Colección
                 Try
                     objColección.FillRecords(New Parámetros With {.Where = Campos(Of Temporales.Registro.CamposEnum)() & " = '" & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & "' AND " &
-                                           Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Caja) & " = " & Caja & Constantes.SqlCondicionesListadoTemporales})
+                                           Campos(Of Temporales.Registro.CamposEnum)(Temporales.Registro.CamposEnum.Caja) & " = '" & Caja & "'" & Constantes.SqlCondicionesListadoTemporales})
                 Catch ex As Exception
                     Cursor = Cursors.Default
                     Mensajes.Show(ex.Message, Me, modDocumentoYaExiste, True, windows.forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxDefaultButton.Button1, False, modDocumentoYaExisteCódigo, True, Nothing, 0)
