@@ -126,6 +126,35 @@ Public Class PuntoDeVentaFormulariosTests
         End Try
     End Sub
 
+    ' Con un nombre escrito, F6 abre la lista de tickets en espera de la caja; cancelarla no guarda el nombre escrito.
+    <Fact>
+    Public Sub CancelarLaListaDeTicketsNoGuardaElNombreEscrito()
+        Ejecutar("DELETE FROM pvtatem WHERE pvtem_caj=@p0", Caja)
+        Ejecutar("INSERT INTO pvtatem (pvtem_suc, pvtem_caj, pvtem_nom, pvtem_inf) VALUES ('01', @p0, 'MESA 1', '')", Caja)
+        Dim Pantalla As New ZenriTor.JALRINIX.Formularios.PuntoDeVenta.NombreTicket With {.Caja = Caja}
+        Try
+            Pantalla.Show()
+            Dim Nombre = Control(Pantalla, "ctrNombre")
+            Esperar(Function() Nombre.ButtonCustom.Visible)
+            Nombre.Modified = True
+            Nombre.SelectAll()
+            Nombre.SelectedText = "MESA 9"
+            Using Reloj As New Timer With {.Interval = 100}
+                AddHandler Reloj.Tick, Sub()
+                                           Dim Lista = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.SeleccionarTicket).FirstOrDefault(Function(V) V.Visible)
+                                           If Lista IsNot Nothing Then Reloj.Stop() : Control(Lista, "ctrCancelar").PerformClick()
+                                       End Sub
+                Reloj.Start()
+                Menú.Tecla(Pantalla, Nombre, Keys.F6)
+            End Using
+            Assert.NotEqual(DialogResult.Yes, Pantalla.DialogResult)
+            Assert.Null(Pantalla.Referencia)
+        Finally
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM pvtatem WHERE pvtem_caj=@p0", Caja)
+        End Try
+    End Sub
+
     <Fact(Skip:="Texto oculto: ReimpresiónCorte arma el filtro de los tickets y del efectivo del corte con My.Resources.ag.ept/wch_/tpa/elf/ihma/cck/gjv y vzm/qhgf/piha/oaim/nthl (a.ag), que no se decodifican: las consultas no son SQL y el corte no se puede reimprimir.")>
     Public Sub LaReimpresiónDelCorteLeeLosTicketsYElEfectivoDelDía()
         Dim Parámetros As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Configuración.Parámetros.Registro With {.ConfiguraciónCorte = "{[FECHA]}"}
