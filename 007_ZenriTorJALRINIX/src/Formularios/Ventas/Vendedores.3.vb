@@ -323,7 +323,7 @@ Partial Public Class Vendedores
                                 ChangeNotificación(MensajeEstadoListo)
                                 Me.Cursor = Cursors.Default
 
-                                ctrNombre.Focus()
+                                ctrCódigo.Focus()
                             End If
                         Case DatabaseAcciónEnum.Irse
                             If ctrCódigo.Text.Length > 0 Then
