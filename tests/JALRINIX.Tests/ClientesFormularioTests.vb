@@ -118,4 +118,30 @@ Public Class ClientesFormularioTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EditarUnClienteConservaSuTipoGiroYRégimenFiscal()
+        ' La semilla no marca tipo, giro ni régimen por omisión: un cliente nuevo queda sin ellos; uno dado de alta ya los tiene.
+        Ejecutar("INSERT INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T24C', 'CLIENTE T24 TRES', 'XAXX010101000', '01', '01', '616')")
+        Dim Pantalla = CType(GetType(ZenriTor.JALRINIX.Formularios.Ventas.ClientesResumido).Assembly.CreateInstance(
+            "ZenriTor.JALRINIX." & VariablesGlobales.Aplicaciones("VENCLISMALL").Formulario), ZenriTor.Core.Forms.Templates.CatalogForm)
+        Pantalla.ClaveAutorizada = "VENCLI"
+        Try
+            Pantalla.Show()
+            Dim Código = Control(Pantalla, "ctrCódigo"), Nombre = Control(Pantalla, "ctrNombreFiscal"), Guardar = Control(Pantalla, "ctrGuardar")
+            Esperar(Function() Código.Enabled)
+            Miembro(Pantalla, GetType(ZenriTor.Core.Forms.Templates.CatalogForm), "ctrToolItemEdit").Checked = True
+            Código.Text = "T24C"
+            Código.PerformButtonCustomClick()
+            Esperar(Function() Nombre.Enabled)
+            Escribir(Nombre, "CLIENTE T24 TRES EDITADO")
+            Guardar.PerformClick()
+            Esperar(Function() "CLIENTE T24 TRES EDITADO".Equals(Ejecutar("SELECT vcli_nom_fis FROM vencli WHERE vcli_cod='T24C'")))
+            Assert.Equal("CLIENTE T24 TRES EDITADO", Ejecutar("SELECT vcli_nom_fis FROM vencli WHERE vcli_cod='T24C'"))
+            Assert.Equal("01|01|616", Ejecutar("SELECT CONCAT_WS('|', vcli_tip, vcli_gir, vcli_reg_fis) FROM vencli WHERE vcli_cod='T24C'"))
+        Finally
+            Pantalla.Dispose()
+            Ejecutar("DELETE FROM vencli WHERE vcli_cod LIKE 'T24%'")
+        End Try
+    End Sub
+
 End Class
