@@ -34,4 +34,19 @@ Public Class ActualizaciónTests
         Assert.Equal("b", File.ReadAllText(Path.Combine(destino, "sub", "b.txt")))
     End Sub
 
+    <Fact>
+    Public Sub UnaTareaDeIniciarConGuiónEnLaRutaSeRealiza()
+        Dim raíz = Path.Combine(Path.GetTempPath(), "upd" & Guid.NewGuid().ToString("N"))
+        Dim origen = Path.Combine(raíz, "origen"), destino = Path.Combine(raíz, "destino")
+        Directory.CreateDirectory(origen)
+        Directory.CreateDirectory(destino)
+        Dim viejo = Path.Combine(raíz, "archivo-viejo.txt")
+        File.WriteAllText(viejo, "viejo")
+        File.WriteAllText(Path.Combine(origen, "Iniciar.ini"), "DelFile-" & viejo)
+
+        Assert.True(Realiza(Preparar(origen, destino)))
+
+        Assert.False(File.Exists(viejo))
+    End Sub
+
 End Class
