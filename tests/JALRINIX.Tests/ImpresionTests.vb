@@ -219,6 +219,29 @@ Public Class ImpresionTests
     End Sub
 
     <Fact>
+    Public Sub ElTicketSinLongitudEnLaDescripciónLaImprimeEnteraConElCambioDelPago()
+        EmpresaDeTrabajo()
+        Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "impresion-cambio-" & Guid.NewGuid.ToString("N") & ".txt")
+        Dim Plantilla = String.Join(vbCrLf, {"CARACTERES POR RENGLÓN=40",
+                                             "<DETALLE>",
+                                             "{[DOCUMENTO_CANTIDAD_VENTA]|2|0|6}{[ARTICULO_DESCRIPCION]|0|7}",
+                                             "</DETALLE>",
+                                             "{CAMBIO}{[DOCUMENTO_CAMBIO]|2|28|12}"})
+        Dim Documento = Ticket("16", Constantes.EstatusActivo, 150D, Efectivo:=200D, Cambio:=50D)
+        Documento.Remisión.Renglones.Add(New ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Renglones.Registro With {.Cantidad = 3, .Descripción = "AGUA FRESCA" & vbCrLf & "DE JAMAICA", .Total = 150D})
+        Try
+            ImpresiónDirecta.ImprimeTicket(Nothing, Plantilla, "FILE:" & Archivo, Documento)
+
+            Dim Líneas = IO.File.ReadAllLines(Archivo)
+            Assert.Equal("  3.00 AGUA FRESCA", Líneas(0))
+            Assert.Equal("       DE JAMAICA", Líneas(1))
+            Assert.Equal(Línea("CAMBIO", "50.00"), Líneas(2))
+        Finally
+            IO.File.Delete(Archivo)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ElCorteSumaLosTicketsActivosLasFacturasYElEfectivo()
         EmpresaDeTrabajo()
         Dim Archivo = IO.Path.Combine(IO.Path.GetTempPath(), "impresion-corte-" & Guid.NewGuid.ToString("N") & ".txt")
