@@ -54,15 +54,15 @@ Public Class EmpresasTests
         Miembro(Of DevComponents.DotNetBar.BaseItem)(F, Botón).RaiseClick()
     End Sub
 
-    ''' <summary>Escribe en el editor abierto la empresa y la conexión a la base sembrada, con otra base si se da, y acepta.</summary>
-    Private Shared Sub Escribir(Nombre As String, Optional BaseDeDatos As String = Nothing)
+    ''' <summary>Escribe en el editor abierto la empresa y la conexión a la base sembrada, con otra base o contraseña si se dan, y acepta.</summary>
+    Private Shared Sub Escribir(Nombre As String, Optional BaseDeDatos As String = Nothing, Optional Contraseña As String = Nothing)
         Dim F As Configurar = Abierta(Of Configurar)()
         Miembro(Of TextBox)(F, "ctrNombre").Text = Nombre
         Miembro(Of TextBox)(F, "ctrServidor").Text = Cadena.Server
         Miembro(Of NumericUpDown)(F, "ctrPuerto").Value = Cadena.Port
         Miembro(Of TextBox)(F, "ctrBaseDeDatos").Text = If(BaseDeDatos, Cadena.Database)
         Miembro(Of TextBox)(F, "ctrUsuario").Text = Cadena.UserID
-        Miembro(Of TextBox)(F, "ctrContraseña").Text = Cadena.Password
+        Miembro(Of TextBox)(F, "ctrContraseña").Text = If(Contraseña, Cadena.Password)
         Miembro(Of Button)(F, "ctrAceptar").PerformClick()
     End Sub
 
@@ -183,6 +183,26 @@ Public Class EmpresasTests
         Empezar(Paso(Function() Lista() IsNot Nothing, Sub() Listadas = Nodos(Lista())), Cerrar())
         Assert.True(Aviso)
         Assert.Empty(Listadas)
+    End Sub
+
+    <Fact>
+    Public Sub Empresas_UnaConexiónConBarraSeAbreEnteraAlModificar()
+        Empezar(Paso(Function() Lista() IsNot Nothing, Sub() Pulsar(Lista(), "ctrToolItemNew")),
+                Paso(Function() Abierta(Of Configurar)() IsNot Nothing, Sub() Escribir("Con barra", Contraseña:="clave|segura")),
+                Cerrar())
+
+        Dim Contraseña As String = Nothing
+        Empezar(Paso(Function() Lista() IsNot Nothing, Sub()
+                                                           Dim Listado As AdvTree = Miembro(Of AdvTree)(Lista(), "ctrListado")
+                                                           Listado.SelectedNode = Listado.Nodes(0)
+                                                           Pulsar(Lista(), "ctrToolItemEdit")
+                                                       End Sub),
+                Paso(Function() Abierta(Of Configurar)() IsNot Nothing, Sub()
+                                                                           Contraseña = Miembro(Of TextBox)(Abierta(Of Configurar)(), "ctrContraseña").Text
+                                                                           Miembro(Of Button)(Abierta(Of Configurar)(), "ctrCancelar").PerformClick()
+                                                                       End Sub),
+                Cerrar())
+        Assert.Equal("clave|segura", Contraseña)
     End Sub
 
 End Class
