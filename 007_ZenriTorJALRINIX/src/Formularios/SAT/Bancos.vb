@@ -249,15 +249,15 @@ Public Class Bancos
 
             Case DatabaseAcciónEnum.Agrgar
                 With DirectCast(ctrCódigo.ButtonCustom, DevComponents.Editors.InputButtonSettings)
-                    .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Insertar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True)
+                    .Image = If(EstiloButtonBuscarActivo Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.KP_Insertar, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Insertar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True))
                 End With
             Case DatabaseAcciónEnum.Editar
                 With DirectCast(ctrCódigo.ButtonCustom, DevComponents.Editors.InputButtonSettings)
-                    .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True)
+                    .Image = If(EstiloButtonBuscarActivo Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True))
                 End With
             Case DatabaseAcciónEnum.Eliminar
                 With DirectCast(ctrCódigo.ButtonCustom, DevComponents.Editors.InputButtonSettings)
-                    .Image = Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True)
+                    .Image = If(EstiloButtonBuscarActivo Is Nothing, Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), Core.Funciones.Imágenes.ChangeColor(Core.Funciones.Imágenes.Resize(My.Resources.KP_Editar, 12, 12), System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer)), EstiloButtonBuscarActivo, True))
                 End With
         End Select
     End Sub
@@ -670,8 +670,8 @@ Public Class Bancos
 
         ' DatabaseAcción is reset to Ninguno before Close so that TerminarRecursos skips both the
         ' unsaved-changes prompt and the reset-and-cancel branch and the form really closes. This
-        ' happens after every save, whether or not it succeeded.
-        If Argumentos.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación Then
+        ' happens only after a successful save, so a failed one keeps the typed data.
+        If Argumentos.OperaciónCorrecta AndAlso Argumentos.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación Then
             DatabaseAcción = DatabaseAcciónEnum.Ninguno
             Close()
         End If
