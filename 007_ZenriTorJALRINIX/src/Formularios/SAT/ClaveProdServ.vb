@@ -247,17 +247,17 @@ Namespace Formularios.SAT
 
         ''' <summary>
         ''' Also runs whenever the base class raises DatabaseActionChanged. Agregar gets the plain
-        ''' search icon, and Editar or Eliminar the list icon, all recoloured with estilo. Any other
-        ''' action keeps the current image.
+        ''' search icon, and Editar or Eliminar the list icon, recoloured with estilo when it exists.
+        ''' Any other action keeps the current image.
         ''' </summary>
         Private Sub CambiarImagenBotónBúsqueda() Handles MyBase.DatabaseActionChanged
             Select Case DatabaseAcción
                 Case DatabaseAcciónEnum.Agregar
-                    ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.search, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True)
+                    ctrCódigo.ButtonCustom.Image = If(estilo Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.search, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.search, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True))
                 Case DatabaseAcciónEnum.Editar
-                    ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True)
+                    ctrCódigo.ButtonCustom.Image = If(estilo Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True))
                 Case DatabaseAcciónEnum.Eliminar
-                    ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True)
+                    ctrCódigo.ButtonCustom.Image = If(estilo Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.searchList, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(estilo, Color), True))
             End Select
         End Sub
 
