@@ -404,7 +404,7 @@ Public Class FormasDePago
 
     ''' <summary>
     ''' Add mode shows the plain search icon. Edit and delete show the box-with-magnifier icon. Both
-    ''' are recolored with the stored icon color.
+    ''' are recolored with the stored icon color when the style has one.
     ''' </summary>
     Private Sub CambiaDatabaseAcción() Handles Me.DatabaseActionChanged
 
@@ -415,17 +415,17 @@ Public Class FormasDePago
             Case DatabaseAcciónEnum.AgregarInformación
 
                 ' Cambiamos la imagen del botón de búsqueda.
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.BuscarPequeño_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True)
+                ctrCódigo.ButtonCustom.Image = If(ColorIconoBúsqueda Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.BuscarPequeño_16x16, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.BuscarPequeño_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True))
 
             Case DatabaseAcciónEnum.EditarInformación
 
                 ' Cambiamos la imagen del botón de búsqueda.
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True)
+                ctrCódigo.ButtonCustom.Image = If(ColorIconoBúsqueda Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True))
 
             Case DatabaseAcciónEnum.EliminarInformación
 
                 ' Cambiamos la imagen del botón de búsqueda.
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True)
+                ctrCódigo.ButtonCustom.Image = If(ColorIconoBúsqueda Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.CajaConLupa_16x16, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorIconoBúsqueda, True))
 
         End Select
 
