@@ -394,17 +394,17 @@ Public Class Usos
             Case DatabaseAcciónEnum.Adicionar                      ' Agregar
 
                 'Imagen del boton personalizado
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Buscar, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True)
+                ctrCódigo.ButtonCustom.Image = If(Me.objColorLetra Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Buscar, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Buscar, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True))
 
             Case DatabaseAcciónEnum.Editar                         ' Editar
 
                 'Imagen del boton personalizado
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True)
+                ctrCódigo.ButtonCustom.Image = If(Me.objColorLetra Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True))
 
             Case DatabaseAcciónEnum.Eliminar                       ' Eliminar
 
                 'Imagen del boton personalizado
-                ctrCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True)
+                ctrCódigo.ButtonCustom.Image = If(Me.objColorLetra Is Nothing, ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.Person, 12, 12), Color.FromArgb(&H0, &H0, &H0, &H0), Color.FromArgb(&HFF, &HFF, &HFF, &HFF), Me.objColorLetra, True))
 
         End Select
 
