@@ -406,7 +406,7 @@ Public Class Aduanas
         If ctrCódigo.ButtonCustom.Enabled = True Then
 
             ' In Add mode an empty code does nothing; there is no list to pick from when creating.
-            If DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Add AndAlso ctrCódigo.Text.Length = 0 Then
+            If DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Add AndAlso ctrCódigo.Text.Trim.Length = 0 Then
                 Exit Sub
             End If
 
@@ -540,7 +540,7 @@ Public Class Aduanas
                         ' because it is concatenated into the SQL condition.
                         If DatabaseAcción = ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Add Then
                             args.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.Aduana.Colección()
-                            args.Resultado.Cargar(New Parámetros() With {.Where = My.Resources.Comun_DB_WhereCódigos & MySqlHelper.EscapeString(ctrCódigo.Text) & My.Resources.Comun_DB_Igual})
+                            args.Resultado.Cargar(New Parámetros() With {.Where = My.Resources.Comun_DB_WhereCódigos & MySqlHelper.EscapeString(ctrCódigo.Text.Trim) & My.Resources.Comun_DB_Igual})
                         Else
                             args.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.Aduana.Colección()
                             ' Update and Delete also add a Like condition on the same text,
