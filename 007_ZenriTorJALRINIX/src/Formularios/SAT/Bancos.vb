@@ -359,7 +359,7 @@ Public Class Bancos
         If ctrCódigo.ButtonCustom.Enabled Then
             ' In add mode an empty code does nothing. A code must be typed before checking whether
             ' it is free.
-            If DatabaseAcción = DatabaseAcciónEnum.Agrgar AndAlso ctrCódigo.Text.Length = 0 Then
+            If DatabaseAcción = DatabaseAcciónEnum.Agrgar AndAlso ctrCódigo.Text.Trim.Length = 0 Then
 
             Else
                 'Determinar si existe registro seleccionado, si no, hacer una búsqueda.
@@ -500,7 +500,7 @@ Public Class Bancos
                         If DatabaseAcción = DatabaseAcciónEnum.Agrgar Then
                             'buscar por where exactamente igual.
                             Argumentos.Resultado = New Database.Módulos.Sat.Banco.Colección
-                            Argumentos.Resultado.CargarDatos(New Core.Database.Parámetros With {.Where = Database.Módulos.Sat.Banco.Propiedades.Codigo & " = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "'"})
+                            Argumentos.Resultado.CargarDatos(New Core.Database.Parámetros With {.Where = Database.Módulos.Sat.Banco.Propiedades.Codigo & " = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text.Trim) & "'"})
                         Else
                             'Buscar incluyendo el texto en el código.
                             Argumentos.Resultado = New Database.Módulos.Sat.Banco.Colección
