@@ -348,7 +348,7 @@ Namespace Formularios.SAT
         ''' </summary>
         Private Sub ctrCódigo_ButtonCustomClick(sender As Object, e As System.EventArgs) Handles ctrCódigo.ButtonCustomClick
             If ctrCódigo.ButtonCustom.Enabled Then
-                If DatabaseAcción <> DatabaseAcciónEnum.Agregar OrElse ctrCódigo.Text.Length <> 0 Then
+                If DatabaseAcción <> DatabaseAcciónEnum.Agregar OrElse ctrCódigo.Text.Trim.Length <> 0 Then
                     If DatabaseAcción <> DatabaseAcciónEnum.Agregar AndAlso ctrCódigo.Text.Trim.Length = 0 Then
                         objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.SATMETPAG, ModificadoresSqlEnum.Ninguno, "", 0, "", False), MétodoDePago.Registro)
                         If objRegistro IsNot Nothing Then
@@ -474,7 +474,7 @@ Namespace Formularios.SAT
                             objArgumentos.Resultado.LoadRecords()
                         ElseIf DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                             objArgumentos.Resultado = New MétodoDePago.Colección
-                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}})
+                            objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text.Trim}}})
                         Else
                             objArgumentos.Resultado = New MétodoDePago.Colección
                             objArgumentos.Resultado.LoadRecords(New ZenriTor.Core.Database.Parámetros With {.Where = "smpa_cod LIKE CONCAT('%',@Código,'%') OR smpa_nom LIKE CONCAT('%',@Código,'%')", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}, .OrderBy = "smpa_cod"})
