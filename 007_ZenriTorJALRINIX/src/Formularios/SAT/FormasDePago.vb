@@ -590,7 +590,7 @@ Public Class FormasDePago
 
             ' Revisamos si estamos en modo de edición y si hay
             ' texto, mandamos directamente la búsqueda.
-            If DatabaseAcción <> DatabaseAcciónEnum.AgregarInformación OrElse ctrCódigo.Text.Length <> 0 Then
+            If DatabaseAcción <> DatabaseAcciónEnum.AgregarInformación OrElse ctrCódigo.Text.Trim.Length <> 0 Then
 
                 ' Revismos si hay texto buscamos, caso contrario
                 ' enviamos a buscar todos los registros.
@@ -814,7 +814,7 @@ Public Class FormasDePago
                             objArgumentos.Resultado = New Database.Módulos.Sat.FormaDePago.Colección
                             ' A duplicate check by substring. Any existing code containing the
                             ' typed text counts as a match, so typing 1 matches both 01 and 10.
-                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "sfpa_cod" & " LIKE '%" & EscapaSql(ctrCódigo.Text) & "%'"})
+                            objArgumentos.Resultado.Load(New Parámetros With {.Where = "sfpa_cod" & " LIKE '%" & EscapaSql(ctrCódigo.Text.Trim) & "%'"})
 
                         Else
 
