@@ -458,11 +458,11 @@ Partial Public Class Productos
         If ctrCódigo.ButtonCustom.Enabled = False Then Exit Sub
 
         Select Case Me.DatabaseAcción
-            ' Only an empty code stops a new-entry lookup. A code made of spaces passes and
-            ' reaches the worker.
+            ' Only an empty code stops a new-entry lookup. A code made of spaces counts as
+            ' empty here.
             Case CatalogForm.DatabaseAcciónEnum.NuevoRegistro
                 ' Revisar si el estado del control permite realizar una búsqueda de manera manual.
-                If Me.ctrCódigo.Text.Length = 0 Then Exit Sub
+                If Me.ctrCódigo.Text.Trim.Length = 0 Then Exit Sub
 
             ' A blank code opens the full search dialog and handles the choice right here, without
             ' the worker.
@@ -614,7 +614,7 @@ Partial Public Class Productos
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
                         Argumentos.Resultado.GetRecords(New Core.Database.Parámetros With {
                             .Where = "spro_cod=@Clave",
-                            .Valores = New Dictionary(Of String, Object) From {{"@Clave", clave}}
+                            .Valores = New Dictionary(Of String, Object) From {{"@Clave", clave.Trim}}
                         })
                     Else
                         Argumentos.Resultado = New Database.Módulos.Sat.Producto.Colección
