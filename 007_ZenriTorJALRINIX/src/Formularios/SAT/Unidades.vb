@@ -396,7 +396,7 @@ Public Class Unidades
 
         If ctrCódigo.ButtonCustom.Enabled Then
             ' In add mode an empty code does nothing; a code must be typed first.
-            If DatabaseAcción <> DatabaseAcciónEnum.Agregar OrElse ctrCódigo.Text.Length <> 0 Then
+            If DatabaseAcción <> DatabaseAcciónEnum.Agregar OrElse ctrCódigo.Text.Trim.Length <> 0 Then
                 ' Edit or delete with a blank code opens the search dialog on the UI thread and
                 ' skips the worker.
                 If DatabaseAcción <> DatabaseAcciónEnum.Agregar AndAlso ctrCódigo.Text.Trim.Length = 0 Then
@@ -534,7 +534,7 @@ Public Class Unidades
                         objArgumentos.Resultado.AddKnownType()
                     ElseIf DatabaseAcción = DatabaseAcciónEnum.Agregar Then
                         objArgumentos.Resultado = New Unidad.Colección()
-                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & "=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text}}})
+                        objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = Constantes.CampoCódigo & "=@Código", .Valores = New Dictionary(Of String, Object) From {{"@Código", ctrCódigo.Text.Trim}}})
                     Else
                         objArgumentos.Resultado = New Unidad.Colección()
                         objArgumentos.Resultado.AddKnownType(New Parámetros() With {.Where = (Constantes.CampoCódigo & "LIKE '%" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(ctrCódigo.Text) & "%' OR " &
