@@ -544,7 +544,7 @@ Public Class Usos
             Exit Sub
         End If
 
-        If (Me.DatabaseAcción = DatabaseAcciónEnum.Adicionar AndAlso Me.ctrCódigo.Text.Length = 0) Then
+        If (Me.DatabaseAcción = DatabaseAcciónEnum.Adicionar AndAlso Me.ctrCódigo.Text.Trim.Length = 0) Then
             Exit Sub
         End If
 
@@ -702,7 +702,7 @@ Public Class Usos
                         objArgumentos.Resultado = New ZenriTor.JALRINIX.Database.Módulos.Sat.Uso.Colección
                         ' Backslashes and single quotes are doubled before the code goes inside
                         ' the quoted literal; for example AB'C\ becomes AB''C\\.
-                        objArgumentos.Resultado.DataBind(New ZenriTor.Core.Database.Parámetros With {.Where = Constantes.SQLComplementoBusquedaCódigoTexto & Me.ctrCódigo.Text.Replace("\", "\\").Replace("'", "''") & Constantes.cSQLComillaSimple})
+                        objArgumentos.Resultado.DataBind(New ZenriTor.Core.Database.Parámetros With {.Where = Constantes.SQLComplementoBusquedaCódigoTexto & Me.ctrCódigo.Text.Trim.Replace("\", "\\").Replace("'", "''") & Constantes.cSQLComillaSimple})
 
                     Else
 
