@@ -235,7 +235,7 @@ Namespace Formularios.Cooperativas
                 Case System.Windows.Forms.Keys.Enter, System.Windows.Forms.Keys.F3
                     ' Cell 3 is the Cantidad column, the fourth column added in the designer and
                     ' the only editable one.
-                    sender.SelectedNode.BeginEdit(3)
+                    If sender.SelectedNode IsNot Nothing Then sender.SelectedNode.BeginEdit(3)
             End Select
         End Sub
 
