@@ -1,5 +1,5 @@
 -- JALRINIX company database: schema (MariaDB / MySQL).
--- One table per Estructura of 007 (Database/M_dulos/**), with the columns its Registro reads and writes.
+-- One table per Estructura of 007 (Database/Módulos/**), with the columns its Registro reads and writes.
 -- Generated from the code; comprobar.py lists the SQL of the code that names no table or column here.
 
 CREATE TABLE avisos (

@@ -1,5 +1,5 @@
 -- Compras: los tipos de movimiento que nombra el código de los documentos de compras
--- (Database/M_dulos/Compras/Documentos/Constantes.vb: TipoRemisión 3, TipoFactura 4, TipoPago 5).
+-- (Database/Módulos/Compras/Documentos/Constantes.vb: TipoRemisión 3, TipoFactura 4, TipoPago 5).
 -- Los tipos 3 y 4 suman al saldo del proveedor y dan entrada al inventario; el 5 lo descuenta.
 -- Los códigos 1 y 2 de 02-datos.sql quedan (la pantalla de tipos los guarda sin tipo: Ninguno).
 INSERT IGNORE INTO comcfgmov (ccm_cod, ccm_nom, ccm_abr, ccm_tip, ccm_rep) VALUES

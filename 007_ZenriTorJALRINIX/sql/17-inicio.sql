@@ -1,5 +1,5 @@
 -- Program start: the SAT catalogue of CFDI relation types
--- (Database/M_dulos/Sat/TipoDeRelaci_n, searched as SATTIPREL by Módulos.Búsquedas.BuscarRegistro).
+-- (Database/Módulos/Sat/TipoDeRelación, searched as SATTIPREL by Módulos.Búsquedas.BuscarRegistro).
 CREATE TABLE IF NOT EXISTS sattiprel (
   stre_cod VARCHAR(40) NOT NULL,
   stre_nom VARCHAR(255),

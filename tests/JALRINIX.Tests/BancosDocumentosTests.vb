@@ -4,7 +4,7 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.JALRINIX.Database.Módulos.Bancos
 
 ''' <summary>
-''' Documentos de bancos (Database/M_dulos/Bancos/Documentos) sobre la base sembrada por
+''' Documentos de bancos (Database/Módulos/Bancos/Documentos) sobre la base sembrada por
 ''' sql/crear-base.sh, con el estado global que llenaría el arranque tras la licencia.
 ''' </summary>
 Public Class BancosDocumentosTests

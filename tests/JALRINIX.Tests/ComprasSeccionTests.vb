@@ -205,7 +205,7 @@ Public Class ComprasSeccionTests
     ''' Un pago (tipo 5) que aplica 50 a la factura baja el saldo de la factura (cdoc_sal) y el del proveedor. El INSERT
     ''' de la aplicación (Aplicaciones.Registro.GetSentenciaInsert) se arma con piezas de nombre oculto (CAR15, CASS3…).
     ''' </summary>
-    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (Database/M_dulos/Compras/Aplicaciones/Registro.vb:154-155 CAR15, CASS3…, :161-164 CARC1…, :183 CASS3, :195 CAR16).")>
+    <Fact(Skip:="Texto oculto: el INSERT/UPDATE/DELETE de comapl se arma con piezas de nombre que no dice nada (Database/Módulos/Compras/Aplicaciones/Registro.vb:154-155 CAR15, CASS3…, :161-164 CARC1…, :183 CASS3, :195 CAR16).")>
     Public Sub UnPagoAplicadoBajaElSaldoDeLaFactura()
         Factura()
         Dim Tipos As New Configuración.Movimientos.Colección

@@ -4,7 +4,7 @@ Imports Xunit
 Imports ZenriTor.JALRINIX.Módulos
 
 ''' <summary>
-''' Servidor de comandas de Restaurantes e impresión directa (M_dulos/Restaurantes, ImpresiónDirecta,
+''' Servidor de comandas de Restaurantes e impresión directa (Módulos/Restaurantes, ImpresiónDirecta,
 ''' Templates) sobre la base sembrada por sql/crear-base.sh (MariaDB en 127.0.0.1), con el estado global
 ''' que llenaría el arranque tras la licencia. La impresora es la de texto de 006 (nombre "FILE:ruta").
 ''' </summary>

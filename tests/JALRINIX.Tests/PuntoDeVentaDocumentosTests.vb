@@ -5,7 +5,7 @@ Imports ZenriTor.JALRINIX.Database.Módulos
 Imports Tickets = ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Documentos
 
 ''' <summary>
-''' Tickets de punto de venta (Database/M_dulos/PuntoDeVenta/Documentos) con su nota de venta y su pago,
+''' Tickets de punto de venta (Database/Módulos/PuntoDeVenta/Documentos) con su nota de venta y su pago,
 ''' sobre la base sembrada por sql/crear-base.sh y el estado global que llenaría el arranque tras la licencia.
 ''' Caja propia T14 y cliente propio T14PV.
 ''' </summary>

@@ -339,7 +339,7 @@ Public Class SatSeccionTests
     ''' <summary>
     ''' Bancos desde su entrada del menú, en edición: el código vacío abre la búsqueda común (Búsquedas.BuscarRegistro) y
     ''' Enter con el filtro vacío lista los renglones del catálogo. Buscar con texto y devolver el renglón elegido dependen
-    ''' de textos ocultos (M_dulos/ag.vb, caso SATBAN: ag.nra, ag.hyt, ag.htv): no se prueban.
+    ''' de textos ocultos (Módulos/ag.vb, caso SATBAN: ag.nra, ag.hyt, ag.htv): no se prueban.
     ''' </summary>
     <Fact>
     Public Sub UnCódigoVacíoAbreLaBúsquedaQueListaLosBancos()

@@ -5,7 +5,7 @@ Imports ZenriTor.JALRINIX.Database.Módulos.Ventas
 
 ''' <summary>
 ''' Documentos de venta con renglones, saldos del cliente y aplicación de pagos
-''' (Database/M_dulos/Ventas/Documentos y Aplicaciones) sobre la base sembrada por sql/crear-base.sh,
+''' (Database/Módulos/Ventas/Documentos y Aplicaciones) sobre la base sembrada por sql/crear-base.sh,
 ''' con el estado global que llenaría el arranque tras la licencia. Cliente propio T10VD.
 ''' </summary>
 Public Class VentasDocumentosTests

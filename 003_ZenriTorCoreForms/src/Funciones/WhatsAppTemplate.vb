@@ -1,6 +1,6 @@
 Namespace Funciones
 ''' <summary>
-''' Variables of the WhatsApp message templates (007 M_dulos/Templates.GetWhatsAppVariables lists them):
+''' Variables of the WhatsApp message templates (007 Módulos/Templates.GetWhatsAppVariables lists them):
 ''' the same shape as HtmlTemplate.Variable.
 ''' </summary>
 Public Class WhatsAppTemplate

@@ -1,7 +1,7 @@
 Namespace My
 
     ''' <summary>
-    ''' Nombres que Database/M_dulos/Inventarios/Documentos/Colección lee de My.Globales (valores de sus nombres y usos).
+    ''' Nombres que Database/Módulos/Inventarios/Documentos/Colección lee de My.Globales (valores de sus nombres y usos).
     ''' </summary>
     Friend Module Globales
         ' Colección.FillRecords lo pasa como lista de columnas de la consulta de documentos.

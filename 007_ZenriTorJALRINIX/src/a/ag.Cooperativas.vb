@@ -1,7 +1,7 @@
 Imports ZenriTor.JALRINIX
 Namespace Global.a
 ''' <summary>
-''' Cooperativas: accessors of hidden texts that Database/M_dulos/Cooperativas names and no part holds;
+''' Cooperativas: accessors of hidden texts that Database/Módulos/Cooperativas names and no part holds;
 ''' each returns its own name (nothing is decoded).
 ''' </summary>
 Partial Friend Class ag

@@ -20,7 +20,7 @@ Partial Public Class Movimientos
     Private Const MensajeCaracteresDisponiblesTextdoxX As String = " de "
     ''' <summary>Aviso de la barra de estado cuando cambia la captura.</summary>
     Private Const TipoCambio As String = "Información modificada"
-    ''' <summary>Apartado del registro de Windows antes del directorio de la empresa (como B_scula).</summary>
+    ''' <summary>Apartado del registro de Windows antes del directorio de la empresa (como Báscula).</summary>
     Private Const LlaveRegistro As String = "ZenriTor\"
     Private Const Mensaje_Descripción As String = "Descripción"
     ''' <summary>Texto del UUID de un documento aplicado, en la descripción del renglón del pago.</summary>
