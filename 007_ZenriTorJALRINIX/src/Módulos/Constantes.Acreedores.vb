@@ -1,9 +1,9 @@
 Namespace Módulos
     ' Acreedores y Cuentas (007): valores que Formularios/Bancos/Acreedores y Cuentas leen de Constantes.
     Partial Public Module Constantes
-        ''' <summary>Atributo de estilo con el color de los íconos (Acreedores.2 lo lee del estilo del código).</summary>
+        ''' <summary>Atributo de estilo con el color de los íconos (Acreedores.Formulario lo lee del estilo del código).</summary>
         Public Const ForeColor As String = "ForeColor"
-        ''' <summary>Aviso de la barra de estado mientras se capturan los datos (Acreedores.4, tras cada cambio).</summary>
+        ''' <summary>Aviso de la barra de estado mientras se capturan los datos (Acreedores.Botones, tras cada cambio).</summary>
         Public Const MensajeContinuarCaptura As String = "Capture la información del acreedor."
         ''' <summary>Aviso de la barra de estado mientras la pantalla espera datos (Cuentas.2).</summary>
         Public Const MensajeEsperandoInformación As String = "Capture la información."

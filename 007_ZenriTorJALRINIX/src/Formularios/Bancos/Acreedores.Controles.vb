@@ -9,8 +9,8 @@ Partial Public Class Acreedores
     ' ctrCódigoPostal/TextBoxX7 (162), ciudad/estado TextBoxX9/TextBoxX32 (193), municipio/país TextBoxX30/TextBoxX26
     ' (224), teléfonos ctrTeléfono/ctrTeléfono2 (278); barra ctrPanelSéparador con Avisos a la izquierda (ctrSalvar),
     ' Guardar (ctrBtnFiltro, F10, junto a Cancelar) y Cancelar; trabajo de fondo ctrNúmeroRegimenFiscal.
-    ' Acreedores.vb/.2.Designer y las piezas .2 a .5 usan otras cinco generaciones de nombres: UneControles
-    ' (InicializaControles de .2, tras InitializeComponent) une cada una al control de su lugar y une con
+    ' Acreedores.vb/.Formulario.Designer y las piezas .Formulario, .Acciones, .Botones y .Resultados usan otras cinco generaciones de nombres: UneControles
+    ' (InicializaControles de .Formulario, tras InitializeComponent) une cada una al control de su lugar y une con
     ' AddHandler los manejadores escritos sin Handles.
 
     ' Controles que crea Acreedores.Designer.vb y nadie declaraba.
@@ -23,12 +23,12 @@ Partial Public Class Acreedores
     Friend WithEvents ctrTeléfono As PhoneControl
     Friend WithEvents ctrNúmeroRegimenFiscal As SpecialBackgroundWorker
 
-    ' .2 (sin lugar en la pantalla: ctrFecha, ctrContacto, RepresentanteLegal quedan en Nothing).
+    ' .Formulario (sin lugar en la pantalla: ctrFecha, ctrContacto, RepresentanteLegal quedan en Nothing).
     Private ctrTelefonoA, ctrFAX As PhoneControl
     Private ctrFecha, ctrContacto, RepresentanteLegal As Control
     Private ctrDirección, ctrAlcaldíaMunicipio, ctrEntidad As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrSeachPanel As Control
-    ' .3
+    ' .Acciones
     Private ctrTextBoxCódigo, ctrNavegadorRubro As SearchTextBoxX
     Private ctrTextBoxNombre, ctrTextBoxCalle, ctrTextBoxNúmeroEx, ctrTextBoxNúmeroIn, ctrTextBoxColonia, ctrTextBoxCiudad, ctrTextBoxMunicipio, ctrTextBoxEstado, ctrTextBoxPaís As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrNumericCódigoPostal As CódigoPostalControl
@@ -36,17 +36,17 @@ Partial Public Class Acreedores
     Private ctrCheckBoxActivo As New CheckBox() ' suelto: la pantalla no tiene "activo" (banacr no guarda ese dato)
     Private ctrButtonGuardar, ctrButtonCerrar As DevComponents.DotNetBar.ButtonX
     Private MyBackgroundWorker As SpecialBackgroundWorker
-    ' .4
+    ' .Botones
     Private txtCódigo, btnBuscarRubro As SearchTextBoxX
     Private txtNombre, txtCalle, txtNumeroExterior, txtNumeroInterior, txtColonia, txtCiudad, txtMunicipio, txtEstado, txtPais As DevComponents.DotNetBar.Controls.TextBoxX
     Private txtCódigoPostal As CódigoPostalControl
     Private txtTeléfono1, txtTeléfono2 As PhoneControl
     Private btnGrabar, btnCancelar, btnAvisos As DevComponents.DotNetBar.ButtonX
     Private BackgroundWorker As SpecialBackgroundWorker
-    ' .5
+    ' .Resultados
     Private txtAcreedor, txtRubro As SearchTextBoxX
 
-    ''' <summary>Une cada nombre de las piezas al control de Acreedores.Designer.vb que ocupa su lugar (InicializaControles de .2).</summary>
+    ''' <summary>Une cada nombre de las piezas al control de Acreedores.Designer.vb que ocupa su lugar (InicializaControles de .Formulario).</summary>
     Private Sub InicializaControles()
         ' Barra de botones, panel y trabajo de fondo.
         Me.ctrButtonsBar = Me.ctrPanelSéparador : Me.ctrSeachPanel = Me.ctrPanelSéparador : Me.ctrShadowPanel = Me.ShadowPanel1
@@ -54,7 +54,7 @@ Partial Public Class Acreedores
         Me.ctrButtonCerrar = Me.ctrCancelar : Me.btnCancelar = Me.ctrCancelar
         Me.ctrToolAvisos = Me.ctrSalvar : Me.btnAvisos = Me.ctrSalvar
         Me.ctrBackgroundWorker = Me.ctrNúmeroRegimenFiscal : Me.MyBackgroundWorker = Me.ctrNúmeroRegimenFiscal : Me.BackgroundWorker = Me.ctrNúmeroRegimenFiscal
-        ' Código y rubro (su Tag lleva el propio cuadro: .4 pregunta sender.Tag.IsValid).
+        ' Código y rubro (su Tag lleva el propio cuadro: .Botones pregunta sender.Tag.IsValid).
         Me.ctrCódigo = Me.ctrBusquedaDesdeBaseDato : Me.ctrTextBoxCódigo = Me.ctrCódigo : Me.txtCódigo = Me.ctrCódigo : Me.txtAcreedor = Me.ctrCódigo
         Me.ctrRubro = Me.ctrDesdeBaseDato : Me.ctrNavegadorRubro = Me.ctrRubro : Me.btnBuscarRubro = Me.ctrRubro : Me.txtRubro = Me.ctrRubro
         Me.ctrCódigo.Tag = Me.ctrCódigo : Me.ctrRubro.Tag = Me.ctrRubro
@@ -96,33 +96,33 @@ Partial Public Class Acreedores
 
     ' Nombres llamados y nunca escritos, unidos a la pieza que hace el trabajo.
 
-    ''' <summary>.2: aplica FormularioAcción a la pantalla (= .3 CambiarAcción).</summary>
+    ''' <summary>.Formulario: aplica FormularioAcción a la pantalla (= .Acciones CambiarAcción).</summary>
     Private Sub ActualizarFormularioAcción()
         CambiarAcción()
     End Sub
 
-    ''' <summary>.5: aplica su estado a la pantalla; su Edición es el estado de captura de .3 (EditarRegistro).</summary>
+    ''' <summary>.Resultados: aplica su estado a la pantalla; su Edición es el estado de captura de .Acciones (EditarRegistro).</summary>
     Private Sub DatabaseAcciónTerminó()
         If FormularioAcción = FormularioAcciónEnum.Edición Then FormularioAcción = FormularioAcciónEnum.EditarRegistro
         CambiarAcción()
     End Sub
 
-    ''' <summary>.5: prepara los controles para la acción elegida (= .3 CambiarTipoDeBusqueda).</summary>
+    ''' <summary>.Resultados: prepara los controles para la acción elegida (= .Acciones CambiarTipoDeBusqueda).</summary>
     Private Sub InicializarControles()
         CambiarTipoDeBusqueda()
     End Sub
 
-    ''' <summary>.3: la regla de guardar tras cada cambio (= .4 Controles_ControlTextoCambiado).</summary>
+    ''' <summary>.Acciones: la regla de guardar tras cada cambio (= .Botones Controles_ControlTextoCambiado).</summary>
     Private Sub ctrTextBoxNombre_TextChanged(sender As Object, e As EventArgs)
         Controles_ControlTextoCambiado(sender, e)
     End Sub
 
-    ''' <summary>.4: registro elegido en el cuadro de código o de rubro (= .3 SeleccionarRegistro).</summary>
+    ''' <summary>.Botones: registro elegido en el cuadro de código o de rubro (= .Acciones SeleccionarRegistro).</summary>
     Private Sub txtCódigo_ControlTextoCambiado(sender As Object, Registro As Object)
         SeleccionarRegistro(sender, Registro)
     End Sub
 
-    ''' <summary>.2: F6 en el código postal (= .3 BuscarCódigoPostal).</summary>
+    ''' <summary>.Formulario: F6 en el código postal (= .Acciones BuscarCódigoPostal).</summary>
     Private Sub ctrCódigoPostal_ButtonCustomClick(sender As Object, e As EventArgs)
         BuscarCódigoPostal(sender, e)
     End Sub

@@ -3,17 +3,17 @@ Partial Public Class Acreedores
 
     ' Acreedores (007): textos y valores que las piezas nombran y nadie escribió.
 
-    ''' <summary>Campo vacío (.3 limpia los cuadros con él).</summary>
+    ''' <summary>Campo vacío (.Acciones limpia los cuadros con él).</summary>
     Private Const NóDefinido As String = ""
 
-    ''' <summary>Pregunta al cerrar con cambios sin guardar (.2).</summary>
+    ''' <summary>Pregunta al cerrar con cambios sin guardar (.Formulario).</summary>
     Private ReadOnly Property ModificarMensaje As String
         Get
             Return Módulos.Constantes.PreguntarGuardarCambios
         End Get
     End Property
 
-    ''' <summary>Formato del código postal guardado (.4): cinco cifras.</summary>
+    ''' <summary>Formato del código postal guardado (.Botones): cinco cifras.</summary>
     Private NotInheritable Class ValoresDeTexto
         Public Const FormatoDeNúmeroDeCódigoPostal As String = "00000"
     End Class
