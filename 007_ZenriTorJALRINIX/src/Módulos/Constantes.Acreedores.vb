@@ -5,7 +5,7 @@ Namespace Módulos
         Public Const ForeColor As String = "ForeColor"
         ''' <summary>Aviso de la barra de estado mientras se capturan los datos (Acreedores.Botones, tras cada cambio).</summary>
         Public Const MensajeContinuarCaptura As String = "Capture la información del acreedor."
-        ''' <summary>Aviso de la barra de estado mientras la pantalla espera datos (Cuentas.2).</summary>
+        ''' <summary>Aviso de la barra de estado mientras la pantalla espera datos (Cuentas.Pantalla).</summary>
         Public Const MensajeEsperandoInformación As String = "Capture la información."
     End Module
 End Namespace

@@ -3,18 +3,18 @@ Imports ZenriTor.Core.Forms.Controles
 Namespace Formularios.Bancos
 Partial Public Class Cuentas
 
-    ' Cuentas (007): la pantalla es la que crea el InitializeComponent de Cuentas.2.Designer.vb (la misma
+    ' Cuentas (007): la pantalla es la que crea el InitializeComponent de Cuentas.Pantalla.Designer.vb (la misma
     ' disposición que Acreedores), con nombres desordenados que se leen por su lugar y su tipo: código/banco
     ' ctrMoneda/ctrNumeroCliente (fila 45), nombre ctrEstadoText (76), calle/núm. exterior/interior
     ' ctrMunicipioDelegacion/ctrColonia/ctrCalleNumero (130), CP/colonia ctrCódigoPostalControl/ctrReferenciasText
     ' (162), ciudad/estado ctrCalleNumeroText/ctrColoniaText (193), municipio/país ctrMunicipio/ctrCuentaBancaria
     ' (224), teléfonos ctrPaís/ctrTelefonos (278), folio/reporte ctrCódigoSAT/ctrCódigoBanco (332); barra
     ' ctrPanelBotones con Guardar = ctrBotónCancelar (F10, F10Botón) y Cancelar = ctrBotónAceptar (DialogResult
-    ' Cancel); trabajo de fondo ctrTarea. Cuentas.Designer.vb/.vb y las piezas .2, .3 y Bancos.Cuentas usan otras
+    ' Cancel); trabajo de fondo ctrTarea. Cuentas.Designer.vb/.vb y las piezas .Pantalla, .Manejadores y Bancos.Cuentas usan otras
     ' generaciones de nombres: UneControles (InicializaControles de Cuentas.vb, tras InitializeComponent) une cada
     ' una al control de su lugar y une con AddHandler los manejadores escritos sin Handles.
 
-    ' Controles que crea Cuentas.2.Designer.vb y nadie declaraba.
+    ' Controles que crea Cuentas.Pantalla.Designer.vb y nadie declaraba.
     Private WithEvents ctrPanelBotones As DevComponents.DotNetBar.PanelEx
     Private WithEvents ctrBotónAceptar, ctrBotónCancelar As DevComponents.DotNetBar.ButtonX
     Private WithEvents ctrContenedorSombreado As ShadowPanel
@@ -29,13 +29,13 @@ Partial Public Class Cuentas
     ' Cuentas.vb (sin lugar en la pantalla: quedan en Nothing).
     Private ctrNúmeroCuenta, ctrCLABE, ctrSucursal, ctrSaldoInicial, ctrPoblación, ctrProvSuc, ctrFax As Control
     Private ctrPanelDatos As Control
-    ' .2
+    ' .Pantalla
     Private txtCódigo As SearchTextBoxX
     Private txtNombre, txtCalle, txtNúmeroExterior, txtNúmeroInterior, txtColonia, txtCiudad, txtMunicipio, txtEstado, txtPais, txtFolio As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrTelefono1, ctrTelefono2 As PhoneControl
     Private bgwProceso As SpecialBackgroundWorker
     Private btnGuardar, btnLimpiar As DevComponents.DotNetBar.ButtonX
-    ' .3
+    ' .Manejadores
     Private cbxBanco As SearchTextBoxX
     Private nmrCódigoPostal As CódigoPostalControl
     Private txtPaís, nmrImprimir As DevComponents.DotNetBar.Controls.TextBoxX
@@ -45,7 +45,7 @@ Partial Public Class Cuentas
     ' Bancos.Cuentas
     Private txtCveCuenta, txtBancoSAT As SearchTextBoxX
 
-    ''' <summary>Une cada nombre de las piezas al control de Cuentas.2.Designer.vb que ocupa su lugar (InicializaControles de Cuentas.vb).</summary>
+    ''' <summary>Une cada nombre de las piezas al control de Cuentas.Pantalla.Designer.vb que ocupa su lugar (InicializaControles de Cuentas.vb).</summary>
     Private Sub InicializaControles()
         ' Barra de botones, panel y trabajo de fondo.
         Me.ctrButtonsBar = Me.ctrPanelBotones : Me.ctrShadowPanel = Me.ctrContenedorSombreado : Me.ctrPanelDatos = Me.ctrContenedorSombreado
@@ -91,12 +91,12 @@ Partial Public Class Cuentas
 
     ' Nombres llamados y nunca escritos, unidos a la pieza que hace el trabajo.
 
-    ''' <summary>Cuentas.vb: aplica FormularioAcción a la pantalla (= .2 Limpiar).</summary>
+    ''' <summary>Cuentas.vb: aplica FormularioAcción a la pantalla (= .Pantalla Limpiar).</summary>
     Private Sub BloqueaControles()
         Limpiar()
     End Sub
 
-    ''' <summary>Bancos.Cuentas: aplica FormularioAcción a la pantalla (= .2 Limpiar).</summary>
+    ''' <summary>Bancos.Cuentas: aplica FormularioAcción a la pantalla (= .Pantalla Limpiar).</summary>
     Private Sub ConfigurarFormulario()
         Limpiar()
     End Sub
@@ -106,12 +106,12 @@ Partial Public Class Cuentas
         ChangeNotificación(Módulos.Constantes.MensajeEsperandoSelección)
     End Sub
 
-    ''' <summary>.2: la regla de guardar tras cada cambio (= .3 txtSetValuesChangeProperty_Handler).</summary>
+    ''' <summary>.Pantalla: la regla de guardar tras cada cambio (= .Manejadores txtSetValuesChangeProperty_Handler).</summary>
     Private Sub ctrBanco_RegistroSeleccionado(sender As Object, e As EventArgs)
         txtSetValuesChangeProperty_Handler(sender, e)
     End Sub
 
-    ''' <summary>.3 y Bancos.Cuentas: registro elegido en el código o el banco (= .2 txtCódigo_RegistroSeleccionado).</summary>
+    ''' <summary>.Manejadores y Bancos.Cuentas: registro elegido en el código o el banco (= .Pantalla txtCódigo_RegistroSeleccionado).</summary>
     Private Sub CodigoTextBoxX_Handler(sender As Object, Valor As Object)
         txtCódigo_RegistroSeleccionado(sender, Valor)
     End Sub
@@ -124,7 +124,7 @@ Partial Public Class Cuentas
         txtCódigo_RegistroSeleccionado(sender, Valor)
     End Sub
 
-    ''' <summary>Cuentas.vb: F6 en el código postal (= .2 txtStatusDeCapsulaInstalada_Validated, que inicia la búsqueda).</summary>
+    ''' <summary>Cuentas.vb: F6 en el código postal (= .Pantalla txtStatusDeCapsulaInstalada_Validated, que inicia la búsqueda).</summary>
     Private Sub ctrCódigoPostal_ButtonCustomClick(sender As Object, e As EventArgs)
         txtStatusDeCapsulaInstalada_Validated(sender, e)
     End Sub

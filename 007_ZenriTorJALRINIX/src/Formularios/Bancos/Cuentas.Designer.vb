@@ -56,7 +56,7 @@ Partial Class Cuentas
 
 #Region "Variables Privadas"
 
-#If False Then ' Cuentas (007): objRegistro es la propiedad de Cuentas.2.vb (una sola copia).
+#If False Then ' Cuentas (007): objRegistro es la propiedad de Cuentas.Pantalla.vb (una sola copia).
     Private WithEvents objRegistro As Global.ZenriTor.JALRINIX.Database.Módulos.Bancos.Cuentas.Registro
 #End If
     Private Identificador As Object

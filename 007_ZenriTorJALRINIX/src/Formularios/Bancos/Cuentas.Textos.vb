@@ -6,10 +6,10 @@ Partial Public Class Cuentas
     ''' <summary>Atributo de estilo con el color de los íconos (Cuentas.vb lo lee del estilo del código).</summary>
     Private Const DeudoresDiversos As String = "ForeColor"
 
-    ''' <summary>Formato del código postal guardado (.3): cinco cifras.</summary>
+    ''' <summary>Formato del código postal guardado (.Manejadores): cinco cifras.</summary>
     Private Const CodigoPostalFormat As String = "00000"
 
-    ''' <summary>Aviso de la barra de estado tras un cambio (.3).</summary>
+    ''' <summary>Aviso de la barra de estado tras un cambio (.Manejadores).</summary>
     Private Const NotificaciónInformaciónModificada As String = "Capture la información de la cuenta."
 
     Private NotInheritable Class Notificaciones
@@ -18,11 +18,11 @@ Partial Public Class Cuentas
     End Class
 
     Private NotInheritable Class Folio
-        ''' <summary>Último dígito del folio inicial de una cuenta nueva (.2 lo rellena con ceros a la izquierda).</summary>
+        ''' <summary>Último dígito del folio inicial de una cuenta nueva (.Pantalla lo rellena con ceros a la izquierda).</summary>
         Public Const ValorPredeterminado As String = "1"
     End Class
 
-    ''' <summary>Piezas de las búsquedas de .3 (String.Concat(columna, Igual/IgualQue, texto, O …, ComillasSimples)).</summary>
+    ''' <summary>Piezas de las búsquedas de .Manejadores (String.Concat(columna, Igual/IgualQue, texto, O …, ComillasSimples)).</summary>
     Private NotInheritable Class Datos
         Public Const CadenaVacia As String = ""
         Public Const Igual As String = "='"
@@ -34,7 +34,7 @@ Partial Public Class Cuentas
         Public Const ComillasSimples As String = "'"
     End Class
 
-    ''' <summary>Columnas de bancta que .3 nombra.</summary>
+    ''' <summary>Columnas de bancta que .Manejadores nombra.</summary>
     Private NotInheritable Class NombreColumnas
         Public Const Nombre As String = "bcta_nom"
     End Class
@@ -60,7 +60,7 @@ Namespace Database
 End Namespace
 
 Namespace Database.Módulos.Sat.Banco
-    ''' <summary>Columnas de satban que Formularios/Bancos/Cuentas (.3) nombra.</summary>
+    ''' <summary>Columnas de satban que Formularios/Bancos/Cuentas (.Manejadores) nombra.</summary>
     Public NotInheritable Class NombreColumnas
         Public Const Código As String = "sban_cod"
         Public Const Nombre As String = "sban_nom"
@@ -84,7 +84,7 @@ Namespace Database.Módulos.Bancos.Cuentas
 End Namespace
 
 Namespace Global.a
-    ''' <summary>Cuentas (007): textos ocultos de Cuentas.2.Designer.vb (Ag.con(n)); devuelve su propio nombre (nada se descifra).</summary>
+    ''' <summary>Cuentas (007): textos ocultos de Cuentas.Pantalla.Designer.vb (Ag.con(n)); devuelve su propio nombre (nada se descifra).</summary>
     Partial Friend Class ag
         Shared Function con(Número As Integer) As String
             Return "con"
