@@ -1,7 +1,7 @@
 Namespace Módulos
     ' Documentos de bancos (007): textos que Formularios/Bancos/Documentos lee de Constantes (valores de sus nombres y usos).
     Partial Public Module Constantes
-        ''' <summary>Tipos de beneficiario de un documento de bancos (.2 los pone en su lista en este orden).</summary>
+        ''' <summary>Tipos de beneficiario de un documento de bancos (.Formulario los pone en su lista en este orden).</summary>
         Public Const TipoBeneficiarioProveedorTexto As String = "Proveedor"
         Public Const TipoBeneficiarioAcreedorTexto As String = "Acreedor"
         Public Const TipoBeneficiarioRecursosHumanosTexto As String = "Recursos humanos"

@@ -12,7 +12,7 @@ Partial Public Class Documentos
     ' Ctr_Txt_NumeroReferencia (fila 142); importe Ctr_Txt_Monto con el rubro ctrTxtBeneficiario (su cuenta
     ' contable del importe) y el botón ctrBotónBeneficiario (fila 202); concepto ctr_Txt_Observaciones
     ' (fila 233); estatus ctrEstadoDocumento; abajo ctrBotónGuardar y ctrBotónCancelar; ctrBackgroundWorker.
-    ' Documentos.2.Designer.vb y las piezas .2, .3 y .5 nombran los mismos controles de otras maneras: aquí
+    ' Documentos.Formulario.Designer.vb y las piezas .Formulario, .Operaciones y .Botones nombran los mismos controles de otras maneras: aquí
     ' se declaran y UneControles (tras InitializeComponent) une cada nombre al control de la pantalla.
 
     ' Tipo de documento.
@@ -63,7 +63,7 @@ Partial Public Class Documentos
     Friend ctrGridSinCFDI As New Control
     Friend ctrPanelTiposDocumentos As New PanelEx
 
-    ' Controles que crea Documentos.Designer.vb y declara Documentos.2.Designer.vb con otro nombre.
+    ' Controles que crea Documentos.Designer.vb y declara Documentos.Formulario.Designer.vb con otro nombre.
     Private Sub UneControles()
         ctrTipo = ctrClavesDocumento : ctrConsecutivo = ctrClavesDocumento : cboTipo = ctrClavesDocumento
         ctrCuenta = Ctr_Txt_ConceptoOperación : ctrCtaContable = Ctr_Txt_ConceptoOperación : txtCuenta = Ctr_Txt_ConceptoOperación : ctrCuentaBancaria = Ctr_Txt_ConceptoOperación
@@ -83,7 +83,7 @@ Partial Public Class Documentos
         bgwProceso = ctrBackgroundWorker : objBackgroundWorker = ctrBackgroundWorker
         ctrPrimerControl = ctrFechaRegistro : ctrSiguienteControl = ctrFechaRegistro
 
-        ' Manejadores escritos sin Handles: los botones de abajo y el de los CFDI (.5 Botones_Click).
+        ' Manejadores escritos sin Handles: los botones de abajo y el de los CFDI (.Botones Botones_Click).
         AddHandler ctrBotónGuardar.Click, AddressOf Botones_Click
         AddHandler ctrBotónCancelar.Click, AddressOf Botones_Click
         AddHandler ctrBotónBeneficiario.Click, AddressOf Botones_Click

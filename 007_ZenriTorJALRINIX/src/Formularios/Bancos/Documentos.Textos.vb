@@ -6,14 +6,14 @@ Partial Public Class Documentos
     ' Documentos de bancos (007): nombres que las piezas llaman y nadie escribió, unidos a la pieza que hace
     ' el trabajo, y textos que leen sin calificar (valores de sus nombres y usos).
 
-    ''' <summary>Mensajes de lectura (.3: la cuenta, el folio o el rubro tecleados no se encontraron).</summary>
+    ''' <summary>Mensajes de lectura (.Operaciones: la cuenta, el folio o el rubro tecleados no se encontraron).</summary>
     Private NotInheritable Class SQL
         Friend NotInheritable Class Mensajes
             Friend Const ErrorSinRegistro As String = "No se encontró el registro"
         End Class
     End Class
 
-    ''' <summary>Textos comunes (.3): la cadena vacía y los estatus que muestra el documento.</summary>
+    ''' <summary>Textos comunes (.Operaciones): la cadena vacía y los estatus que muestra el documento.</summary>
     Private NotInheritable Class Comunes
         Friend NotInheritable Class Constantes
             Friend Const CadenaVacía As String = ""
@@ -22,7 +22,7 @@ Partial Public Class Documentos
         Friend Const CadenaEstatusCancelado As String = "CANCELADO"
     End Class
 
-    ''' <summary>Atributos de la barra (.2): grupo de opciones de Nuevo/Editar/Eliminar y el texto de Eliminar (cancela el documento).</summary>
+    ''' <summary>Atributos de la barra (.Formulario): grupo de opciones de Nuevo/Editar/Eliminar y el texto de Eliminar (cancela el documento).</summary>
     Private NotInheritable Class ConstantesComunes
         Friend NotInheritable Class AtributosFormulario
             Friend Const Grupo As String = "Acciones"
@@ -30,31 +30,31 @@ Partial Public Class Documentos
         End Class
     End Class
 
-    ''' <summary>Atributo de estilo con el color de la marca de agua (.2 tiñe con él los íconos).</summary>
+    ''' <summary>Atributo de estilo con el color de la marca de agua (.Formulario tiñe con él los íconos).</summary>
     Private NotInheritable Class ClavesEstilosProvider
         Friend Const MarcaAgua As String = "WatermarkColor"
     End Class
 
-    ''' <summary>Validación del saldo de bancos (.3): Nunca = no se valida (Permitir).</summary>
+    ''' <summary>Validación del saldo de bancos (.Operaciones): Nunca = no se valida (Permitir).</summary>
     Private Enum ValidarSaldoEnum
         Nunca = Módulos.Enumeraciones.TipoValidaciónEnum.Permitir
     End Enum
 
-    ''' <summary>Los parámetros de bancos que carga el proceso (.2 objConfiguraciónBancos).</summary>
+    ''' <summary>Los parámetros de bancos que carga el proceso (.Formulario objConfiguraciónBancos).</summary>
     Private ReadOnly Property objConfiguración As Database.Módulos.Bancos.Configuración.Parámetros.Registro
         Get
             Return objConfiguraciónBancos
         End Get
     End Property
 
-    ''' <summary>El registro de parámetros que .5 lee (FillRecord).</summary>
+    ''' <summary>El registro de parámetros que .Botones lee (FillRecord).</summary>
     Private ReadOnly Property CtrlNodoBD As Database.Módulos.Bancos.Configuración.Parámetros.Registro
         Get
             Return objConfiguraciónBancos
         End Get
     End Property
 
-    ''' <summary>Los tipos de movimiento (.5 los lee, .6 los pone en la lista): .2 objConfiguraciónMovimientos.</summary>
+    ''' <summary>Los tipos de movimiento (.Botones los lee, .Resultados los pone en la lista): .Formulario objConfiguraciónMovimientos.</summary>
     Private ReadOnly Property ColecciónMovimientos As Database.Módulos.Bancos.Configuración.Movimientos.Colección
         Get
             Return objConfiguraciónMovimientos
@@ -67,7 +67,7 @@ Partial Public Class Documentos
         End Get
     End Property
 
-    ''' <summary>Guarda el objeto de configuración que .5 crea para llenarlo.</summary>
+    ''' <summary>Guarda el objeto de configuración que .Botones crea para llenarlo.</summary>
     Private Sub FillControl(Objeto As Object)
         If TypeOf Objeto Is Database.Módulos.Bancos.Configuración.Parámetros.Registro Then
             objConfiguraciónBancos = CType(Objeto, Database.Módulos.Bancos.Configuración.Parámetros.Registro)
@@ -76,15 +76,15 @@ Partial Public Class Documentos
         End If
     End Sub
 
-    ''' <summary>.5: el saldo de la cuenta alcanza para el importe (.3 ValidarSaldoDisponible).</summary>
+    ''' <summary>.Botones: el saldo de la cuenta alcanza para el importe (.Operaciones ValidarSaldoDisponible).</summary>
     Private Function ValidarSaldo(Cuenta As Database.Módulos.Bancos.Cuentas.Registro, Importe As Double) As Boolean
         Return ValidarSaldoDisponible(Cuenta, Importe)
     End Function
 
     ''' <summary>
-    ''' .2 y .6 ponen el estado y piden mostrarlo; .3 Comandos lo muestra. El inicio tras la carga (.6 Inicio),
-    ''' y el limpiar tras grabar, con derecho a agregar, es el primer paso de .3: escoger el tipo (Agregar); el
-    ''' documento leído (.6 Edición) se muestra como .3 Navegacion.
+    ''' .Formulario y .Resultados ponen el estado y piden mostrarlo; .Operaciones Comandos lo muestra. El inicio tras la carga (.Resultados Inicio),
+    ''' y el limpiar tras grabar, con derecho a agregar, es el primer paso de .Operaciones: escoger el tipo (Agregar); el
+    ''' documento leído (.Resultados Edición) se muestra como .Operaciones Navegacion.
     ''' </summary>
     Private Sub ActualizarControles()
         If (FormularioAcción = CatalogForm.FormularioAcciónEnum.Inicio OrElse FormularioAcción = CatalogForm.FormularioAcciónEnum.Limpiar) AndAlso CanAddNew AndAlso DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Agregar Then
@@ -95,7 +95,7 @@ Partial Public Class Documentos
         Comandos()
     End Sub
 
-    ''' <summary>.2: al cargar (Normal) los campos quedan en blanco (None); después, como ActualizarControles.</summary>
+    ''' <summary>.Formulario: al cargar (Normal) los campos quedan en blanco (None); después, como ActualizarControles.</summary>
     Private Sub RefreshWindow()
         If FormularioAcción = CatalogForm.FormularioAcciónEnum.Normal Then
             InicializarControles()
@@ -104,14 +104,14 @@ Partial Public Class Documentos
         End If
     End Sub
 
-    ''' <summary>Deja los campos en blanco (.3 Comandos, estado None).</summary>
+    ''' <summary>Deja los campos en blanco (.Operaciones Comandos, estado None).</summary>
     Private Sub InicializarControles()
         FormularioAcción = CatalogForm.FormularioAcciónEnum.None
         Comandos()
     End Sub
 
     ''' <summary>
-    ''' Al dejar un campo (y tras cada paso de .3): en la captura, Guardar se habilita cuando hay cuenta,
+    ''' Al dejar un campo (y tras cada paso de .Operaciones): en la captura, Guardar se habilita cuando hay cuenta,
     ''' folio, rubro, importe y concepto.
     ''' </summary>
     Private Sub ctrLeave_Handler(sender As Object, e As EventArgs)
@@ -124,8 +124,8 @@ Partial Public Class Documentos
     End Sub
 
     ''' <summary>
-    ''' .6 (y RegistroChanged de la lista de resultados): la cuenta o el rubro se encontraron. Con la cuenta se pasa al
-    ''' folio (.3 EditarDetalle); con el rubro se revisa si la captura está completa. (.3 ctrLostFocus_Handler lee
+    ''' .Resultados (y RegistroChanged de la lista de resultados): la cuenta o el rubro se encontraron. Con la cuenta se pasa al
+    ''' folio (.Operaciones EditarDetalle); con el rubro se revisa si la captura está completa. (.Operaciones ctrLostFocus_Handler lee
     ''' Valor/RegistroRemoto/RazónSocial, miembros de otro diseño que estos controles no tienen.)
     ''' </summary>
     Private Sub SearchTextBox_RegistroSeleccionado(sender As Object, Registro As Object)
@@ -141,7 +141,7 @@ Partial Public Class Documentos
         End If
     End Sub
 
-    ''' <summary>Con el tipo elegido (.3 Agregar) se pide la cuenta (.3 Editar).</summary>
+    ''' <summary>Con el tipo elegido (.Operaciones Agregar) se pide la cuenta (.Operaciones Editar).</summary>
     Private Sub TipoElegido(sender As Object, e As EventArgs)
         If FormularioAcción <> CatalogForm.FormularioAcciónEnum.Agregar OrElse cboTipo.SelectedItem Is Nothing Then Exit Sub
         FormularioAcción = CatalogForm.FormularioAcciónEnum.Editar
@@ -151,14 +151,14 @@ Partial Public Class Documentos
 
     ''' <summary>
     ''' Enter en la lista elige el tipo que muestra, también el que ya mostraba (el primero tras la carga, el anterior tras
-    ''' grabar). Al soltar la tecla: su KeyPress (.2 ctrControles_KeyPress) ya pasó, y no sigue a la cuenta.
+    ''' grabar). Al soltar la tecla: su KeyPress (.Formulario ctrControles_KeyPress) ya pasó, y no sigue a la cuenta.
     ''' </summary>
     Private Sub TipoTecleado(sender As Object, e As KeyEventArgs)
         If e.KeyCode = Keys.Enter Then TipoElegido(sender, e)
     End Sub
 
     ''' <summary>
-    ''' Los botones de búsqueda piden al proceso (.5) lo que .6 recibe: la cuenta y el rubro tecleados (F6), el documento
+    ''' Los botones de búsqueda piden al proceso (.Botones) lo que .Resultados recibe: la cuenta y el rubro tecleados (F6), el documento
     ''' del folio tecleado (F6 del folio) y, con el primer botón del folio (F2), el siguiente folio.
     ''' </summary>
     Private Sub Buscar_Click(sender As Object, e As EventArgs)

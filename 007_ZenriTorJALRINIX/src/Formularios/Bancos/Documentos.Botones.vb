@@ -16,7 +16,7 @@ Partial Public Class Documentos
   Private pColAplicaciones As ZenriTor.JALRINIX.Database.Módulos.Compras.Aplicaciones.Colección
   Private pListaDocumentos As List(Of ZenriTor.JALRINIX.Formularios.Especiales.SolicitarDocumentosSATMúltiples.DocumentosStruct)
 
-#If False Then ' objRegistro is .2's WithEvents field: one copy.
+#If False Then ' objRegistro is .Formulario's WithEvents field: one copy.
   Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.Bancos.Documentos.Registro
 #End If
 

@@ -22,7 +22,7 @@ Namespace Formularios.Bancos
         ''' <summary>
         ''' Filled only for a record being displayed. Every state before Captura resets it.
         ''' </summary>
-#If False Then ' objRegistro is .2's WithEvents field: one copy.
+#If False Then ' objRegistro is .Formulario's WithEvents field: one copy.
         Public Overridable Property objRegistro As Database.Módulos.Bancos.Documentos.Registro
 #End If
         Private arDocumentosSolicitadosSAT As List(Of Formularios.Especiales.SolicitarDocumentosSATMúltiples.DocumentosStruct)
