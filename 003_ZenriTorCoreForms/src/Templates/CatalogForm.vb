@@ -30,7 +30,7 @@ Public Class CatalogForm
         Add = Añadir : Adicionar = Añadir : AgregarInformación = Añadir : Agrgar = Añadir : NuevoRegistro = Añadir : Edición = Modificar : EditarInformación = Modificar : Delete = Eliminar : Baja = Eliminar : EliminarInformación = Eliminar : Nada = Ninguna : NoDefinida = Ninguna : NoEstablecida = Ninguna : Inactivo = Ninguna : Consulta = Ninguna : Consultar = Visualizar : Buscar = Visualizar : Imprimir = Visualizar : Impresión = Visualizar ' SAT (007)
         Insertar = Añadir ' Punto de venta (007)
         Sin_accion = Ninguna ' Herramientas/Interfaz (007)
-        Show = Añadir ' Compras Documentos (007): the serial-number capture .4 opens
+        Show = Añadir ' Compras Documentos (007): the serial-number capture .Acciones opens
         fdaEditar = Modificar : Predeterminada = Ninguna : Ver = Visualizar : Agregando = Añadir : Modificando = Modificar : Eliminando = Eliminar ' Compras (007)
         Elimino = Eliminar ' Bancos (007)
         Crear = Añadir : NoAction = Ninguna : [Select] = Ninguna : Inicialización = Ninguna : Ejecutar = Añadir : Indefinido = Ninguna : Editing = Modificar ' Reportes y Consultas (007)
@@ -138,7 +138,7 @@ Public Class CatalogForm
         Vacio = Ninguna : VisualizarRegistro = Mostrando + 10 : SelectReady = Mostrando + 10 : ActualizandoRegistro = Capturando4 : SearchReady = Capturando4 : CancelReady = Capturando1 : EditReady = Capturando6 : ManualReady = Mostrando + 11 : Seleccionar = Mostrando + 12 ' Artículos (007): wait for a code (= Visualizar of .3), reset (= Inicial), edit (= Modificar), a record shown; typed code and pick-for-caller apart
         _5_Modificar_Registro = Capturando1 : ModoEscritura = Capturando1 : ModoEdicion = Capturando1 : _12_Consultar_Registro = Capturando4 : ModoLectura = Capturando4 : BusquedaFolio = Mostrando + 1 : ActualizarGrid = Mostrando + 13 : BaseDeDatos = Mostrando + 14 ' Movimientos de inventario (007): capturing lines (= Editar of .3), a movement shown, waiting for a folio (= Nuevo of .3), grid refresh and save steps of .3
         Explorador = Mostrando + 1 ' Transacciones (007): waiting for a fisherman's code (= Nuevo of .4), distinct from Edición and Ninguna
-        [Default] = Ninguna : Add = Capturando2 : Modifying = Capturando7 : New_ = Capturando7 : Procesar = Capturando8 : ModifyItem = Capturando9 : AddItem = Capturando10 : Inserción = Capturando10 : Read = Mostrando + 15 : ShowProperties = Mostrando + 15 : ConsultaInicial = Mostrando + 15 ' Compras Documentos (007): .4's steps by .3's (type = Consultar, supplier = Editar/Modify, folio = Eliminar, lines = Cancelar/Guardar), a document shown
+        [Default] = Ninguna : Add = Capturando2 : Modifying = Capturando7 : New_ = Capturando7 : Procesar = Capturando8 : ModifyItem = Capturando9 : AddItem = Capturando10 : Inserción = Capturando10 : Read = Mostrando + 15 : ShowProperties = Mostrando + 15 : ConsultaInicial = Mostrando + 15 ' Compras Documentos (007): .Acciones's steps by .Formulario's (type = Consultar, supplier = Editar/Modify, folio = Eliminar, lines = Cancelar/Guardar), a document shown
     End Enum
 
     ''' <summary>

@@ -2,7 +2,7 @@ Namespace Formularios.Compras
 Partial Public Class Documentos
 
     ' Compras Documentos (007): Documentos.designer.vb crea estos controles sin declararlos; las
-    ' piezas .3 a .8 usan otras generaciones de nombres, que UneControles (tras InitializeComponent)
+    ' piezas .Formulario, .Acciones, .Renglones, .Foco, .Botones y .Resultados usan otras generaciones de nombres, que UneControles (tras InitializeComponent)
     ' une al control del Designer que ocupa su lugar: una sola copia de cada control.
 
     ' Controles que crea Documentos.designer.vb sin declararlos.
@@ -260,8 +260,8 @@ Partial Public Class Documentos
         ckColumn2 = New DevComponents.DotNetBar.Controls.CheckBoxX
         ckColumn3 = New DevComponents.DotNetBar.Controls.CheckBoxX
         ckColumn4 = New DevComponents.DotNetBar.Controls.CheckBoxX
-        ' Manejadores escritos sin Handles: el trabajo de fondo (.7) y el botón Guardar de la barra,
-        ' que .7 atiende en su manejador de la barra (Select Case por el elemento).
+        ' Manejadores escritos sin Handles: el trabajo de fondo (.Botones) y el botón Guardar de la barra,
+        ' que .Botones atiende en su manejador de la barra (Select Case por el elemento).
         AddHandler ctrBackgroundWorker.DoWork, AddressOf BackgroundWorker_DoWork
         AddHandler ctrToolItemSave.Click, AddressOf ctrToolItemDelete_Click
     End Sub

@@ -44,9 +44,9 @@ Partial Public Class Documentos
     End Class
 
     ' Nombres de métodos que las piezas llaman y no escriben: se unen al de la pieza que hace ese
-    ' trabajo. .4: ckj pone los controles según FormularioAcción, ckk agrega el renglón capturado,
-    ' ckl suma los totales; .5 Formulario_ToolBarItemActionChange pone la barra (siete banderas);
-    ' .6 OnDataChanged es la regla de guardar (y la de imprimir).
+    ' trabajo. .Acciones: ckj pone los controles según FormularioAcción, ckk agrega el renglón capturado,
+    ' ckl suma los totales; .Renglones Formulario_ToolBarItemActionChange pone la barra (siete banderas);
+    ' .Foco OnDataChanged es la regla de guardar (y la de imprimir).
     Private Sub ConfiguraControles()
         ckj()
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class Documentos
         objRegistro = New Database.Módulos.Compras.Documentos.Registro
     End Sub
 
-    ' La carga (.7) crea los objetos de trabajo de .2 (impuestos, parámetros de inventarios y de
+    ' La carga (.Botones) crea los objetos de trabajo de .Constructor (impuestos, parámetros de inventarios y de
     ' compras, movimientos) y después los llena por los nombres ctrFea*.
     Private Sub FillRecord(ByVal Objeto As Object)
         Select Case True
@@ -177,8 +177,8 @@ Partial Public Class Documentos
         End Get
     End Property
 
-    ' Encabezados de las columnas de los renglones (los textos ocultos que .3 les da, en el orden en
-    ' que .4 llena el renglón): se unen a esos accesores de a.ag, no se da valor a ninguno.
+    ' Encabezados de las columnas de los renglones (los textos ocultos que .Formulario les da, en el orden en
+    ' que .Acciones llena el renglón): se unen a esos accesores de a.ag, no se da valor a ninguno.
     Private ReadOnly Property clnCantidad As String
         Get
             Return Comp.ird
@@ -229,7 +229,7 @@ Partial Public Class Documentos
             Return Comp.isc
         End Get
     End Property
-    ' La ayuda de los avisos: el mismo lugar que .3 llena con el oculto Comp.het.
+    ' La ayuda de los avisos: el mismo lugar que .Formulario llena con el oculto Comp.het.
     Private ReadOnly Property sAuthor As String
         Get
             Return Comp.het
@@ -241,7 +241,7 @@ Partial Public Class Documentos
         End Get
     End Property
 
-    ' Columnas de comren con que .8 arma el filtro del reporte tras guardar (los códigos van sin
+    ' Columnas de comren con que .Resultados arma el filtro del reporte tras guardar (los códigos van sin
     ' comillas tras cada una; tncFolio abre la comilla del folio) y su agrupación.
     Private Const tncSucursalCodigo As String = "cren_suc = "
     Private Const tntCodigo As String = "cren_tip = "
@@ -281,7 +281,7 @@ Partial Public Class Documentos
         End Function
     End Class
 
-    ' Impuestos (catálogo de .2) por los nombres de .5 y .6.
+    ' Impuestos (catálogo de .Constructor) por los nombres de .Renglones y .Foco.
     Private ReadOnly Property cmbCatalogoImpuestos As Database.Módulos.Generales.Impuestos.Colección
         Get
             Return objImpuestos
