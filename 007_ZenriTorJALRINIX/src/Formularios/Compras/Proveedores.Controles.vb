@@ -1,15 +1,15 @@
 Namespace Formularios.Compras
 Partial Public Class Proveedores
 
-    ' Proveedores (007): la pantalla del proveedor es la que crea el InitializeComponent de Proveedores.2.vb (sus
+    ' Proveedores (007): la pantalla del proveedor es la que crea el InitializeComponent de Proveedores.Pantalla.vb (sus
     ' nombres y etiquetas, desordenados, no dicen el dato: se leen por su lugar y su tipo). Proveedores.vb/.Designer.vb
-    ' declaran otra generación de nombres (ctrCódigo, ctrNombreFiscal…) que nada crea, y las piezas .3 a .8 usan otras
+    ' declaran otra generación de nombres (ctrCódigo, ctrNombreFiscal…) que nada crea, y las piezas .Constructor, .Formulario, .Acciones, .Búsquedas, .Botones y .Resultados usan otras
     ' cinco. Aquí cada nombre se une (UneControles, tras InitializeComponent) al control que ocupa su lugar: una sola
     ' copia de cada control. Por lugar: código (182,45) | rubro (370,45); nombre fiscal (182,76); nombre comercial
     ' (182,107); calle | núm. ext. | núm. int. (162); código postal | colonia (194); ciudad | municipio (225); estado |
     ' país (256); teléfonos (310); RFC | días de crédito (364); tipo | giro (395); abajo Avisos, Comentarios, Guardar, Cancelar.
 
-    ' Controles que crea Proveedores.2.vb (ningún archivo los declaraba).
+    ' Controles que crea Proveedores.Pantalla.vb (ningún archivo los declaraba).
     Friend ctrSeparatorInfoTítulo As DevComponents.DotNetBar.PanelEx
     Friend ctrButtonXLocalizarArchivo, ctrButtonXLocalizarCliente, ctrButtonXCancelar, ctrButtonXGuardar As DevComponents.DotNetBar.ButtonX
     Friend ctrPanelContactos As Core.Forms.Controles.ShadowPanel
@@ -21,29 +21,29 @@ Partial Public Class Proveedores
     Friend ctrGuión18, ctrOchoDígitos18 As Core.Forms.Controles.PhoneControl
 
     ' Nombres de las piezas que ningún archivo declara (se unen en UneControles).
-    ' .3
+    ' .Constructor
     Private ctrCP As Core.Forms.Controles.CódigoPostalControl
     Private ctrTeléfono, ctrFax As Core.Forms.Controles.PhoneControl
-    ' .4 (ctrCorreoPrincipal, ctrCorreoSecundario, ctrPagWeb, ctrNotasInternas y ctrPCotActualizarCotización no están en esta pantalla: quedan en Nothing)
+    ' .Formulario (ctrCorreoPrincipal, ctrCorreoSecundario, ctrPagWeb, ctrNotasInternas y ctrPCotActualizarCotización no están en esta pantalla: quedan en Nothing)
     Private ctrPNombre, ctrDirCalle, ctrDirColonia, ctrDirNumExterior, ctrDirNumInterior, ctrDirCiudad, ctrDirEstado, ctrDirRegionMunicipio, ctrDirPais As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrCorreoPrincipal, ctrCorreoSecundario, ctrPagWeb, ctrNotasInternas, ctrPCotActualizarCotización As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrPRFC As DevComponents.DotNetBar.Controls.TextBoxX
     Private ctrDirCodigoPostal As Core.Forms.Controles.CódigoPostalControl
     Private ctrTelPrincipal, ctrTelSecundario As Core.Forms.Controles.PhoneControl
     Private ctrPanelSearch As Control
-    ' .5
+    ' .Acciones
     Private txtCódigo, txtRubro, txtTipo, txtGiro As Core.Forms.Controles.SearchTextBoxX
     Private txtNombreFiscal, txtNombreComercial, txtCalle, txtNumExte, txtNumInte, txtColonia, txtCiudad, txtMunicipio, txtEstado, txtPais, txtRFC As DevComponents.DotNetBar.Controls.TextBoxX
     Private ntxCP As Core.Forms.Controles.CódigoPostalControl
     Private mtxTel1, mtxTel2 As Core.Forms.Controles.PhoneControl
     Private ntxDC As DevComponents.Editors.IntegerInput
     Private btnAvisos, btnComentarios, btnGuardar, btnCerrar As DevComponents.DotNetBar.ButtonX
-    ' .6
+    ' .Búsquedas
     Private txtFolio, txtTipoProveedor, txtGiroComercial As Core.Forms.Controles.SearchTextBoxX
     Private txtClave, txtNombreRazonSocial As DevComponents.DotNetBar.Controls.TextBoxX
     Private txtCodigoPostal As Core.Forms.Controles.CódigoPostalControl
     Private bgwProceso As Core.Forms.Controles.SpecialBackgroundWorker
-    ' .7
+    ' .Botones
     Private btAceptar, btCancelar, btAviso, btNotas As DevComponents.DotNetBar.ButtonX
     Private btRubro, btTipo, btGiro As Core.Forms.Controles.SearchTextBoxX
     Private txtNúmeroExterior, txtNúmeroInterior, txtPaís As DevComponents.DotNetBar.Controls.TextBoxX
@@ -51,11 +51,11 @@ Partial Public Class Proveedores
     Private mskTeléfono1, mskTeléfono2 As Core.Forms.Controles.PhoneControl
     Private intDíasDeCrédito As DevComponents.Editors.IntegerInput
     Private BackgroundWorker1 As Core.Forms.Controles.SpecialBackgroundWorker
-    ' .8 (sus tres búsquedas tras el código, por lugar y por la operación de .7 que las llena: rubro, tipo y giro)
+    ' .Resultados (sus tres búsquedas tras el código, por lugar y por la operación de .Botones que las llena: rubro, tipo y giro)
     Private txtProveedorCve As Core.Forms.Controles.SearchTextBoxX
     Private txtProveedorNombre, txtCuentaContable, txtMoneda As Core.Forms.Controles.SearchTextBoxX
 
-    ''' <summary>Une cada nombre de Proveedores.vb/.Designer.vb y de las piezas al control de Proveedores.2.vb que ocupa su lugar.</summary>
+    ''' <summary>Une cada nombre de Proveedores.vb/.Designer.vb y de las piezas al control de Proveedores.Pantalla.vb que ocupa su lugar.</summary>
     Private Sub UneControles()
         ' Barra de botones, panel y trabajo de fondo.
         Me.ctrButtonsBar = Me.ctrSeparatorInfoTítulo : Me.ctrShadowPanel = Me.ctrPanelContactos : Me.ctrPanelSearch = Me.ctrPanelContactos
@@ -67,7 +67,7 @@ Partial Public Class Proveedores
         ' Código (búsqueda) y rubro.
         Me.ctrCódigo = Me.ctrTextBoxX20 : Me.txtCódigo = Me.ctrCódigo : Me.txtFolio = Me.ctrCódigo : Me.txtProveedorCve = Me.ctrCódigo
         Me.ctrRubro = Me.ctrTextBoxX21 : Me.txtRubro = Me.ctrRubro : Me.btRubro = Me.ctrRubro : Me.txtProveedorNombre = Me.ctrRubro : Me.LabelX1 = Me.ctrLabelX28
-        ' Nombres (el fiscal es el campo que sigue al rubro: la "clave" de .6).
+        ' Nombres (el fiscal es el campo que sigue al rubro: la "clave" de .Búsquedas).
         Me.ctrNombreFiscal = Me.ctrTextBoxX11 : Me.txtNombreFiscal = Me.ctrNombreFiscal : Me.txtClave = Me.ctrNombreFiscal : Me.ctrPNombre = Me.ctrNombreFiscal
         Me.ctrNombreComercial = Me.ctrTextBoxX10 : Me.txtNombreComercial = Me.ctrNombreComercial : Me.txtNombreRazonSocial = Me.ctrNombreComercial
         ' Domicilio.
@@ -106,7 +106,7 @@ Partial Public Class Proveedores
             AddHandler Texto.Enter, AddressOf Me.Texto_Enter
             AddHandler Texto.Leave, AddressOf Me.Texto_Leave
         Next
-        ' Código postal: verificación (.5).
+        ' Código postal: verificación (.Acciones).
         AddHandler Me.ctrCódigoPostal.Validated, AddressOf Me.ntxCP_Validar
         AddHandler Me.ctrCódigoPostal.IniciaVerificación, AddressOf Me.ntxCP_IniciaBúsqueda
         AddHandler Me.ctrCódigoPostal.CódigoPostalVerificado, AddressOf Me.ntxCP_BúsquedaTerminada
@@ -117,7 +117,7 @@ Partial Public Class Proveedores
 #Region "Uniones"
     ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
 
-    ''' <summary>.4 (EnumeraciónToInterfaz), .6 (ActualizarEstadoFormulario) y .8 (LimpiarControles, HabilitarControles): dejan la pantalla en el estado de FormularioAcción (cnr de .5).</summary>
+    ''' <summary>.Formulario (EnumeraciónToInterfaz), .Búsquedas (ActualizarEstadoFormulario) y .Resultados (LimpiarControles, HabilitarControles): dejan la pantalla en el estado de FormularioAcción (cnr de .Acciones).</summary>
     Private Sub EnumeraciónToInterfaz()
         Me.cnr()
     End Sub
@@ -131,21 +131,21 @@ Partial Public Class Proveedores
         Me.cnr()
     End Sub
 
-    ''' <summary>.5: un dato cambió (Registro_Cambiado de .6: Modificado y la regla de Guardar).</summary>
+    ''' <summary>.Acciones: un dato cambió (Registro_Cambiado de .Búsquedas: Modificado y la regla de Guardar).</summary>
     Private Sub txtCalle_TextChanged(sender As Object, e As EventArgs)
         Me.Registro_Cambiado(sender, e)
     End Sub
 
-    ''' <summary>.8: un registro hallado por el trabajo de fondo se elige en su búsqueda (Buscador_RegistroSeleccionado de .6).</summary>
+    ''' <summary>.Resultados: un registro hallado por el trabajo de fondo se elige en su búsqueda (Buscador_RegistroSeleccionado de .Búsquedas).</summary>
     Private Sub TerminoOperación(sender As Object, Registro As Object)
         Me.Buscador_RegistroSeleccionado(sender, Registro)
     End Sub
 
-    ''' <summary>.4 (F6 en la ciudad): la ciudad no tiene catálogo propio en esta pantalla; F6 en ella no busca nada.</summary>
+    ''' <summary>.Formulario (F6 en la ciudad): la ciudad no tiene catálogo propio en esta pantalla; F6 en ella no busca nada.</summary>
     Private Sub ctrSearchDirCiudad_Click(sender As Object, e As EventArgs)
     End Sub
 
-    ''' <summary>.5: texto vacío.</summary>
+    ''' <summary>.Acciones: texto vacío.</summary>
     Private Function ObtenerCadenaVacía() As String
         Return String.Empty
     End Function

@@ -3,7 +3,7 @@ Partial Public Class Proveedores
 
     ' Proveedores (007): nombres que las piezas leen y nadie escribe; valores tomados de sus nombres y sus usos.
 
-    ''' <summary>.2: nombres de estilo que el Designer da a cada control: cada uno es su propio nombre.</summary>
+    ''' <summary>.Pantalla: nombres de estilo que el Designer da a cada control: cada uno es su propio nombre.</summary>
     Private NotInheritable Class Estilos
         Public Const Barra_Herramientas As String = "Barra_Herramientas"
         Public Const Descripción_BarraHerramientas As String = "Descripción_BarraHerramientas"
@@ -22,13 +22,13 @@ Partial Public Class Proveedores
         Public Const CEnteroX As String = "CEnteroX"
     End Class
 
-    ''' <summary>.2: títulos de la barra de herramientas y de la barra de información.</summary>
+    ''' <summary>.Pantalla: títulos de la barra de herramientas y de la barra de información.</summary>
     Private NotInheritable Class TextosGlobales
         Public Const Proveedores As String = "Proveedores"
         Public Const Contactos As String = "Contactos"
     End Class
 
-    ''' <summary>.2: símbolos (glifos de la fuente de símbolos del conjunto de controles, que no se tiene): sin símbolo.</summary>
+    ''' <summary>.Pantalla: símbolos (glifos de la fuente de símbolos del conjunto de controles, que no se tiene): sin símbolo.</summary>
     Private NotInheritable Class MaterialDesign
         Public NotInheritable Class MaterialDesign
             Public Const MenuAddressBook As String = ""
@@ -42,20 +42,20 @@ Partial Public Class Proveedores
         Public Const EtiquetaMisProductos As String = ""
     End Class
 
-    ''' <summary>.3: atributo de estilo que da el color de validación de las cajas de texto.</summary>
+    ''' <summary>.Constructor: atributo de estilo que da el color de validación de las cajas de texto.</summary>
     Private NotInheritable Class ControlEstiloProvider
         Public NotInheritable Class eAtributos
             Public Const ColorValidaciónTextBox As String = "ColorValidaciónTextBox"
         End Class
     End Class
 
-    ''' <summary>.8: aviso de listo y el último dígito del primer código.</summary>
+    ''' <summary>.Resultados: aviso de listo y el último dígito del primer código.</summary>
     Private NotInheritable Class Textos
         Public Const PreparadoListo As String = Módulos.Constantes.MensajeEstadoListo
         Public Const PrimerRegistro As String = "1"
     End Class
 
-    ''' <summary>.8: propiedades que lee por su nombre: cuántos halló la colección, el código y el nombre de cada proveedor.</summary>
+    ''' <summary>.Resultados: propiedades que lee por su nombre: cuántos halló la colección, el código y el nombre de cada proveedor.</summary>
     Private NotInheritable Class DataAccess
         Public Const ColumnName As String = "Count"
         Public Const PrimaryKeyName As String = "Código"
@@ -63,12 +63,12 @@ Partial Public Class Proveedores
         Public Const BusquedaColumnName As String = "NombreFiscal"
     End Class
 
-    ''' <summary>.6: título de la ventana de búsqueda (todos los registros).</summary>
+    ''' <summary>.Búsquedas: título de la ventana de búsqueda (todos los registros).</summary>
     Private NotInheritable Class Categorias
         Public Const TodosText As String = "Todos"
     End Class
 
-    ''' <summary>.5: el rubro y el tipo por omisión son los de código vacío (los que carga el trabajo de fondo al abrir).</summary>
+    ''' <summary>.Acciones: el rubro y el tipo por omisión son los de código vacío (los que carga el trabajo de fondo al abrir).</summary>
     Private Function ObtenerCódigoBanco() As String
         Return String.Empty
     End Function
@@ -76,7 +76,7 @@ Partial Public Class Proveedores
         Return String.Empty
     End Function
 
-    ''' <summary>.5: columnas de las colonias que trae el código postal (Core.Funciones.CódigosPostales) y el país de la búsqueda.</summary>
+    ''' <summary>.Acciones: columnas de las colonias que trae el código postal (Core.Funciones.CódigosPostales) y el país de la búsqueda.</summary>
     Private Function ObtenerNombreCampoColoniaLocalizacion() As String
         Return "placeName"
     End Function

@@ -36,7 +36,7 @@ Partial Public Class Proveedores
 
 #Region "Controles"
 
-#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.5.vb (se construye una copia: la de .5)
+#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.Acciones.vb (se construye una copia: la de .Acciones)
     Public WithEvents objRegistro As Registro
 #End If
 

@@ -16,7 +16,7 @@ Partial Public Class Proveedores
     ''' <summary>
     ''' Supplier chosen by folio; Nothing while none is selected.
     ''' </summary>
-#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.5.vb (se construye una copia: la de .5)
+#If False Then ' Proveedores (007): objRegistro repite el de Proveedores.Acciones.vb (se construye una copia: la de .Acciones)
     Public Overridable Property objRegistro As Registro
 #End If
 #End Region
