@@ -7,7 +7,7 @@ Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
 ' Message types, delegates and event arguments of the cancellation service that CancelSOAP (Reference.vb) and
-' Reference.2.vb name but the shipped files lack. Written from their use in zaltafen.vb; messages of operations
+' Reference.Registrar.vb name but the shipped files lack. Written from their use in zaltafen.vb; messages of operations
 ' that no code calls carry no members.
 Namespace cancelacion
 
