@@ -22,7 +22,7 @@ Public Class CooperativasTests
         VariablesGlobales.EstructuraGlobal.Licencia = New Licencia.DatosLicencia With {.Especiales = Constantes.LicenciaEspeciales_Cooperativas}
         ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
         ' El menú la abre modal: un reloj la revisa desde su propio ciclo de mensajes. Los parámetros de la cooperativa se
-        ' leen con un procedimiento de nombre oculto (a.ag): la carga falla, la pantalla avisa del error y se cierra (.4).
+        ' leen con un procedimiento de nombre oculto (a.ag): la carga falla, la pantalla avisa del error y se cierra (.OperaciónTerminada).
         Dim Vista As Boolean = False, Aviso As Boolean = False
         Dim Límite = Date.Now.AddSeconds(20)
         Dim Reloj As New Timer With {.Interval = 100}

@@ -1,7 +1,7 @@
 Namespace Módulos
-    ' Transacciones (007): lo que Cooperativas/Transacciones (.2, .3) lee de Constantes y Atributos (valores de sus nombres y usos).
+    ' Transacciones (007): lo que Cooperativas/Transacciones (.Formulario, .Manejadores) lee de Constantes y Atributos (valores de sus nombres y usos).
     Partial Public Module Constantes
-        ''' <summary>Nombre de la impresión de recepciones de la cooperativa (.3 la compara con la impresora de sus liquidaciones).</summary>
+        ''' <summary>Nombre de la impresión de recepciones de la cooperativa (.Manejadores la compara con la impresora de sus liquidaciones).</summary>
         Public Const CooperativaRecepciones As String = "Recepciones"
         ''' <summary>Separa los caracteres usados del máximo en la barra de estado ("5 de 20").</summary>
         Public Const CaracteresOf As String = " de "
@@ -27,14 +27,14 @@ Namespace Database.Módulos
         Venta = 1
         Compra = 1
     End Enum
-    ''' <summary>Transacciones (007): estatus de documento guardado (.3 lo nombraba Database.Módulos.Estatus, que ocultaba Core.Database.Constantes.Estatus a Database.Módulos.*).</summary>
+    ''' <summary>Transacciones (007): estatus de documento guardado (.Manejadores lo nombraba Database.Módulos.Estatus, que ocultaba Core.Database.Constantes.Estatus a Database.Módulos.*).</summary>
     Public Enum EstatusDocumento
         Guardado = 1
     End Enum
 End Namespace
 
 Namespace Database
-    ' Transacciones (007): columnas con que .3 arma sus WHERE (vendoc, comdoc, vencli, compro de sql/01-esquema.sql).
+    ' Transacciones (007): columnas con que .Manejadores arma sus WHERE (vendoc, comdoc, vencli, compro de sql/01-esquema.sql).
     Partial Public Class Tablas
         Partial Public Class Ventas
             Public Class Documentos

@@ -3,10 +3,10 @@ Partial Public Class Transacciones
 
     ' Transacciones (COOTRAN): Transacciones.Designer.vb crea la pantalla sin declarar sus
     ' controles (nombres y textos desordenados u ocultos: se leen por lugar, tipo y orden de tabulación). Aquí se declaran
-    ' y UneControles une los nombres de Transacciones.vb/.2.Designer.vb (ctr*), de .3 (ctrFooter*, ctrToolItemDocumentsLiquidation*…)
-    ' y de .2/.4 (treeConceptosRecepción, txtCuenta…) al control que ocupa su lugar.
+    ' y UneControles une los nombres de Transacciones.vb/.Controles.Designer.vb (ctr*), de .Manejadores (ctrFooter*, ctrToolItemDocumentsLiquidation*…)
+    ' y de .Formulario/.OperaciónTerminada (treeConceptosRecepción, txtCuenta…) al control que ocupa su lugar.
 
-    ' Controles que crea Transacciones.Designer.vb sin declararlos (LabelX1, LabelX2 y LabelX4 ya los declara .2.Designer.vb).
+    ' Controles que crea Transacciones.Designer.vb sin declararlos (LabelX1, LabelX2 y LabelX4 ya los declara .Controles.Designer.vb).
     Friend WithEvents Panel1 As DevComponents.DotNetBar.PanelEx
     Friend WithEvents btnCancelar As DevComponents.DotNetBar.ButtonX
     Friend WithEvents ShadowPanel1 As Core.Forms.Controles.ShadowPanel
@@ -48,7 +48,7 @@ Partial Public Class Transacciones
     Friend WithEvents LabelItem4 As DevComponents.DotNetBar.LabelX
     Friend WithEvents BackgroundWorker1 As Core.Forms.Controles.SpecialBackgroundWorker
 
-    ' Nombres de .3 (un solo Handles de view_Click); exportar a Excel no tiene lugar en esta pantalla: suelto.
+    ' Nombres de .Manejadores (un solo Handles de view_Click); exportar a Excel no tiene lugar en esta pantalla: suelto.
     Friend WithEvents ctrFooterButtonClose, ctrToolItemDocumentsLiquidationSend, ctrToolItemDocumentsLiquidationReceipt, ctrFooterButtonImprimirCorte,
         ctrFooterButtonImprimirSaldo, ctrFooterButtonExpandNodes, ctrFooterButtonCollapseNodes, ctrFooterButtonDateNow, ctrFooterButtonDateCurrentWeek,
         ctrFooterButtonDateCurrentMonth, ctrFooterButtonDateCurrentYear As DevComponents.DotNetBar.ButtonX
@@ -74,14 +74,14 @@ Partial Public Class Transacciones
         Me.ctrHerramientaNuevaRecepción = Me.btnFiltros : Me.ctrHerramientaNuevoEnvío = Me.btneliminar
         Me.ctrHerramientaImprimirSaldo = Me.btnEliminarConcepto : Me.ctrHerramientaImprimirCorteDiario = Me.btnEditarPersona
         Me.ctrHerramientaUtileríasReimprimir = Me.btnAgregarConcepto
-        ' .3: cerrar, liquidaciones (envío, recepción), impresiones, nodos, periodos.
+        ' .Manejadores: cerrar, liquidaciones (envío, recepción), impresiones, nodos, periodos.
         Me.ctrFooterButtonClose = Me.btnCancelar : Me.ctrToolItemDocumentsLiquidationSend = Me.btneliminar : Me.ctrToolItemDocumentsLiquidationReceipt = Me.btnFiltros
         Me.ctrFooterButtonImprimirCorte = Me.btnEditarPersona : Me.ctrFooterButtonImprimirSaldo = Me.btnEliminarConcepto
         Me.ctrFooterButtonExpandNodes = Me.btnReimprimir : Me.ctrFooterButtonCollapseNodes = Me.Panel2
         Me.ctrFooterButtonDateNow = Me.btnLimpiar : Me.ctrFooterButtonDateCurrentWeek = Me.btnReportes : Me.ctrFooterButtonDateCurrentMonth = Me.BtnCapturaAplicaciones : Me.ctrFooterButtonDateCurrentYear = Me.btnActualizarTransacciones
-        ' Transacciones (007): los demás nombres de .3 (árbol, búsqueda del pescador, su nombre, periodo, saldos: por pagar = saldo
-        ' total, pagos = saldo del periodo), de .2 (txtEstadoCuenta, txtNombre, ctrSaldoInicial, treeConceptosRecepción, herramientas)
-        ' y de .4 (txtCuenta, advMovimientos, txtTotal = saldo del periodo, txtTotalSaldo = saldo, btnImprimir = corte diario).
+        ' Transacciones (007): los demás nombres de .Manejadores (árbol, búsqueda del pescador, su nombre, periodo, saldos: por pagar = saldo
+        ' total, pagos = saldo del periodo), de .Formulario (txtEstadoCuenta, txtNombre, ctrSaldoInicial, treeConceptosRecepción, herramientas)
+        ' y de .OperaciónTerminada (txtCuenta, advMovimientos, txtTotal = saldo del periodo, txtTotalSaldo = saldo, btnImprimir = corte diario).
         Me.ctrAdvTree = Me.AdvTree1 : Me.treeConceptosRecepción = Me.AdvTree1 : Me.advMovimientos = Me.AdvTree1
         Me.ctrHeaderControlFind = Me.cboBuscarCliente : Me.txtEstadoCuenta = Me.cboBuscarCliente : Me.txtCuenta = Me.cboBuscarCliente
         Me.ctrFooterControlName = Me.txtBaseDatos : Me.txtNombre = Me.txtBaseDatos
@@ -90,7 +90,7 @@ Partial Public Class Transacciones
         Me.ctrFooterAmountPayment = Me.cboEjercicio : Me.txtTotal = Me.cboEjercicio
         Me.ctrHerramientas = Me.PanelEx1 : Me.ctrHerramientaImprimir = Me.btnEliminarConcepto : Me.btnImprimir = Me.btnEditarPersona
         Me.ctrExportarCCP = Me.ctrFooterButtonExportExcel : Me.btnExportar = Me.ctrFooterButtonExportExcel
-        ' La caja de búsqueda de .2 bajo el árbol no tiene lugar aquí: suelta, en el renglón de abajo del árbol (.2 mide el árbol con ella).
+        ' La caja de búsqueda de .Formulario bajo el árbol no tiene lugar aquí: suelta, en el renglón de abajo del árbol (.Formulario mide el árbol con ella).
         Me.txt_Buscar.Top = Me.btnReimprimir.Top
         ' Manejadores escritos sin Handles.
         AddHandler Me.ctrBackgroundWorker.RunWorkerCompleted, AddressOf Me.ProcesoSegundoPlano_RunWorkerCompleted
@@ -102,7 +102,7 @@ Partial Public Class Transacciones
         AddHandler Me.ctrAdvTree.AfterNodeSelect, AddressOf Me.ViewHeaderActionChange
     End Sub
 
-    ' Transacciones (007): nombres de .3/.2/.4 sin control propio; los sueltos no tienen lugar en esta pantalla.
+    ' Transacciones (007): nombres de .Manejadores/.Formulario/.OperaciónTerminada sin control propio; los sueltos no tienen lugar en esta pantalla.
     Friend WithEvents ctrAdvTree, treeConceptosRecepción, advMovimientos As DevComponents.AdvTree.AdvTree
     Friend WithEvents ctrHeaderControlFind, txtEstadoCuenta, txtCuenta As Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents ctrFooterSaleDateBefore, ctrFooterSaleDateAfter As DevComponents.Editors.DateTimeAdv.DateTimeInput
@@ -117,7 +117,7 @@ Partial Public Class Transacciones
     Friend WithEvents cmbEmpresa As New DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents ctrMainMenuClose As New DevComponents.DotNetBar.ButtonItem
 
-    ''' <summary>Parámetros de la cooperativa (.3 Configuración, .4 objConfiguración; el campo es el de .2).</summary>
+    ''' <summary>Parámetros de la cooperativa (.Manejadores Configuración, .OperaciónTerminada objConfiguración; el campo es el de .Formulario).</summary>
     Private Property Configuración As Database.Módulos.Cooperativas.Configuración.Parámetros.Registro
         Get
             Return Me.objConfiguraciónCooperativas
@@ -131,7 +131,7 @@ Partial Public Class Transacciones
             Return Me.objConfiguraciónCooperativas
         End Get
     End Property
-    ''' <summary>Impuestos (.3 lstImpuestos; el campo es objImpuestos de .2, que .4 lee).</summary>
+    ''' <summary>Impuestos (.Manejadores lstImpuestos; el campo es objImpuestos de .Formulario, que .OperaciónTerminada lee).</summary>
     Private Property lstImpuestos As Database.Módulos.Generales.Impuestos.Colección
         Get
             Return Me.objImpuestos
@@ -141,7 +141,7 @@ Partial Public Class Transacciones
         End Set
     End Property
 
-    ''' <summary>Estilos de las celdas del árbol (.4): texto a la izquierda o a la derecha.</summary>
+    ''' <summary>Estilos de las celdas del árbol (.OperaciónTerminada): texto a la izquierda o a la derecha.</summary>
     Private ReadOnly AdvTreeEstilos As New EstilosÁrbol
     Private NotInheritable Class EstilosÁrbol
         Public ReadOnly AlineaciónNormalIzquierda As New DevComponents.DotNetBar.ElementStyle With {.TextAlignment = DevComponents.DotNetBar.eStyleTextAlignment.Near}
@@ -149,30 +149,30 @@ Partial Public Class Transacciones
     End Class
 
     ' Rutinas nombradas y nunca escritas, unidas a la pieza que hace su trabajo.
-    ''' <summary>.3 manda Enter por aquí tras elegir un periodo: .2 PresionandoTecla (Enter en la fecha final carga el periodo).</summary>
+    ''' <summary>.Manejadores manda Enter por aquí tras elegir un periodo: .Formulario PresionandoTecla (Enter en la fecha final carga el periodo).</summary>
     Private Sub view_CtrHeaderControlTrim_KeyPress(sender As Object, e As KeyPressEventArgs)
         Me.PresionandoTecla(sender, e)
     End Sub
-    ''' <summary>.2 lo llama tras cambiar de estado: .3 view_CtrHeaderControlTrim_TextChanged (sólo marca cambios si el control tiene el foco).</summary>
+    ''' <summary>.Formulario lo llama tras cambiar de estado: .Manejadores view_CtrHeaderControlTrim_TextChanged (sólo marca cambios si el control tiene el foco).</summary>
     Private Sub ctrSaldoPeriodo_TextChanged(sender As Object, e As EventArgs)
         Me.view_CtrHeaderControlTrim_TextChanged(sender, e)
     End Sub
-    ''' <summary>.2 ToolBarNoItem = .3 ViewActionChange (mismos siete interruptores en el mismo orden).</summary>
+    ''' <summary>.Formulario ToolBarNoItem = .Manejadores ViewActionChange (mismos siete interruptores en el mismo orden).</summary>
     Private Sub ToolBarNoItem(boolSave As Boolean, boolClose As Boolean, boolNew As Boolean, boolEdit As Boolean, boolDelete As Boolean, boolSearch As Boolean, boolPrint As Boolean)
         Me.ViewActionChange(boolSave, boolClose, boolNew, boolEdit, boolDelete, boolSearch, boolPrint)
     End Sub
-    ''' <summary>.4 ActualizarControles = .2 ActualizarEstadoFormulario, con los estados de .4 leídos como los de .2 (Nuevo = Explorador,
+    ''' <summary>.OperaciónTerminada ActualizarControles = .Formulario ActualizarEstadoFormulario, con los estados de .OperaciónTerminada leídos como los de .Formulario (Nuevo = Explorador,
     ''' Modificar = Edición: un pescador elegido).</summary>
     Private Sub ActualizarControles()
         If Me.FormularioAcción = FormularioAcciónEnum.Modificar Then Me.FormularioAcción = FormularioAcciónEnum.Edición
         Me.ActualizarEstadoFormulario()
     End Sub
-    ''' <summary>.4 LimpiarControles: olvida al pescador elegido y su saldo, y vuelve a abrir su búsqueda.</summary>
+    ''' <summary>.OperaciónTerminada LimpiarControles: olvida al pescador elegido y su saldo, y vuelve a abrir su búsqueda.</summary>
     Private Sub LimpiarControles()
         Me.objRegistro = Nothing : Me.cxh = 0
         Me.ctrHeaderControlFind.RegistroSeleccionado = Nothing : Me.ctrHeaderControlFind.Enabled = True
     End Sub
-    ''' <summary>.4 txtCuenta_RegistroSeleccionadoChanged = .3 ViewGetRegistro (el pescador elegido en la búsqueda).</summary>
+    ''' <summary>.OperaciónTerminada txtCuenta_RegistroSeleccionadoChanged = .Manejadores ViewGetRegistro (el pescador elegido en la búsqueda).</summary>
     Private Sub txtCuenta_RegistroSeleccionadoChanged(sender As Object, Registro As Object)
         Me.ViewGetRegistro(sender, Registro)
     End Sub

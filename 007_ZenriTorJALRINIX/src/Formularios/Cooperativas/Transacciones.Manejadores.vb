@@ -31,7 +31,7 @@ Partial Public Class Transacciones
         Return Convert.ToString(valor).Replace("\", "\\").Replace("'", "''")
     End Function
 
-#If False Then ' Transacciones (007): repite el objRegistro de .2 (una copia)
+#If False Then ' Transacciones (007): repite el objRegistro de .Formulario (una copia)
     Public Overridable Property objRegistro As Database.Módulos.Cooperativas.Pescadores.Registro
 #End If
 
