@@ -1,6 +1,6 @@
 Namespace Database
     ''' <summary>
-    ''' Nombres que Formularios/Generales/Sucursales.5.vb lee como Database.X:
+    ''' Nombres que Formularios/Generales/Sucursales.OperaciónTerminada.vb lee como Database.X:
     ''' los textos de la barra de estado y el esquema de lo que devuelve la búsqueda de sucursales
     ''' (Sucursales.Colección: el resultado "Resultado" es cuántas halló; cada renglón se lee por el
     ''' nombre de su propiedad).

@@ -1,6 +1,6 @@
 Namespace Módulos
     Partial Public Module VariablesGlobales
-        ' Formularios/Generales/Sucursales.3 nombra la sucursal de inicio sin calificar.
+        ' Formularios/Generales/Sucursales.Configuración nombra la sucursal de inicio sin calificar.
         Public ReadOnly Property SucursalDeTrabajoInicial As String
             Get
                 Return EstructuraGlobal.SucursalDeTrabajoInicial

@@ -2,8 +2,8 @@ Namespace Formularios.Generales
 Partial Public Class Sucursales
 
     ' Sucursales.Designer.vb crea los controles (sus nombres, desordenados,
-    ' no dicen el dato: se leen por su lugar en la pantalla), .2.Designer.vb declara otra generación
-    ' de nombres y las piezas .2/.3/.4/.5 usan cuatro. Aquí se declaran los controles que crea el
+    ' no dicen el dato: se leen por su lugar en la pantalla), .Controles.Designer.vb declara otra generación
+    ' de nombres y las piezas .Formulario/.Configuración/.Manejadores/.OperaciónTerminada usan cuatro. Aquí se declaran los controles que crea el
     ' Designer y cada nombre de las piezas se une (UneControles, tras InitializeComponent) al control
     ' del Designer que ocupa su lugar: una sola copia de cada control.
 
@@ -29,7 +29,7 @@ Partial Public Class Sucursales
     Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
     Friend WithEvents BackgroundWorker1 As Core.Forms.Controles.SpecialBackgroundWorker
 
-    ' Nombres de las piezas que no declara .2.Designer.vb (se unen en UneControles).
+    ' Nombres de las piezas que no declara .Controles.Designer.vb (se unen en UneControles).
     Friend WithEvents ctrFolio As Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents txtCódigo As Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents txtNombreSucursal As DevComponents.DotNetBar.Controls.TextBoxX
@@ -89,17 +89,17 @@ Partial Public Class Sucursales
 #Region "Uniones"
     ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
 
-    ''' <summary>.3: la licencia cargada (su Sucursal trae el domicilio de la sucursal de inicio).</summary>
+    ''' <summary>.Configuración: la licencia cargada (su Sucursal trae el domicilio de la sucursal de inicio).</summary>
     Private ReadOnly Property Licencia As Módulos.Licencia.DatosLicencia
         Get
             Return Módulos.VariablesGlobales.EstructuraGlobal.Licencia
         End Get
     End Property
 
-    ''' <summary>.3: columna por la que se ordenan las colonias del código postal.</summary>
+    ''' <summary>.Configuración: columna por la que se ordenan las colonias del código postal.</summary>
     Private Const ConfigCódigoPostal As String = "postalcode"
 
-    ''' <summary>.2 (Reagendar) y .5 (ControLFormulario): dejan la pantalla en el estado de FormularioAcción.</summary>
+    ''' <summary>.Formulario (Reagendar) y .OperaciónTerminada (ControLFormulario): dejan la pantalla en el estado de FormularioAcción.</summary>
     Private Sub Reagendar()
         Me.ConfigurarFormulario()
     End Sub
@@ -119,12 +119,12 @@ Partial Public Class Sucursales
         Me.FormularioAcción = FormularioAcciónEnum.Navegar : Me.ConfigurarFormulario()
     End Sub
 
-    ''' <summary>.3: al entrar a un control, los caracteres escritos y permitidos (Control_GotFocus de .4).</summary>
+    ''' <summary>.Configuración: al entrar a un control, los caracteres escritos y permitidos (Control_GotFocus de .Manejadores).</summary>
     Private Sub ctrCódigo_Enter(sender As Object, e As EventArgs)
         Me.Control_GotFocus(sender, e)
     End Sub
 
-    ''' <summary>.4 y .5: el registro elegido en el código (ctrCódigo_RegistroSeleccionado de .3).</summary>
+    ''' <summary>.Manejadores y .OperaciónTerminada: el registro elegido en el código (ctrCódigo_RegistroSeleccionado de .Configuración).</summary>
     Private Sub ctrFolio_AfterRegistroSeleccionado(sender As Object, Registro As Object)
         Me.ctrCódigo_RegistroSeleccionado(sender, Registro)
     End Sub
@@ -132,7 +132,7 @@ Partial Public Class Sucursales
         Me.ctrCódigo_RegistroSeleccionado(sender, Registro)
     End Sub
 
-    ''' <summary>.2 (F6): los botones del código postal y del cliente.</summary>
+    ''' <summary>.Formulario (F6): los botones del código postal y del cliente.</summary>
     Private Sub EventoCódigoPostalButtonCustomClick(sender As Object, e As EventArgs)
         Me.ctrCódigoPostal_ButtonCustomClick(sender)
     End Sub
@@ -140,7 +140,7 @@ Partial Public Class Sucursales
         Me.ctrClientePorDefecto_ButtonCustomClick(sender, e)
     End Sub
 
-    ''' <summary>.4: la colonia del código postal escrito cuando el servicio halló una sola; si no, la escrita.</summary>
+    ''' <summary>.Manejadores: la colonia del código postal escrito cuando el servicio halló una sola; si no, la escrita.</summary>
     Private Function GetRegistroColonia() As String
         If Me.ctrCódigoPostal.Colonias IsNot Nothing AndAlso Me.ctrCódigoPostal.Colonias.Rows.Count = 1 Then
             Return Me.ctrCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigColonia).ToString.ToUpper

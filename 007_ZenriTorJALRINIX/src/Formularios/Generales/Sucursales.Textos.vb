@@ -1,6 +1,6 @@
 Namespace Formularios.Generales
 Partial Public Class Sucursales
-    ' Piezas del WHERE con que Sucursales.4 busca el código escrito (columnas de gensuc).
+    ' Piezas del WHERE con que Sucursales.Manejadores busca el código escrito (columnas de gensuc).
 
     Private NotInheritable Class Campos
         Public NotInheritable Class Folio

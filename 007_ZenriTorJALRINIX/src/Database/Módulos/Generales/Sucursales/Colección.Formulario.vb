@@ -1,6 +1,6 @@
 Namespace Database.Módulos.Generales.Sucursales
 ''' <summary>
-''' Nombres con que Formularios/Generales/Sucursales (.4/.5) lee la colección.
+''' Nombres con que Formularios/Generales/Sucursales (.Manejadores/.OperaciónTerminada) lee la colección.
 ''' </summary>
 Partial Public Class Colección
 
