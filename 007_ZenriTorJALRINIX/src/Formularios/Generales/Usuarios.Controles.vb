@@ -3,14 +3,14 @@ Imports DevComponents.AdvTree
 Namespace Formularios.Generales
 Partial Public Class Usuarios
 
-    ' Usuarios (007): la pantalla de usuarios es la que crea el InitializeComponent de Usuarios.2.vb (sus
+    ' Usuarios (007): la pantalla de usuarios es la que crea el InitializeComponent de Usuarios.Diseño.vb (sus
     ' nombres, desordenados, no dicen el dato: se leen por su lugar y su tipo). Usuarios.Designer.vb/.vb
-    ' declaran otra generación de nombres (ctrCódigo, ctrSucursales…) que nada crea, y las piezas .3 a .7
+    ' declaran otra generación de nombres (ctrCódigo, ctrSucursales…) que nada crea, y las piezas .Formulario, .Acciones, .Manejadores, .Botones y .OperaciónTerminada
     ' usan otras cinco. Aquí cada nombre se une (UneControles, tras InitializeComponent) al control que
     ' ocupa su lugar: una sola copia de cada control.
 
     ' Nombres de las piezas que ningún archivo declara (se unen en UneControles).
-    ' .3
+    ' .Formulario
     Private ctrBuscarUsuario As Core.Forms.Controles.SearchTextBoxX
     Private ctrColumnaAgregar, ctrColumnaEditar, ctrColumnaEliminar As ColumnHeader
     Private ctrMasterBackgroundWorker As Core.Forms.Controles.SpecialBackgroundWorker
@@ -18,7 +18,7 @@ Partial Public Class Usuarios
     Private ctrPanelPropiedades As DevComponents.DotNetBar.PanelEx
     Private ctrArbolAccesos As AdvTree
     Private ctrProvisional1 As Core.Forms.Controles.SpecialComboBoxX
-    ' .4
+    ' .Acciones
     Private txtCódigo As Core.Forms.Controles.SearchTextBoxX
     Private txtNombre As DevComponents.DotNetBar.Controls.TextBoxX
     Private tvwSucursales, tvwAcciones, tvwAccionesEspeciales As AdvTree
@@ -28,26 +28,26 @@ Partial Public Class Usuarios
     Private tabDatos As DevComponents.DotNetBar.PanelEx
     Private mnuPropiedades, mnuSeleccionarTodosPropiedades, mnuSeleccionarQuitarTodosPropiedades, mnuSeleccionarPropiedades, mnuQuitarPropiedades As DevComponents.DotNetBar.ButtonItem
     Private mnuAA, mnuSeleccionarTodosAA, mnuSeleccionarQuitarTodosAA As DevComponents.DotNetBar.ButtonItem
-    ' .5
+    ' .Manejadores
     Private ctrBuscar As Core.Forms.Controles.SearchTextBoxX
     Private tbx1 As DevComponents.DotNetBar.Controls.TextBoxX
     Private cbx9 As Core.Forms.Controles.SpecialComboBoxX
     Private ctrSelección As AdvTree
     Private ctrToolItemAccionEspecialTitle As DevComponents.DotNetBar.LabelX
     Private btnGuardar, btnCancelar, btnBuscar As DevComponents.DotNetBar.ButtonX
-    ' .6
+    ' .Botones
     Private btnRestablecerContraseña, btnExplorador As DevComponents.DotNetBar.ButtonX
     Private chkTodasSucursales As DevComponents.DotNetBar.Controls.SwitchButton
     Private tvwPermisos As AdvTree
     Private cbxSucursalPrincipal, cbxGruposDeUsuarios As Core.Forms.Controles.SpecialComboBoxX
     Private BackgroundWorker As Core.Forms.Controles.SpecialBackgroundWorker
-    ' .7
+    ' .OperaciónTerminada
     Private TBCodigo As Core.Forms.Controles.SearchTextBoxX
     Private CBGrupo As Core.Forms.Controles.SpecialComboBoxX
     Private TreeEmpresas, TreeEmpresasDuplicar As AdvTree
     Private BIBuscar As DevComponents.DotNetBar.Controls.TextBoxX
 
-    ''' <summary>Une cada nombre de Usuarios.Designer.vb/.vb y de las piezas al control de Usuarios.2.vb que ocupa su lugar.</summary>
+    ''' <summary>Une cada nombre de Usuarios.Designer.vb/.vb y de las piezas al control de Usuarios.Diseño.vb que ocupa su lugar.</summary>
     Private Sub UneControles()
         ' Barra de botones (Guardar, Cancelar y, a la izquierda, Restablecer contraseña), panel y trabajo de fondo.
         Me.ctrButtonsBar = Me.ctrAcciones : Me.ctrPanelPropiedades = Me.ctrAcciones
@@ -116,7 +116,7 @@ Partial Public Class Usuarios
 #Region "Uniones"
     ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
 
-    ''' <summary>.5 (dsw), .7 (DesbloqueoControlesAcciones) y .3 (ConfiguraFormulario): dejan la pantalla en el estado de FormularioAcción (CambiaFormularioAcción de .4).</summary>
+    ''' <summary>.Manejadores (dsw), .OperaciónTerminada (DesbloqueoControlesAcciones) y .Formulario (ConfiguraFormulario): dejan la pantalla en el estado de FormularioAcción (CambiaFormularioAcción de .Acciones).</summary>
     Private Sub dsw()
         Me.CambiaFormularioAcción()
     End Sub
@@ -126,22 +126,22 @@ Partial Public Class Usuarios
     Private Sub ConfiguraFormulario()
         Me.CambiaFormularioAcción()
     End Sub
-    ''' <summary>.7: entre Inicio y Nuevo, la pantalla limpia (el estado de inicio de CambiaFormularioAcción).</summary>
+    ''' <summary>.OperaciónTerminada: entre Inicio y Nuevo, la pantalla limpia (el estado de inicio de CambiaFormularioAcción).</summary>
     Private Sub LimpiaControles()
         Me.CambiaFormularioAcción()
     End Sub
 
-    ''' <summary>.4: botones de la barra y de abajo (ActualizarEstadoControles de .5, mismos siete argumentos).</summary>
+    ''' <summary>.Acciones: botones de la barra y de abajo (ActualizarEstadoControles de .Manejadores, mismos siete argumentos).</summary>
     Private Sub ArmaMenuHerramientas(blnGuardar As Boolean, blnCerrar As Boolean, blnNuevo As Boolean, blnEditar As Boolean, blnEliminar As Boolean, blnBuscar As Boolean, blnImprimir As Boolean)
         Me.ActualizarEstadoControles(blnGuardar, blnCerrar, blnNuevo, blnEditar, blnEliminar, blnBuscar, blnImprimir)
     End Sub
 
-    ''' <summary>.4: un texto cambió (Textos_TextChanged de .5).</summary>
+    ''' <summary>.Acciones: un texto cambió (Textos_TextChanged de .Manejadores).</summary>
     Private Sub txtCódigo_TextChanged(sender As Object, e As EventArgs)
         Me.Textos_TextChanged(sender, e)
     End Sub
 
-    ''' <summary>.4 y .7: las sucursales marcadas cambiaron: la lista de la sucursal inicial se rehace (ActualizarSucursalesSeleccionadas de .5).</summary>
+    ''' <summary>.Acciones y .OperaciónTerminada: las sucursales marcadas cambiaron: la lista de la sucursal inicial se rehace (ActualizarSucursalesSeleccionadas de .Manejadores).</summary>
     Private Sub tabAcciones_CellCheckChanged(sender As Object, e As AdvTreeCellEventArgs)
         Me.ActualizarSucursalesSeleccionadas(sender, e)
     End Sub
@@ -149,12 +149,12 @@ Partial Public Class Usuarios
         Me.ActualizarSucursalesSeleccionadas(sender, e)
     End Sub
 
-    ''' <summary>.6 (Copiar parámetros): los permisos del usuario elegido pasan al que se edita (CargaAccionesEnvolventes de .4).</summary>
+    ''' <summary>.Botones (Copiar parámetros): los permisos del usuario elegido pasan al que se edita (CargaAccionesEnvolventes de .Acciones).</summary>
     Private Sub ChangeActionEvents(Registro As Database.Módulos.Generales.Usuarios.Registro)
         Me.CargaAccionesEnvolventes(Registro)
     End Sub
 
-    ''' <summary>.6 y .7: las sucursales y los grupos que carga el trabajo de fondo.</summary>
+    ''' <summary>.Botones y .OperaciónTerminada: las sucursales y los grupos que carga el trabajo de fondo.</summary>
     Private ctlSucursales As Database.Módulos.Generales.Sucursales.Colección
     Private ctlGruposUsuarios As Database.Módulos.Generales.GruposUsuarios.Colección
     Private Sub CargarSucursales(Colección As Database.Módulos.Generales.Sucursales.Colección)
@@ -174,7 +174,7 @@ Partial Public Class Usuarios
         End Get
     End Property
 
-    ''' <summary>.3 y .7: la ventana principal del programa (sus menús, su pantalla, y el usuario y la empresa que muestra).</summary>
+    ''' <summary>.Formulario y .OperaciónTerminada: la ventana principal del programa (sus menús, su pantalla, y el usuario y la empresa que muestra).</summary>
     Private ReadOnly Property AppMain As Object
         Get
             Return My.Application.MainForm
@@ -186,18 +186,18 @@ Partial Public Class Usuarios
         End Get
     End Property
 
-    ''' <summary>.3: estado de cada opción del menú principal en el árbol de permisos (1 = listada).</summary>
+    ''' <summary>.Formulario: estado de cada opción del menú principal en el árbol de permisos (1 = listada).</summary>
     Private ReadOnly EstadosMenú As New Dictionary(Of Object, Integer)
     Private Sub SetEstado(Opción As Object, Estado As Integer)
         Me.EstadosMenú(Opción) = Estado
     End Sub
 
-    ''' <summary>.5: nombre de la propiedad que muestran las listas de sucursales.</summary>
+    ''' <summary>.Manejadores: nombre de la propiedad que muestran las listas de sucursales.</summary>
     Private NotInheritable Class Esquema
         Public Const Nombre As String = "Nombre"
     End Class
 
-    ''' <summary>.5: prefijos (tres letras) del título de una acción especial y lo que se muestra por cada uno.</summary>
+    ''' <summary>.Manejadores: prefijos (tres letras) del título de una acción especial y lo que se muestra por cada uno.</summary>
     Private NotInheritable Class AyudasAcciones
         Public Const Código As String = "Cód"
         Public Const Código2 As String = "Código"

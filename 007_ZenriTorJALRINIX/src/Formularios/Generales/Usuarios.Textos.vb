@@ -10,7 +10,7 @@ Namespace Módulos
         Public Const SimboloDeIgualdad As String = Caracteres.SeparadorNombreParams
         ''' <summary>Cierra cada acción del texto de parámetros.</summary>
         Public Const PuntoComa As String = Caracteres.SeparadorAcciones
-        ''' <summary>WHERE de Usuarios.6: "Y" seguido de un grupo entre paréntesis.</summary>
+        ''' <summary>WHERE de Usuarios.Botones: "Y" seguido de un grupo entre paréntesis.</summary>
         Public Const YGrupos As String = " AND ("
         Public Const CerrarGrupos As String = ")"
         ''' <summary>Atributo del estilo del código con el color de sus iconos (el mismo que usa GruposUsuarios).</summary>
@@ -30,7 +30,7 @@ Namespace Módulos
 End Namespace
 
 Namespace My.Resources
-    ''' <summary>Textos que Usuarios.5 lee de My.Resources.Mensajes.</summary>
+    ''' <summary>Textos que Usuarios.Manejadores lee de My.Resources.Mensajes.</summary>
     Partial Friend Class Mensajes
         ''' <summary>Título genérico del panel de información de las acciones especiales.</summary>
         Public Const AccionEspecial As String = "Acción especial"
@@ -54,7 +54,7 @@ Namespace My.Resources
 End Namespace
 
 Namespace Database.Módulos.Generales.Usuarios
-    ''' <summary>Columnas de genusu con que Usuarios.6 arma su WHERE y su ORDER BY.</summary>
+    ''' <summary>Columnas de genusu con que Usuarios.Botones arma su WHERE y su ORDER BY.</summary>
     Public NotInheritable Class Fields
         Public Shared ReadOnly Código As New Columna(Estructura.TableName, "gusu_cod")
         Public Shared ReadOnly Nombre As New Columna(Estructura.TableName, "gusu_nom")
@@ -95,7 +95,7 @@ End Namespace
 
 Namespace Database.Módulos.Generales.Sucursales
     Partial Public Class Registro
-        ''' <summary>Usuarios.4 reconoce la sucursal de un renglón (lista o árbol) por su Valor: su código.</summary>
+        ''' <summary>Usuarios.Acciones reconoce la sucursal de un renglón (lista o árbol) por su Valor: su código.</summary>
         Public ReadOnly Property Valor As String
             Get
                 Return Me.Código
@@ -106,7 +106,7 @@ End Namespace
 
 Namespace Database.Módulos.Generales.GruposUsuarios
     Partial Public Class Registro
-        ''' <summary>Usuarios.4 reconoce el grupo de un renglón de la lista por su Valor: su código.</summary>
+        ''' <summary>Usuarios.Acciones reconoce el grupo de un renglón de la lista por su Valor: su código.</summary>
         Public ReadOnly Property Valor As String
             Get
                 Return Me.Código

@@ -228,7 +228,7 @@ Partial Public Class Usuarios
                         Evento.Resultado.FillRecords()
                     Else
                         ' When adding, only a user with the entered code is looked up: none found
-                        ' means the code is free (Usuarios.7 then lets the new user be captured).
+                        ' means the code is free (Usuarios.OperaciónTerminada then lets the new user be captured).
                         If DatabaseAcción = DatabaseAcciónEnum.Add Then
                             Evento.Resultado = New Database.Módulos.Generales.Usuarios.Colección
                             Evento.Resultado.FillRecords(New Parámetros() With {.Where = Database.Módulos.Generales.Usuarios.Fields.Código.ToFullName & "=" & txtCódigo.Text.ToSqlValue})

@@ -22,7 +22,7 @@ Namespace Formularios.Generales
 
 #Region " Formulario: Base de datos "
 
-#If False Then ' Usuarios (007): objRegistro repite el de Usuarios.3.vb (se construye una copia: la de .3)
+#If False Then ' Usuarios (007): objRegistro repite el de Usuarios.Formulario.vb (se construye una copia: la de .Formulario)
 		''' <summary>
 		''' The record being shown or edited. It is set to Nothing when the form goes back to search
 		''' mode.
