@@ -1,8 +1,8 @@
 Namespace Formularios.Herramientas
 ''' <summary>
 ''' Interfaz: the controls that the designer (Interfaz.designer.vb) creates, declared under its names, and the names the
-''' other pieces use for the same controls (Interfaz.vb, .2: ctrSiguiente/ctrAtrás/ctrProgreso…; .3: btnAvanzar/ctrStepToolBar/
-''' ctrTabEstilo…; .4/.5: LabelInfo/bgwProceso…), pointed at them by UneControles after InitializeComponent, which also attaches
+''' other pieces use for the same controls (Interfaz.vb, .Formulario: ctrSiguiente/ctrAtrás/ctrProgreso…; .Manejadores: btnAvanzar/ctrStepToolBar/
+''' ctrTabEstilo…; .SegundoPlano/.OperaciónTerminada: LabelInfo/bgwProceso…), pointed at them by UneControles after InitializeComponent, which also attaches
 ''' the handlers that nothing attached. Screen (by place): steps 1..4 on top (ctrProgressSteps), a tab per step below
 ''' (introduction, export, import, finished) and the bottom bar Anterior | Próximo | Aceptar (cancel).
 ''' </summary>
@@ -83,17 +83,17 @@ Partial Public Class Interfaz
         ActualizarClase()
     End Sub
 
-    ''' <summary>.5's names of the base's progress switch: show/hide (Visible) and the wait cursor (ChangeCursor).</summary>
+    ''' <summary>.OperaciónTerminada's names of the base's progress switch: show/hide (Visible) and the wait cursor (ChangeCursor).</summary>
     Private Overloads Sub ChangeProgresoControl(CambiarModoProgresoNormal As Boolean, CambiarValorMinimoProgreso As Boolean)
         MyBase.ChangeProgresoControl(CambiarModoProgresoNormal, CambiarValorMinimoProgreso)
     End Sub
 
-    ''' <summary>.5's name of the base's unlock (with the control box).</summary>
+    ''' <summary>.OperaciónTerminada's name of the base's unlock (with the control box).</summary>
     Private Overloads Sub DesbloquearControles(Desbloquear As Boolean)
         MyBase.DesbloquearControles(Desbloquear)
     End Sub
 
-    ''' <summary>.5's name for showing the current step (.3's ActualizarClase).</summary>
+    ''' <summary>.OperaciónTerminada's name for showing the current step (.Manejadores's ActualizarClase).</summary>
     Private Sub MostrarProgresoActual()
         ActualizarClase()
     End Sub

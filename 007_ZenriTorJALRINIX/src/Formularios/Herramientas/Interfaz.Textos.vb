@@ -480,7 +480,7 @@ Partial Public Class Interfaz
             Public Const NombrePasoCargarTiposDocumentos As String = "ctrStepItemCargarTiposDocumentos"
             Public Const NombrePasoCargarProveedores As String = "ctrStepItemCargarProveedores"
             Public Const NombrePasoCargarDocumentos As String = "ctrStepItemCargarDocumentos"
-            ''' <summary>Step numbers (1-based): .3 shows the tab of the step whose Tag is the current step.</summary>
+            ''' <summary>Step numbers (1-based): .Manejadores shows the tab of the step whose Tag is the current step.</summary>
             Public Const TagPasoCargarClientes As String = "1"
             Public Const TagPasoCargarTiposDocumentos As String = "2"
             Public Const TagPasoCargarProveedores As String = "3"
