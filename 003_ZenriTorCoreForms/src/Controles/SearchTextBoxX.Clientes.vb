@@ -2,7 +2,7 @@ Namespace Controles
 Partial Public Class SearchTextBoxX
 
     ''' <summary>
-    ''' Nombre con que el formulario de Clientes de JALRINIX (Clientes.8.vb) llama a MostrarResultados:
+    ''' Nombre con que el formulario de Clientes de JALRINIX (Clientes.Resultados.vb) llama a MostrarResultados:
     ''' ofrece los registros hallados (tabla o lista) para elegir el del control.
     ''' </summary>
     Public Sub LlenarListaRegistros(Datos As DataTable, NombreColumnas() As String, AnchoColumnas() As Integer)

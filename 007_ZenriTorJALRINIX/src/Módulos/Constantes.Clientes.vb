@@ -6,7 +6,7 @@ Namespace Módulos
         ''' <summary>Último carácter del primer código de la serie: con un código de 10 caracteres, "0000000001"
         ''' (Ventas.Clientes.Constantes.ClientePúblicoGeneral).</summary>
         Public Const CaracterInicialSerie As String = "1"
-        ''' <summary>Cierran cada comparación de los WHERE de Clientes.7.vb, que abre Definición.X.Equal ("columna='"):
+        ''' <summary>Cierran cada comparación de los WHERE de Clientes.BotonesYSegundoPlano.vb, que abre Definición.X.Equal ("columna='"):
         ''' Or la une con la siguiente; And cierra la última.</summary>
         Public Const ConsultaSQLOr As String = "' OR "
         Public Const ConsultaSQLAnd As String = "'"

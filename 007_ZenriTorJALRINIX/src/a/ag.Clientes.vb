@@ -1,6 +1,6 @@
 Namespace Global.a
 ''' <summary>
-''' Hidden text named by Formularios/Ventas/Clientes.5.vb that no part holds: it returns its own name
+''' Hidden text named by Formularios/Ventas/Clientes.Acciones.vb that no part holds: it returns its own name
 ''' (nothing is decoded).
 ''' </summary>
 Partial Friend Class ag

@@ -1,12 +1,13 @@
 Imports DevComponents.DotNetBar
 
-' Clientes junta cinco generaciones de nombres para los mismos controles: InitializeComponent (Clientes.2.vb)
-' crea los controles, Clientes.vb y Clientes.Designer.vb los declaran con otros nombres, y Clientes.4 a .8 los
-' llaman de otros más. Cada control tiene una sola copia (el campo WithEvents); los demás nombres lo devuelven.
+' Clientes junta cinco generaciones de nombres para los mismos controles: InitializeComponent (Clientes.Diseño.vb)
+' crea los controles, Clientes.vb y Clientes.Designer.vb los declaran con otros nombres, y Clientes.Formulario,
+' .Acciones, .EventosControles, .BotonesYSegundoPlano y .Resultados los llaman de otros más. Cada control tiene
+' una sola copia (el campo WithEvents); los demás nombres lo devuelven.
 Namespace Formularios.Ventas
     Partial Public Class Clientes
 
-        '{Controles que crea InitializeComponent (Clientes.2.vb) sin declaración en otra pieza}
+        '{Controles que crea InitializeComponent (Clientes.Diseño.vb) sin declaración en otra pieza}
         Friend WithEvents btnMaestroNew As DevComponents.DotNetBar.ButtonX
         Friend WithEvents btnMaestroDelete As DevComponents.DotNetBar.ButtonX
         Friend WithEvents btnMaestroEdit As DevComponents.DotNetBar.ButtonX
@@ -251,7 +252,7 @@ Namespace Formularios.Ventas
             End Set
         End Property
 
-        '{Nombres de las otras generaciones (Clientes.4 a Clientes.8) unidos al mismo control}
+        '{Nombres de las otras generaciones (Clientes.Formulario, Clientes.Acciones, Clientes.EventosControles, Clientes.BotonesYSegundoPlano y Clientes.Resultados) unidos al mismo control}
         ' el código del cliente
         Friend ReadOnly Property ctrTextClave As Core.Forms.Controles.SearchTextBoxX
             Get
@@ -686,7 +687,7 @@ Namespace Formularios.Ventas
             End Get
         End Property
 
-        '{Controles que nombra la generación de Clientes.4.vb y que ningún diseño crea ni coloca (correo, sitio web,
+        '{Controles que nombra la generación de Clientes.Formulario.vb y que ningún diseño crea ni coloca (correo, sitio web,
         ' contacto, forma y método de pago, uso del CFDI, límite de crédito, casillas y barra): existen para que el
         ' constructor y los manejadores que los leen corran; no se muestran ni se graban (el Registro no tiene esos campos).}
         Friend WithEvents ctrTextCorreoElectrónico As New DevComponents.DotNetBar.Controls.TextBoxX
@@ -701,9 +702,9 @@ Namespace Formularios.Ventas
         Friend WithEvents ctrExplorerBar As New DevComponents.DotNetBar.ExplorerBar
 
         '{Métodos que las generaciones nombran de otro modo, unidos al que hace el trabajo}
-        ''' <summary>Aplican el estado del formulario (FormularioAcción) a los controles: Clientes.4 (CargarAccionesEspeciales),
-        ''' Clientes.6 (Actualizar) y Clientes.8 (CargarElementos) lo piden así tras cambiar FormularioAcción; lo hace
-        ''' CambioAcciónFormulario (Clientes.5).</summary>
+        ''' <summary>Aplican el estado del formulario (FormularioAcción) a los controles: Clientes.Formulario (CargarAccionesEspeciales),
+        ''' Clientes.EventosControles (Actualizar) y Clientes.Resultados (CargarElementos) lo piden así tras cambiar FormularioAcción; lo hace
+        ''' CambioAcciónFormulario (Clientes.Acciones).</summary>
         Private Sub CargarAccionesEspeciales()
             CambioAcciónFormulario()
         End Sub
@@ -717,11 +718,11 @@ Namespace Formularios.Ventas
         Private Sub GenerarElementosVisuales()
             CambioAcciónDatabase()
         End Sub
-        ''' <summary>Datos cambiados (Clientes.5): OnControlCambiado (Clientes.6) recalcula Modificado y CanSave.</summary>
+        ''' <summary>Datos cambiados (Clientes.Acciones): OnControlCambiado (Clientes.EventosControles) recalcula Modificado y CanSave.</summary>
         Private Sub ChangeDatos(sender As Object, e As EventArgs)
             OnControlCambiado(sender, e)
         End Sub
-        ''' <summary>Registro elegido en una búsqueda (Clientes.8): OnControlBuscarClicked (Clientes.6) lo atiende según el control.</summary>
+        ''' <summary>Registro elegido en una búsqueda (Clientes.Resultados): OnControlBuscarClicked (Clientes.EventosControles) lo atiende según el control.</summary>
         Private Sub txtId_SearchChangeSelection(sender As Object, Registro As Object)
             OnControlBuscarClicked(sender, Registro)
         End Sub
@@ -734,7 +735,7 @@ Namespace Formularios.Ventas
         Private Sub txtRégimenFiscalSAT_SearchChangeSelection(sender As Object, Registro As Object)
             OnControlBuscarClicked(sender, Registro)
         End Sub
-        ''' <summary>Botón del código postal (F6 en Clientes.4): IniciarValidaciónCP (Clientes.5) busca sus colonias.</summary>
+        ''' <summary>Botón del código postal (F6 en Clientes.Formulario): IniciarValidaciónCP (Clientes.Acciones) busca sus colonias.</summary>
         Private Sub ctrTextCódigoPostal_ButtonCustomClick(sender As Object, e As EventArgs)
             IniciarValidaciónCP(sender, e)
         End Sub

@@ -1,7 +1,7 @@
 Namespace Database.Módulos.Ventas.Clientes
     Partial Public Class Colección
         ''' <summary>
-        ''' Nombres con que los formularios de Clientes (Clientes.7.vb: AddRecords; ClientesResumido.vb: GetRecord)
+        ''' Nombres con que los formularios de Clientes (Clientes.BotonesYSegundoPlano.vb: AddRecords; ClientesResumido.vb: GetRecord)
         ''' llenan la colección: FillRecords.
         ''' </summary>
         Public Function AddRecords(Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As Integer

@@ -1,4 +1,4 @@
-' Columnas con que el formulario de Clientes (Formularios/Ventas/Clientes.7.vb) arma sus WHERE y ORDER BY:
+' Columnas con que el formulario de Clientes (Formularios/Ventas/Clientes.BotonesYSegundoPlano.vb) arma sus WHERE y ORDER BY:
 ' Equal abre la comparación ("columna='", la cierran Constantes.ConsultaSQLOr/ConsultaSQLAnd) y Ascending ordena.
 ' Nombres de las columnas de sql/01-esquema.sql.
 Namespace Database.Módulos.Ventas.Clientes

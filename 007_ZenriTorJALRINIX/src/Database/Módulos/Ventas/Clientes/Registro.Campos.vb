@@ -1,7 +1,7 @@
 Namespace Database.Módulos.Ventas.Clientes
     Partial Public Class Registro
         ''' <summary>
-        ''' Nombres de las columnas con que el formulario de Clientes (Clientes.8.vb) lee los resultados de sus
+        ''' Nombres de las columnas con que el formulario de Clientes (Clientes.Resultados.vb) lee los resultados de sus
         ''' búsquedas y llena sus listas: los alias de Estructura.ListaCamposForFindRecord.
         ''' </summary>
         Public Shared ReadOnly Campos As New NombresCampos
