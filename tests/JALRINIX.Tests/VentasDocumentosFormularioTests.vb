@@ -19,7 +19,7 @@ Public Class VentasDocumentosFormularioTests
     ''' <summary>
     ''' Un documento se empieza eligiendo su tipo: la carga de la pantalla llena la lista de tipos y la deja elegir, sin avisos.
     ''' </summary>
-    <Fact(Skip:="Texto oculto: la carga de VENDOC (Documentos.9.vb, CargandoInformación) lee los tipos con el filtro a.ag.myf (Where, con a.ag.ign de orden; el de los tipos permitidos arma a.ag.lqo/a.ag.ill/a.ag.myg/a.ag.myh/a.ag.hut/a.ag.hup/a.ag.icb): la consulta pide la columna 'myf0' (error 1054), la lista de tipos queda vacía y apagada y no se puede empezar ningún documento ni factura.")>
+    <Fact(Skip:="Texto oculto: la carga de VENDOC (Documentos.SegundoPlano.vb, CargandoInformación) lee los tipos con el filtro a.ag.myf (Where, con a.ag.ign de orden; el de los tipos permitidos arma a.ag.lqo/a.ag.ill/a.ag.myg/a.ag.myh/a.ag.hut/a.ag.hup/a.ag.icb): la consulta pide la columna 'myf0' (error 1054), la lista de tipos queda vacía y apagada y no se puede empezar ningún documento ni factura.")>
     Public Sub UnDocumentoSeEmpiezaEligiendoSuTipo()
         Dim Avisos As New List(Of String)
         Dim Tipos = 0, Habilitada = False

@@ -1,5 +1,5 @@
 Namespace Módulos
-    ' Ventas Documentos (007): lo que Formularios/Ventas/Documentos.10 lee de Constantes (valores de sus nombres y usos).
+    ' Ventas Documentos (007): lo que Formularios/Ventas/Documentos.Resultados lee de Constantes (valores de sus nombres y usos).
     Partial Public Module Constantes
         Public Const FORMULARIO_LISTO As String = "Listo"
         ' Propiedades que muestran la lista de tipos de documento (DisplayMember/ValueMember) y las

@@ -2,7 +2,7 @@ Imports ZenriTor.Core.Forms
 Imports MySql.Data.MySqlClient
 
 Namespace Módulos
-    ' Ventas Documentos (007): avisos que Formularios/Ventas/Documentos.10 da con otros nombres de argumentos.
+    ' Ventas Documentos (007): avisos que Formularios/Ventas/Documentos.Resultados da con otros nombres de argumentos.
     Partial Public Module Mensajes
         ''' <summary>Lo que se hacía cuando se dio el aviso (ayuda del aviso sin movimientos autorizados).</summary>
         Public Enum AccionAnterior

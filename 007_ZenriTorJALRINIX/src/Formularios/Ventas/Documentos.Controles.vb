@@ -7,7 +7,9 @@ Partial Public Class Documentos
 
     ' Ventas Documentos (007): Documentos.designer.vb crea los controles (sus nombres, desordenados,
     ' no dicen el dato: se leen por su lugar en la pantalla y su tipo); Documentos.vb y
-    ' .2.designer.vb declaran otra generación de nombres y las piezas .3 a .10 usan siete más.
+    ' Documentos.Declaraciones.designer.vb declaran otra generación de nombres y las piezas
+    ' .Formulario, .Estados, .Detalle, .AccionesYPartidas, .EventosControles, .BarraDeHerramientas,
+    ' .SegundoPlano y .Resultados usan siete más.
     ' Aquí se declaran los controles que crea el Designer y cada nombre de las piezas se une
     ' (UneControles, tras InitializeComponent) al control del Designer que ocupa su lugar: una sola
     ' copia de cada control.
@@ -142,7 +144,7 @@ Partial Public Class Documentos
     ' Barras, menús y trabajo de fondo.
     Friend WithEvents bgwSlave As SpecialBackgroundWorker
     Friend WithEvents ctrPanelRenglones As Control
-    ''' <summary>Las opciones de grabar (Documentos.7 la enciende cuando se puede grabar): el botón Grabar de la barra.</summary>
+    ''' <summary>Las opciones de grabar (Documentos.EventosControles la enciende cuando se puede grabar): el botón Grabar de la barra.</summary>
     Friend WithEvents ctrRibbonBarOpciones As ButtonItem
     Friend WithEvents ctrToolBarSpItemSave As ButtonX
     Friend WithEvents ctrToolBarSpItemClose As ButtonX
@@ -221,10 +223,10 @@ Partial Public Class Documentos
         ctrAyuda = btnInfo
         ctrBackgroundWorker = backgroundworkerSearch : bgwSlave = backgroundworkerSearch
         ctrPanelActions = New Panel With {.Visible = False} : pnlOpcionesRenglón = ctrPanelActions
-        ' Las series capturadas por renglón: Documentos.2 crea la lista; .5/.9 la llaman gme, Documentos.vb mlstlistadoDeSeries.
+        ' Las series capturadas por renglón: Documentos.Constructor crea la lista; .Detalle/.SegundoPlano la llaman gme, Documentos.vb mlstlistadoDeSeries.
         gme = lstListadoSeries : mlstlistadoDeSeries = lstListadoSeries
-        ' Lista de precios, categoría y descuento en por ciento (Documentos.4 los limpia en cada estado):
-        ' ningún lugar de la pantalla los tiene; controles sueltos reciben lo que .4 les pone.
+        ' Lista de precios, categoría y descuento en por ciento (Documentos.Estados los limpia en cada estado):
+        ' ningún lugar de la pantalla los tiene; controles sueltos reciben lo que .Estados les pone.
         ctrTextBoxListaPrecio = New SearchTextBoxX : ctrTextBoxCategoria = New DevComponents.DotNetBar.Controls.TextBoxX
         ctrSpecialValueDescuentoPorcentual = New DoubleInput
         ' Barra de estado (columnas visibles) y menú de impresión (cargar otro documento).
@@ -256,7 +258,7 @@ Partial Public Class Documentos
         AddHandler DetailDocuments.Leave, AddressOf tvPartidas_Leave
         AddHandler DetailDocuments.SelectionChanged, AddressOf tvPartidas_SelectionChanged
         AddHandler DetailDocuments.NodeDoubleClick, AddressOf tvPartidas_NodeDoubleClick
-        ' Grabar y el comentario del renglón: Documentos.8 (por el botón de la barra que representan).
+        ' Grabar y el comentario del renglón: Documentos.BarraDeHerramientas (por el botón de la barra que representan).
         AddHandler ctrToolItemSave.Click, AddressOf ctrToolItems_Click
         AddHandler btnOrdenar.Click, AddressOf ctrToolItems_Click
     End Sub

@@ -15,7 +15,7 @@ Partial Public Class Documentos
     Private Const DescripciónEstado As String = "_Visible"
     ' Encabezados de las doce columnas de la rejilla, en el orden en que las piezas llenan cada
     ' renglón (AddNewRow): cantidad, unidad, artículo, descripción, precio unitario, impuesto
-    ' unitario, importe, descuento, impuesto, ISR retenido, IVA retenido, total. Documentos.3 los
+    ' unitario, importe, descuento, impuesto, ISR retenido, IVA retenido, total. Documentos.Formulario los
     ' nombra con otra generación de nombres; son los textos de CaptureGrid.Columnas.
     Private Const Departamento As String = "Cantidad"
     Private Const Folio As String = "Unidad"
@@ -43,7 +43,7 @@ Partial Public Class Documentos
     Private Const CampoTipoCódigo As String = "vdoc_tip"
     Private Const CampoFolio As String = "vdoc_fol"
 
-    ''' <summary>Textos de la pantalla por su clave (los de Documentos.4).</summary>
+    ''' <summary>Textos de la pantalla por su clave (los de Documentos.Estados).</summary>
     Private NotInheritable Class Base
         Private Shared ReadOnly Mensajes As New Dictionary(Of String, String) From {
             {"CAPTIONEMPTY", ""}, {"CLIEMPTY", "Sin vendedor"}, {"CLISEARCH", "Vendedor: "}, {"CLIRB", ""},
@@ -79,7 +79,7 @@ Partial Public Class Documentos
 
 #Region " Datos cargados "
 
-    ' Las piezas nombran con otras palabras los datos que carga Documentos.2 (una sola copia).
+    ' Las piezas nombran con otras palabras los datos que carga Documentos.Constructor (una sola copia).
     Private ReadOnly Property Impuestos As Database.Módulos.Generales.Impuestos.Colección
         Get
             Return objImpuestos
@@ -151,7 +151,7 @@ Partial Public Class Documentos
 
 #Region " Métodos que las piezas llaman con otro nombre "
 
-    ' Poner los controles según FormularioAcción: Documentos.4 MostrarEstatusForma.
+    ' Poner los controles según FormularioAcción: Documentos.Estados MostrarEstatusForma.
     Private Sub EstablecerEstado()
         MostrarEstatusForma()
     End Sub
@@ -170,7 +170,7 @@ Partial Public Class Documentos
     Private Sub gmj()
         MostrarEstatusForma()
     End Sub
-    ' Botones de la barra: Documentos.6 tbActivarDesactivar.
+    ' Botones de la barra: Documentos.AccionesYPartidas tbActivarDesactivar.
     Private Sub FrmDetalle(chkGuardar As Boolean, chkCerrar As Boolean, chkNuevo As Boolean, chkEditar As Boolean, chkEliminar As Boolean, chkBuscar As Boolean, chkImprimir As Boolean)
         tbActivarDesactivar(chkGuardar, chkCerrar, chkNuevo, chkEditar, chkEliminar, chkBuscar, chkImprimir)
     End Sub
@@ -191,7 +191,7 @@ Partial Public Class Documentos
         Caja.Text = CStr(Registro.Código)
         Caja.RegistroSeleccionado = Registro
     End Sub
-    ' Totales: Documentos.5 (advátNodos_AfterNodeSelect recalcula uno o todos los renglones y los totales).
+    ' Totales: Documentos.Detalle (advátNodos_AfterNodeSelect recalcula uno o todos los renglones y los totales).
     Private Sub CalcularTotales()
         CalculoDeDetalle()
     End Sub
@@ -204,21 +204,21 @@ Partial Public Class Documentos
     Private Sub ctrAdvTreeDetalleDocumento_Changed(ByVal sender As Object, ByVal e As EventArgs)
         advátNodos_AfterNodeSelect()
     End Sub
-    ' Agregar el renglón capturado: Documentos.5 AgregarArtículoAlDetalle.
+    ' Agregar el renglón capturado: Documentos.Detalle AgregarArtículoAlDetalle.
     Private Sub AgregarRenglón()
         AgregarArtículoAlDetalle()
     End Sub
     Private Sub EstablecerPrimerRenglónVacioGridDetalle()
         AgregarArtículoAlDetalle()
     End Sub
-    ' Si se puede grabar: Documentos.7 ctrTextBoxX_TextChanged.
+    ' Si se puede grabar: Documentos.EventosControles ctrTextBoxX_TextChanged.
     Private Sub tvKeyDown(ByVal sender As Object, ByVal e As EventArgs)
         ctrTextBoxX_TextChanged(sender, e)
     End Sub
     Private Sub CalculosDeLaOperación_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         ctrTextBoxX_TextChanged(sender, e)
     End Sub
-    ''' <summary>Quita los renglones elegidos (con la confirmación de Documentos.6) y recalcula.</summary>
+    ''' <summary>Quita los renglones elegidos (con la confirmación de Documentos.AccionesYPartidas) y recalcula.</summary>
     Private Sub ctrSpeedButtonEliminarRenglones_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim Cancelar As Boolean = False
         tvPartidas_ConfirmarEliminación(Cancelar)

@@ -11,7 +11,7 @@ Namespace Formularios.Ventas
 
 #Region " Propiedades "
 
-#If False Then ' Ventas Documentos (007): repite el objRegistro de Documentos.2.vb (una sola copia).
+#If False Then ' Ventas Documentos (007): repite el objRegistro de Documentos.Constructor.vb (una sola copia).
 		Public Overridable Property objRegistro() As Database.Módulos.Ventas.Documentos.Registro
 #End If
 
