@@ -3,8 +3,9 @@ Partial Public Class Historial
 
     ' Historial (007): Historial.Designer.vb crea la pantalla del historial del cliente sin declarar sus
     ' controles (nombres y textos desordenados: se leen por lugar, tipo y orden de tabulación). Historial.vb y
-    ' .2.Designer.vb declaran otra generación de nombres (ctr*), y las piezas .2 (ctrMovimientos, backWorker…),
-    ' .3 (txt*, trwDocumentos, dtp*, cmbFechas, chkCancelados, btn*) y .4 (TreeVista, AgrupadoPorControl) tres
+    ' Historial.Declaraciones.Designer.vb declaran otra generación de nombres (ctr*), y las piezas .Formulario
+    ' (ctrMovimientos, backWorker…), .AccionesYSegundoPlano (txt*, trwDocumentos, dtp*, cmbFechas, chkCancelados,
+    ' btn*) y .Resultados (TreeVista, AgrupadoPorControl) tres
     ' más. Aquí se declaran los controles del Designer y UneControles (tras InitializeComponent) une cada nombre
     ' de las piezas al control que ocupa su lugar: una sola copia de cada control. Pantalla: a la izquierda el
     ' cliente (código | nombre fiscal | nombre comercial | calle, número exterior, número interior | código
@@ -12,7 +13,7 @@ Partial Public Class Historial
     ' el interruptor (todas las sucursales), la lista (Documento/Movimiento), las fechas inicial y final, el
     ' árbol de documentos y sus botones Expandir | Contraer; abajo el botón que cierra.
 
-    ' Controles que crea Historial.Designer.vb sin declararlos (LabelX1, ctrEstado y ctrCiudad ya los declara .2.Designer.vb).
+    ' Controles que crea Historial.Designer.vb sin declararlos (LabelX1, ctrEstado y ctrCiudad ya los declara Historial.Declaraciones.Designer.vb).
     Friend WithEvents ctrPanelFilters As DevComponents.DotNetBar.PanelEx
     Friend WithEvents ctrConsultar As DevComponents.DotNetBar.ButtonX
     Friend WithEvents ctrHeaderPanel As Core.Forms.Controles.ShadowPanel
@@ -59,18 +60,18 @@ Partial Public Class Historial
     Friend WithEvents EtiquetaLocalidad As DevComponents.DotNetBar.LabelX
     Friend WithEvents ctrGuardarManDoc As Core.Forms.Controles.SpecialBackgroundWorker
 
-    ' Nombres de .2 (los que sólo compara con el control activo y no tienen lugar en esta pantalla quedan en Nothing).
+    ' Nombres de .Formulario (los que sólo compara con el control activo y no tienen lugar en esta pantalla quedan en Nothing).
     Friend ctrListView As Control
     Friend ctrTreeView As DevComponents.DotNetBar.Controls.TextBoxX
     Friend ctrMovimientos As DevComponents.AdvTree.AdvTree
     Friend ctrCvePertenencia As Control
     Friend ctrRazónSocial, ctrDomicilio, ctrTelefonos, ctrGrupo, ctrRFC, ctrDescripciónPuesto, ctrLímiteCrédito, ctrPlazoCrédito, ctrCalificación, ctrDescuento As Control
-    ' Sin lugar en la pantalla: controles sueltos (.2 les pone imagen o lee su caja).
+    ' Sin lugar en la pantalla: controles sueltos (.Formulario les pone imagen o lee su caja).
     Friend ctrTrabajador As New DevComponents.DotNetBar.Controls.TextBoxX
     Friend ctrCorreoElectrónico, ctrCorreoElectrónicoGrupo As New DevComponents.DotNetBar.Controls.MaskedTextBoxAdv
     Friend ctrPanelFiltros As Control
     Friend backWorker As Core.Forms.Controles.SpecialBackgroundWorker
-    ' Nombres de .3.
+    ' Nombres de .AccionesYSegundoPlano.
     Friend txtCódigo As Core.Forms.Controles.SearchTextBoxX
     Friend txtNombreFiscal, txtNombreComercial, txtCalle, txtNumeroExterior, txtNumeroInterior, txtColonia, txtCiudad, txtMunicipio, txtEstado, txtPais, txtComentarios, txtImporte As DevComponents.DotNetBar.Controls.TextBoxX
     Friend txtCodigoPostal As Core.Forms.Controles.CódigoPostalControl
@@ -80,7 +81,7 @@ Partial Public Class Historial
     Friend dtpFechaInicial, dtpFechaFinal As DevComponents.Editors.DateTimeAdv.DateTimeInput
     Friend trwDocumentos As DevComponents.AdvTree.AdvTree
     Friend btnExpandir, btnAcortar, btnCerrar As DevComponents.DotNetBar.ButtonX
-    ' Nombres de .4 (imprimir = la herramienta Imprimir de la barra; generar factura no tiene lugar: suelto).
+    ' Nombres de .Resultados (imprimir = la herramienta Imprimir de la barra; generar factura no tiene lugar: suelto).
     Friend TreeVista As DevComponents.AdvTree.AdvTree
     Friend AgrupadoPorControl As Core.Forms.Controles.SpecialComboBoxX
     Friend ImprimirControl As DevComponents.DotNetBar.BaseItem
@@ -121,7 +122,7 @@ Partial Public Class Historial
         Me.ctrCancelar = Me.ctrConsultar : Me.btnCerrar = Me.ctrConsultar
         Me.ctrBackgroundWorker = Me.ctrGuardarManDoc : Me.backWorker = Me.ctrGuardarManDoc
         Me.ImprimirControl = Me.ctrToolItemPrint
-        ' Manejadores de .3 escritos sin Handles.
+        ' Manejadores de .AccionesYSegundoPlano escritos sin Handles.
         AddHandler Me.ctrGuardarManDoc.DoWork, AddressOf Me.BackgroundWorkerListaDoWork
         For Each Botón In {Me.ctrKilometrajeInicio, Me.ctrkilometrajeFin, Me.ctrConsultar}
             AddHandler Botón.Click, AddressOf Me.NodoEvaluateGrid
@@ -130,9 +131,9 @@ Partial Public Class Historial
     End Sub
 
     ''' <summary>
-    ''' Aplica a los controles el estado de .2 con la rutina de .3 que lo atiende (nombre nunca escrito):
-    ''' Ninguna = en blanco y bloqueada (Mostrar de .3), CargandoInformación = el cliente en pantalla con su
-    ''' saldo (Modificar de .3), Navegando = filtros abiertos (Crear de .3). El estado de .2 se conserva.
+    ''' Aplica a los controles el estado de .Formulario con la rutina de .AccionesYSegundoPlano que lo atiende (nombre nunca escrito):
+    ''' Ninguna = en blanco y bloqueada (Mostrar de .AccionesYSegundoPlano), CargandoInformación = el cliente en pantalla con su
+    ''' saldo (Modificar de .AccionesYSegundoPlano), Navegando = filtros abiertos (Crear de .AccionesYSegundoPlano). El estado de .Formulario se conserva.
     ''' </summary>
     Private Sub DesbloquearOperaciones()
         Dim Acción = Me.FormularioAcción

@@ -1,7 +1,7 @@
 Namespace Formularios.Ventas
 Partial Public Class Historial
 
-    ' Historial (007): nombres que .3 usa para armar las condiciones de la lectura de documentos (nunca
+    ' Historial (007): nombres que .AccionesYSegundoPlano usa para armar las condiciones de la lectura de documentos (nunca
     ' escritos), con las columnas reales de vendoc y venapl.
 
     ''' <summary>Columna de una condición: campo = valor, campo BETWEEN (las dos fechas siguen), orden.</summary>

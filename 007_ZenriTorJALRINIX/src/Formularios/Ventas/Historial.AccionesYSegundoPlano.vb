@@ -30,7 +30,7 @@ Partial Public Class Historial
 
 #Region " Properties "
 
-#If False ' Historial (007): repeats .2's objRegistro (one copy, .2's)
+#If False ' Historial (007): repeats .Formulario's objRegistro (one copy, .Formulario's)
     Public Overridable Property objRegistro As Database.Módulos.Ventas.Clientes.Registro
 #End If
 
