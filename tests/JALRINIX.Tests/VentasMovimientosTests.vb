@@ -65,7 +65,7 @@ Public Class VentasMovimientosTests
         Assert.Equal(7, Paso)
     End Sub
 
-    <Fact(Skip:="Texto oculto: al abrir, la carga de los tipos de movimiento (Movimientos.6.vb) arma su WHERE con a.ag.mzj, a.ag.mzk, a.ag.hup y los tipos autorizados con a.ag.lqo, a.ag.ill; MySQL responde 1054 (columna desconocida) y la pantalla se cierra sin tipos que elegir.")>
+    <Fact(Skip:="Texto oculto: al abrir, la carga de los tipos de movimiento (Movimientos.SegundoPlano.vb) arma su WHERE con a.ag.mzj, a.ag.mzk, a.ag.hup y los tipos autorizados con a.ag.lqo, a.ag.ill; MySQL responde 1054 (columna desconocida) y la pantalla se cierra sin tipos que elegir.")>
     Public Sub UnCargoSubeElSaldoDelClienteYUnDescuentoLoBaja()
         Grabar(7, 150.0)
         Assert.Equal(150D, CDec(Ejecutar("SELECT vdoc_tot FROM vendoc WHERE vdoc_cli=@p0 AND vdoc_tip=7", Cliente)))

@@ -6,7 +6,8 @@ Partial Public Class Movimientos
 
     ' Ventas Movimientos (007): Movimientos.Designer.vb crea los controles (sus nombres, desordenados,
     ' no dicen el dato: se leen por su lugar, sus botones y su orden de tabulación); Movimientos.vb declara
-    ' otra generación de nombres y las piezas .2/.3/.4/.5/.6 usan cinco. Aquí cada nombre de las piezas se
+    ' otra generación de nombres y las piezas .Constructor/.FormularioYAcciones/.EventosControles/.Botones/
+    ' .SegundoPlano usan cinco. Aquí cada nombre de las piezas se
     ' une (UneControles, tras InitializeComponent) al control del Designer que ocupa su lugar: una sola
     ' copia de cada control. Tipo (fila 48) | folio (fila 80, dos botones: buscar / folio nuevo) y fecha |
     ' cliente (fila 111, un botón) y su nombre | importe (fila 166); abajo Aceptar y Cancelar.
@@ -45,7 +46,7 @@ Partial Public Class Movimientos
     Friend WithEvents ctrButtonClose As DevComponents.DotNetBar.ButtonX
     Friend WithEvents ctrPanelHeader As DevComponents.DotNetBar.PanelEx
 
-    ' Las colecciones y parámetros que .6 carga, declarados en .2 con otro nombre: una sola copia.
+    ' Las colecciones y parámetros que .SegundoPlano carga, declarados en .Constructor con otro nombre: una sola copia.
     Private Property objColecciónImpuestos As Database.Módulos.Generales.Impuestos.Colección
         Get
             Return objImpuestos
@@ -120,7 +121,7 @@ Partial Public Class Movimientos
 
     ' Nombres de métodos que las piezas llaman y ninguna escribe.
 
-    ''' <summary>Aplica a los controles el estado de la forma (.6): el de la espera del tipo, tras cargar, es Buscando de .3.</summary>
+    ''' <summary>Aplica a los controles el estado de la forma (.SegundoPlano): el de la espera del tipo, tras cargar, es Buscando de .FormularioYAcciones.</summary>
     Private Sub ChangeActivación()
         If Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.Leer Then Me.FormularioAcción = CatalogForm.FormularioAcciónEnum.Buscando
         InicializarControles()
@@ -136,7 +137,7 @@ Partial Public Class Movimientos
         If Not Me.ctrBackgroundWorker.IsBusy Then Me.ctrBackgroundWorker.RunWorkerAsync(New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRegistro})
     End Sub
 
-    ''' <summary>El cliente hallado por su código (.6) se atiende como el elegido en la búsqueda (.3).</summary>
+    ''' <summary>El cliente hallado por su código (.SegundoPlano) se atiende como el elegido en la búsqueda (.FormularioYAcciones).</summary>
     Private Sub ewsrcCliente_RegistroSeleccionado(sender As Object, Registro As Object)
         ControlInicializando_SelectedItemEventHandler(sender, Registro)
     End Sub

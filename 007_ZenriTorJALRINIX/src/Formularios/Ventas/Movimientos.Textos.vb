@@ -65,7 +65,7 @@ Partial Public Class Movimientos
     End Class
 
     ''' <summary>
-    ''' Los parámetros de ventas de la sucursal que .6 carga (objConfiguraciónVentas): sus parámetros especiales
+    ''' Los parámetros de ventas de la sucursal que .SegundoPlano carga (objConfiguraciónVentas): sus parámetros especiales
     ''' dicen si se cobra a clientes de otras sucursales (como lo lee Ventas Aplicaciones).
     ''' </summary>
     Private ReadOnly Property objSucursal As Database.Módulos.Ventas.Configuración.Parámetros.Registro
