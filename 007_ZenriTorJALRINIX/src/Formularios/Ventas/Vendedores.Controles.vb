@@ -3,7 +3,8 @@ Partial Public Class Vendedores
 
     ' Ventas Vendedores (007): Vendedores.Designer.vb crea los controles sin declararlos (sus nombres,
     ' desordenados, no dicen el dato: se leen por su lugar y su orden de tabulación); Vendedores.vb y
-    ' .2.Designer.vb declaran otra generación de nombres y las piezas .2/.3 usan dos más. Aquí se
+    ' Vendedores.Declaraciones.Designer.vb declaran otra generación de nombres y las piezas
+    ' .Acciones/.Eventos usan dos más. Aquí se
     ' declaran los controles del Designer y cada nombre de las piezas se une (UneControles, tras
     ' InitializeComponent) al control que ocupa su lugar: una sola copia de cada control. Pantalla:
     ' código | nombre | calle, número exterior, número interior | código postal, colonia | ciudad,
@@ -44,7 +45,7 @@ Partial Public Class Vendedores
     Friend WithEvents ctrColoniaTextBox As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ctrColoniaLabelX As DevComponents.DotNetBar.LabelX
 
-    ' Nombres de las piezas .2 y .3 (se unen en UneControles).
+    ' Nombres de las piezas .Acciones y .Eventos (se unen en UneControles).
     Friend WithEvents ctrTextBoxEmpleadoCódigo As Core.Forms.Controles.SearchTextBoxX
     Friend WithEvents ctrTextBoxEmpleadoNombre As DevComponents.DotNetBar.Controls.TextBoxX
     Friend WithEvents ctrTextBoxDomicilioCalle As DevComponents.DotNetBar.Controls.TextBoxX
@@ -131,8 +132,8 @@ Partial Public Class Vendedores
     End Sub
 
     ''' <summary>
-    ''' Al abrir y al elegir Nuevo/Editar/Eliminar en la barra: la carga inicial (CargandoInformación de .3)
-    ''' deja la forma esperando el código de la acción elegida (con la imagen del botón del código de .2).
+    ''' Al abrir y al elegir Nuevo/Editar/Eliminar en la barra: la carga inicial (CargandoInformación de .Eventos)
+    ''' deja la forma esperando el código de la acción elegida (con la imagen del botón del código de .Acciones).
     ''' </summary>
     Private Sub Vendedores_Inicia() Handles Me.Shown, Me.DatabaseActionChanged
         ChangeImagenBotónCódigo()

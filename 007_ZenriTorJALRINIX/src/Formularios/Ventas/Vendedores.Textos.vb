@@ -26,7 +26,7 @@ Partial Public Class Vendedores
 
     ' Nombres de métodos que las piezas llaman y ninguna escribe.
 
-    ''' <summary>Aplica a los controles el estado de la forma (.3): lo hace ChangeEstado (.2).</summary>
+    ''' <summary>Aplica a los controles el estado de la forma (.Eventos): lo hace ChangeEstado (.Acciones).</summary>
     Private Sub ConfigurarControles()
         ChangeEstado()
     End Sub
@@ -37,12 +37,12 @@ Partial Public Class Vendedores
         Me.Modificado = False
     End Sub
 
-    ''' <summary>El vendedor hallado por su código (.3) se atiende como el elegido en la búsqueda (.2).</summary>
+    ''' <summary>El vendedor hallado por su código (.Eventos) se atiende como el elegido en la búsqueda (.Acciones).</summary>
     Private Sub ctrControl_RegistroSeleccionado(sender As Object, Registro As Object)
         _FormularioAcciónModelChanged(sender, Registro)
     End Sub
 
-    ''' <summary>Tras cambiar de estado (.2), vuelve a evaluar lo que depende de los campos (.3).</summary>
+    ''' <summary>Tras cambiar de estado (.Acciones), vuelve a evaluar lo que depende de los campos (.Eventos).</summary>
     Private Sub ctrTextBox_TextChanged(sender As Object, e As EventArgs)
         ctrControles_ValueChanged(sender, e)
     End Sub
@@ -108,7 +108,7 @@ End Namespace
 
 Namespace Global.ZenriTor
     ''' <summary>
-    ''' Ventas Vendedores (007): lo que Vendedores.3.vb lee de `Ag = ZenriTor.ApplicationServices`: el formato
+    ''' Ventas Vendedores (007): lo que Vendedores.Eventos.vb lee de `Ag = ZenriTor.ApplicationServices`: el formato
     ''' del código postal (cinco dígitos, como lo pide el servicio) y el nombre del programa.
     ''' </summary>
     Friend NotInheritable Class ApplicationServices
