@@ -11,7 +11,7 @@ Imports Inv = ZenriTor.JALRINIX.Database.Módulos.Inventarios
 Public Class ArticulosTests
 
     ''' <summary>Por qué la captura de un artículo nuevo en INVART no se puede hacer como el usuario.</summary>
-    Private Const CódigoOculto As String = "Texto oculto: la búsqueda del código (el tecleado, y el propuesto al dejar la caja: la pantalla vuelve a ella y al salir lo busca) corre (Artículos.6, GetRegistro), pero su resultado se mide con CallByName(arg.Resultado, a.ag.hvf) (Artículos.7, GetRegistro): sin el nombre del miembro la llamada falla y la pantalla no pasa a captura."
+    Private Const CódigoOculto As String = "Texto oculto: la búsqueda del código (el tecleado, y el propuesto al dejar la caja: la pantalla vuelve a ella y al salir lo busca) corre (Artículos.Proceso, GetRegistro), pero su resultado se mide con CallByName(arg.Resultado, a.ag.hvf) (Artículos.Resultados, GetRegistro): sin el nombre del miembro la llamada falla y la pantalla no pasa a captura."
 
     Public Sub New()
         VariablesGlobales.EstructuraGlobal.MySqlConexión = New ZenriTor.Core.Database.MySqlConexión(Cadena)

@@ -352,7 +352,7 @@ Partial Public Module Aplicaciones
         REPFILTRO
         EDITORTEXTO = NPDESCRIPCION ' Ventas Documentos (007): the editable description of an article is edited as NPDESCRIPCION does
         MERMAT = NPDESCRIPCION ' Compras Documentos (007): the editable description of a purchased article is edited as NPDESCRIPCION does
-        INVARTCLO ' Artículos (007): special action "clone an article" (Artículos.3 reads it from the user's special actions)
+        INVARTCLO ' Artículos (007): special action "clone an article" (Artículos.Estados reads it from the user's special actions)
 
     End Enum
 

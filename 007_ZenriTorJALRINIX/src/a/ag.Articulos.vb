@@ -1,6 +1,6 @@
 Namespace Global.a
 ''' <summary>
-''' Hidden text named by Formularios/Inventarios/Artículos.7.vb that no part holds: it returns its own name
+''' Hidden text named by Formularios/Inventarios/Artículos.Resultados.vb that no part holds: it returns its own name
 ''' (nothing is decoded).
 ''' </summary>
 Partial Friend Class ag

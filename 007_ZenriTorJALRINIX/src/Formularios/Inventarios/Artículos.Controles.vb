@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports ZenriTor.Core.Forms.Controles
 
 ' Artículos (007): the screen InitializeComponent (Artículos.Designer.vb) creates, declared here, and the other
-' generations' names of the same controls (Artículos.2–.7, .2.Designer, .3.designer) pointed at them by place,
+' generations' names of the same controls (Artículos.Formulario, .Estados, .Búsquedas, .Botones, .Proceso, .Resultados, .Generales.Designer, .Opciones.designer) pointed at them by place,
 ' type and tab order (UneControles, called after InitializeComponent).
 Namespace Formularios.Inventarios
     Partial Public Class Artículos
@@ -224,14 +224,14 @@ Namespace Formularios.Inventarios
             ctrBloquearMovimientos = ctrTextBoxUnidadMedida
             panelEstado = ctrFlashLabelValor
             ctrMensajePrecios = ctrFlashLabelValor
-            btnAceptar = ctrButtonAceptar ' .5 saves with btnAceptar; .3's Agregar enables it and .5's rule (txtArtCodigo_TextChanged) then sets it
+            btnAceptar = ctrButtonAceptar ' .Botones saves with btnAceptar; .Estados's Agregar enables it and .Botones's rule (txtArtCodigo_TextChanged) then sets it
             ctrGuardar = ctrButtonAceptar
             ctrButtonSave = ctrButtonAceptar
             btnCancelar = ctrBotonCancelar
             ctrCancelar = ctrBotonCancelar
             ctrButtonClose = ctrBotonCancelar
             btnDescripción = ctrButtonOpciones
-            btnArtDescripción = ctrButtonActualizarPrecios ' .3 offers it by INVARTPRE, with the price notice
+            btnArtDescripción = ctrButtonActualizarPrecios ' .Estados offers it by INVARTPRE, with the price notice
             ctrToolDescripción = ctrButtonOpciones
             btnOpciones = ctrButtonOpciones
             btnNiveles = ctrButtonVaciar
@@ -272,7 +272,7 @@ Namespace Formularios.Inventarios
             ctrCampo12 = ctrVentanaElección
             ctrCampo13 = SwitchEsImportacion
             ctrCampo14 = ctrTextBoxEmbalaje
-            ' Handlers the pieces wrote without Handles (.4): lookups on leaving a box and on a pick, the character counter,
+            ' Handlers the pieces wrote without Handles (.Búsquedas): lookups on leaving a box and on a pick, the character counter,
             ' the name's upper case and Enter.
             For Each Caja In {TextBoxTratoEspecial, ctrTextBoxClaveServicio, TextBoxClaveUnidadSat, ctrTextBoxClaveProductoServicio}
                 AddHandler Caja.Leave, AddressOf ctrTextBoxID_Leave
@@ -284,8 +284,8 @@ Namespace Formularios.Inventarios
             Next
             AddHandler ctrTextBoxDescripción.KeyPress, AddressOf Me_TextBoxInvertirLetras
             AddHandler ctrTextBoxDescripción.KeyDown, AddressOf Me_TextBoxEnterPresionado
-            ' .5's change rule (counter, dependent switches and buttons, CanSave and the save button) on every field, the
-            ' lookups' acceptance (.4's Me_TextBoxValidado) and .5's button handler on the bottom bar.
+            ' .Botones's change rule (counter, dependent switches and buttons, CanSave and the save button) on every field, the
+            ' lookups' acceptance (.Búsquedas's Me_TextBoxValidado) and .Botones's button handler on the bottom bar.
             For Each Campo As Control In {ctrTextBoxDescripción, ctrLabel3A, ctrLabel1A, ctrTextBoxEmbalaje}
                 AddHandler Campo.TextChanged, AddressOf Controles_Changed
             Next

@@ -6,15 +6,15 @@ Namespace Formularios.Inventarios
     Partial Public Class Artículos
 
 #Region "Joins"
-        ' State applier (.3): ActualizarEstadoFormulario (.2), ActualizaControlador (.4) and ecz (.7) apply FormularioAcción.
+        ' State applier (.Estados): ActualizarEstadoFormulario (.Formulario), ActualizaControlador (.Búsquedas) and ecz (.Resultados) apply FormularioAcción.
         Private Sub ActualizarEstadoFormulario()
             Form_FormularioAcciónChanged()
         End Sub
         Private Sub ActualizaControlador()
             Form_FormularioAcciónChanged()
         End Sub
-        ' .7 names its states in its own generation: ActualizandoRegistro is the reset (.3's Inicial) and SeleccionandoRegistro
-        ' the wait for a code (.3's Visualizar); their shared enum values stand the other way round, so ecz names them on .3's.
+        ' .Resultados names its states in its own generation: ActualizandoRegistro is the reset (.Estados's Inicial) and SeleccionandoRegistro
+        ' the wait for a code (.Estados's Visualizar); their shared enum values stand the other way round, so ecz names them on .Estados's.
         Private Sub ecz()
             Select Case FormularioAcción
                 Case FormularioAcciónEnum.ActualizandoRegistro : FormularioAcción = FormularioAcciónEnum.Inicial
@@ -22,28 +22,28 @@ Namespace Formularios.Inventarios
             End Select
             Form_FormularioAcciónChanged()
         End Sub
-        ' eda (.7, after the load): applies the DatabaseAcción the form was opened with (.3).
+        ' eda (.Resultados, after the load): applies the DatabaseAcción the form was opened with (.Estados).
         Private Sub eda()
             Forms_DatabaseAcciónChanged()
         End Sub
-        ' The 7-flag toolbar routine of .3 is .4's HabilitaToolBar.
+        ' The 7-flag toolbar routine of .Estados is .Búsquedas's HabilitaToolBar.
         Private Sub OnToolBarItemActionChange(Guardar As Boolean, Cerrar As Boolean, Nuevo As Boolean, Editar As Boolean, Eliminar As Boolean, Buscar As Boolean, Imprimir As Boolean)
             HabilitaToolBar(Guardar, Cerrar, Nuevo, Editar, Eliminar, Buscar, Imprimir)
         End Sub
-        ' A lookup box accepted its value (.4, also on its Validated): the record changed; .5's change rule runs.
+        ' A lookup box accepted its value (.Búsquedas, also on its Validated): the record changed; .Botones's change rule runs.
         Private Sub Me_TextBoxValidado(sender As Object, e As EventArgs)
             If FormularioAcción = FormularioAcciónEnum.Agregar OrElse FormularioAcción = FormularioAcciónEnum.Modificar Then Modificado = True
             Controles_Changed(sender, e)
         End Sub
-        ' .4 forwards Enter to the form's key handler (.2).
+        ' .Búsquedas forwards Enter to the form's key handler (.Formulario).
         Private Sub Me_KeyPress(sender As Object, e As KeyPressEventArgs)
             Artículos_KeyPress(sender, e)
         End Sub
-        ' A field's text changed (.3 calls it after each state): .5's change rule (character counter, CanSave, save button).
+        ' A field's text changed (.Estados calls it after each state): .Botones's change rule (character counter, CanSave, save button).
         Private Sub txtArtCodigo_TextChanged(sender As Object, e As EventArgs)
             Controles_Changed(sender, e)
         End Sub
-        ' Worker load (.6): the taxes for the two combos (.7 binds the first collection and copies it into the second).
+        ' Worker load (.Proceso): the taxes for the two combos (.Resultados binds the first collection and copies it into the second).
         Private Sub GetImpuestosTraslado(Impuestos As Impuestos.Colección)
             Impuestos.FillRecords()
             colImpuestosA = Impuestos
@@ -61,7 +61,7 @@ Namespace Formularios.Inventarios
                 Return colImpuestosB
             End Get
         End Property
-        ' Worker load (.6): the articles (its Where is the article code column, Program.MySqlDatabaseName.ID).
+        ' Worker load (.Proceso): the articles (its Where is the article code column, Program.MySqlDatabaseName.ID).
         Private ReadOnly Property GetRegistro As Database.Módulos.Inventarios.Artículos.Colección
             Get
                 If colArtículos Is Nothing Then colArtículos = New Database.Módulos.Inventarios.Artículos.Colección

@@ -41,7 +41,7 @@ Namespace Formularios.Inventarios
 
 #Region "Propiedades"
 
-#If False Then ' objRegistro: one copy (Artículos.3.designer.vb)
+#If False Then ' objRegistro: one copy (Artículos.Opciones.designer.vb)
 		Public Overridable Property objRegistro As Database.Módulos.Inventarios.Artículos.Registro
 #End If
 

@@ -7,7 +7,7 @@ Namespace Formularios.Inventarios
 Partial Public Class Artículos
 Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-#If False Then ' objRegistro: one copy (Artículos.3.designer.vb)
+#If False Then ' objRegistro: one copy (Artículos.Opciones.designer.vb)
     Public Overridable Property objRegistro As ZenriTor.JALRINIX.Database.Módulos.Inventarios.Artículos.Registro
 #End If
 
