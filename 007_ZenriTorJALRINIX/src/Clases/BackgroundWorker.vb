@@ -96,7 +96,7 @@ Public Class BackgroundWorker
         Búsqueda = CargandoInformación : Leer = CargandoInformación ' Historial (007): Historial.Formulario starts the documents' load (CargandoInformación), Historial.AccionesYSegundoPlano's DoWork runs it as Búsqueda, Historial.Resultados' completion reads it as Leer
         DeleteData = EliminandoInformación ' Números de serie (007): NúmerosDeSerie's completion closes the form after a deletion; its DoWork runs none
         GetSiguienteClave = GetSiguienteFolio : GetClaveAlterna = GetClasificación ' Artículos (007): the completion (.Resultados) names the next code and the classification lookup its DoWork (.Proceso) runs
-        ObteniendoFolio = GetSiguienteFolio : BuscandoInformación = GetRegistro : BuscandoInformaciónParaElGrid = GetArtículo : Desconectado = Ninguna ' Movimientos de inventario (007): the completion (.5) names the next folio, the movement and the article lookups its DoWork (.4) runs
+        ObteniendoFolio = GetSiguienteFolio : BuscandoInformación = GetRegistro : BuscandoInformaciónParaElGrid = GetArtículo : Desconectado = Ninguna ' Movimientos de inventario (007): the completion (.Resultados) names the next folio, the movement and the article lookups its DoWork (.Proceso) runs
         GetFolio = GetSiguienteFolio : GetFactura = 907 : CloseForm = Ninguna ' Compras Documentos (007): the completion (.Resultados) names the next folio its DoWork (.Botones) runs; the lookup by supplier invoice has its own value (no DoWork runs it); the form closes on CloseForm, which no operation sets
     End Enum
 End Class

@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports ZenriTor.Core.Forms.Controles
 
 ' Movimientos de inventario (007): the screen InitializeComponent (Movimientos.Designer.vb) creates, declared here, and the
-' other generations' names of the same controls (.2.Designer, .2–.5, EventHandler) pointed at them by place, type and
+' other generations' names of the same controls (.Captura.Designer, .Formulario, .Estados, .Proceso, .Resultados, EventHandler) pointed at them by place, type and
 ' tab order (UneControles, called after InitializeComponent).
 Namespace Formularios.Inventarios
     Partial Public Class Movimientos
@@ -87,12 +87,12 @@ Namespace Formularios.Inventarios
         Friend WithEvents ctrItemColumnas As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents ctrToolItemTituloColumnas As DevComponents.DotNetBar.ButtonItem
 
-        ' .3's quantity (the lines it adds take it): the quantity box.
+        ' .Estados's quantity (the lines it adds take it): the quantity box.
         Friend WithEvents ctrDoubleInputFactor As DevComponents.Editors.DoubleInput
         ' The save button of the bottom bar, which the live save rule (EventHandler's ChangeValue) enables.
         Friend WithEvents ctrStatusBarCtl_Guardar As DevComponents.DotNetBar.ButtonX
 
-        ' Named by the pieces, with no place on this screen: kept off the form (set, never shown). The bar code box is .3's
+        ' Named by the pieces, with no place on this screen: kept off the form (set, never shown). The bar code box is .Estados's
         ' second article box (it clears and disables it while the article box takes input).
         Friend WithEvents ctrTextBoxCódigoBarras As New ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrCboUnidad As New ZenriTor.Core.Forms.Controles.SpecialComboBoxX
@@ -180,7 +180,7 @@ Namespace Formularios.Inventarios
             NodeConnector1 = AdvTree1
             ElementStyle2 = ElementStyle1
             ' The FormController handlers (EventHandler) no piece attaches: the folio box's lookup (F2) and next folio (F6),
-            ' the article box's lookup (F6), and the save button (.4's save, the "Normal" document action).
+            ' the article box's lookup (F6), and the save button (.Proceso's save, the "Normal" document action).
             AddHandler stxtRFC.ButtonCustomClick, AddressOf formController_LoadRegistro
             AddHandler stxtRFC.ButtonCustom2Click, AddressOf formController_SiguienteFolio
             AddHandler stxtProveedor.ButtonCustomClick, AddressOf formController_LoadRegistro

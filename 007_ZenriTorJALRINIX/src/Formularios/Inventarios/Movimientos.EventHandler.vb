@@ -10,7 +10,7 @@ Namespace Formularios.Inventarios
     Partial Public Class Movimientos
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-#If False Then ' objRegistro: one copy (Movimientos.2.vb)
+#If False Then ' objRegistro: one copy (Movimientos.Formulario.vb)
         Public Overridable Property objRegistro As Documentos.Registro
 #End If
 

@@ -5,20 +5,20 @@ Imports DevComponents.DotNetBar
 Namespace Formularios.Inventarios
     Partial Public Class Movimientos
 
-        ' The grid's columns as .2 creates them (their titles are lost text, so they are named by position):
+        ' The grid's columns as .Formulario creates them (their titles are lost text, so they are named by position):
         ' quantity, unit, factor (hidden), article (duplicates checked), description, unit cost, total.
         Private Const DB_CANTIDAD As Integer = 0
         Private Const DB_ARTICULO As Integer = 3
         Private Const DB_COSTO As Integer = 5
-        ' The columns the article lookup (.5's BuscandoInformaciónParaElGrid) shows (properties of an article record).
+        ' The columns the article lookup (.Resultados's BuscandoInformaciónParaElGrid) shows (properties of an article record).
         Private Const ColumnaFolio As String = "Código"
         Private Const ColumnaNombre As String = "Nombre"
-        ' The article lookup's filter (.4's GetArtículo): code equal to the text, or starting with it.
+        ' The article lookup's filter (.Proceso's GetArtículo): code equal to the text, or starting with it.
         Private Const Igual As String = "='"
         Private Const [Like] As String = " LIKE '"
 
         ''' <summary>
-        ''' Movimientos de inventario (007): the form's own states. .3's state routine (AplicarAcción) selects on Inicial, Nuevo,
+        ''' Movimientos de inventario (007): the form's own states. .Estados's state routine (AplicarAcción) selects on Inicial, Nuevo,
         ''' Editar, Buscar, ActualizarGrid and BaseDeDatos, which 003's shared FormularioAcciónEnum gives one value (Capturando1)
         ''' for several; the other pieces' names are those steps: reset (load, after a save), type (after the load), folio
         ''' (Enter on the type, after a save), lines (next folio read), next line (a line added), a movement shown.
@@ -38,7 +38,7 @@ Namespace Formularios.Inventarios
             ModoEdicion = BaseDeDatos : _12_Consultar_Registro = BaseDeDatos
         End Enum
 
-        ' The save button: .4's save runs for the "Normal" document action once it is checked.
+        ' The save button: .Proceso's save runs for the "Normal" document action once it is checked.
         Private Sub Guardar_Click(sender As Object, e As EventArgs)
             ctrToolItemDocumentAction_Normal.Checked = True
             Me_ToolBarItemActionChange(ctrToolItemDocumentAction_Normal, e)
@@ -74,7 +74,7 @@ Namespace Formularios.Inventarios
             formController_LoadRegistro(sender, e)
         End Sub
 
-        ' The state routine of .3, under the names the other pieces call it.
+        ' The state routine of .Estados, under the names the other pieces call it.
         Private Sub ConfiguraFormulario()
             AplicarAcción()
         End Sub
@@ -87,7 +87,7 @@ Namespace Formularios.Inventarios
             AplicarAcción()
         End Sub
 
-        ' Adding the captured article as a line: .3's AgregarArtículo.
+        ' Adding the captured article as a line: .Estados's AgregarArtículo.
         Private Sub AgregaRenglón()
             AgregarArtículo()
         End Sub
@@ -96,7 +96,7 @@ Namespace Formularios.Inventarios
             AgregarArtículo()
         End Sub
 
-        ' Stock check of an exit: .3's ExistenciaSuficiente.
+        ' Stock check of an exit: .Estados's ExistenciaSuficiente.
         Private Function VerificarCantidades_Articulo(Artículo As Database.Módulos.Inventarios.Artículos.Registro, Cantidad As Double) As Boolean
             Return ExistenciaSuficiente(Artículo, Cantidad)
         End Function
@@ -105,7 +105,7 @@ Namespace Formularios.Inventarios
             CType(sender, Control).Focus()
         End Sub
 
-        ' A column's menu item checked: .4 shows/hides the columns titled as the item.
+        ' A column's menu item checked: .Proceso shows/hides the columns titled as the item.
         Private Sub ColumnaMenuItem_CheckedChanged(sender As Object, e As EventArgs)
             ctrToolItemColumnaVisible_BeforeShowSubItems(sender, e)
         End Sub
@@ -137,7 +137,7 @@ Namespace Formularios.Inventarios
             End Get
         End Property
 
-        ' The four loads of .4's DoWork.
+        ' The four loads of .Proceso's DoWork.
         Private Sub CargarInformación(Impuestos As Database.Módulos.Generales.Impuestos.Colección)
             Impuestos.FillRecords()
             TasasDeImpuesto = Impuestos
@@ -155,7 +155,7 @@ Namespace Formularios.Inventarios
         Private Sub CargarInformación(Parámetros As Database.Módulos.Compras.Configuración.Parámetros.Registro)
             Parámetros.FillRecord()
             objParámetrosCompras = Parámetros
-            objConfiguraciónCompras = Parámetros ' .2's name (the cost rule of a line)
+            objConfiguraciónCompras = Parámetros ' .Formulario's name (the cost rule of a line)
         End Sub
 
         Private objSucursal As Database.Módulos.Generales.Sucursales.Registro
@@ -182,7 +182,7 @@ Namespace Formularios.Inventarios
             AplicarAcción()
         End Sub
 
-        ' The receiving branch of a transfer (.4's save): the branch chosen on the screen (.3's objSucursal).
+        ' The receiving branch of a transfer (.Proceso's save): the branch chosen on the screen (.Estados's objSucursal).
         Private ReadOnly Property gráficoAnterior As Database.Módulos.Generales.Sucursales.Registro
             Get
                 Return objSucursal

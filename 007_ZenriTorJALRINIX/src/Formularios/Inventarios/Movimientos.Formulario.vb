@@ -220,7 +220,7 @@ Partial Public Class Movimientos
 
             Select Case True
                 Case ActiveControl Is ctrCboTipoMovimiento
-                    FormularioAcción = FormularioAcciónEnum.Editar ' the folio step (.3's Editar; .3's Nuevo is the type step)
+                    FormularioAcción = FormularioAcciónEnum.Editar ' the folio step (.Estados's Editar; .Estados's Nuevo is the type step)
                     ConfiguraFormulario()
                     btnBuscarExistencia.Focus()
 
