@@ -57,7 +57,7 @@ Friend Module Menú
 
     ''' <summary>
     ''' La ventana principal, dueña de las pantallas que abre el menú, con su menú de aplicaciones lleno como lo deja el paso 1
-    ''' del arranque (Principal.3) tras registrar las aplicaciones.
+    ''' del arranque (Principal.Inicio) tras registrar las aplicaciones.
     ''' </summary>
     Friend Function Principal() As ZenriTor.JALRINIX.Formularios.Principal
         Dim Proyecto = GetType(ZenriTor.JALRINIX.Módulos.Aplicaciones).Assembly.GetType("ZenriTor.JALRINIX.My.MyProject")

@@ -135,7 +135,7 @@ Namespace Formularios
         Friend WithEvents btnMenúHoy As DevComponents.DotNetBar.ButtonItem
         Friend WithEvents baseDatos As ZenriTor.Core.Forms.Controles.Dashboard
 
-        '{Controles que nombran Principal.2, .3 y .4 y que el diseñador no crea}
+        '{Controles que nombran Principal.Formulario, .Inicio y .Acciones y que el diseñador no crea}
         Friend WithEvents btnAdministración As New Bar With {.Visible = False, .Dock = DockStyle.Top}
         Friend WithEvents btnInformacion As New Bar With {.Visible = False}
         Friend WithEvents btnEstilo As New ButtonItem
@@ -151,7 +151,7 @@ Namespace Formularios
         ''' <summary>
         ''' Los dos menús de aplicaciones (sus ButtonItems llevan la clave de la aplicación en Tag) que
         ''' Generales/GruposUsuarios lee sin tipo para armar el árbol de permisos: el de administración y el de
-        ''' información, los que Principal.3 muestra según los permisos (públicos: el enlace tardío sólo ve esos).
+        ''' información, los que Principal.Inicio muestra según los permisos (públicos: el enlace tardío sólo ve esos).
         ''' </summary>
         Public ReadOnly Property ctrMenúParámetros As Bar
             Get
@@ -167,7 +167,7 @@ Namespace Formularios
         ''' <summary>
         ''' Llena el menú de aplicaciones (btnAdministración) con las registradas en VariablesGlobales.Aplicaciones: una opción
         ''' por clave, con la clave por texto y por Tag, dentro de la aplicación sin formulario de clave más larga que empieza la
-        ''' suya (GEN, GENCFG, GENCFGPAR). Principal.3 muestra las que el usuario puede ver, Principal.4 abre la pulsada y
+        ''' suya (GEN, GENCFG, GENCFGPAR). Principal.Inicio muestra las que el usuario puede ver, Principal.Acciones abre la pulsada y
         ''' Generales/GruposUsuarios arma con ellas su árbol de permisos.
         ''' </summary>
         Private Sub LlenaMenúAplicaciones()

@@ -2,7 +2,7 @@ Imports ZenriTor.JALRINIX.Módulos
 
 Namespace Formularios
 ''' <summary>
-''' Acceso al sistema: usuario, contraseña y sucursal. Principal la abre (Principal.2.vb, FormClosing)
+''' Acceso al sistema: usuario, contraseña y sucursal. Principal la abre (Principal.Formulario.vb, FormClosing)
 ''' tras elegir empresa; al aceptar deja EstructuraGlobal.UsuarioDeTrabajo y SucursalDeTrabajo, y al
 ''' cancelar los deja en Nothing (Principal entonces termina).
 ''' </summary>
@@ -52,7 +52,7 @@ Public Class Seguridad
             Return
         End If
 
-        ' La misma regla que el cambio de sucursal (Principal.4): NP_ALL o el código en la lista.
+        ' La misma regla que el cambio de sucursal (Principal.Acciones): NP_ALL o el código en la lista.
         Dim Acceso As String = Usuario.GetAcciónParams(Constantes.AcciónSucursalesDeAcceso)
         If Not Acceso.Contains(Constantes.NP_ALL) AndAlso Not Acceso.Split(","c).Contains(Sucursal.Código) Then
             ctrMensaje.Text = Etiquetas.UsuarioSinAcceso

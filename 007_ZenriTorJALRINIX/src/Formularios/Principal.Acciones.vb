@@ -135,8 +135,8 @@ Namespace Formularios
             End If
 
             '****************************************************************************************************************
-            'CAMBIO DE ESTILO (NPESTILO): los estilos que Principal.3 lista llevan en el Tag el prefijo y el nombre del
-            'archivo; el elegido se guarda en el registro de Windows, de donde Principal.3 lo lee al iniciar, y se aplica.
+            'CAMBIO DE ESTILO (NPESTILO): los estilos que Principal.Inicio lista llevan en el Tag el prefijo y el nombre del
+            'archivo; el elegido se guarda en el registro de Windows, de donde Principal.Inicio lo lee al iniciar, y se aplica.
             '****************************************************************************************************************
 
             If CType(sender, ButtonItem).Tag.ToString.StartsWith(My.Resources.Estilo) Then
