@@ -3,8 +3,8 @@ Imports DevComponents.DotNetBar.Controls
 Imports ZenriTor.Core.Forms.Controles
 
 Namespace Formularios.PuntoDeVenta.Configuración
-    ' Punto de venta, segundo ayudante: la pantalla la crea Parámetros.2.Designer.vb (InitializeComponent, nombres por
-    ' posición: ctrTab1Lista2…); Parámetros.Designer.vb declara el mismo juego con sus nombres, y .3, .4 y Parametros.vb
+    ' Punto de venta, segundo ayudante: la pantalla la crea Parámetros.Pantalla.Designer.vb (InitializeComponent, nombres por
+    ' posición: ctrTab1Lista2…); Parámetros.Designer.vb declara el mismo juego con sus nombres, y .Estados, .Proceso y Parametros.vb
     ' lo nombran otras tres veces. Cada nombre se une aquí al único control de su lugar (UneControles, tras InitializeComponent).
     Partial Public Class Parámetros
 
@@ -61,7 +61,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
         Private ctrWorker, ctrBgwMessage As SpecialBackgroundWorker
         Private ctrBarBarraHerramientas, ctrBarBarraDeEstado As Bar
 
-        ''' <summary>El puerto de la prueba de la báscula (Parametros.vb lo crea en cada prueba; .2 lo declara objPuertoSerial): su respuesta (DatosRecibidos) y su error (ErrorRecibido) van a los manejadores de Parametros.vb.</summary>
+        ''' <summary>El puerto de la prueba de la báscula (Parametros.vb lo crea en cada prueba; .Formulario lo declara objPuertoSerial): su respuesta (DatosRecibidos) y su error (ErrorRecibido) van a los manejadores de Parametros.vb.</summary>
         Private Property PuertoSerial1 As Core.Funciones.PuertoSerial
             Get
                 Return objPuertoSerial
@@ -168,8 +168,8 @@ Namespace Formularios.PuntoDeVenta.Configuración
         End Sub
 
         ''' <summary>
-        ''' .2 (ActualizaAcción) y .4 (fdb_CargandoInformación) piden aplicar el estado del formulario con sus nombres
-        ''' (Ninguna, Mostrando, Modificando); .3 AplicarFormularioAcción los atiende con los suyos: Mostrando es su Consultar
+        ''' .Formulario (ActualizaAcción) y .Proceso (fdb_CargandoInformación) piden aplicar el estado del formulario con sus nombres
+        ''' (Ninguna, Mostrando, Modificando); .Estados AplicarFormularioAcción los atiende con los suyos: Mostrando es su Consultar
         ''' (los valores leídos, sin editar) y Modificando su Nuevo (los mismos campos, editables).
         ''' </summary>
         Private Sub fdb_CargandoInformación()

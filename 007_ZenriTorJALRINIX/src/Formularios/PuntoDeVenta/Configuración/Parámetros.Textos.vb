@@ -9,7 +9,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
         ''' <summary>Subclave del registro de Windows del punto de venta (la que Cancelación también lee: "Punto de Venta").</summary>
         Private Const SubDirectorioRegEdit As String = "Punto de Venta"
 
-        ''' <summary>Los valores de esta máquina que .3 lee y .4 graba (en el mismo orden: impresora de tickets, de cortes, nombre de la caja, método de descuento, título y mensaje de la referencia).</summary>
+        ''' <summary>Los valores de esta máquina que .Estados lee y .Proceso graba (en el mismo orden: impresora de tickets, de cortes, nombre de la caja, método de descuento, título y mensaje de la referencia).</summary>
         Private Const NoParámetro_EstaciónClientePuerto As String = "ImpresoraTickets"
         Private Const NoParámetro_EstaciónClienteTipoSerie As String = "ImpresoraCortes"
         Private Const NoParámetro_EstaciónClienteCalibración As String = "NombreCaja"
@@ -23,7 +23,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
         Private Const keyCreditoCliente As String = NoParámetro_EstaciónClientePosIniDescripción
         Private Const keyÚltimosTraspasos As String = NoParámetro_EstaciónClientePosFinDescripción
 
-        ''' <summary>.4 arma la misma ruta que .3 con Logger.ApplicationNamespace en lugar de SubDirectorioRegEdit.</summary>
+        ''' <summary>.Proceso arma la misma ruta que .Estados con Logger.ApplicationNamespace en lugar de SubDirectorioRegEdit.</summary>
         Private NotInheritable Class Logger
             Public Const ApplicationNamespace As String = SubDirectorioRegEdit
         End Class
@@ -84,7 +84,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
         Private Const AvisoReconocimientoHostPorDefault As String = "Referencia"
         Private Const AvisoReconocimientoControlRemotoPorDefault As String = "Capture la referencia"
 
-        ''' <summary>Une la marca del movimiento de crédito con su valor y lo cierra (lo que .3 lee con DosPuntos/Asignación).</summary>
+        ''' <summary>Une la marca del movimiento de crédito con su valor y lo cierra (lo que .Estados lee con DosPuntos/Asignación).</summary>
         Private Const KeySetter As String = ":"
         Private Const KeyGetter As String = ";"
 
