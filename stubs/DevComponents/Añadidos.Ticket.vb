@@ -1,4 +1,4 @@
-' Stand-in for DevComponents DotNetBar (commercial suite): the member 007's ticket window (PuntoDeVenta/Documentos.8.vb)
+' Stand-in for DevComponents DotNetBar (commercial suite): the member 007's ticket window (PuntoDeVenta/Documentos.Renglones.vb)
 ' reads after a cell edit.
 Namespace DevComponents.AdvTree
     Partial Public Class CellEditEventArgs

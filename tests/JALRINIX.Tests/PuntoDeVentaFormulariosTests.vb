@@ -307,7 +307,7 @@ Public Class PuntoDeVentaFormulariosTests
             Esperar(Function() Avisos.Count > 0 AndAlso Not Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any())
             Reloj.Stop()
         End Using
-        ' El primer aviso es el de la caja; al cerrarse, la ventana pregunta aún por el corte de caja (Documentos.4.vb FormClosing).
+        ' El primer aviso es el de la caja; al cerrarse, la ventana pregunta aún por el corte de caja (Documentos.Formulario.vb FormClosing).
         Assert.NotEmpty(Avisos)
         Assert.Contains("no tiene una caja asignada", Avisos(0))
         Assert.False(Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any())

@@ -1,5 +1,5 @@
 Namespace Formularios
-    ' Ticket window (PuntoDeVenta/Documentos.6.vb): the keys of the point of sale that may authorise an action.
+    ' Ticket window (PuntoDeVenta/Documentos.Importes.vb): the keys of the point of sale that may authorise an action.
     Partial Public Class Seguridad
         ''' <summary>Las claves de seguridad del punto de venta (texto de su configuración). La ventana de acceso no las lee:
         ''' autoriza con usuario y contraseña.</summary>

@@ -4,13 +4,13 @@ Imports ZenriTor.Core.Forms.Controles
 
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos
-    ' Ticket window (PVTADOC): the only screen is the one Documentos.2.vb's InitializeComponent builds, under shuffled
+    ' Ticket window (PVTADOC): the only screen is the one Documentos.Pantalla.vb's InitializeComponent builds, under shuffled
     ' names. Read by place and type: quantity box ctrInputProducto (20,234; 1 by default, three decimals), article
     ' search box ctrInputCliente (111,234; upper case, F6), lines grid ctrDgvDetalles (CaptureGrid, 20,270), total
     ' ctrInputTotal (879,546), received payment ctrInputCaptura, type combo ctrComboFacturarA, customer label
     ' ctrLabelCliente and price-list label ctrLabelProducto above it, the menu's "Registrar pago o abono (F9)" button
     ' ctrButtonCobrar, Aceptar/Cancelar ctrButtonAceptar/ctrButtonCancelar, worker ctrBackgroundWorkerReportes.
-    ' Every other generation's name (Documentos.Designer/.2.Designer and the pieces .4-.12) points at that one control;
+    ' Every other generation's name (Documentos.Designer/.Herramientas.Designer and the pieces .Formulario, .Estados, .Importes, .TipoDeMovimiento, .Renglones, .Acciones, .Notas, .Proceso, .Resultados) points at that one control;
     ' what no generation placed on the screen is a loose control (created, never shown).
 
 #Region "Controles sin lugar en la pantalla"
@@ -870,8 +870,8 @@ Partial Public Class Documentos
 #End Region
 
     ''' <summary>
-    ''' Llamada tras InitializeComponent (Documentos.3.vb, Sub New): los nombres que Documentos.Designer.vb y
-    ''' Documentos.2.Designer.vb declaran sin crearlos apuntan al control de la pantalla que hace su trabajo, y los
+    ''' Llamada tras InitializeComponent (Documentos.Declaraciones.vb, Sub New): los nombres que Documentos.Designer.vb y
+    ''' Documentos.Herramientas.Designer.vb declaran sin crearlos apuntan al control de la pantalla que hace su trabajo, y los
     ''' manejadores escritos sin Handles se unen a sus eventos.
     ''' </summary>
     Private Sub UneControles()
@@ -900,7 +900,7 @@ Partial Public Class Documentos
         AddHandler ctrBackgroundWorkerReportes.DoWork, AddressOf DoWork
         AddHandler ctrBackgroundWorkerReportes.RunWorkerCompleted, AddressOf bgwWorker_RunWorkerCompleted
         AddHandler ctrInputCliente.RegistroChanged, AddressOf txtArtículo_RegistroSeleccionado
-        ' Enter con un código (o F6 con la caja vacía) busca el artículo: Documentos.8.vb.
+        ' Enter con un código (o F6 con la caja vacía) busca el artículo: Documentos.Renglones.vb.
         AddHandler ctrInputCliente.IniciarBúsqueda, Sub(Caja) objBuscarPorCódigo_TextChanged(Caja, EventArgs.Empty)
         AddHandler ctrInputCliente.ButtonCustomClick, AddressOf objBuscarPorCódigo_TextChanged
         AddHandler ctrInputCliente.GotFocus, AddressOf objBuscarPorCódigo_GotFocus

@@ -6,7 +6,7 @@ Partial Public Class Documentos
     ' Ticket window: names its pieces call or read that no file wrote, written from their names and uses, and the
     ' routines joined to the piece that does the job.
 
-#Region "Lo cargado (Documentos.11.vb, DoWork CargandoInformación) y sus otros nombres"
+#Region "Lo cargado (Documentos.Proceso.vb, DoWork CargandoInformación) y sus otros nombres"
     Private Impuestos As Database.Módulos.Generales.Impuestos.Colección
     Private ConfiguraciónInventarios As Database.Módulos.Inventarios.Configuración.Parámetros.Registro
     Private ConfiguraciónVentas As Database.Módulos.Ventas.Configuración.Parámetros.Registro
@@ -25,7 +25,7 @@ Partial Public Class Documentos
     Private FolioFactura As String = ""
     ''' <summary>El nombre del ticket (NombreTicket), vacío mientras nadie lo nombra.</summary>
     Private Referencia As String = ""
-    ''' <summary>Cuándo empezó el ticket: el día al que se graba (la fecha de trabajo que vigila el reloj de Documentos.6.vb).</summary>
+    ''' <summary>Cuándo empezó el ticket: el día al que se graba (la fecha de trabajo que vigila el reloj de Documentos.Importes.vb).</summary>
     Private Property FechaHora As Date
         Get
             Return _FechaDeTrabajo
@@ -275,7 +275,7 @@ Partial Public Class Documentos
     ''' <summary>No hay columna de porcentaje de descuento en la lista: no coincide con ninguna.</summary>
     Private Const ColumnaDescuentoPorcentaje As String = "% Descuento"
 
-    ''' <summary>Los encabezados por lo que guarda cada columna (Documentos.10.vb los lee como Ventas.*).</summary>
+    ''' <summary>Los encabezados por lo que guarda cada columna (Documentos.Notas.vb los lee como Ventas.*).</summary>
     Friend Class Ventas
         Public Const Cantidad As String = "Cantidad"
         Public Const Unidad As String = "Unidad"
@@ -291,7 +291,7 @@ Partial Public Class Documentos
         Public Const Total As String = "Total"
     End Class
 
-    ''' <summary>Los mismos encabezados con los nombres de Documentos.6.vb.</summary>
+    ''' <summary>Los mismos encabezados con los nombres de Documentos.Importes.vb.</summary>
     Private Class SysNameColumnasOp
         Public Const Ingresos As String = Ventas.Cantidad
         Public Const IdArtículo As String = Ventas.Artículo
@@ -313,7 +313,7 @@ Partial Public Class Documentos
         Public Const TituloMensajeError As String = "Error"
     End Class
 
-    ''' <summary>Textos de Documentos.5.vb: nombres de acciones especiales, piezas del WHERE de descuentos (invdesc).</summary>
+    ''' <summary>Textos de Documentos.Estados.vb: nombres de acciones especiales, piezas del WHERE de descuentos (invdesc).</summary>
     Private Class S
         Public Const Predeterminado_VarónSingular_ As String = ""
         Public Const Todas_VaronIneutro_ As String = "*"
@@ -358,7 +358,7 @@ Partial Public Class Documentos
 #End Region
 
 #Region "Piezas de SQL, nombres del archivo de ticket y del CFDI de la nota de crédito"
-    ''' <summary>El puerto de la báscula que Load arma (Documentos.4.vb); el módulo Báscula guarda sólo su nombre.</summary>
+    ''' <summary>El puerto de la báscula que Load arma (Documentos.Formulario.vb); el módulo Báscula guarda sólo su nombre.</summary>
     Private PuertoBáscula As ZenriTor.Core.Funciones.PuertoSerial
 
     Private Class Nulos
@@ -366,7 +366,7 @@ Partial Public Class Documentos
         Public Const Código As String = ""
     End Class
 
-    ''' <summary>Comienzos de WHERE (columna y operador) de las consultas de Documentos.11.vb, con los nombres reales del esquema.</summary>
+    ''' <summary>Comienzos de WHERE (columna y operador) de las consultas de Documentos.Proceso.vb, con los nombres reales del esquema.</summary>
     Private Class Tablas
         Public Class Clientes
             Public Const CampoCódigo As String = "vcli_cod='"
@@ -402,7 +402,7 @@ Partial Public Class Documentos
         End Class
     End Class
 
-    ''' <summary>Lo que Documentos.11.vb lee de Constantes (su alias apunta aquí): comparadores, nombres del archivo de ticket.</summary>
+    ''' <summary>Lo que Documentos.Proceso.vb lee de Constantes (su alias apunta aquí): comparadores, nombres del archivo de ticket.</summary>
     Friend Class ConstantesArchivo
         Public Const Comillas As String = "'"
         Public Const CampoCódigo As String = "iart_cod='"
@@ -429,7 +429,7 @@ Partial Public Class Documentos
             Public Const Cantidad As String = Ventas.Cantidad
             Public Const Nombre As String = Ventas.Descripción
         End Class
-        ''' <summary>Nombres de nodos y atributos del archivo: los que escribe ObtenerDatosXML (Documentos.10.vb).</summary>
+        ''' <summary>Nombres de nodos y atributos del archivo: los que escribe ObtenerDatosXML (Documentos.Notas.vb).</summary>
         Public Class Nombres
             Public Const Parámetros As String = "Parámetros"
             Public Const CódigoMovimiento As String = "Movimiento"
@@ -456,7 +456,7 @@ Partial Public Class Documentos
         Public Const Tipo As String = "Tipo"
     End Class
 
-    ''' <summary>Claves SAT de la nota de crédito por diferencia (Documentos.10.vb).</summary>
+    ''' <summary>Claves SAT de la nota de crédito por diferencia (Documentos.Notas.vb).</summary>
     Private Class CFDIPorDefinir
         Public Class MétodoDePago
             Public Const Diferencias As String = "PPD"
@@ -488,7 +488,7 @@ Partial Public Class Documentos
         Return Database.Módulos.PuntoDeVenta.Temporales.Registro.Columna(Campo)
     End Function
 
-    ''' <summary>Lo que Documentos.7.vb lee de Constantes (su alias apunta aquí).</summary>
+    ''' <summary>Lo que Documentos.TipoDeMovimiento.vb lee de Constantes (su alias apunta aquí).</summary>
     Friend Class ConstantesCaptura
         Public Shared ReadOnly MensajeCargandoInformación As String = Módulos.Constantes.MensajeCargandoInformación
         Public Shared ReadOnly MensajeEsperandoNombreReferencia As String = Módulos.Constantes.MensajeEsperandoNombreReferencia
@@ -526,7 +526,7 @@ Partial Public Class Documentos
             Return Módulos.VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo
         End Get
     End Property
-    ''' <summary>Las retenciones de Documentos.6.vb se toman del cliente del ticket (lo único que las tiene).</summary>
+    ''' <summary>Las retenciones de Documentos.Importes.vb se toman del cliente del ticket (lo único que las tiene).</summary>
     Private ReadOnly Property __DatosEmpresa As Clientes.Registro
         Get
             Return Cliente
@@ -565,7 +565,7 @@ Partial Public Class Documentos
         End Get
     End Property
 
-    ''' <summary>El estado de la pantalla según FormularioAcción (Documentos.5.vb).</summary>
+    ''' <summary>El estado de la pantalla según FormularioAcción (Documentos.Estados.vb).</summary>
     Private Sub CambiaEstatus()
         CambiarEstado()
     End Sub
@@ -602,7 +602,7 @@ Partial Public Class Documentos
         CambiarEstadoMonedas()
     End Sub
 
-    ''' <summary>Recalcula los importes del renglón (o de todos con -1) y los totales (Documentos.6.vb).</summary>
+    ''' <summary>Recalcula los importes del renglón (o de todos con -1) y los totales (Documentos.Importes.vb).</summary>
     Private Sub CalcularTotales(Renglón As Integer)
         Documentos_CargarImpuestoDeVenta(Renglón)
     End Sub
@@ -638,7 +638,7 @@ Partial Public Class Documentos
         End If
     End Sub
 
-    ''' <summary>El artículo escogido en la caja de búsqueda entra como renglón con la cantidad capturada (Documentos.5.vb).</summary>
+    ''' <summary>El artículo escogido en la caja de búsqueda entra como renglón con la cantidad capturada (Documentos.Estados.vb).</summary>
     Private Sub txtArtículo_RegistroSeleccionado(sender As Object, Registro As Object)
         If Registro Is Nothing OrElse Not TypeOf Registro Is Database.Módulos.Inventarios.Artículos.Registro Then Exit Sub
         AgregarArtículo()
@@ -702,7 +702,7 @@ Partial Public Class Documentos
     Private Sub PonerReferencia()
         TextBoxEditarNombre.Text = Referencia
     End Sub
-    ''' <summary>La nota del ticket a la fecha (Documentos.10.vb).</summary>
+    ''' <summary>La nota del ticket a la fecha (Documentos.Notas.vb).</summary>
     Private Function GenerarCódigoParaControlDeFolios(Fecha As Date) As Database.Módulos.Ventas.Documentos.Registro
         Return DetalleMovimiento(Fecha)
     End Function
@@ -748,7 +748,7 @@ Partial Public Class Documentos
         End Try
     End Function
 
-    ''' <summary>El reporte del ticket: su impresión (Documentos.11.vb).</summary>
+    ''' <summary>El reporte del ticket: su impresión (Documentos.Proceso.vb).</summary>
     Private Sub GenerarReporteTickets()
         ImprimirTicket()
     End Sub
@@ -780,7 +780,7 @@ End Class
 End Namespace
 
 Namespace Formularios.PuntoDeVenta
-    ''' <summary>El folio escrito en una caja de texto como número (Documentos.10.vb: TextBox3.Text.Entero).</summary>
+    ''' <summary>El folio escrito en una caja de texto como número (Documentos.Notas.vb: TextBox3.Text.Entero).</summary>
     Friend Module DocumentosExtensiones
         <System.Runtime.CompilerServices.Extension>
         Friend Function Entero(Texto As String) As Integer

@@ -1,5 +1,5 @@
 Namespace Database.Módulos.PuntoDeVenta.Temporales
-    ' Ticket window: the columns of a ticket kept waiting (pvtatem) by name, as Documentos.9.vb asks them.
+    ' Ticket window: the columns of a ticket kept waiting (pvtatem) by name, as Documentos.Acciones.vb asks them.
     Partial Public Class Registro
         Public Enum CamposEnum
             Sucursal

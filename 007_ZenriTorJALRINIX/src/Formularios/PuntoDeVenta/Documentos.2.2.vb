@@ -1,6 +1,0 @@
-Namespace Formularios.PuntoDeVenta
-    Partial Public Class Documentos
-
-
-    End Class
-End Namespace
