@@ -5,7 +5,7 @@ Imports ZenriTor.JALRINIX.Módulos
 ''' <summary>
 ''' Catálogo de clientes por su propio formulario, sobre la base sembrada por sql/crear-base.sh (con
 ''' sql/24-clientes.sql), con el estado global que deja el arranque tras la licencia. VENCLISMALL abre
-''' Formularios.Ventas.ClientesResumido con la clave VENCLI (Aplicaciones.3, EjecutaAplicación); aquí se crea
+''' Formularios.Ventas.ClientesResumido con la clave VENCLI (Aplicaciones.Ejecutar, EjecutaAplicación); aquí se crea
 ''' como lo hace EjecutaAplicación y se muestra sin modo para manejarla. Las ventanas modales que abre (la
 ''' lista de resultados de una búsqueda, la confirmación de una baja) las contesta un temporizador.
 ''' </summary>

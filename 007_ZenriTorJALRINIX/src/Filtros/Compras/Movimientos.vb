@@ -1,6 +1,6 @@
 Namespace Filtros.Compras
 ''' <summary>
-''' Filtro de los reportes de movimientos de compras (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Movimientos): un rango de
+''' Filtro de los reportes de movimientos de compras (Aplicaciones.Ejecutar: REPFILTRO/CONFILTRO, tipo Movimientos): un rango de
 ''' fechas sobre los documentos de la sucursal de trabajo. Devuelve en objRetorno la consulta de reportes de los documentos
 ''' y su condición; el llamador lo lee cuando el diálogo termina en Yes.
 ''' </summary>

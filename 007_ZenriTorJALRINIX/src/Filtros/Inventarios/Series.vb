@@ -1,6 +1,6 @@
 Namespace Filtros.Inventarios
 ''' <summary>
-''' Filtro de los reportes de números de serie (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Números_De_Serie): las series de
+''' Filtro de los reportes de números de serie (Aplicaciones.Ejecutar: REPFILTRO/CONFILTRO, tipo Números_De_Serie): las series de
 ''' la sucursal de trabajo, o de todas. Devuelve en objRetorno la consulta de reportes de invser y su condición; el llamador
 ''' lo lee cuando el diálogo termina en Yes.
 ''' </summary>

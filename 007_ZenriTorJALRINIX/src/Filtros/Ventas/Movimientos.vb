@@ -1,6 +1,6 @@
 Namespace Filtros.Ventas
 ''' <summary>
-''' Filtro de los reportes de movimientos de ventas (Aplicaciones.3: REPFILTRO/CONFILTRO, tipo Movimientos): el de compras,
+''' Filtro de los reportes de movimientos de ventas (Aplicaciones.Ejecutar: REPFILTRO/CONFILTRO, tipo Movimientos): el de compras,
 ''' sobre los documentos de ventas de la sucursal de trabajo.
 ''' </summary>
 Public Class Movimientos
