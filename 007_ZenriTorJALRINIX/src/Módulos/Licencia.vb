@@ -445,7 +445,7 @@ SiguienteLinea:
 #End Region
 
 #Region " Ticket window (Formularios/PuntoDeVenta/Documentos) "
-    ''' <summary>Hidden accessor Documentos.3.vb names (meaningless name): returns its own name.</summary>
+    ''' <summary>Hidden accessor Documentos.Declaraciones.vb names (meaningless name): returns its own name.</summary>
     Public Function mbg() As String
         Return "mbg"
     End Function
