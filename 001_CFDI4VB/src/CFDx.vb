@@ -535,10 +535,10 @@ Public Class CFDx
             AgregaCertificado(CerFile, XMLstring)
 
             AgregaNoCertificado(CerFile, XMLstring)
-            Dim Crena As String = GetCadenaOriginal(XMLstring, RutaCadena, pathFullxml, ArchivoR)
+            Dim cadenaOriginal As String = GetCadenaOriginal(XMLstring, RutaCadena, pathFullxml, ArchivoR)
 
             ''Agrega el sello al XML
-            SellarXML(KeyFile, Pass, CerFile, XMLstring, Crena)
+            SellarXML(KeyFile, Pass, CerFile, XMLstring, cadenaOriginal)
             Dim newXMLstring As XDocument = XDocument.Parse(XMLstring.ToString())
 
             ' Elements with no children, no attributes and no text are removed from a reparsed

@@ -62,7 +62,7 @@ Public Class ComplementoCCE
     Dim cLeyenda() As LeyendasFiscalesLeyenda
     Dim cPagos As New Pagos
     Dim cPago() As PagosPago
-    Dim nwDoR() As PagosPagoDoctoRelacionado
+    Dim doctosRelacionados() As PagosPagoDoctoRelacionado
     Dim impRetencionesIP() As PagosPagoImpuestosPRetencionP
     Dim impTrasladosIP() As PagosPagoImpuestosPTrasladoP
     Dim impuestosP As New PagosPagoImpuestosP
@@ -264,7 +264,7 @@ Public Class ComplementoCCE
                         document7.Load(filepath7)
                         File.Delete(filepath7)
                         document7.DocumentElement.RemoveAttribute("xmlns:pago20")
-                        Dim pagarle As XmlElement = document7.DocumentElement 'Asignación del elemento nuevo
+                        Dim pagosElement As XmlElement = document7.DocumentElement 'Asignación del elemento nuevo
 
                         Dim Complementos As New List(Of XmlElement)
                         ' The ComercioExterior element is always included, even when none of its
@@ -280,7 +280,7 @@ Public Class ComplementoCCE
                             Complementos.Add(LeyFis) 'Agrega elemento a complemento
                         End If
                         If cPago IsNot Nothing Then
-                            Complementos.Add(pagarle) 'Agrega elemento a complemento
+                            Complementos.Add(pagosElement) 'Agrega elemento a complemento
                         End If
 
                         cComplemento.Any = Complementos.ToArray 'Agrega Complementos al XML 
@@ -531,7 +531,7 @@ Public Class ComplementoCCE
                         Optional ByVal CertPago As Byte() = Nothing,
                         Optional CadPago As String = Nothing, Optional SelloPago As Byte() = Nothing)
         f.Add(New PagosPago() With {.FechaPago = FechaP, .FormaDePagoP = FormaDePagoP, .MonedaP = MonedaP, .Monto = Monto, .TipoCambioP = TipoCambio, .NumOperacion = NumOperacion, .RfcEmisorCtaOrd = RfcEmisorCtaOrd, .NomBancoOrdExt = NomBancoOrdExt, .CtaOrdenante = CtaOrdenante,
-                .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario, .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago, .DoctoRelacionado = nwDoR,
+                .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario, .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago, .DoctoRelacionado = doctosRelacionados,
                 .ImpuestosP = New PagosPagoImpuestosP() With {.RetencionesP = impRetencionesIP, .TrasladosP = impTrasladosIP}})
         cPago = f.ToArray()
         s.Clear()

@@ -658,9 +658,9 @@ Public Class ComplementoConsumoCombustible
 
         ' path application
         Dim currRuta As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim Psted As String = ""
+        Dim xsdPath As String = ""
 
-        settings.Schemas.Add(xsdNameSpace, Psted)
+        settings.Schemas.Add(xsdNameSpace, xsdPath)
 
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings

@@ -103,8 +103,8 @@ Public Class ComplementoECC
     ''' Nothing and this replaces the array set by u.
     ''' </summary>
     Private Function crearComplemento() As ComprobanteComplemento
-        Dim Estad As EstadoDeCuentaCombustible = cCDC
-        With Estad
+        Dim estadoDeCuenta As EstadoDeCuentaCombustible = cCDC
+        With estadoDeCuenta
             .Conceptos = cCDConcepto
         End With
 
@@ -118,7 +118,7 @@ Public Class ComplementoECC
             ns.Add("ecc12", "http://www.sat.gob.mx/EstadoDeCuentaCombustible12")
 
             Dim xs As New XmlSerializer(GetType(EstadoDeCuentaCombustible))
-            xs.Serialize(writer, Estad, ns)
+            xs.Serialize(writer, estadoDeCuenta, ns)
             writer.Close()
 
             doc.Load(targetFile)

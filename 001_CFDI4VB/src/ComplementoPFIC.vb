@@ -74,8 +74,8 @@ Public Class ComplementoPFIC
             'removemos el namespace que se genero de manera automatica
             doc.DocumentElement.RemoveAttribute("xmlns:pfic")
             'proceo para convertirlo a XMlElement
-            Dim gg As System.Xml.XmlElement = doc.DocumentElement
-            Dim at() As Xml.XmlElement = {gg}
+            Dim pficElement As System.Xml.XmlElement = doc.DocumentElement
+            Dim at() As Xml.XmlElement = {pficElement}
             'finalmente agregamos el xmlElement y lo pasamos al complemento para que lo serializara junto con la estructura general del Comprobate
             cComplemento.Any = at.ToArray()
             'finalmente retornamos el objeto complemento
@@ -611,9 +611,9 @@ Public Class ComplementoPFIC
         Dim sHash As String
         PEMKeyInfo = File.ReadAllBytes(KeyFile)
         KeyParameter = Org.BouncyCastle.Security.PrivateKeyFactory.DecryptKey(Pass.ToCharArray, PEMKeyInfo)
-        Dim PrivateKell As Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters = CType(KeyParameter, Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters)
+        Dim rsaKey As Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters = CType(KeyParameter, Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters)
         Dim sig As Org.BouncyCastle.Crypto.ISigner = Org.BouncyCastle.Security.SignerUtilities.GetSigner("SHA-256withRSA")
-        sig.Init(True, PrivateKell)
+        sig.Init(True, rsaKey)
         Dim inbytes() As Byte = System.Text.Encoding.UTF8.GetBytes(Cadena)
         sig.BlockUpdate(inbytes, 0, inbytes.Length)
         Dim resultado() As Byte = sig.GenerateSignature()
@@ -631,9 +631,9 @@ Public Class ComplementoPFIC
     Public Sub AgregaCertificado(CerFile As String, ByRef XMLstring As Xml.Linq.XDocument)
         Dim Certificado As String
         Dim sCert As String
-        Dim Cifr As New System.Security.Cryptography.CspParameters
-        Cifr.KeyContainerName = CerFile
-        Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider(Cifr)
+        Dim cspParams As New System.Security.Cryptography.CspParameters
+        cspParams.KeyContainerName = CerFile
+        Dim rsa As New System.Security.Cryptography.RSACryptoServiceProvider(cspParams)
         rsa.PersistKeyInCsp = False
         rsa.Clear()
         Dim cers As System.Security.Cryptography.X509Certificates.X509Certificate = System.Security.Cryptography.X509Certificates.X509Certificate.CreateFromCertFile(CerFile)

@@ -29,7 +29,7 @@ Public Class ComplementoPagos20
     Private pDocRelacionado As List(Of Xml.XmlElement)
     Private cPagos As New Pagos
     Private firstnode = New PagosPago
-    Private nwDoR As PagosPagoDoctoRelacionado()
+    Private doctosRelacionados As PagosPagoDoctoRelacionado()
 
 
     Private impRetencionesIP As PagosPagoImpuestosPRetencionP()
@@ -238,7 +238,7 @@ Public Class ComplementoPagos20
             If Traslados Then docto.ImpuestosDR.TrasladosDR = impuestodDR.TrasladosDR
         End If
         listaDoctos.Add(docto)
-        nwDoR = listaDoctos.ToArray()
+        doctosRelacionados = listaDoctos.ToArray()
         impRetenciones = New List(Of PagosPagoDoctoRelacionadoImpuestosDRRetencionDR)
         impTraslados = New List(Of PagosPagoDoctoRelacionadoImpuestosDRTrasladoDR)
         impuestodDR = New PagosPagoDoctoRelacionadoImpuestosDR
@@ -259,7 +259,7 @@ Public Class ComplementoPagos20
             .NumOperacion = NumOperacion, .RfcEmisorCtaOrd = RfcEmisorCtaOrd, .NomBancoOrdExt = NomBancoOrdExt,
             .CtaOrdenante = CtaOrdenante, .RfcEmisorCtaBen = RfcEmisorCtaBen, .CtaBeneficiario = CtaBeneficiario,
             .TipoCadPago = TipoCadPago, .CertPago = CertPago, .CadPago = CadPago, .SelloPago = SelloPago,
-            .DoctoRelacionado = nwDoR}
+            .DoctoRelacionado = doctosRelacionados}
         If Retenciones Or Traslados Then
             pago.ImpuestosP = New PagosPagoImpuestosP
             If Retenciones Then pago.ImpuestosP.RetencionesP = ImpuestoPI.RetencionesP

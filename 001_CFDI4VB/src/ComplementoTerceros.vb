@@ -732,10 +732,10 @@ Public Class ComplementoTerceros
         Dim key As AsymmetricKeyParameter = PrivateKeyFactory.DecryptKey(Pass.ToCharArray(), _pem)
 
         ' Implicit cast: a key that is not RSA throws InvalidCastException here.
-        Dim prlp As RsaKeyParameters = key
+        Dim rsaKey As RsaKeyParameters = key
 
         Dim privateKeySign = SignerUtilities.GetSigner("SHA-256withRSA")
-        privateKeySign.Init(True, prlp)
+        privateKeySign.Init(True, rsaKey)
         ' Signs the UTF-8 bytes of the original string. The same text in another encoding would
         ' give a different Sello for non-ASCII characters.
         Dim CadenaOriginal = System.Text.Encoding.UTF8.GetBytes(Cadena)
