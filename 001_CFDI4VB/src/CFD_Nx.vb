@@ -935,7 +935,6 @@ Public Class [CFD_Nx]
         Dim certificate2 As New X509Certificate2(CerFile)
 
         Dim _Cert As String = certificate2.ToString(True)
-        Dim No_CSD As Integer = 20
         Dim NoCertificado As String = ""
         Dim i As Integer = 1
         ' Takes every second hex character starting at index 1, that is indices 1, 3 up to 39,

@@ -439,7 +439,6 @@ Public Class CFDx
 #Region "Crear XML"
     Public Function CrearFacturaXML(ZaltafenUser As String, ZaltafenPass As String, KeyFile As String, Pass As String, CerFile As String, ByRef Errores As String, Optional Ruta As String = Nothing, Optional nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
         ' Devolver falso si errores
-        Dim result As Boolean = False
 
         Dim cfdiSinCertificado As Comprobante = CrearXML()
 

@@ -1169,7 +1169,6 @@ Public Class ComplementDetallista
     ''' <remarks></remarks>
     Public Function CrearFacturaXML(ZaltafenUser As String, ZaltafenPass As String, KeyFile As String, Pass As String, CerFile As String, ByRef Errores As String, Optional Ruta As String = Nothing, Optional nameXML As String = Nothing,
                                     Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
-        Dim estructura = False
         Dim cxml As Comprobante = CrearXML()
         Dim RFCEmisor As String = cEmisor.Rfc
         Select Case RFCEmisor

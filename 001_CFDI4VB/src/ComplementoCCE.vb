@@ -1245,17 +1245,13 @@ Public Class ComplementoCCE
     Public Sub AgregaNoCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument)
 
         Dim x509 As X509Certificate
-        Dim rawcert As Byte()
-        Dim cn As String
         Dim serial As String
-        Dim NumCer As String = Nothing
 
         x509 = X509Certificate.CreateFromCertFile(CerFile)
         serial = x509.GetSerialNumberString()
         Dim cert2 As New X509Certificate2(CerFile)
         Dim Certificado2 As String = cert2.ToString(True)
 
-        Dim previousPoint = 20
         Dim con = ""
         ' Takes the characters at odd positions 1, 3, ..., 39 of the serial string, 20 in all. For
         ' a serial starting "3330303031", the first five picks are "3", "0", "0", "0" and "1",

@@ -1925,7 +1925,6 @@ Public Class ComplementoCartaPorteV2
 
         Dim cerlibrary As New System.Security.Cryptography.X509Certificates.X509Certificate2(CerFile)
         Dim strcer As String = cerlibrary.ToString(True)
-        Dim lastFolio As Integer = 20
         Dim certificadobueno As String = ""
 
         ' Keeps the characters at odd positions 1, 3, ..., 39 of the hexadecimal serial, which is

@@ -786,7 +786,6 @@ Public Class ComplementoConsumoCombustible
         Dim serial As String = objX509.GetSerialNumberString
         Dim coo = New X509Certificate2(CerFile)
         Dim Info As String = coo.ToString(True)
-        Dim fff As Integer = 20
 
         Dim serialfinal As String = ""
         ' Takes the characters at indices 1, 3 … 39 of the hex serial, which is the second digit

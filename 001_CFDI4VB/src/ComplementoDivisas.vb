@@ -671,7 +671,6 @@ Public Class ComplementoDivisas
     End Function
 
     Private Sub SellarXML(ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef XMLstring As XDocument, ByVal Cadena As String)
-        Dim certificado As System.Security.Cryptography.X509Certificates.X509Certificate
         Dim archivoByte As Byte() = System.IO.File.ReadAllBytes(KeyFile)
 
         ' The password decrypts the key file. The cast below throws InvalidCastException if the
@@ -737,7 +736,6 @@ Public Class ComplementoDivisas
         Dim inicio As String = certi.ToString(True)
 
 
-        Dim numSerieHex = 20
         'comparar con número de serie (20)
         Dim nSerie40 As String = ""
         Dim cont As Integer = 1

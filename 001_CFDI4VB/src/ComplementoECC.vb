@@ -664,7 +664,6 @@ Public Class ComplementoECC
 
         Dim cert1 As X509Certificate2 = New X509Certificate2(CerFile)
         Dim textCert As String = cert1.ToString(True)
-        Dim inicio As Integer = 20
 
         Dim NoCert As String = ""
         Dim i As Integer

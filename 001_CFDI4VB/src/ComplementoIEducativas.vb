@@ -686,7 +686,6 @@ Public Class ComplementoIEducativas
                                     Optional ByVal nameXML As String = Nothing,
                                     Optional ByVal RutaCadena As String = "",
                                     Optional ByRef ErrorE As Exception = Nothing) As Boolean
-        Dim Certifica As Boolean = False
         Dim cfd As Comprobante = Me.CrearXML()
         Dim strRFC As String = Me.cEmisor.Rfc
         'Inicio de verificación RFC SAT
@@ -1069,7 +1068,6 @@ Public Class ComplementoIEducativas
                 System.Security.Cryptography.X509Certificates.X509Certificate2 _
             (CerFile)
         Dim strTitulo As String = objX5092.ToString(True)
-        Dim lenNoCertificado As Integer = 20
 
         Dim strnoCertificado As String = ""
 

@@ -501,7 +501,6 @@ Public Class ComplementoImpLocales
       Optional Ruta As String = Nothing, Optional nameXML As String = Nothing, Optional RutaCadena As String = "",
      Optional ByRef ErrorE As Exception = Nothing) As Boolean
 
-        Dim bandxml = False
 
         Dim cXml = CrearXML()
         Dim RFCE As String = cEmisor.Rfc
@@ -755,7 +754,6 @@ Public Class ComplementoImpLocales
         Dim serialnumber As String = objX509.GetSerialNumberString
         Dim certificado2 As X509Certificate2 = New X509Certificate2(CerFile)
         Dim strSerialNumber As String = certificado2.ToString(True)
-        Dim long1 As Integer = 20
         Dim noCertificado As String = ""
         ' Takes the characters at odd indexes 1, 3, ... 39 of the hex serial, which is every
         ' second hex digit of a 40-digit serial. For example "3330303031" gives "30001". A serial

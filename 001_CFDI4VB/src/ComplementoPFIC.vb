@@ -347,7 +347,6 @@ Public Class ComplementoPFIC
         End With
     End Sub
     Public Function CrearFacturaXML(ByVal ZaltafenUser As String, ByVal ZaltafenPass As String, ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef Errores As String, Optional Ruta As String = Nothing, Optional nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
-        Dim final As Boolean = False
         Dim NewComprobante As Comprobante = CrearXML()
 
         Dim RFCEMISOR As String = cEmisor.Rfc
@@ -657,7 +656,6 @@ Public Class ComplementoPFIC
         Dim X509Cert2 As New System.Security.Cryptography.X509Certificates.X509Certificate2(CerFile)
         Dim sCert As String = X509Cert2.ToString(True)
 
-        Dim i1 As Integer = 20
         Dim NoCertificado As String = ""
 
         Dim i As Integer = 1

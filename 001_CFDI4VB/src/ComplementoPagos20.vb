@@ -578,7 +578,6 @@ Public Class ComplementoPagos20
         Dim cert As New X509Certificate2(CerFile)
         Dim strCertificateData2 As String = cert.ToString(True)
         'Lee el numero de certificado
-        Dim longitudCert As Integer = 20
         Dim nocer As String = ""
         ' Each serial byte shows as two hex characters, and the odd positions 1, 3, ..., 39 take
         ' the second character of each pair. For example, "3330303031" yields "30001" from its
