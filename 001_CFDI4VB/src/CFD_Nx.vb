@@ -258,7 +258,7 @@ Public Class [CFD_Nx]
 
         ' The complement is written to a temp file and reloaded because Complemento.Any takes
         ' XmlElement nodes, not a Nomina object.
-        Dim File As String = My.Computer.FileSystem.GetTempFileName().ToString   '<< temporal File full path
+        Dim File As String = My.Computer.FileSystem.GetTempFileName()   '<< temporal File full path
         Dim Xmlwriter As New Xml.XmlTextWriter(File, System.Text.Encoding.UTF8)
         Dim Names As New System.Xml.Serialization.XmlSerializerNamespaces
         Names.Add("nomina12", "http://www.sat.gob.mx/nomina12")
@@ -276,7 +276,7 @@ Public Class [CFD_Nx]
         Dim Cnode = XMLCDoc.DocumentElement()
         ' The nomina12 prefix is declared again on the outer Comprobante (see CrearFacturaXML), so
         ' the local declaration is dropped from the complement root.
-        CType(XMLCDoc.DocumentElement(), XmlElement).RemoveAttribute("xmlns:nomina12")
+        XMLCDoc.DocumentElement().RemoveAttribute("xmlns:nomina12")
 
         cComplemento.Any = {Cnode}.ToArray()
 

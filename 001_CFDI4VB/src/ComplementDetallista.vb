@@ -223,7 +223,7 @@ Public Class ComplementDetallista
         Dim xr As XmlTextWriter
         ' Serializing to a file and loading it back into an XmlDocument yields the XmlElement that
         ' Complemento.Any requires.
-        Dim xmlDOC As String = My.Computer.FileSystem.GetTempFileName().ToString
+        Dim xmlDOC As String = My.Computer.FileSystem.GetTempFileName()
         xr = New XmlTextWriter(xmlDOC, System.Text.Encoding.UTF8)
         xmlnamespaces = New XmlSerializerNamespaces
         xmlnamespaces.Add("detallista", "http://www.sat.gob.mx/detallista")

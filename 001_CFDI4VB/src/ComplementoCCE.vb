@@ -180,7 +180,7 @@ Public Class ComplementoCCE
 
             End With
 
-            Dim filepath = My.Computer.FileSystem.GetTempFileName.ToString 'Archivo donde se escribe en Disco
+            Dim filepath = My.Computer.FileSystem.GetTempFileName 'Archivo donde se escribe en Disco
             Dim writer As New XmlTextWriter(filepath, System.Text.Encoding.UTF8)
             Dim namespaces As New XmlSerializerNamespaces
             Dim serializer As New XmlSerializer(GetType(ComercioExterior))      'Se instancia el serializador
@@ -201,7 +201,7 @@ Public Class ComplementoCCE
 
             'RECORRIDO PARA ADDRESS IMPUESTOS LOCALES
             With cImpLocal
-                Dim filepath1 = My.Computer.FileSystem.GetTempFileName.ToString 'Archivo donde se escribe en Disco
+                Dim filepath1 = My.Computer.FileSystem.GetTempFileName 'Archivo donde se escribe en Disco
                 Dim writer1 As New XmlTextWriter(filepath1, System.Text.Encoding.UTF8)
                 Dim namespaces1 As New XmlSerializerNamespaces
                 Dim serializer1 As New XmlSerializer(GetType(ImpuestosLocales))    'Se instancia el serializador
@@ -218,7 +218,7 @@ Public Class ComplementoCCE
                 Dim ImpLoc As XmlElement = document1.DocumentElement 'Asignación del elemento nuevo
                 'RECORRIDO PARA ADDRESS LEYENDAS FISCALES
                 With cLeyendasFisc
-                    Dim filepath3 = My.Computer.FileSystem.GetTempFileName.ToString 'Archivo donde se escribe en Disco
+                    Dim filepath3 = My.Computer.FileSystem.GetTempFileName 'Archivo donde se escribe en Disco
                     Dim writer3 As New XmlTextWriter(filepath3, System.Text.Encoding.UTF8)
                     Dim namespaces3 As New XmlSerializerNamespaces
                     Dim serializer3 As New XmlSerializer(GetType(LeyendasFiscales))     'Se instancia el serializador
@@ -250,7 +250,7 @@ Public Class ComplementoCCE
                         End With
 
 
-                        Dim filepath7 = My.Computer.FileSystem.GetTempFileName.ToString 'Archivo donde se escribe en Disco
+                        Dim filepath7 = My.Computer.FileSystem.GetTempFileName 'Archivo donde se escribe en Disco
                         Dim writer7 As New XmlTextWriter(filepath7, System.Text.Encoding.UTF8)
                         Dim namespaces7 As New XmlSerializerNamespaces
                         Dim serializer7 As New XmlSerializer(GetType(Pagos))     'Se instancia el serializador

@@ -243,7 +243,7 @@ Public Class ComplementoCartaPorteV2
 
 
         'CartaPorte
-        Dim temp = My.Computer.FileSystem.GetTempFileName().ToString()
+        Dim temp = My.Computer.FileSystem.GetTempFileName()
         Dim xmlWriter As New XmlTextWriter(temp, System.Text.Encoding.UTF8)
         Dim xmlSerializeNameSpace As New XmlSerializerNamespaces
         ' The prefix must match the one declared on the cfdi root in CrearFacturaXML, because the
@@ -267,7 +267,7 @@ Public Class ComplementoCartaPorteV2
 
         'CCE
 
-        Dim temp5 = My.Computer.FileSystem.GetTempFileName().ToString()
+        Dim temp5 = My.Computer.FileSystem.GetTempFileName()
         Dim xmlWriter5 As New XmlTextWriter(temp5, System.Text.Encoding.UTF8)
         Dim xmlSerializeNameSpace5 As New XmlSerializerNamespaces
         xmlSerializeNameSpace5.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11")
@@ -288,7 +288,7 @@ Public Class ComplementoCartaPorteV2
         'Integrante Coordinado
 
         Dim PFIC = cPFintegranteCoordinado
-        Dim temp6 = My.Computer.FileSystem.GetTempFileName().ToString()
+        Dim temp6 = My.Computer.FileSystem.GetTempFileName()
         Dim xmlWriter6 As New XmlTextWriter(temp6, System.Text.Encoding.UTF8)
         Dim xmlSerializeNameSpace6 As New XmlSerializerNamespaces
 

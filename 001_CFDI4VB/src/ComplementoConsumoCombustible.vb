@@ -143,7 +143,7 @@ Public Class ComplementoConsumoCombustible
             .Conceptos = cCDConcepto
         End With
 
-        Dim Archivo As String = My.Computer.FileSystem.GetTempFileName.ToString
+        Dim Archivo As String = My.Computer.FileSystem.GetTempFileName
 
         Dim Escritor As New XmlTextWriter(Archivo, Encoding.UTF8)
         Dim serie As New XmlSerializerNamespaces

@@ -104,7 +104,7 @@ Public Class ComplementoDivisas
 
     Private Function crearComplemto() As ComprobanteComplemento
         Dim xmlBooks As Divisas = cDivisas
-        Dim TEMP As String = My.Computer.FileSystem.GetTempFileName.ToString
+        Dim TEMP As String = My.Computer.FileSystem.GetTempFileName
         Dim writer As New XmlTextWriter(TEMP, Encoding.UTF8)
         Dim xmlnameSpace As XmlSerializerNamespaces = New XmlSerializerNamespaces()
         xmlnameSpace.Add("divisas", "http://www.sat.gob.mx/divisas")

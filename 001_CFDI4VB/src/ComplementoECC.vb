@@ -108,7 +108,7 @@ Public Class ComplementoECC
             .Conceptos = cCDConcepto
         End With
 
-        Dim targetFile As String = My.Computer.FileSystem.GetTempFileName.ToString
+        Dim targetFile As String = My.Computer.FileSystem.GetTempFileName
         Dim writer As XmlTextWriter
 
         writer = New XmlTextWriter(targetFile, Encoding.UTF8)

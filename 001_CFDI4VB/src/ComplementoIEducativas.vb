@@ -133,7 +133,7 @@ Public Class ComplementoIEducativas
 
         With Me.cIEdu
 
-            Dim strFichero As String = My.Computer.FileSystem.GetTempFileName.ToString
+            Dim strFichero As String = My.Computer.FileSystem.GetTempFileName
             Dim oXtr As XmlTextWriter = New XmlTextWriter(strFichero, Text.Encoding.UTF8)
 
             ' Espacio de Nombre

@@ -123,7 +123,7 @@ Public Class ComplementoINE
 
         ' The INE node is written to a temp file and reloaded, so it can be stored as a raw
         ' XmlElement in Complemento.Any.
-        Dim pathEnCache As String = My.Computer.FileSystem.GetTempFileName().ToString()
+        Dim pathEnCache As String = My.Computer.FileSystem.GetTempFileName()
 
         'Crando archivo xml
         Dim writer2 As XmlTextWriter

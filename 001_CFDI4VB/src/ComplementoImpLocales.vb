@@ -79,7 +79,7 @@ Public Class ComplementoImpLocales
     Private Function crearComplemento() As ComprobanteComplemento
         With cImpLocal
             Dim Xml_Inf As String
-            Xml_Inf = My.Computer.FileSystem.GetTempFileName.ToString
+            Xml_Inf = My.Computer.FileSystem.GetTempFileName
             Dim textWriter As XmlTextWriter = New XmlTextWriter(Xml_Inf, Encoding.UTF8)
             Dim namespaces2 As XmlSerializerNamespaces = New XmlSerializerNamespaces
             namespaces2.Add("implocal", "http://www.sat.gob.mx/implocal")

@@ -54,7 +54,7 @@ Public Class ComplementoPFIC
         'creamos un objeto de la clase que contiene nuestro complemento
         With cPFintegranteCoordinado
             'serializamos nuestro objeto del complemento a Xml
-            Dim TmpFileName As String = My.Computer.FileSystem.GetTempFileName().ToString
+            Dim TmpFileName As String = My.Computer.FileSystem.GetTempFileName()
             Dim TextWriter As New XmlTextWriter(TmpFileName, System.Text.Encoding.UTF8)
             Dim ns As New XmlSerializerNamespaces
             'le establecemos el namespace del complemento pfic

@@ -102,7 +102,7 @@ Public Class ComplementoPagos20
         End With
         ' Pagos is serialized to a temporary file and reloaded as an XmlElement because
         ' Complemento.Any holds raw XmlElement nodes.
-        Dim x = My.Computer.FileSystem.GetTempFileName.ToString
+        Dim x = My.Computer.FileSystem.GetTempFileName
 
         Dim xmlSW As XmlTextWriter = New XmlTextWriter(x, Encoding.UTF8)
 
@@ -639,7 +639,7 @@ Public Class ComplementoPagos20
 
 
         Dim Sign = Org.BouncyCastle.Security.SignerUtilities.GetSigner("SHA-256withRSA")
-        Sign.Init(True, CType(KeyPair, ICipherParameters))
+        Sign.Init(True, KeyPair)
 
         ' The UTF-8 bytes of the chain are signed with RSA and SHA-256, and the Base64 result
         ' becomes Sello.

@@ -74,7 +74,7 @@ Public Class ComplementoTerceros
 #Region "Complemento Concepto Terceros"
     Private Function crearComplemtoConcepto() As ComprobanteConceptoComplementoConcepto
         With Me.cPCtaTerceros
-            Dim strPath As String = My.Computer.FileSystem.GetTempFileName().ToString()
+            Dim strPath As String = My.Computer.FileSystem.GetTempFileName()
             Dim writer As XmlTextWriter = New XmlTextWriter(strPath, System.Text.Encoding.UTF8)
             Dim ns As XmlSerializerNamespaces = New XmlSerializerNamespaces
             ns.Add("terceros", "http://www.sat.gob.mx/terceros")
