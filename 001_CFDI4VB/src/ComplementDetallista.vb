@@ -511,7 +511,6 @@ Public Class ComplementDetallista
             .discountType = discountType,
             .percentage = percentage
             }
-        Dim Condiciones As New detallistaPaymentTerms
         With Me.cCDpaymentTerms
             .paymentTermsEvent = IIf(paymentTermsEvent <> Nothing, paymentTermsEvent, Nothing)
             ' The flag is True when the event is non-zero or equals DATE_OF_INVOICE, so the
@@ -1454,7 +1453,6 @@ Public Class ComplementDetallista
         'No de Serie del Certificado del emisor para el SAT
         'en el Folio Fiscal se toma cada dos numeros alternados iniciando en cero y
         'poniendolos en un no serie para tener 20 digitos para el numero de serie
-        Dim i As Integer = 20 'Numero de serie
         Dim sn As String = ""
         ' S is the certificate serial as a hex string. The loop reads the characters at positions
         ' 1, 3, 5 … 39, which is 20 characters, and keeps that as NoCertificado. For example, a

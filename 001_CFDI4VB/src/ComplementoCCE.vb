@@ -404,7 +404,6 @@ Public Class ComplementoCCE
         If Marca <> "" Then
             Descripciones.Add(New ComercioExteriorMercanciaDescripcionesEspecificas With {.Marca = Marca, .Modelo = Modelo, .NumeroSerie = NumeroSerie, .SubModelo = SubModelo})
         End If
-        Dim mercancia As New ComercioExteriorMercancia
         ' CantidadAduana and ValorUnitarioAduana are marked as specified only when UnidadAduana is
         ' given. CDec still parses them in both branches, so text that is not a number throws
         ' InvalidCastException. For example, ValorDolares "1500.50" becomes 1500.50D.

@@ -1516,7 +1516,6 @@ Public Class ComplementoCartaPorteV2
                                      .SubModelo = SubModelo})
         End If
 
-        Dim ceMercancia As New ComercioExteriorMercancia
 
         ' CantidadAduana and ValorUnitarioAduana are marked present only when UnidadAduana is
         ' non-empty. Otherwise they are not written, even if they were passed.

@@ -890,7 +890,6 @@ Public Class ComplementoIEducativas
         End If
 
         'Definir ruta donde se encuentra el archivo de XMLSchema
-        Dim pathFNameXSD As String = System.AppDomain.CurrentDomain.BaseDirectory
         Dim nameXMLSchema As String = ""
 
         ' Definir "XMLSchema Validation" para Conf y El xsdNameSpace

@@ -915,7 +915,6 @@ Public Class ComplementoINE
         Dim certificado As String = Cer.ToString(True)
 
         'Numero de certificado
-        Dim tamanocertificado = 20 '20 No. Certificado
         Dim ename As String = ""
         ' Takes the characters at indexes 1, 3, 5 … 39 of the serial string, because d also
         ' steps inside the loop, giving 20 characters. For example, a serial starting

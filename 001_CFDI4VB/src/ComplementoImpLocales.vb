@@ -638,7 +638,6 @@ Public Class ComplementoImpLocales
         Dim status As Boolean = True
         Dim settings As New System.Xml.XmlReaderSettings
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
-        Dim CurrentDirXSD As String = AppDomain.CurrentDomain.BaseDirectory
         Dim fileXSD = ""
         settings.Schemas.Add(xsdNameSpace, fileXSD)
         settings.ValidationType = System.Xml.ValidationType.Schema

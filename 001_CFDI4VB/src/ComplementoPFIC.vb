@@ -121,7 +121,6 @@ Public Class ComplementoPFIC
 
             _Schemma.Add("pfic", "http://www.sat.gob.mx/cfd/4 http://www.sat.gob.mx/sitio_internet/cfd/4/cfdv40.xsd http://www.sat.gob.mx/pfic http://www.sat.gob.mx/sitio_internet/cfd/pfic/pfic.xsd")
 
-            Dim xSchemma As String = _Schemma("pfic")
 
             Return _Schemma
         End Get

@@ -587,7 +587,6 @@ Public Class zaltafen
         ' decoding again is a round trip. For "Ñ" the result is the two bytes C3 91, with no
         ' byte-order mark. The Base64 text that travels on the wire is produced later by the SOAP
         ' serializer, which writes Byte() members as base64Binary.
-        Dim utf8Encoding As Encoding = System.Text.Encoding.UTF8
         Dim inputEncodedAsBase64 As [String] = Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(input))
         Dim asByteArray As Byte() = Convert.FromBase64String(inputEncodedAsBase64)
         Return asByteArray

@@ -8,7 +8,6 @@ Friend Module Module1
         Dim taxpayer_idv As String = "EKU9003173C9"
         Dim certificado As String = "C:\Users\demo\Downloads\CSD_EKU9003173C9\CSD_Escuela_Kemper_Urgate_EKU9003173C9_20190617_131753s.cer"
         Dim key As String = "C:\Users\demo\Downloads\CSD_EKU9003173C9\CSD_Escuela_Kemper_Urgate_EKU9003173C9_20190617_131753.key"
-        Dim p As New param
         Dim uuids As String = If(Command() <> "", Command(), "9CA41289-8889-48BB-A22F-22628102ED02")
         ' Cancel takes no invoice ID of its own, so this ID must be added first on the same fk
         ' instance. The code "02" is passed as text, which keeps its leading zero.
