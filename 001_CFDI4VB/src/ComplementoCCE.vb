@@ -1249,9 +1249,9 @@ Public Class ComplementoCCE
         x509 = X509Certificate.CreateFromCertFile(CerFile)
         serial = x509.GetSerialNumberString()
         Dim cert2 As New X509Certificate2(CerFile)
-        Dim Certificado2 As String = cert2.ToString(True)
+        Dim textoCertificado As String = cert2.ToString(True)
 
-        Dim con = ""
+        Dim noCertificado = ""
         ' Takes the characters at odd positions 1, 3, ..., 39 of the serial string, 20 in all. For
         ' a serial starting "3330303031", the first five picks are "3", "0", "0", "0" and "1",
         ' giving "30001". The serial must be at least 40 characters long or Substring throws
@@ -1259,8 +1259,8 @@ Public Class ComplementoCCE
         ' 20-character value remains.
         For i As Integer = 1 To 40 Step 2
             Dim char1 As String = serial.Substring(i, 1)
-            con = con + char1
-            XMLstring.Root.SetAttributeValue("NoCertificado", con)
+            noCertificado = noCertificado + char1
+            XMLstring.Root.SetAttributeValue("NoCertificado", noCertificado)
         Next
 
     End Sub

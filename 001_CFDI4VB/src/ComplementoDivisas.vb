@@ -710,8 +710,8 @@ Public Class ComplementoDivisas
 
         Dim Certif As System.Security.Cryptography.X509Certificates.X509Certificate
         Certif = Certif.CreateFromCertFile(CerFile)
-        Dim inicio As String = Certif.ToString(True)
-        Debug.WriteLine(inicio)
+        Dim textoCertificado As String = Certif.ToString(True)
+        Debug.WriteLine(textoCertificado)
 
         Dim vCertificado As Byte()
         Dim SCertificado As String
@@ -733,11 +733,11 @@ Public Class ComplementoDivisas
 
         'y el numero de serie
         Dim certi As New System.Security.Cryptography.X509Certificates.X509Certificate2(CerFile)
-        Dim inicio As String = certi.ToString(True)
+        Dim textoCertificado As String = certi.ToString(True)
 
 
         'comparar con número de serie (20)
-        Dim nSerie40 As String = ""
+        Dim noCertificado As String = ""
         Dim cont As Integer = 1
         Do
             ' Builds NoCertificado from the characters at odd positions 1, 3, ... 39 of the hex
@@ -745,9 +745,9 @@ Public Class ComplementoDivisas
             ' give "123". The serial string must be at least 40 characters long, or Substring
             ' throws. The attribute is rewritten on every pass, so only the value from the last
             ' pass stays.
-            Dim Nxt = numSerie.Substring(cont, 1)
-            nSerie40 = nSerie40 & Nxt
-            XMLstring.Root.SetAttributeValue("NoCertificado", nSerie40)
+            Dim digito = numSerie.Substring(cont, 1)
+            noCertificado = noCertificado & digito
+            XMLstring.Root.SetAttributeValue("NoCertificado", noCertificado)
             cont = cont + 2
         Loop Until cont > 40
     End Sub

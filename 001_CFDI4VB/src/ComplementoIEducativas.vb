@@ -1062,24 +1062,24 @@ Public Class ComplementoIEducativas
 
         ' GetSerialNumberString returns the serial as hexadecimal text, and the loop below depends
         ' on that.
-        Dim NoCertificado As String = objX509.GetSerialNumberString
+        Dim serial As String = objX509.GetSerialNumberString
         Dim objX5092 As New _
                 System.Security.Cryptography.X509Certificates.X509Certificate2 _
             (CerFile)
-        Dim strTitulo As String = objX5092.ToString(True)
+        Dim textoCertificado As String = objX5092.ToString(True)
 
-        Dim strnoCertificado As String = ""
+        Dim noCertificado As String = ""
 
         ' Walks the serial number's hex text two characters at a time and keeps the second one of
         ' each pair, so 40 hex characters give a 20-character NoCertificado. For example,
         ' "3330303031" gives "30001". A serial string shorter than 40 characters makes Substring
         ' throw, and CrearFacturaXML's Try catches that.
         For i As Integer = 1 To 40 Step 2
-            Dim c = NoCertificado.Substring(i, 1)
-            strnoCertificado = strnoCertificado + c
+            Dim c = serial.Substring(i, 1)
+            noCertificado = noCertificado + c
             ' The attribute is overwritten on every pass, so only the value left after the last
             ' pass, with all 20 characters, stays in the document.
-            XMLstring.Root.SetAttributeValue("NoCertificado", strnoCertificado)
+            XMLstring.Root.SetAttributeValue("NoCertificado", noCertificado)
         Next
 
     End Sub

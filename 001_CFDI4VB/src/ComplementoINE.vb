@@ -646,8 +646,8 @@ Public Class ComplementoINE
             Dim Usuario As String = Environment.UserName
             Dim nameProyecto As String = "CFDI"
             ' The default folder is Documents\<issuer RFC>\ of the current Windows user.
-            Dim Plantilla As String = "C:\Users\" & Usuario & "\Documents"
-            Dim RutaCFDI As String = Plantilla & "\" & cEmisor.Rfc & "\"
+            Dim rutaDocumentos As String = "C:\Users\" & Usuario & "\Documents"
+            Dim RutaCFDI As String = rutaDocumentos & "\" & cEmisor.Rfc & "\"
             'Comprobating rutas
             If Ruta <> "" Then
                 ' The folder must end with a backslash, because GetCadenaOriginal appends its
@@ -909,24 +909,24 @@ Public Class ComplementoINE
         ' GetSerialNumberString gives the serial as hex text, two characters per byte, so the
         ' loop below needs 40 characters for a 20-character number.
         Dim C = X509Certificates.X509Certificate.CreateFromCertFile(CerFile)
-        Dim certi As String = C.GetSerialNumberString()
+        Dim serial As String = C.GetSerialNumberString()
 
         Dim Cer As New X509Certificates.X509Certificate2(CerFile)
         Dim certificado As String = Cer.ToString(True)
 
         'Numero de certificado
-        Dim ename As String = ""
+        Dim noCertificado As String = ""
         ' Takes the characters at indexes 1, 3, 5 … 39 of the serial string, because d also
         ' steps inside the loop, giving 20 characters. For example, a serial starting
         ' "3330303031" yields "30001". A serial shorter than 40 characters makes Substring
         ' throw.
         For d = 1 To 40
-            Dim nummero As String = certi.Substring(d, 1)
-            ename += nummero
+            Dim digito As String = serial.Substring(d, 1)
+            noCertificado += digito
 
             ' The attribute is rewritten on every pass. Only the last value, with all 20
             ' characters, remains.
-            XMLstring.Root.SetAttributeValue("NoCertificado", ename)
+            XMLstring.Root.SetAttributeValue("NoCertificado", noCertificado)
             d = d + 1
         Next
     End Sub

@@ -752,7 +752,7 @@ Public Class ComplementoImpLocales
         Dim objX509 As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
         Dim serialnumber As String = objX509.GetSerialNumberString
         Dim certificado2 As X509Certificate2 = New X509Certificate2(CerFile)
-        Dim strSerialNumber As String = certificado2.ToString(True)
+        Dim textoCertificado As String = certificado2.ToString(True)
         Dim noCertificado As String = ""
         ' Takes the characters at odd indexes 1, 3, ... 39 of the hex serial, which is every
         ' second hex digit of a 40-digit serial. For example "3330303031" gives "30001". A serial

@@ -574,9 +574,9 @@ Public Class ComplementoPagos20
     Sub AgregaNoCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument)
         'Agrebar certificado
         Dim certificate As X509Certificate = X509Certificate.CreateFromCertFile(CerFile)
-        Dim strCertificateData As String = certificate.GetSerialNumberString()
+        Dim serial As String = certificate.GetSerialNumberString()
         Dim cert As New X509Certificate2(CerFile)
-        Dim strCertificateData2 As String = cert.ToString(True)
+        Dim textoCertificado As String = cert.ToString(True)
         'Lee el numero de certificado
         Dim nocer As String = ""
         ' Each serial byte shows as two hex characters, and the odd positions 1, 3, ..., 39 take
@@ -584,7 +584,7 @@ Public Class ComplementoPagos20
         ' first five pairs. The serial string needs at least 40 characters or Substring throws.
         ' The attribute is overwritten on each pass, so only the final 20-character value remains.
         For i = 1 To 40 Step 2
-            Dim num As String = strCertificateData.Substring(i, 1)
+            Dim num As String = serial.Substring(i, 1)
             nocer += num
             XMLstring.Root.SetAttributeValue("NoCertificado", nocer)
         Next

@@ -788,7 +788,7 @@ Public Class ComplementoTerceros
         Dim numerodeserieDer As String = objCer.GetSerialNumberString()
 
         Dim f As New System.Security.Cryptography.X509Certificates.X509Certificate2(CerFile)
-        Dim numeSeria As String = f.ToString(True)
+        Dim textoCertificado As String = f.ToString(True)
 
 
         Dim serie As Integer = 20
