@@ -720,7 +720,6 @@ Public Class CFDx
         ' NoCertificado keeps the characters at positions 1, 3, 5 … 39 of the serial string, which
         ' is the second digit of each hex pair, 20 characters in all. Example: "3031323334…" gives
         ' "01234…". The serial must be at least 40 characters long, or Substring throws.
-        Dim n As Integer = 20
         Dim realSerial As String = ""
         Dim b = 1
         Do

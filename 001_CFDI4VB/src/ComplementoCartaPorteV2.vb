@@ -1570,7 +1570,6 @@ Public Class ComplementoCartaPorteV2
     ''' </summary>
     Public Function CrearFacturaXML(ZaltafenUser As String, ZaltafenPass As String, KeyFile As String, Pass As String, CerFile As String, ByRef Errores As String, Optional Ruta As String = Nothing, Optional nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
 
-        Dim resultado As Boolean = False
         Dim XML_A_CrearTemp As Comprobante = CrearXML()
 
         'checamos si es factura de pruebas

@@ -379,7 +379,6 @@ Public Class ComplementoECC
     ''' failure, such as a bad key password, comes back in ErrorE.
     ''' </summary>
     Public Function CrearFacturaXML(ByVal ZaltafenUser As String, ByVal ZaltafenPass As String, ByVal KeyFile As String, ByVal Pass As String, ByVal CerFile As String, ByRef Errores As String, Optional ByVal Ruta As String = Nothing, Optional ByVal nameXML As String = Nothing, Optional RutaCadena As String = "", Optional ByRef ErrorE As Exception = Nothing) As Boolean
-        Dim a As Boolean = False
         Dim oComprobante As Comprobante = CrearXML()
 
         Dim RFC As String = cEmisor.Rfc

@@ -592,7 +592,6 @@ Public Class ComplementoINE
                                    ByRef Errores As String, Optional ByVal Ruta As String = Nothing,
                                    Optional ByVal nameXML As String = Nothing, Optional ByVal RutaCadena As String = "",
                                    Optional ByRef ErrorE As Exception = Nothing) As Boolean
-        Dim ok As Boolean = False
         ' PROPIEDADES NODO COMPROBANTE
         Dim XML = CrearXML()
         Select Case cEmisor.Rfc

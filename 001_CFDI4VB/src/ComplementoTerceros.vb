@@ -791,7 +791,6 @@ Public Class ComplementoTerceros
         Dim textoCertificado As String = f.ToString(True)
 
 
-        Dim serie As Integer = 20
         Dim Serial As String = ""
         Dim n As Integer = 1
 
