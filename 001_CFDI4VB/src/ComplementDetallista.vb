@@ -1421,8 +1421,8 @@ Public Class ComplementDetallista
         ' string. The Base64 result becomes the Sello attribute.
         Dim sign As ISigner = SignerUtilities.GetSigner("SHA-256withRSA")
         sign.Init(True, key)
-        Dim Encrip As Byte() = Encoding.UTF8.GetBytes(Cadena)
-        sign.BlockUpdate(Encrip, 0, Encrip.Length)
+        Dim cadenaBytes As Byte() = Encoding.UTF8.GetBytes(Cadena)
+        sign.BlockUpdate(cadenaBytes, 0, cadenaBytes.Length)
         Dim firmaByte As Byte() = sign.GenerateSignature()
         Dim firmab64 As String = Convert.ToBase64String(firmaByte)
         XMLstring.Root.SetAttributeValue("Sello", firmab64)

@@ -1188,11 +1188,11 @@ Public Class ComplementoCCE
         Dim arrayKey() As Byte = System.IO.File.ReadAllBytes(path)
 
         'Descifrar la llave con su contraseña mediante PrivateKeyFactory
-        Dim asiky As AsymmetricKeyParameter = PrivateKeyFactory.DecryptKey(Pass.ToCharArray(), arrayKey)
+        Dim privateKey As AsymmetricKeyParameter = PrivateKeyFactory.DecryptKey(Pass.ToCharArray(), arrayKey)
         ' The key file is decrypted with Pass as an encrypted private key. A wrong password or a
         ' different file format throws, and a key that is not RSA fails the implicit cast to
         ' RsaKeyParameters. From CrearFacturaXML, all of these failures end up in ErrorE.
-        Dim rsaPriv As RsaKeyParameters = asiky
+        Dim rsaPriv As RsaKeyParameters = privateKey
         'esta RsaKeyParameters llave se usa como parámetro para el generador del sello.
         Dim signer As Org.BouncyCastle.Crypto.ISigner
         signer = Org.BouncyCastle.Security.SignerUtilities.

@@ -784,8 +784,8 @@ Public Class ComplementoConsumoCombustible
     Public Sub AgregaNoCertificado(ByVal CerFile As String, ByRef XMLstring As XDocument)
         Dim objX509 = X509Certificate.CreateFromCertFile(CerFile)
         Dim serial As String = objX509.GetSerialNumberString
-        Dim coo = New X509Certificate2(CerFile)
-        Dim Info As String = coo.ToString(True)
+        Dim certificado = New X509Certificate2(CerFile)
+        Dim Info As String = certificado.ToString(True)
 
         Dim serialfinal As String = ""
         ' Takes the characters at indices 1, 3 … 39 of the hex serial, which is the second digit

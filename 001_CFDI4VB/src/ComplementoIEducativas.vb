@@ -1003,21 +1003,21 @@ Public Class ComplementoIEducativas
 
         ' DecryptKey reads the .key bytes as an encrypted private key using the password. A wrong
         ' password or an unreadable file throws, and CrearFacturaXML catches it.
-        Dim sKeyPass As AsymmetricKeyParameter =
+        Dim privateKey As AsymmetricKeyParameter =
             PrivateKeyFactory.DecryptKey(Pass.ToCharArray(), sKey)
         ' The cast only succeeds for an RSA key. Any other key type throws InvalidCastException.
-        Dim rkp As RsaKeyParameters = CType(sKeyPass,
+        Dim rsaKey As RsaKeyParameters = CType(privateKey,
             RsaKeyParameters)
 
-        Dim sg As ISigner = SignerUtilities.GetSigner("SHA-256withRSA")
-        sg.Init(True, rkp)
+        Dim signer As ISigner = SignerUtilities.GetSigner("SHA-256withRSA")
+        signer.Init(True, rsaKey)
 
         ' The chain is signed as UTF-8 bytes with SHA-256 and RSA, and the Base64 signature
         ' becomes Sello.
         Dim cd As Byte() = System.Text.Encoding.UTF8.GetBytes(Cadena)
-        sg.BlockUpdate(cd, 0, cd.Length)
+        signer.BlockUpdate(cd, 0, cd.Length)
 
-        Dim firma As Byte() = sg.GenerateSignature()
+        Dim firma As Byte() = signer.GenerateSignature()
         Dim firmador As String = System.Convert.ToBase64String(firma)
 
         ' Sello Digital

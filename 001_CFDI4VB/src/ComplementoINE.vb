@@ -851,11 +851,11 @@ Public Class ComplementoINE
         ' different key format throws here.
         Dim keyParameter As AsymmetricKeyParameter = PrivateKeyFactory.DecryptKey(Pass.ToCharArray(), PrivateKeyBytes)
         ' The cast throws if the key is not RSA.
-        Dim rkp As RsaKeyParameters = CType(keyParameter, RsaKeyParameters)
+        Dim rsaKey As RsaKeyParameters = CType(keyParameter, RsaKeyParameters)
 
         'Sign the current SignerInputAsString
         Dim signer As ISigner = SignerUtilities.GetSigner("SHA-256withRSA")
-        signer.Init(True, rkp)
+        signer.Init(True, rsaKey)
         ' The signature is SHA-256 with RSA over the UTF-8 bytes of the chain. A single
         ' changed character in the chain gives a different Sello.
         Dim messageBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(Cadena)

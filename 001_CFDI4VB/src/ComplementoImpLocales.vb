@@ -679,10 +679,10 @@ Public Class ComplementoImpLocales
         Dim Comprobante = System.IO.Path.GetTempFileName()
         Dim Cadena = System.IO.Path.GetTempFileName()
         Xml.Save(Comprobante)
-        Dim cdd As New System.Xml.Xsl.XslCompiledTransform()
-        cdd.Load(New XmlTextReader(File.OpenRead(fileXSLT)))
-        cdd.Transform(Comprobante, Cadena)
-        cdd = Nothing
+        Dim transform As New System.Xml.Xsl.XslCompiledTransform()
+        transform.Load(New XmlTextReader(File.OpenRead(fileXSLT)))
+        transform.Transform(Comprobante, Cadena)
+        transform = Nothing
         Dim cadenafinal As String
         Dim objReader As New StreamReader(Cadena)
         cadenafinal = objReader.ReadToEnd()
@@ -698,7 +698,7 @@ Public Class ComplementoImpLocales
             fileXSLT = Nothing
             Cadena = Nothing
             Comprobante = Nothing
-            cdd = Nothing
+            transform = Nothing
             objReader.Dispose()
         Else
             System.IO.File.Delete(Cadena)
@@ -715,9 +715,9 @@ Public Class ComplementoImpLocales
         Dim pwdBits As Char() = Pass.ToCharArray()
         ' The key file is decrypted with the password. A wrong password or an unreadable key
         ' throws, which CrearFacturaXML returns as False with ErrorE set.
-        Dim keyieee As Org.BouncyCastle.Crypto.AsymmetricKeyParameter = Org.BouncyCastle.Security.PrivateKeyFactory.DecryptKey(pwdBits, keyBits)
+        Dim privateKey As Org.BouncyCastle.Crypto.AsymmetricKeyParameter = Org.BouncyCastle.Security.PrivateKeyFactory.DecryptKey(pwdBits, keyBits)
         ' Only RSA keys are accepted. Any other key type fails this cast.
-        Dim rsaKey As Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters = DirectCast(keyieee, Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters)
+        Dim rsaKey As Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters = DirectCast(privateKey, Org.BouncyCastle.Crypto.Parameters.RsaKeyParameters)
         Dim dSig As Org.BouncyCastle.Crypto.ISigner = Org.BouncyCastle.Security.SignerUtilities.GetSigner("SHA-256withRSA")
         dSig.Init(True, rsaKey)
         ' The signature covers the UTF-8 bytes of the chain exactly as the transform produced

@@ -1277,15 +1277,15 @@ Public Class zaltafen
 
         ' A new StreamWriter truncates an existing file with this name, so an earlier key PEM is
         ' replaced. For a key file "emisor.key" the output is <Documents>\emisor.key.pem.
-        Dim vw As TextWriter = New StreamWriter(sFileTo + ".pem")
+        Dim archivoPem As TextWriter = New StreamWriter(sFileTo + ".pem")
         ' The key is written encrypted with Triple DES ("DESEDE") under pass, with a fresh random
         ' IV from SecureRandom. Two runs therefore give different PEM text for the same key, and
         ' reading it back needs pass.
-        Dim wrs = New PemWriter(vw)
+        Dim escritorPem = New PemWriter(archivoPem)
         'Escribe el pem con la llave privada cifrada
-        wrs.WriteObject(key, "DESEDE", pass, New SecureRandom)
+        escritorPem.WriteObject(key, "DESEDE", pass, New SecureRandom)
         ' Close flushes the text. Without it the caller would read an empty or truncated PEM.
-        vw.Close()
+        archivoPem.Close()
     End Sub
     '-------- FUNCIONES PARA FUNCION DE UTILITIES ---------
     ''' <summary>
