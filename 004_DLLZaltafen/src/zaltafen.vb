@@ -2053,14 +2053,14 @@ Public Class zaltafen
                                         ' 3 asignaciones de crédito".
                                         If i = 0 And (i = lengthXML - 1) Then
                                             writer.WriteLine("Reporte de créditos asignados al RFC " + s.taxpayer_id)
-                                            writer.WriteLine("Se encontro : " + lengthXML.ToString + " asignación de crédito" + Chr(13) + Chr(10))
+                                            writer.WriteLine("Se encontro : " + lengthXML.ToString + " asignación de crédito" + vbCrLf)
                                         End If
                                         If i = 0 And (i <> lengthXML - 1) Then
                                             writer.WriteLine("Reporte de créditos asignados al RFC " + s.taxpayer_id)
-                                            writer.WriteLine("Se encontraron : " + lengthXML.ToString + " asignaciones de crédito" + Chr(13) + Chr(10))
+                                            writer.WriteLine("Se encontraron : " + lengthXML.ToString + " asignaciones de crédito" + vbCrLf)
                                         End If
                                         writer.WriteLine("Creditos : " + sr.report_creditResult.result(i).credit)
-                                        writer.WriteLine("Fecha : " & sr.report_creditResult.result(i).[date] & Chr(13) & Chr(10))
+                                        writer.WriteLine("Fecha : " & sr.report_creditResult.result(i).[date] & vbCrLf)
                                     Next
                                     writer.Close()
                                     record.message = "El reporte de créditos se genero correctamente en " + pathC + " del usuario con el RFC " + s.taxpayer_id
@@ -2305,14 +2305,14 @@ Public Class zaltafen
                                                 ' blank line.
                                                 If i = 0 And (i = lengthXML - 1) Then
                                                     writer.WriteLine("Reporte de UUID's del RFC " + s.taxpayer_id + " por las fechas " & s.date_from & " a " & s.date_to)
-                                                    writer.WriteLine("Se encontro : " + lengthXML.ToString + " UUID" + Chr(13) + Chr(10))
+                                                    writer.WriteLine("Se encontro : " + lengthXML.ToString + " UUID" + vbCrLf)
                                                 End If
                                                 If i = 0 And (i <> lengthXML - 1) Then
                                                     writer.WriteLine("Reporte de UUID's del RFC " + s.taxpayer_id + " por las fechas " & s.date_from & " a " & s.date_to)
-                                                    writer.WriteLine("Se encontraron : " + lengthXML.ToString + " UUID´s" + Chr(13) + Chr(10))
+                                                    writer.WriteLine("Se encontraron : " + lengthXML.ToString + " UUID´s" + vbCrLf)
                                                 End If
                                                 writer.WriteLine("Fecha : " & sr.report_uuidResult.invoices(i).[date])
-                                                writer.WriteLine("UUID : " & sr.report_uuidResult.invoices(i).uuid + Chr(13) + Chr(10))
+                                                writer.WriteLine("UUID : " & sr.report_uuidResult.invoices(i).uuid + vbCrLf)
                                             Next
                                             writer.Close()
                                             record.message = "El reporte de uuids se genero correctamente en " + pathC + " del usuario con el RFC " + s.taxpayer_id
