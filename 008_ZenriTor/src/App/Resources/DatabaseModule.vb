@@ -7,7 +7,7 @@ Friend Module DatabaseModule
     ''' Value type: assigning it copies the fields, so changes to copies aren't shared.
     ''' </summary>
     Public Structure ConnectionInfo
-        Public Server As String
+        Public Directorio As String
 
         ''' <summary>
         ''' Conexión activa a la base de datos
@@ -16,9 +16,9 @@ Friend Module DatabaseModule
 
         Public Database As String
 
-        Public IsConnected As Boolean
+        Public MensajesExpandidos As Boolean
 
-        Public Password As String
+        Public Carpeta As String
     End Structure
 
 

@@ -3,7 +3,7 @@ Module AppState
 
     ''' <summary>
     ''' One shared ConnectionInfo instance: Main fills it at start-up and the message helpers read
-    ''' and write its IsConnected field.
+    ''' and write its MensajesExpandidos field.
     ''' </summary>
     Public Settings As New DatabaseModule.ConnectionInfo
 
@@ -11,10 +11,10 @@ Module AppState
     ''' Ruta y llave del archivo de acceso a datos (la lista de empresas, cifrada con KEY256).
     ''' </summary>
     Public NotInheritable Class SecuritySettings
-        ''' <summary>Carpeta del programa (Marca\Nombre, la que Main deja en Settings.Password), con la barra final.</summary>
+        ''' <summary>Carpeta del programa (Marca\Nombre, la que Main deja en Settings.Carpeta), con la barra final.</summary>
         Public Shared ReadOnly Property DataPath As String
             Get
-                Return Settings.Password + My.Resources.BarraInvertida
+                Return Settings.Carpeta + My.Resources.BarraInvertida
             End Get
         End Property
 

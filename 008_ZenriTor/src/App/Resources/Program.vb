@@ -24,24 +24,24 @@ Module StartupModule
         ZenriTor.Core.Aplicación.TítuloFormularios.TítuloFormat = ZenriTor.Core.Enumeraciones.TítuloFormatEnum.Custom
         ZenriTor.Core.Aplicación.TítuloFormularios.CustomFormat = My.Resources.TítuloSeleccionarEmpresa
         With AppState.Settings
-            .Server = My.Resources.ConfiguraciónDirectorio
+            .Directorio = My.Resources.ConfiguraciónDirectorio
             .Database = My.Resources.ConfiguraciónBaseDatos
             ' The registry value defaults to True when it is absent; CBool throws if the stored
             ' text is not a valid Boolean.
-            .IsConnected = CBool(ZenriTor.Core.Funciones.Registro.Windows.Leer(ZenriTor.Core.Aplicación.RegistroWindows.Path, My.Resources.ExigenteRevisiónWindowsRegistro, True))
-            ' Password holds a folder path built as Marca + BarraInvertida + Nombre, and the two
+            .MensajesExpandidos = CBool(ZenriTor.Core.Funciones.Registro.Windows.Leer(ZenriTor.Core.Aplicación.RegistroWindows.Path, My.Resources.ExigenteRevisiónWindowsRegistro, True))
+            ' Carpeta holds a folder path built as Marca + BarraInvertida + Nombre, and the two
             ' files below sit inside it.
-            .Password = ZenriTor.Core.Aplicación.Ensamblado.Marca + My.Resources.BarraInvertida + ZenriTor.Core.Aplicación.Ensamblado.Nombre
+            .Carpeta = ZenriTor.Core.Aplicación.Ensamblado.Marca + My.Resources.BarraInvertida + ZenriTor.Core.Aplicación.Ensamblado.Nombre
         End With
         ' The icon file is written only when missing, so an existing file is never overwritten;
         ' the write fails if the folder does not exist.
-        If Not System.IO.File.Exists(AppState.Settings.Password + My.Resources.Iconos_Negocio) Then
-            System.IO.File.WriteAllBytes(AppState.Settings.Password + My.Resources.Iconos_Negocio, LocalizedResources.LocalizedBytes04())
+        If Not System.IO.File.Exists(AppState.Settings.Carpeta + My.Resources.Iconos_Negocio) Then
+            System.IO.File.WriteAllBytes(AppState.Settings.Carpeta + My.Resources.Iconos_Negocio, LocalizedResources.LocalizedBytes04())
         End If
         ' The help path is set only when the .chm is present, so a missing file leaves ArchivoChm
         ' as it was.
-        If System.IO.File.Exists(AppState.Settings.Password + My.Resources.DocAyuda) Then
-            ZenriTor.Core.Aplicación.Ayuda.ArchivoChm = AppState.Settings.Password + My.Resources.DocAyuda
+        If System.IO.File.Exists(AppState.Settings.Carpeta + My.Resources.DocAyuda) Then
+            ZenriTor.Core.Aplicación.Ayuda.ArchivoChm = AppState.Settings.Carpeta + My.Resources.DocAyuda
         End If
 
         ZenriTor.Core.Forms.ImagenCorporativa.InicializaEstilo(LocalizedResources.LocalizedText13())

@@ -11,9 +11,9 @@ Public Module Mensajes
         ' Passes the caller's arguments straight through; the four vbNullString slots are left
         ' empty here, and the error overloads put the stack trace in the last of them.
         Show = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        ' Every helper in this module sets IsConnected to True after its dialog closes, whatever
+        ' Every helper in this module sets MensajesExpandidos to True after its dialog closes, whatever
         ' the dialog returned.
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
@@ -27,7 +27,7 @@ Public Module Mensajes
         ' The stack trace goes in the last text slot before the final True, so the dialog can show
         ' it apart from the main message.
         ShowErrorMessage = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, Exception.StackTrace, True)
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
@@ -49,7 +49,7 @@ Public Module Mensajes
         ' ErrorNumeroMensajeMySql2 + description.
         Dim Mensaje As String = My.Resources.ErrorNumeroMensajeMySql1 + CStr(Exception.Number) + My.Resources.ErrorNumeroMensajeMySql2 + ErrorDescription
         ShowErrorMessage = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, Exception.StackTrace, True)
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
@@ -62,7 +62,7 @@ Public Module Mensajes
         ' that sentence.
         Dim Mensaje As String = My.Resources.NoFinalizaAccionMessage1 + Acción + My.Resources.NoFinalizaAccionMessage2
         ShowNotFinishMessage = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
@@ -73,7 +73,7 @@ Public Module Mensajes
 
         Dim Mensaje As String = My.Resources.PerdidaDatosMessage
         ShowNotSaveMessage = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
@@ -84,10 +84,10 @@ Public Module Mensajes
         Dim aux As String = CampoLlave
         If ChangeMinúsculas Then aux = aux.ToLower()
 
-        ' IsConnected is passed as the expanded flag, and the dialog's Expandido result is written
+        ' MensajesExpandidos is passed as the expanded flag, and the dialog's Expandido result is written
         ' back into it.
-        AppState.Settings.IsConnected = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.AddRegistroExisteMessage1 + aux + My.Resources.AddRegistroExisteMessage2 + aux + My.Resources.BarraInvertida, CampoLlave + My.Resources.AddRegistroYaEncabezado, AppState.Settings.IsConnected, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True).Expandido
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.AddRegistroExisteMessage1 + aux + My.Resources.AddRegistroExisteMessage2 + aux + My.Resources.BarraInvertida, CampoLlave + My.Resources.AddRegistroYaEncabezado, AppState.Settings.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True).Expandido
+        AppState.Settings.MensajesExpandidos = True
     End Sub
 
     Public Sub ShowRegistroNoExiste(Optional CampoLlave As String = "Código", _
@@ -98,8 +98,8 @@ Public Module Mensajes
 
         ' Reuses AddRegistroExisteMessage1 as the opening fragment and changes only the second
         ' fragment and the caption.
-        AppState.Settings.IsConnected = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.AddRegistroExisteMessage1 + aux + My.Resources.UpdateRegistroNoExisteMessage2 + aux + My.Resources.BarraInvertida, CampoLlave + My.Resources.UpdateRegistroNoExisteEncabezado, AppState.Settings.IsConnected, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True).Expandido
-        AppState.Settings.IsConnected = True
+        AppState.Settings.MensajesExpandidos = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.AddRegistroExisteMessage1 + aux + My.Resources.UpdateRegistroNoExisteMessage2 + aux + My.Resources.BarraInvertida, CampoLlave + My.Resources.UpdateRegistroNoExisteEncabezado, AppState.Settings.MensajesExpandidos, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True).Expandido
+        AppState.Settings.MensajesExpandidos = True
     End Sub
 
 
@@ -111,16 +111,16 @@ Public Module Mensajes
         ' EliminarMessage.
         If TypeOf Registro Is String Then aux = My.Resources.RegistroText & Registro & My.Resources.Al
         ' Yes/No with the second button focused, so Enter on this prompt never confirms a delete.
-        ShowEliminarRegistro = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.EliminarMessage + aux, My.Resources.EliminarEncabezado, AppState.Settings.IsConnected, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        AppState.Settings.IsConnected = True
+        ShowEliminarRegistro = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.EliminarMessage + aux, My.Resources.EliminarEncabezado, AppState.Settings.MensajesExpandidos, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 
     Public Function ShowImposibleEliminarRegistro(Registro As Object, _
                                 Optional ParentForm As IWin32Window = Nothing, Optional HelpId As Object = 0) As MensajeResultStruct
 
-        ShowImposibleEliminarRegistro = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.ImposibleEliminarMessage, My.Resources.ImposibleEliminarEncabezado, AppState.Settings.IsConnected, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        AppState.Settings.IsConnected = True
+        ShowImposibleEliminarRegistro = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, My.Resources.ImposibleEliminarMessage, My.Resources.ImposibleEliminarEncabezado, AppState.Settings.MensajesExpandidos, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2, False, My.Resources.NoVolverAPreguntarText, True, Nothing, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
+        AppState.Settings.MensajesExpandidos = True
     End Function
 
 End Module
