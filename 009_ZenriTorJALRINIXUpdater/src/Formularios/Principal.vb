@@ -16,7 +16,7 @@ Public Class Principal
     ''' </summary>
     Private _TiempoEspera As Double = 100
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Principal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'Leemos los argumentos de la llamada y obtenemos la información para saber qué carpeta es el origen y cuál es la carpeta de destino
         For Each Argumento As String In My.Application.CommandLineArgs
