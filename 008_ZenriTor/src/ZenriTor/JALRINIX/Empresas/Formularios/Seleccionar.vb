@@ -43,7 +43,7 @@ Partial Public Class Seleccionar
         Me.Refresh()
     End Sub
 
-    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub Seleccionar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.ChangeNotificación(UiResources.STR_CARGANDO_LISTADO())
         Me.GetEmpresas()
         Me.ChangeNotificación(UiResources.STR_NEGOCIO_NOTIFICACION_READY())
@@ -332,8 +332,8 @@ Partial Public Class Seleccionar
 
                 ' Extrer la versión de la base de datos.
                 Dim cadena As String = CStr(Me.ctrListado.SelectedNode.Tag)
-                Dim pos As Integer = CInt(cadena.Split("="c)(0))
-                Dim cadconn As String = cadena.Substring(pos.ToString().Length + 1)
+                Dim Id As Integer = CInt(cadena.Split("="c)(0))
+                Dim cadconn As String = cadena.Substring(Id.ToString().Length + 1)
 
                 Me.Cursor = Cursors.WaitCursor
 
