@@ -244,12 +244,12 @@ Namespace Funciones
                         Else
 
                             ' Subtracting NúmeroA turns the letter into its index in Variables.
-                            Dim p1 As New Pieza(CInt(Asc(cActual) - NúmeroA), Nivel)
+                            Dim p1 As New Pieza(Asc(cActual) - NúmeroA, Nivel)
                             arList.Add(p1)
                         End If
                     Else
 
-                        Dim p1 As New Pieza(CInt(Asc(cActual) - NúmeroA), Nivel)
+                        Dim p1 As New Pieza(Asc(cActual) - NúmeroA, Nivel)
                         arList.Add(p1)
                     End If
 

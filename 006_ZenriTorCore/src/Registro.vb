@@ -58,7 +58,7 @@ Public Class Registro
             putsubKey = Registry.CurrentUser.CreateSubKey(Seccion)
             Try
                 ' Se guarda el valor tal cual para evitar errores con los separadores decimales de algunas culturas
-                putsubKey.SetValue(Clave, CType(Valor, Object))
+                putsubKey.SetValue(Clave, Valor)
             Finally
                 putsubKey.Close()
             End Try
