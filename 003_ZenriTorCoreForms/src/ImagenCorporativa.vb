@@ -148,7 +148,7 @@ Public Class ImagenCorporativa
       If m.Nodos.Count > 0 Then
         ' These are the defaults when an attribute is absent; an absent TintColor stays
         ' Color.Empty.
-        Dim pe As eStyle = 9
+        Dim pe As eStyle = eStyle.Metro
         Dim pt As Color = Nothing
         Dim pc As Color = Color.FromArgb(240, 240, 240)
         Dim pb As Color = Color.FromArgb(240, 240, 240)

@@ -9,7 +9,7 @@ Public Class AcercaDe
                                             ) Handles Me.Load
         ' The wait cursor is reset only in Me_Shown, so it stays on until the form is first shown.
         Me.Cursor = Cursors.WaitCursor
-        Me.ctrVersión.Text = "Versión: " & Core.Aplicación.Versión.GetVersión(CType(0, Core.Enumeraciones.VersiónFormatEnum))
+        Me.ctrVersión.Text = "Versión: " & Core.Aplicación.Versión.GetVersión(Core.Enumeraciones.VersiónFormatEnum.Full)
         Me.ctrEmpresa.Text = VariablesGlobales.EstructuraGlobal.Licencia.Empresa
         Me.ctrNúmeroDeSerie.Text = VariablesGlobales.EstructuraGlobal.Licencia.NúmeroDeSerie
         ' The long date follows the current culture and is upper-cased to match the other licence
