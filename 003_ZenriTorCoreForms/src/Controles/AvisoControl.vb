@@ -307,20 +307,16 @@ Public Class AvisoControl
     If IsError Then
       Select Case EfectoImagenError
         Case TipoEfectosEnum.EscalaGrises
-          Dim oImagen As Image = ChangeToGrises(ImagenError)
-          ctrImagen.Image = oImagen
+          ctrImagen.Image = ChangeToGrises(ImagenError)
         Case TipoEfectosEnum.ChangeColor
-          Dim images As Image = ChangeColor(ImagenError, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), EfectoImagenColorError, True)
-          ctrImagen.Image = images
+          ctrImagen.Image = ChangeColor(ImagenError, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), EfectoImagenColorError, True)
       End Select
     Else
       Select Case EfectoImagenNormal
         Case TipoEfectosEnum.EscalaGrises
-          Dim oImagen As Image = ChangeToGrises(ImagenNormal)
-          ctrImagen.Image = oImagen
+          ctrImagen.Image = ChangeToGrises(ImagenNormal)
         Case TipoEfectosEnum.ChangeColor
-          Dim images As Image = ChangeColor(ImagenNormal, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), EfectoImagenColorNormal, True)
-          ctrImagen.Image = images
+          ctrImagen.Image = ChangeColor(ImagenNormal, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), EfectoImagenColorNormal, True)
       End Select
     End If
   End Sub
