@@ -215,8 +215,7 @@ Public Class Sockets
         ''' <returns>Último mensaje recibido</returns>
         ''' <remarks></remarks>
         Private Function ObtenerUltimoMensaje(IDTerminal As IPEndPoint) As String
-            Dim CT As Cliente = CType(Me.ClientesConectados(IDTerminal), Cliente)
-            Return CT.UltimoMensajeRecibido
+            Return CType(Me.ClientesConectados(IDTerminal), Cliente).UltimoMensajeRecibido
         End Function
 
         ''' <summary>

@@ -6,8 +6,7 @@ Namespace Funciones
         ''' Busy-waits Tiempo milliseconds, pumping window messages so the form keeps responding.
         ''' </summary>
         Public Shared Sub Esperar(Tiempo As Double)
-            Dim TS As TimeSpan = TimeSpan.FromMilliseconds(Tiempo)
-            Dim Fin As DateTime = System.DateTime.Now.Add(TS)
+            Dim Fin As DateTime = System.DateTime.Now.Add(TimeSpan.FromMilliseconds(Tiempo))
 
             Do Until System.DateTime.Now >= Fin
                 Application.DoEvents()
