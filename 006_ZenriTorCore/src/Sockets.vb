@@ -174,9 +174,9 @@ Public Class Sockets
                             ' Eliminamos los carateres extraños que ensucian el mensaje
                             Dim SoloTexto As String = String.Empty
                             For i As Integer = 0 To MensajeRecibido.Length - 1
-                                Dim Xaracter As Char = MensajeRecibido(i)
-                                If Not Asc(Xaracter) = 0 Then
-                                    SoloTexto = SoloTexto & Xaracter
+                                Dim Caracter As Char = MensajeRecibido(i)
+                                If Not Asc(Caracter) = 0 Then
+                                    SoloTexto = SoloTexto & Caracter
                                 End If
                             Next
                             ' Asignamos al cliente el último mensaje que ha recibido

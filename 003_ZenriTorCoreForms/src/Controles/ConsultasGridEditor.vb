@@ -540,24 +540,24 @@ Public Class ConsultasGridEditor
 
             Case sender Is ctrArribaSeleccionada
 
-                Dim Temp As Integer = ctrListadoSeleccionadas.SelectedNode.Index
-                ' The new index is Temp - 1, which is at least 0 because this button is only
+                Dim Índice As Integer = ctrListadoSeleccionadas.SelectedNode.Index
+                ' The new index is Índice - 1, which is at least 0 because this button is only
                 ' enabled by the NodeClick handler when the selected node is not the first one.
-                ctrListadoSeleccionadas.Nodes.Insert(Temp - 1, ctrListadoSeleccionadas.SelectedNode.Copy())
+                ctrListadoSeleccionadas.Nodes.Insert(Índice - 1, ctrListadoSeleccionadas.SelectedNode.Copy())
                 ctrListadoSeleccionadas.Nodes.RemoveAt(ctrListadoSeleccionadas.SelectedIndex)
-                ctrListadoSeleccionadas.SelectedIndex = Temp - 1
+                ctrListadoSeleccionadas.SelectedIndex = Índice - 1
                 ctrListadoSeleccionadas.Focus()
 
             Case sender Is ctrAbajoSeleccionada
 
-                Dim Temp As Integer = ctrListadoSeleccionadas.SelectedNode.Index
-                ' Inserting at Temp + 2 puts the copy just after the following node, and leaves
-                ' the original at Temp. Example: with A,B,C and B selected, the copy goes in at 3
+                Dim Índice As Integer = ctrListadoSeleccionadas.SelectedNode.Index
+                ' Inserting at Índice + 2 puts the copy just after the following node, and leaves
+                ' the original at Índice. Example: with A,B,C and B selected, the copy goes in at 3
                 ' (A,B,C,B'), removing index 1 leaves A,C,B', and the copy is selected at 2. The
                 ' button is only enabled when the selected node is not the last one.
-                ctrListadoSeleccionadas.Nodes.Insert(Temp + 2, ctrListadoSeleccionadas.SelectedNode.Copy())
+                ctrListadoSeleccionadas.Nodes.Insert(Índice + 2, ctrListadoSeleccionadas.SelectedNode.Copy())
                 ctrListadoSeleccionadas.Nodes.RemoveAt(ctrListadoSeleccionadas.SelectedIndex)
-                ctrListadoSeleccionadas.SelectedIndex = Temp + 1
+                ctrListadoSeleccionadas.SelectedIndex = Índice + 1
                 ctrListadoSeleccionadas.Focus()
 
         End Select
