@@ -508,14 +508,14 @@ Public Class CaptureGrid
             ' For example, "abc" plus "de" with a maximum of 5 gives "abc" & vbCrLf, because the
             ' full text is 7 characters long.
             If LongitudMáxima >= 0 AndAlso Parte.Length > LongitudMáxima Then Parte = Parte.Substring(0, LongitudMáxima)
-            Dim Label1 As New DevComponents.DotNetBar.LabelX With {.Width = Me.Columns(Columna).Width.Absolute, .WordWrap = True, .AutoSize = True}
-            Label1.BackColor = Color.Transparent
-            Label1.Dock = DockStyle.Fill
-            Label1.Text = Parte
+            Dim Etiqueta As New DevComponents.DotNetBar.LabelX With {.Width = Me.Columns(Columna).Width.Absolute, .WordWrap = True, .AutoSize = True}
+            Etiqueta.BackColor = Color.Transparent
+            Etiqueta.Dock = DockStyle.Fill
+            Etiqueta.Text = Parte
             ' The label holds its node so that a click on the label can select that row.
-            Label1.Tag = Nodo
-            AddHandler Label1.Click, AddressOf HostedControl_Click
-            Nodo.Cells(Columna).HostedControl = Label1
+            Etiqueta.Tag = Nodo
+            AddHandler Etiqueta.Click, AddressOf HostedControl_Click
+            Nodo.Cells(Columna).HostedControl = Etiqueta
         Else
             If NuevoRenglón Then Parte = Nodo.Cells(Columna).HostedControl.Text & vbCrLf & Parte
             If LongitudMáxima >= 0 AndAlso Parte.Length > LongitudMáxima Then Parte = Parte.Substring(0, LongitudMáxima)

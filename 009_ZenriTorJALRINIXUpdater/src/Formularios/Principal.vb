@@ -443,13 +443,13 @@ Public Class Principal
         Dim Intervalo As TimeSpan = TimeSpan.Parse("0.00:00:" & (Tiempo / 1000))
 
         'Al tiempo actual le agregamos el tiempo de espera
-        Dim TiempoCorrerMilisegundos As DateTime = DateTime.Now.Add(Intervalo)
+        Dim TiempoFinal As DateTime = DateTime.Now.Add(Intervalo)
         'Colocamos el tiempo actual
         Dim TiempoCorrerReal As DateTime = DateTime.Now
 
         ' This loop keeps a core busy for the whole wait, and clicks and other input are handled
         ' while it runs.
-        While TiempoCorrerReal < TiempoCorrerMilisegundos
+        While TiempoCorrerReal < TiempoFinal
             Application.DoEvents()
             'A final, calculamos el tiempo actual
             TiempoCorrerReal = DateTime.Now
