@@ -22,14 +22,13 @@ Public Class HtmlTemplate
     ''' the colon and the closing «».
     ''' </summary>
     Public Shared Function GetFórmulas() As List(Of Variable)
-        Dim List As New List(Of Variable) From {
+        Return New List(Of Variable) From {
         New Variable With {.Campo = "<br>", .Texto = "Nueva línea", .Descripción = "Agrega el caracter para iniciar una nueva línea.", .Ejemplo = ""},
         New Variable With {.Campo = "<p>", .Texto = "Nuevo párrafo", .Descripción = "Agrega el caracter para iniciar un nuevo párrafo.", .Ejemplo = ""},
         New Variable With {.Campo = "«MES_LARGO:»", .Texto = "Nombre largo del mes", .Descripción = "Devuelve el nombre largo del mes indicado. Ejemplo: {MES_LARGO:1} devolverá ENERO y {MES_LARGO:8} devolverá AGOSTO.", .Ejemplo = ""},
         New Variable With {.Campo = "«MES_CORTO:»", .Texto = "Nombre corto del mes", .Descripción = "Devuelve el nombre corto del mes indicado. Ejemplo: {MES_CORTO:1} devolverá ENE y {MES_CORTO:8} devolverá AGO.", .Ejemplo = ""},
         New Variable With {.Campo = "«MAYÚSCULAS:»", .Texto = "Texto en mayúsculas", .Descripción = "Devuelve un texto en mayúsculas. Ejemplo: {MAYÚSCULAS:Prueba} devolverá PRUEBA.", .Ejemplo = ""},
         New Variable With {.Campo = "«MINÚSCULAS:»", .Texto = "Texto en minúsculas", .Descripción = "Devuelve un texto en minúsculas. Ejemplo: {MINÚSCULAS:Prueba} devolverá prueba.", .Ejemplo = ""}}
-        Return List
     End Function
 
     ''' <summary>
