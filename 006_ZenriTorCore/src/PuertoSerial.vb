@@ -170,8 +170,7 @@ Public Class PuertoSerial
 
             ' Enviamos los datos al puesto serie, caracter a caracter
 
-            Dim myCharArray As String() = Datos.Split(","c)
-            For Each Caracter As String In myCharArray
+            For Each Caracter As String In Datos.Split(","c)
 
 
                 Caracter = Caracter.Trim
