@@ -2,7 +2,7 @@ Namespace App.Resources
 Module AppState
 
     ''' <summary>
-    ''' One shared ConnectionInfo instance: Main fills it at start-up and the message helpers read
+    ''' One shared ConnectionInfo instance: Main fills it at start-up and the Mensajes routines read
     ''' and write its MensajesExpandidos field.
     ''' </summary>
     Public Settings As New DatabaseModule.ConnectionInfo

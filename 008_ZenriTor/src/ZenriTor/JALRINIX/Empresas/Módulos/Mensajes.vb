@@ -11,7 +11,7 @@ Public Module Mensajes
         ' Passes the caller's arguments straight through; the four vbNullString slots are left
         ' empty here, and the error overloads put the stack trace in the last of them.
         Show = ZenriTor.Core.Forms.Mensaje.Show(ParentForm, Mensaje, Encabezado, Expandido, Botones, BotónDefault, ShowCheckBox, CheckBoxText, UseIconoCorporativo, Icono, HelpId, vbNullString, vbNullString, vbNullString, vbNullString, True)
-        ' Every helper in this module sets MensajesExpandidos to True after its dialog closes, whatever
+        ' Every routine in this module sets MensajesExpandidos to True after its dialog closes, whatever
         ' the dialog returned.
         AppState.Settings.MensajesExpandidos = True
     End Function
