@@ -20,7 +20,7 @@ Public Class PlantillasTests
         End Sub
     End Class
 
-    ''' <summary>The try of the issue: a catalog window with a search box and a capture grid opens,
+    ''' <summary>A catalog window with a search box and a capture grid opens,
     ''' takes typed text, and a click on a toolbar button raises ToolBarItemActionChange with its tag.</summary>
     <Fact>
     Public Sub CatálogoAbreTomaTextoYLaBarraAvisaLaAcción()
