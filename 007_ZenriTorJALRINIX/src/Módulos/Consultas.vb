@@ -4,7 +4,7 @@ Imports ZenriTor.Core.Database
 Imports ZenriTor.Core.Forms.Templates
 Imports ZenriTor.JALRINIX.Database.Módulos.Comunes
 Imports ZenriTor.JALRINIX.Formularios.Consultas
-Imports CONREFE = ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro
+Imports RegistroConsulta = ZenriTor.JALRINIX.Database.Módulos.Comunes.Consultas.Registro
 
 Namespace Módulos
 
@@ -125,10 +125,10 @@ Public Module Consultas
     ''' </summary>
     ''' <param name="Módulo">Módulo al que pertenecerá la consulta</param>
     ''' <param name="ParentForm">Ventana que manda llamar</param>
-    ''' <returns>Objeto CONREFE</returns>
+    ''' <returns>Objeto RegistroConsulta</returns>
     Public Function CrearConsulta(
                 Módulo As String,
-                Optional ParentForm As IWin32Window = Nothing) As CONREFE
+                Optional ParentForm As IWin32Window = Nothing) As RegistroConsulta
 
         ' Nothing is returned if the configuration step produces no record.
         CrearConsulta = Nothing
@@ -142,7 +142,7 @@ Public Module Consultas
         CrearConsulta = CType(EjecutaAplicación(AplicacionesEnum.CONCONFIG, English.Modificar_esta_configuración,
                                         ParentForm, CatalogForm.DatabaseAcciónEnum.Ejecutar,
                                         False,
-                                        New Referencias With {.ObjetoAdicional = Módulo}), CONREFE)
+                                        New Referencias With {.ObjetoAdicional = Módulo}), RegistroConsulta)
 
         If Not CrearConsulta Is Nothing Then
             ' False is passed for ModificarGenerales because the general settings were just
@@ -163,12 +163,12 @@ Public Module Consultas
     ''' <param name="Parámetros">Parámetros iniciales al diseñador de consultas</param>
     ''' <param name="ParentForm">Ventana que manda llamar</param>
     ''' <param name="ModificarGenerales">Verdadero si desea modificar los datos generales, falso en caso contrario</param>
-    ''' <returns>Objeto CONREFE</returns>
+    ''' <returns>Objeto RegistroConsulta</returns>
     Public Function ModificaConsulta(
-                Consulta As CONREFE,
+                Consulta As RegistroConsulta,
                 Optional Parámetros As String = "",
                 Optional ParentForm As IWin32Window = Nothing,
-                Optional ModificarGenerales As Boolean = True) As CONREFE
+                Optional ModificarGenerales As Boolean = True) As RegistroConsulta
 
         ' A Nothing record is returned unchanged, and no window opens.
         ModificaConsulta = Consulta
@@ -188,7 +188,7 @@ Public Module Consultas
                                                 .Objeto = ModificaConsulta,
                                                 .ObjetoAdicional = ModificaConsulta.Módulo
                                         }
-                                        ), CONREFE)
+                                        ), RegistroConsulta)
             End If
         End If
 
@@ -197,7 +197,7 @@ Public Module Consultas
             ' Passing English.Modificar_esta_configuración as SentenciaSql, together with
             ' Diseñador, selects the sample-row branch of CreateConsultaData. Changing either
             ' argument loads nothing useful for the designer.
-            Dim CONREFEDT As DataTable = CreateConsultaData(Consulta, ParentForm, English.Modificar_esta_configuración, TipoCargaDatosConsultasEnum.Diseñador, English.Modificar_esta_configuración)
+            Dim TablaDeMuestra As DataTable = CreateConsultaData(Consulta, ParentForm, English.Modificar_esta_configuración, TipoCargaDatosConsultasEnum.Diseñador, English.Modificar_esta_configuración)
 
             ' The wait cursor is set again because the data load can change the form's cursor
             ' state before the designer is built.
@@ -212,7 +212,7 @@ Public Module Consultas
 
             ' The sample table is registered before ShowDialog, so the designer has its fields
             ' when it opens.
-            Diseñador.ctrConsultasGridEditor.RegistrarDatos(CONREFEDT)
+            Diseñador.ctrConsultasGridEditor.RegistrarDatos(TablaDeMuestra)
 
             Diseñador.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Modificar
             Diseñador.NombreReferencia = Consulta.Nombre
@@ -236,7 +236,7 @@ Public Module Consultas
     ''' <summary>
     ''' Crea un DataTable con la información que se presentará en un Report
     ''' </summary>
-    ''' <param name="Consulta">Objeto CONREFE</param>
+    ''' <param name="Consulta">Objeto RegistroConsulta</param>
     ''' <param name="ParentForm">Ventana que manda llamar el proceso</param>
     ''' <param name="SentenciaSql">Sentencia SQL a ejecutar</param>
     ''' <param name="TipoCargaDatos">Tipo de carga de datos (diseñador, inicialización o ejecución)</param>
