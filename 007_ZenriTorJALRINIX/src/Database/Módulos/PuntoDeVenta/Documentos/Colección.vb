@@ -29,9 +29,9 @@ Public Class Colección
     Dim DBConexión As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
     Dim DBComando As New MySql.Data.MySqlClient.MySqlCommand(SQLQuery, DBConexión)
     Dim DBDataReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
-    Dim NvoRegP As ZenriTor.Core.Database.Parámetros, SaldoPayS As Double
-    Dim FechaPaySSt As Date, FechaRemSSt As Date, Pagos As ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
-    Dim DFAplic As ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro
+    Dim Filtro As ZenriTor.Core.Database.Parámetros, ImporteAplicado As Double
+    Dim FechaPago As Date, FechaRemisión As Date, Pagos As ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
+    Dim Aplicación As ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro
     Try
       DBConexión.Open()
       DBDataReader = DBComando.ExecuteReader(CommandBehavior.CloseConnection)
@@ -46,42 +46,42 @@ Public Class Colección
       If FillRemisión = True Then
         For Each Ticket As Registro In Me
           With Ticket.Remisión
-            NvoRegP = New ZenriTor.Core.Database.Parámetros
-            NvoRegP.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Sucursal.Campo & "= '" & ValorLiteral(Ticket.Sucursal.Código) & "' AND " & ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.TipoRef.Campo & "=" & CType(Ticket.ReferenciaTipo, Integer) & " AND " & _
+            Filtro = New ZenriTor.Core.Database.Parámetros
+            Filtro.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Sucursal.Campo & "= '" & ValorLiteral(Ticket.Sucursal.Código) & "' AND " & ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.TipoRef.Campo & "=" & CType(Ticket.ReferenciaTipo, Integer) & " AND " & _
               ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro.TblCampos.Referencia.Campo & "= '" & ValorLiteral(Ticket.ReferenciaFolio) & "'"
-            .FillRecord(NvoRegP, FillRenglones, FillInformaciónSAT, False)
+            .FillRecord(Filtro, FillRenglones, FillInformaciónSAT, False)
           End With
           If FillPagos = True Then
             With Ticket.Remisión
               .FillPagos()
               ' Reset for each ticket, so applications are never carried over from another note.
-              SaldoPayS = 0.0#
+              ImporteAplicado = 0.0#
               For Each Pay As ZenriTor.JALRINIX.Database.Módulos.Ventas.Documentos.Registro In Ticket.Remisión.Pagos
-                FechaPaySSt = Pay.Fecha
-                FechaRemSSt = Ticket.Remisión.Fecha
+                FechaPago = Pay.Fecha
+                FechaRemisión = Ticket.Remisión.Fecha
                 ' The dates are compared as text formatted with cFmtFecAbrv. Payments whose
                 ' formatted date equals the note's are not added.
-                If FechaPaySSt.ToString(cFmtFecAbrv) <> FechaRemSSt.ToString(cFmtFecAbrv) Then
+                If FechaPago.ToString(cFmtFecAbrv) <> FechaRemisión.ToString(cFmtFecAbrv) Then
                   Pagos = New ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Colección
                   With Pagos
-                    NvoRegP = New ZenriTor.Core.Database.Parámetros
-                    NvoRegP.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.SucOrig.Campo & "= '" & ValorLiteral(Pay.Sucursal.Código) & "' AND " & _
+                    Filtro = New ZenriTor.Core.Database.Parámetros
+                    Filtro.Where = ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.SucOrig.Campo & "= '" & ValorLiteral(Pay.Sucursal.Código) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.TipoDocOrig.Campo & "= '" & ValorLiteral(Pay.Tipo.Código) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.FolioDocOrig.Campo & "= '" & ValorLiteral(Pay.Folio) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.TipoDocApli.Campo & "= '" & CType(Ticket.Remisión.Tipo.Código, Integer) & "' AND " & _
                       ZenriTor.JALRINIX.Database.Módulos.Ventas.Aplicaciones.Registro.TblCampos.FolioDocApli.Campo & "= '" & ValorLiteral(Ticket.Remisión.Folio) & "'"
                     ' Loads the applications of this payment to this note, matched on origin
                     ' branch, type and folio and on the applied folio.
-                    .FillRecords(NvoRegP)
-                    For Each DFAplic In Pagos
-                      SaldoPayS += DFAplic.Importe
+                    .FillRecords(Filtro)
+                    For Each Aplicación In Pagos
+                      ImporteAplicado += Aplicación.Importe
                     Next
                   End With
                 End If
               Next
               ' For example, a balance of 100 with 40 applied by a payment on another day becomes
               ' 140.
-              Ticket.Remisión.Saldo += SaldoPayS
+              Ticket.Remisión.Saldo += ImporteAplicado
             End With
           End If
         Next
