@@ -47,9 +47,7 @@ Public Module JSON
     ''' The cast throws if the text parses to JSON other than an array.
     ''' </summary>
     Public Function ToJSon(ByVal Texto As Object) As Stimulsoft.Base.Json.Linq.JArray
-        Dim jObject As Stimulsoft.Base.Json.Linq.JArray
-        jObject = CType(Stimulsoft.Base.Json.JsonConvert.DeserializeObject(CStr(Texto)), Stimulsoft.Base.Json.Linq.JArray)
-        Return jObject
+        Return CType(Stimulsoft.Base.Json.JsonConvert.DeserializeObject(CStr(Texto)), Stimulsoft.Base.Json.Linq.JArray)
     End Function
 
     ' ---- Inventarios (007): lo que Formularios/Inventarios/Configuración/Parámetros nombra del servicio de conteo ----

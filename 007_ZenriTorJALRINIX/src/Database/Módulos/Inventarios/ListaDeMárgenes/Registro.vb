@@ -95,8 +95,7 @@ Public Class Registro
     End Function
 
     Shared Function GetSentenciaSelectForReports(ByVal ListaDePrecios As Integer, Optional ByVal Parámetros As ZenriTor.Core.Database.Parámetros = Nothing) As String
-        Dim Sentencia As String = ""
-        Return Sentencia
+        Return ""
     End Function
 
     Shared Function GetSentenciaInsert() As String

@@ -79,8 +79,7 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
         ''' module, so results depend on the current branch.
         ''' </summary>
         Public Shared Function GetSentenciaSelect(Optional ByVal ListaCampos As String = Ventas.Configuración.Movimientos.Estructura.ListaCampos, Optional ByVal Parámetros As Core.Database.Parámetros = Nothing) As String
-            Dim SentenciaSelect As String = Core.Database.Funciones.GetSentenciaSelect(DatosCompartidos.SentenciaSelect & ListaCampos & DatosCompartidos.SentenciaFrom & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & DatosCompartidos.TablaMovimientos & Constantes.MóduloVentas & DatosCompartidos.ÚltimoMovimiento, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
-            Return SentenciaSelect
+            Return Core.Database.Funciones.GetSentenciaSelect(DatosCompartidos.SentenciaSelect & ListaCampos & DatosCompartidos.SentenciaFrom & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & DatosCompartidos.TablaMovimientos & Constantes.MóduloVentas & DatosCompartidos.ÚltimoMovimiento, Parámetros, Core.Database.Enumeraciones.ServidoresEnum.MySql, True)
         End Function
 
         ''' <summary>
