@@ -128,7 +128,7 @@ Namespace Database.Módulos.Bancos.Documentos
 
     ''' <summary>Columnas de la búsqueda de documentos (Colección.FillRecordsForFindRecord).</summary>
     Public NotInheritable Class ReportesES
-        Public Const cNombreDeTabla As String = "bdoc_cta,bdoc_tip,bdoc_fol AS Folio,bdoc_fch AS Fecha,bcm_abr AS EtiquetaCorta,bdoc_sta AS Estatus,bcta_nom AS Nombre,bdoc_con AS Concepto,bdoc_imp AS Importe"
+        Public Const cListaCamposForFindRecord As String = "bdoc_cta,bdoc_tip,bdoc_fol AS Folio,bdoc_fch AS Fecha,bcm_abr AS EtiquetaCorta,bdoc_sta AS Estatus,bcta_nom AS Nombre,bdoc_con AS Concepto,bdoc_imp AS Importe"
     End Class
 
 End Namespace

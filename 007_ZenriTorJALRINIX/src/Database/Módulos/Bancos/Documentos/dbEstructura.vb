@@ -78,7 +78,7 @@ Namespace Database.Módulos.Bancos.Documentos
 
       Dim Resultado As New DataTable
 
-      Dim SentenciaSQL As String = Registro.GetSentenciaSelectForFindRecord(ReportesES.cNombreDeTabla, Parámetros)
+      Dim SentenciaSQL As String = Registro.GetSentenciaSelectForFindRecord(ReportesES.cListaCamposForFindRecord, Parámetros)
       Dim Cnn As New MySql.Data.MySqlClient.MySqlConnection(ZenriTor.JALRINIX.Módulos.VariablesGlobales.EstructuraGlobal.MySqlConexión.ToString)
       Dim Cmd As New MySql.Data.MySqlClient.MySqlCommand(SentenciaSQL, Cnn)
       Dim Dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing

@@ -121,11 +121,11 @@ Namespace Database.Módulos.Compras.Configuración.Giros
 #Region "Acciones con SELECT"
 
         Public Shared Function GetSentenciaSelect(Optional ListaCampos As String = Estructura.ListaCampos, Optional Parámetros As Core.Database.Parámetros = Nothing) As String
-            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectFROM & ListaCampos & WHERE1, Parámetros, ServidoresEnum.MySQL, True)
+            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectCampos & ListaCampos & FromTabla, Parámetros, ServidoresEnum.MySQL, True)
         End Function
 
         Public Shared Function GetSentenciaSelectForFindRecord(Optional ListaCamposForFindRecord As String = Estructura.ListaCamposForFindRecord, Optional Parámetros As Core.Database.Parámetros = Nothing) As String
-            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectFROM & ListaCamposForFindRecord & WHERE1, Parámetros, ServidoresEnum.MySQL, True)
+            Return ZenriTor.Core.Database.Funciones.GetSentenciaSelect(SelectCampos & ListaCamposForFindRecord & FromTabla, Parámetros, ServidoresEnum.MySQL, True)
         End Function
 
         Public Shared Function GetSentenciaSelectForReports(Optional Parámetros As Core.Database.Parámetros = Nothing) As String
