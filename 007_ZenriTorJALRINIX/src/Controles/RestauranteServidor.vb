@@ -301,7 +301,7 @@ Partial Public Class RestauranteServidor
             Dim Mesa As String = Core.Funciones.Registro.Windows.Leer(Core.Aplicación.RegistroWindows.Path & EstructuraGlobal.DirectorioRegEdit, Restaurantes.VariablesLocales.Root.TableSelected, "")
 
             Dim PreparaciónSeleccionadas As String = Core.Funciones.Registro.Windows.Leer(Core.Aplicación.RegistroWindows.Path & EstructuraGlobal.DirectorioRegEdit, Restaurantes.VariablesLocales.Root.PreparaciónSeleccionadas, "")
-            Dim Renlgones = New List(Of RenglónComandaStruct)
+            Dim Renglones = New List(Of RenglónComandaStruct)
 
             Dim PVConfiguracion = New PuntoDeVenta.Configuración.Parámetros.Registro
             PVConfiguracion.FillRecord()
@@ -439,7 +439,7 @@ Partial Public Class RestauranteServidor
                                         End Select
                                     Next
 
-                                    Renlgones.Add(New RenglónComandaStruct(Cantidad, Unidad, Código, Descripción, Precio_Unitario, Impuesto_Unitario, Precio_Total, Descuento, Impuesto_Total, Retención_ISR, Retención_IVA, Total))
+                                    Renglones.Add(New RenglónComandaStruct(Cantidad, Unidad, Código, Descripción, Precio_Unitario, Impuesto_Unitario, Precio_Total, Descuento, Impuesto_Total, Retención_ISR, Retención_IVA, Total))
                                 Next
                             End If
                         End If
@@ -458,7 +458,7 @@ Partial Public Class RestauranteServidor
                     If ArtículoBase.Código = Artículo Then
                         With ArtículoBase
                             Dim Precio = CDec(.Precio) * (ImpuestosGenerales(CInt(.ImpuestoDeVenta - 1)).Factor / 100)
-                            Renlgones.Add(New RenglónComandaStruct(1, .UnidadDeVenta, .Código, .Nombre, .Precio, CDec(.Precio * ImpuestosGenerales(CInt(.ImpuestoDeVenta - 1)).Factor / 100), CDec(.Precio), 0, Precio, 0, 0, CDec(.Precio * (1 + (ImpuestosGenerales(CInt(.ImpuestoDeVenta - 1)).Factor / 100)))))
+                            Renglones.Add(New RenglónComandaStruct(1, .UnidadDeVenta, .Código, .Nombre, .Precio, CDec(.Precio * ImpuestosGenerales(CInt(.ImpuestoDeVenta - 1)).Factor / 100), CDec(.Precio), 0, Precio, 0, 0, CDec(.Precio * (1 + (ImpuestosGenerales(CInt(.ImpuestoDeVenta - 1)).Factor / 100)))))
 
                             If Categorías.ContainsKey(.Clasificación.Código) Then
                                 PreparacionesAEnviar.Add(New Módulos.Restaurantes.RenglonesPreparación With {.Cantidad = 1, .Descripción = ArtículoBase.Nombre, .Comentario = Cantidades(Indice), .Clasificación = ArtículoBase.Clasificación.Código})
@@ -494,7 +494,7 @@ Partial Public Class RestauranteServidor
 
                     Renglones_XML = New Core.Funciones.XML.Nodo With {.Nombre = Comunes.VariablesLocales.Root.Detalle}
 
-                    For Each Renglón In Renlgones
+                    For Each Renglón In Renglones
                         Dim Renglón_XML As Core.Funciones.XML.Nodo
 
                         Renglón_XML = New Core.Funciones.XML.Nodo With {.Nombre = Comunes.VariablesLocales.Root.Renglón}

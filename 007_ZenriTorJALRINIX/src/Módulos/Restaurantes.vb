@@ -14,7 +14,7 @@ Namespace Módulos
     End Class
 
     Public Function LeerTicketTemporal(Caja As String, Nombre As String) As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales.Registro
-      Dim ts As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales.Registro = Nothing
+      Dim Ninguno As ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales.Registro = Nothing
       Dim Registro As New ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales.Registro
       Try
         With Registro
@@ -28,7 +28,7 @@ Namespace Módulos
       Catch ex As Exception
         Throw
       End Try
-      Return ts
+      Return Ninguno
     End Function
 
     Public Function GuardarTicketTemporal(Caja As String, Nombre As String, Xml As ZenriTor.Core.Funciones.XML) As Boolean
@@ -51,22 +51,22 @@ Namespace Módulos
 
     Public Sub ImprimeTicketPreparación(ParentForm As Object, RenglonesPreparación As List(Of ZenriTor.JALRINIX.Módulos.Restaurantes.RenglonesPreparación), ConfiguraciónReporte As String, ImpresorasPreparación As Dictionary(Of String, String), Optional NombreTicket As String = "")
       If RenglonesPreparación.Count = 0 Then Exit Sub
-      Dim gs As New List(Of String)
+      Dim Clasificaciones As New List(Of String)
       For Each RenPre As ZenriTor.JALRINIX.Módulos.Restaurantes.RenglonesPreparación In RenglonesPreparación
         If RenPre.Nodo Is Nothing OrElse RenPre.Nodo.Index <> -1 Then
-          Dim CP As String = RenPre.Clasificación
-          For Each CL As String In gs
-            If CL = CP Then
-              CP = a.ag.hen()
+          Dim Clasificación As String = RenPre.Clasificación
+          For Each Existente As String In Clasificaciones
+            If Existente = Clasificación Then
+              Clasificación = a.ag.hen()
               Exit For
             End If
           Next
-          If CP <> a.ag.hen() Then
-            gs.Add(CP)
+          If Clasificación <> a.ag.hen() Then
+            Clasificaciones.Add(Clasificación)
           End If
         End If
       Next
-      For Each Clas As String In gs
+      For Each Clas As String In Clasificaciones
         Dim Renglones As New List(Of ImpresiónDirecta.DetallePreparaciónStruct)
         For Each RenPre As ZenriTor.JALRINIX.Módulos.Restaurantes.RenglonesPreparación In RenglonesPreparación
           If RenPre.Nodo Is Nothing OrElse RenPre.Nodo.Index <> -1 Then
