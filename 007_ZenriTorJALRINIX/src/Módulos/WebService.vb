@@ -593,14 +593,14 @@ Namespace Módulos
                     .Caja = Registro.Caja
                     .Tipo = RegistroTipoVentas
                     .Folio = Constantes.FolioInicial
-                    Dim TempISR As Double = 0.0
-                    Dim TempImpuesto As Double = 0.0
+                    Dim SumaSubTotal As Double = 0.0
+                    Dim SumaTotal As Double = 0.0
 
                     '<<RENGLONES>>
                     With .Renglones
                         If ParámetrosValues IsNot Nothing AndAlso ParámetrosValues.ContainsKey(ParámetrosGlobales.Renglones) Then
                             For Each itCartItem As Object In ParámetrosValues.Item(ParámetrosGlobales.Renglones)
-                                Dim IMP As Double = 0.0
+                                Dim CostoRenglón As Double = 0.0
                                 '<<BUSCAR INFORMACION DEL ARTICULO>>
                                 Dim objART As New Database.Módulos.Inventarios.Artículos.Registro
                                 objART.FillRecord(New Parámetros With {.Where = WhereCódigoArtículo & CStr(itCartItem(CamposClave.Artículo)).Replace("\", "\\").Replace("'", "''") & ComillaSimple}, 1)
@@ -626,23 +626,23 @@ Namespace Módulos
                                 Renglón.CostoUnitario = objART.Costo / objART.FactorDeConversión
                                 Renglón.CostoTotal = Renglón.Cantidad * Renglón.CostoUnitario
                                 .Add(Renglón)
-                                IMP = (itCartItem(CampoCantidad) * objART.Costo) / objART.FactorDeConversión
-                                TempISR += itCartItem(ParámetrosGlobales.SubTotal)
-                                TempImpuesto += itCartItem(ParámetrosGlobales.Impuesto)
+                                CostoRenglón = (itCartItem(CampoCantidad) * objART.Costo) / objART.FactorDeConversión
+                                SumaSubTotal += itCartItem(ParámetrosGlobales.SubTotal)
+                                SumaTotal += itCartItem(ParámetrosGlobales.Impuesto)
                                 '<<AÑADIR COSTO>>
-                                Registro.Remisión.Costo += IMP
+                                Registro.Remisión.Costo += CostoRenglón
                             Next
                         End If
                     End With
 
                     '<<TOTALES>>
-                    .SubTotal = FormatNumber(TempISR)
+                    .SubTotal = FormatNumber(SumaSubTotal)
                     .Descuento = 0.0
-                    .Impuesto = CDec(FormatNumber(TempImpuesto) - FormatNumber(TempISR))
+                    .Impuesto = CDec(FormatNumber(SumaTotal) - FormatNumber(SumaSubTotal))
                     .ISRRetenido = 0.0
                     .IVARetenido = 0.0
-                    .Total = FormatNumber(TempImpuesto)
-                    .Saldo = FormatNumber(TempImpuesto)
+                    .Total = FormatNumber(SumaTotal)
+                    .Saldo = FormatNumber(SumaTotal)
                 End With
 
                 '<<CFDI>>
