@@ -12,7 +12,7 @@ Namespace Database
             Public Const CierreParaAcciónParámetro As String = JALRINIX.Módulos.Constantes.Caracteres.SeparadorNombreParams
             Public Const SeparadorValoresDeParámetros As String = JALRINIX.Módulos.Constantes.Caracteres.SeparadorAcciones
             Public Const SeparadorListas As String = JALRINIX.Módulos.Constantes.Caracteres.SeparadorEspeciales
-            Public Const SufijoParaParámetroValorOriginal As String = Database.VacíoOriginal
+            Public Const SufijoParaParámetroValorOriginal As String = Database.SufijoOriginal
         End Class
     End Class
 

@@ -3,7 +3,7 @@ Namespace Database
     ''' <summary>Valores comunes de las clases de datos.</summary>
     Public Module ValoresDatabase
         ''' <summary>Sufijo de los parámetros que llevan los valores del registro original (WHERE de UPDATE).</summary>
-        Public Const VacíoOriginal As String = "Original"
+        Public Const SufijoOriginal As String = "Original"
     End Module
 
     ''' <summary>

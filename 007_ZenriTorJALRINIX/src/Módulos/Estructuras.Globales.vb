@@ -6,7 +6,7 @@ Namespace Módulos
             ''' <summary>Propiedad de los formularios que recibe las Referencias de quien los abre.</summary>
             Public Const m72 As String = "Referencias"
             ''' <summary>Sufijo de los parámetros con los valores del registro original.</summary>
-            Public Const Sufijo_Original As String = Database.VacíoOriginal
+            Public Const Sufijo_Original As String = Database.SufijoOriginal
             ''' <summary>Sufijo de los parámetros del WHERE de UPDATE (valores originales).</summary>
             Public Const PrefijoWhere As String = Core.Database.Constantes.SufijoParámetrosWhere
             ''' <summary>Rutina especial no dada.</summary>

@@ -7,7 +7,7 @@ Namespace Módulos
     Partial Public Module VariablesGlobales
         Public Const KNulo As String = ""
         Public Const KComillaSimple As String = "'"
-        Public Const KSufijoRegistroOriginal As String = Database.VacíoOriginal
+        Public Const KSufijoRegistroOriginal As String = Database.SufijoOriginal
         Public Const KRegistroLeyendo As String = "Leyendo registro..."
         Public Const KRegistrosLeyendo As String = "Leyendo registros..."
         Public Const KRegistrosActualizando As String = "Actualizando registros..."
@@ -30,7 +30,7 @@ Namespace Módulos
         Public Const KComandoActualizaRegistroListaDePrecios_Nombre As String = "ilpn_nom=@ilpn_nom,"
         Public Const KComandoActualizaRegistroListaDePrecios_Margen As String = "ilpn_mar=@ilpn_mar,"
         Public Const KComandoActualizaRegistroListaDePrecios_Tipo As String = "ilpn_tip=@ilpn_tip,"
-        Public Const KComandoActualizaRegistroListaDePrecios_Condición As String = " WHERE ilpn_cod=@ilpn_cod" & Database.VacíoOriginal
+        Public Const KComandoActualizaRegistroListaDePrecios_Condición As String = " WHERE ilpn_cod=@ilpn_cod" & Database.SufijoOriginal
         ' Columnas de búsqueda de las listas.
         Public Const KTituloColumnaCódigo As String = "Código"
         Public Const KTituloColumnaNombre As String = "Nombre"

@@ -66,7 +66,7 @@ Namespace Database.Módulos.Compras.Aplicaciones
 
         ''' <summary>Sufijos de los parámetros del registro original.</summary>
         Private NotInheritable Class Sufijo
-            Public Const Original As String = JALRINIX.Database.ValoresDatabase.VacíoOriginal
+            Public Const Original As String = JALRINIX.Database.ValoresDatabase.SufijoOriginal
         End Class
     End Class
 

@@ -159,7 +159,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 				End If
 				' Drops the last character appended after the final changed column.
 				Sentencia = Sentencia.Substring(0, Sentencia.Length - 1)
-				Sentencia &= " WHERE copes_cod=@copes_cod" & ZenriTor.JALRINIX.Database.VacíoOriginal
+				Sentencia &= " WHERE copes_cod=@copes_cod" & ZenriTor.JALRINIX.Database.SufijoOriginal
 			End If
 
 			Return Sentencia
@@ -305,7 +305,7 @@ Namespace Database.Módulos.Cooperativas.Pescadores
 					Comando.Parameters.Clear()
 					' Original values go under the suffixed names and current ones under the plain
 					' names, so both sets fit in one command.
-					AddParámetros(Comando, RegistroOriginal, ZenriTor.JALRINIX.Database.VacíoOriginal)
+					AddParámetros(Comando, RegistroOriginal, ZenriTor.JALRINIX.Database.SufijoOriginal)
 					AddParámetros(Comando, Me, My.Resources.Cadenas.CadenaVacía)
 					Registros = Comando.ExecuteNonQuery
 					Transacción.Commit()

@@ -3,7 +3,7 @@ Namespace Database.Módulos.Generales.GruposUsuarios
     ''' <summary>
     ''' Textos con que las clases de gengpousu (Estructura) arman sus sentencias y anuncian su estado.
     ''' Los parámetros se llaman como las columnas; los del registro original llevan además
-    ''' Database.VacíoOriginal.
+    ''' Database.SufijoOriginal.
     ''' </summary>
     Friend Module TextosGruposUsuarios
         Friend Const CódigoTexto As String = "Código"
@@ -23,7 +23,7 @@ Namespace Database.Módulos.Generales.GruposUsuarios
         Friend Const SentenciaUpdateCódigo As String = "ggus_cod=@ggus_cod,"
         Friend Const SentenciaUpdateNombre As String = "ggus_nom=@ggus_nom,"
         Friend Const SentenciaUpdateParámetros As String = "ggus_par=@ggus_par,"
-        Friend Const SentenciaUpdateFin As String = " WHERE ggus_cod=@ggus_cod" & Database.VacíoOriginal
+        Friend Const SentenciaUpdateFin As String = " WHERE ggus_cod=@ggus_cod" & Database.SufijoOriginal
         Friend Const BuscandoRegistro As String = "Buscando registro..."
         Friend Const ErrorAlBuscarRegistro As String = "Error con la base de datos"
         Friend Const AgregandoRegistro As String = "Agregando registro..."

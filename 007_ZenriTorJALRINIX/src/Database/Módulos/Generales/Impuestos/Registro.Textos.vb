@@ -13,7 +13,7 @@ Namespace Database.Módulos.Generales.Impuestos
             Public Const SelectEnd As String = " FROM genimp"
             Public Const UpdateStart As String = "UPDATE genimp SET "
             ' UpdateEnd sigue a la última coma, que GetSentenciaUpdate ya quitó.
-            Public Const UpdateEnd As String = " WHERE gimp_cod=@gimp_cod" & Database.VacíoOriginal
+            Public Const UpdateEnd As String = " WHERE gimp_cod=@gimp_cod" & Database.SufijoOriginal
             Public NotInheritable Class Identifiers
                 Public Const Empty As String = ""
                 Public Const Equal As String = "="

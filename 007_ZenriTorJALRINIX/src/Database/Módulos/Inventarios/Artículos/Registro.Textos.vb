@@ -55,7 +55,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         Private Const cadenaParéntesisDerecho As String = ")"
         Private Const Falso As Boolean = False
         Private Const FormatoCantidades As String = "0.00"
-        Private Const Sufijo As String = Database.VacíoOriginal
+        Private Const Sufijo As String = Database.SufijoOriginal
         ' Parámetro de un valor: "@" y el nombre de la columna; kcf es la del código.
         Private Const kmt As String = "@"
         Private Const cadenaPU As String = ""
@@ -111,7 +111,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         Private Const SentenciaWHERE_art As String = " WHERE iart_cod=@iart_cod"
         Private Const SentenciaUPDATE As String = "UPDATE "
         Private Const SentenciaSET As String = " SET "
-        Private Const SentenciaUPDATE_art As String = " WHERE iart_cod=@iart_cod" & Database.VacíoOriginal
+        Private Const SentenciaUPDATE_art As String = " WHERE iart_cod=@iart_cod" & Database.SufijoOriginal
         ' Textos de estado.
         Private Const IniciaDespliegueDeInformación As String = "Leyendo artículo..."
         Private Const ErrorDespliegueDeInformación As String = "Error al leer el artículo"

@@ -206,7 +206,7 @@ Namespace Database.Módulos.Inventarios.Documentos
     ''' <summary>
     ''' Returns the default Texto.String when no column differs, so a caller must not execute it in
     ''' that case. Otherwise it updates only the changed columns. The row is found by its stored
-    ''' key, so the caller binds RegistroOriginal with the Database.VacíoOriginal suffix besides
+    ''' key, so the caller binds RegistroOriginal with the Database.SufijoOriginal suffix besides
     ''' the current values.
     ''' </summary>
     Public Function GetSentenciaUpdate() As String
@@ -246,9 +246,9 @@ Namespace Database.Módulos.Inventarios.Documentos
         ' appended.
         GetSentenciaUpdate = GetSentenciaUpdate.Substring(0, GetSentenciaUpdate.Length - 1)
 
-        GetSentenciaUpdate += " WHERE idoc_suc = @Sucursal" + Database.VacíoOriginal +
-                              " AND idoc_tip = @Tipo" + Database.VacíoOriginal +
-                              " AND idoc_fol = @Folio" + Database.VacíoOriginal
+        GetSentenciaUpdate += " WHERE idoc_suc = @Sucursal" + Database.SufijoOriginal +
+                              " AND idoc_tip = @Tipo" + Database.SufijoOriginal +
+                              " AND idoc_fol = @Folio" + Database.SufijoOriginal
 
       End If
 
@@ -571,7 +571,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                   Call MySqlComando.Parameters.AddWithValue("@iart_cos", Renglón.ImporteUnitario * Renglón.FactorDeConversión)
                 End If
 
-                Call MySqlComando.Parameters.AddWithValue("@iart_cod" + Database.VacíoOriginal, Renglón.Artículo)
+                Call MySqlComando.Parameters.AddWithValue("@iart_cod" + Database.SufijoOriginal, Renglón.Artículo)
                 MySqlSentencia = Artículos.Registro.GetSentenciaUpdateCosto()
                 MySqlComando.CommandText = MySqlSentencia
                 Call MySqlComando.ExecuteNonQuery()

@@ -6,7 +6,7 @@ Namespace Database.Módulos.Inventarios.Kits
     ''' </summary>
     Public NotInheritable Class Constantes
         Public Const Nada As String = ""
-        Public Const Original As String = Database.VacíoOriginal
+        Public Const Original As String = Database.SufijoOriginal
         Public Const Entero As String = "#,##0"
         Public Const FormatoCantidad As String = "#,##0.00"
         ' Títulos de las columnas de búsqueda.

@@ -8,7 +8,7 @@ Namespace Database.Módulos.Inventarios.ListaDePrecios
         Private Const cNJ As String = "@ilpr_cod"
         Private Const cGS As String = "@ilpr_art"
         Private Const cNK As String = "@ilpr_pre"
-        Private Const cOA As String = Database.VacíoOriginal
+        Private Const cOA As String = Database.SufijoOriginal
         Private Const cHN As String = ""
         ' Títulos y formatos de la búsqueda.
         Private Const Lps As String = "Lista de precios"

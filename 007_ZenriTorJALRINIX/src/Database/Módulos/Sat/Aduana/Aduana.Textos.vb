@@ -14,7 +14,7 @@ Namespace Database.Módulos.Sat.Aduana
         Public Const Nombre As String = "Nombre"
         Public Const PrefijoParámetro As String = "@"
         ''' <summary>Sufijo de los parámetros con los valores originales (condición del UPDATE).</summary>
-        Public Const EliminaInicializador As String = Database.VacíoOriginal
+        Public Const EliminaInicializador As String = Database.SufijoOriginal
     End Class
 
     ''' <summary>Columnas de satadu.</summary>

@@ -24,7 +24,7 @@ Namespace Database.Módulos.Sat.Banco
         Friend Const NombreForFindRecord As String = "Nombre"
 
         Friend NotInheritable Class ParamSufijo
-            Public Const Original As String = Database.VacíoOriginal
+            Public Const Original As String = Database.SufijoOriginal
         End Class
     End Module
 

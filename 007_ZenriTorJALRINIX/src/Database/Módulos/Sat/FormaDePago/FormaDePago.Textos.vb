@@ -19,7 +19,7 @@ Namespace Database.Módulos.Sat.FormaDePago
 
     ''' <summary>Sufijo de los parámetros con los valores originales (condición del UPDATE).</summary>
     Friend NotInheritable Class Plano
-        Public Const SufijoLlave As String = Database.VacíoOriginal
+        Public Const SufijoLlave As String = Database.SufijoOriginal
     End Class
 
     ''' <summary>Condición del UPDATE de satforpag: la fila original.</summary>

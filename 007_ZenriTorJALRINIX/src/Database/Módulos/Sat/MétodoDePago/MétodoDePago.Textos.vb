@@ -7,7 +7,7 @@ Namespace Database.Módulos.Sat.MétodoDePago
         Public Const Add As String = Database.Estatus.Insert
         Public Const Update As String = Database.Estatus.Update
         Public Const Delete As String = Database.Estatus.Delete
-        Public Const Actualmente As String = Database.VacíoOriginal
+        Public Const Actualmente As String = Database.SufijoOriginal
     End Class
 
     ''' <summary>Nombres de los parámetros de satmetpag.</summary>

@@ -10,7 +10,7 @@ Namespace Database.Módulos.Sat.Producto
         Friend Const LIT_SELECT As String = "SELECT "
         Friend Const LIT_FROM As String = " FROM "
         Friend Const NOM_TABLA002 As String = "satpro"
-        Friend Const PrefijoRegistroOriginal As String = Database.VacíoOriginal
+        Friend Const PrefijoRegistroOriginal As String = Database.SufijoOriginal
         Friend Const CAT002REG001000 As String = "Código"
         Friend Const CAT002REG001001 As String = "Nombre"
         Friend Const DB002CAM001 As String = "spro_cod"
@@ -24,7 +24,7 @@ Namespace Database.Módulos.Sat.Producto
         Friend Const CAT002SUP002001 As String = "UPDATE satpro SET "
         Friend Const CAT002SUP002002 As String = "spro_cod=@spro_cod,"
         Friend Const CAT002SUP002003 As String = "spro_nom=@spro_nom,"
-        Friend Const CAT002SUP002004 As String = " WHERE spro_cod=@spro_cod" & Database.VacíoOriginal
+        Friend Const CAT002SUP002004 As String = " WHERE spro_cod=@spro_cod" & Database.SufijoOriginal
         ' Listas de campos de la colección.
         Friend Const EST002CAM001 As String = Estructura.ListaCampos
         Friend Const EST002CAM002 As String = Estructura.ListaCamposForFindRecord

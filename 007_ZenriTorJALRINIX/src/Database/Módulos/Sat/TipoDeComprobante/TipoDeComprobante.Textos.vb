@@ -22,7 +22,7 @@ Namespace Database.Módulos.Sat.TipoDeComprobante
         Public Const StcoNom As String = TextosTipoDeComprobante.StcoNom
         Public Const ParámetroStcoCod As String = "@stco_cod"
         Public Const ParámetroStcoNom As String = "@stco_nom"
-        Public Const ParametroOriginal As String = Database.VacíoOriginal
+        Public Const ParametroOriginal As String = Database.SufijoOriginal
     End Class
 
     ''' <summary>Piezas de las sentencias de sattipcom.</summary>

@@ -3,7 +3,7 @@ Namespace Database.Módulos.Sat.Unidad
     ''' <summary>Piezas de las sentencias de satuni y textos de estado de Registro y Colección.</summary>
     Friend Module TextosUnidad
         Friend Const MensajeNulo As String = ""
-        Friend Const NombreSufijoOld As String = Database.VacíoOriginal
+        Friend Const NombreSufijoOld As String = Database.SufijoOriginal
         Friend Const TextoCódigo As String = "Código"
         Friend Const TextoNombre As String = "Nombre"
         Friend Const NombreCampocódigo As String = "suni_cod"

@@ -27,7 +27,7 @@ Namespace Database.Módulos.Ventas.Saldos
         Public Const SucursalUpdateSet As String = "vsal_suc=@vsal_suc,"
         Public Const ClienteUpdateSet As String = "vsal_cli=@vsal_cli,"
         Public Const SaldoUpdateSet As String = "vsal_sal=@vsal_sal,"
-        Public Const SentenciaUpdateSuffix As String = " WHERE vsal_suc=@vsal_suc" & Database.VacíoOriginal & " AND vsal_cli=@vsal_cli" & Database.VacíoOriginal
+        Public Const SentenciaUpdateSuffix As String = " WHERE vsal_suc=@vsal_suc" & Database.SufijoOriginal & " AND vsal_cli=@vsal_cli" & Database.SufijoOriginal
         Public Const SentenciaUpdateSaldo As String = "UPDATE vensal SET vsal_sal=vsal_sal+@ImporteSaldo WHERE vsal_suc=@vdoc_suc AND vsal_cli=@vdoc_cli"
     End Class
 

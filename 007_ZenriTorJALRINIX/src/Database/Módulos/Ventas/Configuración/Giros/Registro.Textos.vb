@@ -3,14 +3,14 @@ Namespace Database.Módulos.Ventas.Configuración.Giros
     ''' <summary>
     ''' Textos con que las clases de vencfggir (Estructura) arman sus sentencias y anuncian su estado.
     ''' Los parámetros se llaman como las columnas; los del registro original llevan además
-    ''' Database.VacíoOriginal.
+    ''' Database.SufijoOriginal.
     ''' </summary>
     Friend Module TextosGiros
         Friend Const SentenciaDELETE As String = "DELETE FROM vencfggir WHERE vcg_cod=@vcg_cod"
         Friend Const SentenciaUPDATE_A As String = "UPDATE vencfggir SET "
         Friend Const SentenciaUPDATE_B1 As String = "vcg_cod=@vcg_cod,"
         Friend Const SentenciaUPDATE_B2 As String = "vcg_nom=@vcg_nom,"
-        Friend Const SentenciaUPDATE_C As String = " WHERE vcg_cod=@vcg_cod" & Database.VacíoOriginal
+        Friend Const SentenciaUPDATE_C As String = " WHERE vcg_cod=@vcg_cod" & Database.SufijoOriginal
         Friend Const FindCódigo_Campo1 As String = "vcg_cod"
         Friend Const FindNombre_Campo1 As String = "vcg_nom"
         Friend Const OrderBy_Código_Desc As String = "vcg_cod DESC"

@@ -35,7 +35,7 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
     Friend Class EstatusEnum
         Public Const Ninguno As String = ""
         Public Const DefaultValue As String = ""
-        Public Const ValorOriginalCapturado As String = Database.VacíoOriginal
+        Public Const ValorOriginalCapturado As String = Database.SufijoOriginal
         Public Const TablaActualizadaConÉxito As String = ""
         Public Const TablaLeídaConÉxito As String = ""
         Public Const TablaAbiertaConÉxito As String = ""

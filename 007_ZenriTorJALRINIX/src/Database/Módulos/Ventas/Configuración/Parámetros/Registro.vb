@@ -103,7 +103,7 @@ Namespace Database.Módulos.Ventas.Configuración.Parámetros
         Public Shared Sub AddParámetros(ByVal MySqlComando As MySqlCommand, ByVal Objeto As Registro, Optional ByVal Sufijo As String = "")
             With Objeto
                 ' Sufijo lets the original and current values sit in one command under different
-                ' names, e.g. "@vcp_sin_pre" & VacíoOriginal next to "@vcp_sin_pre".
+                ' names, e.g. "@vcp_sin_pre" & SufijoOriginal next to "@vcp_sin_pre".
                 ' ParámetrosEspeciales is never bound here.
                 MySqlComando.Parameters.AddWithValue("@vcp_sin_pre" & Sufijo, .VenderACero)
                 MySqlComando.Parameters.AddWithValue("@vcp_mod_pre" & Sufijo, .ModificarPrecio)
@@ -284,7 +284,7 @@ Namespace Database.Módulos.Ventas.Configuración.Parámetros
                     'Limpiar los parámetros del comando MySql.
                     MySqlComando.Parameters.Clear()
                     'Asignar los parámetros originales al comando MySql.
-                    AddParámetros(MySqlComando, RegistroOriginal, Database.VacíoOriginal)
+                    AddParámetros(MySqlComando, RegistroOriginal, Database.SufijoOriginal)
                     'Asignar los parámetros actuales al comando MySql.
                     AddParámetros(MySqlComando, Me)
                     'Ejecutar la sentencia del comando MySql.

@@ -128,7 +128,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
                             'Limpiar los parámetros del comando MySql.
                             MySqlComando.Parameters.Clear()
                             'Asignar los parámetros originales al comando MySql.
-                            Registro.AddParámetros(MySqlComando, Registro.RegistroOriginal, Database.VacíoOriginal)
+                            Registro.AddParámetros(MySqlComando, Registro.RegistroOriginal, Database.SufijoOriginal)
                             'Asignar los parámetros actuales al comando MySql.
                             Registro.AddParámetros(MySqlComando, Registro, "")
                             'Asignar la sentencia al comando MySql.

@@ -3,7 +3,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
     ''' <summary>
     ''' Textos con que Registro y Colección arman sus sentencias sobre vencfgtip (Estructura) y
     ''' anuncian su estado. Los parámetros se llaman como las columnas; los del registro original
-    ''' llevan además Database.VacíoOriginal.
+    ''' llevan además Database.SufijoOriginal.
     ''' </summary>
     Friend Module TextosTipos
         Friend Const _Inicializador As String = ""
@@ -11,7 +11,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
         Friend Const ColumnaNombre As String = "vct_nom"
         Friend Const ParameterName_CodigoNombre As String = "@vct_cod"
         Friend Const ParameterName_NombreNombre As String = "@vct_nom"
-        Friend Const _SufijoOriginal As String = Database.VacíoOriginal
+        Friend Const _SufijoOriginal As String = Database.SufijoOriginal
         Friend Const _SentenciaSelect As String = "SELECT "
         Friend Const _SentenciaFrom As String = " FROM vencfgtip"
         Friend Const _SentenciaSelectForReports As String = "SELECT " & Estructura.ListaCamposForReports & " FROM vencfgtip"
@@ -21,7 +21,7 @@ Namespace Database.Módulos.Ventas.Configuración.Tipos
         Friend Const _SentenciaUpdateSet As String = "UPDATE vencfgtip SET "
         Friend Const _SentenciaUpdateCode As String = "vct_cod=@vct_cod,"
         Friend Const _SentenciaUpdateName As String = "vct_nom=@vct_nom,"
-        Friend Const _SentenciaUpdateWhere As String = " WHERE vct_cod=@vct_cod" & Database.VacíoOriginal
+        Friend Const _SentenciaUpdateWhere As String = " WHERE vct_cod=@vct_cod" & Database.SufijoOriginal
         Friend Const _ConsultandoBaseDatos As String = "Consultando la base de datos..."
         Friend Const _InsertandoRegistroBaseDatos As String = "Insertando el registro en la base de datos..."
         Friend Const _ActualizandoRegistroBaseDatos As String = "Actualizando el registro en la base de datos..."
