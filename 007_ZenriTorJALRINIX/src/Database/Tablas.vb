@@ -18,7 +18,7 @@ Public Class Tablas
             Public Const Código As String = "vcli_cod"
             Public Const CódigoPostal As String = "vcli_cp"
             Public Class DefaultOrder
-                Public Const Ascending As String = "vcli_cod DESC"
+                Public Const Descending As String = "vcli_cod DESC"
             End Class
             Public Const DíasDeCrédito As String = "vcli_dia_cre"
             Public Const Estado As String = "vcli_est"

@@ -20,9 +20,9 @@ Namespace Database.Módulos.Ventas.Clientes
             Dim Registro = New Registro()
 
             Try
-                ' Only one row is asked for, in the order given by DefaultOrder.Ascending. The
+                ' Only one row is asked for, in the order given by DefaultOrder.Descending. The
                 ' code of that row is the base for the next one.
-                Dim Parámetros As New Parámetros With {.OrderBy = Tablas.Clientes.Columnas.DefaultOrder.Ascending, .NúmeroRegistros = 1}
+                Dim Parámetros As New Parámetros With {.OrderBy = Tablas.Clientes.Columnas.DefaultOrder.Descending, .NúmeroRegistros = 1}
 
                 Registro.FillRecord(Parámetros)
 
