@@ -917,7 +917,7 @@ Namespace Database.Módulos.Ventas.Documentos
         ''' </summary>
         Public Shared Function GetSentenciaSelectForCobranzaCorte(ByVal Sucursal As String, ByVal Fecha As Date, ByVal Caja As String) As String
             Dim Parámetros As New Parámetros With {
-                .Where = WHERE_COMPAÑIA_SUCURSAL & MySqlHelper.EscapeString(Sucursal) & WHERE_AND & CAMPO_MOVIMIENTO_TIPO & IGUAL & CStr(5) & WHERE_AND & CAMPO_MOVIMIENTO_ESTATUS & IGUAL & ESTATUS_ACTIVO & WHERE_AND & PREFIJO_MÓDULO_VENTAS & CAMPO_MOVIMIENTO_FECHA & BETWEEN & FormatF(Fecha) & " 00:00:00" &
+                .Where = WHERE_COMPAÑIA_SUCURSAL & MySqlHelper.EscapeString(Sucursal) & WHERE_AND & CAMPO_MOVIMIENTO_TIPO & IGUAL & CStr(Constantes.TipoPago) & WHERE_AND & CAMPO_MOVIMIENTO_ESTATUS & IGUAL & ESTATUS_ACTIVO & WHERE_AND & PREFIJO_MÓDULO_VENTAS & CAMPO_MOVIMIENTO_FECHA & BETWEEN & FormatF(Fecha) & " 00:00:00" &
                       WHERE_AND & PREFIJO_MÓDULO_VENTAS & CAMPO_MOVIMIENTO_FECHA & MENOR_O_IGUAL_QUE & FormatF(Fecha) & " 23:59:59" & WHERE_AND_ENTIDAD,
                 .OrderBy = CAMPO_MOVIMIENTO_FECHA & COMA & VISTA_DOCUMENTOS_FOLIO_LETRAS_NUMERICOS & COMA & VISTA_DOCUMENTOS_CAMPO_REFERENCIA_TIPO & COMA & VISTA_DOCUMENTOS_CAMPO_REFERENCIA_FOLIO & COMA & VISTA_DOCUMENTOS_CAMPO_NUMERO_PARCIALIDAD
             }
@@ -1119,12 +1119,12 @@ Namespace Database.Módulos.Ventas.Documentos
                 ' Types 3 and 4 that come neither from a sales document nor from reference type 3
                 ' create an inventory document of movement type 2 for the items they move.
                 If Not Objeto.ReferenciaMódulo = MóduloVentas AndAlso Not Objeto.ReferenciaTipo = 3 Then
-                    If Objeto.Tipo.Código = 3 OrElse Objeto.Tipo.Código = 4 Then
+                    If Objeto.Tipo.Código = Constantes.TipoRemisión OrElse Objeto.Tipo.Código = Constantes.TipoFactura Then
                         Dim DocumentoInventario As New Inventarios.Documentos.Registro
                         Dim ImporteTotal As Decimal = Nothing
                         With DocumentoInventario
                             Objeto.Sucursal.Clonar(.Sucursal)
-                            .Tipo.FillRecord(New Core.Database.Parámetros With {.Where = INVENTARIOS_WHERE_MOVIMIENTO & CStr(2)})
+                            .Tipo.FillRecord(New Core.Database.Parámetros With {.Where = INVENTARIOS_WHERE_MOVIMIENTO & CStr(Inventarios.Documentos.Constantes.TipoVenta)})
                             .Folio = FOLIO_INICIAL
                             .Fecha = Objeto.Fecha
                             .Estatus = EstatusActivo
