@@ -468,7 +468,7 @@ Public Class Registro
                 ' Types 3 and 4 keep the folio the caller supplied and never advance the folio
                 ' counter. Every other type takes the next folio from the counter, but only when
                 ' one was found; an empty result leaves the caller's folio as it is.
-                If Objeto.Tipo.Código <> 3 AndAlso Objeto.Tipo.Código <> 4 Then
+                If Objeto.Tipo.Código <> Constantes.TipoRemisión AndAlso Objeto.Tipo.Código <> Constantes.TipoFactura Then
                     Folio = GetSiguienteCódigo(.Tipo.Código)
                     If Folio.Length > 0 Then
                         If Folio <> .Folio Then
@@ -532,7 +532,7 @@ Public Class Registro
             End With
 
             'Incrementando el Consecutivo del Folio de ese Movimiento.
-            If Objeto.Tipo.Código <> 3 AndAlso Objeto.Tipo.Código <> 4 Then
+            If Objeto.Tipo.Código <> Constantes.TipoRemisión AndAlso Objeto.Tipo.Código <> Constantes.TipoFactura Then
                 Dim _Folio As New Folios.Registro With {
                 .Sucursal = Objeto.Sucursal.Código,
                 .Módulo = Constantes.MóduloCompras,
@@ -551,7 +551,7 @@ Public Class Registro
             End If
 
             'Creando el Movimiento en 'Partidas de Inventarios'.
-            If Objeto.Tipo.Código = 3 OrElse Objeto.Tipo.Código = 4 Then
+            If Objeto.Tipo.Código = Constantes.TipoRemisión OrElse Objeto.Tipo.Código = Constantes.TipoFactura Then
                 Dim _InventariosDocumento As New Inventarios.Documentos.Registro()
                 With _InventariosDocumento
                     Objeto.Sucursal.Clonar(.Sucursal)
@@ -671,7 +671,7 @@ Public Class Registro
             End If
 
             'Cancelando los Documentos que en Inventarios referencian este movimiento.
-            If _Documento.Tipo.Código = 3 OrElse _Documento.Tipo.Código = 4 Then
+            If _Documento.Tipo.Código = Constantes.TipoRemisión OrElse _Documento.Tipo.Código = Constantes.TipoFactura Then
                 Dim _InventariosDocumento As New Inventarios.Documentos.Registro()
                 ' The inventory receipt is cancelled only when exactly one active receipt matches
                 ' this branch, type, folio and supplier. With none, or with more than one, nothing

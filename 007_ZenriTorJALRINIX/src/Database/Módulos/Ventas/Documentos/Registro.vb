@@ -965,7 +965,7 @@ Namespace Database.Módulos.Ventas.Documentos
                     ' retentions are first summed from the rows at four decimals. A SubTotal of
                     ' 1000.00 with Impuesto 160.00, ISR 100.00 and retained IVA 106.67 gives
                     ' 953.33.
-                    If .Tipo.Código = 4 Then
+                    If .Tipo.Código = Constantes.TipoFactura Then
                         Dim _TotalISR As [Double] = 0.0
                         Dim _TotalIVA As [Double] = 0.0
                         For Each renglón In Objeto.Renglones
@@ -1021,7 +1021,7 @@ Namespace Database.Módulos.Ventas.Documentos
                         ' Payments (type 5) move the balance per application in the referenced
                         ' branch. An empty ReferenciaSucursal defaults to the application's own
                         ' branch.
-                        If .Tipo.Código = 5 Then
+                        If .Tipo.Código = Constantes.TipoPago Then
                             For Each aplicación In .Aplicaciones
                                 If aplicación.ReferenciaSucursal = NOBAN Then
                                     aplicación.ReferenciaSucursal = aplicación.Sucursal
@@ -1202,7 +1202,7 @@ Namespace Database.Módulos.Ventas.Documentos
 
                 ' A payment with a bank account also records a bank movement for its full Total.
                 ' An empty CuentaBancaria skips it.
-                If Objeto.Tipo.Código = 5 AndAlso Not CuentaBancaria = NOBAN Then
+                If Objeto.Tipo.Código = Constantes.TipoPago AndAlso Not CuentaBancaria = NOBAN Then
                     Dim DocumentoBanco As New Bancos.Documentos.Registro
                     With DocumentoBanco
                         .Tipo.FillRecord(New Core.Database.Parámetros With {.Where = BANCOS_WHERE_MOVIMIENTO_COBRANZA})
@@ -1280,11 +1280,11 @@ Namespace Database.Módulos.Ventas.Documentos
                         Dim ActualizaSaldo As Boolean = True
                         ' An invoice made from a sales reference of type 3 leaves the balance
                         ' alone.
-                        If .Tipo.Código = 4 AndAlso .ReferenciaMódulo = MóduloVentas AndAlso .ReferenciaTipo = 3 Then
+                        If .Tipo.Código = Constantes.TipoFactura AndAlso .ReferenciaMódulo = MóduloVentas AndAlso .ReferenciaTipo = 3 Then
                             ActualizaSaldo = False
                         End If
                         If ActualizaSaldo Then
-                            If .Tipo.Código = 5 Then
+                            If .Tipo.Código = Constantes.TipoPago Then
                                 ' Payments undo each application in its referenced branch with the
                                 ' opposite sign. Only an update is run; no balance row is inserted
                                 ' when none matches.
@@ -1325,7 +1325,7 @@ Namespace Database.Módulos.Ventas.Documentos
                     End If
 
                     If Not .ReferenciaMódulo = MóduloVentas AndAlso Not .ReferenciaTipo = 3 Then
-                        If .Tipo.Código = 3 OrElse .Tipo.Código = 4 Then
+                        If .Tipo.Código = Constantes.TipoRemisión OrElse .Tipo.Código = Constantes.TipoFactura Then
                             Dim DocumentoInventario As New Inventarios.Documentos.Registro
                             With DocumentoInventario
                                 ' The inventory document is looked up by its reference to this
@@ -1338,7 +1338,7 @@ Namespace Database.Módulos.Ventas.Documentos
                         End If
                     End If
 
-                    If .Tipo.Código = 5 Then
+                    If .Tipo.Código = Constantes.TipoPago Then
                         Dim DocumentoBanco As New Bancos.Documentos.Registro
                         With DocumentoBanco
                             ' The bank movement is found the same way and cancelled only when
@@ -1756,7 +1756,7 @@ Namespace Database.Módulos.Ventas.Documentos
             UUID = InformaciónSAT.UUID
             ' Only invoices and credit notes send their Total to the status query; other types
             ' send 0.
-            If Tipo.Código = 4 OrElse Tipo.Código = 6 Then
+            If Tipo.Código = Constantes.TipoFactura OrElse Tipo.Código = Constantes.TipoNotaDeCrédito Then
                 TotalCFDI = Total
             End If
             Core.Funciones.Varias.Esperar(300)
@@ -2138,15 +2138,15 @@ Namespace Database.Módulos.Ventas.Documentos
                 ' document. Aplicaciones(0) is read only for a credit note or a non-PUE payment,
                 ' and those records need at least one application. The plain And also reads
                 ' MétodoDePago.Código for every type, so MétodoDePago must never be Nothing.
-                If Tipo.Código = 4 OrElse (Tipo.Código = 6 OrElse Tipo.Código = 5 And MétodoDePago.Código <> SAT_MÉTODO_DE_PAGO_PUE) AndAlso Me.Aplicaciones(0).ReferenciaTipo = 4 Then
+                If Tipo.Código = Constantes.TipoFactura OrElse (Tipo.Código = Constantes.TipoNotaDeCrédito OrElse Tipo.Código = Constantes.TipoPago And MétodoDePago.Código <> SAT_MÉTODO_DE_PAGO_PUE) AndAlso Me.Aplicaciones(0).ReferenciaTipo = 4 Then
                     RaiseEvent EstatusChanged(MENSAJE_ESTATUS_GENERANDO_XML)
-                    If Tipo.Código = 4 Then
+                    If Tipo.Código = Constantes.TipoFactura Then
                         Archivo = GeneraFacturaXML(Me)
                     End If
-                    If Tipo.Código = 6 Then
+                    If Tipo.Código = Constantes.TipoNotaDeCrédito Then
                         Archivo = GeneraNotaCréditoXML(Me)
                     End If
-                    If Tipo.Código = 5 Then
+                    If Tipo.Código = Constantes.TipoPago Then
                         Archivo = GeneraPagoXML(Me)
                     End If
                     RaiseEvent EstatusChanged(MENSAJE_ESTATUS_TIMBRANDO)
@@ -2210,7 +2210,7 @@ Namespace Database.Módulos.Ventas.Documentos
                     End If
                 End If
                 MySqlTransacción.Commit()
-                If Tipo.Código = 4 OrElse Tipo.Código = 6 OrElse Tipo.Código = 5 Then
+                If Tipo.Código = Constantes.TipoFactura OrElse Tipo.Código = Constantes.TipoNotaDeCrédito OrElse Tipo.Código = Constantes.TipoPago Then
                     Resultado = Archivo
                 End If
                 ' The snapshot is refreshed only after the commit.
