@@ -27,7 +27,7 @@ Namespace Database.Módulos.Bancos.Documentos
         Public Shared Function GetSiguienteCódigo(Tipo As Integer, Optional Cuenta As String = "") As String
             Dim CódigoSiguiente As String = ""
 
-            If Tipo = 1 Then
+            If Tipo = Constantes.TipoCheque Then
                 Dim RegistroAnterior As New Cuentas.Registro
 
                 Try
@@ -459,7 +459,7 @@ Namespace Database.Módulos.Bancos.Documentos
                     ' counter afterwards. Every other type takes its folio from the branch counter
                     ' for the bank module and that type. If the counter returns "", the caller's
                     ' folio is kept.
-                    If Objeto.Tipo.Código <> 1 Then
+                    If Objeto.Tipo.Código <> Constantes.TipoCheque Then
                         Folio = GetSiguienteCódigo(.Tipo.Código, .Cuenta.Código)
 
                         ' The folio is replaced only when the counter gave a value that differs
@@ -495,7 +495,7 @@ Namespace Database.Módulos.Bancos.Documentos
                     MySqlComando.ExecuteNonQuery()
                 End With
 
-                If Objeto.Tipo.Código = 1 Then
+                If Objeto.Tipo.Código = Constantes.TipoCheque Then
                     SentenciaCmd = Cuentas.Registro.GetSentenciaUpdateFolio()
                     ' The pFolio parameter left over from the insert is reused here, so the
                     ' parameters must not be cleared between the insert and this update. The
@@ -529,7 +529,7 @@ Namespace Database.Módulos.Bancos.Documentos
                 End If
 
                 'Cuentas originarias o clonadas de COMPRAS manejan el documento afectado.
-                If Objeto.Tipo.Código = 1 OrElse Objeto.Tipo.Código = 2 Then
+                If Objeto.Tipo.Código = Constantes.TipoCheque OrElse Objeto.Tipo.Código = Constantes.TipoTransferencia Then
                     If Objeto.Aplicaciones IsNot Nothing Then
                         If Objeto.Aplicaciones.Count > 0 Then
                             Dim RegistroDocumento As New Compras.Documentos.Registro
@@ -609,7 +609,7 @@ Namespace Database.Módulos.Bancos.Documentos
                     MySqlComando.ExecuteNonQuery()
 
                     'Cuentas originarias o clonadas de COMPRAS manejan el documento afectado.
-                    If Objeto.Tipo.Código = 1 OrElse Objeto.Tipo.Código = 2 Then
+                    If Objeto.Tipo.Código = Constantes.TipoCheque OrElse Objeto.Tipo.Código = Constantes.TipoTransferencia Then
                         ' Cancellation looks for the linked debit note through ReferenciaMódulo,
                         ' not through Aplicaciones as creation does.
                         If Objeto.ReferenciaMódulo = MóduloCompras OrElse Objeto.ReferenciaMódulo = MóduloCompras & sysNota Then

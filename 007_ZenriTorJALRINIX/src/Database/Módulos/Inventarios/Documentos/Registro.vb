@@ -490,7 +490,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
           ' The receiving branch code is stored in ReferenciaEspecial. For type 5,
           ' SucursalReceptora must not be Nothing, or this line throws.
-          If .Tipo.Código = 5 Then .ReferenciaEspecial = SucursalReceptora.Código
+          If .Tipo.Código = Constantes.TipoEnvíoTraspaso Then .ReferenciaEspecial = SucursalReceptora.Código
 
           Call AddParámetros(MySqlComando, Objeto)
 
@@ -521,7 +521,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
               Select Case Objeto.Tipo.Tipo
                 Case JALRINIX.Módulos.Enumeraciones.TipoMovimientosEnum.SumarAlSaldo
-                  If Objeto.Tipo.Código = 1 Then
+                  If Objeto.Tipo.Código = Constantes.TipoCompra Then
                     Cantidad = CDbl(.Cantidad)
                   Else
                     Cantidad = CDbl(.Cantidad / .FactorDeConversión)
@@ -558,14 +558,14 @@ Namespace Database.Módulos.Inventarios.Documentos
                 ' After the insert path above, the parameters left in the command are the stock
                 ' row's, not the line's: GetSentenciaUpdateCosto reads @iart_cos and @iart_cod.
                 If MySqlComando.Parameters.Contains("@iart_cos") Then
-                  If Objeto.Tipo.Código = 1 Then
+                  If Objeto.Tipo.Código = Constantes.TipoCompra Then
                     MySqlComando.Parameters("@iart_cos").Value = Renglón.ImporteUnitario
                   Else
                     ' The cost is scaled up by the same factor the quantity was divided by. For
                     ' example, 5 per piece with FactorDeConversión 12 gives 60 per stock unit.
                     MySqlComando.Parameters("@iart_cos").Value = Renglón.ImporteUnitario * Renglón.FactorDeConversión
                   End If
-                ElseIf Objeto.Tipo.Código = 1 Then
+                ElseIf Objeto.Tipo.Código = Constantes.TipoCompra Then
                   Call MySqlComando.Parameters.AddWithValue("@iart_cos", Renglón.ImporteUnitario)
                 Else
                   Call MySqlComando.Parameters.AddWithValue("@iart_cos", Renglón.ImporteUnitario * Renglón.FactorDeConversión)
@@ -609,14 +609,14 @@ Namespace Database.Módulos.Inventarios.Documentos
         ' A type 5 document also creates a type 6 document in the receiving branch, inside the
         ' same transaction. Folio is left at its default, so the recursive call takes the
         ' receiving branch's next folio from its counter.
-        If Objeto.Tipo.Código = 5 Then
+        If Objeto.Tipo.Código = Constantes.TipoEnvíoTraspaso Then
 
           Dim Entrada As New Registro
 
           With Entrada
 
             Call SucursalReceptora.Clonar(.Sucursal)
-            Call .Tipo.FillRecord(New Parámetros With {.Where = "icm_cod = " + CStr(6)})
+            Call .Tipo.FillRecord(New Parámetros With {.Where = "icm_cod = " + CStr(Constantes.TipoRecepciónTraspaso)})
             .Folio = Texto.String
             .Fecha = Objeto.Fecha
             .Estatus = Constantes.EstatusActivo
@@ -654,7 +654,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
         ' This section is skipped for type 5. Its serials are handled by the recursive type 6 call
         ' above.
-        If NúmerosDeSerie IsNot Nothing AndAlso NúmerosDeSerie.Count > 0 AndAlso Objeto.Tipo.Código <> 5 Then
+        If NúmerosDeSerie IsNot Nothing AndAlso NúmerosDeSerie.Count > 0 AndAlso Objeto.Tipo.Código <> Constantes.TipoEnvíoTraspaso Then
 
           Select Case Objeto.Tipo.Tipo
 
@@ -673,7 +673,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                   ' ReferenciaEspecial, to this branch. Other incoming types insert a new serial
                   ' row. Zero affected rows throws, and AddRecord then rolls back the whole
                   ' document.
-                  If Objeto.Tipo.Código = 6 Then
+                  If Objeto.Tipo.Código = Constantes.TipoRecepciónTraspaso Then
                     Call MySqlComando.Parameters.AddWithValue("@SucursalAnterior", Objeto.ReferenciaEspecial)
                     MySqlSentencia = "UPDATE invser SET iser_suc = @SucursalSerie WHERE iser_art = @Artículo AND iser_ser = @Serie AND iser_suc = @SucursalAnterior"
                   Else
@@ -720,7 +720,7 @@ Namespace Database.Módulos.Inventarios.Documentos
                     Call MySqlComando.Parameters.AddWithValue("@DestinoFolio", Texto.Vacío)
                     Call MySqlComando.Parameters.AddWithValue("@DestinoEspecial", Texto.Vacío)
 
-                    If Objeto.Tipo.Código = 6 Then
+                    If Objeto.Tipo.Código = Constantes.TipoRecepciónTraspaso Then
                       MySqlComando.Parameters("@OrigenSucursal").Value = Objeto.ReferenciaEspecial
                       MySqlComando.Parameters("@DestinoSucursal").Value = Objeto.Sucursal.Código
                       MySqlComando.Parameters("@DestinoMódulo").Value = Constantes.MóduloInventarios
@@ -851,7 +851,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
               Select Case Objeto.Tipo.Tipo
                 Case JALRINIX.Módulos.Enumeraciones.TipoMovimientosEnum.SumarAlSaldo
-                  If Objeto.Tipo.Código = 1 Then
+                  If Objeto.Tipo.Código = Constantes.TipoCompra Then
                     Cantidad = CDbl(-.Cantidad)
                   Else
                     ' This mirrors CreateDocument with the sign flipped. For example, 24 with
@@ -876,11 +876,11 @@ Namespace Database.Módulos.Inventarios.Documentos
           ' it: ReferenciaTipo and ReferenciaFolio of this document, and ReferenciaEspecial set to
           ' this branch. The entry is cancelled on the command passed in here, inside the same
           ' transaction.
-          If Objeto.Tipo.Código = 5 Then
+          If Objeto.Tipo.Código = Constantes.TipoEnvíoTraspaso Then
 
             Dim Entrada As New Registro
 
-            Call Entrada.FillRecord(New Parámetros With {.Where = "idoc_tip = " + CStr(6) +
+            Call Entrada.FillRecord(New Parámetros With {.Where = "idoc_tip = " + CStr(Constantes.TipoRecepciónTraspaso) +
                                                                  " AND idoc_ref_mod = """ + Constantes.MóduloInventarios +
                                                                  """ AND idoc_ref_tip = " + CStr(Objeto.Tipo.Código) +
                                                                  " AND idoc_ref_fol = """ + MySqlHelper.EscapeString(Objeto.Folio) +
@@ -994,7 +994,7 @@ Namespace Database.Módulos.Inventarios.Documentos
 
             Call HistóricoSalidas.DeleteRecords()
 
-          ElseIf Objeto.Tipo.Código = 5 Then
+          ElseIf Objeto.Tipo.Código = Constantes.TipoEnvíoTraspaso Then
 
             Dim HistóricoTraspasos As New Series.Histórico.Colección
 
