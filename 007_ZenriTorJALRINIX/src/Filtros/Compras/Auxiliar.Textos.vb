@@ -1,6 +1,6 @@
 Namespace Filtros.Compras
-    ' Filtros: lo que el filtro auxiliar de Compras (OBSOLETO) nombra y no existía, valores de
-    ' sus nombres y usos (tabla comdoc). Su WHERE (sucursal, proveedor, periodo, estatus) es SQL de MariaDB; su
+    ' Filtros: textos y piezas SQL que nombra el filtro auxiliar de Compras (OBSOLETO)
+    ' (tabla comdoc). Su WHERE (sucursal, proveedor, periodo, estatus) es SQL de MariaDB; su
     ' ConsultaInicial sigue siendo una condición suelta (no una consulta que el reporte pueda correr).
     Partial Public Class Auxiliar
 

@@ -1,6 +1,6 @@
 Namespace Filtros.Comunes
-    ' Filtros: lo que el filtro de rangos de catálogos nombra y no existía, valores de sus nombres y
-    ' usos. El texto de Ordenación sirve a la vez de ORDER BY y de prefijo de los límites del
+    ' Filtros: textos que nombra el filtro de rangos de catálogos.
+    ' El texto de Ordenación sirve a la vez de ORDER BY y de prefijo de los límites del
     ' rango, así que con un rango su WHERE no es SQL válido; la consulta la da CrearConsultaFiltro,
     ' que se llama sin tipo y ningún Registro tiene.
     Partial Public Class RangoRegitros

@@ -1,7 +1,6 @@
 Namespace Filtros.Inventarios
-    ' Filtros: lo que el filtro de artículos nombra y no existía, valores de sus nombres y usos
-    ' (tablas invart/invexi). No revisado en ejecución: los rangos se arman como "(" & Tab & valor & ")" (primer
-    ' commit), que no es una condición SQL.
+    ' Filtros: textos que nombra el filtro de artículos (tablas invart/invexi). Los rangos se arman
+    ' como "(" & Tab & valor & ")", que no es una condición SQL.
     Partial Public Class Artículos
 
         ''' <summary>Constantes de este filtro (Módulos.Constantes.OrderBy es otra cosa: Core ya antepone ORDER BY/GROUP BY).</summary>

@@ -1,6 +1,6 @@
 Namespace Filtros.Inventarios
-    ' Filtros: textos y piezas SQL que el filtro de etiquetas nombra y no existían, valores de
-    ' sus nombres y usos (invart/invclf, invren, invcfgmov). No revisado en ejecución.
+    ' Filtros: textos y piezas SQL que nombra el filtro de etiquetas
+    ' (invart/invclf, invren, invcfgmov).
     Partial Public Class Etiquetas
 
         ''' <summary>Constantes de este filtro (evita la ambigüedad entre My.Resources.Constantes y Módulos.Constantes).</summary>

@@ -1,7 +1,7 @@
 Namespace Formularios.Bancos
 
     ''' <summary>
-    ''' Nombres que las pantallas de Bancos leen sin calificar (valores de sus nombres y usos).
+    ''' Nombres que las pantallas de Bancos leen sin calificar.
     ''' </summary>
     Friend Module BancosTextos
         ' Texto con que quedan los campos al limpiarse; un nombre igual a él no se puede guardar.

@@ -3,8 +3,8 @@ Imports ZenriTor.Core.Forms.Templates
 Namespace Formularios.Bancos
 Partial Public Class Documentos
 
-    ' Documentos de bancos (007): nombres que las piezas llaman y nadie escribió, unidos a la pieza que hace
-    ' el trabajo, y textos que leen sin calificar (valores de sus nombres y usos).
+    ' Documentos de bancos (007): nombres que las piezas llaman, unidos a la pieza que hace
+    ' el trabajo, y textos que leen sin calificar.
 
     ''' <summary>Mensajes de lectura (.Operaciones: la cuenta, el folio o el rubro tecleados no se encontraron).</summary>
     Private NotInheritable Class SQL

@@ -1,6 +1,6 @@
 Namespace Formularios.Bancos
 
-    ' Bancos y Compras formularios (007): lo que Movimientos.vb nombra y no existía.
+    ' Lo que Movimientos.vb nombra.
     Partial Class Movimientos
 
         ''' <summary>La ventana marco del programa: el ancho de esta pantalla se toma de la pantalla que la muestra.</summary>

@@ -1,6 +1,6 @@
 Namespace Formularios.Compras
 
-    ' Bancos y Compras formularios (007): lo que Aplicaciones.vb nombra y no existía.
+    ' Lo que Aplicaciones.vb nombra.
     Partial Class Aplicaciones
 
         ''' <summary>Textos y formatos que Aplicaciones.vb lee como Strings.X (tapan a Microsoft.VisualBasic.Strings sólo aquí).</summary>

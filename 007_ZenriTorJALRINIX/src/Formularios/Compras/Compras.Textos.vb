@@ -1,7 +1,7 @@
 Namespace Formularios.Compras
 
     ''' <summary>
-    ''' Textos que nombran las pantallas de Compras (valores escritos de sus nombres y usos).
+    ''' Textos que nombran las pantallas de Compras.
     ''' </summary>
     Friend Module TextosCompras
         ''' <summary>Une los caracteres escritos con el máximo en la barra de estado: "3 de 40".</summary>

@@ -9,7 +9,7 @@ Partial Public Class Proveedores
     ' (182,107); calle | núm. ext. | núm. int. (162); código postal | colonia (194); ciudad | municipio (225); estado |
     ' país (256); teléfonos (310); RFC | días de crédito (364); tipo | giro (395); abajo Avisos, Comentarios, Guardar, Cancelar.
 
-    ' Controles que crea Proveedores.Pantalla.vb (ningún archivo los declaraba).
+    ' Controles que crea Proveedores.Pantalla.vb.
     Friend ctrSeparatorInfoTítulo As DevComponents.DotNetBar.PanelEx
     Friend ctrButtonXLocalizarArchivo, ctrButtonXLocalizarCliente, ctrButtonXCancelar, ctrButtonXGuardar As DevComponents.DotNetBar.ButtonX
     Friend ctrPanelContactos As Core.Forms.Controles.ShadowPanel
@@ -20,7 +20,7 @@ Partial Public Class Proveedores
     Friend ctrEnteroXDíasPlazoCrédito As Core.Forms.Controles.CódigoPostalControl
     Friend ctrGuión18, ctrOchoDígitos18 As Core.Forms.Controles.PhoneControl
 
-    ' Nombres de las piezas que ningún archivo declara (se unen en UneControles).
+    ' Nombres que usan las piezas (se unen en UneControles).
     ' .Constructor
     Private ctrCP As Core.Forms.Controles.CódigoPostalControl
     Private ctrTeléfono, ctrFax As Core.Forms.Controles.PhoneControl

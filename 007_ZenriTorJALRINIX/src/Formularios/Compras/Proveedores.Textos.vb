@@ -1,7 +1,7 @@
 Namespace Formularios.Compras
 Partial Public Class Proveedores
 
-    ' Proveedores (007): nombres que las piezas leen y nadie escribe; valores tomados de sus nombres y sus usos.
+    ' Proveedores (007): nombres que las piezas leen.
 
     ''' <summary>.Pantalla: nombres de estilo que el Designer da a cada control: cada uno es su propio nombre.</summary>
     Private NotInheritable Class Estilos

@@ -1,6 +1,6 @@
 Namespace Formularios.Consultas
 
-    ' Reportes y Consultas (007): lo que Configurar.vb y Configurar.Designer.vb nombran y no existía.
+    ' Lo que Configurar.vb y Configurar.Designer.vb nombran.
     Partial Class Configurar
 
         ''' <summary>

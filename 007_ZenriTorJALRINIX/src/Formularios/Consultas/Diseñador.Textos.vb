@@ -1,6 +1,6 @@
 Namespace Formularios.Consultas
 
-    ' Reportes y Consultas (007): textos que Diseñador.vb nombra y no existían.
+    ' Textos que Diseñador.vb nombra.
     Partial Class Diseñador
 
         ''' <summary>Sin nombre de referencia / sin contenido leído (el diseñador compara contra él).</summary>

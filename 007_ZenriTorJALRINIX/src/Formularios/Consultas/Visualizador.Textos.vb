@@ -1,6 +1,6 @@
 Namespace Formularios.Consultas
 
-    ' Reportes y Consultas (007): lo que Visualizador.vb y Visualizador.Designer.vb nombran y no existía.
+    ' Lo que Visualizador.vb y Visualizador.Designer.vb nombran.
     Partial Class Visualizador
 
         ''' <summary>La ventana marco del programa: el tamaño se toma de la pantalla que la muestra.</summary>

@@ -1,4 +1,4 @@
-' Lo que Cooperativas/Documentos y su diseñador nombran como `Recursos.*` y ningún archivo declara.
+' Lo que Cooperativas/Documentos y su diseñador nombran como `Recursos.*`.
 ' Los estilos son nombres de la lista de estilos de 003 (EstiloProviderEditor); las clases, las de fondo de DevComponents.
 Namespace Formularios.Cooperativas
     Partial Public Class Documentos

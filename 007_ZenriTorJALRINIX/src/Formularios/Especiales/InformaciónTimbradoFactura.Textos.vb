@@ -1,5 +1,4 @@
-' Especiales InformaciónTimbradoFactura: lo que el formulario nombra
-' y ningún archivo declara.
+' Especiales InformaciónTimbradoFactura: lo que el formulario nombra.
 Namespace Formularios.Especiales
 
     Partial Public Class InformaciónTimbradoFactura

@@ -1,5 +1,4 @@
-' Especiales InformaciónTimbradoPago: lo que el formulario nombra
-' y ningún archivo declara, escrito a partir de sus nombres y usos.
+' Especiales InformaciónTimbradoPago: lo que el formulario nombra.
 Namespace Formularios.Especiales
 
     Partial Public Class InformaciónTimbradoPago

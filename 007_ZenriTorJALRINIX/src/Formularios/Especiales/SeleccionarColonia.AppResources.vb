@@ -1,5 +1,5 @@
 ' Generales (007): My.AppResources, named only by SeleccionarColonia.
-' Its accessors' names say nothing of their use (hidden text, PLAN.md "Hidden text"): each returns its own name;
+' Its accessors' names say nothing of their use (hidden text): each returns its own name;
 ' Fundador/Religioso are resource keys, blank placeholders in SeleccionarColonia.resx.
 Namespace My
     Friend Module AppResources

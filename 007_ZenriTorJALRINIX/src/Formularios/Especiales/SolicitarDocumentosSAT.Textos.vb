@@ -1,5 +1,5 @@
-' Especiales SolicitarDocumentosSAT: lo que el formulario nombra y
-' ningún archivo declara: nombres de nodos y atributos del CFDI 4.0 (con su prefijo, como los guarda Core XML).
+' Especiales SolicitarDocumentosSAT: lo que el formulario nombra:
+' nombres de nodos y atributos del CFDI 4.0 (con su prefijo, como los guarda Core XML).
 Namespace Formularios.Especiales
 
     Partial Public Class SolicitarDocumentosSAT

@@ -9,7 +9,7 @@ Partial Public Class Usuarios
     ' usan otras cinco. Aquí cada nombre se une (UneControles, tras InitializeComponent) al control que
     ' ocupa su lugar: una sola copia de cada control.
 
-    ' Nombres de las piezas que ningún archivo declara (se unen en UneControles).
+    ' Nombres que usan las piezas (se unen en UneControles).
     ' .Formulario
     Private ctrBuscarUsuario As Core.Forms.Controles.SearchTextBoxX
     Private ctrColumnaAgregar, ctrColumnaEditar, ctrColumnaEliminar As ColumnHeader

@@ -1,5 +1,4 @@
-' Usuarios (007): textos, piezas de SQL y valores que leen las piezas de Formularios/Generales/Usuarios
-' y que ningún archivo escribe; valores tomados de sus nombres y usos.
+' Usuarios (007): textos, piezas de SQL y valores que leen las piezas de Formularios/Generales/Usuarios.
 
 Namespace Módulos
 

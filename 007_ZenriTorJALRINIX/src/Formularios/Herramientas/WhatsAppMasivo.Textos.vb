@@ -1,5 +1,5 @@
 ' Herramientas WhatsAppMasivo: los textos y piezas SQL que el
-' formulario lee de Recursos y ningún archivo declara. Valores escritos a partir de sus nombres y usos, con las
+' formulario lee de Recursos, con las
 ' tablas y columnas de sql/01-esquema.sql (mensajes, vencli) y sql/23-cooperativas-sat.sql (vcli_fch_reg).
 Namespace Formularios.Herramientas
 

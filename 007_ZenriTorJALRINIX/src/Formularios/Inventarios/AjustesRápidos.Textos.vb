@@ -1,8 +1,8 @@
 Namespace Formularios.Inventarios
 
 ''' <summary>
-''' Textos y piezas SQL que nombra la pantalla de ajustes rápidos de existencias (valores escritos
-''' de sus nombres y usos; columnas del esquema: invcfgmov icm_*, invart iart_*, invexi iexi_*).
+''' Textos y piezas SQL que nombra la pantalla de ajustes rápidos de existencias (columnas
+''' del esquema: invcfgmov icm_*, invart iart_*, invexi iexi_*).
 ''' </summary>
 Partial Public Class AjustesRápidos
     Private Const dbInicializaString As String = ""

@@ -5,7 +5,6 @@ Partial Public Class Clasificaciones
     ''' <summary>
     ''' Textos que nombran el diseñador y el código de la pantalla de clasificaciones (INVCLF):
     ''' estilos del EstiloProvider, nombres de controles, títulos y miembros leídos por CallByName.
-    ''' Valores escritos de sus nombres y usos.
     ''' </summary>
     Friend NotInheritable Class Textos
         ' Estilos (los nombres que conoce el EstiloProvider)

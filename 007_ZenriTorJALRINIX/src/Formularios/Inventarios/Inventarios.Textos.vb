@@ -2,7 +2,7 @@ Namespace Formularios.Inventarios
 
     ''' <summary>
     ''' Atributos de estilo que leen las pantallas de Inventarios (nombre de la propiedad del control
-    ''' que el estilo asigna; valores escritos de sus nombres y usos).
+    ''' que el estilo asigna).
     ''' </summary>
     Friend Class ModificacionesEstiloAtributos
         ''' <summary>Color de la fuente del estilo (VerificadorDePrecios recolorea con él su icono).</summary>

@@ -1,7 +1,7 @@
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos
     ' Punto de venta formularios: DetalleMovimiento y CobroMovimiento, que ToolStripButtonAcciones_Click
-    ' (Documentos.Acciones.vb) llama al cobrar y al guardar el ticket en espera, no estaban en ningún archivo.
+    ' (Documentos.Acciones.vb) llama al cobrar y al guardar el ticket en espera.
 
     ''' <summary>La forma de pago SAT del efectivo, la del cobro mientras el llamador no ponga otra.</summary>
     Private Const FormaDePagoEfectivo As String = "01"

@@ -1,5 +1,5 @@
 Namespace Formularios.PuntoDeVenta
-    ' Punto de venta, segundo ayudante: los nombres que Facturación (Factruación.vb) lee y ningún archivo tiene.
+    ' Punto de venta: los nombres que Facturación (Factruación.vb) lee.
     Partial Public Class Factruación
         ''' <summary>Usos del CFDI por omisión del diálogo de timbrado: el cliente "9999" (factura global) y cualquier otro.</summary>
         Private NotInheritable Class Registro
@@ -12,7 +12,7 @@ Namespace Formularios.PuntoDeVenta
 End Namespace
 
 Namespace Módulos
-    ' Punto de venta, segundo ayudante (Facturación).
+    ' Punto de venta (Facturación).
     Partial Public Module Constantes
         ''' <summary>Marca que rodea los títulos de la acción; se quita al mostrarlos.</summary>
         Public TextoMarcadorInicioFin As String = "|"
@@ -34,7 +34,7 @@ Namespace Módulos
 End Namespace
 
 Namespace My.Resources
-    ' Punto de venta, segundo ayudante: textos de Facturación.
+    ' Punto de venta: textos de Facturación.
     Partial Friend Class Lenguaje
         Friend Shared ReadOnly Property FacturaciónAcciónCancelar As String = "Cancelar facturas del punto de venta"
         Friend Shared ReadOnly Property ConstantesCancelar As String = "Cancelar"
@@ -45,14 +45,14 @@ Namespace My.Resources
 End Namespace
 
 Namespace Database.Módulos.Sat.MétodoDePago
-    ' Punto de venta, segundo ayudante: la clave del SAT (c_MetodoPago) con que Facturación arma la factura.
+    ' Punto de venta: la clave del SAT (c_MetodoPago) con que Facturación arma la factura.
     Partial Public Class Registro
         Public Const PAGO_EN_UNA_EXHIBICIÓN As String = "PUE"
     End Class
 End Namespace
 
 Namespace Database.Módulos.Sat.FormaDePago
-    ' Punto de venta, segundo ayudante: claves del SAT (c_FormaPago) del pago mayor del ticket.
+    ' Punto de venta: claves del SAT (c_FormaPago) del pago mayor del ticket.
     Partial Public Class Registro
         Public Const EFECTIVO As String = "01"
         Public Const TRANSFERENCIA_ELECTRONICA_DE_FONDOS As String = "03"
@@ -62,7 +62,7 @@ Namespace Database.Módulos.Sat.FormaDePago
 End Namespace
 
 Namespace Database.Módulos.Ventas.Configuración.Movimientos
-    ' Punto de venta, segundo ayudante: el tipo de movimiento de la factura (vencfgmov por su código).
+    ' Punto de venta: el tipo de movimiento de la factura (vencfgmov por su código).
     Partial Public Class Registro
         Public Const FieldTipo As String = "vcm_cod"
         Public Const TipoFactura As Short = Documentos.Constantes.TipoFactura
@@ -72,7 +72,7 @@ Namespace Database.Módulos.Ventas.Configuración.Movimientos
 End Namespace
 
 Namespace Database.Módulos.Ventas.Documentos
-    ' Punto de venta, segundo ayudante: columnas de vendoc con que Facturación filtra las facturas.
+    ' Punto de venta: columnas de vendoc con que Facturación filtra las facturas.
     Partial Public Class Registro
         Public Const FieldSucursal As String = "vdoc_suc"
         Public Const FieldTipo As String = "vdoc_tip"
@@ -91,7 +91,7 @@ Namespace Database.Módulos.Ventas.Documentos
 End Namespace
 
 Namespace Database.Módulos.Ventas.Documentos.Renglones
-    ' Punto de venta, segundo ayudante: columnas de venren del reporte de la factura.
+    ' Punto de venta: columnas de venren del reporte de la factura.
     Partial Public Class Registro
         Public Const FieldSucursal As String = "vren_suc"
         Public Const FieldTipo As String = "vren_tip"
@@ -101,14 +101,14 @@ Namespace Database.Módulos.Ventas.Documentos.Renglones
 End Namespace
 
 Namespace Database.Módulos.Inventarios.Artículos
-    ' Punto de venta, segundo ayudante: la columna del código del artículo de facturación.
+    ' Punto de venta: la columna del código del artículo de facturación.
     Partial Public Class Registro
         Public Const FieldCódigo As String = "iart_cod"
     End Class
 End Namespace
 
 Namespace My
-    ' Punto de venta, segundo ayudante: Facturación toma su alto de la pantalla de la ventana principal (= MainForm, la ventana marco).
+    ' Punto de venta: Facturación toma su alto de la pantalla de la ventana principal (= MainForm, la ventana marco).
     Partial Friend Class MyApplication
         Public ReadOnly Property Aplicacion As Form
             Get

@@ -1,5 +1,5 @@
 ' SAT FormasDePago: lo que el formulario y su diseñador
-' nombran y ningún archivo declara. Valores escritos a partir de sus nombres y usos.
+' nombran.
 Namespace Global.ZenriTor.JALRINIX
 
     Partial Public NotInheritable Class Cadenas

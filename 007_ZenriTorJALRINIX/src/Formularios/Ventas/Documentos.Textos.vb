@@ -1,9 +1,9 @@
 Namespace Formularios.Ventas
 Partial Public Class Documentos
 
-    ' Ventas Documentos (007): textos y nombres que las piezas leen y no están escritos en ninguna
-    ' parte (valores de sus nombres y usos), y los nombres de métodos que las piezas llaman sin
-    ' escribirlos, unidos al método de otra pieza que hace ese trabajo.
+    ' Ventas Documentos (007): textos y nombres que las piezas leen,
+    ' y los nombres de métodos que las piezas llaman,
+    ' unidos al método de otra pieza que hace ese trabajo.
 
 #Region " Textos "
 

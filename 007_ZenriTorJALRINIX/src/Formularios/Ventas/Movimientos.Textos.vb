@@ -1,7 +1,7 @@
 Namespace Formularios.Ventas
 Partial Public Class Movimientos
 
-    ' Ventas Movimientos (007): nombres y textos que las piezas leen y ningún archivo tiene.
+    ' Ventas Movimientos (007): nombres y textos que las piezas leen.
 
     ''' <summary>Código de rol de la forma (el módulo de ventas).</summary>
     Private Const atrVentas As String = "VEN"

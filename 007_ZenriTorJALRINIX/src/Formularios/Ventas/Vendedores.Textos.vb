@@ -1,7 +1,7 @@
 Namespace Formularios.Ventas
 Partial Public Class Vendedores
 
-    ' Ventas Vendedores (007): nombres y textos que las piezas leen y ningún archivo tiene.
+    ' Ventas Vendedores (007): nombres y textos que las piezas leen.
 
     ''' <summary>Columnas de CódigoPostalControl.Colonias (la tabla "code" del servicio, como Aplicaciones.Generales).</summary>
     Private NotInheritable Class NombreColumnasGen

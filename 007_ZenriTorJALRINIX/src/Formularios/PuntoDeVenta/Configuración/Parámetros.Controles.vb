@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar.Controls
 Imports ZenriTor.Core.Forms.Controles
 
 Namespace Formularios.PuntoDeVenta.Configuración
-    ' Punto de venta, segundo ayudante: la pantalla la crea Parámetros.Pantalla.Designer.vb (InitializeComponent, nombres por
+    ' Punto de venta: la pantalla la crea Parámetros.Pantalla.Designer.vb (InitializeComponent, nombres por
     ' posición: ctrTab1Lista2…); Parámetros.Designer.vb declara el mismo juego con sus nombres, y .Estados, .Proceso y Parametros.vb
     ' lo nombran otras tres veces. Cada nombre se une aquí al único control de su lugar (UneControles, tras InitializeComponent).
     Partial Public Class Parámetros

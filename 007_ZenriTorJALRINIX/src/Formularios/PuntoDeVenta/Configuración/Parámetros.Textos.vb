@@ -1,5 +1,5 @@
 Namespace Formularios.PuntoDeVenta.Configuración
-    ' Punto de venta, segundo ayudante: los nombres que las piezas de Parámetros leen y ningún archivo tiene.
+    ' Punto de venta: los nombres que las piezas de Parámetros leen.
     Partial Public Class Parámetros
 
         ''' <summary>El texto vacío con que se limpian los campos (NuloPorNegocio, ValorDefault).</summary>
@@ -92,7 +92,7 @@ Namespace Formularios.PuntoDeVenta.Configuración
 End Namespace
 
 Namespace Módulos
-    ' Punto de venta, segundo ayudante (Parámetros).
+    ' Punto de venta (Parámetros).
     Partial Public Module Constantes
         Public ParámetrosEspeciales_DosPuntos As String = ":"
         Public ParámetrosEspeciales_Asignación As String = ";"
