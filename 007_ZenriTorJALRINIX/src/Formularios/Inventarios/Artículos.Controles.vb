@@ -66,11 +66,11 @@ Namespace Formularios.Inventarios
         Friend WithEvents txtArtCodigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrTextBoxID As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtCódigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
-        Friend WithEvents __n4f8865abeddbfab37520d0c5 As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrCódigoArtículo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents GetID As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtClasificacionCodigo As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents ctrTextBoxClasificación As ZenriTor.Core.Forms.Controles.SearchTextBoxX
-        Friend WithEvents __nc9f6b6a204f9322f702088b6 As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents ctrCódigoClasificación As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents GetClasificación As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtDescripción As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtArtDescripcion As DevComponents.DotNetBar.Controls.TextBoxX
@@ -85,10 +85,10 @@ Namespace Formularios.Inventarios
         Friend WithEvents capCosto As DevComponents.Editors.DoubleInput
         Friend WithEvents cmbArtImpuestoDeCompra As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents ctrImpuestoDeCompra As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
-        Friend WithEvents __naa8197a4710854eee08667d9 As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents cmbImpuestoDeCompra As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents cmbArtImpuestoDeVenta As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents ctrImpuestoDeVenta As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
-        Friend WithEvents __n31c1d5a7eead41686f680dc9 As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents cmbImpuestoDeVenta As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents swEsModificable As DevComponents.DotNetBar.Controls.SwitchButton
         Friend WithEvents ctrEsModificable As DevComponents.DotNetBar.Controls.SwitchButton
         Friend WithEvents swControlDeExistencias As DevComponents.DotNetBar.Controls.SwitchButton
@@ -110,7 +110,7 @@ Namespace Formularios.Inventarios
         Friend WithEvents GetUnidadSAT As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents txtBuscar2 As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Friend WithEvents cmbArtMarca As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
-        Friend WithEvents __nfee3752ce848d561fd572a45 As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
+        Friend WithEvents cmbMarca As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents cmbArtBloquearMovimientos As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents cmbBloqueoMovimientos As ZenriTor.Core.Forms.Controles.SpecialComboBoxX
         Friend WithEvents panelEstado As ZenriTor.Core.Forms.Controles.FlashLabelX
@@ -133,8 +133,8 @@ Namespace Formularios.Inventarios
         Friend WithEvents bgwProceso As ZenriTor.Core.Forms.Controles.SpecialBackgroundWorker
         Friend WithEvents ctrPanelInformación As ZenriTor.Core.Forms.Controles.ShadowPanel
         Friend WithEvents lblTitulo As DevComponents.DotNetBar.LabelX
-        Friend WithEvents __n883d1905340555c7ce0468f0 As ZenriTor.Core.Forms.Controles.SearchTextBoxX
-        Friend WithEvents __nc1f4d4a5ff2f9c68ec6c91cc As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents txtUnidadSAT As ZenriTor.Core.Forms.Controles.SearchTextBoxX
+        Friend WithEvents txtProductoSAT As ZenriTor.Core.Forms.Controles.SearchTextBoxX
         Private ctrNoVisible1 As Object
         Private ctrNoVisible2 As Object
         Private ctrCampo1 As Control
@@ -156,13 +156,13 @@ Namespace Formularios.Inventarios
             txtArtCodigo = TextBoxTratoEspecial
             ctrTextBoxID = TextBoxTratoEspecial
             txtCódigo = TextBoxTratoEspecial
-            __n4f8865abeddbfab37520d0c5 = TextBoxTratoEspecial
+            ctrCódigoArtículo = TextBoxTratoEspecial
             GetID = TextBoxTratoEspecial
             ctrCódigo = TextBoxTratoEspecial
             txtClasificacionCodigo = ctrTextBoxClaveServicio
             ctrTextBoxClasificación = ctrTextBoxClaveServicio
             ctrClasificación = ctrTextBoxClaveServicio
-            __nc9f6b6a204f9322f702088b6 = ctrTextBoxClaveServicio
+            ctrCódigoClasificación = ctrTextBoxClaveServicio
             GetClasificación = ctrTextBoxClaveServicio
             txtDescripción = ctrTextBoxClaveServicio
             txtArtDescripcion = ctrTextBoxDescripción
@@ -183,11 +183,11 @@ Namespace Formularios.Inventarios
             cmbArtImpuestoDeCompra = ComboBoxUnidadPresentacion
             ctrImpuestoDeCompra = ComboBoxUnidadPresentacion
             ctrImpuestoCompra = ComboBoxUnidadPresentacion
-            __naa8197a4710854eee08667d9 = ComboBoxUnidadPresentacion
+            cmbImpuestoDeCompra = ComboBoxUnidadPresentacion
             cmbArtImpuestoDeVenta = ComboBoxClaveTeneduria
             ctrImpuestoDeVenta = ComboBoxClaveTeneduria
             ctrImpuestoVenta = ComboBoxClaveTeneduria
-            __n31c1d5a7eead41686f680dc9 = ComboBoxClaveTeneduria
+            cmbImpuestoDeVenta = ComboBoxClaveTeneduria
             swEsModificable = SwitchRegimenFiscal
             ctrEsModificable = SwitchRegimenFiscal
             ctrModificable = SwitchRegimenFiscal
@@ -218,7 +218,7 @@ Namespace Formularios.Inventarios
             txtBuscar2 = TextBoxClaveUnidadSat
             cmbArtMarca = ctrTextBoxEmbalaje
             ctrMarca = ctrTextBoxEmbalaje
-            __nfee3752ce848d561fd572a45 = ctrTextBoxEmbalaje
+            cmbMarca = ctrTextBoxEmbalaje
             cmbArtBloquearMovimientos = ctrTextBoxUnidadMedida
             cmbBloqueoMovimientos = ctrTextBoxUnidadMedida
             ctrBloquearMovimientos = ctrTextBoxUnidadMedida
@@ -254,8 +254,8 @@ Namespace Formularios.Inventarios
             ctrPanelInformación = ctrPanelGenerales
             ctrButtonsBar = ctrPanelBotones
             lblTitulo = ctrLabel24
-            __n883d1905340555c7ce0468f0 = TextBoxClaveUnidadSat
-            __nc1f4d4a5ff2f9c68ec6c91cc = ctrTextBoxClaveProductoServicio
+            txtUnidadSAT = TextBoxClaveUnidadSat
+            txtProductoSAT = ctrTextBoxClaveProductoServicio
             ctrNoVisible1 = ctrStatusBarArea4 ' two spare status-bar areas
             ctrNoVisible2 = ctrStatusBarArea5
             ctrCampo1 = ctrTextBoxDescripción

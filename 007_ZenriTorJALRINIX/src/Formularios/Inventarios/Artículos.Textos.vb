@@ -51,12 +51,12 @@ Namespace Formularios.Inventarios
         Private Sub GetImpuestosRetenido(Impuestos As Impuestos.Colección)
             colImpuestosB = Impuestos
         End Sub
-        Private ReadOnly Property __n2bfa6925fac698945f41f412 As Impuestos.Colección
+        Private ReadOnly Property ImpuestosDeCompra As Impuestos.Colección
             Get
                 Return colImpuestosA
             End Get
         End Property
-        Private ReadOnly Property __nb6939136f2578ab7d1a9d082 As Impuestos.Colección
+        Private ReadOnly Property ImpuestosDeVenta As Impuestos.Colección
             Get
                 Return colImpuestosB
             End Get
