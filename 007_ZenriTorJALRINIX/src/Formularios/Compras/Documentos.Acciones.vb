@@ -24,7 +24,7 @@ Namespace Formularios.Compras
         ''' field in the chain: Add enables the type, Modify the supplier, Modifying the folio, and
         ''' AddItem the date, quantity and article.
         ''' </summary>
-        Private Sub ckj()
+        Private Sub ConfigurarControlesPorAcción()
 
             Select Case FormularioAcción
                 Case FormularioAcciónEnum.Default
@@ -70,7 +70,7 @@ Namespace Formularios.Compras
 
                     ' Totals are recomputed after the rows are cleared, so they match the emptied
                     ' list.
-                    Modificado = False : Me.ckl()
+                    Modificado = False : Me.SumarTotales()
 
                 Case FormularioAcciónEnum.Add
                     Me.EstadoDelFormulario(False, True, False, False, False, False, False) : Me.objRegistro = Nothing
@@ -113,7 +113,7 @@ Namespace Formularios.Compras
 
                     Me.ctrEstatus.StopFlash() : Me.ctrEstatus.Visible = False
 
-                    FormularioAcción = FormularioAcciónEnum.Add : Modificado = False : Me.ckl()
+                    FormularioAcción = FormularioAcciónEnum.Add : Modificado = False : Me.SumarTotales()
 
                 Case FormularioAcciónEnum.Modify
                     Me.EstadoDelFormulario(False, True, False, False, False, False, False) : Me.objRegistro = Nothing
@@ -160,7 +160,7 @@ Namespace Formularios.Compras
                     ' new mode.
                     FormularioAcción = FormularioAcciónEnum.Modify : ckn_ValueChanged(ctrFolio, EventArgs.Empty)
 
-                    Modificado = False : Me.ckl()
+                    Modificado = False : Me.SumarTotales()
 
                 Case FormularioAcciónEnum.Modifying
                     Me.EstadoDelFormulario(False, True, False, False, False, False, False) : Me.objRegistro = Nothing
@@ -205,7 +205,7 @@ Namespace Formularios.Compras
 
                     FormularioAcción = FormularioAcciónEnum.Modifying : ckn_ValueChanged(ctrFolio, EventArgs.Empty)
 
-                    Modificado = False : Me.ckl()
+                    Modificado = False : Me.SumarTotales()
 
                 Case FormularioAcciónEnum.AddItem
                     ' Unlike the other modes, AddItem keeps objRegistro and the header values
@@ -310,7 +310,7 @@ Namespace Formularios.Compras
         ''' Adds a line from the item-entry controls. An article must be selected, because its
         ''' record is read without a check.
         ''' </summary>
-        Private Sub ckk()
+        Private Sub AgregarRenglónCapturado()
 
             Dim objArtículo As Database.Módulos.Inventarios.Artículos.Registro = ctrArtículo.RegistroSeleccionado
             If objArtículo.ControlDeSeries Then
@@ -341,7 +341,7 @@ Namespace Formularios.Compras
                     ' Rows removed from the list have Index -1 and are skipped. Only serials from
                     ' rows still present for the same article are passed to the dialog as already
                     ' captured.
-                    For Each entry As Módulos.Inventarios.ListadoDeSeries In ckf
+                    For Each entry As Módulos.Inventarios.ListadoDeSeries In SeriesDeRenglones
                         If entry.Nodo.Index <> -1 Then
                             If entry.Artículo = frm.objRegistro.Código Then
                                 frm.SeriesCapturadasPreviamente.AddRange(entry.Series)
@@ -381,7 +381,7 @@ Namespace Formularios.Compras
                 ' An entry is kept only when serials were captured. ToList stores a separate copy
                 ' of the list.
                 If Series.Count > 0 Then
-                    ckf.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = Nodo,
+                    SeriesDeRenglones.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = Nodo,
                                                                         .Artículo = ctrArtículo.RegistroSeleccionado.Código,
                                                                         .Series = Series.ToList()})
                 End If
@@ -392,7 +392,7 @@ Namespace Formularios.Compras
 
             ' ModifyItem clears the article, comments, price and discount and resets the quantity
             ' to 1, ready for the next line.
-            FormularioAcción = FormularioAcciónEnum.ModifyItem : Me.ckj()
+            FormularioAcción = FormularioAcciónEnum.ModifyItem : Me.ConfigurarControlesPorAcción()
             ckn_ValueChanged(ctrNúmero, EventArgs.Empty)
             ctrNúmero.Focus()
 
@@ -402,7 +402,7 @@ Namespace Formularios.Compras
         ''' Header totals are always sums of the row columns, so they follow every added or removed
         ''' row.
         ''' </summary>
-        Private Sub ckl()
+        Private Sub SumarTotales()
 
             Me.ctrSubTotal.Value = ctrRenglonesListado.SumarColumna(ag.isa)
             Me.ctrImpuesto.Value = ctrRenglonesListado.SumarColumna(ag.isb)
@@ -410,7 +410,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub ckm() Handles Me.DatabaseActionChanged
+        Private Sub Formulario_DatabaseActionChanged() Handles Me.DatabaseActionChanged
 
         End Sub
 

@@ -214,7 +214,7 @@ Partial Public Class Documentos
 
                     ' This first load brings every movement, so the column headers can take their
                     ' names.
-                    ctrFeaMovimientos.FillRecords(New Parámetros() With {.Where = My.Resources.Constantes.VariableMovimientos & ckg,
+                    ctrFeaMovimientos.FillRecords(New Parámetros() With {.Where = My.Resources.Constantes.VariableMovimientos & MovimientoMáximo,
                                                                       .OrderBy = My.Resources.Constantes.ComponentesColeccionCódigo})
                     ' Only movement codes 1 to 4 have a column. Any other code is ignored.
                     For Each objRegistro As Database.Módulos.Compras.Configuración.Movimientos.Registro In ctrFeaMovimientos
@@ -232,11 +232,11 @@ Partial Public Class Documentos
 
                     Dim strMovimientos As String = My.Resources.Helps.HelpDeskDefault
 
-                    ' Build the list of movement codes, from 0 to ckg, that the user's special
+                    ' Build the list of movement codes, from 0 to MovimientoMáximo, that the user's special
                     ' actions allow to be viewed. The first code takes the leading fragment and
                     ' later ones the separator. With none allowed, VariableNothing is used
                     ' instead.
-                    For intTipoMovimiento As Integer = 0 To ckg
+                    For intTipoMovimiento As Integer = 0 To MovimientoMáximo
                         If AccionesEspeciales.Contains(My.Resources.Constantes.AccionesEspecialesMovimientos & CStr(intTipoMovimiento) & My.Resources.Constantes.AccionesEspecialesVisualizar) Then
                             If strMovimientos = My.Resources.Helps.HelpDeskDefault Then
                                 strMovimientos = My.Resources.Constantes.VariableMovimientosPrimero & CStr(intTipoMovimiento)
@@ -252,7 +252,7 @@ Partial Public Class Documentos
                     FillRecord(New Database.Módulos.Compras.Configuración.Movimientos.Colección)
                     ' Reload the movements with the permission fragment appended. This replaces
                     ' the unfiltered list loaded above.
-                    ctrFeaMovimientos.FillRecords(New Parámetros() With {.Where = My.Resources.Constantes.VariableMovimientos & ckg & My.Resources.Constantes.VariableAnd & strMovimientos & My.Resources.Constantes.VariableNotInParéntesis,
+                    ctrFeaMovimientos.FillRecords(New Parámetros() With {.Where = My.Resources.Constantes.VariableMovimientos & MovimientoMáximo & My.Resources.Constantes.VariableAnd & strMovimientos & My.Resources.Constantes.VariableNotInParéntesis,
                                                                     .OrderBy = My.Resources.Constantes.ComponentesColeccionCódigo})
 
                     ' Actualizar la propiedad
@@ -262,7 +262,7 @@ Partial Public Class Documentos
                     ' Debe llenarse con la información de series solamente.
                     Dim objListado As New List(Of ListadoDeSeries)
 
-                    For Each objSerie As ListadoDeSeries In ckf
+                    For Each objSerie As ListadoDeSeries In SeriesDeRenglones
                         ' Entries whose node reports Index -1 are left out. Series are renumbered
                         ' as Index + 1, the same rule that numbers the lines when the record is
                         ' built, so each series lands on its line.

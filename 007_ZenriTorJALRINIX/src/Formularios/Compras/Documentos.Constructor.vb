@@ -13,9 +13,9 @@ Namespace Formularios.Compras
         Private WithEvents objConfiguraciónCompras As ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Parámetros.Registro
         Private WithEvents objConfiguraciónMovimientos As ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Movimientos.Colección
 
-        Private ckf As New List(Of ZenriTor.JALRINIX.Módulos.Inventarios.ListadoDeSeries)
-        Private ckg As Integer = 4
-        Private ckh As Object = Nothing
+        Private SeriesDeRenglones As New List(Of ZenriTor.JALRINIX.Módulos.Inventarios.ListadoDeSeries)
+        Private MovimientoMáximo As Integer = 4
+        Private ColorBotones As Object = Nothing
 
 #Region "Constructor"
 
@@ -52,16 +52,16 @@ Namespace Formularios.Compras
             Me.ctrPrecioDeVenta.ButtonCustom.Image() = Imágenes.Resize(My.Resources.ListaDePrecios, 12, 12)
 
             ' The style of ctrProveedor supplies the one tint used for all five buttons.
-            ckh = MyBase.GetEstiloAtributo(Me.ctrEstiloProvider.GetEstilo(Me.ctrProveedor), "")
+            ColorBotones = MyBase.GetEstiloAtributo(Me.ctrEstiloProvider.GetEstilo(Me.ctrProveedor), "")
             ' When the style gives no value, the icons keep their original colours.
-            If ckh IsNot Nothing Then
+            If ColorBotones IsNot Nothing Then
                 ' The tint works on the resized images, so it must follow the resize. The value
                 ' must be a Color, or CType throws InvalidCastException.
-                Me.ctrProveedor.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrProveedor.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ckh, Color), True)
-                Me.ctrFecha.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrFecha.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ckh, Color), True)
-                Me.ctrFecha.ButtonCustom2.Image = Imágenes.ChangeColor(Me.ctrFecha.ButtonCustom2.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ckh, Color), True)
-                Me.ctrHora.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrHora.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ckh, Color), True)
-                Me.ctrPrecioDeVenta.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrPrecioDeVenta.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ckh, Color), True)
+                Me.ctrProveedor.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrProveedor.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotones, Color), True)
+                Me.ctrFecha.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrFecha.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotones, Color), True)
+                Me.ctrFecha.ButtonCustom2.Image = Imágenes.ChangeColor(Me.ctrFecha.ButtonCustom2.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotones, Color), True)
+                Me.ctrHora.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrHora.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotones, Color), True)
+                Me.ctrPrecioDeVenta.ButtonCustom.Image = Imágenes.ChangeColor(Me.ctrPrecioDeVenta.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotones, Color), True)
             End If
 
         End Sub

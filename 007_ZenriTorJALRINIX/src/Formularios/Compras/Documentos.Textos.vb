@@ -44,29 +44,29 @@ Partial Public Class Documentos
     End Class
 
     ' Nombres de métodos que las piezas llaman y no escriben: se unen al de la pieza que hace ese
-    ' trabajo. .Acciones: ckj pone los controles según FormularioAcción, ckk agrega el renglón capturado,
-    ' ckl suma los totales; .Renglones Formulario_ToolBarItemActionChange pone la barra (siete banderas);
+    ' trabajo. .Acciones: ConfigurarControlesPorAcción pone los controles según FormularioAcción, AgregarRenglónCapturado agrega el renglón capturado,
+    ' SumarTotales suma los totales; .Renglones Formulario_ToolBarItemActionChange pone la barra (siete banderas);
     ' .Foco OnDataChanged es la regla de guardar (y la de imprimir).
     Private Sub ConfiguraControles()
-        ckj()
+        ConfigurarControlesPorAcción()
     End Sub
     Private Sub AplicarFormularioAcción()
-        ckj()
+        ConfigurarControlesPorAcción()
     End Sub
     Private Sub ChangeFormularioAcción()
-        ckj()
+        ConfigurarControlesPorAcción()
     End Sub
     Private Sub ChangeAspectoControles()
-        ckj()
+        ConfigurarControlesPorAcción()
     End Sub
     Private Sub AgregaPartida()
-        ckk()
+        AgregarRenglónCapturado()
     End Sub
     Private Sub AgregarRenglón()
-        ckk()
+        AgregarRenglónCapturado()
     End Sub
     Private Sub CalcularTotales()
-        ckl()
+        SumarTotales()
     End Sub
     Private Sub EstadoDelFormulario(ByVal Guardar As Boolean, ByVal Cerrar As Boolean, ByVal Nuevo As Boolean, ByVal Editar As Boolean,
                                     ByVal Eliminar As Boolean, ByVal Buscar As Boolean, ByVal Imprimir As Boolean)

@@ -9,12 +9,12 @@ Namespace Formularios.Compras
 
 #Region "Variables privadas"
 
-        Private cnk As Global.ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Registro
-        Private cnl As Global.ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Tipos.Registro
-        Private cnm As Global.ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Registro
-        Private cnn As String
-        Private cno As Object
-        Private cnp As String
+        Private RubroPorOmisión As Global.ZenriTor.JALRINIX.Database.Módulos.Bancos.Configuración.Rubros.Registro
+        Private TipoPorOmisión As Global.ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Tipos.Registro
+        Private GiroPorOmisión As Global.ZenriTor.JALRINIX.Database.Módulos.Compras.Configuración.Giros.Registro
+        Private ComentariosProveedor As String
+        Private ColorBotón As Object
+        Private CorreoAviso As String
 
         Public Overridable Property objRegistro As Global.ZenriTor.JALRINIX.Database.Módulos.Compras.Proveedores.Registro
 
@@ -22,7 +22,7 @@ Namespace Formularios.Compras
 
 #Region "Métodos privados"
 
-        Private Sub cnr() Handles Me.ToolBarItemActionChange
+        Private Sub Formulario_ToolBarItemActionChange() Handles Me.ToolBarItemActionChange
 
             Select Case FormularioAcción
                 Case FormularioAcciónEnum.Inicio
@@ -30,7 +30,7 @@ Namespace Formularios.Compras
                     ' Inicio drops the loaded record. objRegistro stays Nothing until
                     ' DatosCargados, and that branch dereferences it without a check.
                     objRegistro = Nothing
-                    cnp = ObtenerCadenaVacía()
+                    CorreoAviso = ObtenerCadenaVacía()
                     txtCódigo.Enabled = False
                     txtRubro.Enabled = False
                     txtNombreFiscal.Enabled = False
@@ -58,9 +58,9 @@ Namespace Formularios.Compras
                     ' The preset is applied only when the held record's code equals
                     ' ObtenerCódigoBanco(). Otherwise the field stays blank and unselected. It
                     ' must come after the two clearing lines above so that it is not wiped out.
-                    If cnk IsNot Nothing AndAlso cnk.Código = ObtenerCódigoBanco() Then
-                        txtRubro.Text = cnk.Código
-                        txtRubro.RegistroSeleccionado = cnk
+                    If RubroPorOmisión IsNot Nothing AndAlso RubroPorOmisión.Código = ObtenerCódigoBanco() Then
+                        txtRubro.Text = RubroPorOmisión.Código
+                        txtRubro.RegistroSeleccionado = RubroPorOmisión
                     End If
                     txtNombreFiscal.Text = ObtenerCadenaVacía()
                     txtNombreComercial.Text = ObtenerCadenaVacía()
@@ -81,17 +81,17 @@ Namespace Formularios.Compras
                     txtTipo.RegistroSeleccionado = Nothing
                     ' Same pattern as the preset above: the held record is applied only if its
                     ' code matches ObtenerCódigoTipo(). Otherwise the field stays empty.
-                    If cnl IsNot Nothing AndAlso cnl.Código = ObtenerCódigoTipo() Then
-                        txtTipo.Text = cnl.Código
-                        txtTipo.RegistroSeleccionado = cnl
+                    If TipoPorOmisión IsNot Nothing AndAlso TipoPorOmisión.Código = ObtenerCódigoTipo() Then
+                        txtTipo.Text = TipoPorOmisión.Código
+                        txtTipo.RegistroSeleccionado = TipoPorOmisión
                     End If
                     txtGiro.Text = ObtenerCadenaVacía()
                     txtGiro.RegistroSeleccionado = Nothing
-                    If cnm IsNot Nothing AndAlso cnm.Código = ObtenerCódigoTipo() Then
-                        txtGiro.Text = cnm.Código
-                        txtGiro.RegistroSeleccionado = cnm
+                    If GiroPorOmisión IsNot Nothing AndAlso GiroPorOmisión.Código = ObtenerCódigoTipo() Then
+                        txtGiro.Text = GiroPorOmisión.Código
+                        txtGiro.RegistroSeleccionado = GiroPorOmisión
                     End If
-                    cnn = ObtenerCadenaVacía()
+                    ComentariosProveedor = ObtenerCadenaVacía()
                     ' The handler is called by hand after every field is set. Modificado is reset
                     ' only after that call, so any change flag raised by the assignments or by the
                     ' call itself is cleared.
@@ -208,7 +208,7 @@ Namespace Formularios.Compras
                         txtTipo.RegistroSeleccionado = .Tipo
                         txtGiro.Text = .Giro.Código
                         txtGiro.RegistroSeleccionado = .Giro
-                        cnn = .Comentarios
+                        ComentariosProveedor = .Comentarios
                     End With
 
                     txtCalle_TextChanged(txtCódigo, EventArgs.Empty)
@@ -217,7 +217,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub cns() Handles Me.DatabaseActionChanged
+        Private Sub Formulario_DatabaseActionChanged() Handles Me.DatabaseActionChanged
 
             Select Case DatabaseAcción
 
@@ -225,13 +225,13 @@ Namespace Formularios.Compras
                     ' The image depends on the action: Agregar uses the "next" arrow, while Editar
                     ' and Buscar use the "previous" one. The 32-pixel resource is shrunk to 12x12
                     ' and recoloured. Any other action leaves the current image in place.
-                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Siguiente32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), cno, True)
+                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Siguiente32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
 
                 Case DatabaseAcciónEnum.Editar
-                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Anterior32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), cno, True)
+                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Anterior32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
 
                 Case DatabaseAcciónEnum.Buscar
-                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Anterior32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), cno, True)
+                    txtCódigo.ButtonCustom.Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Anterior32, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
 
             End Select
 
@@ -359,7 +359,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub cnq(ByVal sender As Object)
+        Private Sub Búsqueda_EsperandoSelección(ByVal sender As Object)
 
             ChangeNotificación(Constantes.MensajeEsperandoSelección)
 

@@ -75,7 +75,7 @@ Partial Public Class Proveedores
                         .Tipo = Me.btTipo.RegistroSeleccionado
                         .Giro = Me.btGiro.RegistroSeleccionado
 
-                        .Comentarios = Me.cnn
+                        .Comentarios = Me.ComentariosProveedor
 
                     End With
 
@@ -103,11 +103,11 @@ Partial Public Class Proveedores
 
                 Case e Is .btAviso
 
-                    ' When adding, the notice window's result is kept in cnp and written after
+                    ' When adding, the notice window's result is kept in CorreoAviso and written after
                     ' AddRecord; when editing, the supplier already exists and the result is not
                     ' kept.
                     If .DatabaseAcción = DatabaseAcciónEnum.Agregar Then
-                        cnp = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPAVISOS, _
+                        CorreoAviso = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPAVISOS, _
                                                          Constantes.dbTablasTabla, _
                                                          Me, _
                                                          DatabaseAcciónEnum.Agregar, _
@@ -148,19 +148,19 @@ Partial Public Class Proveedores
 
                     ' The current notes are passed in, and the returned text replaces them only if
                     ' it differs, so Modificado stays unchanged when nothing was edited.
-                    Dim Nota As String = Me.cnn
+                    Dim Nota As String = Me.ComentariosProveedor
 
                     Nota = Módulos.Aplicaciones.EjecutaAplicación(Módulos.Aplicaciones.AplicacionesEnum.NPDESCRIPCION, _
                                                          Constantes.dbTablasTabla, _
                                                          Me, _
                                                          DatabaseAcciónEnum.Modificar, _
                                                          False, _
-                                                         New Módulos.Aplicaciones.Referencias With {.Objeto = Me.cnn, _
+                                                         New Módulos.Aplicaciones.Referencias With {.Objeto = Me.ComentariosProveedor, _
                                                                                             .ObjetoAdicional = 1000, _
                                                                                             .Nombre = Me.txtNombreFiscal.Text})
 
-                    If Nota <> Me.cnn Then
-                        Me.cnn = Nota
+                    If Nota <> Me.ComentariosProveedor Then
+                        Me.ComentariosProveedor = Nota
                         Modificado = True
                     End If
 
@@ -201,14 +201,14 @@ Partial Public Class Proveedores
 
                     Case BackgroundWorker.OperacionesEnum.CargandoInformación
 
-                        .cnk = New BD.Módulos.Bancos.Configuración.Rubros.Registro
-                        .cnl = New BD.Módulos.Compras.Configuración.Tipos.Registro
-                        .cnm = New BD.Módulos.Compras.Configuración.Giros.Registro
+                        .RubroPorOmisión = New BD.Módulos.Bancos.Configuración.Rubros.Registro
+                        .TipoPorOmisión = New BD.Módulos.Compras.Configuración.Tipos.Registro
+                        .GiroPorOmisión = New BD.Módulos.Compras.Configuración.Giros.Registro
 
                         ' Each lookup is filled through its own FillRecord call.
-                        .cnk.FillRecord(New Parámetros With {.Where = "bcr_cod LIKE ''"})
-                        .cnl.FillRecord(New Parámetros With {.Where = "cct_cod LIKE ''"})
-                        .cnm.FillRecord(New Parámetros With {.Where = "ccg_cod LIKE ''"})
+                        .RubroPorOmisión.FillRecord(New Parámetros With {.Where = "bcr_cod LIKE ''"})
+                        .TipoPorOmisión.FillRecord(New Parámetros With {.Where = "cct_cod LIKE ''"})
+                        .GiroPorOmisión.FillRecord(New Parámetros With {.Where = "ccg_cod LIKE ''"})
 
                     Case BackgroundWorker.OperacionesEnum.GetSiguienteFolio
 
@@ -289,7 +289,7 @@ Partial Public Class Proveedores
 
                                 ' The notice is written only after AddRecord, and it is keyed by
                                 ' the new supplier's code and the pay-generation condition.
-                                If .cnp <> Constantes.dbNull Then
+                                If .CorreoAviso <> Constantes.dbNull Then
 
                                     Dim oAviso As New BD.Módulos.Comunes.Avisos.Registro
                                     With oAviso
@@ -300,7 +300,7 @@ Partial Public Class Proveedores
                                         .InicializaRegistro()
                                         ' The recipient from the notice window is assigned last,
                                         ' after InicializaRegistro.
-                                        .CorreoElectrónico = Me.cnp
+                                        .CorreoElectrónico = Me.CorreoAviso
                                         .UpdateRecord()
                                     End With
 

@@ -99,7 +99,7 @@ Partial Public Class Proveedores
             AddHandler Búsqueda.IniciarBúsqueda, Sub(Control) Me.Buscador_Leave(Control, EventArgs.Empty)
             AddHandler Búsqueda.ButtonCustomClick, AddressOf Me.Buscador_Leave
             AddHandler Búsqueda.RegistroChanged, AddressOf Me.Buscador_RegistroSeleccionado
-            AddHandler Búsqueda.EsperandoSelección, AddressOf Me.cnq
+            AddHandler Búsqueda.EsperandoSelección, AddressOf Me.Búsqueda_EsperandoSelección
         Next
         For Each Texto As Control In {Me.ctrRubro, Me.ctrNombreFiscal, Me.ctrNombreComercial, Me.ctrCalle, Me.ctrNúmeroExterior, Me.ctrNúmeroInterior, Me.ctrCódigoPostal, Me.ctrColonia, Me.ctrCiudad, Me.ctrMunicipio, Me.ctrEstado, Me.ctrPaís, Me.ctrTeléfono1, Me.ctrTeléfono2, Me.ctrRFC, Me.ctrDíasDeCrédito, Me.ctrTipo, Me.ctrGiro}
             AddHandler Texto.TextChanged, AddressOf Me.Registro_Cambiado
@@ -117,18 +117,18 @@ Partial Public Class Proveedores
 #Region "Uniones"
     ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
 
-    ''' <summary>.Formulario (EnumeraciónToInterfaz), .Búsquedas (ActualizarEstadoFormulario) y .Resultados (LimpiarControles, HabilitarControles): dejan la pantalla en el estado de FormularioAcción (cnr de .Acciones).</summary>
+    ''' <summary>.Formulario (EnumeraciónToInterfaz), .Búsquedas (ActualizarEstadoFormulario) y .Resultados (LimpiarControles, HabilitarControles): dejan la pantalla en el estado de FormularioAcción (Formulario_ToolBarItemActionChange de .Acciones).</summary>
     Private Sub EnumeraciónToInterfaz()
-        Me.cnr()
+        Me.Formulario_ToolBarItemActionChange()
     End Sub
     Private Sub ActualizarEstadoFormulario()
-        Me.cnr()
+        Me.Formulario_ToolBarItemActionChange()
     End Sub
     Private Sub LimpiarControles()
-        Me.cnr()
+        Me.Formulario_ToolBarItemActionChange()
     End Sub
     Private Sub HabilitarControles()
-        Me.cnr()
+        Me.Formulario_ToolBarItemActionChange()
     End Sub
 
     ''' <summary>.Acciones: un dato cambió (Registro_Cambiado de .Búsquedas: Modificado y la regla de Guardar).</summary>
