@@ -10,13 +10,13 @@ Namespace Formularios.Ventas
 Partial Public Class Clientes
 	Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-	Private gef As Database.Módulos.Ventas.Configuración.Tipos.Registro
-	Private geg As Database.Módulos.Ventas.Configuración.Giros.Registro
-	Private geh As Database.Módulos.Sat.RégimenFiscal.Registro
+	Private TipoPorOmisión As Database.Módulos.Ventas.Configuración.Tipos.Registro
+	Private GiroPorOmisión As Database.Módulos.Ventas.Configuración.Giros.Registro
+	Private RégimenPorOmisión As Database.Módulos.Sat.RégimenFiscal.Registro
 
-	Private gei As String
-	Private gej As Object
-	Private gek As String
+	Private ComentariosCliente As String
+	Private ColorBotón As Object
+	Private CorreoAviso As String
 
 #Region " Form "
 
@@ -31,7 +31,7 @@ Partial Public Class Clientes
 
 				Me.objRegistro = Nothing
 
-				Me.gek = Funciones.hen
+				Me.CorreoAviso = Funciones.hen
 
 				' Deshabilitar controles
 				Me.txtCódigo.Enabled = False
@@ -89,14 +89,14 @@ Partial Public Class Clientes
 				Me.rgeTipo.Text = Funciones.hen
 				Me.rgeTipo.RegistroSeleccionado = Nothing
 
-				If Not Me.gef Is Nothing Then
+				If Not Me.TipoPorOmisión Is Nothing Then
 
 					' The stored type is preselected only when its Código equals Funciones.ivf.
 					' Otherwise the field stays empty.
-					If Me.gef.Código = Funciones.ivf Then
+					If Me.TipoPorOmisión.Código = Funciones.ivf Then
 
-						Me.rgeTipo.Text = Me.gef.Código
-						Me.rgeTipo.RegistroSeleccionado = Me.gef
+						Me.rgeTipo.Text = Me.TipoPorOmisión.Código
+						Me.rgeTipo.RegistroSeleccionado = Me.TipoPorOmisión
 
 					End If
 
@@ -105,14 +105,14 @@ Partial Public Class Clientes
 				Me.rgeGiro.Text = Funciones.hen
 				Me.rgeGiro.RegistroSeleccionado = Nothing
 
-				If Not Me.geg Is Nothing Then
+				If Not Me.GiroPorOmisión Is Nothing Then
 
 					' Same rule as the type: the line of business is preselected only when its
 					' Código equals Funciones.ivf.
-					If Me.geg.Código = Funciones.ivf Then
+					If Me.GiroPorOmisión.Código = Funciones.ivf Then
 
-						Me.rgeGiro.Text = Me.geg.Código
-						Me.rgeGiro.RegistroSeleccionado = Me.geg
+						Me.rgeGiro.Text = Me.GiroPorOmisión.Código
+						Me.rgeGiro.RegistroSeleccionado = Me.GiroPorOmisión
 
 					End If
 
@@ -124,19 +124,19 @@ Partial Public Class Clientes
 				Me.rgeRégimen.Text = Funciones.hen
 				Me.rgeRégimen.RegistroSeleccionado = Nothing
 
-				If Not Me.geh Is Nothing Then
+				If Not Me.RégimenPorOmisión Is Nothing Then
 
 					' The tax regime is preselected only when its Código equals Funciones.mvp.
-					If Me.geh.Código = Funciones.mvp Then
+					If Me.RégimenPorOmisión.Código = Funciones.mvp Then
 
-						Me.rgeRégimen.Text = Me.geh.Código
-						Me.rgeRégimen.RegistroSeleccionado = Me.geh
+						Me.rgeRégimen.Text = Me.RégimenPorOmisión.Código
+						Me.rgeRégimen.RegistroSeleccionado = Me.RégimenPorOmisión
 
 					End If
 
 				End If
 
-				Me.gei = Funciones.hen
+				Me.ComentariosCliente = Funciones.hen
 
 				' ChangeDatos runs after every control is filled, so it sees the final values.
 				Call Me.ChangeDatos(Me.txtCódigo, EventArgs.Empty)
@@ -293,7 +293,7 @@ Partial Public Class Clientes
 					Me.rgeRégimen.Text = .RégimenFiscal.Código
 					Me.rgeRégimen.RegistroSeleccionado = .RégimenFiscal
 
-					Me.gei = .Comentarios
+					Me.ComentariosCliente = .Comentarios
 
 				End With
 
@@ -311,21 +311,21 @@ Partial Public Class Clientes
 
 			Case DatabaseAcciónEnum.Insertar
 
-				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newc, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.gej, True)
+				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newc, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.ColorBotón, True)
 				' The cancel-changes button is shown only for Actualizar. Consultar leaves its
 				' visibility as it was.
 				Me.btnCancelarModificaciones.Visible = False
 
 			Case DatabaseAcciónEnum.Actualizar
 
-				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newm, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.gej, True)
+				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newm, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.ColorBotón, True)
 				Me.btnCancelarModificaciones.Visible = True
 
 			Case DatabaseAcciónEnum.Consultar
 
 				' Consultar uses the same newm icon as Actualizar, resized to 12 by 12 pixels and
 				' recolored.
-				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newm, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.gej, True)
+				Me.txtCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.newm, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), Me.ColorBotón, True)
 
 		End Select
 

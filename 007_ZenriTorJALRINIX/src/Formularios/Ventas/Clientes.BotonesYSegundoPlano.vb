@@ -85,9 +85,9 @@ Partial Public Class Clientes
 
           .RégimenFiscal = cntlRégimenFiscal.RegistroSeleccionado
 
-          ' Comments come from gei, which only the Notes dialog changes. No control on the form
+          ' Comments come from ComentariosCliente, which only the Notes dialog changes. No control on the form
           ' edits them.
-          .Comentarios = gei
+          .Comentarios = ComentariosCliente
 
         End With
 
@@ -108,11 +108,11 @@ Partial Public Class Clientes
       Case e Is tlbbarAvisos
 
         ' In Alta mode the customer is not stored yet, so the e-mail returned by the notices
-        ' dialog is kept in gek. The worker writes it after AddRecord. In Edición mode the dialog
+        ' dialog is kept in CorreoAviso. The worker writes it after AddRecord. In Edición mode the dialog
         ' gets the existing record and its return value is not used.
         If DatabaseAcción = DatabaseAcciónEnum.Alta Then
 
-          gek _
+          CorreoAviso _
           = EjecutaAplicación(AplicacionesEnum.NPAVISOS,
                               DatoNuloEnum.CorreoElectrónico,
                               Me,
@@ -162,7 +162,7 @@ Partial Public Class Clientes
         Dim _tmpNotas As String
 
         _tmpNotas _
-        = gei
+        = ComentariosCliente
 
         _tmpNotas _
         = EjecutaAplicación(AplicacionesEnum.NPDESCRIPCION,
@@ -173,7 +173,7 @@ Partial Public Class Clientes
                             _
                             New Módulos.Aplicaciones.Referencias _
                             With {
-                                    .Objeto = gei,
+                                    .Objeto = ComentariosCliente,
                                     .ObjetoAdicional = 1000,
                                     .Nombre = txtNombreFiscal.Text
                                   }
@@ -181,9 +181,9 @@ Partial Public Class Clientes
 
         ' Modificado is set only when the text really changed, so closing the Notes dialog without
         ' edits does not mark the form as modified.
-        If _tmpNotas <> gei Then
+        If _tmpNotas <> ComentariosCliente Then
 
-          gei = _tmpNotas
+          ComentariosCliente = _tmpNotas
           Modificado = True
 
         End If
@@ -248,15 +248,15 @@ Partial Public Class Clientes
       Select Case _argumentos.Operación
         Case OperacionesEnum.CargandoInformación
 
-          gee = New Database.Módulos.Ventas.Configuración.Parámetros.Registro
-          gef = New Database.Módulos.Ventas.Configuración.Tipos.Registro
-          geg = New Database.Módulos.Ventas.Configuración.Giros.Registro
-          geh = New Database.Módulos.Sat.RégimenFiscal.Registro
+          ParámetrosVentas = New Database.Módulos.Ventas.Configuración.Parámetros.Registro
+          TipoPorOmisión = New Database.Módulos.Ventas.Configuración.Tipos.Registro
+          GiroPorOmisión = New Database.Módulos.Ventas.Configuración.Giros.Registro
+          RégimenPorOmisión = New Database.Módulos.Sat.RégimenFiscal.Registro
 
-          Call gee.FillRecord()
-          Call gef.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = " Registro = 1 "})
-          Call geg.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = " Registro = 1 "})
-          geh.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "Registro = 9"})
+          Call ParámetrosVentas.FillRecord()
+          Call TipoPorOmisión.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = " Registro = 1 "})
+          Call GiroPorOmisión.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = " Registro = 1 "})
+          RégimenPorOmisión.FillRecord(New ZenriTor.Core.Database.Parámetros With {.Where = "Registro = 9"})
 
           _objPrecios = New Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
 
@@ -355,7 +355,7 @@ Partial Public Class Clientes
 
               ' A notice is written only when the notices dialog returned a value other than the
               ' null e-mail marker.
-              If gek <> DatoNuloEnum.CorreoElectrónico Then
+              If CorreoAviso <> DatoNuloEnum.CorreoElectrónico Then
 
                 With New Database.Módulos.Comunes.Avisos.Registro
                   .Catálogo = AplicacionesEnum.VENCLI.ToString
@@ -365,7 +365,7 @@ Partial Public Class Clientes
                   ' address is assigned only afterwards, before UpdateRecord, so keep this order.
                   .CorreoElectrónico = DatoNuloEnum.CorreoElectrónico
                   Call .InicializaRegistro()
-                  .CorreoElectrónico = gek
+                  .CorreoElectrónico = CorreoAviso
                   Call .UpdateRecord()
                 End With
 

@@ -14,7 +14,7 @@ Namespace Formularios.Ventas
         Inherits CatalogForm
 
 
-        Private gee As Database.Módulos.Ventas.Configuración.Parámetros.Registro
+        Private ParámetrosVentas As Database.Módulos.Ventas.Configuración.Parámetros.Registro
 
 
         Private Sub OnTextBoxXCódigoPostalButtonCustomClick(e As Object)
@@ -398,9 +398,9 @@ Namespace Formularios.Ventas
             CanSave = CanSave AndAlso (Not cmbTipoCliente.RegistroSeleccionado Is Nothing) AndAlso (CallByName(cmbTipoCliente.RegistroSeleccionado, a.ag.htv(), CallType.Get) <> a.ag.hen())
             CanSave = CanSave AndAlso (Not cmbGiroCliente.RegistroSeleccionado Is Nothing) AndAlso (CallByName(cmbGiroCliente.RegistroSeleccionado, a.ag.htv(), CallType.Get) <> a.ag.hen())
             CanSave = CanSave AndAlso (Not cmbRégimenFiscal.RegistroSeleccionado Is Nothing) AndAlso (CallByName(cmbRégimenFiscal.RegistroSeleccionado, a.ag.htv(), CallType.Get) <> a.ag.hen())
-            ' The cell phone is required only when gee.TeléfonoObligado is set. Otherwise it only
+            ' The cell phone is required only when ParámetrosVentas.TeléfonoObligado is set. Otherwise it only
             ' has to pass IsValid.
-            If gee.TeléfonoObligado Then
+            If ParámetrosVentas.TeléfonoObligado Then
                 CanSave = CanSave AndAlso (txtTeléfonoCelular.Text <> a.ag.hen())
             End If
             btnGuardar.Enabled = CanSave

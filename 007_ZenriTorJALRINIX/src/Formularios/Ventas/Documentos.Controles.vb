@@ -223,8 +223,8 @@ Partial Public Class Documentos
         ctrAyuda = btnInfo
         ctrBackgroundWorker = backgroundworkerSearch : bgwSlave = backgroundworkerSearch
         ctrPanelActions = New Panel With {.Visible = False} : pnlOpcionesRenglón = ctrPanelActions
-        ' Las series capturadas por renglón: Documentos.Constructor crea la lista; .Detalle/.SegundoPlano la llaman gme, Documentos.vb mlstlistadoDeSeries.
-        gme = lstListadoSeries : mlstlistadoDeSeries = lstListadoSeries
+        ' Las series capturadas por renglón: Documentos.Constructor crea la lista; .Detalle/.SegundoPlano la llaman SeriesDeRenglones, Documentos.vb mlstlistadoDeSeries.
+        SeriesDeRenglones = lstListadoSeries : mlstlistadoDeSeries = lstListadoSeries
         ' Lista de precios, categoría y descuento en por ciento (Documentos.Estados los limpia en cada estado):
         ' ningún lugar de la pantalla los tiene; controles sueltos reciben lo que .Estados les pone.
         ctrTextBoxListaPrecio = New SearchTextBoxX : ctrTextBoxCategoria = New DevComponents.DotNetBar.Controls.TextBoxX

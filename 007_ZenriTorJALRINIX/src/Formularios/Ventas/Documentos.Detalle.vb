@@ -5,7 +5,7 @@ Namespace Formularios.Ventas
     Partial Public Class Documentos
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-        Private gme As List(Of Módulos.Inventarios.ListadoDeSeries)
+        Private SeriesDeRenglones As List(Of Módulos.Inventarios.ListadoDeSeries)
 
         Private Sub AgregarArtículoAlDetalle()
             Dim porcentajedescuento As Double
@@ -83,7 +83,7 @@ Namespace Formularios.Ventas
 
                     ' Rows whose node Index is -1 are no longer in the tree, so their serials do
                     ' not count as already captured.
-                    For Each objlista As Módulos.Inventarios.ListadoDeSeries In gme
+                    For Each objlista As Módulos.Inventarios.ListadoDeSeries In SeriesDeRenglones
                         If objlista.Nodo.Index <> -1 Then
                             If objlista.Artículo = objetoformulario.objRegistro.Código Then
                                 objetoformulario.SeriesCapturadasPreviamente.AddRange(objlista.Series)
@@ -150,7 +150,7 @@ Namespace Formularios.Ventas
                     If lstSeries.Count > 0 Then
                         ' Serials are kept only when some were captured, and they are tied to the
                         ' row node so a removed row can be recognised.
-                        gme.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = row, .Artículo = cbArtículos.RegistroSeleccionado.Código, .Series = lstSeries.ToList})
+                        SeriesDeRenglones.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = row, .Artículo = cbArtículos.RegistroSeleccionado.Código, .Series = lstSeries.ToList})
                     End If
 
                     advátNodos.SelectedNode = row
@@ -163,7 +163,7 @@ Namespace Formularios.Ventas
 
                 FormularioAcción = FormularioAcciónEnum.EdiciónDeDetalles
 
-                gmj()
+                MostrarEstado()
                 ' Runs the quantity handler as if the user had changed the value, so dependent
                 ' fields refresh.
                 CalculosDeLaOperación_ValueChanged(nudCantidad, EventArgs.Empty)

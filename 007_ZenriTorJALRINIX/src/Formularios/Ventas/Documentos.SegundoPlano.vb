@@ -12,7 +12,7 @@ Namespace Formularios.Ventas
 Partial Public Class Documentos
     Inherits Core.Forms.Templates.CatalogForm
 
-    Private gmf As Integer
+    Private MovimientoMáximo As Integer
 
 
     Private Sub bgwProcesos_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
@@ -32,7 +32,7 @@ Partial Public Class Documentos
                     objParámetrosVentas.FillRecord()
 
                     objMovimientos.FillRecords(New Parámetros With {
-                        .Where = a.ag.myf & gmf,
+                        .Where = a.ag.myf & MovimientoMáximo,
                         .OrderBy = a.ag.ign
                     })
 
@@ -52,9 +52,9 @@ Partial Public Class Documentos
                     Next
 
                     Dim filtroMovimientos As String = a.ag.hen
-                    ' The range is inclusive of gmf. Each index whose special action is granted
+                    ' The range is inclusive of MovimientoMáximo. Each index whose special action is granted
                     ' adds itself to the filter.
-                    For índice As Integer = 0 To gmf
+                    For índice As Integer = 0 To MovimientoMáximo
                         If MyBase.AccionesEspeciales.Contains(a.ag.lqo & índice & a.ag.ill) Then
                             ' The first granted index starts the filter and later ones are
                             ' appended to it.
@@ -70,14 +70,14 @@ Partial Public Class Documentos
                         filtroMovimientos = a.ag.icb
                     End If
                     objMovimientos.FillRecords(New Parámetros With {
-                        .Where = a.ag.myf & gmf & a.ag.hut & filtroMovimientos & a.ag.hup,
+                        .Where = a.ag.myf & MovimientoMáximo & a.ag.hut & filtroMovimientos & a.ag.hup,
                         .OrderBy = a.ag.ign
                     })
 
                 Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
                     Dim listadoDeSeries As New List(Of Módulos.Inventarios.ListadoDeSeries)
 
-                    For Each elemento As Módulos.Inventarios.ListadoDeSeries In gme
+                    For Each elemento As Módulos.Inventarios.ListadoDeSeries In SeriesDeRenglones
                         ' Entries whose node index is -1 are left out of the save.
                         If elemento.Nodo.Index <> -1 Then
                             Dim series As New List(Of String)

@@ -167,7 +167,7 @@ Partial Public Class Documentos
     Private Sub MostrarRegistro()
         MostrarEstatusForma()
     End Sub
-    Private Sub gmj()
+    Private Sub MostrarEstado()
         MostrarEstatusForma()
     End Sub
     ' Botones de la barra: Documentos.AccionesYPartidas tbActivarDesactivar.

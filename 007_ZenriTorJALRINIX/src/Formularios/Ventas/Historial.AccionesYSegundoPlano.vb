@@ -22,9 +22,9 @@ Partial Public Class Historial
 
 #Region " Variables "
 
-    Private gol As Double
+    Private ImporteSaldo As Double
 
-    Private gom As Object
+    Private ColorBotón As Object
 
 #End Region
 
@@ -200,7 +200,7 @@ Partial Public Class Historial
 
                 ' Two decimals with the current culture's grouping, so 1234.5 shows as "1,234.50"
                 ' under an en-US culture.
-                txtImporte.Text = FormatNumber(gol, 2)
+                txtImporte.Text = FormatNumber(ImporteSaldo, 2)
 
                 ' Arbol
                 trwDocumentos.Nodes.Clear()
@@ -219,18 +219,18 @@ Partial Public Class Historial
         Select Case Me.DatabaseAcción
             Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Crear
                 With txtCódigo.ButtonCustom
-                    ' gom must hold a Color. Any other boxed type makes CType throw
+                    ' ColorBotón must hold a Color. Any other boxed type makes CType throw
                     ' InvalidCastException. Crear shows the Nuevo icon; Eliminar and Modificar
                     ' show Lupa. All icons are resized to 12x12.
-                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Nuevo, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
+                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Nuevo, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
                 End With
             Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Eliminar
                 With txtCódigo.ButtonCustom
-                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
+                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
                 End With
             Case Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Modificar
                 With txtCódigo.ButtonCustom
-                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(gom, Color), True)
+                    .Image = Imágenes.ChangeColor(Imágenes.Resize(My.Resources.Imágenes.Lupa, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
                 End With
         End Select
     End Sub

@@ -137,7 +137,7 @@ Partial Public Class Historial
     ''' </summary>
     Private Sub DesbloquearOperaciones()
         Dim Acción = Me.FormularioAcción
-        gol = dblSaldo
+        ImporteSaldo = dblSaldo
         Select Case Acción
             Case FormularioAcciónEnum.Ninguna : Me.FormularioAcción = FormularioAcciónEnum.Mostrar
             Case FormularioAcciónEnum.CargandoInformación : Me.FormularioAcción = FormularioAcciónEnum.Modificar

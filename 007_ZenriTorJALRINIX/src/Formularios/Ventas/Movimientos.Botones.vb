@@ -51,9 +51,9 @@ Namespace Formularios.Ventas
 
                             'Validamos que cuando se trate de una aplicación donde el tipo del documento sobre el cual se esta aplicando el pago no sea un tipo 4 (Crédito) la fecha
                             'de pago no surtira efectos y se forzara a que se solicite una fecha de pago.
-                            If Me.gps(0).ReferenciaTipo = 4 Then
+                            If Me.AplicacionesSeleccionadas(0).ReferenciaTipo = 4 Then
                                 'Evaluamos si existe algún documento que tenga la forma de pago diferente a PUE.
-                                For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In Me.gps
+                                For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In Me.AplicacionesSeleccionadas
                                     ' One related document with a method other than PUE is enough
                                     ' to treat the whole payment as PPD. The remaining rows are
                                     ' not checked.
@@ -158,14 +158,14 @@ Namespace Formularios.Ventas
                         ' total over the sum of the related totals. For example, related totals of
                         ' 1000 and 500 with a total of 300 give 0.2, so related subtotals adding
                         ' up to 1200 contribute 240. The first application row also decides the
-                        ' ReferenciaTipo check above, so gps must hold at least one row.
+                        ' ReferenciaTipo check above, so AplicacionesSeleccionadas must hold at least one row.
                         Case 6, 5
                             'Definimos una variable que contendra el porcentaje de cada una de las partidas.
                             Dim dblPorcentaje As Double = 0D
                             Dim dblTotal As Double = 0D
 
                             'Recorremos cada uno de los renglones de aplicación.
-                            For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In gps
+                            For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In AplicacionesSeleccionadas
                                 'Calculamos el total de la aplicación del documento.
                                 dblTotal += Aplicacion.DocumentoRelacionado.Total
                             Next
@@ -174,7 +174,7 @@ Namespace Formularios.Ventas
                             dblPorcentaje = (Me.dbxTotal.Value / dblTotal)
 
                             'Verificamos si tiene el mismo total
-                            For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In gps
+                            For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In AplicacionesSeleccionadas
                                 'Actualizamos el valor del pago con respecto al precio de las partida sobre las cuales se aplica el pago.
                                 dblSubTotal += (Aplicacion.DocumentoRelacionado.SubTotal * dblPorcentaje)
                                 dblDescuento += (Aplicacion.DocumentoRelacionado.Descuento * dblPorcentaje)
@@ -247,7 +247,7 @@ Namespace Formularios.Ventas
                                 .MétodoDePago.Código = Enumeraciones.MetodoDePagoEnum.PUE
                                 ' A credit note takes its form of payment from the first related
                                 ' document.
-                                .FormaDePago.Código = gps.Item(0).DocumentoRelacionado.FormaDePago.Código
+                                .FormaDePago.Código = AplicacionesSeleccionadas.Item(0).DocumentoRelacionado.FormaDePago.Código
                                 .UsoDelCFDI.Código = Enumeraciones.UsoCFDIEnum.G03
                             Case 5
                                 If bolIsPPD Then
@@ -276,7 +276,7 @@ Namespace Formularios.Ventas
                         ' date.
                         .FechaDePago = dtmFecha
 
-                        .Aplicaciones = gps
+                        .Aplicaciones = AplicacionesSeleccionadas
 
                         Select Case .Tipo.Código
                             Case 6, 5
@@ -289,7 +289,7 @@ Namespace Formularios.Ventas
                                         strRenglón = Notificaciones.ImportePorConceptosRelacionadosAlPago5
                                 End Select
 
-                                For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In gps
+                                For Each Aplicacion As Database.Módulos.Ventas.Aplicaciones.Registro In AplicacionesSeleccionadas
                                     ' Each related document is appended as sucursal, type
                                     ' abbreviation and folio between fixed separators. The UUID
                                     ' part is added only when the reference has one.

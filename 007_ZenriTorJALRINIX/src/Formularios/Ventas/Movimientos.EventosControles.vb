@@ -14,12 +14,12 @@ Partial Public Class Movimientos
   ''' Applied documents chosen in the Aplicaciones dialog; stays Nothing until that dialog returns
   ''' Yes, and while it is Nothing the dialog can open again.
   ''' </summary>
-  Private gps As Database.Módulos.Ventas.Aplicaciones.Colección
+  Private AplicacionesSeleccionadas As Database.Módulos.Ventas.Aplicaciones.Colección
   ''' <summary>
   ''' Set when btnProcesar gets focus; the dialog opens only when focus then reaches the read-only
   ''' txtImporte.
   ''' </summary>
-  Private gpt As Boolean
+  Private ProcesarPendiente As Boolean
 
   Private Sub OnKeyUp(ByVal e As Object)
     Select Case True
@@ -103,26 +103,26 @@ Partial Public Class Movimientos
       End If
     End If
 
-    If e Is btnProcesar Then gpt = True
-    If e Is txtImporte AndAlso txtImporte.IsInputReadOnly AndAlso gps Is Nothing AndAlso gpt Then
+    If e Is btnProcesar Then ProcesarPendiente = True
+    If e Is txtImporte AndAlso txtImporte.IsInputReadOnly AndAlso AplicacionesSeleccionadas Is Nothing AndAlso ProcesarPendiente Then
       ' Cleared before the dialog opens so it is not opened again in the same pass.
-      gpt = False
+      ProcesarPendiente = False
       Dim f As New Ventas.Aplicaciones
       f._CódigoReferencia = txtÁtención.RegistroSeleccionado.Código
       f._TipoAplicación = cmbTipoDocumento.SelectedItem
-      ' Any result other than Yes leaves gps as it was.
+      ' Any result other than Yes leaves AplicacionesSeleccionadas as it was.
       If f.ShowDialog(Me) = Windows.Forms.DialogResult.Yes Then
-        gps = f.objColección
+        AplicacionesSeleccionadas = f.objColección
       End If
       ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
       f.Dispose()
       f = Nothing
 
-      If gps IsNot Nothing AndAlso gps.Count > 0 Then
+      If AplicacionesSeleccionadas IsNot Nothing AndAlso AplicacionesSeleccionadas.Count > 0 Then
         ' The amount is the sum of the applied documents, e.g. 100.50 + 49.50 gives 150.00.
         Dim importe As Decimal = 0
         Dim referencia As String = String.Empty
-        For Each oAplicación As Database.Módulos.Ventas.Aplicaciones.Registro In gps
+        For Each oAplicación As Database.Módulos.Ventas.Aplicaciones.Registro In AplicacionesSeleccionadas
           importe += oAplicación.Importe
           If referencia.Length = 0 Then
             referencia = oAplicación.ReferenciaTipoAbreviatura & _Delimitador & oAplicación.ReferenciaFolio

@@ -11,7 +11,7 @@ Partial Public Class Vendedores
     ''' <summary>
     ''' Held as Object and unboxed to Color when tinting the code button image.
     ''' </summary>
-    Private grz As Object
+    Private ColorBotón As Object
 
 #Region "Métodos generador"
     ''' <summary>
@@ -152,11 +152,11 @@ Partial Public Class Vendedores
     Private Sub ChangeImagenBotónCódigo()
         Select Case Me.DatabaseAcción
             Case DatabaseAcciónEnum.Nuevo
-                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Agregar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(grz, Color), True)
+                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Agregar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
             Case DatabaseAcciónEnum.Edición
-                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Buscar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(grz, Color), True)
+                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Buscar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
             Case DatabaseAcciónEnum.Eliminación
-                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Buscar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(grz, Color), True)
+                ctrTextBoxEmpleadoCódigo.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(CType(My.Resources.Buscar, Image), 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBotón, Color), True)
         End Select
     End Sub
     Private Sub ChangeEstado(ByVal mensaje As String)
