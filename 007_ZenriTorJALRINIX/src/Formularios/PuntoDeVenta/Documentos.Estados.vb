@@ -22,13 +22,13 @@ Namespace Formularios.PuntoDeVenta
 
 #Region " Variables privadas "
 
-		Private fgx As List(Of ListadoDeSeries)
+		Private SeriesDeRenglones As List(Of ListadoDeSeries)
 
-		Private fhe As String
+		Private NombreDelTicket As String
 
 		Private fhm As Dictionary(Of String, String)
 
-		Private fho As List(Of RenglonesPreparación)
+		Private RenglonesDePreparación As List(Of RenglonesPreparación)
 
 #End Region
 
@@ -42,7 +42,7 @@ Namespace Formularios.PuntoDeVenta
 					ÚltimoRegistro(Nothing)
 					ctrStatusBarArea1.Text = S.ListoParaRegistrar
 					ctrStatusBarArea1.Visible = True
-					ctrStatusBarArea2.Text = S.PresionePFParaSeriesExtra + fha + S.ParaLlamarExtraerValuacion
+					ctrStatusBarArea2.Text = S.PresionePFParaSeriesExtra + NombreDeCaja + S.ParaLlamarExtraerValuacion
 					ctrStatusBarArea2.Visible = True
 					ctrStatusBar.RecalcLayout()
 					btnGuardar.Enabled = False
@@ -55,9 +55,9 @@ Namespace Formularios.PuntoDeVenta
 					txtCliente.Enabled = False
 					btnAgregar.Enabled = False
 					txtNotas.Text = S.NotasDeDocumento + ObtenerSiguienteFolio()
-					txtFolioInterno.Text = fhb + S.NombreDeTerminal
+					txtFolioInterno.Text = PuertoCorteCaja + S.NombreDeTerminal
 					txtFolioInterno.Visible = False
-					fhe = S.Todas_VaronIneutro_
+					NombreDelTicket = S.Todas_VaronIneutro_
 					pnlCliente.Text = S.Predeterminado_VarónSingular_
 					pnlCliente.Tag = S.Predeterminado_VarónSingular_
 					cmbListaPrecios.Text = S.Predeterminado_VarónSingular_
@@ -113,16 +113,16 @@ Namespace Formularios.PuntoDeVenta
 					btnCancelar.Enabled = Not AccionesEspeciales.Contains(S.AccionCancelar)
 					btnQuitar.Enabled = btnQuitar.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso Not AccionesEspeciales.Contains(S.AccionRenglones)
 					btnQuitarTodos.Enabled = btnQuitarTodos.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso Not AccionesEspeciales.Contains(S.AccionModificarLista)
-					btnDivTodos.Enabled = btnDivTodos.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso fgy <> S.Predeterminado_VarónSingular_ AndAlso Not AccionesEspeciales.Contains(S.AccionFacturar)
+					btnDivTodos.Enabled = btnDivTodos.Visible AndAlso tvwDetalles.Nodes.Count > 0 AndAlso ImpresoraDeTickets <> S.Predeterminado_VarónSingular_ AndAlso Not AccionesEspeciales.Contains(S.AccionFacturar)
 					btnDocRel.Enabled = btnDocRel.Visible AndAlso tvwDetalles.Nodes.Count > 0
 					mnuPersonalizar.Enabled = True
 					itmReimprimir.Enabled = Not AccionesEspeciales.Contains(S.AccionReimprimir)
 					itmBorrarEntrada.Enabled = Not AccionesEspeciales.Contains(S.AccionBorrarEntrada)
 					btnMás.Enabled = True
-					itmExportaroExcel.Enabled = Not AccionesEspeciales.Contains(S.AccionExportarExcel) AndAlso fgy <> S.Predeterminado_VarónSingular_
-					itmExportaroTexto.Enabled = Not AccionesEspeciales.Contains(S.AccionExportarExcel) AndAlso fgy <> S.Predeterminado_VarónSingular_
-					itmVerPoliza.Enabled = Not AccionesEspeciales.Contains(S.AccionVerPóliza) AndAlso fgz <> S.Predeterminado_VarónSingular_
-					itmVerVenta.Enabled = Not AccionesEspeciales.Contains(S.AccionVerVenta) AndAlso fgy <> S.Predeterminado_VarónSingular_
+					itmExportaroExcel.Enabled = Not AccionesEspeciales.Contains(S.AccionExportarExcel) AndAlso ImpresoraDeTickets <> S.Predeterminado_VarónSingular_
+					itmExportaroTexto.Enabled = Not AccionesEspeciales.Contains(S.AccionExportarExcel) AndAlso ImpresoraDeTickets <> S.Predeterminado_VarónSingular_
+					itmVerPoliza.Enabled = Not AccionesEspeciales.Contains(S.AccionVerPóliza) AndAlso ImpresoraDeCortes <> S.Predeterminado_VarónSingular_
+					itmVerVenta.Enabled = Not AccionesEspeciales.Contains(S.AccionVerVenta) AndAlso ImpresoraDeTickets <> S.Predeterminado_VarónSingular_
 					btnFuncionesEspeciales.Enabled = True
 					itmDesbloquearSeries.Enabled = Not AccionesEspeciales.Contains(S.AccionDesbloquearSeries)
 					itmRecalcular.Enabled = Not AccionesEspeciales.Contains(S.AccionRecalcularVenta)
@@ -181,23 +181,23 @@ Namespace Formularios.PuntoDeVenta
 						.FillRecord(New Parámetros() With {.Where = S.ArticuloCodigo + "'" + AplicacionesEnum.INVART.ToString() + "' AND " + S.Código + " = '" + MySql.Data.MySqlClient.MySqlHelper.EscapeString(objArtículo.Código) + "';"})
 					End With
 					If GetImportes AndAlso Licencia.EsRestaurante() AndAlso fhm.ContainsKey(objArtículo.Clasificación.Código) Then
-						If fhe = S.Predeterminado_VarónSingular_ OrElse fhe = S.Todas_VaronIneutro_ Then
+						If NombreDelTicket = S.Predeterminado_VarónSingular_ OrElse NombreDelTicket = S.Todas_VaronIneutro_ Then
 							Dim objFolioInterno As Object
 							Do
 								objFolioInterno = Nothing
 								ChangeNotificación(Constantes.MensajeEsperandoNombreReferencia)
 								Dim objForma As New NombreTicket()
 								objForma.HelpId = HelpId
-								objForma.Caja = fha
+								objForma.Caja = NombreDeCaja
 								If objForma.ShowDialog(Me) = DialogResult.Yes Then
 									objFolioInterno = objForma.Referencia
 								End If
 								objForma.Dispose()
 								objForma = Nothing
 							Loop While objFolioInterno Is Nothing
-							fhe = CStr(objFolioInterno)
+							NombreDelTicket = CStr(objFolioInterno)
 						End If
-						fho.Add(New RenglonesPreparación() With {.Cantidad = Cantidad, .Descripción = Nombre, .Comentario = S.Predeterminado_VarónSingular_, .Nodo = objNodo, .Clasificación = objArtículo.Clasificación.Código})
+						RenglonesDePreparación.Add(New RenglonesPreparación() With {.Cantidad = Cantidad, .Descripción = Nombre, .Comentario = S.Predeterminado_VarónSingular_, .Nodo = objNodo, .Clasificación = objArtículo.Clasificación.Código})
 					End If
 					tvwDetalles_AfterNodeInsertOrDeleteOrExpandCollapse(objNodo.Index)
 				End If
@@ -239,7 +239,7 @@ Namespace Formularios.PuntoDeVenta
 					objForma.NombreReferencia = CStr(CallByName(txtArtículo.RegistroSeleccionado, S.PropiedadNombre, CallType.Get))
 					objForma.TotalSeriesNecesarias = TotalSeries
 					objForma.SeriesCapturadasPreviamente = New List(Of String)
-					For Each objSeries As ListadoDeSeries In fgx
+					For Each objSeries As ListadoDeSeries In SeriesDeRenglones
 						If objSeries.Nodo.Index <> -1 AndAlso objSeries.Artículo = objForma.objRegistro.Código Then
 							objForma.SeriesCapturadasPreviamente.AddRange(objSeries.Series)
 						End If
@@ -287,7 +287,7 @@ Namespace Formularios.PuntoDeVenta
 				If objNodo IsNot Nothing Then
 					objNodo.Tag = txtArtículo.RegistroSeleccionado
 					If lstSeries.Count > 0 Then
-						fgx.Add(New ListadoDeSeries() With {.Nodo = objNodo, .Artículo = CStr(CallByName(txtArtículo.RegistroSeleccionado, S.PropiedadCódigo, CallType.Get)), .Series = lstSeries.ToList()})
+						SeriesDeRenglones.Add(New ListadoDeSeries() With {.Nodo = objNodo, .Artículo = CStr(CallByName(txtArtículo.RegistroSeleccionado, S.PropiedadCódigo, CallType.Get)), .Series = lstSeries.ToList()})
 					End If
 					tvwDetalles.SelectedNode = objNodo
 					tvwDetalles.SelectedNode.EnsureVisible()

@@ -19,17 +19,17 @@ Namespace Formularios.PuntoDeVenta
 
             ctxLimpiar_Click(ctxLimpiar, EventArgs.Empty)
 
-            fha = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, RegistroUsuarios, Nada)
+            NombreDeCaja = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, RegistroUsuarios, Nada)
             ' Without a store in the registry the window cannot work, so Load stops here and none
             ' of the later setup runs.
-            If fha = Nada Then
+            If NombreDeCaja = Nada Then
                 Mensajes.Show(TiendaNoAsignada, Me, NoSePuedeAbrirLaVentana, True)
                 Me.Close()
                 Exit Sub
             Else
                 ' Read upper-cased so comparisons against the port name do not depend on how it
                 ' was typed in the registry.
-                fhb = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, PuertoDeCorteDeCaja, PuertoDeCorteDeCajaPorDefecto).ToString.ToUpper
+                PuertoCorteCaja = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, PuertoDeCorteDeCaja, PuertoDeCorteDeCajaPorDefecto).ToString.ToUpper
             End If
 
             Me.AccionesEspeciales = EstructuraGlobal.UsuarioDeTrabajo.GetAcciónEspecialParams(Me.ClaveAutorizada)
@@ -158,15 +158,15 @@ Namespace Formularios.PuntoDeVenta
             ' example, a panel top of 500 and a grid top of 80 give a height of 405.
             ctrTreeNodes.Height = ctrPanelCapturaLeft.Top - ctrTreeNodes.Top - 15
 
-            fgy = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, CarpetaMetaDataPreferida, Nada)
+            ImpresoraDeTickets = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, CarpetaMetaDataPreferida, Nada)
 
-            fgz = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, CarpetaCorteDeCaja, Nada)
+            ImpresoraDeCortes = Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, CarpetaCorteDeCaja, Nada)
             ' The cash-cut folder falls back to the preferred metadata folder, so closing offers a
             ' cut when either value is set.
-            If fgz = Nada Then fgz = fgy
+            If ImpresoraDeCortes = Nada Then ImpresoraDeCortes = ImpresoraDeTickets
 
             ' The menu depends only on the metadata folder, not on the cash-cut folder.
-            ctxCorteDeCaja.Visible = fgy <> Nada AndAlso Not Me.AccionesEspeciales.Contains(AccionEsp_PuntoDeVenta_Documentos_VentanaCorteDeCaja)
+            ctxCorteDeCaja.Visible = ImpresoraDeTickets <> Nada AndAlso Not Me.AccionesEspeciales.Contains(AccionEsp_PuntoDeVenta_Documentos_VentanaCorteDeCaja)
 
             ' Any stored value other than 0, 1 or 2 leaves none of the alignment options checked.
             Select Case Funciones.Registro.Windows.Leer(Aplicación.RegistroWindows.Path & RegistroEstatico & EstructuraGlobal.DirectorioRegEdit, PuertoDeAlturaDelDisplay, 0)
@@ -178,19 +178,19 @@ Namespace Formularios.PuntoDeVenta
                     ctxAlineadoPorPantalla.Checked = True
             End Select
 
-            fhj = Báscula.GetBáscula
+            ConfiguraciónBáscula = Báscula.GetBáscula
 
             ' The scale port is built only when both a port name and a request string are
             ' configured; otherwise PuertoBáscula is not created here.
-            If fhj.Puerto.Trim <> Nada AndAlso fhj.Caracteres.Trim <> Nada Then
+            If ConfiguraciónBáscula.Puerto.Trim <> Nada AndAlso ConfiguraciónBáscula.Caracteres.Trim <> Nada Then
                 PuertoBáscula = New PuertoSerial
-                PuertoBáscula.Puerto = fhj.Puerto
-                PuertoBáscula.BaudRate = fhj.Baudios
-                PuertoBáscula.Paridad = fhj.Paridad
-                PuertoBáscula.BitsParada = fhj.BitsDeParada
-                PuertoBáscula.BitsDatos = fhj.BitsDeDatos
-                PuertoBáscula.CaracteresInicialesSinUso = fhj.CaracteresInicialesSinUso
-                PuertoBáscula.CaracteresFinalesSinUso = fhj.CaracteresFinalesSinUso
+                PuertoBáscula.Puerto = ConfiguraciónBáscula.Puerto
+                PuertoBáscula.BaudRate = ConfiguraciónBáscula.Baudios
+                PuertoBáscula.Paridad = ConfiguraciónBáscula.Paridad
+                PuertoBáscula.BitsParada = ConfiguraciónBáscula.BitsDeParada
+                PuertoBáscula.BitsDatos = ConfiguraciónBáscula.BitsDeDatos
+                PuertoBáscula.CaracteresInicialesSinUso = ConfiguraciónBáscula.CaracteresInicialesSinUso
+                PuertoBáscula.CaracteresFinalesSinUso = ConfiguraciónBáscula.CaracteresFinalesSinUso
             End If
 
             Me.FormularioAcción = FormularioAcciónEnum.Ninguno
@@ -201,12 +201,12 @@ Namespace Formularios.PuntoDeVenta
             Me.Refresh()
         End Sub
 
-        Private fgy As String
-        Private fgz As String
-        Private fha As String
-        Private fhb As String
-        Private fhd As Boolean
-        Private fhj As Báscula.BásculaStruc
+        Private ImpresoraDeTickets As String
+        Private ImpresoraDeCortes As String
+        Private NombreDeCaja As String
+        Private PuertoCorteCaja As String
+        Private CierreEnCurso As Boolean
+        Private ConfiguraciónBáscula As Báscula.BásculaStruc
 
         Private Sub Documentos_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
             ' Controls stay locked until the background load finishes.
@@ -254,7 +254,7 @@ Namespace Formularios.PuntoDeVenta
                         If PuertoBáscula.IsOpen() Then
                             ' Sends the configured request characters to the scale only if the
                             ' port actually opened.
-                            PuertoBáscula.EnviarDatos(fhj.Caracteres)
+                            PuertoBáscula.EnviarDatos(ConfiguraciónBáscula.Caracteres)
                         End If
                     End If
             End Select
@@ -295,11 +295,11 @@ Namespace Formularios.PuntoDeVenta
             Select Case Me.FormularioAcción
                 Case FormularioAcciónEnum.Ninguno, FormularioAcciónEnum.Nuevo
                     ' Set before the prompts and cleared again if the user goes back to capturing.
-                    fhd = True
+                    CierreEnCurso = True
                     Me.FormularioAcción = FormularioAcciónEnum.Ninguno
                     CambiaEstatus()
                     Me.BloquearControles(True)
-                    If fgz <> Nada AndAlso Mensajes.ShowGenerarCorteDeCaja(Me) Then
+                    If ImpresoraDeCortes <> Nada AndAlso Mensajes.ShowGenerarCorteDeCaja(Me) Then
                         Dim temporales As New Global.ZenriTor.JALRINIX.Database.Módulos.PuntoDeVenta.Temporales.Colección
                         Dim argumentos As BackgroundWorker.Argumentos
                         Try
@@ -307,7 +307,7 @@ Namespace Formularios.PuntoDeVenta
                                 Dim parámetros As New ZenriTor.Core.Database.Parámetros
                                 ' The filter limits the temporary tickets to the working branch
                                 ' and to this store.
-                                parámetros.Where = WhereTemporalesSucursal & EstructuraGlobal.SucursalDeTrabajo.Código & WhereTemporalesTienda & fha & WhereTemporalesFin
+                                parámetros.Where = WhereTemporalesSucursal & EstructuraGlobal.SucursalDeTrabajo.Código & WhereTemporalesTienda & NombreDeCaja & WhereTemporalesFin
                                 .FillRecords(parámetros)
                             End With
                         Catch ex As Exception
@@ -324,7 +324,7 @@ Namespace Formularios.PuntoDeVenta
                             Me.DesbloquearControles(True)
                             Me.ChangeProgresoControl(False, True)
                             Me.ChangeNotificación(Módulos.Constantes.MensajeListo)
-                            fhd = False
+                            CierreEnCurso = False
                             ' The state passes through Ninguno before Nuevo, with CambiaEstatus on
                             ' each step, so both transitions are applied.
                             Me.FormularioAcción = FormularioAcciónEnum.Ninguno

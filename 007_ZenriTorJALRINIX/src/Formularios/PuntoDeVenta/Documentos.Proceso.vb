@@ -41,32 +41,32 @@ Partial Public Class Documentos
     Inherits CatalogForm
 
 #Region "Propiedades"
-    Private fhf As Database.Módulos.PuntoDeVenta.Documentos.Colección
-    Private fhg As Database.Módulos.Ventas.Documentos.Colección
-    Private fhh As Database.Módulos.PuntoDeVenta.Efectivo.Colección
-    Private fhk As Date
+    Private DocumentosDelCorte As Database.Módulos.PuntoDeVenta.Documentos.Colección
+    Private VentasDelCorte As Database.Módulos.Ventas.Documentos.Colección
+    Private EfectivoDelCorte As Database.Módulos.PuntoDeVenta.Efectivo.Colección
+    Private FechaDelCorte As Date
 #End Region
     ''' <summary>
-    ''' Imports a ticket from the XML file at path e. Returns True only when reading, customer
+    ''' Imports a ticket from the XML file at path rutaArchivo. Returns True only when reading, customer
     ''' lookup and row validation all finish. On any exception it shows the message and returns
     ''' False.
     ''' </summary>
-    Private Function AleerArchivoConfiguracion(e As String) As Boolean
+    Private Function AleerArchivoConfiguracion(rutaArchivo As String) As Boolean
         Dim b As Boolean = False
 
         Cursor = Cursors.WaitCursor
 
-        Dim ma As New ZenriTor.Core.Funciones.XML
+        Dim documentoXML As New ZenriTor.Core.Funciones.XML
 
         Try
 
-            ma.LeerXML(e)
+            documentoXML.LeerXML(rutaArchivo)
 
             'Parámetros: movimiento y notas
-            Dim pma As ZenriTor.Core.Funciones.XML.Nodo = ma.FindFirstNodo(Constantes.Nombres.Parámetros, Nothing, False)
-            If pma IsNot Nothing Then
+            Dim nodoParámetros As ZenriTor.Core.Funciones.XML.Nodo = documentoXML.FindFirstNodo(Constantes.Nombres.Parámetros, Nothing, False)
+            If nodoParámetros IsNot Nothing Then
                 Dim codigoMovimiento As Integer = 1 ' Normal y por defecto
-                For Each z As ZenriTor.Core.Funciones.XML.Atributo In pma.Atributos
+                For Each z As ZenriTor.Core.Funciones.XML.Atributo In nodoParámetros.Atributos
                     ' When the attribute appears more than once, the last one wins. Non-numeric
                     ' text throws during the conversion to Integer.
                     If 1 = If(z.Nombre = Constantes.Nombres.CódigoMovimiento, 1, 0) Then codigoMovimiento = z.Valor.ToString
@@ -82,7 +82,7 @@ Partial Public Class Documentos
                     End If
                 Next
 
-                Dim ncliente As ZenriTor.Core.Funciones.XML.Nodo = ma.FindFirstNodo(Constantes.Nombres.Cliente, pma, False)
+                Dim ncliente As ZenriTor.Core.Funciones.XML.Nodo = documentoXML.FindFirstNodo(Constantes.Nombres.Cliente, nodoParámetros, False)
                 ' Without a customer node, Cliente keeps whatever value it had before the import.
                 If ncliente IsNot Nothing Then
                     Cliente = New Database.Módulos.Ventas.Clientes.Registro
@@ -94,7 +94,7 @@ Partial Public Class Documentos
                     Next
                 End If
 
-                Dim ndetalle = ma.FindFirstNodo(Constantes.Nombres.Detalle, pma, False)
+                Dim ndetalle = documentoXML.FindFirstNodo(Constantes.Nombres.Detalle, nodoParámetros, False)
                 If ndetalle IsNot Nothing Then
                     For Each z As ZenriTor.Core.Funciones.XML.Nodo In ndetalle.Nodos
                         'Detalle
@@ -107,9 +107,9 @@ Partial Public Class Documentos
                         Dim porciento As String = Nulos.String
                         Dim precio As String = Nulos.String
                         Dim total As String = Nulos.String
-                        Dim tca As String = Nulos.String
-                        Dim pca As String = Nulos.String
-                        Dim pcf As String = Nulos.String
+                        Dim tipo As String = Nulos.String
+                        Dim costoPromedio As String = Nulos.String
+                        Dim precioCompraFinal As String = Nulos.String
 
                         For Each y As ZenriTor.Core.Funciones.XML.Atributo In z.Atributos
                             Select Case y.Nombre
@@ -117,12 +117,12 @@ Partial Public Class Documentos
                                 Case Constantes.Nombres.CodigoAlmacen : almacén = y.Valor.ToString
                                 Case Constantes.Nombres.Artículo : artículo = y.Valor.ToString
                                 Case Constantes.Nombres.Nombre : nombre = y.Valor.ToString
-                                Case Constantes.Nombres.Tipo : tca = y.Valor.ToString
+                                Case Constantes.Nombres.Tipo : tipo = y.Valor.ToString
                                 Case Constantes.Nombres.Descuento : porciento = y.Valor.ToString
-                                Case Constantes.Nombres.CostoPromedio : pca = y.Valor.ToString
+                                Case Constantes.Nombres.CostoPromedio : costoPromedio = y.Valor.ToString
                                 Case Constantes.Nombres.Fecha : fecha = y.Valor.ToString
                                 Case Constantes.Nombres.Total : total = y.Valor.ToString
-                                Case Constantes.Nombres.PrecioCompraFinal : pcf = y.Valor.ToString
+                                Case Constantes.Nombres.PrecioCompraFinal : precioCompraFinal = y.Valor.ToString
                                 Case Constantes.Nombres.Serie : serie = y.Valor.ToString
                                 Case Constantes.Nombres.Precio : precio = y.Valor.ToString
                             End Select
@@ -131,13 +131,13 @@ Partial Public Class Documentos
                         ' Every numeric field goes through CDbl, and so do fecha and serie. Any
                         ' attribute whose text is not a number throws, which ends the import in
                         ' the Catch while keeping the rows already added.
-                        Call AgregarRenglón(CDbl(cantidad), almacén, artículo, nombre, CDbl(tca), CDbl(porciento), CDbl(pca), CDbl(fecha), CDbl(total), CDbl(pcf), CDbl(serie), CDbl(precio), Nothing, False)
+                        Call AgregarRenglón(CDbl(cantidad), almacén, artículo, nombre, CDbl(tipo), CDbl(porciento), CDbl(costoPromedio), CDbl(fecha), CDbl(total), CDbl(precioCompraFinal), CDbl(serie), CDbl(precio), Nothing, False)
 
                     Next
                 End If
             End If
 
-            ma = Nothing
+            documentoXML = Nothing
 
             If Cliente.Código = ClienteMostrador.Código Then
                 ClienteMostrador.Clonar(Cliente)
@@ -204,18 +204,18 @@ Partial Public Class Documentos
     End Function
 
     ''' <summary>
-    ''' Prints a ticket header with zero payments and no folio. Nothing is printed while fgy holds
+    ''' Prints a ticket header with zero payments and no folio. Nothing is printed while ImpresoraDeTickets holds
     ''' the null code.
     ''' </summary>
     Private Sub ImprimirTicket()
         Dim registro As New Database.Módulos.PuntoDeVenta.Documentos.Registro
         With registro
             VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
-            .Caja = fha
+            .Caja = NombreDeCaja
             MovimientoSeleccionado.Clonar(.Tipo)
             .Folio = Constantes.Nulos.Código
             .Fecha = Now
-            .Nombre = fhe
+            .Nombre = NombreDelTicket
             .PagoEfectivo = 0
             .PagoTarjeta = 0
             .PagoDébito = 0
@@ -223,8 +223,8 @@ Partial Public Class Documentos
             .Remisión = GenerarCódigoParaControlDeFolios(Now)
         End With
 
-        If fgy <> Constantes.Nulos.Código Then
-            ImprimeTicket(Me, ConfiguraciónPuntoDeVenta.ConfiguraciónTicket, fgy, registro, fhe, TiposDeCambio)
+        If ImpresoraDeTickets <> Constantes.Nulos.Código Then
+            ImprimeTicket(Me, ConfiguraciónPuntoDeVenta.ConfiguraciónTicket, ImpresoraDeTickets, registro, NombreDelTicket, TiposDeCambio)
         End If
 
         registro = Nothing
@@ -266,8 +266,8 @@ Partial Public Class Documentos
                     MovimientoVentaEmpresa.FillRecord(New Parámetros With {.Where = Tablas.Configuración.CampoCódigo & 5})
 
                     ' The receipt folio is recalculated on every load, using the daily restart
-                    ' setting and register fha.
-                    FolioRemisión = Database.Módulos.PuntoDeVenta.Documentos.Registro.GetSiguienteCódigo(ConfiguraciónPuntoDeVenta.IniciarFoliaciónDiariamente, fha, Nothing)
+                    ' setting and register NombreDeCaja.
+                    FolioRemisión = Database.Módulos.PuntoDeVenta.Documentos.Registro.GetSiguienteCódigo(ConfiguraciónPuntoDeVenta.IniciarFoliaciónDiariamente, NombreDeCaja, Nothing)
 
                     ' An invoice folio that is already set is kept; only the null code triggers a
                     ' new lookup.
@@ -289,7 +289,7 @@ Partial Public Class Documentos
                     End If
                 Case BackgroundWorker.OperacionesEnum.GrabandoInformación
                     Dim listaDeSeries As New List(Of ListadoDeSeries)
-                    For Each k As ListadoDeSeries In fgx
+                    For Each k As ListadoDeSeries In SeriesDeRenglones
                         ' A row deleted from the grid has Index -1, so its series are skipped.
                         ' Renglón is the 1-based position: the node at index 0 is saved as row 1.
                         If k.Nodo.Index <> -1 Then
@@ -320,20 +320,20 @@ Partial Public Class Documentos
                 Case BackgroundWorker.OperacionesEnum.OtrosUsos2 'Información del corte del día
 
                     ' New collections on each run keep one cut from carrying results from a
-                    ' previous one. The queries filter by branch, register fha and date fhk.
-                    fhf = New Database.Módulos.PuntoDeVenta.Documentos.Colección
-                    fhg = New Database.Módulos.Ventas.Documentos.Colección
-                    fhh = New Database.Módulos.PuntoDeVenta.Efectivo.Colección
+                    ' previous one. The queries filter by branch, register NombreDeCaja and date FechaDelCorte.
+                    DocumentosDelCorte = New Database.Módulos.PuntoDeVenta.Documentos.Colección
+                    VentasDelCorte = New Database.Módulos.Ventas.Documentos.Colección
+                    EfectivoDelCorte = New Database.Módulos.PuntoDeVenta.Efectivo.Colección
 
                     'Remisiones del día
-                    fhf.FillRecords(New Parámetros With {.Where = Tablas.Documentos.CampoFecha & Constantes.GreatherEqualThan & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.Comillas & " And " & Tablas.Documentos.CampoCaja & Constantes.EqualsThan & fha & " And " & Tablas.Documentos.CampoFecha & Constantes.GreatherEqualThan & Format(fhk, Constantes.FormatoDeFechaParaMySql) & Constantes.GreatherThan & Format(fhk, Constantes.FormatoDeFechaParaMySql) & Constantes.LessEqualThan, .OrderBy = Tablas.Documentos.CampoCódigo}, True, False, True, True)
+                    DocumentosDelCorte.FillRecords(New Parámetros With {.Where = Tablas.Documentos.CampoFecha & Constantes.GreatherEqualThan & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.Comillas & " And " & Tablas.Documentos.CampoCaja & Constantes.EqualsThan & NombreDeCaja & " And " & Tablas.Documentos.CampoFecha & Constantes.GreatherEqualThan & Format(FechaDelCorte, Constantes.FormatoDeFechaParaMySql) & Constantes.GreatherThan & Format(FechaDelCorte, Constantes.FormatoDeFechaParaMySql) & Constantes.LessEqualThan, .OrderBy = Tablas.Documentos.CampoCódigo}, True, False, True, True)
 
                     'Corte de efectivo del día
-                    fhh.FillRecords(New Parámetros With {.Where = Tablas.Pagos.CampoFecha & Constantes.GreatherEqualThan & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.Comillas & " And " & Tablas.Pagos.CampoCorte & Constantes.EqualsThan & fha & " And " & Tablas.Pagos.CampoFecha & Constantes.GreatherEqualThan & Format(fhk, Constantes.FormatoDeFechaParaMySql) & Constantes.GreatherThan & Format(fhk, Constantes.FormatoDeFechaParaMySql) & Constantes.LessEqualThan, .OrderBy = Tablas.Pagos.CampoCódigo})
+                    EfectivoDelCorte.FillRecords(New Parámetros With {.Where = Tablas.Pagos.CampoFecha & Constantes.GreatherEqualThan & VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.Comillas & " And " & Tablas.Pagos.CampoCorte & Constantes.EqualsThan & NombreDeCaja & " And " & Tablas.Pagos.CampoFecha & Constantes.GreatherEqualThan & Format(FechaDelCorte, Constantes.FormatoDeFechaParaMySql) & Constantes.GreatherThan & Format(FechaDelCorte, Constantes.FormatoDeFechaParaMySql) & Constantes.LessEqualThan, .OrderBy = Tablas.Pagos.CampoCódigo})
 
                     'Facturas o pagos recibidos del dia
 
-                    fhg.FillRecordsForCobranzaCorte(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código, fhk, fha)
+                    VentasDelCorte.FillRecordsForCobranzaCorte(VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Código, FechaDelCorte, NombreDeCaja)
 
             End Select
             argumentos.OperaciónCorrecta = True

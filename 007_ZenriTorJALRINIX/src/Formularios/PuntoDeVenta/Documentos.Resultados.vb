@@ -83,11 +83,11 @@ Partial Public Class Documentos
                     ChangeNotificación(Módulos.Constantes.MensajeGenerandoReporte)
 
                     ' Without this register parameter, a direct ticket is printed, and only when
-                    ' fgy is not empty. With it, the sales report for this remission is printed
+                    ' ImpresoraDeTickets is not empty. With it, the sales report for this remission is printed
                     ' instead.
                     If Not objCaja.ParámetrosEspeciales.Contains(Módulos.Constantes.ParámetrosEspeciales_PVTA_UsarReporteVentasEnTickets) Then
-                        If fgy <> "" Then
-                            Módulos.ImpresiónDirecta.ImprimeTicket(Me, objCaja.ConfiguraciónTicket, fgy, objRegistro, fhe, ImporteCambio)
+                        If ImpresoraDeTickets <> "" Then
+                            Módulos.ImpresiónDirecta.ImprimeTicket(Me, objCaja.ConfiguraciónTicket, ImpresoraDeTickets, objRegistro, NombreDelTicket, ImporteCambio)
                         End If
                     Else
                         parámetros = New ZenriTor.Core.Database.Parámetros
@@ -134,7 +134,7 @@ Partial Public Class Documentos
 
                     ' The next document code is taken before the form is cleared. The remission
                     ' folio is assigned only when none is set yet.
-                    SetCódigo(DocumentoPVTA.Registro.GetSiguienteCódigo(objCaja.IniciarFoliaciónDiariamente, fha, Nothing))
+                    SetCódigo(DocumentoPVTA.Registro.GetSiguienteCódigo(objCaja.IniciarFoliaciónDiariamente, NombreDeCaja, Nothing))
                     If FolioRemisión = "" Then
                         SetFolioRemisión(Database.Módulos.Ventas.Documentos.Registro.GetSiguienteCódigo(objTipoVenta.Código))
                     End If
@@ -182,11 +182,11 @@ Partial Public Class Documentos
 
                 Case Clases.BackgroundWorker.OperacionesEnum.OtrosUsos2
                     ' An empty ReferenciaAdicional prints the cut without the register's cut
-                    ' configuration. Otherwise the cut prints only when fgz is not empty.
+                    ' configuration. Otherwise the cut prints only when ImpresoraDeCortes is not empty.
                     If args.ReferenciaAdicional = "" Then
-                        Módulos.ImpresiónDirecta.ImprimeCorte(Me, "", fgz, fhk, fhf, fhg, fhh, fha, True)
-                    ElseIf fgz <> "" Then
-                        Módulos.ImpresiónDirecta.ImprimeCorte(Me, objCaja.ConfiguraciónCorte, fgz, fhk, fhf, fhg, fhh, fha, False)
+                        Módulos.ImpresiónDirecta.ImprimeCorte(Me, "", ImpresoraDeCortes, FechaDelCorte, DocumentosDelCorte, VentasDelCorte, EfectivoDelCorte, NombreDeCaja, True)
+                    ElseIf ImpresoraDeCortes <> "" Then
+                        Módulos.ImpresiónDirecta.ImprimeCorte(Me, objCaja.ConfiguraciónCorte, ImpresoraDeCortes, FechaDelCorte, DocumentosDelCorte, VentasDelCorte, EfectivoDelCorte, NombreDeCaja, False)
                     End If
                     DatabaseAcción = DatabaseAcciónEnum.Ninguna
             End Select

@@ -203,10 +203,10 @@ Partial Public Class Documentos
             Return objVendedor
         End Get
     End Property
-    ''' <summary>La caja de trabajo: el nombre que Load lee del registro de Windows (fha).</summary>
+    ''' <summary>La caja de trabajo: el nombre que Load lee del registro de Windows (NombreDeCaja).</summary>
     Private ReadOnly Property Caja As String
         Get
-            Return fha
+            Return NombreDeCaja
         End Get
     End Property
     ''' <summary>El folio del ticket que se graba: el siguiente de la caja.</summary>
@@ -243,10 +243,10 @@ Partial Public Class Documentos
     Private Const EscalaDeVentanaReg As String = "EscalaVentana"
     Private Const EncabezadoGridComoValeReg As String = "_Visible"
     Private Const CarpetaRegEditColumnas As String = "\Columnas\"
-    ''' <summary>La impresora de tickets: la carpeta que Load lee (fgy).</summary>
+    ''' <summary>La impresora de tickets: la carpeta que Load lee (ImpresoraDeTickets).</summary>
     Private ReadOnly Property ImpresoraTickets As String
         Get
-            Return fgy
+            Return ImpresoraDeTickets
         End Get
     End Property
     Private Const constComillas As String = "'"
