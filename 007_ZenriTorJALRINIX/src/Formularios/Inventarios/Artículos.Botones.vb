@@ -30,12 +30,12 @@ Namespace Formularios.Inventarios
 		''' Stock levels returned by the levels dialog. It is replaced only when that dialog closes
 		''' with Yes.
 		''' </summary>
-		Private ecv As Database.Módulos.Inventarios.Existencias.Registro
+		Private ExistenciasCapturadas As Database.Módulos.Inventarios.Existencias.Registro
 		''' <summary>
 		''' Price-list collection returned by the price dialog. It is replaced only when that dialog
 		''' closes with Yes.
 		''' </summary>
-		Private ecw As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+		Private ListasDePreciosCapturadas As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
 
 #End Region
 

@@ -21,11 +21,11 @@ Namespace Formularios.Inventarios
 
 #Region "Controles Globales"
         ''' <summary>
-        ''' Style attribute key used to read the lookup icon color. ecu holds that color, or
+        ''' Style attribute key used to read the lookup icon color. ColorBúsqueda holds that color, or
         ''' Nothing.
         ''' </summary>
-        Private ect As String = M.Inventarios.Artículos.Código
-        Private ecu As Object = Nothing
+        Private AtributoColorBúsqueda As String = M.Inventarios.Artículos.Código
+        Private ColorBúsqueda As Object = Nothing
 #End Region
 #End Region
 
@@ -44,14 +44,14 @@ Namespace Formularios.Inventarios
             txtBuscar1.ButtonCustom.Image = Imágenes.Resize(I.SearchByExample, 12, 12)
             txtBuscar2.ButtonCustom.Image = Imágenes.Resize(I.SearchByExample, 12, 12)
             ' cargo la información del estilo 
-            ecu = GetEstiloAtributo(ctrEstiloProvider.GetEstilo(txtCódigo), ect)
+            ColorBúsqueda = GetEstiloAtributo(ctrEstiloProvider.GetEstilo(txtCódigo), AtributoColorBúsqueda)
             ' Nothing means the style defines no color for this attribute, and the icons keep
             ' their default look. CType requires the stored attribute to be a Color.
-            If ecu IsNot Nothing Then
-                txtCódigo.ButtonCustom.Image = ChangeColor(txtCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
-                txtDescripción.ButtonCustom.Image = ChangeColor(txtDescripción.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
-                txtBuscar1.ButtonCustom.Image = ChangeColor(txtBuscar1.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
-                txtBuscar2.ButtonCustom.Image = ChangeColor(txtBuscar2.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
+            If ColorBúsqueda IsNot Nothing Then
+                txtCódigo.ButtonCustom.Image = ChangeColor(txtCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBúsqueda, Color), True)
+                txtDescripción.ButtonCustom.Image = ChangeColor(txtDescripción.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBúsqueda, Color), True)
+                txtBuscar1.ButtonCustom.Image = ChangeColor(txtBuscar1.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBúsqueda, Color), True)
+                txtBuscar2.ButtonCustom.Image = ChangeColor(txtBuscar2.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBúsqueda, Color), True)
             End If
 
             ctrNoVisible1.Visible = False
@@ -63,7 +63,7 @@ Namespace Formularios.Inventarios
             Cursor = Cursors.WaitCursor
             ' -----------------------------------------------------
             txtCódigo.ButtonCustom.Image = Imágenes.Resize(I.SearchByExample, 12, 12)
-            If ecu IsNot Nothing Then txtCódigo.ButtonCustom.Image = ChangeColor(txtCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ecu, Color), True)
+            If ColorBúsqueda IsNot Nothing Then txtCódigo.ButtonCustom.Image = ChangeColor(txtCódigo.ButtonCustom.Image, Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), CType(ColorBúsqueda, Color), True)
             ' ------------------------------------------------- >
             ' Cargamos los permisos de acceso del formulario
             AccionesEspeciales = EstructuraGlobal.UsuarioDeTrabajo.GetAcciónEspecialParams(ClaveAutorizada)

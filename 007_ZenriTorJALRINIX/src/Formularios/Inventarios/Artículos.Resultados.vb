@@ -59,14 +59,14 @@ Namespace Formularios.Inventarios
                         End If
 
                         ' Every successful operation resets the form the same way:
-                        ' ActualizandoRegistro, then SeleccionandoRegistro, with ecz() called
+                        ' ActualizandoRegistro, then SeleccionandoRegistro, with AplicarFormularioAcción() called
                         ' after each. Keep that order wherever the pattern repeats.
                         If DatabaseAcción <> DatabaseAcciónEnum.[Nothing] Then
                             FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                            ecz()
-                            eda()
+                            AplicarFormularioAcción()
+                            AplicarDatabaseAcción()
                             FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                            ecz()
+                            AplicarFormularioAcción()
                         Else
                             ctrCódigoArtículo.Enabled = False
                         End If
@@ -88,7 +88,7 @@ Namespace Formularios.Inventarios
                             ctrCódigoArtículo.Text = arg.Resultado.ToString()
                             ctrCódigoArtículo.Focus()
                             FormularioAcción = FormularioAcciónEnum.AgregandoRegistro
-                            ecz()
+                            AplicarFormularioAcción()
                             ChangeNotificación(Ag.hts)
                             Cursor = Cursors.Default
                             ctrCódigoClasificación.Focus()
@@ -100,7 +100,7 @@ Namespace Formularios.Inventarios
                             ctrCódigoArtículo.Text = New String("0"c, ctrCódigoArtículo.MaxLength - 1) & Ag.ijp
                             ctrCódigoArtículo.Focus()
                             FormularioAcción = FormularioAcciónEnum.AgregandoRegistro
-                            ecz()
+                            AplicarFormularioAcción()
                             ChangeNotificación(Ag.hts)
                             Cursor = Cursors.Default
                             ctrCódigoClasificación.Focus()
@@ -114,16 +114,16 @@ Namespace Formularios.Inventarios
                                 ' shows the already-exists message and resets the form.
                                 If arg.Resultado Is Nothing OrElse CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 0 Then
                                     FormularioAcción = FormularioAcciónEnum.AgregandoRegistro
-                                    ecz()
+                                    AplicarFormularioAcción()
                                     ChangeNotificación(Ag.hts)
                                     Cursor = Cursors.Default
                                     ctrCódigoClasificación.Focus()
                                 Else
                                     Mensajes.ShowRegistroYaExiste(Ag.htv, Me, True, 0)
                                     FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                                    ecz()
+                                    AplicarFormularioAcción()
                                     FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                                    ecz()
+                                    AplicarFormularioAcción()
                                     ChangeNotificación(Ag.hts)
                                     Cursor = Cursors.Default
                                     ctrCódigoArtículo.Focus()
@@ -138,9 +138,9 @@ Namespace Formularios.Inventarios
                                     If arg.Resultado Is Nothing OrElse CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 0 Then
                                         Mensajes.ShowRegistroNoExiste(Ag.htv, Me, True, 0)
                                         FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                                        ecz()
+                                        AplicarFormularioAcción()
                                         FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                                        ecz()
+                                        AplicarFormularioAcción()
                                         ChangeNotificación(Ag.hts)
                                         Cursor = Cursors.Default
                                         ctrCódigoArtículo.Focus()
@@ -161,9 +161,9 @@ Namespace Formularios.Inventarios
                                     If arg.Resultado Is Nothing OrElse CallByName(arg.Resultado, Ag.hvf, CallType.Get) = 0 Then
                                         Mensajes.ShowRegistroNoExiste(Ag.htv, Me, True, 0)
                                         FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                                        ecz()
+                                        AplicarFormularioAcción()
                                         FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                                        ecz()
+                                        AplicarFormularioAcción()
                                         ChangeNotificación(Ag.hts)
                                         Cursor = Cursors.Default
                                         ctrCódigoArtículo.Focus()
@@ -201,18 +201,18 @@ Namespace Formularios.Inventarios
                         End If
 
                         FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                        ecz()
+                        AplicarFormularioAcción()
                         FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                        ecz()
+                        AplicarFormularioAcción()
                         ChangeNotificación(Ag.hts)
                         Cursor = Cursors.Default
                         ctrCódigoArtículo.Focus()
 
                     Case BackgroundWorker.OperacionesEnum.EliminandoInformación
                         FormularioAcción = FormularioAcciónEnum.ActualizandoRegistro
-                        ecz()
+                        AplicarFormularioAcción()
                         FormularioAcción = FormularioAcciónEnum.SeleccionandoRegistro
-                        ecz()
+                        AplicarFormularioAcción()
                         ChangeNotificación(Ag.hts)
                         Cursor = Cursors.Default
                         ctrCódigoArtículo.Focus()

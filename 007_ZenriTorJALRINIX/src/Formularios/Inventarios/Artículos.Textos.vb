@@ -6,7 +6,7 @@ Namespace Formularios.Inventarios
     Partial Public Class Artículos
 
 #Region "Joins"
-        ' State applier (.Estados): ActualizarEstadoFormulario (.Formulario), ActualizaControlador (.Búsquedas) and ecz (.Resultados) apply FormularioAcción.
+        ' State applier (.Estados): ActualizarEstadoFormulario (.Formulario), ActualizaControlador (.Búsquedas) and AplicarFormularioAcción (.Resultados) apply FormularioAcción.
         Private Sub ActualizarEstadoFormulario()
             Form_FormularioAcciónChanged()
         End Sub
@@ -14,16 +14,16 @@ Namespace Formularios.Inventarios
             Form_FormularioAcciónChanged()
         End Sub
         ' .Resultados names its states in its own generation: ActualizandoRegistro is the reset (.Estados's Inicial) and SeleccionandoRegistro
-        ' the wait for a code (.Estados's Visualizar); their shared enum values stand the other way round, so ecz names them on .Estados's.
-        Private Sub ecz()
+        ' the wait for a code (.Estados's Visualizar); their shared enum values stand the other way round, so AplicarFormularioAcción names them on .Estados's.
+        Private Sub AplicarFormularioAcción()
             Select Case FormularioAcción
                 Case FormularioAcciónEnum.ActualizandoRegistro : FormularioAcción = FormularioAcciónEnum.Inicial
                 Case FormularioAcciónEnum.SeleccionandoRegistro : FormularioAcción = FormularioAcciónEnum.Visualizar
             End Select
             Form_FormularioAcciónChanged()
         End Sub
-        ' eda (.Resultados, after the load): applies the DatabaseAcción the form was opened with (.Estados).
-        Private Sub eda()
+        ' AplicarDatabaseAcción (.Resultados, after the load): applies the DatabaseAcción the form was opened with (.Estados).
+        Private Sub AplicarDatabaseAcción()
             Forms_DatabaseAcciónChanged()
         End Sub
         ' The 7-flag toolbar routine of .Estados is .Búsquedas's HabilitaToolBar.
