@@ -17,7 +17,7 @@ Namespace Formularios.Bancos
     Partial Public Class Acreedores
         Inherits CatalogForm
 
-        Private bxl As String
+        Private CorreoAviso As String
 
 #Region "Acciones disparados por botones"
 
@@ -207,7 +207,7 @@ Namespace Formularios.Bancos
 
                     If DatabaseAcción = DatabaseAcciónEnum.Insert Then
 
-                        bxl = CStr(EjecutaAplicación(AplicacionesEnum.NPAVISOS, "a7ecdedd-4f9e-4fa3-9f87-7f9def0529af", Me, DatabaseAcciónEnum.Insert, False, New Módulos.Aplicaciones.Referencias() With {.Objeto = objRegistro, .ObjetoAdicional = 1000, .ObjetoAdicional2 = TipoCondiciónAvisoEnum.AlGenerarPago, .Nombre = txtNombre.Text}))
+                        CorreoAviso = CStr(EjecutaAplicación(AplicacionesEnum.NPAVISOS, "a7ecdedd-4f9e-4fa3-9f87-7f9def0529af", Me, DatabaseAcciónEnum.Insert, False, New Módulos.Aplicaciones.Referencias() With {.Objeto = objRegistro, .ObjetoAdicional = 1000, .ObjetoAdicional2 = TipoCondiciónAvisoEnum.AlGenerarPago, .Nombre = txtNombre.Text}))
 
                     ElseIf DatabaseAcción = DatabaseAcciónEnum.Update Then
 
@@ -273,7 +273,7 @@ Namespace Formularios.Bancos
 
                                 objRegistro.AddRecord()
 
-                                If bxl <> "" Then
+                                If CorreoAviso <> "" Then
 
                                     Dim objAviso As New Comunes.Avisos.Registro()
 
@@ -286,7 +286,7 @@ Namespace Formularios.Bancos
 
                                         .InicializaRegistro()
 
-                                        .CorreoElectrónico = bxl
+                                        .CorreoElectrónico = CorreoAviso
 
                                         .UpdateRecord()
 

@@ -7,7 +7,7 @@ Partial Public Class Documentos
     ''' <summary>
     ''' Holds the selected purchase applications used to fill the payment.
     ''' </summary>
-    Private byz As Database.Módulos.Compras.Aplicaciones.Colección
+    Private AplicacionesSeleccionadas As Database.Módulos.Compras.Aplicaciones.Colección
 
 #End Region
 

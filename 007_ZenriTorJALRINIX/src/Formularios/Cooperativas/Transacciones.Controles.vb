@@ -169,7 +169,7 @@ Partial Public Class Transacciones
     End Sub
     ''' <summary>.OperaciónTerminada LimpiarControles: olvida al pescador elegido y su saldo, y vuelve a abrir su búsqueda.</summary>
     Private Sub LimpiarControles()
-        Me.objRegistro = Nothing : Me.cxh = 0
+        Me.objRegistro = Nothing : Me.SaldoNetoSocio = 0
         Me.ctrHeaderControlFind.RegistroSeleccionado = Nothing : Me.ctrHeaderControlFind.Enabled = True
     End Sub
     ''' <summary>.OperaciónTerminada txtCuenta_RegistroSeleccionadoChanged = .Manejadores ViewGetRegistro (el pescador elegido en la búsqueda).</summary>

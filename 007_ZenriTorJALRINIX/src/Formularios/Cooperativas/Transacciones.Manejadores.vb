@@ -16,11 +16,11 @@ Partial Public Class Transacciones
     Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
     ''' <summary>
-    ''' cxh holds the member's net balance (customer balance minus supplier balance) once OtrosUsos2
+    ''' SaldoNetoSocio holds the member's net balance (customer balance minus supplier balance) once OtrosUsos2
     ''' has run. cxl is compared with CooperativaRecepciones and passed unchanged to every print
     ''' routine.
     ''' </summary>
-    Private cxh As Double, cxl As String
+    Private SaldoNetoSocio As Double, cxl As String
 
     ''' <summary>
     ''' Makes a value usable inside a single-quoted MySQL literal. Backslashes are doubled because
@@ -480,10 +480,10 @@ Partial Public Class Transacciones
                     ' example, 1500 owed by the member and 400 owed to them gives 1100.
                     dtbDatos = CObj(New Database.Módulos.Ventas.Clientes.Colección).Consulta(New Parámetros With {.Where = Database.Tablas.Ventas.Clientes.Fields.Código.ToString & "='" & TextoSql(objRegistro.Cliente.Código) & "' AND " & Constantes.ConsultaEliminadoRegistro})
 
-                    ' Only a single matching row updates cxh. With zero or several rows it keeps
+                    ' Only a single matching row updates SaldoNetoSocio. With zero or several rows it keeps
                     ' its earlier value.
                     If Not dtbDatos Is Nothing AndAlso dtbDatos.Rows.Count = 1 Then
-                        Me.cxh = dtbDatos.Rows(0).Item(Database.Tablas.Ventas.Clientes.Fields.Balance.ToString)
+                        Me.SaldoNetoSocio = dtbDatos.Rows(0).Item(Database.Tablas.Ventas.Clientes.Fields.Balance.ToString)
                     End If
 
                     dtbDatos = Nothing
@@ -491,9 +491,9 @@ Partial Public Class Transacciones
                     dtbDatos = CObj(New Database.Módulos.Compras.Proveedores.Colección).Consulta(New Parámetros With {.Where = Database.Tablas.Compras.Proveedores.Fields.Código.ToString & "='" & TextoSql(objRegistro.Proveedor.Código) & "' AND " & Constantes.ConsultaEliminadoRegistro})
 
                     If Not dtbDatos Is Nothing AndAlso dtbDatos.Rows.Count = 1 Then
-                        ' The supplier balance is subtracted from whatever cxh holds at this
+                        ' The supplier balance is subtracted from whatever SaldoNetoSocio holds at this
                         ' point.
-                        Me.cxh -= dtbDatos.Rows(0).Item(Database.Tablas.Compras.Proveedores.Fields.Balance.ToString)
+                        Me.SaldoNetoSocio -= dtbDatos.Rows(0).Item(Database.Tablas.Compras.Proveedores.Fields.Balance.ToString)
                     End If
 
                     dtbDatos = Nothing

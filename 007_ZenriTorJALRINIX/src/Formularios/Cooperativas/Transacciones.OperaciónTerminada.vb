@@ -196,7 +196,7 @@ Partial Public Class Transacciones
                     Return
 
                 Case Clases.BackgroundWorker.OperacionesEnum.OtrosUsos2
-                    txtTotalSaldo.Text = FormatNumber(cxh, 2)
+                    txtTotalSaldo.Text = FormatNumber(SaldoNetoSocio, 2)
                     ' The mode changes only when needed, so ActualizarControles does not run again
                     ' when the form is already in Modificar.
                     If MyBase.FormularioAcción <> FormularioAcciónEnum.Modificar Then

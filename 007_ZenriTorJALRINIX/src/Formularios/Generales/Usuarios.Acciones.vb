@@ -38,7 +38,7 @@ Namespace Formularios.Generales
 		''' Special-action keys the user does NOT have. A node is checked when its key is absent
 		''' from this list.
 		''' </summary>
-		Private dss As List(Of String)
+		Private AccionesDenegadas As List(Of String)
 
 #End Region
 
@@ -130,12 +130,12 @@ Namespace Formularios.Generales
                         Dim objAcción = ZenriTor.JALRINIX.Módulos.Aplicaciones.GetAcciónEspecialDescripción(Accion)
                         Dim oNode As New DevComponents.AdvTree.Node(objAcción.Título)
                         oNode.CheckBoxVisible = True
-                        ' dss can still be Nothing if a row is selected before any mode change or
+                        ' AccionesDenegadas can still be Nothing if a row is selected before any mode change or
                         ' load has created it.
-                        If dss Is Nothing Then dss = New List(Of String)
+                        If AccionesDenegadas Is Nothing Then AccionesDenegadas = New List(Of String)
                         ' Checked means granted, so only keys missing from the denied list show as
                         ' checked.
-                        oNode.Checked = Not dss.Contains(Accion)
+                        oNode.Checked = Not AccionesDenegadas.Contains(Accion)
                         oNode.Tag = Accion
 
                         tvwAccionesEspeciales.Nodes.Add(oNode)
@@ -151,8 +151,8 @@ Namespace Formularios.Generales
 
             Modificado = True
 
-            ' Changes raised from code return here and leave dss untouched. Code that checks nodes
-            ' must update dss itself.
+            ' Changes raised from code return here and leave AccionesDenegadas untouched. Code that checks nodes
+            ' must update AccionesDenegadas itself.
             If e.Action = DevComponents.AdvTree.eTreeAction.Code Then Exit Sub
             If sender Is tvwAccionesEspeciales Then
 
@@ -163,12 +163,12 @@ Namespace Formularios.Generales
 
                 If oNode.Checked Then
 
-                    If dss.Contains(oNode.Tag) Then dss.Remove(oNode.Tag)
+                    If AccionesDenegadas.Contains(oNode.Tag) Then AccionesDenegadas.Remove(oNode.Tag)
 
                 Else
 
                     ' The Contains check keeps a key from being added twice by repeated clicks.
-                    If Not dss.Contains(oNode.Tag) Then dss.Add(oNode.Tag)
+                    If Not AccionesDenegadas.Contains(oNode.Tag) Then AccionesDenegadas.Add(oNode.Tag)
 
                 End If
 
@@ -218,18 +218,18 @@ Namespace Formularios.Generales
 
             ElseIf sender Is mnuSeleccionarTodosAA Then
 
-                ' dss is kept in step here by hand, because the check handler ignores changes with
+                ' AccionesDenegadas is kept in step here by hand, because the check handler ignores changes with
                 ' eTreeAction.Code.
                 For Each oNode As DevComponents.AdvTree.Node In tvwAccionesEspeciales.Nodes
                     oNode.Checked = True
-                    If dss.Contains(oNode.Tag) Then dss.Remove(oNode.Tag)
+                    If AccionesDenegadas.Contains(oNode.Tag) Then AccionesDenegadas.Remove(oNode.Tag)
                 Next
 
             ElseIf sender Is mnuSeleccionarQuitarTodosAA Then
 
                 For Each oNode As DevComponents.AdvTree.Node In tvwAccionesEspeciales.Nodes
                     oNode.Checked = False
-                    If Not dss.Contains(oNode.Tag) Then dss.Add(oNode.Tag)
+                    If Not AccionesDenegadas.Contains(oNode.Tag) Then AccionesDenegadas.Add(oNode.Tag)
                 Next
 
             End If
@@ -255,7 +255,7 @@ Namespace Formularios.Generales
                     ' Leaving for search discards the loaded record and all pending special-action
                     ' denials.
                     objRegistro = Nothing
-                    dss = New List(Of String)
+                    AccionesDenegadas = New List(Of String)
 
                     txtCódigo.Enabled = False
                     txtNombre.Enabled = False
@@ -436,9 +436,9 @@ Namespace Formularios.Generales
                             Next
                         End If
 
-                        ' dss is rebuilt from scratch, so denials from a previously loaded user do
+                        ' AccionesDenegadas is rebuilt from scratch, so denials from a previously loaded user do
                         ' not carry over.
-                        dss = New List(Of String)
+                        AccionesDenegadas = New List(Of String)
                         For Each tvwNode As DevComponents.AdvTree.Node In tvwAcciones.Nodes
 
                             Dim AcciónServicio As String = tvwNode.Tag
@@ -458,7 +458,7 @@ Namespace Formularios.Generales
                             Dim Accions = .GetAcciónEspecialParams(AcciónServicio).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                             For Each Ak In Accions
                                 If Ak.Trim() <> My.Resources.Cadenas.Cadena_Vacía Then
-                                    dss.Add(Ak)
+                                    AccionesDenegadas.Add(Ak)
                                 End If
                             Next
 
@@ -476,12 +476,12 @@ Namespace Formularios.Generales
 
         ''' <summary>
         ''' Loads only the permission rows and special-action denials from the given record into the
-        ''' tree and dss. Code, name, branches and group are left as they are. dss is replaced, not
+        ''' tree and AccionesDenegadas. Code, name, branches and group are left as they are. AccionesDenegadas is replaced, not
         ''' merged.
         ''' </summary>
         Private Sub CargaAccionesEnvolventes(ByVal e As ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro)
 
-            dss = New List(Of String)
+            AccionesDenegadas = New List(Of String)
             For Each tvwNode As DevComponents.AdvTree.Node In tvwAcciones.Nodes
 
                 Dim AcciónServicio As String = tvwNode.Tag
@@ -494,7 +494,7 @@ Namespace Formularios.Generales
                 Dim Accions = e.GetAcciónEspecialParams(AcciónServicio).Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
                 For Each Ak In Accions
                     If Ak.Trim() <> My.Resources.Cadenas.Cadena_Vacía Then
-                        dss.Add(Ak)
+                        AccionesDenegadas.Add(Ak)
                     End If
                 Next
 

@@ -157,11 +157,11 @@ Partial Public Class Usuarios
                         End If
                         If Aplicación IsNot Nothing Then
                             ' Special actions are the reverse of the normal ones. An action is
-                            ' written only when it appears in dss, so it records a grant and not a
+                            ' written only when it appears in AccionesDenegadas, so it records a grant and not a
                             ' denial.
                             For Each Acción As String In Aplicación.Acciones.Especiales
                                 'Buscamos el permiso en la lista de permisos especiales seleccionado
-                                If dss.Contains(Acción) Then
+                                If AccionesDenegadas.Contains(Acción) Then
                                     If PermisoEspeciales = String.Empty Then
                                         'Se agrega el primer permiso
                                         PermisoEspeciales = Acción & PuntoYComa

@@ -116,8 +116,8 @@ Partial Public Class Usuarios
 #Region "Uniones"
     ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
 
-    ''' <summary>.Manejadores (dsw), .OperaciónTerminada (DesbloqueoControlesAcciones) y .Formulario (ConfiguraFormulario): dejan la pantalla en el estado de FormularioAcción (CambiaFormularioAcción de .Acciones).</summary>
-    Private Sub dsw()
+    ''' <summary>.Manejadores (AplicarFormularioAcción), .OperaciónTerminada (DesbloqueoControlesAcciones) y .Formulario (ConfiguraFormulario): dejan la pantalla en el estado de FormularioAcción (CambiaFormularioAcción de .Acciones).</summary>
+    Private Sub AplicarFormularioAcción()
         Me.CambiaFormularioAcción()
     End Sub
     Private Sub DesbloqueoControlesAcciones()

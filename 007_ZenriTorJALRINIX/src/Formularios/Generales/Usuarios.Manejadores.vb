@@ -8,18 +8,18 @@ Namespace Formularios.Generales
     Partial Public Class Usuarios
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
-        Private dst
+        Private ColorBotón
 
-        Private Sub dsx() Handles Me.DatabaseActionChanged
+        Private Sub Formulario_DatabaseActionChanged() Handles Me.DatabaseActionChanged
             Select Case DatabaseAcción
                 Case DatabaseAcciónEnum.Nuevo
                     ' Nuevo uses its own image. Busqueda and Editar share one, and other modes
                     ' keep the current image.
-                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleImage12x12_, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), dst, True)
+                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleImage12x12_, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
                 Case DatabaseAcciónEnum.Busqueda
-                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleButtonX01, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), dst, True)
+                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleButtonX01, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
                 Case DatabaseAcciónEnum.Editar
-                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleButtonX01, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), dst, True)
+                    ctrBuscar.ButtonCustom.Image = ZenriTor.Core.Funciones.Imágenes.ChangeColor(ZenriTor.Core.Funciones.Imágenes.Resize(My.Resources.ScaleButtonX01, 12, 12), Color.FromArgb(0, 0, 0, 0), Color.FromArgb(255, 255, 255, 255), ColorBotón, True)
             End Select
         End Sub
 
@@ -95,15 +95,15 @@ Namespace Formularios.Generales
                 Select Case DatabaseAcción
                     Case DatabaseAcciónEnum.Busqueda
                         FormularioAcción = FormularioAcciónEnum.CargandoInformación
-                        Call dsw()
+                        Call AplicarFormularioAcción()
 
-                        ' This is re-read from objSeleccionado after dsw, so the code below works
+                        ' This is re-read from objSeleccionado after AplicarFormularioAcción, so the code below works
                         ' on the record that was picked.
                         objRegistro = CType(objSeleccionado, Database.Módulos.Generales.Usuarios.Registro)
 
                         FormularioAcción = FormularioAcciónEnum.MostrarEditar
 
-                        Call dsw()
+                        Call AplicarFormularioAcción()
                         ' The call recomputes CanSave and the Guardar and Buscar buttons for the
                         ' loaded record. It also sets Modificado to True, so the next line clears
                         ' it again.
@@ -113,7 +113,7 @@ Namespace Formularios.Generales
                         tbx1.Focus()
                     Case DatabaseAcciónEnum.Eliminar
                         FormularioAcción = FormularioAcciónEnum.CargandoInformación
-                        Call dsw()
+                        Call AplicarFormularioAcción()
 
                         objRegistro = CType(objSeleccionado, Database.Módulos.Generales.Usuarios.Registro)
 
@@ -124,13 +124,13 @@ Namespace Formularios.Generales
                             Módulos.Mensajes.ShowImposibleEliminarRegistro(objRegistro, Me, 0)
                             ctrBuscar.RegistroSeleccionado = Nothing
 
-                            ' Each state change is followed by its own dsw call, so dsw sees
+                            ' Each state change is followed by its own AplicarFormularioAcción call, so AplicarFormularioAcción sees
                             ' ResetearDatos before Buscar. This clears the form and then returns
                             ' it to search mode.
                             FormularioAcción = FormularioAcciónEnum.ResetearDatos
-                            Call dsw()
+                            Call AplicarFormularioAcción()
                             FormularioAcción = FormularioAcciónEnum.Buscar
-                            Call dsw()
+                            Call AplicarFormularioAcción()
 
                             ctrBuscar.Focus()
                             Return
@@ -157,9 +157,9 @@ Namespace Formularios.Generales
                             ctrBuscar.RegistroSeleccionado = Nothing
 
                             FormularioAcción = FormularioAcciónEnum.ResetearDatos
-                            Call dsw()
+                            Call AplicarFormularioAcción()
                             FormularioAcción = FormularioAcciónEnum.Buscar
-                            Call dsw()
+                            Call AplicarFormularioAcción()
 
                             ctrBuscar.Focus()
                         End If

@@ -20,7 +20,7 @@ Namespace Formularios.Inventarios
         Inherits CatalogForm
 
 #Region "Declaraciones"
-        Private eqm As New List(Of Módulos.Inventarios.ListadoDeSeries)
+        Private SeriesDeRenglones As New List(Of Módulos.Inventarios.ListadoDeSeries)
 
 #End Region
 
@@ -232,7 +232,7 @@ Namespace Formularios.Inventarios
                     End If
 
                 ' ActualizarGrid resets only the item entry fields for the next article. The
-                ' header, the rows and eqm are kept.
+                ' header, the rows and SeriesDeRenglones are kept.
                 Case FormularioAcciónEnum.ActualizarGrid
 
                     ctrDoubleInputFactor.Value = 1
@@ -396,8 +396,8 @@ Namespace Formularios.Inventarios
 
                 ' Collects serials already taken by rows of the same article so they cannot be
                 ' entered twice. A row removed from the tree has Index -1, so its serials are
-                ' freed. Requires eqm to hold a list.
-                For Each itm As Módulos.Inventarios.ListadoDeSeries In eqm
+                ' freed. Requires SeriesDeRenglones to hold a list.
+                For Each itm As Módulos.Inventarios.ListadoDeSeries In SeriesDeRenglones
 
                     If itm.Nodo.Index <> -1 AndAlso itm.Artículo = frm.objRegistro.Código Then
 
@@ -454,7 +454,7 @@ Namespace Formularios.Inventarios
                 ' removed rows can be recognized.
                 If series.Count > 0 Then
 
-                    eqm.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = Nodo, .Artículo = CStr(ctrTextBoxArtículo.RegistroSeleccionado.Código), .Series = series.ToList})
+                    SeriesDeRenglones.Add(New Módulos.Inventarios.ListadoDeSeries With {.Nodo = Nodo, .Artículo = CStr(ctrTextBoxArtículo.RegistroSeleccionado.Código), .Series = series.ToList})
 
                 End If
 

@@ -2,7 +2,7 @@ Namespace Formularios.Inventarios
     Partial Public Class Movimientos
         Inherits Core.Forms.Templates.CatalogForm
 
-        Private eqn As Integer
+        Private NaturalezaInicial As Integer
 
         ''' <summary>
         ''' Every grid column whose header text equals this item's text is shown or hidden to match
@@ -150,9 +150,9 @@ Namespace Formularios.Inventarios
                             .FillRecord(Nothing)
                         End With
                         Dim strNaturalezas As String = Módulos.Constantes.All
-                        ' Inclusive of 30. When eqn is above 30 the loop does not run. Matches at
+                        ' Inclusive of 30. When NaturalezaInicial is above 30 the loop does not run. Matches at
                         ' 3 and 7 give "3, 7".
-                        For intIndex As Integer = eqn To 30
+                        For intIndex As Integer = NaturalezaInicial To 30
                             If AccionesEspeciales.Contains(Módulos.Constantes.Naturaleza & intIndex & Módulos.Constantes.Salidas) Then
                                 If strNaturalezas = Módulos.Constantes.All Then
                                     strNaturalezas = intIndex
@@ -164,7 +164,7 @@ Namespace Formularios.Inventarios
                         ' With no match the list becomes Folio_0.
                         If strNaturalezas = Módulos.Constantes.All Then strNaturalezas = Folio_0
                         With objMovimientos
-                            .FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Naturaleza & " BETWEEN " & eqn & " AND " & strNaturalezas, .OrderBy = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Código})
+                            .FillRecords(New Core.Database.Parámetros() With {.Where = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Naturaleza & " BETWEEN " & NaturalezaInicial & " AND " & strNaturalezas, .OrderBy = Database.Módulos.Inventarios.Configuración.Movimientos.Registro.Columnas.Código})
                         End With
                     Case Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación
                         Dim objListadoDeSeries As List(Of Módulos.Inventarios.ListadoDeSeries) = New List(Of Módulos.Inventarios.ListadoDeSeries)
@@ -173,9 +173,9 @@ Namespace Formularios.Inventarios
                         ' A node removed from the grid has Index -1, so its series are not saved.
                         ' Renglón is recomputed from the current index, so it matches the line
                         ' numbering used at save time: index 2 gives 3.
-                        For Each objListado As Módulos.Inventarios.ListadoDeSeries In eqm
+                        For Each objListado As Módulos.Inventarios.ListadoDeSeries In SeriesDeRenglones
                             If objListado.Nodo.Index <> -1 Then
-                                ' Series are copied into a new list, so later changes to eqm's
+                                ' Series are copied into a new list, so later changes to SeriesDeRenglones's
                                 ' lists do not alter what AddRecord receives.
                                 objSeriesCollection = New List(Of String)
                                 For Each strSerie As String In objListado.Series
