@@ -19,7 +19,7 @@ Imports ZenriTor.Core.FElectronica.Comprobante.Tipos
 Imports ZenriTor.JALRINIX.Database.Extensiones.DataRowExtension
 Imports System.IO.Compression
 Imports ZenriTor.Core.ElectronicInvoice
-Imports nesDb = ZenriTor.JALRINIX.Database.Módulos
+Imports MódulosBD = ZenriTor.JALRINIX.Database.Módulos
 Namespace Formularios.Bancos
 
     Partial Public Class Acreedores
@@ -30,7 +30,7 @@ Namespace Formularios.Bancos
         Private objLogoEmpresaImageDisabled As Object
         Private strLogoEmpresa As String
 
-        Public Overridable Property objRegistro As nesDb.Bancos.Acreedores.Registro
+        Public Overridable Property objRegistro As MódulosBD.Bancos.Acreedores.Registro
 
 #End Region
 
@@ -425,7 +425,7 @@ Namespace Formularios.Bancos
 
                 Case sender Is Me.ctrTextBoxCódigo
 
-                    objRegistro = CType(Registro, nesDb.Bancos.Acreedores.Registro)
+                    objRegistro = CType(Registro, MódulosBD.Bancos.Acreedores.Registro)
 
                     ' Nothing means no record was chosen. Focus is returned only if the box can
                     ' take it.
@@ -448,7 +448,7 @@ Namespace Formularios.Bancos
                                 FormularioAcción = CatalogForm.FormularioAcciónEnum.VerificarRegistro
                                 CambiarAcción()
 
-                                objRegistro = CType(Registro, nesDb.Bancos.Acreedores.Registro)
+                                objRegistro = CType(Registro, MódulosBD.Bancos.Acreedores.Registro)
 
                                 If ShowEliminarRegistro(objRegistro, Me, 0).Resultado = DialogResult.Yes Then
 
@@ -493,7 +493,7 @@ Namespace Formularios.Bancos
                                 FormularioAcción = CatalogForm.FormularioAcciónEnum.VerificarRegistro
                                 CambiarAcción()
 
-                                objRegistro = CType(Registro, nesDb.Bancos.Acreedores.Registro)
+                                objRegistro = CType(Registro, MódulosBD.Bancos.Acreedores.Registro)
 
                                 FormularioAcción = CatalogForm.FormularioAcciónEnum.EditarRegistro
                                 CambiarAcción()

@@ -1,12 +1,12 @@
-Imports c = ZenriTor.Core.Funciones
-Imports d = ZenriTor.JALRINIX.Módulos
-Imports i = ZenriTor.Core.Forms
-Imports j = DevComponents.AdvTree
+Imports FuncionesCore = ZenriTor.Core.Funciones
+Imports MódulosJALRINIX = ZenriTor.JALRINIX.Módulos
+Imports FormsCore = ZenriTor.Core.Forms
+Imports AdvTree = DevComponents.AdvTree
 
 Namespace Formularios.PuntoDeVenta
 
 Partial Public Class Documentos
-    Inherits i.Templates.CatalogForm
+    Inherits FormsCore.Templates.CatalogForm
 
     Private ÚltimaCaja As String
 
@@ -19,7 +19,7 @@ Partial Public Class Documentos
         Dim laNota As New Database.Módulos.Ventas.Documentos.Registro
 
         With laNota
-            d.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
+            MódulosJALRINIX.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
             .Tipo = Tipo
             .Folio = TextBox3.Text.Entero
             Actual.Clonar(.Cliente)
@@ -27,7 +27,7 @@ Partial Public Class Documentos
             ' The due date is the document date plus the client's credit days. A client with zero
             ' days falls due the same day.
             .FechaDeVencimiento = e.AddDays(Actual.DíasDeCrédito)
-            .Estatus = d.Constantes.EstatusActivo
+            .Estatus = MódulosJALRINIX.Constantes.EstatusActivo
             .SubTotal = FormatNumber(EtiquetaSubTotal.Value)
             .Descuento = FormatNumber(EtiquetaDescuento.Value)
             ' The tax and withholding amounts come from the labels' Tag, so each Tag must hold a
@@ -42,7 +42,7 @@ Partial Public Class Documentos
             .Caja = ÚltimaCaja
 
             ' Line numbers follow the grid order and start at 1.
-            For Each nodo As j.Node In EstructuraArtículos.Nodes
+            For Each nodo As AdvTree.Node In EstructuraArtículos.Nodes
                 ' #2697
                 .Renglones.Add(New Database.Módulos.Ventas.Documentos.Renglones.Registro With {
                                            .Sucursal = laNota.Sucursal.Código,
@@ -106,13 +106,13 @@ Partial Public Class Documentos
         Dim laNota As New Database.Módulos.Ventas.Documentos.Registro
 
         With laNota
-            d.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
+            MódulosJALRINIX.VariablesGlobales.EstructuraGlobal.SucursalDeTrabajo.Clonar(.Sucursal)
             .Tipo = TipoNotaDeCréditoPorDiferencia
             .Folio = TextBox3.Text.Entero
             Actual.Clonar(.Cliente)
             .Fecha = e
             .FechaDeVencimiento = e
-            .Estatus = d.Constantes.EstatusActivo
+            .Estatus = MódulosJALRINIX.Constantes.EstatusActivo
             .SubTotal = FormatNumber(subTotal)
             .Descuento = FormatNumber(descuento)
             .Impuesto = FormatNumber(iva)
@@ -155,40 +155,40 @@ Partial Public Class Documentos
 
     End Function
 
-    Private Function ObtenerDatosXML() As c.XML
+    Private Function ObtenerDatosXML() As FuncionesCore.XML
 
-        Dim elXML = New c.XML
+        Dim elXML = New FuncionesCore.XML
         With elXML
 
-            Dim nodo = New c.XML.Nodo With {.Nombre = "DatosDelDocumento"}
-            nodo.Atributos.Add(New c.XML.Atributo With {.Nombre = NombreAtributos.Tipo, .Valor = TipoDeDocumento.Código})
+            Dim nodo = New FuncionesCore.XML.Nodo With {.Nombre = "DatosDelDocumento"}
+            nodo.Atributos.Add(New FuncionesCore.XML.Atributo With {.Nombre = NombreAtributos.Tipo, .Valor = TipoDeDocumento.Código})
             .Nodos.Add(nodo)
 
             ' Cliente -> Requerido para la inserción en caso de que se cambie de Venta a Venta por Almacén,
             ' Venta a Crédito o Devolución. (para #2097)
 
-            Dim subNodo = New c.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Clientes)}
-            Dim atributo = New c.XML.Atributo With {.Nombre = "Código", .Valor = Actual.Código}
+            Dim subNodo = New FuncionesCore.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Clientes)}
+            Dim atributo = New FuncionesCore.XML.Atributo With {.Nombre = "Código", .Valor = Actual.Código}
             subNodo.Atributos.Add(atributo)
 
-            atributo = New c.XML.Atributo With {.Nombre = "Negocio", .Valor = Actual.NombreFiscal}
+            atributo = New FuncionesCore.XML.Atributo With {.Nombre = "Negocio", .Valor = Actual.NombreFiscal}
             subNodo.Atributos.Add(atributo)
             nodo.Nodos.Add(subNodo)
 
 
             ' Artículos -> #2741
 
-            Dim bRaíz = New c.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Artículos)}
+            Dim bRaíz = New FuncionesCore.XML.Nodo With {.Nombre = NameOf(Database.Tablas.Artículos)}
 
             ' Each grid row becomes one Artículo node, with one attribute per column, named by the
             ' column header text.
-            For Each iNodo As j.Node In EstructuraArtículos.Nodes
+            For Each iNodo As AdvTree.Node In EstructuraArtículos.Nodes
 
-                Dim nRaíz = New c.XML.Nodo With {.Nombre = "Artículo"}
+                Dim nRaíz = New FuncionesCore.XML.Nodo With {.Nombre = "Artículo"}
 
-                For Each iColumna As j.ColumnHeader In EstructuraArtículos.Columns
+                For Each iColumna As AdvTree.ColumnHeader In EstructuraArtículos.Columns
 
-                    atributo = New c.XML.Atributo With {.Nombre = iColumna.Text, .Valor = EstructuraArtículos.GetColumnaValue(iNodo, iColumna.Text)}
+                    atributo = New FuncionesCore.XML.Atributo With {.Nombre = iColumna.Text, .Valor = EstructuraArtículos.GetColumnaValue(iNodo, iColumna.Text)}
                     nRaíz.Atributos.Add(atributo)
 
                 Next
