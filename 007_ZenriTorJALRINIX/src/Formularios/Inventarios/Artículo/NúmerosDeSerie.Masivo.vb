@@ -7,7 +7,6 @@ Imports ZenriTor.JALRINIX.Módulos
 Imports ZenriTor.Core.Forms
 Imports MySql.Data.MySqlClient
 Imports ZenriTor.Core.Database
-Imports MessageBox = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports Mensajes = ZenriTor.JALRINIX.Módulos.Mensajes
 Imports CaptureGrid = ZenriTor.Core.Forms.Controles.CaptureGrid
 Imports DevComponents.AdvTree
