@@ -1,18 +1,18 @@
 Namespace Filtros.Ventas
     ' Filtros/Ventas/Auxiliar: SQL pieces and texts the filter names (values from their uses over vendoc).
     Partial Public Class Auxiliar
-        Private Const ábrulee As String = "("
-        Private Const cíerree As String = ")"
-        Private Const llavee As String = "|"          ' status Tag = code|label (ctrEstatus_CheckedChanged splits on it)
-        Private Const cuñae As String = ","           ' Aceptar splits the status list on ","
-        Private Const comillae As String = "'"
+        Private Const AbreParéntesis As String = "("
+        Private Const CierraParéntesis As String = ")"
+        Private Const BarraVertical As String = "|"          ' status Tag = code|label (ctrEstatus_CheckedChanged splits on it)
+        Private Const Coma As String = ","           ' Aceptar splits the status list on ","
+        Private Const Comilla As String = "'"
         Private Const igualc As String = " = "
-        Private Const sande As String = " AND "
-        Private Const sandee As String = " = '"
-        Private Const oore As String = " OR "
-        Private Const sandel As String = ")"
-        Private Const comae As String = " AND ("
-        Private Const perceng As String = "'"
+        Private Const OperadorAnd As String = " AND "
+        Private Const IgualComilla As String = " = '"
+        Private Const OperadorOr As String = " OR "
+        Private Const CierraCondición As String = ")"
+        Private Const AndAbreParéntesis As String = " AND ("
+        Private Const ComillaSucursal As String = "'"
         Private Const mayorigualc As String = " >= "
         Private Const menorigualc As String = " <= "
         Private Const SoloFechaISO As String = "yyyy-MM-dd"

@@ -65,8 +65,8 @@ Public Class Auxiliar
         Dim itmFilterStatus As New ButtonItem
         itmFilterStatus.AutoCheckOnClick = True
         itmFilterStatus.AutoCollapseOnClick = False
-        itmFilterStatus.Text = ábrulee & Constantes.EstatusActivo & cíerree
-        itmFilterStatus.Tag = Constantes.EstatusActivo & llavee
+        itmFilterStatus.Text = AbreParéntesis & Constantes.EstatusActivo & CierraParéntesis
+        itmFilterStatus.Tag = Constantes.EstatusActivo & BarraVertical
         itmFilterStatus.Checked = True
         AddHandler itmFilterStatus.CheckedChanged, AddressOf ctrEstatus_CheckedChanged
         ctrEstatus.SubItems.Add(itmFilterStatus)
@@ -174,7 +174,7 @@ Public Class Auxiliar
         ' button is visible. The late-bound call needs Option Strict Off.
         If Not CBool(Not sender.ButtonDropDown.Visible) Then
             Dim siguiente As New Database.Módulos.Ventas.Clientes.Registro
-            siguiente = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.VENCLI, ModificadoresSqlEnum.OR_, cíerree & llavee, 0, "", False)
+            siguiente = Búsquedas.BuscarRegistro(Me, Aplicaciones.AplicacionesEnum.VENCLI, ModificadoresSqlEnum.OR_, CierraParéntesis & BarraVertical, 0, "", False)
 
             ' A result with an empty Código counts as a cancelled search and leaves the field
             ' unchanged.
@@ -207,8 +207,8 @@ Public Class Auxiliar
                     ' Once a second item is checked, the label is rebuilt from the codes collected
                     ' so far. From then on it lists codes, not the first item's text.
                     StatusText = Status
-                    Status &= cuñae & item.Tag.ToString.Split("|"c)(0)
-                    StatusText &= cuñae & item.Tag.ToString.Split("|"c)(0)
+                    Status &= Coma & item.Tag.ToString.Split("|"c)(0)
+                    StatusText &= Coma & item.Tag.ToString.Split("|"c)(0)
                 End If
             End If
         Next
@@ -305,24 +305,24 @@ Public Class Auxiliar
                         objRetorno.RegistroInicial = ctrDelRegistro.Text
                         objRetorno.RegistroFinal = ctrDelRegistro.Text
                     Else
-                        objRetorno.RegistroInicial = ctrDelRegistro.Text & cuñae & ctrNombreDelRegistro.Text
-                        objRetorno.RegistroFinal = ctrDelRegistro.Text & cuñae & ctrNombreDelRegistro.Text
+                        objRetorno.RegistroInicial = ctrDelRegistro.Text & Coma & ctrNombreDelRegistro.Text
+                        objRetorno.RegistroFinal = ctrDelRegistro.Text & Coma & ctrNombreDelRegistro.Text
                     End If
 
                     ' Quotes in the typed code are doubled before it goes inside the SQL literal.
-                    strWhere = Constantes.NombreDelRegistro & igualc & comillae & EscaparLiteral(ctrDelRegistro.Text) & comillae
+                    strWhere = Constantes.NombreDelRegistro & igualc & Comilla & EscaparLiteral(ctrDelRegistro.Text) & Comilla
 
                     'Validamos la fecha
                     objRetorno.FechaInicial = ctrDelFecha.Value.ToString(SoloFechaISO)
                     objRetorno.FechaFinal = ctrAlFecha.Value.ToString(SoloFechaISO)
 
                     If strWhere = "" Then
-                        strWhere = Constantes.FechaEmision & mayorigualc & comillae & Format(ctrDelFecha.Value, FechaYHoraISO) _
-                            & comillae & sande & Constantes.FechaEmision & menorigualc & comillae & Format(ctrAlFecha.Value, FechaYHoraISO) & comillae
+                        strWhere = Constantes.FechaEmision & mayorigualc & Comilla & Format(ctrDelFecha.Value, FechaYHoraISO) _
+                            & Comilla & OperadorAnd & Constantes.FechaEmision & menorigualc & Comilla & Format(ctrAlFecha.Value, FechaYHoraISO) & Comilla
                     Else
-                        strWhere &= sande _
-                            & Constantes.FechaEmision & mayorigualc & comillae & Format(ctrDelFecha.Value, FechaYHoraISO) _
-                            & comillae & sande & Constantes.FechaEmision & menorigualc & comillae & Format(ctrAlFecha.Value, FechaYHoraISO) & comillae
+                        strWhere &= OperadorAnd _
+                            & Constantes.FechaEmision & mayorigualc & Comilla & Format(ctrDelFecha.Value, FechaYHoraISO) _
+                            & Comilla & OperadorAnd & Constantes.FechaEmision & menorigualc & Comilla & Format(ctrAlFecha.Value, FechaYHoraISO) & Comilla
                     End If
 
                     Dim strStatus As String = ""
@@ -332,30 +332,30 @@ Public Class Auxiliar
 
                         Status = Status.Trim
                         If strStatus = "" Then
-                            strStatus = ábrulee & Constantes.Estatus & sandee & Status & comillae
+                            strStatus = AbreParéntesis & Constantes.Estatus & IgualComilla & Status & Comilla
                         Else
-                            strStatus &= oore & Constantes.Estatus & sandee & Status & comillae
+                            strStatus &= OperadorOr & Constantes.Estatus & IgualComilla & Status & Comilla
                         End If
                     Next
 
                     'Verificamos que no haya estado vacío
                     If strStatus <> "" Then
 
-                        strStatus &= sandel
+                        strStatus &= CierraCondición
 
                         If strWhere = "" Then
                             strWhere = strStatus
                         Else
-                            strWhere &= sande & strStatus
+                            strWhere &= OperadorAnd & strStatus
                         End If
 
                     End If
 
                     ' The branch condition is always sent first. The user's conditions are added
                     ' after it, never in its place.
-                    objRetorno.Parámetros.Where = Constantes.TipoConstante & igualc & comillae & EstructuraGlobal.SucursalDeTrabajo.Código & comillae 'Regresamos las condiciones OBLIGATORIAS
+                    objRetorno.Parámetros.Where = Constantes.TipoConstante & igualc & Comilla & EstructuraGlobal.SucursalDeTrabajo.Código & Comilla 'Regresamos las condiciones OBLIGATORIAS
                     If strWhere <> "" Then
-                        objRetorno.Parámetros.Where &= comae & strWhere & sandel
+                        objRetorno.Parámetros.Where &= AndAbreParéntesis & strWhere & CierraCondición
                     End If
                     ' The base query takes no filter arguments; the conditions travel separately
                     ' in Parámetros.Where.
@@ -363,10 +363,10 @@ Public Class Auxiliar
 
                     '' En esta propiedad se almacena la consulta inicial que es la misma que la consulta de arriba,
                     '' esta se utiliza se utiliza para mostrar el filtro en el cuadro de dialogo del filtro 
-                    objRetorno.ConsultaInicial = "AND [" & Constantes.NumeroDeRegistro & "] " & mayorigualc & comillae & EscaparLiteral(ctrDelRegistro.Text) & comillae _
+                    objRetorno.ConsultaInicial = "AND [" & Constantes.NumeroDeRegistro & "] " & mayorigualc & Comilla & EscaparLiteral(ctrDelRegistro.Text) & Comilla _
                         & " AND [" & Constantes.Estatus & "] IN (" & Constantes.EstatusActivo & ")" &
-                        " AND [" & Constantes.TipoConstante & "] IN (" & perceng & EstructuraGlobal.SucursalDeTrabajo.Código & perceng & ")" &
-                        " AND [" & Constantes.FechaEmision & "] " & mayorigualc & comillae & Format(ctrDelFecha.Value, FechaYHoraISO) & comillae
+                        " AND [" & Constantes.TipoConstante & "] IN (" & ComillaSucursal & EstructuraGlobal.SucursalDeTrabajo.Código & ComillaSucursal & ")" &
+                        " AND [" & Constantes.FechaEmision & "] " & mayorigualc & Comilla & Format(ctrDelFecha.Value, FechaYHoraISO) & Comilla
 
                     Modificado = False
 
