@@ -41,10 +41,10 @@ Public Class Movimientos
 
         ' The width is 60% of the working area of the screen that shows the main container. A
         ' 1920-pixel-wide area gives 1152. The height stays at the designer's value.
-        Dim an As Integer = CInt(Screen.FromControl(ZonaJALRINIX.ContainerControlPrincipal).WorkingArea.Width * 0.6)
-        Dim al As Integer = Me.Height
+        Dim ancho As Integer = CInt(Screen.FromControl(ZonaJALRINIX.ContainerControlPrincipal).WorkingArea.Width * 0.6)
+        Dim alto As Integer = Me.Height
 
-        Me.Size = New Size(an, al)
+        Me.Size = New Size(ancho, alto)
         ' This overrides the designer's CenterParent.
         Me.StartPosition = FormStartPosition.CenterScreen
 
@@ -597,10 +597,10 @@ Public Class Movimientos
     ''' The rubro and its label are shown only for types that take money out of the balance.
     ''' </summary>
     Private Sub ctrTipo_SelectedIndexChanged(ByVal sender As Object, e As EventArgs) Handles ctrTipo.SelectedIndexChanged
-        Dim ld As Boolean = ctrTipo.SelectedItem.Tipo = Módulos.Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo
+        Dim descuentaDelSaldo As Boolean = ctrTipo.SelectedItem.Tipo = Módulos.Enumeraciones.TipoMovimientosEnum.DescontarDelSaldo
 
-        LabelX1.Visible = ld
-        ctrRubro.Visible = ld
+        LabelX1.Visible = descuentaDelSaldo
+        ctrRubro.Visible = descuentaDelSaldo
 
     End Sub
 #End Region

@@ -83,13 +83,13 @@ Public Class SeleccionarTicket
                 Dim blnBuscando As Boolean = False
                 Dim strBuscar As String = CStr(ChrW(e.KeyCode))
                 Dim iWhile As Integer = ctrListado.Nodes.Count - 1
-                Dim ip As Integer = 0
+                Dim inicio As Integer = 0
                 If Not ctrListado.SelectedNode Is Nothing Then
                     ' Searching from the node after the current one makes repeated presses of the
                     ' same letter cycle through matches.
-                    ip = ctrListado.SelectedIndex + 1
+                    inicio = ctrListado.SelectedIndex + 1
                 End If
-                For i = ip To iWhile
+                For i = inicio To iWhile
                     If ctrListado.Nodes(i).Text.Trim.StartsWith(strBuscar) Then
                         blnBuscando = True
                         ctrListado.SelectedIndex = i
@@ -100,7 +100,7 @@ Public Class SeleccionarTicket
                 If Not blnBuscando Then
                     ' Wrap to the nodes before the start point; with no match the selection stays
                     ' as it was.
-                    For i = 0 To ip - 1
+                    For i = 0 To inicio - 1
                         If ctrListado.Nodes(i).Text.Trim.StartsWith(strBuscar) Then
                             blnBuscando = True
                             ctrListado.SelectedIndex = i
