@@ -323,15 +323,15 @@ Namespace Formularios.Inventarios.Artículo
                 Refresh()
 
                 'Realizamos la captura                 
-                Dim lco As New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
+                Dim listasCapturadas As New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
                 Dim RegistrarRegistro As Boolean = False
                 Dim RegistrarPrecio As Boolean = False
-                For Each na As DevComponents.AdvTree.Node In ctrListado.Nodes
+                For Each nodo As DevComponents.AdvTree.Node In ctrListado.Nodes
                     RegistrarRegistro = False
                     RegistrarPrecio = False
                     'Validamos si la exitencia ha sido modificada 
-                    Dim dmRegistroLista = CType(na.Tag, JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro)
-                    If dmRegistroLista.Nombre <> na.Text Then
+                    Dim dmRegistroLista = CType(nodo.Tag, JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro)
+                    If dmRegistroLista.Nombre <> nodo.Text Then
                         RegistrarRegistro = True
                     End If
                     'El precio siempre se registra
@@ -339,17 +339,17 @@ Namespace Formularios.Inventarios.Artículo
                     Dim dmNuevoRegistro As JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro = Nothing
                     If RegistrarRegistro OrElse RegistrarPrecio Then
                         'Registramos todas las modificaciones
-                        dmNuevoRegistro = New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro With {.Código = dmRegistroLista.Código, .Nombre = na.Text, .Margen = dmRegistroLista.Margen}
+                        dmNuevoRegistro = New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Nombres.Registro With {.Código = dmRegistroLista.Código, .Nombre = nodo.Text, .Margen = dmRegistroLista.Margen}
                         dmNuevoRegistro.InicializaRegistro()
                         dmNuevoRegistro.RegistroOriginal.Nombre = Módulos.Constantes.ValorCampoNulo
                     End If
                     'Verificamos si el precio ha sido modificado 
                     If RegistrarPrecio Then
                         Dim strArtículo As String = Módulos.Constantes.ValorCampoNulo
-                        Dim dbArtículo As Decimal = na.Cells(1).Text
+                        Dim precioCapturado As Decimal = nodo.Cells(1).Text
                         'Rescatamos el precio con todo y factor
                         If PreciosConIVA AndAlso objImpuesto.Factor > 0 Then
-                            dbArtículo = dbArtículo / (1 + (objImpuesto.Factor / 100))
+                            precioCapturado = precioCapturado / (1 + (objImpuesto.Factor / 100))
                         End If
 
                         ' In add mode the price carries no product code, and the worker writes
@@ -359,13 +359,13 @@ Namespace Formularios.Inventarios.Artículo
                             strArtículo = objRegistro.Código
                         End If
                         ' Precio is stored without VAT, as converted above.
-                        dmNuevoRegistro.Precios.Add(New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Registro With {.Código = dmRegistroLista.Código, .Artículo = strArtículo, .Precio = dbArtículo})
+                        dmNuevoRegistro.Precios.Add(New JALRINIX.Database.Módulos.Inventarios.ListaDePrecios.Registro With {.Código = dmRegistroLista.Código, .Artículo = strArtículo, .Precio = precioCapturado})
                     End If
-                    If dmNuevoRegistro IsNot Nothing Then lco.Add(dmNuevoRegistro)
+                    If dmNuevoRegistro IsNot Nothing Then listasCapturadas.Add(dmNuevoRegistro)
                 Next
-                If lco.Count > 0 Then
+                If listasCapturadas.Count > 0 Then
                     'Invocamos las propiedades de la clase asincrona
-                    objColección = lco
+                    objColección = listasCapturadas
                     Dim par As New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación}
                     ' If the worker is busy, the save is not started and the form stays locked.
                     If Not ctrBackgroundWorker.IsBusy Then ctrBackgroundWorker.RunWorkerAsync(par)

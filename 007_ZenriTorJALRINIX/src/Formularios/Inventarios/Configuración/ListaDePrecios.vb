@@ -152,10 +152,10 @@ Public Class ListaDePrecios
 
     Private Sub ctrListado_PrepareCellEditorControl(ByVal sender As Object, ByVal e As DevComponents.AdvTree.PrepareCellEditorEventArgs) Handles ctrListado.PrepareCellEditorControl
         If e.EditedCell.ColumnHeader Is Me.ctrColumnaMargen Then
-            Dim doub As DevComponents.Editors.DoubleInput = DirectCast(e.Editor, DevComponents.Editors.DoubleInput)
+            Dim editorMargen As DevComponents.Editors.DoubleInput = DirectCast(e.Editor, DevComponents.Editors.DoubleInput)
             ' This uses the same format as the margin cell created in CargarRegistro, so the
             ' editor and the cell show the number alike.
-            If doub IsNot Nothing Then doub.DisplayFormat = My.Resources.Textos.FormatoDecimal
+            If editorMargen IsNot Nothing Then editorMargen.DisplayFormat = My.Resources.Textos.FormatoDecimal
         End If
     End Sub
 
