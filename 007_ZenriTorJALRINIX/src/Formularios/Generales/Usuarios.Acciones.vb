@@ -46,12 +46,12 @@ Namespace Formularios.Generales
 
         ''' <summary>
         ''' Walks a menu button's sub-items depth-first and adds one row per known, visible
-        ''' application to tvwAcciones, with o as the nesting depth used for indentation. Rows are
+        ''' application to tvwAcciones, with nivel as the nesting depth used for indentation. Rows are
         ''' added flat, in menu order; nesting is shown only by the text prefix.
         ''' </summary>
-        Private Sub ArmaEstructuraAccionesSistemaTreeView(ByVal e As DevComponents.DotNetBar.ButtonItem, ByVal o As Integer)
+        Private Sub ArmaEstructuraAccionesSistemaTreeView(ByVal botónMenú As DevComponents.DotNetBar.ButtonItem, ByVal nivel As Integer)
 
-            For Each obj As DevComponents.DotNetBar.ButtonItem In e.SubItems
+            For Each obj As DevComponents.DotNetBar.ButtonItem In botónMenú.SubItems
 
                 ' Items with empty text and items whose Tag starts with the category prefix are
                 ' skipped, and so are their sub-items.
@@ -61,10 +61,10 @@ Namespace Formularios.Generales
                     If ZenriTor.JALRINIX.Módulos.VariablesGlobales.Aplicaciones.ContainsKey(CType(obj, DevComponents.DotNetBar.BaseItem).Tag) Then objApp = ZenriTor.JALRINIX.Módulos.VariablesGlobales.Aplicaciones.Item(CType(obj, DevComponents.DotNetBar.BaseItem).Tag)
                     If Not objApp Is Nothing AndAlso objApp.Visible Then
 
-                        ' PadLeft pads the Tab resource on the left to a total width of o * 4, so
-                        ' each level gets a longer prefix. At o = 0 the resource is used
+                        ' PadLeft pads the Tab resource on the left to a total width of nivel * 4, so
+                        ' each level gets a longer prefix. At nivel = 0 the resource is used
                         ' unchanged.
-                        Dim oNode As New DevComponents.AdvTree.Node(My.Resources.Cadenas.Tab.PadLeft(o * 4) & obj.Text.Replace(My.Resources.Cadenas.Footer, My.Resources.Cadenas.Cadena_Vacía))
+                        Dim oNode As New DevComponents.AdvTree.Node(My.Resources.Cadenas.Tab.PadLeft(nivel * 4) & obj.Text.Replace(My.Resources.Cadenas.Footer, My.Resources.Cadenas.Cadena_Vacía))
                         oNode.CheckBoxVisible = True
                         ' Cell order is fixed: cell 1 is add, cell 2 is edit and cell 3 is delete.
                         ' The loading code reads cells by these indexes. The node's own checkbox
@@ -81,7 +81,7 @@ Namespace Formularios.Generales
 
                     ' Recursion runs even when the application is missing or hidden, so its
                     ' visible sub-items are still listed.
-                    ArmaEstructuraAccionesSistemaTreeView(obj, o + 1)
+                    ArmaEstructuraAccionesSistemaTreeView(obj, nivel + 1)
                 End If
 
             Next

@@ -79,27 +79,27 @@ Partial Public Class Documentos
 
     End Function
     ''' <summary>
-    ''' Builds a credit note by difference for the amount o at date e, with a single line carrying
+    ''' Builds a credit note by difference for the amount importeSaldo at date fecha, with a single line carrying
     ''' the note's totals.
     ''' </summary>
-    Private Function ObtenerDocumentoSaldo(e As Date, o As Double) As Database.Módulos.Ventas.Documentos.Registro
+    Private Function ObtenerDocumentoSaldo(fecha As Date, importeSaldo As Double) As Database.Módulos.Ventas.Documentos.Registro
 
         Dim subTotal As Double = EtiquetaSubTotal.Value, descuento As Double = EtiquetaDescuento.Value, iva As Double = EtiquetaIVA.Value,
             importe As Double = EtiquetaTotal.Value
 
         ' Only an amount below the grid total scales the note down. An amount equal to or above it
         ' leaves the full grid figures, so the note never exceeds the sale total.
-        If o < importe Then
+        If importeSaldo < importe Then
             ' For example, a total of 116 and an amount of 58 give a factor of 0.5, so the
             ' subtotal goes from 100 to 50 and the tax from 16 to 8.
-            Dim fac As Double = o / importe
+            Dim fac As Double = importeSaldo / importe
 
             ' Diferencia.
 
             subTotal = FormatNumber(subTotal * fac)
             descuento = FormatNumber(descuento * fac)
             iva = FormatNumber(iva * fac)
-            importe = o
+            importe = importeSaldo
 
         End If
 
@@ -110,8 +110,8 @@ Partial Public Class Documentos
             .Tipo = TipoNotaDeCréditoPorDiferencia
             .Folio = TextBox3.Text.Entero
             Actual.Clonar(.Cliente)
-            .Fecha = e
-            .FechaDeVencimiento = e
+            .Fecha = fecha
+            .FechaDeVencimiento = fecha
             .Estatus = MódulosJALRINIX.Constantes.EstatusActivo
             .SubTotal = FormatNumber(subTotal)
             .Descuento = FormatNumber(descuento)
@@ -126,7 +126,7 @@ Partial Public Class Documentos
             .MétodoDePago.Código = CFDIPorDefinir.MétodoDePago.Diferencias
             .FormaDePago.Código = CFDIPorDefinir.FormaDePago.CréditoMercantil
             .UsoDelCFDI.Código = CFDIPorDefinir.UsoPorDefinir
-            .FechaDePago = e
+            .FechaDePago = fecha
             .Caja = ÚltimaCaja
 
             ' The one line copies the header amounts with quantity 1, so its unit and total values
