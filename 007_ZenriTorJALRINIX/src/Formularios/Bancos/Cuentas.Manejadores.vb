@@ -11,8 +11,8 @@ Namespace Formularios.Bancos
         Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
 #Region "Eventos Generales"
-        Private Sub ToolBarItemActionChange_Handler(ByVal e As Object, ByVal o As System.EventArgs)
-            If Not e.ReadOnly Then
+        Private Sub ToolBarItemActionChange_Handler(ByVal sender As Object, ByVal e As System.EventArgs)
+            If Not sender.ReadOnly Then
                 If DatabaseAcción <> Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Trim.Length = 0 Then
                     objRegistro = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.BANCTA, Core.Database.Enumeraciones.ModificadoresSqlEnum.Like, "Cuentas bancarias", 0, Datos.CadenaVacia, False)
                     If objRegistro IsNot Nothing Then
@@ -20,12 +20,12 @@ Namespace Formularios.Bancos
                         CodigoTextBoxX_Handler(txtCódigo, txtCódigo.RegistroSeleccionado)
                         Exit Sub
                     End If
-                ElseIf e Is cbxBanco AndAlso cbxBanco.Text.Trim.Length = 0 Then
+                ElseIf sender Is cbxBanco AndAlso cbxBanco.Text.Trim.Length = 0 Then
                     Dim objRegistro As Object = BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.SATBAN, Core.Database.Enumeraciones.ModificadoresSqlEnum.Like, "Bancos", 0, Datos.CadenaVacia, False)
                     If objRegistro IsNot Nothing Then
                         CodigoTextBoxX_Handler(cbxBanco, objRegistro)
                         cbxBanco.RegistroSeleccionado = objRegistro
-                        txtSetValuesChangeProperty_Handler(e, EventArgs.Empty)
+                        txtSetValuesChangeProperty_Handler(sender, EventArgs.Empty)
                         Exit Sub
                     End If
                 Else
@@ -37,13 +37,13 @@ Namespace Formularios.Bancos
                     Dim fwArguments As BackgroundWorker.Argumentos = Nothing
 
                     Select Case True
-                        Case e Is txtCódigo
+                        Case sender Is txtCódigo
                             If DatabaseAcción = Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Insert AndAlso txtCódigo.Text.Length = 0 Then
                                 fwArguments = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
                             Else
                                 fwArguments = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetRegistro}
                             End If
-                        Case e Is cbxBanco
+                        Case sender Is cbxBanco
                             fwArguments = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetBancoSAT}
                     End Select
 
@@ -54,9 +54,9 @@ Namespace Formularios.Bancos
             End If
         End Sub
 
-        Private Sub ToolBarItmemAnyTextBox_GotFocus(ByVal e As Object, ByVal o As System.EventArgs)
-            If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
-                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(e.MaxLength, 0)
+        Private Sub ToolBarItmemAnyTextBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+            If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
+                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(sender.MaxLength, 0)
                 If Not ctrStatusBarCaracteresDisponibles.Visible Then
                     ctrStatusBarCaracteresDisponibles.Visible = True
                     Me.ctrStatusBar.RecalcLayout()
@@ -64,7 +64,7 @@ Namespace Formularios.Bancos
             End If
         End Sub
 
-        Private Sub ToolBarItemAnyTextBox_LostFocus(ByVal e As Object, ByVal o As System.EventArgs)
+        Private Sub ToolBarItemAnyTextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
             If ctrStatusBarCaracteresDisponibles.Visible Then
                 ctrStatusBarCaracteresDisponibles.Visible = False
                 Me.ctrStatusBar.RecalcLayout()
@@ -74,17 +74,17 @@ Namespace Formularios.Bancos
 
 #Region "Eventos Específicos"
 
-        Private Sub txtSetValuesChangeProperty_Handler(ByVal e As Object, ByVal o As System.EventArgs)
-            If Not e.ReadOnly Then
+        Private Sub txtSetValuesChangeProperty_Handler(ByVal sender As Object, ByVal e As System.EventArgs)
+            If Not sender.ReadOnly Then
                 Modificado = True
 
-                If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
-                    ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(e.MaxLength, 0)
+                If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
+                    ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & " " & ControlChars.Tab & "/" & ControlChars.Tab & " " & FormatNumber(sender.MaxLength, 0)
                 End If
 
                 nmrCódigoPostal.ButtonCustom.Enabled = nmrCódigoPostal.Value > 0
 
-                If e Is nmrCódigoPostal AndAlso EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then txtColonia.Text = Datos.CadenaVacia
+                If sender Is nmrCódigoPostal AndAlso EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then txtColonia.Text = Datos.CadenaVacia
 
                 ChangeNotificación(NotificaciónInformaciónModificada)
 
@@ -97,10 +97,10 @@ Namespace Formularios.Bancos
             End If
         End Sub
 
-        Private Sub CancelarCuentaAction_Handled(ByVal e As Object, ByVal o As System.EventArgs)
-            If Not e.Checked Then
+        Private Sub CancelarCuentaAction_Handled(ByVal sender As Object, ByVal e As System.EventArgs)
+            If Not sender.Checked Then
                 Select Case True
-                    Case e Is btnGrabar
+                    Case sender Is btnGrabar
                         ' Bloqueamos los controles
                         BloquearControles(True)
                         ChangeProgresoControl(True, True)
@@ -144,7 +144,7 @@ Namespace Formularios.Bancos
                         ' Iniciamos el proceso
                         If Not ctrBackgroundWorker.IsBusy Then ctrBackgroundWorker.RunWorkerAsync(fwArguments)
 
-                    Case e Is btnCancelar
+                    Case sender Is btnCancelar
                         Me.DialogResult = Windows.Forms.DialogResult.Cancel
                 End Select
             End If
@@ -152,8 +152,8 @@ Namespace Formularios.Bancos
 #End Region
 
 #Region "Eventos Background"
-        Private Sub ctrBackgroundWorker_DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
-            Dim fwArguments As BackgroundWorker.Argumentos = o.Argument
+        Private Sub ctrBackgroundWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
+            Dim fwArguments As BackgroundWorker.Argumentos = e.Argument
 
             Try
                 Select Case fwArguments.Operación
@@ -193,13 +193,13 @@ Namespace Formularios.Bancos
                 End Select
 
                 fwArguments.OperaciónCorrecta = True
-                o.Result = fwArguments
+                e.Result = fwArguments
             Catch ex As Exception
                 fwArguments.Excepción = ex
                 fwArguments.HasExcepción = True
 
                 fwArguments.OperaciónCorrecta = False
-                o.Result = fwArguments
+                e.Result = fwArguments
             End Try
         End Sub
 #End Region

@@ -24,17 +24,17 @@ Namespace Formularios.Compras
 
 #Region "Eventos para el Cambio de Foco"
 
-        Private Sub OnInputInicio(e As Object, o As System.EventArgs)
+        Private Sub OnInputInicio(sender As Object, e As System.EventArgs)
 
             ' Each control only proceeds while its access modifier flag is set. The sender is
             ' late-bound, so these members are resolved at run time.
-            If e Is cmbProveedor AndAlso Not e.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
-            If e Is txtReferenciaFolio AndAlso Not e.ModificadorAccesoReferencia.ModificadorDeAcceso Then Exit Sub
-            If e Is cmbArtículo AndAlso Not e.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
-            If e Is txtCosto AndAlso Not e.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
+            If sender Is cmbProveedor AndAlso Not sender.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
+            If sender Is txtReferenciaFolio AndAlso Not sender.ModificadorAccesoReferencia.ModificadorDeAcceso Then Exit Sub
+            If sender Is cmbArtículo AndAlso Not sender.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
+            If sender Is txtCosto AndAlso Not sender.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
 
             'Obtener Registro de Proveedor
-            If e Is cmbProveedor AndAlso cmbProveedor.Text.Trim.Length = 0 Then
+            If sender Is cmbProveedor AndAlso cmbProveedor.Text.Trim.Length = 0 Then
 
                 ' An empty field opens the search dialog instead. If the search is cancelled,
                 ' nothing else happens, because the background lookup below is only reached for
@@ -48,13 +48,13 @@ Namespace Formularios.Compras
                     cmbProveedor.RegistroSeleccionado = objProveedor
 
                     InputInicio(cmbProveedor, objProveedor)
-                    OnDataChanged(e, System.EventArgs.Empty)
+                    OnDataChanged(sender, System.EventArgs.Empty)
 
                     Exit Sub
 
                 End If
 
-            ElseIf e Is txtReferenciaFolio AndAlso txtReferenciaFolio.Text.Trim.Length = 0 Then
+            ElseIf sender Is txtReferenciaFolio AndAlso txtReferenciaFolio.Text.Trim.Length = 0 Then
 
                 'Obtener Registro
                 objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.COMDOC, Core.Database.Enumeraciones.ModificadoresSqlEnum.Todos,
@@ -71,7 +71,7 @@ Namespace Formularios.Compras
                     'Asignar Registro,cargar información
                     txtReferenciaFolio.RegistroSeleccionado = objRegistro
 
-                    OnDataChanged(e, System.EventArgs.Empty)
+                    OnDataChanged(sender, System.EventArgs.Empty)
 
                     ' A chosen reference document puts the form into initial consultation, which
                     ' also enables printing.
@@ -85,7 +85,7 @@ Namespace Formularios.Compras
 
                 End If
 
-            ElseIf e Is cmbArtículo AndAlso cmbArtículo.Text.Trim.Length = 0 Then
+            ElseIf sender Is cmbArtículo AndAlso cmbArtículo.Text.Trim.Length = 0 Then
 
                 Dim objArtículo As Object = Búsquedas.BuscarRegistro(Me, AplicacionesEnum.INVART, Core.Database.Enumeraciones.ModificadoresSqlEnum.Todos,
                                                                      Articulos.Modificadores, 0, MensajeEstablecerRegistro, False)
@@ -96,13 +96,13 @@ Namespace Formularios.Compras
                     cmbArtículo.RegistroSeleccionado = objArtículo
 
                     InputInicio(cmbArtículo, objArtículo)
-                    OnDataChanged(e, System.EventArgs.Empty)
+                    OnDataChanged(sender, System.EventArgs.Empty)
 
                     Exit Sub
 
                 End If
 
-            ElseIf e Is txtCosto Then
+            ElseIf sender Is txtCosto Then
 
                 Dim objListaDePrecio As New ListaDePrecios.Registro
 
@@ -167,13 +167,13 @@ Namespace Formularios.Compras
 
                 Select Case True
 
-                    Case e Is cmbProveedor
+                    Case sender Is cmbProveedor
                         objArgumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetProveedor}
 
-                    Case e Is txtReferenciaFolio
+                    Case sender Is txtReferenciaFolio
                         objArgumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRegistro}
 
-                    Case e Is cmbArtículo
+                    Case sender Is cmbArtículo
                         objArgumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetArtículo}
 
                 End Select
@@ -190,11 +190,11 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub OnInputTermino(e As Object, o As System.EventArgs)
+        Private Sub OnInputTermino(sender As Object, e As System.EventArgs)
 
             ' Only the reference folio starts an operation here. For any other sender, controls
             ' are locked and progress is started, but no worker runs.
-            If Not e.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
+            If Not sender.ModificadorAcceso.ModificadorDeAcceso Then Exit Sub
 
             BloquearControles(True)
 
@@ -209,7 +209,7 @@ Namespace Formularios.Compras
             Dim objArgumentos As Clases.BackgroundWorker.Argumentos = Nothing
             Select Case True
 
-                Case e Is txtReferenciaFolio
+                Case sender Is txtReferenciaFolio
                     objArgumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
 
             End Select
@@ -223,13 +223,13 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub OnFocus(e As Object, o As System.EventArgs)
+        Private Sub OnFocus(sender As Object, e As System.EventArgs)
 
             ' The counter shows the current length against MaxLength, for example "5 de 20".
-            If TypeOf (e) Is TextBoxX OrElse TypeOf (e) Is PasswordTextBoxX Then
+            If TypeOf (sender) Is TextBoxX OrElse TypeOf (sender) Is PasswordTextBoxX Then
 
                 'Dar Formato al Valor
-                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " de " & FormatNumber(e.MaxLength, 0)
+                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & " de " & FormatNumber(sender.MaxLength, 0)
 
                 'Validar Visible
                 If Not ctrStatusBarCaracteresDisponibles.Visible Then
@@ -245,28 +245,28 @@ Namespace Formularios.Compras
             End If
 
             'Cambiar Formulario Acción
-            If e.ModificadoresDeAcceso AndAlso (e Is txtCantidad OrElse e Is cmbArtículo) Then FormularioAcción = FormularioAcciónEnum.Inserción
+            If sender.ModificadoresDeAcceso AndAlso (sender Is txtCantidad OrElse sender Is cmbArtículo) Then FormularioAcción = FormularioAcciónEnum.Inserción
 
         End Sub
 
-        Private Sub OnLostFocus(e As Object, o As System.EventArgs)
+        Private Sub OnLostFocus(sender As Object, e As System.EventArgs)
 
             If ctrStatusBarCaracteresDisponibles.Visible Then ctrStatusBarCaracteresDisponibles.Visible = False : ctrStatusBar.RecalcLayout()
 
         End Sub
 
-        Private Sub OnDataChanged(e As Object, o As System.EventArgs)
+        Private Sub OnDataChanged(sender As Object, e As System.EventArgs)
 
             ' Changes raised while the sender's ModificadorDeAcceso is True are not counted as
             ' edits.
-            If e.ModificadorDeAcceso Then Exit Sub
+            If sender.ModificadorDeAcceso Then Exit Sub
 
             Modificado = True
 
-            If TypeOf (e) Is TextBoxX OrElse TypeOf (e) Is PasswordTextBoxX Then
+            If TypeOf (sender) Is TextBoxX OrElse TypeOf (sender) Is PasswordTextBoxX Then
 
                 'Dar Formato al Valor
-                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & " de " & FormatNumber(e.MaxLength, 0)
+                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & " de " & FormatNumber(sender.MaxLength, 0)
 
             End If
 
@@ -286,7 +286,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub OnSelectComboBox(e As Object, o As System.EventArgs)
+        Private Sub OnSelectComboBox(sender As Object, e As System.EventArgs)
 
             If cmbAlmacén.SelectedItem IsNot Nothing Then
 
@@ -303,9 +303,9 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub OnItemClick(e As Object, o As System.EventArgs)
+        Private Sub OnItemClick(sender As Object, e As System.EventArgs)
 
-            Dim tlb As ButtonItem = CType(e, ButtonItem)
+            Dim tlb As ButtonItem = CType(sender, ButtonItem)
             Dim strColumna As String = tlb.Text
 
             'Mostrar/Ocultar Columna
@@ -320,7 +320,7 @@ Namespace Formularios.Compras
 
         End Sub
 
-        Private Sub OnCloseExpandedGroup(e As Object, o As System.EventArgs)
+        Private Sub OnCloseExpandedGroup(sender As Object, e As System.EventArgs)
 
             ' The options bar is kept expanded: any collapse is immediately undone.
             If Not ctrBarOpciones.Expanded Then ctrBarOpciones.Expanded = True

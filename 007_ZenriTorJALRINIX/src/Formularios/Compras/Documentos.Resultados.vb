@@ -31,9 +31,9 @@ Namespace Formularios.Compras
 
 #Region "Eventos BackGroundWorker"
 
-        Private Sub WorkEnd(e As Object, o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
+        Private Sub WorkEnd(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
 
-            Dim arg As BackgroundWorker.Argumentos = CType(o.Result, BackgroundWorker.Argumentos)
+            Dim arg As BackgroundWorker.Argumentos = CType(e.Result, BackgroundWorker.Argumentos)
 
 
             ' On success, the modified flag is cleared and the base controls are unlocked before

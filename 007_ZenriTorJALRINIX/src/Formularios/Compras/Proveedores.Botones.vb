@@ -16,19 +16,19 @@ Partial Public Class Proveedores
 
 #Region "Procedimientos"
 
-    Private Sub Botones_Click(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub Botones_Click(ByVal sender As Object, ByVal e As EventArgs)
 
         With Me
             ' The sender arrives as Object, so Enabled is resolved late; clicks raised by a
             ' disabled button are ignored.
-            If CBool(Not e.Enabled) Then Exit Sub
+            If CBool(Not sender.Enabled) Then Exit Sub
 
             ' Branches are matched by reference against each button, and the first match wins.
             Select Case True
 
 #Region " Aceptar "
 
-                Case e Is .btAceptar
+                Case sender Is .btAceptar
 
                     'Bloquea la ventana
                     .BloquearControles(True)
@@ -92,7 +92,7 @@ Partial Public Class Proveedores
 
 #Region " Cancelar "
 
-                Case e Is .btCancelar
+                Case sender Is .btCancelar
 
                     ' Setting DialogResult closes the window when it was opened with ShowDialog.
                     .DialogResult = DialogResult.Cancel
@@ -101,7 +101,7 @@ Partial Public Class Proveedores
 
 #Region " Avisos "
 
-                Case e Is .btAviso
+                Case sender Is .btAviso
 
                     ' When adding, the notice window's result is kept in CorreoAviso and written after
                     ' AddRecord; when editing, the supplier already exists and the result is not
@@ -136,7 +136,7 @@ Partial Public Class Proveedores
 
 #Region " ModificarNotas "
 
-                Case e Is .btNotas
+                Case sender Is .btNotas
 
                     'Bloquea la ventana
                     .BloquearControles(True)
@@ -188,11 +188,11 @@ Partial Public Class Proveedores
 #Region " BackgroundWorker "
 
     ''' <summary>
-    ''' Runs on the worker thread. Every outcome, including a failure, is returned through o.Result.
+    ''' Runs on the worker thread. Every outcome, including a failure, is returned through e.Result.
     ''' </summary>
-    Private Sub BW(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BW(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
-        Dim oArgumentos As BackgroundWorker.Argumentos = o.Argument
+        Dim oArgumentos As BackgroundWorker.Argumentos = e.Argument
 
         Try
 
@@ -321,7 +321,7 @@ Partial Public Class Proveedores
 
                 ' This is reached only when the selected operation did not throw.
                 oArgumentos.OperaciónCorrecta = True
-                o.Result = oArgumentos
+                e.Result = oArgumentos
             End With
 
         Catch ex As Exception
@@ -331,7 +331,7 @@ Partial Public Class Proveedores
             oArgumentos.Excepción = ex
             oArgumentos.HasExcepción = True
             oArgumentos.OperaciónCorrecta = False
-            o.Result = oArgumentos
+            e.Result = oArgumentos
 
         End Try
 

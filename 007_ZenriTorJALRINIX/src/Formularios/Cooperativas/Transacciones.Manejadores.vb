@@ -56,7 +56,7 @@ Partial Public Class Transacciones
     ''' The export button prints the selected document, so it is enabled only outside reception mode
     ''' and only when the selected node carries a sales or purchase document.
     ''' </summary>
-    Private Sub ViewHeaderActionChange(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub ViewHeaderActionChange(ByVal sender As Object, ByVal e As EventArgs)
 
         Me.ctrFooterButtonExportExcel.Enabled = False
 
@@ -128,11 +128,11 @@ Partial Public Class Transacciones
         End If
 
     End Sub
-    Private Sub view_HeaderControlFind_TextChanged(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub view_HeaderControlFind_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' Only text typed while the control has focus starts a search, so setting Text from code
         ' does not start one.
-        If e.Parent.Focused Then
+        If sender.Parent.Focused Then
 
             If Me.ctrHeaderControlFind.Text.Trim.Length = 0 Then
 
@@ -147,7 +147,7 @@ Partial Public Class Transacciones
                     ViewGetRegistro(Me.ctrHeaderControlFind, Me.ctrHeaderControlFind.RegistroSeleccionado)
                     ' The find control is passed as the sender, so the handler only marks the form
                     ' modified if that control has focus.
-                    view_CtrHeaderControlTrim_TextChanged(e, EventArgs.Empty)
+                    view_CtrHeaderControlTrim_TextChanged(sender, EventArgs.Empty)
 
                 End If
 
@@ -161,7 +161,7 @@ Partial Public Class Transacciones
 
                 Dim objArgumentos As BackgroundWorker.Argumentos = Nothing
 
-                If e Is Me.ctrHeaderControlFind Then
+                If sender Is Me.ctrHeaderControlFind Then
 
                     objArgumentos = New BackgroundWorker.Argumentos With {.Operación = BackgroundWorker.OperacionesEnum.GetRegistro}
 
@@ -176,12 +176,12 @@ Partial Public Class Transacciones
         End If
 
     End Sub
-    Private Sub view_CtrHeaderControlTrim_GotFocus(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub view_CtrHeaderControlTrim_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is PasswordTextBoxX Then
+        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then
 
             ' Shows used against maximum characters, for example 5 of 20.
-            Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & Constantes.CaracteresOf & FormatNumber(e.MaxLength, 0)
+            Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & Constantes.CaracteresOf & FormatNumber(sender.MaxLength, 0)
             If Me.ctrStatusBarCaracteresDisponibles.Visible = False Then
                 Me.ctrStatusBarCaracteresDisponibles.Visible = True
                 Me.ctrStatusBar.RecalcLayout()
@@ -190,32 +190,32 @@ Partial Public Class Transacciones
         End If
 
     End Sub
-    Private Sub view_CtrHeaderControlTrim_LostFocus(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub view_CtrHeaderControlTrim_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.ctrStatusBarCaracteresDisponibles.Visible Then
             Me.ctrStatusBarCaracteresDisponibles.Visible = False
             Me.ctrStatusBar.RecalcLayout()
         End If
     End Sub
-    Private Sub view_CtrHeaderControlTrim_TextChanged(ByVal e As Object, ByVal o As System.EventArgs)
+    Private Sub view_CtrHeaderControlTrim_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If e.Focused Then
+        If sender.Focused Then
             ' Keeps the end date from falling before the start date.
-            If e Is Me.ctrFooterSaleDateBefore Then Me.ctrFooterSaleDateAfter.MinDate = Me.ctrFooterSaleDateBefore.Value
+            If sender Is Me.ctrFooterSaleDateBefore Then Me.ctrFooterSaleDateAfter.MinDate = Me.ctrFooterSaleDateBefore.Value
             Me.Modificado = True
             Me.ChangeNotificación(Constantes.MensajeEsperandoInformación)
         End If
 
     End Sub
-    Private Sub view_Click(ByVal e As Object, ByVal o As System.EventArgs) Handles ctrFooterButtonClose.Click, ctrToolItemDocumentsLiquidationSend.Click, ctrToolItemDocumentsLiquidationReceipt.Click, ctrFooterButtonExportExcel.Click, ctrFooterButtonImprimirCorte.Click, ctrFooterButtonImprimirSaldo.Click, ctrFooterButtonExpandNodes.Click, ctrFooterButtonCollapseNodes.Click, ctrFooterButtonDateNow.Click, ctrFooterButtonDateCurrentWeek.Click, ctrFooterButtonDateCurrentMonth.Click, ctrFooterButtonDateCurrentYear.Click
+    Private Sub view_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctrFooterButtonClose.Click, ctrToolItemDocumentsLiquidationSend.Click, ctrToolItemDocumentsLiquidationReceipt.Click, ctrFooterButtonExportExcel.Click, ctrFooterButtonImprimirCorte.Click, ctrFooterButtonImprimirSaldo.Click, ctrFooterButtonExpandNodes.Click, ctrFooterButtonCollapseNodes.Click, ctrFooterButtonDateNow.Click, ctrFooterButtonDateCurrentWeek.Click, ctrFooterButtonDateCurrentMonth.Click, ctrFooterButtonDateCurrentYear.Click
 
         ' Clicks on disabled buttons or menu items are ignored.
-        If e.Enabled Then
+        If sender.Enabled Then
 
-            If e Is Me.ctrFooterButtonClose Then
+            If sender Is Me.ctrFooterButtonClose Then
 
                 Me.DialogResult = DialogResult.Cancel
 
-            ElseIf e Is Me.ctrToolItemDocumentsLiquidationSend Then
+            ElseIf sender Is Me.ctrToolItemDocumentsLiquidationSend Then
 
                 Dim boolResultado As Boolean = False
 
@@ -244,7 +244,7 @@ Partial Public Class Transacciones
 
                 End If
 
-            ElseIf e Is Me.ctrToolItemDocumentsLiquidationReceipt Then
+            ElseIf sender Is Me.ctrToolItemDocumentsLiquidationReceipt Then
 
                 Dim boolResultado As Boolean = False
 
@@ -271,7 +271,7 @@ Partial Public Class Transacciones
 
                 End If
 
-            ElseIf e Is Me.ctrFooterButtonExportExcel Then
+            ElseIf sender Is Me.ctrFooterButtonExportExcel Then
 
                 Me.Cursor = Cursors.WaitCursor
 
@@ -289,7 +289,7 @@ Partial Public Class Transacciones
 
                 Me.Cursor = Cursors.Default
 
-            ElseIf e Is Me.ctrFooterButtonImprimirCorte Then
+            ElseIf sender Is Me.ctrFooterButtonImprimirCorte Then
 
                 Me.Cursor = Cursors.WaitCursor
 
@@ -330,7 +330,7 @@ Partial Public Class Transacciones
 
                 Me.Cursor = Cursors.Default
 
-            ElseIf e Is Me.ctrFooterButtonImprimirSaldo Then
+            ElseIf sender Is Me.ctrFooterButtonImprimirSaldo Then
 
 
                 Me.Cursor = Cursors.WaitCursor
@@ -339,7 +339,7 @@ Partial Public Class Transacciones
 
                 Me.Cursor = Cursors.Default
 
-            ElseIf e Is Me.ctrFooterButtonExpandNodes Then
+            ElseIf sender Is Me.ctrFooterButtonExpandNodes Then
 
                 Me.ctrAdvTree.ExpandAll()
 
@@ -351,7 +351,7 @@ Partial Public Class Transacciones
 
                 If Me.ctrAdvTree.Enabled Then Me.ctrAdvTree.Focus()
 
-            ElseIf e Is Me.ctrFooterButtonCollapseNodes Then
+            ElseIf sender Is Me.ctrFooterButtonCollapseNodes Then
 
                 Me.ctrAdvTree.CollapseAll()
 
@@ -359,7 +359,7 @@ Partial Public Class Transacciones
 
                 If Me.ctrAdvTree.Enabled Then Me.ctrAdvTree.Focus()
 
-            ElseIf e Is Me.ctrFooterButtonDateNow Then
+            ElseIf sender Is Me.ctrFooterButtonDateNow Then
 
                 Me.ctrFooterSaleDateBefore.Value = Now
                 Me.ctrFooterSaleDateAfter.Value = Now
@@ -369,7 +369,7 @@ Partial Public Class Transacciones
                 ' pressing Enter after choosing the new range.
                 Me.view_CtrHeaderControlTrim_KeyPress(Me, New KeyPressEventArgs(Convert.ToChar(13)))
 
-            ElseIf e Is Me.ctrFooterButtonDateCurrentWeek Then
+            ElseIf sender Is Me.ctrFooterButtonDateCurrentWeek Then
 
                 Dim datDate As Date = Now
 
@@ -385,7 +385,7 @@ Partial Public Class Transacciones
 
                 Me.view_CtrHeaderControlTrim_KeyPress(Me, New KeyPressEventArgs(Convert.ToChar(13)))
 
-            ElseIf e Is Me.ctrFooterButtonDateCurrentMonth Then
+            ElseIf sender Is Me.ctrFooterButtonDateCurrentMonth Then
 
                 ' DateSerial yields midnight on the first day of the month.
                 Me.ctrFooterSaleDateBefore.Value = DateSerial(Now.Year, Now.Month, 1)
@@ -394,7 +394,7 @@ Partial Public Class Transacciones
 
                 Me.view_CtrHeaderControlTrim_KeyPress(Me, New KeyPressEventArgs(Convert.ToChar(13)))
 
-            ElseIf e Is Me.ctrFooterButtonDateCurrentYear Then
+            ElseIf sender Is Me.ctrFooterButtonDateCurrentYear Then
 
                 Me.ctrFooterSaleDateBefore.Value = DateSerial(Now.Year, 1, 1)
                 Me.ctrFooterSaleDateAfter.Value = Now
@@ -409,11 +409,11 @@ Partial Public Class Transacciones
     End Sub
     ''' <summary>
     ''' Runs on the worker thread. Exceptions are caught and returned in the arguments rather than
-    ''' thrown, so the completion side must check HasExcepción. o.Result is always set.
+    ''' thrown, so the completion side must check HasExcepción. e.Result is always set.
     ''' </summary>
-    Private Sub ctrBackgroundWorker1_DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
+    Private Sub ctrBackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
 
-        Dim objArgumentos As BackgroundWorker.Argumentos = DirectCast(o.Argument, BackgroundWorker.Argumentos)
+        Dim objArgumentos As BackgroundWorker.Argumentos = DirectCast(e.Argument, BackgroundWorker.Argumentos)
 
         Try
 
@@ -503,7 +503,7 @@ Partial Public Class Transacciones
             With objArgumentos
 
                 .OperaciónCorrecta = True
-                o.Result = objArgumentos
+                e.Result = objArgumentos
 
             End With
 
@@ -515,7 +515,7 @@ Partial Public Class Transacciones
                 .HasExcepción = True
                 .OperaciónCorrecta = False
 
-                o.Result = objArgumentos
+                e.Result = objArgumentos
 
             End With
 

@@ -250,15 +250,15 @@ Inherits ZenriTor.Core.Forms.Templates.CatalogForm
 
     End Sub
 
-    Private Sub Me_KeyUp(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub Me_KeyUp(ByVal sender As Object, ByVal e As EventArgs)
 
-        If TypeOf e Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf e Is ZenriTor.Core.Forms.Controles.PasswordTextBoxX Then
+        If TypeOf sender Is DevComponents.DotNetBar.Controls.TextBoxX OrElse TypeOf sender Is ZenriTor.Core.Forms.Controles.PasswordTextBoxX Then
             ' Shows used/max characters. For 3 characters with MaxLength 1000, this gives "3", the
             ' separator, then "1,000", grouped by the current culture.
             ctrStatusBarCaracteresDisponibles.Text =
-                FormatNumber(e.Text.Length, 0) &
+                FormatNumber(sender.Text.Length, 0) &
                 Constantes.CaracterSeparador &
-                FormatNumber(e.MaxLength, 0)
+                FormatNumber(sender.MaxLength, 0)
 
             ' The layout is only recalculated when visibility actually changes.
             If Not ctrStatusBarCaracteresDisponibles.Visible Then

@@ -59,7 +59,7 @@ Namespace Formularios.Inventarios
 
         End Sub
 
-        Private Sub Artículos_Load(ByVal e As Object, ByVal o As EventArgs) Handles MyBase.Load
+        Private Sub Artículos_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
             Cursor = Cursors.WaitCursor
             ' -----------------------------------------------------
             txtCódigo.ButtonCustom.Image = Imágenes.Resize(I.SearchByExample, 12, 12)
@@ -103,7 +103,7 @@ Namespace Formularios.Inventarios
             Show()
             Refresh()
         End Sub
-        Private Sub Artículos_Shown(ByVal e As Object, ByVal o As EventArgs) Handles MyBase.Shown
+        Private Sub Artículos_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
             ' Agregamos otros elementos que requieran actualizarse antes que el formulario y mantenerlos por separado
             ' Cargamos los datos en un hilo para que pueda actualizar la barra de progreso 
             Select Case DatabaseAcción
@@ -171,12 +171,12 @@ Namespace Formularios.Inventarios
             ' second load is queued and the controls stay as locked above.
             If Not bgwProceso.IsBusy = True Then bgwProceso.RunWorkerAsync(objArgumentos)
         End Sub
-        Private Sub Artículos_KeyPress(ByVal e As Object, ByVal o As KeyPressEventArgs) Handles MyBase.KeyPress
+        Private Sub Artículos_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
             ' Enter (character 13) acts as Tab on the listed fields. It is swallowed on every
             ' control, including those not listed. On the movement-lock combo it returns focus to
             ' the description instead of moving forward.
-            If o.KeyChar = Convert.ToChar(13) Then
-                o.Handled = True
+            If e.KeyChar = Convert.ToChar(13) Then
+                e.Handled = True
                 Select Case True
                     Case txtCódigo Is ActiveControl
                         ProcessTabKey(True)
@@ -219,13 +219,13 @@ Namespace Formularios.Inventarios
                 End Select
             End If
         End Sub
-        Private Sub Artículos_KeyDown(ByVal e As Object, ByVal o As KeyEventArgs) Handles MyBase.KeyDown
-            Select Case o.KeyCode
+        Private Sub Artículos_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
+            Select Case e.KeyCode
                 ' F6 is swallowed on every control, but it opens a lookup only when one of the
                 ' four search boxes has focus.
                 Case Keys.F6
-                    o.Handled = True
-                    o.SuppressKeyPress = True
+                    e.Handled = True
+                    e.SuppressKeyPress = True
                     If txtCódigo Is ActiveControl Then txtCódigo.PerformButtonCustomClick() : Return
                     If txtDescripción Is ActiveControl Then txtDescripción.PerformButtonCustomClick() : Return
                     If txtBuscar1 Is ActiveControl Then txtBuscar1.PerformButtonCustomClick() : Return
@@ -233,12 +233,12 @@ Namespace Formularios.Inventarios
             End Select
         End Sub
 
-        Private Sub Artículos_FormClosing(ByVal e As Object, ByVal o As FormClosingEventArgs) Handles MyBase.FormClosing
+        Private Sub Artículos_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
 #Region "Controla el hilo de seguridad"
             ' Closing is refused outright while the worker runs, so the form cannot be disposed
             ' under a running load.
             If bgwProceso.IsBusy Then
-                o.Cancel = True
+                e.Cancel = True
                 Exit Sub
             End If
 #End Region
@@ -252,7 +252,7 @@ Namespace Formularios.Inventarios
                 ' record's code in the field and returns to read mode.
                 txtCódigo.Text = objRegistro.Código
                 FormularioAcción = FormularioAcciónEnum.Leer
-                o.Cancel = True
+                e.Cancel = True
                 ActualizarEstadoFormulario()
                 txtDescripción.Focus()
                 Exit Sub
@@ -266,7 +266,7 @@ Namespace Formularios.Inventarios
                     Dim objResultado As Core.Forms.Mensaje.MensajeResultStruct = Módulos.Mensajes.ShowNotSaveMessage(Me, M.General.PreguntarGuardarCambios, True, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button2)
                     If objResultado.Resultado <> DialogResult.Yes Then
                         ' El usuario no quiere actualizar los cambios entonces cancelar el evento 
-                        o.Cancel = True
+                        e.Cancel = True
                         Exit Sub
                     End If
                 End If
@@ -281,7 +281,7 @@ Namespace Formularios.Inventarios
                 FormularioAcción = FormularioAcciónEnum.Vacio : ActualizarEstadoFormulario()
                 FormularioAcción = FormularioAcciónEnum.Agregar : ActualizarEstadoFormulario()
                 txtCódigo.Focus()
-                o.Cancel = True
+                e.Cancel = True
             End If
         End Sub
 

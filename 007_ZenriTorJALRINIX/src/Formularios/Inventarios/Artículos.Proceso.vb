@@ -28,10 +28,10 @@ Partial Public Class Artículos
 
     ''' <summary>
     ''' Runs the background operation named by Argumentos.Operación. Every path ends by storing the
-    ''' same Argumentos in o.Result; exceptions are recorded there instead of being rethrown.
+    ''' same Argumentos in e.Result; exceptions are recorded there instead of being rethrown.
     ''' </summary>
-    Private Sub _FormPadre_CatalogForm_BackgroundWorkers(e As Object, o As DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
-        Dim objArgumentos As Argumentos = DirectCast(o.Argument, Argumentos)
+    Private Sub _FormPadre_CatalogForm_BackgroundWorkers(sender As Object, e As DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
+        Dim objArgumentos As Argumentos = DirectCast(e.Argument, Argumentos)
         Try
             Select Case objArgumentos.Operación
                 Case OperacionesEnum.CargandoInformación
@@ -127,12 +127,12 @@ Partial Public Class Artículos
             ' This line is reached only if the selected case finished without throwing. Any
             ' exception leaves OperaciónCorrecta False.
             objArgumentos.OperaciónCorrecta = True
-            o.Result = objArgumentos
+            e.Result = objArgumentos
         Catch Ex As Exception
             objArgumentos.Excepción = Ex
             objArgumentos.HasExcepción = True
             objArgumentos.OperaciónCorrecta = False
-            o.Result = objArgumentos
+            e.Result = objArgumentos
         End Try
     End Sub
 

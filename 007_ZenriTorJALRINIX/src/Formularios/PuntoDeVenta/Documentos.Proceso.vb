@@ -235,8 +235,8 @@ Partial Public Class Documentos
     ''' are returned in argumentos with OperaciónCorrecta False, and the caller must check
     ''' HasExcepción.
     ''' </summary>
-    Private Sub DoWork(e As Object, o As System.ComponentModel.DoWorkEventArgs)
-        Dim argumentos As BackgroundWorker.Argumentos = o.Argument
+    Private Sub DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+        Dim argumentos As BackgroundWorker.Argumentos = e.Argument
         Try
             Select Case argumentos.Operación
                 Case BackgroundWorker.OperacionesEnum.CargandoInformación
@@ -337,12 +337,12 @@ Partial Public Class Documentos
 
             End Select
             argumentos.OperaciónCorrecta = True
-            o.Result = argumentos
+            e.Result = argumentos
         Catch ex As Exception
             argumentos.Excepción = ex
             argumentos.HasExcepción = True
             argumentos.OperaciónCorrecta = False
-            o.Result = argumentos
+            e.Result = argumentos
         End Try
     End Sub
 

@@ -18,15 +18,15 @@ Partial Public Class Clientes
 
 #Region " Clientes "
 
-  Private Sub _Click(ByVal e As Object, ByVal o As EventArgs) Handles ctrGuardar.Click, ctrCancelar.Click, ctrToolAvisos.Click, ctrToolComentarios.Click, ctrToolEspeciales.Click
+  Private Sub _Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctrGuardar.Click, ctrCancelar.Click, ctrToolAvisos.Click, ctrToolComentarios.Click, ctrToolEspeciales.Click
 
     ' Clicks from disabled toolbar items are ignored. The sender is read late-bound, so every item
     ' routed here must expose an Enabled property.
-    If Not e.Enabled Then Exit Sub
+    If Not sender.Enabled Then Exit Sub
 
     ' Select Case True runs only the first branch whose item is the sender.
     Select Case True
-      Case e Is tlbbarButtonGuardar
+      Case sender Is tlbbarButtonGuardar
 
         ' Controls are locked and progress is shown before the background save starts. Refresh
         ' repaints them before the worker is queued.
@@ -102,10 +102,10 @@ Partial Public Class Clientes
           bgwGrabando.RunWorkerAsync(_argumento)
         End If
 
-      Case e Is tlbbarButtonCancelar
+      Case sender Is tlbbarButtonCancelar
         DialogResult = DialogResult.Cancel
 
-      Case e Is tlbbarAvisos
+      Case sender Is tlbbarAvisos
 
         ' In Alta mode the customer is not stored yet, so the e-mail returned by the notices
         ' dialog is kept in CorreoAviso. The worker writes it after AddRecord. In Edición mode the dialog
@@ -152,7 +152,7 @@ Partial Public Class Clientes
 
         End If
 
-      Case e Is tlbbarButtonNotas
+      Case sender Is tlbbarButtonNotas
 
         Call BloquearControles(True)
         Call ChangeProgresoControl(True, True)
@@ -201,7 +201,7 @@ Partial Public Class Clientes
 
         End If
 
-      Case e Is tlbbarButtonParámetros
+      Case sender Is tlbbarButtonParámetros
 
         Dim _cForm As _
         New ParámetrosEspeciales _
@@ -233,16 +233,16 @@ Partial Public Class Clientes
 #Region " Background Worker "
 
   ''' <summary>
-  ''' Every outcome, including a failure, is returned through o.Result in an Argumentos object. No
+  ''' Every outcome, including a failure, is returned through e.Result in an Argumentos object. No
   ''' exception leaves this handler.
   ''' </summary>
-  Private Sub _DoWork(ByVal e As Object, ByVal o As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
+  Private Sub _DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ctrBackgroundWorker.DoWork
 
     Dim _argumentos As Argumentos
     Dim _objPrecios As Database.Módulos.Inventarios.ListaDePrecios.Nombres.Colección
 
     _argumentos _
-    = CType(o.Argument, Argumentos)
+    = CType(e.Argument, Argumentos)
 
     Try
       Select Case _argumentos.Operación
@@ -383,7 +383,7 @@ Partial Public Class Clientes
       ' This is reached only when no exception was raised by the selected operation.
       _argumentos.OperaciónCorrecta = True
 
-      o.Result = _argumentos
+      e.Result = _argumentos
 
     Catch _excepción As Exception
 
@@ -393,7 +393,7 @@ Partial Public Class Clientes
       _argumentos.HasExcepción = True
       _argumentos.OperaciónCorrecta = False
 
-      o.Result = _argumentos
+      e.Result = _argumentos
 
     End Try
 

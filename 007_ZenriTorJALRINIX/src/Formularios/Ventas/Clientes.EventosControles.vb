@@ -235,10 +235,10 @@ Namespace Formularios.Ventas
             End Select
         End Sub
 
-        Private Sub OnControlButtonCustomClick(e As Object, o As EventArgs)
+        Private Sub OnControlButtonCustomClick(sender As Object, e As EventArgs)
             ' The click is ignored unless the a.ag.hlm() property of the sender's a.ag.hle()
             ' object is true.
-            If Not CallByName(CallByName(e, a.ag.hle(), CallType.Get), a.ag.hlm(), CallType.Get) Then Exit Sub
+            If Not CallByName(CallByName(sender, a.ag.hle(), CallType.Get), a.ag.hlm(), CallType.Get) Then Exit Sub
 
             ' Outside Insertar, an empty client box opens the search dialog instead of fetching in
             ' the background.
@@ -248,14 +248,14 @@ Namespace Formularios.Ventas
                 If Not objRegistro Is Nothing Then
                     cmbCliente.RegistroSeleccionado = objRegistro
                     OnControlBuscarClicked(cmbCliente, cmbCliente.RegistroSeleccionado)
-                    OnControlCambiado(e, EventArgs.Empty)
+                    OnControlCambiado(sender, EventArgs.Empty)
                 End If
             Else
                 Dim Argumentos As Clases.BackgroundWorker.Argumentos
 
                 ' An empty lookup opens the search dialog. A lookup with text is resolved by the
                 ' background worker further below.
-                If e Is cmbTipoCliente AndAlso cmbTipoCliente.Text.Trim.Length = 0 Then
+                If sender Is cmbTipoCliente AndAlso cmbTipoCliente.Text.Trim.Length = 0 Then
                     Dim Seleccionado As Object = BuscarRegistro(Me, AplicacionesEnum.VENCFGTIP, ModificadoresSqlEnum._Default, a.ag.mvq(), 0, a.ag.hen(), False)
 
                     If Not Seleccionado Is Nothing Then
@@ -265,25 +265,25 @@ Namespace Formularios.Ventas
                         OnControlBuscarClicked(cmbTipoCliente, Seleccionado)
                         cmbTipoCliente.RegistroSeleccionado = Seleccionado
 
-                        OnControlCambiado(e, EventArgs.Empty)
+                        OnControlCambiado(sender, EventArgs.Empty)
                     End If
-                ElseIf e Is cmbGiroCliente AndAlso cmbGiroCliente.Text.Trim.Length = 0 Then
+                ElseIf sender Is cmbGiroCliente AndAlso cmbGiroCliente.Text.Trim.Length = 0 Then
                     Dim Seleccionado As Object = BuscarRegistro(Me, AplicacionesEnum.VENCFGGIR, ModificadoresSqlEnum._Default, a.ag.mvr(), 0, a.ag.hen(), False)
 
                     If Not Seleccionado Is Nothing Then
                         OnControlBuscarClicked(cmbGiroCliente, Seleccionado)
                         cmbGiroCliente.RegistroSeleccionado = Seleccionado
 
-                        OnControlCambiado(e, EventArgs.Empty)
+                        OnControlCambiado(sender, EventArgs.Empty)
                     End If
-                ElseIf e Is cmbRégimenFiscal AndAlso cmbRégimenFiscal.Text.Trim.Length = 0 Then
+                ElseIf sender Is cmbRégimenFiscal AndAlso cmbRégimenFiscal.Text.Trim.Length = 0 Then
                     Dim Seleccionado As Object = BuscarRegistro(Me, AplicacionesEnum.SATREGFIS, ModificadoresSqlEnum._Default, a.ag.jux(), 0, a.ag.hen(), False)
 
                     If Not Seleccionado Is Nothing Then
                         OnControlBuscarClicked(cmbRégimenFiscal, Seleccionado)
                         cmbRégimenFiscal.RegistroSeleccionado = Seleccionado
 
-                        OnControlCambiado(e, EventArgs.Empty)
+                        OnControlCambiado(sender, EventArgs.Empty)
                     End If
                 Else
                     ' Controls are locked and progress is shown first. Refresh paints this state
@@ -296,7 +296,7 @@ Namespace Formularios.Ventas
 
                     Argumentos = Nothing
                     Select Case True
-                        Case e Is cmbCliente
+                        Case sender Is cmbCliente
                             ' In Insertar with an empty client box, the next folio is fetched
                             ' instead of an existing record.
                             If DatabaseAcción = DatabaseAcciónEnum.Insertar AndAlso cmbCliente.Text.Length = 0 Then
@@ -304,11 +304,11 @@ Namespace Formularios.Ventas
                             Else
                                 Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRegistro}
                             End If
-                        Case e Is cmbTipoCliente
+                        Case sender Is cmbTipoCliente
                             Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetTipoCliente}
-                        Case e Is cmbGiroCliente
+                        Case sender Is cmbGiroCliente
                             Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetGiroCliente}
-                        Case e Is cmbRégimenFiscal
+                        Case sender Is cmbRégimenFiscal
                             Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRégimenFiscalSAT}
                     End Select
 
@@ -321,11 +321,11 @@ Namespace Formularios.Ventas
             End If
         End Sub
 
-        Private Sub OnControlEntrar(e As Object, o As EventArgs)
-            If TypeOf e Is TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
+        Private Sub OnControlEntrar(sender As Object, e As EventArgs)
+            If TypeOf sender Is TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
                 ' The status bar shows two counts joined by a.ag.huc(), taken from the a.ag.hlh()
                 ' and a.ag.hud() properties of the text box.
-                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(e, a.ag.hlh(), CallType.Get), a.ag.hub(), CallType.Get), 0) & a.ag.huc() & FormatNumber(CallByName(e, a.ag.hud(), CallType.Get), 0)
+                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(sender, a.ag.hlh(), CallType.Get), a.ag.hub(), CallType.Get), 0) & a.ag.huc() & FormatNumber(CallByName(sender, a.ag.hud(), CallType.Get), 0)
 
                 If Not ctrStatusBarCaracteresDisponibles.Visible Then
                     ctrStatusBarCaracteresDisponibles.Visible = True
@@ -335,7 +335,7 @@ Namespace Formularios.Ventas
 
             ' The name dialog opens only for a name equal to a.ag.hen() and when
             ' AccionesEspeciales contains a.ag.mvs().
-            If e Is txtNombre AndAlso txtNombre.Text.Trim = a.ag.hen() AndAlso AccionesEspeciales.Contains(a.ag.mvs()) Then
+            If sender Is txtNombre AndAlso txtNombre.Text.Trim = a.ag.hen() AndAlso AccionesEspeciales.Contains(a.ag.mvs()) Then
                 ' txtNombre stays disabled until focus has moved to txtDomicilio.
                 txtNombre.Enabled = False
 
@@ -359,22 +359,22 @@ Namespace Formularios.Ventas
         ''' <summary>
         ''' The character counter is hidden once background work finishes.
         ''' </summary>
-        Private Sub OnBackgroundWorkerRunWorkerCompleted(e As Object, o As EventArgs)
+        Private Sub OnBackgroundWorkerRunWorkerCompleted(sender As Object, e As EventArgs)
             If ctrStatusBarCaracteresDisponibles.Visible Then
                 ctrStatusBarCaracteresDisponibles.Visible = False
                 ctrStatusBar.RecalcLayout()
             End If
         End Sub
 
-        Private Sub OnControlCambiado(e As Object, o As EventArgs)
+        Private Sub OnControlCambiado(sender As Object, e As EventArgs)
             ' The sender's a.ag.hlm() property must be true. Otherwise the form is not marked
             ' Modificado and CanSave is not recomputed.
-            If Not CallByName(e, a.ag.hlm(), CallType.Get) Then Exit Sub
+            If Not CallByName(sender, a.ag.hlm(), CallType.Get) Then Exit Sub
 
             Modificado = True
 
-            If TypeOf e Is TextBoxX OrElse TypeOf e Is Core.Forms.Controles.PasswordTextBoxX Then
-                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(e, a.ag.hlh(), CallType.Get), a.ag.hub(), CallType.Get), 0) & a.ag.huc() & FormatNumber(CallByName(e, a.ag.hud(), CallType.Get), 0)
+            If TypeOf sender Is TextBoxX OrElse TypeOf sender Is Core.Forms.Controles.PasswordTextBoxX Then
+                ctrStatusBarCaracteresDisponibles.Text = FormatNumber(CallByName(CallByName(sender, a.ag.hlh(), CallType.Get), a.ag.hub(), CallType.Get), 0) & a.ag.huc() & FormatNumber(CallByName(sender, a.ag.hud(), CallType.Get), 0)
             End If
 
             ' The postal-code search button is enabled only for values above 0. The reset paths
@@ -382,7 +382,7 @@ Namespace Formularios.Ventas
             txtCódigoPostal.ButtonCustom.Enabled = CType(txtCódigoPostal.Value, Integer) > 0
             ' When the global parameter is on, editing the postal code clears the colonia so it
             ' cannot stay paired with a different code.
-            If e Is txtCódigoPostal AndAlso VariablesGlobales.EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then cmbColonia.Text = a.ag.hen()
+            If sender Is txtCódigoPostal AndAlso VariablesGlobales.EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then cmbColonia.Text = a.ag.hen()
 
             ChangeNotificación(a.ag.hts())
             ' Saving is possible only while modifying. Each later line ANDs one more condition, so

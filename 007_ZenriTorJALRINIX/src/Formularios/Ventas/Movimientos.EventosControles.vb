@@ -34,23 +34,23 @@ Partial Public Class Movimientos
     End Select
   End Sub
 
-  Private Sub OnLostFocus(ByVal e As Object, ByVal o As EventArgs)
+  Private Sub OnLostFocus(ByVal sender As Object, ByVal e As EventArgs)
     ' Nothing is reloaded when the value did not change.
-    If e Is txtReferenciaRegistro AndAlso Not e.Documento.Modificado Then Return
-    If e Is txtÁtención AndAlso Not e.Valor.Modificado Then Return
+    If sender Is txtReferenciaRegistro AndAlso Not sender.Documento.Modificado Then Return
+    If sender Is txtÁtención AndAlso Not sender.Valor.Modificado Then Return
 
     ' An empty reference opens the search instead of a background load.
-    If e Is txtReferenciaRegistro AndAlso txtReferenciaRegistro.Text.Trim.Length = 0 Then
+    If sender Is txtReferenciaRegistro AndAlso txtReferenciaRegistro.Text.Trim.Length = 0 Then
       objRegistro = Módulos.Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.VENDOC, Core.Database.Enumeraciones.ModificadoresSqlEnum.Igual, _CódigoReferencia, cmbTipoDocumento.SelectedItem.Código, String.Empty, False)
       If objRegistro IsNot Nothing Then
         Call DisplayRegistro(txtReferenciaRegistro, objRegistro)
         txtReferenciaRegistro.RegistroSeleccionado = objRegistro
-        Call OnModified(e, System.EventArgs.Empty)
+        Call OnModified(sender, System.EventArgs.Empty)
         Me.FormularioAcción = FormularioAcciónEnum.PresentarRegistro
         Call GetDetallesRegistro()
         txtDocumentoReferencia.Focus()
       End If
-    ElseIf e Is txtÁtención AndAlso txtÁtención.Text.Trim.Length = 0 Then
+    ElseIf sender Is txtÁtención AndAlso txtÁtención.Text.Trim.Length = 0 Then
       ' Customers of other branches are searched only when the branch has that special parameter.
       Dim oClienteSinAgrupar As Object = Módulos.Búsquedas.BuscarRegistro(Me, Módulos.Aplicaciones.AplicacionesEnum.VENCLI, Core.Database.Enumeraciones.ModificadoresSqlEnum.Igual, _Dependencia, 0, String.Empty, objSucursal.ParámetrosEspeciales.Contains(ParámetrosEspeciales_VTA_CobrarDeOtrasSucursales))
       If oClienteSinAgrupar IsNot Nothing Then
@@ -58,7 +58,7 @@ Partial Public Class Movimientos
         ' enabled.
         txtÁtención.RegistroSeleccionado = oClienteSinAgrupar
         Call DisplayRegistro(txtÁtención, oClienteSinAgrupar)
-        Call OnModified(e, System.EventArgs.Empty)
+        Call OnModified(sender, System.EventArgs.Empty)
       End If
     Else
       Me.BloquearControles(True)
@@ -69,8 +69,8 @@ Partial Public Class Movimientos
 
       Dim Argumentos As Clases.BackgroundWorker.Argumentos = Nothing
       Select Case True
-        Case e Is txtReferenciaRegistro : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRegistro}
-        Case e Is txtÁtención : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetCliente}
+        Case sender Is txtReferenciaRegistro : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetRegistro}
+        Case sender Is txtÁtención : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetCliente}
       End Select
 
       ' RunWorkerAsync throws on a busy worker, so a request made while it runs is dropped.
@@ -78,8 +78,8 @@ Partial Public Class Movimientos
     End If
   End Sub
 
-  Private Sub OnEnter(ByVal e As Object, ByVal o As EventArgs)
-    If Not e.Valor.Modificado Then Return
+  Private Sub OnEnter(ByVal sender As Object, ByVal e As EventArgs)
+    If Not sender.Valor.Modificado Then Return
 
     Me.BloquearControles(True)
     Me.ChangeProgresoControl(True, True)
@@ -88,23 +88,23 @@ Partial Public Class Movimientos
 
     Dim Argumentos As Clases.BackgroundWorker.Argumentos = Nothing
     Select Case True
-      Case e Is txtReferenciaRegistro : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
+      Case sender Is txtReferenciaRegistro : Argumentos = New Clases.BackgroundWorker.Argumentos With {.Operación = Clases.BackgroundWorker.OperacionesEnum.GetSiguienteFolio}
     End Select
 
     If Argumentos IsNot Nothing AndAlso Not Me.ctrBackgroundWorker.IsBusy Then Me.ctrBackgroundWorker.RunWorkerAsync(Argumentos)
   End Sub
 
-  Private Sub OnGotFocus(ByVal e As Object, ByVal o As EventArgs)
-    If TypeOf e Is TextBoxX OrElse TypeOf e Is PasswordTextBoxX Then
-      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(e.MaxLength, 0)
+  Private Sub OnGotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    If TypeOf sender Is TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then
+      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(sender.MaxLength, 0)
       If Not Me.ctrStatusBarCaracteresDisponibles.Visible Then
         Me.ctrStatusBarCaracteresDisponibles.Visible = True
         Me.ctrStatusBar.RecalcLayout()
       End If
     End If
 
-    If e Is btnProcesar Then ProcesarPendiente = True
-    If e Is txtImporte AndAlso txtImporte.IsInputReadOnly AndAlso AplicacionesSeleccionadas Is Nothing AndAlso ProcesarPendiente Then
+    If sender Is btnProcesar Then ProcesarPendiente = True
+    If sender Is txtImporte AndAlso txtImporte.IsInputReadOnly AndAlso AplicacionesSeleccionadas Is Nothing AndAlso ProcesarPendiente Then
       ' Cleared before the dialog opens so it is not opened again in the same pass.
       ProcesarPendiente = False
       Dim f As New Ventas.Aplicaciones
@@ -136,19 +136,19 @@ Partial Public Class Movimientos
     End If
   End Sub
 
-  Private Sub OnLeave(ByVal e As Object, ByVal o As EventArgs)
+  Private Sub OnLeave(ByVal sender As Object, ByVal e As EventArgs)
     If Me.ctrStatusBarCaracteresDisponibles.Visible Then
       Me.ctrStatusBarCaracteresDisponibles.Visible = False
       Me.ctrStatusBar.RecalcLayout()
     End If
   End Sub
 
-  Private Sub OnModified(ByVal e As Object, ByVal o As EventArgs)
-    If e.Bloqueado Then Return
+  Private Sub OnModified(ByVal sender As Object, ByVal e As EventArgs)
+    If sender.Bloqueado Then Return
 
     Me.Modificado = True
-    If TypeOf e Is TextBoxX OrElse TypeOf e Is PasswordTextBoxX Then
-      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(e.Text.Length, 0) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(e.MaxLength, 0)
+    If TypeOf sender Is TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then
+      Me.ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0) & MensajeCaracteresDisponiblesTextdoxX & FormatNumber(sender.MaxLength, 0)
     End If
     Me.ChangeNotificación(TipoCambio)
 

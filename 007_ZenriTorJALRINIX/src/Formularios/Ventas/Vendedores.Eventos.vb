@@ -19,16 +19,16 @@ Partial Public Class Vendedores
 
 #Region "Eventos"
 
-    Private Sub ctrControles_Enter(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub ctrControles_Enter(ByVal sender As Object, ByVal e As EventArgs)
 
-        If TypeOf e Is TextBoxX OrElse
-                TypeOf e Is PasswordTextBoxX Then
+        If TypeOf sender Is TextBoxX OrElse
+                TypeOf sender Is PasswordTextBoxX Then
             ' Shows the used length against the limit, for example 12 and 40 joined by the
             ' separator. Text and MaxLength are read late-bound from the sender.
             ctrStatusBarCaracteresDisponibles.Text = _
-                FormatNumber(e.Text.Length, 0) &
+                FormatNumber(sender.Text.Length, 0) &
                 StatusBarMensajes.Separador_General &
-                FormatNumber(e.MaxLength, 0)
+                FormatNumber(sender.MaxLength, 0)
 
             ' The status bar layout is recalculated only when the panel's visibility actually
             ' changes.
@@ -39,7 +39,7 @@ Partial Public Class Vendedores
         End If
     End Sub
 
-    Private Sub ctrControles_Leave(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub ctrControles_Leave(ByVal sender As Object, ByVal e As EventArgs)
 
         ' Hides the character counter whenever any control loses focus.
         If ctrStatusBarCaracteresDisponibles.Visible Then
@@ -48,18 +48,18 @@ Partial Public Class Vendedores
         End If
     End Sub
 
-    Private Sub ctrControles_ValueChanged(ByVal e As Object, ByVal o As EventArgs)
+    Private Sub ctrControles_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
 
-        If Not CBool(e.Bloqueado) Then
+        If Not CBool(sender.Bloqueado) Then
 
             Modificado = True
 
-            If TypeOf e Is TextBoxX OrElse
-                TypeOf e Is PasswordTextBoxX Then
+            If TypeOf sender Is TextBoxX OrElse
+                TypeOf sender Is PasswordTextBoxX Then
                 ctrStatusBarCaracteresDisponibles.Text =
-                    FormatNumber(e.Text.Length, 0) &
+                    FormatNumber(sender.Text.Length, 0) &
                     StatusBarMensajes.Separador_General &
-                    FormatNumber(e.MaxLength, 0)
+                    FormatNumber(sender.MaxLength, 0)
             End If
 
             ' The postal-code button is enabled only for a value above zero.
@@ -67,7 +67,7 @@ Partial Public Class Vendedores
 
             ' The colony is replaced with ColoniaPred only when the postal code itself changed and
             ' the global parameter allows it.
-            If e Is ctrDomicilioCódigoPostal AndAlso EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then
+            If sender Is ctrDomicilioCódigoPostal AndAlso EstructuraGlobal.Parámetros.BuscarColoniasAutomáticamente Then
                 ctrDomicilioColonia.Text = ColoniaPred
             End If
 
@@ -83,11 +83,11 @@ Partial Public Class Vendedores
         End If
     End Sub
 
-    Private Sub ctrSaveBar_ItemClick(ByVal e As Object, ByVal o As EventArgs)
-        If Not CBool(e.Bloqueado) Then
+    Private Sub ctrSaveBar_ItemClick(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CBool(sender.Bloqueado) Then
 
             ' The same handler serves both the save and the cancel buttons.
-            If e Is ctrSaveBar Then
+            If sender Is ctrSaveBar Then
                 ' Controls are locked and progress is shown before the worker starts. Refresh
                 ' paints that state immediately.
                 BloquearControles(True)
@@ -137,7 +137,7 @@ Partial Public Class Vendedores
                     ctrSaveWorker.RunWorkerAsync(objArgumentos)
                 End If
 
-            ElseIf e Is ctrCancelBar Then
+            ElseIf sender Is ctrCancelBar Then
                 DialogResult = DialogResult.Cancel
             End If
         End If
@@ -145,12 +145,12 @@ Partial Public Class Vendedores
 
     ''' <summary>
     ''' Runs on a worker thread. Any exception is caught and stored in Argumentos, so the completion
-    ''' handler always finds its result in o.Result and never reads o.Error.
+    ''' handler always finds its result in e.Result and never reads e.Error.
     ''' </summary>
-    Private Sub ctrSaveWorker_DoWork(ByVal e As Object, ByVal o As DoWorkEventArgs)
+    Private Sub ctrSaveWorker_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
 
 
-        Dim objArgumentos As Argumentos = CType(o.Argument, Argumentos)
+        Dim objArgumentos As Argumentos = CType(e.Argument, Argumentos)
         Try
             Select Case objArgumentos.Operación
                 Case OperacionesEnum.GetSiguienteFolio
@@ -203,17 +203,17 @@ Partial Public Class Vendedores
             End Select
             ' Reached only when the selected operation finished without an exception.
             objArgumentos.OperaciónCorrecta = True
-            o.Result = objArgumentos
+            e.Result = objArgumentos
         Catch ex As Exception
             objArgumentos.Excepción = ex
             objArgumentos.HasExcepción = True
             objArgumentos.OperaciónCorrecta = False
-            o.Result = objArgumentos
+            e.Result = objArgumentos
         End Try
     End Sub
 
-    Private Sub ctrSaveWorker_RunWorkerCompleted(ByVal e As Object, ByVal o As RunWorkerCompletedEventArgs)
-        Dim objArgumentos As Argumentos = CType(o.Result, Argumentos)
+    Private Sub ctrSaveWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+        Dim objArgumentos As Argumentos = CType(e.Result, Argumentos)
         If objArgumentos.OperaciónCorrecta Then
             ' Any successful operation, lookups included, clears the unsaved-changes flag.
             Modificado = False
