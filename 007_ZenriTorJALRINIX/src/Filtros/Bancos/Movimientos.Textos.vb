@@ -1,4 +1,4 @@
-' Filtros (007): holders the bank movements filter names, written from their names and uses.
+' Filtros (007): holders the bank movements filter names.
 
 Namespace Módulos
     Partial Public Module Constantes

@@ -1,5 +1,5 @@
 Namespace Filtros.Ventas
-    ' Filtros/Ventas/Auxiliar: SQL pieces and texts the filter names (values from their uses over vendoc).
+    ' Filtros/Ventas/Auxiliar: SQL pieces and texts the filter names (over vendoc).
     Partial Public Class Auxiliar
         Private Const AbreParéntesis As String = "("
         Private Const CierraParéntesis As String = ")"

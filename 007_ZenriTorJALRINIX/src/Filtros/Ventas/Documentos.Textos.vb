@@ -1,4 +1,4 @@
-' Filtros (007): texts the sales documents filter names, written from their names and uses.
+' Filtros (007): texts the sales documents filter names.
 ' The DevComponents stand-in draws item texts as plain text, so the two image markers are empty.
 Namespace Filtros.Ventas
     Partial Public Class Documentos

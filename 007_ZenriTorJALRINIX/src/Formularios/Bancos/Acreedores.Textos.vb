@@ -1,7 +1,7 @@
 Namespace Formularios.Bancos
 Partial Public Class Acreedores
 
-    ' Acreedores (007): textos y valores que las piezas nombran y nadie escribió.
+    ' Acreedores (007): textos y valores que las piezas nombran.
 
     ''' <summary>Campo vacío (.Acciones limpia los cuadros con él).</summary>
     Private Const NóDefinido As String = ""

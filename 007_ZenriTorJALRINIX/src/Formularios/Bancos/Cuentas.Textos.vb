@@ -1,7 +1,7 @@
 Namespace Formularios.Bancos
 Partial Public Class Cuentas
 
-    ' Cuentas (007): textos, piezas de SQL y valores que las piezas nombran y nadie escribió.
+    ' Cuentas (007): textos, piezas de SQL y valores que las piezas nombran.
 
     ''' <summary>Atributo de estilo con el color de los íconos (Cuentas.vb lo lee del estilo del código).</summary>
     Private Const DeudoresDiversos As String = "ForeColor"

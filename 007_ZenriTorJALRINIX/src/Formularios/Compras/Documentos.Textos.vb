@@ -1,7 +1,7 @@
 Namespace Formularios.Compras
 Partial Public Class Documentos
 
-    ' Compras Documentos (007): nombres que las piezas usan y que no están escritos en ninguna parte.
+    ' Compras Documentos (007): nombres que las piezas usan.
 
     ' Estilos, fuente y etiquetas que lee Documentos.designer.vb (los nombres de estilo de
     ' ClavesEstilosProvider que usan las demás ventanas de documentos).
@@ -43,7 +43,7 @@ Partial Public Class Documentos
         Inherits Global.a.ag
     End Class
 
-    ' Nombres de métodos que las piezas llaman y no escriben: se unen al de la pieza que hace ese
+    ' Nombres de métodos que las piezas llaman: se unen al de la pieza que hace ese
     ' trabajo. .Acciones: ConfigurarControlesPorAcción pone los controles según FormularioAcción, AgregarRenglónCapturado agrega el renglón capturado,
     ' SumarTotales suma los totales; .Renglones Formulario_ToolBarItemActionChange pone la barra (siete banderas);
     ' .Foco OnDataChanged es la regla de guardar (y la de imprimir).

@@ -115,7 +115,7 @@ Partial Public Class Proveedores
     End Sub
 
 #Region "Uniones"
-    ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
+    ' Nombres que las piezas llaman: cada uno es el método o dato de otra pieza que hace su trabajo.
 
     ''' <summary>.Formulario (EnumeraciónToInterfaz), .Búsquedas (ActualizarEstadoFormulario) y .Resultados (LimpiarControles, HabilitarControles): dejan la pantalla en el estado de FormularioAcción (Formulario_ToolBarItemActionChange de .Acciones).</summary>
     Private Sub EnumeraciónToInterfaz()

@@ -1,4 +1,4 @@
-' Cooperativas CambioDePrecios (007): holders the form names that no file holds (values from their names and uses).
+' Cooperativas CambioDePrecios (007): holders the form names.
 Namespace Formularios.Cooperativas
     Partial Public Class CambioDePrecios
         ' The registry key under RegistroWindows.Path where the per-machine "price includes tax" flag lives: the same place

@@ -87,7 +87,7 @@ Partial Public Class Sucursales
     End Sub
 
 #Region "Uniones"
-    ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
+    ' Nombres que las piezas llaman: cada uno es el método o dato de otra pieza que hace su trabajo.
 
     ''' <summary>.Configuración: la licencia cargada (su Sucursal trae el domicilio de la sucursal de inicio).</summary>
     Private ReadOnly Property Licencia As Módulos.Licencia.DatosLicencia

@@ -114,7 +114,7 @@ Partial Public Class Usuarios
     End Sub
 
 #Region "Uniones"
-    ' Nombres que las piezas llaman y ninguna escribe: cada uno es el método o dato de otra pieza que hace su trabajo.
+    ' Nombres que las piezas llaman: cada uno es el método o dato de otra pieza que hace su trabajo.
 
     ''' <summary>.Manejadores (AplicarFormularioAcción), .OperaciónTerminada (DesbloqueoControlesAcciones) y .Formulario (ConfiguraFormulario): dejan la pantalla en el estado de FormularioAcción (CambiaFormularioAcción de .Acciones).</summary>
     Private Sub AplicarFormularioAcción()

@@ -1,6 +1,6 @@
 Namespace Formularios.Herramientas
 ''' <summary>
-''' Conteos y parámetros especiales: names Conteos.vb reads and no part holds, values written from their names and uses.
+''' Conteos y parámetros especiales: names Conteos.vb reads.
 ''' The counts live on the outside count service (JSON.ConteoPHPService on the host of the inventory parameters): the
 ''' request pieces are its POST fields and the answer fields those the inventory parameters' check already reads.
 ''' </summary>

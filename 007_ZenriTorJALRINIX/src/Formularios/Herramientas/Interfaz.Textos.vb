@@ -1,7 +1,7 @@
 Namespace Formularios.Herramientas
 ''' <summary>
-''' Interfaz: names its pieces read and no part holds (Textos.*, Recursos.Cadenas.*, NumerosDecimales), values written from
-''' their names and uses. The workbook layout is the one the import reads: one sheet (Textos.Plantillas.ExportarClasificacionesHoja)
+''' Interfaz: names its pieces read (Textos.*, Recursos.Cadenas.*, NumerosDecimales).
+''' The workbook layout is the one the import reads: one sheet (Textos.Plantillas.ExportarClasificacionesHoja)
 ''' whose first row holds the column names below (lower case, as the import compares them); each export query names its
 ''' columns the same way, so an exported workbook is read back as it is. SQL uses the schema's tables (invclf, invart,
 ''' invlispre, invkit, invexi, invdoc/invren/invser, vencli, compro; columns the code needs and the schema lacked are added by

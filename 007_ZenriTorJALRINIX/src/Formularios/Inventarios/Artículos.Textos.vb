@@ -1,7 +1,7 @@
 Imports ZenriTor.JALRINIX.Database.Módulos.Generales
 
-' Artículos (007): holders the pieces name that no file holds (values from their names and uses) and the
-' routines they call under names never written, joined to the piece that does the job.
+' Artículos (007): holders the pieces name and the
+' routines they call under other names, joined to the piece that does the job.
 Namespace Formularios.Inventarios
     Partial Public Class Artículos
 

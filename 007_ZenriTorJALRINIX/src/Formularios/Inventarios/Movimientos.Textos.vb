@@ -1,7 +1,7 @@
 Imports DevComponents.DotNetBar
 
-' Movimientos de inventario (007): names the pieces of Movimientos (INVDOC) call but no piece writes: joins to the
-' piece that does the work, and holders written from their names and uses.
+' Movimientos de inventario (007): names the pieces of Movimientos (INVDOC) call: joins to the
+' piece that does the work, and holders.
 Namespace Formularios.Inventarios
     Partial Public Class Movimientos
 

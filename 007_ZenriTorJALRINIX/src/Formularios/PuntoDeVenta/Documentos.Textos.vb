@@ -3,7 +3,7 @@ Imports Clientes = ZenriTor.JALRINIX.Database.Módulos.Ventas.Clientes
 
 Namespace Formularios.PuntoDeVenta
 Partial Public Class Documentos
-    ' Ticket window: names its pieces call or read that no file wrote, written from their names and uses, and the
+    ' Ticket window: names its pieces call or read, and the
     ' routines joined to the piece that does the job.
 
 #Region "Lo cargado (Documentos.Proceso.vb, DoWork CargandoInformación) y sus otros nombres"

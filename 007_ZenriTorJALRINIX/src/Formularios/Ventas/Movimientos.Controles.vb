@@ -119,7 +119,7 @@ Partial Public Class Movimientos
         AddHandler Me.ctrCantidad.ValueChanged, AddressOf Me.OnModified
     End Sub
 
-    ' Nombres de métodos que las piezas llaman y ninguna escribe.
+    ' Nombres de métodos que las piezas llaman.
 
     ''' <summary>Aplica a los controles el estado de la forma (.SegundoPlano): el de la espera del tipo, tras cargar, es Buscando de .FormularioYAcciones.</summary>
     Private Sub ChangeActivación()

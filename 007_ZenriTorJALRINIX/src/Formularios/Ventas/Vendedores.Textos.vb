@@ -24,7 +24,7 @@ Partial Public Class Vendedores
     Private Const ContieneDatosSinGuardarMsg As String = "Información modificada. {0}"
     Private Const MsgSaveInstruction As String = "Presione Aceptar para guardarla."
 
-    ' Nombres de métodos que las piezas llaman y ninguna escribe.
+    ' Nombres de métodos que las piezas llaman.
 
     ''' <summary>Aplica a los controles el estado de la forma (.Eventos): lo hace ChangeEstado (.Acciones).</summary>
     Private Sub ConfigurarControles()

@@ -1,7 +1,7 @@
 Namespace Formularios.Inventarios.Artículo
 ''' <summary>
-''' Conteos y parámetros especiales: names ParámetrosEspeciales (.vb, .designer.vb) reads and no part holds, values written
-''' from their names and uses. The commission is kept as [INVART_COMISION=type|amount] (Core's marker, this separator and seal).
+''' Conteos y parámetros especiales: names ParámetrosEspeciales (.vb, .designer.vb) reads.
+''' The commission is kept as [INVART_COMISION=type|amount] (Core's marker, this separator and seal).
 ''' </summary>
 Partial Public Class ParámetrosEspeciales
     ''' <summary>Sin referencia (no se muestra en la barra de estado).</summary>
