@@ -269,9 +269,9 @@ Public Class Búsquedas : Inherits ZenriTor.Core.Forms.Templates.CatalogForm
     If Not Me.ctrBackgroundWorker.IsBusy Then Me.ctrBackgroundWorker.RunWorkerAsync(Argumentos)
   End Sub
 
-  Private Sub ctrPaginationControl_PáginaChanged(sender As Object, e As Integer, f As Integer, g As String) Handles ctrPaginationControl.PáginaChanged
+  Private Sub ctrPaginationControl_PáginaChanged(sender As Object, Página As Integer, RegistrosPorPágina As Integer, SentenciaLimit As String) Handles ctrPaginationControl.PáginaChanged
     'evento creado cundo la paginación cambia
-    Me.ConsultaSentenciaRangoRegistros = g
+    Me.ConsultaSentenciaRangoRegistros = SentenciaLimit
     IniciaBúsqueda()
   End Sub
 
