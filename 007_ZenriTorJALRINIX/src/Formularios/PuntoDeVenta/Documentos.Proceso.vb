@@ -51,7 +51,7 @@ Partial Public Class Documentos
     ''' lookup and row validation all finish. On any exception it shows the message and returns
     ''' False.
     ''' </summary>
-    Private Function AleerArchivoConfiguracion(rutaArchivo As String) As Boolean
+    Private Function LeerArchivoTicket(rutaArchivo As String) As Boolean
         Dim b As Boolean = False
 
         Cursor = Cursors.WaitCursor
