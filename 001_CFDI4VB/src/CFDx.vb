@@ -590,6 +590,7 @@ Public Class CFDx
         Dim ValXml As Boolean = True
         Dim settings As New XmlReaderSettings()
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
+        settings.Schemas.Add(xsdNameSpace, CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(1))
 
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
