@@ -1101,6 +1101,10 @@ Public Class ComplementoCCE
         If String.IsNullOrEmpty(xsdNameSpace) Then
             xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
         End If
+        Dim xsd() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To xsd.Length - 2 Step 2
+            settings.Schemas.Add(xsd(i), xsd(i + 1))
+        Next
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings
 
