@@ -1772,7 +1772,7 @@ Public Class ComplementoCartaPorteV2
     End Function
 
     ''' <summary>
-    ''' Validates xml against the schema set registered for xsdNameSpace. Returns False, with the
+    ''' Validates xml against every schema that Schemma lists. Returns False, with the
     ''' collected messages in Errores, when any message was reported.
     ''' </summary>
     Public Function ValidarXML(xml As XDocument, Version As VersionCFDI, ByRef Errores As String,
@@ -1782,9 +1782,11 @@ Public Class ComplementoCartaPorteV2
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
 
         Dim sumarioDefaultPath As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim customXsdPath As String = ""
+        Dim customXsdPath() As String = CStr(Schemma("CartaPorte")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        settings.Schemas.Add(xsdNameSpace, customXsdPath)
+        For i As Integer = 0 To customXsdPath.Length - 2 Step 2
+            settings.Schemas.Add(customXsdPath(i), customXsdPath(i + 1))
+        Next
         settings.ValidationType = ValidationType.[Schema]
         ' Warnings are appended to the same buffer as errors, so a warning alone also makes
         ' validation fail.
