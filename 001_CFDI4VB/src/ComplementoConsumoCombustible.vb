@@ -658,9 +658,11 @@ Public Class ComplementoConsumoCombustible
 
         ' path application
         Dim currRuta As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim xsdPath As String = ""
+        Dim xsdPath() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        settings.Schemas.Add(xsdNameSpace, xsdPath)
+        For i As Integer = 0 To xsdPath.Length - 2 Step 2
+            settings.Schemas.Add(xsdPath(i), xsdPath(i + 1))
+        Next
 
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
