@@ -532,8 +532,10 @@ Public Class ComplementoECC
         Dim settings As New XmlReaderSettings
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
         Dim rutaDLL As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim xsdFile As String = ""
-        settings.Schemas.Add(xsdNameSpace, xsdFile)
+        Dim xsdFile() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To xsdFile.Length - 2 Step 2
+            settings.Schemas.Add(xsdFile(i), xsdFile(i + 1))
+        Next
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
