@@ -890,10 +890,12 @@ Public Class ComplementoIEducativas
         End If
 
         'Definir ruta donde se encuentra el archivo de XMLSchema
-        Dim nameXMLSchema As String = ""
+        Dim nameXMLSchema() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        ' Definir "XMLSchema Validation" para Conf y El xsdNameSpace
-        oSet.Schemas.Add(xsdNameSpace, nameXMLSchema)
+        ' Definir "XMLSchema Validation" para Conf y cada namespace de Schemma
+        For i As Integer = 0 To nameXMLSchema.Length - 2 Step 2
+            oSet.Schemas.Add(nameXMLSchema(i), nameXMLSchema(i + 1))
+        Next
         ' Definir Tipo de Documento de Validacion
         oSet.ValidationType = ValidationType.Schema
 
