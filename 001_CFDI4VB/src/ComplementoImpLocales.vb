@@ -638,8 +638,10 @@ Public Class ComplementoImpLocales
         Dim status As Boolean = True
         Dim settings As New System.Xml.XmlReaderSettings
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
-        Dim fileXSD = ""
-        settings.Schemas.Add(xsdNameSpace, fileXSD)
+        Dim fileXSD() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To fileXSD.Length - 2 Step 2
+            settings.Schemas.Add(fileXSD(i), fileXSD(i + 1))
+        Next
         settings.ValidationType = System.Xml.ValidationType.Schema
         settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, New System.Xml.Schema.ValidationEventHandler(AddressOf settings_ValidationEventHandler)
