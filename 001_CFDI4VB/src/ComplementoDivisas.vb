@@ -598,8 +598,10 @@ Public Class ComplementoDivisas
 
 
         Dim localPath As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim xsd = ""
-        settings.Schemas.Add(xsdNameSpace, xsd)
+        Dim xsd() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To xsd.Length - 2 Step 2
+            settings.Schemas.Add(xsd(i), xsd(i + 1))
+        Next
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler settings.ValidationEventHandler, AddressOf settings_ValidationEventHandler
