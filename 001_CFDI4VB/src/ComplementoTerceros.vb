@@ -629,7 +629,7 @@ Public Class ComplementoTerceros
     End Enum
 
     ''' <summary>
-    ''' Validates the document against the schema for xsdNameSpace. It returns False and fills
+    ''' Validates the document against every schema that Schemma lists. It returns False and fills
     ''' Errores when any message was collected.
     ''' </summary>
     Public Function ValidarXML(ByVal xml As XDocument, ByVal Version As VersionCFDI, ByRef Errores As String, Optional ByVal xsdNameSpace As String = "") As Boolean
@@ -640,9 +640,11 @@ Public Class ComplementoTerceros
 
         'invocamos directorio base
         Dim appPath As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim xsdpath As String = ""
+        Dim xsdpath() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        xmlReaderSettings.Schemas.Add(xsdNameSpace, xsdpath)
+        For i As Integer = 0 To xsdpath.Length - 2 Step 2
+            xmlReaderSettings.Schemas.Add(xsdpath(i), xsdpath(i + 1))
+        Next
         xmlReaderSettings.ValidationType = ValidationType.Schema
         xmlReaderSettings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings
 
