@@ -515,12 +515,14 @@ Public Class ComplementoPFIC
 
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
         Dim Base As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim XsdDocumentsFilename As String = ""
+        Dim XsdDocumentsFilename() As String = CStr(Schemma("pfic")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
 
 
 
-        XmlSettings.Schemas.Add(xsdNameSpace, XsdDocumentsFilename)
+        For i As Integer = 0 To XsdDocumentsFilename.Length - 2 Step 2
+            XmlSettings.Schemas.Add(XsdDocumentsFilename(i), XsdDocumentsFilename(i + 1))
+        Next
         XmlSettings.ValidationType = ValidationType.Schema
         XmlSettings.ValidationFlags = Schema.XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler XmlSettings.ValidationEventHandler, AddressOf settings_ValidationEventHandler

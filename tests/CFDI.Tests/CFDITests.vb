@@ -179,6 +179,53 @@ Public Class CFDITests
         End Using
     End Sub
 
+    ''' <summary>An HTTP proxy on 127.0.0.1 that stands in for the SAT site: every request gets one schema
+    ''' without target namespace, so it takes the namespace it is added under: a Comprobante that needs Version.</summary>
+    Private Shared Function ProxyDeEsquemas() As Net.WebProxy
+        Dim escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        escucha.Start()
+        Dim esquema As Byte() = Encoding.UTF8.GetBytes("<xs:schema xmlns:xs=""http://www.w3.org/2001/XMLSchema"" elementFormDefault=""qualified""><xs:element name=""Comprobante""><xs:complexType><xs:attribute name=""Version"" use=""required""/></xs:complexType></xs:element></xs:schema>")
+        Dim hilo As New Threading.Thread(
+            Sub()
+                Do
+                    Using c As Net.Sockets.TcpClient = escucha.AcceptTcpClient(), s As Net.Sockets.NetworkStream = c.GetStream()
+                        Dim r As New StreamReader(s)
+                        Do While r.ReadLine() <> ""
+                        Loop
+                        Dim cabecera As Byte() = Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & esquema.Length & vbCrLf & vbCrLf)
+                        s.Write(cabecera, 0, cabecera.Length)
+                        s.Write(esquema, 0, esquema.Length)
+                    End Using
+                Loop
+            End Sub) With {.IsBackground = True}
+        hilo.Start()
+        Return New Net.WebProxy("127.0.0.1", CType(escucha.LocalEndpoint, Net.IPEndPoint).Port)
+    End Function
+
+    <Fact>
+    Public Sub ValidarXML_CompruebaElDocumentoContraLosEsquemasDeSchemma()
+        Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = ProxyDeEsquemas()
+        Try
+            Dim valido As XDocument = XDocument.Parse("<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/4"" Version=""4.0""/>")
+            Dim sinVersion As XDocument = XDocument.Parse("<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/4""/>")
+            Dim errores As String = Nothing
+            Dim cce As New ComplementoCCE
+            cce.AgregarImpLocal("0", "0")
+            For Each validar As Func(Of XDocument, Boolean) In New Func(Of XDocument, Boolean)() {
+                    Function(d) New CFDx().ValidarXML(d, 0, errores), Function(d) cce.ValidarXML(d, 0, errores),
+                    Function(d) New ComplementoCartaPorteV2().ValidarXML(d, 0, errores), Function(d) New ComplementoConsumoCombustible().ValidarXML(d, 0, errores),
+                    Function(d) New ComplementoDivisas().ValidarXML(d, 0, errores), Function(d) New ComplementoECC().ValidarXML(d, 0, errores),
+                    Function(d) New ComplementoIEducativas().ValidarXML(d, 0, errores), Function(d) New ComplementoImpLocales().ValidarXML(d, 0, errores),
+                    Function(d) New ComplementoPFIC().ValidarXML(d, 0, errores), Function(d) New ComplementoTerceros().ValidarXML(d, 0, errores)}
+                Assert.True(validar(valido), errores)
+                Assert.False(validar(sinVersion))
+            Next
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Pagos20_DocumentoConIVATrasladadoLlevaSusTrasladosYElSello()
         ' A payment of an invoice with transferred IVA, built as 007's GeneraPagoXML does: the flags
