@@ -563,6 +563,8 @@ Public Class [CFD_Nx]
 
     Public Sub AgregaOtrosPagos(TipoOtroPago As String, Clave As String, Concepto As String,
                                 Importe As String, Optional SubsidioCausado As String = Nothing, Optional SaldoAFavor As String = Nothing, Optional Año As String = Nothing, Optional RemanenteSalFav As String = Nothing)
+        cOtrosPagosOtroPagoSubsidioAlEmpleo = New NominaOtroPagoSubsidioAlEmpleo
+        cOtroPagoCompensacionSaldosAFavor = New NominaOtroPagoCompensacionSaldosAFavor
         With cOtrosPagosOtroPagoSubsidioAlEmpleo
             .SubsidioCausado = SubsidioCausado
         End With

@@ -338,4 +338,27 @@ Public Class CFDITests
         Assert.Equal("500.00", traslados(1).@Base)
     End Sub
 
+    <Fact>
+    Public Sub Nomina_CadaOtroPagoLlevaSuSubsidioYSuSaldo()
+        Dim x As New CFD_Nx
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "30.00", "30.00", "67800")
+        x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA")
+        x.AgregarReceptor("TUCA2107035N9", "CN01", "RECEPTOR DE PRUEBA", "58160", "605")
+        x.AgregarConcepto("84111505", "1", "ACT", "Pago de nómina", "30.00", "30.00", "01")
+        x.Nomina("O", "2024-03-01", "2024-02-16", "2024-02-29", 14D, "30.00")
+        x.AgregaOtrosPagos("002", "001", "SUBSIDIO", "10.00", "50.00")
+        x.AgregaOtrosPagos("004", "002", "SALDO", "20.00", Nothing, "30.00", "2023", "5.00")
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d & "/", "nomina", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Dim n As XNamespace = "http://www.sat.gob.mx/nomina12"
+        Dim otros = XDocument.Load(Path.Combine(d, "NOMINA.xml")).Descendants(n + "OtroPago").ToList()
+        Assert.Equal("50.00", otros(0).Element(n + "SubsidioAlEmpleo").@SubsidioCausado)
+        Assert.Null(otros(0).Element(n + "CompensacionSaldosAFavor"))
+        Assert.Null(otros(1).Element(n + "SubsidioAlEmpleo"))
+        Assert.Equal("30.00", otros(1).Element(n + "CompensacionSaldosAFavor").@SaldoAFavor)
+    End Sub
+
 End Class
