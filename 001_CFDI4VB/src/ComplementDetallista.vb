@@ -877,6 +877,7 @@ Public Class ComplementDetallista
                 End If
 
             End With
+            .Complemento = crearComplemento()
 
 
         End With

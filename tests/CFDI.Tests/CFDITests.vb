@@ -361,4 +361,23 @@ Public Class CFDITests
         Assert.Equal("30.00", otros(1).Element(n + "CompensacionSaldosAFavor").@SaldoAFavor)
     End Sub
 
+    <Fact>
+    Public Sub Detallista_ElComplementoLlegaAlXML()
+        Dim x As New ComplementDetallista
+        x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "300.00", "MXN", "300.00", "I", "01", "67800", "A", "1", "01", Nothing, Nothing, Nothing, "PUE")
+        x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA")
+        x.AgregarReceptor("TUCA2107035N9", "G01", "RECEPTOR DE PRUEBA", "58160", "616")
+        x.PrincipalDetallista(detallistaDocumentStatus.ORIGINAL, detallistaRequestForPaymentIdentificationEntityType.INVOICE)
+        x.buyer("0000000000001", "COMPRAS")
+        x.totalAmount(300D)
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "factura", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Dim det As XNamespace = "http://www.sat.gob.mx/detallista"
+        Dim comp As XElement = Assert.Single(XDocument.Load(Path.Combine(d, "FACTURA.xml")).Descendants(det + "detallista"))
+        Assert.Equal("0000000000001", comp.Element(det + "buyer").Element(det + "gln").Value)
+    End Sub
+
 End Class
