@@ -161,18 +161,17 @@ Public Class ComplementoINE
     ''' </param>
     ''' <param name="TipoComite"></param>
     ''' <param name="IdContabilidad"></param>
-    Public Sub nodoINEPrincipal(ByVal tipoProceso As INETipoProceso, Optional ByVal TipoComite As INETipoComite = Nothing, Optional ByVal IdContabilidad As Integer = Nothing)
+    Public Sub nodoINEPrincipal(ByVal tipoProceso As INETipoProceso, Optional ByVal TipoComite As INETipoComite? = Nothing, Optional ByVal IdContabilidad As Integer = Nothing)
         With cINE
             .Version = "1.1"
             .TipoProceso = tipoProceso
-            ' TipoComite <> Nothing compares against the enum's default value, so a member
-            ' equal to that default would never be marked specified by the Else branch.
-            ' EjecutivoNacional is therefore tested by name first.
+            ' TipoComite is written only when one is passed; without one it stays Nothing and is
+            ' left out.
             If TipoComite = INETipoComite.EjecutivoNacional Then
                 .TipoComiteSpecified = True
                 .TipoComite = TipoComite
             Else
-                If TipoComite <> Nothing Then
+                If TipoComite IsNot Nothing Then
                     .TipoComiteSpecified = True
                     .TipoComite = TipoComite
                 End If
@@ -193,21 +192,21 @@ Public Class ComplementoINE
     ''' </param>
     ''' <param name="Ambito"></param>
     ''' <param name="conta"></param>
-    Public Sub nodoEntidad(ByVal ClaveEntidad As t_ClaveEntidad, Optional ByVal Ambito As INEEntidadAmbito = Nothing, Optional conta As List(Of INEEntidadContabilidad) = Nothing)
+    Public Sub nodoEntidad(ByVal ClaveEntidad As t_ClaveEntidad, Optional ByVal Ambito As INEEntidadAmbito? = Nothing, Optional conta As List(Of INEEntidadContabilidad) = Nothing)
 
         If conta IsNot Nothing Then
             ent.Add(New INEEntidad With {
             .ClaveEntidad = ClaveEntidad,
-            .AmbitoSpecified = If(Ambito <> Nothing Or Ambito = INEEntidadAmbito.Local, True, False),
-            .Ambito = Ambito,
+            .AmbitoSpecified = If(Ambito IsNot Nothing Or Ambito = INEEntidadAmbito.Local, True, False),
+            .Ambito = Ambito.GetValueOrDefault,
             .Contabilidad = conta.ToArray()
             })
 
         Else
             ent.Add(New INEEntidad With {
                 .ClaveEntidad = ClaveEntidad,
-                .AmbitoSpecified = If(Ambito <> Nothing Or Ambito = INEEntidadAmbito.Local, True, False),
-                .Ambito = Ambito
+                .AmbitoSpecified = If(Ambito IsNot Nothing Or Ambito = INEEntidadAmbito.Local, True, False),
+                .Ambito = Ambito.GetValueOrDefault
                 })
 
         End If

@@ -380,4 +380,33 @@ Public Class CFDITests
         Assert.Equal("0000000000001", comp.Element(det + "buyer").Element(det + "gln").Value)
     End Sub
 
+    <Fact>
+    Public Sub INE_ElTipoDeComiteYElAmbitoSoloSiSePasan()
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim ine As XNamespace = "http://www.sat.gob.mx/ine"
+        Dim nodos As New List(Of XElement)
+        For Each campaña As Boolean In {True, False}
+            Dim x As New ComplementoINE
+            x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "300.00", "MXN", "300.00", "I", "01", "67800", "A", "1", "01", Nothing, Nothing, Nothing, "PUE")
+            x.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA")
+            x.AgregarReceptor("TUCA2107035N9", "G01", "RECEPTOR DE PRUEBA", "58160", "616")
+            If campaña Then
+                x.nodoINEPrincipal(INETipoProceso.Campaña)
+                x.nodoEntidad(t_ClaveEntidad.AGU, INEEntidadAmbito.Local)
+            Else
+                x.nodoINEPrincipal(INETipoProceso.Ordinario, INETipoComite.EjecutivoNacional)
+                x.nodoEntidad(t_ClaveEntidad.AGU)
+            End If
+            Dim errores As String = Nothing, ex As Exception = Nothing
+            Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "ine", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+            nodos.Add(XDocument.Load(Path.Combine(d, "INE.xml")).Descendants(ine + "INE").Single())
+        Next
+        Assert.Null(nodos(0).@TipoComite)
+        Assert.Equal("Local", nodos(0).Element(ine + "Entidad").@Ambito)
+        Assert.Equal("Ejecutivo Nacional", nodos(1).@TipoComite)
+        Assert.Null(nodos(1).Element(ine + "Entidad").@Ambito)
+    End Sub
+
 End Class
