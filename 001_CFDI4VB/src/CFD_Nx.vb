@@ -788,6 +788,10 @@ Public Class [CFD_Nx]
         Dim settings As New XmlReaderSettings()
 
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
+        Dim xsd() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        For i As Integer = 0 To xsd.Length - 2 Step 2
+            settings.Schemas.Add(xsd(i), xsd(i + 1))
+        Next
 
         settings.ValidationType = ValidationType.Schema
         settings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings

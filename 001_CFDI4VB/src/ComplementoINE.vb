@@ -768,9 +768,11 @@ Public Class ComplementoINE
         If String.IsNullOrEmpty(xsdNameSpace) Then xsdNameSpace = "http://www.sat.gob.mx/cfd/4"
         Dim pathApp = AppDomain.CurrentDomain.BaseDirectory
 
-        Dim txtxsd As String = ""
+        Dim txtxsd() As String = CStr(Schemma("CFDv40")).Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
 
-        XSDsettings.Schemas.Add(xsdNameSpace, txtxsd)
+        For i As Integer = 0 To txtxsd.Length - 2 Step 2
+            XSDsettings.Schemas.Add(txtxsd(i), txtxsd(i + 1))
+        Next
         XSDsettings.ValidationType = ValidationType.Schema
         XSDsettings.ValidationFlags = XmlSchemaValidationFlags.ReportValidationWarnings
         AddHandler XSDsettings.ValidationEventHandler, AddressOf settings_ValidationEventHandler

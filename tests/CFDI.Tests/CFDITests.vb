@@ -217,7 +217,8 @@ Public Class CFDITests
                     Function(d) New ComplementoCartaPorteV2().ValidarXML(d, 0, errores), Function(d) New ComplementoConsumoCombustible().ValidarXML(d, 0, errores),
                     Function(d) New ComplementoDivisas().ValidarXML(d, 0, errores), Function(d) New ComplementoECC().ValidarXML(d, 0, errores),
                     Function(d) New ComplementoIEducativas().ValidarXML(d, 0, errores), Function(d) New ComplementoImpLocales().ValidarXML(d, 0, errores),
-                    Function(d) New ComplementoPFIC().ValidarXML(d, 0, errores), Function(d) New ComplementoTerceros().ValidarXML(d, 0, errores)}
+                    Function(d) New ComplementoPFIC().ValidarXML(d, 0, errores), Function(d) New ComplementoTerceros().ValidarXML(d, 0, errores),
+                    Function(d) New CFD_Nx().ValidarXML(d, 0, errores), Function(d) New ComplementoINE().ValidarXML(d, 0, errores)}
                 Assert.True(validar(valido), errores)
                 Assert.False(validar(sinVersion))
             Next
