@@ -272,7 +272,7 @@ Public Class ComplementoCCE
                         ' schemaLocation entry, which are always emitted.
                         Complementos.Add(Addenda) 'Agrega elemento a complemento
                         'Si se ingreso el Nodo ImpuestosLocales, le añade el metodo completo de la addenda al XML final
-                        If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then
+                        If Val(cImpLocal.TotaldeRetenciones) <> 0 OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then
                             Complementos.Add(ImpLoc) 'Agrega elemento a complemento
                         End If
                         'Si se ingreso el Nodo LeyendasFiscales, le añade el metodo completo de la addenda al XML final
@@ -611,7 +611,7 @@ Public Class ComplementoCCE
 
             If sc.ContainsKey("CFDv40") Then 'Revisa si el CFDv4.0 está en el arreglo
                 'verificaciones
-                If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal será utilizado
+                If Val(cImpLocal.TotaldeRetenciones) <> 0 OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal será utilizado
                     a &= " http://www.sat.gob.mx/implocal http://www.sat.gob.mx/sitio_internet/cfd/implocal/implocal.xsd" 'Añade el namespace de la Addenda a la declaración del CFDI si se utiliza
                     sc.Item("CFDv40") = a 'Actualiza el arreglo
                 End If
@@ -1002,7 +1002,7 @@ Public Class ComplementoCCE
             namespaces.Add("cce11", "http://www.sat.gob.mx/ComercioExterior11") 'Se agrega el cce11 como namespace
 
             'Namespaces Addendas
-            If cImpLocal.TotaldeRetenciones.ToString <> "0" OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal Será Utilizado
+            If Val(cImpLocal.TotaldeRetenciones) <> 0 OrElse Val(cImpLocal.TotaldeTraslados) <> 0 Then 'Revisa si el Complemento de ImpuestoLocal Será Utilizado
                 namespaces.Add("implocal", "http://www.sat.gob.mx/implocal")  'Se agrega el namespace de Impuestos Locales
             End If
             If cPago IsNot Nothing Then 'Revisa si el Complemento de Pago será utilizado

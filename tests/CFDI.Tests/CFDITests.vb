@@ -211,7 +211,6 @@ Public Class CFDITests
             Dim sinVersion As XDocument = XDocument.Parse("<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/4""/>")
             Dim errores As String = Nothing
             Dim cce As New ComplementoCCE
-            cce.AgregarImpLocal("0", "0")
             For Each validar As Func(Of XDocument, Boolean) In New Func(Of XDocument, Boolean)() {
                     Function(d) New CFDx().ValidarXML(d, 0, errores), Function(d) cce.ValidarXML(d, 0, errores),
                     Function(d) New ComplementoCartaPorteV2().ValidarXML(d, 0, errores), Function(d) New ComplementoConsumoCombustible().ValidarXML(d, 0, errores),
