@@ -100,6 +100,7 @@ Public Class BancosTests
             Assert.Equal("BANORTE", Leída.Banco.Nombre)
             Assert.Equal("01", Leída.Sucursal.Código)
             Assert.Equal(500D, Leída.Saldo)
+            Assert.Equal("T7C", Valor(Cuentas.Registro.GetSentenciaSelectForFindRecord(Cuentas.Estructura.ListaCamposForFindRecordWithAlias.Replace("[Alias]", "bancta"), New ZenriTor.Core.Database.Parámetros With {.Where = "bcta_cod='T7C'"})))
         Finally
             Valor("DELETE FROM bancta WHERE bcta_cod='T7C'")
         End Try

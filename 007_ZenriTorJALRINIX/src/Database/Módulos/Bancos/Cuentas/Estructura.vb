@@ -35,9 +35,9 @@ Namespace Database.Módulos.Bancos.Cuentas
 
 		''' <summary>
 		''' [Alias] is both the column prefix and the start of each output name, so replacing it
-		''' once sets both. That includes sban_nom, which the same alias must then resolve.
+		''' once sets both. sban_nom stays unqualified, as it comes from the joined bank table.
 		''' </summary>
-		Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].bcta_cod AS [Alias]_Código,[Alias].sban_nom as [Alias]_Banco,[Alias].bcta_nom AS [Alias]_Nombre,[Alias].bcta_cal AS [Alias]_Calle,[Alias].bcta_num_ext AS [Alias]_NúmeroExterior,[Alias].bcta_num_int AS [Alias]_NúmeroInterior,[Alias].bcta_col AS [Alias]_Colonia,[Alias].bcta_cp AS [Alias]_CódigoPostal,[Alias].bcta_ciu AS [Alias]_Ciudad,[Alias].bcta_mun AS [Alias]_Municipio,[Alias].bcta_est AS [Alias]_Estado,[Alias].bcta_pai AS [Alias]_País,[Alias].bcta_tel1 AS [Alias]_Teléfono1,[Alias].bcta_tel2 AS [Alias]_Teléfono2,[Alias].bcta_sal AS [Alias]_Saldo"
+		Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].bcta_cod AS [Alias]_Código,sban_nom as [Alias]_Banco,[Alias].bcta_nom AS [Alias]_Nombre,[Alias].bcta_cal AS [Alias]_Calle,[Alias].bcta_num_ext AS [Alias]_NúmeroExterior,[Alias].bcta_num_int AS [Alias]_NúmeroInterior,[Alias].bcta_col AS [Alias]_Colonia,[Alias].bcta_cp AS [Alias]_CódigoPostal,[Alias].bcta_ciu AS [Alias]_Ciudad,[Alias].bcta_mun AS [Alias]_Municipio,[Alias].bcta_est AS [Alias]_Estado,[Alias].bcta_pai AS [Alias]_País,[Alias].bcta_tel1 AS [Alias]_Teléfono1,[Alias].bcta_tel2 AS [Alias]_Teléfono2,[Alias].bcta_sal AS [Alias]_Saldo"
 
 		Public Const ListaCamposForReportsWithAlias As String = "[Alias].bcta_cod AS [Alias]_Cuenta_Código,[Alias].bcta_nom AS [Alias]_Cuenta_Nombre,[Alias].bcta_cal AS [Alias]_Cuenta_Calle,[Alias].bcta_num_ext AS [Alias]_Cuenta_NúmeroExterior,[Alias].bcta_num_int AS [Alias]_Cuenta_NúmeroInterior,[Alias].bcta_col AS [Alias]_Cuenta_Colonia,[Alias].bcta_cp AS [Alias]_Cuenta_CódigoPostal,[Alias].bcta_ciu AS [Alias]_Cuenta_Ciudad,[Alias].bcta_mun AS [Alias]_Cuenta_Municipio,[Alias].bcta_est AS [Alias]_Cuenta_Estado,[Alias].bcta_pai AS [Alias]_Cuenta_País,[Alias].bcta_tel1 AS [Alias]_Cuenta_Teléfono1,[Alias].bcta_tel2 AS [Alias]_Cuenta_Teléfono2,[Alias].bcta_fol AS [Alias]_Cuenta_Folio,[Alias].bcta_sal AS [Alias]_Cuenta_Saldo,[Alias].bcta_rep AS [Alias]_Cuenta_Reporte"
 
