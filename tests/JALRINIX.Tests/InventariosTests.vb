@@ -47,6 +47,12 @@ Public Class InventariosTests
     End Sub
 
     <Fact>
+    Public Sub LaBúsquedaDeArtículosConAliasSeConsulta()
+        NuevoArtículo("T7F", 10D)
+        Assert.Equal("T7F", Ejecutar(Artículos.Registro.GetSentenciaSelectForFindRecord(Artículos.Estructura.ListaCamposForFindRecordWithAlias.Replace("[Alias]", "invart"), New ZenriTor.Core.Database.Parámetros With {.Where = "iart_cod='T7F'"})))
+    End Sub
+
+    <Fact>
     Public Sub PrecioPorListaTomaElMargenDelArtículoAntesQueElDeSuClasificaciónYElDeLaLista()
         Dim Lista As New ListaDePrecios.Nombres.Registro With {.Código = 1, .Margen = 10D, .Tipo = Enumeraciones.TipoMargenEnum.Porcentaje}
         Dim Márgenes As New ListaDeMárgenes.Colección From {

@@ -34,7 +34,7 @@ Namespace Database.Módulos.Inventarios.Artículos
         ''' Prefixing each result name with the alias lets several item joins share one query.
         ''' Precio is still 0 when no price row exists.
         ''' </summary>
-        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].iart_cod AS [Alias]_Código,[Alias].iclf_nom AS [Alias]_Clasificación,[Alias].iart_nom AS [Alias]_Nombre,[Alias].iart_uni_com AS [Alias]_UnidadDeCompra,[Alias].iart_uni_ven AS [Alias]_UnidadDeVenta,[Alias].iart_fac_con AS [Alias]_FactorDeConversión,[Alias].iart_cos AS [Alias]_Costo,IFNULL(ilpr_pre,0) AS [Alias]_Precio"
+        Public Const ListaCamposForFindRecordWithAlias As String = "[Alias].iart_cod AS [Alias]_Código,iclf_nom AS [Alias]_Clasificación,[Alias].iart_nom AS [Alias]_Nombre,[Alias].iart_uni_com AS [Alias]_UnidadDeCompra,[Alias].iart_uni_ven AS [Alias]_UnidadDeVenta,[Alias].iart_fac_con AS [Alias]_FactorDeConversión,[Alias].iart_cos AS [Alias]_Costo,IFNULL(ilpr_pre,0) AS [Alias]_Precio"
         ''' <summary>
         ''' With alias Prod, the first column comes back as Prod_Artículo_Código.
         ''' </summary>
