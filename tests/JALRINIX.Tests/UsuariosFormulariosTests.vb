@@ -87,6 +87,40 @@ Public Class UsuariosFormulariosTests
     End Sub
 
     ''' <summary>
+    ''' Grupos de usuarios (GENGPOUSU) desde su opción del menú, para un usuario que puede agregar grupos pero no
+    ''' modificarlos: el grupo nuevo se graba.
+    ''' </summary>
+    <Fact>
+    Public Sub UnGrupoNuevoSeGrabaConElSoloDerechoDeAgregar()
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {
+            .Código = "ADMIN", .Parámetros = ";GENGPOUSU=" & Constantes.ParámetroEditar & ";"}
+        Principal().UpdateAccesos()
+        Dim Clave As String = Nothing
+        Try
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios)("GENGPOUSU",
+                Sub(Pantalla)
+                    Dim Código = CType(Campo(Pantalla, "ctrCódigo"), ZenriTor.Core.Forms.Controles.SearchTextBoxX)
+                    Dim Nombre As Control = Pantalla.Controls.Find("ctrNombre", True).Single()
+                    Dim Guardar = CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX)
+                    CType(Campo(Pantalla, "ctrToolItemNew"), DevComponents.DotNetBar.ButtonItem).PerformClick()
+                    Esperar(Function() Código.Enabled)
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Código.Text.Length > 0 AndAlso Nombre.Enabled)
+                    Clave = Código.Text
+                    Nombre.Text = "GRUPO DE PRUEBA"
+                    Assert.True(Guardar.Enabled)
+                    Guardar.PerformClick()
+                    Esperar(Function() Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString = "1")
+                End Sub, Opción:=Opción("GENGPOUSU"))
+            Assert.Equal("1", Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString)
+        Finally
+            VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo = New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {.Código = "ADMIN", .Parámetros = ""}
+            Principal().UpdateAccesos()
+            Valor("DELETE FROM gengpousu WHERE ggus_cod=@p0", Clave)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Usuarios (GENUSU) como lo abre su entrada del menú: un usuario se crea con su grupo y su sucursal, se edita y se le
     ''' restablece la contraseña en su pantalla; cada paso se ve en genusu, el acceso (Formularios.Seguridad) lo acepta, y
     ''' vuelto a abrir GENUSU se elimina.

@@ -895,8 +895,8 @@ Public Class GruposUsuarios
             If TypeOf sender Is TextBoxX OrElse TypeOf sender Is PasswordTextBoxX Then ctrStatusBarCaracteresDisponibles.Text = FormatNumber(sender.Text.Length, 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault) & ctDatosStatusBar & FormatNumber(sender.MaxLength, 0, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
 
             ChangeNotificación(Constantes.ctMensajeInicio)
-            ' Saving needs the edit permission even when adding a group.
-            CanSave = CanEdit AndAlso FormularioAcción = FormularioAcciónEnum.Edición
+            ' Saving a new group needs the add permission; saving an existing one, the edit permission.
+            CanSave = If(DatabaseAcción = DatabaseAcciónEnum.Agregar, CanAddNew, CanEdit) AndAlso FormularioAcción = FormularioAcciónEnum.Edición
             CanSave = CanSave AndAlso ctrNombre.Text.Trim.Length > 0
             ctrGuardar.Enabled = CanSave
         End If
