@@ -136,6 +136,21 @@ Public Class CooperativasSeccionTests
     End Sub
 
     <Fact>
+    Public Sub UnPescadorSeCreaConElSoloDerechoDeAgregar()
+        ' Un usuario que puede agregar pescadores pero no modificarlos graba uno nuevo.
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";COOPES=" & Constantes.ParámetroEditar & ";"
+        AbrirPescadores(Acción.Añadir,
+                        Sub(Pantalla)
+                            Dim Nombre = Control(Pantalla, "ctrNombre")
+                            Buscar(Pantalla, "T7P03", Function() Nombre.Enabled)
+                            Elegir(Pantalla, "ctrCliente", "T7PC1")
+                            Elegir(Pantalla, "ctrProveedor", "T7PP1")
+                            Nombre.Text = "PESCADOR T7P03"
+                            Guardar(Pantalla, "SELECT copes_nom FROM coopes WHERE copes_cod=@p0", "PESCADOR T7P03", "T7P03")
+                        End Sub, New List(Of Integer))
+    End Sub
+
+    <Fact>
     Public Sub PescadoresSinClienteSeEncuentranUnoSeBorraYOtroSeEditaDesdeSuPantalla()
         ' Pescadores aún sin cliente (al leer un pescador con cliente, Clientes.Registro.FillRecord lee sus parámetros
         ' especiales con SQL oculto: ver la prueba omitida de abajo).

@@ -1458,10 +1458,10 @@ Public Class Pescadores
 
             Me.ChangeNotificación(Constantes.MensajeFormularioListo)
 
-            ' Saving requires edit permission and Editando mode even for a new record. It also
-            ' needs a non-blank name, and a selected client and provider whose code text is not
-            ' ValorCeroNulo.
-            Me.CanSave = Me.CanEdit AndAlso Me.FormularioAcción = FormularioAcciónEnum.Editando
+            ' Saving requires Editando mode and the add permission for a new record, the edit
+            ' permission for an existing one. It also needs a non-blank name, and a selected client
+            ' and provider whose code text is not ValorCeroNulo.
+            Me.CanSave = If(Me.DatabaseAcción = DatabaseAcciónEnum.Insertar, Me.CanAddNew, Me.CanEdit) AndAlso Me.FormularioAcción = FormularioAcciónEnum.Editando
 
             ''' **** Validando que los campos obligatorios tengan valor
             Me.CanSave = Me.CanSave AndAlso Me.ctrNombre.Text.Trim.Length > 0
