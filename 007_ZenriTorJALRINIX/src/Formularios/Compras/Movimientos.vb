@@ -772,7 +772,7 @@ Partial Public Class Movimientos
                         ' matches stored folios. Example: with MaxLength 10 and "45" typed, the
                         ' result is eight Cero characters followed by "45". The padded text is
                         ' also what GetRegistro compares against in the completion handler.
-                        ctrFolio.Text = Microsoft.VisualBasic.Right(New String(Constantes.Cero, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)
+                        Me.Invoke(New MethodInvoker(Sub() ctrFolio.Text = Microsoft.VisualBasic.Right(New String(Constantes.Cero, ctrFolio.MaxLength) & ctrFolio.Text.Trim, ctrFolio.MaxLength)))
 
                         ' Recoger el valor buscado por el search y enviarlo para su procesamiento
                         objParams.Resultado = New Database.Módulos.Compras.Documentos.Colección
