@@ -210,4 +210,30 @@ Public Class ProveedoresFormularioTests
         End Try
     End Sub
 
+    ''' <summary>Un usuario que puede agregar proveedores pero no modificarlos puede guardar uno nuevo.</summary>
+    <Fact>
+    Public Sub UnProveedorNuevoSeGuardaConElSoloDerechoDeAgregar()
+        Dim Clave = "PD" & Sufijo
+        VariablesGlobales.EstructuraGlobal.UsuarioDeTrabajo.Parámetros = ";COMPRO=" & Constantes.ParámetroEditar & ";"
+        Try
+            Abrir(Acción.Añadir, Sub(Pantalla)
+                                     Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
+                                     Dim Nombre As Control = Campo(Pantalla, "ctrNombreFiscal")
+                                     Código.Text = Clave
+                                     Código.PerformButtonCustomClick()
+                                     Esperar(Function() Nombre.Enabled)
+                                     Elegir(Pantalla, "ctrRubro", "R" & Sufijo)
+                                     Elegir(Pantalla, "ctrTipo", "T" & Sufijo)
+                                     Elegir(Pantalla, "ctrGiro", "G" & Sufijo)
+                                     Nombre.Text = "PROVEEDOR " & Clave
+                                     Application.DoEvents()
+                                     Assert.True(CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).Enabled)
+                                 End Sub)
+        Finally
+            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
+            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
+            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+        End Try
+    End Sub
+
 End Class

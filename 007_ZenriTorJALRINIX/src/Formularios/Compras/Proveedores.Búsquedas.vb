@@ -317,9 +317,9 @@ Partial Public Class Proveedores
         ' Asignamos el mensaje que mostrará el formulario
         ChangeNotificación(Constantes.MensajeCapturandoInformación)
 
-        ' Saving needs edit rights and the capture state; each following line can only turn
-        ' CanSave off.
-        CanSave = CanEdit AndAlso FormularioAcción = FormularioAcciónEnum.CapturandoInformación
+        ' Saving needs the capture state and add rights for a new supplier, edit rights for an
+        ' existing one; each following line can only turn CanSave off.
+        CanSave = If(DatabaseAcción = DatabaseAcciónEnum.Agregar, CanAddNew, CanEdit) AndAlso FormularioAcción = FormularioAcciónEnum.CapturandoInformación
 
         ' The category needs a selected record with a non-empty code, not just text in the box.
         CanSave = CanSave AndAlso txtRubro.RegistroSeleccionado IsNot Nothing AndAlso txtRubro.RegistroSeleccionado.Código <> ""
