@@ -390,9 +390,10 @@ Public Class Registro
         Dim MySqlComando As New MySqlCommand(SentenciaSQL, MySqlConexión, MyTransacción)
         Try
             MySqlConexión.Open()
-            ' The transaction only bounds the work when the command is bound to it. CreateDocument
-            ' does not open one itself.
+            ' The command is bound to the new transaction, so every statement CreateDocument runs
+            ' on it commits or rolls back together. CreateDocument does not open one itself.
             MyTransacción = MySqlConexión.BeginTransaction
+            MySqlComando.Transaction = MyTransacción
             CreateDocument(MySqlComando, Me, NúmerosDeSerie)
             'Delimitando el alcance de la transacción
             MyTransacción.Commit()
@@ -428,6 +429,7 @@ Public Class Registro
         Try
             MySqlConexión.Open()
             MyTransacción = MySqlConexión.BeginTransaction
+            MySqlComando.Transaction = MyTransacción
             CancelDocument(MySqlComando, Me)
             'Delimitando el alcance de la transacción
             MyTransacción.Commit()
