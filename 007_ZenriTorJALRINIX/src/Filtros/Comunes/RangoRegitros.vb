@@ -385,7 +385,7 @@ Public Class RangoRegitros
                         Dim Registro As New ZenriTor.JALRINIX.Database.Módulos.Bancos.Acreedores.Registro
 
                         'Buscamos el registro
-                        Registro = CType(BuscarRegistro(Me, AplicacionesEnum.BANCFGRUB, ModificadoresSqlEnum.NoTraerInactivos, Acreedor.Consultas.BuscarPorCódigo, 0, NTD, False), ZenriTor.JALRINIX.Database.Módulos.Bancos.Acreedores.Registro)
+                        Registro = CType(BuscarRegistro(Me, AplicacionesEnum.BANACR, ModificadoresSqlEnum.NoTraerInactivos, Acreedor.Consultas.BuscarPorCódigo, 0, NTD, False), ZenriTor.JALRINIX.Database.Módulos.Bancos.Acreedores.Registro)
 
                         'Si el registro no es nulo
                         If Not Registro Is Nothing AndAlso Registro.Código <> NTD Then
