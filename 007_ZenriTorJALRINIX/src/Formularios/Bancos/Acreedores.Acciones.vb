@@ -312,10 +312,10 @@ Namespace Formularios.Bancos
             ' Branches on how many neighbourhoods match: exactly one, several, or none.
             If Me.ctrNumericCódigoPostal.Colonias.Rows.Count = 1 Then
 
-                Me.ctrTextBoxColonia.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
-                Me.ctrTextBoxCiudad.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
-                Me.ctrTextBoxMunicipio.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
-                Me.ctrTextBoxEstado.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
+                Me.ctrTextBoxColonia.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigColonia).ToString.ToUpper
+                Me.ctrTextBoxCiudad.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigCiudad).ToString.ToUpper
+                Me.ctrTextBoxMunicipio.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigMunicipio).ToString.ToUpper
+                Me.ctrTextBoxEstado.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigEstado).ToString.ToUpper
                 Me.ctrTextBoxPaís.Text = ""
 
                 ChangeNotificación("")
@@ -328,9 +328,9 @@ Namespace Formularios.Bancos
 
                 ' With several matches, city, municipality and state come from the first row. The
                 ' neighbourhood is left for the user to pick.
-                Me.ctrTextBoxCiudad.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
-                Me.ctrTextBoxMunicipio.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
-                Me.ctrTextBoxEstado.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)("").ToString.ToUpper
+                Me.ctrTextBoxCiudad.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigCiudad).ToString.ToUpper
+                Me.ctrTextBoxMunicipio.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigMunicipio).ToString.ToUpper
+                Me.ctrTextBoxEstado.Text = Me.ctrNumericCódigoPostal.Colonias.Rows(0)(Especiales.CodigoPostalSepomex.ConfigEstado).ToString.ToUpper
                 Me.ctrTextBoxPaís.Text = ""
 
                 ChangeNotificación(MensajeEsperandoSelecciónColonia)
@@ -338,11 +338,12 @@ Namespace Formularios.Bancos
                 Dim frmSeleccionarColonia As New Especiales.SeleccionarColonia
 
                 For Each Fila As DataRow In Me.ctrNumericCódigoPostal.Colonias.Select(NóDefinido, "")
-                    frmSeleccionarColonia.CargarColonia(Fila("").ToString.ToUpper)
+                    frmSeleccionarColonia.CargarColonia(Fila(Especiales.CodigoPostalSepomex.ConfigColonia).ToString.ToUpper)
                 Next
 
                 ' Only a Yes result applies the pick. Any other result leaves the neighbourhood
-                ' text unchanged.
+                ' empty.
+                Me.ctrTextBoxColonia.Text = NóDefinido
                 If frmSeleccionarColonia.ShowDialog(Me) = DialogResult.Yes Then
                     Me.ctrTextBoxColonia.Text = frmSeleccionarColonia._Colonia
                 End If
