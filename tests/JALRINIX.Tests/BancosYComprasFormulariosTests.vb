@@ -166,6 +166,41 @@ Public Class BancosYComprasFormulariosTests
     End Sub
 
     ''' <summary>
+    ''' Acreedores (BANACR): al modificar un acreedor de la colonia CENTRO se escribe un código postal de varias colonias
+    ''' (23040) y la lista de colonias se cierra sin elegir: la colonia anterior no se queda con el código postal nuevo,
+    ''' que vuelve a 0.
+    ''' </summary>
+    <Fact>
+    Public Sub SinElegirColoniaDelNuevoCódigoPostalElAcreedorNoGuardaLaAnterior()
+        Dim Código = "D" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
+        ' ZenriTor.Core busca los códigos postales en el sustituto de stubs/servers.sh (127.0.0.1:8084), que pide un usuario.
+        VariablesGlobales.EstructuraGlobal.CódigoPostal.Usuario = "jalrinix"
+        CType(GetType(ZenriTor.Core.Funciones.CódigosPostales).Assembly.GetType("ZenriTor.Core.My.MySettings").GetProperty("Default").GetValue(Nothing), System.Configuration.ApplicationSettingsBase)("CodigosPostalesService") = "http://127.0.0.1:8084/"
+        Ejecutar("REPLACE INTO bancfgrub (bcr_cod,bcr_nom) VALUES ('T7A','RUBRO T7A')")
+        Ejecutar("INSERT INTO banacr (bacr_cod,bacr_rub,bacr_nom,bacr_col,bacr_cp,bacr_ciu) VALUES (@p0,'T7A','ACREEDOR COLONIA','CENTRO','23000','LA PAZ')", Código)
+        Dim Colonia As String = Nothing, Postal As Integer = -1
+        Try
+            ConAcreedores(CatalogForm.DatabaseAcciónEnum.Modificar,
+                          Sub(Pantalla)
+                              Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrNombre")
+                              Dim CódigoPostal As ZenriTor.Core.Forms.Controles.CódigoPostalControl = CampoAcreedores(Pantalla, "ctrNumericCódigoPostal")
+                              BuscarEnAcreedores(Pantalla, "_ctrCódigo", Código)
+                              Esperar(Function() Nombre.Enabled)
+                              Assert.Equal("CENTRO", CType(CampoAcreedores(Pantalla, "ctrTextBoxColonia"), Control).Text)
+                              CódigoPostal.Value = 23040
+                              CódigoPostal.IniciaValidación()
+                              Esperar(Function() Nombre.Enabled)
+                              Colonia = CType(CampoAcreedores(Pantalla, "ctrTextBoxColonia"), Control).Text
+                              Postal = CódigoPostal.Value
+                          End Sub)
+        Finally
+            Ejecutar("DELETE FROM banacr WHERE bacr_cod=@p0", Código)
+        End Try
+        Assert.Equal("", Colonia)
+        Assert.Equal(0, Postal)
+    End Sub
+
+    ''' <summary>
     ''' Cuentas (BANCTA) como la abre su entrada del menú: F2 (Agregar), el código tecleado está libre, el banco se halla por
     ''' su clave, con nombre y calle Guardar se enciende y graba la cuenta en bancta (con la sucursal de trabajo).
     ''' </summary>
@@ -205,6 +240,48 @@ Public Class BancosYComprasFormulariosTests
             Assert.Equal("012", Ejecutar("SELECT bcta_ban FROM bancta WHERE bcta_cod=@p0", Código))
             Assert.Equal("01", Ejecutar("SELECT bcta_suc FROM bancta WHERE bcta_cod=@p0", Código))
             Assert.Equal("CALLE 2", Ejecutar("SELECT bcta_cal FROM bancta WHERE bcta_cod=@p0", Código))
+        Finally
+            Ejecutar("DELETE FROM bancta WHERE bcta_cod=@p0", Código)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Cuentas (BANCTA): si otra estación graba la misma clave mientras se captura, Guardar falla con el aviso del error y
+    ''' la pantalla sigue abierta en Agregar con lo capturado.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaCuentaQueNoSeGuardaSigueEnSuPantalla()
+        Dim Código = "K" & (Date.Now.Ticks Mod 100000000).ToString("00000000")
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        Dim Avisos As New List(Of String)
+        Try
+            EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas)("BANCTA",
+                Sub(Pantalla)
+                    Dim Agregar As DevComponents.DotNetBar.ButtonItem = CampoAcreedores(Pantalla, "_ctrToolItemNew")
+                    Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
+                    Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
+                    Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
+                    Esperar(Function() Agregar.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Agregar.PerformClick()
+                    Esperar(Function() Cuadro.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+                    Cuadro.Text = Código
+                    Cuadro.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Banco.Text = "012"
+                    Banco.PerformButtonCustomClick()
+                    Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+                    Nombre.Text = "CUENTA DE PRUEBA"
+                    CType(CampoAcreedores(Pantalla, "_ctrMunicipioDelegacion"), Control).Text = "CALLE 2"
+                    Ejecutar("INSERT INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom) VALUES (@p0,'01','012','OTRA ESTACIÓN')", Código)
+                    CType(CampoAcreedores(Pantalla, "_ctrBotónCancelar"), DevComponents.DotNetBar.ButtonX).PerformClick()
+                    Esperar(Function() Avisos.Count > 0 AndAlso Not CType(CampoAcreedores(Pantalla, "_ctrBackgroundWorker"), ComponentModel.BackgroundWorker).IsBusy)
+                    Application.DoEvents()
+                    Assert.Equal(1, Avisos.Count)
+                    Assert.Equal(CatalogForm.DatabaseAcciónEnum.Añadir, Pantalla.DatabaseAcción)
+                    Assert.Equal(DialogResult.None, Pantalla.DialogResult)
+                    Assert.Equal("CUENTA DE PRUEBA", Nombre.Text)
+                End Sub, Avisos)
         Finally
             Ejecutar("DELETE FROM bancta WHERE bcta_cod=@p0", Código)
         End Try

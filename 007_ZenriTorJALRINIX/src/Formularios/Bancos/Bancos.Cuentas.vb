@@ -181,10 +181,10 @@ Partial Public Class Cuentas
                 End If
             End If
         End If
-        ' This check runs after both the success and failure branches, so any save, even one that
-        ' reported failure, clears the database action and closes the form. Loads leave through
-        ' Exit Sub above and never reach it.
-        If oArgumentos.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación Then
+        ' Only a save that succeeded clears the database action and closes the form. A failed save
+        ' keeps the form open with the user's edits. Loads leave through Exit Sub above and never
+        ' reach it.
+        If oArgumentos.Operación = BackgroundWorker.OperacionesEnum.GrabandoInformación AndAlso oArgumentos.OperaciónCorrecta Then
             Me.DatabaseAcción = DatabaseAcciónEnum.Nada
             Me.Close()
         End If
