@@ -57,8 +57,10 @@ Namespace Formularios.Compras
             ElseIf sender Is txtReferenciaFolio AndAlso txtReferenciaFolio.Text.Trim.Length = 0 Then
 
                 'Obtener Registro
+                ' With no supplier chosen yet, the search gets the empty reference code that is
+                ' its default.
                 objRegistro = CType(Búsquedas.BuscarRegistro(Me, AplicacionesEnum.COMDOC, Core.Database.Enumeraciones.ModificadoresSqlEnum.Todos,
-                                                             Compras.Documentos.Modificadores, CInt(cmbAlmacén.SelectedItem.Identificador), CStr(cmbProveedor.RegistroSeleccionado.Identificador), False), 
+                                                             Compras.Documentos.Modificadores, CInt(cmbAlmacén.SelectedItem.Identificador), If(cmbProveedor.RegistroSeleccionado Is Nothing, String.Empty, CStr(cmbProveedor.RegistroSeleccionado.Identificador)), False), 
                                     ZenriTor.JALRINIX.Database.Módulos.Compras.Documentos.Registro)
 
                 'Validar 
