@@ -210,6 +210,32 @@ Public Class ProveedoresFormularioTests
         End Try
     End Sub
 
+    ''' <summary>Al modificar un proveedor, su código postal 01000 se muestra con sus cinco cifras, como código postal.</summary>
+    <Fact>
+    Public Sub ElCódigoPostalDelProveedorSeMuestraComoCódigoPostal()
+        Dim Clave = "PE" & Sufijo
+        Valor("INSERT INTO compro (cpro_cod,cpro_rub,cpro_nom_fis,cpro_cp,cpro_dia_cre,cpro_tip,cpro_gir) VALUES (@p0,@p1,'PROVEEDOR CP','01000',30,@p2,@p3)",
+              Clave, "R" & Sufijo, "T" & Sufijo, "G" & Sufijo)
+        Dim Postal As String = Nothing
+        Try
+            Abrir(Acción.Modificar, Sub(Pantalla)
+                                        Dim Código As ZenriTor.Core.Forms.Controles.SearchTextBoxX = Campo(Pantalla, "ctrCódigo")
+                                        Dim Nombre As Control = Campo(Pantalla, "ctrNombreFiscal")
+                                        Código.Text = Clave
+                                        Código.PerformButtonCustomClick()
+                                        Esperar(Function() Nombre.Enabled)
+                                        Assert.Equal("PROVEEDOR CP", Nombre.Text)
+                                        Postal = CType(Campo(Pantalla, "ctrCódigoPostal"), Control).Text
+                                    End Sub)
+        Finally
+            Valor("DELETE FROM compro WHERE cpro_cod=@p0", Clave)
+            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
+            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
+            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+        End Try
+        Assert.Equal("01000", Postal)
+    End Sub
+
     ''' <summary>Un usuario que puede agregar proveedores pero no modificarlos puede guardar uno nuevo.</summary>
     <Fact>
     Public Sub UnProveedorNuevoSeGuardaConElSoloDerechoDeAgregar()

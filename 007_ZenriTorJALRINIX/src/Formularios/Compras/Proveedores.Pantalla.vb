@@ -787,7 +787,7 @@ Partial Public Class Proveedores
         ctrEnteroXDíasPlazoCrédito.ButtonCustom.Visible = True
         ctrEnteroXDíasPlazoCrédito.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
         ctrEnteroXDíasPlazoCrédito.DisabledBackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer), CType(CType(249, Byte), Integer))
-        ctrEnteroXDíasPlazoCrédito.DisplayFormat = "{0} días"
+        ctrEnteroXDíasPlazoCrédito.DisplayFormat = ZenriTor.JALRINIX.Módulos.Constantes.FormatoCódigoPostal
         ctrEstiloProvider.SetEstilo(ctrEnteroXDíasPlazoCrédito, Estilos.CEnteroX)
         ctrEnteroXDíasPlazoCrédito.FocusHighlightEnabled = True
         ctrEnteroXDíasPlazoCrédito.ForeColor = System.Drawing.SystemColors.ControlText
