@@ -104,15 +104,29 @@ Public Class InterfazTests
     End Sub
 
     ''' <summary>
+    ''' Una grabación que falla (nivel "dos") se informa y deja el asistente en el paso de importar: con el libro corregido,
+    ''' "Siguiente" lo graba.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaGrabaciónFallidaDejaElAsistenteAbiertoParaCorregirElLibro()
+        Dim Exportada As List(Of List(Of String)) = Nothing
+        Dim Avisos = Importar("TOOLINTINVCLF", "Clasificaciones.xlsx", "clasificacion,nombre,nivel,filtrado", "T18IH,mala,dos,false", Exportada, "T18IH,buena,2,false")
+        Assert.Single(Avisos)
+        Assert.Equal("T18IH|BUENA|2", CStr(Valor("SELECT CONCAT_WS('|', iclf_cod, iclf_nom, iclf_niv) FROM invclf WHERE iclf_cod = 'T18IH'")))
+    End Sub
+
+    ''' <summary>
     ''' Abre la entrada, exporta (lee lo exportado) y, antes del último "Siguiente", escribe en el mismo libro la hoja "Datos"
     ''' con las columnas y renglones dados (separados por comas y diagonales). Devuelve los avisos que se mostraron.
     ''' </summary>
-    Private Shared Function Importar(Clave As String, Libro As String, Encabezados As String, Renglones As String, ByRef Exportada As List(Of List(Of String))) As List(Of String)
-        Return Importar(Clave, {Libro}, {Encabezados}, {Renglones}, Exportada)
+    Private Shared Function Importar(Clave As String, Libro As String, Encabezados As String, Renglones As String, ByRef Exportada As List(Of List(Of String)),
+                                     Optional Corregidos As String = Nothing) As List(Of String)
+        Return Importar(Clave, {Libro}, {Encabezados}, {Renglones}, Exportada, If(Corregidos Is Nothing, Nothing, {Corregidos}))
     End Function
 
     ''' <summary>Lo mismo con varios libros (los movimientos: documentos, renglones y series); lee lo exportado en el primero.</summary>
-    Private Shared Function Importar(Clave As String, Libros As String(), Encabezados As String(), Renglones As String(), ByRef Exportada As List(Of List(Of String))) As List(Of String)
+    Private Shared Function Importar(Clave As String, Libros As String(), Encabezados As String(), Renglones As String(), ByRef Exportada As List(Of List(Of String)),
+                                     Optional Corregidos As String() = Nothing) As List(Of String)
         Dim Ruta = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Libros(0))
         If IO.File.Exists(Ruta) Then IO.File.Delete(Ruta)
         Dim Avisos As New List(Of String), Leída As List(Of List(Of String)) = Nothing
@@ -125,18 +139,28 @@ Public Class InterfazTests
                 Siguiente.PerformClick()
                 Assert.Equal(3, Asistente.ProgresoActual)
                 Leída = LeerHoja(Ruta)
-                For i = 0 To Libros.Length - 1
-                    Dim Tabla As New DataTable
-                    For Each Columna In Encabezados(i).Split(","c)
-                        Tabla.Columns.Add(Columna, GetType(String))
-                    Next
-                    For Each Renglón In Renglones(i).Split("/"c).Where(Function(R) R <> "")
-                        Tabla.Rows.Add(Renglón.Split(","c))
-                    Next
-                    Call New ZenriTor.Core.Office.Excel().Exportar(ZenriTor.Core.Office.Excel.TipoExportaciónEnum.DataTable, Tabla, "Datos",
-                                                                 IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Libros(i)), False)
-                Next
+                Dim Escribir = Sub(Datos As String())
+                                   For i = 0 To Libros.Length - 1
+                                       Dim Tabla As New DataTable
+                                       For Each Columna In Encabezados(i).Split(","c)
+                                           Tabla.Columns.Add(Columna, GetType(String))
+                                       Next
+                                       For Each Renglón In Datos(i).Split("/"c).Where(Function(R) R <> "")
+                                           Tabla.Rows.Add(Renglón.Split(","c))
+                                       Next
+                                       Call New ZenriTor.Core.Office.Excel().Exportar(ZenriTor.Core.Office.Excel.TipoExportaciónEnum.DataTable, Tabla, "Datos",
+                                                                                    IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Libros(i)), False)
+                                   Next
+                               End Sub
+                Escribir(Renglones)
                 Siguiente.PerformClick()
+                ' Tras una grabación fallida, el asistente sigue en el paso de importar: el libro corregido se graba.
+                If Corregidos IsNot Nothing Then
+                    Application.DoEvents()
+                    Assert.True(V.Visible AndAlso Asistente.ProgresoActual = 3 AndAlso Siguiente.Enabled, "el asistente se cerró tras la grabación fallida")
+                    Escribir(Corregidos)
+                    Siguiente.PerformClick()
+                End If
             End Sub}})
         Exportada = Leída
         Return Avisos

@@ -149,12 +149,12 @@ Partial Public Class Interfaz
         End If
 
         ' Successful loads and saves return earlier, so this block runs only after a failed
-        ' operation or for an operation value not handled above.
-        If Argumentos.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación Then
+        ' operation or for an operation value not handled above. A failed save keeps the window
+        ' open on the import step, so the workbook can be corrected and saved again.
+        If Argumentos.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación AndAlso Argumentos.OperaciónCorrecta Then
             ' Si se está grabando la información para cerrar la ventana entonces 
             ' cerrar la ventana.
             Me.DatabaseAcción = CatalogForm.DatabaseAcciónEnum.Sin_accion
-            ' The window closes here even when the save reported an error.
             Me.Close()
 
         End If
