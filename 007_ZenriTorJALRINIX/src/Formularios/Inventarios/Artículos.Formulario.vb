@@ -109,8 +109,9 @@ Namespace Formularios.Inventarios
             Select Case DatabaseAcción
                 ' Each branch keeps the requested action when it is permitted and otherwise falls
                 ' back to the next permitted one. With no permission at all the action ends as
-                ' Leer, because the three non-read branches reset it to Leer first.
-                Case DatabaseAcciónEnum.Leer
+                ' Leer, because the three change branches reset it to Leer first. No action takes
+                ' the first permitted one; a read request (Leer) is kept as it arrived.
+                Case DatabaseAcciónEnum.Ninguna
                     Select Case True
                         Case CanAddNew
                             DatabaseAcción = DatabaseAcciónEnum.Nuevo
