@@ -72,6 +72,8 @@ Namespace Funciones
                 Else
                     ParteC = DecenasUnidades(ParteC) + " MILLONES"
                 End If
+                ' A space follows the millions word when thousands or units words come after it.
+                If ParteU.Trim <> sistema.Strings.Vacio Or ParteD.Trim <> sistema.Strings.Vacio Then ParteC += " "
                 Centavos = ParteC
             End If
 

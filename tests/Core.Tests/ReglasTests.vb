@@ -21,6 +21,7 @@ Public Class ReglasTests
         Try
             Assert.Equal("UN MIL DOSCIENTOS TREINTA Y CUATRO Pesos 56 CVOS.", Numéricas.GetImporteEnLetra(1234.56))
             Assert.Equal("$Pesos CON 00/100 CVOS.", Numéricas.GetImporteEnLetra(0))
+            Assert.Equal("DOS MILLONES TRESCIENTOS CUARENTA Y CINCO MIL SEISCIENTOS SETENTA Y OCHO Pesos 90 CVOS.", Numéricas.GetImporteEnLetra(2345678.9))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = Anterior
         End Try
