@@ -314,6 +314,44 @@ Public Class PuntoDeVentaFormulariosTests
     End Sub
 
     ''' <summary>
+    ''' La ventana de tickets (PVTADOC) abierta como su entrada del menú, con caja y carpeta de cortes: al cerrarla y
+    ''' aceptar el corte de caja, los tickets y el efectivo del día se leen sin error de SQL.
+    ''' </summary>
+    <Fact>
+    Public Sub ElCorteDeCajaAlCerrarLaVentanaDeTicketsLeeElDíaSinError()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Ruta = ZenriTor.Core.Aplicación.RegistroWindows.Path & "Punto de Venta" & VariablesGlobales.EstructuraGlobal.DirectorioRegEdit
+        ZenriTor.Core.Funciones.Registro.Windows.Grabar(Ruta, "NombreCaja", Caja)
+        ZenriTor.Core.Funciones.Registro.Windows.Grabar(Ruta, "ImpresoraCortes", "CORTES")
+        Dim Avisos As New List(Of String)
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana.Modal AndAlso Not TypeOf Ventana Is ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos Then
+                                               Avisos.Add(String.Join(" | ", Textos(Ventana)))
+                                               ' Sí al corte de caja; los demás avisos se cierran.
+                                               Dim Sí = Botones(Ventana).FirstOrDefault(Function(B) B.DialogResult = DialogResult.Yes)
+                                               If Sí IsNot Nothing Then Sí.PerformClick() Else Ventana.Close()
+                                           End If
+                                       Next
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PVTADOC", "", Nothing, ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.DatabaseList)
+            Esperar(Function() Not Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Documentos).Any())
+            Esperar(Function() Avisos.SkipWhile(Function(A) Not A.Contains("corte de caja")).Skip(1).Any())
+            Reloj.Stop()
+        End Using
+        Using Llave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Ruta)
+            Llave.DeleteValue("NombreCaja", False)
+            Llave.DeleteValue("ImpresoraCortes", False)
+        End Using
+        Dim Corte = Avisos.FindIndex(Function(A) A.Contains("corte de caja"))
+        Assert.True(Corte >= 0)
+        Assert.DoesNotContain(Avisos.Skip(Corte + 1), Function(A) A.Contains("Código de error"))
+    End Sub
+
+    ''' <summary>
     ''' La ventana de tickets (PVTADOC) abierta como su entrada del menú (EjecutaAplicación): con un código de artículo escrito
     ''' en la caja del artículo y Enter, lo busca en el trabajo de fondo y lo pone como renglón del ticket.
     ''' </summary>
