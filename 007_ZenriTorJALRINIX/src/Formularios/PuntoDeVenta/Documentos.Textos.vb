@@ -396,9 +396,9 @@ Partial Public Class Documentos
             Public Const CampoCódigo As String = "pvdoc_suc"
         End Class
         Public Class Pagos
-            Public Const CampoFecha As String = "vdoc_fch"
-            Public Const CampoCorte As String = "vdoc_caj"
-            Public Const CampoCódigo As String = "vdoc_suc"
+            Public Const CampoFecha As String = "pvefe_fch"
+            Public Const CampoCorte As String = "pvefe_caj"
+            Public Const CampoCódigo As String = "pvefe_suc"
         End Class
     End Class
 
