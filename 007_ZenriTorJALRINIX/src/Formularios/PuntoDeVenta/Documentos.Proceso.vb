@@ -320,7 +320,9 @@ Partial Public Class Documentos
                 Case BackgroundWorker.OperacionesEnum.OtrosUsos2 'Información del corte del día
 
                     ' New collections on each run keep one cut from carrying results from a
-                    ' previous one. The queries filter by branch, register NombreDeCaja and date FechaDelCorte.
+                    ' previous one. The queries filter by branch, register NombreDeCaja and the day of
+                    ' FechaDelCorte, the moment the cut runs.
+                    FechaDelCorte = Now
                     DocumentosDelCorte = New Database.Módulos.PuntoDeVenta.Documentos.Colección
                     VentasDelCorte = New Database.Módulos.Ventas.Documentos.Colección
                     EfectivoDelCorte = New Database.Módulos.PuntoDeVenta.Efectivo.Colección
