@@ -280,6 +280,55 @@ Public Class PuntoDeVentaFormulariosTests
     End Sub
 
     ''' <summary>
+    ''' Facturación (PVTAFACEMI) en su modo de alta, con el directorio de exportación por omisión (vacío): Enter en la fecha
+    ''' final lista los tickets del día cuya nota está pagada.
+    ''' </summary>
+    <Fact>
+    Public Sub LaFacturaciónEnAltaListaLosTicketsPagadosDelDía()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Folio = "A" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (3, 'REMISION', 'REM', 1, 0), (4, 'FACTURA', 'FAC', 1, 0)")
+        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art=''")
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T14FAC', 'CLIENTE T14FAC', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_imp, vdoc_tot, vdoc_sal, vdoc_ref_mod, vdoc_ref_tip, vdoc_ref_fol, vdoc_caj) " &
+                 "VALUES ('01', 3, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 0, '', 0, '', @p1)", Folio, Caja)
+        Ejecutar("INSERT INTO pvtadoc (pvdoc_suc, pvdoc_ref_tip, pvdoc_ref_fol, pvdoc_caj, pvdoc_tip, pvdoc_fol, pvdoc_fch, pvdoc_nom, pvdoc_pag_efe, pvdoc_pag_tar, pvdoc_pag_tb, pvdoc_pag_td, pvdoc_pag_cam) " &
+                 "VALUES ('01', 3, @p0, @p1, 1, @p0, NOW(), 'MOSTRADOR', 116, 0, 0, 0, 0)", Folio, Caja)
+        Dim Listados As New List(Of String), Límite = Date.Now.AddSeconds(20), Pedido = False
+        Using Reloj As New Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub()
+                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Factruación).FirstOrDefault()
+                                       If Pantalla Is Nothing Then Exit Sub
+                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
+                                               Ventana.Close()
+                                           End If
+                                       Next
+                                       Dim Listado As DevComponents.AdvTree.AdvTree = Control(Pantalla, "ctrListado")
+                                       Dim FechaFinal As Control = Control(Pantalla, "ctrFechaFinal")
+                                       If Not Pedido AndAlso FechaFinal.Enabled Then
+                                           Pedido = True
+                                           Pantalla.ActiveControl = FechaFinal
+                                           Pantalla.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(Convert.ToChar(13))}))
+                                       ElseIf Pedido AndAlso (Listado.Enabled OrElse Date.Now > Límite) Then
+                                           Listados = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(N) N.Text).ToList()
+                                           Pantalla.BeginInvoke(New MethodInvoker(Sub()
+                                                                                              Pantalla.Close()
+                                                                                              Pantalla.Close()
+                                                                                          End Sub))
+                                       End If
+                                   End Sub
+            Reloj.Start()
+            Aplicaciones.EjecutaAplicación("PVTAFACEMI", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Alta)
+            Reloj.Stop()
+        End Using
+        Ejecutar("DELETE FROM pvtadoc WHERE pvdoc_fol=@p0", Folio)
+        Ejecutar("DELETE FROM vendoc WHERE vdoc_fol=@p0", Folio)
+        Assert.Contains(Folio, Listados)
+    End Sub
+
+    ''' <summary>
     ''' La ventana de tickets (PVTADOC) abierta como su entrada del menú en una máquina sin caja asignada (sin el valor
     ''' NombreCaja que graba PVTACFGPAR): avisa que no hay caja y se cierra sin cargar nada.
     ''' </summary>

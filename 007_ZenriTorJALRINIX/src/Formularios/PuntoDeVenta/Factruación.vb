@@ -666,7 +666,7 @@ Public Class Factruación
                                 ' sorts by date, for >= and <= to bound the range. Both ends are
                                 ' inclusive.
                                 .FillRecords(New Parámetros With {.Where = MóduloPuntoDeVenta.Documentos.Registro.FieldSucursal & "=" & EstructuraGlobal.SucursalDeTrabajo.Código & Constantes.OperadorAND &
-                                                                           MóduloPuntoDeVenta.Documentos.Registro.FieldTipo & "=" & strExportarDirectorio & Constantes.OperadorAND &
+                                                                           MóduloPuntoDeVenta.Documentos.Registro.FieldReferenciaTipo & "=" & CStr(MóduloVenta.Documentos.Constantes.TipoRemisión) & Constantes.OperadorAND &
                                                                            "DATE_FORMAT(" & MóduloPuntoDeVenta.Documentos.Registro.FieldFechaDeRegistro & ",'" & Constantes.DateFormatDB & "')>='" & Format(ctrFechaInicial.Value, Constantes.DateFormatAplicación) & "'" & Constantes.OperadorAND &
                                                                            "DATE_FORMAT(" & MóduloPuntoDeVenta.Documentos.Registro.FieldFechaDeRegistro & ",'" & Constantes.DateFormatDB & "')<='" & Format(ctrFechaFinal.Value, Constantes.DateFormatAplicación) & "'",
                                                                   .OrderBy = MóduloPuntoDeVenta.Documentos.Registro.FieldFecha}, True, False, True, True)

@@ -17,6 +17,7 @@ Namespace Database.Módulos.PuntoDeVenta.Documentos
 #Region "Nombres de columnas que usan los filtros de los formularios"
         Public Const FieldSucursal As String = "pvdoc_suc"
         Public Const FieldTipo As String = "pvdoc_tip"
+        Public Const FieldReferenciaTipo As String = "pvdoc_ref_tip"
         Public Const FieldFecha As String = "pvdoc_fch"
         Public Const FieldFechaDeRegistro As String = "pvdoc_fch"
 #End Region
