@@ -176,10 +176,10 @@ Namespace Formularios.Ventas
             Dim descuentoretisr As Double = 0
             Dim descuentoretiva As Double = 0
 
-            If CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónISR > 0 Then
+            If cbClientes.RegistroSeleccionado IsNot Nothing AndAlso CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónISR > 0 Then
                 descuentoretisr = CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónISR / 100
             End If
-            If CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónIVA > 0 Then
+            If cbClientes.RegistroSeleccionado IsNot Nothing AndAlso CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónIVA > 0 Then
                 descuentoretiva = CType(cbClientes.RegistroSeleccionado, Database.Módulos.Ventas.Clientes.Registro).RetenciónIVA / 100
             End If
 
