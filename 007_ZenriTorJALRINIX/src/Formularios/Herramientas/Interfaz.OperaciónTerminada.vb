@@ -148,9 +148,8 @@ Partial Public Class Interfaz
 
         End If
 
-        ' Successful loads and saves return earlier, so this block runs only after a failed
-        ' operation or for an operation value not handled above. A failed save keeps the window
-        ' open on the import step, so the workbook can be corrected and saved again.
+        ' Successful loads and saves return earlier. A failed save does not close the window: it
+        ' stays on the import step, so the workbook can be corrected and saved again.
         If Argumentos.Operación = Clases.BackgroundWorker.OperacionesEnum.GrabandoInformación AndAlso Argumentos.OperaciónCorrecta Then
             ' Si se está grabando la información para cerrar la ventana entonces 
             ' cerrar la ventana.
