@@ -661,12 +661,12 @@ Public Class [CFD_Nx]
             Dim rutaComp As String = RutaBase + "\" + _Comprobante.Emisor.Rfc + "\"
 
             If Ruta <> "" Then
-                If Ruta.Trim.EndsWith("") Then
+                If Ruta.Trim.EndsWith("\") Then
                     ' Ruta is used as given. GetCadenaOriginal appends a file name straight onto
                     ' it, so Ruta needs a trailing separator.
                     rutaComp = Ruta
                 Else
-                    rutaComp = Ruta + ""
+                    rutaComp = Ruta + "\"
                 End If
             End If
 

@@ -352,7 +352,8 @@ Public Class CFDITests
         Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
         CrearCertificado(d, cer, key)
         Dim errores As String = Nothing, ex As Exception = Nothing
-        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d & "/", "nomina", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Assert.True(x.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "nomina", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Assert.True(File.Exists(Path.Combine(d, "cadenaPrueba_NOMINA.txt")))
         Dim n As XNamespace = "http://www.sat.gob.mx/nomina12"
         Dim otros = XDocument.Load(Path.Combine(d, "NOMINA.xml")).Descendants(n + "OtroPago").ToList()
         Assert.Equal("50.00", otros(0).Element(n + "SubsidioAlEmpleo").@SubsidioCausado)
