@@ -327,6 +327,8 @@ Public Class [CFD_Nx]
                 If cPercepcionesSeparacionIndemnizacion.TotalPagado <> Nothing Then .SeparacionIndemnizacion = cPercepcionesSeparacionIndemnizacion
                 If cPercepcionesJubilacionPencionRetiro.IngresoAcumulable <> Nothing Then .JubilacionPensionRetiro = cPercepcionesJubilacionPencionRetiro
             End With
+            ' Without any percepcion the section is left out, like Deducciones below.
+            If cPercepcion Is Nothing Then .Percepciones = Nothing
 
             'comprobante/complemento/nomina/deducciones
             If cDeduccion IsNot Nothing Then

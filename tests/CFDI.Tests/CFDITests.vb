@@ -360,6 +360,7 @@ Public Class CFDITests
         Assert.Null(otros(0).Element(n + "CompensacionSaldosAFavor"))
         Assert.Null(otros(1).Element(n + "SubsidioAlEmpleo"))
         Assert.Equal("30.00", otros(1).Element(n + "CompensacionSaldosAFavor").@SaldoAFavor)
+        Assert.Empty(XDocument.Load(Path.Combine(d, "NOMINA.xml")).Descendants(n + "Percepciones"))
     End Sub
 
     <Fact>
