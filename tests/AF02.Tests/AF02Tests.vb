@@ -215,7 +215,7 @@ Public Class AF02Tests
 
     <Fact>
     Public Sub LosPrestadoresDeServiciosSeLeenDePrestadoresXlsxYSeRestanDeLoPropio()
-        ' Prestadores.xlsx, en la carpeta de trabajo del programa: un renglón de Bruno (empleado cargado) y otro de un RFC
+        ' Prestadores.xlsx, en la carpeta de trabajo del programa: un renglón de Bruno (empleado cargado, CUC de seis caracteres) y otro de un RFC
         ' que no está en la nómina.
         Dim Anterior = Environment.CurrentDirectory
         Dim Trabajo = Copia()
@@ -226,7 +226,7 @@ Public Class AF02Tests
         Try
             Assert.True(Ejecutar(f, Clases.BackgroundWorker.OperacionesEnum.CargandoInformación, Directorio).OperaciónCorrecta)
             Dim Cliente = Fila(f, "DIRB900720KX3").Nodes.Cast(Of Node).Single()
-            Assert.Equal({"CLI010101AA1", "CLIENTE DE SERVICIOS", "CUCCLIENTE"}, {Cliente.Cells(0).Text, Cliente.Cells(1).Text, Cliente.Cells(5).Text})
+            Assert.Equal({"CLI010101AA1", "CLIENTE DE SERVICIOS", "CUCCLI"}, {Cliente.Cells(0).Text, Cliente.Cells(1).Text, Cliente.Cells(5).Text})
             Assert.Equal(5000.0, CDbl(Cliente.Cells(2).Text))
             Assert.Equal(1, f.ctrCaptureGrid.Nodes.Cast(Of Node).Sum(Function(n) n.Nodes.Count))
             Assert.Equal(32600.0, f.ctrPercepcionesPropios.Value)
@@ -243,7 +243,7 @@ Public Class AF02Tests
             Dim Prestadores = File.ReadAllLines(Path.Combine(Directorio, "PS_CPE010101AB1-AF02-202401-0.txt"))
             Assert.Equal(2, Prestadores.Length)
             Assert.EndsWith("|202401", Prestadores(0))
-            Assert.Equal("CUCCLIENTE|CLI010101AA1|CLIENTE DE SERVICIOS|DIRB900720KX3|BRUNO DIAZ RUIZ|5000.00|0.00|5000.00|S", Prestadores(1))
+            Assert.Equal("CUCCLI|CLI010101AA1|CLIENTE DE SERVICIOS|DIRB900720KX3|BRUNO DIAZ RUIZ|5000.00|0.00|5000.00|S", Prestadores(1))
         Finally
             Cerrar(f)
             Environment.CurrentDirectory = Anterior

@@ -377,10 +377,9 @@ Partial Public Class Principal
                             ' Validamos si cuenta con proveedores de servicios
                             For Each RenglónCliente As Node In Renglón.Nodes
                                 ' The line starts with the first 10 characters of the client's
-                                ' CUC, so that CUC needs at least 10 characters. A shorter one
-                                ' throws and the whole save ends in the outer Catch. The régimen
+                                ' CUC; a shorter or empty one is written whole. The régimen
                                 ' written here is the employee's, not the client's.
-                                InserciónPS.AppendLine(RenglónCliente.Cells(5).Text.Substring(0, 10) & "|" & RenglónCliente.Cells(0).Text & "|" & RenglónCliente.Cells(1).Text & "|" & Renglón.Cells(0).Text & "|" & Renglón.Cells(1).Text & "|" & Format(CDbl(RenglónCliente.Cells(2).Text), "#0.00") & "|" & Format(CDbl(RenglónCliente.Cells(3).Text), "#0.00") & "|" & Format(CDbl(RenglónCliente.Cells(4).Text), "#0.00") & "|" & Régimen)
+                                InserciónPS.AppendLine(Microsoft.VisualBasic.Left(RenglónCliente.Cells(5).Text, 10) & "|" & RenglónCliente.Cells(0).Text & "|" & RenglónCliente.Cells(1).Text & "|" & Renglón.Cells(0).Text & "|" & Renglón.Cells(1).Text & "|" & Format(CDbl(RenglónCliente.Cells(2).Text), "#0.00") & "|" & Format(CDbl(RenglónCliente.Cells(3).Text), "#0.00") & "|" & Format(CDbl(RenglónCliente.Cells(4).Text), "#0.00") & "|" & Régimen)
 
                                 CPercepciones -= RenglónCliente.Cells(2).Text
                                 CExentas -= RenglónCliente.Cells(3).Text
