@@ -183,7 +183,7 @@ Namespace Funciones
 
 
             ' The loop reads the text into pieces; any character that isn't a level mark, letter,
-            ' digit, point or white space becomes an operator piece.
+            ' digit, point or white space becomes an operator piece, except a minus read as a sign.
             For Iterador As Integer = 0 To Largo - 1 Step 1
                 Dim cActual As Char = Texto.Chars(Iterador)
 
@@ -296,6 +296,9 @@ Namespace Funciones
 
                         '' Lo mío ahora es cargar el operador
                         Dim p1 As New Pieza(cActual, Nivel)
+                        ' A minus right after an operator or a function is a sign. It is loaded as
+                        ' function 0, which negates the piece after it.
+                        If cActual = a.l.gf AndAlso (arList.Item(arList.Count - 1).getTipo = TipoOperador OrElse arList.Item(arList.Count - 1).getTipo = TipoFunción) Then p1 = New Pieza(0, Nivel, a.l.fz)
                         arList.Add(p1)
                     End If
 
@@ -355,13 +358,16 @@ Namespace Funciones
 
                 '' The order goes as follows: 1) Functions, then 2) Exponents, then 3) Multiplication and Division, 
                 '' finally, 4) Addition and Subtraction
-                ' Evaluating the functions first
-                For Indice1 = 0 To Total - 1
+                ' Evaluating the functions first, right to left, so a sign reads the value of a
+                ' function or sign that follows it.
+                For Indice1 = Total - 1 To 0 Step -1
 
                     ' A function only reads the piece right after it. By now that piece holds the
                     ' folded value of the argument.
                     If arList.Item(Indice1).getNivel = Nivel AndAlso arList.Item(Indice1).getTipo = TipoFunción Then
                         Select Case arList.Item(Indice1).getFunción
+                            Case 0
+                                arList.Item(Indice1).setAcumula(-arList.Item(Indice1 + 1).getAcumula)
                             Case 1
                                 arList.Item(Indice1).setAcumula(Math.Sin(arList.Item(Indice1 + 1).getAcumula))
                             Case 2
