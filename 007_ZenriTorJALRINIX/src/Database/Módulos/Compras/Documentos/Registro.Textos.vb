@@ -46,8 +46,8 @@ Namespace Database.Módulos.Compras.Documentos
         Private Const CAMCrdcPro As String = "cren_pro"
         Private Const CAMCrdcRen As String = "cren_ren"
         Private Const CAMCappSuc As String = "capl_suc"
-        Private Const CAMCappRefTip As String = "capl_ref_tip"
-        Private Const CAMCappRefFol As String = "capl_ref_fol"
+        Private Const CAMCappTip As String = "capl_tip"
+        Private Const CAMCappFol As String = "capl_fol"
         Private Const CAMCcmAbr As String = "ccm_abr"
         Private Const CAMCproNomFis As String = "cpro_nom_fis"
         ' Títulos y formatos de la búsqueda.

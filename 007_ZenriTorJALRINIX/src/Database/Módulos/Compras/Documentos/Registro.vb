@@ -692,12 +692,12 @@ Public Class Registro
 
             'Instruímos la Cancelación de las Aplicaciones.
             Dim _Aplicaciones As New Aplicaciones.Colección
-            ' Applications are looked up by their reference type and folio equal to this document.
-            ' An empty result skips the loop.
+            ' Applications are looked up by this document's branch, type and folio, the own type
+            ' and folio CreateDocument stamps on them. An empty result skips the loop.
             If _Aplicaciones.FillRecords(New Parámetros With {
                 .Where = CAMCappSuc + " = '" + MySqlHelper.EscapeString(Objeto.Sucursal.Código) + "' AND " +
-                         CAMCappRefTip + " = " + CStr(Objeto.Tipo.Código) + " AND " +
-                         CAMCappRefFol + " = '" + MySqlHelper.EscapeString(Objeto.Folio) + "'"
+                         CAMCappTip + " = " + CStr(Objeto.Tipo.Código) + " AND " +
+                         CAMCappFol + " = '" + MySqlHelper.EscapeString(Objeto.Folio) + "'"
                 }) = 0 Then
                 _Aplicaciones = Nothing
             End If
