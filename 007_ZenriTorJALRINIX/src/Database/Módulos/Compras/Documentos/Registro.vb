@@ -705,6 +705,9 @@ Public Class Registro
                 For Each App In _Aplicaciones
                     MySqlComando.Parameters.Clear()
                     Compras.Aplicaciones.Registro.AddParámetros(MySqlComando, App, Cadena_Vacía)
+                    SentenciaSQL = Compras.Aplicaciones.Registro.GetSentenciaDelete
+                    MySqlComando.CommandText = SentenciaSQL
+                    MySqlComando.ExecuteNonQuery()
                     MySqlComando.Parameters.Clear()
                     MySqlComando.Parameters.AddWithValue(PRMCdocSuc, App.Sucursal)
                     MySqlComando.Parameters.AddWithValue(PRMCdocTip, App.ReferenciaTipo)
