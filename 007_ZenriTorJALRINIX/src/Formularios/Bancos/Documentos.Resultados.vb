@@ -10,10 +10,10 @@ Partial Public Class Documentos
     ''' </summary>
     Private Sub Proceso_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ctrBackgroundWorker.RunWorkerCompleted
         Dim argumentos As Clases.BackgroundWorker.Argumentos = CType(e.Result, Clases.BackgroundWorker.Argumentos)
-        ' Every successful operation first clears the modified flag, hides progress and unlocks
-        ' the controls before its own handling.
+        ' Every successful operation first clears the modified flag (except the account and
+        ' category lookups), hides progress and unlocks the controls before its own handling.
         If argumentos.OperaciónCorrecta Then
-            Modificado = False
+            If argumentos.Operación <> Clases.BackgroundWorker.OperacionesEnum.GetCuenta AndAlso argumentos.Operación <> Clases.BackgroundWorker.OperacionesEnum.GetRubro Then Modificado = False
             ChangeProgresoControl(False, True)
             DesbloquearControles(True)
             Select Case argumentos.Operación
