@@ -438,7 +438,7 @@ Partial Public Class Historial
                                                & Sqls.And _
                                                & Aplicaciones.Campos.TipoAplica.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, Documento.Tipo.Código) _
                                                & Sqls.And _
-                                               & Aplicaciones.Campos.FolioAplica.ToSqlWhere(Core.Enumeradores.TipoDato.Entero, Documento.Folio)
+                                               & Aplicaciones.Campos.FolioAplica.ToSqlWhere(Core.Enumeradores.TipoDato.Cadena, Documento.Folio)
                                     }
                                     .FillRecords(Parámetros)
                                 End With
