@@ -423,6 +423,7 @@ Partial Public Class Historial
                                 .FillRecords(Parámetros, True, False, False)
                             End With
                         End If
+                    End If
 
                         ' Aplicaciones
                         For Each Documento In DB
@@ -445,8 +446,6 @@ Partial Public Class Historial
                             End If
 
                         Next
-
-                    End If
 
                     ' If SelectedIndex is neither 0 nor 1, no query runs and the new, empty
                     ' collection is still returned as the result.
