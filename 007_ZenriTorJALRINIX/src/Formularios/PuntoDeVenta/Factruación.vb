@@ -465,9 +465,9 @@ Public Class Factruación
                                             .ISRRetenido += itm.ISRRetenido
                                             .IVARetenido += itm.IVARetenido
                                             .Total += itm.Total
-                                            ' Unit costs are summed across the merged rows, just
-                                            ' like the totals.
-                                            .CostoUnitario += itm.CostoUnitario
+                                            ' The unit cost equals the running total cost, like
+                                            ' the unit subtotal and unit tax.
+                                            .CostoUnitario = .CostoTotal + itm.CostoTotal
                                             .CostoTotal += itm.CostoTotal
                                         End With
                                     Else
@@ -483,7 +483,7 @@ Public Class Factruación
                                             .ISRRetenido = itm.ISRRetenido
                                             .IVARetenido = itm.IVARetenido
                                             .Total = itm.Total
-                                            .CostoUnitario = itm.CostoUnitario
+                                            .CostoUnitario = itm.CostoTotal
                                             .CostoTotal = itm.CostoTotal
                                         End With
                                     End If
