@@ -361,7 +361,7 @@ Partial Public Class Transacciones
 
             ElseIf sender Is Me.ctrFooterButtonDateNow Then
 
-                Me.ctrFooterSaleDateBefore.Value = Now
+                Me.ctrFooterSaleDateBefore.Value = Today
                 Me.ctrFooterSaleDateAfter.Value = Now
                 Me.ctrFooterSaleDateAfter.Focus()
 
