@@ -371,10 +371,10 @@ Partial Public Class Transacciones
 
             ElseIf sender Is Me.ctrFooterButtonDateCurrentWeek Then
 
-                Dim datDate As Date = Now
+                Dim datDate As Date = Today
 
-                ' Steps back one day at a time until Monday, and stays put if today is Monday. A
-                ' Thursday, for example, steps back 3 days.
+                ' Starts at midnight today and steps back one day at a time until Monday, and stays
+                ' put if today is Monday. A Thursday, for example, steps back 3 days.
                 Do While datDate.DayOfWeek <> DayOfWeek.Monday
                     datDate = datDate.AddDays(-1)
                 Loop
