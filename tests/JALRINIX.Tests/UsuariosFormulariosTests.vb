@@ -39,7 +39,7 @@ Public Class UsuariosFormulariosTests
         Dim Ventana = Principal()
         Ventana.UpdateAccesos()
         Assert.True(Opción("GENEMP").Visible AndAlso Opción("GENGPOUSU").Visible)
-        Dim Clave As String = Nothing
+        Dim Clave As String = Nothing, Avisos As New List(Of String)
         Try
             EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Generales.GruposUsuarios)("GENGPOUSU",
                 Sub(Pantalla)
@@ -63,7 +63,18 @@ Public Class UsuariosFormulariosTests
                     Nodo("GENGPOUSU").Cells(1).Checked = False
                     CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                     Esperar(Function() Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString = "1")
-                End Sub, Opción:=Opción("GENGPOUSU"))
+                    ' Modificar (F3): marcado un derecho con la barra espaciadora, cerrar pregunta por los cambios sin grabar.
+                    Esperar(Function() Código.Enabled)
+                    CType(Campo(Pantalla, "ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).PerformClick()
+                    Application.DoEvents()
+                    Código.Text = Clave
+                    Código.PerformButtonCustomClick()
+                    Esperar(Function() Nombre.Enabled)
+                    Avisos.Clear()
+                    Tecla(Pantalla, Árbol, Keys.Space)
+                    Pantalla.Close()
+                    Assert.NotEmpty(Avisos)
+                End Sub, Avisos, Opción("GENGPOUSU"))
             Assert.Equal("1", Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString)
 
             Dim Usuario As New ZenriTor.JALRINIX.Database.Módulos.Generales.Usuarios.Registro With {

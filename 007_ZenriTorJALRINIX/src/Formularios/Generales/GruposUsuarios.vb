@@ -407,12 +407,12 @@ Public Class GruposUsuarios
     End Sub
 
     ''' <summary>
-    ''' Evento disparado al cambiar la selección (check) dentro de alguna acción especial
+    ''' Evento disparado al cambiar la selección (check) de algún permiso o de alguna acción especial
     ''' </summary>
     ''' <param name="sender">Proviene del control que desencadenó el evento</param>
     ''' <param name="e">Contiene los argumentos reportados por el evento</param>
     ''' <remarks></remarks>
-    Private Sub ctrParámetros_AfterCheck(ByVal sender As Object, ByVal e As AdvTreeCellEventArgs) Handles ctrAccionesEspeciales.AfterCheck
+    Private Sub ctrParámetros_AfterCheck(ByVal sender As Object, ByVal e As AdvTreeCellEventArgs) Handles ctrParámetros.AfterCheck, ctrAccionesEspeciales.AfterCheck
         Modificado = True
 
         ' Checks raised by expanding a node do not change the exclusion list.
