@@ -61,8 +61,13 @@ Public Class UsuariosFormulariosTests
                     CType(Campo(Pantalla, "ctrMenúContextualParámetrosTodasLista"), DevComponents.DotNetBar.ButtonItem).PerformClick()
                     Nodo("GENEMP").Checked = False
                     Nodo("GENGPOUSU").Cells(1).Checked = False
+                    ' Elegido Acreedores (BANACR), su acción especial se quita con el ratón.
+                    Árbol.SelectedNode = Nodo("BANACR")
+                    Dim Acciones = CType(Campo(Pantalla, "ctrAccionesEspeciales"), DevComponents.AdvTree.AdvTree)
+                    GetType(DevComponents.AdvTree.AdvTree).GetMethod("CambiarCheck", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Acciones, {Acciones.Nodes(0).Cells(0), DevComponents.AdvTree.eTreeAction.Mouse})
                     CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).PerformClick()
                     Esperar(Function() Valor("SELECT COUNT(*) FROM gengpousu WHERE ggus_cod=@p0", Clave).ToString = "1")
+                    Assert.Contains(";BANACR=:BANACRAVI|;", CStr(Valor("SELECT ggus_par FROM gengpousu WHERE ggus_cod=@p0", Clave)))
                     ' Modificar (F3): marcado un derecho con la barra espaciadora, cerrar pregunta por los cambios sin grabar.
                     Esperar(Function() Código.Enabled)
                     CType(Campo(Pantalla, "ctrToolItemEdit"), DevComponents.DotNetBar.ButtonItem).PerformClick()

@@ -420,9 +420,9 @@ Public Class GruposUsuarios
 
         Select Case True
             Case sender Is ctrAccionesEspeciales
-                ' The list follows the check state of the selected node.
-                If ctrAccionesEspeciales.SelectedNode IsNot Nothing Then
-                    With ctrAccionesEspeciales.SelectedNode
+                ' The list follows the check state of the node whose box changed.
+                If e.Cell.Parent IsNot Nothing Then
+                    With e.Cell.Parent
                         If .Checked = True Then
                             If accionesEspecialesExcluidas.Contains(CStr(.Tag)) Then
                                 accionesEspecialesExcluidas.Remove(CStr(.Tag))
@@ -477,7 +477,7 @@ Public Class GruposUsuarios
                 End If
 
             ' The exclusion list is updated here for each node instead of being left to
-            ' AfterCheck, which only looks at the selected node.
+            ' AfterCheck.
             Case sender Is ctrMenúContextualAccionesTodasLista
                 For Each nodo As Node In ctrAccionesEspeciales.Nodes
                     nodo.Checked = True
