@@ -372,8 +372,7 @@ Namespace Formularios.Inventarios
                 Me.ctrStatusBarCtl_Guardar.Enabled = CanSave
             End If
 
-            ' Every sender passed here must expose ButtonCustom2, because
-            ' formController_SiguienteFolio reads it late-bound.
+            ' formController_SiguienteFolio acts only for the folio box.
             formController_SiguienteFolio(sender, e)
 
 
