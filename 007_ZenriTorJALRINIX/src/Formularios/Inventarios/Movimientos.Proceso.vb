@@ -198,7 +198,7 @@ Namespace Formularios.Inventarios
                             ' Left-pads with zeros to MaxLength, so with MaxLength 6, "42" becomes
                             ' "000042". A longer text keeps only its rightmost MaxLength
                             ' characters.
-                            ctrTextBoxFolio.Text = Microsoft.VisualBasic.Right(New String("0"c, ctrTextBoxFolio.MaxLength) & ctrTextBoxFolio.Text.Trim, ctrTextBoxFolio.MaxLength)
+                            Me.Invoke(New MethodInvoker(Sub() ctrTextBoxFolio.Text = Microsoft.VisualBasic.Right(New String("0"c, ctrTextBoxFolio.MaxLength) & ctrTextBoxFolio.Text.Trim, ctrTextBoxFolio.MaxLength)))
                             ' Backslashes and single quotes are doubled because the folio is
                             ' placed inside a string literal in the filter: O'Neil becomes
                             ' O''Neil.
