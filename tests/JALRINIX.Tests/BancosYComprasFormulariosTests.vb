@@ -200,6 +200,24 @@ Public Class BancosYComprasFormulariosTests
         Assert.Equal(0, Postal)
     End Sub
 
+    ''' <summary>En Cuentas (BANCTA): Agregar, la clave dada y el banco 012; devuelve el nombre, ya encendido.</summary>
+    Private Shared Function AgregarCuentaDelBanco012(Pantalla As Form, Código As String) As Control
+        Dim Agregar As DevComponents.DotNetBar.ButtonItem = CampoAcreedores(Pantalla, "_ctrToolItemNew")
+        Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
+        Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
+        Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
+        Esperar(Function() Agregar.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+        Agregar.PerformClick()
+        Esperar(Function() Cuadro.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
+        Cuadro.Text = Código
+        Cuadro.PerformButtonCustomClick()
+        Esperar(Function() Nombre.Enabled)
+        Banco.Text = "012"
+        Banco.PerformButtonCustomClick()
+        Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+        Return Nombre
+    End Function
+
     ''' <summary>
     ''' Cuentas (BANCTA) como la abre su entrada del menú: F2 (Agregar), el código tecleado está libre, el banco se halla por
     ''' su clave, con nombre y calle Guardar se enciende y graba la cuenta en bancta (con la sucursal de trabajo).
@@ -213,19 +231,7 @@ Public Class BancosYComprasFormulariosTests
         Try
             EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas)("BANCTA",
                 Sub(Pantalla)
-                    Dim Agregar As DevComponents.DotNetBar.ButtonItem = CampoAcreedores(Pantalla, "_ctrToolItemNew")
-                    Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
-                    Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
-                    Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
-                    Esperar(Function() Agregar.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
-                    Agregar.PerformClick()
-                    Esperar(Function() Cuadro.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
-                    Cuadro.Text = Código
-                    Cuadro.PerformButtonCustomClick()
-                    Esperar(Function() Nombre.Enabled)
-                    Banco.Text = "012"
-                    Banco.PerformButtonCustomClick()
-                    Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+                    Dim Nombre = AgregarCuentaDelBanco012(Pantalla, Código)
                     Dim Guardar As DevComponents.DotNetBar.ButtonX = CampoAcreedores(Pantalla, "_ctrBotónCancelar")
                     GuardarApagadoSinNombre = Not Guardar.Enabled
                     Nombre.Text = "CUENTA DE PRUEBA"
@@ -258,19 +264,7 @@ Public Class BancosYComprasFormulariosTests
         Try
             EnLaPantalla(Of ZenriTor.JALRINIX.Formularios.Bancos.Cuentas)("BANCTA",
                 Sub(Pantalla)
-                    Dim Agregar As DevComponents.DotNetBar.ButtonItem = CampoAcreedores(Pantalla, "_ctrToolItemNew")
-                    Dim Cuadro As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrMoneda")
-                    Dim Banco As ZenriTor.Core.Forms.Controles.SearchTextBoxX = CampoAcreedores(Pantalla, "_ctrNumeroCliente")
-                    Dim Nombre As Control = CampoAcreedores(Pantalla, "_ctrEstadoText")
-                    Esperar(Function() Agregar.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
-                    Agregar.PerformClick()
-                    Esperar(Function() Cuadro.Enabled AndAlso Pantalla.Cursor = Cursors.Default)
-                    Cuadro.Text = Código
-                    Cuadro.PerformButtonCustomClick()
-                    Esperar(Function() Nombre.Enabled)
-                    Banco.Text = "012"
-                    Banco.PerformButtonCustomClick()
-                    Esperar(Function() Banco.RegistroSeleccionado IsNot Nothing)
+                    Dim Nombre = AgregarCuentaDelBanco012(Pantalla, Código)
                     Nombre.Text = "CUENTA DE PRUEBA"
                     CType(CampoAcreedores(Pantalla, "_ctrMunicipioDelegacion"), Control).Text = "CALLE 2"
                     Ejecutar("INSERT INTO bancta (bcta_cod,bcta_suc,bcta_ban,bcta_nom) VALUES (@p0,'01','012','OTRA ESTACIÓN')", Código)

@@ -230,21 +230,8 @@ Public Class PuntoDeVentaFormulariosTests
         Assert.Equal(0, UnoGrabado)
     End Sub
 
-    ''' <summary>
-    ''' Facturación (PVTAFACEMI) en su modo de cancelación: Enter en la fecha final lista las facturas activas del punto de venta
-    ''' del día (tipo de factura, hechas de una nota de venta), no las de otro tipo.
-    ''' </summary>
-    <Fact>
-    Public Sub LaFacturaciónListaLasFacturasDelPuntoDeVentaDelDía()
-        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
-        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
-        Dim Folio = "F" & (Date.Now.Ticks Mod 100000000).ToString
-        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (4, 'FACTURA', 'FAC', 1, 0)")
-        ' Sin artículo de facturación (leerlo pasa por los parámetros especiales del artículo, texto oculto).
-        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art=''")
-        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T14FAC', 'CLIENTE T14FAC', 'XAXX010101000', '01', '01', '616')")
-        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_imp, vdoc_tot, vdoc_sal, vdoc_ref_mod, vdoc_ref_tip, vdoc_ref_fol) " &
-                 "VALUES ('01', 4, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1'), ('01', 1, @p1, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1')", Folio, Folio & "X")
+    ''' <summary>Abre Facturación (PVTAFACEMI) en la acción dada, pulsa Enter en la fecha final y devuelve el listado.</summary>
+    Private Function ListadoDeFacturación(Acción As ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum) As List(Of String)
         Dim Listados As New List(Of String), Límite = Date.Now.AddSeconds(20), Pedido = False
         Using Reloj As New Timer With {.Interval = 100}
             AddHandler Reloj.Tick, Sub()
@@ -271,9 +258,28 @@ Public Class PuntoDeVentaFormulariosTests
                                        End If
                                    End Sub
             Reloj.Start()
-            Aplicaciones.EjecutaAplicación("PVTAFACEMI", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Cancelación)
+            Aplicaciones.EjecutaAplicación("PVTAFACEMI", CatálogoDatabaseAction:=Acción)
             Reloj.Stop()
         End Using
+        Return Listados
+    End Function
+
+    ''' <summary>
+    ''' Facturación (PVTAFACEMI) en su modo de cancelación: Enter en la fecha final lista las facturas activas del punto de venta
+    ''' del día (tipo de factura, hechas de una nota de venta), no las de otro tipo.
+    ''' </summary>
+    <Fact>
+    Public Sub LaFacturaciónListaLasFacturasDelPuntoDeVentaDelDía()
+        If VariablesGlobales.Aplicaciones.Count = 0 Then Aplicaciones.FillAplicaciones()
+        ZenriTor.Core.Aplicación.Ensamblado.RootNameSpace = "ZenriTor.JALRINIX"
+        Dim Folio = "F" & (Date.Now.Ticks Mod 100000000).ToString
+        Ejecutar("INSERT IGNORE INTO vencfgmov (vcm_cod, vcm_nom, vcm_abr, vcm_tip, vcm_rep) VALUES (4, 'FACTURA', 'FAC', 1, 0)")
+        ' Sin artículo de facturación (leerlo pasa por los parámetros especiales del artículo, texto oculto).
+        Ejecutar("UPDATE pvtacfgpar SET pvcp_fac_art=''")
+        Ejecutar("INSERT IGNORE INTO vencli (vcli_cod, vcli_nom_fis, vcli_rfc, vcli_tip, vcli_gir, vcli_reg_fis) VALUES ('T14FAC', 'CLIENTE T14FAC', 'XAXX010101000', '01', '01', '616')")
+        Ejecutar("INSERT INTO vendoc (vdoc_suc, vdoc_tip, vdoc_fol, vdoc_cli, vdoc_fch, vdoc_sta, vdoc_sub, vdoc_imp, vdoc_tot, vdoc_sal, vdoc_ref_mod, vdoc_ref_tip, vdoc_ref_fol) " &
+                 "VALUES ('01', 4, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1'), ('01', 1, @p1, 'T14FAC', NOW(), 'A', 100, 16, 116, 116, 'VENTAS', 3, 'N1')", Folio, Folio & "X")
+        Dim Listados = ListadoDeFacturación(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Cancelación)
         Ejecutar("DELETE FROM vendoc WHERE vdoc_fol IN (@p0, @p1)", Folio, Folio & "X")
         Assert.Contains(Folio, Listados)
         Assert.DoesNotContain(Folio & "X", Listados)
@@ -295,34 +301,7 @@ Public Class PuntoDeVentaFormulariosTests
                  "VALUES ('01', 3, @p0, 'T14FAC', NOW(), 'A', 100, 16, 116, 0, '', 0, '', @p1)", Folio, Caja)
         Ejecutar("INSERT INTO pvtadoc (pvdoc_suc, pvdoc_ref_tip, pvdoc_ref_fol, pvdoc_caj, pvdoc_tip, pvdoc_fol, pvdoc_fch, pvdoc_nom, pvdoc_pag_efe, pvdoc_pag_tar, pvdoc_pag_tb, pvdoc_pag_td, pvdoc_pag_cam) " &
                  "VALUES ('01', 3, @p0, @p1, 1, @p0, NOW(), 'MOSTRADOR', 116, 0, 0, 0, 0)", Folio, Caja)
-        Dim Listados As New List(Of String), Límite = Date.Now.AddSeconds(20), Pedido = False
-        Using Reloj As New Timer With {.Interval = 100}
-            AddHandler Reloj.Tick, Sub()
-                                       Dim Pantalla = Application.OpenForms.OfType(Of ZenriTor.JALRINIX.Formularios.PuntoDeVenta.Factruación).FirstOrDefault()
-                                       If Pantalla Is Nothing Then Exit Sub
-                                       For Each Ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                           If Ventana IsNot Pantalla AndAlso Ventana.Modal Then
-                                               Ventana.Close()
-                                           End If
-                                       Next
-                                       Dim Listado As DevComponents.AdvTree.AdvTree = Control(Pantalla, "ctrListado")
-                                       Dim FechaFinal As Control = Control(Pantalla, "ctrFechaFinal")
-                                       If Not Pedido AndAlso FechaFinal.Enabled Then
-                                           Pedido = True
-                                           Pantalla.ActiveControl = FechaFinal
-                                           Pantalla.BeginInvoke(Sub() GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pantalla, {New KeyPressEventArgs(Convert.ToChar(13))}))
-                                       ElseIf Pedido AndAlso (Listado.Enabled OrElse Date.Now > Límite) Then
-                                           Listados = Listado.Nodes.Cast(Of DevComponents.AdvTree.Node).Select(Function(N) N.Text).ToList()
-                                           Pantalla.BeginInvoke(New MethodInvoker(Sub()
-                                                                                              Pantalla.Close()
-                                                                                              Pantalla.Close()
-                                                                                          End Sub))
-                                       End If
-                                   End Sub
-            Reloj.Start()
-            Aplicaciones.EjecutaAplicación("PVTAFACEMI", CatálogoDatabaseAction:=ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Alta)
-            Reloj.Stop()
-        End Using
+        Dim Listados = ListadoDeFacturación(ZenriTor.Core.Forms.Templates.CatalogForm.DatabaseAcciónEnum.Alta)
         Ejecutar("DELETE FROM pvtadoc WHERE pvdoc_fol=@p0", Folio)
         Ejecutar("DELETE FROM vendoc WHERE vdoc_fol=@p0", Folio)
         Assert.Contains(Folio, Listados)
