@@ -836,9 +836,9 @@ Public Class ComplementoCCE
     End Sub
 
     Private Sub AgregarTraslados(ByVal TrasladoBase As String, ByVal TrasladoImpuesto As String, ByVal TrasladoTipoFactor As String, Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = 0)
-        ' Only a nonzero amount adds a traslado entry, but any non-null base still flags
-        ' TotalImpuestosTrasladados. When no entry exists, that total becomes "0.00".
-        If Not TrasladoImporte = 0 Then 'Si hay importe trasladado
+        ' A nonzero amount or a given base adds a traslado entry, so a 0 % rate with its base is
+        ' listed. Any non-null base flags TotalImpuestosTrasladados, "0.00" when no entry exists.
+        If Not TrasladoImporte = 0 OrElse TrasladoBase IsNot Nothing Then 'Si hay importe trasladado o base
             TrasladosI.Add(New ComprobanteImpuestosTraslado() With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
         End If
         With cImpuestos

@@ -442,9 +442,9 @@ Public Class ComplementoTerceros
     End Sub
 
     Private Sub AgregarTraslados(ByVal TrasladoBase As String, ByVal TrasladoImpuesto As String, ByVal TrasladoTipoFactor As String, Optional ByVal TrasladoTasa As String = Nothing, Optional ByVal TrasladoImporte As Decimal = 0.0)
-        ' A transfer with importe 0 is not listed. TotalImpuestosTrasladados is still set whenever
-        ' a Base is given, to "0.00" when nothing is listed.
-        If Not TrasladoImporte = 0.0 Then Me.TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
+        ' A transfer with importe 0 is listed when a Base is given. TotalImpuestosTrasladados is set
+        ' whenever a Base is given, to "0.00" when nothing is listed.
+        If Not TrasladoImporte = 0.0 OrElse TrasladoBase IsNot Nothing Then Me.TrasladosI.Add(New ComprobanteImpuestosTraslado With {.Base = TrasladoBase, .Impuesto = TrasladoImpuesto, .TipoFactor = TrasladoTipoFactor, .TasaOCuota = TrasladoTasa, .Importe = TrasladoImporte})
         With Me.cImpuestos
             If Not TrasladoBase Is Nothing Then
                 .TotalImpuestosTrasladadosSpecified = True

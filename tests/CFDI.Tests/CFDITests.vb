@@ -339,6 +339,32 @@ Public Class CFDITests
     End Sub
 
     <Fact>
+    Public Sub CCEYTerceros_LaTasaCeroQuedaEnLosTrasladosDelComprobante()
+        ' The 0 % rate with its base, as ImpLocales: both builders list it in the header transfers.
+        Dim cce As New ComplementoCCE, terceros As New ComplementoTerceros
+        cce.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA")
+        cce.AgregarReceptor("TUCA2107035N9", "G03", "RECEPTOR DE PRUEBA", "58160", "612")
+        cce.AgregarImpuesto("500.00", "002", "Tasa", "0.000000", "0.00")
+        cce.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "500.00", "MXN", "500.00", "I", "01", "67800")
+        terceros.AgregarEmisor("EKU9003173C9", "601", "EMISOR DE PRUEBA")
+        terceros.AgregarReceptor("TUCA2107035N9", "G03", "RECEPTOR DE PRUEBA", "58160", "612")
+        terceros.AgregarImpuesto("500.00", "002", "Tasa", "0.000000", "0.00")
+        terceros.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "500.00", "MXN", "500.00", "I", "01", "67800")
+
+        Dim d As String = Temporal()
+        Dim cer As String = Path.Combine(d, "certificado.cer"), key As String = Path.Combine(d, "llave.key")
+        CrearCertificado(d, cer, key)
+        Dim errores As String = Nothing, ex As Exception = Nothing
+        Assert.True(cce.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "cce", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        Assert.True(terceros.CrearFacturaXML("usuario@correo.example", "<CONTRASENA>", key, ClavePrivada, cer, errores, d, "terceros", Path.GetDirectoryName(Xslt), ex), errores & ex?.ToString())
+        For Each nombre As String In {"CCE.xml", "TERCEROS.xml"}
+            Dim traslado As XElement = Assert.Single(XDocument.Load(Path.Combine(d, nombre)).Root.Element(Cfdi + "Impuestos").Element(Cfdi + "Traslados").Elements())
+            Assert.Equal("0.000000", traslado.@TasaOCuota)
+            Assert.Equal("500.00", traslado.@Base)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Nomina_CadaOtroPagoLlevaSuSubsidioYSuSaldo()
         Dim x As New CFD_Nx
         x.Comprobante(New Date(2024, 3, 1, 10, 30, 15), "30.00", "30.00", "67800")
