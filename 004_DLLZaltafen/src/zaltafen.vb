@@ -597,10 +597,10 @@ Public Class zaltafen
 
     Private cUUID() As DLLZaltafen.cancelacion.UUID
     ''' <summary>
-    ''' UUIDss collects every UUID added through AgregarUUID and is never cleared in this class.
-    ''' cUUID is its array copy, taken after each add. Cancel, Cancel_token and Sign_Cancel all send
-    ''' cUUID, so a later cancellation on the same instance sends the earlier UUIDs again. Until the
-    ''' first AgregarUUID call, cUUID is Nothing.
+    ''' UUIDss collects the UUIDs added through AgregarUUID. cUUID is its array copy, taken after
+    ''' each add. Cancel, Cancel_token and Sign_Cancel all send cUUID and then clear UUIDss, so the
+    ''' next AgregarUUID starts a new list for the next cancellation. Until the first AgregarUUID
+    ''' call, cUUID is Nothing.
     ''' </summary>
     Private UUIDss As New List(Of cancelacion.UUID)
     ''' <summary>
@@ -719,6 +719,7 @@ Public Class zaltafen
                             ' this instance, cUUID is Nothing, this throws ArgumentNullException,
                             ' and the outer catch reports its message.
                             ObjCancel.UUIDS = cUUID.ToArray
+                            UUIDss.Clear()
                             ObjCancel.cer = stringToBase64ByteArray(certificados64)
                             ObjCancel.key = stringToBase64ByteArray(key64)
 
@@ -844,6 +845,7 @@ Public Class zaltafen
             'CREAMOS UNA INSTANCIA DE LA CLASE Cancel
             Dim ObjCancel As New cancelacion.sign_cancel
             ObjCancel.UUIDS = cUUID.ToArray
+            UUIDss.Clear()
             ObjCancel.username = username
             ObjCancel.password = password
             ObjCancel.taxpayer_id = taxpayer_id
@@ -1000,6 +1002,7 @@ Public Class zaltafen
                                 'CREAMOS UNA INSTANCIA DE LA CLASE Cancel
                                 Dim ObjCancel As New cancelacion.cancel
                                 ObjCancel.UUIDS = cUUID.ToArray
+                                UUIDss.Clear()
                                 ObjCancel.cer = stringToBase64ByteArray(certificados64)
                                 ObjCancel.key = stringToBase64ByteArray(key64)
 

@@ -35,6 +35,13 @@ Public Class ZaltafenTests
         Assert.Equal("Cancelado sin aceptación", r.EstatusCancelacion)
         Assert.Contains(uuid, r.Acuse)
         Assert.Equal("Cancelado", z.getSatStatus(Usuario, Clave, "EKU9003173C9", "XAXX010101000", uuid, "116.00").Estado)
+
+        ' A second cancellation on the same instance sends only the UUID added for it.
+        Dim otro = z.Stamp(CfdiSellado("EKU9003173C9"), Usuario, Clave).UUID
+        z.AgregarUUID(otro, "02", Nothing)
+        Dim r2 = z.Cancel(Usuario, Clave, "EKU9003173C9", Archivo("csd.cer"), Archivo("csd.key"), "YOUR_KEY_PASSWORD", False)
+        Assert.Equal(otro, r2.UUID)
+        Assert.Equal("201", r2.EstatusUUID)
     End Sub
 
     ' An error answer (CodEstatus) lands in MensajeIncidencia and in incidence.
