@@ -76,8 +76,8 @@ Namespace Formularios.Herramientas
 
                                 ' Refresh repaints the label immediately, before the export
                                 ' starts.
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 ' Export and import of each routine use this same path, so the
                                 ' workbook written here is the one read back on save.
@@ -95,8 +95,8 @@ Namespace Formularios.Herramientas
                                 ' List(Of String), so readers of Resultado must handle both types.
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             ' Same sequence as the classifications export, with the items query
                             ' and template.
@@ -126,8 +126,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarArtículos)
 
@@ -137,8 +137,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             Case Módulos.Aplicaciones.AplicacionesEnum.TOOLINTINVKIT.ToString
 
@@ -166,8 +166,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarKits)
 
@@ -177,8 +177,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             Case Módulos.Aplicaciones.AplicacionesEnum.TOOLINTINVPRE.ToString
 
@@ -206,8 +206,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarPrecios)
 
@@ -217,8 +217,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             Case Módulos.Aplicaciones.AplicacionesEnum.TOOLINTINVNIV.ToString
 
@@ -246,8 +246,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarNiveles)
 
@@ -257,8 +257,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             ' Movements export three workbooks (documents, lines and series) from
                             ' three separate queries.
@@ -288,8 +288,8 @@ Namespace Formularios.Herramientas
                                     Comando.Dispose()
                                     Conexión.Dispose()
 
-                                    LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarMovimientos)
 
@@ -314,8 +314,8 @@ Namespace Formularios.Herramientas
                                     Comando.Dispose()
                                     Conexión.Dispose()
 
-                                    LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarMovimientos_Renglones)
 
@@ -337,8 +337,8 @@ Namespace Formularios.Herramientas
                                     Comando.Dispose()
                                     Conexión.Dispose()
 
-                                    LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarMovimientos_Series)
 
@@ -371,8 +371,8 @@ Namespace Formularios.Herramientas
                                 End Try
 
                                 ' Reached only on success, because both Catch blocks rethrow.
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             Case Módulos.Aplicaciones.AplicacionesEnum.TOOLINTCOMPRO.ToString
 
@@ -400,8 +400,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarCompras)
 
@@ -411,8 +411,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                             Case Módulos.Aplicaciones.AplicacionesEnum.TOOLINTVENCLI.ToString
 
@@ -440,8 +440,8 @@ Namespace Formularios.Herramientas
 
                                 End Using
 
-                                LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ExportandoDatosAExcel))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                 Path = IO.Path.Combine(Application.StartupPath, Constantes.PathInterfaces, Textos.Plantillas.ExportarClientes)
 
@@ -451,8 +451,8 @@ Namespace Formularios.Herramientas
 
                                 args.Resultado = Path
 
-                                LabelInfo.Text = Textos.Vacío
-                                LabelInfo.Refresh()
+                                Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Vacío))
+                                Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                         End Select
 
@@ -475,8 +475,8 @@ Namespace Formularios.Herramientas
                                 ' stored in args by the outer Catch.
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     ' The path is placed between the two connection-string parts
                                     ' as it is.
@@ -522,8 +522,8 @@ Namespace Formularios.Herramientas
 
                                                     Contador += 1
 
-                                                    LabelInfo.Text = Textos.Productividad.Grabando & Fila.Item(Textos.Clasificaciones.Nombre).ToString.ToUpper() & Textos.Productividad.ProtegerSQL
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.Grabando & Fila.Item(Textos.Clasificaciones.Nombre).ToString.ToUpper() & Textos.Productividad.ProtegerSQL))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     Dim Consulta As String = Textos.Inventarios.Clasificaciones.Grabar
 
@@ -577,7 +577,7 @@ Namespace Formularios.Herramientas
                                             ' transaction.
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -613,8 +613,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -743,8 +743,8 @@ Namespace Formularios.Herramientas
 
                                                     ' The label shows the name when that column exists,
                                                     ' otherwise the code.
-                                                    LabelInfo.Text = Textos.Artículos.Grabando & If(Libro.Tables(0).Columns.Contains(Textos.Artículos.Nombre), Fila.Item(Textos.Artículos.Nombre).ToString.ToUpper, Fila.Item(Textos.Artículos.Código).ToString.ToUpper) & Textos.Productividad.ProtegerSQL
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Artículos.Grabando & If(Libro.Tables(0).Columns.Contains(Textos.Artículos.Nombre), Fila.Item(Textos.Artículos.Nombre).ToString.ToUpper, Fila.Item(Textos.Artículos.Código).ToString.ToUpper) & Textos.Productividad.ProtegerSQL))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     ' The statement text is rebuilt for each row but is
                                                     ' the same for the whole sheet, since the fragment
@@ -818,7 +818,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -852,8 +852,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -919,8 +919,8 @@ Namespace Formularios.Herramientas
 
                                                     Contador += 1
 
-                                                    LabelInfo.Text = Textos.Kits.Artículos.Grabando & Fila.Item(Textos.Kits.Artículos.NombreHoja).ToString.ToUpper & Textos.Productividad.ProtegerSQL
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Kits.Artículos.Grabando & Fila.Item(Textos.Kits.Artículos.NombreHoja).ToString.ToUpper & Textos.Productividad.ProtegerSQL))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     Dim Consulta As String = Textos.Kits.Artículos.UpdateCommand & ParámetrosGrabar & Textos.Kits.Artículos.UpdateCommand2
 
@@ -955,7 +955,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -989,8 +989,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -1033,8 +1033,8 @@ Namespace Formularios.Herramientas
 
                                                     Contador += 1
 
-                                                    LabelInfo.Text = Textos.Precios.Grabando & Fila.Item(Textos.Precios.Nivel).ToString.ToUpper & Textos.Cotizaciones.PreciosNivel & Fila.Item(Textos.Precios.Artículo).ToString.ToUpper & Textos.Cotizaciones.PreciosNivelFin
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Precios.Grabando & Fila.Item(Textos.Precios.Nivel).ToString.ToUpper & Textos.Cotizaciones.PreciosNivel & Fila.Item(Textos.Precios.Artículo).ToString.ToUpper & Textos.Cotizaciones.PreciosNivelFin))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     Dim Consulta As String = Textos.Inventarios.Precios.UpdateCommand
 
@@ -1069,7 +1069,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -1103,8 +1103,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -1142,8 +1142,8 @@ Namespace Formularios.Herramientas
 
                                                     Contador += 1
 
-                                                    LabelInfo.Text = Textos.Niveles.Grabando & Fila.Item(Textos.Niveles.Componente).ToString.ToUpper & Textos.Cotizaciones.PreciosNivel & Fila.Item(Textos.Niveles.Articulo).ToString.ToUpper & Textos.Cotizaciones.PreciosNivelFin
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Niveles.Grabando & Fila.Item(Textos.Niveles.Componente).ToString.ToUpper & Textos.Cotizaciones.PreciosNivel & Fila.Item(Textos.Niveles.Articulo).ToString.ToUpper & Textos.Cotizaciones.PreciosNivelFin))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     ' Here the insert statement is tried first and the
                                                     ' update statement is the fallback, the reverse of
@@ -1184,7 +1184,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -1228,8 +1228,8 @@ Namespace Formularios.Herramientas
                                 ' read and the exception below is raised.
                                 If File.Exists(PathDocumentos) AndAlso File.Exists(PathRenglones) AndAlso File.Exists(PathSeries) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & PathDocumentos & Textos.ODBC.OLEDB2
 
@@ -1373,7 +1373,7 @@ Namespace Formularios.Herramientas
                                             ' this call.
                                             Documento.AddRecord(Nothing, Series)
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -1403,8 +1403,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -1523,8 +1523,8 @@ Namespace Formularios.Herramientas
                                                     ' checking that it exists, so a sheet without it
                                                     ' throws even though the SET list treats Nombre as
                                                     ' optional.
-                                                    LabelInfo.Text = Textos.Compras.Grabando & Fila.Item(Textos.Compras.Nombre).ToString.ToUpper & Textos.Productividad.ProtegerSQL
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Compras.Grabando & Fila.Item(Textos.Compras.Nombre).ToString.ToUpper & Textos.Productividad.ProtegerSQL))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     Dim Consulta As String = Textos.Compras.UpdateCommand & ParámetrosGrabar & Textos.Compras.UpdateCommand2
 
@@ -1576,7 +1576,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
@@ -1610,8 +1610,8 @@ Namespace Formularios.Herramientas
 
                                 If File.Exists(Path) Then
 
-                                    LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera
-                                    LabelInfo.Refresh()
+                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Plantillas.AbriendoPorFavorEspera))
+                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                     Dim Conexión_IMP As String = Textos.ODBC.OLEDB & Path & Textos.ODBC.OLEDB2
 
@@ -1737,8 +1737,8 @@ Namespace Formularios.Herramientas
 
                                                     ' As with suppliers, the label needs a Nombre
                                                     ' column.
-                                                    LabelInfo.Text = Textos.Ventas.Grabando & Fila.Item(Textos.Ventas.Nombre).ToString.ToUpper & Textos.Productividad.ProtegerSQL
-                                                    LabelInfo.Refresh()
+                                                    Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Ventas.Grabando & Fila.Item(Textos.Ventas.Nombre).ToString.ToUpper & Textos.Productividad.ProtegerSQL))
+                                                    Me.Invoke(New Action(AddressOf LabelInfo.Refresh))
 
                                                     Dim Consulta As String = Textos.Ventas.UpdateCommand & ParámetrosGrabar & Textos.Ventas.UpdateCommand2
 
@@ -1792,7 +1792,7 @@ Namespace Formularios.Herramientas
 
                                             MySqlTransaction.Commit()
 
-                                            LabelInfo.Text = Textos.Productividad.ProcesoExitoso
+                                            Me.Invoke(New Action(Sub() LabelInfo.Text = Textos.Productividad.ProcesoExitoso))
 
                                         Catch ex As MySqlException
 
