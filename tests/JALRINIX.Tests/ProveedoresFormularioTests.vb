@@ -24,6 +24,16 @@ Public Class ProveedoresFormularioTests
         Valor("INSERT INTO comcfggir (ccg_cod,ccg_nom) VALUES (@p0,'GIRO DE PRUEBA')", "G" & Sufijo)
     End Sub
 
+    ''' <summary>Borra los proveedores dados y el rubro, el tipo y el giro que agregó el constructor.</summary>
+    Private Sub Limpiar(ParamArray Claves() As String)
+        For Each Clave In Claves
+            Valor("DELETE FROM compro WHERE cpro_cod=@p0", Clave)
+        Next
+        Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
+        Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
+        Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+    End Sub
+
     Private Shared Function Valor(Sql As String, ParamArray Parámetros() As Object) As Object
         Using Conexión As New MySqlConnection(Cadena), Comando As New MySqlCommand(Sql, Conexión)
             For i = 0 To Parámetros.Length - 1
@@ -172,10 +182,7 @@ Public Class ProveedoresFormularioTests
             Assert.Equal("1", Valor("SELECT COUNT(*) FROM compro WHERE cpro_cod=@p0", Uno).ToString)
                                      End Sub)
         Finally
-            Valor("DELETE FROM compro WHERE cpro_cod IN (@p0,@p1)", Uno, Dos)
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
-            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
-            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+            Limpiar(Uno, Dos)
         End Try
     End Sub
 
@@ -203,10 +210,7 @@ Public Class ProveedoresFormularioTests
                                      Assert.True(Guardar.Enabled)
                                  End Sub)
         Finally
-            Valor("DELETE FROM compro WHERE cpro_cod=@p0", Clave)
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
-            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
-            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+            Limpiar(Clave)
         End Try
     End Sub
 
@@ -228,10 +232,7 @@ Public Class ProveedoresFormularioTests
                                         Postal = CType(Campo(Pantalla, "ctrCódigoPostal"), Control).Text
                                     End Sub)
         Finally
-            Valor("DELETE FROM compro WHERE cpro_cod=@p0", Clave)
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
-            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
-            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+            Limpiar(Clave)
         End Try
         Assert.Equal("01000", Postal)
     End Sub
@@ -256,9 +257,7 @@ Public Class ProveedoresFormularioTests
                                      Assert.True(CType(Campo(Pantalla, "ctrGuardar"), DevComponents.DotNetBar.ButtonX).Enabled)
                                  End Sub)
         Finally
-            Valor("DELETE FROM bancfgrub WHERE bcr_cod=@p0", "R" & Sufijo)
-            Valor("DELETE FROM comcfgtip WHERE cct_cod=@p0", "T" & Sufijo)
-            Valor("DELETE FROM comcfggir WHERE ccg_cod=@p0", "G" & Sufijo)
+            Limpiar()
         End Try
     End Sub
 
